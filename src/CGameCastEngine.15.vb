@@ -1,0 +1,285 @@
+Imports EVBEMEX.modGlobal
+
+Partial Public Class CGameCastEngine
+    Private hde, hdf, B4AAA, C4AA1, hdg As Short
+    Private hdh, hdi, hdj, hdk, hdl, hdm, hdn, hdo, hdp, B5AAA, C5AA1 As Short
+    Private hdq, hdr, hds, hdt, hdu, hdv, hdw, hdx, hdy, hdz, B6AAA, C6AA1 As Short
+    'database table for score box
+    Private hgb, hgc As System.Data.DataTable
+
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    ' Name : Private sub DisplayConclusion 
+    ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    Private Sub DisplayConclusion()
+        ' Leader(0) and Leader(1) hold each team's leading player slot, and Leader(2) holds a team
+        ' index.
+        Dim Leader(2), LeadLock As Short
+        Dim FurstPlayer As Short
+        Dim i, LeadPlay As Short
+        Dim Idx As Short
+        Dim LeadMan As Short
+
+        With frmPostGame
+            ' The arena comes from the home team, hee(0), and is left blank for tournament games.
+            If Tournament = False Then
+                .labArena.Text = hee(0).Arena
+            Else
+                .labArena.Text = ""
+            End If
+            ' The rank prefix appears only for a rank above 0, as in "(5) " before the school
+            ' name.
+            If (TeamList(VisitorID).Rank > 0) Then
+                .labAwayTeam0.Text = "(" & TeamList(VisitorID).Rank & ") " & UCase(TeamList(VisitorID).GetSchoolName)
+                .labAwayTeam1.Text = "(" & TeamList(VisitorID).Rank & ") " & UCase(TeamList(VisitorID).GetSchoolName)
+            Else
+                .labAwayTeam0.Text = UCase(TeamList(VisitorID).GetSchoolName)
+                .labAwayTeam1.Text = UCase(TeamList(VisitorID).GetSchoolName)
+            End If
+            ' A missing logo file clears the three images rather than loading, so stale logos from
+            ' an earlier game do not remain.
+            If fileExists(League.GetLogoPath & TeamList(VisitorID).GetLogoPath) = True Then
+                .imgAwayLogo0.Image = Image.FromFile(League.GetLogoPath & TeamList(VisitorID).GetLogoPath)
+                .imgAwayLogo1.Image = Image.FromFile(League.GetLogoPath & TeamList(VisitorID).GetLogoPath)
+                .imgAwayLogo2.Image = Image.FromFile(League.GetLogoPath & TeamList(VisitorID).GetLogoPath)
+            Else
+                .imgAwayLogo0.Image = Nothing
+                .imgAwayLogo1.Image = Nothing
+                .imgAwayLogo2.Image = Nothing
+            End If
+            .labAwayMascot.Text = TeamList(VisitorID).GetMascotName
+            .labAwayScore.Text = hei.ScoreAway
+            If TeamList(HomeID).Rank > 0 Then
+                .labHomeTeam0.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
+                .labHomeTeam1.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
+            Else
+                .labHomeTeam0.Text = UCase(TeamList(HomeID).GetSchoolName)
+                .labHomeTeam1.Text = UCase(TeamList(HomeID).GetSchoolName)
+            End If
+            If fileExists(League.GetLogoPath & TeamList(HomeID).GetLogoPath) = True Then
+                .imgHomeLogo0.Image = Image.FromFile(League.GetLogoPath & TeamList(HomeID).GetLogoPath)
+                .imgHomeLogo1.Image = Image.FromFile(League.GetLogoPath & TeamList(HomeID).GetLogoPath)
+                .imgHomeLogo2.Image = Image.FromFile(League.GetLogoPath & TeamList(HomeID).GetLogoPath)
+            Else
+                .imgHomeLogo0.Image = Nothing
+                .imgHomeLogo1.Image = Nothing
+                .imgHomeLogo2.Image = Nothing
+            End If
+            .labHomeMascot.Text = TeamList(HomeID).GetMascotName
+            .labHomeScore.Text = hei.ScoreHome
+            UpdateToSubPage()
+            ' Labels 0 to 18 show the visitor side, which is hee(1), and labels 19 to 37 show the
+            ' home side, which is hee(0).
+            .labTeamStat0.Text = B5AAA
+            .labTeamStat1.Text = C6AA1
+            .labTeamStat2.Text = hei.AwayFullTimeOuts & "/" & hei.Away30sTimeOuts
+            .labTeamStat3.Text = hdw
+            .labTeamStat4.Text = hdw + hdx
+            .labTeamStat5.Text = hdz
+            .labTeamStat6.Text = hdy
+            .labTeamStat7.Text = hdv
+            .labTeamStat8.Text = B6AAA
+            .labTeamStat9.Text = C5AA1 & "-" & hdq
+            ' A zero attempt count would divide by zero, so ".000" is shown instead. For example,
+            ' 25 of 50 shows ".500".
+            If hdq > 0 Then
+                .labTeamStat10.Text = Format(C5AA1 / hdq, ".000")
+            Else
+                .labTeamStat10.Text = ".000"
+            End If
+            .labTeamStat11.Text = hdr & "-" & hds
+            If hds > 0 Then
+                .labTeamStat12.Text = Format(hdr / hds, ".000")
+            Else
+                .labTeamStat12.Text = ".000"
+            End If
+            .labTeamStat13.Text = hdt & "-" & hdu
+            If hdu > 0 Then
+                .labTeamStat14.Text = Format(hdt / hdu, ".000")
+            Else
+                .labTeamStat14.Text = ".000"
+            End If
+            .labTeamStat15.Text = hee(1).PointsInPaint
+            .labTeamStat16.Text = hee(1).SecondChancePoints
+            .labTeamStat17.Text = hee(1).FastBreakPoints
+            .labTeamStat18.Text = hee(1).BiggestLead
+            .labTeamStat19.Text = hde
+            .labTeamStat20.Text = hdp
+            .labTeamStat21.Text = hei.HomeFullTimeOuts & "/" & hei.Home30sTimeOuts
+            .labTeamStat22.Text = hdk
+            .labTeamStat23.Text = hdk + hdl
+            .labTeamStat24.Text = hdn
+            .labTeamStat25.Text = hdm
+            .labTeamStat26.Text = hdj
+            .labTeamStat27.Text = hdo
+            .labTeamStat28.Text = hdf & "-" & B4AAA
+            If B4AAA > 0 Then
+                .labTeamStat29.Text = Format(hdf / B4AAA, ".000")
+            Else
+                .labTeamStat29.Text = ".000"
+            End If
+            .labTeamStat30.Text = C4AA1 & "-" & hdg
+            If hdg > 0 Then
+                .labTeamStat31.Text = Format(C4AA1 / hdg, ".000")
+            Else
+                .labTeamStat31.Text = ".000"
+            End If
+            .labTeamStat32.Text = hdh & "-" & hdi
+            If hdi > 0 Then
+                .labTeamStat33.Text = Format(hdh / hdi, ".000")
+            Else
+                .labTeamStat33.Text = ".000"
+            End If
+            .labTeamStat34.Text = hee(0).PointsInPaint
+            .labTeamStat35.Text = hee(0).SecondChancePoints
+            .labTeamStat36.Text = hee(0).FastBreakPoints
+            .labTeamStat37.Text = hee(0).BiggestLead
+
+            .HomeSource.DataSource = hgb
+            .HomeStatsGrid.DataSource = .HomeSource
+            .AwaySource.DataSource = hgc
+            .AwayStatsGrid.DataSource = .AwaySource
+
+            ' Column 18 gets a width here but is hidden by the next loop. The grid must have at
+            ' least 25 columns, or the indexing below fails.
+            For i = 0 To 18
+                If i = 2 Then
+                    ' Column 2 is the only wide column. It is left aligned below, while column 1
+                    ' is hidden.
+                    .HomeStatsGrid.Columns(i).Width = 127
+                ElseIf (i = 6 Or i = 8 Or i = 10) Then
+                    .HomeStatsGrid.Columns(i).Width = 59
+                Else
+                    .HomeStatsGrid.Columns(i).Width = 35
+                End If
+            Next i
+            .HomeStatsGrid.Columns(1).Width = 0
+            .HomeStatsGrid.Columns(1).Visible = False
+            For i = 18 To 24
+                .HomeStatsGrid.Columns(i).Width = 0
+                .HomeStatsGrid.Columns(i).Visible = False
+            Next i
+            .HomeStatsGrid.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+            .HomeStatsGrid.Columns(2).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+            ' Sorting is turned off so rows stay in the order of the bound table.
+            For i = 0 To .HomeStatsGrid.Columns.Count - 1
+                .HomeStatsGrid.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
+            Next i
+
+            For i = 0 To 18
+                If i = 2 Then
+                    .AwayStatsGrid.Columns(i).Width = 127
+                ElseIf (i = 6 Or i = 8 Or i = 10) Then
+                    .AwayStatsGrid.Columns(i).Width = 59
+                Else
+                    .AwayStatsGrid.Columns(i).Width = 35
+                End If
+            Next i
+            .AwayStatsGrid.Columns(1).Width = 0
+            .AwayStatsGrid.Columns(1).Visible = False
+            For i = 18 To 24
+                .AwayStatsGrid.Columns(i).Width = 0
+                .AwayStatsGrid.Columns(i).Visible = False
+            Next i
+            .AwayStatsGrid.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+            .AwayStatsGrid.Columns(2).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+            For i = 0 To .AwayStatsGrid.Columns.Count - 1
+                .AwayStatsGrid.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
+            Next i
+            For Idx = 0 To 1
+                ' LeadLock restarts at 0 for each team, so only a rating above 0 can set a leader.
+                LeadLock = 0
+                ' Player slots run from 1 to NumPlayers, so slot 0 is never rated.
+                For LeadPlay = 1 To hee(Idx).NumPlayers
+                    FurstPlayer = 0
+                    ' Leader rating weights points, steals and blocks double and rebounds and
+                    ' assists single. For example, 20 points, 8 rebounds, 3 assists, 2 steals and
+                    ' 1 block give 40 + 8 + 3 + 4 + 2 = 57.
+                    FurstPlayer = hej(Idx, LeadPlay).Points * 2 + hej(Idx, LeadPlay).ORebs + hej(Idx, LeadPlay).DRebs + hej(Idx, LeadPlay).Assists + hej(Idx, LeadPlay).Steals * 2 + hej(Idx, LeadPlay).Blocks * 2
+                    ' Strictly greater, so on a tied rating the player found first keeps the lead.
+                    If FurstPlayer > LeadLock Then
+                        LeadMan = LeadPlay
+                        LeadLock = FurstPlayer
+                    End If
+                Next LeadPlay
+                Leader(Idx) = LeadMan
+            Next Idx
+            ' Leader(2) holds the winning team's index, with 0 for home and 1 for visitor. A tied
+            ' score picks the visitor.
+            If hei.ScoreHome > hei.ScoreAway Then
+                Leader(2) = 0
+            Else
+                Leader(2) = 1
+            End If
+            .labAway.Text = hee(1).TeamAbbrev
+            ' Score arrays are cumulative by slot. Slot 5 is the first-half total and slot 10 the
+            ' end of regulation, so 34 at slot 5 and 71 at slot 10 show a second half of 37.
+            .labA1.Text = hei.VisitorScore(5)
+            .labA2.Text = hei.VisitorScore(10) - hei.VisitorScore(5)
+            If hei.Half <= 2 Then
+                .labAOT.Text = "-"
+            Else
+                ' Slots 11 to 15 hold overtime totals. The last nonzero slot wins, so the label
+                ' shows all overtime points beyond regulation.
+                For LeadPlay = 11 To 15
+                    If hei.VisitorScore(LeadPlay) > 0 Then
+                        .labAOT.Text = hei.VisitorScore(LeadPlay) - hei.VisitorScore(10)
+                    End If
+                Next LeadPlay
+            End If
+            .labAF.Text = hei.ScoreAway
+            .labHome.Text = hee(0).TeamAbbrev
+            .labH1.Text = hei.HomeScore(5)
+            .labH2.Text = hei.HomeScore(10) - hei.HomeScore(5)
+            If hei.Half <= 2 Then
+                .labHOT.Text = "-"
+            Else
+                For LeadPlay = 11 To 15
+                    If hei.HomeScore(LeadPlay) > 0 Then
+                        .labHOT.Text = hei.HomeScore(LeadPlay) - hei.HomeScore(10)
+                    End If
+                Next LeadPlay
+            End If
+            .labHF.Text = hei.ScoreHome
+            .labLC.Text = hei.LeadChanges
+            .labTie.Text = hei.Ties
+            ' Before the end of the game, each team gets its own leader. The second-half labels
+            ' are reset to "-" because that half has not been played yet.
+            If hei.IsEndOfGame = False Then
+                .imgPOTHlogo0.Image = Image.FromFile(League.GetLogoPath & hee(0).LogoPath)
+                .imgPlayer0.Image = Image.FromFile(League.GetPhotoPath & hef(0, Leader(0)).Photo)
+                .labPlayer0.Text = UCase(hef(0, Leader(0)).PlayerName)
+                .labPoints0.Text = hej(0, Leader(0)).Points
+                .labRebs0.Text = hej(0, Leader(0)).ORebs + hej(0, Leader(0)).DRebs
+                .labBlocks0.Text = hej(0, Leader(0)).Blocks
+                .labSteals0.Text = hej(0, Leader(0)).Steals
+                .labAssists0.Text = hej(0, Leader(0)).Assists
+                .imgPOTHlogo1.Image = Image.FromFile(League.GetLogoPath & hee(1).LogoPath)
+                .imgPlayer1.Image = Image.FromFile(League.GetPhotoPath & hef(1, Leader(1)).Photo)
+                .labPlayer1.Text = UCase(hef(1, Leader(1)).PlayerName)
+                .labPoints1.Text = hej(1, Leader(1)).Points
+                .labRebs1.Text = hej(1, Leader(1)).ORebs + hej(1, Leader(1)).DRebs
+                .labBlocks1.Text = hej(1, Leader(1)).Blocks
+                .labSteals1.Text = hej(1, Leader(1)).Steals
+                .labAssists1.Text = hej(1, Leader(1)).Assists
+                .labA2.Text = "-"
+                .labH2.Text = "-"
+            Else
+                ' At the end of the game, only the winning team's leader is shown.
+                Idx = Leader(2)
+                .imgPOTGlogo.Image = Image.FromFile(League.GetLogoPath & hee(Idx).LogoPath)
+                .imgPlayer2.Image = Image.FromFile(League.GetPhotoPath & hef(Idx, Leader(Idx)).Photo)
+                .labPlayer2.Text = UCase(hef(Idx, Leader(Idx)).PlayerName)
+                .labPoints2.Text = hej(Idx, Leader(Idx)).Points
+                .labRebs2.Text = hej(Idx, Leader(Idx)).ORebs + hej(Idx, Leader(Idx)).DRebs
+                .labBlocks2.Text = hej(Idx, Leader(Idx)).Blocks
+                .labSteals2.Text = hej(Idx, Leader(Idx)).Steals
+                .labAssists2.Text = hej(Idx, Leader(Idx)).Assists
+            End If
+        End With
+        ' When hdb is True, clearing the pause check box lets the game run on once the summary is
+        ' filled.
+        If hdb = True Then
+            frmGameCast.chkPause.CheckState = CheckState.Unchecked
+        End If
+    End Sub
+End Class

@@ -1,0 +1,467 @@
+Partial Public Class CGameEngine
+    ''' <summary>
+    ''' Set by CheckForSteal and CheckForOffenseMistake. A value of 0 means no defender.
+    ''' </summary>
+    Dim LastStealBy As Short
+    Dim BoxScore(,) As CBoxScore
+    Dim Teams() As CTeamStats
+
+    Dim Simulation As CGameSituation
+    Dim Coach As CCoaching
+#Region "Play"
+    Private Function CheckForSteal() As Boolean
+        Dim DefenseSkill As Short
+        Dim OffenseSkill As Short
+        Dim DefensiveEnergy As Short
+        ' At position 0 the ball handler's assigned defender tries the steal. Elsewhere it is
+        ' whoever occupies the ball's spot.
+        If Simulation.BallPosition = 0 Then
+            DefenseSkill = PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Steal
+            LastStealBy = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy
+        ElseIf Simulation.DefenseLocation(Simulation.BallPosition) > 0 Then
+            DefenseSkill = PlayerStats(Simulation.Defenders, Simulation.DefenseLocation(Simulation.BallPosition)).Rating_Steal
+            LastStealBy = Simulation.DefenseLocation(Simulation.BallPosition)
+        Else
+            ' No defender covers the ball's spot, so -1000 keeps a steal out of reach and
+            ' LastStealBy 0 means nobody is credited.
+            DefenseSkill = -1000
+            LastStealBy = 0
+        End If
+
+        Dim OffenseBHSkill As Short = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling
+        ' Halves the steal rating, so 80 becomes 40.
+        DefenseSkill = Int(DefenseSkill * 0.5)
+        If Coach.DefensePressure <= 2 Then
+            DefenseSkill -= 5
+        ElseIf Coach.DefensePressure >= 4 Then
+            DefenseSkill += 5
+        End If
+
+        ' Example: energy 65 gives Int(35 / 10) = 3 points lost. Int rounds down.
+        Dim EnergyFactor As Short = Int((100 - PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
+        DefenseSkill -= EnergyFactor
+        EnergyFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        OffenseBHSkill -= EnergyFactor
+
+        ' The defence rolls 1 to 60 and the ball handler rolls 1 to 180, so handling usually wins.
+        Dim Randomize1 As Short = Int(60 * Rnd()) + 1
+        Dim Randomize2 As Short = Int(180 * Rnd()) + 1
+        DefenseSkill += Randomize1
+        OffenseBHSkill += Randomize2
+        ' Outside defensive sets 1 and 6 the defender's score is forced to 0, so a steal then
+        ' needs OffenseBHSkill below zero.
+        If Coach.DefenseSet <> 1 And Coach.DefenseSet <> 6 Then DefenseSkill = 0
+        If DefenseSkill > OffenseBHSkill Then
+            CheckForSteal = True
+        Else
+            CheckForSteal = False
+        End If
+        If Coach.DefenseSet <> 1 And Coach.DefenseSet <> 6 Then
+            Simulation.FoulOnPlay = False
+        Else
+            Simulation.FoulOnPlay = CheckForFoul()
+        End If
+
+        ' A foul cancels the steal, so the steal is only credited, and the stolen-dribble play
+        ' only run, when no foul was called.
+        If Simulation.FoulOnPlay = True Then
+            CheckForSteal = False
+        ElseIf CheckForSteal = True And Simulation.FoulOnPlay = False Then
+            ' LastStealBy was set above, so the steal is credited to the same defender the rating
+            ' came from.
+            BoxScore(Simulation.Defenders, LastStealBy).Steals += 1
+            Simulation.BasketScored = False
+            RunPlay("DribbleStolen")
+        End If
+
+    End Function
+
+
+    Private Function CheckForDefensiveFoul() As Boolean
+        Dim DefenseFoulSkill As Short
+        Dim OffenseFoulSkill As Short
+        ' Stays False for defensive sets other than 1 to 5, so those sets never produce a foul.
+        Dim OKToFoul As Boolean
+        Dim IsFoul As Boolean = False
+        'OK to foul?
+        If Coach.DefenseSet = 1 Then
+            If Coach.OffenseSet > 7 Then
+                OKToFoul = False
+            Else
+                OKToFoul = True
+            End If
+        ElseIf Coach.DefenseSet = 2 Then
+            If Coach.OffenseSet < 8 Then
+                Dim oawareness As Short = 0
+                For j As Short = 1 To 5
+                    oawareness += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+                Next
+                ' An average awareness of 50 or more across the five defenders in the current set
+                ' stops the foul outright.
+                If Int(oawareness / 5) >= 50 Then
+                    OKToFoul = False
+                Else
+                    OKToFoul = True
+                End If
+            ElseIf Coach.OffenseSet = 8 Or Coach.OffenseSet = 10 Then
+                ' For these offensive sets there is a 25% chance the foul is allowed (roll 1 to
+                ' 100, at most 25).
+                Dim Block As Short = Int(100 * Rnd()) + 1
+                If Block <= 25 Then
+                    OKToFoul = True
+                Else
+                    OKToFoul = False
+                End If
+            Else
+                OKToFoul = True
+            End If
+        ElseIf Coach.DefenseSet = 3 Then
+            If Coach.OffenseSet < 8 Then
+                Dim oawareness As Short = 0
+                For j As Short = 1 To 5
+                    oawareness += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+                Next
+                If Int(oawareness / 5) >= 50 Then
+                    OKToFoul = False
+                Else
+                    OKToFoul = True
+                End If
+            ElseIf Coach.OffenseSet = 9 Or Coach.OffenseSet = 10 Then
+                Dim Block As Short = Int(100 * Rnd()) + 1
+                If Block <= 25 Then
+                    OKToFoul = True
+                Else
+                    OKToFoul = False
+                End If
+            Else
+                OKToFoul = True
+            End If
+        ElseIf Coach.DefenseSet = 4 Or Coach.DefenseSet = 5 Then
+            If Coach.OffenseSet < 8 Then
+                Dim oawareness As Short = 0
+                For j As Short = 1 To 5
+                    oawareness += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+                Next
+                If Int(oawareness / 5) >= 50 Then
+                    OKToFoul = False
+                Else
+                    OKToFoul = True
+                End If
+            ElseIf Coach.OffenseSet = 8 Or Coach.OffenseSet = 9 Then
+                Dim Block As Short = Int(100 * Rnd()) + 1
+                If Block <= 25 Then
+                    OKToFoul = True
+                Else
+                    OKToFoul = False
+                End If
+            Else
+                OKToFoul = True
+            End If
+        End If
+        'Check Individually
+        If OKToFoul = True And Coach.OffenseSet <= 10 Then
+            Dim oawareness As Short = 0
+            Dim daware As Short = 0
+            For j As Short = 1 To 5
+                oawareness += PlayerStats(Simulation.Possession, j).Rating_OffenseAware(Coach.OffenseSet)
+                daware += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+            Next
+            oawareness = Int(oawareness / 5)
+            ' Example: defender awareness totalling 350 gives 350 / 5 * 0.95 = 66.5, so 66. An
+            ' offence average of 60 then becomes Int(60 * 0.34) = 20, which is a 20% foul chance.
+            daware = Int(daware / 5 * 0.95)
+            oawareness = Int(oawareness * (1 - (daware / 100)))
+            Dim Block As Short = Int(100 * Rnd()) + 1
+            If Block <= oawareness Then
+                IsFoul = True
+            Else
+                IsFoul = False
+            End If
+
+        End If
+        ' False unless the individual awareness roll succeeds.
+        CheckForDefensiveFoul = IsFoul
+    End Function
+
+    Private Function CheckForOneOnOne() As String
+        Dim OffenseSkill As Short
+        Dim DefenseSkill As Short
+
+        ' Away from position 0, the drive uses the average of handling and scoring. At position 0
+        ' it uses handling alone.
+        If Simulation.BallPosition > 0 Then
+            Dim RandBoost As Short = Int(10 * Rnd()) + 1
+            OffenseSkill = Int(PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling / 2 + (PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Scoring / 2)) + RandBoost
+        Else
+            Dim RandBoost As Short = Int(10 * Rnd()) + 1
+            OffenseSkill = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling + RandBoost
+        End If
+        Dim BoostRandomTwo As Short = Int(45 * Rnd()) + 1
+        DefenseSkill = Int(PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Defender / 2) + BoostRandomTwo
+        ' Defensive sets above 5 always get a bonus. Pressure 4 or 5 gives +15, and anything lower
+        ' gives +10.
+        If Coach.DefenseSet > 5 Then
+            If Coach.DefensePressure >= 4 Then
+                DefenseSkill += 15
+            Else
+                DefenseSkill += 10
+            End If
+        Else
+            ' Pressure 3 leaves the score unchanged.
+            If Coach.DefensePressure = 5 Then
+                DefenseSkill += 15
+            ElseIf Coach.DefensePressure = 4 Then
+                DefenseSkill += 5
+            ElseIf Coach.DefensePressure = 2 Then
+                DefenseSkill -= 5
+            ElseIf Coach.DefensePressure = 1 Then
+                DefenseSkill -= 15
+            End If
+        End If
+        'Weight
+        Dim WeightFactor As Short = PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Weight - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Weight
+        ' A defender who outweighs the ball handler by more than 40 (for example 250 against 200)
+        ' loses 60.
+        If WeightFactor > 40 Then DefenseSkill -= 60
+        ' DrivesFaced counts every drive. DrivesStopped only counts defensive wins, and both go to
+        ' the assigned defender.
+        BoxScore(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).DrivesFaced += 1
+        ' Ties go to the offence.
+        If OffenseSkill >= DefenseSkill Then
+            CheckForOneOnOne = "Offense"
+        Else
+            CheckForOneOnOne = "Defense"
+            BoxScore(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).DrivesStopped += 1
+        End If
+
+    End Function
+
+    Public Function CheckForOffenseMistake() As Boolean
+        Dim MistakeFactor As Short = 0
+        ' Roll 1 to 800. MistakeFactor is compared against it, so 23 gives about a 2.9% turnover
+        ' chance.
+        Dim FinalMistake As Short = Int(800 * Rnd()) + 1
+
+        If Coach.PlayerDecision = "Shot" Then
+            ' Example: handling 60 on a shot gives (100 - 60) * 0.5 = 20. At energy 70 the bonus
+            ' adds 3, for 23.
+            MistakeFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling) * 0.5)
+        ElseIf Coach.PlayerDecision = "Pass" Then
+            ' On a pass the passer's handling is used, not the current ball handler's.
+            MistakeFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PotentialAssistBy).Rating_Handling) * 0.55)
+        Else
+            MistakeFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling) * 0.45)
+        End If
+        If Coach.DefenseSet >= 6 Then
+            MistakeFactor += 2
+        End If
+        ' Example: a TeamOffense of 50 against 40 gives a ratio of 1.25 and cuts the factor by
+        ' 10%. Below 0.55 the factor rises by 15%.
+        If Teams(Simulation.Possession).TeamOffense / Teams(Simulation.Defenders).TeamOffense >= 1.25 Then
+            MistakeFactor = Int(MistakeFactor * 0.9)
+        ElseIf Teams(Simulation.Possession).TeamOffense / Teams(Simulation.Defenders).TeamOffense < 0.55 Then
+            MistakeFactor = Int(MistakeFactor * 1.15)
+        End If
+
+
+        ' Example: energy 70 adds Int(30 / 10) = 3 to the mistake factor.
+        Dim Ebonus As Short = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        MistakeFactor += Ebonus
+
+        If MistakeFactor >= FinalMistake Then
+            CheckForOffenseMistake = True
+            Simulation.IsDeadball = True
+            Simulation.IsInbounds = False
+            Simulation.IsTimeout = False
+            ' Dead-ball flags are set and the defence is cleared before the turnover play runs.
+            MC_ClearDefense()
+            If Coach.PlayerDecision = "Shot" Then
+                RunPlay("BadShotDribble")
+            ElseIf Coach.PlayerDecision = "Pass" Then
+                RunPlay("BadPass")
+            Else
+                RunPlay("BadDribble")
+            End If
+
+            ' Names the ball handler's assigned defender after the turnover play has run.
+            LastStealBy = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy
+
+        Else
+            CheckForOffenseMistake = False
+        End If
+
+    End Function
+
+
+    Public Function CheckForTenSeconds() As Boolean
+        Dim tmpProp As Short = 0
+        tmpProp = Int(100 * Rnd()) + 1
+
+        If PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Defender >= 90 Then tmpProp += 10
+
+        ' Only a roll of 100 passes, which is 1%. A defender rated 90 or more adds 10, so rolls of
+        ' 90 to 100 pass, which is 11%.
+        If tmpProp > 99 Then
+            CheckForTenSeconds = True
+            RunPlay("TenSeconds")
+        Else
+            CheckForTenSeconds = False
+        End If
+    End Function
+
+    ''' <summary>
+    ''' When the ball handler is flagged as doubled, one nearby defender slides from DefenseLocation
+    ''' into DefenseLocation2 at the ball's position.
+    ''' </summary>
+    Private Sub Play_CheckForDoubleTeam()
+        If PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Doubled = 1 Then
+            ' Only positions 2 to 15 have a rotation. Other positions are left untouched.
+            If Simulation.BallPosition > 1 And Simulation.BallPosition < 16 Then
+
+
+                If Simulation.BallPosition = 2 Then
+                    If Simulation.DefenseLocation(1) > 0 Then
+                        Simulation.DefenseLocation2(2) = Simulation.DefenseLocation(1)
+                        Simulation.DefenseLocation(1) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 3 Then
+                    If Simulation.DefenseLocation(1) > 0 Then
+                        Simulation.DefenseLocation2(3) = Simulation.DefenseLocation(1)
+                        Simulation.DefenseLocation(1) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 4 Then
+                    If Simulation.DefenseLocation(2) > 0 Then
+                        Simulation.DefenseLocation2(4) = Simulation.DefenseLocation(2)
+                        Simulation.DefenseLocation(2) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 5 Then
+                    If Simulation.DefenseLocation(3) > 0 Then
+                        Simulation.DefenseLocation2(5) = Simulation.DefenseLocation(3)
+                        Simulation.DefenseLocation(3) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 6 Then
+                    ' Nearby spots are tried in the listed order. Only the first occupied one
+                    ' moves, and its spot is vacated. If none is occupied, nothing changes.
+                    If Simulation.DefenseLocation(10) > 0 Then
+                        Simulation.DefenseLocation2(6) = Simulation.DefenseLocation(10)
+                        Simulation.DefenseLocation(10) = 0
+                    ElseIf Simulation.DefenseLocation(2) > 0 Then
+                        Simulation.DefenseLocation2(6) = Simulation.DefenseLocation(2)
+                        Simulation.DefenseLocation(2) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 7 Then
+                    If Simulation.DefenseLocation(11) > 0 Then
+                        Simulation.DefenseLocation2(7) = Simulation.DefenseLocation(11)
+                        Simulation.DefenseLocation(11) = 0
+                    ElseIf Simulation.DefenseLocation(3) > 0 Then
+                        Simulation.DefenseLocation2(7) = Simulation.DefenseLocation(3)
+                        Simulation.DefenseLocation(3) = 0
+                    End If
+
+                ElseIf Simulation.BallPosition = 8 Then
+                    If Simulation.DefenseLocation(4) > 0 Then
+                        Simulation.DefenseLocation2(8) = Simulation.DefenseLocation(4)
+                        Simulation.DefenseLocation(4) = 0
+                    ElseIf Simulation.DefenseLocation(6) > 0 Then
+                        Simulation.DefenseLocation2(8) = Simulation.DefenseLocation(6)
+                        Simulation.DefenseLocation(6) = 0
+                    End If
+                ElseIf Simulation.BallPosition = 9 Then
+                    If Simulation.DefenseLocation(5) > 0 Then
+                        Simulation.DefenseLocation2(9) = Simulation.DefenseLocation(5)
+                        Simulation.DefenseLocation(5) = 0
+                    ElseIf Simulation.DefenseLocation(7) > 0 Then
+                        Simulation.DefenseLocation2(9) = Simulation.DefenseLocation(7)
+                        Simulation.DefenseLocation(7) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 10 Then
+                    If Simulation.DefenseLocation(14) > 0 Then
+                        Simulation.DefenseLocation2(10) = Simulation.DefenseLocation(14)
+                        Simulation.DefenseLocation(14) = 0
+                    ElseIf Simulation.DefenseLocation(6) > 0 Then
+                        Simulation.DefenseLocation2(10) = Simulation.DefenseLocation(6)
+                        Simulation.DefenseLocation(6) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 11 Then
+                    If Simulation.DefenseLocation(14) > 0 Then
+                        Simulation.DefenseLocation2(11) = Simulation.DefenseLocation(14)
+                        Simulation.DefenseLocation(14) = 0
+                    ElseIf Simulation.DefenseLocation(7) > 0 Then
+                        Simulation.DefenseLocation2(11) = Simulation.DefenseLocation(7)
+                        Simulation.DefenseLocation(7) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 12 Then
+                    If Simulation.DefenseLocation(6) > 0 Then
+                        Simulation.DefenseLocation2(12) = Simulation.DefenseLocation(6)
+                        Simulation.DefenseLocation(6) = 0
+                    ElseIf Simulation.DefenseLocation(8) > 0 Then
+                        Simulation.DefenseLocation2(12) = Simulation.DefenseLocation(8)
+                        Simulation.DefenseLocation(8) = 0
+                    ElseIf Simulation.DefenseLocation(15) > 0 Then
+                        Simulation.DefenseLocation2(12) = Simulation.DefenseLocation(15)
+                        Simulation.DefenseLocation(15) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 13 Then
+                    If Simulation.DefenseLocation(7) > 0 Then
+                        Simulation.DefenseLocation2(13) = Simulation.DefenseLocation(7)
+                        Simulation.DefenseLocation(7) = 0
+                    ElseIf Simulation.DefenseLocation(9) > 0 Then
+                        Simulation.DefenseLocation2(13) = Simulation.DefenseLocation(9)
+                        Simulation.DefenseLocation(9) = 0
+                    ElseIf Simulation.DefenseLocation(15) > 0 Then
+                        Simulation.DefenseLocation2(13) = Simulation.DefenseLocation(15)
+                        Simulation.DefenseLocation(15) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 14 Then
+                    If Simulation.DefenseLocation(11) > 0 Then
+                        Simulation.DefenseLocation2(14) = Simulation.DefenseLocation(11)
+                        Simulation.DefenseLocation(11) = 0
+                    ElseIf Simulation.DefenseLocation(10) > 0 Then
+                        Simulation.DefenseLocation2(14) = Simulation.DefenseLocation(10)
+                        Simulation.DefenseLocation(10) = 0
+                    ElseIf Simulation.DefenseLocation(1) > 0 Then
+                        Simulation.DefenseLocation2(14) = Simulation.DefenseLocation(1)
+                        Simulation.DefenseLocation(1) = 0
+                    End If
+
+
+                ElseIf Simulation.BallPosition = 15 Then
+                    If Simulation.DefenseLocation(11) > 0 Then
+                        Simulation.DefenseLocation2(15) = Simulation.DefenseLocation(11)
+                        Simulation.DefenseLocation(11) = 0
+                    ElseIf Simulation.DefenseLocation(10) > 0 Then
+                        Simulation.DefenseLocation2(15) = Simulation.DefenseLocation(10)
+                        Simulation.DefenseLocation(10) = 0
+                    ElseIf Simulation.DefenseLocation(14) > 0 Then
+                        Simulation.DefenseLocation2(15) = Simulation.DefenseLocation(14)
+                        Simulation.DefenseLocation(14) = 0
+                    End If
+
+                End If
+            End If
+        End If
+    End Sub
+#End Region
+
+
+End Class

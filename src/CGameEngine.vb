@@ -1,0 +1,154 @@
+Partial Public Class CGameEngine
+    Dim hib As Short
+    Dim hic As Short
+    Dim hid As Short
+    ''' <summary>
+    ''' Visual Basic array bounds are upper indices, so this holds 2 by 6 entries, indices 0 to 1
+    ''' and 0 to 5; hjj and hjk share this shape.
+    ''' </summary>
+    Dim hie(1, 5) As Short
+    Dim hif As Short
+    Dim hig As String
+    Dim B4AAA As Boolean
+    Dim C4AA1 As Boolean
+    Dim hih As String
+    Dim hii As Short
+    Dim hij As Short
+    Dim hik As Short
+    Dim hil As Short
+    Dim him As Short
+    Dim hin As Short
+    Dim hio As Short
+    Dim hip As Short
+    Dim hiq As Short
+    Dim B5AAA As Short
+    Dim C5AA1 As Short
+    Dim hir As Short
+    Dim his As Short
+    Dim hit As Short
+    Dim hiu As Short
+    Dim hiv As Short
+    Dim hiw As Short
+    Dim hix As Short
+    Dim hiy As Short
+    Dim hiz As Short
+    Dim hja As Short
+    Dim B6AAA As Short
+    Dim C6AA1 As Short
+    Dim hjb As Short
+    Dim hjc As Short
+    Dim hjd As Short
+    Dim hje As Short
+    Dim hjf As Short
+    Dim hjg As Short
+    Dim hjh As Short
+    Dim hji As Short
+    Dim hjj(1, 5) As ᙄ
+    Dim hjk(1, 5) As h
+    ''' <summary>
+    ''' Bound 1 gives two entries, indices 0 and 1, as with hjl.
+    ''' </summary>
+    Dim B7AAA(1) As f
+    ''' <summary>
+    ''' Declared (1, 15), giving 2 by 16 entries; hjo has the same shape, so an index valid here is
+    ''' valid there.
+    ''' </summary>
+    Dim C7AA1(1, 15) As ᙄ
+    Dim hjl(1) As ᙅ
+    Dim hjm As g
+    Dim hjn As ᙃ
+    Dim hjo(1, 15) As h
+    Dim hjp As k
+    ''' <summary>
+    ''' Public fields run no checks, so any Short value or Boolean is accepted as set.
+    ''' </summary>
+    Public HomeID As Short
+    Public VisitorID As Short
+    Public HomeJersey As Short
+    Public VisitorJersey As Short
+    Public RefID As Short
+    Public HomeControl As Short
+    Public VisitorControl As Short
+    Public Tournament As Boolean
+    Public TournamentNumber As Short
+    Public TournamentRegion As Short
+    Public TeamSelected As Short
+    Public ShootingTeam As Short
+    Public ShootingPlayer As Short
+    Public TimeOutFlag As Boolean
+    Public TimeOutTeam As Short
+    Public TimeOutLength As Short
+    Public IsPaused As Boolean
+    Public GameType As Short
+    Public GameSpeed As Short
+    ''' <summary>
+    ''' These control arrays are declared without bounds and stay Nothing until assigned, so
+    ''' indexing one before then throws a NullReferenceException.
+    ''' </summary>
+    Dim hjq() As Windows.Forms.Label
+    Dim hjr() As Windows.Forms.Label
+    Dim hjs() As Windows.Forms.Label
+    Dim hjt() As Windows.Forms.PictureBox
+    Dim hju() As Windows.Forms.PictureBox
+    Dim B8AAA() As Windows.Forms.Label
+    Dim C8AA1() As Windows.Forms.Label
+    Dim hjv() As Windows.Forms.PictureBox
+    Dim hjw() As Windows.Forms.PictureBox
+    Dim hjx() As Windows.Forms.Label
+    Dim hjy() As Windows.Forms.Label
+    Dim hjz() As Windows.Forms.Label
+    Dim hka() As Windows.Forms.Label
+    Dim hkb() As Windows.Forms.Label
+    Dim hkc() As Windows.Forms.Label
+    Dim hkd() As Windows.Forms.Label
+    Dim hke() As Windows.Forms.Label
+    Dim B9AAA() As Windows.Forms.Label
+    Dim C9AA1() As Windows.Forms.Label
+    Dim hkf() As Windows.Forms.Label
+    Dim hkg() As Windows.Forms.Label
+    Dim hkh() As Windows.Forms.Label
+    Dim hki() As Windows.Forms.PictureBox
+    Dim hkj() As Windows.Forms.Label
+    Dim hkk() As Windows.Forms.PictureBox
+    Dim hkl() As Windows.Forms.CheckBox
+    Dim hkm() As Windows.Forms.CheckBox
+    Dim hkn() As Windows.Forms.CheckBox
+    Dim hko() As Windows.Forms.CheckBox
+    Dim BBAAA() As Windows.Forms.TextBox
+    Dim CBAA1() As Windows.Forms.TextBox
+    Dim hkp() As Windows.Forms.TextBox
+    Dim hkq() As Windows.Forms.TextBox
+    Dim hkr() As Windows.Forms.TextBox
+    Dim hks() As Windows.Forms.TextBox
+    Dim hkt() As Windows.Forms.Label
+    Dim hku() As Windows.Forms.ComboBox
+    Dim hkv() As Windows.Forms.ComboBox
+    Dim hkw() As Windows.Forms.ComboBox
+    Dim hkx() As Windows.Forms.ComboBox
+    Dim hky() As Windows.Forms.ComboBox
+    Dim BCAAA() As Windows.Forms.ComboBox
+    Dim CCAA1() As Windows.Forms.CheckBox
+    Dim hkz() As Windows.Forms.CheckBox
+    Dim hla() As Windows.Forms.PictureBox
+    Dim hlb() As Windows.Forms.Label
+    Dim hlc() As Windows.Forms.Label
+    Dim hld() As Windows.Forms.PictureBox
+    ''' <summary>
+    ''' These lists and tables are created along with the instance, so they start empty rather than
+    ''' Nothing.
+    ''' </summary>
+    Dim hle As New ArrayList
+    Dim hlf As New ArrayList
+    Dim hlg As New ArrayList
+    Dim hlh As New ArrayList
+    Dim hli As New ArrayList
+    Dim BDAAA As New ArrayList
+    Dim CDAA1 As New ArrayList
+    Dim hlj As New ArrayList
+    Dim hlk As New DataTable
+    Dim hll As New DataTable
+    Dim hlm As New DataTable
+    Dim hln As New DataTable
+    Dim hlo As New DataTable
+    Dim hlp As New DataTable
+End Class

@@ -1,0 +1,199 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPlayerCard
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso C1AA1 IsNot Nothing Then
+                C1AA1.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private C1AA1 As System.ComponentModel.IContainer
+
+    Private cqv As System.Windows.Forms.Panel
+    Private cqw As System.Windows.Forms.Label
+    Private cqx As System.Windows.Forms.PictureBox
+    Private cqy As System.Windows.Forms.Button
+    Private cqz As System.Windows.Forms.Button
+    Private cra As System.Windows.Forms.Button
+    Private crb As System.Windows.Forms.Button
+    Private crc As System.Windows.Forms.Button
+    Private crd As System.Windows.Forms.Button
+    Private cre As System.Windows.Forms.Label
+    Private B2AAA As System.Windows.Forms.Label
+    Private C2AA1 As System.Windows.Forms.Label
+    Private crf As System.Windows.Forms.Label
+    Private crg As System.Windows.Forms.Label
+    Private crh As System.Windows.Forms.Label
+    Private cri As System.Windows.Forms.ComboBox
+    Private crj As System.Windows.Forms.PictureBox
+    Private crk As System.Windows.Forms.Label
+    Private crl As System.Windows.Forms.Label
+    Private crm As System.Windows.Forms.Label
+    Private crn As System.Windows.Forms.Label
+    Private cro As System.Windows.Forms.PictureBox
+    Private B3AAA As System.Windows.Forms.Label
+    Private C3AA1 As System.Windows.Forms.Button
+    Private crp As System.Windows.Forms.Panel
+    Private crq As System.Windows.Forms.Button
+    Private crr As System.Windows.Forms.DataGridView
+    Private crs As System.Windows.Forms.PictureBox
+    Private crt As System.Windows.Forms.Label
+    Private cru As System.Windows.Forms.Button
+    Private crv As System.Windows.Forms.Button
+    Private crw As System.Windows.Forms.DataGridView
+    Private crx As System.Windows.Forms.Label
+    Private cry As System.Windows.Forms.Label
+    Private B4AAA As System.Windows.Forms.Label
+    Private C4AA1 As System.Windows.Forms.Label
+    Private crz As System.Windows.Forms.Label
+    Private csa As System.Windows.Forms.Label
+    Private csb As System.Windows.Forms.Label
+    Private csc As System.Windows.Forms.Label
+    Private csd As System.Windows.Forms.Label
+    Private cse As System.Windows.Forms.Label
+    Private csf As System.Windows.Forms.Label
+    Private csg As System.Windows.Forms.Label
+    Private csh As System.Windows.Forms.Label
+    Private csi As System.Windows.Forms.Label
+    Private B5AAA As System.Windows.Forms.Label
+    Private C5AA1 As System.Windows.Forms.Label
+    Private csj As System.Windows.Forms.Label
+    Private csk As System.Windows.Forms.Label
+    Private csl As System.Windows.Forms.Label
+    Private csm As System.Windows.Forms.Label
+    Private csn As System.Windows.Forms.PictureBox
+    Private cso As System.Windows.Forms.Button
+    Private csp As System.Windows.Forms.Button
+    Private csq As System.Windows.Forms.PictureBox
+    Private csr As System.Windows.Forms.PictureBox
+    Private css As System.Windows.Forms.PictureBox
+    Private B6AAA As System.Windows.Forms.PictureBox
+    Private C6AA1 As System.Windows.Forms.PictureBox
+    Private cst As System.Windows.Forms.PictureBox
+    Private csu As System.Windows.Forms.PictureBox
+    Private csv As System.Windows.Forms.PictureBox
+    Private csw As System.Windows.Forms.PictureBox
+    Private csx As System.Windows.Forms.PictureBox
+    Private csy As System.Windows.Forms.PictureBox
+    Private csz As System.Windows.Forms.PictureBox
+    Private cta As System.Windows.Forms.PictureBox
+    Private ctb As System.Windows.Forms.PictureBox
+    Private ctc As System.Windows.Forms.PictureBox
+    Private B7AAA As System.Windows.Forms.PictureBox
+    Private C7AA1 As System.Windows.Forms.PictureBox
+    Private ctd As System.Windows.Forms.PictureBox
+    Private cte As System.Windows.Forms.PictureBox
+    Private ctf As System.Windows.Forms.PictureBox
+    Private ctg As System.Windows.Forms.PictureBox
+    Private cth As System.Windows.Forms.PictureBox
+    Private cti As System.Windows.Forms.PictureBox
+    Private ctj As System.Windows.Forms.PictureBox
+    Private ctk As System.Windows.Forms.PictureBox
+    Private ctl As System.Windows.Forms.PictureBox
+    Private ctm As System.Windows.Forms.PictureBox
+    Private B8AAA As System.Windows.Forms.PictureBox
+    Private C8AA1 As System.Windows.Forms.PictureBox
+    Private ctn As System.Windows.Forms.PictureBox
+    Private cto As System.Windows.Forms.TextBox
+    Private ctp As System.Windows.Forms.Label
+    Private ctq As System.Windows.Forms.Label
+    Private ctr As System.Windows.Forms.Label
+    Private cts As System.Windows.Forms.Label
+    Private ctt As System.Windows.Forms.Label
+    Private ctu As System.Windows.Forms.Label
+    Private ctv As System.Windows.Forms.Label
+    Private ctw As System.Windows.Forms.Label
+    Private B9AAA As System.Windows.Forms.Label
+    Private C9AA1 As System.Windows.Forms.Label
+    Private ctx As System.Windows.Forms.Label
+    Private cty As System.Windows.Forms.Label
+    Private ctz As System.Windows.Forms.Label
+    Private cua As System.Windows.Forms.Label
+    Private cub As System.Windows.Forms.Label
+    Private cuc As System.Windows.Forms.Label
+    Private cud As System.Windows.Forms.Label
+    Private cue As System.Windows.Forms.Label
+    Private cuf As System.Windows.Forms.Label
+    Private cug As System.Windows.Forms.Label
+    Private BBAAA As System.Windows.Forms.Label
+    Private CBAA1 As System.Windows.Forms.Label
+    Private cuh As System.Windows.Forms.Label
+    Private cui As System.Windows.Forms.Label
+    Private cuj As System.Windows.Forms.Label
+    Private cuk As System.Windows.Forms.Label
+    Private cul As System.Windows.Forms.Label
+    Private cum As System.Windows.Forms.Label
+    Private cun As System.Windows.Forms.Label
+    Private cuo As System.Windows.Forms.Label
+    Private cup As System.Windows.Forms.Label
+    Private cuq As System.Windows.Forms.Label
+    Private BCAAA As System.Windows.Forms.Label
+    Private CCAA1 As System.Windows.Forms.Timer
+    Private cur As System.Windows.Forms.Label
+    Private cus As System.Windows.Forms.Label
+    Private cut As System.Windows.Forms.Label
+    Private cuu As System.Windows.Forms.Label
+    Private cuv As System.Windows.Forms.Label
+    Private cuw As System.Windows.Forms.Label
+    Private cux As System.Windows.Forms.Label
+    Private cuy As System.Windows.Forms.PictureBox
+    Private cuz As System.Windows.Forms.PictureBox
+    Private cva As System.Windows.Forms.PictureBox
+    Private BDAAA As System.Windows.Forms.PictureBox
+    Private CDAA1 As System.Windows.Forms.PictureBox
+    Private cvb As System.Windows.Forms.PictureBox
+    Private cvc As System.Windows.Forms.PictureBox
+    Private cvd As System.Windows.Forms.PictureBox
+    Private cve As System.Windows.Forms.PictureBox
+    Private cvf As System.Windows.Forms.PictureBox
+    Private cvg As System.Windows.Forms.PictureBox
+    Private cvh As System.Windows.Forms.PictureBox
+    Private cvi As System.Windows.Forms.PictureBox
+    Private cvj As System.Windows.Forms.Label
+    Private cvk As System.Windows.Forms.Label
+    Private BEAAA As System.Windows.Forms.Label
+    Private CEAA1 As System.Windows.Forms.Label
+    Private cvl As System.Windows.Forms.Label
+    Private cvm As System.Windows.Forms.Label
+    Private cvn As System.Windows.Forms.Label
+    Private cvo As System.Windows.Forms.Label
+    Private cvp As System.Windows.Forms.Label
+    Private cvq As System.Windows.Forms.Label
+    Private cvr As System.Windows.Forms.Label
+    Private cvs As System.Windows.Forms.Label
+    Private cvt As System.Windows.Forms.Label
+    Private cvu As System.Windows.Forms.PictureBox
+    Private BFAAA As System.Windows.Forms.PictureBox
+    Private CFAA1 As System.Windows.Forms.Label
+    Private cvv As System.Windows.Forms.Label
+    Private cvw As System.Windows.Forms.Label
+    Private cvx As System.Windows.Forms.PictureBox
+    Private cvy As System.Windows.Forms.PictureBox
+    Private cvz As System.Windows.Forms.ImageList
+    Private cwa As System.Windows.Forms.ImageList
+    Private cwb As System.Windows.Forms.TextBox
+    Private cwc As System.Windows.Forms.BindingSource
+    Private cwd As System.Windows.Forms.BindingSource
+    Private cwe As System.Windows.Forms.TextBox
+    Private BGAAA As System.Windows.Forms.Button
+    Private CGAA1 As System.Windows.Forms.Button
+    Private cwf As System.Windows.Forms.Button
+    Private cwg As System.Windows.Forms.Button
+    Private cwh As System.Windows.Forms.Button
+    Private cwi As System.Windows.Forms.PictureBox
+    Private cwj As System.Windows.Forms.PictureBox
+    Private cwk As System.Windows.Forms.PictureBox
+    Private cwl As System.Windows.Forms.Button
+    Private cwm As System.Windows.Forms.Panel
+    Private cwn As System.Windows.Forms.PictureBox
+    Private cwo As System.Windows.Forms.Label
+    Private BHAAA As System.Windows.Forms.Button
+End Class
