@@ -2,10 +2,6 @@ Partial Public Class CGameCastEngine
 
     Private ShotBlocker1 As Int16 'shot blocker 1
     Private ShotBlocker2 As Int16 'shot blocker 2
-    Private CourtStats(,) As PlayerStatLine 'game performance statistics for each player on the floor
-    Private GameVars As GameState 'basketball in game variables
-    Private RosterStats(,) As PlayerStatLine 'game statistics for each roster player
-    Private PlayCall As PlayCallState 'playcall engine variables
 
     Private Sub DetermineShotResult()
         'determine shot result
@@ -22,7 +18,7 @@ Partial Public Class CGameCastEngine
 
         ' Cleared before the attempt so that only a foul raised while resolving this shot sends
         ' play to free throws below.
-        GameVars.FoulOnPlay = False
+        GameClock.FoulOnPlay = False
 
         'by offensive player with intent to score
         MistakeOccurred = CheckForOffenseMistake()
@@ -33,9 +29,9 @@ Partial Public Class CGameCastEngine
             ShotResult = GetShotResult()
 
             'take off time
-            If GameVars.BallPosition >= 12 And GameVars.BallPosition <> 14 Then
+            If GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
                 TimeIncrement = GetTimeOffClock(1, 2)
-            ElseIf GameVars.BallPosition < 6 Then
+            ElseIf GameClock.BallPosition < 6 Then
                 TimeIncrement = GetTimeOffClock(2, 3)
             Else
                 TimeIncrement = GetTimeOffClock(1, 3)
@@ -45,75 +41,75 @@ Partial Public Class CGameCastEngine
 
             'count attempts and makes
 
-            If GameVars.FoulOnPlay = False Or (GameVars.FoulOnPlay = True And (ShotResult = "2 Points" Or ShotResult = "3 Points")) Then
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA + 1
+            If GameClock.FoulOnPlay = False Or (GameClock.FoulOnPlay = True And (ShotResult = "2 Points" Or ShotResult = "3 Points")) Then
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA + 1
 
                 ' Positions 12, 13 and 15 and up are inside shots, and 6 to 11 and 14 are jumpers.
                 ' Positions 0 to 5 are three-point spots and count as neither.
-                If GameVars.BallPosition = 12 Or GameVars.BallPosition = 13 Or GameVars.BallPosition >= 15 Then
-                    CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGIA = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGIA + 1
-                ElseIf GameVars.BallPosition > 5 And GameVars.BallPosition <> 16 Then
-                    CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGJA = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGJA + 1
+                If GameClock.BallPosition = 12 Or GameClock.BallPosition = 13 Or GameClock.BallPosition >= 15 Then
+                    courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGIA = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGIA + 1
+                ElseIf GameClock.BallPosition > 5 And GameClock.BallPosition <> 16 Then
+                    courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGJA = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGJA + 1
                 End If
 
                 'player shot faced
                 If ShotBlocker1 > 0 Then
-                    CourtStats(GameVars.Defenders, ShotBlocker1).ShotsFaced = CourtStats(GameVars.Defenders, ShotBlocker1).ShotsFaced + 1
+                    courtPlayerStats(GameClock.Defenders, ShotBlocker1).ShotsFaced = courtPlayerStats(GameClock.Defenders, ShotBlocker1).ShotsFaced + 1
                 End If
             End If
 
             If ShotResult = "2 Points" Then
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM + 1
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).Points = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).Points + 2
-                CourtStats(GameVars.Possession, GameVars.PotentialAssistBy).Assists = CourtStats(GameVars.Possession, GameVars.PotentialAssistBy).Assists + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Points = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Points + 2
+                courtPlayerStats(GameClock.Possession, GameClock.PotentialAssistBy).Assists = courtPlayerStats(GameClock.Possession, GameClock.PotentialAssistBy).Assists + 1
 
                 'add the points (2) to the teams score, and to team fb points
-                If GameVars.Possession = 0 Then
-                    GameVars.ScoreHome = GameVars.ScoreHome + 2
-                ElseIf GameVars.Possession = 1 Then
-                    GameVars.ScoreAway = GameVars.ScoreAway + 2
+                If GameClock.Possession = 0 Then
+                    GameClock.ScoreHome = GameClock.ScoreHome + 2
+                ElseIf GameClock.Possession = 1 Then
+                    GameClock.ScoreAway = GameClock.ScoreAway + 2
                 End If
 
                 ' Points count as fast-break points only when SecondsOff is 29 or more.
-                If GameVars.SecondsOff >= 29 Then
-                    TeamStats(GameVars.Possession).FastBreakPoints = TeamStats(GameVars.Possession).FastBreakPoints + 2
+                If GameClock.SecondsOff >= 29 Then
+                    teams(GameClock.Possession).FastBreakPoints = teams(GameClock.Possession).FastBreakPoints + 2
                 End If
 
                 'show popup
-                ShowPointsPopup(2)
+                UpdateGameStats(2)
                 ' Built after the stat updates so the line already includes this basket, for
                 ' example "... - 12 PTS - 5/9 FG".
-                frmGameCast.labPopUp1.Text = CourtPlayers(GameVars.Possession, GameVars.PlayerWithBall).PlayerName & " (" & TeamStats(GameVars.Possession).TeamAbbrev & ") - " & CourtStats(GameVars.Possession, GameVars.PlayerWithBall).Points & " PTS - " & CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM & "/" & CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA & " FG"
+                frmGameCast.labPopUp1.Text = CourtPlayers(GameClock.Possession, GameClock.PlayerWithBall).PlayerName & " (" & teams(GameClock.Possession).TeamAbbrev & ") - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Points & " PTS - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM & "/" & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA & " FG"
                 ' Image.FromFile throws if the logo file is missing, which would stop the play
                 ' here.
-                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamStats(GameVars.Possession).LogoPath)
+                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & teams(GameClock.Possession).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
             ElseIf ShotResult = "3 Points" Then
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM + 1
                 ' A made three adds to FGA3 here, and a missed or blocked one adds to FGA3 below,
                 ' so FGA3 is counted once per attempt.
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA3 = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA3 + 1
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM3 = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM3 + 1
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).Points = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).Points + 3
-                CourtStats(GameVars.Possession, GameVars.PotentialAssistBy).Assists = CourtStats(GameVars.Possession, GameVars.PotentialAssistBy).Assists + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM3 = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM3 + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Points = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Points + 3
+                courtPlayerStats(GameClock.Possession, GameClock.PotentialAssistBy).Assists = courtPlayerStats(GameClock.Possession, GameClock.PotentialAssistBy).Assists + 1
 
                 'add the points (3) to the teams score, and to team fb points
-                If GameVars.Possession = 0 Then
-                    GameVars.ScoreHome = GameVars.ScoreHome + 3
-                ElseIf GameVars.Possession = 1 Then
-                    GameVars.ScoreAway = GameVars.ScoreAway + 3
+                If GameClock.Possession = 0 Then
+                    GameClock.ScoreHome = GameClock.ScoreHome + 3
+                ElseIf GameClock.Possession = 1 Then
+                    GameClock.ScoreAway = GameClock.ScoreAway + 3
                 End If
-                If GameVars.SecondsOff >= 29 Then
-                    TeamStats(GameVars.Possession).FastBreakPoints = TeamStats(GameVars.Possession).FastBreakPoints + 3
+                If GameClock.SecondsOff >= 29 Then
+                    teams(GameClock.Possession).FastBreakPoints = teams(GameClock.Possession).FastBreakPoints + 3
                 End If
 
                 'show popup
-                ShowPointsPopup(3)
-                frmGameCast.labPopUp1.Text = CourtPlayers(GameVars.Possession, GameVars.PlayerWithBall).PlayerName & " (" & TeamStats(GameVars.Possession).TeamAbbrev & ") - " & CourtStats(GameVars.Possession, GameVars.PlayerWithBall).Points & " PTS - " & CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGM3 & "/" & CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA3 & " 3P"
-                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamStats(GameVars.Possession).LogoPath)
+                UpdateGameStats(3)
+                frmGameCast.labPopUp1.Text = CourtPlayers(GameClock.Possession, GameClock.PlayerWithBall).PlayerName & " (" & teams(GameClock.Possession).TeamAbbrev & ") - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Points & " PTS - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM3 & "/" & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 & " 3P"
+                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & teams(GameClock.Possession).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
-            ElseIf (ShotResult = "Miss" Or ShotResult = "Block") And GameVars.BallPosition <= 5 And GameVars.FoulOnPlay = False Then
-                CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA3 = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGA3 + 1
+            ElseIf (ShotResult = "Miss" Or ShotResult = "Block") And GameClock.BallPosition <= 5 And GameClock.FoulOnPlay = False Then
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 + 1
             End If
 
 
@@ -127,15 +123,15 @@ Partial Public Class CGameCastEngine
                     PointsScored = 3
                 End If
 
-                If GameVars.BallPosition = 12 Or GameVars.BallPosition = 13 Or GameVars.BallPosition >= 15 Then
-                    CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGIM = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGIM + 1
-                ElseIf GameVars.BallPosition > 5 And GameVars.BallPosition <> 16 Then
-                    CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGJM = CourtStats(GameVars.Possession, GameVars.PlayerWithBall).FGJM + 1
+                If GameClock.BallPosition = 12 Or GameClock.BallPosition = 13 Or GameClock.BallPosition >= 15 Then
+                    courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGIM = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGIM + 1
+                ElseIf GameClock.BallPosition > 5 And GameClock.BallPosition <> 16 Then
+                    courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGJM = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGJM + 1
                 End If
 
                 'points allowed
                 If ShotBlocker1 > 0 Then
-                    CourtStats(GameVars.Defenders, ShotBlocker1).PointsAllowed = CourtStats(GameVars.Defenders, ShotBlocker1).PointsAllowed + PointsScored
+                    courtPlayerStats(GameClock.Defenders, ShotBlocker1).PointsAllowed = courtPlayerStats(GameClock.Defenders, ShotBlocker1).PointsAllowed + PointsScored
                 End If
             End If
 
@@ -145,8 +141,8 @@ Partial Public Class CGameCastEngine
             If PointsScored > 0 Then
 
                 For i = 1 To 5
-                    CourtStats(GameVars.Possession, i).OnFloor = CourtStats(GameVars.Possession, i).OnFloor + PointsScored
-                    CourtStats(GameVars.Defenders, i).OnFloor = CourtStats(GameVars.Defenders, i).OnFloor - PointsScored
+                    courtPlayerStats(GameClock.Possession, i).OnFloor = courtPlayerStats(GameClock.Possession, i).OnFloor + PointsScored
+                    courtPlayerStats(GameClock.Defenders, i).OnFloor = courtPlayerStats(GameClock.Defenders, i).OnFloor - PointsScored
                 Next i
 
                 ' Roster slots 1 to 12 are matched to the court by PlayerID. Players not on the
@@ -155,24 +151,24 @@ Partial Public Class CGameCastEngine
                 For i = 1 To 12
                     FoundPlayer = False
                     For k = 1 To 5
-                        If RosterPlayers(GameVars.Possession, i).PlayerID = CourtPlayers(GameVars.Possession, k).PlayerID Then
+                        If RosterPlayers(GameClock.Possession, i).PlayerID = CourtPlayers(GameClock.Possession, k).PlayerID Then
                             FoundPlayer = True
                         End If
                     Next k
 
                     If FoundPlayer = False Then
-                        RosterStats(GameVars.Possession, i).OffFloor = RosterStats(GameVars.Possession, i).OffFloor + PointsScored
+                        rosterPlayerStats(GameClock.Possession, i).OffFloor = rosterPlayerStats(GameClock.Possession, i).OffFloor + PointsScored
                     End If
 
                     OnLineup = False
                     For k = 1 To 5
-                        If RosterPlayers(GameVars.Defenders, i).PlayerID = CourtPlayers(GameVars.Defenders, k).PlayerID Then
+                        If RosterPlayers(GameClock.Defenders, i).PlayerID = CourtPlayers(GameClock.Defenders, k).PlayerID Then
                             OnLineup = True
                         End If
                     Next k
 
                     If OnLineup = False Then
-                        RosterStats(GameVars.Defenders, i).OffFloor = RosterStats(GameVars.Defenders, i).OffFloor - PointsScored
+                        rosterPlayerStats(GameClock.Defenders, i).OffFloor = rosterPlayerStats(GameClock.Defenders, i).OffFloor - PointsScored
                     End If
                 Next i
             End If
@@ -180,38 +176,38 @@ Partial Public Class CGameCastEngine
 
             ' The block popup replaces the text and logo of any earlier popup. "Block" credits
             ' ShotBlocker1 and "Block2" credits ShotBlocker2.
-            If ShotResult = "Block" And GameVars.FoulOnPlay = False Then
-                CourtStats(GameVars.Defenders, ShotBlocker1).Blocks = CourtStats(GameVars.Defenders, ShotBlocker1).Blocks + 1
-                frmGameCast.labPopUp1.Text = CourtPlayers(GameVars.Defenders, ShotBlocker1).PlayerName & " (" & TeamStats(GameVars.Defenders).TeamAbbrev & ") - " & CourtStats(GameVars.Defenders, ShotBlocker1).Blocks & " BLKS"
-                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamStats(GameVars.Defenders).LogoPath)
+            If ShotResult = "Block" And GameClock.FoulOnPlay = False Then
+                courtPlayerStats(GameClock.Defenders, ShotBlocker1).Blocks = courtPlayerStats(GameClock.Defenders, ShotBlocker1).Blocks + 1
+                frmGameCast.labPopUp1.Text = CourtPlayers(GameClock.Defenders, ShotBlocker1).PlayerName & " (" & teams(GameClock.Defenders).TeamAbbrev & ") - " & courtPlayerStats(GameClock.Defenders, ShotBlocker1).Blocks & " BLKS"
+                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & teams(GameClock.Defenders).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
-            ElseIf ShotResult = "Block2" And GameVars.FoulOnPlay = False Then
-                CourtStats(GameVars.Defenders, ShotBlocker2).Blocks = CourtStats(GameVars.Defenders, ShotBlocker2).Blocks + 1
-                frmGameCast.labPopUp1.Text = CourtPlayers(GameVars.Defenders, ShotBlocker2).PlayerName & " (" & TeamStats(GameVars.Defenders).TeamAbbrev & ") - " & CourtStats(GameVars.Defenders, ShotBlocker2).Blocks & " BLKS"
-                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamStats(GameVars.Defenders).LogoPath)
+            ElseIf ShotResult = "Block2" And GameClock.FoulOnPlay = False Then
+                courtPlayerStats(GameClock.Defenders, ShotBlocker2).Blocks = courtPlayerStats(GameClock.Defenders, ShotBlocker2).Blocks + 1
+                frmGameCast.labPopUp1.Text = CourtPlayers(GameClock.Defenders, ShotBlocker2).PlayerName & " (" & teams(GameClock.Defenders).TeamAbbrev & ") - " & courtPlayerStats(GameClock.Defenders, ShotBlocker2).Blocks & " BLKS"
+                frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & teams(GameClock.Defenders).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
             End If
 
 
             'make player shoot the ball!
 
-            PlayCall.PlayResult = ShotResult
+            CurrentPlay.PlayResult = ShotResult
 
             If ShotResult = "2 Points" Then
                 'made 2
-                ShowShotResult("Made2")
+                doPlayText("Made2")
             ElseIf ShotResult = "3 Points" Then
                 'made 3
-                ShowShotResult("Made3")
+                doPlayText("Made3")
             ElseIf ShotResult = "Miss" Then
                 'missed
-                ShowShotResult("Missed")
+                doPlayText("Missed")
             ElseIf ShotResult = "Block" Then
                 'blocked
-                ShowShotResult("Blocked")
+                doPlayText("Blocked")
             ElseIf ShotResult = "Block2" Then
                 'blocked another way!
-                ShowShotResult("Blocked2")
+                doPlayText("Blocked2")
             End If
 
             'show a circle where this shot is taken
@@ -225,9 +221,9 @@ Partial Public Class CGameCastEngine
                 .picMissedShot.Visible = False
                 .picMadeShot.Visible = False
 
-                If GameVars.Possession = 0 Then
-                    .imgHome.Left = GetLeftCord(GameVars.Half, GameVars.BallPosition, 0, GameVars.Possession)
-                    .imgHome.Top = GetTopCord(GameVars.Half, GameVars.BallPosition, 0, GameVars.Possession)
+                If GameClock.Possession = 0 Then
+                    .imgHome.Left = GetLeftCord(GameClock.Half, GameClock.BallPosition, 0, GameClock.Possession)
+                    .imgHome.Top = GetTopCord(GameClock.Half, GameClock.BallPosition, 0, GameClock.Possession)
                     .imgHome.Visible = True
 
                     If ShotResult = "2 Points" Or ShotResult = "3 Points" Then
@@ -242,8 +238,8 @@ Partial Public Class CGameCastEngine
                         .picMissedShot.Visible = True
                     End If
                 Else
-                    .imgAway.Left = GetLeftCord(GameVars.Half, GameVars.BallPosition, 1, GameVars.Possession)
-                    .imgAway.Top = GetTopCord(GameVars.Half, GameVars.BallPosition, 1, GameVars.Possession)
+                    .imgAway.Left = GetLeftCord(GameClock.Half, GameClock.BallPosition, 1, GameClock.Possession)
+                    .imgAway.Top = GetTopCord(GameClock.Half, GameClock.BallPosition, 1, GameClock.Possession)
                     .imgAway.Visible = True
 
                     If ShotResult = "2 Points" Or ShotResult = "3 Points" Then
@@ -260,80 +256,80 @@ Partial Public Class CGameCastEngine
 
             ' Each offensive set has its own stage threshold, and some also depend on PlayVersion.
             ' Once the set passes its threshold, MakeLiveCall takes over the play calling.
-            PlayCall.PlayStage = PlayCall.PlayStage + 1
+            CurrentPlay.PlayStage = CurrentPlay.PlayStage + 1
 
-            If PlayCall.OffenseSet = 1 Then
-                If PlayCall.PlayStage > 3 Then
+            If CurrentPlay.OffenseSet = 1 Then
+                If CurrentPlay.PlayStage > 3 Then
                     'make live call
-                    MakeLiveCall(1)
+                    UpdatePlayCaller(1)
                 End If
-            ElseIf PlayCall.OffenseSet = 2 Then
-                If PlayCall.PlayStage > 5 Then
+            ElseIf CurrentPlay.OffenseSet = 2 Then
+                If CurrentPlay.PlayStage > 5 Then
                     'make live call
-                    MakeLiveCall(2)
+                    UpdatePlayCaller(2)
                 End If
-            ElseIf PlayCall.OffenseSet = 3 Then
-                If PlayCall.PlayStage > 5 And PlayCall.PlayVersion <= 2 Then
+            ElseIf CurrentPlay.OffenseSet = 3 Then
+                If CurrentPlay.PlayStage > 5 And CurrentPlay.PlayVersion <= 2 Then
                     'make live call
-                    MakeLiveCall(3)
-                ElseIf PlayCall.PlayStage > 4 And PlayCall.PlayVersion > 2 Then
+                    UpdatePlayCaller(3)
+                ElseIf CurrentPlay.PlayStage > 4 And CurrentPlay.PlayVersion > 2 Then
                     'make live call
-                    MakeLiveCall(3)
+                    UpdatePlayCaller(3)
                 End If
-            ElseIf PlayCall.OffenseSet = 4 Then
-                If PlayCall.PlayStage > 5 And PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 3 Then
+            ElseIf CurrentPlay.OffenseSet = 4 Then
+                If CurrentPlay.PlayStage > 5 And CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 3 Then
                     'make live call
-                    MakeLiveCall(4)
-                ElseIf PlayCall.PlayStage > 6 And PlayCall.PlayVersion = 2 Or PlayCall.PlayVersion = 4 Then
+                    UpdatePlayCaller(4)
+                ElseIf CurrentPlay.PlayStage > 6 And CurrentPlay.PlayVersion = 2 Or CurrentPlay.PlayVersion = 4 Then
                     'make live call
-                    MakeLiveCall(4)
+                    UpdatePlayCaller(4)
                 End If
-            ElseIf PlayCall.OffenseSet = 5 Then
-                If PlayCall.PlayStage > 6 And PlayCall.PlayVersion <= 2 Then
+            ElseIf CurrentPlay.OffenseSet = 5 Then
+                If CurrentPlay.PlayStage > 6 And CurrentPlay.PlayVersion <= 2 Then
                     'make live call
-                    MakeLiveCall(5)
-                ElseIf PlayCall.PlayStage > 7 And PlayCall.PlayVersion > 2 Then
+                    UpdatePlayCaller(5)
+                ElseIf CurrentPlay.PlayStage > 7 And CurrentPlay.PlayVersion > 2 Then
                     'make live call
-                    MakeLiveCall(5)
+                    UpdatePlayCaller(5)
                 End If
-            ElseIf PlayCall.OffenseSet = 6 Then
-                If PlayCall.PlayStage > 6 Then
+            ElseIf CurrentPlay.OffenseSet = 6 Then
+                If CurrentPlay.PlayStage > 6 Then
                     'make live call
-                    MakeLiveCall(6)
+                    UpdatePlayCaller(6)
                 End If
-            ElseIf PlayCall.OffenseSet = 7 Then
-                If PlayCall.PlayStage > 6 Then
+            ElseIf CurrentPlay.OffenseSet = 7 Then
+                If CurrentPlay.PlayStage > 6 Then
                     'make live call
-                    MakeLiveCall(7)
+                    UpdatePlayCaller(7)
                 End If
             End If
 
             ' Unfouled misses and blocks go to a rebound. Any foul, including one on a made shot,
             ' goes through substitutions and then to free throws, and in that case BasketScored is
             ' not set. Only an unfouled make sets BasketScored and inbounds the ball.
-            If (ShotResult = "Block" Or ShotResult = "Block2" Or ShotResult = "Miss") And GameVars.FoulOnPlay = False Then
-                PlayCall.PlayFlag = "ReboundBall"
-            ElseIf GameVars.FoulOnPlay = True Then
+            If (ShotResult = "Block" Or ShotResult = "Block2" Or ShotResult = "Miss") And GameClock.FoulOnPlay = False Then
+                CurrentPlay.PlayFlag = "ReboundBall"
+            ElseIf GameClock.FoulOnPlay = True Then
                 CheckForSubs()
-                PlayCall.PlayFlag = "ShootFreeThrow"
+                CurrentPlay.PlayFlag = "ShootFreeThrow"
             Else
-                GameVars.BasketScored = True
-                InBounds()
-                PlayCall.PlayFlag = "ContinuePossession"
+                GameClock.BasketScored = True
+                NewPossession()
+                CurrentPlay.PlayFlag = "ContinuePossession"
             End If
 
         Else
-            MissPass()
-            InBounds()
+            SetupInteriorPass()
+            NewPossession()
 
             ' These are set after InBounds, so the ball always restarts at position 0 and not
             ' inbounded, whatever InBounds left behind.
-            GameVars.IsInbounds = False
-            GameVars.BallPosition = 0
+            GameClock.IsInbounds = False
+            GameClock.BallPosition = 0
 
             CheckForSubs()
 
-            PlayCall.PlayFlag = "ContinuePossession"
+            CurrentPlay.PlayFlag = "ContinuePossession"
         End If
 
     End Sub

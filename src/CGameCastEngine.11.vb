@@ -4,11 +4,6 @@ Option Explicit On
 Partial Public Class CGameCastEngine
     
     Private pstrTOChange As String
-    Private mPlyrsAndPos(,) As PlayerRatings
-    Private mPlyrsInGame(,) As PlayerGameStats
-    Private mPlyrsTeams() As TeamInfo
-    Private mGameInfo As GameInfo
-    Private mPlayResults As PlayResults
     Private mawayFoulOutReplace() As TextBox
     Private mhomeFoulOutReplace() As TextBox
     
@@ -39,23 +34,23 @@ Partial Public Class CGameCastEngine
         bytWhoGotRebound = 0
         r = 0
         ' A miss clears any made-basket and pending-assist state before the rebound is resolved.
-        mGameInfo.BasketScored = False
-        mGameInfo.PotentialAssistBy = 0
+        GameClock.BasketScored = False
+        GameClock.PotentialAssistBy = 0
         
         
         For I = 1 To 5
-            If mGameInfo.Possession = 0 Then
+            If GameClock.Possession = 0 Then
                 ' Which spots may rebound depends on how far out the shot was. From 12 up, except
                 ' 14, only the closest spots count; from 10, 11 or 14 the band widens; from 6 to 9
                 ' any spot above 5 counts; below that every defender counts. A player outside the
                 ' band, or on no spot, keeps weight 0.
-                If mGameInfo.BallPosition >= 12 And mGameInfo.BallPosition <> 14 Then
+                If GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr = 12 Or bytPllr = 13 Or bytPllr > 14 Then
                                 ' An offensive weight is half the rebound rating, truncated: an
                                 ' OReb of 75 gives 37, set against a defender's full DReb.
-                                HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                HomeReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 HomeReb(I) = 0
                             End If
@@ -64,20 +59,20 @@ Partial Public Class CGameCastEngine
                     Next bytPllr
                     For bytPllr = 1 To 16
                         ' A defender counts if he is listed in either defense array.
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
                             If bytPllr = 12 Or bytPllr = 13 Or bytPllr > 14 Then
-                                AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                                AwayReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             Else
                                 AwayReb(I) = 0
                             End If
                             bytPllr = 16
                         End If
                     Next bytPllr
-                ElseIf mGameInfo.BallPosition >= 10 Then
+                ElseIf GameClock.BallPosition >= 10 Then
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr >= 12 And bytPllr <> 14 Then
-                                HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                HomeReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 HomeReb(I) = 0
                             End If
@@ -85,20 +80,20 @@ Partial Public Class CGameCastEngine
                         End If
                     Next bytPllr
                     For bytPllr = 1 To 16
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
                             If bytPllr >= 12 Then
-                                AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                                AwayReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             Else
                                 AwayReb(I) = 0
                             End If
                             bytPllr = 16
                         End If
                     Next bytPllr
-                ElseIf mGameInfo.BallPosition > 5 Then
+                ElseIf GameClock.BallPosition > 5 Then
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr > 5 Then
-                                HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                HomeReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 HomeReb(I) = 0
                             End If
@@ -106,9 +101,9 @@ Partial Public Class CGameCastEngine
                         End If
                     Next bytPllr
                     For bytPllr = 1 To 16
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
                             If bytPllr > 5 Then
-                                AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                                AwayReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             Else
                                 AwayReb(I) = 0
                             End If
@@ -117,9 +112,9 @@ Partial Public Class CGameCastEngine
                     Next bytPllr
                 Else
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr > 5 Then
-                                HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                HomeReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 HomeReb(I) = 0
                             End If
@@ -127,20 +122,20 @@ Partial Public Class CGameCastEngine
                         End If
                     Next bytPllr
                     For bytPllr = 1 To 16
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
-                            AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
+                            AwayReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             bytPllr = 16
                         End If
                     Next bytPllr
                 End If
-            ElseIf mGameInfo.Possession = 1 Then
+            ElseIf GameClock.Possession = 1 Then
                 ' Mirror of the branch above with the teams swapped, so here the away weights are
                 ' the offensive ones.
-                If mGameInfo.BallPosition >= 12 And mGameInfo.BallPosition <> 14 Then
+                If GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr = 12 Or bytPllr = 13 Or bytPllr >= 14 Then
-                                AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                AwayReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 AwayReb(I) = 0
                             End If
@@ -148,20 +143,20 @@ Partial Public Class CGameCastEngine
                         End If
                     Next bytPllr
                     For bytPllr = 1 To 16
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
                             If bytPllr = 12 Or bytPllr = 13 Or bytPllr >= 14 Then
-                                HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                                HomeReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             Else
                                 HomeReb(I) = 0
                             End If
                             bytPllr = 16
                         End If
                     Next bytPllr
-                ElseIf mGameInfo.BallPosition >= 10 Then
+                ElseIf GameClock.BallPosition >= 10 Then
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr >= 12 And bytPllr <> 14 Then
-                                AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                AwayReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 AwayReb(I) = 0
                             End If
@@ -169,20 +164,20 @@ Partial Public Class CGameCastEngine
                         End If
                     Next bytPllr
                     For bytPllr = 1 To 16
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
                             If bytPllr >= 12 Then
-                                HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                                HomeReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             Else
                                 HomeReb(I) = 0
                             End If
                             bytPllr = 16
                         End If
                     Next bytPllr
-                ElseIf mGameInfo.BallPosition > 5 Then
+                ElseIf GameClock.BallPosition > 5 Then
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr > 5 Then
-                                AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                AwayReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 AwayReb(I) = 0
                             End If
@@ -190,9 +185,9 @@ Partial Public Class CGameCastEngine
                         End If
                     Next bytPllr
                     For bytPllr = 1 To 16
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
                             If bytPllr > 5 Then
-                                HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                                HomeReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             Else
                                 HomeReb(I) = 0
                             End If
@@ -201,9 +196,9 @@ Partial Public Class CGameCastEngine
                     Next bytPllr
                 Else
                     For bytPllr = 1 To 16
-                        If mGameInfo.OffenseLocation(bytPllr) = I Then
+                        If GameClock.OffenseLocation(bytPllr) = I Then
                             If bytPllr > 5 Then
-                                AwayReb(I) = Int(mPlyrsAndPos(mGameInfo.Possession, I).Rating_OReb / 2)
+                                AwayReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 AwayReb(I) = 0
                             End If
@@ -211,8 +206,8 @@ Partial Public Class CGameCastEngine
                         End If
                     Next bytPllr
                     For bytPllr = 1 To 16
-                        If mGameInfo.DefenseLocation(bytPllr) = I Or mGameInfo.DefenseLocation2(bytPllr) = I Then
-                            HomeReb(I) = Int(mPlyrsAndPos(mGameInfo.Defenders, I).Rating_DReb)
+                        If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
+                            HomeReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             bytPllr = 16
                         End If
                     Next bytPllr
@@ -228,7 +223,7 @@ Partial Public Class CGameCastEngine
             lngBaseDREBTot = lngBaseDREBTot + AwayReb(I)
         Next I
         
-        If mGameInfo.Possession = 0 Then
+        If GameClock.Possession = 0 Then
             ' The side with the higher value in these boxes gets a percentage boost on its total.
             ' A defensive edge is divided by 100 and an offensive one by 60. With a total of 200
             ' and a gap of 30, the defense gains 60 and the offense gains 100. Val stops at the
@@ -254,7 +249,7 @@ Partial Public Class CGameCastEngine
             
             strLoc = "Home"
             
-            If mGameInfo.Possession = 0 Then
+            If GameClock.Possession = 0 Then
                 ' A rebound is offensive when the rebounding side had possession.
                 str1 = "Offensive"
             Else
@@ -264,7 +259,7 @@ Partial Public Class CGameCastEngine
             
             strLoc = "Away"
             
-            If mGameInfo.Possession = 1 Then
+            If GameClock.Possession = 1 Then
                 str1 = "Offensive"
             Else
                 str1 = "Defensive"
@@ -277,28 +272,28 @@ Partial Public Class CGameCastEngine
             ' empty range.
             bytWhoGotRebound = Int(lngBaseOREBTot * Rnd()) + 1
             If bytWhoGotRebound <= HomeReb(1) Then
-                mGameInfo.PlayerWithBall = 1
+                GameClock.PlayerWithBall = 1
             ElseIf bytWhoGotRebound > (HomeReb(1)) And bytWhoGotRebound <= (HomeReb(1) + HomeReb(2)) Then
-                mGameInfo.PlayerWithBall = 2
+                GameClock.PlayerWithBall = 2
             ElseIf bytWhoGotRebound > (HomeReb(1) + HomeReb(2)) And bytWhoGotRebound <= (HomeReb(1) + HomeReb(2) + HomeReb(3)) Then
-                mGameInfo.PlayerWithBall = 3
+                GameClock.PlayerWithBall = 3
             ElseIf bytWhoGotRebound > (HomeReb(1) + HomeReb(2) + HomeReb(3)) And bytWhoGotRebound <= (HomeReb(1) + HomeReb(2) + HomeReb(3) + HomeReb(4)) Then
-                mGameInfo.PlayerWithBall = 4
+                GameClock.PlayerWithBall = 4
             Else
-                mGameInfo.PlayerWithBall = 5
+                GameClock.PlayerWithBall = 5
             End If
         ElseIf strLoc = "Away" Then
             bytWhoGotRebound = Int(lngBaseDREBTot * Rnd()) + 1
             If bytWhoGotRebound <= AwayReb(1) Then
-                mGameInfo.PlayerWithBall = 1
+                GameClock.PlayerWithBall = 1
             ElseIf bytWhoGotRebound > (AwayReb(1)) And bytWhoGotRebound <= (AwayReb(1) + AwayReb(2)) Then
-                mGameInfo.PlayerWithBall = 2
+                GameClock.PlayerWithBall = 2
             ElseIf bytWhoGotRebound > (AwayReb(1) + AwayReb(2)) And bytWhoGotRebound <= (AwayReb(1) + AwayReb(2) + AwayReb(3)) Then
-                mGameInfo.PlayerWithBall = 3
+                GameClock.PlayerWithBall = 3
             ElseIf bytWhoGotRebound > (AwayReb(1) + AwayReb(2) + AwayReb(3)) And bytWhoGotRebound <= (AwayReb(1) + AwayReb(2) + AwayReb(3) + AwayReb(4)) Then
-                mGameInfo.PlayerWithBall = 4
+                GameClock.PlayerWithBall = 4
             Else
-                mGameInfo.PlayerWithBall = 5
+                GameClock.PlayerWithBall = 5
             End If
         End If
         
@@ -307,12 +302,12 @@ Partial Public Class CGameCastEngine
         ' stays.
         For I = 1 To 16
             If str1 = "Offensive" Then
-                If mGameInfo.OffenseLocation(I) = mGameInfo.PlayerWithBall Then
-                    mGameInfo.BallPosition = I
+                If GameClock.OffenseLocation(I) = GameClock.PlayerWithBall Then
+                    GameClock.BallPosition = I
                 End If
             Else
-                If mGameInfo.DefenseLocation(I) = mGameInfo.PlayerWithBall Or mGameInfo.DefenseLocation2(I) = mGameInfo.PlayerWithBall Then
-                    mGameInfo.BallPosition = I
+                If GameClock.DefenseLocation(I) = GameClock.PlayerWithBall Or GameClock.DefenseLocation2(I) = GameClock.PlayerWithBall Then
+                    GameClock.BallPosition = I
                 End If
             End If
         Next I
@@ -321,7 +316,7 @@ Partial Public Class CGameCastEngine
         ' Team rebound chances are 15% near the basket and 2% elsewhere on defense, 15% for an
         ' offensive rebound near the basket, and none for a far offensive rebound. When one hits,
         ' the player drawn above is not credited.
-        If str1 = "Defensive" And mGameInfo.BallPosition >= 12 And mGameInfo.BallPosition <> 14 Then
+        If str1 = "Defensive" And GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
             r = Int(Rnd() * 100) + 1
             If r <= 15 Then
                 blnFound = True
@@ -333,7 +328,7 @@ Partial Public Class CGameCastEngine
                 blnFound = True
                 strBallHandler = "TeamReb2"
             End If
-        ElseIf str1 = "Offensive" And mGameInfo.BallPosition >= 12 And mGameInfo.BallPosition <> 14 Then
+        ElseIf str1 = "Offensive" And GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
             r = Int(Rnd() * 100) + 1
             If r <= 15 Then
                 blnFound = True
@@ -348,15 +343,15 @@ Partial Public Class CGameCastEngine
         If Not blnFound Then
             ' Individual rebounds are counted only when no foul was called, or when the play was a
             ' missed free throw with a foul.
-            If mGameInfo.FoulOnPlay = False Or (mPlayResults.PlayResult = "FT Miss" And mGameInfo.FoulOnPlay = True) Then
+            If GameClock.FoulOnPlay = False Or (CurrentPlay.PlayResult = "FT Miss" And GameClock.FoulOnPlay = True) Then
                 If strLoc = "Home" And str1 = "Defensive" Then
-                    mPlyrsInGame(0, mGameInfo.PlayerWithBall).DRebs = mPlyrsInGame(0, mGameInfo.PlayerWithBall).DRebs + 1
+                    courtPlayerStats(0, GameClock.PlayerWithBall).DRebs = courtPlayerStats(0, GameClock.PlayerWithBall).DRebs + 1
                 ElseIf strLoc = "Home" And str1 = "Offensive" Then
-                    mPlyrsInGame(0, mGameInfo.PlayerWithBall).ORebs = mPlyrsInGame(0, mGameInfo.PlayerWithBall).ORebs + 1
+                    courtPlayerStats(0, GameClock.PlayerWithBall).ORebs = courtPlayerStats(0, GameClock.PlayerWithBall).ORebs + 1
                 ElseIf strLoc = "Away" And str1 = "Defensive" Then
-                    mPlyrsInGame(1, mGameInfo.PlayerWithBall).DRebs = mPlyrsInGame(1, mGameInfo.PlayerWithBall).DRebs + 1
+                    courtPlayerStats(1, GameClock.PlayerWithBall).DRebs = courtPlayerStats(1, GameClock.PlayerWithBall).DRebs + 1
                 ElseIf strLoc = "Away" And str1 = "Offensive" Then
-                    mPlyrsInGame(1, mGameInfo.PlayerWithBall).ORebs = mPlyrsInGame(1, mGameInfo.PlayerWithBall).ORebs + 1
+                    courtPlayerStats(1, GameClock.PlayerWithBall).ORebs = courtPlayerStats(1, GameClock.PlayerWithBall).ORebs + 1
                 End If
             End If
             
@@ -369,82 +364,82 @@ Partial Public Class CGameCastEngine
             Else
                 GivePlyrDefensiveRebound()
             End If
-            mGameInfo.FoulOnPlay = False
+            GameClock.FoulOnPlay = False
             If str1 = "Defensive" Then
-                EndHandlingOfDB()
-                mPlayResults.PlayFlag = "ContinuePossession"
-                ShowChartSelection("DefRebound")
+                NewPossession()
+                CurrentPlay.PlayFlag = "ContinuePossession"
+                doPlayText("DefRebound")
                 ' Only "Block" hides the popup; "Block2" still shows it.
                 If pstrTOChange <> "Block" Then
                     ' The popup indexes by Possession as it stands after EndHandlingOfDB, so that
                     ' value must name the rebounding team here.
-                    frmGameCast.labPopUp1.Text = mPlyrsAndPos(mGameInfo.Possession, mGameInfo.PlayerWithBall).PlayerName & " (" & mPlyrsTeams(mGameInfo.Possession).TeamAbbrev & ") - " & mPlyrsInGame(mGameInfo.Possession, mGameInfo.PlayerWithBall).DRebs + mPlyrsInGame(mGameInfo.Possession, mGameInfo.PlayerWithBall).ORebs & " REB"
+                    frmGameCast.labPopUp1.Text = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).PlayerName & " (" & teams(GameClock.Possession).TeamAbbrev & ") - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).DRebs + courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).ORebs & " REB"
                     ' Image.FromFile throws if the logo file is missing, and it keeps the file
                     ' open while the image lives.
-                    frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & mPlyrsTeams(mGameInfo.Possession).LogoPath)
+                    frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(GameClock.Possession).LogoPath)
                     frmGameCast.PopupTimer.Enabled = True
                 End If
             Else
-                If mPlayResults.DefenseSet = 1 Then
+                If CurrentPlay.DefenseSet = 1 Then
                     Dim k As Short
                     ' With DefenseSet 1, each offensive player's assigned defender takes the same
                     ' spot, and the second-line assignments are cleared.
                     For k = 1 To 16
-                        If mGameInfo.OffenseLocation(k) > 0 Then
-                            mGameInfo.DefenseLocation(k) = mPlyrsAndPos(mGameInfo.Possession, mGameInfo.OffenseLocation(k)).DefendedBy
+                        If GameClock.OffenseLocation(k) > 0 Then
+                            GameClock.DefenseLocation(k) = courtPlayers(GameClock.Possession, GameClock.OffenseLocation(k)).DefendedBy
                         End If
                     Next k
                     For k = 1 To 16
-                        mGameInfo.DefenseLocation2(k) = 0
+                        GameClock.DefenseLocation2(k) = 0
                     Next k
-                    If mGameInfo.BallPosition >= 10 Then
+                    If GameClock.BallPosition >= 10 Then
                         ' Runs from spot 9 down so that a spot vacated earlier in the pass can be
                         ' filled from four below, letting players shift in chains. Each player
                         ' moves at most once, since spots above 9 are never revisited. The chance
                         ' per player is the box value out of 10: a value of 4 against r from 1 to
                         ' 10 gives 40%.
                         For k = 9 To 2 Step -1
-                            If mGameInfo.OffenseLocation(k) > 0 Then
+                            If GameClock.OffenseLocation(k) > 0 Then
                                 ' The preferred target is four spots further in, then 15, then 14.
                                 ' If all three are taken, the player stays.
-                                If mGameInfo.OffenseLocation(k + 4) = 0 Then
+                                If GameClock.OffenseLocation(k + 4) = 0 Then
                                     r = Int(Rnd() * 10) + 1
-                                    If r <= Val(mawayFoulOutReplace(mGameInfo.Possession).Text) Then
-                                        mGameInfo.OffenseLocation(k + 4) = mGameInfo.OffenseLocation(k)
-                                        mGameInfo.OffenseLocation(k) = 0
+                                    If r <= Val(mawayFoulOutReplace(GameClock.Possession).Text) Then
+                                        GameClock.OffenseLocation(k + 4) = GameClock.OffenseLocation(k)
+                                        GameClock.OffenseLocation(k) = 0
                                     End If
-                                ElseIf mGameInfo.OffenseLocation(15) = 0 Then
+                                ElseIf GameClock.OffenseLocation(15) = 0 Then
                                     r = Int(Rnd() * 10) + 1
-                                    If r <= Val(mawayFoulOutReplace(mGameInfo.Possession).Text) Then
-                                        mGameInfo.OffenseLocation(15) = mGameInfo.OffenseLocation(k)
-                                        mGameInfo.OffenseLocation(k) = 0
+                                    If r <= Val(mawayFoulOutReplace(GameClock.Possession).Text) Then
+                                        GameClock.OffenseLocation(15) = GameClock.OffenseLocation(k)
+                                        GameClock.OffenseLocation(k) = 0
                                     End If
-                                ElseIf mGameInfo.OffenseLocation(14) = 0 Then
+                                ElseIf GameClock.OffenseLocation(14) = 0 Then
                                     r = Int(Rnd() * 10) + 1
-                                    If r <= Val(mawayFoulOutReplace(mGameInfo.Possession).Text) Then
-                                        mGameInfo.OffenseLocation(14) = mGameInfo.OffenseLocation(k)
-                                        mGameInfo.OffenseLocation(k) = 0
+                                    If r <= Val(mawayFoulOutReplace(GameClock.Possession).Text) Then
+                                        GameClock.OffenseLocation(14) = GameClock.OffenseLocation(k)
+                                        GameClock.OffenseLocation(k) = 0
                                     End If
                                 End If
                             End If
-                            If mGameInfo.DefenseLocation(k) > 0 Then
-                                If mGameInfo.DefenseLocation(k + 4) = 0 Then
+                            If GameClock.DefenseLocation(k) > 0 Then
+                                If GameClock.DefenseLocation(k + 4) = 0 Then
                                     r = Int(Rnd() * 10) + 1
-                                    If r <= Val(mhomeFoulOutReplace(mGameInfo.Defenders).Text) Then
-                                        mGameInfo.DefenseLocation(k + 4) = mGameInfo.DefenseLocation(k)
-                                        mGameInfo.DefenseLocation(k) = 0
+                                    If r <= Val(mhomeFoulOutReplace(GameClock.Defenders).Text) Then
+                                        GameClock.DefenseLocation(k + 4) = GameClock.DefenseLocation(k)
+                                        GameClock.DefenseLocation(k) = 0
                                     End If
-                                ElseIf mGameInfo.DefenseLocation(15) = 0 Then
+                                ElseIf GameClock.DefenseLocation(15) = 0 Then
                                     r = Int(Rnd() * 10) + 1
-                                    If r <= Val(mhomeFoulOutReplace(mGameInfo.Defenders).Text) Then
-                                        mGameInfo.DefenseLocation(15) = mGameInfo.DefenseLocation(k)
-                                        mGameInfo.DefenseLocation(k) = 0
+                                    If r <= Val(mhomeFoulOutReplace(GameClock.Defenders).Text) Then
+                                        GameClock.DefenseLocation(15) = GameClock.DefenseLocation(k)
+                                        GameClock.DefenseLocation(k) = 0
                                     End If
-                                ElseIf mGameInfo.DefenseLocation(14) = 0 Then
+                                ElseIf GameClock.DefenseLocation(14) = 0 Then
                                     r = Int(Rnd() * 10) + 1
-                                    If r <= Val(mhomeFoulOutReplace(mGameInfo.Defenders).Text) Then
-                                        mGameInfo.DefenseLocation(14) = mGameInfo.DefenseLocation(k)
-                                        mGameInfo.DefenseLocation(k) = 0
+                                    If r <= Val(mhomeFoulOutReplace(GameClock.Defenders).Text) Then
+                                        GameClock.DefenseLocation(14) = GameClock.DefenseLocation(k)
+                                        GameClock.DefenseLocation(k) = 0
                                     End If
                                 End If
                             End If
@@ -454,51 +449,51 @@ Partial Public Class CGameCastEngine
                 
                 ' An offensive rebound at 12, 13, 15 or 16 is put straight back up 91 times in
                 ' 100, on draws of 10 to 100.
-                If mGameInfo.BallPosition = 12 Or mGameInfo.BallPosition = 13 Or mGameInfo.BallPosition >= 15 Then
+                If GameClock.BallPosition = 12 Or GameClock.BallPosition = 13 Or GameClock.BallPosition >= 15 Then
                     bytPllr = Int(100 * Rnd()) + 1
                     If bytPllr >= 10 Then
-                        mPlayResults.PlayerDecision = "Shot"
-                        mPlayResults.PlayFlag = "CarryOutAction"
+                        CurrentPlay.PlayerDecision = "Shot"
+                        CurrentPlay.PlayFlag = "CarryOutAction"
                     Else
-                        mPlayResults.PlayFlag = "ContinuePossession"
+                        CurrentPlay.PlayFlag = "ContinuePossession"
                     End If
                 Else
-                    mPlayResults.PlayFlag = "ContinuePossession"
+                    CurrentPlay.PlayFlag = "ContinuePossession"
                 End If
                 ' Possession indexes the rebounder here, since an offensive rebound means his team
                 ' had the ball.
-                mPlayResults.SecondChance = True
-                mPlyrsInGame(mGameInfo.Possession, mGameInfo.PlayerWithBall).Touches = mPlyrsInGame(mGameInfo.Possession, mGameInfo.PlayerWithBall).Touches + 1
-                ShowChartSelection("OffRebound")
+                CurrentPlay.SecondChance = True
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
+                doPlayText("OffRebound")
                 If pstrTOChange <> "Block" Then
-                    frmGameCast.labPopUp1.Text = mPlyrsAndPos(mGameInfo.Possession, mGameInfo.PlayerWithBall).PlayerName & " (" & mPlyrsTeams(mGameInfo.Possession).TeamAbbrev & ") - " & mPlyrsInGame(mGameInfo.Possession, mGameInfo.PlayerWithBall).DRebs + mPlyrsInGame(mGameInfo.Possession, mGameInfo.PlayerWithBall).ORebs & " REB"
-                    frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & mPlyrsTeams(mGameInfo.Possession).LogoPath)
+                    frmGameCast.labPopUp1.Text = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).PlayerName & " (" & teams(GameClock.Possession).TeamAbbrev & ") - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).DRebs + courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).ORebs & " REB"
+                    frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(GameClock.Possession).LogoPath)
                     frmGameCast.PopupTimer.Enabled = True
                 End If
             End If
         ElseIf strBallHandler = "TeamReb3" Then
             ' Offensive team rebound: a dead ball restarted from spot 1 with the same team on
             ' offense, and no player stats change.
-            mGameInfo.FoulOnPlay = False
-            mGameInfo.IsDeadball = True
-            mGameInfo.BallPosition = 1
-            ShowChartSelection(strBallHandler)
-            mGameInfo.IsInbounds = False
+            GameClock.FoulOnPlay = False
+            GameClock.IsDeadball = True
+            GameClock.BallPosition = 1
+            doPlayText(strBallHandler)
+            GameClock.IsInbounds = False
             CheckForSubs()
-            mPlayResults.PlayFlag = "ContinuePossession"
+            CurrentPlay.PlayFlag = "ContinuePossession"
         Else
             ' Defensive team rebound: a dead ball restarted from spot 0, with no individual
             ' rebound credited.
             GivePlyrDefensiveRebound()
             
-            mGameInfo.FoulOnPlay = False
-            mGameInfo.IsDeadball = True
-            EndHandlingOfDB()
-            mGameInfo.BallPosition = 0
-            ShowChartSelection(strBallHandler)
-            mGameInfo.IsInbounds = False
+            GameClock.FoulOnPlay = False
+            GameClock.IsDeadball = True
+            NewPossession()
+            GameClock.BallPosition = 0
+            doPlayText(strBallHandler)
+            GameClock.IsInbounds = False
             CheckForSubs()
-            mPlayResults.PlayFlag = "ContinuePossession"
+            CurrentPlay.PlayFlag = "ContinuePossession"
         End If
         
     End Sub

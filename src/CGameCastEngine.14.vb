@@ -14,27 +14,27 @@ Partial Public Class CGameCastEngine
         Dim PercArr(5) As Short
 
         'Enter ongoing play call
-        hhu("whistle")
+        ProcessSound("whistle")
 
         'Show Timeout ref
         frmGameCast.imgRef.Image = frmGameCast.imgRef_timeout.Image
         frmGameCast.imgRef.Visible = True
 
         'Game Cast Changes
-        hei.IsNewPossession = True
+        GameClock.IsNewPossession = True
         '***SPECIAL TIMEOUT CODE************************************************
         If TimeOutTeam = -1 Then
             'This is for Media Timeouts
-            If hei.Momentum < 0 Then
+            If GameClock.Momentum < 0 Then
                 ' Media timeouts move momentum toward zero, by 4 from below and by 3 (tournament)
                 ' or 2 from above. Unlike team timeouts there is no clamp at zero, so -2 becomes
                 ' 2.
-                hei.Momentum = hei.Momentum + 4
-            ElseIf hei.Momentum > 0 Then
+                GameClock.Momentum = GameClock.Momentum + 4
+            ElseIf GameClock.Momentum > 0 Then
                 If Tournament = True Then
-                    hei.Momentum = hei.Momentum - 3
+                    GameClock.Momentum = GameClock.Momentum - 3
                 Else
-                    hei.Momentum = hei.Momentum - 2
+                    GameClock.Momentum = GameClock.Momentum - 2
                 End If
             End If
             'Build the play-by-play
@@ -44,10 +44,10 @@ Partial Public Class CGameCastEngine
             frmGameCast.txtPBP.Select(frmGameCast.txtPBP.Text.Length, 0)
             frmGameCast.txtPBP.ScrollToCaret()
 
-            hei.IsDeadball = True
+            GameClock.IsDeadball = True
 
             'Game Cast Changes
-            hhs()
+            ScrollGameCast()
             frmGameCast.imgGCLogo.Image = Nothing
             frmGameCast.fraPanel1.BackColor = Color.Black
             frmGameCast.labGCPlay1.Text = "Media Timeout"
@@ -59,71 +59,71 @@ Partial Public Class CGameCastEngine
             ' A length of 60 uses a full timeout; any other length is charged as a 30 second
             ' timeout.
             If TimeOutLength = 60 Then
-                hei.HomeFullTimeOuts -= 1
+                GameClock.HomeFullTimeOuts -= 1
             Else
-                hei.Home30sTimeOuts -= 1
+                GameClock.Home30sTimeOuts -= 1
             End If
-            If hei.Momentum < 0 Then
+            If GameClock.Momentum < 0 Then
                 If TimeOutLength = 60 Then
-                    hei.Momentum = hei.Momentum + 7
+                    GameClock.Momentum = GameClock.Momentum + 7
                 Else
-                    hei.Momentum = hei.Momentum + 3
+                    GameClock.Momentum = GameClock.Momentum + 3
                 End If
             End If
             ' A home timeout only ever moves momentum up and then caps it at 0. A value of -10
             ' after a 60 second timeout becomes -3, and any positive value becomes 0.
-            If hei.Momentum > 0 Then hei.Momentum = 0
-            hei.IsDeadball = True
+            If GameClock.Momentum > 0 Then GameClock.Momentum = 0
+            GameClock.IsDeadball = True
 
             'Game Cast Changes
-            frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbCrLf & vbCrLf & "Timeout called by " & hee(0).SchoolName & "."
+            frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbCrLf & vbCrLf & "Timeout called by " & teams(0).SchoolName & "."
             frmGameCast.txtPBP.Select(frmGameCast.txtPBP.Text.Length, 0)
             frmGameCast.txtPBP.ScrollToCaret()
-            hhs()
+            ScrollGameCast()
             ' Image.FromFile throws if the logo file is missing, and that would stop the timeout
             ' before lineups and energy are restored.
-            frmGameCast.imgGCLogo.Image = Image.FromFile(League.GetLogoPath & hee(0).LogoPath)
-            frmGameCast.fraPanel1.BackColor = ColorTranslator.FromOle(hee(0).PrimeColor)
-            frmGameCast.labGCPlay1.Text = "Timeout - " & hee(0).SchoolName
+            frmGameCast.imgGCLogo.Image = Image.FromFile(League.GetLogoPath & teams(0).LogoPath)
+            frmGameCast.fraPanel1.BackColor = ColorTranslator.FromOle(teams(0).PrimeColor)
+            frmGameCast.labGCPlay1.Text = "Timeout - " & teams(0).SchoolName
 
         ElseIf TimeOutTeam = 1 Then
             'timeout was called by away team
             'mark the team as unable to call a timeout
             heb = 0
             If TimeOutLength = 60 Then
-                hei.AwayFullTimeOuts -= 1
+                GameClock.AwayFullTimeOuts -= 1
             Else
-                hei.Away30sTimeOuts -= 1
+                GameClock.Away30sTimeOuts -= 1
             End If
-            If hei.Momentum > 0 Then
+            If GameClock.Momentum > 0 Then
                 If Tournament = True Then
                     If TimeOutLength = 60 Then
-                        hei.Momentum = hei.Momentum - 6
+                        GameClock.Momentum = GameClock.Momentum - 6
                     Else
-                        hei.Momentum = hei.Momentum - 3
+                        GameClock.Momentum = GameClock.Momentum - 3
                     End If
                 Else
                     If TimeOutLength = 60 Then
-                        hei.Momentum = hei.Momentum - 5
+                        GameClock.Momentum = GameClock.Momentum - 5
                     Else
-                        hei.Momentum = hei.Momentum - 2
+                        GameClock.Momentum = GameClock.Momentum - 2
 
                     End If
                 End If
             End If
             ' This is the mirror rule for the visitor: momentum only moves down and is floored at
             ' 0, with larger drops in tournament games.
-            If hei.Momentum < 0 Then hei.Momentum = 0
-            hei.IsDeadball = True
+            If GameClock.Momentum < 0 Then GameClock.Momentum = 0
+            GameClock.IsDeadball = True
 
             'Game Cast Changes
-            frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbCrLf & vbCrLf & "Timeout called by " & hee(1).SchoolName & "."
+            frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbCrLf & vbCrLf & "Timeout called by " & teams(1).SchoolName & "."
             frmGameCast.txtPBP.Select(frmGameCast.txtPBP.Text.Length, 0)
             frmGameCast.txtPBP.ScrollToCaret()
-            hhs()
-            frmGameCast.imgGCLogo.Image = Image.FromFile(League.GetLogoPath & hee(1).LogoPath)
-            frmGameCast.fraPanel1.BackColor = ColorTranslator.FromOle(hee(1).PrimeColor)
-            frmGameCast.labGCPlay1.Text = "Timeout - " & hee(1).SchoolName
+            ScrollGameCast()
+            frmGameCast.imgGCLogo.Image = Image.FromFile(League.GetLogoPath & teams(1).LogoPath)
+            frmGameCast.fraPanel1.BackColor = ColorTranslator.FromOle(teams(1).PrimeColor)
+            frmGameCast.labGCPlay1.Text = "Timeout - " & teams(1).SchoolName
 
         End If
 
@@ -141,11 +141,11 @@ Partial Public Class CGameCastEngine
         For x = 0 To 1
             ' Each roster entry whose PlayerID matches a starter is overwritten with the starter
             ' record and its constant record, before the energy recovery below.
-            For y = 1 To hee(x).NumPlayers
+            For y = 1 To teams(x).NumPlayers
                 For i = 1 To 5
-                    If hef(x, y).PlayerID = hec(x, i).PlayerID Then
-                        hef(x, y) = hec(x, i)
-                        hej(x, y) = hed(x, i)
+                    If rosterPlayers(x, y).PlayerID = courtPlayers(x, i).PlayerID Then
+                        rosterPlayers(x, y) = courtPlayers(x, i)
+                        rosterPlayerStats(x, y) = courtPlayerStats(x, i)
                     End If
                 Next
             Next
@@ -157,83 +157,83 @@ Partial Public Class CGameCastEngine
                 ' Int truncates, so energy below 34 gains nothing: 33 * 1.03 = 33.99 stays 33,
                 ' while 34 becomes 35 and 80 becomes 82. Every starter is capped at MaxHealth
                 ' here, injured or not.
-                hec(x, y).Rating_CurrentEnergy = Int(hec(x, y).Rating_CurrentEnergy * 1.03)
-                If hec(x, y).Rating_CurrentEnergy > hec(x, y).Rating_MaxHealth Then hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_MaxHealth
+                courtPlayers(x, y).Rating_CurrentEnergy = Int(courtPlayers(x, y).Rating_CurrentEnergy * 1.03)
+                If courtPlayers(x, y).Rating_CurrentEnergy > courtPlayers(x, y).Rating_MaxHealth Then courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_MaxHealth
             Next
         Next
 
         For x = 0 To 1
-            For y = 1 To hee(x).NumPlayers
-                hef(x, y).Rating_CurrentEnergy = Int(hef(x, y).Rating_CurrentEnergy * 1.03)
-                If hef(x, y).Rating_CurrentEnergy > hef(x, y).Rating_MaxHealth Then hef(x, y).Rating_CurrentEnergy = hef(x, y).Rating_MaxHealth
+            For y = 1 To teams(x).NumPlayers
+                rosterPlayers(x, y).Rating_CurrentEnergy = Int(rosterPlayers(x, y).Rating_CurrentEnergy * 1.03)
+                If rosterPlayers(x, y).Rating_CurrentEnergy > rosterPlayers(x, y).Rating_MaxHealth Then rosterPlayers(x, y).Rating_CurrentEnergy = rosterPlayers(x, y).Rating_MaxHealth
             Next
         Next
 
         'account for condition cap on energy
         For x = 0 To 1
             For y = 1 To 5
-                If hec(x, y).InjuryID > 0 Then
-                    If hec(x, y).Rating_CurrentEnergy > hec(x, y).Rating_MaxHealth Then hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_MaxHealth
+                If courtPlayers(x, y).InjuryID > 0 Then
+                    If courtPlayers(x, y).Rating_CurrentEnergy > courtPlayers(x, y).Rating_MaxHealth Then courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_MaxHealth
                 End If
                 ' This loop runs y only from 1 to 5, so the 0 to 100 clamp here reaches only the
                 ' first five roster slots.
-                If hef(x, y).Rating_CurrentEnergy > 100 Then
-                    hef(x, y).Rating_CurrentEnergy = 100
-                ElseIf hef(x, y).Rating_CurrentEnergy < 0 Then
-                    hef(x, y).Rating_CurrentEnergy = 0
+                If rosterPlayers(x, y).Rating_CurrentEnergy > 100 Then
+                    rosterPlayers(x, y).Rating_CurrentEnergy = 100
+                ElseIf rosterPlayers(x, y).Rating_CurrentEnergy < 0 Then
+                    rosterPlayers(x, y).Rating_CurrentEnergy = 0
                 End If
             Next
         Next
 
         For x = 0 To 1
-            For y = 1 To hee(x).NumPlayers
-                If hef(x, y).InjuryID > 0 Then
-                    If hef(x, y).Rating_CurrentEnergy > hef(x, y).Rating_MaxHealth Then hef(x, y).Rating_CurrentEnergy = hef(x, y).Rating_MaxHealth
+            For y = 1 To teams(x).NumPlayers
+                If rosterPlayers(x, y).InjuryID > 0 Then
+                    If rosterPlayers(x, y).Rating_CurrentEnergy > rosterPlayers(x, y).Rating_MaxHealth Then rosterPlayers(x, y).Rating_CurrentEnergy = rosterPlayers(x, y).Rating_MaxHealth
                 End If
             Next
         Next
 
         'Determine an offensive play if the timeout was called by a team
-        If TimeOutTeam >= 0 And Not hei.FoulOnPlay Then
+        If TimeOutTeam >= 0 And Not GameClock.FoulOnPlay Then
             SelRoll = Int(100 * Rnd()) + 1
 
             'if home timed out
             If HomeControl = 0 Then      'Home coach
 
-                If hei.Possession = 0 Then
-                    If hei.Minutes = 0 And hei.Seconds < 30 Then
+                If GameClock.Possession = 0 Then
+                    If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
                         ' The trailing test is on the team with the ball: Possession is 0 here, so
                         ' the check is whether away leads by 3. A checked hfb box forces play 3 in
                         ' the last 30 seconds whatever the score.
-                        If (hei.ScoreAway - hei.ScoreHome) = 3 Or hfb(0).CheckState = CheckState.Checked Then
+                        If (GameClock.ScoreAway - GameClock.ScoreHome) = 3 Or hfb(0).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
-                            hee(0).PlayCalled = 3
-                        ElseIf (hei.ScoreAway - hei.ScoreHome) = 2 Then
+                            teams(0).PlayCalled = 3
+                        ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) = 2 Then
                             ' if trailing by exactly 2, call both outside plays 50% of the time
                             If SelRoll > 50 Then
-                                hee(0).PlayCalled = 1
+                                teams(0).PlayCalled = 1
                             Else
-                                hee(0).PlayCalled = 2
+                                teams(0).PlayCalled = 2
                             End If
                         Else
                             ' SelRoll runs 1 to 100: 61 to 100 picks play 1 (40%), 21 to 60 picks
                             ' play 2 (40%) and 1 to 20 picks play 3 (20%).
                             If SelRoll > 60 Then
-                                hee(0).PlayCalled = 1
+                                teams(0).PlayCalled = 1
                             ElseIf SelRoll > 20 Then
-                                hee(0).PlayCalled = 2
+                                teams(0).PlayCalled = 2
                             Else
-                                hee(0).PlayCalled = 3
+                                teams(0).PlayCalled = 3
                             End If
                         End If
                     Else
                         'otherwise just randomly select a play
                         If SelRoll > 60 Then
-                            hee(0).PlayCalled = 1
+                            teams(0).PlayCalled = 1
                         ElseIf SelRoll > 20 Then
-                            hee(0).PlayCalled = 2
+                            teams(0).PlayCalled = 2
                         Else
-                            hee(0).PlayCalled = 3
+                            teams(0).PlayCalled = 3
                         End If
                     End If
 
@@ -241,34 +241,34 @@ Partial Public Class CGameCastEngine
                 Else
 
 
-                    If hei.Minutes = 0 And hei.Seconds < 30 Then
-                        If (hei.ScoreHome - hei.ScoreAway) = 3 Or hfb(0).CheckState = CheckState.Checked Then
+                    If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
+                        If (GameClock.ScoreHome - GameClock.ScoreAway) = 3 Or hfb(0).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
-                            hee(0).PlayCalled = 3
-                        ElseIf (hei.ScoreHome - hei.ScoreAway) = 2 Then
+                            teams(0).PlayCalled = 3
+                        ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) = 2 Then
                             'if trailing by exactly 2, call both outside plays 50% of the time
                             If SelRoll > 50 Then
-                                hee(0).PlayCalled = 1
+                                teams(0).PlayCalled = 1
                             Else
-                                hee(0).PlayCalled = 2
+                                teams(0).PlayCalled = 2
                             End If
                         Else
                             If SelRoll > 60 Then
-                                hee(0).PlayCalled = 1
+                                teams(0).PlayCalled = 1
                             ElseIf SelRoll > 20 Then
-                                hee(0).PlayCalled = 2
+                                teams(0).PlayCalled = 2
                             Else
-                                hee(0).PlayCalled = 3
+                                teams(0).PlayCalled = 3
                             End If
                         End If
                     Else
                         'otherwise just randomly select a play
                         If SelRoll > 60 Then
-                            hee(0).PlayCalled = 1
+                            teams(0).PlayCalled = 1
                         ElseIf SelRoll > 20 Then
-                            hee(0).PlayCalled = 2
+                            teams(0).PlayCalled = 2
                         Else
-                            hee(0).PlayCalled = 3
+                            teams(0).PlayCalled = 3
                         End If
                     End If
 
@@ -277,16 +277,16 @@ Partial Public Class CGameCastEngine
                 RatTotal = 0
                 SelRoll = Int(100 * Rnd()) + 1
 
-                If hee(0).PlayCalled < 3 Then
+                If teams(0).PlayCalled < 3 Then
                     For x = 1 To 5
                         ' Shooter ratings come from the lineup of the team in possession, not from
                         ' the team whose play is being set.
-                        RatArr(x) = hec(hei.Possession, x).Rating_Scoring
+                        RatArr(x) = courtPlayers(GameClock.Possession, x).Rating_Scoring
                         RatTotal = RatTotal + RatArr(x)
                     Next
                 Else
                     For x = 1 To 5
-                        RatArr(x) = hec(hei.Possession, x).Rating_PrefPerim
+                        RatArr(x) = courtPlayers(GameClock.Possession, x).Rating_PrefPerim
                         RatTotal = RatTotal + RatArr(x)
                     Next
                 End If
@@ -300,15 +300,15 @@ Partial Public Class CGameCastEngine
                     PercArr(x) = Int((RatArr(x) / RatTotal) * 100)
                 Next
                 If SelRoll <= PercArr(1) Then
-                    hee(0).PlayerCalled(2) = 1
+                    teams(0).PlayerCalled(2) = 1
                 ElseIf SelRoll <= PercArr(1) + PercArr(2) Then
-                    hee(0).PlayerCalled(2) = 2
+                    teams(0).PlayerCalled(2) = 2
                 ElseIf SelRoll <= PercArr(1) + PercArr(2) + PercArr(3) Then
-                    hee(0).PlayerCalled(2) = 3
+                    teams(0).PlayerCalled(2) = 3
                 ElseIf SelRoll <= PercArr(1) + PercArr(2) + PercArr(3) + PercArr(4) Then
-                    hee(0).PlayerCalled(2) = 4
+                    teams(0).PlayerCalled(2) = 4
                 Else
-                    hee(0).PlayerCalled(2) = 5
+                    teams(0).PlayerCalled(2) = 5
 
                 End If
 
@@ -320,94 +320,94 @@ Partial Public Class CGameCastEngine
                 For x = 1 To 5
                     ' Strict greater-than keeps the lowest slot on a tie in passing rating, and
                     ' the chosen shooter is never picked.
-                    If hec(hei.Possession, x).Rating_Passing > y2 And x <> hee(0).PlayerCalled(2) Then
-                        y2 = hec(hei.Possession, x).Rating_Passing
+                    If courtPlayers(GameClock.Possession, x).Rating_Passing > y2 And x <> teams(0).PlayerCalled(2) Then
+                        y2 = courtPlayers(GameClock.Possession, x).Rating_Passing
                         y2Val = x
                     End If
                 Next
-                hee(0).PlayerCalled(1) = hec(hei.Possession, y2Val).PlayerID
+                teams(0).PlayerCalled(1) = courtPlayers(GameClock.Possession, y2Val).PlayerID
                 ' PlayerCalled(2) holds a slot number from 1 to 5 until this line turns it into a
                 ' PlayerID. The receiver loop above compares against the slot number, so it has to
                 ' run first.
-                hee(0).PlayerCalled(2) = hec(hei.Possession, hee(0).PlayerCalled(2)).PlayerID
+                teams(0).PlayerCalled(2) = courtPlayers(GameClock.Possession, teams(0).PlayerCalled(2)).PlayerID
             End If
 
             'if visitors called a timeout
             If VisitorControl = 0 Then      'Visiting Coach
 
-                If hei.Possession = 0 Then
-                    If hei.Minutes = 0 And hei.Seconds < 30 Then
+                If GameClock.Possession = 0 Then
+                    If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
                         ' When the home block also ran, SelRoll here still holds the shooter roll
                         ' drawn above rather than a fresh roll.
-                        If (hei.ScoreAway - hei.ScoreHome) = 3 Or hfb(1).CheckState = CheckState.Checked Then
+                        If (GameClock.ScoreAway - GameClock.ScoreHome) = 3 Or hfb(1).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
-                            hee(1).PlayCalled = 3
-                        ElseIf (hei.ScoreAway - hei.ScoreHome) = 2 Then
+                            teams(1).PlayCalled = 3
+                        ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) = 2 Then
                             'if trailing by exactly 2, call both outside plays 50% of the time
                             If SelRoll > 50 Then
-                                hee(1).PlayCalled = 1
+                                teams(1).PlayCalled = 1
                             Else
-                                hee(1).PlayCalled = 2
+                                teams(1).PlayCalled = 2
                             End If
                         Else
                             If SelRoll > 60 Then
-                                hee(1).PlayCalled = 1
+                                teams(1).PlayCalled = 1
                             ElseIf SelRoll > 20 Then
-                                hee(1).PlayCalled = 2
+                                teams(1).PlayCalled = 2
                             Else
-                                hee(1).PlayCalled = 3
+                                teams(1).PlayCalled = 3
                             End If
                         End If
                     Else 'otherwise just randomly select a play
                         If SelRoll > 60 Then
-                            hee(1).PlayCalled = 1
+                            teams(1).PlayCalled = 1
                         ElseIf SelRoll > 20 Then
-                            hee(1).PlayCalled = 2
+                            teams(1).PlayCalled = 2
                         Else
-                            hee(1).PlayCalled = 3
+                            teams(1).PlayCalled = 3
                         End If
                     End If
                 Else
-                    If hei.Minutes = 0 And hei.Seconds < 30 Then
-                        If (hei.ScoreHome - hei.ScoreAway) = 3 Or hfb(1).CheckState = CheckState.Checked Then
+                    If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
+                        If (GameClock.ScoreHome - GameClock.ScoreAway) = 3 Or hfb(1).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
-                            hee(1).PlayCalled = 3
-                        ElseIf (hei.ScoreHome - hei.ScoreAway) = 2 Then
+                            teams(1).PlayCalled = 3
+                        ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) = 2 Then
                             'if trailing by exactly 2, call both outside plays 50% of the time
                             If SelRoll > 50 Then
-                                hee(1).PlayCalled = 1
+                                teams(1).PlayCalled = 1
                             Else
-                                hee(1).PlayCalled = 2
+                                teams(1).PlayCalled = 2
                             End If
                         Else
                             If SelRoll > 60 Then
-                                hee(1).PlayCalled = 1
+                                teams(1).PlayCalled = 1
                             ElseIf SelRoll > 20 Then
-                                hee(1).PlayCalled = 2
+                                teams(1).PlayCalled = 2
                             Else
-                                hee(1).PlayCalled = 3
+                                teams(1).PlayCalled = 3
                             End If
                         End If
                     Else 'otherwise just randomly select a play
                         If SelRoll > 60 Then
-                            hee(1).PlayCalled = 1
+                            teams(1).PlayCalled = 1
                         ElseIf SelRoll > 20 Then
-                            hee(1).PlayCalled = 2
+                            teams(1).PlayCalled = 2
                         Else
-                            hee(1).PlayCalled = 3
+                            teams(1).PlayCalled = 3
                         End If
                     End If
                 End If
                 RatTotal = 0
                 SelRoll = Int(100 * Rnd()) + 1
-                If hee(1).PlayCalled < 3 Then
+                If teams(1).PlayCalled < 3 Then
                     For x = 1 To 5
-                        RatArr(x) = hec(hei.Possession, x).Rating_Scoring
+                        RatArr(x) = courtPlayers(GameClock.Possession, x).Rating_Scoring
                         RatTotal = RatTotal + RatArr(x)
                     Next
                 Else
                     For x = 1 To 5
-                        RatArr(x) = hec(hei.Possession, x).Rating_PrefPerim
+                        RatArr(x) = courtPlayers(GameClock.Possession, x).Rating_PrefPerim
                         RatTotal = RatTotal + RatArr(x)
                     Next
                 End If
@@ -417,15 +417,15 @@ Partial Public Class CGameCastEngine
                 Next
 
                 If SelRoll <= PercArr(1) Then
-                    hee(1).PlayerCalled(2) = 1
+                    teams(1).PlayerCalled(2) = 1
                 ElseIf SelRoll <= PercArr(1) + PercArr(2) Then
-                    hee(1).PlayerCalled(2) = 2
+                    teams(1).PlayerCalled(2) = 2
                 ElseIf SelRoll <= PercArr(1) + PercArr(2) + PercArr(3) Then
-                    hee(1).PlayerCalled(2) = 3
+                    teams(1).PlayerCalled(2) = 3
                 ElseIf SelRoll <= PercArr(1) + PercArr(2) + PercArr(3) + PercArr(4) Then
-                    hee(1).PlayerCalled(2) = 4
+                    teams(1).PlayerCalled(2) = 4
                 Else
-                    hee(1).PlayerCalled(2) = 5
+                    teams(1).PlayerCalled(2) = 5
 
                 End If
 
@@ -435,13 +435,13 @@ Partial Public Class CGameCastEngine
                 y2 = 0
                 y2Val = 0
                 For x = 1 To 5
-                    If hec(hei.Possession, x).Rating_Passing > y2 And x <> hee(1).PlayerCalled(2) Then
-                        y2 = hec(hei.Possession, x).Rating_Passing
+                    If courtPlayers(GameClock.Possession, x).Rating_Passing > y2 And x <> teams(1).PlayerCalled(2) Then
+                        y2 = courtPlayers(GameClock.Possession, x).Rating_Passing
                         y2Val = x
                     End If
                 Next
-                hee(1).PlayerCalled(1) = hec(hei.Possession, y2Val).PlayerID
-                hee(1).PlayerCalled(2) = hec(hei.Possession, hee(1).PlayerCalled(2)).PlayerID
+                teams(1).PlayerCalled(1) = courtPlayers(GameClock.Possession, y2Val).PlayerID
+                teams(1).PlayerCalled(2) = courtPlayers(GameClock.Possession, teams(1).PlayerCalled(2)).PlayerID
             End If
 
         End If
@@ -466,7 +466,7 @@ Partial Public Class CGameCastEngine
             ' Cases are checked top-down, so the first band the passing rating reaches wins. On a
             ' drive play a passer rated 90 or more never loses the assist, and one below 40 loses
             ' it 40% of the time.
-            Select Case hec(hei.Possession, hei.PotentialAssistBy).Rating_Passing
+            Select Case courtPlayers(GameClock.Possession, GameClock.PotentialAssistBy).Rating_Passing
                 Case Is >= 90
                     PercThresh = 0
                 Case Is >= 80
@@ -485,7 +485,7 @@ Partial Public Class CGameCastEngine
         Else        'play is designed for outside shooter post up player
             ' Other play types lose fewer assists: a passer rated 80 or more never loses one, and
             ' one below 40 loses it 26% of the time.
-            Select Case hec(hei.Possession, hei.PotentialAssistBy).Rating_Passing
+            Select Case courtPlayers(GameClock.Possession, GameClock.PotentialAssistBy).Rating_Passing
                 Case Is >= 90
                     PercThresh = 0
                 Case Is >= 80
@@ -506,7 +506,7 @@ Partial Public Class CGameCastEngine
         'determine if the potential assist pops off
         RndNumb = Int((Rnd() * 100)) + 1
         If RndNumb <= PercThresh Then
-            hei.PotentialAssistBy = 0
+            GameClock.PotentialAssistBy = 0
         End If
     End Sub
 
@@ -525,49 +525,49 @@ Partial Public Class CGameCastEngine
             ' DefensePressure < 4). The offense always takes the lighter drain and the defense
             ' takes it only when pressure is below 4. Every other case uses the heavier
             ' multipliers below.
-            If x = hei.Possession Or x = hei.Defenders And B7AAA.DefensePressure < 4 Then
+            If x = GameClock.Possession Or x = GameClock.Defenders And CurrentPlay.DefensePressure < 4 Then
                 For y = 1 To 5
                     ' Players with Scoring above 30 use the smaller multiplier. DefenseSet 6 to 9
                     ' raises the drain in every branch, most of all outside the lighter case (3.07
                     ' and 3.71).
-                    If hec(x, y).Rating_Scoring > 30 Then
-                        If B7AAA.DefenseSet >= 6 And B7AAA.DefenseSet <= 9 Then
+                    If courtPlayers(x, y).Rating_Scoring > 30 Then
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
                             ' Drain is 9 * (0.075 - E * Endurance / 150000) * k, so it grows as
                             ' energy falls. With E 100 and Endurance 75 the inner term is 0.025
                             ' and the drop is 0.225 * 1.66, about 0.37. At E 50 the term is 0.05
                             ' and the drop doubles. Once E * Endurance passes 11,250 the term
                             ' turns negative and energy rises instead.
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 1.66)
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 1.66)
                         Else
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 1.15)
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 1.15)
                         End If
                         ' Starter energy is floored at 0 but has no upper cap in this loop.
-                        If hec(x, y).Rating_CurrentEnergy < 0 Then hec(x, y).Rating_CurrentEnergy = 0
+                        If courtPlayers(x, y).Rating_CurrentEnergy < 0 Then courtPlayers(x, y).Rating_CurrentEnergy = 0
                     Else
-                        If B7AAA.DefenseSet >= 6 And B7AAA.DefenseSet <= 9 Then
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 1.92)
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 1.92)
                         Else
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 1.41)
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 1.41)
                         End If
-                        If hec(x, y).Rating_CurrentEnergy < 0 Then hec(x, y).Rating_CurrentEnergy = 0
+                        If courtPlayers(x, y).Rating_CurrentEnergy < 0 Then courtPlayers(x, y).Rating_CurrentEnergy = 0
                     End If
                 Next
             Else
                 For y = 1 To 5
-                    If hec(x, y).Rating_Scoring > 30 Then
-                        If B7AAA.DefenseSet >= 6 And B7AAA.DefenseSet <= 9 Then
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 3.07)
+                    If courtPlayers(x, y).Rating_Scoring > 30 Then
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 3.07)
                         Else
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 1.54)
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 1.54)
                         End If
-                        If hec(x, y).Rating_CurrentEnergy < 0 Then hec(x, y).Rating_CurrentEnergy = 0
+                        If courtPlayers(x, y).Rating_CurrentEnergy < 0 Then courtPlayers(x, y).Rating_CurrentEnergy = 0
                     Else
-                        If B7AAA.DefenseSet >= 6 And B7AAA.DefenseSet <= 9 Then
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 3.71)
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 3.71)
                         Else
-                            hec(x, y).Rating_CurrentEnergy = hec(x, y).Rating_CurrentEnergy - (9 * (0.075 - (hec(x, y).Rating_CurrentEnergy * hec(x, y).Rating_Endurance / 150000)) * 1.92)
+                            courtPlayers(x, y).Rating_CurrentEnergy = courtPlayers(x, y).Rating_CurrentEnergy - (9 * (0.075 - (courtPlayers(x, y).Rating_CurrentEnergy * courtPlayers(x, y).Rating_Endurance / 150000)) * 1.92)
                         End If
-                        If hec(x, y).Rating_CurrentEnergy < 0 Then hec(x, y).Rating_CurrentEnergy = 0
+                        If courtPlayers(x, y).Rating_CurrentEnergy < 0 Then courtPlayers(x, y).Rating_CurrentEnergy = 0
                     End If
                 Next
             End If
@@ -575,34 +575,34 @@ Partial Public Class CGameCastEngine
 
         'recover energy for the roster
         For x = 0 To 1
-            For y = 1 To hee(x).NumPlayers
-                If hef(x, y).Rating_Scoring > 30 Then
+            For y = 1 To teams(x).NumPlayers
+                If rosterPlayers(x, y).Rating_Scoring > 30 Then
                     ' Recovery uses the same term as the drain with a plus sign, times 2 for
                     ' Scoring above 30 and 1.2 otherwise, so tired players recover faster. At E 50
                     ' and Endurance 75 the gain is 0.45 * 2 = 0.9.
-                    hef(x, y).Rating_CurrentEnergy = hef(x, y).Rating_CurrentEnergy + (9 * (0.075 - (hef(x, y).Rating_CurrentEnergy * hef(x, y).Rating_Endurance / 150000)) * 2)
+                    rosterPlayers(x, y).Rating_CurrentEnergy = rosterPlayers(x, y).Rating_CurrentEnergy + (9 * (0.075 - (rosterPlayers(x, y).Rating_CurrentEnergy * rosterPlayers(x, y).Rating_Endurance / 150000)) * 2)
                 Else
-                    hef(x, y).Rating_CurrentEnergy = hef(x, y).Rating_CurrentEnergy + (9 * (0.075 - (hef(x, y).Rating_CurrentEnergy * hef(x, y).Rating_Endurance / 150000)) * 1.2)
+                    rosterPlayers(x, y).Rating_CurrentEnergy = rosterPlayers(x, y).Rating_CurrentEnergy + (9 * (0.075 - (rosterPlayers(x, y).Rating_CurrentEnergy * rosterPlayers(x, y).Rating_Endurance / 150000)) * 1.2)
                 End If
 
-                If hef(x, y).Rating_CurrentEnergy > 100 Then
-                    hef(x, y).Rating_CurrentEnergy = 100
-                ElseIf hef(x, y).Rating_CurrentEnergy < 0 Then
-                    hef(x, y).Rating_CurrentEnergy = 0
+                If rosterPlayers(x, y).Rating_CurrentEnergy > 100 Then
+                    rosterPlayers(x, y).Rating_CurrentEnergy = 100
+                ElseIf rosterPlayers(x, y).Rating_CurrentEnergy < 0 Then
+                    rosterPlayers(x, y).Rating_CurrentEnergy = 0
                 End If
             Next
         Next
 
         'account for condition cap on energy
         For x = 0 To 1
-            For y = 1 To hee(x).NumPlayers
-                If hef(x, y).InjuryID > 0 Then
-                    If hef(x, y).Rating_CurrentEnergy > hef(x, y).Rating_MaxHealth Then hef(x, y).Rating_CurrentEnergy = hef(x, y).Rating_MaxHealth
+            For y = 1 To teams(x).NumPlayers
+                If rosterPlayers(x, y).InjuryID > 0 Then
+                    If rosterPlayers(x, y).Rating_CurrentEnergy > rosterPlayers(x, y).Rating_MaxHealth Then rosterPlayers(x, y).Rating_CurrentEnergy = rosterPlayers(x, y).Rating_MaxHealth
                 End If
-                If hef(x, y).Rating_CurrentEnergy > 100 Then
-                    hef(x, y).Rating_CurrentEnergy = 100
-                ElseIf hef(x, y).Rating_CurrentEnergy < 0 Then
-                    hef(x, y).Rating_CurrentEnergy = 0
+                If rosterPlayers(x, y).Rating_CurrentEnergy > 100 Then
+                    rosterPlayers(x, y).Rating_CurrentEnergy = 100
+                ElseIf rosterPlayers(x, y).Rating_CurrentEnergy < 0 Then
+                    rosterPlayers(x, y).Rating_CurrentEnergy = 0
                 End If
             Next
         Next
@@ -617,80 +617,80 @@ Partial Public Class CGameCastEngine
         'this sub controls all changes to the playcalling variables
 
         If changeType = 1 Then
-            B7AAA.OffenseSet = 0
-            B7AAA.PlayStage = 1
+            CurrentPlay.OffenseSet = 0
+            CurrentPlay.PlayStage = 1
         ElseIf changeType = 2 Then
 
-            B7AAA.PlayStage = 1
+            CurrentPlay.PlayStage = 1
 
             ' Swaps versions 1 and 2, and 3 and 4, at stage 1; a version outside 1 to 4 stays as
             ' it is.
-            If B7AAA.PlayVersion = 1 Then
-                B7AAA.PlayVersion = 2
-            ElseIf B7AAA.PlayVersion = 2 Then
-                B7AAA.PlayVersion = 1
+            If CurrentPlay.PlayVersion = 1 Then
+                CurrentPlay.PlayVersion = 2
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayVersion = 1
 
                 'mix version added 4/12/06 to help combat reversions to first play
                 'only after a foul, especially inbounds fouls.
-            ElseIf B7AAA.PlayVersion = 3 Then
-                B7AAA.PlayVersion = 4
-            ElseIf B7AAA.PlayVersion = 4 Then
-                B7AAA.PlayVersion = 3
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                CurrentPlay.PlayVersion = 4
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                CurrentPlay.PlayVersion = 3
             End If
 
         ElseIf changeType = 3 Then
             ' Versions 1 and 2 swap and move to stage 2; any other version drops the offense set.
-            If B7AAA.PlayVersion = 1 Then
-                B7AAA.PlayStage = 2
-                B7AAA.PlayVersion = 2
-            ElseIf B7AAA.PlayVersion = 2 Then
-                B7AAA.PlayStage = 2
-                B7AAA.PlayVersion = 1
+            If CurrentPlay.PlayVersion = 1 Then
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 2
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 1
             Else
-                B7AAA.OffenseSet = 0
-                B7AAA.PlayStage = 1
+                CurrentPlay.OffenseSet = 0
+                CurrentPlay.PlayStage = 1
             End If
 
         ElseIf changeType = 4 Then
 
             ' Cycles 1, 2, 3, 4 and back to 1. A new version of 2 or 4 starts at stage 1, and a
             ' new version of 3 or 1 starts at stage 2.
-            If B7AAA.PlayVersion = 1 Then
-                B7AAA.PlayStage = 1
-                B7AAA.PlayVersion = 2
-            ElseIf B7AAA.PlayVersion = 2 Then
-                B7AAA.PlayStage = 2
-                B7AAA.PlayVersion = 3
-            ElseIf B7AAA.PlayVersion = 3 Then
-                B7AAA.PlayStage = 1
-                B7AAA.PlayVersion = 4
-            ElseIf B7AAA.PlayVersion = 4 Then
-                B7AAA.PlayStage = 2
-                B7AAA.PlayVersion = 1
+            If CurrentPlay.PlayVersion = 1 Then
+                CurrentPlay.PlayStage = 1
+                CurrentPlay.PlayVersion = 2
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 3
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                CurrentPlay.PlayStage = 1
+                CurrentPlay.PlayVersion = 4
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 1
             End If
 
         ElseIf changeType = 5 Then
             ' Versions 1 and 2 restart at stage 1; any other version drops the offense set.
-            If B7AAA.PlayVersion = 1 Then
-                B7AAA.PlayStage = 1
-            ElseIf B7AAA.PlayVersion = 2 Then
-                B7AAA.PlayStage = 1
+            If CurrentPlay.PlayVersion = 1 Then
+                CurrentPlay.PlayStage = 1
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayStage = 1
             Else
-                B7AAA.OffenseSet = 0
-                B7AAA.PlayStage = 1
+                CurrentPlay.OffenseSet = 0
+                CurrentPlay.PlayStage = 1
             End If
 
 
         ElseIf changeType = 6 Then     'reset to a random version of play (1 to 4)
-            B7AAA.PlayStage = 1
+            CurrentPlay.PlayStage = 1
             Dim newVersion As Short
             ' Rnd is in [0, 1), so this gives 1 to 4 with equal chance.
             newVersion = Int(4 * Rnd()) + 1
-            B7AAA.PlayVersion = newVersion
+            CurrentPlay.PlayVersion = newVersion
 
         ElseIf changeType = 7 Then     'reset to zero (rare usage)
-            B7AAA.OffenseSet = 0
-            B7AAA.PlayStage = 1
+            CurrentPlay.OffenseSet = 0
+            CurrentPlay.PlayStage = 1
         End If
 
 
@@ -702,14 +702,14 @@ Partial Public Class CGameCastEngine
     Public Sub ShowHalftime()
         'Do We Show the halftime screen here
         frmPostGame.DisplayHalf()
-        hhc()
+        DisplayConclusion()
         frmPostGame.Visible = True
     End Sub
 
     Public Sub ShowPostGame()
         'Do we need to init the final screen once the game is final
         frmPostGame.DisplayEnd()
-        hhc()
+        DisplayConclusion()
         frmPostGame.Visible = True
 
     End Sub

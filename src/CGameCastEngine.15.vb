@@ -22,7 +22,7 @@ Partial Public Class CGameCastEngine
         With frmPostGame
             ' The arena comes from the home team, hee(0), and is left blank for tournament games.
             If Tournament = False Then
-                .labArena.Text = hee(0).Arena
+                .labArena.Text = teams(0).Arena
             Else
                 .labArena.Text = ""
             End If
@@ -47,7 +47,7 @@ Partial Public Class CGameCastEngine
                 .imgAwayLogo2.Image = Nothing
             End If
             .labAwayMascot.Text = TeamList(VisitorID).GetMascotName
-            .labAwayScore.Text = hei.ScoreAway
+            .labAwayScore.Text = GameClock.ScoreAway
             If TeamList(HomeID).Rank > 0 Then
                 .labHomeTeam0.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
                 .labHomeTeam1.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
@@ -65,13 +65,13 @@ Partial Public Class CGameCastEngine
                 .imgHomeLogo2.Image = Nothing
             End If
             .labHomeMascot.Text = TeamList(HomeID).GetMascotName
-            .labHomeScore.Text = hei.ScoreHome
+            .labHomeScore.Text = GameClock.ScoreHome
             UpdateToSubPage()
             ' Labels 0 to 18 show the visitor side, which is hee(1), and labels 19 to 37 show the
             ' home side, which is hee(0).
             .labTeamStat0.Text = B5AAA
             .labTeamStat1.Text = C6AA1
-            .labTeamStat2.Text = hei.AwayFullTimeOuts & "/" & hei.Away30sTimeOuts
+            .labTeamStat2.Text = GameClock.AwayFullTimeOuts & "/" & GameClock.Away30sTimeOuts
             .labTeamStat3.Text = hdw
             .labTeamStat4.Text = hdw + hdx
             .labTeamStat5.Text = hdz
@@ -98,13 +98,13 @@ Partial Public Class CGameCastEngine
             Else
                 .labTeamStat14.Text = ".000"
             End If
-            .labTeamStat15.Text = hee(1).PointsInPaint
-            .labTeamStat16.Text = hee(1).SecondChancePoints
-            .labTeamStat17.Text = hee(1).FastBreakPoints
-            .labTeamStat18.Text = hee(1).BiggestLead
+            .labTeamStat15.Text = teams(1).PointsInPaint
+            .labTeamStat16.Text = teams(1).SecondChancePoints
+            .labTeamStat17.Text = teams(1).FastBreakPoints
+            .labTeamStat18.Text = teams(1).BiggestLead
             .labTeamStat19.Text = hde
             .labTeamStat20.Text = hdp
-            .labTeamStat21.Text = hei.HomeFullTimeOuts & "/" & hei.Home30sTimeOuts
+            .labTeamStat21.Text = GameClock.HomeFullTimeOuts & "/" & GameClock.Home30sTimeOuts
             .labTeamStat22.Text = hdk
             .labTeamStat23.Text = hdk + hdl
             .labTeamStat24.Text = hdn
@@ -129,10 +129,10 @@ Partial Public Class CGameCastEngine
             Else
                 .labTeamStat33.Text = ".000"
             End If
-            .labTeamStat34.Text = hee(0).PointsInPaint
-            .labTeamStat35.Text = hee(0).SecondChancePoints
-            .labTeamStat36.Text = hee(0).FastBreakPoints
-            .labTeamStat37.Text = hee(0).BiggestLead
+            .labTeamStat34.Text = teams(0).PointsInPaint
+            .labTeamStat35.Text = teams(0).SecondChancePoints
+            .labTeamStat36.Text = teams(0).FastBreakPoints
+            .labTeamStat37.Text = teams(0).BiggestLead
 
             .HomeSource.DataSource = hgb
             .HomeStatsGrid.DataSource = .HomeSource
@@ -189,12 +189,12 @@ Partial Public Class CGameCastEngine
                 ' LeadLock restarts at 0 for each team, so only a rating above 0 can set a leader.
                 LeadLock = 0
                 ' Player slots run from 1 to NumPlayers, so slot 0 is never rated.
-                For LeadPlay = 1 To hee(Idx).NumPlayers
+                For LeadPlay = 1 To teams(Idx).NumPlayers
                     FurstPlayer = 0
                     ' Leader rating weights points, steals and blocks double and rebounds and
                     ' assists single. For example, 20 points, 8 rebounds, 3 assists, 2 steals and
                     ' 1 block give 40 + 8 + 3 + 4 + 2 = 57.
-                    FurstPlayer = hej(Idx, LeadPlay).Points * 2 + hej(Idx, LeadPlay).ORebs + hej(Idx, LeadPlay).DRebs + hej(Idx, LeadPlay).Assists + hej(Idx, LeadPlay).Steals * 2 + hej(Idx, LeadPlay).Blocks * 2
+                    FurstPlayer = rosterPlayerStats(Idx, LeadPlay).Points * 2 + rosterPlayerStats(Idx, LeadPlay).ORebs + rosterPlayerStats(Idx, LeadPlay).DRebs + rosterPlayerStats(Idx, LeadPlay).Assists + rosterPlayerStats(Idx, LeadPlay).Steals * 2 + rosterPlayerStats(Idx, LeadPlay).Blocks * 2
                     ' Strictly greater, so on a tied rating the player found first keeps the lead.
                     If FurstPlayer > LeadLock Then
                         LeadMan = LeadPlay
@@ -205,75 +205,75 @@ Partial Public Class CGameCastEngine
             Next Idx
             ' Leader(2) holds the winning team's index, with 0 for home and 1 for visitor. A tied
             ' score picks the visitor.
-            If hei.ScoreHome > hei.ScoreAway Then
+            If GameClock.ScoreHome > GameClock.ScoreAway Then
                 Leader(2) = 0
             Else
                 Leader(2) = 1
             End If
-            .labAway.Text = hee(1).TeamAbbrev
+            .labAway.Text = teams(1).TeamAbbrev
             ' Score arrays are cumulative by slot. Slot 5 is the first-half total and slot 10 the
             ' end of regulation, so 34 at slot 5 and 71 at slot 10 show a second half of 37.
-            .labA1.Text = hei.VisitorScore(5)
-            .labA2.Text = hei.VisitorScore(10) - hei.VisitorScore(5)
-            If hei.Half <= 2 Then
+            .labA1.Text = GameClock.VisitorScore(5)
+            .labA2.Text = GameClock.VisitorScore(10) - GameClock.VisitorScore(5)
+            If GameClock.Half <= 2 Then
                 .labAOT.Text = "-"
             Else
                 ' Slots 11 to 15 hold overtime totals. The last nonzero slot wins, so the label
                 ' shows all overtime points beyond regulation.
                 For LeadPlay = 11 To 15
-                    If hei.VisitorScore(LeadPlay) > 0 Then
-                        .labAOT.Text = hei.VisitorScore(LeadPlay) - hei.VisitorScore(10)
+                    If GameClock.VisitorScore(LeadPlay) > 0 Then
+                        .labAOT.Text = GameClock.VisitorScore(LeadPlay) - GameClock.VisitorScore(10)
                     End If
                 Next LeadPlay
             End If
-            .labAF.Text = hei.ScoreAway
-            .labHome.Text = hee(0).TeamAbbrev
-            .labH1.Text = hei.HomeScore(5)
-            .labH2.Text = hei.HomeScore(10) - hei.HomeScore(5)
-            If hei.Half <= 2 Then
+            .labAF.Text = GameClock.ScoreAway
+            .labHome.Text = teams(0).TeamAbbrev
+            .labH1.Text = GameClock.HomeScore(5)
+            .labH2.Text = GameClock.HomeScore(10) - GameClock.HomeScore(5)
+            If GameClock.Half <= 2 Then
                 .labHOT.Text = "-"
             Else
                 For LeadPlay = 11 To 15
-                    If hei.HomeScore(LeadPlay) > 0 Then
-                        .labHOT.Text = hei.HomeScore(LeadPlay) - hei.HomeScore(10)
+                    If GameClock.HomeScore(LeadPlay) > 0 Then
+                        .labHOT.Text = GameClock.HomeScore(LeadPlay) - GameClock.HomeScore(10)
                     End If
                 Next LeadPlay
             End If
-            .labHF.Text = hei.ScoreHome
-            .labLC.Text = hei.LeadChanges
-            .labTie.Text = hei.Ties
+            .labHF.Text = GameClock.ScoreHome
+            .labLC.Text = GameClock.LeadChanges
+            .labTie.Text = GameClock.Ties
             ' Before the end of the game, each team gets its own leader. The second-half labels
             ' are reset to "-" because that half has not been played yet.
-            If hei.IsEndOfGame = False Then
-                .imgPOTHlogo0.Image = Image.FromFile(League.GetLogoPath & hee(0).LogoPath)
-                .imgPlayer0.Image = Image.FromFile(League.GetPhotoPath & hef(0, Leader(0)).Photo)
-                .labPlayer0.Text = UCase(hef(0, Leader(0)).PlayerName)
-                .labPoints0.Text = hej(0, Leader(0)).Points
-                .labRebs0.Text = hej(0, Leader(0)).ORebs + hej(0, Leader(0)).DRebs
-                .labBlocks0.Text = hej(0, Leader(0)).Blocks
-                .labSteals0.Text = hej(0, Leader(0)).Steals
-                .labAssists0.Text = hej(0, Leader(0)).Assists
-                .imgPOTHlogo1.Image = Image.FromFile(League.GetLogoPath & hee(1).LogoPath)
-                .imgPlayer1.Image = Image.FromFile(League.GetPhotoPath & hef(1, Leader(1)).Photo)
-                .labPlayer1.Text = UCase(hef(1, Leader(1)).PlayerName)
-                .labPoints1.Text = hej(1, Leader(1)).Points
-                .labRebs1.Text = hej(1, Leader(1)).ORebs + hej(1, Leader(1)).DRebs
-                .labBlocks1.Text = hej(1, Leader(1)).Blocks
-                .labSteals1.Text = hej(1, Leader(1)).Steals
-                .labAssists1.Text = hej(1, Leader(1)).Assists
+            If GameClock.IsEndOfGame = False Then
+                .imgPOTHlogo0.Image = Image.FromFile(League.GetLogoPath & teams(0).LogoPath)
+                .imgPlayer0.Image = Image.FromFile(League.GetPhotoPath & rosterPlayers(0, Leader(0)).Photo)
+                .labPlayer0.Text = UCase(rosterPlayers(0, Leader(0)).PlayerName)
+                .labPoints0.Text = rosterPlayerStats(0, Leader(0)).Points
+                .labRebs0.Text = rosterPlayerStats(0, Leader(0)).ORebs + rosterPlayerStats(0, Leader(0)).DRebs
+                .labBlocks0.Text = rosterPlayerStats(0, Leader(0)).Blocks
+                .labSteals0.Text = rosterPlayerStats(0, Leader(0)).Steals
+                .labAssists0.Text = rosterPlayerStats(0, Leader(0)).Assists
+                .imgPOTHlogo1.Image = Image.FromFile(League.GetLogoPath & teams(1).LogoPath)
+                .imgPlayer1.Image = Image.FromFile(League.GetPhotoPath & rosterPlayers(1, Leader(1)).Photo)
+                .labPlayer1.Text = UCase(rosterPlayers(1, Leader(1)).PlayerName)
+                .labPoints1.Text = rosterPlayerStats(1, Leader(1)).Points
+                .labRebs1.Text = rosterPlayerStats(1, Leader(1)).ORebs + rosterPlayerStats(1, Leader(1)).DRebs
+                .labBlocks1.Text = rosterPlayerStats(1, Leader(1)).Blocks
+                .labSteals1.Text = rosterPlayerStats(1, Leader(1)).Steals
+                .labAssists1.Text = rosterPlayerStats(1, Leader(1)).Assists
                 .labA2.Text = "-"
                 .labH2.Text = "-"
             Else
                 ' At the end of the game, only the winning team's leader is shown.
                 Idx = Leader(2)
-                .imgPOTGlogo.Image = Image.FromFile(League.GetLogoPath & hee(Idx).LogoPath)
-                .imgPlayer2.Image = Image.FromFile(League.GetPhotoPath & hef(Idx, Leader(Idx)).Photo)
-                .labPlayer2.Text = UCase(hef(Idx, Leader(Idx)).PlayerName)
-                .labPoints2.Text = hej(Idx, Leader(Idx)).Points
-                .labRebs2.Text = hej(Idx, Leader(Idx)).ORebs + hej(Idx, Leader(Idx)).DRebs
-                .labBlocks2.Text = hej(Idx, Leader(Idx)).Blocks
-                .labSteals2.Text = hej(Idx, Leader(Idx)).Steals
-                .labAssists2.Text = hej(Idx, Leader(Idx)).Assists
+                .imgPOTGlogo.Image = Image.FromFile(League.GetLogoPath & teams(Idx).LogoPath)
+                .imgPlayer2.Image = Image.FromFile(League.GetPhotoPath & rosterPlayers(Idx, Leader(Idx)).Photo)
+                .labPlayer2.Text = UCase(rosterPlayers(Idx, Leader(Idx)).PlayerName)
+                .labPoints2.Text = rosterPlayerStats(Idx, Leader(Idx)).Points
+                .labRebs2.Text = rosterPlayerStats(Idx, Leader(Idx)).ORebs + rosterPlayerStats(Idx, Leader(Idx)).DRebs
+                .labBlocks2.Text = rosterPlayerStats(Idx, Leader(Idx)).Blocks
+                .labSteals2.Text = rosterPlayerStats(Idx, Leader(Idx)).Steals
+                .labAssists2.Text = rosterPlayerStats(Idx, Leader(Idx)).Assists
             End If
         End With
         ' When hdb is True, clearing the pause check box lets the game run on once the summary is

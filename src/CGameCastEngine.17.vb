@@ -9,10 +9,6 @@ Partial Public Class CGameCastEngine
     ''' Index 0 is the home side and 1 the away side. Lineup entries start at 1 and run to
     ''' NumPlayers.
     ''' </summary>
-    Private GameQuickInfo() As clsQuickInfo
-    Private GameEventInfo(,) As clsEvent
-    Private ReportInfo As clsReport
-    Private PGSInfo(,) As clsPost
 
     ''' <summary>
     ''' This adjusts AttitudeT and AttitudeC for every listed player on both sides from the final
@@ -33,8 +29,8 @@ Partial Public Class CGameCastEngine
         Dim TestNum2 As Short
 
         For X = 0 To 1
-            For LineNum = 1 To GameQuickInfo(X).NumPlayers
-                With PlayerList.Item(GameEventInfo(X, LineNum).PlayerID)
+            For LineNum = 1 To teams(X).NumPlayers
+                With PlayerList.Item(rosterPlayers(X, LineNum).PlayerID)
                     ' Players under 200 Credits skip every attitude change. They are still clamped
                     ' in the loop after the main loop.
                     If .Credits >= 200 Then
@@ -62,14 +58,14 @@ Partial Public Class CGameCastEngine
                         ' few seconds makes a player unhappy, so a tie never does.
                         Select Case X
                             Case Is = 0
-                                If ReportInfo.ScoreHome < ReportInfo.ScoreAway Then
-                                    If PGSInfo(X, LineNum).SecondsPlayed < PlayForTime Then
+                                If GameClock.ScoreHome < GameClock.ScoreAway Then
+                                    If rosterPlayerStats(X, LineNum).SecondsPlayed < PlayForTime Then
                                         UnhappyPlayer = True
                                     End If
                                 End If
                             Case Else
-                                If ReportInfo.ScoreAway < ReportInfo.ScoreHome Then
-                                    If PGSInfo(X, LineNum).SecondsPlayed < PlayForTime Then
+                                If GameClock.ScoreAway < GameClock.ScoreHome Then
+                                    If rosterPlayerStats(X, LineNum).SecondsPlayed < PlayForTime Then
                                         UnhappyPlayer = True
                                     End If
                                 End If
@@ -80,52 +76,52 @@ Partial Public Class CGameCastEngine
                             ' An incident is only possible for a player who is not the slot-1
                             ' entry of GetSubMatrix for his own position, and the clash is always
                             ' with whoever holds that slot.
-                            If GameEventInfo(X, LineNum).PlayerID <> TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1) Then
+                            If rosterPlayers(X, LineNum).PlayerID <> TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1) Then
 
                                 'If you were candidates for the same position.
-                                If .Destiny = PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).Destiny Then
+                                If .Destiny = PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).Destiny Then
                                     ' Int floors, so AttitudeT 60 drops to Int(55.8) - 10 = 45
                                     ' here while the other player drops to 55. Either result can
                                     ' fall to zero or below until the clamp loop after the main
                                     ' loop fixes it.
                                     .AttitudeT = Int(.AttitudeT * 0.93) - 10
-                                    PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).AttitudeT = Int(PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).AttitudeT * 0.93)
+                                    PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).AttitudeT = Int(PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).AttitudeT * 0.93)
 
                                     ' The email goes only when the team is human owned and its
                                     ' coach 1 is human. The file name is built from that coach's
                                     ' first and last name, and the sender is coach 2's last name.
-                                    If TeamList.Item(GameQuickInfo(X).TeamID).HumanOwned And CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).IsHuman Then
-                                        Dim DBName As String = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).GetLastName & ".coa"
+                                    If TeamList.Item(teams(X).TeamID).HumanOwned And CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).IsHuman Then
+                                        Dim DBName As String = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).GetLastName & ".coa"
 
                                         ' The save file is opened exclusively and writable. Any
                                         ' other open handle on it makes this call fail.
                                         DB = DAODBEngine_definst.OpenDatabase(DBName, True, False, ";pwd=<password>")
                                         rst = DB.OpenRecordset("Emails")
                                         rst.AddNew()
-                                        rst.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(2)).GetLastName
+                                        rst.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(2)).GetLastName
                                         rst.Fields("Subject").Value = "Post Game Incident Report"
-                                        rst.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. Apparently " & .GetFirstName & " " & .GetLastName & " started yelling at " & PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).GetLastName & ". He accused him of costing us this game and claimed he could do a far better job if given the chance. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
+                                        rst.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. Apparently " & .GetFirstName & " " & .GetLastName & " started yelling at " & PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).GetLastName & ". He accused him of costing us this game and claimed he could do a far better job if given the chance. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
                                         rst.Fields("Day").Value = League.GameDate
-                                        rst.Fields("CoachID").Value = TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)
+                                        rst.Fields("CoachID").Value = TeamList.Item(teams(X).TeamID).GetCoachID(1)
                                         rst.Fields("ActionNeeded").Value = 0
                                         rst.Fields("ActionTaken").Value = 0
                                         rst.Fields("Read").Value = 0
                                         rst.Fields("Player").Value = 0
-                                        rst.Fields("TeamID").Value = CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).TeamID
+                                        rst.Fields("TeamID").Value = CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).TeamID
                                         rst.Fields("Type").Value = "incident3"
                                         rst.Update()
                                         rst.Close()
                                         DB.Close()
                                         ' The email is always written. The sound only plays when
                                         ' this coach is the one currently loaded.
-                                        If CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
+                                        If CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                             modAudio.PlayNonLoopSound(True, "\audio\interface\email.wav")
                                         End If
                                     End If
 
                                 Else
                                     'If you weren't candidates for the same position then the other player will need to kiss your ass.
-                                    TestNum2 = .Personality + PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).Personality
+                                    TestNum2 = .Personality + PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).Personality
                                     ' TestNum2 is the sum of both players' Personality values and
                                     ' sets the bar TestNum must beat.
                                     TestNum = Int(Rnd() * 200) + 1
@@ -139,27 +135,27 @@ Partial Public Class CGameCastEngine
                                         ' branch. The slot-1 player is left unchanged.
                                         .AttitudeT = Int(.AttitudeT * 0.93)
 
-                                        If TeamList.Item(GameQuickInfo(X).TeamID).HumanOwned And CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).IsHuman Then
-                                            Dim DBName As String = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).GetLastName & ".coa"
+                                        If TeamList.Item(teams(X).TeamID).HumanOwned And CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).IsHuman Then
+                                            Dim DBName As String = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).GetLastName & ".coa"
 
                                             DB = DAODBEngine_definst.OpenDatabase(DBName, True, False, ";pwd=<password>")
                                             rst = DB.OpenRecordset("Emails")
                                             rst.AddNew()
-                                            rst.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(2)).GetLastName
+                                            rst.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(2)).GetLastName
                                             rst.Fields("Subject").Value = "Post Game Incident Report"
-                                            rst.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. A couple of the guys came to me and said that " & .GetFirstName & " " & .GetLastName & " was mouthing off about " & PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetSubMatrix(GameEventInfo(X, LineNum).Position, 1)).GetLastName & ". He was saying the usual stuff about how you don't like him and we would be so much better if you played him instead. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
+                                            rst.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. A couple of the guys came to me and said that " & .GetFirstName & " " & .GetLastName & " was mouthing off about " & PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(teams(X).TeamID).GetSubMatrix(rosterPlayers(X, LineNum).Position, 1)).GetLastName & ". He was saying the usual stuff about how you don't like him and we would be so much better if you played him instead. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
                                             rst.Fields("Day").Value = League.GameDate
-                                            rst.Fields("CoachID").Value = TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)
+                                            rst.Fields("CoachID").Value = TeamList.Item(teams(X).TeamID).GetCoachID(1)
                                             rst.Fields("ActionNeeded").Value = 0
                                             rst.Fields("ActionTaken").Value = 0
                                             rst.Fields("Read").Value = 0
                                             rst.Fields("Player").Value = 0
-                                            rst.Fields("TeamID").Value = CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).TeamID
+                                            rst.Fields("TeamID").Value = CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).TeamID
                                             rst.Fields("Type").Value = "incident3"
                                             rst.Update()
                                             rst.Close()
                                             DB.Close()
-                                            If CoachList.Item(TeamList.Item(GameQuickInfo(X).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
+                                            If CoachList.Item(TeamList.Item(teams(X).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                                 modAudio.PlayNonLoopSound(True, "\audio\interface\email.wav")
                                             End If
                                         End If
@@ -181,31 +177,31 @@ Partial Public Class CGameCastEngine
                             ' other case leaves 0.
                             Select Case X
                                 Case Is = 0
-                                    If ReportInfo.ScoreHome > ReportInfo.ScoreAway Then
-                                        If PGSInfo(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC < 100 Then
+                                    If GameClock.ScoreHome > GameClock.ScoreAway Then
+                                        If rosterPlayerStats(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC < 100 Then
                                             AttitudeEffect = Int(Rnd() * 2) + 1
-                                        ElseIf PGSInfo(X, LineNum).SecondsPlayed < PlayForTime Then
+                                        ElseIf rosterPlayerStats(X, LineNum).SecondsPlayed < PlayForTime Then
                                             AttitudeEffect = Int(Rnd() * 2) - 1
                                         End If
                                     Else
-                                        If PGSInfo(X, LineNum).SecondsPlayed < PlayForTime And .AttitudeC > 0 Then
+                                        If rosterPlayerStats(X, LineNum).SecondsPlayed < PlayForTime And .AttitudeC > 0 Then
                                             AttitudeEffect = Int(Rnd() * 2) - 2
-                                        ElseIf PGSInfo(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC > 0 Then
+                                        ElseIf rosterPlayerStats(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC > 0 Then
                                             AttitudeEffect = Int(Rnd() * 2) - 1
                                         End If
                                     End If
 
                                 Case Else
-                                    If ReportInfo.ScoreAway > ReportInfo.ScoreHome Then
-                                        If PGSInfo(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC < 100 Then
+                                    If GameClock.ScoreAway > GameClock.ScoreHome Then
+                                        If rosterPlayerStats(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC < 100 Then
                                             AttitudeEffect = Int(Rnd() * 2) + 1
-                                        ElseIf PGSInfo(X, LineNum).SecondsPlayed < PlayForTime Then
+                                        ElseIf rosterPlayerStats(X, LineNum).SecondsPlayed < PlayForTime Then
                                             AttitudeEffect = Int(Rnd() * 2) - 1
                                         End If
                                     Else
-                                        If PGSInfo(X, LineNum).SecondsPlayed < PlayForTime And .AttitudeC > 0 Then
+                                        If rosterPlayerStats(X, LineNum).SecondsPlayed < PlayForTime And .AttitudeC > 0 Then
                                             AttitudeEffect = Int(Rnd() * 2) - 2
-                                        ElseIf PGSInfo(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC > 0 Then
+                                        ElseIf rosterPlayerStats(X, LineNum).SecondsPlayed >= PlayForTime And .AttitudeC > 0 Then
                                             AttitudeEffect = Int(Rnd() * 2) - 1
                                         End If
                                     End If
@@ -239,18 +235,18 @@ Partial Public Class CGameCastEngine
 
         'Check for max/min attitudes
         For X = 0 To 1
-            For LineNum = 1 To GameQuickInfo(X).NumPlayers
+            For LineNum = 1 To teams(X).NumPlayers
 
-                If PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeT > 100 Then
-                    PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeT = 100
-                ElseIf PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeT <= 0 Then
-                    PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeT = 1
+                If PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeT > 100 Then
+                    PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeT = 100
+                ElseIf PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeT <= 0 Then
+                    PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeT = 1
                 End If
 
-                If PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeC > 100 Then
-                    PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeC = 100
-                ElseIf PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeC <= 0 Then
-                    PlayerList.Item(GameEventInfo(X, LineNum).PlayerID).AttitudeC = 1
+                If PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeC > 100 Then
+                    PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeC = 100
+                ElseIf PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeC <= 0 Then
+                    PlayerList.Item(rosterPlayers(X, LineNum).PlayerID).AttitudeC = 1
                 End If
 
             Next

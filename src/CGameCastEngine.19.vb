@@ -2,11 +2,8 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Partial Public Class CGameCastEngine
-    Private Players(,) As FPlayer
-    Private Roster(,) As FPlayer
-    Private TeamStrategy() As FTeamStrategy
-    Private GameClock As FGameTime
-    Private AIState As FAIState
+    Private TeamStrategy(1) As CoachData
+    Private GameClock As game_clock
 
     Private PctTotalLen0() As System.Windows.Forms.PictureBox
     Private PctTotalLen1() As System.Windows.Forms.PictureBox
@@ -84,8 +81,8 @@ Partial Public Class CGameCastEngine
             For I = 1 To 5
                 ' Both lists follow lineup slot order 1 to 5, so list index J-1 corresponds to
                 ' slot J.
-                PlayerNamesBody.Add(New ValueDescriptionPair(Players(0, I).PlayerID, Players(0, I).PlayerName))
-                PlayerNamesBody0.Add(New ValueDescriptionPair(Players(1, I).PlayerID, Players(1, I).PlayerName))
+                PlayerNamesBody.Add(New ValueDescriptionPair(courtPlayers(0, I).PlayerID, courtPlayers(0, I).PlayerName))
+                PlayerNamesBody0.Add(New ValueDescriptionPair(courtPlayers(1, I).PlayerID, courtPlayers(1, I).PlayerName))
             Next I
 
             For I = 1 To 5
@@ -93,13 +90,13 @@ Partial Public Class CGameCastEngine
                 cmbDefense1(I).DisplayMember = "Description"
                 cmbDefense1(I).ValueMember = "Value"
                 For J = 1 To 5
-                    cmbDefense1(I).Items.Add(Players(0, J).PlayerName)
+                    cmbDefense1(I).Items.Add(courtPlayers(0, J).PlayerName)
                 Next J
 
                 cmbDefense0(I).DisplayMember = "Description"
                 cmbDefense0(I).ValueMember = "Value"
                 For J = 1 To 5
-                    cmbDefense0(I).Items.Add(Players(1, J).PlayerName)
+                    cmbDefense0(I).Items.Add(courtPlayers(1, J).PlayerName)
                 Next J
             Next I
 
@@ -109,9 +106,9 @@ Partial Public Class CGameCastEngine
                     ' indexes Players(0, ...). The match is by PlayerID against list position J-1,
                     ' which is also the combobox item order. This is why SelectedIndex J-1 maps
                     ' back to slot J.
-                    If (PlayerNamesBody(J - 1).value = Players(0, Players(1, I).DefendedBy).PlayerID) Then
+                    If (PlayerNamesBody(J - 1).value = courtPlayers(0, courtPlayers(1, I).DefendedBy).PlayerID) Then
                         cmbDefense1(I).SelectedIndex = J - 1
-                        Checkbox56(I).CheckState = Players(1, I).Doubled
+                        Checkbox56(I).CheckState = courtPlayers(1, I).Doubled
                         ' Setting J to 5 makes Next step it to 6 and end the search, so the first
                         ' matching slot wins if IDs repeat. Doubled is only copied when a match is
                         ' found.
@@ -120,34 +117,34 @@ Partial Public Class CGameCastEngine
                 Next J
 
                 For J = 1 To 5
-                    If (PlayerNamesBody0(J - 1).value = Players(1, Players(0, I).DefendedBy).PlayerID) Then
+                    If (PlayerNamesBody0(J - 1).value = courtPlayers(1, courtPlayers(0, I).DefendedBy).PlayerID) Then
                         cmbDefense0(I).SelectedIndex = J - 1
-                        Checkbox55(I).CheckState = Players(0, I).Doubled
+                        Checkbox55(I).CheckState = courtPlayers(0, I).Doubled
                         J = 5
                     End If
                 Next J
             Next I
 
             For I = 0 To 1
-                If Teams(I).ShootThrees = 0 Then
+                If teams(I).ShootThrees = 0 Then
                     Checkbox52(I).CheckState = System.Windows.Forms.CheckState.Unchecked
                 Else
                     Checkbox52(I).CheckState = System.Windows.Forms.CheckState.Checked
                 End If
 
-                If Teams(I).IntFoul = 0 Then
+                If teams(I).IntFoul = 0 Then
                     Checkbox51(I).CheckState = System.Windows.Forms.CheckState.Unchecked
                 Else
                     Checkbox51(I).CheckState = System.Windows.Forms.CheckState.Checked
                 End If
 
-                If Teams(I).TwoForOne = 0 Then
+                If teams(I).TwoForOne = 0 Then
                     Checkbox53(I).CheckState = System.Windows.Forms.CheckState.Unchecked
                 Else
                     Checkbox53(I).CheckState = System.Windows.Forms.CheckState.Checked
                 End If
 
-                If Teams(I).LastShot = 0 Then
+                If teams(I).LastShot = 0 Then
                     Checkbox54(I).CheckState = System.Windows.Forms.CheckState.Unchecked
                 Else
                     Checkbox54(I).CheckState = System.Windows.Forms.CheckState.Checked
@@ -157,8 +154,8 @@ Partial Public Class CGameCastEngine
 
             For J = 1 To 5
                 ' Labels 1 to 5 show the visitor lineup and labels 6 to 10 show the home lineup.
-                MiniLabel(J).Text = Players(1, J).PlayerName
-                MiniLabel(J + 5).Text = Players(0, J).PlayerName
+                MiniLabel(J).Text = courtPlayers(1, J).PlayerName
+                MiniLabel(J + 5).Text = courtPlayers(0, J).PlayerName
             Next J
 
             PlayCalledPlaceHolder1.Clear()
@@ -179,10 +176,10 @@ Partial Public Class CGameCastEngine
             'Adding values to the PlayCalledPlaceHolder arraylists that allow the minutes to keep up with
             'what the last player represented in that slot on the play has done.
             For I = 1 To 5
-                PlayCalledPlaceHolder1.Add(New ValueDescriptionPair(Players(0, I).PlayerID, Players(0, I).PlayerName))
-                PlayCalledPlaceHolder2.Add(New ValueDescriptionPair(Players(0, I).PlayerID, Players(0, I).PlayerName))
-                PlayCalledPlaceHolder3.Add(New ValueDescriptionPair(Players(1, I).PlayerID, Players(1, I).PlayerName))
-                PlayCalledPlaceHolder4.Add(New ValueDescriptionPair(Players(1, I).PlayerID, Players(1, I).PlayerName))
+                PlayCalledPlaceHolder1.Add(New ValueDescriptionPair(courtPlayers(0, I).PlayerID, courtPlayers(0, I).PlayerName))
+                PlayCalledPlaceHolder2.Add(New ValueDescriptionPair(courtPlayers(0, I).PlayerID, courtPlayers(0, I).PlayerName))
+                PlayCalledPlaceHolder3.Add(New ValueDescriptionPair(courtPlayers(1, I).PlayerID, courtPlayers(1, I).PlayerName))
+                PlayCalledPlaceHolder4.Add(New ValueDescriptionPair(courtPlayers(1, I).PlayerID, courtPlayers(1, I).PlayerName))
             Next I
             .cmbPlayer10.DisplayMember = "Description"
             .cmbPlayer10.ValueMember = "Value"
@@ -224,12 +221,12 @@ Partial Public Class CGameCastEngine
             ' A value of -1 stands for the whole team ahead of the roster entries. A team with
             ' NumPlayers 0 still offers this one choice.
             CoachPlaceHolder.Add(New ValueDescriptionPair(-1, "Entire Team"))
-            For I = 1 To Teams(0).NumPlayers
-                CoachPlaceHolder.Add(New ValueDescriptionPair(Roster(0, I).PlayerID, Roster(0, I).PlayerName))
+            For I = 1 To teams(0).NumPlayers
+                CoachPlaceHolder.Add(New ValueDescriptionPair(rosterPlayers(0, I).PlayerID, rosterPlayers(0, I).PlayerName))
             Next I
             CoachPlaceHolder0.Add(New ValueDescriptionPair(-1, "Entire Team"))
-            For I = 1 To Teams(1).NumPlayers
-                CoachPlaceHolder0.Add(New ValueDescriptionPair(Roster(1, I).PlayerID, Roster(1, I).PlayerName))
+            For I = 1 To teams(1).NumPlayers
+                CoachPlaceHolder0.Add(New ValueDescriptionPair(rosterPlayers(1, I).PlayerID, rosterPlayers(1, I).PlayerName))
             Next I
             .cmbTarget0.DisplayMember = "Description"
             .cmbTarget0.ValueMember = "Value"
@@ -250,35 +247,35 @@ Partial Public Class CGameCastEngine
             'Sets total percentages per minute
             TextBox60(0).Text = CStr(TeamStrategy(0).CrashOffReb)
             TextBox61(0).Text = CStr(TeamStrategy(0).CrashDefReb)
-            TextBox58(0).Text = CStr(Teams(0).OffPace)
-            TextBox62(0).Text = CStr(Teams(0).TransOff)
-            TextBox63(0).Text = CStr(Teams(0).PressOpt)
+            TextBox58(0).Text = CStr(teams(0).OffPace)
+            TextBox62(0).Text = CStr(teams(0).TransOff)
+            TextBox63(0).Text = CStr(teams(0).PressOpt)
             TextBox64(0).Text = CStr(TeamStrategy(0).DefIntensity)
 
             'Sets total percentages per minute images
-            PctTotalLen0(1).Width = VB.Int(Teams(0).OffPace / 10 * 75)
+            PctTotalLen0(1).Width = VB.Int(teams(0).OffPace / 10 * 75)
             PctTotalLen0(2).Width = VB.Int(TeamStrategy(0).CrashOffReb / 10 * 75)
             PctTotalLen0(3).Width = VB.Int(TeamStrategy(0).CrashDefReb / 10 * 75)
             ' TransOff is on a 0 to 100 scale. For example, 60 gives Int(45) = 45 px.
-            PctTotalLen0(4).Width = VB.Int(Teams(0).TransOff / 100 * 75)
-            PctTotalLen0(5).Width = VB.Int(Teams(0).PressOpt / 10 * 75)
+            PctTotalLen0(4).Width = VB.Int(teams(0).TransOff / 100 * 75)
+            PctTotalLen0(5).Width = VB.Int(teams(0).PressOpt / 10 * 75)
             PctTotalLen0(6).Width = VB.Int(TeamStrategy(0).DefIntensity / 10 * 75)
 
             'Updates strategy page, prints drawing and numbers for visitor
             'Sets total percentages per minute
             TextBox60(1).Text = CStr(TeamStrategy(1).CrashOffReb)
             TextBox61(1).Text = CStr(TeamStrategy(1).CrashDefReb)
-            TextBox58(1).Text = CStr(Teams(1).OffPace)
-            TextBox62(1).Text = CStr(Teams(1).TransOff)
-            TextBox63(1).Text = CStr(Teams(1).PressOpt)
+            TextBox58(1).Text = CStr(teams(1).OffPace)
+            TextBox62(1).Text = CStr(teams(1).TransOff)
+            TextBox63(1).Text = CStr(teams(1).PressOpt)
             TextBox64(1).Text = CStr(TeamStrategy(1).DefIntensity)
 
             'Sets total percentages per minute images
-            PctTotalLen1(1).Width = VB.Int(Teams(1).OffPace / 10 * 75)
+            PctTotalLen1(1).Width = VB.Int(teams(1).OffPace / 10 * 75)
             PctTotalLen1(2).Width = VB.Int(TeamStrategy(1).CrashOffReb / 10 * 75)
             PctTotalLen1(3).Width = VB.Int(TeamStrategy(1).CrashDefReb / 10 * 75)
-            PctTotalLen1(4).Width = VB.Int(Teams(1).TransOff / 100 * 75)
-            PctTotalLen1(5).Width = VB.Int(Teams(1).PressOpt / 10 * 75)
+            PctTotalLen1(4).Width = VB.Int(teams(1).TransOff / 100 * 75)
+            PctTotalLen1(5).Width = VB.Int(teams(1).PressOpt / 10 * 75)
             PctTotalLen1(6).Width = VB.Int(TeamStrategy(1).DefIntensity / 10 * 75)
         End With
 
@@ -297,21 +294,21 @@ Partial Public Class CGameCastEngine
             For I = 0 To 1
                 ' CheckState is stored as a number, with Unchecked 0, Checked 1 and Indeterminate
                 ' 2. The page fill treats any nonzero value as checked.
-                Teams(I).ShootThrees = Checkbox52(I).CheckState
-                Teams(I).IntFoul = Checkbox51(I).CheckState
+                teams(I).ShootThrees = Checkbox52(I).CheckState
+                teams(I).IntFoul = Checkbox51(I).CheckState
 
-                Teams(I).TwoForOne = Checkbox53(I).CheckState
-                Teams(I).LastShot = Checkbox54(I).CheckState
+                teams(I).TwoForOne = Checkbox53(I).CheckState
+                teams(I).LastShot = Checkbox54(I).CheckState
             Next I
 
             ' SelectedValue is the PlayerID, because ValueMember is "Value". It is not the lineup
             ' slot.
-            Teams(0).PlayerCalled(1) = .cmbPlayer10.SelectedValue
-            Teams(0).PlayerCalled(2) = .cmbPlayer20.SelectedValue
-            Teams(0).PlayCalled = .cmbChoosePlay0.SelectedValue
-            Teams(1).PlayerCalled(1) = .cmbPlayer11.SelectedValue
-            Teams(1).PlayerCalled(2) = .cmbPlayer21.SelectedValue
-            Teams(1).PlayCalled = .cmbChoosePlay1.SelectedValue
+            teams(0).PlayerCalled(1) = .cmbPlayer10.SelectedValue
+            teams(0).PlayerCalled(2) = .cmbPlayer20.SelectedValue
+            teams(0).PlayCalled = .cmbChoosePlay0.SelectedValue
+            teams(1).PlayerCalled(1) = .cmbPlayer11.SelectedValue
+            teams(1).PlayerCalled(2) = .cmbPlayer21.SelectedValue
+            teams(1).PlayCalled = .cmbChoosePlay1.SelectedValue
 
 
             'Set the DefendedBy values based on the Combobox selections
@@ -319,11 +316,11 @@ Partial Public Class CGameCastEngine
                 ' DefendedBy is read back by list position, not by PlayerID, so it stays 1 to 5
                 ' only while the box has a selection. The box lists the opposing lineup in slot
                 ' order, which keeps this inverse to the selection made when the page is filled.
-                Players(0, I).DefendedBy = cmbDefense0(I).SelectedIndex + 1
-                Players(0, I).Doubled = Checkbox55(I).CheckState
+                courtPlayers(0, I).DefendedBy = cmbDefense0(I).SelectedIndex + 1
+                courtPlayers(0, I).Doubled = Checkbox55(I).CheckState
 
-                Players(1, I).DefendedBy = cmbDefense1(I).SelectedIndex + 1
-                Players(1, I).Doubled = Checkbox56(I).CheckState
+                courtPlayers(1, I).DefendedBy = cmbDefense1(I).SelectedIndex + 1
+                courtPlayers(1, I).Doubled = Checkbox56(I).CheckState
             Next I
 
             'Reads the strategy values for both teams from the strategy screen
@@ -332,9 +329,9 @@ Partial Public Class CGameCastEngine
                 ' example, "7x" gives 7 and "x" gives 0. No range limit is applied here.
                 TeamStrategy(I).CrashOffReb = Val(TextBox60(I).Text)
                 TeamStrategy(I).CrashDefReb = Val(TextBox61(I).Text)
-                Teams(I).OffPace = Val(TextBox58(I).Text)
-                Teams(I).TransOff = Val(TextBox62(I).Text)
-                Teams(I).PressOpt = Val(TextBox63(I).Text)
+                teams(I).OffPace = Val(TextBox58(I).Text)
+                teams(I).TransOff = Val(TextBox62(I).Text)
+                teams(I).PressOpt = Val(TextBox63(I).Text)
                 TeamStrategy(I).DefIntensity = Val(TextBox64(I).Text)
             Next I
         End With
@@ -344,24 +341,24 @@ Partial Public Class CGameCastEngine
             ' The offensive set is chosen only when this team has the ball and no play is called.
             ' A called play keeps the current set.
             If (GameClock.Possession = 0) Then
-                If (Teams(0).PlayCalled = 0) Then
+                If (teams(0).PlayCalled = 0) Then
                     ' AIState is shared by both teams, so whichever controlled team updates last
                     ' sets the value.
-                    AIState.OffenseSet = GetOffenseSet()
+                    CurrentPlay.OffenseSet = GetOffenseSet()
                 End If
-            ElseIf ((GameClock.Defenders = 0) And (AIState.DefenseSet <= 5)) Then
-                AIState.DefenseSet = GetDefenseSet()
+            ElseIf ((GameClock.Defenders = 0) And (CurrentPlay.DefenseSet <= 5)) Then
+                CurrentPlay.DefenseSet = GetDefenseSet()
             End If
         End If
 
         'Updates AI for Visitor
         If VisitorControl = 1 Then
             If (GameClock.Possession = 1) Then
-                If (Teams(1).PlayCalled = 0) Then
-                    AIState.OffenseSet = GetOffenseSet()
+                If (teams(1).PlayCalled = 0) Then
+                    CurrentPlay.OffenseSet = GetOffenseSet()
                 End If
-            ElseIf ((GameClock.Defenders = 1) And (AIState.DefenseSet <= 5)) Then
-                AIState.DefenseSet = GetDefenseSet()
+            ElseIf ((GameClock.Defenders = 1) And (CurrentPlay.DefenseSet <= 5)) Then
+                CurrentPlay.DefenseSet = GetDefenseSet()
             End If
         End If
 

@@ -1,9 +1,6 @@
 Partial Public Class CGameCastEngine
 #Region "Private Variables"
     ' Current game state data
-    Private GameState() As GameTeamState
-    Private LineupState(,) As LineupEntry
-    Private StatState(,) As PlayerGameStats
 
 #End Region
 #Region "Record Setting Functions"
@@ -28,89 +25,89 @@ Partial Public Class CGameCastEngine
         For paramSide = 0 To 1
             ' Side 0 and side 1 are the two teams. Players are read from index 1, so slot 0 of
             ' LineupState and StatState is never checked here.
-            For playerIndex = 1 To GameState(paramSide).NumPlayers
+            For playerIndex = 1 To teams(paramSide).NumPlayers
                 ' Stats are checked in a fixed order, and each SetGameRecord changes the list
                 ' before the next player is compared. When a second player equals a value just
                 ' written, that player goes in below the first.
-                With StatState(paramSide, playerIndex)
+                With rosterPlayerStats(paramSide, playerIndex)
                     ' check FGM
                     tdDouble = .FGM
                     ' Index 30 is the last slot on each 30-entry list, so a stat gets past this
                     ' check only if it strictly beats the 30th value. Tying the 30th entry does
                     ' not get onto the list. The three scope checks are independent, so one line
                     ' can set team, conference and league records together.
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("FGM") Then
-                        SetGameRecord("FGM", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("FGM") Then
+                        SetGameRecord("FGM", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
                     ' Conference lists are keyed by the team's ConferenceID, not by the team ID.
                     ' The conference ID is then passed in SetGameRecord's team-ID argument.
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FGM") Then
-                        SetGameRecord("FGM", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FGM") Then
+                        SetGameRecord("FGM", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     ' The league keeps a single list with no key. The 0 passed as team ID is
                     ' replaced inside SetGameRecord by the player's own team.
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("FGM") Then
-                        SetGameRecord("FGM", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("FGM", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' check FGA
                     tdDouble = .FGA
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("FGA") Then
-                        SetGameRecord("FGA", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("FGA") Then
+                        SetGameRecord("FGA", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FGA") Then
-                        SetGameRecord("FGA", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FGA") Then
+                        SetGameRecord("FGA", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("FGA") Then
-                        SetGameRecord("FGA", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("FGA", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' check FTM
                     tdDouble = .FTM
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("FTM") Then
-                        SetGameRecord("FTM", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("FTM") Then
+                        SetGameRecord("FTM", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FTM") Then
-                        SetGameRecord("FTM", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FTM") Then
+                        SetGameRecord("FTM", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("FTM") Then
-                        SetGameRecord("FTM", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("FTM", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' check FTA
                     tdDouble = .FTA
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("FTA") Then
-                        SetGameRecord("FTA", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("FTA") Then
+                        SetGameRecord("FTA", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FTA") Then
-                        SetGameRecord("FTA", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FTA") Then
+                        SetGameRecord("FTA", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("FTA") Then
-                        SetGameRecord("FTA", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("FTA", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' check 3PM
                     tdDouble = .FGM3
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("3PM") Then
-                        SetGameRecord("3PM", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("3PM") Then
+                        SetGameRecord("3PM", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("3PM") Then
-                        SetGameRecord("3PM", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("3PM") Then
+                        SetGameRecord("3PM", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("3PM") Then
-                        SetGameRecord("3PM", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("3PM", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' check 3PA
                     tdDouble = .FGA3
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("3PA") Then
-                        SetGameRecord("3PA", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("3PA") Then
+                        SetGameRecord("3PA", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("3PA") Then
-                        SetGameRecord("3PA", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("3PA") Then
+                        SetGameRecord("3PA", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("3PA") Then
-                        SetGameRecord("3PA", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("3PA", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' FG%  - for more than 8 attempts
@@ -124,14 +121,14 @@ Partial Public Class CGameCastEngine
                         ' nights never set a percentage record.
                         tdDouble = 0
                     End If
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("FG%") Then
-                        SetGameRecord("FG%", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("FG%") Then
+                        SetGameRecord("FG%", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FG%") Then
-                        SetGameRecord("FG%", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FG%") Then
+                        SetGameRecord("FG%", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("FG%") Then
-                        SetGameRecord("FG%", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("FG%", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' FT%  - for more than 4 attempts
@@ -142,14 +139,14 @@ Partial Public Class CGameCastEngine
                     Else
                         tdDouble = 0
                     End If
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("FT%") Then
-                        SetGameRecord("FT%", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("FT%") Then
+                        SetGameRecord("FT%", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FT%") Then
-                        SetGameRecord("FT%", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("FT%") Then
+                        SetGameRecord("FT%", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("FT%") Then
-                        SetGameRecord("FT%", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("FT%", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' 3P%  - for more than 4 attempts
@@ -159,76 +156,76 @@ Partial Public Class CGameCastEngine
                     Else
                         tdDouble = 0
                     End If
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("3P%") Then
-                        SetGameRecord("3P%", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("3P%") Then
+                        SetGameRecord("3P%", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("3P%") Then
-                        SetGameRecord("3P%", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("3P%") Then
+                        SetGameRecord("3P%", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("3P%") Then
-                        SetGameRecord("3P%", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("3P%", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' Points
                     tdDouble = .Points
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("Points") Then
-                        SetGameRecord("Points", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("Points") Then
+                        SetGameRecord("Points", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Points") Then
-                        SetGameRecord("Points", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Points") Then
+                        SetGameRecord("Points", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("Points") Then
-                        SetGameRecord("Points", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("Points", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' Assists
                     tdDouble = .Assists
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("Assists") Then
-                        SetGameRecord("Assists", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("Assists") Then
+                        SetGameRecord("Assists", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Assists") Then
-                        SetGameRecord("Assists", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Assists") Then
+                        SetGameRecord("Assists", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("Assists") Then
-                        SetGameRecord("Assists", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("Assists", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' Rebounds
                     tdDouble = .DRebs + .ORebs
                     ' The rebound record is the sum of defensive and offensive rebounds, so 6 + 4
                     ' is compared as 10.
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("Rebounds") Then
-                        SetGameRecord("Rebounds", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("Rebounds") Then
+                        SetGameRecord("Rebounds", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Rebounds") Then
-                        SetGameRecord("Rebounds", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Rebounds") Then
+                        SetGameRecord("Rebounds", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("Rebounds") Then
-                        SetGameRecord("Rebounds", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("Rebounds", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' Steals
                     tdDouble = .Steals
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("Steals") Then
-                        SetGameRecord("Steals", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("Steals") Then
+                        SetGameRecord("Steals", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Steals") Then
-                        SetGameRecord("Steals", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Steals") Then
+                        SetGameRecord("Steals", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("Steals") Then
-                        SetGameRecord("Steals", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("Steals", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
 
                     ' Blocks
                     tdDouble = .Blocks
-                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(GameState(paramSide).TeamID))(30).GetRecordValue("Blocks") Then
-                        SetGameRecord("Blocks", LineupState(paramSide, playerIndex).PlayerID, GameState(paramSide).TeamID, tdDouble, "game", "team")
+                    If tdDouble > modGlobal.TeamGameRecordList.Item(CStr(teams(paramSide).TeamID))(30).GetRecordValue("Blocks") Then
+                        SetGameRecord("Blocks", rosterPlayers(paramSide, playerIndex).PlayerID, teams(paramSide).TeamID, tdDouble, "game", "team")
                     End If
-                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Blocks") Then
-                        SetGameRecord("Blocks", LineupState(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(GameState(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
+                    If tdDouble > modGlobal.ConfGameRecordList.Item(CStr(modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID))(30).GetRecordValue("Blocks") Then
+                        SetGameRecord("Blocks", rosterPlayers(paramSide, playerIndex).PlayerID, modGlobal.TeamList.Item(teams(paramSide).TeamID).ConferenceID, tdDouble, "game", "conf")
                     End If
                     If tdDouble > modGlobal.LeagueGameRecord(30).GetRecordValue("Blocks") Then
-                        SetGameRecord("Blocks", LineupState(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
+                        SetGameRecord("Blocks", rosterPlayers(paramSide, playerIndex).PlayerID, 0, tdDouble, "game", "league")
                     End If
                 End With
             Next playerIndex
@@ -272,14 +269,14 @@ Partial Public Class CGameCastEngine
                 Next
 
                 ' The opponent is whichever side is not the record setter's team.
-                If GameState(0).TeamID = paramTeamID Then
-                    oppTeam = GameState(1).TeamID
-                    paramHome = GameState(0).TeamID
+                If teams(0).TeamID = paramTeamID Then
+                    oppTeam = teams(1).TeamID
+                    paramHome = teams(0).TeamID
                 Else
-                    oppTeam = GameState(0).TeamID
+                    oppTeam = teams(0).TeamID
                     ' Home is side 0's team in both branches, so it does not depend on which side
                     ' set the record.
-                    paramHome = GameState(0).TeamID
+                    paramHome = teams(0).TeamID
                 End If
 
                 ' Player names are copied into slot 0 at the time of the record, along with the
@@ -322,12 +319,12 @@ Partial Public Class CGameCastEngine
                 Next
                 ' paramTeamID holds a conference ID in this branch, so the player's team is taken
                 ' from the player list to work out home and opponent.
-                If GameState(0).TeamID = modGlobal.PlayerList.Item(paramPlayerID).TeamID Then
-                    oppTeam = GameState(1).TeamID
-                    paramHome = GameState(0).TeamID
+                If teams(0).TeamID = modGlobal.PlayerList.Item(paramPlayerID).TeamID Then
+                    oppTeam = teams(1).TeamID
+                    paramHome = teams(0).TeamID
                 Else
-                    oppTeam = GameState(0).TeamID
-                    paramHome = GameState(0).TeamID
+                    oppTeam = teams(0).TeamID
+                    paramHome = teams(0).TeamID
                 End If
                 With modGlobal.PlayerList.Item(CStr(paramPlayerID))
                     modGlobal.ConfGameRecordList.Item(CStr(paramTeamID))(0).SetRecordFirstName(paramKey, .GetFirstName())
@@ -368,12 +365,12 @@ Partial Public Class CGameCastEngine
                 paramTeamID = modGlobal.PlayerList.Item(paramPlayerID).TeamID
                 ' Home and opponent are decided from the player's team, the same way as the
                 ' conference branch.
-                If GameState(0).TeamID = paramTeamID Then
-                    oppTeam = GameState(1).TeamID
-                    paramHome = GameState(0).TeamID
+                If teams(0).TeamID = paramTeamID Then
+                    oppTeam = teams(1).TeamID
+                    paramHome = teams(0).TeamID
                 Else
-                    oppTeam = GameState(0).TeamID
-                    paramHome = GameState(0).TeamID
+                    oppTeam = teams(0).TeamID
+                    paramHome = teams(0).TeamID
                 End If
 
                 With modGlobal.PlayerList.Item(CStr(paramPlayerID))

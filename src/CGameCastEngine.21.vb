@@ -28,13 +28,13 @@ Partial Public Class CGameCastEngine
         Dim defendedBy As Short
         Dim foundSub As Boolean
         For team = 0 To 1 'Always Starts At Zero
-            depthChart(team, 1) = hee(team).Depth_PG1
-            depthChart(team, 2) = hee(team).Depth_SG1
-            depthChart(team, 3) = hee(team).Depth_SF1
-            depthChart(team, 4) = hee(team).Depth_PF1
-            depthChart(team, 5) = hee(team).Depth_C1
+            depthChart(team, 1) = teams(team).Depth_PG1
+            depthChart(team, 2) = teams(team).Depth_SG1
+            depthChart(team, 3) = teams(team).Depth_SF1
+            depthChart(team, 4) = teams(team).Depth_PF1
+            depthChart(team, 5) = teams(team).Depth_C1
             For depthIndex = 1 To 10
-                depthChart(team, depthIndex + 5) = hee(team).Depth_Bench(depthIndex)
+                depthChart(team, depthIndex + 5) = teams(team).Depth_Bench(depthIndex)
             Next depthIndex
         Next team
         For team = 0 To 1
@@ -49,30 +49,30 @@ Partial Public Class CGameCastEngine
         For team = 0 To 1
             For depthIndex = 1 To 15
                 For slot = 1 To 5
-                    If hef(team, depthIndex).PlayerID = hec(team, slot).PlayerID Then
-                        hef(team, depthIndex) = hec(team, slot)
-                        hej(team, depthIndex) = hed(team, slot)
+                    If rosterPlayers(team, depthIndex).PlayerID = courtPlayers(team, slot).PlayerID Then
+                        rosterPlayers(team, depthIndex) = courtPlayers(team, slot)
+                        rosterPlayerStats(team, depthIndex) = courtPlayerStats(team, slot)
                     End If
                 Next slot
             Next depthIndex
         Next team
-        If hei.Minutes >= 18 Then
+        If GameClock.Minutes >= 18 Then
             timeBlock = 1
-        ElseIf hei.Minutes >= 16 Then
+        ElseIf GameClock.Minutes >= 16 Then
             timeBlock = 2
-        ElseIf hei.Minutes >= 14 Then
+        ElseIf GameClock.Minutes >= 14 Then
             timeBlock = 3
-        ElseIf hei.Minutes >= 12 Then
+        ElseIf GameClock.Minutes >= 12 Then
             timeBlock = 4
-        ElseIf hei.Minutes >= 10 Then
+        ElseIf GameClock.Minutes >= 10 Then
             timeBlock = 5
-        ElseIf hei.Minutes >= 8 Then
+        ElseIf GameClock.Minutes >= 8 Then
             timeBlock = 6
-        ElseIf hei.Minutes >= 6 Then
+        ElseIf GameClock.Minutes >= 6 Then
             timeBlock = 7
-        ElseIf hei.Minutes >= 4 Then
+        ElseIf GameClock.Minutes >= 4 Then
             timeBlock = 8
-        ElseIf hei.Minutes >= 2 Then
+        ElseIf GameClock.Minutes >= 2 Then
             timeBlock = 9
         Else
             timeBlock = 10
@@ -80,31 +80,31 @@ Partial Public Class CGameCastEngine
         ' Each half has ten two-minute columns in the sub matrix. For example, Half 2 with 7
         ' minutes left gives block 7 and column 10 + 7 = 17. Column 21 is used after the second
         ' half and column 22 is the blowout lineup.
-        subColumn = (hei.Half - 1) * 10 + timeBlock
-        If hei.Half > 2 Then
+        subColumn = (GameClock.Half - 1) * 10 + timeBlock
+        If GameClock.Half > 2 Then
             subColumn = 21
-        ElseIf hei.Half = 2 And hei.Minutes <= 4 Then
+        ElseIf GameClock.Half = 2 And GameClock.Minutes <= 4 Then
             ' In the last four minutes a 30-point margin moves both teams to column 22, without
             ' marking a blowout.
-            If hei.ScoreHome - hei.ScoreAway >= 30 Or hei.ScoreAway - hei.ScoreHome >= 30 Then
+            If GameClock.ScoreHome - GameClock.ScoreAway >= 30 Or GameClock.ScoreAway - GameClock.ScoreHome >= 30 Then
                 subColumn = 22
                 isBlowout = False
             End If
-        ElseIf hei.Half = 2 And hei.Minutes > 4 Then
+        ElseIf GameClock.Half = 2 And GameClock.Minutes > 4 Then
             ' Earlier, only a 40-point margin in the second half or a 55-point margin in the first
             ' counts as a blowout, and then only the leading team switches to column 22.
-            If hei.ScoreHome - hei.ScoreAway >= 40 Or hei.ScoreAway - hei.ScoreHome >= 40 Then
+            If GameClock.ScoreHome - GameClock.ScoreAway >= 40 Or GameClock.ScoreAway - GameClock.ScoreHome >= 40 Then
                 isBlowout = True
-                If hei.ScoreHome > hei.ScoreAway Then
+                If GameClock.ScoreHome > GameClock.ScoreAway Then
                     leadingTeam = 0
                 Else
                     leadingTeam = 1
                 End If
             End If
-        ElseIf hei.Half = 1 Then
-            If hei.ScoreHome - hei.ScoreAway >= 55 Or hei.ScoreAway - hei.ScoreHome >= 55 Then
+        ElseIf GameClock.Half = 1 Then
+            If GameClock.ScoreHome - GameClock.ScoreAway >= 55 Or GameClock.ScoreAway - GameClock.ScoreHome >= 55 Then
                 isBlowout = True
-                If hei.ScoreHome > hei.ScoreAway Then
+                If GameClock.ScoreHome > GameClock.ScoreAway Then
                     leadingTeam = 0
                 Else
                     leadingTeam = 1
@@ -119,19 +119,19 @@ Partial Public Class CGameCastEngine
             If isBlowout = True And leadingTeam = ShootingTeam Then
                 subColumn = 22
             ElseIf isBlowout = True And leadingTeam <> ShootingTeam Then
-                subColumn = (hei.Half - 1) * 10 + timeBlock
+                subColumn = (GameClock.Half - 1) * 10 + timeBlock
             End If
 
             For slot = 1 To 5
-                If hee(ShootingTeam).SubMatrix(slot, subColumn) = hec(ShootingTeam, ShootingPlayer).PlayerID Then
+                If teams(ShootingTeam).SubMatrix(slot, subColumn) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID Then
                     shooterFound = True
-                    hcx(ShootingTeam, slot) = hec(ShootingTeam, ShootingPlayer).PlayerID
+                    hcx(ShootingTeam, slot) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID
                     ShootingPlayer = slot
-                    hei.PlayerWithBall = ShootingPlayer
+                    GameClock.PlayerWithBall = ShootingPlayer
                 End If
             Next slot
             If shooterFound = False Then
-                hcx(ShootingTeam, ShootingPlayer) = hec(ShootingTeam, ShootingPlayer).PlayerID
+                hcx(ShootingTeam, ShootingPlayer) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID
             End If
         End If
         For team = 0 To 1
@@ -141,16 +141,16 @@ Partial Public Class CGameCastEngine
                 If isBlowout = True And leadingTeam = team Then
                     subColumn = 22
                 ElseIf isBlowout = True And leadingTeam <> team Then
-                    subColumn = (hei.Half - 1) * 10 + timeBlock
+                    subColumn = (GameClock.Half - 1) * 10 + timeBlock
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
                     If hcx(team, slot) = 0 Then '0 = Open Spot
-                        inFoulTrouble = IsInFoulTrouble(team, hee(team).SubMatrix(slot, subColumn))
+                        inFoulTrouble = IsInFoulTrouble(team, teams(team).SubMatrix(slot, subColumn))
                         If inFoulTrouble = False Then
-                            isTired = IsPlayerTired(team, hee(team).SubMatrix(slot, subColumn))
+                            isTired = IsPlayerTired(team, teams(team).SubMatrix(slot, subColumn))
                             If isTired = False Then
-                                hcx(team, slot) = hee(team).SubMatrix(slot, subColumn)
+                                hcx(team, slot) = teams(team).SubMatrix(slot, subColumn)
                             End If
                         End If
                     End If
@@ -164,12 +164,12 @@ Partial Public Class CGameCastEngine
                 If isBlowout = True And leadingTeam = team Then
                     subColumn = 22
                 ElseIf isBlowout = True And leadingTeam <> team Then
-                    subColumn = (hei.Half - 1) * 10 + timeBlock
+                    subColumn = (GameClock.Half - 1) * 10 + timeBlock
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
                     If hcx(team, slot) = 0 Then '0 = Open Spot
-                        For depthIndex = 6 To hee(team).NumPlayers
+                        For depthIndex = 6 To teams(team).NumPlayers
                             canPlay = CanPlayPosition(team, depthChart(team, depthIndex), slot)
                             If canPlay = True Then
                                 inGame = IsInGameAlready(team, depthChart(team, depthIndex))
@@ -182,7 +182,7 @@ Partial Public Class CGameCastEngine
                                             ' Setting the loop variable to its limit makes Next
                                             ' end the loop, so the first acceptable player in
                                             ' depth order wins.
-                                            depthIndex = hee(team).NumPlayers 'Stop Looping
+                                            depthIndex = teams(team).NumPlayers 'Stop Looping
                                         End If
                                     End If
                                 End If
@@ -199,7 +199,7 @@ Partial Public Class CGameCastEngine
                 If isBlowout = True And leadingTeam = team Then
                     subColumn = 22
                 ElseIf isBlowout = True And leadingTeam <> team Then
-                    subColumn = (hei.Half - 1) * 10 + timeBlock
+                    subColumn = (GameClock.Half - 1) * 10 + timeBlock
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
@@ -228,29 +228,29 @@ Partial Public Class CGameCastEngine
                 If isBlowout = True And leadingTeam = team Then
                     subColumn = 22
                 ElseIf isBlowout = True And leadingTeam <> team Then
-                    subColumn = (hei.Half - 1) * 10 + timeBlock
+                    subColumn = (GameClock.Half - 1) * 10 + timeBlock
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
                     If hcx(team, slot) = 0 Then '0 = Open Spot
-                        For depthIndex = 6 To hee(team).NumPlayers
+                        For depthIndex = 6 To teams(team).NumPlayers
                             canPlay = CanPlayPosition(team, depthChart(team, depthIndex), slot)
                             If canPlay = True Then
                                 inGame = IsInGameAlready(team, depthChart(team, depthIndex))
                                 If inGame = False Then
-                                    For playerIndex = 1 To hee(team).NumPlayers
-                                        If hef(team, playerIndex).PlayerID = depthChart(team, depthIndex) Then
-                                            fouls = hej(team, playerIndex).Fouls
+                                    For playerIndex = 1 To teams(team).NumPlayers
+                                        If rosterPlayers(team, playerIndex).PlayerID = depthChart(team, depthIndex) Then
+                                            fouls = rosterPlayerStats(team, playerIndex).Fouls
                                             ' An ejected player is treated as having five fouls,
                                             ' so the same limit excludes him.
-                                            If hef(team, playerIndex).IsOutOfGame = True Then
+                                            If rosterPlayers(team, playerIndex).IsOutOfGame = True Then
                                                 fouls = 5
                                             End If
                                         End If
                                     Next playerIndex
                                     If fouls < 5 Then
                                         hcx(team, slot) = depthChart(team, depthIndex)
-                                        depthIndex = hee(team).NumPlayers 'Stop Looping
+                                        depthIndex = teams(team).NumPlayers 'Stop Looping
                                     End If
                                 End If
                             End If
@@ -266,20 +266,20 @@ Partial Public Class CGameCastEngine
                 foundSub = False
                 For slot = 1 To 5 'Always Starts At 1
                     If hcx(team, slot) = 0 Then '0 = Open Spot
-                        For depthIndex = 1 To hee(team).NumPlayers
+                        For depthIndex = 1 To teams(team).NumPlayers
                             inGame = IsInGameAlready(team, depthChart(team, depthIndex))
                             If inGame = False Then
-                                For playerIndex = 1 To hee(team).NumPlayers
-                                    If hef(team, playerIndex).PlayerID = depthChart(team, depthIndex) Then
-                                        fouls = hej(team, playerIndex).Fouls
-                                        If hef(team, playerIndex).IsOutOfGame = True Then
+                                For playerIndex = 1 To teams(team).NumPlayers
+                                    If rosterPlayers(team, playerIndex).PlayerID = depthChart(team, depthIndex) Then
+                                        fouls = rosterPlayerStats(team, playerIndex).Fouls
+                                        If rosterPlayers(team, playerIndex).IsOutOfGame = True Then
                                             fouls = 5
                                         End If
                                     End If
                                 Next playerIndex
                                 If fouls < 5 Then
                                     hcx(team, slot) = depthChart(team, depthIndex)
-                                    depthIndex = hee(team).NumPlayers 'Stop Looping
+                                    depthIndex = teams(team).NumPlayers 'Stop Looping
                                     foundSub = True
                                 End If
                             End If
@@ -310,15 +310,15 @@ Partial Public Class CGameCastEngine
                     For playerIndex = 1 To 5
                         ' A slot counts as a substitution only when its ID is nonzero and matches
                         ' none of the five players now on court.
-                        If hcx(team, slot) = hec(team, playerIndex).PlayerID Or hcx(team, slot) = 0 Then
+                        If hcx(team, slot) = courtPlayers(team, playerIndex).PlayerID Or hcx(team, slot) = 0 Then
                             foundSub = False
                         End If
                     Next playerIndex
                     If foundSub = True Then
-                        sndPlaySound("buzzer")
+                        ProcessSound("buzzer")
                         ' The team header is written once, before that team's first new player.
                         If announced = False Then
-                            frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbNewLine & vbNewLine & hee(team).SchoolName & " Substitutions"
+                            frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbNewLine & vbNewLine & teams(team).SchoolName & " Substitutions"
                             ' Moving the caret to the end and scrolling keeps the newest
                             ' play-by-play line in view.
                             frmGameCast.txtPBP.Select(frmGameCast.txtPBP.Text.Length, 0)
@@ -338,14 +338,14 @@ Partial Public Class CGameCastEngine
             'Update In-Memory Player Objects
             If (team = 0 And HomeControl = 0) Or (team = 1 And VisitorControl = 0) Or (frmGameCast.chkAutoSub.CheckState = CheckState.Checked) Then
                 For slot = 1 To 5
-                    For playerIndex = 1 To hee(team).NumPlayers
-                        If hef(team, playerIndex).PlayerID = hcx(team, slot) Then
+                    For playerIndex = 1 To teams(team).NumPlayers
+                        If rosterPlayers(team, playerIndex).PlayerID = hcx(team, slot) Then
                             ' DefendedBy belongs to the slot, not the player, so it is saved and
                             ' put back after the roster player is copied in.
-                            defendedBy = hec(team, slot).DefendedBy
-                            hec(team, slot) = hef(team, playerIndex)
-                            hed(team, slot) = hej(team, playerIndex)
-                            hec(team, slot).DefendedBy = defendedBy
+                            defendedBy = courtPlayers(team, slot).DefendedBy
+                            courtPlayers(team, slot) = rosterPlayers(team, playerIndex)
+                            courtPlayerStats(team, slot) = rosterPlayerStats(team, playerIndex)
+                            courtPlayers(team, slot).DefendedBy = defendedBy
                             'Change The Line Up Textbox Here
                             If team = 0 Then
                                 frmGameCast.SetHomeLineup(hcx(team, slot), slot)
@@ -353,7 +353,7 @@ Partial Public Class CGameCastEngine
                                 frmGameCast.SetAwayLineup(hcx(team, slot), slot)
                             End If
 
-                            playerIndex = hee(team).NumPlayers 'Stop Looping
+                            playerIndex = teams(team).NumPlayers 'Stop Looping
                         End If
                     Next playerIndex
                 Next slot
@@ -361,7 +361,7 @@ Partial Public Class CGameCastEngine
         Next team
         ' The scoreboard is not refreshed at the start of the game, but the timeout check runs
         ' every time.
-        If hei.IsStartOfGame = False Then
+        If GameClock.IsStartOfGame = False Then
             UpdateScoreboard()
         End If
         CheckForTimeOut()
@@ -377,16 +377,16 @@ Partial Public Class CGameCastEngine
         Dim roll As Short
         ' With momentum level or home-leaning, weaker facilities keep less of amount. An amount of
         ' 1 can become a random 0 or 1, for example a 60% chance of 1 at Facilities 4 to 6.
-        If team = 0 And hei.Momentum >= 0 Then
-            If hee(0).Facilities >= 10 Then
+        If team = 0 And GameClock.Momentum >= 0 Then
+            If teams(0).Facilities >= 10 Then
                 change = amount
-            ElseIf hee(0).Facilities >= 7 Then
+            ElseIf teams(0).Facilities >= 7 Then
                 If amount > 1 Then
                     change = amount - 1
                 Else
                     change = 1
                 End If
-            ElseIf hee(0).Facilities >= 4 Then
+            ElseIf teams(0).Facilities >= 4 Then
                 If amount > 1 Then
                     change = amount - 1
                 Else
@@ -397,7 +397,7 @@ Partial Public Class CGameCastEngine
                         change = 0
                     End If
                 End If
-            ElseIf hee(0).Facilities >= 1 Then
+            ElseIf teams(0).Facilities >= 1 Then
                 If amount > 2 Then
                     change = amount - 2
                 Else
@@ -416,52 +416,52 @@ Partial Public Class CGameCastEngine
                     change = 0
                 End If
             End If
-        ElseIf team = 0 And hei.Momentum < 0 Then
+        ElseIf team = 0 And GameClock.Momentum < 0 Then
             ' A home play against visitor momentum is amplified but stops at zero. Momentum -3,
             ' Facilities 10 and amount 2 give change 4, trimmed to 3 so Momentum ends at 0.
-            If hee(0).Facilities >= 10 Then
+            If teams(0).Facilities >= 10 Then
                 change = amount * 2
-            ElseIf hee(0).Facilities >= 7 Then
+            ElseIf teams(0).Facilities >= 7 Then
                 change = CShort(Int(amount * 1.5) + 1)
-            ElseIf hee(0).Facilities >= 4 Then
+            ElseIf teams(0).Facilities >= 4 Then
                 change = amount + 1
-            ElseIf hee(0).Facilities >= 1 Then
+            ElseIf teams(0).Facilities >= 1 Then
                 change = amount
             Else
                 change = CShort(Int(amount * 0.5) + 1)
             End If
-            If hei.Momentum + change > 0 Then
-                change = CShort(Int(hei.Momentum * -1))
+            If GameClock.Momentum + change > 0 Then
+                change = CShort(Int(GameClock.Momentum * -1))
             End If
-        ElseIf team = 1 And hei.Momentum <= 0 Then
+        ElseIf team = 1 And GameClock.Momentum <= 0 Then
             ' When momentum already leans to the visitors, their play moves it at most one point.
             ' For an amount of 1, the chance of that point falls as home Facilities rise, from
             ' certain at 0 to 20% at 10 or more.
             If amount > 1 Then
                 change = 1
             Else
-                If hee(0).Facilities >= 10 Then
+                If teams(0).Facilities >= 10 Then
                     roll = CShort(Int(Rnd() * 10) + 1)
                     If roll <= 2 Then
                         change = 1
                     Else
                         change = 0
                     End If
-                ElseIf hee(0).Facilities >= 7 Then
+                ElseIf teams(0).Facilities >= 7 Then
                     roll = CShort(Int(Rnd() * 10) + 1)
                     If roll <= 4 Then
                         change = 1
                     Else
                         change = 0
                     End If
-                ElseIf hee(0).Facilities >= 4 Then
+                ElseIf teams(0).Facilities >= 4 Then
                     roll = CShort(Int(Rnd() * 10) + 1)
                     If roll <= 6 Then
                         change = 1
                     Else
                         change = 0
                     End If
-                ElseIf hee(0).Facilities >= 1 Then
+                ElseIf teams(0).Facilities >= 1 Then
                     roll = CShort(Int(Rnd() * 10) + 1)
                     If roll <= 8 Then
                         change = 1
@@ -472,32 +472,32 @@ Partial Public Class CGameCastEngine
                     change = 1
                 End If
             End If
-        ElseIf team = 1 And hei.Momentum > 0 Then
+        ElseIf team = 1 And GameClock.Momentum > 0 Then
             ' A visitor play against home momentum is amplified more at weaker facilities and also
             ' stops at zero. Momentum 2, Facilities 5 and amount 2 give Int(3) + 1 = 4, trimmed to
             ' 2.
-            If hee(0).Facilities >= 10 Then
+            If teams(0).Facilities >= 10 Then
                 change = amount
-            ElseIf hee(0).Facilities >= 7 Then
+            ElseIf teams(0).Facilities >= 7 Then
                 change = amount + 1
-            ElseIf hee(0).Facilities >= 4 Then
+            ElseIf teams(0).Facilities >= 4 Then
                 change = CShort(Int(amount * 1.5) + 1)
-            ElseIf hee(0).Facilities >= 1 Then
+            ElseIf teams(0).Facilities >= 1 Then
                 change = CShort(Int(amount * 1.75) + 1)
             Else
                 change = amount * 2
             End If
-            If hei.Momentum - change < 0 Then
-                change = hei.Momentum
+            If GameClock.Momentum - change < 0 Then
+                change = GameClock.Momentum
             End If
         End If
         If team = 0 Then
-            If hei.ScoreHome - hei.ScoreAway < 25 Then
-                hei.Momentum = hei.Momentum + change
+            If GameClock.ScoreHome - GameClock.ScoreAway < 25 Then
+                GameClock.Momentum = GameClock.Momentum + change
             End If
         Else
-            If hei.ScoreAway - hei.ScoreHome < 25 Then
-                hei.Momentum = hei.Momentum - change
+            If GameClock.ScoreAway - GameClock.ScoreHome < 25 Then
+                GameClock.Momentum = GameClock.Momentum - change
             End If
         End If
     End Sub
@@ -517,26 +517,26 @@ Partial Public Class CGameCastEngine
         ' For DefenseSet 1 or 6 the stealer is the ball handler's DefendedBy defender. For
         ' example, Rating_Steal 80 gives 67.6, stored as 68 in a Short, then Int(68 * 0.65) = 44
         ' at ball positions 1 to 5.
-        If B7AAA.DefenseSet = 1 Or B7AAA.DefenseSet = 6 Then
-            stealScore = hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Steal * 0.22 + 50
-            B3AAA = hec(hei.Possession, hei.PlayerWithBall).DefendedBy
-            If hei.BallPosition <= 5 Then
+        If CurrentPlay.DefenseSet = 1 Or CurrentPlay.DefenseSet = 6 Then
+            stealScore = courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Steal * 0.22 + 50
+            ShotBlocker1 = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy
+            If GameClock.BallPosition <= 5 Then
                 stealScore = Int(stealScore * 0.65)
-            ElseIf hei.BallPosition <= 9 Then
+            ElseIf GameClock.BallPosition <= 9 Then
                 stealScore = Int(stealScore * 0.67)
             Else
                 stealScore = Int(stealScore * 0.69)
             End If
-        ElseIf B7AAA.DefenseSet <= 5 Then
+        ElseIf CurrentPlay.DefenseSet <= 5 Then
             ' Other sets up to 5 use whoever covers the ball position. His score is scaled by the
             ' five defenders' average awareness for the set plus 35, capped at 100, so an average
             ' of 60 gives 95%. Higher ball positions then raise the score by up to 20%.
-            B3AAA = hei.DefenseLocation(hei.BallPosition)
-            If B3AAA > 0 Then
-                stealScore = hec(hei.Defenders, B3AAA).Rating_Steal * 0.65 + 55
+            ShotBlocker1 = GameClock.DefenseLocation(GameClock.BallPosition)
+            If ShotBlocker1 > 0 Then
+                stealScore = courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Steal * 0.65 + 55
                 awareness = 0
                 For defenderIndex = 1 To 5
-                    awareness = awareness + hec(hei.Defenders, defenderIndex).Rating_DefenseAware(B7AAA.DefenseSet)
+                    awareness = awareness + courtPlayers(GameClock.Defenders, defenderIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next defenderIndex
                 awareness = Int(awareness / 5) + 35
                 If awareness > 100 Then
@@ -545,13 +545,13 @@ Partial Public Class CGameCastEngine
                 stealScore = Int(stealScore * (awareness / 100))
             Else
                 stealScore = -100
-                B3AAA = 0
+                ShotBlocker1 = 0
             End If
-            If hei.BallPosition <= 5 Then
+            If GameClock.BallPosition <= 5 Then
                 stealScore = Int(stealScore * 1)
-            ElseIf hei.BallPosition <= 9 Then
+            ElseIf GameClock.BallPosition <= 9 Then
                 stealScore = Int(stealScore * 1.1)
-            ElseIf hei.BallPosition <= 11 Or hei.BallPosition = 14 Then
+            ElseIf GameClock.BallPosition <= 11 Or GameClock.BallPosition = 14 Then
                 stealScore = Int(stealScore * 1.15)
             Else
                 stealScore = Int(stealScore * 1.2)
@@ -559,29 +559,29 @@ Partial Public Class CGameCastEngine
         End If
         ' Handling comes from the PotentialAssistBy player, while the handling fatigue below uses
         ' the player with the ball.
-        handleScore = 40 + Int(0.25 * hec(hei.Possession, hei.PotentialAssistBy).Rating_Handling)
+        handleScore = 40 + Int(0.25 * courtPlayers(GameClock.Possession, GameClock.PotentialAssistBy).Rating_Handling)
         ' An offense rated 1.25 times the defenders' or more cuts the steal score by 20%. One
         ' below 0.75 times raises it by 10%.
-        If (hee(hei.Possession).TeamOffense / hee(hei.Defenders).TeamOffense) >= 1.25 Then
+        If (teams(GameClock.Possession).TeamOffense / teams(GameClock.Defenders).TeamOffense) >= 1.25 Then
             stealScore = Int(stealScore * 0.8)
-        ElseIf (hee(hei.Possession).TeamOffense / hee(hei.Defenders).TeamOffense) < 0.75 Then
+        ElseIf (teams(GameClock.Possession).TeamOffense / teams(GameClock.Defenders).TeamOffense) < 0.75 Then
             stealScore = Int(stealScore * 1.1)
         End If
         ' A defending team up by 20 or more has its steal score halved.
-        If hei.Defenders = 0 And hei.ScoreHome - hei.ScoreAway >= 20 Then
+        If GameClock.Defenders = 0 And GameClock.ScoreHome - GameClock.ScoreAway >= 20 Then
             stealScore = Int(stealScore * 0.5)
-        ElseIf hei.Defenders = 1 And hei.ScoreAway - hei.ScoreHome >= 20 Then
+        ElseIf GameClock.Defenders = 1 And GameClock.ScoreAway - GameClock.ScoreHome >= 20 Then
             stealScore = Int(stealScore * 0.5)
         End If
         ' Each 10 points of lost energy costs 1 point, so energy 73 gives Int(2.7) = 2. The
         ' defender's penalty always uses the ball handler's DefendedBy defender, whatever the
         ' defense set.
-        fatigue = Int((100 - hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
+        fatigue = Int((100 - courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
         stealScore = stealScore - fatigue
-        fatigue = Int((100 - hec(hei.Possession, hei.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        fatigue = Int((100 - courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_CurrentEnergy) / 10)
         handleScore = handleScore - fatigue
         Dim roll As Short
-        If B3AAA > 0 Then
+        If ShotBlocker1 > 0 Then
             roll = CShort(Int(60 * Rnd()) + 1)
             stealScore = stealScore + roll
         Else
@@ -596,10 +596,10 @@ Partial Public Class CGameCastEngine
             stolen = False
         End If
         If stolen Then
-            hed(hei.Defenders, B3AAA).Steals = hed(hei.Defenders, B3AAA).Steals + 1
-            hei.BasketScored = False
-            hei.PlayerWithBall = B3AAA
-            ProcessPlay("PassStolen")
+            courtPlayerStats(GameClock.Defenders, ShotBlocker1).Steals = courtPlayerStats(GameClock.Defenders, ShotBlocker1).Steals + 1
+            GameClock.BasketScored = False
+            GameClock.PlayerWithBall = ShotBlocker1
+            doPlayText("PassStolen")
         End If
         StealAttempt = stolen
     End Function
@@ -610,28 +610,28 @@ Partial Public Class CGameCastEngine
     ''' 71, against 60 for Rating_Handling 80, before fatigue and rolls.
     ''' </summary>
     Private Function StealAttemptDrive(ByVal ballHandler As Short, ByVal defender As Short) As Boolean
-        B3AAA = defender
+        ShotBlocker1 = defender
         Dim stolen As Boolean
         Dim stealScore As Short
-        stealScore = hec(hei.Defenders, defender).Rating_Steal * 0.25 + 35
-        If hec(hei.Defenders, defender).Rating_Athletic >= 90 Then
+        stealScore = courtPlayers(GameClock.Defenders, defender).Rating_Steal * 0.25 + 35
+        If courtPlayers(GameClock.Defenders, defender).Rating_Athletic >= 90 Then
             stealScore = Int(stealScore * 1.5)
-        ElseIf hec(hei.Defenders, defender).Rating_Athletic >= 80 Then
+        ElseIf courtPlayers(GameClock.Defenders, defender).Rating_Athletic >= 80 Then
             stealScore = Int(stealScore * 1.3)
-        ElseIf hec(hei.Defenders, defender).Rating_Athletic >= 70 Then
+        ElseIf courtPlayers(GameClock.Defenders, defender).Rating_Athletic >= 70 Then
             stealScore = Int(stealScore * 1.1)
-        ElseIf hec(hei.Defenders, defender).Rating_Athletic >= 50 Then
+        ElseIf courtPlayers(GameClock.Defenders, defender).Rating_Athletic >= 50 Then
             stealScore = Int(stealScore * 1)
         Else
             stealScore = Int(stealScore * 0.9)
         End If
         Dim handleScore As Short
-        handleScore = 40 + Int(0.25 * hec(hei.Possession, ballHandler).Rating_Handling)
+        handleScore = 40 + Int(0.25 * courtPlayers(GameClock.Possession, ballHandler).Rating_Handling)
         Dim fatigue As Short
         ' The defender loses 1 point per 5 points of lost energy, twice the ball handler's rate.
-        fatigue = Int((100 - hec(hei.Defenders, defender).Rating_CurrentEnergy) / 5)
+        fatigue = Int((100 - courtPlayers(GameClock.Defenders, defender).Rating_CurrentEnergy) / 5)
         stealScore = stealScore - fatigue
-        fatigue = Int((100 - hec(hei.Possession, ballHandler).Rating_CurrentEnergy) / 10)
+        fatigue = Int((100 - courtPlayers(GameClock.Possession, ballHandler).Rating_CurrentEnergy) / 10)
         handleScore = handleScore - fatigue
         Dim roll As Short
         roll = CShort(Int(10 * Rnd()) + 1)
@@ -646,11 +646,11 @@ Partial Public Class CGameCastEngine
         ' A stolen drive goes through the same "PassStolen" play as a stolen pass, with the
         ' decision recorded as "Pass".
         If stolen Then
-            B7AAA.PlayerDecision = "Pass"
-            hed(hei.Defenders, defender).Steals = hed(hei.Defenders, defender).Steals + 1
-            hei.BasketScored = False
-            hei.PlayerWithBall = defender
-            ProcessPlay("PassStolen")
+            CurrentPlay.PlayerDecision = "Pass"
+            courtPlayerStats(GameClock.Defenders, defender).Steals = courtPlayerStats(GameClock.Defenders, defender).Steals + 1
+            GameClock.BasketScored = False
+            GameClock.PlayerWithBall = defender
+            doPlayText("PassStolen")
         End If
         StealAttemptDrive = stolen
     End Function

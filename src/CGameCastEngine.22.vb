@@ -14,35 +14,35 @@ Partial Public Class CGameCastEngine
         Dim bStealSuccess As Boolean
         Dim sAdvantage, sChance As Short
         
-        If hei.BallPosition = 0 Then
+        If GameClock.BallPosition = 0 Then
             'DBs are guarding the passing lanes
-            sAdvantage = hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Steal
-            B3AAA = hec(hei.Possession, hei.PlayerWithBall).DefendedBy
+            sAdvantage = courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Steal
+            ShotBlocker1 = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy
         Else
-            If hei.DefenseLocation(hei.BallPosition) > 0 Then
-                sAdvantage = hec(hei.Defenders, hei.DefenseLocation(hei.BallPosition)).Rating_Steal
-                B3AAA = hei.DefenseLocation(hei.BallPosition)
+            If GameClock.DefenseLocation(GameClock.BallPosition) > 0 Then
+                sAdvantage = courtPlayers(GameClock.Defenders, GameClock.DefenseLocation(GameClock.BallPosition)).Rating_Steal
+                ShotBlocker1 = GameClock.DefenseLocation(GameClock.BallPosition)
             Else
                 ' No defender at the ball's spot. After halving this is -500, which the modifiers
                 ' and the roll (at most +65) cannot lift above a roll that is at least
                 ' Rating_Handling minus 9.
                 sAdvantage = -1000
-                B3AAA = 0
+                ShotBlocker1 = 0
             End If
         End If
         
-        sChance = hec(hei.Possession, hei.PlayerWithBall).Rating_Handling
+        sChance = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Handling
         
         ' Example: Rating_Steal 80 halves to 40. Pressure 4 makes it 45, and defender energy 70
         ' takes 3 off for 42. The best roll then gives 102.
         sAdvantage = Int(0.5 * sAdvantage)
-        If B7AAA.DefensePressure <= 2 Then
+        If CurrentPlay.DefensePressure <= 2 Then
             sAdvantage = sAdvantage - 5
-        ElseIf B7AAA.DefensePressure >= 4 Then
+        ElseIf CurrentPlay.DefensePressure >= 4 Then
             sAdvantage = sAdvantage + 5
         End If
-        sAdvantage = sAdvantage - Int((100 - hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
-        sChance = sChance - Int((100 - hec(hei.Possession, hei.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        sAdvantage = sAdvantage - Int((100 - courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
+        sChance = sChance - Int((100 - courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_CurrentEnergy) / 10)
         
         'Randomize advantage/ chance
         Dim CRandom As Short
@@ -55,7 +55,7 @@ Partial Public Class CGameCastEngine
         sChance = sChance + CRandom
         
         ' After zeroing, a steal can still succeed, but only if sChance ended up below zero.
-        If B7AAA.DefenseSet <> 1 And B7AAA.DefenseSet <> 6 Then
+        If CurrentPlay.DefenseSet <> 1 And CurrentPlay.DefenseSet <> 6 Then
             'If not a FG block all or shell defense, then make steal automatically fail
             sAdvantage = 0
         End If
@@ -68,25 +68,25 @@ Partial Public Class CGameCastEngine
         End If
         
         'Check for foul on play
-        If B7AAA.DefenseSet <> 1 And B7AAA.DefenseSet <> 6 Then
+        If CurrentPlay.DefenseSet <> 1 And CurrentPlay.DefenseSet <> 6 Then
             'If not a FG block all or shell defense, then no foul on play
-            hei.FoulOnPlay = False
+            GameClock.FoulOnPlay = False
         Else
-            hei.FoulOnPlay = CheckForFoul()
+            GameClock.FoulOnPlay = CheckForFoul()
         End If
         
         ' A foul on the play always cancels the steal, so no steal is counted or recorded.
-        If hei.FoulOnPlay = True Then
+        If GameClock.FoulOnPlay = True Then
             bStealSuccess = False
             
         Else
-            If bStealSuccess = True And hei.FoulOnPlay = False Then
+            If bStealSuccess = True And GameClock.FoulOnPlay = False Then
                 
-                hed(hei.Defenders, B3AAA).Steals = hed(hei.Defenders, B3AAA).Steals + 1
-                hei.BasketScored = False
+                courtPlayerStats(GameClock.Defenders, ShotBlocker1).Steals = courtPlayerStats(GameClock.Defenders, ShotBlocker1).Steals + 1
+                GameClock.BasketScored = False
                 
                 'RECORD THE PLAY
-                PlayString("DribbleStolen")
+                doPlayText("DribbleStolen")
             End If
         End If
         
@@ -104,21 +104,21 @@ Partial Public Class CGameCastEngine
         Dim bContinue As Boolean = False
         
         ' A DefenseSet outside 1..5 leaves bOnTargetSuccess False, so the pass fails.
-        If B7AAA.DefenseSet = 1 Then
+        If CurrentPlay.DefenseSet = 1 Then
             'FG Block All
-            If B7AAA.OffenseSet > 7 Then
+            If CurrentPlay.OffenseSet > 7 Then
                 'Long pass or handoff
                 bOnTargetSuccess = False
             Else
                 bOnTargetSuccess = True
             End If
-        ElseIf B7AAA.DefenseSet = 2 Then
+        ElseIf CurrentPlay.DefenseSet = 2 Then
             'FG Contain
-            If B7AAA.OffenseSet < 8 Then
+            If CurrentPlay.OffenseSet < 8 Then
                 'Short/medium pass
                 sTotal = 0
                 For sIndex = 1 To 5
-                    sTotal = sTotal + hec(hei.Defenders, sIndex).Rating_DefenseAware(B7AAA.DefenseSet)
+                    sTotal = sTotal + courtPlayers(GameClock.Defenders, sIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next sIndex
                 ' Short and medium passes miss when the five defenders average 50 or more
                 ' awareness for this set. A total of 250 gives 50 and a miss.
@@ -127,7 +127,7 @@ Partial Public Class CGameCastEngine
                 Else
                     bOnTargetSuccess = True
                 End If
-            ElseIf B7AAA.OffenseSet = 8 Or B7AAA.OffenseSet = 10 Then
+            ElseIf CurrentPlay.OffenseSet = 8 Or CurrentPlay.OffenseSet = 10 Then
                 ' Roll 1..100 with 25 or less succeeding, so the covered long pass reaches its
                 ' target 25% of the time.
                 sRandom = Int(100 * VB.Rnd()) + 1
@@ -141,20 +141,20 @@ Partial Public Class CGameCastEngine
             Else
                 bOnTargetSuccess = True
             End If
-        ElseIf B7AAA.DefenseSet = 3 Then
+        ElseIf CurrentPlay.DefenseSet = 3 Then
             'FG Prevent
-            If B7AAA.OffenseSet < 8 Then
+            If CurrentPlay.OffenseSet < 8 Then
                 'Short/medium pass
                 sTotal = 0
                 For sIndex = 1 To 5
-                    sTotal = sTotal + hec(hei.Defenders, sIndex).Rating_DefenseAware(B7AAA.DefenseSet)
+                    sTotal = sTotal + courtPlayers(GameClock.Defenders, sIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next sIndex
                 If Int(sTotal / 5) >= 50 Then
                     bOnTargetSuccess = False
                 Else
                     bOnTargetSuccess = True
                 End If
-            ElseIf B7AAA.OffenseSet = 9 Or B7AAA.OffenseSet = 10 Then
+            ElseIf CurrentPlay.OffenseSet = 9 Or CurrentPlay.OffenseSet = 10 Then
                 sRandom = Int(100 * VB.Rnd()) + 1
                 If sRandom <= 25 Then
                     'Long pass on target
@@ -166,20 +166,20 @@ Partial Public Class CGameCastEngine
             Else
                 bOnTargetSuccess = True
             End If
-        ElseIf B7AAA.DefenseSet = 4 Or B7AAA.DefenseSet = 5 Then
+        ElseIf CurrentPlay.DefenseSet = 4 Or CurrentPlay.DefenseSet = 5 Then
             'Normal/Run Thru
-            If B7AAA.OffenseSet < 8 Then
+            If CurrentPlay.OffenseSet < 8 Then
                 'Short/medium pass
                 sTotal = 0
                 For sIndex = 1 To 5
-                    sTotal = sTotal + hec(hei.Defenders, sIndex).Rating_DefenseAware(B7AAA.DefenseSet)
+                    sTotal = sTotal + courtPlayers(GameClock.Defenders, sIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next sIndex
                 If Int(sTotal / 5) >= 50 Then
                     bOnTargetSuccess = False
                 Else
                     bOnTargetSuccess = True
                 End If
-            ElseIf B7AAA.OffenseSet = 8 Or B7AAA.OffenseSet = 9 Then
+            ElseIf CurrentPlay.OffenseSet = 8 Or CurrentPlay.OffenseSet = 9 Then
                 sRandom = Int(100 * VB.Rnd()) + 1
                 If sRandom <= 25 Then
                     'Long pass on target
@@ -194,7 +194,7 @@ Partial Public Class CGameCastEngine
         End If
         
         'Check for interception
-        If bOnTargetSuccess = True And B7AAA.OffenseSet <= 10 Then
+        If bOnTargetSuccess = True And CurrentPlay.OffenseSet <= 10 Then
             'No interception on RB, TE, or Long Bomb 1 passes
             
             Dim iTempOffense As Short
@@ -203,8 +203,8 @@ Partial Public Class CGameCastEngine
             ' easily in a Short.
             For iCount As Short = 1 To 5
                 'Get average for O and D
-                iTempOffense = iTempOffense + hec(hei.Possession, iCount).Rating_OffenseAware(B7AAA.OffenseSet)
-                iTempDefense = iTempDefense + hec(hei.Defenders, iCount).Rating_DefenseAware(B7AAA.DefenseSet)
+                iTempOffense = iTempOffense + courtPlayers(GameClock.Possession, iCount).Rating_OffenseAware(CurrentPlay.OffenseSet)
+                iTempDefense = iTempDefense + courtPlayers(GameClock.Defenders, iCount).Rating_DefenseAware(CurrentPlay.DefenseSet)
             Next iCount
             iTempOffense = Int(iTempOffense / 5)
             ' Example: offense average 80 and defense average 60. Defense becomes Int(57.0)=57,
@@ -235,27 +235,27 @@ Partial Public Class CGameCastEngine
     Private Function CheckDriveResult() As String
         Dim sTempPass As Short, sTempTackle As Short, sRandom As Short
         
-        If hei.BallPosition > 0 Then
+        If GameClock.BallPosition > 0 Then
             'NOTE: OL are included and classified as WR
             'Ok vs WR or final third zone
             sRandom = Int(10 * VB.Rnd()) + 1
             ' Away from position 0 the handler uses half Handling plus half Scoring. Handling 70
             ' and Scoring 60 give 65 plus 1..10. At position 0 the full Handling is used.
-            sTempPass = Int((hec(hei.Possession, hei.PlayerWithBall).Rating_Handling / 2) + (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring / 2)) + sRandom
+            sTempPass = Int((courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Handling / 2) + (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring / 2)) + sRandom
         Else
             'Poor vs DB
             sRandom = Int(10 * VB.Rnd()) + 1
-            sTempPass = hec(hei.Possession, hei.PlayerWithBall).Rating_Handling + sRandom
+            sTempPass = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Handling + sRandom
         End If
         
         sRandom = Int(45 * VB.Rnd()) + 1
         ' Base tackle score is half Steal plus half Defender rating, plus 1..45. Steal 60 and
         ' Defender 50 give 55..100 before set modifiers.
-        sTempTackle = Int(hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(hec(hei.Defenders, hei.PlayerWithBall).Rating_Defender / 2) + sRandom
-        If B7AAA.DefenseSet > 5 Then
+        sTempTackle = Int(courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(courtPlayers(GameClock.Defenders, GameClock.PlayerWithBall).Rating_Defender / 2) + sRandom
+        If CurrentPlay.DefenseSet > 5 Then
             'NOT FG Shell or Normal
             'NOTE: Im using defense set here because d-line is not waiting in zone for ball to get handed off
-            If B7AAA.DefensePressure >= 4 Then
+            If CurrentPlay.DefensePressure >= 4 Then
                 'Blitz
                 sTempTackle = sTempTackle + 15
             Else
@@ -265,15 +265,15 @@ Partial Public Class CGameCastEngine
         Else
             'Defensive is in close proximity to deal with handoff
             
-            If B7AAA.DefensePressure = 5 Then
+            If CurrentPlay.DefensePressure = 5 Then
                 'Prevent | RunThru Contain
                 sTempTackle = sTempTackle + 15
-            ElseIf B7AAA.DefensePressure = 4 Then
+            ElseIf CurrentPlay.DefensePressure = 4 Then
                 sTempTackle = sTempTackle + 5
-            ElseIf B7AAA.DefensePressure = 2 Then
+            ElseIf CurrentPlay.DefensePressure = 2 Then
                 'Pass Contain
                 sTempTackle = sTempTackle - 5
-            ElseIf B7AAA.DefensePressure = 1 Then
+            ElseIf CurrentPlay.DefensePressure = 1 Then
                 'Pass Shell | FG Blitz all
                 sTempTackle = sTempTackle - 15
                 
@@ -283,15 +283,15 @@ Partial Public Class CGameCastEngine
         
         ' A defender more than 40 pounds heavier than the ball handler loses 60 from the tackle
         ' score.
-        If (hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Weight - hec(hei.Possession, hei.PlayerWithBall).Weight) > 40 Then sTempTackle = sTempTackle - 60
+        If (courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Weight - courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Weight) > 40 Then sTempTackle = sTempTackle - 60
         ' Counted before the result, so every call adds a drive faced whatever the outcome.
-        hed(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).DrivesFaced = hed(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).DrivesFaced + 1
+        courtPlayerStats(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).DrivesFaced = courtPlayerStats(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).DrivesFaced + 1
         ' Ties go to the offense.
         If sTempPass >= sTempTackle Then
             CheckDriveResult = "Offense"
         Else
             CheckDriveResult = "Defense"
-            hed(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).DrivesStopped = hed(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).DrivesStopped + 1
+            courtPlayerStats(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).DrivesStopped = courtPlayerStats(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).DrivesStopped + 1
         End If
         
     End Function
@@ -307,28 +307,28 @@ Partial Public Class CGameCastEngine
         ' 2.5% before modifiers.
         LRandom = Int(800 * VB.Rnd()) + 1
         
-        If B7AAA.PlayerDecision = "Shot" Then
-            LChance = Int((100 - hec(hei.Possession, hei.PlayerWithBall).Rating_Handling) * 0.5)
-        ElseIf B7AAA.PlayerDecision = "Pass" Then
+        If CurrentPlay.PlayerDecision = "Shot" Then
+            LChance = Int((100 - courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Handling) * 0.5)
+        ElseIf CurrentPlay.PlayerDecision = "Pass" Then
             ' A pass uses the passer (PotentialAssistBy) rather than the player with the ball.
-            LChance = Int((100 - hec(hei.Possession, hei.PotentialAssistBy).Rating_Handling) * 0.55)
+            LChance = Int((100 - courtPlayers(GameClock.Possession, GameClock.PotentialAssistBy).Rating_Handling) * 0.55)
         Else
             'Dribble
-            LChance = Int((100 - hec(hei.Possession, hei.PlayerWithBall).Rating_Handling) * 0.45)
+            LChance = Int((100 - courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Handling) * 0.45)
         End If
         
-        If B7AAA.DefenseSet >= 6 Then LChance = LChance + 2
+        If CurrentPlay.DefenseSet >= 6 Then LChance = LChance + 2
         
-        If hee(hei.Possession).TeamOffense / hee(hei.Defenders).TeamOffense >= 1.25 Then
+        If teams(GameClock.Possession).TeamOffense / teams(GameClock.Defenders).TeamOffense >= 1.25 Then
             'Offense much better then defense, take 10% off chance
             LChance = Int(LChance * 0.9)
-        ElseIf hee(hei.Possession).TeamOffense / hee(hei.Defenders).TeamOffense < 0.55 Then
+        ElseIf teams(GameClock.Possession).TeamOffense / teams(GameClock.Defenders).TeamOffense < 0.55 Then
             'Offense much worse then defense, add 15% to chance
             LChance = Int(LChance * 1.15)
         End If
         
         ' The energy penalty always comes from PlayerWithBall, even on a pass. Energy 70 adds 3.
-        Dim sEnergyPenalty As Short = Int((100 - hec(hei.Possession, hei.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        Dim sEnergyPenalty As Short = Int((100 - courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_CurrentEnergy) / 10)
         LChance = LChance + sEnergyPenalty
         
         ' LRandom is at least 1, so a chance of 0 never produces a mistake.
@@ -337,24 +337,24 @@ Partial Public Class CGameCastEngine
             CheckForOffenseMistake = True
             
             'Determine result and terminate the sequence
-            hei.IsDeadball = True
-            hei.IsInbounds = False
-            hei.IsTimeout = False
+            GameClock.IsDeadball = True
+            GameClock.IsInbounds = False
+            GameClock.IsTimeout = False
             
             ' Drive stats are recorded before the play string, while the dead-ball flags are
             ' already set.
             CalculateDriveStats() 'ADDED 9/17/10
             
-            If B7AAA.PlayerDecision = "Shot" Then
-                PlayString("BadShotDribble")
-            ElseIf B7AAA.PlayerDecision = "Pass" Then
-                PlayString("BadPass")
+            If CurrentPlay.PlayerDecision = "Shot" Then
+                doPlayText("BadShotDribble")
+            ElseIf CurrentPlay.PlayerDecision = "Pass" Then
+                doPlayText("BadPass")
             Else
-                PlayString("BadDribble")
+                doPlayText("BadDribble")
             End If
             
             'Set defender
-            B3AAA = hec(hei.Possession, hei.PlayerWithBall).DefendedBy
+            ShotBlocker1 = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy
             
         Else
             CheckForOffenseMistake = False
@@ -369,11 +369,11 @@ Partial Public Class CGameCastEngine
     Public Function CheckForTenSeconds() As Boolean
         Dim lChance As Short = 0
         lChance = Int(100 * VB.Rnd()) + 1
-        If hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Defender >= 90 Then lChance = lChance + 10
+        If courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Defender >= 90 Then lChance = lChance + 10
         If lChance > 99 Then
             'Handle situation
             CheckForTenSeconds = True
-            PlayString("TenSeconds")
+            doPlayText("TenSeconds")
         Else
             CheckForTenSeconds = False
         End If
@@ -383,126 +383,126 @@ Partial Public Class CGameCastEngine
     Private Sub ApplyDoubleTeam()
         ' Nothing moves unless the ball handler is doubled (Doubled = 1) and BallPosition is
         ' 2..15.
-        If hec(hei.Possession, hei.PlayerWithBall).Doubled <> 1 Or hei.BallPosition <= 1 Or hei.BallPosition >= 16 Then
-        ElseIf hei.BallPosition = 2 Then
+        If courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Doubled <> 1 Or GameClock.BallPosition <= 1 Or GameClock.BallPosition >= 16 Then
+        ElseIf GameClock.BallPosition = 2 Then
             ' DefenseLocation holds a defender index, and 0 means empty. The first occupied source
             ' spot in each branch's order moves into DefenseLocation2 at the ball's spot and is
             ' cleared. At most one defender moves, and none moves if every source is empty.
-            If hei.DefenseLocation(1) > 0 Then
-                hei.DefenseLocation2(2) = hei.DefenseLocation(1)
-                hei.DefenseLocation(1) = 0
+            If GameClock.DefenseLocation(1) > 0 Then
+                GameClock.DefenseLocation2(2) = GameClock.DefenseLocation(1)
+                GameClock.DefenseLocation(1) = 0
             End If
-        ElseIf hei.BallPosition = 3 Then
-            If hei.DefenseLocation(1) > 0 Then
-                hei.DefenseLocation2(3) = hei.DefenseLocation(1)
-                hei.DefenseLocation(1) = 0
+        ElseIf GameClock.BallPosition = 3 Then
+            If GameClock.DefenseLocation(1) > 0 Then
+                GameClock.DefenseLocation2(3) = GameClock.DefenseLocation(1)
+                GameClock.DefenseLocation(1) = 0
             End If
-        ElseIf hei.BallPosition = 4 Then
-            If hei.DefenseLocation(2) > 0 Then
-                hei.DefenseLocation2(4) = hei.DefenseLocation(2)
-                hei.DefenseLocation(2) = 0
+        ElseIf GameClock.BallPosition = 4 Then
+            If GameClock.DefenseLocation(2) > 0 Then
+                GameClock.DefenseLocation2(4) = GameClock.DefenseLocation(2)
+                GameClock.DefenseLocation(2) = 0
             End If
-        ElseIf hei.BallPosition = 5 Then
-            If hei.DefenseLocation(3) > 0 Then
-                hei.DefenseLocation2(5) = hei.DefenseLocation(3)
-                hei.DefenseLocation(3) = 0
+        ElseIf GameClock.BallPosition = 5 Then
+            If GameClock.DefenseLocation(3) > 0 Then
+                GameClock.DefenseLocation2(5) = GameClock.DefenseLocation(3)
+                GameClock.DefenseLocation(3) = 0
             End If
             
-        ElseIf hei.BallPosition = 6 Then
+        ElseIf GameClock.BallPosition = 6 Then
             ' Source order sets priority: spot 10 is taken before spot 2 even if both are
             ' occupied.
-            If hei.DefenseLocation(10) > 0 Then
-                hei.DefenseLocation2(6) = hei.DefenseLocation(10)
-                hei.DefenseLocation(10) = 0
-            ElseIf hei.DefenseLocation(2) > 0 Then
-                hei.DefenseLocation2(6) = hei.DefenseLocation(2)
-                hei.DefenseLocation(2) = 0
+            If GameClock.DefenseLocation(10) > 0 Then
+                GameClock.DefenseLocation2(6) = GameClock.DefenseLocation(10)
+                GameClock.DefenseLocation(10) = 0
+            ElseIf GameClock.DefenseLocation(2) > 0 Then
+                GameClock.DefenseLocation2(6) = GameClock.DefenseLocation(2)
+                GameClock.DefenseLocation(2) = 0
             End If
-        ElseIf hei.BallPosition = 7 Then
-            If hei.DefenseLocation(11) > 0 Then
-                hei.DefenseLocation2(7) = hei.DefenseLocation(11)
-                hei.DefenseLocation(11) = 0
-            ElseIf hei.DefenseLocation(3) > 0 Then
-                hei.DefenseLocation2(7) = hei.DefenseLocation(3)
-                hei.DefenseLocation(3) = 0
+        ElseIf GameClock.BallPosition = 7 Then
+            If GameClock.DefenseLocation(11) > 0 Then
+                GameClock.DefenseLocation2(7) = GameClock.DefenseLocation(11)
+                GameClock.DefenseLocation(11) = 0
+            ElseIf GameClock.DefenseLocation(3) > 0 Then
+                GameClock.DefenseLocation2(7) = GameClock.DefenseLocation(3)
+                GameClock.DefenseLocation(3) = 0
             End If
-        ElseIf hei.BallPosition = 8 Then
-            If hei.DefenseLocation(4) > 0 Then
-                hei.DefenseLocation2(8) = hei.DefenseLocation(4)
-                hei.DefenseLocation(4) = 0
-            ElseIf hei.DefenseLocation(6) > 0 Then
-                hei.DefenseLocation2(8) = hei.DefenseLocation(6)
-                hei.DefenseLocation(6) = 0
-            End If
-            
-        ElseIf hei.BallPosition = 9 Then
-            If hei.DefenseLocation(5) > 0 Then
-                hei.DefenseLocation2(9) = hei.DefenseLocation(5)
-                hei.DefenseLocation(5) = 0
-            ElseIf hei.DefenseLocation(7) > 0 Then
-                hei.DefenseLocation2(9) = hei.DefenseLocation(7)
-                hei.DefenseLocation(7) = 0
+        ElseIf GameClock.BallPosition = 8 Then
+            If GameClock.DefenseLocation(4) > 0 Then
+                GameClock.DefenseLocation2(8) = GameClock.DefenseLocation(4)
+                GameClock.DefenseLocation(4) = 0
+            ElseIf GameClock.DefenseLocation(6) > 0 Then
+                GameClock.DefenseLocation2(8) = GameClock.DefenseLocation(6)
+                GameClock.DefenseLocation(6) = 0
             End If
             
-        ElseIf hei.BallPosition = 10 Then
-            If hei.DefenseLocation(14) > 0 Then
-                hei.DefenseLocation2(10) = hei.DefenseLocation(14)
-                hei.DefenseLocation(14) = 0
-            ElseIf hei.DefenseLocation(6) > 0 Then
-                hei.DefenseLocation2(10) = hei.DefenseLocation(6)
-                hei.DefenseLocation(6) = 0
+        ElseIf GameClock.BallPosition = 9 Then
+            If GameClock.DefenseLocation(5) > 0 Then
+                GameClock.DefenseLocation2(9) = GameClock.DefenseLocation(5)
+                GameClock.DefenseLocation(5) = 0
+            ElseIf GameClock.DefenseLocation(7) > 0 Then
+                GameClock.DefenseLocation2(9) = GameClock.DefenseLocation(7)
+                GameClock.DefenseLocation(7) = 0
             End If
-        ElseIf hei.BallPosition = 11 Then
-            If hei.DefenseLocation(14) > 0 Then
-                hei.DefenseLocation2(11) = hei.DefenseLocation(14)
-                hei.DefenseLocation(14) = 0
-            ElseIf hei.DefenseLocation(7) > 0 Then
-                hei.DefenseLocation2(11) = hei.DefenseLocation(7)
-                hei.DefenseLocation(7) = 0
+            
+        ElseIf GameClock.BallPosition = 10 Then
+            If GameClock.DefenseLocation(14) > 0 Then
+                GameClock.DefenseLocation2(10) = GameClock.DefenseLocation(14)
+                GameClock.DefenseLocation(14) = 0
+            ElseIf GameClock.DefenseLocation(6) > 0 Then
+                GameClock.DefenseLocation2(10) = GameClock.DefenseLocation(6)
+                GameClock.DefenseLocation(6) = 0
             End If
-        ElseIf hei.BallPosition = 12 Then
-            If hei.DefenseLocation(6) > 0 Then
-                hei.DefenseLocation2(12) = hei.DefenseLocation(6)
-                hei.DefenseLocation(6) = 0
-            ElseIf hei.DefenseLocation(8) > 0 Then
-                hei.DefenseLocation2(12) = hei.DefenseLocation(8)
-                hei.DefenseLocation(8) = 0
-            ElseIf hei.DefenseLocation(15) > 0 Then
-                hei.DefenseLocation2(12) = hei.DefenseLocation(15)
-                hei.DefenseLocation(15) = 0
+        ElseIf GameClock.BallPosition = 11 Then
+            If GameClock.DefenseLocation(14) > 0 Then
+                GameClock.DefenseLocation2(11) = GameClock.DefenseLocation(14)
+                GameClock.DefenseLocation(14) = 0
+            ElseIf GameClock.DefenseLocation(7) > 0 Then
+                GameClock.DefenseLocation2(11) = GameClock.DefenseLocation(7)
+                GameClock.DefenseLocation(7) = 0
             End If
-        ElseIf hei.BallPosition = 13 Then
-            If hei.DefenseLocation(7) > 0 Then
-                hei.DefenseLocation2(13) = hei.DefenseLocation(7)
-                hei.DefenseLocation(7) = 0
-            ElseIf hei.DefenseLocation(9) > 0 Then
-                hei.DefenseLocation2(13) = hei.DefenseLocation(9)
-                hei.DefenseLocation(9) = 0
-            ElseIf hei.DefenseLocation(15) > 0 Then
-                hei.DefenseLocation2(13) = hei.DefenseLocation(15)
-                hei.DefenseLocation(15) = 0
+        ElseIf GameClock.BallPosition = 12 Then
+            If GameClock.DefenseLocation(6) > 0 Then
+                GameClock.DefenseLocation2(12) = GameClock.DefenseLocation(6)
+                GameClock.DefenseLocation(6) = 0
+            ElseIf GameClock.DefenseLocation(8) > 0 Then
+                GameClock.DefenseLocation2(12) = GameClock.DefenseLocation(8)
+                GameClock.DefenseLocation(8) = 0
+            ElseIf GameClock.DefenseLocation(15) > 0 Then
+                GameClock.DefenseLocation2(12) = GameClock.DefenseLocation(15)
+                GameClock.DefenseLocation(15) = 0
             End If
-        ElseIf hei.BallPosition = 14 Then
-            If hei.DefenseLocation(11) > 0 Then
-                hei.DefenseLocation2(14) = hei.DefenseLocation(11)
-                hei.DefenseLocation(11) = 0
-            ElseIf hei.DefenseLocation(10) > 0 Then
-                hei.DefenseLocation2(14) = hei.DefenseLocation(10)
-                hei.DefenseLocation(10) = 0
-            ElseIf hei.DefenseLocation(1) > 0 Then
-                hei.DefenseLocation2(14) = hei.DefenseLocation(1)
-                hei.DefenseLocation(1) = 0
+        ElseIf GameClock.BallPosition = 13 Then
+            If GameClock.DefenseLocation(7) > 0 Then
+                GameClock.DefenseLocation2(13) = GameClock.DefenseLocation(7)
+                GameClock.DefenseLocation(7) = 0
+            ElseIf GameClock.DefenseLocation(9) > 0 Then
+                GameClock.DefenseLocation2(13) = GameClock.DefenseLocation(9)
+                GameClock.DefenseLocation(9) = 0
+            ElseIf GameClock.DefenseLocation(15) > 0 Then
+                GameClock.DefenseLocation2(13) = GameClock.DefenseLocation(15)
+                GameClock.DefenseLocation(15) = 0
             End If
-        ElseIf hei.BallPosition = 15 Then
-            If hei.DefenseLocation(11) > 0 Then
-                hei.DefenseLocation2(15) = hei.DefenseLocation(11)
-                hei.DefenseLocation(11) = 0
-            ElseIf hei.DefenseLocation(10) > 0 Then
-                hei.DefenseLocation2(15) = hei.DefenseLocation(10)
-                hei.DefenseLocation(10) = 0
-            ElseIf hei.DefenseLocation(14) > 0 Then
-                hei.DefenseLocation2(15) = hei.DefenseLocation(14)
-                hei.DefenseLocation(14) = 0
+        ElseIf GameClock.BallPosition = 14 Then
+            If GameClock.DefenseLocation(11) > 0 Then
+                GameClock.DefenseLocation2(14) = GameClock.DefenseLocation(11)
+                GameClock.DefenseLocation(11) = 0
+            ElseIf GameClock.DefenseLocation(10) > 0 Then
+                GameClock.DefenseLocation2(14) = GameClock.DefenseLocation(10)
+                GameClock.DefenseLocation(10) = 0
+            ElseIf GameClock.DefenseLocation(1) > 0 Then
+                GameClock.DefenseLocation2(14) = GameClock.DefenseLocation(1)
+                GameClock.DefenseLocation(1) = 0
+            End If
+        ElseIf GameClock.BallPosition = 15 Then
+            If GameClock.DefenseLocation(11) > 0 Then
+                GameClock.DefenseLocation2(15) = GameClock.DefenseLocation(11)
+                GameClock.DefenseLocation(11) = 0
+            ElseIf GameClock.DefenseLocation(10) > 0 Then
+                GameClock.DefenseLocation2(15) = GameClock.DefenseLocation(10)
+                GameClock.DefenseLocation(10) = 0
+            ElseIf GameClock.DefenseLocation(14) > 0 Then
+                GameClock.DefenseLocation2(15) = GameClock.DefenseLocation(14)
+                GameClock.DefenseLocation(14) = 0
             End If
         End If
         

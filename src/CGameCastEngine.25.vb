@@ -1,6 +1,5 @@
 Partial Public Class CGameCastEngine
 
-    Private currentPlay As PlayState
 
     ''' <summary>
     ''' Shifts the ten-row play history down one row, then writes the current play's clock, period
@@ -47,20 +46,20 @@ Partial Public Class CGameCastEngine
             .labGCScore2.Text = .labGCScore1.Text
             .fraPanel2.BackColor = .fraPanel1.BackColor
             ' Set the text for frmGameCast based on the current play
-            .labGCTime1.Text = currentPlay.Minutes & ":" & Format$(currentPlay.Seconds, "00")
+            .labGCTime1.Text = GameClock.Minutes & ":" & Format$(GameClock.Seconds, "00")
             ' Display the period, e.g., first half, second half, overtime
-            If currentPlay.Half = 1 Then
+            If GameClock.Half = 1 Then
                 ' Seconds are padded to two digits but minutes are not: 5 minutes 7 seconds shows
                 ' "5:07".
-                .labGCTime0.Text = "Last Play :     " & currentPlay.Minutes & ":" & Format$(currentPlay.Seconds, "00") & " - 1st Half"
-            ElseIf currentPlay.Half = 2 Then
-                .labGCTime0.Text = "Last Play :     " & currentPlay.Minutes & ":" & Format$(currentPlay.Seconds, "00") & " - 2nd Half"
+                .labGCTime0.Text = "Last Play :     " & GameClock.Minutes & ":" & Format$(GameClock.Seconds, "00") & " - 1st Half"
+            ElseIf GameClock.Half = 2 Then
+                .labGCTime0.Text = "Last Play :     " & GameClock.Minutes & ":" & Format$(GameClock.Seconds, "00") & " - 2nd Half"
             Else
                 ' Any Half value other than 1 or 2, including 0, is labeled Overtime.
-                .labGCTime0.Text = "Last Play :     " & currentPlay.Minutes & ":" & Format$(currentPlay.Seconds, "00") & " - Overtime"
+                .labGCTime0.Text = "Last Play :     " & GameClock.Minutes & ":" & Format$(GameClock.Seconds, "00") & " - Overtime"
             End If
             ' Display the current score
-            .labGCScore1.Text = currentPlay.ScoreAway & "-" & currentPlay.ScoreHome
+            .labGCScore1.Text = GameClock.ScoreAway & "-" & GameClock.ScoreHome
         End With
     End Sub
 

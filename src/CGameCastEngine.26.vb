@@ -26,7 +26,7 @@ Partial Public Class CGameCastEngine
 			' OffenseSet above 13 picks a playbook entry. PlayIDs is read at OffenseSet - 13, so
 			' set 14 maps to entry 1. Once PlayStage reaches the play's TotalStages the play is
 			' over, and OffenseSet 0 switches to free placement below.
-			If PlayStage >= PlayList.Item(Player(Possession).PlayIDs(OffenseSet - 13)).TotalStages Then
+			If PlayStage >= PlayList.Item(teams(Possession).PlayIDs(OffenseSet - 13)).TotalStages Then
 				OffenseSet = 0
 			Else
 				' roll runs from 2 to 16, fifteen values. The play is dropped when roll is below
@@ -34,7 +34,7 @@ Partial Public Class CGameCastEngine
 				' 4 times in 15. A PlaybookUse of 2 or less never drops it, and 17 or more always
 				' does.
 				roll = Int(Rnd() * 15) + 2
-				If roll < Player(Possession).PlaybookUse(OffenseSet - 13) Then OffenseSet = 0
+				If roll < teams(Possession).PlaybookUse(OffenseSet - 13) Then OffenseSet = 0
 			End If
 		End If
 		
@@ -84,7 +84,7 @@ Partial Public Class CGameCastEngine
 						'Pick A Spot For Those Unassigned
 					Else
 						'Player Wants To Shoot Threes First Half Of a Game
-						If Player(Possession).ShootThrees = 1 And Minutes <= 1 Then
+						If teams(Possession).ShootThrees = 1 And Minutes <= 1 Then
 							roll = 95
 						Else
 							roll = Int(Rnd() * 100) + 1
@@ -99,7 +99,7 @@ Partial Public Class CGameCastEngine
 						' inside, 31 to 60 to spots 6 to 11, 61 to 75 to spots 2 to 9, and 76 to
 						' 100 to spots 1 to 5. If the four ratings add to 100 or more, the last
 						' band is never reached.
-						If roll <= Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk Then
+						If roll <= courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk Then
 							Dim tlc As Short = 0
 							' Inside spots are tried in a fixed order: 12, 13, 15, 8, then 9. At
 							' most three other players are placed before this one, and the carrier
@@ -134,7 +134,7 @@ Partial Public Class CGameCastEngine
 								End If
 							Loop
 							
-						ElseIf roll <= (Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk + Players(Possession, k).Rating_PrefJumper) Then
+						ElseIf roll <= (courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk + courtPlayers(Possession, k).Rating_PrefJumper) Then
 							
 							Do While Not Found
 								' roll2 is 6 to 11. With six spots and at most three other players
@@ -146,7 +146,7 @@ Partial Public Class CGameCastEngine
 								End If
 							Loop
 							
-						ElseIf roll <= (Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk + Players(Possession, k).Rating_PrefJumper + Players(Possession, k).Rating_PrefDrive) Then
+						ElseIf roll <= (courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk + courtPlayers(Possession, k).Rating_PrefJumper + courtPlayers(Possession, k).Rating_PrefDrive) Then
 							Do While Not Found
 								' roll2 is 2 to 9.
 								roll2 = Int(8 * Rnd()) + 2
@@ -186,7 +186,7 @@ Partial Public Class CGameCastEngine
 						Dim Found As Boolean = False
 						Dim m As Integer
 						Dim n As Integer
-						If roll <= Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk Then
+						If roll <= courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk Then
 							
 							' Scans for this player's spot from last stage. A player who held no
 							' spot last stage is not placed at all on this stage.
@@ -254,7 +254,7 @@ Partial Public Class CGameCastEngine
 								End If
 							Next n
 							
-						ElseIf roll <= (Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk + Players(Possession, k).Rating_PrefJumper) Then
+						ElseIf roll <= (courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk + courtPlayers(Possession, k).Rating_PrefJumper) Then
 							
 							For n = 1 To 16
 								If Used_Locations(n) = k Then
@@ -280,7 +280,7 @@ Partial Public Class CGameCastEngine
 								End If
 							Next n
 							
-						ElseIf roll <= (Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk + Players(Possession, k).Rating_PrefJumper + Players(Possession, k).Rating_PrefDrive) Then
+						ElseIf roll <= (courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk + courtPlayers(Possession, k).Rating_PrefJumper + courtPlayers(Possession, k).Rating_PrefDrive) Then
 							For n = 1 To 16
 								If Used_Locations(n) = k Then
 									' Drive zone, spots 2 to 9.
@@ -1300,7 +1300,7 @@ Partial Public Class CGameCastEngine
 					' PrefPerim + 20 raises slot 2's chance of spot 4 over spot 8. With PrefPerim
 					' 40, rolls 1 to 60 give spot 4, 60 times in 100. A PrefPerim of 80 or more
 					' always gives spot 4.
-					If roll <= (Players(Possession, 2).Rating_PrefPerim + 20) Then
+					If roll <= (courtPlayers(Possession, 2).Rating_PrefPerim + 20) Then
 						OffenseLocation(4) = 2
 					Else
 						OffenseLocation(8) = 2
@@ -1310,7 +1310,7 @@ Partial Public Class CGameCastEngine
 					OffenseLocation(10) = 5
 				ElseIf BallPosition = 3 Then
 					OffenseLocation(2) = 1
-					If roll <= (Players(Possession, 2).Rating_PrefPerim + 20) Then
+					If roll <= (courtPlayers(Possession, 2).Rating_PrefPerim + 20) Then
 						OffenseLocation(5) = 2
 					Else
 						OffenseLocation(9) = 2
@@ -1421,7 +1421,7 @@ Partial Public Class CGameCastEngine
 					OffenseLocation(3) = 2
 					OffenseLocation(13) = 3
 					' Versions 3 and 4 compare roll to the bare PrefPerim, with no +20.
-					If roll <= Players(Possession, 4).Rating_PrefPerim Then
+					If roll <= courtPlayers(Possession, 4).Rating_PrefPerim Then
 						OffenseLocation(4) = 4
 					Else
 						OffenseLocation(8) = 4
@@ -1430,7 +1430,7 @@ Partial Public Class CGameCastEngine
 				ElseIf BallPosition = 3 Then
 					OffenseLocation(2) = 1
 					OffenseLocation(3) = 2
-					If roll <= Players(Possession, 3).Rating_PrefPerim Then
+					If roll <= courtPlayers(Possession, 3).Rating_PrefPerim Then
 						OffenseLocation(5) = 3
 					Else
 						OffenseLocation(9) = 3
@@ -1536,7 +1536,7 @@ Partial Public Class CGameCastEngine
 					OffenseLocation(7) = 3
 					' Slot 4 goes to spot 4 when roll is at most his PrefPerim, otherwise to spot
 					' 8. No bonus is added here.
-					If roll <= Players(Possession, 4).Rating_PrefPerim Then
+					If roll <= courtPlayers(Possession, 4).Rating_PrefPerim Then
 						OffenseLocation(4) = 4
 					Else
 						OffenseLocation(8) = 4
@@ -1546,7 +1546,7 @@ Partial Public Class CGameCastEngine
 					OffenseLocation(1) = 1
 					OffenseLocation(6) = 2
 					OffenseLocation(3) = 3
-					If roll <= Players(Possession, 4).Rating_PrefPerim Then
+					If roll <= courtPlayers(Possession, 4).Rating_PrefPerim Then
 						OffenseLocation(5) = 4
 					Else
 						OffenseLocation(9) = 4
@@ -1719,7 +1719,7 @@ Partial Public Class CGameCastEngine
 				ElseIf BallPosition = 2 Or BallPosition = 12 Then
 					OffenseLocation(2) = 1
 					' This uses the same +20 bonus as set 8.
-					If roll <= Players(Possession, 2).Rating_PrefPerim + 20 Then
+					If roll <= courtPlayers(Possession, 2).Rating_PrefPerim + 20 Then
 						OffenseLocation(4) = 2
 					Else
 						OffenseLocation(8) = 2
@@ -1729,7 +1729,7 @@ Partial Public Class CGameCastEngine
 					OffenseLocation(13) = 5
 				ElseIf BallPosition = 3 Or BallPosition = 13 Then
 					OffenseLocation(2) = 1
-					If roll <= Players(Possession, 2).Rating_PrefPerim + 20 Then
+					If roll <= courtPlayers(Possession, 2).Rating_PrefPerim + 20 Then
 						OffenseLocation(5) = 2
 					Else
 						OffenseLocation(9) = 2
@@ -1856,12 +1856,12 @@ Partial Public Class CGameCastEngine
 			If PlayStage <> 2 Then
 				For k = 1 To 5
 					' PlayerCalled(1) takes spot 1.
-					If Players(Possession, k).PlayerID = Player(Possession).PlayerCalled(1) Then
+					If courtPlayers(Possession, k).PlayerID = teams(Possession).PlayerCalled(1) Then
 						OffenseLocation(1) = k
 					End If
 				Next k
 				For k = 1 To 5
-					If Players(Possession, k).PlayerID = Player(Possession).PlayerCalled(2) Then
+					If courtPlayers(Possession, k).PlayerID = teams(Possession).PlayerCalled(2) Then
 						' The second called player gets one band for post plus dunk and one for
 						' jumper plus drive together. roll2 from 1 to 5 maps to spots 8, 9, 12,
 						' 13, 15 in the first band, and to 6, 7, 10, 11, 14 in the second.
@@ -1869,7 +1869,7 @@ Partial Public Class CGameCastEngine
 						roll = Int(Rnd() * 100) + 1
 						
 						Dim Found As Boolean = False
-						If roll <= Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk Then
+						If roll <= courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk Then
 							
 							Do While Not Found
 								roll2 = Int(5 * Rnd()) + 1
@@ -1890,7 +1890,7 @@ Partial Public Class CGameCastEngine
 								End If
 							Loop
 							
-						ElseIf roll <= (Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk + Players(Possession, k).Rating_PrefJumper + Players(Possession, k).Rating_PrefDrive) Then
+						ElseIf roll <= (courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk + courtPlayers(Possession, k).Rating_PrefJumper + courtPlayers(Possession, k).Rating_PrefDrive) Then
 							
 							Do While Not Found
 								roll2 = Int(5 * Rnd()) + 1
@@ -1922,11 +1922,11 @@ Partial Public Class CGameCastEngine
 					End If
 				Next k
 				For k = 1 To 5
-					If (Players(Possession, k).PlayerID <> Player(Possession).PlayerCalled(1)) And (Players(Possession, k).PlayerID <> Player(Possession).PlayerCalled(2)) Then
+					If (courtPlayers(Possession, k).PlayerID <> teams(Possession).PlayerCalled(1)) And (courtPlayers(Possession, k).PlayerID <> teams(Possession).PlayerCalled(2)) Then
 						roll = Int(Rnd() * 100) + 1
 						
 						Dim Found As Boolean = False
-						If roll <= Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk Then
+						If roll <= courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk Then
 							
 							Do While Not Found
 								' roll2 is 8 to 14, seven spots, so the retry loop always finds a
@@ -1937,7 +1937,7 @@ Partial Public Class CGameCastEngine
 									Found = True
 								End If
 							Loop
-						ElseIf roll <= (Players(Possession, k).Rating_PrefPost + Players(Possession, k).Rating_PrefDunk + Players(Possession, k).Rating_PrefJumper + Players(Possession, k).Rating_PrefDrive) Then
+						ElseIf roll <= (courtPlayers(Possession, k).Rating_PrefPost + courtPlayers(Possession, k).Rating_PrefDunk + courtPlayers(Possession, k).Rating_PrefJumper + courtPlayers(Possession, k).Rating_PrefDrive) Then
 							
 							Do While Not Found
 								' roll2 is 2 to 9.
@@ -1964,18 +1964,18 @@ Partial Public Class CGameCastEngine
 		ElseIf OffenseSet = 12 Then
 			If PlayStage <> 2 Then
 				For k = 1 To 5
-					If Players(Possession, k).PlayerID = Player(Possession).PlayerCalled(1) Then
+					If courtPlayers(Possession, k).PlayerID = teams(Possession).PlayerCalled(1) Then
 						' BallPosition is overwritten at the end from PlayerWithBall, so 6
 						' survives only if no spot holds the carrier.
 						OffenseLocation(6) = k
 						BallPosition = 6
 					End If
-					If Players(Possession, k).PlayerID = Player(Possession).PlayerCalled(2) Then
+					If courtPlayers(Possession, k).PlayerID = teams(Possession).PlayerCalled(2) Then
 						OffenseLocation(10) = k
 					End If
 				Next k
 				For k = 1 To 5
-					If (Players(Possession, k).PlayerID <> Player(Possession).PlayerCalled(1)) And (Players(Possession, k).PlayerID <> Player(Possession).PlayerCalled(2)) Then
+					If (courtPlayers(Possession, k).PlayerID <> teams(Possession).PlayerCalled(1)) And (courtPlayers(Possession, k).PlayerID <> teams(Possession).PlayerCalled(2)) Then
 						' The fixed spots 3, 5, 7, 11, 13 by slot never clash with the called
 						' players' spots 6 and 10.
 						If k = 1 Then
@@ -1995,17 +1995,17 @@ Partial Public Class CGameCastEngine
 		ElseIf OffenseSet = 13 Then
 			If PlayStage <> 2 Then
 				For k = 1 To 5
-					If Players(Possession, k).PlayerID = Player(Possession).PlayerCalled(1) Then
+					If courtPlayers(Possession, k).PlayerID = teams(Possession).PlayerCalled(1) Then
 						OffenseLocation(1) = k
 					End If
-					If Players(Possession, k).PlayerID = Player(Possession).PlayerCalled(2) Then
+					If courtPlayers(Possession, k).PlayerID = teams(Possession).PlayerCalled(2) Then
 						' roll2 is 2 or 3.
 						roll2 = Int(2 * Rnd()) + 2
 						OffenseLocation(roll2) = k
 					End If
 				Next k
 				For k = 1 To 5
-					If (Players(Possession, k).PlayerID <> Player(Possession).PlayerCalled(1)) And (Players(Possession, k).PlayerID <> Player(Possession).PlayerCalled(2)) Then
+					If (courtPlayers(Possession, k).PlayerID <> teams(Possession).PlayerCalled(1)) And (courtPlayers(Possession, k).PlayerID <> teams(Possession).PlayerCalled(2)) Then
 						' The fixed spots 4, 5, 7, 14, 13 by slot stay clear of spots 1 to 3 used
 						' by the called players.
 						If k = 1 Then
@@ -2026,7 +2026,7 @@ Partial Public Class CGameCastEngine
 			For k = 1 To 5
 				' GetLocation gives each slot's spot for this stage. If two slots are given the
 				' same spot, only the later one stays there.
-				OffenseLocation(PlayList.Item(Player(Possession).PlayIDs(OffenseSet - 13)).GetLocation(CShort(k), PlayStage)) = CShort(k)
+				OffenseLocation(PlayList.Item(teams(Possession).PlayIDs(OffenseSet - 13)).GetLocation(CShort(k), PlayStage)) = CShort(k)
 			Next k
 		End If
 		
@@ -2044,10 +2044,10 @@ Partial Public Class CGameCastEngine
 				If OffenseLocation(k) > 0 Then
 					' In man-to-man, each occupied spot gets the defender assigned to its
 					' attacker, so defenders share spots with the men they guard.
-					DefenseLocation(k) = Players(Possession, OffenseLocation(k)).DefendedBy
+					DefenseLocation(k) = courtPlayers(Possession, OffenseLocation(k)).DefendedBy
 				End If
 			Next k
-			Setup_Defense_Alternates()
+			ApplyDoubleTeam()
 		ElseIf DefenseSet = 2 Then
 			' In the zone tables, spots 1 to 5 have their own layout. Any other ball spot uses one
 			' layout for even numbers and another for odd ones.

@@ -23,7 +23,7 @@ Partial Public Class CGameCastEngine
         '   Using Fear or Talk beyond its limit lowers the players' attitude.
         '
 
-        hee(iTeam).MotivatesUsed(iMotivation) += CShort(1)
+        teams(iTeam).MotivatesUsed(iMotivation) += CShort(1)
 
         '   First...do no target a single player
         If iTarget = 0 Then
@@ -32,13 +32,13 @@ Partial Public Class CGameCastEngine
                 ' The usage counter was already incremented above, so this check counts the
                 ' current use: the second Fear still passes and the third falls to the over-limit
                 ' branch. Talk at 5 and Bribe at 10 work the same way.
-                If hee(iTeam).MotivatesUsed(iMotivation) <= 2 Then
+                If teams(iTeam).MotivatesUsed(iMotivation) <= 2 Then
                     iRnd = CInt(Int(Rnd() * 100) + 1)
                     ' Team Fear splits as 1-25 boost (25%), 26-69 nothing, and 70-100 cut plus one
                     ' attitude point per player (31%).
                     If iRnd <= 25 Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 .Rating_Athletic = CShort(Int(.Rating_Athletic * 1.05))
                                 .Rating_Block = CShort(Int(.Rating_Block * 1.05))
                                 .Rating_Defender = CShort(Int(.Rating_Defender * 1.05))
@@ -53,8 +53,8 @@ Partial Public Class CGameCastEngine
                             End With
                         Next z
                     ElseIf iRnd >= 70 Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 .Rating_Athletic = CShort(Int(.Rating_Athletic * 0.95))
                                 .Rating_Block = CShort(Int(.Rating_Block * 0.95))
                                 .Rating_Defender = CShort(Int(.Rating_Defender * 0.95))
@@ -74,8 +74,8 @@ Partial Public Class CGameCastEngine
                     End If
                 Else
                     '   Over the limit of allowed usages
-                    For z = 1 To hee(iTeam).NumPlayers
-                        With hef(iTeam, z)
+                    For z = 1 To teams(iTeam).NumPlayers
+                        With rosterPlayers(iTeam, z)
                             ' Over the limit, each player rolls separately: 1-20 loses 2 attitude,
                             ' 21-60 loses 1, and 61-100 is unaffected.
                             iRnd = CInt(Int(Rnd() * 100) + 1)
@@ -94,13 +94,13 @@ Partial Public Class CGameCastEngine
 
                 '   Talk
             ElseIf iMotivation = 2 Then
-                If hee(iTeam).MotivatesUsed(iMotivation) <= 5 Then
+                If teams(iTeam).MotivatesUsed(iMotivation) <= 5 Then
                     iRnd = CInt(Int(Rnd() * 100) + 1)
                     ' Team Talk boosts on 1-25 (25%) and cuts ratings on 90-100 (11%) without
                     ' touching attitude.
                     If iRnd <= 25 Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 .Rating_Athletic = CShort(Int(.Rating_Athletic * 1.03))
                                 .Rating_Block = CShort(Int(.Rating_Block * 1.03))
                                 .Rating_Defender = CShort(Int(.Rating_Defender * 1.03))
@@ -115,8 +115,8 @@ Partial Public Class CGameCastEngine
                             End With
                         Next z
                     ElseIf iRnd >= 90 Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 .Rating_Athletic = CShort(Int(.Rating_Athletic * 0.97))
                                 .Rating_Block = CShort(Int(.Rating_Block * 0.97))
                                 .Rating_Defender = CShort(Int(.Rating_Defender * 0.97))
@@ -135,8 +135,8 @@ Partial Public Class CGameCastEngine
                     End If
                 Else
                     '   Over the limit of allowed usages
-                    For z = 1 To hee(iTeam).NumPlayers
-                        With hef(iTeam, z)
+                    For z = 1 To teams(iTeam).NumPlayers
+                        With rosterPlayers(iTeam, z)
                             ' Over-limit Talk costs every player one attitude point with no roll.
                             PlayerList.Item(.PlayerID).AttitudeC -= 1
                         End With
@@ -147,11 +147,11 @@ Partial Public Class CGameCastEngine
             ElseIf iMotivation = 3 Then
                 ' Bribe has no else branch, so a Bribe past its tenth use changes nothing. A Bribe
                 ' on the whole team never lowers ratings or attitude.
-                If hee(iTeam).MotivatesUsed(iMotivation) <= 10 Then
+                If teams(iTeam).MotivatesUsed(iMotivation) <= 10 Then
                     iRnd = CInt(Int(Rnd() * 100) + 1)
                     If iRnd <= 20 Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 .Rating_Athletic = CShort(Int(.Rating_Athletic * 1.02))
                                 .Rating_Block = CShort(Int(.Rating_Block * 1.02))
                                 .Rating_Defender = CShort(Int(.Rating_Defender * 1.02))
@@ -170,8 +170,8 @@ Partial Public Class CGameCastEngine
             End If
         Else
             '   Targeted player
-            For z = 1 To hee(iTeam).NumPlayers
-                With hef(iTeam, z)
+            For z = 1 To teams(iTeam).NumPlayers
+                With rosterPlayers(iTeam, z)
                     ' If iTarget matches no PlayerID on this roster, iTarg and iUB stay 0. Every
                     ' later branch then finds no matching player, so only the usage count changes.
                     If .PlayerID = iTarget Then
@@ -212,11 +212,11 @@ Partial Public Class CGameCastEngine
 
             ' The targeted Fear cut costs 2 attitude points where the team version costs 1.
             If iMotivation = 1 Then
-                If hee(iTeam).MotivatesUsed(iMotivation) <= 2 Then
+                If teams(iTeam).MotivatesUsed(iMotivation) <= 2 Then
                     iRnd = CInt(Int(Rnd() * 100) + 1)
                     If iRnd <= iTarg Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = CShort(Int(.Rating_Athletic * 1.05))
                                     .Rating_Block = CShort(Int(.Rating_Block * 1.05))
@@ -233,8 +233,8 @@ Partial Public Class CGameCastEngine
                             End With
                         Next z
                     ElseIf iRnd >= iUB Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = CShort(Int(.Rating_Athletic * 0.95))
                                     .Rating_Block = CShort(Int(.Rating_Block * 0.95))
@@ -259,8 +259,8 @@ Partial Public Class CGameCastEngine
                 Else
                     '   Over the limit of allowed usages
 
-                    For z = 1 To hee(iTeam).NumPlayers
-                        With hef(iTeam, z)
+                    For z = 1 To teams(iTeam).NumPlayers
+                        With rosterPlayers(iTeam, z)
                             If .PlayerID = iTarget Then
                                 ' A targeted player over the Fear limit loses 3 attitude on 1-20
                                 ' and 2 on 21-60. Both are harsher than the team version.
@@ -278,11 +278,11 @@ Partial Public Class CGameCastEngine
                 End If
 
             ElseIf iMotivation = 2 Then
-                If hee(iTeam).MotivatesUsed(iMotivation) <= 5 Then
+                If teams(iTeam).MotivatesUsed(iMotivation) <= 5 Then
                     iRnd = CInt(Int(Rnd() * 100) + 1)
                     If iRnd <= iTarg Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = CShort(Int(.Rating_Athletic * 1.03))
                                     .Rating_Block = CShort(Int(.Rating_Block * 1.03))
@@ -299,8 +299,8 @@ Partial Public Class CGameCastEngine
                             End With
                         Next z
                     ElseIf iRnd >= iUB + 20 Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = CShort(Int(.Rating_Athletic * 0.97))
                                     .Rating_Block = CShort(Int(.Rating_Block * 0.97))
@@ -324,8 +324,8 @@ Partial Public Class CGameCastEngine
                     End If
                 Else
                     '   Over the limit of allowed usages
-                    For z = 1 To hee(iTeam).NumPlayers
-                        With hef(iTeam, z)
+                    For z = 1 To teams(iTeam).NumPlayers
+                        With rosterPlayers(iTeam, z)
                             If .PlayerID = iTarget Then
                                 ' Over-limit targeted Talk costs one attitude point with no roll,
                                 ' the same as the team version.
@@ -336,13 +336,13 @@ Partial Public Class CGameCastEngine
                 End If
 
             ElseIf iMotivation = 3 Then
-                If hee(iTeam).MotivatesUsed(iMotivation) <= 10 Then
+                If teams(iTeam).MotivatesUsed(iMotivation) <= 10 Then
                     iRnd = CInt(Int(Rnd() * 100) + 1)
                     ' A targeted Bribe succeeds 5 points less often than Fear or Talk, for example
                     ' 25% at Personality 80 or higher and 10% for the lowest band.
                     If iRnd <= iTarg - 5 Then
-                        For z = 1 To hee(iTeam).NumPlayers
-                            With hef(iTeam, z)
+                        For z = 1 To teams(iTeam).NumPlayers
+                            With rosterPlayers(iTeam, z)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = CShort(Int(.Rating_Athletic * 1.02))
                                     .Rating_Block = CShort(Int(.Rating_Block * 1.02))
@@ -373,14 +373,14 @@ Partial Public Class CGameCastEngine
         End If
 
         '   Bound Checker
-        For z = 1 To hee(iTeam).NumPlayers
+        For z = 1 To teams(iTeam).NumPlayers
             ' The clamp must run after every adjustment above, because the subtractions can take
             ' AttitudeC below 0 first. It only visits players on iTeam's roster, which is the only
             ' team this method changes.
-            If PlayerList.Item(hef(iTeam, z).PlayerID).AttitudeC < 0 Then
-                PlayerList.Item(hef(iTeam, z).PlayerID).AttitudeC = 0
-            ElseIf PlayerList.Item(hef(iTeam, z).PlayerID).AttitudeC > 100 Then
-                PlayerList.Item(hef(iTeam, z).PlayerID).AttitudeC = 100
+            If PlayerList.Item(rosterPlayers(iTeam, z).PlayerID).AttitudeC < 0 Then
+                PlayerList.Item(rosterPlayers(iTeam, z).PlayerID).AttitudeC = 0
+            ElseIf PlayerList.Item(rosterPlayers(iTeam, z).PlayerID).AttitudeC > 100 Then
+                PlayerList.Item(rosterPlayers(iTeam, z).PlayerID).AttitudeC = 100
             End If
         Next z
 

@@ -8,8 +8,6 @@ Partial Public Class CGameCastEngine
 	''' The first index is the side: 0 is home and 1 is the visitor, the same as Possession,
 	''' Defenders and the label arrays.
 	''' </summary>
-	Private PlayerOnCourt(,) As CGamePlayer
-	Private GameTeam() As CGameTeam
 	
 	Private labTeamSet As System.Windows.Forms.Label()
 	Private labOffensePace As System.Windows.Forms.TextBox()
@@ -35,19 +33,19 @@ Partial Public Class CGameCastEngine
 		ElseIf sSound = "dunk" Then 
 			PlayInGameNonLoopSound(False, "\audio\ingame\dunk.wav", sSound)
 			' Home baskets add a cheer plus the ball handler's name clip.
-			If GameState.Possession = 0 Then
+			If GameClock.Possession = 0 Then
 				ProcessSound("cheer")
 				ProcessSound("homeplayer")
 			End If
 		ElseIf sSound = "layup" Then 
 			PlayInGameNonLoopSound(False, "\audio\ingame\dunk.wav", sSound)
-			If GameState.Possession = 0 Then
+			If GameClock.Possession = 0 Then
 				ProcessSound("cheer")
 				ProcessSound("homeplayer")
 			End If
 		ElseIf sSound = "make" Then 
 			PlayInGameNonLoopSound(False, "\audio\ingame\made1.wav", sSound)
-			If GameState.Possession = 0 Then
+			If GameClock.Possession = 0 Then
 				ProcessSound("cheer")
 				ProcessSound("homeplayer")
 			End If
@@ -79,9 +77,9 @@ Partial Public Class CGameCastEngine
 				ElseIf iSelect = 4 Then 
 					PlayInGameNonLoopSound(False, "\audio\ingame\chant2.wav", sSound)
 				ElseIf iSelect = 5 Then 
-					If GameState.Possession = 0 Then
-						If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/team" & TeamList.Item(GameTeam(0).TeamID).GetTeamAbbrev & "chant.wav") Then
-							PlayInGameNonLoopSound(False, "/audio/ingame/team" & TeamList.Item(GameTeam(0).TeamID).GetTeamAbbrev & "chant.wav", sSound)
+					If GameClock.Possession = 0 Then
+						If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/team" & TeamList.Item(teams(0).TeamID).GetTeamAbbrev & "chant.wav") Then
+							PlayInGameNonLoopSound(False, "/audio/ingame/team" & TeamList.Item(teams(0).TeamID).GetTeamAbbrev & "chant.wav", sSound)
 						Else
 							PlayInGameNonLoopSound(False, "\audio\ingame\chant1.wav", sSound)
 						End If
@@ -93,8 +91,8 @@ Partial Public Class CGameCastEngine
 		ElseIf sSound = "homeplayer" Then 
 			' The clip is named from the lowercased first and last name of the possessing side's
 			' ball handler. If no such file exists, nothing plays.
-			If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/" & LCase(PlayerOnCourt(GameState.Possession, GameState.PlayerWithBall).FirstName) & "_" & LCase(PlayerOnCourt(GameState.Possession, GameState.PlayerWithBall).LastName) & ".wav") Then
-				PlayInGameNonLoopSound(False, "/audio/ingame/" & LCase(PlayerOnCourt(GameState.Possession, GameState.PlayerWithBall).FirstName) & "_" & LCase(PlayerOnCourt(GameState.Possession, GameState.PlayerWithBall).LastName) & ".wav", sSound)
+			If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/" & LCase(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).FirstName) & "_" & LCase(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).LastName) & ".wav") Then
+				PlayInGameNonLoopSound(False, "/audio/ingame/" & LCase(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).FirstName) & "_" & LCase(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).LastName) & ".wav", sSound)
 			End If
 		End If
 		
@@ -102,14 +100,14 @@ Partial Public Class CGameCastEngine
 	Public ReadOnly Property IsEndOfGame() As Boolean
 		Get
 			
-			IsEndOfGame = GameState.IsEndOfGame
+			IsEndOfGame = GameClock.IsEndOfGame
 			
 		End Get
 	End Property
 	Public ReadOnly Property IsStartOfGame() As Boolean
 		Get
 			
-			IsStartOfGame = GameState.IsStartOfGame
+			IsStartOfGame = GameClock.IsStartOfGame
 			
 		End Get
 	End Property
@@ -119,23 +117,23 @@ Partial Public Class CGameCastEngine
 			' Reading this property also changes the screen. At a dead ball it shows Play and
 			' enables each timeout button whose side has a control value of 1 and timeouts left.
 			' It never disables them.
-			IsDeadball = GameState.IsDeadball
+			IsDeadball = GameClock.IsDeadball
 			
-			If GameState.IsDeadball Then
+			If GameClock.IsDeadball Then
 				frmTopBar.butPlay.Visible = True
 				If HomeControl = 1 Then
-					If GameState.HomeFullTimeOuts > 0 Then
+					If GameClock.HomeFullTimeOuts > 0 Then
 						frmTopBar.butFullTimeout0.Enabled = True
 					End If
-					If GameState.Home30sTimeOuts > 0 Then
+					If GameClock.Home30sTimeOuts > 0 Then
 						frmTopBar.but30Timeout0.Enabled = True
 					End If
 				End If
 				If VisitorControl = 1 Then
-					If GameState.AwayFullTimeOuts > 0 Then
+					If GameClock.AwayFullTimeOuts > 0 Then
 						frmTopBar.butFullTimeout1.Enabled = True
 					End If
-					If GameState.Away30sTimeOuts > 0 Then
+					If GameClock.Away30sTimeOuts > 0 Then
 						frmTopBar.but30Timeout1.Enabled = True
 					End If
 				End If
@@ -146,14 +144,14 @@ Partial Public Class CGameCastEngine
 	Public ReadOnly Property Minutes() As Short
 		Get
 			
-			Minutes = GameState.Minutes
+			Minutes = GameClock.Minutes
 			
 		End Get
 	End Property
 	Public ReadOnly Property Half() As Short
 		Get
 			
-			Half = GameState.Half
+			Half = GameClock.Half
 			
 		End Get
 	End Property
@@ -161,18 +159,18 @@ Partial Public Class CGameCastEngine
         ' Only the players in slot 5 are compared. A gap over 6 wins outright. A gap of 4-6 gives
         ' the taller side two chances in three, since a draw of 0 or 1 goes to them and 2 goes to
         ' the other side.
-        If PlayerOnCourt(0, 5).Height - PlayerOnCourt(1, 5).Height > 6 Then
+        If courtPlayers(0, 5).Height - courtPlayers(1, 5).Height > 6 Then
             GetJumpBall = 0
-        ElseIf PlayerOnCourt(1, 5).Height - PlayerOnCourt(0, 5).Height > 6 Then
+        ElseIf courtPlayers(1, 5).Height - courtPlayers(0, 5).Height > 6 Then
             GetJumpBall = 1
-        ElseIf PlayerOnCourt(0, 5).Height - PlayerOnCourt(1, 5).Height > 3 And PlayerOnCourt(0, 5).Height - PlayerOnCourt(1, 5).Height <= 6 Then
+        ElseIf courtPlayers(0, 5).Height - courtPlayers(1, 5).Height > 3 And courtPlayers(0, 5).Height - courtPlayers(1, 5).Height <= 6 Then
             GetJumpBall = Int(3 * Rnd)
             If GetJumpBall = 2 Then
                 GetJumpBall = 1
             Else
                 GetJumpBall = 0
             End If
-        ElseIf PlayerOnCourt(1, 5).Height - PlayerOnCourt(0, 5).Height > 3 And PlayerOnCourt(1, 5).Height - PlayerOnCourt(0, 5).Height <= 6 Then
+        ElseIf courtPlayers(1, 5).Height - courtPlayers(0, 5).Height > 3 And courtPlayers(1, 5).Height - courtPlayers(0, 5).Height <= 6 Then
             GetJumpBall = Int(3 * Rnd)
             If GetJumpBall = 2 Then
                 GetJumpBall = 0
@@ -210,44 +208,44 @@ Partial Public Class CGameCastEngine
 
         ' Presses are considered only when BallPosition is 0 and no inbound is pending. Everywhere
         ' else the half-court selection decides.
-        If GameState.BallPosition = 0 And Not GameState.IsInbounds Then
-            If Val(labDefensePressure(GameState.Defenders).Text) > 1 Then
+        If GameClock.BallPosition = 0 And Not GameClock.IsInbounds Then
+            If Val(labDefensePressure(GameClock.Defenders).Text) > 1 Then
                 DefenseRan = Int(Rnd() * 100) + 1
-                If Val(labDefensePressure(GameState.Defenders).Text) = 10 Then
+                If Val(labDefensePressure(GameClock.Defenders).Text) = 10 Then
                     PlayPress = True
-                ElseIf Val(labDefensePressure(GameState.Defenders).Text) >= 8 Then
+                ElseIf Val(labDefensePressure(GameClock.Defenders).Text) >= 8 Then
                     If DefenseRan <= 75 Then
                         PlayPress = True
                     End If
-                ElseIf Val(labDefensePressure(GameState.Defenders).Text) >= 6 Then
+                ElseIf Val(labDefensePressure(GameClock.Defenders).Text) >= 6 Then
                     If DefenseRan <= 50 Then
                         PlayPress = True
                     End If
-                ElseIf Val(labDefensePressure(GameState.Defenders).Text) >= 4 Then
+                ElseIf Val(labDefensePressure(GameClock.Defenders).Text) >= 4 Then
                     If DefenseRan <= 25 Then
                         PlayPress = True
                     End If
-                ElseIf Val(labDefensePressure(GameState.Defenders).Text) >= 2 Then
+                ElseIf Val(labDefensePressure(GameClock.Defenders).Text) >= 2 Then
                     ' At pressure 2-3 the team presses only late in the second half or later. With
                     ' 2-3 minutes left it must trail by 4 or more; with 1 minute or less, any
                     ' deficit will do.
-                    If GameState.Half >= 2 And (GameState.Minutes <= 3 And GameState.Minutes > 1) Then
-                        If GameState.Defenders = 0 Then
-                            If GameState.ScoreHome + 3 < GameState.ScoreAway Then
+                    If GameClock.Half >= 2 And (GameClock.Minutes <= 3 And GameClock.Minutes > 1) Then
+                        If GameClock.Defenders = 0 Then
+                            If GameClock.ScoreHome + 3 < GameClock.ScoreAway Then
                                 PlayPress = True
                             End If
                         Else
-                            If GameState.ScoreAway + 3 < GameState.ScoreHome Then
+                            If GameClock.ScoreAway + 3 < GameClock.ScoreHome Then
                                 PlayPress = True
                             End If
                         End If
-                    ElseIf GameState.Half >= 2 And GameState.Minutes <= 1 Then
-                        If GameState.Defenders = 0 Then
-                            If GameState.ScoreHome < GameState.ScoreAway Then
+                    ElseIf GameClock.Half >= 2 And GameClock.Minutes <= 1 Then
+                        If GameClock.Defenders = 0 Then
+                            If GameClock.ScoreHome < GameClock.ScoreAway Then
                                 PlayPress = True
                             End If
                         Else
-                            If GameState.ScoreAway < GameState.ScoreHome Then
+                            If GameClock.ScoreAway < GameClock.ScoreHome Then
                                 PlayPress = True
                             End If
                         End If
@@ -256,30 +254,30 @@ Partial Public Class CGameCastEngine
                 If PlayPress = True Then
                     ' A pressure selection of 11 draws a press from the team's weights. Any other
                     ' value is used directly as the set number.
-                    If labPressureSel(GameState.Defenders).SelectedValue = 11 Then
+                    If labPressureSel(GameClock.Defenders).SelectedValue = 11 Then
                         PlayZone = True
                     Else
-                        iDefenseSet = CShort(labPressureSel(GameState.Defenders).SelectedValue)
+                        iDefenseSet = CShort(labPressureSel(GameClock.Defenders).SelectedValue)
                     End If
                 Else
-                    If labDefenseSel(GameState.Defenders).SelectedValue = 0 Then
+                    If labDefenseSel(GameClock.Defenders).SelectedValue = 0 Then
                         PlayDefense = True
                     Else
-                        iDefenseSet = CShort(labDefenseSel(GameState.Defenders).SelectedValue)
+                        iDefenseSet = CShort(labDefenseSel(GameClock.Defenders).SelectedValue)
                     End If
                 End If
             Else
-                If labDefenseSel(GameState.Defenders).SelectedValue = 0 Then
+                If labDefenseSel(GameClock.Defenders).SelectedValue = 0 Then
                     PlayDefense = True
                 Else
-                    iDefenseSet = CShort(labDefenseSel(GameState.Defenders).SelectedValue)
+                    iDefenseSet = CShort(labDefenseSel(GameClock.Defenders).SelectedValue)
                 End If
             End If
         Else
-            If labDefenseSel(GameState.Defenders).SelectedValue = 0 Then
+            If labDefenseSel(GameClock.Defenders).SelectedValue = 0 Then
                 PlayDefense = True
             Else
-                iDefenseSet = CShort(labDefenseSel(GameState.Defenders).SelectedValue)
+                iDefenseSet = CShort(labDefenseSel(GameClock.Defenders).SelectedValue)
             End If
         End If
 
@@ -291,7 +289,7 @@ Partial Public Class CGameCastEngine
             ' A new half-court set is drawn on 20% of calls, or when the last defense was none (0)
             ' or a press (above 5). Otherwise the team keeps its last set, so half-court defenses
             ' tend to persist.
-            If DefenseRan <= 20 Or GameTeam(GameState.Defenders).LastDefense = 0 Or GameTeam(GameState.Defenders).LastDefense > 5 Then
+            If DefenseRan <= 20 Or teams(GameClock.Defenders).LastDefense = 0 Or teams(GameClock.Defenders).LastDefense > 5 Then
                 ' DETERMINE THE TYPE OF DEFENSE AND EMPLOYMENT
                 DefenseRan = Int(Rnd() * 100) + 1
                 rangeMax = 0
@@ -300,8 +298,8 @@ Partial Public Class CGameCastEngine
                     ' range that covers it. For example, weights 50,30,10,10,0 give
                     ' 50,80,90,100,100, so a roll of 85 picks set 3. If the weights total less
                     ' than 100, rolls above the total fall through to set 1.
-                    defenseRangeMax(i) = GameTeam(GameState.Defenders).DefensiveSets(i) + rangeMax
-                    rangeMax = rangeMax + GameTeam(GameState.Defenders).DefensiveSets(i)
+                    defenseRangeMax(i) = teams(GameClock.Defenders).DefensiveSets(i) + rangeMax
+                    rangeMax = rangeMax + teams(GameClock.Defenders).DefensiveSets(i)
                     Next i
                 If DefenseRan <= defenseRangeMax(1) Then
                     iDefenseSet = 1
@@ -318,7 +316,7 @@ Partial Public Class CGameCastEngine
                 End If
             Else
                 ' OR, STICK WITH THE PLAYED DEFENSE
-                iDefenseSet = GameTeam(GameState.Defenders).LastDefense
+                iDefenseSet = teams(GameClock.Defenders).LastDefense
             End If
         ElseIf PlayZone Then
             DefenseRan = Int(Rnd() * 100) + 1
@@ -326,8 +324,8 @@ Partial Public Class CGameCastEngine
             For i = 1 To 5
                 ' The same cumulative draw is used for presses with DefensiveSets(6..10). A roll
                 ' above their total falls to Man Press (6).
-                defenseRangeMax(i) = GameTeam(GameState.Defenders).DefensiveSets(i + 5) + rangeMax
-                rangeMax = rangeMax + GameTeam(GameState.Defenders).DefensiveSets(i + 5)
+                defenseRangeMax(i) = teams(GameClock.Defenders).DefensiveSets(i + 5) + rangeMax
+                rangeMax = rangeMax + teams(GameClock.Defenders).DefensiveSets(i + 5)
             Next i
             If DefenseRan <= defenseRangeMax(1) Then
                 iDefenseSet = 6
@@ -348,20 +346,20 @@ Partial Public Class CGameCastEngine
         ' control value is 0 has any half-court set replaced by Man Press (6). Presses chosen
         ' above are left alone.
         If iDefenseSet <= 5 Then
-            If GameTeam(GameState.Defenders).IntFoul = 1 And (GameState.BallPosition = 0 And Not GameState.IsInbounds) Then
-                If GameState.Defenders = 0 And HomeControl = 0 Then
+            If teams(GameClock.Defenders).IntFoul = 1 And (GameClock.BallPosition = 0 And Not GameClock.IsInbounds) Then
+                If GameClock.Defenders = 0 And HomeControl = 0 Then
                     iDefenseSet = 6
-                ElseIf GameState.Defenders = 1 And VisitorControl = 0 Then
+                ElseIf GameClock.Defenders = 1 And VisitorControl = 0 Then
                     iDefenseSet = 6
                 End If
             End If
         End If
         ' This value feeds the keep-or-redraw check above on the next call, so it must be stored
         ' before returning.
-        GameTeam(GameState.Defenders).LastDefense = iDefenseSet
+        teams(GameClock.Defenders).LastDefense = iDefenseSet
 
 
-        With labTeamSet(GameState.Defenders)
+        With labTeamSet(GameClock.Defenders)
 
             If iDefenseSet = 1 Then
                 .Text = "Man-to-Man"
@@ -399,43 +397,43 @@ Partial Public Class CGameCastEngine
 		
 		Aggressive = True
 		If Aggressive Then
-			If Val(labDefensivePressure(GameState.Defenders).Text) <= 1 Then
+			If Val(labDefensivePressure(GameClock.Defenders).Text) <= 1 Then
 				MediumAgg = 80
 				HardAgg = 20
 				iDefensePressure = 0
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 2 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 2 Then
 				MediumAgg = 60
 				HardAgg = 30
 				iDefensePressure = 10
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 3 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 3 Then
 				MediumAgg = 40
 				HardAgg = 40
 				iDefensePressure = 20
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 4 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 4 Then
 				MediumAgg = 30
 				HardAgg = 50
 				iDefensePressure = 20
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 5 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 5 Then
 				MediumAgg = 25
 				HardAgg = 55
 				iDefensePressure = 20
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 6 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 6 Then
 				MediumAgg = 20
 				HardAgg = 55
 				iDefensePressure = 25
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 7 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 7 Then
 				MediumAgg = 20
 				HardAgg = 40
 				iDefensePressure = 40
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 8 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 8 Then
 				MediumAgg = 20
 				HardAgg = 50
 				iDefensePressure = 30
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) = 9 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) = 9 Then
 				MediumAgg = 10
 				HardAgg = 30
 				iDefensePressure = 60
-			ElseIf Val(labDefensivePressure(GameState.Defenders).Text) <= 10 Then
+			ElseIf Val(labDefensivePressure(GameClock.Defenders).Text) <= 10 Then
 				MediumAgg = 0
 				HardAgg = 20
 				iDefensePressure = 80
@@ -468,61 +466,61 @@ Partial Public Class CGameCastEngine
 		
 		Aggressive = True
 		If Aggressive Then
-			If Val(labOffensePace(GameState.Possession).Text) <= 1 Then
+			If Val(labOffensePace(GameClock.Possession).Text) <= 1 Then
 				Slow = 60
 				Med = 35
 				Fast = 5
 				Hurry = 0
 				Instant = 0
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 2 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 2 Then
 				Slow = 50
 				Med = 35
 				Fast = 10
 				Hurry = 5
 				Instant = 0
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 3 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 3 Then
 				Slow = 40
 				Med = 35
 				Fast = 15
 				Hurry = 5
 				Instant = 5
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 4 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 4 Then
 				Slow = 35
 				Med = 30
 				Fast = 20
 				Hurry = 10
 				Instant = 5
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 5 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 5 Then
 				Slow = 25
 				Med = 30
 				Fast = 20
 				Hurry = 10
 				Instant = 15
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 6 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 6 Then
 				Slow = 20
 				Med = 25
 				Fast = 20
 				Hurry = 15
 				Instant = 20
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 7 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 7 Then
 				Slow = 15
 				Med = 20
 				Fast = 15
 				Hurry = 20
 				Instant = 30
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 8 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 8 Then
 				Slow = 10
 				Med = 15
 				Fast = 15
 				Hurry = 15
 				Instant = 45
-			ElseIf Val(labOffensePace(GameState.Possession).Text) = 9 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) = 9 Then
 				Slow = 5
 				Med = 10
 				Fast = 15
 				Hurry = 20
 				Instant = 50
-			ElseIf Val(labOffensePace(GameState.Possession).Text) >= 10 Then
+			ElseIf Val(labOffensePace(GameClock.Possession).Text) >= 10 Then
 				Slow = 5
 				Med = 5
 				Fast = 10
@@ -546,13 +544,13 @@ Partial Public Class CGameCastEngine
 			
 			' A team trailing late by more than Minutes*2+8 is forced to pace 5. For example, with
 			' 2 minutes left a deficit of 13 or more triggers it; at 0 minutes, 9 or more.
-			If GameState.Half >= 2 And GameState.Minutes < 3 Then
-				If GameState.Possession = 0 Then
-					If GameState.ScoreAway - GameState.ScoreHome > GameState.Minutes * 2 + 8 Then
+			If GameClock.Half >= 2 And GameClock.Minutes < 3 Then
+				If GameClock.Possession = 0 Then
+					If GameClock.ScoreAway - GameClock.ScoreHome > GameClock.Minutes * 2 + 8 Then
 						GetOffensePace = 5
 					End If
 				Else
-					If GameState.ScoreHome - GameState.ScoreAway > GameState.Minutes * 2 + 8 Then
+					If GameClock.ScoreHome - GameClock.ScoreAway > GameClock.Minutes * 2 + 8 Then
 						GetOffensePace = 5
 					End If
 				End If
@@ -575,22 +573,22 @@ Partial Public Class CGameCastEngine
 			OffenseRan = Int(Rnd() * 100) + 1
 			' Against man-to-man, a roll at or under the team's threes percentage, or the
 			' ShootThrees flag, means no set (0).
-			If OffenseRan <= Val(labOffenseThrees(GameState.Possession).Text) Or GameTeam(GameState.Possession).ShootThrees = 1 Then
+			If OffenseRan <= Val(labOffenseThrees(GameClock.Possession).Text) Or teams(GameClock.Possession).ShootThrees = 1 Then
 				iOffenseSet = 0
-			ElseIf labOffensiveSel(GameState.Possession).SelectedValue = 0 Then 
+			ElseIf labOffensiveSel(GameClock.Possession).SelectedValue = 0 Then 
 				RunPlay = True
 			Else
-				iOffenseSet = CShort(labOffensiveSel(GameState.Possession).SelectedValue)
+				iOffenseSet = CShort(labOffensiveSel(GameClock.Possession).SelectedValue)
 			End If
-		ElseIf labOffensiveSel(GameState.Possession).SelectedValue = 0 Then 
+		ElseIf labOffensiveSel(GameClock.Possession).SelectedValue = 0 Then 
 			OffenseRan = Int(Rnd() * 100) + 1
-			If OffenseRan <= Val(labOffenseThrees(GameState.Possession).Text) Then
+			If OffenseRan <= Val(labOffenseThrees(GameClock.Possession).Text) Then
 				iOffenseSet = 0
 			Else
 				RunPlay = True
 			End If
 		Else
-			iOffenseSet = CShort(labOffensiveSel(GameState.Possession).SelectedValue)
+			iOffenseSet = CShort(labOffensiveSel(GameClock.Possession).SelectedValue)
 		End If
 		
 		' DETERMINE PLAY SET
@@ -598,7 +596,7 @@ Partial Public Class CGameCastEngine
 			If CurrentPlay.DefenseSet = 1 Then
 				OffenseSetAdd = 0
 				For GetOffenseSet_i = 1 To 7
-					OffenseSetAdd = OffenseSetAdd + GameTeam(GameState.Possession).OffensiveSets(GetOffenseSet_i)
+					OffenseSetAdd = OffenseSetAdd + teams(GameClock.Possession).OffensiveSets(GetOffenseSet_i)
 				Next GetOffenseSet_i
 				' The roll runs from 1 to the weight total. For example, weights 3,0,2 (rest 0)
 				' total 5, and a roll of 4 lands in set 3. Setting the loop variable to 7 ends the
@@ -607,7 +605,7 @@ Partial Public Class CGameCastEngine
 				OffenseRan = Int(Rnd() * OffenseSetAdd) + 1
 				OffenseSetAdd = 0
 				For GetOffenseSet_i = 1 To 7
-					OffenseSetAdd = OffenseSetAdd + GameTeam(GameState.Possession).OffensiveSets(GetOffenseSet_i)
+					OffenseSetAdd = OffenseSetAdd + teams(GameClock.Possession).OffensiveSets(GetOffenseSet_i)
 					If OffenseRan <= OffenseSetAdd Then
 						iOffenseSet = GetOffenseSet_i
 						GetOffenseSet_i = 7
@@ -629,7 +627,7 @@ Partial Public Class CGameCastEngine
 		' When the offense's control value is 0, zones 2-5 always get the matching zone offense.
 		' This overrides both a fixed selection and the three-point roll. Against man-to-man or a
 		' press, the set chosen above stands.
-		If GameState.Possession = 0 And HomeControl = 0 Then
+		If GameClock.Possession = 0 And HomeControl = 0 Then
 			If CurrentPlay.DefenseSet = 2 Then
 				iOffenseSet = 9
 			ElseIf CurrentPlay.DefenseSet = 3 Then 
@@ -637,7 +635,7 @@ Partial Public Class CGameCastEngine
 			ElseIf (CurrentPlay.DefenseSet = 4) Or (CurrentPlay.DefenseSet = 5) Then 
 				iOffenseSet = 10
 			End If
-		ElseIf GameState.Possession = 1 And VisitorControl = 0 Then 
+		ElseIf GameClock.Possession = 1 And VisitorControl = 0 Then 
 			If CurrentPlay.DefenseSet = 2 Then
 				iOffenseSet = 9
 			ElseIf CurrentPlay.DefenseSet = 3 Then 
@@ -648,9 +646,9 @@ Partial Public Class CGameCastEngine
 		End If
 		
 		' DON'T CALL A SET IF THE BALL IS TIED UP BECAUSE OF AN INBOUND SITUATION
-		If GameState.PlayerWithBall > 1 And GameState.IsInbounds And CurrentPlay.OffenseSet <= 7 Then iOffenseSet = 0
+		If GameClock.PlayerWithBall > 1 And GameClock.IsInbounds And CurrentPlay.OffenseSet <= 7 Then iOffenseSet = 0
 		
-		If GameTeam(GameState.Possession).PlayCalled > 0 Then
+		If teams(GameClock.Possession).PlayCalled > 0 Then
 			CurrentPlay.SpecificPlay = True
 		Else
 			CurrentPlay.SpecificPlay = False
@@ -658,7 +656,7 @@ Partial Public Class CGameCastEngine
 		
 		' This is also true when neither side called a play (both 0), as long as their
 		' PlayerCalled(2) entries agree.
-		If GameTeam(GameState.Possession).PlayCalled = GameTeam(GameState.Defenders).PlayCalled And GameTeam(GameState.Possession).PlayerCalled(2) = GameTeam(GameState.Defenders).PlayerCalled(2) Then
+		If teams(GameClock.Possession).PlayCalled = teams(GameClock.Defenders).PlayCalled And teams(GameClock.Possession).PlayerCalled(2) = teams(GameClock.Defenders).PlayerCalled(2) Then
 			CurrentPlay.MatchedPlay = True
 		Else
 			CurrentPlay.MatchedPlay = False
@@ -666,9 +664,9 @@ Partial Public Class CGameCastEngine
 		
 		' A called play takes set numbers 11 and up. Both teams' calls are cleared after every
 		' use, so a call applies to one possession only.
-		If GameTeam(GameState.Possession).PlayCalled > 0 Then iOffenseSet = GameTeam(GameState.Possession).PlayCalled + 10
-		GameTeam(GameState.Possession).PlayCalled = 0
-		GameTeam(GameState.Defenders).PlayCalled = 0
+		If teams(GameClock.Possession).PlayCalled > 0 Then iOffenseSet = teams(GameClock.Possession).PlayCalled + 10
+		teams(GameClock.Possession).PlayCalled = 0
+		teams(GameClock.Defenders).PlayCalled = 0
 		CurrentPlay.PlayStage = 1
 		' Only sets 1-10 get a version from 1 to 4. No set (0) and called plays (11+) get version
 		' 0.
@@ -678,7 +676,7 @@ Partial Public Class CGameCastEngine
 			CurrentPlay.PlayVersion = 0
 		End If
 
-        With labTeamSet(GameState.Possession)
+        With labTeamSet(GameClock.Possession)
 
             If iOffenseSet = 0 Then
                 .Text = "none"

@@ -31,31 +31,31 @@ Partial Public Class CGameCastEngine
 		' Once past stage 1, a called play survives only while the roll is within the team's
 		' offensive skill, 5 points tighter when the play matched the defense: OffSkill 60 matched
 		' drops the play on 56..100.
-		If (B7AAA.SpecificPlay And B7AAA.PlayStage > 1) Then
-			If (B7AAA.MatchedPlay) Then
-				If (TestPer > heg(hei.Possession).OffSkill - 5) Then
-					B7AAA.SpecificPlay = False
-					B7AAA.OffenseSet = 0
+		If (CurrentPlay.SpecificPlay And CurrentPlay.PlayStage > 1) Then
+			If (CurrentPlay.MatchedPlay) Then
+				If (TestPer > TeamStrategy(GameClock.Possession).OffSkill - 5) Then
+					CurrentPlay.SpecificPlay = False
+					CurrentPlay.OffenseSet = 0
 				End If
 			Else
-				If (TestPer > heg(hei.Possession).OffSkill) Then
-					B7AAA.SpecificPlay = False
-					B7AAA.OffenseSet = 0
+				If (TestPer > TeamStrategy(GameClock.Possession).OffSkill) Then
+					CurrentPlay.SpecificPlay = False
+					CurrentPlay.OffenseSet = 0
 				End If
 			End If
 		End If
 
 
 		' Specific Play In Effect
-		If (B7AAA.SpecificPlay) Then
-			If (B7AAA.OffenseSet = 11) Then
-				If (B7AAA.PlayStage = 1) Then
+		If (CurrentPlay.SpecificPlay) Then
+			If (CurrentPlay.OffenseSet = 11) Then
+				If (CurrentPlay.PlayStage = 1) Then
 					MyReturn = "Pass"
 				Else
 					MyReturn = "Shot"
 				End If
-			ElseIf (B7AAA.OffenseSet = 12) Then
-				If (B7AAA.PlayStage = 1) Then
+			ElseIf (CurrentPlay.OffenseSet = 12) Then
+				If (CurrentPlay.PlayStage = 1) Then
 					' For set 12, stage 1 rolls 1..35 drive, 36..50 shoot and 51..100 pass.
 					If (TestPer <= 35) Then
 						MyReturn = "Drive"
@@ -67,8 +67,8 @@ Partial Public Class CGameCastEngine
 				Else
 					MyReturn = "Shot"
 				End If
-			ElseIf (B7AAA.OffenseSet = 13) Then
-				If (B7AAA.PlayStage = 1) Then
+			ElseIf (CurrentPlay.OffenseSet = 13) Then
+				If (CurrentPlay.PlayStage = 1) Then
 					MyReturn = "Pass"
 				Else
 					MyReturn = "Shot"
@@ -80,7 +80,7 @@ Partial Public Class CGameCastEngine
 
 			FMonte = 0
 			For LMonte = 1 To 5
-				OffenseSetCounter(LMonte) = hec(hei.Possession, LMonte).Rating_Scoring
+				OffenseSetCounter(LMonte) = courtPlayers(GameClock.Possession, LMonte).Rating_Scoring
 				FMonte = CShort(FMonte + OffenseSetCounter(LMonte))
 			Next LMonte
 
@@ -91,11 +91,11 @@ Partial Public Class CGameCastEngine
 			Next LMonte
 
 			' Passing Up the Rock
-			If (B7AAA.OffenseSet = 0) Then
+			If (CurrentPlay.OffenseSet = 0) Then
 				RandVar = CShort(Int(100 * Rnd()) + 1)
 				' With no set called, the ball handler passes up the rock with a chance of 40% of
 				' his share, e.g. a 40 share gives a roll of 16 or less.
-				If (RandVar <= (OffenseRewardCounter(hei.PlayerWithBall) * 0.4)) Then
+				If (RandVar <= (OffenseRewardCounter(GameClock.PlayerWithBall) * 0.4)) Then
 					RMYesNo = True
 				End If
 			Else ' Passing Count when Not Passing Up the Rock
@@ -107,42 +107,42 @@ Partial Public Class CGameCastEngine
 
 			' The first decision of a new play is a pass unless the rock was passed up or 5
 			' seconds or less remain.
-			If (B7AAA.NewPlayStarted And RMYesNo = False And (hei.Minutes > 0 Or (hei.Minutes = 0 And hei.Seconds > 5))) Then
+			If (CurrentPlay.NewPlayStarted And RMYesNo = False And (GameClock.Minutes > 0 Or (GameClock.Minutes = 0 And GameClock.Seconds > 5))) Then
 				MyReturn = "Pass"
 			Else
 
 				' The tactic picks a base shot threshold by floor band (positions 1..5, 6..11, 12
 				' and up); any other value leaves it at 0.
-				If (BBAAA(hei.Possession).SelectedValue = 1) Then
-					If (hei.BallPosition <= 5) Then
+				If (BBAAA(GameClock.Possession).SelectedValue = 1) Then
+					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 65
-					ElseIf (hei.BallPosition <= 11) Then
+					ElseIf (GameClock.BallPosition <= 11) Then
 						BizarreVar = 95
 					Else
 						BizarreVar = 105
 					End If
-				ElseIf (BBAAA(hei.Possession).SelectedValue = 2) Then
-					If (hei.BallPosition <= 5) Then
+				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 2) Then
+					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 85
-					ElseIf (hei.BallPosition <= 11) Then
+					ElseIf (GameClock.BallPosition <= 11) Then
 						BizarreVar = 97
 					Else
 						BizarreVar = 100
 					End If
-				ElseIf (BBAAA(hei.Possession).SelectedValue = 3) Then
+				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 3) Then
 					BizarreVar = 100
-				ElseIf (BBAAA(hei.Possession).SelectedValue = 4) Then
-					If (hei.BallPosition <= 5) Then
+				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 4) Then
+					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 105
-					ElseIf (hei.BallPosition <= 11) Then
+					ElseIf (GameClock.BallPosition <= 11) Then
 						BizarreVar = 100
 					Else
 						BizarreVar = 97
 					End If
-				ElseIf (BBAAA(hei.Possession).SelectedValue = 5) Then
-					If (hei.BallPosition <= 5) Then
+				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 5) Then
+					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 110
-					ElseIf (hei.BallPosition <= 11) Then
+					ElseIf (GameClock.BallPosition <= 11) Then
 						BizarreVar = 100
 					Else
 						BizarreVar = 90
@@ -151,37 +151,37 @@ Partial Public Class CGameCastEngine
 
 				' Each multiplier truncates in turn, so the order changes the result: 95 at pace 2
 				' gives 80, then scoring 75+ gives 100, then the top scorer gives 175.
-				If (B7AAA.OffensePace = 1) Then
+				If (CurrentPlay.OffensePace = 1) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.7))
-				ElseIf (B7AAA.OffensePace = 2) Then
+				ElseIf (CurrentPlay.OffensePace = 2) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.85))
-				ElseIf (B7AAA.OffensePace = 3) Then
+				ElseIf (CurrentPlay.OffensePace = 3) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.95))
-				ElseIf (B7AAA.OffensePace = 4) Then
+				ElseIf (CurrentPlay.OffensePace = 4) Then
 					BizarreVar = CShort(Int(BizarreVar * 1))
-				ElseIf (B7AAA.OffensePace = 5) Then
+				ElseIf (CurrentPlay.OffensePace = 5) Then
 					BizarreVar = CShort(Int(BizarreVar * 1.1))
 				End If
 
-				If ((B7AAA.OffenseSet > 0 And B7AAA.OffenseSet < 11) And B7AAA.PlayStage = 2) Then
+				If ((CurrentPlay.OffenseSet > 0 And CurrentPlay.OffenseSet < 11) And CurrentPlay.PlayStage = 2) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.8))
 				End If
 
-				If (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 75) Then
+				If (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 75) Then
 					BizarreVar = CShort(Int(BizarreVar * 1.25))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 65) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 65) Then
 					BizarreVar = CShort(Int(BizarreVar * 1.15))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 55) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 55) Then
 					BizarreVar = CShort(Int(BizarreVar * 1.1))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 45) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 45) Then
 					BizarreVar = CShort(Int(BizarreVar * 1.05))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 35) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 35) Then
 					BizarreVar = CShort(Int(BizarreVar * 1))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 25) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 25) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.95))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 20) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 20) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.9))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring >= 15) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 15) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.85))
 				Else
 					BizarreVar = CShort(Int(BizarreVar * 0.8))
@@ -193,35 +193,35 @@ Partial Public Class CGameCastEngine
 				DPCounter = 0
 
 				For LMonte = 1 To 5
-					If (hec(hei.Possession, LMonte).Rating_Scoring > DPCounter) Then
-						DPCounter = hec(hei.Possession, LMonte).Rating_Scoring
+					If (courtPlayers(GameClock.Possession, LMonte).Rating_Scoring > DPCounter) Then
+						DPCounter = courtPlayers(GameClock.Possession, LMonte).Rating_Scoring
 					End If
 				Next LMonte
 
-				If (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring = DPCounter) Then
+				If (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring = DPCounter) Then
 					BizarreVar = CShort(Int(BizarreVar * 1.75))
 
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring < CDbl(Int(DPCounter * 0.4))) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring < CDbl(Int(DPCounter * 0.4))) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.35))
-				ElseIf (hec(hei.Possession, hei.PlayerWithBall).Rating_Scoring < CDbl(Int(DPCounter * 0.7))) Then
+				ElseIf (courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring < CDbl(Int(DPCounter * 0.7))) Then
 					BizarreVar = CShort(Int(BizarreVar * 0.7))
 
 				End If
 
-				If (hee(hei.Defenders).TeamDefense - hee(hei.Possession).TeamOffense >= 20) Then
-					If (hee(hei.Defenders).TeamDefense >= 50) Then
+				If (teams(GameClock.Defenders).TeamDefense - teams(GameClock.Possession).TeamOffense >= 20) Then
+					If (teams(GameClock.Defenders).TeamDefense >= 50) Then
 						BizarreVar = CShort(Int(BizarreVar * 0.7))
-					ElseIf (hee(hei.Defenders).TeamDefense >= 40) Then
+					ElseIf (teams(GameClock.Defenders).TeamDefense >= 40) Then
 						BizarreVar = CShort(Int(BizarreVar * 0.8))
-					ElseIf (hee(hei.Defenders).TeamDefense >= 30) Then
+					ElseIf (teams(GameClock.Defenders).TeamDefense >= 30) Then
 						BizarreVar = CShort(Int(BizarreVar * 0.9))
 					End If
-				ElseIf (hee(hei.Defenders).TeamDefense - hee(hei.Possession).TeamOffense >= 15) Then
-					If (hee(hei.Defenders).TeamDefense >= 50) Then
+				ElseIf (teams(GameClock.Defenders).TeamDefense - teams(GameClock.Possession).TeamOffense >= 15) Then
+					If (teams(GameClock.Defenders).TeamDefense >= 50) Then
 						BizarreVar = CShort(Int(BizarreVar * 0.85))
-					ElseIf (hee(hei.Defenders).TeamDefense >= 40) Then
+					ElseIf (teams(GameClock.Defenders).TeamDefense >= 40) Then
 						BizarreVar = CShort(Int(BizarreVar * 0.9))
-					ElseIf (hee(hei.Defenders).TeamDefense >= 30) Then
+					ElseIf (teams(GameClock.Defenders).TeamDefense >= 30) Then
 						BizarreVar = CShort(Int(BizarreVar * 0.95))
 					End If
 				End If
@@ -229,74 +229,74 @@ Partial Public Class CGameCastEngine
 
 				' In the last minute a team trailing by more than 3 always gets threshold 100, so
 				' any roll shoots; one leading by more than 3 has it halved.
-				If (hei.Minutes = 0) Then
-					If hei.Possession = 0 Then
-						If ((hei.ScoreHome - hei.ScoreAway) < -3) Then
+				If (GameClock.Minutes = 0) Then
+					If GameClock.Possession = 0 Then
+						If ((GameClock.ScoreHome - GameClock.ScoreAway) < -3) Then
 							BizarreVar = 100
-						ElseIf ((hei.ScoreHome - hei.ScoreAway) > 3) Then
+						ElseIf ((GameClock.ScoreHome - GameClock.ScoreAway) > 3) Then
 							BizarreVar = CShort(Int(BizarreVar * 0.5))
 						End If
 					Else
-						If ((hei.ScoreAway - hei.ScoreHome) < -3) Then
+						If ((GameClock.ScoreAway - GameClock.ScoreHome) < -3) Then
 							BizarreVar = 100
-						ElseIf ((hei.ScoreAway - hei.ScoreHome) > 3) Then
+						ElseIf ((GameClock.ScoreAway - GameClock.ScoreHome) > 3) Then
 							BizarreVar = CShort(Int(BizarreVar * 0.5))
 						End If
 					End If
 				End If
 
 				' Position 16 always shoots whatever the roll.
-				If (TestPer <= BizarreVar Or hei.BallPosition = 16) Then
+				If (TestPer <= BizarreVar Or GameClock.BallPosition = 16) Then
 					MyReturn = "Shot"
 				Else
 					MyReturn = "Pass"
 				End If
 
-				If (hei.BallPosition >= 14 And hei.DefenseLocation(hei.BallPosition) = 0) Then MyReturn = "Shot"
-				If (hei.Minutes = 0 And hei.Seconds <= 3) Or (hei.ShotClock <= 3) Then MyReturn = "Shot"
+				If (GameClock.BallPosition >= 14 And GameClock.DefenseLocation(GameClock.BallPosition) = 0) Then MyReturn = "Shot"
+				If (GameClock.Minutes = 0 And GameClock.Seconds <= 3) Or (GameClock.ShotClock <= 3) Then MyReturn = "Shot"
 				' The flag is read once and cleared, so only the next decision after a pass off a
 				' drive is forced to a shot.
-				If (B7AAA.PassedOffDrive) Then
+				If (CurrentPlay.PassedOffDrive) Then
 					MyReturn = "Shot"
-					B7AAA.PassedOffDrive = False
+					CurrentPlay.PassedOffDrive = False
 				End If
-				If (B7AAA.PassedOffDouble) Then
-					B7AAA.PassedOffDouble = False
+				If (CurrentPlay.PassedOffDouble) Then
+					CurrentPlay.PassedOffDouble = False
 				End If
 				' GetShotDesire leaves its verdict in PlayerDecision, which replaces the plain
 				' "Shot" with a shot, pass or drive kind.
 				If (MyReturn = "Shot") Then
 					DoOTS = GetShotDesire()
 
-					MyReturn = B7AAA.PlayerDecision
+					MyReturn = CurrentPlay.PlayerDecision
 
 				End If
-				If (B7AAA.MadeRightPass) Then
-					B7AAA.PlayerDecision = "Shot"
+				If (CurrentPlay.MadeRightPass) Then
+					CurrentPlay.PlayerDecision = "Shot"
 
-					MyReturn = B7AAA.PlayerDecision
-					B7AAA.MadeRightPass = False
+					MyReturn = CurrentPlay.PlayerDecision
+					CurrentPlay.MadeRightPass = False
 				End If
 			End If
 
 		End If
 
 		' This runs after every branch, so even a called play shoots in the final 3 seconds.
-		If (hei.Minutes = 0) And hei.Seconds <= 3 Then MyReturn = "Shot"
+		If (GameClock.Minutes = 0) And GameClock.Seconds <= 3 Then MyReturn = "Shot"
 
 		' From the second half on, a team down 3 or more with 10 seconds left shoots from
 		' positions 1..5.
-		If hei.Half >= 2 And hei.Minutes = 0 And hei.Seconds <= 10 Then
+		If GameClock.Half >= 2 And GameClock.Minutes = 0 And GameClock.Seconds <= 10 Then
 
 
 
-			If hei.Possession = 0 Then
-				If hei.ScoreAway - hei.ScoreHome >= 3 Then
-					If hei.BallPosition <= 5 Then MyReturn = "Shot"
+			If GameClock.Possession = 0 Then
+				If GameClock.ScoreAway - GameClock.ScoreHome >= 3 Then
+					If GameClock.BallPosition <= 5 Then MyReturn = "Shot"
 				End If
 			Else
-				If hei.ScoreHome - hei.ScoreAway >= 3 Then
-					If hei.BallPosition <= 5 Then MyReturn = "Shot"
+				If GameClock.ScoreHome - GameClock.ScoreAway >= 3 Then
+					If GameClock.BallPosition <= 5 Then MyReturn = "Shot"
 				End If
 			End If
 
@@ -305,22 +305,22 @@ Partial Public Class CGameCastEngine
 
 		' Cleared on every call so the opening-pass rule applies only to the first decision of a
 		' play.
-		B7AAA.NewPlayStarted = False
-		If (hei.PotentialAssistBy > 0) Then
-			If (B7AAA.MadeRightPass = False) Then
-				B1AAA(2)
+		CurrentPlay.NewPlayStarted = False
+		If (GameClock.PotentialAssistBy > 0) Then
+			If (CurrentPlay.MadeRightPass = False) Then
+				CheckPotentialAssist(2)
 			Else
 				z8 = CShort(0)
 			End If
 		End If
 
 		' Here
-		If (B7AAA.OffenseSet > 13 And (MyReturn = "Pass" Or MyReturn = "PassDef" Or MyReturn = "PassHt" Or MyReturn = "PassWt" Or MyReturn = "PassDoubled")) Then
+		If (CurrentPlay.OffenseSet > 13 And (MyReturn = "Pass" Or MyReturn = "PassDef" Or MyReturn = "PassHt" Or MyReturn = "PassWt" Or MyReturn = "PassDoubled")) Then
 
-			If (PlayList(hee(hei.Possession).PlayIDs(B7AAA.OffenseSet - 13)).GetAction(B7AAA.PlayStage) = 0) Then
+			If (PlayList(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetAction(CurrentPlay.PlayStage) = 0) Then
 				MyReturn = "Pass"
 
-			ElseIf (PlayList(hee(hei.Possession).PlayIDs(B7AAA.OffenseSet - 13)).GetAction(B7AAA.PlayStage) = 1) Then
+			ElseIf (PlayList(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetAction(CurrentPlay.PlayStage) = 1) Then
 				MyReturn = "Dribble"
 			End If
 		End If
@@ -330,51 +330,51 @@ Partial Public Class CGameCastEngine
 		' "Shot"; only pass kinds pick a target.
 		If (MyReturn = "Pass") Then
 			PlayO = GetPassOption()
-			B7AAA.PassTarget = PlayO
-			hhr("PassNormal")
+			CurrentPlay.PassTarget = PlayO
+			doPlayText("PassNormal")
 		ElseIf (MyReturn = "PassDef") Then
 			PlayO = GetPassOption()
-			B7AAA.PassTarget = PlayO
-			hhr("PassDef")
+			CurrentPlay.PassTarget = PlayO
+			doPlayText("PassDef")
 			MyReturn = "Pass"
 		ElseIf (MyReturn = "PassHt") Then
 			PlayO = GetPassOption()
-			B7AAA.PassTarget = PlayO
-			hhr("PassHt")
+			CurrentPlay.PassTarget = PlayO
+			doPlayText("PassHt")
 			MyReturn = "Pass"
 
 		ElseIf (MyReturn = "PassWt") Then
 			PlayO = GetPassOption()
-			B7AAA.PassTarget = PlayO
-			hhr("PassWt")
+			CurrentPlay.PassTarget = PlayO
+			doPlayText("PassWt")
 			MyReturn = "Pass"
 
 		ElseIf (MyReturn = "PassDoubled") Then
 			PlayO = GetPassOption()
-			B7AAA.PassTarget = PlayO
-			hhr("PassDoubled")
+			CurrentPlay.PassTarget = PlayO
+			doPlayText("PassDoubled")
 			MyReturn = "Pass"
 		ElseIf (MyReturn = "Shot") Then
-			hhr("ShotNormal")
+			doPlayText("ShotNormal")
 		ElseIf (MyReturn = "ShotDef") Then
-			hhr("ShotDef")
+			doPlayText("ShotDef")
 			MyReturn = "Shot"
 		ElseIf (MyReturn = "ShotHt") Then
-			hhr("ShotHt")
+			doPlayText("ShotHt")
 			MyReturn = "Shot"
 
 		ElseIf (MyReturn = "ShotWt") Then
-			hhr("ShotWt")
+			doPlayText("ShotWt")
 			MyReturn = "Shot"
 
 		ElseIf (MyReturn = "ShotOpen") Then
-			hhr("ShotOpen")
+			doPlayText("ShotOpen")
 			MyReturn = "Shot"
 
 		ElseIf (MyReturn = "Drive") Then
-			hhr("DriveNormal")
+			doPlayText("DriveNormal")
 		ElseIf (MyReturn = "Dribble") Then
-			hhr("Dribble")
+			doPlayText("Dribble")
 		End If
 		GetPlayerDecision = MyReturn
 	End Function
@@ -394,68 +394,68 @@ Partial Public Class CGameCastEngine
 		TestPer = 0
 		TestPer = CShort(Int(100 * Rnd()) + 1)
 		ZNo = True
-		If hei.BallPosition < 6 Then
-			ChaseBaseRating = CShort(hec(hei.Possession, hei.PlayerWithBall).Rating_PrefPerim)
-		ElseIf (hei.BallPosition >= 6 And hei.BallPosition < 12) Or hei.BallPosition = 14 Then
-			ChaseBaseRating = CShort(hec(hei.Possession, hei.PlayerWithBall).Rating_PrefJumper)
+		If GameClock.BallPosition < 6 Then
+			ChaseBaseRating = CShort(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefPerim)
+		ElseIf (GameClock.BallPosition >= 6 And GameClock.BallPosition < 12) Or GameClock.BallPosition = 14 Then
+			ChaseBaseRating = CShort(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefJumper)
 		Else
-			ChaseBaseRating = CShort(hec(hei.Possession, hei.PlayerWithBall).Rating_PrefPost)
+			ChaseBaseRating = CShort(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefPost)
 		End If
 		' Under set 1, an unguarded spot later adds the full base rating, a doubled spot takes 30%
 		' off; otherwise the bonus stays 0.
-		If B7AAA.DefenseSet = 1 Then
-			If hei.DefenseLocation(hei.BallPosition) = 0 Then
+		If CurrentPlay.DefenseSet = 1 Then
+			If GameClock.DefenseLocation(GameClock.BallPosition) = 0 Then
 				MT2V = ChaseBaseRating
 			Else
-				If hei.DefenseLocation2(hei.BallPosition) > 0 Then
+				If GameClock.DefenseLocation2(GameClock.BallPosition) > 0 Then
 					MT2V = CShort(Int(ChaseBaseRating * -0.3))
 				End If
 			End If
-		ElseIf B7AAA.DefenseSet = 2 Then
-			If hei.BallPosition >= 12 Then
+		ElseIf CurrentPlay.DefenseSet = 2 Then
+			If GameClock.BallPosition >= 12 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.8))
 			Else
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 1.3))
 			End If
-		ElseIf B7AAA.DefenseSet = 3 Then
-			If hei.BallPosition = 10 Or hei.BallPosition = 11 Or hei.BallPosition <= 3 Then
+		ElseIf CurrentPlay.DefenseSet = 3 Then
+			If GameClock.BallPosition = 10 Or GameClock.BallPosition = 11 Or GameClock.BallPosition <= 3 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.8))
-			ElseIf hei.BallPosition <= 7 Then
+			ElseIf GameClock.BallPosition <= 7 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.9))
-			ElseIf hei.BallPosition = 8 Or hei.BallPosition = 9 Or hei.BallPosition = 12 Or hei.BallPosition = 13 Then
+			ElseIf GameClock.BallPosition = 8 Or GameClock.BallPosition = 9 Or GameClock.BallPosition = 12 Or GameClock.BallPosition = 13 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 1.3))
 			End If
-		ElseIf B7AAA.DefenseSet = 4 Then
-			If hei.BallPosition >= 15 Then
+		ElseIf CurrentPlay.DefenseSet = 4 Then
+			If GameClock.BallPosition >= 15 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.9))
-			ElseIf hei.BallPosition <= 3 Or hei.BallPosition = 6 Or hei.BallPosition = 7 Then
+			ElseIf GameClock.BallPosition <= 3 Or GameClock.BallPosition = 6 Or GameClock.BallPosition = 7 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.85))
-			ElseIf hei.BallPosition = 4 Or hei.BallPosition = 5 Or hei.BallPosition = 8 Or hei.BallPosition = 9 Or hei.BallPosition = 10 Or hei.BallPosition = 11 Then
+			ElseIf GameClock.BallPosition = 4 Or GameClock.BallPosition = 5 Or GameClock.BallPosition = 8 Or GameClock.BallPosition = 9 Or GameClock.BallPosition = 10 Or GameClock.BallPosition = 11 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 1.3))
 			End If
-		ElseIf B7AAA.DefenseSet = 5 Then
-			If hei.BallPosition >= 15 Then
+		ElseIf CurrentPlay.DefenseSet = 5 Then
+			If GameClock.BallPosition >= 15 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.9))
-			ElseIf hei.BallPosition = 2 Or hei.BallPosition = 3 Or hei.BallPosition = 6 Or hei.BallPosition = 7 Or hei.BallPosition = 10 Or hei.BallPosition = 11 Then
+			ElseIf GameClock.BallPosition = 2 Or GameClock.BallPosition = 3 Or GameClock.BallPosition = 6 Or GameClock.BallPosition = 7 Or GameClock.BallPosition = 10 Or GameClock.BallPosition = 11 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.85))
-			ElseIf hei.BallPosition = 1 Or hei.BallPosition = 4 Or hei.BallPosition = 5 Or hei.BallPosition = 8 Or hei.BallPosition = 9 Then
+			ElseIf GameClock.BallPosition = 1 Or GameClock.BallPosition = 4 Or GameClock.BallPosition = 5 Or GameClock.BallPosition = 8 Or GameClock.BallPosition = 9 Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * 1.3))
 			End If
 		End If
 
 		' ShootThrees multiplies perimeter desire by 10 in the last minute and by 3 before it, and
 		' cuts inside spots to 0 from 1 minute left.
-		If hei.BallPosition < 6 Then
-			If hee(hei.Possession).ShootThrees = 1 Then
-				If hei.Minutes <= 0 Then
+		If GameClock.BallPosition < 6 Then
+			If teams(GameClock.Possession).ShootThrees = 1 Then
+				If GameClock.Minutes <= 0 Then
 					ChaseBaseRating = CShort(ChaseBaseRating * 10)
 				Else
 					ChaseBaseRating = CShort(ChaseBaseRating * 3)
 				End If
 			End If
 		Else
-			If hee(hei.Possession).ShootThrees = 1 Then
-				If hei.Minutes <= 1 Then
+			If teams(GameClock.Possession).ShootThrees = 1 Then
+				If GameClock.Minutes <= 1 Then
 					ChaseBaseRating = 0
 				Else
 					ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.1))
@@ -463,24 +463,24 @@ Partial Public Class CGameCastEngine
 			End If
 		End If
 
-		If hei.Minutes = 0 And hei.Seconds >= 45 Then
-			If hee(hei.Possession).TwoForOne = 1 Then
+		If GameClock.Minutes = 0 And GameClock.Seconds >= 45 Then
+			If teams(GameClock.Possession).TwoForOne = 1 Then
 				ChaseBaseRating = CShort(ChaseBaseRating * 2)
 			End If
 		End If
 
 		' With LastShot set, the team holds the ball while more than 5 seconds remain: 10% of
 		' desire once the shot clock cannot outlast the game clock, 15% at any other time.
-		If hei.Minutes = 0 And hei.Seconds <= 35 And hei.ShotClock <= hei.Seconds Then
-			If hee(hei.Possession).LastShot = 1 Then
-				If hei.Seconds > 5 Then
+		If GameClock.Minutes = 0 And GameClock.Seconds <= 35 And GameClock.ShotClock <= GameClock.Seconds Then
+			If teams(GameClock.Possession).LastShot = 1 Then
+				If GameClock.Seconds > 5 Then
 					ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.1))
 					ZIgnoreChase = True
 				End If
 			End If
 		Else
-			If hee(hei.Possession).LastShot = 1 Then
-				If hei.Seconds > 5 Then
+			If teams(GameClock.Possession).LastShot = 1 Then
+				If GameClock.Seconds > 5 Then
 					ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.15))
 					ZIgnoreChase = True
 				End If
@@ -492,7 +492,7 @@ Partial Public Class CGameCastEngine
 		If (TestPer > ChaseBaseRating) Then ZNo = False
 		' Adding 100 pushes the later comparisons of the same roll toward a shot at the buzzer or
 		' shot clock.
-		If ((hei.Minutes = 0 And hei.Seconds <= 3) Or hei.ShotClock <= 2) Then
+		If ((GameClock.Minutes = 0 And GameClock.Seconds <= 3) Or GameClock.ShotClock <= 2) Then
 			ChaseBaseRating = CShort(ChaseBaseRating + 100)
 			BlnDo = True
 		Else
@@ -501,32 +501,32 @@ Partial Public Class CGameCastEngine
 
 		' The contest mod comes from the man assigned to the ball handler, +10 for a weak defender
 		' down to -10 for a strong one; ratings above 100 leave it at 0.
-		If hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Defender <= 45 Then
+		If courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Defender <= 45 Then
 			ContestMod = 10
-		ElseIf hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Defender <= 60 Then
+		ElseIf courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Defender <= 60 Then
 			ContestMod = 5
-		ElseIf hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Defender <= 70 Then
+		ElseIf courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Defender <= 70 Then
 			ContestMod = 0
-		ElseIf hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Defender <= 85 Then
+		ElseIf courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Defender <= 85 Then
 			ContestMod = -5
-		ElseIf hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Rating_Defender <= 100 Then
+		ElseIf courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Defender <= 100 Then
 			ContestMod = -10
 		End If
 
 		' Size only matters at post spots: 4 inches or 30 pounds of difference moves the rating by
 		' 3%.
-		If (hei.BallPosition >= 12) Then
+		If (GameClock.BallPosition >= 12) Then
 
 
-			If ((hec(hei.Possession, hei.PlayerWithBall).Height - hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Height) >= 4) Then
+			If ((courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Height - courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Height) >= 4) Then
 				DefenseHeightDiffMod = 3
-			ElseIf ((hec(hei.Possession, hei.PlayerWithBall).Height - hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Height) <= -4) Then
+			ElseIf ((courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Height - courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Height) <= -4) Then
 				DefenseHeightDiffMod = -3
 			End If
 
-			If ((hec(hei.Possession, hei.PlayerWithBall).Weight - hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Weight) >= 30) Then
+			If ((courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Weight - courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Weight) >= 30) Then
 				DefenseWeightDiffMod = 3
-			ElseIf ((hec(hei.Possession, hei.PlayerWithBall).Weight - hec(hei.Defenders, hec(hei.Possession, hei.PlayerWithBall).DefendedBy).Weight) <= -30) Then
+			ElseIf ((courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Weight - courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Weight) <= -30) Then
 				DefenseWeightDiffMod = -3
 			End If
 		End If
@@ -534,20 +534,20 @@ Partial Public Class CGameCastEngine
 		' The roll passed, so each scaling in turn can turn the shot into a pass, and the first
 		' check that fails names the pass kind.
 		If ZNo Then
-			B7AAA.PlayerDecision = "Shot"
+			CurrentPlay.PlayerDecision = "Shot"
 			ChaseBaseRating = CShort(Int(ChaseBaseRating * ((100 + ContestMod) / 100)))
 
 
 			If (TestPer > ChaseBaseRating) Then
 				ZNo = False
-				B7AAA.PlayerDecision = "PassDef"
+				CurrentPlay.PlayerDecision = "PassDef"
 			End If
 
 			If ZNo Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * ((100 + DefenseHeightDiffMod) / 100)))
 				If TestPer > ChaseBaseRating Then
 					ZNo = False
-					B7AAA.PlayerDecision = "PassHt"
+					CurrentPlay.PlayerDecision = "PassHt"
 				End If
 			End If
 
@@ -556,7 +556,7 @@ Partial Public Class CGameCastEngine
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * ((100 + DefenseWeightDiffMod) / 100)))
 				If TestPer > ChaseBaseRating Then
 					ZNo = False
-					B7AAA.PlayerDecision = "PassWt"
+					CurrentPlay.PlayerDecision = "PassWt"
 				End If
 			End If
 
@@ -564,7 +564,7 @@ Partial Public Class CGameCastEngine
 				ChaseBaseRating = CShort(ChaseBaseRating + MT2V)
 				If TestPer > ChaseBaseRating Then
 					ZNo = False
-					B7AAA.PlayerDecision = "PassDoubled"
+					CurrentPlay.PlayerDecision = "PassDoubled"
 				End If
 			End If
 
@@ -573,14 +573,14 @@ Partial Public Class CGameCastEngine
 			ChaseBaseRating = CShort(Int(ChaseBaseRating * ((100 + ContestMod) / 100)))
 			If TestPer <= ChaseBaseRating Then
 				ZNo = True
-				B7AAA.PlayerDecision = "ShotDef"
+				CurrentPlay.PlayerDecision = "ShotDef"
 			End If
 
 			If Not ZNo Then
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * ((100 + DefenseHeightDiffMod) / 100)))
 				If TestPer <= ChaseBaseRating Then
 					ZNo = True
-					B7AAA.PlayerDecision = "ShotHt"
+					CurrentPlay.PlayerDecision = "ShotHt"
 				End If
 			End If
 
@@ -588,7 +588,7 @@ Partial Public Class CGameCastEngine
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * ((100 + DefenseWeightDiffMod) / 100)))
 				If TestPer <= ChaseBaseRating Then
 					ZNo = True
-					B7AAA.PlayerDecision = "ShotWt"
+					CurrentPlay.PlayerDecision = "ShotWt"
 				End If
 			End If
 
@@ -596,39 +596,39 @@ Partial Public Class CGameCastEngine
 				ChaseBaseRating = CShort(ChaseBaseRating + MT2V)
 				If TestPer <= ChaseBaseRating Then
 					ZNo = True
-					B7AAA.PlayerDecision = "ShotOpen"
+					CurrentPlay.PlayerDecision = "ShotOpen"
 				End If
 			End If
 
 			If ZNo Then
 				BlnDo = ZNo
-				B7AAA.PlayerDecision = "Shot"
+				CurrentPlay.PlayerDecision = "Shot"
 			Else
 				' The new roll runs from 1 to 100 minus the final shot rating, e.g. a rating of 40
 				' gives 1..60, so weak shooters get a wider drive range.
 				TestPer = CShort(Int((100 - ChaseBaseRating) * Rnd()) + 1)
 				ZNo = True
-				If hei.BallPosition < 12 Or hei.BallPosition = 14 Then
+				If GameClock.BallPosition < 12 Or GameClock.BallPosition = 14 Then
 					' Only the dunk preference is halved here, e.g. drive 60 and dunk 40 give 60 +
 					' 20 = 80.
-					ChaseBaseRating = CShort(hec(hei.Possession, hei.PlayerWithBall).Rating_PrefDrive + hec(hei.Possession, hei.PlayerWithBall).Rating_PrefDunk / 2)
+					ChaseBaseRating = CShort(courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefDrive + courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefDunk / 2)
 				Else
-					ChaseBaseRating = hec(hei.Possession, hei.PlayerWithBall).Rating_PrefDunk
+					ChaseBaseRating = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefDunk
 				End If
 
-				If hee(hei.Possession).ShootThrees = 1 Then
+				If teams(GameClock.Possession).ShootThrees = 1 Then
 					ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.1))
 				End If
 
-				If hei.Minutes = 0 And hei.Seconds >= 45 Then
-					If hee(hei.Possession).TwoForOne = 1 Then
+				If GameClock.Minutes = 0 And GameClock.Seconds >= 45 Then
+					If teams(GameClock.Possession).TwoForOne = 1 Then
 						ChaseBaseRating = CShort(ChaseBaseRating * 2)
 					End If
 				End If
 
-				If hei.Minutes = 0 And hei.Seconds <= 35 And hei.ShotClock <= hei.Seconds Then
-					If hee(hei.Possession).LastShot = 1 Then
-						If hei.Seconds > 5 Then
+				If GameClock.Minutes = 0 And GameClock.Seconds <= 35 And GameClock.ShotClock <= GameClock.Seconds Then
+					If teams(GameClock.Possession).LastShot = 1 Then
+						If GameClock.Seconds > 5 Then
 							ChaseBaseRating = CShort(Int(ChaseBaseRating * 0.1))
 							ZIgnoreChase = True
 						End If
@@ -638,14 +638,14 @@ Partial Public Class CGameCastEngine
 				ChaseBaseRating = CShort(Int(ChaseBaseRating * ((100 + ContestMod) / 100)))
 				If TestPer > ChaseBaseRating Then
 					ZNo = False
-					B7AAA.PlayerDecision = "Pass"
+					CurrentPlay.PlayerDecision = "Pass"
 				Else
-					B7AAA.PlayerDecision = "Drive"
+					CurrentPlay.PlayerDecision = "Drive"
 				End If
 
 				' A doubled ball spot always ends in a pass, whatever the drive roll.
-				If hei.DefenseLocation2(hei.BallPosition) > 0 Then
-					B7AAA.PlayerDecision = "Pass"
+				If GameClock.DefenseLocation2(GameClock.BallPosition) > 0 Then
+					CurrentPlay.PlayerDecision = "Pass"
 					ZNo = False
 				End If
 

@@ -4,13 +4,6 @@ Option Explicit On
 Imports EVBEMEX.modGlobal
 
 Partial Public Class CGameCastEngine
-    Private hec(,) As ᙄ
-    Private hed(,) As c
-    Private hee() As a
-    Private hef(,) As ᙄ
-    Private hei As ᙃ
-    Private hej(,) As c
-    Private B7AAA As d
 
     ''' <summary>
     ''' These label arrays are indexed by team, 0 home and 1 away.
@@ -43,125 +36,125 @@ Partial Public Class CGameCastEngine
 
         With frmTopBar
 
-            .labScore0.Text = CStr(Me.hei.ScoreHome)
-            .labScore1.Text = CStr(Me.hei.ScoreAway)
-            .labClock.Text = CStr(Me.hei.Minutes) & ":" & Format(Me.hei.Seconds, "00")
+            .labScore0.Text = CStr(Me.GameClock.ScoreHome)
+            .labScore1.Text = CStr(Me.GameClock.ScoreAway)
+            .labClock.Text = CStr(Me.GameClock.Minutes) & ":" & Format(Me.GameClock.Seconds, "00")
 
             ' A negative shot clock is written back as 0, so the stored value changes as well as
             ' the display.
-            If Me.hei.ShotClock < 0 Then
-                Me.hei.ShotClock = 0
+            If Me.GameClock.ShotClock < 0 Then
+                Me.GameClock.ShotClock = 0
             End If
-            .labShotClock.Text = CStr(Me.hei.ShotClock)
+            .labShotClock.Text = CStr(Me.GameClock.ShotClock)
 
-            .but30Timeout0.Text = "Timeout-30 (" & CStr(Me.hei.Home30sTimeOuts) & ")"
-            .but30Timeout1.Text = "Timeout-30 (" & CStr(Me.hei.Away30sTimeOuts) & ")"
-            .butFullTimeout0.Text = "Timeout-F (" & CStr(Me.hei.HomeFullTimeOuts) & ")"
-            .butFullTimeout1.Text = "Timeout-F (" & CStr(Me.hei.AwayFullTimeOuts) & ")"
+            .but30Timeout0.Text = "Timeout-30 (" & CStr(Me.GameClock.Home30sTimeOuts) & ")"
+            .but30Timeout1.Text = "Timeout-30 (" & CStr(Me.GameClock.Away30sTimeOuts) & ")"
+            .butFullTimeout0.Text = "Timeout-F (" & CStr(Me.GameClock.HomeFullTimeOuts) & ")"
+            .butFullTimeout1.Text = "Timeout-F (" & CStr(Me.GameClock.AwayFullTimeOuts) & ")"
             ' Half 1 and 2 show their number; any other value shows OT.
-            If Me.hei.Half = 1 Then
+            If Me.GameClock.Half = 1 Then
                 .labQuarter.Text = "1"
-            ElseIf Me.hei.Half = 2 Then
+            ElseIf Me.GameClock.Half = 2 Then
                 .labQuarter.Text = "2"
             Else
                 .labQuarter.Text = "OT"
             End If
 
-            If Me.hei.BonusHome = True Then
+            If Me.GameClock.BonusHome = True Then
                 .imgBonus0.Visible = True
             Else
                 .imgBonus0.Visible = False
             End If
-            If Me.hei.BonusAway = True Then
+            If Me.GameClock.BonusAway = True Then
                 .imgBonus1.Visible = True
             Else
                 .imgBonus1.Visible = False
             End If
 
             ' Arrow value 0 shows the home arrow and 1 the away arrow; any other value hides both.
-            If Me.hei.PossessionArrow = 0 Then
+            If Me.GameClock.PossessionArrow = 0 Then
                 .imgArrow0.Visible = True
             Else
                 .imgArrow0.Visible = False
             End If
-            If Me.hei.PossessionArrow = 1 Then
+            If Me.GameClock.PossessionArrow = 1 Then
                 .imgArrow1.Visible = True
             Else
                 .imgArrow1.Visible = False
             End If
 
-            .labFouls0.Text = CStr(Me.hei.TeamFoulsHome)
-            .labFouls1.Text = CStr(Me.hei.TeamFoulsAway)
+            .labFouls0.Text = CStr(Me.GameClock.TeamFoulsHome)
+            .labFouls1.Text = CStr(Me.GameClock.TeamFoulsAway)
 
         End With
 
         ' Positive momentum shows the home logo and negative the away logo. The bar width is
         ' |Momentum| / 20 * 75, truncated by Int, so 20 fills 75 pixels and 10 gives 37. Zero
         ' clears the logo and the width.
-        If Me.hei.Momentum > 0 Then
-            frmGameCast.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & Me.hee(0).LogoPath)
-            frmGameCast.imgMo.Width = Int((Me.hei.Momentum / 20) * 75)
-        ElseIf Me.hei.Momentum < 0 Then
-            frmGameCast.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & Me.hee(1).LogoPath)
-            frmGameCast.imgMo.Width = Int(((Me.hei.Momentum * -1) / 20) * 75)
+        If Me.GameClock.Momentum > 0 Then
+            frmGameCast.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & Me.teams(0).LogoPath)
+            frmGameCast.imgMo.Width = Int((Me.GameClock.Momentum / 20) * 75)
+        ElseIf Me.GameClock.Momentum < 0 Then
+            frmGameCast.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & Me.teams(1).LogoPath)
+            frmGameCast.imgMo.Width = Int(((Me.GameClock.Momentum * -1) / 20) * 75)
         Else
             frmGameCast.picMo.Image = Nothing
-            frmGameCast.imgMo.Width = Int(Me.hei.Momentum / 20 * 75)
+            frmGameCast.imgMo.Width = Int(Me.GameClock.Momentum / 20 * 75)
         End If
 
         With frmGameCast
-            .labFouls0.Text = CStr(Me.hei.TeamFoulsHome)
-            .labFouls1.Text = CStr(Me.hei.TeamFoulsAway)
+            .labFouls0.Text = CStr(Me.GameClock.TeamFoulsHome)
+            .labFouls1.Text = CStr(Me.GameClock.TeamFoulsAway)
 
             'GAME CAST UPDATES
-            For X = 1 To Me.hee(0).NumPlayers
+            For X = 1 To Me.teams(0).NumPlayers
 
                 For L = 1 To 5
-                    If Me.hef(0, X).PlayerID = Me.hec(0, L).PlayerID Then
+                    If Me.rosterPlayers(0, X).PlayerID = Me.courtPlayers(0, L).PlayerID Then
 
-                        .ModHomeStatsGrid.Item(0, L - 1).Value = CStr(Me.hef(0, X).JerseyNumber)
+                        .ModHomeStatsGrid.Item(0, L - 1).Value = CStr(Me.rosterPlayers(0, X).JerseyNumber)
                         ' A full name longer than 14 characters is shortened to first initial,
                         ' period, space and last name.
-                        If Len(hef(0, X).FirstName & " " & Me.hef(0, X).LastName) > 14 Then
-                            .ModHomeStatsGrid.Item(1, L - 1).Value = Trim(Mid$(Me.hef(0, X).FirstName, 1, 1)) & ". " & Me.hef(0, X).LastName
+                        If Len(rosterPlayers(0, X).FirstName & " " & Me.rosterPlayers(0, X).LastName) > 14 Then
+                            .ModHomeStatsGrid.Item(1, L - 1).Value = Trim(Mid$(Me.rosterPlayers(0, X).FirstName, 1, 1)) & ". " & Me.rosterPlayers(0, X).LastName
                         Else
-                            .ModHomeStatsGrid.Item(1, L - 1).Value = Me.hef(0, X).FirstName & " " & Me.hef(0, X).LastName
+                            .ModHomeStatsGrid.Item(1, L - 1).Value = Me.rosterPlayers(0, X).FirstName & " " & Me.rosterPlayers(0, X).LastName
                         End If
-                        .ModHomeStatsGrid.Item(2, L - 1).Value = CStr(Me.hed(0, L).Points)
-                        .ModHomeStatsGrid.Item(3, L - 1).Value = CStr(Me.hed(0, L).Assists)
-                        .ModHomeStatsGrid.Item(4, L - 1).Value = CStr(Me.hed(0, L).ORebs)
-                        .ModHomeStatsGrid.Item(5, L - 1).Value = CStr(Me.hed(0, L).ORebs + Me.hed(0, L).DRebs)
-                        .ModHomeStatsGrid.Item(6, L - 1).Value = CStr(Me.hed(0, L).Steals)
-                        .ModHomeStatsGrid.Item(7, L - 1).Value = CStr(Me.hed(0, L).Blocks)
-                        .ModHomeStatsGrid.Item(8, L - 1).Value = CStr(Me.hed(0, L).Turnovers)
-                        .ModHomeStatsGrid.Item(9, L - 1).Value = CStr(Me.hed(0, L).Fouls)
-                        .ModHomeStatsGrid.Item(10, L - 1).Value = CStr(Int(Me.hec(0, L).Rating_CurrentEnergy))
-                        .ModHomeStatsGrid.Item(11, L - 1).Value = CStr(Me.hed(0, L).FGM) & "-" & CStr(Me.hed(0, L).FGA)
+                        .ModHomeStatsGrid.Item(2, L - 1).Value = CStr(Me.courtPlayerStats(0, L).Points)
+                        .ModHomeStatsGrid.Item(3, L - 1).Value = CStr(Me.courtPlayerStats(0, L).Assists)
+                        .ModHomeStatsGrid.Item(4, L - 1).Value = CStr(Me.courtPlayerStats(0, L).ORebs)
+                        .ModHomeStatsGrid.Item(5, L - 1).Value = CStr(Me.courtPlayerStats(0, L).ORebs + Me.courtPlayerStats(0, L).DRebs)
+                        .ModHomeStatsGrid.Item(6, L - 1).Value = CStr(Me.courtPlayerStats(0, L).Steals)
+                        .ModHomeStatsGrid.Item(7, L - 1).Value = CStr(Me.courtPlayerStats(0, L).Blocks)
+                        .ModHomeStatsGrid.Item(8, L - 1).Value = CStr(Me.courtPlayerStats(0, L).Turnovers)
+                        .ModHomeStatsGrid.Item(9, L - 1).Value = CStr(Me.courtPlayerStats(0, L).Fouls)
+                        .ModHomeStatsGrid.Item(10, L - 1).Value = CStr(Int(Me.courtPlayers(0, L).Rating_CurrentEnergy))
+                        .ModHomeStatsGrid.Item(11, L - 1).Value = CStr(Me.courtPlayerStats(0, L).FGM) & "-" & CStr(Me.courtPlayerStats(0, L).FGA)
 
                     End If
                 Next L
             Next X
 
-            For X = 1 To Me.hee(1).NumPlayers
+            For X = 1 To Me.teams(1).NumPlayers
                 For L = 1 To 5
-                    If Me.hef(1, X).PlayerID = Me.hec(1, L).PlayerID Then
+                    If Me.rosterPlayers(1, X).PlayerID = Me.courtPlayers(1, L).PlayerID Then
 
-                        .ModAwayStatsGrid.Item(0, L - 1).Value = CStr(Me.hef(1, X).JerseyNumber)
-                        If Len(Me.hef(1, X).FirstName & " " & Me.hef(1, X).LastName) > 14 Then
-                            .ModAwayStatsGrid.Item(1, L - 1).Value = Trim(Mid$(Me.hef(1, X).FirstName, 1, 1)) & ". " & Me.hef(1, X).LastName
+                        .ModAwayStatsGrid.Item(0, L - 1).Value = CStr(Me.rosterPlayers(1, X).JerseyNumber)
+                        If Len(Me.rosterPlayers(1, X).FirstName & " " & Me.rosterPlayers(1, X).LastName) > 14 Then
+                            .ModAwayStatsGrid.Item(1, L - 1).Value = Trim(Mid$(Me.rosterPlayers(1, X).FirstName, 1, 1)) & ". " & Me.rosterPlayers(1, X).LastName
                         Else
-                            .ModAwayStatsGrid.Item(1, L - 1).Value = Me.hef(1, X).FirstName & " " & Me.hef(1, X).LastName
+                            .ModAwayStatsGrid.Item(1, L - 1).Value = Me.rosterPlayers(1, X).FirstName & " " & Me.rosterPlayers(1, X).LastName
                         End If
-                        .ModAwayStatsGrid.Item(2, L - 1).Value = CStr(Me.hed(1, L).Points)
-                        .ModAwayStatsGrid.Item(3, L - 1).Value = CStr(Me.hed(1, L).Assists)
-                        .ModAwayStatsGrid.Item(4, L - 1).Value = CStr(Me.hed(1, L).ORebs)
-                        .ModAwayStatsGrid.Item(5, L - 1).Value = CStr(Me.hed(1, L).ORebs + Me.hed(1, L).DRebs)
-                        .ModAwayStatsGrid.Item(6, L - 1).Value = CStr(Me.hed(1, L).Steals)
-                        .ModAwayStatsGrid.Item(7, L - 1).Value = CStr(Me.hed(1, L).Blocks)
-                        .ModAwayStatsGrid.Item(8, L - 1).Value = CStr(Me.hed(1, L).Turnovers)
-                        .ModAwayStatsGrid.Item(9, L - 1).Value = CStr(Me.hed(1, L).Fouls)
-                        .ModAwayStatsGrid.Item(10, L - 1).Value = CStr(Int(Me.hec(1, L).Rating_CurrentEnergy))
-                        .ModAwayStatsGrid.Item(11, L - 1).Value = CStr(Me.hed(1, L).FGM) & "-" & CStr(Me.hed(1, L).FGA)
+                        .ModAwayStatsGrid.Item(2, L - 1).Value = CStr(Me.courtPlayerStats(1, L).Points)
+                        .ModAwayStatsGrid.Item(3, L - 1).Value = CStr(Me.courtPlayerStats(1, L).Assists)
+                        .ModAwayStatsGrid.Item(4, L - 1).Value = CStr(Me.courtPlayerStats(1, L).ORebs)
+                        .ModAwayStatsGrid.Item(5, L - 1).Value = CStr(Me.courtPlayerStats(1, L).ORebs + Me.courtPlayerStats(1, L).DRebs)
+                        .ModAwayStatsGrid.Item(6, L - 1).Value = CStr(Me.courtPlayerStats(1, L).Steals)
+                        .ModAwayStatsGrid.Item(7, L - 1).Value = CStr(Me.courtPlayerStats(1, L).Blocks)
+                        .ModAwayStatsGrid.Item(8, L - 1).Value = CStr(Me.courtPlayerStats(1, L).Turnovers)
+                        .ModAwayStatsGrid.Item(9, L - 1).Value = CStr(Me.courtPlayerStats(1, L).Fouls)
+                        .ModAwayStatsGrid.Item(10, L - 1).Value = CStr(Int(Me.courtPlayers(1, L).Rating_CurrentEnergy))
+                        .ModAwayStatsGrid.Item(11, L - 1).Value = CStr(Me.courtPlayerStats(1, L).FGM) & "-" & CStr(Me.courtPlayerStats(1, L).FGA)
 
                     End If
                 Next L
@@ -175,51 +168,51 @@ Partial Public Class CGameCastEngine
 
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(0, X).Rating_Defender
+                TP = TP + Me.courtPlayers(0, X).Rating_Defender
             Next X
             ' The team rating is the mean of the five court players, truncated by Int, e.g.
             ' ratings summing to 362 give 72.
-            Me.hee(0).TeamDefense = Int(TP / 5)
+            Me.teams(0).TeamDefense = Int(TP / 5)
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(1, X).Rating_Defender
+                TP = TP + Me.courtPlayers(1, X).Rating_Defender
             Next X
-            Me.hee(1).TeamDefense = Int(TP / 5)
+            Me.teams(1).TeamDefense = Int(TP / 5)
 
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(0, X).Rating_Scoring
+                TP = TP + Me.courtPlayers(0, X).Rating_Scoring
             Next X
-            Me.hee(0).TeamOffense = Int(TP / 5)
+            Me.teams(0).TeamOffense = Int(TP / 5)
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(1, X).Rating_Scoring
+                TP = TP + Me.courtPlayers(1, X).Rating_Scoring
             Next X
-            Me.hee(1).TeamOffense = Int(TP / 5)
+            Me.teams(1).TeamOffense = Int(TP / 5)
 
         Else
 
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(0, X).Rating_Defender
+                TP = TP + Me.courtPlayers(0, X).Rating_Defender
             Next X
-            Me.hee(0).TeamDefense = Int(TP / 5)
+            Me.teams(0).TeamDefense = Int(TP / 5)
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(1, X).Rating_Defender
+                TP = TP + Me.courtPlayers(1, X).Rating_Defender
             Next X
-            Me.hee(1).TeamDefense = Int(TP / 5)
+            Me.teams(1).TeamDefense = Int(TP / 5)
 
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(0, X).Rating_Scoring
+                TP = TP + Me.courtPlayers(0, X).Rating_Scoring
             Next X
-            Me.hee(0).TeamOffense = Int(TP / 5)
+            Me.teams(0).TeamOffense = Int(TP / 5)
             TP = 0
             For X = 1 To 5
-                TP = TP + Me.hec(1, X).Rating_Scoring
+                TP = TP + Me.courtPlayers(1, X).Rating_Scoring
             Next X
-            Me.hee(1).TeamOffense = Int(TP / 5)
+            Me.teams(1).TeamOffense = Int(TP / 5)
 
             ' Outside tournaments only the away side (index 1) is scaled, by its offense relative
             ' to home. A ratio of 1.25 or more cuts offense to 70% and defense to 85%. Under 0.75
@@ -227,15 +220,15 @@ Partial Public Class CGameCastEngine
             ' against home 64 gives 1.25, so offense becomes 56 and a defense of 60 becomes 51.
             ' The division is done in Double, so a home offense of 0 gives infinity or NaN, not an
             ' exception, and NaN falls to the 90% branch.
-            If Me.hee(1).TeamOffense / Me.hee(0).TeamOffense >= 1.25 Then
-                Me.hee(1).TeamOffense = Int(Me.hee(1).TeamOffense * 0.7)
-                Me.hee(1).TeamDefense = Int(Me.hee(1).TeamDefense * 0.85)
-            ElseIf Me.hee(1).TeamOffense / Me.hee(0).TeamOffense < 0.75 Then
-                Me.hee(1).TeamOffense = Int(Me.hee(1).TeamOffense * 1)
-                Me.hee(1).TeamDefense = Int(Me.hee(1).TeamDefense * 1)
+            If Me.teams(1).TeamOffense / Me.teams(0).TeamOffense >= 1.25 Then
+                Me.teams(1).TeamOffense = Int(Me.teams(1).TeamOffense * 0.7)
+                Me.teams(1).TeamDefense = Int(Me.teams(1).TeamDefense * 0.85)
+            ElseIf Me.teams(1).TeamOffense / Me.teams(0).TeamOffense < 0.75 Then
+                Me.teams(1).TeamOffense = Int(Me.teams(1).TeamOffense * 1)
+                Me.teams(1).TeamDefense = Int(Me.teams(1).TeamDefense * 1)
             Else
-                Me.hee(1).TeamOffense = Int(Me.hee(1).TeamOffense * 0.9)
-                Me.hee(1).TeamDefense = Int(Me.hee(1).TeamDefense * 0.9)
+                Me.teams(1).TeamOffense = Int(Me.teams(1).TeamOffense * 0.9)
+                Me.teams(1).TeamDefense = Int(Me.teams(1).TeamDefense * 0.9)
             End If
 
         End If
@@ -247,16 +240,16 @@ Partial Public Class CGameCastEngine
         For X = 0 To 1
 
             TP = 0
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).ORebs
+                        TP = TP + Me.courtPlayerStats(X, T).ORebs
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).ORebs
+                    TP = TP + Me.rosterPlayerStats(X, L).ORebs
                 End If
             Next
             Me.hem(X).Text = CStr(TP)
@@ -269,16 +262,16 @@ Partial Public Class CGameCastEngine
             ' shows offensive plus defensive rebounds. This loop must stay after the one that
             ' fills hem.
             TP = Val(Me.hem(X).Text)
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).DRebs
+                        TP = TP + Me.courtPlayerStats(X, T).DRebs
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).DRebs
+                    TP = TP + Me.rosterPlayerStats(X, L).DRebs
                 End If
             Next
             Me.hen(X).Text = CStr(TP)
@@ -288,16 +281,16 @@ Partial Public Class CGameCastEngine
         For X = 0 To 1
 
             TP = 0
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).Blocks
+                        TP = TP + Me.courtPlayerStats(X, T).Blocks
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).Blocks
+                    TP = TP + Me.rosterPlayerStats(X, L).Blocks
                 End If
             Next
             Me.heo(X).Text = CStr(TP)
@@ -307,16 +300,16 @@ Partial Public Class CGameCastEngine
         For X = 0 To 1
 
             TP = 0
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).Steals
+                        TP = TP + Me.courtPlayerStats(X, T).Steals
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).Steals
+                    TP = TP + Me.rosterPlayerStats(X, L).Steals
                 End If
             Next
             Me.hep(X).Text = CStr(TP)
@@ -326,16 +319,16 @@ Partial Public Class CGameCastEngine
         For X = 0 To 1
 
             TP = 0
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).Turnovers
+                        TP = TP + Me.courtPlayerStats(X, T).Turnovers
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).Turnovers
+                    TP = TP + Me.rosterPlayerStats(X, L).Turnovers
                 End If
             Next
             Me.heq(X).Text = CStr(TP)
@@ -346,18 +339,18 @@ Partial Public Class CGameCastEngine
 
             TP = 0
             Z = 0
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).FGA
-                        Z = Z + Me.hed(X, T).FGM
+                        TP = TP + Me.courtPlayerStats(X, T).FGA
+                        Z = Z + Me.courtPlayerStats(X, T).FGM
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).FGA
-                    Z = Z + Me.hej(X, L).FGM
+                    TP = TP + Me.rosterPlayerStats(X, L).FGA
+                    Z = Z + Me.rosterPlayerStats(X, L).FGM
                 End If
             Next
             Me.her(X).Text = CStr(Z) & "-" & CStr(TP)
@@ -375,18 +368,18 @@ Partial Public Class CGameCastEngine
 
             TP = 0
             Z = 0
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).FTA
-                        Z = Z + Me.hed(X, T).FTM
+                        TP = TP + Me.courtPlayerStats(X, T).FTA
+                        Z = Z + Me.courtPlayerStats(X, T).FTM
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).FTA
-                    Z = Z + Me.hej(X, L).FTM
+                    TP = TP + Me.rosterPlayerStats(X, L).FTA
+                    Z = Z + Me.rosterPlayerStats(X, L).FTM
                 End If
             Next
             Me.het(X).Text = CStr(Z) & "-" & CStr(TP)
@@ -402,18 +395,18 @@ Partial Public Class CGameCastEngine
 
             TP = 0
             Z = 0
-            For L = 1 To Me.hee(X).NumPlayers
+            For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
-                    If Me.hef(X, L).PlayerID = Me.hec(X, T).PlayerID Then
+                    If Me.rosterPlayers(X, L).PlayerID = Me.courtPlayers(X, T).PlayerID Then
                         PLAY = True
-                        TP = TP + Me.hed(X, T).FGA3
-                        Z = Z + Me.hed(X, T).FGM3
+                        TP = TP + Me.courtPlayerStats(X, T).FGA3
+                        Z = Z + Me.courtPlayerStats(X, T).FGM3
                     End If
                 Next T
                 If PLAY = False Then
-                    TP = TP + Me.hej(X, L).FGA3
-                    Z = Z + Me.hej(X, L).FGM3
+                    TP = TP + Me.rosterPlayerStats(X, L).FGA3
+                    Z = Z + Me.rosterPlayerStats(X, L).FGM3
                 End If
             Next
             Me.C8AA1(X).Text = CStr(Z) & "-" & CStr(TP)
@@ -431,14 +424,14 @@ Partial Public Class CGameCastEngine
             If Me.HomeControl = 1 Then
                 .butWorkRef0.Enabled = True
                 .butYellRef0.Enabled = True
-                If Me.hei.Possession = 0 Then
-                    If Me.hei.HomeFullTimeOuts > 0 Then
+                If Me.GameClock.Possession = 0 Then
+                    If Me.GameClock.HomeFullTimeOuts > 0 Then
                         .butFullTimeout0.Enabled = True
                     Else
                         .butFullTimeout0.Enabled = False
                     End If
 
-                    If Me.hei.Home30sTimeOuts > 0 Then
+                    If Me.GameClock.Home30sTimeOuts > 0 Then
                         .but30Timeout0.Enabled = True
                     Else
                         .but30Timeout0.Enabled = False
@@ -458,13 +451,13 @@ Partial Public Class CGameCastEngine
             If Me.VisitorControl = 1 Then
                 .butWorkRef1.Enabled = True
                 .butYellRef1.Enabled = True
-                If Me.hei.Possession = 1 Then
-                    If Me.hei.AwayFullTimeOuts > 0 Then
+                If Me.GameClock.Possession = 1 Then
+                    If Me.GameClock.AwayFullTimeOuts > 0 Then
                         .butFullTimeout1.Enabled = True
                     Else
                         .butFullTimeout1.Enabled = False
                     End If
-                    If Me.hei.Away30sTimeOuts > 0 Then
+                    If Me.GameClock.Away30sTimeOuts > 0 Then
                         .but30Timeout1.Enabled = True
                     Else
                         .but30Timeout1.Enabled = False
@@ -493,48 +486,48 @@ Partial Public Class CGameCastEngine
 
         ' Points in the paint count only two-point scores with BallPosition 12 or more. Possession
         ' indexes hee here, so it must be 0 or 1.
-        If (hei.BallPosition >= 12) And (PointsScored = 2) Then
-            Me.hee(Me.hei.Possession).PointsInPaint = CType(Me.hee(Me.hei.Possession).PointsInPaint + PointsScored, Short)
+        If (GameClock.BallPosition >= 12) And (PointsScored = 2) Then
+            Me.teams(Me.GameClock.Possession).PointsInPaint = CType(Me.teams(Me.GameClock.Possession).PointsInPaint + PointsScored, Short)
         End If
 
-        If Me.B7AAA.SecondChance = True Then
-            Me.hee(Me.hei.Possession).SecondChancePoints = CType(Me.hee(Me.hei.Possession).SecondChancePoints + PointsScored, Short)
+        If Me.CurrentPlay.SecondChance = True Then
+            Me.teams(Me.GameClock.Possession).SecondChancePoints = CType(Me.teams(Me.GameClock.Possession).SecondChancePoints + PointsScored, Short)
         End If
 
         ' The scores must already include PointsScored, since subtracting it recovers the score
         ' before the basket. A lead change is counted when the scoring side now leads but was tied
         ' or behind before. Example: home at 50-52 scores 3, goes to 53-52, and 53 - 3 = 50 <= 52
         ' counts. Biggest lead is updated only for the scoring side.
-        If Me.hei.Possession = 0 Then
-            If Me.hei.ScoreHome > Me.hei.ScoreAway Then
-                If CType(Me.hei.ScoreHome - Me.hei.ScoreAway, Short) > Me.hee(0).BiggestLead Then
-                    Me.hee(0).BiggestLead = CType(Me.hei.ScoreHome - Me.hei.ScoreAway, Short)
+        If Me.GameClock.Possession = 0 Then
+            If Me.GameClock.ScoreHome > Me.GameClock.ScoreAway Then
+                If CType(Me.GameClock.ScoreHome - Me.GameClock.ScoreAway, Short) > Me.teams(0).BiggestLead Then
+                    Me.teams(0).BiggestLead = CType(Me.GameClock.ScoreHome - Me.GameClock.ScoreAway, Short)
                 End If
-                If Me.hei.ScoreHome - PointsScored <= Me.hei.ScoreAway Then
-                    Me.hei.LeadChanges = CType(Me.hei.LeadChanges + 1, Short)
+                If Me.GameClock.ScoreHome - PointsScored <= Me.GameClock.ScoreAway Then
+                    Me.GameClock.LeadChanges = CType(Me.GameClock.LeadChanges + 1, Short)
                 End If
             End If
         Else
-            If Me.hei.ScoreAway > Me.hei.ScoreHome Then
-                If CType(Me.hei.ScoreAway - Me.hei.ScoreHome, Short) > Me.hee(1).BiggestLead Then
-                    Me.hee(1).BiggestLead = CType(Me.hei.ScoreAway - Me.hei.ScoreHome, Short)
+            If Me.GameClock.ScoreAway > Me.GameClock.ScoreHome Then
+                If CType(Me.GameClock.ScoreAway - Me.GameClock.ScoreHome, Short) > Me.teams(1).BiggestLead Then
+                    Me.teams(1).BiggestLead = CType(Me.GameClock.ScoreAway - Me.GameClock.ScoreHome, Short)
                 End If
-                If Me.hei.ScoreAway - PointsScored <= Me.hei.ScoreHome Then
-                    Me.hei.LeadChanges = CType(Me.hei.LeadChanges + 1, Short)
+                If Me.GameClock.ScoreAway - PointsScored <= Me.GameClock.ScoreHome Then
+                    Me.GameClock.LeadChanges = CType(Me.GameClock.LeadChanges + 1, Short)
                 End If
             End If
         End If
 
         ' A tie is counted whenever the scores are level after the basket.
-        If Me.hei.ScoreHome = Me.hei.ScoreAway Then
-            Me.hei.Ties = CType(Me.hei.Ties + 1, Short)
+        If Me.GameClock.ScoreHome = Me.GameClock.ScoreAway Then
+            Me.GameClock.Ties = CType(Me.GameClock.Ties + 1, Short)
         End If
 
     End Sub
 
 
     Public Sub CheckForTimeOut()
-        If Me.hei.MediaTimeOut = True Then
+        If Me.GameClock.MediaTimeOut = True Then
             ' -1 lies outside the team indexes 0 and 1 and is assigned before TimeOut is called
             ' for a media timeout.
             Me.TimeOutTeam = -1

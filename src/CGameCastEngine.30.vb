@@ -44,7 +44,7 @@ Partial Public Class CGameCastEngine
                     ' The base weight counts scoring far more than passing and is floored.
                     ' Example: Rating_Scoring 80 and Rating_Passing 60 give Int((272 + 36) / 4) =
                     ' 77. The ball handler gets 0, so the draw below cannot pick him directly.
-                    intPassOdds(intLoop) = Int((PlayerStats(Possession, intLoop).Rating_Scoring * 3.4 + PlayerStats(Possession, intLoop).Rating_Passing * 0.6) / 4)
+                    intPassOdds(intLoop) = Int((courtPlayers(Possession, intLoop).Rating_Scoring * 3.4 + courtPlayers(Possession, intLoop).Rating_Passing * 0.6) / 4)
                 End If
                 ' OffenseLocation holds, for each court spot 1 to 16, the slot standing there.
                 ' Every spot a player occupies scales his weight, so the multipliers compound and
@@ -59,7 +59,7 @@ Partial Public Class CGameCastEngine
                                 ' Example: 77 becomes Int(73.15) = 73.
                                 intPassOdds(intLoop) = Int(intPassOdds(intLoop) * 0.95)
                             ElseIf intCounter2 < 6 Then
-                                If TeamInfo(Possession).ShootThrees = 1 Then
+                                If teams(Possession).ShootThrees = 1 Then
                                     ' Teams with ShootThrees = 1 double the weight of players at
                                     ' spots 1 to 5. Example: 77 at spot 3 becomes 154, and then
                                     ' Int(154 * 1.1) = 169 if DefenseLocation(3) is also 0.
@@ -84,7 +84,7 @@ Partial Public Class CGameCastEngine
                                 ' 61.
                                 intPassOdds(intLoop) = Int(intPassOdds(intLoop) * 0.8)
                             ElseIf intCounter2 < 6 Then
-                                If TeamInfo(Possession).ShootThrees = 1 Then
+                                If teams(Possession).ShootThrees = 1 Then
                                     ' A little stronger than under DefenseSet 1: 77 becomes
                                     ' Int(157.85) = 157.
                                     intPassOdds(intLoop) = Int(intPassOdds(intLoop) * 2.05)
@@ -1476,7 +1476,7 @@ Partial Public Class CGameCastEngine
             ' so with duplicate IDs the highest slot wins. With no match, intPassNumber keeps its
             ' earlier value.
             For intLoop = 1 To 5
-                If PlayerStats(Possession, intLoop).PlayerID = TeamInfo(Possession).PlayerCalled(2) Then
+                If courtPlayers(Possession, intLoop).PlayerID = teams(Possession).PlayerCalled(2) Then
                     intPassNumber = intLoop
                 End If
             Next intLoop
@@ -1486,7 +1486,7 @@ Partial Public Class CGameCastEngine
         If OffenseSet = 12 Then 'ATO-Fade
 
             For intLoop = 1 To 5
-                If PlayerStats(Possession, intLoop).PlayerID = TeamInfo(Possession).PlayerCalled(2) Then
+                If courtPlayers(Possession, intLoop).PlayerID = teams(Possession).PlayerCalled(2) Then
                     intPassNumber = intLoop
                 End If
             Next intLoop
@@ -1496,7 +1496,7 @@ Partial Public Class CGameCastEngine
         If OffenseSet = 13 Then 'ATO-TipIn
 
             For intLoop = 1 To 5
-                If PlayerStats(Possession, intLoop).PlayerID = TeamInfo(Possession).PlayerCalled(2) Then
+                If courtPlayers(Possession, intLoop).PlayerID = teams(Possession).PlayerCalled(2) Then
                     intPassNumber = intLoop
                 End If
             Next intLoop
@@ -1506,7 +1506,7 @@ Partial Public Class CGameCastEngine
         If OffenseSet > 13 Then
             ' Sets above 13 are stored plays: OffenseSet 14 reads PlayIDs(1), 15 reads PlayIDs(2),
             ' and so on. The result still goes through the ball-handler check below.
-            intPassNumber = PlayList(TeamInfo(Possession).PlayIDs(OffenseSet - 13)).GetTarget(PlayStage)
+            intPassNumber = PlayList(teams(Possession).PlayIDs(OffenseSet - 13)).GetTarget(PlayStage)
         End If
 
         ' blnRightPass is set only in sets 2 to 7, and only in branches taken when blnCPU is True,

@@ -6,7 +6,6 @@ Partial Public Class CGameCastEngine
     ''' Second defender at the ball position, read from DefenseLocation2 in GetShotResult. 0 means
     ''' there is none.
     ''' </summary>
-    Private C3AA1 As Short
 
     ''' <summary>
     ''' Picks slot 1-5 of the team with the ball, weighted by passing rating among qualifying
@@ -30,9 +29,9 @@ Partial Public Class CGameCastEngine
         ' A player qualifies only with Rating_Passing of at least 30 and Rating_Handling above 50.
         ' Everyone else keeps weight 0 and cannot be picked except through the fallback to slot 5.
         For iLoop = 1 To 5
-            If hec(hei.Possession, iLoop).Rating_Passing >= 30 And hec(hei.Possession, iLoop).Rating_Handling > 50 Then
+            If courtPlayers(GameClock.Possession, iLoop).Rating_Passing >= 30 And courtPlayers(GameClock.Possession, iLoop).Rating_Handling > 50 Then
                 Deflected = True
-                PasserRating(iLoop) = hec(hei.Possession, iLoop).Rating_Passing
+                PasserRating(iLoop) = courtPlayers(GameClock.Possession, iLoop).Rating_Passing
                 TotalRating = TotalRating + PasserRating(iLoop)
             End If
         Next iLoop
@@ -82,7 +81,7 @@ Partial Public Class CGameCastEngine
         Dim ShotBlocked As Boolean
 
         ' This runs before any roll, so it is set whatever the shot's result.
-        hei.SecondsOff = hei.ShotClock
+        GameClock.SecondsOff = GameClock.ShotClock
 
         Rating3PT = 0
         FGScore = 0
@@ -90,17 +89,17 @@ Partial Public Class CGameCastEngine
         ' Spots 1-5 use the 3-point rating and score 3. Spots 6-11 and 14 use FGJ, 12, 13 and 15
         ' use FGI, and 16 uses FGD only for players with a dunk preference. Any other spot starts
         ' from 0.
-        If hei.BallPosition <= 5 Then
-            Rating3PT = hec(hei.Possession, hei.PlayerWithBall).Rating_3PT
-        ElseIf hei.BallPosition < 12 Or hei.BallPosition = 14 Then
-            Rating3PT = hec(hei.Possession, hei.PlayerWithBall).Rating_FGJ
-        ElseIf hei.BallPosition < 16 Then
-            Rating3PT = hec(hei.Possession, hei.PlayerWithBall).Rating_FGI
-        ElseIf hei.BallPosition = 16 Then
-            If hec(hei.Possession, hei.PlayerWithBall).Rating_PrefDunk > 0 Then
-                Rating3PT = hec(hei.Possession, hei.PlayerWithBall).Rating_FGD
+        If GameClock.BallPosition <= 5 Then
+            Rating3PT = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_3PT
+        ElseIf GameClock.BallPosition < 12 Or GameClock.BallPosition = 14 Then
+            Rating3PT = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_FGJ
+        ElseIf GameClock.BallPosition < 16 Then
+            Rating3PT = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_FGI
+        ElseIf GameClock.BallPosition = 16 Then
+            If courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefDunk > 0 Then
+                Rating3PT = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_FGD
             Else
-                Rating3PT = hec(hei.Possession, hei.PlayerWithBall).Rating_FGI
+                Rating3PT = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_FGI
             End If
         End If
 
@@ -108,78 +107,78 @@ Partial Public Class CGameCastEngine
         FGScore = Int(100 * Rnd()) + 1
         'DETERMINE MODIFICATION TO FG% FROM DEFENSE 
 
-        If hei.Defenders = 0 And (hei.ScoreHome - hei.ScoreAway) >= 20 Then
+        If GameClock.Defenders = 0 And (GameClock.ScoreHome - GameClock.ScoreAway) >= 20 Then
             ' The defending team leads by 20 or more here, so the shooter's rating is never
             ' lowered. Weaker team defense gives a bigger boost, e.g. 50 * 1.2 = 60.
-            If hee(hei.Defenders).TeamDefense >= 50 Then
+            If teams(GameClock.Defenders).TeamDefense >= 50 Then
                 Rating3PT = Int(Rating3PT * 1)
-            ElseIf hee(hei.Defenders).TeamDefense >= 45 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 45 Then
                 Rating3PT = Int(Rating3PT * 1.05)
-            ElseIf hee(hei.Defenders).TeamDefense >= 40 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 40 Then
                 Rating3PT = Int(Rating3PT * 1.1)
-            ElseIf hee(hei.Defenders).TeamDefense >= 30 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 30 Then
                 Rating3PT = Int(Rating3PT * 1.15)
             Else
                 Rating3PT = Int(Rating3PT * 1.2)
             End If
-        ElseIf hei.Defenders = 1 And (hei.ScoreAway - hei.ScoreHome) >= 20 Then
-            If hee(hei.Defenders).TeamDefense >= 50 Then
+        ElseIf GameClock.Defenders = 1 And (GameClock.ScoreAway - GameClock.ScoreHome) >= 20 Then
+            If teams(GameClock.Defenders).TeamDefense >= 50 Then
                 Rating3PT = Int(Rating3PT * 1)
-            ElseIf hee(hei.Defenders).TeamDefense >= 45 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 45 Then
                 Rating3PT = Int(Rating3PT * 1.05)
-            ElseIf hee(hei.Defenders).TeamDefense >= 40 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 40 Then
                 Rating3PT = Int(Rating3PT * 1.1)
-            ElseIf hee(hei.Defenders).TeamDefense >= 30 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 30 Then
                 Rating3PT = Int(Rating3PT * 1.15)
             Else
                 Rating3PT = Int(Rating3PT * 1.2)
             End If
-        ElseIf (hee(hei.Possession).TeamOffense / hee(hei.Defenders).TeamOffense) >= 1.25 Then
+        ElseIf (teams(GameClock.Possession).TeamOffense / teams(GameClock.Defenders).TeamOffense) >= 1.25 Then
             ' This compares the TeamOffense of both teams, e.g. 60 / 45 = 1.33. Every multiply is
             ' truncated by Int, e.g. 47 * 1.05 = 49.35 gives 49.
-            If hee(hei.Defenders).TeamDefense >= 50 Then
+            If teams(GameClock.Defenders).TeamDefense >= 50 Then
                 Rating3PT = Int(Rating3PT * 0.95)
-            ElseIf hee(hei.Defenders).TeamDefense >= 45 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 45 Then
                 Rating3PT = Int(Rating3PT * 0.97)
-            ElseIf hee(hei.Defenders).TeamDefense >= 40 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 40 Then
                 Rating3PT = Int(Rating3PT * 0.99)
-            ElseIf hee(hei.Defenders).TeamDefense >= 30 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 30 Then
                 Rating3PT = Int(Rating3PT * 1)
-            ElseIf hee(hei.Defenders).TeamDefense >= 25 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 25 Then
                 Rating3PT = Int(Rating3PT * 1.01)
-            ElseIf hee(hei.Defenders).TeamDefense >= 20 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 20 Then
                 Rating3PT = Int(Rating3PT * 1.03)
             Else
                 Rating3PT = Int(Rating3PT * 1.05)
             End If
-        ElseIf (hee(hei.Possession).TeamOffense / hee(hei.Defenders).TeamOffense) < 0.55 Then
+        ElseIf (teams(GameClock.Possession).TeamOffense / teams(GameClock.Defenders).TeamOffense) < 0.55 Then
             ' When the offense is much weaker, no tier raises the rating.
-            If hee(hei.Defenders).TeamDefense >= 50 Then
+            If teams(GameClock.Defenders).TeamDefense >= 50 Then
                 Rating3PT = Int(Rating3PT * 0.85)
-            ElseIf hee(hei.Defenders).TeamDefense >= 45 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 45 Then
                 Rating3PT = Int(Rating3PT * 0.9)
-            ElseIf hee(hei.Defenders).TeamDefense >= 40 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 40 Then
                 Rating3PT = Int(Rating3PT * 0.93)
-            ElseIf hee(hei.Defenders).TeamDefense >= 35 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 35 Then
                 Rating3PT = Int(Rating3PT * 0.95)
-            ElseIf hee(hei.Defenders).TeamDefense >= 30 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 30 Then
                 Rating3PT = Int(Rating3PT * 0.97)
             Else
                 Rating3PT = Int(Rating3PT * 1)
             End If
         Else
             ' Teams in the middle band. Defense of 30-39 leaves the rating unchanged.
-            If hee(hei.Defenders).TeamDefense >= 50 Then
+            If teams(GameClock.Defenders).TeamDefense >= 50 Then
                 Rating3PT = Int(Rating3PT * 0.92)
-            ElseIf hee(hei.Defenders).TeamDefense >= 45 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 45 Then
                 Rating3PT = Int(Rating3PT * 0.95)
-            ElseIf hee(hei.Defenders).TeamDefense >= 40 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 40 Then
                 Rating3PT = Int(Rating3PT * 0.98)
-            ElseIf hee(hei.Defenders).TeamDefense >= 30 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 30 Then
                 Rating3PT = Int(Rating3PT * 1)
-            ElseIf hee(hei.Defenders).TeamDefense >= 25 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 25 Then
                 Rating3PT = Int(Rating3PT * 1.02)
-            ElseIf hee(hei.Defenders).TeamDefense >= 20 Then
+            ElseIf teams(GameClock.Defenders).TeamDefense >= 20 Then
                 Rating3PT = Int(Rating3PT * 1.05)
             Else
                 Rating3PT = Int(Rating3PT * 1.1)
@@ -187,55 +186,55 @@ Partial Public Class CGameCastEngine
         End If
         ' Int rounds down. Energy 60 gives 3, taking 3 off. Energy 95 gives Int(-0.5) = -1, which
         ' adds 1.
-        Fatigue = Int((90 - hec(hei.Possession, hei.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        Fatigue = Int((90 - courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_CurrentEnergy) / 10)
         Rating3PT = Rating3PT - Fatigue
 
         ' PotentialAssistBy of 0 means there was no passer. The passer is read from hef, not hec.
-        If hei.PotentialAssistBy <> 0 Then
-            If hef(hei.Possession, hei.PotentialAssistBy).Rating_Passing >= 90 Then
+        If GameClock.PotentialAssistBy <> 0 Then
+            If rosterPlayers(GameClock.Possession, GameClock.PotentialAssistBy).Rating_Passing >= 90 Then
                 Rating3PT = Rating3PT + 1
-            ElseIf hef(hei.Possession, hei.PotentialAssistBy).Rating_Passing <= 45 Then
+            ElseIf rosterPlayers(GameClock.Possession, GameClock.PotentialAssistBy).Rating_Passing <= 45 Then
                 Rating3PT = Rating3PT - 1
             End If
         End If
 
         'Check for momentum effecting the shot percent
-        If hei.Possession = 0 And hei.Momentum > 0 Then
+        If GameClock.Possession = 0 And GameClock.Momentum > 0 Then
             ' Positive momentum helps possession 0 and negative momentum helps possession 1. A
             ' momentum of 7 or -7 adds Int(2.33) = 2.
-            Rating3PT = Rating3PT + Int((hei.Momentum / 3))
-        ElseIf hei.Possession = 1 And hei.Momentum < 0 Then
-            Rating3PT = Rating3PT + Int((hei.Momentum * -1 / 3))
+            Rating3PT = Rating3PT + Int((GameClock.Momentum / 3))
+        ElseIf GameClock.Possession = 1 And GameClock.Momentum < 0 Then
+            Rating3PT = Rating3PT + Int((GameClock.Momentum * -1 / 3))
         End If
 
         'check for blockers
         'get defender on ball handler
-        B3AAA = hei.DefenseLocation(hei.BallPosition)
-        If B3AAA = 0 Then
+        ShotBlocker1 = GameClock.DefenseLocation(GameClock.BallPosition)
+        If ShotBlocker1 = 0 Then
             RngBlocker = 0
             RngBlockAmt = 0
         Else
             ' This is the base penalty when no block happens. Block 87 gives 2, and block 60 gives
             ' Int(-2.5) = -3, which is clamped to 0 later.
-            RngBlocker = Int((hec(hei.Defenders, B3AAA).Rating_Block - 75) / 6)
-            If hec(hei.Defenders, B3AAA).Rating_Block >= 50 Then
+            RngBlocker = Int((courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block - 75) / 6)
+            If courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block >= 50 Then
                 ' RngBlockAmt is a percent chance of an outright block. For example, block 80
                 ' gives Int(65.6) = 65, and at spots 12 and up 65 * 1.4 gives 91.
-                RngBlockAmt = Int(hec(hei.Defenders, B3AAA).Rating_Block * 0.82)
-            ElseIf hec(hei.Defenders, B3AAA).Rating_Block >= 40 Then
-                RngBlockAmt = Int(hec(hei.Defenders, B3AAA).Rating_Block * 0.72)
-            ElseIf hec(hei.Defenders, B3AAA).Rating_Block <= 25 Then
-                RngBlockAmt = Int(hec(hei.Defenders, B3AAA).Rating_Block * 0.1)
+                RngBlockAmt = Int(courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block * 0.82)
+            ElseIf courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block >= 40 Then
+                RngBlockAmt = Int(courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block * 0.72)
+            ElseIf courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block <= 25 Then
+                RngBlockAmt = Int(courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block * 0.1)
             Else
-                RngBlockAmt = Int(hec(hei.Defenders, B3AAA).Rating_Block * 0.425)
+                RngBlockAmt = Int(courtPlayers(GameClock.Defenders, ShotBlocker1).Rating_Block * 0.425)
             End If
             ' A preferred dunk at spot 16 halves the chance. Spot 16 without a dunk preference
             ' falls to the 12-and-up case. Spots up to 7 keep only 30%.
-            If hei.BallPosition = 16 And hec(hei.Possession, hei.PlayerWithBall).Rating_PrefDunk > 0 Then
+            If GameClock.BallPosition = 16 And courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefDunk > 0 Then
                 RngBlockAmt = Int(RngBlockAmt * 0.5)
-            ElseIf hei.BallPosition > 7 And hei.BallPosition < 12 Then
+            ElseIf GameClock.BallPosition > 7 And GameClock.BallPosition < 12 Then
                 RngBlockAmt = Int(RngBlockAmt * 1.1)
-            ElseIf hei.BallPosition >= 12 Then
+            ElseIf GameClock.BallPosition >= 12 Then
                 RngBlockAmt = Int(RngBlockAmt * 1.4)
             Else
                 RngBlockAmt = Int(RngBlockAmt * 0.3)
@@ -243,28 +242,28 @@ Partial Public Class CGameCastEngine
         End If
 
         'Check for blocks
-        C3AA1 = hei.DefenseLocation2(hei.BallPosition)
-        If C3AA1 = 0 Then
+        ShotBlocker2 = GameClock.DefenseLocation2(GameClock.BallPosition)
+        If ShotBlocker2 = 0 Then
             RngBlocker2 = 0
             RngBlockAmt2 = 0
         Else
             ' Same as the first defender, except the top tier uses 0.9 and spots 12 and up use
             ' 1.6.
-            RngBlocker2 = Int((hec(hei.Defenders, C3AA1).Rating_Block - 75) / 6)
-            If hec(hei.Defenders, C3AA1).Rating_Block >= 50 Then
-                RngBlockAmt2 = Int(hec(hei.Defenders, C3AA1).Rating_Block * 0.9)
-            ElseIf hec(hei.Defenders, C3AA1).Rating_Block >= 40 Then
-                RngBlockAmt2 = Int(hec(hei.Defenders, C3AA1).Rating_Block * 0.72)
-            ElseIf hec(hei.Defenders, C3AA1).Rating_Block <= 25 Then
-                RngBlockAmt2 = Int(hec(hei.Defenders, C3AA1).Rating_Block * 0.1)
+            RngBlocker2 = Int((courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block - 75) / 6)
+            If courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block >= 50 Then
+                RngBlockAmt2 = Int(courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block * 0.9)
+            ElseIf courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block >= 40 Then
+                RngBlockAmt2 = Int(courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block * 0.72)
+            ElseIf courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block <= 25 Then
+                RngBlockAmt2 = Int(courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block * 0.1)
             Else
-                RngBlockAmt2 = Int(hec(hei.Defenders, C3AA1).Rating_Block * 0.425)
+                RngBlockAmt2 = Int(courtPlayers(GameClock.Defenders, ShotBlocker2).Rating_Block * 0.425)
             End If
-            If hei.BallPosition = 16 And hec(hei.Possession, hei.PlayerWithBall).Rating_PrefDunk > 0 Then
+            If GameClock.BallPosition = 16 And courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_PrefDunk > 0 Then
                 RngBlockAmt2 = Int(RngBlockAmt2 * 0.5)
-            ElseIf hei.BallPosition > 7 And hei.BallPosition < 12 Then
+            ElseIf GameClock.BallPosition > 7 And GameClock.BallPosition < 12 Then
                 RngBlockAmt2 = Int(RngBlockAmt2 * 1.1)
-            ElseIf hei.BallPosition >= 12 Then
+            ElseIf GameClock.BallPosition >= 12 Then
                 RngBlockAmt2 = Int(RngBlockAmt2 * 1.6)
             Else
                 RngBlockAmt2 = Int(RngBlockAmt2 * 0.3)
@@ -297,7 +296,7 @@ Partial Public Class CGameCastEngine
         If ShotBlocked = False Then
             ' With no block both amounts are already 0, so near the basket only a positive base
             ' penalty counts. Spot 14 is excluded even though it is 12 or more.
-            If hei.BallPosition >= 12 And hei.BallPosition <> 14 Then
+            If GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
                 RngBlocker = RngBlocker + RngBlockAmt
                 RngBlocker2 = RngBlocker2 + RngBlockAmt2
 
@@ -316,13 +315,13 @@ Partial Public Class CGameCastEngine
 
         Rating3PT = Rating3PT - RngBlocker - RngBlocker2
 
-        If B3AAA > 0 Then
+        If ShotBlocker1 > 0 Then
             ' A foul is checked only when a defender guards the ball.
-            hei.FoulOnPlay = CheckForFoul()
+            GameClock.FoulOnPlay = CheckForFoul()
 
-            If hei.FoulOnPlay = True Then
+            If GameClock.FoulOnPlay = True Then
                 ' Spots 6 and 7 score 2 but get the 0.15 cut, the same as 3-point spots.
-                If hei.BallPosition > 7 Then
+                If GameClock.BallPosition > 7 Then
                     Rating3PT = Int(Rating3PT * 0.45)       ' If shooting a foul
                 Else
                     Rating3PT = Int(Rating3PT * 0.15)       ' If shotting 3 then it lowers the chance
@@ -332,31 +331,31 @@ Partial Public Class CGameCastEngine
 
 
         ' Only spots 1-5 score 3. A made shot calls MakeTheShot before setting the flags.
-        If hei.BallPosition <= 5 Then
+        If GameClock.BallPosition <= 5 Then
             If FGScore <= Rating3PT Then
                 Call MakeTheShot()
                 ReturnResult = "3 Points"
-                hei.BasketScored = True
-                hei.IsInbounds = False
+                GameClock.BasketScored = True
+                GameClock.IsInbounds = False
             Else
                 ReturnResult = "Miss"
-                hei.BasketScored = False
-                hei.IsInbounds = True
+                GameClock.BasketScored = False
+                GameClock.IsInbounds = True
             End If
         Else
             If FGScore <= Rating3PT Then
                 Call MakeTheShot()
                 ReturnResult = "2 Points"
-                hei.BasketScored = True
-                hei.IsInbounds = False
+                GameClock.BasketScored = True
+                GameClock.IsInbounds = False
             Else
                 ReturnResult = "Miss"
-                hei.BasketScored = False
-                hei.IsInbounds = True
+                GameClock.BasketScored = False
+                GameClock.IsInbounds = True
             End If
         End If
         'The shooter was blocked. If no foul the crowd says block
-        If ReturnResult = "Miss" And hei.FoulOnPlay = False Then
+        If ReturnResult = "Miss" And GameClock.FoulOnPlay = False Then
             ' Block labels are used only without a foul. A blocked shot with a foul is reported as
             ' "Miss". RngBlocker at 1000 or more means the on-ball defender blocked, and
             ' RngBlocker2 means the second defender did.
@@ -371,19 +370,19 @@ Partial Public Class CGameCastEngine
 
         'Determine Foul Shot Total
         'Group A = 3 pt, Group B = 2 pt
-        If hei.FoulOnPlay = True Then
+        If GameClock.FoulOnPlay = True Then
             ' A missed or blocked shot gets 3 free throws from spots 1-5 and 2 from other spots.
-            B7AAA.IsShootingFoul = True
-            If hei.BallPosition <= 5 And (ReturnResult = "Miss" Or ReturnResult = "Block" Or ReturnResult = "Block2") Then
-                B7AAA.FoulShotsLeft = 3
-            ElseIf hei.BallPosition > 5 And (ReturnResult = "Miss" Or ReturnResult = "Block" Or ReturnResult = "Block2") Then
-                B7AAA.FoulShotsLeft = 2
+            CurrentPlay.IsShootingFoul = True
+            If GameClock.BallPosition <= 5 And (ReturnResult = "Miss" Or ReturnResult = "Block" Or ReturnResult = "Block2") Then
+                CurrentPlay.FoulShotsLeft = 3
+            ElseIf GameClock.BallPosition > 5 And (ReturnResult = "Miss" Or ReturnResult = "Block" Or ReturnResult = "Block2") Then
+                CurrentPlay.FoulShotsLeft = 2
             Else
                 ' A made shot with a foul gets 1 free throw.
-                B7AAA.FoulShotsLeft = 1
+                CurrentPlay.FoulShotsLeft = 1
             End If
-            ShootingPlayer = hei.PlayerWithBall
-            ShootingTeam = hei.Possession
+            ShootingPlayer = GameClock.PlayerWithBall
+            ShootingTeam = GameClock.Possession
         End If
 
         Return ReturnResult

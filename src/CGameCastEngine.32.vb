@@ -353,6 +353,98 @@ Partial Public Class CGameCastEngine
 #End Region
 
 #Region "Private Data Members"
+	Private CurrentPlay As PlayData
+	Private Referee As RefereeData
+	Private gblFNBPlayerSelection As Boolean
+	
+	Private Enum PossessionArrow
+		Home = 0
+		Away = 1
+	End Enum
+	Private Enum CURRENT_POSITION
+		OFFENSIVE_TEAM = 1
+	End Enum
+	
+	' Setup_Offense_Defense_Locations and GetPassOption name the clock and play fields bare.
+	Private Property Possession() As Short
+		Get
+			Possession = GameClock.Possession
+		End Get
+		Set(ByVal Value As Short)
+			GameClock.Possession = Value
+		End Set
+	End Property
+	Private Property PlayerWithBall() As Short
+		Get
+			PlayerWithBall = GameClock.PlayerWithBall
+		End Get
+		Set(ByVal Value As Short)
+			GameClock.PlayerWithBall = Value
+		End Set
+	End Property
+	Private Property BallPosition() As Short
+		Get
+			BallPosition = GameClock.BallPosition
+		End Get
+		Set(ByVal Value As Short)
+			GameClock.BallPosition = Value
+		End Set
+	End Property
+	Private ReadOnly Property OffenseLocation() As Short()
+		Get
+			OffenseLocation = GameClock.OffenseLocation
+		End Get
+	End Property
+	Private ReadOnly Property DefenseLocation() As Short()
+		Get
+			DefenseLocation = GameClock.DefenseLocation
+		End Get
+	End Property
+	Private ReadOnly Property DefenseLocation2() As Short()
+		Get
+			DefenseLocation2 = GameClock.DefenseLocation2
+		End Get
+	End Property
+	Private Property PlayStage() As Short
+		Get
+			PlayStage = CurrentPlay.PlayStage
+		End Get
+		Set(ByVal Value As Short)
+			CurrentPlay.PlayStage = Value
+		End Set
+	End Property
+	Private Property PlayVersion() As Short
+		Get
+			PlayVersion = CurrentPlay.PlayVersion
+		End Get
+		Set(ByVal Value As Short)
+			CurrentPlay.PlayVersion = Value
+		End Set
+	End Property
+	Private Property OffenseSet() As Short
+		Get
+			OffenseSet = CurrentPlay.OffenseSet
+		End Get
+		Set(ByVal Value As Short)
+			CurrentPlay.OffenseSet = Value
+		End Set
+	End Property
+	Private Property DefenseSet() As Short
+		Get
+			DefenseSet = CurrentPlay.DefenseSet
+		End Get
+		Set(ByVal Value As Short)
+			CurrentPlay.DefenseSet = Value
+		End Set
+	End Property
+	Private Property MadeRightPass() As Boolean
+		Get
+			MadeRightPass = CurrentPlay.MadeRightPass
+		End Get
+		Set(ByVal Value As Boolean)
+			CurrentPlay.MadeRightPass = Value
+		End Set
+	End Property
 #End Region
 
 
@@ -1024,12 +1116,12 @@ Partial Public Class CGameCastEngine
 		
 		IsInFoulTrouble = False
 		
-		For intCounter = 1 To hee(intTeam).NumPlayers
-			If hef(intTeam, intCounter).PlayerID = intPlayer Then
-				intFouls = hej(intTeam, intCounter).Fouls
+		For intCounter = 1 To teams(intTeam).NumPlayers
+			If rosterPlayers(intTeam, intCounter).PlayerID = intPlayer Then
+				intFouls = rosterPlayerStats(intTeam, intCounter).Fouls
 				' A player marked out of the game is counted as fouled out, so the check below
 				' returns True whatever his actual fouls are.
-				If hef(intTeam, intCounter).IsOutOfGame Then intFouls = 5
+				If rosterPlayers(intTeam, intCounter).IsOutOfGame Then intFouls = 5
 			End If
 		Next intCounter
 		
@@ -1039,13 +1131,13 @@ Partial Public Class CGameCastEngine
 		' with 2 fouls gives False.
 		If intFouls = 5 Then
 			IsInFoulTrouble = True
-		ElseIf hei.Half = 1 And (hei.Minutes > 6 Or hei.Minutes <= 1) Then 
+		ElseIf GameClock.Half = 1 And (GameClock.Minutes > 6 Or GameClock.Minutes <= 1) Then 
 			If intFouls >= 2 Then IsInFoulTrouble = True
-		ElseIf hei.Half = 1 And hei.Minutes <= 6 Then 
+		ElseIf GameClock.Half = 1 And GameClock.Minutes <= 6 Then 
 			If intFouls >= 3 Then IsInFoulTrouble = True
-		ElseIf hei.Half = 2 And hei.Minutes > 14 Then 
+		ElseIf GameClock.Half = 2 And GameClock.Minutes > 14 Then 
 			If intFouls >= 3 Then IsInFoulTrouble = True
-		ElseIf hei.Half = 2 And hei.Minutes > 5 Then 
+		ElseIf GameClock.Half = 2 And GameClock.Minutes > 5 Then 
 			If intFouls >= 4 Then IsInFoulTrouble = True
 		End If
 		
@@ -1059,9 +1151,9 @@ Partial Public Class CGameCastEngine
 		Dim intCounter As Short
 		IsPlayerTired = False
 		
-		For intCounter = 1 To hee(intTeam).NumPlayers
-			If hef(intTeam, intCounter).PlayerID = intPlayer Then
-				If hef(intTeam, intCounter).Rating_CurrentEnergy <= hef(intTeam, intCounter).SubOut Then IsPlayerTired = True
+		For intCounter = 1 To teams(intTeam).NumPlayers
+			If rosterPlayers(intTeam, intCounter).PlayerID = intPlayer Then
+				If rosterPlayers(intTeam, intCounter).Rating_CurrentEnergy <= rosterPlayers(intTeam, intCounter).SubOut Then IsPlayerTired = True
 			End If
 		Next intCounter
 		
@@ -1077,19 +1169,19 @@ Partial Public Class CGameCastEngine
 		
 		CanPlayPosition = False
 		
-		For intCounter = 1 To hee(intTeam).NumPlayers
-			If hef(intTeam, intCounter).PlayerID = intPlayer Then
-				If hef(intTeam, intCounter).Position = intPositionNeeded Then
+		For intCounter = 1 To teams(intTeam).NumPlayers
+			If rosterPlayers(intTeam, intCounter).PlayerID = intPlayer Then
+				If rosterPlayers(intTeam, intCounter).Position = intPositionNeeded Then
 					CanPlayPosition = True
-				ElseIf hef(intTeam, intCounter).DepthPG And intPositionNeeded = 1 Then 
+				ElseIf rosterPlayers(intTeam, intCounter).DepthPG And intPositionNeeded = 1 Then 
 					CanPlayPosition = True
-				ElseIf hef(intTeam, intCounter).DepthSG And intPositionNeeded = 2 Then 
+				ElseIf rosterPlayers(intTeam, intCounter).DepthSG And intPositionNeeded = 2 Then 
 					CanPlayPosition = True
-				ElseIf hef(intTeam, intCounter).DepthSF And intPositionNeeded = 3 Then 
+				ElseIf rosterPlayers(intTeam, intCounter).DepthSF And intPositionNeeded = 3 Then 
 					CanPlayPosition = True
-				ElseIf hef(intTeam, intCounter).DepthPF And intPositionNeeded = 4 Then 
+				ElseIf rosterPlayers(intTeam, intCounter).DepthPF And intPositionNeeded = 4 Then 
 					CanPlayPosition = True
-				ElseIf hef(intTeam, intCounter).DepthC And intPositionNeeded = 5 Then 
+				ElseIf rosterPlayers(intTeam, intCounter).DepthC And intPositionNeeded = 5 Then 
 					CanPlayPosition = True
 				End If
 			End If

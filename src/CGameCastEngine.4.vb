@@ -4,8 +4,6 @@ Partial Public Class CGameCastEngine
 
     Private hea, heb As Short
 
-    Private heg() As ᙅ
-    Private heh As b
 
     Private hfa() As System.Windows.Forms.CheckBox
     Private hfb() As System.Windows.Forms.CheckBox
@@ -26,42 +24,42 @@ Partial Public Class CGameCastEngine
         UpdateScoreboard()
         hgg()
 
-        Select Case hei.Minutes
+        Select Case GameClock.Minutes
             ' At 20 minutes, the start of either regulation half, the play-by-play is cleared.
             ' Only the first half opens with a jump ball.
             Case 20
                 frmGameCast.txtPBP.Text = " "
-                If hei.Half = 1 Then
-                    B7AAA.PlayFlag = "JumpBall"
+                If GameClock.Half = 1 Then
+                    CurrentPlay.PlayFlag = "JumpBall"
                 End If
 
             Case 5
                 ' Overtime periods start at 5:00, so a jump ball is set only at exactly 5:00 of
                 ' period 3 or later.
-                If hei.Seconds = 0 And hei.Half > 2 Then
-                    B7AAA.PlayFlag = "JumpBall"
+                If GameClock.Seconds = 0 And GameClock.Half > 2 Then
+                    CurrentPlay.PlayFlag = "JumpBall"
                 End If
 
             Case Is < 1
                 ' Clamps a clock that ran below zero so the scoreboard and the end-of-period
                 ' checks see 0:00.
-                If hei.Minutes <= 0 Then
-                    hei.Minutes = 0
+                If GameClock.Minutes <= 0 Then
+                    GameClock.Minutes = 0
                 End If
 
-                If hei.Seconds <= 0 Then
-                    hei.Seconds = 0
-                    hhu("horn")
+                If GameClock.Seconds <= 0 Then
+                    GameClock.Seconds = 0
+                    ProcessSound("horn")
 
                     ' A tie at the end of the second half or later leaves IsEndOfGame False and
                     ' flows into the "NewH" path. That is how overtime starts.
-                    If hei.Half >= 2 And hei.ScoreAway <> hei.ScoreHome Then
-                        hei.IsEndOfGame = True
+                    If GameClock.Half >= 2 And GameClock.ScoreAway <> GameClock.ScoreHome Then
+                        GameClock.IsEndOfGame = True
                     End If
 
-                    If hei.IsEndOfGame = False Then 'This is not the end of the game
+                    If GameClock.IsEndOfGame = False Then 'This is not the end of the game
 
-                        If hei.Half = 1 Then
+                        If GameClock.Half = 1 Then
 
                             If frmGameCast.chkHalf.CheckState = CheckState.Checked Then 'Auto endhalf pause is ON
                                 If frmGameCast.chkPause.CheckState = CheckState.Checked Then
@@ -80,7 +78,7 @@ Partial Public Class CGameCastEngine
                             End If
 
                         Else
-                            If hei.Half = 2 Then
+                            If GameClock.Half = 2 Then
                                 frmGameCast.txtPBP.Text &= vbCrLf & "That's the end of regulation."
                             Else
                                 frmGameCast.txtPBP.Text &= vbCrLf & "That's the end of the overtime period."
@@ -90,13 +88,13 @@ Partial Public Class CGameCastEngine
                         ' line in view.
                         frmGameCast.txtPBP.Select(frmGameCast.txtPBP.Text.Length, 0)
                         frmGameCast.txtPBP.ScrollToCaret()
-                        B7AAA.PlayFlag = "NewH"
+                        CurrentPlay.PlayFlag = "NewH"
                     Else
-                        frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbCrLf & "That's the end of the game." & vbCrLf & "The final score is " & hee(0).SchoolName & " " & hei.ScoreHome & " and " & hee(1).SchoolName & " " & hei.ScoreAway & vbCrLf & vbCrLf & "<< Press the play button to continue to post-game wrap-up >>"
+                        frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbCrLf & "That's the end of the game." & vbCrLf & "The final score is " & teams(0).SchoolName & " " & GameClock.ScoreHome & " and " & teams(1).SchoolName & " " & GameClock.ScoreAway & vbCrLf & vbCrLf & "<< Press the play button to continue to post-game wrap-up >>"
                         frmGameCast.txtPBP.Select(frmGameCast.txtPBP.Text.Length, 0)
                         frmGameCast.txtPBP.ScrollToCaret()
                         frmTopBar.labPBP.Text = "End Of Game - Press Play Button"
-                        B7AAA.PlayFlag = "EndGame"
+                        CurrentPlay.PlayFlag = "EndGame"
                     End If
                 End If
         End Select
@@ -105,27 +103,27 @@ Partial Public Class CGameCastEngine
         ' Scores are stored by 4-minute block, slots 1-5 for the first half and 6-10 for the
         ' second. For example, the second half with 10 minutes left gives slot 8. Overtime leaves
         ' 0 and records nothing, and slot 0 is never written here.
-        If hei.Half = 1 Then
-            If hei.Minutes >= 16 Then
+        If GameClock.Half = 1 Then
+            If GameClock.Minutes >= 16 Then
                 intDummy594 = 1
-            ElseIf hei.Minutes >= 12 Then
+            ElseIf GameClock.Minutes >= 12 Then
                 intDummy594 = 2
-            ElseIf hei.Minutes >= 8 Then
+            ElseIf GameClock.Minutes >= 8 Then
                 intDummy594 = 3
-            ElseIf hei.Minutes >= 4 Then
+            ElseIf GameClock.Minutes >= 4 Then
                 intDummy594 = 4
             Else
                 intDummy594 = 5
             End If
 
-        ElseIf hei.Half = 2 Then
-            If hei.Minutes >= 16 Then
+        ElseIf GameClock.Half = 2 Then
+            If GameClock.Minutes >= 16 Then
                 intDummy594 = 6
-            ElseIf hei.Minutes >= 12 Then
+            ElseIf GameClock.Minutes >= 12 Then
                 intDummy594 = 7
-            ElseIf hei.Minutes >= 8 Then
+            ElseIf GameClock.Minutes >= 8 Then
                 intDummy594 = 8
-            ElseIf hei.Minutes >= 4 Then
+            ElseIf GameClock.Minutes >= 4 Then
                 intDummy594 = 9
             Else
                 intDummy594 = 10
@@ -136,20 +134,20 @@ Partial Public Class CGameCastEngine
         ' possession inside its block. The closing score of a period is stored before the dispatch
         ' below runs.
         If intDummy594 > 0 Then
-            hei.HomeScore(intDummy594) = hei.ScoreHome
-            hei.VisitorScore(intDummy594) = hei.ScoreAway
+            GameClock.HomeScore(intDummy594) = GameClock.ScoreHome
+            GameClock.VisitorScore(intDummy594) = GameClock.ScoreAway
         End If
 
         ' "NewH" is consumed here and replaced by "ContinuePossession" after BAAAA runs.
-        If B7AAA.PlayFlag = "NewH" Then
-            BAAAA()
-            B7AAA.PlayFlag = "ContinuePossession"
+        If CurrentPlay.PlayFlag = "NewH" Then
+            UpdateHalfScore()
+            CurrentPlay.PlayFlag = "ContinuePossession"
 
-        ElseIf B7AAA.PlayFlag = "EndGame" Then
-            hhd()
+        ElseIf CurrentPlay.PlayFlag = "EndGame" Then
+            EndGame()
 
         Else
-            CAAA1()
+            RestartClockAllEvents()
         End If
 
     End Sub
@@ -168,12 +166,12 @@ Partial Public Class CGameCastEngine
                 ' And binds tighter than Or, so this reads (Temper 9 and a roll of 1) or (Temper
                 ' 10 and a roll of 1 or 2). That is 1 in 50 or 2 in 50, on top of the 1 in 500
                 ' gate above.
-                If heg(Q).Temper = 9 And intDummy451 = 1 Or heg(Q).Temper = 10 And intDummy451 <= 2 Then
+                If TeamStrategy(Q).Temper = 9 And intDummy451 = 1 Or TeamStrategy(Q).Temper = 10 And intDummy451 <= 2 Then
                     ' Only computer-coached teams react to the referee, and only while their tech
                     ' count is under 2.
-                    If Q = 0 And hei.HomeTech < 2 And HomeControl = 0 Then
+                    If Q = 0 And GameClock.HomeTech < 2 And HomeControl = 0 Then
                         YellRef(0)
-                    ElseIf Q = 1 And hei.VisitorTech < 2 And VisitorControl = 0 Then
+                    ElseIf Q = 1 And GameClock.VisitorTech < 2 And VisitorControl = 0 Then
                         YellRef(1)
                     End If
                 End If
@@ -184,10 +182,10 @@ Partial Public Class CGameCastEngine
                 intDummy451 = CInt(Int((15 * Rnd()) + 1))
                 ' A roll of 1 to 15 at or under Temper, so a coach with Temper 9 complains 9 times
                 ' in 15.
-                If intDummy451 <= heg(Q).Temper Then
-                    If Q = 0 And hei.HomeTech < 2 And HomeControl = 0 Then
+                If intDummy451 <= TeamStrategy(Q).Temper Then
+                    If Q = 0 And GameClock.HomeTech < 2 And HomeControl = 0 Then
                         WorkRef(0)
-                    ElseIf Q = 1 And hei.VisitorTech < 2 And VisitorControl = 0 Then
+                    ElseIf Q = 1 And GameClock.VisitorTech < 2 And VisitorControl = 0 Then
                         WorkRef(1)
                     End If
                 End If
@@ -195,18 +193,18 @@ Partial Public Class CGameCastEngine
         End If
 
         'Automatic Timeouts
-        If hei.Half >= 2 Then
+        If GameClock.Half >= 2 Then
             ' Only in the final minute of the second half or an overtime period, for a computer
             ' team on offense that trails by 1 to 9 with no foul on the play.
-            If hei.Minutes = 0 Then
+            If GameClock.Minutes = 0 Then
                 'for the home team
-                If HomeControl = 0 And hei.Possession = 0 And hei.FoulOnPlay = False Then
-                    If hei.ScoreAway - hei.ScoreHome > 0 And hei.ScoreAway - hei.ScoreHome <= 9 Then
-                        If (hei.Home30sTimeOuts > 0 Or hei.HomeFullTimeOuts > 0) And hei.BallPosition = 0 And hee(hei.Possession).PlayCalled = 0 And B7AAA.OffenseSet <= 10 Then
+                If HomeControl = 0 And GameClock.Possession = 0 And GameClock.FoulOnPlay = False Then
+                    If GameClock.ScoreAway - GameClock.ScoreHome > 0 And GameClock.ScoreAway - GameClock.ScoreHome <= 9 Then
+                        If (GameClock.Home30sTimeOuts > 0 Or GameClock.HomeFullTimeOuts > 0) And GameClock.BallPosition = 0 And teams(GameClock.Possession).PlayCalled = 0 And CurrentPlay.OffenseSet <= 10 Then
                             TimeOutFlag = True
                             TimeOutTeam = 0
                             ' A full timeout is preferred whenever one is left.
-                            If hei.HomeFullTimeOuts > 0 Then
+                            If GameClock.HomeFullTimeOuts > 0 Then
                                 TimeOutLength = 60
                             Else
                                 TimeOutLength = 30
@@ -214,13 +212,13 @@ Partial Public Class CGameCastEngine
                         End If
                     End If
                 End If
-                If VisitorControl = 0 And hei.Possession = 1 And hei.FoulOnPlay = False Then
-                    If hei.ScoreHome - hei.ScoreAway > 0 And hei.ScoreHome - hei.ScoreAway <= 9 Then
+                If VisitorControl = 0 And GameClock.Possession = 1 And GameClock.FoulOnPlay = False Then
+                    If GameClock.ScoreHome - GameClock.ScoreAway > 0 And GameClock.ScoreHome - GameClock.ScoreAway <= 9 Then
                         'for the away team
-                        If (hei.Away30sTimeOuts > 0 Or hei.AwayFullTimeOuts > 0) And hei.BallPosition = 0 And hee(hei.Possession).PlayCalled = 0 And B7AAA.OffenseSet <= 10 Then
+                        If (GameClock.Away30sTimeOuts > 0 Or GameClock.AwayFullTimeOuts > 0) And GameClock.BallPosition = 0 And teams(GameClock.Possession).PlayCalled = 0 And CurrentPlay.OffenseSet <= 10 Then
                             TimeOutFlag = True
                             TimeOutTeam = 1
-                            If hei.AwayFullTimeOuts > 0 Then
+                            If GameClock.AwayFullTimeOuts > 0 Then
                                 TimeOutLength = 60
                             Else
                                 TimeOutLength = 30
@@ -234,16 +232,16 @@ Partial Public Class CGameCastEngine
         ' hgg only ever sets TimeOutFlag and never clears it. A flag that is already set skips the
         ' momentum timeout.
         If TimeOutFlag = False Then
-            If HomeControl = 0 And hei.Possession = 0 And hei.FoulOnPlay = False And hea >= 240 Then
+            If HomeControl = 0 And GameClock.Possession = 0 And GameClock.FoulOnPlay = False And hea >= 240 Then
                 ' Negative Momentum favors the visitor. The 30-second timeout is tried first. A
                 ' full timeout is taken only at -8 or worse and only when more than one remains,
                 ' so the last full timeout is kept.
-                If hei.Momentum <= -6 Then
-                    If hei.Home30sTimeOuts > 0 Then
+                If GameClock.Momentum <= -6 Then
+                    If GameClock.Home30sTimeOuts > 0 Then
                         TimeOutFlag = True
                         TimeOutTeam = 0
                         TimeOutLength = 30
-                    ElseIf hei.HomeFullTimeOuts > 1 And hei.Momentum <= -8 Then
+                    ElseIf GameClock.HomeFullTimeOuts > 1 And GameClock.Momentum <= -8 Then
                         TimeOutFlag = True
                         TimeOutTeam = 0
                         TimeOutLength = 60
@@ -251,13 +249,13 @@ Partial Public Class CGameCastEngine
                 End If
             End If
             ' Mirror of the home check, with the sign of Momentum reversed.
-            If VisitorControl = 0 And hei.Possession = 1 And hei.FoulOnPlay = False And heb >= 240 Then
-                If hei.Momentum >= 6 Then
-                    If hei.Away30sTimeOuts > 0 Then
+            If VisitorControl = 0 And GameClock.Possession = 1 And GameClock.FoulOnPlay = False And heb >= 240 Then
+                If GameClock.Momentum >= 6 Then
+                    If GameClock.Away30sTimeOuts > 0 Then
                         TimeOutFlag = True
                         TimeOutTeam = 1
                         TimeOutLength = 30
-                    ElseIf hei.AwayFullTimeOuts > 1 And hei.Momentum >= 8 Then
+                    ElseIf GameClock.AwayFullTimeOuts > 1 And GameClock.Momentum >= 8 Then
                         TimeOutFlag = True
                         TimeOutTeam = 1
                         TimeOutLength = 60
@@ -272,15 +270,15 @@ Partial Public Class CGameCastEngine
         If VisitorControl = 0 Then hfa(1).CheckState = CheckState.Unchecked
 
         'Intentional Fouls
-        If hei.Half >= 2 Then
-            If hei.Minutes = 0 Then
+        If GameClock.Half >= 2 Then
+            If GameClock.Minutes = 0 Then
                 ' The windows depend on the trailing margin. In the last 30 seconds the team fouls
                 ' when trailing by 1-6, from 0:31 to 0:59 when trailing by 4-9, and from 1:00 to
                 ' 1:30 when trailing by 7-12. From 1:31 upward the box stays cleared.
-                If hei.Seconds <= 30 Then
+                If GameClock.Seconds <= 30 Then
                     'one to six point lead
                     If HomeControl = 0 Then
-                        If hei.ScoreAway - hei.ScoreHome > 0 And hei.ScoreAway - hei.ScoreHome <= 6 Then
+                        If GameClock.ScoreAway - GameClock.ScoreHome > 0 And GameClock.ScoreAway - GameClock.ScoreHome <= 6 Then
                             hfa(0).CheckState = CheckState.Checked
                         Else
                             hfa(0).CheckState = CheckState.Unchecked
@@ -288,7 +286,7 @@ Partial Public Class CGameCastEngine
                     End If
 
                     If VisitorControl = 0 Then
-                        If hei.ScoreHome - hei.ScoreAway > 0 And hei.ScoreHome - hei.ScoreAway <= 6 Then
+                        If GameClock.ScoreHome - GameClock.ScoreAway > 0 And GameClock.ScoreHome - GameClock.ScoreAway <= 6 Then
                             hfa(1).CheckState = CheckState.Checked
                         Else
                             hfa(1).CheckState = CheckState.Unchecked
@@ -297,7 +295,7 @@ Partial Public Class CGameCastEngine
                 Else
                     'four to nine point lead
                     If HomeControl = 0 Then
-                        If hei.ScoreAway - hei.ScoreHome > 3 And hei.ScoreAway - hei.ScoreHome < 10 Then
+                        If GameClock.ScoreAway - GameClock.ScoreHome > 3 And GameClock.ScoreAway - GameClock.ScoreHome < 10 Then
                             hfa(0).CheckState = CheckState.Checked
                         Else
                             hfa(0).CheckState = CheckState.Unchecked
@@ -305,18 +303,18 @@ Partial Public Class CGameCastEngine
                     End If
 
                     If VisitorControl = 0 Then
-                        If hei.ScoreHome - hei.ScoreAway > 3 And hei.ScoreHome - hei.ScoreAway < 10 Then
+                        If GameClock.ScoreHome - GameClock.ScoreAway > 3 And GameClock.ScoreHome - GameClock.ScoreAway < 10 Then
                             hfa(1).CheckState = CheckState.Checked
                         Else
                             hfa(1).CheckState = CheckState.Unchecked
                         End If
                     End If
                 End If
-            ElseIf hei.Minutes = 1 Then
-                If hei.Seconds <= 30 Then
+            ElseIf GameClock.Minutes = 1 Then
+                If GameClock.Seconds <= 30 Then
                     'seven to twelve point lead
                     If HomeControl = 0 Then
-                        If hei.ScoreAway - hei.ScoreHome > 6 And hei.ScoreAway - hei.ScoreHome <= 12 Then
+                        If GameClock.ScoreAway - GameClock.ScoreHome > 6 And GameClock.ScoreAway - GameClock.ScoreHome <= 12 Then
                             hfa(0).CheckState = CheckState.Checked
                         Else
                             hfa(0).CheckState = CheckState.Unchecked
@@ -324,7 +322,7 @@ Partial Public Class CGameCastEngine
                     End If
 
                     If VisitorControl = 0 Then
-                        If hei.ScoreHome - hei.ScoreAway > 6 And hei.ScoreHome - hei.ScoreAway <= 12 Then
+                        If GameClock.ScoreHome - GameClock.ScoreAway > 6 And GameClock.ScoreHome - GameClock.ScoreAway <= 12 Then
                             hfa(1).CheckState = CheckState.Checked
                         Else
                             hfa(1).CheckState = CheckState.Unchecked
@@ -339,47 +337,47 @@ Partial Public Class CGameCastEngine
         If VisitorControl = 0 Then hfb(1).CheckState = CheckState.Unchecked
 
         'Engineer A Comeback
-        If hei.Half >= 2 Then
-            If hei.Minutes = 0 And hei.Seconds <= 50 Then
+        If GameClock.Half >= 2 Then
+            If GameClock.Minutes = 0 And GameClock.Seconds <= 50 Then
                 '3 points down
-                If (hei.ScoreAway - hei.ScoreHome) <= -3 And VisitorControl = 0 Then
+                If (GameClock.ScoreAway - GameClock.ScoreHome) <= -3 And VisitorControl = 0 Then
                     hfb(1).CheckState = CheckState.Checked
-                ElseIf (hei.ScoreAway - hei.ScoreHome) > -3 And VisitorControl = 0 Then
+                ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) > -3 And VisitorControl = 0 Then
                     hfb(1).CheckState = CheckState.Unchecked
                 End If
 
-                If (hei.ScoreHome - hei.ScoreAway) <= -3 And HomeControl = 0 Then
+                If (GameClock.ScoreHome - GameClock.ScoreAway) <= -3 And HomeControl = 0 Then
                     hfb(0).CheckState = CheckState.Checked
-                ElseIf (hei.ScoreHome - hei.ScoreAway) > -3 And HomeControl = 0 Then
+                ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) > -3 And HomeControl = 0 Then
                     hfb(0).CheckState = CheckState.Unchecked
                 End If
 
-            ElseIf hei.Minutes = 1 And hei.Seconds <= 35 Then
+            ElseIf GameClock.Minutes = 1 And GameClock.Seconds <= 35 Then
                 '8 points down
-                If (hei.ScoreAway - hei.ScoreHome) <= -8 And VisitorControl = 0 Then
+                If (GameClock.ScoreAway - GameClock.ScoreHome) <= -8 And VisitorControl = 0 Then
                     hfb(1).CheckState = CheckState.Checked
-                ElseIf (hei.ScoreAway - hei.ScoreHome) > -8 And VisitorControl = 0 Then
+                ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) > -8 And VisitorControl = 0 Then
                     hfb(1).CheckState = CheckState.Unchecked
                 End If
 
-                If (hei.ScoreHome - hei.ScoreAway) <= -8 And HomeControl = 0 Then
+                If (GameClock.ScoreHome - GameClock.ScoreAway) <= -8 And HomeControl = 0 Then
                     hfb(0).CheckState = CheckState.Checked
-                ElseIf (hei.ScoreHome - hei.ScoreAway) > -8 And HomeControl = 0 Then
+                ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) > -8 And HomeControl = 0 Then
                     hfb(0).CheckState = CheckState.Unchecked
                 End If
-            ElseIf hei.Half = 2 And hei.Minutes <= 3 Then
+            ElseIf GameClock.Half = 2 And GameClock.Minutes <= 3 Then
                 '15 points down
-                If (hei.ScoreAway - hei.ScoreHome) <= -15 And VisitorControl = 0 Then
+                If (GameClock.ScoreAway - GameClock.ScoreHome) <= -15 And VisitorControl = 0 Then
                     ' This branch is also reached at 0:51-0:59 and 1:36-1:59 of the second half,
                     ' where a 15-point deficit is required. Overtime never reaches this branch.
                     hfb(1).CheckState = CheckState.Checked
-                ElseIf (hei.ScoreAway - hei.ScoreHome) > -15 And VisitorControl = 0 Then
+                ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) > -15 And VisitorControl = 0 Then
                     hfb(1).CheckState = CheckState.Unchecked
                 End If
 
-                If (hei.ScoreHome - hei.ScoreAway) <= -15 And HomeControl = 0 Then
+                If (GameClock.ScoreHome - GameClock.ScoreAway) <= -15 And HomeControl = 0 Then
                     hfb(0).CheckState = CheckState.Checked
-                ElseIf (hei.ScoreHome - hei.ScoreAway) > -15 And HomeControl = 0 Then
+                ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) > -15 And HomeControl = 0 Then
                     hfb(0).CheckState = CheckState.Unchecked
                 End If
 
@@ -391,14 +389,14 @@ Partial Public Class CGameCastEngine
         If VisitorControl = 0 Then hfc(1).CheckState = CheckState.Unchecked
         ' There is no half check, so the press also applies in the last minute of the first half,
         ' from 0:41 to 0:59, when trailing by 4 or more.
-        If hei.Minutes = 0 And hei.Seconds > 40 Then
-            If hei.ScoreAway - hei.ScoreHome < -3 And VisitorControl = 0 Then
+        If GameClock.Minutes = 0 And GameClock.Seconds > 40 Then
+            If GameClock.ScoreAway - GameClock.ScoreHome < -3 And VisitorControl = 0 Then
                 hfc(1).CheckState = CheckState.Checked
             ElseIf VisitorControl = 0 Then
                 hfc(1).CheckState = CheckState.Unchecked
             End If
 
-            If hei.ScoreHome - hei.ScoreAway < -3 And HomeControl = 0 Then
+            If GameClock.ScoreHome - GameClock.ScoreAway < -3 And HomeControl = 0 Then
                 hfc(0).CheckState = CheckState.Checked
             ElseIf HomeControl = 0 Then
                 hfc(0).CheckState = CheckState.Unchecked
@@ -409,22 +407,22 @@ Partial Public Class CGameCastEngine
         If HomeControl = 0 Then hfd(0).CheckState = CheckState.Unchecked
         If VisitorControl = 0 Then hfd(1).CheckState = CheckState.Unchecked
         ' The small-lead zone applies in the last 36 seconds of any half, and any lead counts.
-        If hei.Minutes = 0 And hei.Seconds <= 36 Then
+        If GameClock.Minutes = 0 And GameClock.Seconds <= 36 Then
             'end of game, small lead
-            If hei.ScoreAway - hei.ScoreHome > 0 And VisitorControl = 0 Then
+            If GameClock.ScoreAway - GameClock.ScoreHome > 0 And VisitorControl = 0 Then
                 hfd(1).CheckState = CheckState.Checked
             ElseIf VisitorControl = 0 Then
                 hfd(1).CheckState = CheckState.Unchecked
             End If
 
-            If hei.ScoreHome - hei.ScoreAway > 0 And HomeControl = 0 Then
+            If GameClock.ScoreHome - GameClock.ScoreAway > 0 And HomeControl = 0 Then
                 hfd(0).CheckState = CheckState.Checked
             ElseIf HomeControl = 0 Then
                 hfd(0).CheckState = CheckState.Unchecked
             End If
-        ElseIf hei.Minutes <= 1 And hei.Half >= 2 Then
+        ElseIf GameClock.Minutes <= 1 And GameClock.Half >= 2 Then
             'last two minutes, large lead
-            If hei.ScoreAway - hei.ScoreHome > 9 And VisitorControl = 0 Then
+            If GameClock.ScoreAway - GameClock.ScoreHome > 9 And VisitorControl = 0 Then
                 ' Otherwise, in the last two minutes of the second half or overtime, only a lead
                 ' of 10 or more sets the zone.
                 hfd(1).CheckState = CheckState.Checked
@@ -432,7 +430,7 @@ Partial Public Class CGameCastEngine
                 hfd(1).CheckState = CheckState.Unchecked
             End If
 
-            If hei.ScoreHome - hei.ScoreAway > 9 And HomeControl = 0 Then
+            If GameClock.ScoreHome - GameClock.ScoreAway > 9 And HomeControl = 0 Then
                 hfd(0).CheckState = CheckState.Checked
             ElseIf HomeControl = 0 Then
                 hfd(0).CheckState = CheckState.Unchecked
@@ -442,38 +440,38 @@ Partial Public Class CGameCastEngine
         'Double Team Star Scorer
         If (HomeControl = 0) Then
             For intDummy529 = 1 To 5
-                If hec(1, intDummy529).Rating_Scoring >= 50 Then
+                If courtPlayers(1, intDummy529).Rating_Scoring >= 50 Then
                     intDummy533 = CInt(Int((100 * Rnd()) + 1))
                     ' Fouls are read from hed at the same slot index as the scorer, not from the
                     ' scorer's defender. Chances are 20% with fewer than 4 fouls, 10% at exactly
                     ' 4, and none at 5 or more. Doubled is rewritten every possession, so the
                     ' choice is rerolled each time.
-                    If intDummy533 <= 20 And hed(0, intDummy529).Fouls < 4 Then
-                        hec(1, intDummy529).Doubled = 1
-                    ElseIf intDummy533 <= 10 And hed(0, intDummy529).Fouls = 4 Then
-                        hec(1, intDummy529).Doubled = 1
+                    If intDummy533 <= 20 And courtPlayerStats(0, intDummy529).Fouls < 4 Then
+                        courtPlayers(1, intDummy529).Doubled = 1
+                    ElseIf intDummy533 <= 10 And courtPlayerStats(0, intDummy529).Fouls = 4 Then
+                        courtPlayers(1, intDummy529).Doubled = 1
                     Else
-                        hec(1, intDummy529).Doubled = 0
+                        courtPlayers(1, intDummy529).Doubled = 0
                     End If
                 Else
-                    hec(1, intDummy529).Doubled = 0
+                    courtPlayers(1, intDummy529).Doubled = 0
                 End If
             Next
         End If
 
         If VisitorControl = 0 Then
             For intDummy524 = 1 To 5
-                If hec(0, intDummy524).Rating_Scoring >= 50 Then
+                If courtPlayers(0, intDummy524).Rating_Scoring >= 50 Then
                     intDummy540 = CInt(Int((100 * Rnd()) + 1))
-                    If intDummy540 <= 20 And hed(1, intDummy524).Fouls < 4 Then
-                        hec(0, intDummy524).Doubled = 1
-                    ElseIf intDummy540 <= 10 And hed(1, intDummy524).Fouls = 4 Then
-                        hec(0, intDummy524).Doubled = 1
+                    If intDummy540 <= 20 And courtPlayerStats(1, intDummy524).Fouls < 4 Then
+                        courtPlayers(0, intDummy524).Doubled = 1
+                    ElseIf intDummy540 <= 10 And courtPlayerStats(1, intDummy524).Fouls = 4 Then
+                        courtPlayers(0, intDummy524).Doubled = 1
                     Else
-                        hec(0, intDummy524).Doubled = 0
+                        courtPlayers(0, intDummy524).Doubled = 0
                     End If
                 Else
-                    hec(0, intDummy524).Doubled = 0
+                    courtPlayers(0, intDummy524).Doubled = 0
                 End If
             Next
         End If
@@ -486,10 +484,10 @@ Partial Public Class CGameCastEngine
         'Change player's defensive assignment
         If (HomeControl = 0) Then
             For intDummy529 = 1 To 5                            ' The player
-                If hec(1, intDummy529).Rating_Scoring >= 50 Then ' As a scorer
+                If courtPlayers(1, intDummy529).Rating_Scoring >= 50 Then ' As a scorer
                     ' DefendedBy is an index into the other team's row of hec, so it must stay
                     ' within 1 to 5.
-                    If (hec(0, hec(1, intDummy529).DefendedBy).Rating_Defender < 85) Then ' Having a Great Defender
+                    If (courtPlayers(0, courtPlayers(1, intDummy529).DefendedBy).Rating_Defender < 85) Then ' Having a Great Defender
 
                         ' A swap needs a candidate defender who is at most 2 taller and at most 20
                         ' lighter than the current defender. The candidate must also now be
@@ -498,27 +496,27 @@ Partial Public Class CGameCastEngine
                         For intDummy16647 = 1 To 5               ' Check rest of Avail TAM
                             ' The candidate needs Rating_Defender of 85 or more, so it can never
                             ' be the scorer's current defender, who is below 85.
-                            If (hec(0, intDummy16647).Rating_Defender >= 85 And hec(0, intDummy16647).Rating_Scoring < 70) Then ' Has a Great Defender...
+                            If (courtPlayers(0, intDummy16647).Rating_Defender >= 85 And courtPlayers(0, intDummy16647).Rating_Scoring < 70) Then ' Has a Great Defender...
                                 ' And is not a scorer.
 
                                 For intDummy16748 = 1 To 5
                                     ' Loop for check in List
-                                    If hec(1, intDummy16748).DefendedBy = intDummy16647 Then
+                                    If courtPlayers(1, intDummy16748).DefendedBy = intDummy16647 Then
                                         ' if existe on List then
 
                                         'Check if the scorer is Short and the great defender is tall.
-                                        If (hec(1, intDummy16748).Rating_Scoring < 70 And _
-                                            (hec(0, hec(1, intDummy529).DefendedBy).Height - hec(0, hec(1, intDummy16748).DefendedBy).Height >= -2) And _
-                                           ((hec(0, hec(1, intDummy529).DefendedBy).Weight) - (hec(0, hec(1, intDummy16748).DefendedBy).Weight) <= 20)) Then
+                                        If (courtPlayers(1, intDummy16748).Rating_Scoring < 70 And _
+                                            (courtPlayers(0, courtPlayers(1, intDummy529).DefendedBy).Height - courtPlayers(0, courtPlayers(1, intDummy16748).DefendedBy).Height >= -2) And _
+                                           ((courtPlayers(0, courtPlayers(1, intDummy529).DefendedBy).Weight) - (courtPlayers(0, courtPlayers(1, intDummy16748).DefendedBy).Weight) <= 20)) Then
                                             'The quick forward will defend Great Defender
 
-                                            intDummy16849 = hec(1, intDummy529).DefendedBy
+                                            intDummy16849 = courtPlayers(1, intDummy529).DefendedBy
                                             ' Swapping the two DefendedBy values keeps every
                                             ' defender on exactly one opponent, so the five
                                             ' assignments stay a one-to-one mapping onto slots 1
                                             ' to 5.
-                                            hec(1, intDummy529).DefendedBy = hec(1, intDummy16748).DefendedBy
-                                            hec(1, intDummy16748).DefendedBy = intDummy16849
+                                            courtPlayers(1, intDummy529).DefendedBy = courtPlayers(1, intDummy16748).DefendedBy
+                                            courtPlayers(1, intDummy16748).DefendedBy = intDummy16849
                                             ' Setting the loop variable to 5 makes Next end the
                                             ' inner loop. Flag then ends the outer loop, so each
                                             ' scorer gets at most one swap per possession.
@@ -537,28 +535,28 @@ Partial Public Class CGameCastEngine
 
         If VisitorControl = 0 Then
             For intDummy529 = 1 To 5                            ' The player
-                If hec(0, intDummy529).Rating_Scoring >= 50 Then ' As a scorer
-                    If (hec(1, hec(0, intDummy529).DefendedBy).Rating_Defender < 85) Then ' Having a Great Defender
+                If courtPlayers(0, intDummy529).Rating_Scoring >= 50 Then ' As a scorer
+                    If (courtPlayers(1, courtPlayers(0, intDummy529).DefendedBy).Rating_Defender < 85) Then ' Having a Great Defender
 
                         Flag = False
                         For intDummy16647 = 1 To 5               ' Check rest of Avail TAM
-                            If (hec(1, intDummy16647).Rating_Defender >= 85 And hec(1, intDummy16647).Rating_Scoring < 70) Then ' Has a Great Defender...
+                            If (courtPlayers(1, intDummy16647).Rating_Defender >= 85 And courtPlayers(1, intDummy16647).Rating_Scoring < 70) Then ' Has a Great Defender...
                                 ' And is not a scorer.
 
                                 For intDummy16748 = 1 To 5
                                     ' Loop for check in List
-                                    If hec(0, intDummy16748).DefendedBy = intDummy16647 Then
+                                    If courtPlayers(0, intDummy16748).DefendedBy = intDummy16647 Then
                                         ' if existe on List then
 
                                         'Check if the scorer is Short and the great defender is tall.
-                                        If (hec(0, intDummy16748).Rating_Scoring < 70 And _
-                                            (hec(1, hec(0, intDummy529).DefendedBy).Height - hec(1, hec(0, intDummy16748).DefendedBy).Height >= -2) And _
-                                            ((hec(1, hec(0, intDummy529).DefendedBy).Weight) - (hec(1, hec(0, intDummy16748).DefendedBy).Weight) <= 20)) Then
+                                        If (courtPlayers(0, intDummy16748).Rating_Scoring < 70 And _
+                                            (courtPlayers(1, courtPlayers(0, intDummy529).DefendedBy).Height - courtPlayers(1, courtPlayers(0, intDummy16748).DefendedBy).Height >= -2) And _
+                                            ((courtPlayers(1, courtPlayers(0, intDummy529).DefendedBy).Weight) - (courtPlayers(1, courtPlayers(0, intDummy16748).DefendedBy).Weight) <= 20)) Then
                                             'The quick forward will defend Great Defender
 
-                                            intDummy16849 = hec(0, intDummy529).DefendedBy
-                                            hec(0, intDummy529).DefendedBy = hec(0, intDummy16748).DefendedBy
-                                            hec(0, intDummy16748).DefendedBy = intDummy16849
+                                            intDummy16849 = courtPlayers(0, intDummy529).DefendedBy
+                                            courtPlayers(0, intDummy529).DefendedBy = courtPlayers(0, intDummy16748).DefendedBy
+                                            courtPlayers(0, intDummy16748).DefendedBy = intDummy16849
                                             intDummy16748 = 5
                                             Flag = True
                                         End If
@@ -575,36 +573,36 @@ Partial Public Class CGameCastEngine
         'Change player's defensive assignment - slow bigs in foul trouble
         If (HomeControl = 0) Then
             For intDummy529 = 1 To 5
-                If hec(1, intDummy529).Rating_Scoring >= 50 Then
+                If courtPlayers(1, intDummy529).Rating_Scoring >= 50 Then
                     'Check if the home player is 1600 credits or more
-                    If PlayerList.Item(hec(0, hec(1, intDummy529).DefendedBy).PlayerID).Credits >= 1600 Then
+                    If PlayerList.Item(courtPlayers(0, courtPlayers(1, intDummy529).DefendedBy).PlayerID).Credits >= 1600 Then
                         ' And binds tighter than Or. This means two or more fouls in the first
                         ' half, or exactly four in the second half with 5 or more minutes left.
                         ' Overtime never qualifies, and only defenders with 1600 or more Credits
                         ' are moved.
-                        If hed(0, hec(1, intDummy529).DefendedBy).Fouls >= 2 And hei.Half = 1 _
-                        Or hed(0, hec(1, intDummy529).DefendedBy).Fouls = 4 And hei.Half = 2 And hei.Minutes >= 5 Then
+                        If courtPlayerStats(0, courtPlayers(1, intDummy529).DefendedBy).Fouls >= 2 And GameClock.Half = 1 _
+                        Or courtPlayerStats(0, courtPlayers(1, intDummy529).DefendedBy).Fouls = 4 And GameClock.Half = 2 And GameClock.Minutes >= 5 Then
 
                             Flag = False
                             For intDummy16647 = 1 To 5               ' Check rest of Avail TAM
-                                If (hec(0, intDummy16647).Rating_Defender >= 65) Then ' Has a Good Defender
+                                If (courtPlayers(0, intDummy16647).Rating_Defender >= 65) Then ' Has a Good Defender
 
                                     For intDummy16748 = 1 To 5
                                         ' Loop for check in List
-                                        If hec(1, intDummy16748).DefendedBy = intDummy16647 Then
+                                        If courtPlayers(1, intDummy16748).DefendedBy = intDummy16647 Then
                                             ' if existe on List then
 
                                             'Check if the scorer is Short and the good defender is tall.
-                                            If hec(1, intDummy16748).Rating_Scoring < hec(1, intDummy529).Rating_Scoring And _
-                                            (hec(0, hec(1, intDummy529).DefendedBy).Height - hec(0, hec(1, intDummy16748).DefendedBy).Height >= -2) And _
-                                            ((hec(0, hec(1, intDummy529).DefendedBy).Weight) - (hec(0, hec(1, intDummy16748).DefendedBy).Weight) <= 20) Then
+                                            If courtPlayers(1, intDummy16748).Rating_Scoring < courtPlayers(1, intDummy529).Rating_Scoring And _
+                                            (courtPlayers(0, courtPlayers(1, intDummy529).DefendedBy).Height - courtPlayers(0, courtPlayers(1, intDummy16748).DefendedBy).Height >= -2) And _
+                                            ((courtPlayers(0, courtPlayers(1, intDummy529).DefendedBy).Weight) - (courtPlayers(0, courtPlayers(1, intDummy16748).DefendedBy).Weight) <= 20) Then
                                                 'The quick forward will defend Great Defender
-                                                intDummy16849 = hec(1, intDummy529).DefendedBy
+                                                intDummy16849 = courtPlayers(1, intDummy529).DefendedBy
                                                 ' The strict < on Rating_Scoring stops a defender
                                                 ' from swapping with itself when the current
                                                 ' defender also qualifies as a 65+ candidate.
-                                                hec(1, intDummy529).DefendedBy = hec(1, intDummy16748).DefendedBy
-                                                hec(1, intDummy16748).DefendedBy = intDummy16849
+                                                courtPlayers(1, intDummy529).DefendedBy = courtPlayers(1, intDummy16748).DefendedBy
+                                                courtPlayers(1, intDummy16748).DefendedBy = intDummy16849
                                                 intDummy16748 = 5
                                                 Flag = True
                                             End If
@@ -621,29 +619,29 @@ Partial Public Class CGameCastEngine
 
         If VisitorControl = 0 Then
             For intDummy529 = 1 To 5
-                If hec(0, intDummy529).Rating_Scoring >= 50 Then
+                If courtPlayers(0, intDummy529).Rating_Scoring >= 50 Then
                     'Check if the visitor player is 1600 credits or more
-                    If PlayerList.Item(hec(1, hec(0, intDummy529).DefendedBy).PlayerID).Credits >= 1600 Then
-                        If hed(1, hec(0, intDummy529).DefendedBy).Fouls >= 2 And hei.Half = 1 _
-                        Or hed(1, hec(0, intDummy529).DefendedBy).Fouls = 4 And hei.Half = 2 And hei.Minutes >= 5 Then
+                    If PlayerList.Item(courtPlayers(1, courtPlayers(0, intDummy529).DefendedBy).PlayerID).Credits >= 1600 Then
+                        If courtPlayerStats(1, courtPlayers(0, intDummy529).DefendedBy).Fouls >= 2 And GameClock.Half = 1 _
+                        Or courtPlayerStats(1, courtPlayers(0, intDummy529).DefendedBy).Fouls = 4 And GameClock.Half = 2 And GameClock.Minutes >= 5 Then
 
                             Flag = False
                             For intDummy16647 = 1 To 5               ' Check rest of Avail TAM
-                                If (hec(1, intDummy16647).Rating_Defender >= 65) Then ' Has a Good Defender
+                                If (courtPlayers(1, intDummy16647).Rating_Defender >= 65) Then ' Has a Good Defender
 
                                     For intDummy16748 = 1 To 5
                                         ' Loop for check in List
-                                        If hec(0, intDummy16748).DefendedBy = intDummy16647 Then
+                                        If courtPlayers(0, intDummy16748).DefendedBy = intDummy16647 Then
                                             ' if existe on List then
 
                                             'Check if the scorer is Short and the good defender is tall.
-                                            If hec(0, intDummy16748).Rating_Scoring < hec(0, intDummy529).Rating_Scoring And _
-                                            (hec(1, hec(0, intDummy529).DefendedBy).Height - hec(1, hec(0, intDummy16748).DefendedBy).Height >= -2) And _
-                                            ((hec(1, hec(0, intDummy529).DefendedBy).Weight) - (hec(1, hec(0, intDummy16748).DefendedBy).Weight) <= 20) Then
+                                            If courtPlayers(0, intDummy16748).Rating_Scoring < courtPlayers(0, intDummy529).Rating_Scoring And _
+                                            (courtPlayers(1, courtPlayers(0, intDummy529).DefendedBy).Height - courtPlayers(1, courtPlayers(0, intDummy16748).DefendedBy).Height >= -2) And _
+                                            ((courtPlayers(1, courtPlayers(0, intDummy529).DefendedBy).Weight) - (courtPlayers(1, courtPlayers(0, intDummy16748).DefendedBy).Weight) <= 20) Then
                                                 'The quick forward will defend Great Defender
-                                                intDummy16849 = hec(0, intDummy529).DefendedBy
-                                                hec(0, intDummy529).DefendedBy = hec(0, intDummy16748).DefendedBy
-                                                hec(0, intDummy16748).DefendedBy = intDummy16849
+                                                intDummy16849 = courtPlayers(0, intDummy529).DefendedBy
+                                                courtPlayers(0, intDummy529).DefendedBy = courtPlayers(0, intDummy16748).DefendedBy
+                                                courtPlayers(0, intDummy16748).DefendedBy = intDummy16849
                                                 intDummy16748 = 5
                                                 Flag = True
                                             End If
@@ -668,61 +666,61 @@ Partial Public Class CGameCastEngine
         If GameType = 7 Then Exit Sub
 
         If intTeam = 0 Then
-            heh.HomeTimesWorked = heh.HomeTimesWorked + 1
+            Referee.HomeTimesWorked = Referee.HomeTimesWorked + 1
             ' Every 20 complaints from one side lower the shared Tolerance by 5, so both coaches
             ' are warned more often afterwards.
-            If heh.HomeTimesWorked = 20 Then
-                heh.Tolerance = heh.Tolerance - 5
-                heh.HomeTimesWorked = 0
+            If Referee.HomeTimesWorked = 20 Then
+                Referee.Tolerance = Referee.Tolerance - 5
+                Referee.HomeTimesWorked = 0
             End If
             ' A roll of 1-100 against Tolerance. With Tolerance 80, the coach is warned on 81-100
             ' (20%) and the complaint is considered on 1-10 (10%), since Int(80/7) is 11.
             ' Otherwise it is ignored.
             intVal = CInt(Int((100 * Rnd()) + 1))
-            If intVal > heh.Tolerance Then
-                heh.HomeFavor = heh.HomeFavor - 1 'ref is more likely to not tolerate coach's stuff
-                frmGameCast.labPopUp1.Text = hee(0).SchoolName & " - The referee warns the coach."
-                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & hee(0).LogoPath)
+            If intVal > Referee.Tolerance Then
+                Referee.HomeFavor = Referee.HomeFavor - 1 'ref is more likely to not tolerate coach's stuff
+                frmGameCast.labPopUp1.Text = teams(0).SchoolName & " - The referee warns the coach."
+                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(0).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
-            ElseIf intVal < Int(heh.Tolerance / 7) Then
-                heh.HomeFavor = heh.HomeFavor + 1 'ref is more likely to tolerate coach's stuff
-                frmGameCast.labPopUp1.Text = hee(0).SchoolName & " - The referee considers the complaint."
-                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & hee(0).LogoPath)
+            ElseIf intVal < Int(Referee.Tolerance / 7) Then
+                Referee.HomeFavor = Referee.HomeFavor + 1 'ref is more likely to tolerate coach's stuff
+                frmGameCast.labPopUp1.Text = teams(0).SchoolName & " - The referee considers the complaint."
+                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(0).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
             Else
-                frmGameCast.labPopUp1.Text = hee(0).SchoolName & " - The referee ignores the coach."
-                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & hee(0).LogoPath)
+                frmGameCast.labPopUp1.Text = teams(0).SchoolName & " - The referee ignores the coach."
+                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(0).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
             End If
             ' Reaching HomeFavor of -8 sets the technical flag while HomeTechs is 2 or under. It
             ' is set again on each later complaint while Favor stays that low.
-            If heh.HomeFavor <= -8 And heh.HomeTechs <= 2 Then hei.HomeTech = True
+            If Referee.HomeFavor <= -8 And Referee.HomeTechs <= 2 Then GameClock.HomeTech = True
 
         Else
-            heh.VisitorTimesWorked = heh.VisitorTimesWorked + 1
-            If heh.VisitorTimesWorked = 20 Then
-                heh.Tolerance = heh.Tolerance - 5
-                heh.VisitorTimesWorked = 0
+            Referee.VisitorTimesWorked = Referee.VisitorTimesWorked + 1
+            If Referee.VisitorTimesWorked = 20 Then
+                Referee.Tolerance = Referee.Tolerance - 5
+                Referee.VisitorTimesWorked = 0
             End If
             ' The visitor rolls 1-130, so with Tolerance 80 the warning comes on 81-130, which is
             ' 50 in 130, about 38%.
             intVal = CInt(Int((130 * Rnd()) + 1))
-            If intVal > heh.Tolerance Then
-                heh.VisitorFavor = heh.VisitorFavor - 1 'ref is more likely to not tolerate coach's stuff
-                frmGameCast.labPopUp1.Text = hee(1).SchoolName & " - The referee warns the coach."
-                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & hee(1).LogoPath)
+            If intVal > Referee.Tolerance Then
+                Referee.VisitorFavor = Referee.VisitorFavor - 1 'ref is more likely to not tolerate coach's stuff
+                frmGameCast.labPopUp1.Text = teams(1).SchoolName & " - The referee warns the coach."
+                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(1).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
-            ElseIf intVal < Int(heh.Tolerance / 7) Then
-                heh.VisitorFavor = heh.VisitorFavor + 1 'ref is more likely to tolerate coach's stuff
-                frmGameCast.labPopUp1.Text = hee(1).SchoolName & " - The referee considers the complaint."
-                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & hee(1).LogoPath)
+            ElseIf intVal < Int(Referee.Tolerance / 7) Then
+                Referee.VisitorFavor = Referee.VisitorFavor + 1 'ref is more likely to tolerate coach's stuff
+                frmGameCast.labPopUp1.Text = teams(1).SchoolName & " - The referee considers the complaint."
+                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(1).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
             Else
-                frmGameCast.labPopUp1.Text = hee(1).SchoolName & " - The referee ignores the coach."
-                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & hee(1).LogoPath)
+                frmGameCast.labPopUp1.Text = teams(1).SchoolName & " - The referee ignores the coach."
+                frmGameCast.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & teams(1).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
             End If
-            If heh.VisitorFavor <= -8 And heh.VisitorTechs <= 2 Then hei.VisitorTech = True
+            If Referee.VisitorFavor <= -8 And Referee.VisitorTechs <= 2 Then GameClock.VisitorTech = True
         End If
     End Sub
 End Class

@@ -15,38 +15,38 @@ Partial Public Class CGameCastEngine
 
         ' Fouls are rolled only when the defending team's checkbox is checked. Otherwise
         ' FoulOnPlay is forced False and the press always runs.
-        If cboDefendingTeam(HGTeam.Defenders).CheckState = CheckState.Checked Then
+        If hfa(GameClock.Defenders).CheckState = CheckState.Checked Then
 
-            HGTeam.FoulOnPlay = CheckForFoul()
+            GameClock.FoulOnPlay = CheckForFoul()
 
         Else
 
-            HGTeam.FoulOnPlay = False
+            GameClock.FoulOnPlay = False
 
         End If
 
 
         ' Any DefenseSet other than 6 to 10 matches no branch below. ShotMade stays False and the
         ' play state is left unchanged.
-        If HGTeam.FoulOnPlay = False Then
+        If GameClock.FoulOnPlay = False Then
 
-            If g_play.DefenseSet = 6 Then 'TWO MAN PRESS
+            If CurrentPlay.DefenseSet = 6 Then 'TWO MAN PRESS
 
-                If g_play.PressStage = 1 Then
+                If CurrentPlay.PressStage = 1 Then
 
                     'PICK UP FULL COURT PRESS
-                    HGTeam.FoulOnPlay = False
+                    GameClock.FoulOnPlay = False
                     PotentialSteal = False
                     PotentialDefensiveTeamMistake = False
-                    g_play.PlayFlag = "RunPress"
-                    g_play.PressStage = 2
+                    CurrentPlay.PlayFlag = "RunPress"
+                    CurrentPlay.PressStage = 2
 
                 Else
 
                     ' For DefenseSet 6 only one defender counts: the one named by DefendedBy on
                     ' the current ball handler, plus 10. There is no cap, so a result of 100 or
                     ' more makes the press hold on every roll.
-                    Dim CurrentAdjustment As Short = GamePlayers(HGTeam.Defenders, GamePlayers(HGTeam.Possession, HGTeam.PlayerWithBall).DefendedBy).Rating_DefenseAware(g_play.DefenseSet) + 10
+                    Dim CurrentAdjustment As Short = courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_DefenseAware(CurrentPlay.DefenseSet) + 10
 
                     ' Rnd returns a value in [0, 1), so this roll is 1 to 100 and "DieRoll <= X"
                     ' succeeds X% of the time.
@@ -64,13 +64,13 @@ Partial Public Class CGameCastEngine
                         TakeTimeOff((lngTempClockAdj))
                         ' Only the result "Offense" ends the press here. Any other string
                         ' continues to the steal and mistake checks.
-                        Dim ResetRoll As String = ResetPress()
+                        Dim ResetRoll As String = CheckDriveResult()
 
                         If ResetRoll = "Offense" Then
 
-                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                            g_play.PlayFlag = "DetermineAction"
-                            SetPlayerUseFlag("BallUp")
+                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                            CurrentPlay.PlayFlag = "DetermineAction"
+                            doPlayText("BallUp")
                             ShotMade = True
                             gblFNBPlayerSelection = False
 
@@ -78,14 +78,14 @@ Partial Public Class CGameCastEngine
                         Else
 
                             'OTHERWISE THE PRESS PLAY CONTINUES
-                            PotentialSteal = CheckForPotentialSteal()
+                            PotentialSteal = CheckForDribbleSteal()
 
                             ' PlayerDecision is set to "Drive" before any outcome is known, so it
                             ' holds for every branch below.
-                            g_play.PlayerDecision = "Drive"
+                            CurrentPlay.PlayerDecision = "Drive"
 
                             'THIS WILL RUN IF THERE IS NO OBVIOUS STEAL
-                            If PotentialSteal = False And HGTeam.FoulOnPlay = False Then
+                            If PotentialSteal = False And GameClock.FoulOnPlay = False Then
 
                                 ' The mistake check runs only when no steal or foul came up. The
                                 ' ten-second check runs only when there was also no mistake, so at
@@ -107,9 +107,9 @@ Partial Public Class CGameCastEngine
                             '*second screen clip in the play (the Ball Side Secondary guy).  The play chooses one of the defenders (Left or Right)
                             '*and calculates the difference in their Offensive Awareness to determine the difficulty of the steal for the
 
-                            If PotentialSteal = True And HGTeam.FoulOnPlay = False Then
+                            If PotentialSteal = True And GameClock.FoulOnPlay = False Then
 
-                                HandlePresser()
+                                SetupInteriorPass()
 
                                 Dim StealChance As Short = Int(100 * Rnd()) + 1
 
@@ -118,93 +118,93 @@ Partial Public Class CGameCastEngine
                                 ' and keeps the possession.
                                 If StealChance > 10 Then
 
-                                    g_play.PlayFlag = "FastBreak"
+                                    CurrentPlay.PlayFlag = "FastBreak"
 
                                 Else
 
-                                    HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                    g_play.PlayFlag = "ContinuePossession"
+                                    GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                    CurrentPlay.PlayFlag = "ContinuePossession"
 
                                 End If
 
                                 ' PossessionChange runs after PlayFlag and BallPosition are set
                                 ' here, but in the mistake and ten-second branches it runs before
                                 ' BallPosition is set.
-                                PossessionChange()
+                                NewPossession()
 
                             ElseIf PotentialSteal = False And PotentialDefensiveTeamMistake = True And _
-                                HGTeam.FoulOnPlay = False Then
+                                GameClock.FoulOnPlay = False Then
 
-                                HandlePresser()
+                                SetupInteriorPass()
 
-                                PossessionChange()
-                                HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                g_play.PlayFlag = "ContinuePossession"
+                                NewPossession()
+                                GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                CurrentPlay.PlayFlag = "ContinuePossession"
 
                                 'OR THIS WILL PLACE PRESSURE ON THE PLAYER WITHOUT THE BALL
                             ElseIf PotentialSteal = False And _
-                                PossibleTenSeconds = True And HGTeam.FoulOnPlay = False Then
+                                PossibleTenSeconds = True And GameClock.FoulOnPlay = False Then
 
-                                HandlePresser()
+                                SetupInteriorPass()
 
-                                PossessionChange()
-                                HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                g_play.PlayFlag = "ContinuePossession"
+                                NewPossession()
+                                GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                CurrentPlay.PlayFlag = "ContinuePossession"
 
                             ElseIf PotentialSteal = False And PotentialDefensiveTeamMistake = False _
-                                And PossibleTenSeconds = False And HGTeam.FoulOnPlay = False Then
+                                And PossibleTenSeconds = False And GameClock.FoulOnPlay = False Then
 
 
-                                HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
                                 ' None of the three events happened, so the ball comes up the
                                 ' floor into a normal set.
-                                g_play.PlayFlag = "DetermineAction"
-                                SetPlayerUseFlag("BallUp")
+                                CurrentPlay.PlayFlag = "DetermineAction"
+                                doPlayText("BallUp")
                                 ShotMade = True
                                 gblFNBPlayerSelection = False
 
-                            ElseIf HGTeam.FoulOnPlay = True Then
+                            ElseIf GameClock.FoulOnPlay = True Then
 
                                 'THIS SECTION WILL HANDLE A FOUL ON THE PASS 
 
                                 '*******THESE TWO SECTIONS IF HOME TEAM IS DEFENDING*********
-                                If HGTeam.Defenders = PossessionArrow.Home And HGTeam.TeamFoulsHome >= 7 Then
+                                If GameClock.Defenders = PossessionArrow.Home And GameClock.TeamFoulsHome >= 7 Then
 
                                     ' FoulShotsLeft is 11 at 7 to 9 team fouls and 2 at 10 or
                                     ' more. Fewer than 7 fouls gives no free throws and keeps the
                                     ' possession.
-                                    g_play.IsShootingFoul = True
+                                    CurrentPlay.IsShootingFoul = True
 
-                                    If HGTeam.TeamFoulsHome < 10 Then
-                                        g_play.FoulShotsLeft = 11
+                                    If GameClock.TeamFoulsHome < 10 Then
+                                        CurrentPlay.FoulShotsLeft = 11
                                     Else
-                                        g_play.FoulShotsLeft = 2
+                                        CurrentPlay.FoulShotsLeft = 2
                                     End If
 
-                                    g_play.PlayFlag = "ShootFreeThrow"
+                                    CurrentPlay.PlayFlag = "ShootFreeThrow"
 
-                                ElseIf HGTeam.Defenders = PossessionArrow.Home And HGTeam.TeamFoulsHome < 7 Then
+                                ElseIf GameClock.Defenders = PossessionArrow.Home And GameClock.TeamFoulsHome < 7 Then
 
-                                    g_play.PlayFlag = "ContinuePossession"
+                                    CurrentPlay.PlayFlag = "ContinuePossession"
 
                                 End If
 
                                 '*********THESE TWO SECTIONS IF THE AWAY TEAM IS DEFENDING********
-                                If HGTeam.Defenders = PossessionArrow.Away And HGTeam.TeamFoulsAway >= 7 Then
+                                If GameClock.Defenders = PossessionArrow.Away And GameClock.TeamFoulsAway >= 7 Then
 
-                                    g_play.IsShootingFoul = True
+                                    CurrentPlay.IsShootingFoul = True
 
-                                    If HGTeam.TeamFoulsAway < 10 Then
-                                        g_play.FoulShotsLeft = 11
+                                    If GameClock.TeamFoulsAway < 10 Then
+                                        CurrentPlay.FoulShotsLeft = 11
                                     Else
-                                        g_play.FoulShotsLeft = 2
+                                        CurrentPlay.FoulShotsLeft = 2
                                     End If
 
-                                    g_play.PlayFlag = "ShootFreeThrow"
+                                    CurrentPlay.PlayFlag = "ShootFreeThrow"
 
-                                ElseIf HGTeam.Defenders = PossessionArrow.Away And HGTeam.TeamFoulsAway < 7 Then
+                                ElseIf GameClock.Defenders = PossessionArrow.Away And GameClock.TeamFoulsAway < 7 Then
 
-                                    g_play.PlayFlag = "ContinuePossession"
+                                    CurrentPlay.PlayFlag = "ContinuePossession"
 
                                 End If
 
@@ -219,9 +219,9 @@ Partial Public Class CGameCastEngine
                         Dim lngTempClockAdj As Short
                         lngTempClockAdj = GetTimeOffClock(3, 5)
                         TakeTimeOff((lngTempClockAdj))
-                        HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                        g_play.PlayFlag = "DetermineAction"
-                        SetPlayerUseFlag("BallUp")
+                        GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                        CurrentPlay.PlayFlag = "DetermineAction"
+                        doPlayText("BallUp")
                         ShotMade = True
                         gblFNBPlayerSelection = False
 
@@ -229,29 +229,29 @@ Partial Public Class CGameCastEngine
 
                 End If
 
-            ElseIf g_play.DefenseSet = 7 Then 'FULL COURT 1-2-1-1 PRESS
+            ElseIf CurrentPlay.DefenseSet = 7 Then 'FULL COURT 1-2-1-1 PRESS
 
                 ' Stage 7 is the re-entry after a trap. It goes to stage 4 instead of 2, which
                 ' rules out a second trap.
-                If g_play.PressStage = 1 Or g_play.PressStage = 7 Then
+                If CurrentPlay.PressStage = 1 Or CurrentPlay.PressStage = 7 Then
 
                     'PICK UP FULL COURT PRESS
-                    HGTeam.FoulOnPlay = False
+                    GameClock.FoulOnPlay = False
                     PotentialSteal = False
                     PotentialDefensiveTeamMistake = False
-                    g_play.PlayFlag = "RunPress"
+                    CurrentPlay.PlayFlag = "RunPress"
 
-                    If g_play.PressStage = 1 Then
+                    If CurrentPlay.PressStage = 1 Then
 
-                        g_play.PressStage = 2
+                        CurrentPlay.PressStage = 2
 
                     Else
 
-                        g_play.PressStage = 4
+                        CurrentPlay.PressStage = 4
 
                     End If
 
-                ElseIf g_play.PressStage = 2 Or g_play.PressStage = 4 Then 'REAR GUARDS
+                ElseIf CurrentPlay.PressStage = 2 Or CurrentPlay.PressStage = 4 Then 'REAR GUARDS
 
                     Dim CurrentAdjustment As Short = 0
                     Dim CurrentLoop As Short = 1
@@ -260,7 +260,7 @@ Partial Public Class CGameCastEngine
 
                         ' This sums the awareness ratings of defenders 1 to 5 for the current
                         ' DefenseSet. The Do loop runs exactly five times.
-                        CurrentAdjustment = CurrentAdjustment + GamePlayers(HGTeam.Defenders, CurrentLoop).Rating_DefenseAware(g_play.DefenseSet)
+                        CurrentAdjustment = CurrentAdjustment + courtPlayers(GameClock.Defenders, CurrentLoop).Rating_DefenseAware(CurrentPlay.DefenseSet)
                         CurrentLoop = CurrentLoop + 1
 
                     Loop Until CurrentLoop > 5
@@ -296,77 +296,77 @@ Partial Public Class CGameCastEngine
 
                             ' Player 1 is treated as the rear guard. Any other holder takes the
                             ' forward branch.
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
                                 'REAR GUARDS IS INVOLVED WITH THE BALL
                                 If DieRoll <= 20 Then
 
                                     'PLAYER PASSES TO FORWARD WHO COVERS THE CORNER
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 4
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 4
 
-                                    PotentialSteal = CheckForPassStealAttempt(1, 1)
+                                    PotentialSteal = StealAttemptDrive(1, 1)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
 
                                         'NOTE: SINCE THIS PLAYER HAS TO GET DOWNCOURT TO STOP THE ACTION
                                         'DON'T SHOW A FAST BREAK IF HE COMES FROM THE POINT OF ATTACK DEFENSIVELY
                                         If StealChance >= 30 Then
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
 
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
                                 Else
 
                                     'PLAYER PASSES TO FORWARD WHO COVERS THE OPPOSITE POST
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 2
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 2
 
-                                    PotentialSteal = CheckForPassStealAttempt(1, 2)
+                                    PotentialSteal = StealAttemptDrive(1, 2)
 
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         If StealChance >= 30 Then
 
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
 
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -378,72 +378,72 @@ Partial Public Class CGameCastEngine
                                 If DieRoll <= 20 Then
 
                                     'BALL IS PASSED FROM FORWARD ON BALL SIDE TO GUARD WHO INITIALLY PASSED TO HIM
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 5
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 5
 
-                                    PotentialSteal = CheckForPassStealAttempt(2, 1)
+                                    PotentialSteal = StealAttemptDrive(2, 1)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
 
                                         'NOTE: SINCE THIS PLAYER HAS TO GET DOWNCOURT TO STOP THE ACTION
                                         'DON'T SHOW A FAST BREAK IF HE COMES FROM THE POINT OF ATTACK DEFENSIVELY
                                         If StealChance >= 30 Then
 
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
 
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
                                 Else
 
                                     'BALL IS PASSED TO THE FORWARD ON THE OPPOSITE SIDE
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 1
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 1
 
-                                    PotentialSteal = CheckForPassStealAttempt(2, 3)
+                                    PotentialSteal = StealAttemptDrive(2, 3)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
 
                                         If StealChance >= 30 Then
 
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
 
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -459,7 +459,7 @@ Partial Public Class CGameCastEngine
                             ' Only the first pass through (stage 2) can set a trap, and only on a
                             ' roll of 40 or less out of 100. In stage 4 every non-steal outcome
                             ' falls to the scramble and ends at stage 5.
-                            If DieRoll <= 40 And g_play.PressStage = 2 Then
+                            If DieRoll <= 40 And CurrentPlay.PressStage = 2 Then
 
                                 'INITIAL PRESSERS HAVE SET A TRAP
 
@@ -468,12 +468,12 @@ Partial Public Class CGameCastEngine
                                 TakeTimeOff((lngTempClockAdj))
                                 ' The trapped handler is saved in PotentialAssistBy so that stage
                                 ' 3 can find the other guard.
-                                HGTeam.PotentialAssistBy = HGTeam.PlayerWithBall
+                                GameClock.PotentialAssistBy = GameClock.PlayerWithBall
                                 ' During the trap, player 3 holds the ball.
-                                HGTeam.PlayerWithBall = 3
-                                SetPlayerUseFlag("PressPass")
-                                g_play.PlayFlag = "RunPress"
-                                g_play.PressStage = 3
+                                GameClock.PlayerWithBall = 3
+                                doPlayText("PressPass")
+                                CurrentPlay.PlayFlag = "RunPress"
+                                CurrentPlay.PressStage = 3
 
                             Else
 
@@ -484,23 +484,23 @@ Partial Public Class CGameCastEngine
                                 lngTempClockAdj = GetTimeOffClock(1, 2)
                                 TakeTimeOff((lngTempClockAdj))
 
-                                If HGTeam.PlayerWithBall = 1 Then
+                                If GameClock.PlayerWithBall = 1 Then
 
                                     ' The ball is swung between players 1 and 2. Player 1 passes
                                     ' to 2, and any other holder passes to 1.
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 2
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 2
 
                                 Else
 
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 1
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 1
 
                                 End If
 
-                                SetPlayerUseFlag("PressPass")
-                                g_play.PlayFlag = "RunPress"
-                                g_play.PressStage = 5
+                                doPlayText("PressPass")
+                                CurrentPlay.PlayFlag = "RunPress"
+                                CurrentPlay.PressStage = 5
 
                             End If
 
@@ -525,22 +525,22 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
+                            doPlayText("PressPass")
                             ' PressStage is left as it is here, unlike the other exits. Whatever
                             ' handles PassStealFastBreak takes over from this stage.
-                            g_play.PlayFlag = "PassStealFastBreak"
+                            CurrentPlay.PlayFlag = "PassStealFastBreak"
 
                         Else
 
@@ -548,27 +548,27 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "RunPress"
-                            g_play.PressStage = 5
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "RunPress"
+                            CurrentPlay.PressStage = 5
 
                         End If
 
                     End If
 
-                ElseIf g_play.PressStage = 3 Then
+                ElseIf CurrentPlay.PressStage = 3 Then
 
                     'CALL THE GUARD WHO DOESN'T HAVE THE BALL TO RUN AN ONE-OUT TRAP
                     Dim lngTempClockAdj As Short
@@ -579,26 +579,26 @@ Partial Public Class CGameCastEngine
                     ' trapped handler. The ball goes to the other guard (1 goes to 2, anything
                     ' else goes to 1), and PotentialAssistBy then becomes 3. Running stage 3
                     ' without that trap first would pick the receiver from a stale value.
-                    If HGTeam.PotentialAssistBy = 1 Then
+                    If GameClock.PotentialAssistBy = 1 Then
 
-                        HGTeam.PlayerWithBall = 2
+                        GameClock.PlayerWithBall = 2
 
                     Else
 
-                        HGTeam.PlayerWithBall = 1
+                        GameClock.PlayerWithBall = 1
 
                     End If
 
-                    HGTeam.PotentialAssistBy = 3
+                    GameClock.PotentialAssistBy = 3
 
-                    SetPlayerUseFlag("PressPass")
-                    g_play.PlayFlag = "RunPress"
+                    doPlayText("PressPass")
+                    CurrentPlay.PlayFlag = "RunPress"
                     ' Stage 7 sends the next call through the pick-up branch, which moves to stage
                     ' 4. Stage 4 runs the same awareness roll, but the trap needs PressStage = 2,
                     ' so a press can set at most one trap.
-                    g_play.PressStage = 7
+                    CurrentPlay.PressStage = 7
 
-                ElseIf g_play.PressStage = 5 Then
+                ElseIf CurrentPlay.PressStage = 5 Then
 
                     'OTHERWISE IF CONDITIONS ARE NOT MET AT ALL TURN INTO A NORMAL OFFENSIVE SET
                     Dim lngTempClockAdj As Short
@@ -606,43 +606,43 @@ Partial Public Class CGameCastEngine
                     lngTempClockAdj = GetTimeOffClock(2, 4)
                     TakeTimeOff((lngTempClockAdj))
 
-                    HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                    g_play.PlayFlag = "DetermineAction"
-                    SetPlayerUseFlag("BallUp")
+                    GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                    CurrentPlay.PlayFlag = "DetermineAction"
+                    doPlayText("BallUp")
                     ShotMade = True
                     gblFNBPlayerSelection = False
 
                 End If
 
-            ElseIf g_play.DefenseSet = 8 Then  'DOUBLE-DOUBLE FULL COURT PRESS
+            ElseIf CurrentPlay.DefenseSet = 8 Then  'DOUBLE-DOUBLE FULL COURT PRESS
 
                 ' Stages follow DefenseSet 7: 1 goes to 2, a trap sends 3 then 7, and 7 goes to 4.
-                If g_play.PressStage = 1 Or g_play.PressStage = 7 Then
+                If CurrentPlay.PressStage = 1 Or CurrentPlay.PressStage = 7 Then
 
                     'PICK UP FULL COURT PRESS
-                    HGTeam.FoulOnPlay = False
+                    GameClock.FoulOnPlay = False
                     PotentialSteal = False
                     PotentialDefensiveTeamMistake = False
-                    g_play.PlayFlag = "RunPress"
+                    CurrentPlay.PlayFlag = "RunPress"
 
-                    If g_play.PressStage = 1 Then
+                    If CurrentPlay.PressStage = 1 Then
 
-                        g_play.PressStage = 2
+                        CurrentPlay.PressStage = 2
 
                     Else
 
-                        g_play.PressStage = 4
+                        CurrentPlay.PressStage = 4
 
                     End If
 
-                ElseIf g_play.PressStage = 2 Or g_play.PressStage = 4 Then  'REAR GUARDS
+                ElseIf CurrentPlay.PressStage = 2 Or CurrentPlay.PressStage = 4 Then  'REAR GUARDS
 
                     Dim CurrentAdjustment As Short = 0
                     Dim CurrentLoop As Short = 1
 
                     Do
 
-                        CurrentAdjustment = CurrentAdjustment + GamePlayers(HGTeam.Defenders, CurrentLoop).Rating_DefenseAware(g_play.DefenseSet)
+                        CurrentAdjustment = CurrentAdjustment + courtPlayers(GameClock.Defenders, CurrentLoop).Rating_DefenseAware(CurrentPlay.DefenseSet)
                         CurrentLoop = CurrentLoop + 1
 
                     Loop Until CurrentLoop > 5
@@ -674,76 +674,76 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
                                 'REAR GUARDS ARE INVOLVED WITH THE BALL
                                 If DieRoll <= 30 Then
 
                                     'PASS GOES TO FORWARD WHO COVERS THE CORNER
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 4
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 4
 
-                                    PotentialSteal = CheckForPassStealAttempt(1, 4)
+                                    PotentialSteal = StealAttemptDrive(1, 4)
 
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         'SINCE THIS PLAYER HAS FAR TO GO TO STEAL IT FOR A FAST BREAK
                                         'RECIEVE DOUBLE BONUS: NO FAST BREAK IF HE STARTS IN THE FAR CORNER
 
-                                        If StealChance >= 60 And GamePlayers(HGTeam.Possession, 4).Rating_Athletic >= 60 Then
-                                            g_play.PlayFlag = "FastBreak"
+                                        If StealChance >= 60 And courtPlayers(GameClock.Possession, 4).Rating_Athletic >= 60 Then
+                                            CurrentPlay.PlayFlag = "FastBreak"
                                         Else
 
-                                            HGTeam.BallPosition = 1
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = 1
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
                                 Else
 
                                     'PASS GOES TO FORWARD WHO COVERS THE OPPOSITE POST
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 2
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 2
 
-                                    PotentialSteal = CheckForPassStealAttempt(1, 3)
+                                    PotentialSteal = StealAttemptDrive(1, 3)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         ' The post pass has no athletic test, so the fast break
                                         ' rate is the plain 41%.
                                         If StealChance >= 60 Then
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -755,68 +755,68 @@ Partial Public Class CGameCastEngine
                                 If DieRoll <= 30 Then
 
                                     'PASS GOES TO THE CORNER
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 5
-                                    PotentialSteal = CheckForPassStealAttempt(2, 5)
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 5
+                                    PotentialSteal = StealAttemptDrive(2, 5)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         'SINCE THIS PLAYER HAS FAR TO GO TO STEAL IT FOR A FAST BREAK
                                         'RECIEVE DOUBLE BONUS: NO FAST BREAK IF HE STARTS IN THE FAR CORNER
 
-                                        If StealChance >= 60 And GamePlayers(HGTeam.Possession, 5).Rating_Athletic >= 60 Then
-                                            g_play.PlayFlag = "FastBreak"
+                                        If StealChance >= 60 And courtPlayers(GameClock.Possession, 5).Rating_Athletic >= 60 Then
+                                            CurrentPlay.PlayFlag = "FastBreak"
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
                                 Else
 
                                     'PASS GOES TO THE PLAYER UP THE MIDDLE
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 1
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 1
 
-                                    PotentialSteal = CheckForPassStealAttempt(2, 2)
+                                    PotentialSteal = StealAttemptDrive(2, 2)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         If StealChance >= 60 Then
 
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
 
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -830,18 +830,18 @@ Partial Public Class CGameCastEngine
 
                             DieRoll = Int(Rnd() * 100) + 1
 
-                            If DieRoll <= 40 And g_play.PressStage = 2 Then
+                            If DieRoll <= 40 And CurrentPlay.PressStage = 2 Then
 
                                 Dim lngTempClockAdj As Short
                                 lngTempClockAdj = GetTimeOffClock(1, 2)
                                 TakeTimeOff((lngTempClockAdj))
                                 'INITIAL PRESSERS HAVE SET A TRAP
-                                HGTeam.PotentialAssistBy = HGTeam.PlayerWithBall
-                                HGTeam.PlayerWithBall = 3
+                                GameClock.PotentialAssistBy = GameClock.PlayerWithBall
+                                GameClock.PlayerWithBall = 3
 
-                                SetPlayerUseFlag("PressPass")
-                                g_play.PlayFlag = "RunPress"
-                                g_play.PressStage = 3
+                                doPlayText("PressPass")
+                                CurrentPlay.PlayFlag = "RunPress"
+                                CurrentPlay.PressStage = 3
 
                             Else
 
@@ -852,21 +852,21 @@ Partial Public Class CGameCastEngine
                                 lngTempClockAdj = GetTimeOffClock(1, 2)
                                 TakeTimeOff((lngTempClockAdj))
 
-                                If HGTeam.PlayerWithBall = 1 Then
+                                If GameClock.PlayerWithBall = 1 Then
 
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 2
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 2
 
                                 Else
 
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 1
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 1
 
                                 End If
 
-                                SetPlayerUseFlag("PressPass")
-                                g_play.PlayFlag = "RunPress"
-                                g_play.PressStage = 5
+                                doPlayText("PressPass")
+                                CurrentPlay.PlayFlag = "RunPress"
+                                CurrentPlay.PressStage = 5
 
                             End If
 
@@ -887,20 +887,20 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "PassStealFastBreak"
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "PassStealFastBreak"
 
                         Else
 
@@ -908,27 +908,27 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "RunPress"
-                            g_play.PressStage = 5
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "RunPress"
+                            CurrentPlay.PressStage = 5
 
                         End If
 
                     End If
 
-                ElseIf g_play.PressStage = 3 Then
+                ElseIf CurrentPlay.PressStage = 3 Then
 
                     'CALL THE GUARD WHO DOESN'T HAVE THE BALL TO RUN AN ONE-OUT TRAP
                     Dim lngTempClockAdj As Short
@@ -936,65 +936,65 @@ Partial Public Class CGameCastEngine
 
                     TakeTimeOff((lngTempClockAdj))
 
-                    If HGTeam.PotentialAssistBy = 1 Then
+                    If GameClock.PotentialAssistBy = 1 Then
 
-                        HGTeam.PlayerWithBall = 2
+                        GameClock.PlayerWithBall = 2
 
                     Else
 
-                        HGTeam.PlayerWithBall = 1
+                        GameClock.PlayerWithBall = 1
 
                     End If
 
-                    HGTeam.PotentialAssistBy = 3
-                    SetPlayerUseFlag("PressPass")
-                    g_play.PlayFlag = "RunPress"
-                    g_play.PressStage = 7
+                    GameClock.PotentialAssistBy = 3
+                    doPlayText("PressPass")
+                    CurrentPlay.PlayFlag = "RunPress"
+                    CurrentPlay.PressStage = 7
 
-                ElseIf g_play.PressStage = 5 Then
+                ElseIf CurrentPlay.PressStage = 5 Then
 
                     Dim lngTempClockAdj As Short
                     lngTempClockAdj = GetTimeOffClock(2, 4)
 
                     TakeTimeOff((lngTempClockAdj))
 
-                    HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                    g_play.PlayFlag = "DetermineAction"
-                    SetPlayerUseFlag("BallUp")
+                    GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                    CurrentPlay.PlayFlag = "DetermineAction"
+                    doPlayText("BallUp")
                     ShotMade = True
                     gblFNBPlayerSelection = False
 
                 End If
 
-            ElseIf g_play.DefenseSet = 9 Then  'MIXED ZONE/ONE OUT PRESS
+            ElseIf CurrentPlay.DefenseSet = 9 Then  'MIXED ZONE/ONE OUT PRESS
 
                 ' Stages follow DefenseSet 7. Only the chance of steals and breakdowns differs.
-                If g_play.PressStage = 1 Or g_play.PressStage = 7 Then
+                If CurrentPlay.PressStage = 1 Or CurrentPlay.PressStage = 7 Then
 
                     'PICK UP FULL COURT PRESS
-                    HGTeam.FoulOnPlay = False
+                    GameClock.FoulOnPlay = False
                     PotentialSteal = False
                     PotentialDefensiveTeamMistake = False
-                    g_play.PlayFlag = "RunPress"
+                    CurrentPlay.PlayFlag = "RunPress"
 
-                    If g_play.PressStage = 1 Then
+                    If CurrentPlay.PressStage = 1 Then
 
-                        g_play.PressStage = 2
+                        CurrentPlay.PressStage = 2
 
                     Else
 
-                        g_play.PressStage = 4
+                        CurrentPlay.PressStage = 4
 
                     End If
 
-                ElseIf g_play.PressStage = 2 Or g_play.PressStage = 4 Then
+                ElseIf CurrentPlay.PressStage = 2 Or CurrentPlay.PressStage = 4 Then
 
                     Dim CurrentAdjustment As Short = 0
                     Dim CurrentLoop As Short = 1
 
                     Do
 
-                        CurrentAdjustment = CurrentAdjustment + GamePlayers(HGTeam.Defenders, CurrentLoop).Rating_DefenseAware(g_play.DefenseSet)
+                        CurrentAdjustment = CurrentAdjustment + courtPlayers(GameClock.Defenders, CurrentLoop).Rating_DefenseAware(CurrentPlay.DefenseSet)
                         CurrentLoop = CurrentLoop + 1
 
                     Loop Until CurrentLoop > 5
@@ -1025,50 +1025,50 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
                                 'REAR GUARDS ARE INVOLVED WITH THE BALL
                                 If DieRoll <= 30 Then
 
                                     'PASS GOES TO FORWARD WHO COVERS THE CORNER
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 4
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 4
 
-                                    SetPlayerUseFlag("PressPass")
-                                    g_play.PlayFlag = "RunPress"
-                                    g_play.PressStage = 5
+                                    doPlayText("PressPass")
+                                    CurrentPlay.PlayFlag = "RunPress"
+                                    CurrentPlay.PressStage = 5
 
                                 Else
 
                                     'PASS GOES TO FORWARD WHO COVERS THE OPPOSITE POST
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 2
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 2
 
-                                    PotentialSteal = CheckForPassStealAttempt(1, 2)
+                                    PotentialSteal = StealAttemptDrive(1, 2)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         ' A roll of 90 or more is 11 of the 100 values, so fast
                                         ' breaks after a steal are rare in this press.
                                         If StealChance >= 90 Then
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -1080,44 +1080,44 @@ Partial Public Class CGameCastEngine
                                 If DieRoll <= 30 Then
 
                                     'PASS GOES TO THE CORNER
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 5
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 5
 
-                                    SetPlayerUseFlag("PressPass")
-                                    g_play.PlayFlag = "RunPress"
-                                    g_play.PressStage = 5
+                                    doPlayText("PressPass")
+                                    CurrentPlay.PlayFlag = "RunPress"
+                                    CurrentPlay.PressStage = 5
 
                                 Else
 
                                     'PASS GOES TO THE PLAYER UP THE MIDDLE
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 1
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 1
 
-                                    PotentialSteal = CheckForPassStealAttempt(2, 1)
+                                    PotentialSteal = StealAttemptDrive(2, 1)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         If StealChance >= 90 Then
 
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
 
                                         Else
 
-                                            HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -1131,18 +1131,18 @@ Partial Public Class CGameCastEngine
 
                             DieRoll = Int(Rnd() * 100) + 1
 
-                            If DieRoll <= 40 And g_play.PressStage = 2 Then
+                            If DieRoll <= 40 And CurrentPlay.PressStage = 2 Then
 
                                 'INITIAL PRESSERS HAVE SET A TRAP
                                 Dim lngTempClockAdj As Short
                                 lngTempClockAdj = GetTimeOffClock(1, 2)
                                 TakeTimeOff((lngTempClockAdj))
-                                HGTeam.PotentialAssistBy = HGTeam.PlayerWithBall
-                                HGTeam.PlayerWithBall = 3
+                                GameClock.PotentialAssistBy = GameClock.PlayerWithBall
+                                GameClock.PlayerWithBall = 3
 
-                                SetPlayerUseFlag("PressPass")
-                                g_play.PlayFlag = "RunPress"
-                                g_play.PressStage = 3
+                                doPlayText("PressPass")
+                                CurrentPlay.PlayFlag = "RunPress"
+                                CurrentPlay.PressStage = 3
 
                             Else
 
@@ -1153,21 +1153,21 @@ Partial Public Class CGameCastEngine
                                 lngTempClockAdj = GetTimeOffClock(1, 2)
                                 TakeTimeOff((lngTempClockAdj))
 
-                                If HGTeam.PlayerWithBall = 1 Then
+                                If GameClock.PlayerWithBall = 1 Then
 
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 2
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 2
 
                                 Else
 
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 1
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 1
 
                                 End If
 
-                                SetPlayerUseFlag("PressPass")
-                                g_play.PlayFlag = "RunPress"
-                                g_play.PressStage = 5
+                                doPlayText("PressPass")
+                                CurrentPlay.PlayFlag = "RunPress"
+                                CurrentPlay.PressStage = 5
 
                             End If
 
@@ -1189,20 +1189,20 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "PassStealFastBreak"
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "PassStealFastBreak"
 
                         Else
 
@@ -1210,27 +1210,27 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "RunPress"
-                            g_play.PressStage = 5
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "RunPress"
+                            CurrentPlay.PressStage = 5
 
                         End If
 
                     End If
 
-                ElseIf g_play.PressStage = 3 Then
+                ElseIf CurrentPlay.PressStage = 3 Then
 
                     'CALL THE GUARD WHO DOESN'T HAVE THE BALL TO RUN AN ONE-OUT TRAP
                     Dim lngTempClockAdj As Short
@@ -1238,52 +1238,52 @@ Partial Public Class CGameCastEngine
 
                     TakeTimeOff((lngTempClockAdj))
 
-                    If HGTeam.PotentialAssistBy = 1 Then
+                    If GameClock.PotentialAssistBy = 1 Then
 
-                        HGTeam.PlayerWithBall = 2
+                        GameClock.PlayerWithBall = 2
 
                     Else
 
-                        HGTeam.PlayerWithBall = 1
+                        GameClock.PlayerWithBall = 1
 
                     End If
 
-                    HGTeam.PotentialAssistBy = 3
-                    SetPlayerUseFlag("PressPass")
-                    g_play.PlayFlag = "RunPress"
-                    g_play.PressStage = 7
+                    GameClock.PotentialAssistBy = 3
+                    doPlayText("PressPass")
+                    CurrentPlay.PlayFlag = "RunPress"
+                    CurrentPlay.PressStage = 7
 
-                ElseIf g_play.PressStage = 5 Then
+                ElseIf CurrentPlay.PressStage = 5 Then
 
                     Dim lngTempClockAdj As Short
                     lngTempClockAdj = GetTimeOffClock(2, 4)
 
                     TakeTimeOff((lngTempClockAdj))
 
-                    HGTeam.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
-                    g_play.PlayFlag = "DetermineAction"
-                    SetPlayerUseFlag("BallUp")
+                    GameClock.BallPosition = CURRENT_POSITION.OFFENSIVE_TEAM
+                    CurrentPlay.PlayFlag = "DetermineAction"
+                    doPlayText("BallUp")
                     ShotMade = True
                     gblFNBPlayerSelection = False
 
                 End If
 
-            ElseIf g_play.DefenseSet = 10 Then  'DOUBLE TEAM POINT GUARD
+            ElseIf CurrentPlay.DefenseSet = 10 Then  'DOUBLE TEAM POINT GUARD
 
                 ' DefenseSet 10 has no trap or re-entry stages (3, 4 or 7). Stage 1 already spends
                 ' 4 to 6 on the clock and sets the ball up, and the next call goes to stage 2.
-                If g_play.PressStage = 1 Then
+                If CurrentPlay.PressStage = 1 Then
 
                     'PICK UP FULL COURT PRESS
-                    HGTeam.FoulOnPlay = False
+                    GameClock.FoulOnPlay = False
                     PotentialSteal = False
                     PotentialDefensiveTeamMistake = False
-                    g_play.PlayFlag = "RunPress"
+                    CurrentPlay.PlayFlag = "RunPress"
 
                     ' PressStage is always 1 here, so stage 2 is always set.
-                    If g_play.PressStage = 1 Then
+                    If CurrentPlay.PressStage = 1 Then
 
-                        g_play.PressStage = 2
+                        CurrentPlay.PressStage = 2
 
                     End If
 
@@ -1293,9 +1293,9 @@ Partial Public Class CGameCastEngine
                     lngTempClockAdj = GetTimeOffClock(4, 6)
 
                     TakeTimeOff((lngTempClockAdj))
-                    SetPlayerUseFlag("BallUp")
+                    doPlayText("BallUp")
 
-                ElseIf g_play.PressStage = 2 Then
+                ElseIf CurrentPlay.PressStage = 2 Then
 
                     ' This is the same five-player average as the other presses. A failed steal
                     ' roll here never sets a trap, and the possession always moves to stage 5.
@@ -1304,7 +1304,7 @@ Partial Public Class CGameCastEngine
 
                     Do
 
-                        CurrentAdjustment = CurrentAdjustment + GamePlayers(HGTeam.Defenders, CurrentLoop).Rating_DefenseAware(g_play.DefenseSet)
+                        CurrentAdjustment = CurrentAdjustment + courtPlayers(GameClock.Defenders, CurrentLoop).Rating_DefenseAware(CurrentPlay.DefenseSet)
                         CurrentLoop = CurrentLoop + 1
 
                     Loop Until CurrentLoop > 5
@@ -1336,48 +1336,48 @@ Partial Public Class CGameCastEngine
 
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
                                 'REAR GUARDS ARE INVOLVED WITH THE BALL
                                 If DieRoll <= 30 Then
 
                                     'PASS GOES TO FORWARD WHO COVERS THE CORNER
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 2
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 2
 
-                                    SetPlayerUseFlag("PressPass")
-                                    g_play.PlayFlag = "RunPress"
-                                    g_play.PressStage = 5
+                                    doPlayText("PressPass")
+                                    CurrentPlay.PlayFlag = "RunPress"
+                                    CurrentPlay.PressStage = 5
 
                                 Else
 
                                     'PASS GOES TO FORWARD WHO COVERS THE OPPOSITE POST
-                                    HGTeam.PotentialAssistBy = 1
-                                    HGTeam.PlayerWithBall = 4
+                                    GameClock.PotentialAssistBy = 1
+                                    GameClock.PlayerWithBall = 4
 
-                                    PotentialSteal = CheckForPassStealAttempt(1, 2)
+                                    PotentialSteal = StealAttemptDrive(1, 2)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         If StealChance >= 90 Then
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
                                         Else
 
-                                            HGTeam.BallPosition = 0
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = 0
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -1389,44 +1389,44 @@ Partial Public Class CGameCastEngine
                                 If DieRoll <= 30 Then
 
                                     'BALL GOES TO THE FORWARD ON THE BALL SIDE WHO COVERS THE CORNER
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 1
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 1
 
-                                    SetPlayerUseFlag("PressPass")
-                                    g_play.PlayFlag = "RunPress"
-                                    g_play.PressStage = 5
+                                    doPlayText("PressPass")
+                                    CurrentPlay.PlayFlag = "RunPress"
+                                    CurrentPlay.PressStage = 5
 
                                 Else
 
                                     'BALL GOES TO GUARD WHO COVERS THE CORNER
-                                    HGTeam.PotentialAssistBy = 2
-                                    HGTeam.PlayerWithBall = 4
+                                    GameClock.PotentialAssistBy = 2
+                                    GameClock.PlayerWithBall = 4
 
-                                    PotentialSteal = CheckForPassStealAttempt(2, 1)
+                                    PotentialSteal = StealAttemptDrive(2, 1)
 
                                     If PotentialSteal = True Then
 
-                                        HandlePresser()
+                                        SetupInteriorPass()
 
-                                        PossessionChange()
-                                        g_play.PlayResult = "PassStolen"
+                                        NewPossession()
+                                        CurrentPlay.PlayResult = "PassStolen"
                                         StealChance = Int(100 * Rnd()) + 1
                                         If StealChance >= 90 Then
 
-                                            g_play.PlayFlag = "FastBreak"
+                                            CurrentPlay.PlayFlag = "FastBreak"
 
                                         Else
 
-                                            HGTeam.BallPosition = 0
-                                            g_play.PlayFlag = "ContinuePossession"
+                                            GameClock.BallPosition = 0
+                                            CurrentPlay.PlayFlag = "ContinuePossession"
 
                                         End If
 
                                     Else
 
-                                        SetPlayerUseFlag("PressPass")
-                                        g_play.PlayFlag = "RunPress"
-                                        g_play.PressStage = 5
+                                        doPlayText("PressPass")
+                                        CurrentPlay.PlayFlag = "RunPress"
+                                        CurrentPlay.PressStage = 5
 
                                     End If
 
@@ -1443,21 +1443,21 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "RunPress"
-                            g_play.PressStage = 5
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "RunPress"
+                            CurrentPlay.PressStage = 5
 
                         End If
 
@@ -1477,22 +1477,22 @@ Partial Public Class CGameCastEngine
 
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 4
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 4
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 4
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 4
 
                             End If
 
                             ' In both branches the ball goes to player 4. Only the passer recorded
                             ' in PotentialAssistBy differs.
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "PassStealFastBreak"
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "PassStealFastBreak"
 
                         Else
 
@@ -1500,32 +1500,32 @@ Partial Public Class CGameCastEngine
                             lngTempClockAdj = GetTimeOffClock(1, 2)
                             TakeTimeOff((lngTempClockAdj))
 
-                            If HGTeam.PlayerWithBall = 1 Then
+                            If GameClock.PlayerWithBall = 1 Then
 
-                                HGTeam.PotentialAssistBy = 1
-                                HGTeam.PlayerWithBall = 2
+                                GameClock.PotentialAssistBy = 1
+                                GameClock.PlayerWithBall = 2
 
                             Else
 
-                                HGTeam.PotentialAssistBy = 2
-                                HGTeam.PlayerWithBall = 1
+                                GameClock.PotentialAssistBy = 2
+                                GameClock.PlayerWithBall = 1
 
                             End If
 
-                            SetPlayerUseFlag("PressPass")
-                            g_play.PlayFlag = "RunPress"
-                            g_play.PressStage = 5
+                            doPlayText("PressPass")
+                            CurrentPlay.PlayFlag = "RunPress"
+                            CurrentPlay.PressStage = 5
 
                         End If
 
                     End If
 
-                ElseIf g_play.PressStage = 5 Then
+                ElseIf CurrentPlay.PressStage = 5 Then
 
                     ' This stage 5 takes no time off and does not call SetPlayerUseFlag("BallUp"),
                     ' unlike stage 5 of the other presses.
-                    HGTeam.BallPosition = 1
-                    g_play.PlayFlag = "DetermineAction"
+                    GameClock.BallPosition = 1
+                    CurrentPlay.PlayFlag = "DetermineAction"
                     ShotMade = True
                     gblFNBPlayerSelection = False
 
@@ -1541,24 +1541,24 @@ Partial Public Class CGameCastEngine
 
                 ' DefenseSet is chosen again before the OffenseSet tests below, so those tests see
                 ' the new defense, not the press that just ended.
-                g_play.DefenseSet = GetDefenseSet()
+                CurrentPlay.DefenseSet = GetDefenseSet()
 
                 ' If someone other than player 1 has the ball and OffenseSet is 7 or less, the
                 ' offense is cleared to 0 and restarts at PlayStage 1. Otherwise a new OffenseSet
                 ' is drawn only when the new DefenseSet is above 1, or when OffenseSet is above 7
                 ' against DefenseSet 1.
-                If HGTeam.PlayerWithBall > 1 And g_play.OffenseSet <= 7 Then
+                If GameClock.PlayerWithBall > 1 And CurrentPlay.OffenseSet <= 7 Then
 
-                    g_play.OffenseSet = 0
-                    g_play.PlayStage = 1
+                    CurrentPlay.OffenseSet = 0
+                    CurrentPlay.PlayStage = 1
 
-                ElseIf g_play.DefenseSet > 1 Then
+                ElseIf CurrentPlay.DefenseSet > 1 Then
 
-                    g_play.OffenseSet = GetOffenseSet()
+                    CurrentPlay.OffenseSet = GetOffenseSet()
 
-                ElseIf g_play.OffenseSet > 7 And g_play.DefenseSet = 1 Then
+                ElseIf CurrentPlay.OffenseSet > 7 And CurrentPlay.DefenseSet = 1 Then
 
-                    g_play.OffenseSet = GetOffenseSet()
+                    CurrentPlay.OffenseSet = GetOffenseSet()
 
                 End If
 
@@ -1576,7 +1576,7 @@ Partial Public Class CGameCastEngine
             lngTempClockAdj = GetTimeOffClock(1, 2)
 
             TakeTimeOff((lngTempClockAdj))
-            HGTeam.IsDeadball = True
+            GameClock.IsDeadball = True
 
             ' Subs are checked before PlayFlag is set, while IsDeadball is True.
             CheckForSubs()
@@ -1584,43 +1584,43 @@ Partial Public Class CGameCastEngine
 
             'THIS SECTION OF CODE RUNS IF HOME TEAM IS ON DEFENSE
             '*******THESE TWO SECTIONS IF HOME TEAM IS DEFENDING*********
-            If HGTeam.Defenders = PossessionArrow.Home And HGTeam.TeamFoulsHome >= 7 Then
+            If GameClock.Defenders = PossessionArrow.Home And GameClock.TeamFoulsHome >= 7 Then
 
                 ' IsShootingFoul is set even though this foul came off the press and not a shot.
-                g_play.IsShootingFoul = True
+                CurrentPlay.IsShootingFoul = True
 
-                If HGTeam.TeamFoulsHome < 10 Then
-                    g_play.FoulShotsLeft = 11
+                If GameClock.TeamFoulsHome < 10 Then
+                    CurrentPlay.FoulShotsLeft = 11
                 Else
-                    g_play.FoulShotsLeft = 2
+                    CurrentPlay.FoulShotsLeft = 2
                 End If
 
-                g_play.PlayFlag = "ShootFreeThrow"
+                CurrentPlay.PlayFlag = "ShootFreeThrow"
 
 
-            ElseIf HGTeam.Defenders = PossessionArrow.Home And HGTeam.TeamFoulsHome < 5 Then
+            ElseIf GameClock.Defenders = PossessionArrow.Home And GameClock.TeamFoulsHome < 5 Then
 
-                g_play.PlayFlag = "ContinuePossession"
+                CurrentPlay.PlayFlag = "ContinuePossession"
 
             End If
 
             '*********THESE TWO SECTIONS IF THE AWAY TEAM IS DEFENDING********
-            If HGTeam.Defenders = PossessionArrow.Away And HGTeam.TeamFoulsAway >= 7 Then
+            If GameClock.Defenders = PossessionArrow.Away And GameClock.TeamFoulsAway >= 7 Then
 
-                g_play.IsShootingFoul = True
+                CurrentPlay.IsShootingFoul = True
 
-                If HGTeam.TeamFoulsAway < 10 Then
-                    g_play.FoulShotsLeft = 11
+                If GameClock.TeamFoulsAway < 10 Then
+                    CurrentPlay.FoulShotsLeft = 11
                 Else
-                    g_play.FoulShotsLeft = 2
+                    CurrentPlay.FoulShotsLeft = 2
                 End If
 
-                g_play.PlayFlag = "ShootFreeThrow"
+                CurrentPlay.PlayFlag = "ShootFreeThrow"
 
 
-            ElseIf HGTeam.Defenders = PossessionArrow.Away And HGTeam.TeamFoulsAway < 5 Then
+            ElseIf GameClock.Defenders = PossessionArrow.Away And GameClock.TeamFoulsAway < 5 Then
 
-                g_play.PlayFlag = "ContinuePossession"
+                CurrentPlay.PlayFlag = "ContinuePossession"
 
             End If
 

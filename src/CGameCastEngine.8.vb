@@ -1,32 +1,31 @@
 Partial Public Class CGameCastEngine
 
-    Private B3AAA As Short
 
 #Region "Play Calling and Processing"
 
     '/// 4-Decide what the players will do
-    Private Sub hgo()
+    Private Sub DetermineAction()
 
         '/// Passer (offense) decides what to do
-        If hei.BallPosition > 0 Then
-            hht()
+        If GameClock.BallPosition > 0 Then
+            Setup_Offense_Defense_Locations()
         End If
 
-        B7AAA.PlayFlag = "DetermineAction2"
+        CurrentPlay.PlayFlag = "DetermineAction2"
     End Sub
     '/// 5-Each player does an action
-    Private Sub hgp()
+    Private Sub DetermineAction2()
 
         '/// Determine what the offense chose to do
-        B7AAA.PlayerDecision = GetPlayerDecision()
+        CurrentPlay.PlayerDecision = GetPlayerDecision()
 
         '/// Determine if foul occurs on pass
-        If B7AAA.PlayerDecision = "Pass" Then
-            hei.FoulOnPlay = CheckForFoul()
+        If CurrentPlay.PlayerDecision = "Pass" Then
+            GameClock.FoulOnPlay = CheckForFoul()
         End If
 
-        If hei.FoulOnPlay Then
-            hei.IsDeadball = True
+        If GameClock.FoulOnPlay Then
+            GameClock.IsDeadball = True
 
             '/// Set sub for new dribble
             CheckForSubs()
@@ -34,35 +33,35 @@ Partial Public Class CGameCastEngine
             ' Defenders 0 pairs with the away bonus and home team fouls. Defenders 1 pairs with
             ' the home bonus and away team fouls. Below 10 team fouls FoulShotsLeft is set to 11,
             ' from 10 on it is set to 2.
-            If hei.Defenders = 0 And hei.BonusAway Then
-                B7AAA.IsShootingFoul = True
+            If GameClock.Defenders = 0 And GameClock.BonusAway Then
+                CurrentPlay.IsShootingFoul = True
 
                 '/// Set up FTs to be shot
-                If hei.TeamFoulsHome < 10 Then
-                    B7AAA.FoulShotsLeft = 11
+                If GameClock.TeamFoulsHome < 10 Then
+                    CurrentPlay.FoulShotsLeft = 11
                 Else
-                    B7AAA.FoulShotsLeft = 2
+                    CurrentPlay.FoulShotsLeft = 2
                 End If
 
-                B7AAA.PlayFlag = "ShootFreeThrow"
-            ElseIf hei.Defenders = 1 And hei.BonusHome Then
-                B7AAA.IsShootingFoul = True
+                CurrentPlay.PlayFlag = "ShootFreeThrow"
+            ElseIf GameClock.Defenders = 1 And GameClock.BonusHome Then
+                CurrentPlay.IsShootingFoul = True
 
                 '/// Set up FTs to be shot
-                If hei.TeamFoulsAway < 10 Then
-                    B7AAA.FoulShotsLeft = 11
+                If GameClock.TeamFoulsAway < 10 Then
+                    CurrentPlay.FoulShotsLeft = 11
                 Else
-                    B7AAA.FoulShotsLeft = 2
+                    CurrentPlay.FoulShotsLeft = 2
                 End If
 
-                B7AAA.PlayFlag = "ShootFreeThrow"
+                CurrentPlay.PlayFlag = "ShootFreeThrow"
             Else
-                B7AAA.IsShootingFoul = False
-                B7AAA.FoulShotsLeft = 0
-                B7AAA.PlayFlag = "ContinuePossession"
+                CurrentPlay.IsShootingFoul = False
+                CurrentPlay.FoulShotsLeft = 0
+                CurrentPlay.PlayFlag = "ContinuePossession"
 
                 '/// Check for subs
-                hhq()
+                CheckForSubs()
             End If
 
             ' Leaving here skips the shot-clock check, so a foul on the pass is handled instead of
@@ -73,9 +72,9 @@ Partial Public Class CGameCastEngine
 
         ' A shot still goes ahead with the clock at zero or below; any other decision is a
         ' violation.
-        If hei.ShotClock <= 0 And B7AAA.PlayerDecision <> "Shot" Then
+        If GameClock.ShotClock <= 0 And CurrentPlay.PlayerDecision <> "Shot" Then
             '/// Shot clock violation occurred...do not go to CarryOutAction
-            hhu("horn")
+            ProcessSound("horn")
             frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & Chr(13) & Chr(10) & "The ref blows the whistle...a shot-clock violation has been called!"
             ' Moves the caret to the end and scrolls so the newest play-by-play line stays
             ' visible.
@@ -84,43 +83,43 @@ Partial Public Class CGameCastEngine
             frmTopBar.labPBP.Text = "Shot Clock violation"
 
             '/// Find the last defender handling the ball
-            B3AAA = hec(hei.Possession, hei.PlayerWithBall).DefendedBy
-            B7AAA.PlayerDecision = "Dribble"
+            ShotBlocker1 = courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy
+            CurrentPlay.PlayerDecision = "Dribble"
 
             '/// Turn off MPs
-            hha()
-            hgj()
+            SetupInteriorPass()
+            NewPossession()
 
             '/// Switch possession and setup
-            hei.BasketScored = False
-            hei.IsDeadball = True
-            hei.IsInbounds = False
-            hei.IsTimeout = False
-            hei.BallPosition = 0
-            B7AAA.PlayFlag = "ContinuePossession"
-            hei.IsNewPossession = True
-            B7AAA.NewPlayStarted = True
+            GameClock.BasketScored = False
+            GameClock.IsDeadball = True
+            GameClock.IsInbounds = False
+            GameClock.IsTimeout = False
+            GameClock.BallPosition = 0
+            CurrentPlay.PlayFlag = "ContinuePossession"
+            GameClock.IsNewPossession = True
+            CurrentPlay.NewPlayStarted = True
 
             '/// Check for subs
             CheckForSubs()
 
         Else
 
-            B7AAA.PlayFlag = "CarryOutAction"
+            CurrentPlay.PlayFlag = "CarryOutAction"
 
         End If
     End Sub
     '/// 6-Carry out the action
-    Private Sub hgq()
+    Private Sub CarryOutAction()
         ' A decision other than these four does nothing here and leaves PlayFlag as it was.
-        If B7AAA.PlayerDecision = "Pass" Then
+        If CurrentPlay.PlayerDecision = "Pass" Then
             B0AAA()
-        ElseIf B7AAA.PlayerDecision = "Drive" Then
-            hgr()
-        ElseIf B7AAA.PlayerDecision = "Dribble" Then
+        ElseIf CurrentPlay.PlayerDecision = "Drive" Then
+            ResolveDrive()
+        ElseIf CurrentPlay.PlayerDecision = "Dribble" Then
             C0AA1()
-        ElseIf B7AAA.PlayerDecision = "Shot" Then
-            hgs()
+        ElseIf CurrentPlay.PlayerDecision = "Shot" Then
+            DetermineShotResult()
         End If
     End Sub
 
@@ -131,7 +130,7 @@ Partial Public Class CGameCastEngine
         Dim B1AAA As Short
         Dim B6AAA As Short
         Dim j As Short
-        hei.FoulOnPlay = False
+        GameClock.FoulOnPlay = False
         B4AAA = False
         B5AAA = False
 
@@ -141,23 +140,23 @@ Partial Public Class CGameCastEngine
         TakeTimeOff(DelayAAA)
 
         ' The passer is recorded for assist credit before PlayerWithBall is overwritten.
-        hei.PotentialAssistBy = hei.PlayerWithBall
+        GameClock.PotentialAssistBy = GameClock.PlayerWithBall
 
         '/// Toss pass towards target
-        hei.PlayerWithBall = B7AAA.PassTarget
+        GameClock.PlayerWithBall = CurrentPlay.PassTarget
 
         '/// Set ball position to pass target
         For j = 1 To 16
-            If hei.PlayerWithBall = hei.OffenseLocation(j) Then
-                hei.BallPosition = j
+            If GameClock.PlayerWithBall = GameClock.OffenseLocation(j) Then
+                GameClock.BallPosition = j
             End If
         Next j
 
         '/// Offense vs defense "attack" on the pass
-        If Not B7AAA.PassedOffDrive And Not B7AAA.PassedOffDouble Then
+        If Not CurrentPlay.PassedOffDrive And Not CurrentPlay.PassedOffDouble Then
             ' Steals are only rolled on plain passes, so a pass off a drive or a double team is
             ' never stolen. A turnover is only checked when no steal occurred.
-            B5AAA = C2AA1()
+            B5AAA = StealAttempt()
         End If
 
         '/// Check for turnover next
@@ -168,83 +167,83 @@ Partial Public Class CGameCastEngine
         '/// Check results of pass
         If B5AAA Then
             '/// Turn off MPs
-            hha()
-            hgj()
+            SetupInteriorPass()
+            NewPossession()
 
-            B7AAA.PlayResult = "PassStolen"
+            CurrentPlay.PlayResult = "PassStolen"
             ' Roll of 1 to 100: 55 and up (46 in 100) gives a fast-break steal. The rest (54 in
             ' 100) gives a recovered ball with BallPosition 0.
             B1AAA = CShort((Int(100 * Rnd()) + 1))
             If B1AAA >= 55 Then
                 '/// Do a steal - fast-break play
-                B7AAA.PlayFlag = "PassStealFastBreak"
+                CurrentPlay.PlayFlag = "PassStealFastBreak"
             Else
                 '/// Do a steal - recover play
-                hei.BallPosition = 0
-                B7AAA.PlayFlag = "ContinuePossession"
+                GameClock.BallPosition = 0
+                CurrentPlay.PlayFlag = "ContinuePossession"
             End If
         ElseIf Not B5AAA And B4AAA Then
             '/// Turn off MPs
-            hha()
-            hgj()
+            SetupInteriorPass()
+            NewPossession()
 
-            hei.IsInbounds = False
-            hei.BallPosition = 0
+            GameClock.IsInbounds = False
+            GameClock.BallPosition = 0
 
             '/// Check for subs
             CheckForSubs()
 
-            B7AAA.PlayFlag = "ContinuePossession"
+            CurrentPlay.PlayFlag = "ContinuePossession"
 
-        ElseIf hfa(hei.Defenders).CheckState = CheckState.Checked And Not B5AAA Then
+        ElseIf hfa(GameClock.Defenders).CheckState = CheckState.Checked And Not B5AAA Then
 
-            hei.FoulOnPlay = CheckForFoul()
+            GameClock.FoulOnPlay = CheckForFoul()
 
-            If hei.FoulOnPlay Then
-                hei.IsDeadball = True
+            If GameClock.FoulOnPlay Then
+                GameClock.IsDeadball = True
 
                 '/// Set sub for new dribble
                 CheckForSubs()
 
                 ' Same free-throw setup as in hgp; keep the two in step.
-                If hei.Defenders = 0 And hei.BonusAway Then
-                    B7AAA.IsShootingFoul = True
+                If GameClock.Defenders = 0 And GameClock.BonusAway Then
+                    CurrentPlay.IsShootingFoul = True
 
                     '/// Set up FTs to be shot
-                    If hei.TeamFoulsHome < 10 Then
-                        B7AAA.FoulShotsLeft = 11
+                    If GameClock.TeamFoulsHome < 10 Then
+                        CurrentPlay.FoulShotsLeft = 11
                     Else
-                        B7AAA.FoulShotsLeft = 2
+                        CurrentPlay.FoulShotsLeft = 2
                     End If
 
-                    B7AAA.PlayFlag = "ShootFreeThrow"
+                    CurrentPlay.PlayFlag = "ShootFreeThrow"
 
-                ElseIf hei.Defenders = 1 And hei.BonusHome Then
-                    B7AAA.IsShootingFoul = True
+                ElseIf GameClock.Defenders = 1 And GameClock.BonusHome Then
+                    CurrentPlay.IsShootingFoul = True
 
                     '/// Set up FTs to be shot
-                    If hei.TeamFoulsAway < 10 Then
-                        B7AAA.FoulShotsLeft = 11
+                    If GameClock.TeamFoulsAway < 10 Then
+                        CurrentPlay.FoulShotsLeft = 11
                     Else
-                        B7AAA.FoulShotsLeft = 2
+                        CurrentPlay.FoulShotsLeft = 2
                     End If
 
-                    B7AAA.PlayFlag = "ShootFreeThrow"
+                    CurrentPlay.PlayFlag = "ShootFreeThrow"
                 Else
-                    B7AAA.IsShootingFoul = False
-                    B7AAA.FoulShotsLeft = 0
-                    B7AAA.PlayFlag = "ContinuePossession"
+                    CurrentPlay.IsShootingFoul = False
+                    CurrentPlay.FoulShotsLeft = 0
+                    CurrentPlay.PlayFlag = "ContinuePossession"
 
                     '/// Check for subs
-                    hhq()
+                    CheckForSubs()
                 End If
 
-            ElseIf Not B7AAA.PassedOffDrive And Not B7AAA.PassedOffDouble Then
+            ElseIf Not CurrentPlay.PassedOffDrive And Not CurrentPlay.PassedOffDouble Then
                 B6AAA = CShort((Int(100 * Rnd()) + 1))
 
                 '/// Defense sets that have high awareness will have a better
                 '/// chance to be open on pass plays
-                If B7AAA.DefenseSet >= 2 Then
+                If CurrentPlay.DefenseSet >= 2 Then
                     ' With DefenseSet 2 or more the roll is forced to 100, so the pass is never
                     ' stopped. Otherwise a roll of 1 or 2 (2 in 100) stops it.
                     B6AAA = 100
@@ -253,235 +252,235 @@ Partial Public Class CGameCastEngine
                 If B6AAA > 2 Then
 
                     '/// On pass okay, increase play stage
-                    B7AAA.PlayStage = B7AAA.PlayStage + 1
-                    If B7AAA.OffenseSet = 1 Then
+                    CurrentPlay.PlayStage = CurrentPlay.PlayStage + 1
+                    If CurrentPlay.OffenseSet = 1 Then
                         '/// Special plays
-                        If B7AAA.PlayStage > 3 Then
-                            hhb(1)
+                        If CurrentPlay.PlayStage > 3 Then
+                            UpdatePlayCaller(1)
                         End If
-                    ElseIf B7AAA.OffenseSet = 2 Then
-                        If B7AAA.PlayStage > 5 Then
-                            hhb(2)
+                    ElseIf CurrentPlay.OffenseSet = 2 Then
+                        If CurrentPlay.PlayStage > 5 Then
+                            UpdatePlayCaller(2)
                         End If
-                    ElseIf B7AAA.OffenseSet = 3 Then
-                        If B7AAA.PlayStage > 5 And B7AAA.PlayVersion <= 2 Then
+                    ElseIf CurrentPlay.OffenseSet = 3 Then
+                        If CurrentPlay.PlayStage > 5 And CurrentPlay.PlayVersion <= 2 Then
                             '/// Pick and Roll
-                            hhb(3)
-                        ElseIf B7AAA.PlayStage > 4 And B7AAA.PlayVersion > 2 Then
-                            hhb(3)
+                            UpdatePlayCaller(3)
+                        ElseIf CurrentPlay.PlayStage > 4 And CurrentPlay.PlayVersion > 2 Then
+                            UpdatePlayCaller(3)
                         End If
-                    ElseIf B7AAA.OffenseSet = 4 Then
-                        If B7AAA.PlayStage > 5 And (B7AAA.PlayVersion = 1 Or B7AAA.PlayVersion = 3) Then
+                    ElseIf CurrentPlay.OffenseSet = 4 Then
+                        If CurrentPlay.PlayStage > 5 And (CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 3) Then
                             '/// Point's choice
-                            hhb(4)
-                        ElseIf B7AAA.PlayStage > 6 And (B7AAA.PlayVersion = 2 Or B7AAA.PlayVersion = 4) Then
-                            hhb(4)
+                            UpdatePlayCaller(4)
+                        ElseIf CurrentPlay.PlayStage > 6 And (CurrentPlay.PlayVersion = 2 Or CurrentPlay.PlayVersion = 4) Then
+                            UpdatePlayCaller(4)
                         End If
-                    ElseIf B7AAA.OffenseSet = 5 Then
-                        If B7AAA.PlayStage > 6 And B7AAA.PlayVersion <= 2 Then
+                    ElseIf CurrentPlay.OffenseSet = 5 Then
+                        If CurrentPlay.PlayStage > 6 And CurrentPlay.PlayVersion <= 2 Then
                             '/// Screen the Pooh
-                            hhb(5)
-                        ElseIf B7AAA.PlayStage > 7 And B7AAA.PlayVersion > 2 Then
-                            hhb(5)
+                            UpdatePlayCaller(5)
+                        ElseIf CurrentPlay.PlayStage > 7 And CurrentPlay.PlayVersion > 2 Then
+                            UpdatePlayCaller(5)
                         End If
-                    ElseIf B7AAA.OffenseSet = 6 Then
-                        If B7AAA.PlayStage > 6 Then
-                            hhb(6)
+                    ElseIf CurrentPlay.OffenseSet = 6 Then
+                        If CurrentPlay.PlayStage > 6 Then
+                            UpdatePlayCaller(6)
                         End If
-                    ElseIf B7AAA.OffenseSet = 7 Then
-                        If B7AAA.PlayStage > 6 Then
-                            hhb(7)
+                    ElseIf CurrentPlay.OffenseSet = 7 Then
+                        If CurrentPlay.PlayStage > 6 Then
+                            UpdatePlayCaller(7)
                         End If
                     End If
 
                     '/// Turn off MPs
-                    hhr("PassOK")
+                    doPlayText("PassOK")
 
-                    B7AAA.PlayResult = "PassOK"
-                    B7AAA.PlayFlag = "DetermineAction"
+                    CurrentPlay.PlayResult = "PassOK"
+                    CurrentPlay.PlayFlag = "DetermineAction"
 
                     '/// Increment touches for receiver
-                    hed(hei.Possession, hei.PlayerWithBall).Touches = hed(hei.Possession, hei.PlayerWithBall).Touches + 1
+                    courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
 
                     ' Only a plain pass calls hht again; passes off a drive or a double team do
                     ' not.
-                    hht()
+                    Setup_Offense_Defense_Locations()
 
                 Else
                     '/// Turn off MPs
-                    hhr("PassStop")
+                    doPlayText("PassStop")
 
                     '/// Send back to postup
 
-                    hei.IsDeadball = True
+                    GameClock.IsDeadball = True
                     ' Marks a new possession but leaves BallPosition and Possession unchanged
                     ' here.
-                    hei.IsInbounds = False
-                    hei.IsTimeout = False
-                    hei.IsNewPossession = True
-                    B7AAA.NewPlayStarted = True
+                    GameClock.IsInbounds = False
+                    GameClock.IsTimeout = False
+                    GameClock.IsNewPossession = True
+                    CurrentPlay.NewPlayStarted = True
 
                     '/// Check for subs
                     CheckForSubs()
 
-                    B7AAA.PlayFlag = "ContinuePossession"
+                    CurrentPlay.PlayFlag = "ContinuePossession"
 
                 End If
 
-            ElseIf B7AAA.PassedOffDrive Then
+            ElseIf CurrentPlay.PassedOffDrive Then
                 '/// Set ball position to pass target
                 For j = 1 To 16
-                    If hei.PlayerWithBall = hei.OffenseLocation(j) Then
-                        hei.BallPosition = j
+                    If GameClock.PlayerWithBall = GameClock.OffenseLocation(j) Then
+                        GameClock.BallPosition = j
                     End If
                 Next j
 
                 '/// Turn off MPs
-                hhr("PassHelp")
+                doPlayText("PassHelp")
 
-                B7AAA.PlayResult = "PassOK"
-                B7AAA.PlayFlag = "DetermineAction"
+                CurrentPlay.PlayResult = "PassOK"
+                CurrentPlay.PlayFlag = "DetermineAction"
 
                 '/// Increment touches for receiver
-                hed(hei.Possession, hei.PlayerWithBall).Touches = hed(hei.Possession, hei.PlayerWithBall).Touches + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
 
-            ElseIf B7AAA.PassedOffDouble Then
+            ElseIf CurrentPlay.PassedOffDouble Then
                 '/// Set ball position to pass target
                 For j = 1 To 16
-                    If hei.PlayerWithBall = hei.OffenseLocation(j) Then
-                        hei.BallPosition = j
+                    If GameClock.PlayerWithBall = GameClock.OffenseLocation(j) Then
+                        GameClock.BallPosition = j
                     End If
                 Next j
 
                 '/// Turn off MPs
-                hhr("PassOK")
+                doPlayText("PassOK")
 
-                B7AAA.PlayResult = "PassOK"
-                B7AAA.PlayFlag = "DetermineAction"
+                CurrentPlay.PlayResult = "PassOK"
+                CurrentPlay.PlayFlag = "DetermineAction"
 
                 '/// Increment touches for receiver
-                hed(hei.Possession, hei.PlayerWithBall).Touches = hed(hei.Possession, hei.PlayerWithBall).Touches + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
 
             End If
 
         Else
             ' Same pass-outcome logic as the branch above, without the foul check.
-            If Not B7AAA.PassedOffDrive And Not B7AAA.PassedOffDouble Then
+            If Not CurrentPlay.PassedOffDrive And Not CurrentPlay.PassedOffDouble Then
                 B6AAA = CShort((Int(100 * Rnd()) + 1))
 
                 '/// Defense sets that have high awareness will have a better
                 '/// chance to be open on pass plays
-                If B7AAA.DefenseSet >= 2 Then
+                If CurrentPlay.DefenseSet >= 2 Then
                     B6AAA = 100
                 End If
 
                 If B6AAA > 2 Then
 
                     '/// On pass okay, increase play stage
-                    B7AAA.PlayStage = B7AAA.PlayStage + 1
-                    If B7AAA.OffenseSet = 1 Then
+                    CurrentPlay.PlayStage = CurrentPlay.PlayStage + 1
+                    If CurrentPlay.OffenseSet = 1 Then
                         '/// Special plays
-                        If B7AAA.PlayStage > 3 Then
-                            hhb(1)
+                        If CurrentPlay.PlayStage > 3 Then
+                            UpdatePlayCaller(1)
                         End If
-                    ElseIf B7AAA.OffenseSet = 2 Then
-                        If B7AAA.PlayStage > 5 Then
-                            hhb(2)
+                    ElseIf CurrentPlay.OffenseSet = 2 Then
+                        If CurrentPlay.PlayStage > 5 Then
+                            UpdatePlayCaller(2)
                         End If
-                    ElseIf B7AAA.OffenseSet = 3 Then
-                        If B7AAA.PlayStage > 5 And B7AAA.PlayVersion <= 2 Then
+                    ElseIf CurrentPlay.OffenseSet = 3 Then
+                        If CurrentPlay.PlayStage > 5 And CurrentPlay.PlayVersion <= 2 Then
                             '/// Pick and Roll
-                            hhb(3)
-                        ElseIf B7AAA.PlayStage > 4 And B7AAA.PlayVersion > 2 Then
-                            hhb(3)
+                            UpdatePlayCaller(3)
+                        ElseIf CurrentPlay.PlayStage > 4 And CurrentPlay.PlayVersion > 2 Then
+                            UpdatePlayCaller(3)
                         End If
-                    ElseIf B7AAA.OffenseSet = 4 Then
-                        If B7AAA.PlayStage > 5 And (B7AAA.PlayVersion = 1 Or B7AAA.PlayVersion = 3) Then
+                    ElseIf CurrentPlay.OffenseSet = 4 Then
+                        If CurrentPlay.PlayStage > 5 And (CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 3) Then
                             '/// Point's choice
-                            hhb(4)
-                        ElseIf B7AAA.PlayStage > 6 And (B7AAA.PlayVersion = 2 Or B7AAA.PlayVersion = 4) Then
-                            hhb(4)
+                            UpdatePlayCaller(4)
+                        ElseIf CurrentPlay.PlayStage > 6 And (CurrentPlay.PlayVersion = 2 Or CurrentPlay.PlayVersion = 4) Then
+                            UpdatePlayCaller(4)
                         End If
-                    ElseIf B7AAA.OffenseSet = 5 Then
-                        If B7AAA.PlayStage > 6 And B7AAA.PlayVersion <= 2 Then
+                    ElseIf CurrentPlay.OffenseSet = 5 Then
+                        If CurrentPlay.PlayStage > 6 And CurrentPlay.PlayVersion <= 2 Then
                             '/// Screen the Pooh
-                            hhb(5)
-                        ElseIf B7AAA.PlayStage > 7 And B7AAA.PlayVersion > 2 Then
-                            hhb(5)
+                            UpdatePlayCaller(5)
+                        ElseIf CurrentPlay.PlayStage > 7 And CurrentPlay.PlayVersion > 2 Then
+                            UpdatePlayCaller(5)
                         End If
-                    ElseIf B7AAA.OffenseSet = 6 Then
-                        If B7AAA.PlayStage > 6 Then
-                            hhb(6)
+                    ElseIf CurrentPlay.OffenseSet = 6 Then
+                        If CurrentPlay.PlayStage > 6 Then
+                            UpdatePlayCaller(6)
                         End If
-                    ElseIf B7AAA.OffenseSet = 7 Then
-                        If B7AAA.PlayStage > 6 Then
-                            hhb(7)
+                    ElseIf CurrentPlay.OffenseSet = 7 Then
+                        If CurrentPlay.PlayStage > 6 Then
+                            UpdatePlayCaller(7)
                         End If
                     End If
 
                     '/// Turn off MPs
-                    hhr("PassOK")
+                    doPlayText("PassOK")
 
-                    B7AAA.PlayResult = "PassOK"
-                    B7AAA.PlayFlag = "DetermineAction"
+                    CurrentPlay.PlayResult = "PassOK"
+                    CurrentPlay.PlayFlag = "DetermineAction"
 
                     '/// Increment touches for receiver
-                    hed(hei.Possession, hei.PlayerWithBall).Touches = hed(hei.Possession, hei.PlayerWithBall).Touches + 1
+                    courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
 
-                    hht()
+                    Setup_Offense_Defense_Locations()
 
                 Else
                     '/// Turn off MPs
-                    hhr("PassStop")
+                    doPlayText("PassStop")
 
                     '/// Send back to postup
 
-                    hei.IsDeadball = True
-                    hei.IsInbounds = False
-                    hei.IsTimeout = False
-                    hei.IsNewPossession = True
-                    B7AAA.NewPlayStarted = True
+                    GameClock.IsDeadball = True
+                    GameClock.IsInbounds = False
+                    GameClock.IsTimeout = False
+                    GameClock.IsNewPossession = True
+                    CurrentPlay.NewPlayStarted = True
 
                     '/// Check for subs
                     CheckForSubs()
 
-                    B7AAA.PlayFlag = "ContinuePossession"
+                    CurrentPlay.PlayFlag = "ContinuePossession"
 
                 End If
 
-            ElseIf B7AAA.PassedOffDrive Then
+            ElseIf CurrentPlay.PassedOffDrive Then
                 '/// Set ball position to pass target
                 For j = 1 To 16
-                    If hei.PlayerWithBall = hei.OffenseLocation(j) Then
-                        hei.BallPosition = j
+                    If GameClock.PlayerWithBall = GameClock.OffenseLocation(j) Then
+                        GameClock.BallPosition = j
                     End If
                 Next j
 
                 '/// Turn off MPs
-                hhr("PassHelp")
+                doPlayText("PassHelp")
 
-                B7AAA.PlayResult = "PassOK"
-                B7AAA.PlayFlag = "DetermineAction"
+                CurrentPlay.PlayResult = "PassOK"
+                CurrentPlay.PlayFlag = "DetermineAction"
 
                 '/// Increment touches for receiver
-                hed(hei.Possession, hei.PlayerWithBall).Touches = hed(hei.Possession, hei.PlayerWithBall).Touches + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
 
-            ElseIf B7AAA.PassedOffDouble Then
+            ElseIf CurrentPlay.PassedOffDouble Then
                 '/// Set ball position to pass target
                 For j = 1 To 16
-                    If hei.PlayerWithBall = hei.OffenseLocation(j) Then
-                        hei.BallPosition = j
+                    If GameClock.PlayerWithBall = GameClock.OffenseLocation(j) Then
+                        GameClock.BallPosition = j
                     End If
                 Next j
 
                 '/// Turn off MPs
-                hhr("PassOK")
+                doPlayText("PassOK")
 
-                B7AAA.PlayResult = "PassOK"
-                B7AAA.PlayFlag = "DetermineAction"
+                CurrentPlay.PlayResult = "PassOK"
+                CurrentPlay.PlayFlag = "DetermineAction"
 
                 '/// Increment touches for receiver
-                hed(hei.Possession, hei.PlayerWithBall).Touches = hed(hei.Possession, hei.PlayerWithBall).Touches + 1
+                courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
 
             End If
 
@@ -501,23 +500,23 @@ Partial Public Class CGameCastEngine
         ' OffenseSet is offset by 13 to index the team's play list, so set 14 reads PlayIDs(1),
         ' and a set below 13 gives a negative index. GetTarget gives the court spot for the
         ' current PlayStage. If the handler already stands there, nothing moves.
-        If PlayList.Item(hee(hei.Possession).PlayIDs(B7AAA.OffenseSet - 13)).GetTarget(B7AAA.PlayStage) <> hei.BallPosition Then
+        If PlayList.Item(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetTarget(CurrentPlay.PlayStage) <> GameClock.BallPosition Then
             '/// Change the ball position
-            hei.OffenseLocation(hei.BallPosition) = 0
-            hei.OffenseLocation(PlayList.Item(hee(hei.Possession).PlayIDs(B7AAA.OffenseSet - 13)).GetTarget(B7AAA.PlayStage)) = hei.PlayerWithBall
+            GameClock.OffenseLocation(GameClock.BallPosition) = 0
+            GameClock.OffenseLocation(PlayList.Item(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetTarget(CurrentPlay.PlayStage)) = GameClock.PlayerWithBall
 
             '/// Move defender too
-            If hei.DefenseLocation(hei.BallPosition) > 0 Then
-                hei.DefenseLocation(PlayList.Item(hee(hei.Possession).PlayIDs(B7AAA.OffenseSet - 13)).GetTarget(B7AAA.PlayStage)) = hei.DefenseLocation(hei.BallPosition)
-                hei.DefenseLocation(hei.BallPosition) = 0
+            If GameClock.DefenseLocation(GameClock.BallPosition) > 0 Then
+                GameClock.DefenseLocation(PlayList.Item(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetTarget(CurrentPlay.PlayStage)) = GameClock.DefenseLocation(GameClock.BallPosition)
+                GameClock.DefenseLocation(GameClock.BallPosition) = 0
             End If
 
-            hei.BallPosition = PlayList.Item(hee(hei.Possession).PlayIDs(B7AAA.OffenseSet - 13)).GetTarget(B7AAA.PlayStage)
+            GameClock.BallPosition = PlayList.Item(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetTarget(CurrentPlay.PlayStage)
         End If
 
-        B7AAA.PlayFlag = "ContinuePossession"
+        CurrentPlay.PlayFlag = "ContinuePossession"
         ' The stage advances after the target is read, and also when no move was needed.
-        B7AAA.PlayStage = B7AAA.PlayStage + 1
+        CurrentPlay.PlayStage = CurrentPlay.PlayStage + 1
 
     End Sub
 

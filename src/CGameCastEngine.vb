@@ -7,11 +7,6 @@ Partial Public Class CGameCastEngine
     Private clockSeconds As Short 'seconds
     Private clockTenths As Short 'tenths
 
-    ''' <summary>
-    ''' VB bounds are upper indices, so this holds 2 x 6 Shorts indexed (0..1, 0..5). Sums past
-    ''' 32767 raise OverflowException when overflow checks are on, as they are by default.
-    ''' </summary>
-    Private playerStats(1, 5) As Short '2 teams 6 Players
     'each player has 6 stats:
         ' Points
         ' Rebounds
@@ -67,21 +62,17 @@ Partial Public Class CGameCastEngine
     ''' Six on-court slots per team, indexed 0..5, with a matching stat line per slot in
     ''' courtPlayerStats.
     ''' </summary>
-    Private courtPlayers(1, 5) As CGameCastEngine.PlayerRecord
-    Private courtPlayerStats(1, 5) As CGameCastEngine.PlayerStatLine
+    Private courtPlayers(1, 5) As CGameCastEngine.PlayerData
+    Private courtPlayerStats(1, 5) As CGameCastEngine.PlayerStats
     ''' <summary>
     ''' Two entries, indexed 0 and 1, one per team, matching the first index of the player arrays.
     ''' </summary>
-    Private teams(1) As CGameCastEngine.TeamRecord
+    Private teams(1) As CGameCastEngine.TeamData
     ''' <summary>
     ''' Sixteen roster slots per team, indexed 0..15, paired index-for-index with rosterPlayerStats.
     ''' </summary>
-    Private rosterPlayers(1, 15) As CGameCastEngine.PlayerRecord
-    Private teamStats(1) As CGameCastEngine.TeamStatLine
-    Private gameSetup As CGameCastEngine.GameSetup
-    Private gameProgress As CGameCastEngine.GameProgress
-    Private rosterPlayerStats(1, 15) As CGameCastEngine.PlayerStatLine
-    Private gameOutcome As CGameCastEngine.GameOutcome
+    Private rosterPlayers(1, 15) As CGameCastEngine.PlayerData
+    Private rosterPlayerStats(1, 15) As CGameCastEngine.PlayerStats
 
 
 #End Region
