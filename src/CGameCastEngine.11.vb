@@ -355,14 +355,14 @@ Partial Public Class CGameCastEngine
                 End If
             End If
             
-            ' After a block, GivePlyrDefensiveRebound runs only for a defensive rebound; otherwise
+            ' After a block, the scoreboard is refreshed only for a defensive rebound; otherwise
             ' it runs for either kind.
             If pstrTOChange = "Block" Or pstrTOChange = "Block2" Then
                 If str1 = "Defensive" Then
-                    GivePlyrDefensiveRebound()
+                    UpdateScoreboard()
                 End If
             Else
-                GivePlyrDefensiveRebound()
+                UpdateScoreboard()
             End If
             GameClock.FoulOnPlay = False
             If str1 = "Defensive" Then
@@ -484,7 +484,7 @@ Partial Public Class CGameCastEngine
         Else
             ' Defensive team rebound: a dead ball restarted from spot 0, with no individual
             ' rebound credited.
-            GivePlyrDefensiveRebound()
+            UpdateScoreboard()
             
             GameClock.FoulOnPlay = False
             GameClock.IsDeadball = True

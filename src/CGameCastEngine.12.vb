@@ -191,7 +191,7 @@ Partial Public Class CGameCastEngine
 
         Cpu2 = GetTimeOffClock(2, 3)
         TakeTimeOff(Cpu2)
-        ForceScreenAfterPlay()
+        UpdateScoreboard()
         GameClock.FoulOnPlay = False
 
         If RebPerspective = "Defensive" Then

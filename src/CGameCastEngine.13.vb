@@ -241,9 +241,9 @@ Partial Public Class CGameCastEngine
             MakeOrMissShot = Int(100 * Rnd()) + 1
 
             ' Rating_DrawFoul works as a percentage: a rating of 12 draws the defensive foul on 12
-            ' of 100 rolls. A defender whose RosterStats already shows five fouls is never called
+            ' of 100 rolls. A defender whose court stats already show five fouls is never called
             ' for this one.
-            If MakeOrMissShot <= courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_DrawFoul And rosterPlayerStats(GameClock.Defenders, CorrectDefenderRating).Fouls < 5 Then
+            If MakeOrMissShot <= courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).Rating_DrawFoul And courtPlayerStats(GameClock.Defenders, CorrectDefenderRating).Fouls < 5 Then
                 'Foul of defender
                 GameClock.FoulOnPlay = True 'Flags fouling on the play 
                 SetupDefenseFoul()

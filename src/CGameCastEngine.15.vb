@@ -28,43 +28,43 @@ Partial Public Class CGameCastEngine
             End If
             ' The rank prefix appears only for a rank above 0, as in "(5) " before the school
             ' name.
-            If (TeamList(VisitorID).Rank > 0) Then
-                .labAwayTeam0.Text = "(" & TeamList(VisitorID).Rank & ") " & UCase(TeamList(VisitorID).GetSchoolName)
-                .labAwayTeam1.Text = "(" & TeamList(VisitorID).Rank & ") " & UCase(TeamList(VisitorID).GetSchoolName)
+            If (TeamList.Item(VisitorID).Rank > 0) Then
+                .labAwayTeam0.Text = "(" & TeamList.Item(VisitorID).Rank & ") " & UCase(TeamList.Item(VisitorID).GetSchoolName)
+                .labAwayTeam1.Text = "(" & TeamList.Item(VisitorID).Rank & ") " & UCase(TeamList.Item(VisitorID).GetSchoolName)
             Else
-                .labAwayTeam0.Text = UCase(TeamList(VisitorID).GetSchoolName)
-                .labAwayTeam1.Text = UCase(TeamList(VisitorID).GetSchoolName)
+                .labAwayTeam0.Text = UCase(TeamList.Item(VisitorID).GetSchoolName)
+                .labAwayTeam1.Text = UCase(TeamList.Item(VisitorID).GetSchoolName)
             End If
             ' A missing logo file clears the three images rather than loading, so stale logos from
             ' an earlier game do not remain.
-            If fileExists(League.GetLogoPath & TeamList(VisitorID).GetLogoPath) = True Then
-                .imgAwayLogo0.Image = Image.FromFile(League.GetLogoPath & TeamList(VisitorID).GetLogoPath)
-                .imgAwayLogo1.Image = Image.FromFile(League.GetLogoPath & TeamList(VisitorID).GetLogoPath)
-                .imgAwayLogo2.Image = Image.FromFile(League.GetLogoPath & TeamList(VisitorID).GetLogoPath)
+            If fileExists(League.GetLogoPath & TeamList.Item(VisitorID).GetLogoPath) = True Then
+                .imgAwayLogo0.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(VisitorID).GetLogoPath)
+                .imgAwayLogo1.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(VisitorID).GetLogoPath)
+                .imgAwayLogo2.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(VisitorID).GetLogoPath)
             Else
                 .imgAwayLogo0.Image = Nothing
                 .imgAwayLogo1.Image = Nothing
                 .imgAwayLogo2.Image = Nothing
             End If
-            .labAwayMascot.Text = TeamList(VisitorID).GetMascotName
+            .labAwayMascot.Text = TeamList.Item(VisitorID).GetMascotName
             .labAwayScore.Text = GameClock.ScoreAway
-            If TeamList(HomeID).Rank > 0 Then
-                .labHomeTeam0.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
-                .labHomeTeam1.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
+            If TeamList.Item(HomeID).Rank > 0 Then
+                .labHomeTeam0.Text = "(" & TeamList.Item(HomeID).Rank & ") " & UCase(TeamList.Item(HomeID).GetSchoolName)
+                .labHomeTeam1.Text = "(" & TeamList.Item(HomeID).Rank & ") " & UCase(TeamList.Item(HomeID).GetSchoolName)
             Else
-                .labHomeTeam0.Text = UCase(TeamList(HomeID).GetSchoolName)
-                .labHomeTeam1.Text = UCase(TeamList(HomeID).GetSchoolName)
+                .labHomeTeam0.Text = UCase(TeamList.Item(HomeID).GetSchoolName)
+                .labHomeTeam1.Text = UCase(TeamList.Item(HomeID).GetSchoolName)
             End If
-            If fileExists(League.GetLogoPath & TeamList(HomeID).GetLogoPath) = True Then
-                .imgHomeLogo0.Image = Image.FromFile(League.GetLogoPath & TeamList(HomeID).GetLogoPath)
-                .imgHomeLogo1.Image = Image.FromFile(League.GetLogoPath & TeamList(HomeID).GetLogoPath)
-                .imgHomeLogo2.Image = Image.FromFile(League.GetLogoPath & TeamList(HomeID).GetLogoPath)
+            If fileExists(League.GetLogoPath & TeamList.Item(HomeID).GetLogoPath) = True Then
+                .imgHomeLogo0.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(HomeID).GetLogoPath)
+                .imgHomeLogo1.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(HomeID).GetLogoPath)
+                .imgHomeLogo2.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(HomeID).GetLogoPath)
             Else
                 .imgHomeLogo0.Image = Nothing
                 .imgHomeLogo1.Image = Nothing
                 .imgHomeLogo2.Image = Nothing
             End If
-            .labHomeMascot.Text = TeamList(HomeID).GetMascotName
+            .labHomeMascot.Text = TeamList.Item(HomeID).GetMascotName
             .labHomeScore.Text = GameClock.ScoreHome
             UpdateToSubPage()
             ' Labels 0 to 18 show the visitor side, which is hee(1), and labels 19 to 37 show the

@@ -9,6 +9,7 @@ Partial Public Class CGameCastEngine
         Dim DefReceiver As Short
         Dim FullFoulsHome, FullFoulsAway As Short
         Dim SkipPlayer As Boolean
+        Dim Player, Hold As Short
 
         ' Passes start from a small fixed base, so fouls stay rare. Other decisions start from a 1
         ' to 100 roll.

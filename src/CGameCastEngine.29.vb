@@ -317,10 +317,10 @@ Partial Public Class CGameCastEngine
 		' Here
 		If (CurrentPlay.OffenseSet > 13 And (MyReturn = "Pass" Or MyReturn = "PassDef" Or MyReturn = "PassHt" Or MyReturn = "PassWt" Or MyReturn = "PassDoubled")) Then
 
-			If (PlayList(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetAction(CurrentPlay.PlayStage) = 0) Then
+			If (PlayList.Item(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetAction(CurrentPlay.PlayStage) = 0) Then
 				MyReturn = "Pass"
 
-			ElseIf (PlayList(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetAction(CurrentPlay.PlayStage) = 1) Then
+			ElseIf (PlayList.Item(teams(GameClock.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetAction(CurrentPlay.PlayStage) = 1) Then
 				MyReturn = "Dribble"
 			End If
 		End If

@@ -8,17 +8,17 @@ Partial Public Class CGameCastEngine
     ''' <summary>
     ''' These label arrays are indexed by team, 0 home and 1 away.
     ''' </summary>
-    Private hem() As Label
-    Private hen() As Label
-    Private heo() As Label
-    Private hep() As Label
-    Private heq() As Label
-    Private her() As Label
-    Private hes() As Label
-    Private het() As Label
-    Private B8AAA() As Label
-    Private C8AA1() As Label
-    Private heu() As Label
+    Private labOffRebs() As Label
+    Private labRebs() As Label
+    Private labBlocks() As Label
+    Private labSteals() As Label
+    Private labTurnovers() As Label
+    Private labFG() As Label
+    Private labFGPct() As Label
+    Private labFT() As Label
+    Private labFTPct() As Label
+    Private lab3P() As Label
+    Private lab3PPct() As Label
 
 
     ''' <summary>
@@ -252,7 +252,7 @@ Partial Public Class CGameCastEngine
                     TP = TP + Me.rosterPlayerStats(X, L).ORebs
                 End If
             Next
-            Me.hem(X).Text = CStr(TP)
+            Me.labOffRebs(X).Text = CStr(TP)
 
         Next X
 
@@ -261,7 +261,7 @@ Partial Public Class CGameCastEngine
             ' The total starts from the offensive rebound total already written to hem, so hen
             ' shows offensive plus defensive rebounds. This loop must stay after the one that
             ' fills hem.
-            TP = Val(Me.hem(X).Text)
+            TP = Val(Me.labOffRebs(X).Text)
             For L = 1 To Me.teams(X).NumPlayers
                 PLAY = False
                 For T = 1 To 5
@@ -274,7 +274,7 @@ Partial Public Class CGameCastEngine
                     TP = TP + Me.rosterPlayerStats(X, L).DRebs
                 End If
             Next
-            Me.hen(X).Text = CStr(TP)
+            Me.labRebs(X).Text = CStr(TP)
 
         Next X
 
@@ -293,7 +293,7 @@ Partial Public Class CGameCastEngine
                     TP = TP + Me.rosterPlayerStats(X, L).Blocks
                 End If
             Next
-            Me.heo(X).Text = CStr(TP)
+            Me.labBlocks(X).Text = CStr(TP)
 
         Next X
 
@@ -312,7 +312,7 @@ Partial Public Class CGameCastEngine
                     TP = TP + Me.rosterPlayerStats(X, L).Steals
                 End If
             Next
-            Me.hep(X).Text = CStr(TP)
+            Me.labSteals(X).Text = CStr(TP)
 
         Next X
 
@@ -331,7 +331,7 @@ Partial Public Class CGameCastEngine
                     TP = TP + Me.rosterPlayerStats(X, L).Turnovers
                 End If
             Next
-            Me.heq(X).Text = CStr(TP)
+            Me.labTurnovers(X).Text = CStr(TP)
 
         Next X
 
@@ -353,13 +353,13 @@ Partial Public Class CGameCastEngine
                     Z = Z + Me.rosterPlayerStats(X, L).FGM
                 End If
             Next
-            Me.her(X).Text = CStr(Z) & "-" & CStr(TP)
+            Me.labFG(X).Text = CStr(Z) & "-" & CStr(TP)
             ' The percentage is only computed with attempts above zero. It shows three decimals
             ' and no leading zero, e.g. 7 of 20 as .350.
             If TP > 0 Then
-                Me.hes(X).Text = Format(Z / TP, ".000")
+                Me.labFGPct(X).Text = Format(Z / TP, ".000")
             Else
-                Me.hes(X).Text = ".000"
+                Me.labFGPct(X).Text = ".000"
             End If
 
         Next X
@@ -382,11 +382,11 @@ Partial Public Class CGameCastEngine
                     Z = Z + Me.rosterPlayerStats(X, L).FTM
                 End If
             Next
-            Me.het(X).Text = CStr(Z) & "-" & CStr(TP)
+            Me.labFT(X).Text = CStr(Z) & "-" & CStr(TP)
             If TP > 0 Then
-                Me.B8AAA(X).Text = Format(Z / TP, ".000")
+                Me.labFTPct(X).Text = Format(Z / TP, ".000")
             Else
-                Me.B8AAA(X).Text = ".000"
+                Me.labFTPct(X).Text = ".000"
             End If
 
         Next X
@@ -409,11 +409,11 @@ Partial Public Class CGameCastEngine
                     Z = Z + Me.rosterPlayerStats(X, L).FGM3
                 End If
             Next
-            Me.C8AA1(X).Text = CStr(Z) & "-" & CStr(TP)
+            Me.lab3P(X).Text = CStr(Z) & "-" & CStr(TP)
             If TP > 0 Then
-                Me.heu(X).Text = Format(Z / TP, ".000")
+                Me.lab3PPct(X).Text = Format(Z / TP, ".000")
             Else
-                Me.heu(X).Text = ".000"
+                Me.lab3PPct(X).Text = ".000"
             End If
 
         Next X

@@ -1506,7 +1506,7 @@ Partial Public Class CGameCastEngine
         If OffenseSet > 13 Then
             ' Sets above 13 are stored plays: OffenseSet 14 reads PlayIDs(1), 15 reads PlayIDs(2),
             ' and so on. The result still goes through the ball-handler check below.
-            intPassNumber = PlayList(teams(Possession).PlayIDs(OffenseSet - 13)).GetTarget(PlayStage)
+            intPassNumber = PlayList.Item(teams(Possession).PlayIDs(OffenseSet - 13)).GetTarget(PlayStage)
         End If
 
         ' blnRightPass is set only in sets 2 to 7, and only in branches taken when blnCPU is True,

@@ -4,16 +4,12 @@ Partial Public Class frmGameCast
     ''' <summary>
     ''' Lineup slots per side, read and written by index through the Get and Set methods below.
     ''' </summary>
-    Dim g_iHomeLineupIndex() As Short
-    Dim g_iAwayLineupIndex() As Short
-    Dim g_objGameState As GameState
+    Dim g_iHomeLineupIndex(5) As Short
+    Dim g_iAwayLineupIndex(5) As Short
+    Dim g_objGameState As SubPlayer
     ''' <summary>
     ''' Only elements 1 to 5 are used by the lineup handlers.
     ''' </summary>
-    Dim g_lstLineupHome As ComboBox()
-    Dim g_lstLineupAway As ComboBox()
-    Dim g_picDelete As PictureBox()
-    Dim g_lblReplaced As Label()
 
 
     ''' <summary>
@@ -384,7 +380,7 @@ Partial Public Class frmGameCast
         ' The sender is matched to boxes 1 to 5 by Name, through a late-bound call. A sender that
         ' is not one of them leaves iHold at 0, and the handler then changes nothing.
         For iCount = 1 To 5
-            If g_lstLineupHome(iCount).Name = sender.name Then iHold = iCount
+            If cmbHomeDefender(iCount).Name = sender.name Then iHold = iCount
         Next
 
         If iHold > 0 Then
@@ -396,7 +392,7 @@ Partial Public Class frmGameCast
             ' 1 to 5 stand for list indexes 0 to 4 and slot 0 stays unused.
             For iCount = 1 To 5
                 For iCurrent = 1 To 5
-                    If g_lstLineupHome(iCurrent).SelectedIndex = iCount - 1 Then
+                    If cmbHomeDefender(iCurrent).SelectedIndex = iCount - 1 Then
                         bSelected(iCount) = True
                     End If
                 Next
@@ -416,8 +412,8 @@ Partial Public Class frmGameCast
             ' from 1 to 2.
             For iCount = 1 To 5
                 If iCount <> iHold Then
-                    If g_lstLineupHome(iCount).SelectedIndex = g_lstLineupHome(iHold).SelectedIndex Then
-                        g_lstLineupHome(iCount).SelectedIndex = iFree
+                    If cmbHomeDefender(iCount).SelectedIndex = cmbHomeDefender(iHold).SelectedIndex Then
+                        cmbHomeDefender(iCount).SelectedIndex = iFree
                     End If
                 End If
             Next
@@ -434,7 +430,7 @@ Partial Public Class frmGameCast
         iHold = 0
         ' The same steps as LineupHomeChange, applied to the five away boxes.
         For iCount = 1 To 5
-            If g_lstLineupAway(iCount).Name = sender.name Then iHold = iCount
+            If cmbAwayDefender(iCount).Name = sender.name Then iHold = iCount
         Next
 
         If iHold > 0 Then
@@ -444,7 +440,7 @@ Partial Public Class frmGameCast
 
             For iCount = 1 To 5
                 For iCurrent = 1 To 5
-                    If g_lstLineupAway(iCurrent).SelectedIndex = iCount - 1 Then
+                    If cmbAwayDefender(iCurrent).SelectedIndex = iCount - 1 Then
                         bSelected(iCount) = True
                     End If
                 Next
@@ -458,8 +454,8 @@ Partial Public Class frmGameCast
 
             For iCount = 1 To 5
                 If iCount <> iHold Then
-                    If g_lstLineupAway(iCount).SelectedIndex = g_lstLineupAway(iHold).SelectedIndex Then
-                        g_lstLineupAway(iCount).SelectedIndex = iFree
+                    If cmbAwayDefender(iCount).SelectedIndex = cmbAwayDefender(iHold).SelectedIndex Then
+                        cmbAwayDefender(iCount).SelectedIndex = iFree
                     End If
                 End If
             Next
@@ -499,14 +495,14 @@ Partial Public Class frmGameCast
         ' Finds which of rows 1 to 10 owns the clicked picture or label. If none matches,
         ' iArrayIndex stays 0.
         For iCount As Int32 = 1 To 10
-            If g_picDelete(iCount).Name = sender.name Or g_lblReplaced(iCount).Name = sender.name Then
+            If imgPlayer(iCount).Name = sender.name Or labPlayerName(iCount).Name = sender.name Then
                 iArrayIndex = iCount
             End If
         Next iCount
 
-        ' The box score opens only after a player has been chosen in one of the grids.
+        ' The chosen player moves into the clicked slot only after he has been picked in one of the grids.
         If g_objGameState.PlayerChosen > 0 Then
-            DisplayCastBoxScore(iArrayIndex)
+            ShftPlayer(iArrayIndex)
         End If
     End Sub
 

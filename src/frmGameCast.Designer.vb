@@ -321,7 +321,6 @@ Partial Class frmGameCast
     Private m_CurCustNo As Short
     Private m_CurPayType As Short
     Private m_InitFlag As Boolean
-    Private m_State As TProcState
     Private cmbDefIdxs() As System.Windows.Forms.ComboBox
     Private cmbDSIdxs() As System.Windows.Forms.ComboBox
     Private picTitles() As System.Windows.Forms.PictureBox

@@ -124,16 +124,16 @@ Partial Public Class frmGameCast
         For x As Int16 = 1 To 5
             ' The control arrays are indexed from 1. Defender combos run 1..5 per team, and player
             ' slots run 1..10 across both strategy panels.
-            AddHandler cmbAwayDefender(x).SelectedIndexChanged, AddressOf cmbAwayDefender_SelectedIndexChanged
-            AddHandler cmbHomeDefender(x).SelectedIndexChanged, AddressOf cmbHomeDefender_SelectedIndexChanged
+            AddHandler cmbAwayDefender(x).SelectedIndexChanged, AddressOf LineupAwayChange
+            AddHandler cmbHomeDefender(x).SelectedIndexChanged, AddressOf LineupHomeChange
 
         Next
 
         For x As Int16 = 1 To 10
             ' The picture and the name label share one handler, so clicking either selects the
             ' player.
-            AddHandler imgPlayer(x).Click, AddressOf imgPlayer_Click
-            AddHandler labPlayerName(x).Click, AddressOf imgPlayer_Click
+            AddHandler imgPlayer(x).Click, AddressOf butShowPlayerStats_Click
+            AddHandler labPlayerName(x).Click, AddressOf butShowPlayerStats_Click
 
         Next
 
