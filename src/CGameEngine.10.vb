@@ -22,7 +22,7 @@ Partial Public Class CGameEngine
 
         ' Cleared before every shot so a foul from an earlier shot cannot carry over. The stat,
         ' score and play-flag checks below all read FoulOnPlay after GetShotResult.
-        hjn.FoulOnPlay = False
+        Game.FoulOnPlay = False
 
         '****** CHECK FOR FOUL ON SHOT ATTEMPT **************
         FoulResult = CheckForOffenseMistake()
@@ -34,11 +34,11 @@ Partial Public Class CGameEngine
 
             '****** SET THE LOCATION ON THE COURT **********
             '****** SO WE CAN TAKE TIME OFF CORRECTLY *******
-            If (hjn.BallPosition >= 12) And hjn.BallPosition <> 14 Then
+            If (Game.BallPosition >= 12) And Game.BallPosition <> 14 Then
                 ' Positions 12, 13 and 15 and up use range 1 to 2. Positions below 6 use 2 to 3,
                 ' and the rest use 1 to 3. This runs before any stat or score change.
                 pLoc = GetTimeOffClock(1, 2)
-            ElseIf hjn.BallPosition < 6 Then
+            ElseIf Game.BallPosition < 6 Then
                 pLoc = GetTimeOffClock(2, 3)
             Else
                 pLoc = GetTimeOffClock(1, 3)
@@ -49,22 +49,22 @@ Partial Public Class CGameEngine
 
             '***** INCREMENT FG INSIDE THE ARC, OUTSIDE THE ARC, OR IN THE JUMP ZONE **************
             '***** ONLY IF NO FOUL OR FOUL AND MADE A SHOT**********************************
-            If hjn.FoulOnPlay = False Or (hjn.FoulOnPlay = True And (ShotResult = "2 Points" Or ShotResult = "3 Points")) Then
+            If Game.FoulOnPlay = False Or (Game.FoulOnPlay = True And (ShotResult = "2 Points" Or ShotResult = "3 Points")) Then
                 ' A fouled miss is not a field goal attempt. Only a foul with a made shot still
                 ' counts, so the line is no foul, or foul and make.
-                hjk(hjn.Possession, hjn.PlayerWithBall).FGA = (hjk(hjn.Possession, hjn.PlayerWithBall).FGA) + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).FGA = (CourtStats(Game.Possession, Game.PlayerWithBall).FGA) + 1
 
                 ' Positions 12, 13 and 15 and up are inside attempts. Positions 6 to 11 and 14 are
                 ' jump-zone attempts. Positions 0 to 5 touch neither counter.
-                If (hjn.BallPosition = 12) Or (hjn.BallPosition = 13) Or (hjn.BallPosition >= 15) Then
-                    hjk(hjn.Possession, hjn.PlayerWithBall).FGIA = hjk(hjn.Possession, hjn.PlayerWithBall).FGIA + 1
-                ElseIf (hjn.BallPosition > 5) And (hjn.BallPosition <> 16) Then
-                    hjk(hjn.Possession, hjn.PlayerWithBall).FGJA = hjk(hjn.Possession, hjn.PlayerWithBall).FGJA + 1
+                If (Game.BallPosition = 12) Or (Game.BallPosition = 13) Or (Game.BallPosition >= 15) Then
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIA = CourtStats(Game.Possession, Game.PlayerWithBall).FGIA + 1
+                ElseIf (Game.BallPosition > 5) And (Game.BallPosition <> 16) Then
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGJA = CourtStats(Game.Possession, Game.PlayerWithBall).FGJA + 1
                 End If
 
                 ' ShotsFaced and PointsAllowed are credited only when hib is above zero.
-                If hib > 0 Then
-                    hjk(hjn.Defenders, hib).ShotsFaced = (hjk(hjn.Defenders, hib).ShotsFaced) + 1
+                If DefSpot > 0 Then
+                    CourtStats(Game.Defenders, DefSpot).ShotsFaced = (CourtStats(Game.Defenders, DefSpot).ShotsFaced) + 1
                 End If
 
             End If
@@ -72,62 +72,62 @@ Partial Public Class CGameEngine
             '****** GET THE MADE SHOT ATTEMPTS **********
             If ShotResult = "2 Points" Then
 
-                hjk(hjn.Possession, hjn.PlayerWithBall).FGM = hjk(hjn.Possession, hjn.PlayerWithBall).FGM + 1
-                hjk(hjn.Possession, hjn.PlayerWithBall).Points = hjk(hjn.Possession, hjn.PlayerWithBall).Points + 2
-                hjk(hjn.Possession, hjn.PotentialAssistBy).Assists = hjk(hjn.Possession, hjn.PotentialAssistBy).Assists + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).FGM = CourtStats(Game.Possession, Game.PlayerWithBall).FGM + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).Points = CourtStats(Game.Possession, Game.PlayerWithBall).Points + 2
+                CourtStats(Game.Possession, Game.PotentialAssistBy).Assists = CourtStats(Game.Possession, Game.PotentialAssistBy).Assists + 1
 
-                If hjn.Possession = 0 Then
-                    hjn.ScoreHome = hjn.ScoreHome + 2
-                ElseIf hjn.Possession = 1 Then
-                    hjn.ScoreAway = hjn.ScoreAway + 2
+                If Game.Possession = 0 Then
+                    Game.ScoreHome = Game.ScoreHome + 2
+                ElseIf Game.Possession = 1 Then
+                    Game.ScoreAway = Game.ScoreAway + 2
                 End If
 
                 ' A basket counts as fast-break points only when SecondsOff is 29 or more, for
                 ' both twos and threes.
-                If hjn.SecondsOff >= 29 Then
-                    B7AAA(hjn.Possession).FastBreakPoints = B7AAA(hjn.Possession).FastBreakPoints + 2
+                If Game.SecondsOff >= 29 Then
+                    Teams(Game.Possession).FastBreakPoints = Teams(Game.Possession).FastBreakPoints + 2
                 End If
 
-                hlq((2))
+                UpdateStats((2))
 
                 ' Points and FGM are read after this shot's increments, so the popup already
                 ' includes this basket.
-                frmGameScreen.labPopUp1.Text = hjj(hjn.Possession, hjn.PlayerWithBall).PlayerName & " (" & B7AAA(hjn.Possession).TeamAbbrev & ") - " & hjk(hjn.Possession, hjn.PlayerWithBall).Points & " PTS - " & hjk(hjn.Possession, hjn.PlayerWithBall).FGM & "/" & hjk(hjn.Possession, hjn.PlayerWithBall).FGA & " FG"
+                frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PlayerWithBall).Points & " PTS - " & CourtStats(Game.Possession, Game.PlayerWithBall).FGM & "/" & CourtStats(Game.Possession, Game.PlayerWithBall).FGA & " FG"
                 ' Image.FromFile throws if the logo file is missing, which would stop the rest of
                 ' this shot's handling.
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & B7AAA(hjn.Possession).LogoPath)
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & Teams(Game.Possession).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
 
 
             ElseIf ShotResult = "3 Points" Then
-                hjk(hjn.Possession, hjn.PlayerWithBall).FGM = hjk(hjn.Possession, hjn.PlayerWithBall).FGM + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).FGM = CourtStats(Game.Possession, Game.PlayerWithBall).FGM + 1
                 ' A made three adds FGA3 whether or not there was a foul.
-                hjk(hjn.Possession, hjn.PlayerWithBall).FGA3 = hjk(hjn.Possession, hjn.PlayerWithBall).FGA3 + 1
-                hjk(hjn.Possession, hjn.PlayerWithBall).FGM3 = hjk(hjn.Possession, hjn.PlayerWithBall).FGM3 + 1
-                hjk(hjn.Possession, hjn.PlayerWithBall).Points = hjk(hjn.Possession, hjn.PlayerWithBall).Points + 3
-                hjk(hjn.Possession, hjn.PotentialAssistBy).Assists = hjk(hjn.Possession, hjn.PotentialAssistBy).Assists + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).FGA3 = CourtStats(Game.Possession, Game.PlayerWithBall).FGA3 + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).FGM3 = CourtStats(Game.Possession, Game.PlayerWithBall).FGM3 + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).Points = CourtStats(Game.Possession, Game.PlayerWithBall).Points + 3
+                CourtStats(Game.Possession, Game.PotentialAssistBy).Assists = CourtStats(Game.Possession, Game.PotentialAssistBy).Assists + 1
 
-                If hjn.Possession = 0 Then
-                    hjn.ScoreHome = hjn.ScoreHome + 3
-                ElseIf hjn.Possession = 1 Then
-                    hjn.ScoreAway = hjn.ScoreAway + 3
+                If Game.Possession = 0 Then
+                    Game.ScoreHome = Game.ScoreHome + 3
+                ElseIf Game.Possession = 1 Then
+                    Game.ScoreAway = Game.ScoreAway + 3
                 End If
 
-                If hjn.SecondsOff >= 29 Then
-                    B7AAA(hjn.Possession).FastBreakPoints = B7AAA(hjn.Possession).FastBreakPoints + 3
+                If Game.SecondsOff >= 29 Then
+                    Teams(Game.Possession).FastBreakPoints = Teams(Game.Possession).FastBreakPoints + 3
                 End If
 
-                hlq((3))
+                UpdateStats((3))
 
-                frmGameScreen.labPopUp1.Text = hjj(hjn.Possession, hjn.PlayerWithBall).PlayerName & " (" & B7AAA(hjn.Possession).TeamAbbrev & ") - " & hjk(hjn.Possession, hjn.PlayerWithBall).Points & " PTS - " & hjk(hjn.Possession, hjn.PlayerWithBall).FGM3 & "/" & hjk(hjn.Possession, hjn.PlayerWithBall).FGA3 & " 3P"
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & B7AAA(hjn.Possession).LogoPath)
+                frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PlayerWithBall).Points & " PTS - " & CourtStats(Game.Possession, Game.PlayerWithBall).FGM3 & "/" & CourtStats(Game.Possession, Game.PlayerWithBall).FGA3 & " 3P"
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & Teams(Game.Possession).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
 
                 '********** IF IT WAS A THREE MISSED - STILL GET INTO THEIR THREE POINT ATTEMPTS **********
-            ElseIf (ShotResult = "Miss" Or ShotResult = "Block") And hjn.BallPosition <= 5 And hjn.FoulOnPlay = False Then
+            ElseIf (ShotResult = "Miss" Or ShotResult = "Block") And Game.BallPosition <= 5 And Game.FoulOnPlay = False Then
                 ' A missed or blocked shot from positions 0 to 5 still counts toward FGA3. With a
                 ' foul it does not, the same rule as for FGA.
-                hjk(hjn.Possession, hjn.PlayerWithBall).FGA3 = hjk(hjn.Possession, hjn.PlayerWithBall).FGA3 + 1
+                CourtStats(Game.Possession, Game.PlayerWithBall).FGA3 = CourtStats(Game.Possession, Game.PlayerWithBall).FGA3 + 1
             End If
 
             '********* INCREMENT THE ON THE FLOOR STATISTICS ******************************************
@@ -142,14 +142,14 @@ Partial Public Class CGameEngine
                 End If
 
                 '***** INCREMENT FG INSIDE THE ARC, OUTSIDE THE ARC, OR IN THE JUMP ZONE **************
-                If (hjn.BallPosition = 12) Or (hjn.BallPosition = 13) Or (hjn.BallPosition >= 15) Then
-                    hjk(hjn.Possession, hjn.PlayerWithBall).FGIM = hjk(hjn.Possession, hjn.PlayerWithBall).FGIM + 1
-                ElseIf (hjn.BallPosition > 5) And (hjn.BallPosition <> 16) Then
-                    hjk(hjn.Possession, hjn.PlayerWithBall).FGJM = hjk(hjn.Possession, hjn.PlayerWithBall).FGJM + 1
+                If (Game.BallPosition = 12) Or (Game.BallPosition = 13) Or (Game.BallPosition >= 15) Then
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIM = CourtStats(Game.Possession, Game.PlayerWithBall).FGIM + 1
+                ElseIf (Game.BallPosition > 5) And (Game.BallPosition <> 16) Then
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGJM = CourtStats(Game.Possession, Game.PlayerWithBall).FGJM + 1
                 End If
 
-                If hib > 0 Then
-                    hjk(hjn.Defenders, hib).PointsAllowed = hjk(hjn.Defenders, hib).PointsAllowed + chk
+                If DefSpot > 0 Then
+                    CourtStats(Game.Defenders, DefSpot).PointsAllowed = CourtStats(Game.Defenders, DefSpot).PointsAllowed + chk
                 End If
             End If
 
@@ -158,8 +158,8 @@ Partial Public Class CGameEngine
                 For i = 1 To 5
                     ' Plus/minus for a made shot: on a 3, each of the five scorers gains 3 and
                     ' each of the five defenders loses 3.
-                    hjk(hjn.Possession, i).OnFloor = hjk(hjn.Possession, i).OnFloor + chk
-                    hjk(hjn.Defenders, i).OnFloor = hjk(hjn.Defenders, i).OnFloor - chk
+                    CourtStats(Game.Possession, i).OnFloor = CourtStats(Game.Possession, i).OnFloor + chk
+                    CourtStats(Game.Defenders, i).OnFloor = CourtStats(Game.Defenders, i).OnFloor - chk
                 Next i
                 ' Roster slots 1 to 12 are matched by PlayerID against the five players on the
                 ' floor. Every unmatched player moves the other way in OffFloor. Example: with 12
@@ -168,22 +168,22 @@ Partial Public Class CGameEngine
                 For i = 1 To 12
                     FloorCheck = False
                     For pt = 1 To 5
-                        If C7AA1(hjn.Possession, i).PlayerID = hjj(hjn.Possession, pt).PlayerID Then
+                        If TeamRosters(Game.Possession, i).PlayerID = CourtPlayers(Game.Possession, pt).PlayerID Then
                             FloorCheck = True
                         End If
                     Next pt
                     If FloorCheck = False Then
-                        hjo(hjn.Possession, i).OffFloor = hjo(hjn.Possession, i).OffFloor + chk
+                        BoxScores(Game.Possession, i).OffFloor = BoxScores(Game.Possession, i).OffFloor + chk
                     End If
 
                     FloorCheck = False
                     For pt = 1 To 5
-                        If C7AA1(hjn.Defenders, i).PlayerID = hjj(hjn.Defenders, pt).PlayerID Then
+                        If TeamRosters(Game.Defenders, i).PlayerID = CourtPlayers(Game.Defenders, pt).PlayerID Then
                             FloorCheck = True
                         End If
                     Next pt
                     If FloorCheck = False Then
-                        hjo(hjn.Defenders, i).OffFloor = hjo(hjn.Defenders, i).OffFloor - chk
+                        BoxScores(Game.Defenders, i).OffFloor = BoxScores(Game.Defenders, i).OffFloor - chk
                     End If
                 Next i
             End If
@@ -192,133 +192,133 @@ Partial Public Class CGameEngine
 
             '********************** NO FOUL **************************************
             '****IF THERE WAS A BLOCK, POSSESSION CONTINUES - REBOUND BALL **********
-            If ShotResult = "Block" And hjn.FoulOnPlay = False Then
+            If ShotResult = "Block" And Game.FoulOnPlay = False Then
 
                 ' Block credits hib and Block2 credits hic, the second defender.
-                hjk(hjn.Defenders, hib).Blocks = hjk(hjn.Defenders, hib).Blocks + 1
+                CourtStats(Game.Defenders, DefSpot).Blocks = CourtStats(Game.Defenders, DefSpot).Blocks + 1
 
-                frmGameScreen.labPopUp1.Text = hjj(hjn.Defenders, hib).PlayerName & " (" & B7AAA(hjn.Defenders).TeamAbbrev & ") - " & hjk(hjn.Defenders, hib).Blocks & " BLKS"
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & B7AAA(hjn.Defenders).LogoPath)
+                frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Defenders, DefSpot).PlayerName & " (" & Teams(Game.Defenders).TeamAbbrev & ") - " & CourtStats(Game.Defenders, DefSpot).Blocks & " BLKS"
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & Teams(Game.Defenders).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
 
-            ElseIf ShotResult = "Block2" And hjn.FoulOnPlay = False Then
+            ElseIf ShotResult = "Block2" And Game.FoulOnPlay = False Then
 
-                hjk(hjn.Defenders, hic).Blocks = hjk(hjn.Defenders, hic).Blocks + 1
+                CourtStats(Game.Defenders, PlayerWithThird).Blocks = CourtStats(Game.Defenders, PlayerWithThird).Blocks + 1
 
-                frmGameScreen.labPopUp1.Text = hjj(hjn.Defenders, hic).PlayerName & " (" & B7AAA(hjn.Defenders).TeamAbbrev & ") - " & hjk(hjn.Defenders, hic).Blocks & " BLKS"
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & B7AAA(hjn.Defenders).LogoPath)
+                frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Defenders, PlayerWithThird).PlayerName & " (" & Teams(Game.Defenders).TeamAbbrev & ") - " & CourtStats(Game.Defenders, PlayerWithThird).Blocks & " BLKS"
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath() & Teams(Game.Defenders).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
             End If
 
 
             '****** SET THE PLAY RESULT FOR THE ANNOUNCERS ***
-            hjp.PlayResult = ShotResult
+            PlayCall.PlayResult = ShotResult
 
             If ShotResult = "2 Points" Then
 
-                hnh("Made2")
+                PBP_BallHandling("Made2")
 
             ElseIf ShotResult = "3 Points" Then
 
-                hnh("Made3")
+                PBP_BallHandling("Made3")
 
             ElseIf ShotResult = "Miss" Then
 
-                hnh("Missed")
+                PBP_BallHandling("Missed")
 
             ElseIf ShotResult = "Block" Then
 
-                hnh("Blocked")
+                PBP_BallHandling("Blocked")
 
             ElseIf ShotResult = "Block2" Then
 
-                hnh("Blocked2")
+                PBP_BallHandling("Blocked2")
 
             End If
 
             '****** INCREMENT THE PLAY STAGE SO THAT MOVEMENT WILL CONTINUE TO THE NEXT POSITION ***
-            hjp.PlayStage = hjp.PlayStage + 1
+            PlayCall.PlayStage = PlayCall.PlayStage + 1
 
             '***** CHECK IF PLAY IS FINISHED AFTER THIS MOVEMENT **
-            If hjp.OffenseSet = 1 Then
+            If PlayCall.OffenseSet = 1 Then
                 ' PlayStage has already been advanced. Set 1 ends after 3 stages. Set 2 ends after
                 ' 5. Set 3 ends after 5 for versions 1 and 2, or after 4 for later versions. Set 4
                 ' ends after 5 for versions 1 and 3, or after 6 for 2 and 4. Set 5 ends after 6
                 ' for versions up to 2, or after 7 above that. Sets 6 and 7 end after 6.
-                If hjp.PlayStage > 3 Then
-                    hmn((1))
+                If PlayCall.PlayStage > 3 Then
+                    TransitionPlay((1))
                 End If
-            ElseIf hjp.OffenseSet = 2 Then
-                If hjp.PlayStage > 5 Then
-                    hmn((2))
+            ElseIf PlayCall.OffenseSet = 2 Then
+                If PlayCall.PlayStage > 5 Then
+                    TransitionPlay((2))
                 End If
-            ElseIf hjp.OffenseSet = 3 Then
-                If (hjp.PlayStage > 5 And hjp.PlayVersion <= 2) Then
-                    hmn((3))
-                ElseIf hjp.PlayStage > 4 And hjp.PlayVersion > 2 Then
-                    hmn((3))
+            ElseIf PlayCall.OffenseSet = 3 Then
+                If (PlayCall.PlayStage > 5 And PlayCall.PlayVersion <= 2) Then
+                    TransitionPlay((3))
+                ElseIf PlayCall.PlayStage > 4 And PlayCall.PlayVersion > 2 Then
+                    TransitionPlay((3))
                 End If
-            ElseIf hjp.OffenseSet = 4 Then
-                If (hjp.PlayStage > 5) And ((hjp.PlayVersion = 1) Or (hjp.PlayVersion = 3)) Then
-                    hmn((4))
-                ElseIf (hjp.PlayStage > 6) And ((hjp.PlayVersion = 2) Or (hjp.PlayVersion = 4)) Then
-                    hmn((4))
+            ElseIf PlayCall.OffenseSet = 4 Then
+                If (PlayCall.PlayStage > 5) And ((PlayCall.PlayVersion = 1) Or (PlayCall.PlayVersion = 3)) Then
+                    TransitionPlay((4))
+                ElseIf (PlayCall.PlayStage > 6) And ((PlayCall.PlayVersion = 2) Or (PlayCall.PlayVersion = 4)) Then
+                    TransitionPlay((4))
                 End If
-            ElseIf hjp.OffenseSet = 5 Then
-                If (hjp.PlayStage > 6) And (hjp.PlayVersion <= 2) Then
-                    hmn((5))
-                ElseIf (hjp.PlayStage > 7) And (hjp.PlayVersion > 2) Then
-                    hmn((5))
+            ElseIf PlayCall.OffenseSet = 5 Then
+                If (PlayCall.PlayStage > 6) And (PlayCall.PlayVersion <= 2) Then
+                    TransitionPlay((5))
+                ElseIf (PlayCall.PlayStage > 7) And (PlayCall.PlayVersion > 2) Then
+                    TransitionPlay((5))
                 End If
-            ElseIf hjp.OffenseSet = 6 Then
-                If hjp.PlayStage > 6 Then
-                    hmn((6))
+            ElseIf PlayCall.OffenseSet = 6 Then
+                If PlayCall.PlayStage > 6 Then
+                    TransitionPlay((6))
                 End If
-            ElseIf hjp.OffenseSet = 7 Then
-                If hjp.PlayStage > 6 Then
-                    hmn((7))
+            ElseIf PlayCall.OffenseSet = 7 Then
+                If PlayCall.PlayStage > 6 Then
+                    TransitionPlay((7))
                 End If
             End If
 
             '************  SET THE PLAY FLAG IS BLOCK OR MISS OR SHOOTING FOUL **
-            If (ShotResult = "Block" Or ShotResult = "Block2" Or ShotResult = "Miss") And hjn.FoulOnPlay = False Then
+            If (ShotResult = "Block" Or ShotResult = "Block2" Or ShotResult = "Miss") And Game.FoulOnPlay = False Then
                 'IF IT WAS A BLOCK, POSSESSION CONTNUES - REBOUND BALL
 
-                hjp.PlayFlag = "ReboundBall"
+                PlayCall.PlayFlag = "ReboundBall"
 
                 '***** SET THE MOVEMENT TYPE FOR THE GRAPHICS FUNCTION ********
                 If ShotResult = "Miss" Then
                     ' Only a plain miss starts the move animation here. Blocked shots start none.
-                    hig = "ShotMiss"
+                    MoveName = "ShotMiss"
                     frmGameScreen.MoveTimer.Enabled = True
                 End If
-            ElseIf hjn.FoulOnPlay = True Then
+            ElseIf Game.FoulOnPlay = True Then
                 ' Substitutions are checked before the free throws are set up.
                 Call CheckForSubs()
                 '**** SET THE PLAY FLAG TO SHOOT FREE THROWS IF WE HAD A FOUL ON THE SHOT ATTEMPT ***
-                hjp.PlayFlag = "ShootFreeThrow"
+                PlayCall.PlayFlag = "ShootFreeThrow"
 
                 '***** SET THE MOVEMENT TYPE FOR THE GRAPHICS FUNCTION ********
                 If ShotResult = "Miss" Then
-                    hig = "ShotMiss"
+                    MoveName = "ShotMiss"
                     frmGameScreen.MoveTimer.Enabled = True
                 ElseIf ShotResult = "2 Points" Or ShotResult = "3 Points" Then
                     ' A fouled made shot uses ShotMake2. A fouled block starts no animation.
-                    hig = "ShotMake2"
+                    MoveName = "ShotMake2"
                     frmGameScreen.MoveTimer.Enabled = True
                 End If
             Else
                 '***** SET THE POSSESSION FLAG BECAUSE SHOT WAS MADE ********
-                hjn.BasketScored = True
+                Game.BasketScored = True
 
                 '******** CALL THE INACTIVATE FUNCTION TO GET CLOCK MOVING ********
-                Call hlu()
+                Call StartNewPeriod()
 
                 '***** SET THE PLAY FLAG IF NO FOUL ON MADE SHOT ********
-                hjp.PlayFlag = "ContinuePossession"
+                PlayCall.PlayFlag = "ContinuePossession"
 
                 '***** SET THE MOVEMENT TYPE FOR THE GRAPHICS FUNCTION - ONLY IF A CONDITION WAS NOT SET IN GETSHOTRESULTS
-                hig = "ShotMake"
+                MoveName = "ShotMake"
                 ' This branch is reached with no foul and a result other than Miss, Block or
                 ' Block2. It marks the basket and ends the possession flow.
                 frmGameScreen.MoveTimer.Enabled = True
@@ -330,22 +330,22 @@ Partial Public Class CGameEngine
             '******* THERE WAS AN OFFENSE MISTAKE ON THE SHOT ATTEMPT
 
             '**** DO ALL STATISTICS ASSOCIATED WITH THIS ******
-            Call hml()
+            Call HandleFoulOnPlay()
 
             ' On an offensive mistake no time comes off and no shot stats change. hml handles that
             ' bookkeeping.
-            Call hlu()
+            Call StartNewPeriod()
 
-            hjn.IsInbounds = False
+            Game.IsInbounds = False
 
             ' The ball is dead and reset to position 0, with a substitution check before the
             ' possession continues.
-            hjn.BallPosition = 0
+            Game.BallPosition = 0
 
             Call CheckForSubs()
 
             '***** SET THE PLAY FLAG IF NO FOUL ON MADE SHOT ********
-            hjp.PlayFlag = "ContinuePossession"
+            PlayCall.PlayFlag = "ContinuePossession"
 
         End If
 

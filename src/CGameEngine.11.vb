@@ -3,12 +3,7 @@ Option Explicit On
 
 Partial Public Class CGameEngine
 
-    Private MoveAction As String
-    Private CurrentPlay As String
 
-    Private TeamPlayers(,) As CTeamTable 'the team's player data
-    Private GameVars As CGameVariables  'the variables for each possession
-    Private PlayInfo As CPlayByPlay  'the current play and related details
     Private txtOffReb() As TextBox
     Private txtDefReb() As TextBox
 
@@ -38,8 +33,8 @@ Partial Public Class CGameEngine
             VisitControl(Counter) = 0
         Next
 
-        GameVars.BasketScored = False 'for a made FT or a block rebound
-        GameVars.PotentialAssistBy = 0
+        Game.BasketScored = False 'for a made FT or a block rebound
+        Game.PotentialAssistBy = 0
 
         Team = ""
         ReboundType = ""
@@ -51,15 +46,15 @@ Partial Public Class CGameEngine
 
 
             'if the ball is at the hoop
-            If GameVars.Possession = 0 Then
+            If Game.Possession = 0 Then
                 ' Offensive players count at half their offensive rebound rating and defenders at
                 ' their full defensive rating, but only while standing in a slot this ball
                 ' position allows. Everyone else counts 0.
-                If (GameVars.BallPosition >= 12 And GameVars.BallPosition <> 14) Then
+                If (Game.BallPosition >= 12 And Game.BallPosition <> 14) Then
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D = 12 Or D = 13 Or D > 14 Then
-                                HomeControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                HomeControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 HomeControl(Counter) = 0
                             End If
@@ -71,9 +66,9 @@ Partial Public Class CGameEngine
 
                     For D = 1 To 16
                         ' A defender counts if he appears in either defense location array.
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
                             If D = 12 Or D = 13 Or D > 14 Then
-                                VisitControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                                VisitControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             Else
                                 VisitControl(Counter) = 0
                             End If
@@ -82,11 +77,11 @@ Partial Public Class CGameEngine
                     Next
 
                     'if the ball is at the key
-                ElseIf GameVars.BallPosition >= 10 Then
+                ElseIf Game.BallPosition >= 10 Then
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D >= 12 And D <> 14 Then
-                                HomeControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                HomeControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 HomeControl(Counter) = 0
                             End If
@@ -95,9 +90,9 @@ Partial Public Class CGameEngine
                     Next
 
                     For D = 1 To 16
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
                             If D >= 12 Then
-                                VisitControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                                VisitControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             Else
                                 VisitControl(Counter) = 0
                             End If
@@ -106,11 +101,11 @@ Partial Public Class CGameEngine
                     Next
 
                     'if the ball is just outside the key
-                ElseIf GameVars.BallPosition > 5 Then
+                ElseIf Game.BallPosition > 5 Then
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D > 5 Then
-                                HomeControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                HomeControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 HomeControl(Counter) = 0
                             End If
@@ -119,9 +114,9 @@ Partial Public Class CGameEngine
                     Next
 
                     For D = 1 To 16
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
                             If D > 5 Then
-                                VisitControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                                VisitControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             Else
                                 VisitControl(Counter) = 0
                             End If
@@ -132,9 +127,9 @@ Partial Public Class CGameEngine
                     'if the ball is anywhere else
                 Else
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D > 5 Then
-                                HomeControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                HomeControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 HomeControl(Counter) = 0
                             End If
@@ -143,10 +138,10 @@ Partial Public Class CGameEngine
                     Next
 
                     For D = 1 To 16
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
                             ' With the ball this far out, every defender counts regardless of
                             ' slot, while offensive players still need a slot above 5.
-                            VisitControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                            VisitControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             D = 16
                         End If
                     Next
@@ -154,12 +149,12 @@ Partial Public Class CGameEngine
                 End If
 
                 'if the visiting team has the ball and is rebounding their own miss
-            ElseIf GameVars.Possession = 1 Then
-                If GameVars.BallPosition >= 12 And GameVars.BallPosition <> 14 Then
+            ElseIf Game.Possession = 1 Then
+                If Game.BallPosition >= 12 And Game.BallPosition <> 14 Then
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D = 12 Or D = 13 Or D >= 14 Then
-                                VisitControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                VisitControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 VisitControl(Counter) = 0
                             End If
@@ -168,9 +163,9 @@ Partial Public Class CGameEngine
                     Next
 
                     For D = 1 To 16
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
                             If D = 12 Or D = 13 Or D >= 14 Then
-                                HomeControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                                HomeControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             Else
                                 HomeControl(Counter) = 0
                             End If
@@ -178,11 +173,11 @@ Partial Public Class CGameEngine
                         End If
                     Next
 
-                ElseIf GameVars.BallPosition >= 10 Then
+                ElseIf Game.BallPosition >= 10 Then
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D >= 12 And D <> 14 Then
-                                VisitControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                VisitControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 VisitControl(Counter) = 0
                             End If
@@ -191,9 +186,9 @@ Partial Public Class CGameEngine
                     Next
 
                     For D = 1 To 16
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
                             If D >= 12 Then
-                                HomeControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                                HomeControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             Else
                                 HomeControl(Counter) = 0
                             End If
@@ -201,11 +196,11 @@ Partial Public Class CGameEngine
                         End If
                     Next
 
-                ElseIf GameVars.BallPosition > 5 Then
+                ElseIf Game.BallPosition > 5 Then
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D > 5 Then
-                                VisitControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                VisitControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 VisitControl(Counter) = 0
                             End If
@@ -214,9 +209,9 @@ Partial Public Class CGameEngine
                     Next
 
                     For D = 1 To 16
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
                             If D > 5 Then
-                                HomeControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                                HomeControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             Else
                                 HomeControl(Counter) = 0
                             End If
@@ -226,9 +221,9 @@ Partial Public Class CGameEngine
 
                 Else
                     For D = 1 To 16
-                        If GameVars.OffenseLocation(D) = Counter Then
+                        If Game.OffenseLocation(D) = Counter Then
                             If D > 5 Then
-                                VisitControl(Counter) = CShort(Int(TeamPlayers(GameVars.Possession, Counter).Rating_OReb / 2))
+                                VisitControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 VisitControl(Counter) = 0
                             End If
@@ -237,8 +232,8 @@ Partial Public Class CGameEngine
                     Next
 
                     For D = 1 To 16
-                        If GameVars.DefenseLocation(D) = Counter Or GameVars.DefenseLocation2(D) = Counter Then
-                            HomeControl(Counter) = Int(TeamPlayers(GameVars.Defenders, Counter).Rating_DReb)
+                        If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
+                            HomeControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             D = 16
                         End If
                     Next
@@ -252,7 +247,7 @@ Partial Public Class CGameEngine
         Next
 
         'neutralize home court advantage
-        If GameVars.Possession = 0 Then
+        If Game.Possession = 0 Then
             ' TeamControl holds the home total and AddText the visitor total. The side whose
             ' setting is higher gets its total raised by the difference, divided by 100 for the
             ' defense and by 60 for the offense. Example: an offense setting of 8 against a
@@ -279,10 +274,10 @@ Partial Public Class CGameEngine
 
         If RandomNum <= TeamControl Then
             Team = "Home"
-            If GameVars.Possession = 0 Then ReboundType = "Offensive" Else ReboundType = "Defensive"
+            If Game.Possession = 0 Then ReboundType = "Offensive" Else ReboundType = "Defensive"
         ElseIf RandomNum > TeamControl Then
             Team = "Away"
-            If GameVars.Possession = 1 Then ReboundType = "Offensive" Else ReboundType = "Defensive"
+            If Game.Possession = 1 Then ReboundType = "Offensive" Else ReboundType = "Defensive"
         End If
 
         If Team = "Home" Then
@@ -291,21 +286,21 @@ Partial Public Class CGameEngine
             ' it. Example: weights 10, 0, 20, 5, 15 give player 1 for 1-10, player 3 for 11-30,
             ' player 4 for 31-35 and player 5 for 36 and up. A zero weight is never picked unless
             ' it is player 5.
-            If C <= HomeControl(1) Then GameVars.PlayerWithBall = 1
-            If C > HomeControl(1) And C <= HomeControl(1) + HomeControl(2) Then GameVars.PlayerWithBall = 2
-            If C > HomeControl(1) + HomeControl(2) And C <= HomeControl(1) + HomeControl(2) + HomeControl(3) Then GameVars.PlayerWithBall = 3
-            If C > HomeControl(1) + HomeControl(2) + HomeControl(3) And C <= HomeControl(1) + HomeControl(2) + HomeControl(3) + HomeControl(4) Then GameVars.PlayerWithBall = 4
+            If C <= HomeControl(1) Then Game.PlayerWithBall = 1
+            If C > HomeControl(1) And C <= HomeControl(1) + HomeControl(2) Then Game.PlayerWithBall = 2
+            If C > HomeControl(1) + HomeControl(2) And C <= HomeControl(1) + HomeControl(2) + HomeControl(3) Then Game.PlayerWithBall = 3
+            If C > HomeControl(1) + HomeControl(2) + HomeControl(3) And C <= HomeControl(1) + HomeControl(2) + HomeControl(3) + HomeControl(4) Then Game.PlayerWithBall = 4
             ' Any C above the first four weights goes to player 5, including values that exist
             ' only because of the setting boost. When every weight is zero, RandomNum is 1 and
             ' visiting player 5 takes the ball.
-            If C > HomeControl(1) + HomeControl(2) + HomeControl(3) + HomeControl(4) Then GameVars.PlayerWithBall = 5
+            If C > HomeControl(1) + HomeControl(2) + HomeControl(3) + HomeControl(4) Then Game.PlayerWithBall = 5
         ElseIf Team = "Away" Then
             C = Int(AddText * Rnd()) + 1
-            If C <= VisitControl(1) Then GameVars.PlayerWithBall = 1
-            If C > VisitControl(1) And C <= VisitControl(1) + VisitControl(2) Then GameVars.PlayerWithBall = 2
-            If C > VisitControl(1) + VisitControl(2) And C <= VisitControl(1) + VisitControl(2) + VisitControl(3) Then GameVars.PlayerWithBall = 3
-            If C > VisitControl(1) + VisitControl(2) + VisitControl(3) And C <= VisitControl(1) + VisitControl(2) + VisitControl(3) + VisitControl(4) Then GameVars.PlayerWithBall = 4
-            If C > VisitControl(1) + VisitControl(2) + VisitControl(3) + VisitControl(4) Then GameVars.PlayerWithBall = 5
+            If C <= VisitControl(1) Then Game.PlayerWithBall = 1
+            If C > VisitControl(1) And C <= VisitControl(1) + VisitControl(2) Then Game.PlayerWithBall = 2
+            If C > VisitControl(1) + VisitControl(2) And C <= VisitControl(1) + VisitControl(2) + VisitControl(3) Then Game.PlayerWithBall = 3
+            If C > VisitControl(1) + VisitControl(2) + VisitControl(3) And C <= VisitControl(1) + VisitControl(2) + VisitControl(3) + VisitControl(4) Then Game.PlayerWithBall = 4
+            If C > VisitControl(1) + VisitControl(2) + VisitControl(3) + VisitControl(4) Then Game.PlayerWithBall = 5
         End If
 
 
@@ -316,12 +311,12 @@ Partial Public Class CGameEngine
             ' yet, so offensive rebounders are found in the offense array and defensive ones in
             ' the defense arrays.
             If ReboundType = "Offensive" Then
-                If GameVars.OffenseLocation(D) = GameVars.PlayerWithBall Then
-                    GameVars.BallPosition = D
+                If Game.OffenseLocation(D) = Game.PlayerWithBall Then
+                    Game.BallPosition = D
                 End If
             Else
-                If GameVars.DefenseLocation(D) = GameVars.PlayerWithBall Or GameVars.DefenseLocation2(D) = GameVars.PlayerWithBall Then
-                    GameVars.BallPosition = D
+                If Game.DefenseLocation(D) = Game.PlayerWithBall Or Game.DefenseLocation2(D) = Game.PlayerWithBall Then
+                    Game.BallPosition = D
                 End If
             End If
         Next
@@ -332,7 +327,7 @@ Partial Public Class CGameEngine
         ' defensive rebound near the hoop (12 and up, except 14) and 2% for one elsewhere. It is
         ' 15% for an offensive rebound near the hoop and never for one farther out.
         If ReboundType = "Defensive" Then
-            If GameVars.BallPosition >= 12 And GameVars.BallPosition <> 14 Then
+            If Game.BallPosition >= 12 And Game.BallPosition <> 14 Then
                 RandomNum = Int(Rnd() * 100) + 1
                 If RandomNum <= 15 Then
                     ReselectBlocker = True
@@ -346,7 +341,7 @@ Partial Public Class CGameEngine
                 End If
             End If
         ElseIf ReboundType = "Offensive" Then
-            If GameVars.BallPosition >= 12 And GameVars.BallPosition <> 14 Then
+            If Game.BallPosition >= 12 And Game.BallPosition <> 14 Then
                 RandomNum = Int(Rnd() * 100) + 1
                 If RandomNum <= 15 Then
                     ReselectBlocker = True
@@ -364,15 +359,15 @@ Partial Public Class CGameEngine
         If ReselectBlocker = False Then
 
             'record the rebound in the player's game stats
-            If GameVars.FoulOnPlay = False Or PlayInfo.PlayResult = "FT Miss" And GameVars.FoulOnPlay = True Then
+            If Game.FoulOnPlay = False Or PlayCall.PlayResult = "FT Miss" And Game.FoulOnPlay = True Then
                 If Team = "Home" And ReboundType = "Defensive" Then
-                    PlayerStats(0, GameVars.PlayerWithBall).DRebs = PlayerStats(0, GameVars.PlayerWithBall).DRebs + 1
+                    CourtStats(0, Game.PlayerWithBall).DRebs = CourtStats(0, Game.PlayerWithBall).DRebs + 1
                 ElseIf Team = "Home" And ReboundType = "Offensive" Then
-                    PlayerStats(0, GameVars.PlayerWithBall).ORebs = PlayerStats(0, GameVars.PlayerWithBall).ORebs + 1
+                    CourtStats(0, Game.PlayerWithBall).ORebs = CourtStats(0, Game.PlayerWithBall).ORebs + 1
                 ElseIf Team = "Away" And ReboundType = "Defensive" Then
-                    PlayerStats(1, GameVars.PlayerWithBall).DRebs = PlayerStats(1, GameVars.PlayerWithBall).DRebs + 1
+                    CourtStats(1, Game.PlayerWithBall).DRebs = CourtStats(1, Game.PlayerWithBall).DRebs + 1
                 ElseIf Team = "Away" And ReboundType = "Offensive" Then
-                    PlayerStats(1, GameVars.PlayerWithBall).ORebs = PlayerStats(1, GameVars.PlayerWithBall).ORebs + 1
+                    CourtStats(1, Game.PlayerWithBall).ORebs = CourtStats(1, Game.PlayerWithBall).ORebs + 1
                 End If
             End If
 
@@ -387,43 +382,43 @@ Partial Public Class CGameEngine
             End If
 
             ' This is cleared only after the stat check above, which reads it.
-            GameVars.FoulOnPlay = False
+            Game.FoulOnPlay = False
 
             'assign the rebounder, assign the ball to him
             If ReboundType = "Defensive" Then
                 ' Possession changes before the play record and popup, so GameVars.Possession
                 ' indexes the rebounder's team in the lookups below.
-                ChangePossession()
+                StartNewPeriod()
 
-                PlayInfo.PlayFlag = "ContinuePossession"
+                PlayCall.PlayFlag = "ContinuePossession"
 
-                RecordPlay("DefRebound")
+                PBP_BallHandling("DefRebound")
 
                 ' Only "Block" skips the popup; "Block2" still shows it.
                 If CurrentPlay <> "Block" Then
                     With frmGameScreen
                         ' The total shown includes the rebound just credited.
-                        .labPopUp1.Text = TeamPlayers(GameVars.Possession, GameVars.PlayerWithBall).PlayerName & " (" & TeamStats(GameVars.Possession).TeamAbbrev & ") - " & PlayerStats(GameVars.Possession, GameVars.PlayerWithBall).DRebs + PlayerStats(GameVars.Possession, GameVars.PlayerWithBall).ORebs & " REB"
-                        .imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamStats(GameVars.Possession).LogoPath)
+                        .labPopUp1.Text = CourtPlayers(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PlayerWithBall).DRebs + CourtStats(Game.Possession, Game.PlayerWithBall).ORebs & " REB"
+                        .imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & Teams(Game.Possession).LogoPath)
                         .PopupTimer.Enabled = True
                     End With
                 End If
 
-                MoveAction = "DefReb"
+                MoveName = "DefReb"
                 frmGameScreen.MoveTimer.Enabled = True
             Else
                 ' With DefenseSet 1, each occupied offense slot gets the player listed as
                 ' DefendedBy for its occupant, and the second defense array is emptied, so
                 ' matchups are rebuilt before anyone moves.
-                If PlayInfo.DefenseSet = 1 Then
+                If PlayCall.DefenseSet = 1 Then
                     For Counter = 1 To 16
-                        If GameVars.OffenseLocation(Counter) > 0 Then GameVars.DefenseLocation(Counter) = TeamPlayers(GameVars.Possession, GameVars.OffenseLocation(Counter)).DefendedBy
+                        If Game.OffenseLocation(Counter) > 0 Then Game.DefenseLocation(Counter) = CourtPlayers(Game.Possession, Game.OffenseLocation(Counter)).DefendedBy
                     Next
                     For Counter = 1 To 16
-                        GameVars.DefenseLocation2(Counter) = 0
+                        Game.DefenseLocation2(Counter) = 0
                     Next
 
-                    If GameVars.BallPosition >= 10 Then
+                    If Game.BallPosition >= 10 Then
                         ' Slots are walked from 9 down to 2 so that a slot emptied by a deeper
                         ' move can be refilled by the player behind it. A player moved to Counter
                         ' + 4 lands on a slot already passed, so nobody moves twice in one
@@ -431,53 +426,53 @@ Partial Public Class CGameEngine
                         For Counter = 9 To 2 Step -1
 
                             'move the offensive player
-                            If GameVars.OffenseLocation(Counter) > 0 Then
-                                If GameVars.OffenseLocation(Counter + 4) = 0 Then
+                            If Game.OffenseLocation(Counter) > 0 Then
+                                If Game.OffenseLocation(Counter + 4) = 0 Then
                                     ' The move happens when a roll of 1 to 10 is at most the
                                     ' team's setting. A setting of 7 moves about 70% of the time,
                                     ' 0 or non-numeric text never moves, and 10 or more always
                                     ' moves.
                                     RandomNum = Int(Rnd() * 10) + 1
-                                    If RandomNum <= Val(txtOffReb(GameVars.Possession).Text) Then
-                                        GameVars.OffenseLocation(Counter + 4) = GameVars.OffenseLocation(Counter)
-                                        GameVars.OffenseLocation(Counter) = 0
+                                    If RandomNum <= Val(txtOffReb(Game.Possession).Text) Then
+                                        Game.OffenseLocation(Counter + 4) = Game.OffenseLocation(Counter)
+                                        Game.OffenseLocation(Counter) = 0
                                     End If
-                                ElseIf GameVars.OffenseLocation(15) = 0 Then
+                                ElseIf Game.OffenseLocation(15) = 0 Then
                                     RandomNum = Int(Rnd() * 10) + 1
-                                    If RandomNum <= Val(txtOffReb(GameVars.Possession).Text) Then
-                                        GameVars.OffenseLocation(15) = GameVars.OffenseLocation(Counter)
-                                        GameVars.OffenseLocation(Counter) = 0
+                                    If RandomNum <= Val(txtOffReb(Game.Possession).Text) Then
+                                        Game.OffenseLocation(15) = Game.OffenseLocation(Counter)
+                                        Game.OffenseLocation(Counter) = 0
                                     End If
-                                ElseIf GameVars.OffenseLocation(14) = 0 Then
+                                ElseIf Game.OffenseLocation(14) = 0 Then
                                     RandomNum = Int(Rnd() * 10) + 1
-                                    If RandomNum <= Val(txtOffReb(GameVars.Possession).Text) Then
-                                        GameVars.OffenseLocation(14) = GameVars.OffenseLocation(Counter)
-                                        GameVars.OffenseLocation(Counter) = 0
+                                    If RandomNum <= Val(txtOffReb(Game.Possession).Text) Then
+                                        Game.OffenseLocation(14) = Game.OffenseLocation(Counter)
+                                        Game.OffenseLocation(Counter) = 0
                                     End If
                                 End If
                             End If
 
                             'move the defender
-                            If GameVars.DefenseLocation(Counter) > 0 Then
+                            If Game.DefenseLocation(Counter) > 0 Then
                                 ' Defenders follow the same slot order, using their own team's
                                 ' defensive setting.
-                                If GameVars.DefenseLocation(Counter + 4) = 0 Then
+                                If Game.DefenseLocation(Counter + 4) = 0 Then
                                     RandomNum = Int(Rnd() * 10) + 1
-                                    If RandomNum <= Val(txtDefReb(GameVars.Defenders).Text) Then
-                                        GameVars.DefenseLocation(Counter + 4) = GameVars.DefenseLocation(Counter)
-                                        GameVars.DefenseLocation(Counter) = 0
+                                    If RandomNum <= Val(txtDefReb(Game.Defenders).Text) Then
+                                        Game.DefenseLocation(Counter + 4) = Game.DefenseLocation(Counter)
+                                        Game.DefenseLocation(Counter) = 0
                                     End If
-                                ElseIf GameVars.DefenseLocation(15) = 0 Then
+                                ElseIf Game.DefenseLocation(15) = 0 Then
                                     RandomNum = Int(Rnd() * 10) + 1
-                                    If RandomNum <= Val(txtDefReb(GameVars.Defenders).Text) Then
-                                        GameVars.DefenseLocation(15) = GameVars.DefenseLocation(Counter)
-                                        GameVars.DefenseLocation(Counter) = 0
+                                    If RandomNum <= Val(txtDefReb(Game.Defenders).Text) Then
+                                        Game.DefenseLocation(15) = Game.DefenseLocation(Counter)
+                                        Game.DefenseLocation(Counter) = 0
                                     End If
-                                ElseIf GameVars.DefenseLocation(14) = 0 Then
+                                ElseIf Game.DefenseLocation(14) = 0 Then
                                     RandomNum = Int(Rnd() * 10) + 1
-                                    If RandomNum <= Val(txtDefReb(GameVars.Defenders).Text) Then
-                                        GameVars.DefenseLocation(14) = GameVars.DefenseLocation(Counter)
-                                        GameVars.DefenseLocation(Counter) = 0
+                                    If RandomNum <= Val(txtDefReb(Game.Defenders).Text) Then
+                                        Game.DefenseLocation(14) = Game.DefenseLocation(Counter)
+                                        Game.DefenseLocation(Counter) = 0
                                     End If
                                 End If
                             End If
@@ -485,53 +480,53 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-                If GameVars.BallPosition = 12 Or GameVars.BallPosition = 13 Or GameVars.BallPosition >= 15 Then
+                If Game.BallPosition = 12 Or Game.BallPosition = 13 Or Game.BallPosition >= 15 Then
                     'There's a shot when he rebounds
                     RandomNum = Int(100 * Rnd()) + 1
                     ' Rolls of 10 to 100, 91 in 100, send the rebounder straight into a shot. The
                     ' rest reset the possession.
                     If RandomNum >= 10 Then
-                        PlayInfo.PlayerDecision = "Shot"
-                        PlayInfo.PlayFlag = "CarryOutAction"
+                        PlayCall.PlayerDecision = "Shot"
+                        PlayCall.PlayFlag = "CarryOutAction"
                     Else
-                        PlayInfo.PlayFlag = "ContinuePossession"
+                        PlayCall.PlayFlag = "ContinuePossession"
                     End If
                 Else
-                    PlayInfo.PlayFlag = "ContinuePossession"
+                    PlayCall.PlayFlag = "ContinuePossession"
                 End If
 
-                PlayInfo.SecondChance = True 'an offensive rebound starts a second-chance possession
+                PlayCall.SecondChance = True 'an offensive rebound starts a second-chance possession
                 ' Only an offensive rebound adds a touch here.
-                PlayerStats(GameVars.Possession, GameVars.PlayerWithBall).Touches = PlayerStats(GameVars.Possession, GameVars.PlayerWithBall).Touches + 1
-                RecordPlay("OffRebound")
+                CourtStats(Game.Possession, Game.PlayerWithBall).Touches = CourtStats(Game.Possession, Game.PlayerWithBall).Touches + 1
+                PBP_BallHandling("OffRebound")
 
                 If CurrentPlay <> "Block" Then
                     With frmGameScreen
-                        .labPopUp1.Text = TeamPlayers(GameVars.Possession, GameVars.PlayerWithBall).PlayerName & " (" & TeamStats(GameVars.Possession).TeamAbbrev & ") - " & PlayerStats(GameVars.Possession, GameVars.PlayerWithBall).DRebs + PlayerStats(GameVars.Possession, GameVars.PlayerWithBall).ORebs & " REB"
-                        .imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamStats(GameVars.Possession).LogoPath)
+                        .labPopUp1.Text = CourtPlayers(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PlayerWithBall).DRebs + CourtStats(Game.Possession, Game.PlayerWithBall).ORebs & " REB"
+                        .imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & Teams(Game.Possession).LogoPath)
                         .PopupTimer.Enabled = True
                     End With
                 End If
 
-                MoveAction = "HC"
+                MoveName = "HC"
                 frmGameScreen.MoveTimer.Enabled = True
             End If
 
         ElseIf TeamRebControl = "TeamReb3" Then
             'team rebound for the offense
-            GameVars.FoulOnPlay = False
+            Game.FoulOnPlay = False
             ' The offense keeps the ball and inbounds from slot 1, with a substitution check
             ' before play resumes.
-            GameVars.IsDeadball = True
-            GameVars.BallPosition = 1
-            RecordPlay(TeamRebControl)
-            GameVars.IsInbounds = False
+            Game.IsDeadball = True
+            Game.BallPosition = 1
+            PBP_BallHandling(TeamRebControl)
+            Game.IsInbounds = False
 
             CheckForSubs()
 
-            PlayInfo.PlayFlag = "ContinuePossession"
+            PlayCall.PlayFlag = "ContinuePossession"
 
-            MoveAction = "ShotOB"
+            MoveName = "ShotOB"
             frmGameScreen.MoveTimer.Enabled = True
 
         Else
@@ -540,18 +535,18 @@ Partial Public Class CGameEngine
             ' This branch also handles TeamReb1 and TeamReb2, whose names are passed to
             ' RecordPlay. Zones are cleared before ChangePossession, and the new offense inbounds
             ' from slot 0.
-            GameVars.FoulOnPlay = False
-            GameVars.IsDeadball = True
-            ChangePossession()
-            GameVars.BallPosition = 0
-            RecordPlay(TeamRebControl)
-            GameVars.IsInbounds = False
+            Game.FoulOnPlay = False
+            Game.IsDeadball = True
+            StartNewPeriod()
+            Game.BallPosition = 0
+            PBP_BallHandling(TeamRebControl)
+            Game.IsInbounds = False
 
             CheckForSubs()
 
-            PlayInfo.PlayFlag = "ContinuePossession"
+            PlayCall.PlayFlag = "ContinuePossession"
 
-            MoveAction = "ShotOB"
+            MoveName = "ShotOB"
             frmGameScreen.MoveTimer.Enabled = True
         End If
 

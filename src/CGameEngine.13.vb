@@ -4,13 +4,6 @@ Imports EVBEMEX.modGlobal
 Partial Public Class CGameEngine
     Private FastBreakBallHandler As Short
     Private FastBreakDefender As Short
-    Private NextImageName As String
-    Private FloorPlayers(,) As CTeamPlayers
-    Private FloorStats(,) As CTeamStats
-    Private TeamRosters(,) As CTeamPlayers
-    Private GameHot As CGameHotInformation
-    Private GameStats(,) As CTeamStats
-    Private GameTotals As CGameTotals
 
 #Region "Run Possession - FastBreak "
     ''' <summary>
@@ -25,28 +18,28 @@ Partial Public Class CGameEngine
 
         ' A shot taken straight off the break has no passer, so no assist is credited and the
         ' plain "FBMake" or "FBMiss" report is used.
-        GameHot.PotentialAssistBy = 0
+        Game.PotentialAssistBy = 0
 
         ' Players listed in OffenseLocation belong to the team now defending. For sets up to 5 the
         ' first occupied spot supplies the defender.
-        If GameTotals.DefenseSet <= 5 Then
+        If PlayCall.DefenseSet <= 5 Then
             FastBreakDefender = 0
             For LoopNum = 1 To 16
-                If GameHot.OffenseLocation(LoopNum) > 0 AndAlso FastBreakDefender = 0 Then
-                    FastBreakDefender = GameHot.OffenseLocation(LoopNum)
+                If Game.OffenseLocation(LoopNum) > 0 AndAlso FastBreakDefender = 0 Then
+                    FastBreakDefender = Game.OffenseLocation(LoopNum)
                 End If
             Next
-        ElseIf GameTotals.DefenseSet = 6 Then
+        ElseIf PlayCall.DefenseSet = 6 Then
             For LoopNum = 1 To 5
                 ' Set 6 takes the player whose DefendedBy matches the ball handler; if several
                 ' match, the last one wins.
-                If FloorPlayers(GameHot.Defenders, LoopNum).DefendedBy = GameHot.PlayerWithBall Then
+                If CourtPlayers(Game.Defenders, LoopNum).DefendedBy = Game.PlayerWithBall Then
                     FastBreakDefender = LoopNum
                 End If
             Next
-        ElseIf GameTotals.DefenseSet <= 9 Then
+        ElseIf PlayCall.DefenseSet <= 9 Then
             FastBreakDefender = 3
-        ElseIf GameTotals.DefenseSet = 10 Then
+        ElseIf PlayCall.DefenseSet = 10 Then
             FastBreakDefender = 1
         End If
         ' Fallback so spot 16 gets a defender when no rule above found one.
@@ -60,39 +53,39 @@ Partial Public Class CGameEngine
             Used(LoopNum) = False
         Next
 
-        If GameTotals.DefenseSet <= 6 Then
+        If PlayCall.DefenseSet <= 6 Then
             ' The two passes of this loop run each branch once. The pass that matches Defenders
             ' builds the defense from the old OffenseLocation, and the other builds the offense
             ' from the old DefenseLocation. SpotCount restarts for each side.
             For LoopNum = 0 To 1
                 SpotCount = 0
                 For LoopSpot = 1 To 15
-                    If GameHot.Defenders = LoopNum Then
-                        If GameHot.OffenseLocation(LoopSpot) > 0 And Not GameHot.OffenseLocation(LoopSpot) = FastBreakDefender Then
+                    If Game.Defenders = LoopNum Then
+                        If Game.OffenseLocation(LoopSpot) > 0 And Not Game.OffenseLocation(LoopSpot) = FastBreakDefender Then
                             SpotCount += 1
-                            NewDefense(SpotCount) = GameHot.OffenseLocation(LoopSpot)
+                            NewDefense(SpotCount) = Game.OffenseLocation(LoopSpot)
                         End If
-                    ElseIf GameHot.DefenseLocation(LoopSpot) > 0 And Not GameHot.DefenseLocation(LoopSpot) = GameHot.PlayerWithBall AndAlso Used(GameHot.DefenseLocation(LoopSpot)) = False Then
-                        Used(GameHot.DefenseLocation(LoopSpot)) = True
+                    ElseIf Game.DefenseLocation(LoopSpot) > 0 And Not Game.DefenseLocation(LoopSpot) = Game.PlayerWithBall AndAlso Used(Game.DefenseLocation(LoopSpot)) = False Then
+                        Used(Game.DefenseLocation(LoopSpot)) = True
                         SpotCount += 1
-                        NewOffense(SpotCount) = GameHot.DefenseLocation(LoopSpot)
+                        NewOffense(SpotCount) = Game.DefenseLocation(LoopSpot)
                     End If
                 Next
             Next
-        ElseIf GameTotals.DefenseSet = 7 Then
+        ElseIf PlayCall.DefenseSet = 7 Then
             ' The fixed sets list the four players without the ball in spot order 15, 6, 11, 1,
             ' and each list leaves out the ball handler.
-            If GameHot.PlayerWithBall = 1 Then
+            If Game.PlayerWithBall = 1 Then
                 NewOffense(1) = 4
                 NewOffense(2) = 2
                 NewOffense(3) = 3
                 NewOffense(4) = 5
-            ElseIf GameHot.PlayerWithBall = 2 Then
+            ElseIf Game.PlayerWithBall = 2 Then
                 NewOffense(1) = 4
                 NewOffense(2) = 1
                 NewOffense(3) = 3
                 NewOffense(4) = 5
-            ElseIf GameHot.PlayerWithBall = 3 Then
+            ElseIf Game.PlayerWithBall = 3 Then
                 NewOffense(1) = 4
                 NewOffense(2) = 2
                 NewOffense(3) = 1
@@ -103,23 +96,23 @@ Partial Public Class CGameEngine
             NewDefense(2) = 1
             NewDefense(3) = 4
             NewDefense(4) = 5
-        ElseIf GameTotals.DefenseSet <= 9 Then
-            If GameHot.PlayerWithBall = 2 Then
+        ElseIf PlayCall.DefenseSet <= 9 Then
+            If Game.PlayerWithBall = 2 Then
                 NewOffense(1) = 1
                 NewOffense(2) = 3
                 NewOffense(3) = 4
                 NewOffense(4) = 5
-            ElseIf GameHot.PlayerWithBall = 3 Then
+            ElseIf Game.PlayerWithBall = 3 Then
                 NewOffense(1) = 1
                 NewOffense(2) = 5
                 NewOffense(3) = 2
                 NewOffense(4) = 4
-            ElseIf GameHot.PlayerWithBall = 4 Then
+            ElseIf Game.PlayerWithBall = 4 Then
                 NewOffense(1) = 1
                 NewOffense(2) = 3
                 NewOffense(3) = 2
                 NewOffense(4) = 5
-            ElseIf GameHot.PlayerWithBall = 5 Then
+            ElseIf Game.PlayerWithBall = 5 Then
                 NewOffense(1) = 1
                 NewOffense(2) = 3
                 NewOffense(3) = 2
@@ -129,13 +122,13 @@ Partial Public Class CGameEngine
             NewDefense(2) = 1
             NewDefense(3) = 4
             NewDefense(4) = 5
-        ElseIf GameTotals.DefenseSet = 10 Then
-            If GameHot.PlayerWithBall = 1 Then
+        ElseIf PlayCall.DefenseSet = 10 Then
+            If Game.PlayerWithBall = 1 Then
                 NewOffense(1) = 2
                 NewOffense(2) = 3
                 NewOffense(3) = 4
                 NewOffense(4) = 5
-            ElseIf GameHot.PlayerWithBall = 2 Then
+            ElseIf Game.PlayerWithBall = 2 Then
                 NewOffense(1) = 1
                 NewOffense(2) = 4
                 NewOffense(3) = 3
@@ -151,25 +144,25 @@ Partial Public Class CGameEngine
         ' All 16 spots are cleared first, so no one from the old layout stays in a spot that is
         ' not refilled below. A zero in NewOffense or NewDefense leaves its spot empty.
         For LoopNum = 1 To 16
-            GameHot.OffenseLocation(LoopNum) = 0
-            GameHot.DefenseLocation(LoopNum) = 0
-            GameHot.DefenseLocation2(LoopNum) = 0
+            Game.OffenseLocation(LoopNum) = 0
+            Game.DefenseLocation(LoopNum) = 0
+            Game.DefenseLocation2(LoopNum) = 0
         Next
 
-        GameHot.BallPosition = 16
-        GameHot.OffenseLocation(16) = GameHot.PlayerWithBall
-        GameHot.DefenseLocation(16) = FastBreakDefender
-        GameHot.OffenseLocation(15) = NewOffense(1)
-        GameHot.OffenseLocation(6) = NewOffense(2)
-        GameHot.OffenseLocation(11) = NewOffense(3)
-        GameHot.OffenseLocation(1) = NewOffense(4)
-        GameHot.DefenseLocation(15) = NewDefense(1)
-        GameHot.DefenseLocation(6) = NewDefense(2)
-        GameHot.DefenseLocation(11) = NewDefense(3)
-        GameHot.DefenseLocation(1) = NewDefense(4)
+        Game.BallPosition = 16
+        Game.OffenseLocation(16) = Game.PlayerWithBall
+        Game.DefenseLocation(16) = FastBreakDefender
+        Game.OffenseLocation(15) = NewOffense(1)
+        Game.OffenseLocation(6) = NewOffense(2)
+        Game.OffenseLocation(11) = NewOffense(3)
+        Game.OffenseLocation(1) = NewOffense(4)
+        Game.DefenseLocation(15) = NewDefense(1)
+        Game.DefenseLocation(6) = NewDefense(2)
+        Game.DefenseLocation(11) = NewDefense(3)
+        Game.DefenseLocation(1) = NewDefense(4)
 
-        GameTotals.PlayFlag = "FastBreakShot"
-        NextImageName = "HCFB"
+        PlayCall.PlayFlag = "FastBreakShot"
+        MoveName = "HCFB"
         frmGameScreen.MoveTimer.Enabled = True
     End Sub
 
@@ -189,52 +182,52 @@ Partial Public Class CGameEngine
         Dim FoulCheck As Short = Int(Rnd() * 10) + 1
 
         If FoulCheck >= 5 Or FastBreakDefender > 1 Then
-            GameHot.FoulOnPlay = CheckForOffFoul()
+            Game.FoulOnPlay = CheckForOffFoul()
         Else
-            GameHot.FoulOnPlay = False
+            Game.FoulOnPlay = False
         End If
 
         AddOn = 0
         ' An offensive foul ends the possession with no shot attempt recorded.
-        If GameHot.FoulOnPlay = True Then
+        If Game.FoulOnPlay = True Then
             Call UpdateGameHot()
-            Call UpdatePossession()
+            Call StartNewPeriod()
             Call CheckForSubs()
 
-            GameTotals.PlayFlag = "ContinuePossession"
+            PlayCall.PlayFlag = "ContinuePossession"
         Else
             RndNum = Int(100 * Rnd()) + 1
             Dim fold As String
 
             ' Rating_DrawFoul is a percent chance, so a rating of 30 draws a foul when RndNum is 1
             ' to 30. A defender with 5 or more fouls in GameStats is never charged here.
-            If RndNum <= FloorPlayers(GameHot.Possession, GameHot.PlayerWithBall).Rating_DrawFoul And GameStats(GameHot.Defenders, FastBreakDefender).Fouls < 5 Then
+            If RndNum <= CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_DrawFoul And BoxScores(Game.Defenders, FastBreakDefender).Fouls < 5 Then
                 'FOUL DRAWN
-                GameHot.FoulOnPlay = True
+                Game.FoulOnPlay = True
                 Call PlaceBallFTBDX()
-                GameHot.IsDeadball = True
-                GameHot.IsInbounds = False
-                GameHot.IsTimeout = False
-                GameHot.IsNewPossession = True
-                GameTotals.NewPlayStarted = True
-                FloorStats(GameHot.Defenders, FastBreakDefender).Fouls += 1
+                Game.IsDeadball = True
+                Game.IsInbounds = False
+                Game.IsTimeout = False
+                Game.IsNewPossession = True
+                PlayCall.NewPlayStarted = True
+                CourtStats(Game.Defenders, FastBreakDefender).Fouls += 1
                 ' Defenders 0 is the home side, so its fouls raise TeamFoulsHome and put the away
                 ' team in the bonus. Team fouls stop at 10, and the bonus starts at the seventh.
-                If GameHot.Defenders = 0 Then
-                    GameHot.TeamFoulsHome += 1
-                    If GameHot.TeamFoulsHome > 10 Then GameHot.TeamFoulsHome = 10
-                    If GameHot.TeamFoulsHome >= 7 Then
-                        GameHot.BonusAway = True
-                        ShootingPlayer = GameHot.PlayerWithBall
-                        ShootingTeam = GameHot.Possession
+                If Game.Defenders = 0 Then
+                    Game.TeamFoulsHome += 1
+                    If Game.TeamFoulsHome > 10 Then Game.TeamFoulsHome = 10
+                    If Game.TeamFoulsHome >= 7 Then
+                        Game.BonusAway = True
+                        ShootingPlayer = Game.PlayerWithBall
+                        ShootingTeam = Game.Possession
                     End If
                 Else
-                    GameHot.TeamFoulsAway += 1
-                    If GameHot.TeamFoulsAway > 10 Then GameHot.TeamFoulsAway = 10
-                    If GameHot.TeamFoulsAway >= 7 Then
-                        GameHot.BonusHome = True
-                        ShootingPlayer = GameHot.PlayerWithBall
-                        ShootingTeam = GameHot.Possession
+                    Game.TeamFoulsAway += 1
+                    If Game.TeamFoulsAway > 10 Then Game.TeamFoulsAway = 10
+                    If Game.TeamFoulsAway >= 7 Then
+                        Game.BonusHome = True
+                        ShootingPlayer = Game.PlayerWithBall
+                        ShootingTeam = Game.Possession
                     End If
                 End If
 
@@ -245,37 +238,37 @@ Partial Public Class CGameEngine
                 ' follows. Otherwise the miss leads to two.
                 If RndNum <= 25 Then
                     'And 1
-                    GameHot.BasketScored = True
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGA += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGM += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGIA += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGIM += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).Points += 2
+                    Game.BasketScored = True
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGA += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGM += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIA += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIM += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).Points += 2
 
-                    If GameHot.Possession = 0 Then
-                        GameHot.ScoreHome += 2
+                    If Game.Possession = 0 Then
+                        Game.ScoreHome += 2
                     Else
-                        GameHot.ScoreAway += 2
+                        Game.ScoreAway += 2
                     End If
 
-                    TeamStats(GameHot.Possession).FastBreakPoints += 2
-                    Call UpdateTeamPoints(2)
+                    Teams(Game.Possession).FastBreakPoints += 2
+                    Call UpdateStats(2)
 
                     fold = "FBMake"
                     AddOn = 2
-                    frmGameScreen.labPopUp1.Text = FloorPlayers(GameHot.Possession, GameHot.PlayerWithBall).PlayerName & " (" & TeamStats(GameHot.Possession).TeamAbbrev & ") - " & FloorStats(GameHot.Possession, GameHot.PlayerWithBall).Points & " PTS - " & FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGM & "/" & FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGA & " FG"
+                    frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PlayerWithBall).Points & " PTS - " & CourtStats(Game.Possession, Game.PlayerWithBall).FGM & "/" & CourtStats(Game.Possession, Game.PlayerWithBall).FGA & " FG"
                     ' Image.FromFile throws if the logo file is missing or is not a valid image.
-                    frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & TeamStats(GameHot.Possession).LogoPath)
+                    frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(Game.Possession).LogoPath)
                     frmGameScreen.PopupTimer.Enabled = True
 
                 Else
                     'SHOT MISSED
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGA += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGIA += 1
-                    GameHot.BasketScored = False
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGA += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIA += 1
+                    Game.BasketScored = False
                     ' IsInbounds is False here, unlike the unfouled miss below, because free
                     ' throws follow rather than a rebound.
-                    GameHot.IsInbounds = False
+                    Game.IsInbounds = False
                     fold = "FBMiss"
 
                 End If
@@ -283,66 +276,66 @@ Partial Public Class CGameEngine
             Else
                 'NO FOUL DRAWN
 
-                GameHot.FoulOnPlay = False
+                Game.FoulOnPlay = False
                 RndNum = Int(100 * Rnd()) + 1
                 ' The block chance in percent is 30% of the amount Rating_Block exceeds 30, so a
                 ' rating of 80 gives Int(50 * 0.3) = 15. At 30 or below the value is 0 or less and
                 ' no block can happen, since RndNum2 is at least 1.
-                RndNum1 = Int((FloorPlayers(GameHot.Defenders, FastBreakDefender).Rating_Block - 30) * 0.3)
+                RndNum1 = Int((CourtPlayers(Game.Defenders, FastBreakDefender).Rating_Block - 30) * 0.3)
                 RndNum2 = Int(Rnd() * 100) + 1
                 ' 500 is past both thresholds below, so it sends the shot to the blocked branch.
                 If RndNum2 <= RndNum1 Then RndNum = 500
                 ' Without a block, shots 1 to 95 go in and 96 to 100 miss.
                 If RndNum <= 95 Then
                     'SHOT GOOD
-                    GameHot.BasketScored = True
-                    GameHot.IsInbounds = False
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGA += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGM += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGIA += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGIM += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).Points += 2
+                    Game.BasketScored = True
+                    Game.IsInbounds = False
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGA += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGM += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIA += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIM += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).Points += 2
 
-                    If GameHot.Possession = 0 Then
-                        GameHot.ScoreHome += 2
+                    If Game.Possession = 0 Then
+                        Game.ScoreHome += 2
                     Else
-                        GameHot.ScoreAway += 2
+                        Game.ScoreAway += 2
                     End If
 
-                    TeamStats(GameHot.Possession).FastBreakPoints += 2
-                    Call UpdateTeamPoints(2)
+                    Teams(Game.Possession).FastBreakPoints += 2
+                    Call UpdateStats(2)
 
                     fold = "FBMake"
                     AddOn = 2
-                    frmGameScreen.labPopUp1.Text = FloorPlayers(GameHot.Possession, GameHot.PlayerWithBall).PlayerName & " (" & TeamStats(GameHot.Possession).TeamAbbrev & ") - " & FloorStats(GameHot.Possession, GameHot.PlayerWithBall).Points & " PTS - " & FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGM & "/" & FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGA & " FG"
-                    frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & TeamStats(GameHot.Possession).LogoPath)
+                    frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PlayerWithBall).Points & " PTS - " & CourtStats(Game.Possession, Game.PlayerWithBall).FGM & "/" & CourtStats(Game.Possession, Game.PlayerWithBall).FGA & " FG"
+                    frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(Game.Possession).LogoPath)
                     frmGameScreen.PopupTimer.Enabled = True
 
 
                 ElseIf RndNum <= 100 Then
                     'SHOT MISSED
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGA += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGIA += 1
-                    GameHot.BasketScored = False
-                    GameHot.IsInbounds = True
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGA += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIA += 1
+                    Game.BasketScored = False
+                    Game.IsInbounds = True
 
                     fold = "FBMiss"
 
 
                 Else
                     'SHOT BLOCKED
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGA += 1
-                    FloorStats(GameHot.Possession, GameHot.PlayerWithBall).FGIA += 1
-                    FloorStats(GameHot.Defenders, FastBreakDefender).Blocks += 1
-                    GameHot.BasketScored = False
-                    GameHot.IsInbounds = True
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGA += 1
+                    CourtStats(Game.Possession, Game.PlayerWithBall).FGIA += 1
+                    CourtStats(Game.Defenders, FastBreakDefender).Blocks += 1
+                    Game.BasketScored = False
+                    Game.IsInbounds = True
 
                     ' The blocker is recorded as FastBreakBallHandler.
                     FastBreakBallHandler = FastBreakDefender
 
                     fold = "Blocked"
-                    frmGameScreen.labPopUp1.Text = FloorPlayers(GameHot.Defenders, FastBreakDefender).PlayerName & " (" & TeamStats(GameHot.Defenders).TeamAbbrev & ") - " & FloorStats(GameHot.Defenders, FastBreakDefender).Blocks & " BLKS"
-                    frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & TeamStats(GameHot.Defenders).LogoPath)
+                    frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Defenders, FastBreakDefender).PlayerName & " (" & Teams(Game.Defenders).TeamAbbrev & ") - " & CourtStats(Game.Defenders, FastBreakDefender).Blocks & " BLKS"
+                    frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(Game.Defenders).LogoPath)
                     frmGameScreen.PopupTimer.Enabled = True
 
                 End If
@@ -352,8 +345,8 @@ Partial Public Class CGameEngine
             ' PotentialAssistBy is set only when a pass came before the shot. The assist counts
             ' only on a made basket, and the report name gains "wPass", while "Blocked" keeps its
             ' name.
-            If GameHot.PotentialAssistBy > 0 Then
-                If GameHot.BasketScored = True Then FloorStats(GameHot.Possession, GameHot.PotentialAssistBy).Assists += 1
+            If Game.PotentialAssistBy > 0 Then
+                If Game.BasketScored = True Then CourtStats(Game.Possession, Game.PotentialAssistBy).Assists += 1
                 If fold = "FBMiss" Then
                     fold = "FBMisswPass"
                 ElseIf fold = "FBMake" Then
@@ -362,15 +355,15 @@ Partial Public Class CGameEngine
             End If
 
 
-            Call ReportPlay(fold)
+            Call PBP_BallHandling(fold)
 
             ' AddOn is 2 only on a made basket. The scoring five get +2 in OnFloor and the
             ' defending five get -2, and every roster player off the floor gets the same in
             ' OffFloor.
             If AddOn > 0 Then
                 For LoopPlayer = 1 To 5
-                    FloorStats(GameHot.Possession, LoopPlayer).OnFloor += AddOn
-                    FloorStats(GameHot.Defenders, LoopPlayer).OnFloor -= AddOn
+                    CourtStats(Game.Possession, LoopPlayer).OnFloor += AddOn
+                    CourtStats(Game.Defenders, LoopPlayer).OnFloor -= AddOn
                 Next
 
                 ' Rosters hold 12 players, and a player counts as on the floor when his PlayerID
@@ -379,69 +372,69 @@ Partial Public Class CGameEngine
                 For LoopPlayer = 1 To 12
                     Found = False
                     For LoopFloor = 1 To 5
-                        If TeamRosters(GameHot.Possession, LoopPlayer).PlayerID = FloorPlayers(GameHot.Possession, LoopFloor).PlayerID Then Found = True
+                        If TeamRosters(Game.Possession, LoopPlayer).PlayerID = CourtPlayers(Game.Possession, LoopFloor).PlayerID Then Found = True
                     Next
                     If Found = False Then
-                        GameStats(GameHot.Possession, LoopPlayer).OffFloor += AddOn
+                        BoxScores(Game.Possession, LoopPlayer).OffFloor += AddOn
                     End If
 
                     Found = False
                     For LoopFloor = 1 To 5
-                        If TeamRosters(GameHot.Defenders, LoopPlayer).PlayerID = FloorPlayers(GameHot.Defenders, LoopFloor).PlayerID Then Found = True
+                        If TeamRosters(Game.Defenders, LoopPlayer).PlayerID = CourtPlayers(Game.Defenders, LoopFloor).PlayerID Then Found = True
                     Next
                     If Found = False Then
-                        GameStats(GameHot.Defenders, LoopPlayer).OffFloor -= AddOn
+                        BoxScores(Game.Defenders, LoopPlayer).OffFloor -= AddOn
                     End If
                 Next
             End If
 
 
             ' Misses and blocks without a foul both go to a rebound.
-            If GameHot.BasketScored = False And GameHot.FoulOnPlay = False Then
+            If Game.BasketScored = False And Game.FoulOnPlay = False Then
 
-                GameTotals.PlayFlag = "ReboundBall"
+                PlayCall.PlayFlag = "ReboundBall"
 
-                NextImageName = "ShotMiss"
+                MoveName = "ShotMiss"
                 frmGameScreen.MoveTimer.Enabled = True
 
-            ElseIf GameHot.FoulOnPlay = True Then
+            ElseIf Game.FoulOnPlay = True Then
 
                 ' The shooter is set again here, since the bonus branches above set it only from
                 ' the seventh team foul.
-                ShootingPlayer = GameHot.PlayerWithBall
-                ShootingTeam = GameHot.Possession
+                ShootingPlayer = Game.PlayerWithBall
+                ShootingTeam = Game.Possession
 
                 Call CheckForSubs()
 
                 'FOUL and BASKET Scores OR FOUL and MISS
-                If GameHot.BasketScored = True Then
+                If Game.BasketScored = True Then
                     ' After an and-one only one free throw is left; a fouled miss gets two.
-                    GameTotals.IsShootingFoul = True
-                    GameTotals.FoulShotsLeft = 1
-                    GameTotals.PlayFlag = "ShootFreeThrow"
+                    PlayCall.IsShootingFoul = True
+                    PlayCall.FoulShotsLeft = 1
+                    PlayCall.PlayFlag = "ShootFreeThrow"
 
-                    NextImageName = "ShotMake2"
+                    MoveName = "ShotMake2"
                     frmGameScreen.MoveTimer.Enabled = True
                 Else
-                    GameTotals.IsShootingFoul = True
-                    GameTotals.FoulShotsLeft = 2
-                    GameTotals.PlayFlag = "ShootFreeThrow"
+                    PlayCall.IsShootingFoul = True
+                    PlayCall.FoulShotsLeft = 2
+                    PlayCall.PlayFlag = "ShootFreeThrow"
 
-                    NextImageName = "ShotMiss"
+                    MoveName = "ShotMiss"
                     frmGameScreen.MoveTimer.Enabled = True
                 End If
 
 
             Else
                 'BASKET SCORED (AND NO FOUL)
-                GameTotals.PlayResult = "2 Points"
+                PlayCall.PlayResult = "2 Points"
 
                 ' A clean make hands possession over.
-                Call UpdatePossession()
+                Call StartNewPeriod()
 
-                GameTotals.PlayFlag = "ContinuePossession"
+                PlayCall.PlayFlag = "ContinuePossession"
 
-                NextImageName = "ShotMake"
+                MoveName = "ShotMake"
                 frmGameScreen.MoveTimer.Enabled = True
             End If
         End If
@@ -460,48 +453,48 @@ Partial Public Class CGameEngine
         Dim NewOffense(4) As Short
         Dim NewDefense(4) As Short
 
-        GameHot.PotentialAssistBy = 0
+        Game.PotentialAssistBy = 0
         FastBreakDefender = 0
 
         ' The first occupied OffenseLocation spot gives the defender, with player 1 as the
         ' fallback.
-        If GameTotals.DefenseSet <= 6 Then
+        If PlayCall.DefenseSet <= 6 Then
             For LoopNum = 1 To 16
-                If GameHot.OffenseLocation(LoopNum) > 0 AndAlso FastBreakDefender = 0 Then
-                    FastBreakDefender = GameHot.OffenseLocation(LoopNum)
+                If Game.OffenseLocation(LoopNum) > 0 AndAlso FastBreakDefender = 0 Then
+                    FastBreakDefender = Game.OffenseLocation(LoopNum)
                 End If
             Next
             If FastBreakDefender = 0 Then FastBreakDefender = 1
-        ElseIf GameTotals.DefenseSet = 7 Or GameTotals.DefenseSet = 9 Or GameTotals.DefenseSet = 10 Then
+        ElseIf PlayCall.DefenseSet = 7 Or PlayCall.DefenseSet = 9 Or PlayCall.DefenseSet = 10 Then
             FastBreakDefender = 5
-        ElseIf GameTotals.DefenseSet = 8 Then
+        ElseIf PlayCall.DefenseSet = 8 Then
             ' Set 8 uses player 4 when the ball is with player 1, and player 5 otherwise.
-            If GameHot.PlayerWithBall = 1 Then
+            If Game.PlayerWithBall = 1 Then
                 FastBreakDefender = 4
             Else
                 FastBreakDefender = 5
             End If
         End If
 
-        GameHot.BallPosition = 16
-        GameTotals.PlayFlag = "FastBreakShot"
+        Game.BallPosition = 16
+        PlayCall.PlayFlag = "FastBreakShot"
 
         ' RndNum 1 to 84 means a pass, 84 times in 100. Set 10 forces 1, so it always passes.
         RndNum = Int(100 * Rnd()) + 1
-        If GameTotals.DefenseSet = 10 Then RndNum = 1
+        If PlayCall.DefenseSet = 10 Then RndNum = 1
 
         If RndNum < 85 Then
             Found = False
-            If GameTotals.DefenseSet <= 6 Then
+            If PlayCall.DefenseSet <= 6 Then
                 ' Draws again until the receiver differs from the ball handler, which gives each
                 ' of the other four an equal chance.
                 Do While Found = False
                     PassTo = Int(5 * Rnd()) + 1
-                    If PassTo <> GameHot.PlayerWithBall Then Found = True
+                    If PassTo <> Game.PlayerWithBall Then Found = True
                 Loop
-            ElseIf GameTotals.DefenseSet <= 9 Then
+            ElseIf PlayCall.DefenseSet <= 9 Then
                 PassTo = Int(2 * Rnd()) + 4
-            ElseIf GameTotals.DefenseSet = 10 Then
+            ElseIf PlayCall.DefenseSet = 10 Then
                 ' Set 10 always passes, and only to 3 or 5, the two handlers its fixed layout
                 ' below covers.
                 PassTo = Int(2 * Rnd()) + 1
@@ -513,9 +506,9 @@ Partial Public Class CGameEngine
             End If
 
             ' The passer is kept so the shot step can credit an assist on a make.
-            GameHot.PotentialAssistBy = GameHot.PlayerWithBall
-            GameHot.PlayerWithBall = PassTo
-            FloorStats(GameHot.Possession, GameHot.PlayerWithBall).Touches += 1
+            Game.PotentialAssistBy = Game.PlayerWithBall
+            Game.PlayerWithBall = PassTo
+            CourtStats(Game.Possession, Game.PlayerWithBall).Touches += 1
         End If
 
         For LoopNum = 1 To 4
@@ -523,7 +516,7 @@ Partial Public Class CGameEngine
             NewDefense(LoopNum) = 0
         Next
 
-        If GameTotals.DefenseSet <= 6 Then
+        If PlayCall.DefenseSet <= 6 Then
             ' As in SetupFastBreakShot, the two passes of this loop build one side each. Here Used
             ' is reset per side, so neither side gets a player twice.
             For LoopNum = 0 To 1
@@ -532,38 +525,38 @@ Partial Public Class CGameEngine
                 Next
                 SpotCount = 0
                 For LoopSpot = 1 To 15
-                    If GameHot.Defenders = LoopNum Then
-                        If GameHot.OffenseLocation(LoopSpot) > 0 And Not GameHot.OffenseLocation(LoopSpot) = FastBreakDefender Then
-                            If Used(GameHot.OffenseLocation(LoopSpot)) = False Then
-                                Used(GameHot.OffenseLocation(LoopSpot)) = True
+                    If Game.Defenders = LoopNum Then
+                        If Game.OffenseLocation(LoopSpot) > 0 And Not Game.OffenseLocation(LoopSpot) = FastBreakDefender Then
+                            If Used(Game.OffenseLocation(LoopSpot)) = False Then
+                                Used(Game.OffenseLocation(LoopSpot)) = True
                                 SpotCount += 1
-                                NewDefense(SpotCount) = GameHot.OffenseLocation(LoopSpot)
+                                NewDefense(SpotCount) = Game.OffenseLocation(LoopSpot)
                             End If
                         End If
-                    ElseIf GameHot.DefenseLocation(LoopSpot) > 0 And Not GameHot.DefenseLocation(LoopSpot) = GameHot.PlayerWithBall AndAlso Used(GameHot.DefenseLocation(LoopSpot)) = False Then
-                        Used(GameHot.DefenseLocation(LoopSpot)) = True
+                    ElseIf Game.DefenseLocation(LoopSpot) > 0 And Not Game.DefenseLocation(LoopSpot) = Game.PlayerWithBall AndAlso Used(Game.DefenseLocation(LoopSpot)) = False Then
+                        Used(Game.DefenseLocation(LoopSpot)) = True
                         SpotCount += 1
-                        NewOffense(SpotCount) = GameHot.DefenseLocation(LoopSpot)
+                        NewOffense(SpotCount) = Game.DefenseLocation(LoopSpot)
                     End If
                 Next
             Next
-        ElseIf GameTotals.DefenseSet = 7 Then
-            If GameHot.PlayerWithBall = 1 Then
+        ElseIf PlayCall.DefenseSet = 7 Then
+            If Game.PlayerWithBall = 1 Then
                 NewOffense(1) = 5
                 NewOffense(2) = 4
                 NewOffense(3) = 2
                 NewOffense(4) = 3
-            ElseIf GameHot.PlayerWithBall = 2 Then
+            ElseIf Game.PlayerWithBall = 2 Then
                 NewOffense(1) = 5
                 NewOffense(2) = 4
                 NewOffense(3) = 1
                 NewOffense(4) = 3
-            ElseIf GameHot.PlayerWithBall = 4 Then
+            ElseIf Game.PlayerWithBall = 4 Then
                 NewOffense(1) = 5
                 NewOffense(2) = 1
                 NewOffense(3) = 2
                 NewOffense(4) = 3
-            ElseIf GameHot.PlayerWithBall = 5 Then
+            ElseIf Game.PlayerWithBall = 5 Then
                 NewOffense(1) = 4
                 NewOffense(2) = 1
                 NewOffense(3) = 2
@@ -574,23 +567,23 @@ Partial Public Class CGameEngine
             NewDefense(2) = 3
             NewDefense(3) = 2
             NewDefense(4) = 4
-        ElseIf GameTotals.DefenseSet <= 9 Then
-            If GameHot.PlayerWithBall = 1 Then
+        ElseIf PlayCall.DefenseSet <= 9 Then
+            If Game.PlayerWithBall = 1 Then
                 NewOffense(1) = 5
                 NewOffense(2) = 4
                 NewOffense(3) = 2
                 NewOffense(4) = 3
-            ElseIf GameHot.PlayerWithBall = 2 Then
+            ElseIf Game.PlayerWithBall = 2 Then
                 NewOffense(1) = 5
                 NewOffense(2) = 4
                 NewOffense(3) = 1
                 NewOffense(4) = 3
-            ElseIf GameHot.PlayerWithBall = 4 Then
+            ElseIf Game.PlayerWithBall = 4 Then
                 NewOffense(1) = 5
                 NewOffense(2) = 1
                 NewOffense(3) = 2
                 NewOffense(4) = 3
-            ElseIf GameHot.PlayerWithBall = 5 Then
+            ElseIf Game.PlayerWithBall = 5 Then
                 NewOffense(1) = 4
                 NewOffense(2) = 1
                 NewOffense(3) = 2
@@ -606,19 +599,19 @@ Partial Public Class CGameEngine
             NewDefense(2) = 2
             NewDefense(3) = 3
             NewDefense(4) = 1
-        ElseIf GameTotals.DefenseSet = 10 Then
-            If GameHot.PlayerWithBall = 3 Then
+        ElseIf PlayCall.DefenseSet = 10 Then
+            If Game.PlayerWithBall = 3 Then
                 NewOffense(1) = 5
                 NewOffense(2) = 4
                 NewOffense(3) = 2
                 NewOffense(4) = 1
-            ElseIf GameHot.PlayerWithBall = 5 Then
+            ElseIf Game.PlayerWithBall = 5 Then
                 NewOffense(1) = 3
                 NewOffense(2) = 4
                 NewOffense(3) = 2
                 NewOffense(4) = 1
             End If
-            If GameHot.PlayerWithBall = 3 Then
+            If Game.PlayerWithBall = 3 Then
                 ' Leaves out player 5, the defender for set 10.
                 NewDefense(1) = 3
                 NewDefense(2) = 4
@@ -632,27 +625,27 @@ Partial Public Class CGameEngine
 
         ' Cleared first so nobody from the old layout stays in a spot that is not refilled below.
         For LoopNum = 1 To 16
-            GameHot.OffenseLocation(LoopNum) = 0
-            GameHot.DefenseLocation(LoopNum) = 0
-            GameHot.DefenseLocation2(LoopNum) = 0
+            Game.OffenseLocation(LoopNum) = 0
+            Game.DefenseLocation(LoopNum) = 0
+            Game.DefenseLocation2(LoopNum) = 0
         Next
 
-        GameHot.OffenseLocation(16) = GameHot.PlayerWithBall
-        GameHot.DefenseLocation(16) = FastBreakDefender
-        GameHot.OffenseLocation(15) = NewOffense(1)
-        GameHot.OffenseLocation(6) = NewOffense(2)
-        GameHot.OffenseLocation(11) = NewOffense(3)
-        GameHot.OffenseLocation(1) = NewOffense(4)
-        GameHot.DefenseLocation(15) = NewDefense(1)
-        GameHot.DefenseLocation(6) = NewDefense(2)
-        GameHot.DefenseLocation(11) = NewDefense(3)
-        GameHot.DefenseLocation(1) = NewDefense(4)
+        Game.OffenseLocation(16) = Game.PlayerWithBall
+        Game.DefenseLocation(16) = FastBreakDefender
+        Game.OffenseLocation(15) = NewOffense(1)
+        Game.OffenseLocation(6) = NewOffense(2)
+        Game.OffenseLocation(11) = NewOffense(3)
+        Game.OffenseLocation(1) = NewOffense(4)
+        Game.DefenseLocation(15) = NewDefense(1)
+        Game.DefenseLocation(6) = NewDefense(2)
+        Game.DefenseLocation(11) = NewDefense(3)
+        Game.DefenseLocation(1) = NewDefense(4)
 
         ' Without a pass the "HCFB" image is used; after a pass "HC" is used.
         If RndNum >= 85 Then
-            NextImageName = "HCFB"
+            MoveName = "HCFB"
         Else
-            NextImageName = "HC"
+            MoveName = "HC"
         End If
         frmGameScreen.MoveTimer.Enabled = True
     End Sub

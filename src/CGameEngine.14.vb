@@ -2,18 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class CGameEngine
-	Private DefSpot As Short
-	Private HomeCoachTimeoutLength As Short
-	Private VisitorCoachTimeoutLength As Short
-	Private Players(,) As PlayerData
-	Private Team() As TeamData
-	Private CurrentlyCalled(,) As PlayerData
-	Private Game As GameData
-	Private CurrentlyCalledStats(,) As StatsData
-	Private picVisitor() As PictureBox
-	Private picHome() As PictureBox
-	Private LabelVisitor() As PictureBox
-	Private LabelHome() As PictureBox
 	Private RiskyShot() As CheckBox
 
     Private Sub HandleFoulOnPlay()
@@ -24,23 +12,23 @@ Partial Public Class CGameEngine
         If Game.FoulOnPlay = False Then
 
             'Not a Player-to-Player foul, Defense can get a Turnover
-            If Play.PlayerDecision = "Pass" Then
+            If PlayCall.PlayerDecision = "Pass" Then
                 ' On a pass the turnover goes to the passer (PotentialAssistBy), otherwise to the
                 ' ball holder. Either way the defender at DefSpot gets TOForced and a touch.
-                TeamStats(Game.Possession, Game.PotentialAssistBy).Turnovers = TeamStats(Game.Possession, Game.PotentialAssistBy).Turnovers + 1
-                TeamStats(Game.Defenders, DefSpot).TOForced = TeamStats(Game.Defenders, DefSpot).TOForced + 1
-                TeamStats(Game.Defenders, DefSpot).Touches = TeamStats(Game.Defenders, DefSpot).Touches + 1
-                frmGameScreen.labPopUp1.Text = Players(Game.Possession, Game.PotentialAssistBy).PlayerName & " (" & Team(Game.Possession).TeamAbbrev & ") - " & TeamStats(Game.Possession, Game.PotentialAssistBy).Turnovers & " TOs"
+                CourtStats(Game.Possession, Game.PotentialAssistBy).Turnovers = CourtStats(Game.Possession, Game.PotentialAssistBy).Turnovers + 1
+                CourtStats(Game.Defenders, DefSpot).TOForced = CourtStats(Game.Defenders, DefSpot).TOForced + 1
+                CourtStats(Game.Defenders, DefSpot).Touches = CourtStats(Game.Defenders, DefSpot).Touches + 1
+                frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Possession, Game.PotentialAssistBy).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PotentialAssistBy).Turnovers & " TOs"
                 ' Image.FromFile throws if the logo file is missing, and the turnover counts above
                 ' are already recorded by then.
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Team(Game.Possession).LogoPath)
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(Game.Possession).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
             Else
-                TeamStats(Game.Possession, Game.PlayerWithBall).Turnovers = TeamStats(Game.Possession, Game.PlayerWithBall).Turnovers + 1
-                TeamStats(Game.Defenders, DefSpot).TOForced = TeamStats(Game.Defenders, DefSpot).TOForced + 1
-                TeamStats(Game.Defenders, DefSpot).Touches = TeamStats(Game.Defenders, DefSpot).Touches + 1
-                frmGameScreen.labPopUp1.Text = Players(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Team(Game.Possession).TeamAbbrev & ") - " & TeamStats(Game.Possession, Game.PlayerWithBall).Turnovers & " TOs"
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Team(Game.Possession).LogoPath)
+                CourtStats(Game.Possession, Game.PlayerWithBall).Turnovers = CourtStats(Game.Possession, Game.PlayerWithBall).Turnovers + 1
+                CourtStats(Game.Defenders, DefSpot).TOForced = CourtStats(Game.Defenders, DefSpot).TOForced + 1
+                CourtStats(Game.Defenders, DefSpot).Touches = CourtStats(Game.Defenders, DefSpot).Touches + 1
+                frmGameScreen.labPopUp1.Text = CourtPlayers(Game.Possession, Game.PlayerWithBall).PlayerName & " (" & Teams(Game.Possession).TeamAbbrev & ") - " & CourtStats(Game.Possession, Game.PlayerWithBall).Turnovers & " TOs"
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(Game.Possession).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
             End If
             'Set flag so possession changes to defense team
@@ -49,10 +37,10 @@ Partial Public Class CGameEngine
             'Player to player foul (charging is the only one I can think of)
             'Defense gets Charge and Turnover on Charger
 
-            TeamStats(Game.Possession, Game.PlayerWithBall).Turnovers = TeamStats(Game.Possession, Game.PlayerWithBall).Turnovers + 1
+            CourtStats(Game.Possession, Game.PlayerWithBall).Turnovers = CourtStats(Game.Possession, Game.PlayerWithBall).Turnovers + 1
             ' A charge adds Charges instead of Touches and shows no popup.
-            TeamStats(Game.Defenders, DefSpot).TOForced = TeamStats(Game.Defenders, DefSpot).TOForced + 1
-            TeamStats(Game.Defenders, DefSpot).Charges = TeamStats(Game.Defenders, DefSpot).Charges + 1
+            CourtStats(Game.Defenders, DefSpot).TOForced = CourtStats(Game.Defenders, DefSpot).TOForced + 1
+            CourtStats(Game.Defenders, DefSpot).Charges = CourtStats(Game.Defenders, DefSpot).Charges + 1
 
             'Set flag so possession changes to defense team
             Game.IsNewPossession = True
@@ -75,7 +63,7 @@ Partial Public Class CGameEngine
 		Dim lRatings2(5) As Short
 		Dim lRoll, lBestRating, lBestRatingSpot, lRatingTotal As Short
 
-        Whistle("whistle")
+        playSound("whistle")
 
         frmGameScreen.imgRef.Image = frmGameScreen.imgRef_timeout.Image
         frmGameScreen.imgRef.Visible = True
@@ -145,7 +133,7 @@ Partial Public Class CGameEngine
 			Game.IsDeadball = True
 
 			' Update PBP
-			frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & vbNewLine & "Timeout called by " & Team(0).SchoolName & "."
+			frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & vbNewLine & "Timeout called by " & Teams(0).SchoolName & "."
 			frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
 			frmGameScreen.txtPBP.ScrollToCaret()
 		ElseIf TimeOutTeam = 1 Then
@@ -189,7 +177,7 @@ Partial Public Class CGameEngine
 			Game.IsDeadball = True
 
 			' Update PBP
-			frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & vbNewLine & "Timeout called by " & Team(1).SchoolName & "."
+			frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & vbNewLine & "Timeout called by " & Teams(1).SchoolName & "."
 			frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
 			frmGameScreen.txtPBP.ScrollToCaret()
 
@@ -206,7 +194,7 @@ Partial Public Class CGameEngine
 		'Reset all energy ratings
 		'Code to reset the energy ratings on the screen due to a foul out or injury
 		For x = 0 To 1
-			For i = 1 To Team(x).NumPlayers
+			For i = 1 To Teams(x).NumPlayers
 
 				For j = 1 To 5
 
@@ -214,9 +202,9 @@ Partial Public Class CGameEngine
 					' CurrentlyCalled entry before recovery, so both copies start the 3% gain from
 					' the same value. Matching is by PlayerID, and an entry with no match on court
 					' keeps its own values.
-					If CurrentlyCalled(x, i).PlayerID = Players(x, j).PlayerID Then
-						CurrentlyCalled(x, i) = Players(x, j)
-						CurrentlyCalledStats(x, i) = TeamStats(x, j)
+					If TeamRosters(x, i).PlayerID = CourtPlayers(x, j).PlayerID Then
+						TeamRosters(x, i) = CourtPlayers(x, j)
+						BoxScores(x, i) = CourtStats(x, j)
 					End If
 
 				Next j
@@ -230,10 +218,10 @@ Partial Public Class CGameEngine
 				' Int truncates the 3% gain. 80 becomes Int(82.4) = 82, while any whole energy
 				' below 34 stays the same because its gain is under one point. Every on-court
 				' player is then capped at MaxHealth, injured or not.
-				Players(x, i).Rating_CurrentEnergy = Int(Players(x, i).Rating_CurrentEnergy * 1.03)
+				CourtPlayers(x, i).Rating_CurrentEnergy = Int(CourtPlayers(x, i).Rating_CurrentEnergy * 1.03)
 				' Just in case someone has maxed out at 496...
 
-				If Players(x, i).Rating_CurrentEnergy > Players(x, i).Rating_MaxHealth Then Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_MaxHealth
+				If CourtPlayers(x, i).Rating_CurrentEnergy > CourtPlayers(x, i).Rating_MaxHealth Then CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_MaxHealth
 			Next i
 
 
@@ -242,11 +230,11 @@ Partial Public Class CGameEngine
 
 		'Calc next block energy
 		For x = 0 To 1
-			For i = 1 To Team(x).NumPlayers
-				CurrentlyCalled(x, i).Rating_CurrentEnergy = Int(CurrentlyCalled(x, i).Rating_CurrentEnergy * 1.03)
+			For i = 1 To Teams(x).NumPlayers
+				TeamRosters(x, i).Rating_CurrentEnergy = Int(TeamRosters(x, i).Rating_CurrentEnergy * 1.03)
 				' Just in case someone has maxed out at 496...
 
-				If CurrentlyCalled(x, i).Rating_CurrentEnergy > CurrentlyCalled(x, i).Rating_MaxHealth Then CurrentlyCalled(x, i).Rating_CurrentEnergy = CurrentlyCalled(x, i).Rating_MaxHealth
+				If TeamRosters(x, i).Rating_CurrentEnergy > TeamRosters(x, i).Rating_MaxHealth Then TeamRosters(x, i).Rating_CurrentEnergy = TeamRosters(x, i).Rating_MaxHealth
 			Next i
 		Next x
 
@@ -254,26 +242,26 @@ Partial Public Class CGameEngine
 		For x = 0 To 1
 
 			For i = 1 To 5
-				If Players(x, i).InjuryID > 0 Then
-					If Players(x, i).Rating_CurrentEnergy > Players(x, i).Rating_MaxHealth Then
-						Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_MaxHealth
+				If CourtPlayers(x, i).InjuryID > 0 Then
+					If CourtPlayers(x, i).Rating_CurrentEnergy > CourtPlayers(x, i).Rating_MaxHealth Then
+						CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_MaxHealth
 					End If
 				End If
 
 
-				If CurrentlyCalled(x, i).Rating_CurrentEnergy > 100 Then
-					CurrentlyCalled(x, i).Rating_CurrentEnergy = 100
-				ElseIf CurrentlyCalled(x, i).Rating_CurrentEnergy < 0 Then 
-					CurrentlyCalled(x, i).Rating_CurrentEnergy = 0
+				If TeamRosters(x, i).Rating_CurrentEnergy > 100 Then
+					TeamRosters(x, i).Rating_CurrentEnergy = 100
+				ElseIf TeamRosters(x, i).Rating_CurrentEnergy < 0 Then 
+					TeamRosters(x, i).Rating_CurrentEnergy = 0
 				End If
 			Next i
 		Next x
 		For x = 0 To 1
 
-			For i = 1 To Team(x).NumPlayers
-				If CurrentlyCalled(x, i).InjuryID > 0 Then
-					If CurrentlyCalled(x, i).Rating_CurrentEnergy > CurrentlyCalled(x, i).Rating_MaxHealth Then
-						CurrentlyCalled(x, i).Rating_CurrentEnergy = CurrentlyCalled(x, i).Rating_MaxHealth
+			For i = 1 To Teams(x).NumPlayers
+				If TeamRosters(x, i).InjuryID > 0 Then
+					If TeamRosters(x, i).Rating_CurrentEnergy > TeamRosters(x, i).Rating_MaxHealth Then
+						TeamRosters(x, i).Rating_CurrentEnergy = TeamRosters(x, i).Rating_MaxHealth
 					End If
 				End If
 
@@ -298,55 +286,55 @@ Partial Public Class CGameEngine
 					' A difference of exactly 2 splits plays 1 and 2 evenly.
 					If Game.Minutes = 0 And Game.Seconds < 30 Then
 						If Game.ScoreAway - Game.ScoreHome = 3 Or RiskyShot(0).CheckState = System.Windows.Forms.CheckState.Checked Then
-							Team(0).PlayCalled = 3
+							Teams(0).PlayCalled = 3
 						ElseIf Game.ScoreAway - Game.ScoreHome = 2 Then 
 							If lRoll > 50 Then
-								Team(0).PlayCalled = 1
+								Teams(0).PlayCalled = 1
 							Else
-								Team(0).PlayCalled = 2
+								Teams(0).PlayCalled = 2
 							End If
 						ElseIf lRoll > 60 Then 
-							Team(0).PlayCalled = 1
+							Teams(0).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(0).PlayCalled = 2
+							Teams(0).PlayCalled = 2
 						Else
-							Team(0).PlayCalled = 3
+							Teams(0).PlayCalled = 3
 						End If
 					Else
 						' lRoll runs 1 to 100. Above 60 gives play 1 (40%), 21 to 60 gives play 2
 						' (40%), and 20 or less gives play 3 (20%).
 						If lRoll > 60 Then
-							Team(0).PlayCalled = 1
+							Teams(0).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(0).PlayCalled = 2
+							Teams(0).PlayCalled = 2
 						Else
-							Team(0).PlayCalled = 3
+							Teams(0).PlayCalled = 3
 						End If
 					End If
 				Else
 					If Game.Minutes = 0 And Game.Seconds < 30 Then
 						If Game.ScoreHome - Game.ScoreAway = 3 Or RiskyShot(0).CheckState = System.Windows.Forms.CheckState.Checked Then
-							Team(0).PlayCalled = 3
+							Teams(0).PlayCalled = 3
 						ElseIf Game.ScoreHome - Game.ScoreAway = 2 Then 
 							If lRoll > 50 Then
-								Team(0).PlayCalled = 1
+								Teams(0).PlayCalled = 1
 							Else
-								Team(0).PlayCalled = 2
+								Teams(0).PlayCalled = 2
 							End If
 						ElseIf lRoll > 60 Then 
-							Team(0).PlayCalled = 1
+							Teams(0).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(0).PlayCalled = 2
+							Teams(0).PlayCalled = 2
 						Else
-							Team(0).PlayCalled = 3
+							Teams(0).PlayCalled = 3
 						End If
 					Else
 						If lRoll > 60 Then
-							Team(0).PlayCalled = 1
+							Teams(0).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(0).PlayCalled = 2
+							Teams(0).PlayCalled = 2
 						Else
-							Team(0).PlayCalled = 3
+							Teams(0).PlayCalled = 3
 						End If
 					End If
 				End If
@@ -359,14 +347,14 @@ Partial Public Class CGameEngine
 
 				' Plays 1 and 2 weight the shooter choice by Rating_Scoring, and play 3 weights it
 				' by Rating_PrefPerim.
-				If Team(0).PlayCalled < 3 Then
+				If Teams(0).PlayCalled < 3 Then
 					For x = 1 To 5
-                        lRatings(x) = Players(Game.Possession, x).Rating_Scoring
+                        lRatings(x) = CourtPlayers(Game.Possession, x).Rating_Scoring
                         lRatingTotal = lRatingTotal + lRatings(x)
                     Next x
 				Else
 					For x = 1 To 5
-						lRatings(x) = Players(Game.Possession, x).Rating_PrefPerim
+						lRatings(x) = CourtPlayers(Game.Possession, x).Rating_PrefPerim
 						lRatingTotal = lRatingTotal + lRatings(x)
 					Next x
 				End If
@@ -387,15 +375,15 @@ Partial Public Class CGameEngine
 				Next x
 
 				If lRoll <= lRatings2(1) Then
-					Team(0).PlayerCalled(2) = 1
+					Teams(0).PlayerCalled(2) = 1
 				ElseIf lRoll <= lRatings2(1) + lRatings2(2) Then 
-					Team(0).PlayerCalled(2) = 2
+					Teams(0).PlayerCalled(2) = 2
 				ElseIf lRoll <= lRatings2(1) + lRatings2(2) + lRatings2(3) Then 
-					Team(0).PlayerCalled(2) = 3
+					Teams(0).PlayerCalled(2) = 3
 				ElseIf lRoll <= lRatings2(1) + lRatings2(2) + lRatings2(3) + lRatings2(4) Then 
-					Team(0).PlayerCalled(2) = 4
+					Teams(0).PlayerCalled(2) = 4
 				Else
-					Team(0).PlayerCalled(2) = 5
+					Teams(0).PlayerCalled(2) = 5
 				End If
 
 				lBestRating = 0
@@ -404,17 +392,17 @@ Partial Public Class CGameEngine
                 ' The shooter's spot is skipped. The strict greater-than gives ties to the lower
                 ' spot.
                 For x = 1 To 5
-                    If Players(Game.Possession, x).Rating_Passing > lBestRating And x <> Team(0).PlayerCalled(2) Then
-                        lBestRating = Players(Game.Possession, x).Rating_Passing
+                    If CourtPlayers(Game.Possession, x).Rating_Passing > lBestRating And x <> Teams(0).PlayerCalled(2) Then
+                        lBestRating = CourtPlayers(Game.Possession, x).Rating_Passing
                         lBestRatingSpot = x
                     End If
                 Next x
 
-                Team(0).PlayerCalled(1) = Players(Game.Possession, lBestRatingSpot).PlayerID
+                Teams(0).PlayerCalled(1) = CourtPlayers(Game.Possession, lBestRatingSpot).PlayerID
 				' PlayerCalled(2) held a court spot (1 to 5) up to here. The passer loop above
 				' compares against that spot, so it has to run before this line turns it into a
 				' PlayerID.
-				Team(0).PlayerCalled(2) = Players(Game.Possession, Team(0).PlayerCalled(2)).PlayerID
+				Teams(0).PlayerCalled(2) = CourtPlayers(Game.Possession, Teams(0).PlayerCalled(2)).PlayerID
 
 			End If
 
@@ -426,53 +414,53 @@ Partial Public Class CGameEngine
 				If Game.Possession = 0 Then
 					If Game.Minutes = 0 And Game.Seconds < 30 Then
 						If Game.ScoreAway - Game.ScoreHome = 3 Or RiskyShot(1).CheckState = System.Windows.Forms.CheckState.Checked Then
-							Team(1).PlayCalled = 3
+							Teams(1).PlayCalled = 3
 						ElseIf Game.ScoreAway - Game.ScoreHome = 2 Then 
 							If lRoll > 50 Then
-								Team(1).PlayCalled = 1
+								Teams(1).PlayCalled = 1
 							Else
-								Team(1).PlayCalled = 2
+								Teams(1).PlayCalled = 2
 							End If
 						ElseIf lRoll > 60 Then 
-							Team(1).PlayCalled = 1
+							Teams(1).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(1).PlayCalled = 2
+							Teams(1).PlayCalled = 2
 						Else
-							Team(1).PlayCalled = 3
+							Teams(1).PlayCalled = 3
 						End If
 					Else
 						If lRoll > 60 Then
-							Team(1).PlayCalled = 1
+							Teams(1).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(1).PlayCalled = 2
+							Teams(1).PlayCalled = 2
 						Else
-							Team(1).PlayCalled = 3
+							Teams(1).PlayCalled = 3
 						End If
 					End If
 				Else
 					If Game.Minutes = 0 And Game.Seconds < 30 Then
 						If Game.ScoreHome - Game.ScoreAway = 3 Or RiskyShot(1).CheckState = System.Windows.Forms.CheckState.Checked Then
-							Team(1).PlayCalled = 3
+							Teams(1).PlayCalled = 3
 						ElseIf Game.ScoreHome - Game.ScoreAway = 2 Then 
 							If lRoll > 50 Then
-								Team(1).PlayCalled = 1
+								Teams(1).PlayCalled = 1
 							Else
-								Team(1).PlayCalled = 2
+								Teams(1).PlayCalled = 2
 							End If
 						ElseIf lRoll > 60 Then 
-							Team(1).PlayCalled = 1
+							Teams(1).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(1).PlayCalled = 2
+							Teams(1).PlayCalled = 2
 						Else
-							Team(1).PlayCalled = 3
+							Teams(1).PlayCalled = 3
 						End If
 					Else
 						If lRoll > 60 Then
-							Team(1).PlayCalled = 1
+							Teams(1).PlayCalled = 1
 						ElseIf lRoll > 20 Then 
-							Team(1).PlayCalled = 2
+							Teams(1).PlayCalled = 2
 						Else
-							Team(1).PlayCalled = 3
+							Teams(1).PlayCalled = 3
 						End If
 					End If
 				End If
@@ -483,14 +471,14 @@ Partial Public Class CGameEngine
 				lRoll = Int(100 * Rnd()) + 1
 
 
-				If Team(1).PlayCalled < 3 Then
+				If Teams(1).PlayCalled < 3 Then
 					For x = 1 To 5
-                        lRatings(x) = Players(Game.Possession, x).Rating_Scoring
+                        lRatings(x) = CourtPlayers(Game.Possession, x).Rating_Scoring
                         lRatingTotal = lRatingTotal + lRatings(x)
                     Next x
 				Else
 					For x = 1 To 5
-						lRatings(x) = Players(Game.Possession, x).Rating_PrefPerim
+						lRatings(x) = CourtPlayers(Game.Possession, x).Rating_PrefPerim
 						lRatingTotal = lRatingTotal + lRatings(x)
 					Next x
 				End If
@@ -505,15 +493,15 @@ Partial Public Class CGameEngine
 
 
 				If lRoll <= lRatings2(1) Then
-					Team(1).PlayerCalled(2) = 1
+					Teams(1).PlayerCalled(2) = 1
 				ElseIf lRoll <= lRatings2(1) + lRatings2(2) Then 
-					Team(1).PlayerCalled(2) = 2
+					Teams(1).PlayerCalled(2) = 2
 				ElseIf lRoll <= lRatings2(1) + lRatings2(2) + lRatings2(3) Then 
-					Team(1).PlayerCalled(2) = 3
+					Teams(1).PlayerCalled(2) = 3
 				ElseIf lRoll <= lRatings2(1) + lRatings2(2) + lRatings2(3) + lRatings2(4) Then 
-					Team(1).PlayerCalled(2) = 4
+					Teams(1).PlayerCalled(2) = 4
 				Else
-					Team(1).PlayerCalled(2) = 5
+					Teams(1).PlayerCalled(2) = 5
 				End If
 
                 lBestRating = 0
@@ -521,14 +509,14 @@ Partial Public Class CGameEngine
 
 
                 For x = 1 To 5
-                    If Players(Game.Possession, x).Rating_Passing > lBestRating And x <> Team(1).PlayerCalled(2) Then
-                        lBestRating = Players(Game.Possession, x).Rating_Passing
+                    If CourtPlayers(Game.Possession, x).Rating_Passing > lBestRating And x <> Teams(1).PlayerCalled(2) Then
+                        lBestRating = CourtPlayers(Game.Possession, x).Rating_Passing
                         lBestRatingSpot = x
                     End If
                 Next x
 
-                Team(1).PlayerCalled(1) = Players(Game.Possession, lBestRatingSpot).PlayerID
-                Team(1).PlayerCalled(2) = Players(Game.Possession, Team(1).PlayerCalled(2)).PlayerID
+                Teams(1).PlayerCalled(1) = CourtPlayers(Game.Possession, lBestRatingSpot).PlayerID
+                Teams(1).PlayerCalled(2) = CourtPlayers(Game.Possession, Teams(1).PlayerCalled(2)).PlayerID
 
             End If
 		End If
@@ -548,10 +536,10 @@ Partial Public Class CGameEngine
 		For i = 1 To 5
 			' Each label sits 8 px right of and 68 px below its player's picture, so this must run
 			' after the pictures are moved.
-			LabelVisitor(i).Left = picVisitor(i).Left + 8
-			LabelVisitor(i).Top = picVisitor(i).Top + 68
-			LabelHome(i).Left = picHome(i).Left + 8
-			LabelHome(i).Top = picHome(i).Top + 68
+			LabelVisitor(i).Left = PlayerImagesAway(i).Left + 8
+			LabelVisitor(i).Top = PlayerImagesAway(i).Top + 68
+			LabelHome(i).Left = PlayerImagesHome(i).Left + 8
+			LabelHome(i).Top = PlayerImagesHome(i).Top + 68
 		Next i
 
 	End Sub
@@ -565,34 +553,34 @@ Partial Public Class CGameEngine
         ' the higher table. Passing 65 gives 25% here and 8% in the other table. An assist from a
         ' rating of 90 or above is never dropped.
         If ThreesOrTwos = 1 Then
-            If Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 90 Then
+            If CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 90 Then
                 lPlayerGroup = 0 'perennial assists leader
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 80 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 80 Then
                 lPlayerGroup = 15
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 70 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 70 Then
                 lPlayerGroup = 20
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 60 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 60 Then
                 lPlayerGroup = 25
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 50 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 50 Then
                 lPlayerGroup = 30
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 40 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 40 Then
                 lPlayerGroup = 35
             Else
                 lPlayerGroup = 40
             End If
 
         Else
-            If Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 90 Then
+            If CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 90 Then
                 lPlayerGroup = 0 'perennial assists leader
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 80 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 80 Then
                 lPlayerGroup = 0
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 70 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 70 Then
                 lPlayerGroup = 4
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 60 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 60 Then
                 lPlayerGroup = 8
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 50 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 50 Then
                 lPlayerGroup = 13
-            ElseIf Players(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 40 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 40 Then
                 lPlayerGroup = 17
             Else
                 lPlayerGroup = 26
@@ -615,36 +603,36 @@ Partial Public Class CGameEngine
             ' VB evaluates And before Or, so this reads Possession = x Or (Defenders = x And
             ' DefensePressure < 4). Only a defense with pressure 4 or higher falls to the Else
             ' branch, which uses larger factors.
-            If Game.Possession = x Or Game.Defenders = x And Play.DefensePressure < 4 Then
+            If Game.Possession = x Or Game.Defenders = x And PlayCall.DefensePressure < 4 Then
                 For i = 1 To 5
                     ' All players on court tire more quickly
 
-                    If Players(x, i).Rating_Scoring > 30 Then
+                    If CourtPlayers(x, i).Rating_Scoring > 30 Then
                         ' DefenseSet values 6 through 9 take the larger factor of each pair.
-                        If Play.DefenseSet >= 6 And Play.DefenseSet <= 9 Then
+                        If PlayCall.DefenseSet >= 6 And PlayCall.DefenseSet <= 9 Then
                             ' Drain is 9 * (0.075 - energy * endurance / 150000) * factor. Energy
                             ' 100 with endurance 75 gives 0.075 - 0.05 = 0.025, times 9 is 0.225,
                             ' times 1.66 is about 0.37. Once energy times endurance exceeds 11250
                             ' the bracket turns negative and the player gains energy instead.
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * (((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 1.66)))
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * (((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 1.66)))
                         Else
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 1.15))
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 1.15))
                         End If
 
-                        If Players(x, i).Rating_CurrentEnergy < 0 Then Players(x, i).Rating_CurrentEnergy = 0
+                        If CourtPlayers(x, i).Rating_CurrentEnergy < 0 Then CourtPlayers(x, i).Rating_CurrentEnergy = 0
 
                     Else
                         ' Weak defensive players also tire more quickly
 
-                        If Play.DefenseSet >= 6 And Play.DefenseSet <= 9 Then
+                        If PlayCall.DefenseSet >= 6 And PlayCall.DefenseSet <= 9 Then
                             ' Players with Rating_Scoring of 30 or less use the higher factor in
                             ' each case.
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 1.92))
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 1.92))
                         Else
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 1.41))
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 1.41))
                         End If
 
-                        If Players(x, i).Rating_CurrentEnergy < 0 Then Players(x, i).Rating_CurrentEnergy = 0
+                        If CourtPlayers(x, i).Rating_CurrentEnergy < 0 Then CourtPlayers(x, i).Rating_CurrentEnergy = 0
 
                     End If
                 Next i
@@ -652,22 +640,22 @@ Partial Public Class CGameEngine
             Else
                 For i = 1 To 5
 
-                    If Players(x, i).Rating_Scoring > 30 Then
-                        If Play.DefenseSet >= 6 And Play.DefenseSet <= 9 Then
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 3.07))
+                    If CourtPlayers(x, i).Rating_Scoring > 30 Then
+                        If PlayCall.DefenseSet >= 6 And PlayCall.DefenseSet <= 9 Then
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 3.07))
                         Else
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 1.54))
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 1.54))
                         End If
 
-                        If Players(x, i).Rating_CurrentEnergy < 0 Then Players(x, i).Rating_CurrentEnergy = 0
+                        If CourtPlayers(x, i).Rating_CurrentEnergy < 0 Then CourtPlayers(x, i).Rating_CurrentEnergy = 0
                     Else
-                        If Play.DefenseSet >= 6 And Play.DefenseSet <= 9 Then
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 3.71))
+                        If PlayCall.DefenseSet >= 6 And PlayCall.DefenseSet <= 9 Then
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 3.71))
                         Else
-                            Players(x, i).Rating_CurrentEnergy = Players(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (Players(x, i).Rating_CurrentEnergy * Players(x, i).Rating_Endurance) / 150000) * 1.92))
+                            CourtPlayers(x, i).Rating_CurrentEnergy = CourtPlayers(x, i).Rating_CurrentEnergy - (9 * ((0.075 - (CourtPlayers(x, i).Rating_CurrentEnergy * CourtPlayers(x, i).Rating_Endurance) / 150000) * 1.92))
                         End If
 
-                        If Players(x, i).Rating_CurrentEnergy < 0 Then Players(x, i).Rating_CurrentEnergy = 0
+                        If CourtPlayers(x, i).Rating_CurrentEnergy < 0 Then CourtPlayers(x, i).Rating_CurrentEnergy = 0
                     End If
                 Next i
 
@@ -677,43 +665,43 @@ Partial Public Class CGameEngine
 
 
         For x = 0 To 1
-            For i = 1 To Team(x).NumPlayers
+            For i = 1 To Teams(x).NumPlayers
 
-                If CurrentlyCalled(x, i).Rating_Scoring > 30 Then
+                If TeamRosters(x, i).Rating_Scoring > 30 Then
                     ' CurrentlyCalled entries recover with the same bracket as the drain, using
                     ' factor 2 when Rating_Scoring is above 30 and 1.2 otherwise. Energy 50 with
                     ' endurance 60 gains 9 * (0.075 - 0.02) * 2 = 0.99.
-                    CurrentlyCalled(x, i).Rating_CurrentEnergy = CurrentlyCalled(x, i).Rating_CurrentEnergy + (9 * ((0.075 - (CurrentlyCalled(x, i).Rating_CurrentEnergy * CurrentlyCalled(x, i).Rating_Endurance) / 150000) * 2))
+                    TeamRosters(x, i).Rating_CurrentEnergy = TeamRosters(x, i).Rating_CurrentEnergy + (9 * ((0.075 - (TeamRosters(x, i).Rating_CurrentEnergy * TeamRosters(x, i).Rating_Endurance) / 150000) * 2))
                 Else
-                    CurrentlyCalled(x, i).Rating_CurrentEnergy = CurrentlyCalled(x, i).Rating_CurrentEnergy + (9 * ((0.075 - (CurrentlyCalled(x, i).Rating_CurrentEnergy * CurrentlyCalled(x, i).Rating_Endurance) / 150000) * 1.2))
+                    TeamRosters(x, i).Rating_CurrentEnergy = TeamRosters(x, i).Rating_CurrentEnergy + (9 * ((0.075 - (TeamRosters(x, i).Rating_CurrentEnergy * TeamRosters(x, i).Rating_Endurance) / 150000) * 1.2))
 
 
                 End If
 
-                If CurrentlyCalled(x, i).Rating_CurrentEnergy > 100 Then
-                    CurrentlyCalled(x, i).Rating_CurrentEnergy = 100
-                ElseIf CurrentlyCalled(x, i).Rating_CurrentEnergy < 0 Then 
-                    CurrentlyCalled(x, i).Rating_CurrentEnergy = 0
+                If TeamRosters(x, i).Rating_CurrentEnergy > 100 Then
+                    TeamRosters(x, i).Rating_CurrentEnergy = 100
+                ElseIf TeamRosters(x, i).Rating_CurrentEnergy < 0 Then 
+                    TeamRosters(x, i).Rating_CurrentEnergy = 0
                 End If
             Next i
         Next x
 
         For x = 0 To 1
-            For i = 1 To Team(x).NumPlayers
+            For i = 1 To Teams(x).NumPlayers
 
 
                 ' Injured players are capped at MaxHealth first and then at 0 to 100, so the
                 ' tighter of the two limits wins.
-                If CurrentlyCalled(x, i).InjuryID > 0 Then
-                    If CurrentlyCalled(x, i).Rating_CurrentEnergy > CurrentlyCalled(x, i).Rating_MaxHealth Then
-                        CurrentlyCalled(x, i).Rating_CurrentEnergy = CurrentlyCalled(x, i).Rating_MaxHealth
+                If TeamRosters(x, i).InjuryID > 0 Then
+                    If TeamRosters(x, i).Rating_CurrentEnergy > TeamRosters(x, i).Rating_MaxHealth Then
+                        TeamRosters(x, i).Rating_CurrentEnergy = TeamRosters(x, i).Rating_MaxHealth
                     End If
                 End If
 
-                If CurrentlyCalled(x, i).Rating_CurrentEnergy > 100 Then
-                    CurrentlyCalled(x, i).Rating_CurrentEnergy = 100
-                ElseIf CurrentlyCalled(x, i).Rating_CurrentEnergy < 0 Then 
-                    CurrentlyCalled(x, i).Rating_CurrentEnergy = 0
+                If TeamRosters(x, i).Rating_CurrentEnergy > 100 Then
+                    TeamRosters(x, i).Rating_CurrentEnergy = 100
+                ElseIf TeamRosters(x, i).Rating_CurrentEnergy < 0 Then 
+                    TeamRosters(x, i).Rating_CurrentEnergy = 0
                 End If
             Next i
         Next x

@@ -1,6 +1,4 @@
 Partial Public Class CGameEngine
-	Private gPlayBuild As String
-	Private PlayBook As EVBEMEX.CGameEngine.PlayBookType
 
     ''' <summary>
     ''' The argument picks the play type, not a stage; values outside 1 to 7 leave PlayBook
@@ -11,80 +9,80 @@ Partial Public Class CGameEngine
 
         If iPlaystage = 1 Then
             ' Go back to Huddle.
-            PlayBook.OffenseSet = 0
-            PlayBook.PlayStage = 1
+            PlayCall.OffenseSet = 0
+            PlayCall.PlayStage = 1
         ElseIf iPlaystage = 2 Then
             ' 'Reverse' Play Screen
-            PlayBook.PlayStage = 1
+            PlayCall.PlayStage = 1
             ' Swaps versions 1 and 2, and 3 and 4, so the play runs mirrored; any other version is
             ' kept.
-            If PlayBook.PlayVersion = 1 Then
-                PlayBook.PlayVersion = 2
-            ElseIf PlayBook.PlayVersion = 2 Then
-                PlayBook.PlayVersion = 1
-            ElseIf PlayBook.PlayVersion = 3 Then
-                PlayBook.PlayVersion = 4
-            ElseIf PlayBook.PlayVersion = 4 Then
-                PlayBook.PlayVersion = 3
+            If PlayCall.PlayVersion = 1 Then
+                PlayCall.PlayVersion = 2
+            ElseIf PlayCall.PlayVersion = 2 Then
+                PlayCall.PlayVersion = 1
+            ElseIf PlayCall.PlayVersion = 3 Then
+                PlayCall.PlayVersion = 4
+            ElseIf PlayCall.PlayVersion = 4 Then
+                PlayCall.PlayVersion = 3
             End If
         ElseIf iPlaystage = 3 Then
             ' Shoot
-            If PlayBook.PlayVersion = 1 Then
+            If PlayCall.PlayVersion = 1 Then
                 ' Only versions 1 and 2 go on to stage 2, with the version swapped.
-                PlayBook.PlayStage = 2
-                PlayBook.PlayVersion = 2
-            ElseIf PlayBook.PlayVersion = 2 Then
-                PlayBook.PlayStage = 2
-                PlayBook.PlayVersion = 1
+                PlayCall.PlayStage = 2
+                PlayCall.PlayVersion = 2
+            ElseIf PlayCall.PlayVersion = 2 Then
+                PlayCall.PlayStage = 2
+                PlayCall.PlayVersion = 1
             Else
                 ' Don't Shoot
-                PlayBook.OffenseSet = 0
-                PlayBook.PlayStage = 1
+                PlayCall.OffenseSet = 0
+                PlayCall.PlayStage = 1
             End If
 
         ElseIf iPlaystage = 4 Then
             ' Screens
-            If PlayBook.PlayVersion = 1 Then
+            If PlayCall.PlayVersion = 1 Then
                 ' Versions cycle 1, 2, 3, 4 and back to 1, while the stage alternates between 1
                 ' and 2.
-                PlayBook.PlayStage = 1
-                PlayBook.PlayVersion = 2
-            ElseIf PlayBook.PlayVersion = 2 Then
-                PlayBook.PlayStage = 2
-                PlayBook.PlayVersion = 3
-            ElseIf PlayBook.PlayVersion = 3 Then
-                PlayBook.PlayStage = 1
-                PlayBook.PlayVersion = 4
-            ElseIf PlayBook.PlayVersion = 4 Then
-                PlayBook.PlayStage = 2
-                PlayBook.PlayVersion = 1
+                PlayCall.PlayStage = 1
+                PlayCall.PlayVersion = 2
+            ElseIf PlayCall.PlayVersion = 2 Then
+                PlayCall.PlayStage = 2
+                PlayCall.PlayVersion = 3
+            ElseIf PlayCall.PlayVersion = 3 Then
+                PlayCall.PlayStage = 1
+                PlayCall.PlayVersion = 4
+            ElseIf PlayCall.PlayVersion = 4 Then
+                PlayCall.PlayStage = 2
+                PlayCall.PlayVersion = 1
             End If
         ElseIf iPlaystage = 5 Then
             ' Cut
-            If PlayBook.PlayVersion = 1 Then
-                PlayBook.PlayStage = 1
-            ElseIf PlayBook.PlayVersion = 2 Then
-                PlayBook.PlayStage = 1
+            If PlayCall.PlayVersion = 1 Then
+                PlayCall.PlayStage = 1
+            ElseIf PlayCall.PlayVersion = 2 Then
+                PlayCall.PlayStage = 1
             Else
                 ' Don't Shoot
-                PlayBook.OffenseSet = 0
-                PlayBook.PlayStage = 1
+                PlayCall.OffenseSet = 0
+                PlayCall.PlayStage = 1
             End If
         ElseIf iPlaystage = 6 Then
             ' U Cut
 
             ' Always stage 1 with screens.
-            PlayBook.PlayStage = 1
+            PlayCall.PlayStage = 1
             Dim tVersion As Short
 
             ' Rnd is in [0, 1), so this gives 1 to 4; for example, Rnd 0.6 gives Int(2.4) + 1 = 3.
             tVersion = CShort(Int(4 * Rnd()) + 1)
-            PlayBook.PlayVersion = tVersion
+            PlayCall.PlayVersion = tVersion
         ElseIf iPlaystage = 7 Then
             ' 2-ball.
             ' Go back to Huddle.
-            PlayBook.OffenseSet = 0
-            PlayBook.PlayStage = 1
+            PlayCall.OffenseSet = 0
+            PlayCall.PlayStage = 1
         End If
     End Sub
 
@@ -94,11 +92,11 @@ Partial Public Class CGameEngine
 
         ' Move other Players
 
-        If gPlayBuild = "Start1211" Or gPlayBuild = "Reverse1211" Or gPlayBuild = "Start1222" Or gPlayBuild = "Reverse122" Or gPlayBuild = "Start221" Or gPlayBuild = "Reverse221" Or gPlayBuild = "StartHCTrap" Then
+        If MoveName = "Start1211" Or MoveName = "Reverse1211" Or MoveName = "Start1222" Or MoveName = "Reverse122" Or MoveName = "Start221" Or MoveName = "Reverse221" Or MoveName = "StartHCTrap" Then
             ' Move the other players.
             MoveOtherPlayers_Adv1211(iStep)
         Else
-            MoveOtherPlayers(iStep)
+            hmo(iStep)
         End If
 
         With frmGameScreen

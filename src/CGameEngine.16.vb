@@ -31,9 +31,9 @@ Partial Public Class CGameEngine
         ' "HCFB" is rewritten to "HC" in the shared field. So only the first tick of that sequence
         ' snaps the ball to the carrier through foundit. Later ticks ease the ball the same way as
         ' plain "HC".
-        If hig = "HCFB" Then
+        If MoveName = "HCFB" Then
             foundit = True
-            hig = "HC"
+            MoveName = "HC"
         Else
             foundit = False
         End If
@@ -45,10 +45,10 @@ Partial Public Class CGameEngine
             Team0Top(LLL) = 0
             Team1Left(LLL) = 0
             Team1Top(LLL) = 0
-            hjt(LLL).Visible = False
-            hju(LLL).Visible = False
-            hjv(LLL).Visible = False
-            hjw(LLL).Visible = False
+            PlayerImagesHome(LLL).Visible = False
+            PlayerImagesAway(LLL).Visible = False
+            LabelHome(LLL).Visible = False
+            LabelVisitor(LLL).Visible = False
         Next
         frmGameScreen.imgBall.Visible = False
         Ball_x = 0
@@ -58,10 +58,10 @@ Partial Public Class CGameEngine
         If StepNo = 1 Then
             frmGameScreen.Timer1.Enabled = False
         End If
-        If hig = "JumpBall" Then
+        If MoveName = "JumpBall" Then
 
             'adjust the ball
-            If hjn.Possession = 0 Then
+            If Game.Possession = 0 Then
                 frmGameScreen.imgBall.Top = 312
                 frmGameScreen.imgBall.Left = frmGameScreen.imgBall.Left + Int((673 - frmGameScreen.imgBall.Left) * (StepNo / (MoveStep)))
             Else
@@ -69,29 +69,29 @@ Partial Public Class CGameEngine
                 frmGameScreen.imgBall.Left = frmGameScreen.imgBall.Left - Int((frmGameScreen.imgBall.Left - 341) * (StepNo / (MoveStep)))
             End If
 
-        ElseIf hig = "HC" Then
+        ElseIf MoveName = "HC" Then
 
             ' Half picks the court side, 1 or 2, passed to the coordinate lookups. Possession
             ' picks which team array gets offense coordinates. The third argument is 0 for team 1
             ' (hju) and 1 for team 0 (hjt). The fourth argument is 1 when Possession is 0, and 0
             ' when Possession is 1.
-            If hjn.Half = 1 Then
+            If Game.Half = 1 Then
 
-                If hjn.Possession = 1 Then
+                If Game.Possession = 1 Then
 
                     ' The location tables cover 16 court spots. Each entry holds the player slot
                     ' (1 to 5) standing there, and 0 means the spot is empty.
                     For LLL = 1 To 16
-                        If hjn.OffenseLocation(LLL) > 0 Then
-                            Team1Left(hjn.OffenseLocation(LLL)) = GetLeftCord(1, LLL, 0, 0)
-                            Team1Top(hjn.OffenseLocation(LLL)) = GetTopCord(1, LLL, 0, 0)
+                        If Game.OffenseLocation(LLL) > 0 Then
+                            Team1Left(Game.OffenseLocation(LLL)) = GetLeftCord(1, LLL, 0, 0)
+                            Team1Top(Game.OffenseLocation(LLL)) = GetTopCord(1, LLL, 0, 0)
                         End If
                     Next
 
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation(LLL) > 0 Then
-                            Team0Left(hjn.DefenseLocation(LLL)) = GetLeftCord(1, LLL, 1, 0)
-                            Team0Top(hjn.DefenseLocation(LLL)) = GetTopCord(1, LLL, 1, 0)
+                        If Game.DefenseLocation(LLL) > 0 Then
+                            Team0Left(Game.DefenseLocation(LLL)) = GetLeftCord(1, LLL, 1, 0)
+                            Team0Top(Game.DefenseLocation(LLL)) = GetTopCord(1, LLL, 1, 0)
                         End If
                     Next
 
@@ -99,34 +99,34 @@ Partial Public Class CGameEngine
                     ' Left and are split 12 px above and below its Top. This loop runs after the
                     ' single-defender loop, so its +12 replaces the Top that loop set.
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation2(LLL) > 0 Then
-                            Team0Left(hjn.DefenseLocation2(LLL)) = GetLeftCord(1, LLL, 1, 0)
-                            Team0Top(hjn.DefenseLocation2(LLL)) = GetTopCord(1, LLL, 1, 0) - 12
-                            If hjn.DefenseLocation(LLL) > 0 Then Team0Top(hjn.DefenseLocation(LLL)) = GetTopCord(1, LLL, 1, 0) + 12
+                        If Game.DefenseLocation2(LLL) > 0 Then
+                            Team0Left(Game.DefenseLocation2(LLL)) = GetLeftCord(1, LLL, 1, 0)
+                            Team0Top(Game.DefenseLocation2(LLL)) = GetTopCord(1, LLL, 1, 0) - 12
+                            If Game.DefenseLocation(LLL) > 0 Then Team0Top(Game.DefenseLocation(LLL)) = GetTopCord(1, LLL, 1, 0) + 12
                         End If
                     Next
 
                 Else
 
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation(LLL) > 0 Then
-                            Team1Left(hjn.DefenseLocation(LLL)) = GetLeftCord(1, LLL, 0, 1)
-                            Team1Top(hjn.DefenseLocation(LLL)) = GetTopCord(1, LLL, 0, 1)
+                        If Game.DefenseLocation(LLL) > 0 Then
+                            Team1Left(Game.DefenseLocation(LLL)) = GetLeftCord(1, LLL, 0, 1)
+                            Team1Top(Game.DefenseLocation(LLL)) = GetTopCord(1, LLL, 0, 1)
                         End If
                     Next
 
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation2(LLL) > 0 Then
-                            Team1Left(hjn.DefenseLocation2(LLL)) = GetLeftCord(1, LLL, 0, 1)
-                            Team1Top(hjn.DefenseLocation2(LLL)) = GetTopCord(1, LLL, 0, 1) - 12
-                            If hjn.DefenseLocation(LLL) > 0 Then Team1Top(hjn.DefenseLocation(LLL)) = GetTopCord(1, LLL, 0, 1) + 12
+                        If Game.DefenseLocation2(LLL) > 0 Then
+                            Team1Left(Game.DefenseLocation2(LLL)) = GetLeftCord(1, LLL, 0, 1)
+                            Team1Top(Game.DefenseLocation2(LLL)) = GetTopCord(1, LLL, 0, 1) - 12
+                            If Game.DefenseLocation(LLL) > 0 Then Team1Top(Game.DefenseLocation(LLL)) = GetTopCord(1, LLL, 0, 1) + 12
                         End If
                     Next
 
                     For LLL = 1 To 16
-                        If hjn.OffenseLocation(LLL) > 0 Then
-                            Team0Left(hjn.OffenseLocation(LLL)) = GetLeftCord(1, LLL, 1, 1)
-                            Team0Top(hjn.OffenseLocation(LLL)) = GetTopCord(1, LLL, 1, 1)
+                        If Game.OffenseLocation(LLL) > 0 Then
+                            Team0Left(Game.OffenseLocation(LLL)) = GetLeftCord(1, LLL, 1, 1)
+                            Team0Top(Game.OffenseLocation(LLL)) = GetTopCord(1, LLL, 1, 1)
                         End If
                     Next
 
@@ -136,59 +136,59 @@ Partial Public Class CGameEngine
                 For LLL = 1 To 16
                     ' The ball's target is the ball anchor of the spot that holds PlayerWithBall.
                     ' If no spot holds that player, Ball_x and Ball_y stay 0.
-                    If hjn.PlayerWithBall = hjn.OffenseLocation(LLL) Then
-                        Ball_x = GetLeftBallCord(1, LLL, hjn.Possession)
-                        Ball_y = GetTopBallCord(1, LLL, hjn.Possession)
+                    If Game.PlayerWithBall = Game.OffenseLocation(LLL) Then
+                        Ball_x = GetLeftBallCord(1, LLL, Game.Possession)
+                        Ball_y = GetTopBallCord(1, LLL, Game.Possession)
                     End If
                 Next
 
             Else
 
-                If hjn.Possession = 1 Then
+                If Game.Possession = 1 Then
 
                     For LLL = 1 To 16
-                        If hjn.OffenseLocation(LLL) > 0 Then
-                            Team1Left(hjn.OffenseLocation(LLL)) = GetLeftCord(2, LLL, 0, 0)
-                            Team1Top(hjn.OffenseLocation(LLL)) = GetTopCord(2, LLL, 0, 0)
+                        If Game.OffenseLocation(LLL) > 0 Then
+                            Team1Left(Game.OffenseLocation(LLL)) = GetLeftCord(2, LLL, 0, 0)
+                            Team1Top(Game.OffenseLocation(LLL)) = GetTopCord(2, LLL, 0, 0)
                         End If
                     Next
 
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation(LLL) > 0 Then
-                            Team0Left(hjn.DefenseLocation(LLL)) = GetLeftCord(2, LLL, 1, 0)
-                            Team0Top(hjn.DefenseLocation(LLL)) = GetTopCord(2, LLL, 1, 0)
+                        If Game.DefenseLocation(LLL) > 0 Then
+                            Team0Left(Game.DefenseLocation(LLL)) = GetLeftCord(2, LLL, 1, 0)
+                            Team0Top(Game.DefenseLocation(LLL)) = GetTopCord(2, LLL, 1, 0)
                         End If
                     Next
 
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation2(LLL) > 0 Then
-                            Team0Left(hjn.DefenseLocation2(LLL)) = GetLeftCord(2, LLL, 1, 0)
-                            Team0Top(hjn.DefenseLocation2(LLL)) = GetTopCord(2, LLL, 1, 0) - 12
-                            If hjn.DefenseLocation(LLL) > 0 Then Team0Top(hjn.DefenseLocation(LLL)) = GetTopCord(2, LLL, 1, 0) + 12
+                        If Game.DefenseLocation2(LLL) > 0 Then
+                            Team0Left(Game.DefenseLocation2(LLL)) = GetLeftCord(2, LLL, 1, 0)
+                            Team0Top(Game.DefenseLocation2(LLL)) = GetTopCord(2, LLL, 1, 0) - 12
+                            If Game.DefenseLocation(LLL) > 0 Then Team0Top(Game.DefenseLocation(LLL)) = GetTopCord(2, LLL, 1, 0) + 12
                         End If
                     Next
 
                 Else
 
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation(LLL) > 0 Then
-                            Team1Left(hjn.DefenseLocation(LLL)) = GetLeftCord(2, LLL, 0, 1)
-                            Team1Top(hjn.DefenseLocation(LLL)) = GetTopCord(2, LLL, 0, 1)
+                        If Game.DefenseLocation(LLL) > 0 Then
+                            Team1Left(Game.DefenseLocation(LLL)) = GetLeftCord(2, LLL, 0, 1)
+                            Team1Top(Game.DefenseLocation(LLL)) = GetTopCord(2, LLL, 0, 1)
                         End If
                     Next
 
                     For LLL = 1 To 16
-                        If hjn.DefenseLocation2(LLL) > 0 Then
-                            Team1Left(hjn.DefenseLocation2(LLL)) = GetLeftCord(2, LLL, 0, 1)
-                            Team1Top(hjn.DefenseLocation2(LLL)) = GetTopCord(2, LLL, 0, 1) - 12
-                            If hjn.DefenseLocation(LLL) > 0 Then Team1Top(hjn.DefenseLocation(LLL)) = GetTopCord(2, LLL, 0, 1) + 12
+                        If Game.DefenseLocation2(LLL) > 0 Then
+                            Team1Left(Game.DefenseLocation2(LLL)) = GetLeftCord(2, LLL, 0, 1)
+                            Team1Top(Game.DefenseLocation2(LLL)) = GetTopCord(2, LLL, 0, 1) - 12
+                            If Game.DefenseLocation(LLL) > 0 Then Team1Top(Game.DefenseLocation(LLL)) = GetTopCord(2, LLL, 0, 1) + 12
                         End If
                     Next
 
                     For LLL = 1 To 16
-                        If hjn.OffenseLocation(LLL) > 0 Then
-                            Team0Left(hjn.OffenseLocation(LLL)) = GetLeftCord(2, LLL, 1, 1)
-                            Team0Top(hjn.OffenseLocation(LLL)) = GetTopCord(2, LLL, 1, 1)
+                        If Game.OffenseLocation(LLL) > 0 Then
+                            Team0Left(Game.OffenseLocation(LLL)) = GetLeftCord(2, LLL, 1, 1)
+                            Team0Top(Game.OffenseLocation(LLL)) = GetTopCord(2, LLL, 1, 1)
                         End If
                     Next
 
@@ -196,41 +196,41 @@ Partial Public Class CGameEngine
 
                 'find the ball
                 For LLL = 1 To 16
-                    If hjn.PlayerWithBall = hjn.OffenseLocation(LLL) Then
-                        Ball_x = GetLeftBallCord(2, LLL, hjn.Possession)
-                        Ball_y = GetTopBallCord(2, LLL, hjn.Possession)
+                    If Game.PlayerWithBall = Game.OffenseLocation(LLL) Then
+                        Ball_x = GetLeftBallCord(2, LLL, Game.Possession)
+                        Ball_y = GetTopBallCord(2, LLL, Game.Possession)
                     End If
                 Next
 
             End If
 
             For LLL = 1 To 5
-                If Team1Left(LLL) > hju(LLL).Left Then
+                If Team1Left(LLL) > PlayerImagesAway(LLL).Left Then
                     ' This easing pattern is used throughout. The gap is written as target minus
                     ' position or position minus target, so the value passed to Int is never
                     ' negative. Int floors, so a negative product would round away from zero.
                     ' Because the position itself changes every tick, the motion is not linear.
                     ' For a 100 px gap and MoveStep 4 the moves are 25, 37, 28 and 10, which ends
                     ' on the target.
-                    hju(LLL).Left = hju(LLL).Left + Int((Team1Left(LLL) - hju(LLL).Left) * (StepNo / (MoveStep)))
+                    PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left + Int((Team1Left(LLL) - PlayerImagesAway(LLL).Left) * (StepNo / (MoveStep)))
                 Else
-                    hju(LLL).Left = hju(LLL).Left - Int((hju(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
+                    PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left - Int((PlayerImagesAway(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
                 End If
-                If Team1Top(LLL) > hju(LLL).Top Then
-                    hju(LLL).Top = hju(LLL).Top + Int((Team1Top(LLL) - hju(LLL).Top) * (StepNo / (MoveStep)))
+                If Team1Top(LLL) > PlayerImagesAway(LLL).Top Then
+                    PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top + Int((Team1Top(LLL) - PlayerImagesAway(LLL).Top) * (StepNo / (MoveStep)))
                 Else
-                    hju(LLL).Top = hju(LLL).Top - Int((hju(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
+                    PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top - Int((PlayerImagesAway(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
                 End If
 
-                If Team0Left(LLL) > hjt(LLL).Left Then
-                    hjt(LLL).Left = hjt(LLL).Left + Int((Team0Left(LLL) - hjt(LLL).Left) * (StepNo / (MoveStep)))
+                If Team0Left(LLL) > PlayerImagesHome(LLL).Left Then
+                    PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left + Int((Team0Left(LLL) - PlayerImagesHome(LLL).Left) * (StepNo / (MoveStep)))
                 Else
-                    hjt(LLL).Left = hjt(LLL).Left - Int((hjt(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
+                    PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left - Int((PlayerImagesHome(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
                 End If
-                If Team0Top(LLL) > hjt(LLL).Top Then
-                    hjt(LLL).Top = hjt(LLL).Top + Int((Team0Top(LLL) - hjt(LLL).Top) * (StepNo / (MoveStep)))
+                If Team0Top(LLL) > PlayerImagesHome(LLL).Top Then
+                    PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top + Int((Team0Top(LLL) - PlayerImagesHome(LLL).Top) * (StepNo / (MoveStep)))
                 Else
-                    hjt(LLL).Top = hjt(LLL).Top - Int((hjt(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
+                    PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top - Int((PlayerImagesHome(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
                 End If
             Next
 
@@ -250,48 +250,48 @@ Partial Public Class CGameEngine
                 ' On the HCFB tick the ball is placed directly at the carrier's position after
                 ' this tick's move. It sits 30 px to the right of the marker or 18 px to the left,
                 ' mirrored by half and team, and 8 px down.
-                If hjn.Possession = 0 Then
-                    If hjn.Half = 1 Then
-                        Ball_x = hjt(hjn.PlayerWithBall).Left + 30
-                        Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                If Game.Possession = 0 Then
+                    If Game.Half = 1 Then
+                        Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left + 30
+                        Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                     Else
-                        Ball_x = hjt(hjn.PlayerWithBall).Left - 18
-                        Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                        Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left - 18
+                        Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                     End If
                     frmGameScreen.imgBall.Left = Ball_x
                     frmGameScreen.imgBall.Top = Ball_y
                 Else
-                    If hjn.Half = 1 Then
-                        Ball_x = hju(hjn.PlayerWithBall).Left - 18
-                        Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                    If Game.Half = 1 Then
+                        Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left - 18
+                        Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                     Else
-                        Ball_x = hju(hjn.PlayerWithBall).Left + 30
-                        Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                        Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left + 30
+                        Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                     End If
                     frmGameScreen.imgBall.Left = Ball_x
                     frmGameScreen.imgBall.Top = Ball_y
                 End If
             End If
 
-        ElseIf hig = "Pass" Then
+        ElseIf MoveName = "Pass" Then
 
             ' Pass and DefReb ease the ball toward the carrier using the same 30 px and 18 px side
             ' offsets as the other branches. No marker moves in these events.
-            If hjn.Half = 1 Then
-                If hjn.Possession = 1 Then
-                    Ball_x = hju(hjn.PlayerWithBall).Left - 18
-                    Ball_y = hju(hjn.PlayerWithBall).Top + 8
+            If Game.Half = 1 Then
+                If Game.Possession = 1 Then
+                    Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left - 18
+                    Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                 Else
-                    Ball_x = hjt(hjn.PlayerWithBall).Left + 30
-                    Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                    Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left + 30
+                    Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                 End If
             Else
-                If hjn.Possession = 0 Then
-                    Ball_x = hjt(hjn.PlayerWithBall).Left - 18
-                    Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                If Game.Possession = 0 Then
+                    Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left - 18
+                    Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                 Else
-                    Ball_x = hju(hjn.PlayerWithBall).Left + 30
-                    Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                    Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left + 30
+                    Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                 End If
             End If
 
@@ -306,24 +306,24 @@ Partial Public Class CGameEngine
                 frmGameScreen.imgBall.Top = frmGameScreen.imgBall.Top - Int((frmGameScreen.imgBall.Top - Ball_y) * (StepNo / (MoveStep)))
             End If
 
-        ElseIf hig = "PassOB" Then
+        ElseIf MoveName = "PassOB" Then
             ' An out-of-bounds pass uses smaller offsets: 16 px or 12 px sideways and 3 px down.
             ' Its choice of marker array is the reverse of Pass for the same Half and Possession.
-            If hjn.Half = 1 Then
-                If hjn.Possession = 0 Then
-                    Ball_x = hju(hjn.PlayerWithBall).Left - 12
-                    Ball_y = hju(hjn.PlayerWithBall).Top + 3
+            If Game.Half = 1 Then
+                If Game.Possession = 0 Then
+                    Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left - 12
+                    Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 3
                 Else
-                    Ball_x = hjt(hjn.PlayerWithBall).Left + 16
-                    Ball_y = hjt(hjn.PlayerWithBall).Top + 3
+                    Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left + 16
+                    Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 3
                 End If
             Else
-                If hjn.Possession = 1 Then
-                    Ball_x = hjt(hjn.PlayerWithBall).Left - 12
-                    Ball_y = hjt(hjn.PlayerWithBall).Top + 3
+                If Game.Possession = 1 Then
+                    Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left - 12
+                    Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 3
                 Else
-                    Ball_x = hju(hjn.PlayerWithBall).Left + 16
-                    Ball_y = hju(hjn.PlayerWithBall).Top + 3
+                    Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left + 16
+                    Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 3
                 End If
             End If
 
@@ -347,7 +347,7 @@ Partial Public Class CGameEngine
                 frmGameScreen.imgBall.Visible = True
             End If
 
-        ElseIf hig = "ShotOB" Then
+        ElseIf MoveName = "ShotOB" Then
             ' The ball is parked off the form on every tick, since the end of each call makes it
             ' visible again.
             frmGameScreen.imgBall.Visible = False
@@ -355,13 +355,13 @@ Partial Public Class CGameEngine
             frmGameScreen.imgBall.Left = -1000
             frmGameScreen.imgBall.Visible = True
 
-        ElseIf hig = "ShotMiss" Then
+        ElseIf MoveName = "ShotMiss" Then
 
             ' The baskets are at x 79 and x 923, both at y 312. ShotMiss and ShotMake2 choose the
             ' basket the same way. ShotMake chooses the opposite basket for the same Half and
             ' Possession.
-            If hjn.Half = 1 Then
-                If hjn.Possession = 0 Then
+            If Game.Half = 1 Then
+                If Game.Possession = 0 Then
                     Ball_x = 79
                     Ball_y = 312
                 Else
@@ -369,7 +369,7 @@ Partial Public Class CGameEngine
                     Ball_y = 312
                 End If
             Else
-                If hjn.Possession = 1 Then
+                If Game.Possession = 1 Then
                     Ball_x = 79
                     Ball_y = 312
                 Else
@@ -397,10 +397,10 @@ Partial Public Class CGameEngine
                 frmGameScreen.imgRedBox.Visible = True
             End If
 
-        ElseIf hig = "ShotMake" Then
+        ElseIf MoveName = "ShotMake" Then
 
-            If hjn.Half = 1 Then
-                If hjn.Possession = 1 Then
+            If Game.Half = 1 Then
+                If Game.Possession = 1 Then
                     Ball_x = 79
                     Ball_y = 312
                 Else
@@ -408,7 +408,7 @@ Partial Public Class CGameEngine
                     Ball_y = 312
                 End If
             Else
-                If hjn.Possession = 0 Then
+                If Game.Possession = 0 Then
                     Ball_x = 79
                     Ball_y = 312
                 Else
@@ -436,10 +436,10 @@ Partial Public Class CGameEngine
                 frmGameScreen.imgGreenBox.Visible = True
             End If
 
-        ElseIf hig = "ShotMake2" Then
+        ElseIf MoveName = "ShotMake2" Then
 
-            If hjn.Half = 1 Then
-                If hjn.Possession = 0 Then
+            If Game.Half = 1 Then
+                If Game.Possession = 0 Then
                     Ball_x = 79
                     Ball_y = 312
                 Else
@@ -447,7 +447,7 @@ Partial Public Class CGameEngine
                     Ball_y = 312
                 End If
             Else
-                If hjn.Possession = 1 Then
+                If Game.Possession = 1 Then
                     Ball_x = 79
                     Ball_y = 312
                 Else
@@ -473,23 +473,23 @@ Partial Public Class CGameEngine
                 frmGameScreen.imgGreenBox.Visible = True
             End If
 
-        ElseIf hig = "DefReb" Then
+        ElseIf MoveName = "DefReb" Then
 
-            If hjn.Half = 1 Then
-                If hjn.Possession = 1 Then
-                    Ball_x = hju(hjn.PlayerWithBall).Left - 18
-                    Ball_y = hju(hjn.PlayerWithBall).Top + 8
+            If Game.Half = 1 Then
+                If Game.Possession = 1 Then
+                    Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left - 18
+                    Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                 Else
-                    Ball_x = hjt(hjn.PlayerWithBall).Left + 30
-                    Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                    Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left + 30
+                    Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                 End If
             Else
-                If hjn.Possession = 0 Then
-                    Ball_x = hjt(hjn.PlayerWithBall).Left - 18
-                    Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                If Game.Possession = 0 Then
+                    Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left - 18
+                    Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                 Else
-                    Ball_x = hju(hjn.PlayerWithBall).Left + 30
-                    Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                    Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left + 30
+                    Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                 End If
             End If
 
@@ -504,13 +504,13 @@ Partial Public Class CGameEngine
                 frmGameScreen.imgBall.Top = frmGameScreen.imgBall.Top - Int((frmGameScreen.imgBall.Top - Ball_y) * (StepNo / (MoveStep)))
             End If
 
-        ElseIf hig = "BallUp" Then
+        ElseIf MoveName = "BallUp" Then
 
             ' BallUp gives the team with the ball a fixed five-player formation. One coordinate
             ' set serves team 0 in half 1 and team 1 in half 2. The other set serves team 1 in
             ' half 1 and team 0 in half 2.
-            If hjn.Half = 1 Then
-                If hjn.Possession = 0 Then
+            If Game.Half = 1 Then
+                If Game.Possession = 0 Then
                     Team0Left(1) = 308
                     Team0Top(1) = 152
                     Team0Left(2) = 211
@@ -534,7 +534,7 @@ Partial Public Class CGameEngine
                     Team1Top(5) = 72
                 End If
             Else
-                If hjn.Possession = 1 Then
+                If Game.Possession = 1 Then
                     Team1Left(1) = 308
                     Team1Top(1) = 152
                     Team1Left(2) = 211
@@ -561,182 +561,182 @@ Partial Public Class CGameEngine
             ' Defenders are placed through hjj(team, slot).DefendedBy. Each defender takes the Top
             ' of the player it guards and stands 25 px to one side, and the side flips with the
             ' half. When B4AAA is True, defender targets and markers are left unchanged.
-            If hjn.Possession = 0 Then
-                If B4AAA = False Then
+            If Game.Possession = 0 Then
+                If SwishYet = False Then
                     For LLL = 1 To 5
-                        If hjn.Half = 1 Then
-                            Team1Left(hjj(0, LLL).DefendedBy) = Team0Left(LLL) - 25
+                        If Game.Half = 1 Then
+                            Team1Left(CourtPlayers(0, LLL).DefendedBy) = Team0Left(LLL) - 25
                         Else
-                            Team1Left(hjj(0, LLL).DefendedBy) = Team0Left(LLL) + 25
+                            Team1Left(CourtPlayers(0, LLL).DefendedBy) = Team0Left(LLL) + 25
                         End If
-                        Team1Top(hjj(0, LLL).DefendedBy) = Team0Top(LLL)
+                        Team1Top(CourtPlayers(0, LLL).DefendedBy) = Team0Top(LLL)
                     Next
                 End If
                 For LLL = 1 To 5
-                    If Team0Left(LLL) > hjt(LLL).Left Then
-                        hjt(LLL).Left = hjt(LLL).Left + Int((Team0Left(LLL) - hjt(LLL).Left) * (StepNo / (MoveStep)))
+                    If Team0Left(LLL) > PlayerImagesHome(LLL).Left Then
+                        PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left + Int((Team0Left(LLL) - PlayerImagesHome(LLL).Left) * (StepNo / (MoveStep)))
                     Else
-                        hjt(LLL).Left = hjt(LLL).Left - Int((hjt(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left - Int((PlayerImagesHome(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If Team0Top(LLL) > hjt(LLL).Top Then
-                        hjt(LLL).Top = hjt(LLL).Top + Int((Team0Top(LLL) - hjt(LLL).Top) * (StepNo / (MoveStep)))
+                    If Team0Top(LLL) > PlayerImagesHome(LLL).Top Then
+                        PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top + Int((Team0Top(LLL) - PlayerImagesHome(LLL).Top) * (StepNo / (MoveStep)))
                     Else
-                        hjt(LLL).Top = hjt(LLL).Top - Int((hjt(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top - Int((PlayerImagesHome(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
                     End If
                     ' The ball follows the carrier's marker after that marker has moved this tick.
                     ' So the ball is set directly rather than eased.
-                    If hjn.PlayerWithBall = LLL Then
-                        If hjn.Half = 1 Then
-                            Ball_x = hjt(hjn.PlayerWithBall).Left + 30
-                            Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                    If Game.PlayerWithBall = LLL Then
+                        If Game.Half = 1 Then
+                            Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left + 30
+                            Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                         Else
-                            Ball_x = hjt(hjn.PlayerWithBall).Left - 18
-                            Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                            Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left - 18
+                            Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                         End If
                         frmGameScreen.imgBall.Left = Ball_x
                         frmGameScreen.imgBall.Top = Ball_y
                     End If
                 Next
-                If B4AAA = False Then
+                If SwishYet = False Then
                     For LLL = 1 To 5
-                        If Team1Left(LLL) > hju(LLL).Left Then
-                            hju(LLL).Left = hju(LLL).Left + Int((Team1Left(LLL) - hju(LLL).Left) * (StepNo / (MoveStep)))
+                        If Team1Left(LLL) > PlayerImagesAway(LLL).Left Then
+                            PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left + Int((Team1Left(LLL) - PlayerImagesAway(LLL).Left) * (StepNo / (MoveStep)))
                         Else
-                            hju(LLL).Left = hju(LLL).Left - Int((hju(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
+                            PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left - Int((PlayerImagesAway(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
                         End If
-                        If Team1Top(LLL) > hju(LLL).Top Then
-                            hju(LLL).Top = hju(LLL).Top + Int((Team1Top(LLL) - hju(LLL).Top) * (StepNo / (MoveStep)))
+                        If Team1Top(LLL) > PlayerImagesAway(LLL).Top Then
+                            PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top + Int((Team1Top(LLL) - PlayerImagesAway(LLL).Top) * (StepNo / (MoveStep)))
                         Else
-                            hju(LLL).Top = hju(LLL).Top - Int((hju(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
+                            PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top - Int((PlayerImagesAway(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
                         End If
                     Next
                 End If
             Else
-                If B4AAA = False Then
+                If SwishYet = False Then
                     For LLL = 1 To 5
-                        If hjn.Half = 1 Then
-                            Team0Left(hjj(1, LLL).DefendedBy) = Team1Left(LLL) + 25
+                        If Game.Half = 1 Then
+                            Team0Left(CourtPlayers(1, LLL).DefendedBy) = Team1Left(LLL) + 25
                         Else
-                            Team0Left(hjj(1, LLL).DefendedBy) = Team1Left(LLL) - 25
+                            Team0Left(CourtPlayers(1, LLL).DefendedBy) = Team1Left(LLL) - 25
                         End If
-                        Team0Top(hjj(1, LLL).DefendedBy) = Team1Top(LLL)
+                        Team0Top(CourtPlayers(1, LLL).DefendedBy) = Team1Top(LLL)
                     Next
                 End If
                 For LLL = 1 To 5
-                    If Team1Left(LLL) > hju(LLL).Left Then
-                        hju(LLL).Left = hju(LLL).Left + Int((Team1Left(LLL) - hju(LLL).Left) * (StepNo / (MoveStep)))
+                    If Team1Left(LLL) > PlayerImagesAway(LLL).Left Then
+                        PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left + Int((Team1Left(LLL) - PlayerImagesAway(LLL).Left) * (StepNo / (MoveStep)))
                     Else
-                        hju(LLL).Left = hju(LLL).Left - Int((hju(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left - Int((PlayerImagesAway(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If Team1Top(LLL) > hju(LLL).Top Then
-                        hju(LLL).Top = hju(LLL).Top + Int((Team1Top(LLL) - hju(LLL).Top) * (StepNo / (MoveStep)))
+                    If Team1Top(LLL) > PlayerImagesAway(LLL).Top Then
+                        PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top + Int((Team1Top(LLL) - PlayerImagesAway(LLL).Top) * (StepNo / (MoveStep)))
                     Else
-                        hju(LLL).Top = hju(LLL).Top - Int((hju(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top - Int((PlayerImagesAway(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If hjn.PlayerWithBall = LLL Then
-                        If hjn.Half = 1 Then
-                            Ball_x = hju(hjn.PlayerWithBall).Left - 18
-                            Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                    If Game.PlayerWithBall = LLL Then
+                        If Game.Half = 1 Then
+                            Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left - 18
+                            Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                         Else
-                            Ball_x = hju(hjn.PlayerWithBall).Left + 30
-                            Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                            Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left + 30
+                            Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                         End If
                         frmGameScreen.imgBall.Left = Ball_x
                         frmGameScreen.imgBall.Top = Ball_y
                     End If
                 Next
-                If B4AAA = False Then
+                If SwishYet = False Then
                     For LLL = 1 To 5
-                        If Team0Left(LLL) > hjt(LLL).Left Then
-                            hjt(LLL).Left = hjt(LLL).Left + Int((Team0Left(LLL) - hjt(LLL).Left) * (StepNo / (MoveStep)))
+                        If Team0Left(LLL) > PlayerImagesHome(LLL).Left Then
+                            PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left + Int((Team0Left(LLL) - PlayerImagesHome(LLL).Left) * (StepNo / (MoveStep)))
                         Else
-                            hjt(LLL).Left = hjt(LLL).Left - Int((hjt(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
+                            PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left - Int((PlayerImagesHome(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
                         End If
-                        If Team0Top(LLL) > hjt(LLL).Top Then
-                            hjt(LLL).Top = hjt(LLL).Top + Int((Team0Top(LLL) - hjt(LLL).Top) * (StepNo / (MoveStep)))
+                        If Team0Top(LLL) > PlayerImagesHome(LLL).Top Then
+                            PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top + Int((Team0Top(LLL) - PlayerImagesHome(LLL).Top) * (StepNo / (MoveStep)))
                         Else
-                            hjt(LLL).Top = hjt(LLL).Top - Int((hjt(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
+                            PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top - Int((PlayerImagesHome(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
                         End If
                     Next
                 End If
             End If
 
-        ElseIf hig = "HalfUp" Then
+        ElseIf MoveName = "HalfUp" Then
 
-            If hjn.Half = 1 Then
-                If hjn.Possession = 0 Then
+            If Game.Half = 1 Then
+                If Game.Possession = 0 Then
                     ' HalfUp moves each offense player 11 px sideways, in a direction set by team
                     ' and half, and 2 px vertically toward y 152. For example, Top 200 becomes
                     ' 198, Top 100 becomes 102, and exactly 152 becomes 154.
                     For LLL = 1 To 5
-                        Team0Left(LLL) = hjt(LLL).Left - 11
-                        If hjt(LLL).Top > 152 Then
-                            Team0Top(LLL) = hjt(LLL).Top - 2
+                        Team0Left(LLL) = PlayerImagesHome(LLL).Left - 11
+                        If PlayerImagesHome(LLL).Top > 152 Then
+                            Team0Top(LLL) = PlayerImagesHome(LLL).Top - 2
                         Else
-                            Team0Top(LLL) = hjt(LLL).Top + 2
+                            Team0Top(LLL) = PlayerImagesHome(LLL).Top + 2
                         End If
                     Next
                 Else
                     For LLL = 1 To 5
-                        Team1Left(LLL) = hju(LLL).Left + 11
-                        If hju(LLL).Top > 152 Then
-                            Team1Top(LLL) = hju(LLL).Top - 2
+                        Team1Left(LLL) = PlayerImagesAway(LLL).Left + 11
+                        If PlayerImagesAway(LLL).Top > 152 Then
+                            Team1Top(LLL) = PlayerImagesAway(LLL).Top - 2
                         Else
-                            Team1Top(LLL) = hju(LLL).Top + 2
+                            Team1Top(LLL) = PlayerImagesAway(LLL).Top + 2
                         End If
                     Next
                 End If
             Else
-                If hjn.Possession = 1 Then
+                If Game.Possession = 1 Then
                     For LLL = 1 To 5
-                        Team1Left(LLL) = hju(LLL).Left - 11
-                        If hju(LLL).Top > 152 Then
-                            Team1Top(LLL) = hju(LLL).Top - 2
+                        Team1Left(LLL) = PlayerImagesAway(LLL).Left - 11
+                        If PlayerImagesAway(LLL).Top > 152 Then
+                            Team1Top(LLL) = PlayerImagesAway(LLL).Top - 2
                         Else
-                            Team1Top(LLL) = hju(LLL).Top + 2
+                            Team1Top(LLL) = PlayerImagesAway(LLL).Top + 2
                         End If
                     Next
                 Else
                     For LLL = 1 To 5
-                        Team0Left(LLL) = hjt(LLL).Left + 11
-                        If hjt(LLL).Top > 152 Then
-                            Team0Top(LLL) = hjt(LLL).Top - 2
+                        Team0Left(LLL) = PlayerImagesHome(LLL).Left + 11
+                        If PlayerImagesHome(LLL).Top > 152 Then
+                            Team0Top(LLL) = PlayerImagesHome(LLL).Top - 2
                         Else
-                            Team0Top(LLL) = hjt(LLL).Top + 2
+                            Team0Top(LLL) = PlayerImagesHome(LLL).Top + 2
                         End If
                     Next
                 End If
             End If
 
             ' Unlike BallUp, HalfUp always repositions the defenders, whatever B4AAA holds.
-            If hjn.Possession = 0 Then
+            If Game.Possession = 0 Then
                 For LLL = 1 To 5
-                    If hjn.Half = 1 Then
-                        Team1Left(hjj(0, LLL).DefendedBy) = Team0Left(LLL) - 25
+                    If Game.Half = 1 Then
+                        Team1Left(CourtPlayers(0, LLL).DefendedBy) = Team0Left(LLL) - 25
                     Else
-                        Team1Left(hjj(0, LLL).DefendedBy) = Team0Left(LLL) + 25
+                        Team1Left(CourtPlayers(0, LLL).DefendedBy) = Team0Left(LLL) + 25
                     End If
-                    Team1Top(hjj(0, LLL).DefendedBy) = Team0Top(LLL)
+                    Team1Top(CourtPlayers(0, LLL).DefendedBy) = Team0Top(LLL)
                 Next
 
                 For LLL = 1 To 5
-                    If Team0Left(LLL) > hjt(LLL).Left Then
-                        hjt(LLL).Left = hjt(LLL).Left + Int((Team0Left(LLL) - hjt(LLL).Left) * (StepNo / (MoveStep)))
+                    If Team0Left(LLL) > PlayerImagesHome(LLL).Left Then
+                        PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left + Int((Team0Left(LLL) - PlayerImagesHome(LLL).Left) * (StepNo / (MoveStep)))
                     Else
-                        hjt(LLL).Left = hjt(LLL).Left - Int((hjt(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left - Int((PlayerImagesHome(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If Team0Top(LLL) > hjt(LLL).Top Then
-                        hjt(LLL).Top = hjt(LLL).Top + Int((Team0Top(LLL) - hjt(LLL).Top) * (StepNo / (MoveStep)))
+                    If Team0Top(LLL) > PlayerImagesHome(LLL).Top Then
+                        PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top + Int((Team0Top(LLL) - PlayerImagesHome(LLL).Top) * (StepNo / (MoveStep)))
                     Else
-                        hjt(LLL).Top = hjt(LLL).Top - Int((hjt(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top - Int((PlayerImagesHome(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If hjn.PlayerWithBall = LLL Then
-                        If hjn.Half = 1 Then
-                            Ball_x = hjt(hjn.PlayerWithBall).Left + 30
-                            Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                    If Game.PlayerWithBall = LLL Then
+                        If Game.Half = 1 Then
+                            Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left + 30
+                            Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                         Else
-                            Ball_x = hjt(hjn.PlayerWithBall).Left - 18
-                            Ball_y = hjt(hjn.PlayerWithBall).Top + 8
+                            Ball_x = PlayerImagesHome(Game.PlayerWithBall).Left - 18
+                            Ball_y = PlayerImagesHome(Game.PlayerWithBall).Top + 8
                         End If
                         frmGameScreen.imgBall.Left = Ball_x
                         frmGameScreen.imgBall.Top = Ball_y
@@ -744,45 +744,45 @@ Partial Public Class CGameEngine
                 Next
 
                 For LLL = 1 To 5
-                    If Team1Left(LLL) > hju(LLL).Left Then
-                        hju(LLL).Left = hju(LLL).Left + Int((Team1Left(LLL) - hju(LLL).Left) * (StepNo / (MoveStep)))
+                    If Team1Left(LLL) > PlayerImagesAway(LLL).Left Then
+                        PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left + Int((Team1Left(LLL) - PlayerImagesAway(LLL).Left) * (StepNo / (MoveStep)))
                     Else
-                        hju(LLL).Left = hju(LLL).Left - Int((hju(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left - Int((PlayerImagesAway(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If Team1Top(LLL) > hju(LLL).Top Then
-                        hju(LLL).Top = hju(LLL).Top + Int((Team1Top(LLL) - hju(LLL).Top) * (StepNo / (MoveStep)))
+                    If Team1Top(LLL) > PlayerImagesAway(LLL).Top Then
+                        PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top + Int((Team1Top(LLL) - PlayerImagesAway(LLL).Top) * (StepNo / (MoveStep)))
                     Else
-                        hju(LLL).Top = hju(LLL).Top - Int((hju(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top - Int((PlayerImagesAway(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
                     End If
                 Next
             Else
                 For LLL = 1 To 5
-                    If hjn.Half = 1 Then
-                        Team0Left(hjj(1, LLL).DefendedBy) = Team1Left(LLL) + 25
+                    If Game.Half = 1 Then
+                        Team0Left(CourtPlayers(1, LLL).DefendedBy) = Team1Left(LLL) + 25
                     Else
-                        Team0Left(hjj(1, LLL).DefendedBy) = Team1Left(LLL) - 25
+                        Team0Left(CourtPlayers(1, LLL).DefendedBy) = Team1Left(LLL) - 25
                     End If
-                    Team0Top(hjj(1, LLL).DefendedBy) = Team1Top(LLL)
+                    Team0Top(CourtPlayers(1, LLL).DefendedBy) = Team1Top(LLL)
                 Next
 
                 For LLL = 1 To 5
-                    If Team1Left(LLL) > hju(LLL).Left Then
-                        hju(LLL).Left = hju(LLL).Left + Int((Team1Left(LLL) - hju(LLL).Left) * (StepNo / (MoveStep)))
+                    If Team1Left(LLL) > PlayerImagesAway(LLL).Left Then
+                        PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left + Int((Team1Left(LLL) - PlayerImagesAway(LLL).Left) * (StepNo / (MoveStep)))
                     Else
-                        hju(LLL).Left = hju(LLL).Left - Int((hju(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesAway(LLL).Left = PlayerImagesAway(LLL).Left - Int((PlayerImagesAway(LLL).Left - Team1Left(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If Team1Top(LLL) > hju(LLL).Top Then
-                        hju(LLL).Top = hju(LLL).Top + Int((Team1Top(LLL) - hju(LLL).Top) * (StepNo / (MoveStep)))
+                    If Team1Top(LLL) > PlayerImagesAway(LLL).Top Then
+                        PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top + Int((Team1Top(LLL) - PlayerImagesAway(LLL).Top) * (StepNo / (MoveStep)))
                     Else
-                        hju(LLL).Top = hju(LLL).Top - Int((hju(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesAway(LLL).Top = PlayerImagesAway(LLL).Top - Int((PlayerImagesAway(LLL).Top - Team1Top(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If hjn.PlayerWithBall = LLL Then
-                        If hjn.Half = 1 Then
-                            Ball_x = hju(hjn.PlayerWithBall).Left - 18
-                            Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                    If Game.PlayerWithBall = LLL Then
+                        If Game.Half = 1 Then
+                            Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left - 18
+                            Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                         Else
-                            Ball_x = hju(hjn.PlayerWithBall).Left + 30
-                            Ball_y = hju(hjn.PlayerWithBall).Top + 8
+                            Ball_x = PlayerImagesAway(Game.PlayerWithBall).Left + 30
+                            Ball_y = PlayerImagesAway(Game.PlayerWithBall).Top + 8
                         End If
                         frmGameScreen.imgBall.Left = Ball_x
                         frmGameScreen.imgBall.Top = Ball_y
@@ -790,15 +790,15 @@ Partial Public Class CGameEngine
                 Next
 
                 For LLL = 1 To 5
-                    If Team0Left(LLL) > hjt(LLL).Left Then
-                        hjt(LLL).Left = hjt(LLL).Left + Int((Team0Left(LLL) - hjt(LLL).Left) * (StepNo / (MoveStep)))
+                    If Team0Left(LLL) > PlayerImagesHome(LLL).Left Then
+                        PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left + Int((Team0Left(LLL) - PlayerImagesHome(LLL).Left) * (StepNo / (MoveStep)))
                     Else
-                        hjt(LLL).Left = hjt(LLL).Left - Int((hjt(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesHome(LLL).Left = PlayerImagesHome(LLL).Left - Int((PlayerImagesHome(LLL).Left - Team0Left(LLL)) * (StepNo / (MoveStep)))
                     End If
-                    If Team0Top(LLL) > hjt(LLL).Top Then
-                        hjt(LLL).Top = hjt(LLL).Top + Int((Team0Top(LLL) - hjt(LLL).Top) * (StepNo / (MoveStep)))
+                    If Team0Top(LLL) > PlayerImagesHome(LLL).Top Then
+                        PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top + Int((Team0Top(LLL) - PlayerImagesHome(LLL).Top) * (StepNo / (MoveStep)))
                     Else
-                        hjt(LLL).Top = hjt(LLL).Top - Int((hjt(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
+                        PlayerImagesHome(LLL).Top = PlayerImagesHome(LLL).Top - Int((PlayerImagesHome(LLL).Top - Team0Top(LLL)) * (StepNo / (MoveStep)))
                     End If
                 Next
             End If
@@ -806,13 +806,13 @@ Partial Public Class CGameEngine
 
         ' B1AAA runs after every marker and the ball have been positioned, and before they are
         ' shown again.
-        B1AAA()
+        MovePlayerLabels()
 
         For LLL = 1 To 5
-            hjt(LLL).Visible = True
-            hju(LLL).Visible = True
-            hjv(LLL).Visible = True
-            hjw(LLL).Visible = True
+            PlayerImagesHome(LLL).Visible = True
+            PlayerImagesAway(LLL).Visible = True
+            LabelHome(LLL).Visible = True
+            LabelVisitor(LLL).Visible = True
         Next
         frmGameScreen.imgBall.Visible = True
 
@@ -820,23 +820,23 @@ Partial Public Class CGameEngine
             frmGameScreen.MoveTimer.Enabled = False
             ' And binds tighter than Or here. So Timer1 restarts only when IsPaused is False. For
             ' a dead ball it also needs chkPause to be unchecked.
-            If (hjn.IsDeadball = False Or hjn.IsDeadball = True And frmGameScreen.chkPause.CheckState = CheckState.Unchecked) And IsPaused = False Then frmGameScreen.Timer1.Enabled = True
+            If (Game.IsDeadball = False Or Game.IsDeadball = True And frmGameScreen.chkPause.CheckState = CheckState.Unchecked) And IsPaused = False Then frmGameScreen.Timer1.Enabled = True
             frmGameScreen.imgBall.Visible = False
             ' The carrier frame appears only on the last step, and only for an inbounds play that
             ' is not a missed shot. It extends 4 px beyond the marker on every side. Every earlier
             ' step hides it.
-            If hjn.IsInbounds = True And hig <> "ShotMiss" Then
-                If hjn.Possession = 0 Then
-                    frmGameScreen.picWithBall.Width = hjt(hjn.PlayerWithBall).Width + 8
-                    frmGameScreen.picWithBall.Height = hjt(hjn.PlayerWithBall).Height + 8
-                    frmGameScreen.picWithBall.Left = hjt(hjn.PlayerWithBall).Left - 4
-                    frmGameScreen.picWithBall.Top = hjt(hjn.PlayerWithBall).Top - 4
+            If Game.IsInbounds = True And MoveName <> "ShotMiss" Then
+                If Game.Possession = 0 Then
+                    frmGameScreen.picWithBall.Width = PlayerImagesHome(Game.PlayerWithBall).Width + 8
+                    frmGameScreen.picWithBall.Height = PlayerImagesHome(Game.PlayerWithBall).Height + 8
+                    frmGameScreen.picWithBall.Left = PlayerImagesHome(Game.PlayerWithBall).Left - 4
+                    frmGameScreen.picWithBall.Top = PlayerImagesHome(Game.PlayerWithBall).Top - 4
                     frmGameScreen.picWithBall.Visible = True
                 Else
-                    frmGameScreen.picWithBall.Width = hju(hjn.PlayerWithBall).Width + 8
-                    frmGameScreen.picWithBall.Height = hju(hjn.PlayerWithBall).Height + 8
-                    frmGameScreen.picWithBall.Left = hju(hjn.PlayerWithBall).Left - 4
-                    frmGameScreen.picWithBall.Top = hju(hjn.PlayerWithBall).Top - 4
+                    frmGameScreen.picWithBall.Width = PlayerImagesAway(Game.PlayerWithBall).Width + 8
+                    frmGameScreen.picWithBall.Height = PlayerImagesAway(Game.PlayerWithBall).Height + 8
+                    frmGameScreen.picWithBall.Left = PlayerImagesAway(Game.PlayerWithBall).Left - 4
+                    frmGameScreen.picWithBall.Top = PlayerImagesAway(Game.PlayerWithBall).Top - 4
                     frmGameScreen.picWithBall.Visible = True
                 End If
             End If

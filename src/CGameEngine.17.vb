@@ -1,12 +1,9 @@
 Partial Public Class CGameEngine
 
-    Private CurPlayData(,) As CPlayData
 
     'Instance of the games State object.
-    Private GameState As CGameState
 
     'Instance of the games Options object.
-    Private GameOptions As COption
 
     'Array of Offensive Picture Boxes
     Private PicOffense() As PictureBox
@@ -26,9 +23,9 @@ Partial Public Class CGameEngine
         ' Half 2 and any higher value take this layout, and only a Half below 2 reaches the
         ' first-half branch. Within each half, a Possession other than the one tested falls to the
         ' Else branch.
-        If GameState.Half >= 2 Then
+        If Game.Half >= 2 Then
 
-            If GameState.Possession = 0 Then
+            If Game.Possession = 0 Then
                 PicOffense(1).Left = 137
                 PicOffense(1).Top = 435
                 PicOffense(2).Left = 157
@@ -45,7 +42,7 @@ Partial Public Class CGameEngine
                 ' put them. For 6, the picture moved for spot n is CurPlayData(Possession,
                 ' n).DefendedBy, so whoever marks attacker n stands at spot n. For example,
                 ' 177,429 sits beside attacker 1 at 137,435.
-                If GameOptions.DefenseSet <= 5 Then
+                If PlayCall.DefenseSet <= 5 Then
                     PicDefense(1).Left = 711
                     PicDefense(1).Top = 367
                     PicDefense(2).Left = 706
@@ -56,19 +53,19 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 218
                     PicDefense(5).Left = 794
                     PicDefense(5).Top = 297
-                ElseIf GameOptions.DefenseSet = 6 Then
+                ElseIf PlayCall.DefenseSet = 6 Then
                     'Hot Defense
-                    PicDefense(CurPlayData(GameState.Possession, 1).DefendedBy).Left = 177
-                    PicDefense(CurPlayData(GameState.Possession, 1).DefendedBy).Top = 429
-                    PicDefense(CurPlayData(GameState.Possession, 2).DefendedBy).Left = 191
-                    PicDefense(CurPlayData(GameState.Possession, 2).DefendedBy).Top = 289
-                    PicDefense(CurPlayData(GameState.Possession, 3).DefendedBy).Left = 92
-                    PicDefense(CurPlayData(GameState.Possession, 3).DefendedBy).Top = 366
-                    PicDefense(CurPlayData(GameState.Possession, 4).DefendedBy).Left = 487
-                    PicDefense(CurPlayData(GameState.Possession, 4).DefendedBy).Top = 477
-                    PicDefense(CurPlayData(GameState.Possession, 5).DefendedBy).Left = 550
-                    PicDefense(CurPlayData(GameState.Possession, 5).DefendedBy).Top = 156
-                ElseIf GameOptions.DefenseSet = 7 Then
+                    PicDefense(CourtPlayers(Game.Possession, 1).DefendedBy).Left = 177
+                    PicDefense(CourtPlayers(Game.Possession, 1).DefendedBy).Top = 429
+                    PicDefense(CourtPlayers(Game.Possession, 2).DefendedBy).Left = 191
+                    PicDefense(CourtPlayers(Game.Possession, 2).DefendedBy).Top = 289
+                    PicDefense(CourtPlayers(Game.Possession, 3).DefendedBy).Left = 92
+                    PicDefense(CourtPlayers(Game.Possession, 3).DefendedBy).Top = 366
+                    PicDefense(CourtPlayers(Game.Possession, 4).DefendedBy).Left = 487
+                    PicDefense(CourtPlayers(Game.Possession, 4).DefendedBy).Top = 477
+                    PicDefense(CourtPlayers(Game.Possession, 5).DefendedBy).Left = 550
+                    PicDefense(CourtPlayers(Game.Possession, 5).DefendedBy).Top = 156
+                ElseIf PlayCall.DefenseSet = 7 Then
                     'Diamond Defense
                     PicDefense(1).Left = 333
                     PicDefense(1).Top = 330
@@ -80,7 +77,7 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 356
                     PicDefense(5).Left = 543
                     PicDefense(5).Top = 314
-                ElseIf GameOptions.DefenseSet = 8 Then
+                ElseIf PlayCall.DefenseSet = 8 Then
                     'Line Defense
                     PicDefense(1).Left = 229
                     PicDefense(1).Top = 304
@@ -92,7 +89,7 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 446
                     PicDefense(5).Left = 497
                     PicDefense(5).Top = 141
-                ElseIf GameOptions.DefenseSet = 9 Then
+                ElseIf PlayCall.DefenseSet = 9 Then
                     'Over Defense
                     PicDefense(1).Left = 280
                     PicDefense(1).Top = 380
@@ -104,7 +101,7 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 187
                     PicDefense(5).Left = 600
                     PicDefense(5).Top = 304
-                ElseIf GameOptions.DefenseSet = 10 Then
+                ElseIf PlayCall.DefenseSet = 10 Then
                     'Under Defense
                     PicDefense(1).Left = 524
                     PicDefense(1).Top = 384
@@ -139,7 +136,7 @@ Partial Public Class CGameEngine
                 ' In this branch PicOffense holds the team without the ball, so the defense-set
                 ' formations are written into PicOffense. The Hot set looks up its pictures
                 ' through DefendedBy in the same way.
-                If GameOptions.DefenseSet <= 5 Then
+                If PlayCall.DefenseSet <= 5 Then
                     PicOffense(1).Left = 288
                     PicOffense(1).Top = 237
                     PicOffense(2).Left = 293
@@ -150,19 +147,19 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 386
                     PicOffense(5).Left = 205
                     PicOffense(5).Top = 307
-                ElseIf GameOptions.DefenseSet = 6 Then
+                ElseIf PlayCall.DefenseSet = 6 Then
                     'Hot Defense
-                    PicOffense(CurPlayData(GameState.Possession, 1).DefendedBy).Left = 822
-                    PicOffense(CurPlayData(GameState.Possession, 1).DefendedBy).Top = 175
-                    PicOffense(CurPlayData(GameState.Possession, 2).DefendedBy).Left = 808
-                    PicOffense(CurPlayData(GameState.Possession, 2).DefendedBy).Top = 315
-                    PicOffense(CurPlayData(GameState.Possession, 3).DefendedBy).Left = 907
-                    PicOffense(CurPlayData(GameState.Possession, 3).DefendedBy).Top = 238
-                    PicOffense(CurPlayData(GameState.Possession, 4).DefendedBy).Left = 512
-                    PicOffense(CurPlayData(GameState.Possession, 4).DefendedBy).Top = 127
-                    PicOffense(CurPlayData(GameState.Possession, 5).DefendedBy).Left = 449
-                    PicOffense(CurPlayData(GameState.Possession, 5).DefendedBy).Top = 448
-                ElseIf GameOptions.DefenseSet = 7 Then
+                    PicOffense(CourtPlayers(Game.Possession, 1).DefendedBy).Left = 822
+                    PicOffense(CourtPlayers(Game.Possession, 1).DefendedBy).Top = 175
+                    PicOffense(CourtPlayers(Game.Possession, 2).DefendedBy).Left = 808
+                    PicOffense(CourtPlayers(Game.Possession, 2).DefendedBy).Top = 315
+                    PicOffense(CourtPlayers(Game.Possession, 3).DefendedBy).Left = 907
+                    PicOffense(CourtPlayers(Game.Possession, 3).DefendedBy).Top = 238
+                    PicOffense(CourtPlayers(Game.Possession, 4).DefendedBy).Left = 512
+                    PicOffense(CourtPlayers(Game.Possession, 4).DefendedBy).Top = 127
+                    PicOffense(CourtPlayers(Game.Possession, 5).DefendedBy).Left = 449
+                    PicOffense(CourtPlayers(Game.Possession, 5).DefendedBy).Top = 448
+                ElseIf PlayCall.DefenseSet = 7 Then
                     'Diamond Defense
                     PicOffense(1).Left = 632
                     PicOffense(1).Top = 273
@@ -174,7 +171,7 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 243
                     PicOffense(5).Left = 442
                     PicOffense(5).Top = 269
-                ElseIf GameOptions.DefenseSet = 8 Then
+                ElseIf PlayCall.DefenseSet = 8 Then
                     'Line Defense
                     PicOffense(1).Left = 753
                     PicOffense(1).Top = 304
@@ -186,7 +183,7 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 141
                     PicOffense(5).Left = 497
                     PicOffense(5).Top = 446
-                ElseIf GameOptions.DefenseSet = 9 Then
+                ElseIf PlayCall.DefenseSet = 9 Then
                     'Over Defense
                     PicOffense(1).Left = 705
                     PicOffense(1).Top = 225
@@ -198,7 +195,7 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 422
                     PicOffense(5).Left = 375
                     PicOffense(5).Top = 304
-                ElseIf GameOptions.DefenseSet = 10 Then
+                ElseIf PlayCall.DefenseSet = 10 Then
                     'Under Defense
                     PicOffense(1).Left = 466
                     PicOffense(1).Top = 225
@@ -221,7 +218,7 @@ Partial Public Class CGameEngine
             ' that Possession 0 gets in the second half, but they are written into PicDefense
             ' instead of PicOffense. Each picture array stays with one team for the whole game,
             ' and the half and possession decide which array takes the attacking layout.
-            If GameState.Possession = 1 Then
+            If Game.Possession = 1 Then
                 ' Same spots as the second-half Possession 0 attack, written to the other team's
                 ' array.
                 PicDefense(1).Left = 137
@@ -235,7 +232,7 @@ Partial Public Class CGameEngine
                 PicDefense(5).Left = 468
                 PicDefense(5).Top = 100
 
-                If GameOptions.DefenseSet <= 5 Then
+                If PlayCall.DefenseSet <= 5 Then
                     PicOffense(1).Left = 711
                     PicOffense(1).Top = 367
                     PicOffense(2).Left = 706
@@ -246,19 +243,19 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 218
                     PicOffense(5).Left = 794
                     PicOffense(5).Top = 297
-                ElseIf GameOptions.DefenseSet = 6 Then
+                ElseIf PlayCall.DefenseSet = 6 Then
                     'Hot Defense
-                    PicOffense(CurPlayData(GameState.Possession, 1).DefendedBy).Left = 177
-                    PicOffense(CurPlayData(GameState.Possession, 1).DefendedBy).Top = 429
-                    PicOffense(CurPlayData(GameState.Possession, 2).DefendedBy).Left = 191
-                    PicOffense(CurPlayData(GameState.Possession, 2).DefendedBy).Top = 289
-                    PicOffense(CurPlayData(GameState.Possession, 3).DefendedBy).Left = 92
-                    PicOffense(CurPlayData(GameState.Possession, 3).DefendedBy).Top = 366
-                    PicOffense(CurPlayData(GameState.Possession, 4).DefendedBy).Left = 487
-                    PicOffense(CurPlayData(GameState.Possession, 4).DefendedBy).Top = 477
-                    PicOffense(CurPlayData(GameState.Possession, 5).DefendedBy).Left = 550
-                    PicOffense(CurPlayData(GameState.Possession, 5).DefendedBy).Top = 156
-                ElseIf GameOptions.DefenseSet = 7 Then
+                    PicOffense(CourtPlayers(Game.Possession, 1).DefendedBy).Left = 177
+                    PicOffense(CourtPlayers(Game.Possession, 1).DefendedBy).Top = 429
+                    PicOffense(CourtPlayers(Game.Possession, 2).DefendedBy).Left = 191
+                    PicOffense(CourtPlayers(Game.Possession, 2).DefendedBy).Top = 289
+                    PicOffense(CourtPlayers(Game.Possession, 3).DefendedBy).Left = 92
+                    PicOffense(CourtPlayers(Game.Possession, 3).DefendedBy).Top = 366
+                    PicOffense(CourtPlayers(Game.Possession, 4).DefendedBy).Left = 487
+                    PicOffense(CourtPlayers(Game.Possession, 4).DefendedBy).Top = 477
+                    PicOffense(CourtPlayers(Game.Possession, 5).DefendedBy).Left = 550
+                    PicOffense(CourtPlayers(Game.Possession, 5).DefendedBy).Top = 156
+                ElseIf PlayCall.DefenseSet = 7 Then
                     'Diamond Defense
                     PicOffense(1).Left = 333
                     PicOffense(1).Top = 330
@@ -270,7 +267,7 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 356
                     PicOffense(5).Left = 543
                     PicOffense(5).Top = 314
-                ElseIf GameOptions.DefenseSet = 8 Then
+                ElseIf PlayCall.DefenseSet = 8 Then
                     'Line Defense
                     PicOffense(1).Left = 229
                     PicOffense(1).Top = 304
@@ -282,7 +279,7 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 446
                     PicOffense(5).Left = 497
                     PicOffense(5).Top = 141
-                ElseIf GameOptions.DefenseSet = 9 Then
+                ElseIf PlayCall.DefenseSet = 9 Then
                     'Over Defense
                     PicOffense(1).Left = 280
                     PicOffense(1).Top = 380
@@ -294,7 +291,7 @@ Partial Public Class CGameEngine
                     PicOffense(4).Top = 187
                     PicOffense(5).Left = 600
                     PicOffense(5).Top = 304
-                ElseIf GameOptions.DefenseSet = 10 Then
+                ElseIf PlayCall.DefenseSet = 10 Then
                     'Under Defense
                     PicOffense(1).Left = 524
                     PicOffense(1).Top = 384
@@ -325,7 +322,7 @@ Partial Public Class CGameEngine
                 PicOffense(5).Left = 531
                 PicOffense(5).Top = 504
 
-                If GameOptions.DefenseSet <= 5 Then
+                If PlayCall.DefenseSet <= 5 Then
                     PicDefense(1).Left = 288
                     PicDefense(1).Top = 237
                     PicDefense(2).Left = 293
@@ -336,19 +333,19 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 386
                     PicDefense(5).Left = 205
                     PicDefense(5).Top = 307
-                ElseIf GameOptions.DefenseSet = 6 Then
+                ElseIf PlayCall.DefenseSet = 6 Then
                     'Hot Defense
-                    PicDefense(CurPlayData(GameState.Possession, 1).DefendedBy).Left = 822
-                    PicDefense(CurPlayData(GameState.Possession, 1).DefendedBy).Top = 175
-                    PicDefense(CurPlayData(GameState.Possession, 2).DefendedBy).Left = 808
-                    PicDefense(CurPlayData(GameState.Possession, 2).DefendedBy).Top = 315
-                    PicDefense(CurPlayData(GameState.Possession, 3).DefendedBy).Left = 907
-                    PicDefense(CurPlayData(GameState.Possession, 3).DefendedBy).Top = 238
-                    PicDefense(CurPlayData(GameState.Possession, 4).DefendedBy).Left = 512
-                    PicDefense(CurPlayData(GameState.Possession, 4).DefendedBy).Top = 127
-                    PicDefense(CurPlayData(GameState.Possession, 5).DefendedBy).Left = 449
-                    PicDefense(CurPlayData(GameState.Possession, 5).DefendedBy).Top = 448
-                ElseIf GameOptions.DefenseSet = 7 Then
+                    PicDefense(CourtPlayers(Game.Possession, 1).DefendedBy).Left = 822
+                    PicDefense(CourtPlayers(Game.Possession, 1).DefendedBy).Top = 175
+                    PicDefense(CourtPlayers(Game.Possession, 2).DefendedBy).Left = 808
+                    PicDefense(CourtPlayers(Game.Possession, 2).DefendedBy).Top = 315
+                    PicDefense(CourtPlayers(Game.Possession, 3).DefendedBy).Left = 907
+                    PicDefense(CourtPlayers(Game.Possession, 3).DefendedBy).Top = 238
+                    PicDefense(CourtPlayers(Game.Possession, 4).DefendedBy).Left = 512
+                    PicDefense(CourtPlayers(Game.Possession, 4).DefendedBy).Top = 127
+                    PicDefense(CourtPlayers(Game.Possession, 5).DefendedBy).Left = 449
+                    PicDefense(CourtPlayers(Game.Possession, 5).DefendedBy).Top = 448
+                ElseIf PlayCall.DefenseSet = 7 Then
                     'Diamond Defense
                     PicDefense(1).Left = 632
                     PicDefense(1).Top = 273
@@ -360,7 +357,7 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 243
                     PicDefense(5).Left = 442
                     PicDefense(5).Top = 269
-                ElseIf GameOptions.DefenseSet = 8 Then
+                ElseIf PlayCall.DefenseSet = 8 Then
                     'Line Defense
                     PicDefense(1).Left = 753
                     PicDefense(1).Top = 304
@@ -372,7 +369,7 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 141
                     PicDefense(5).Left = 497
                     PicDefense(5).Top = 446
-                ElseIf GameOptions.DefenseSet = 9 Then
+                ElseIf PlayCall.DefenseSet = 9 Then
                     'Over Defense
                     PicDefense(1).Left = 705
                     PicDefense(1).Top = 225
@@ -384,7 +381,7 @@ Partial Public Class CGameEngine
                     PicDefense(4).Top = 422
                     PicDefense(5).Left = 375
                     PicDefense(5).Top = 304
-                ElseIf GameOptions.DefenseSet = 10 Then
+                ElseIf PlayCall.DefenseSet = 10 Then
                     'Under Defense
                     PicDefense(1).Left = 466
                     PicDefense(1).Top = 225
@@ -405,7 +402,7 @@ Partial Public Class CGameEngine
         End If
 
         ' Called once, after whichever branch ran has finished placing all pictures and the ball.
-        B1AAA()
+        MovePlayerLabels()
 
     End Sub
 
@@ -421,7 +418,7 @@ Partial Public Class CGameEngine
         ' Slot 1 takes the ball holder, and player 1 moves into the holder's old slot. When
         ' PlayerWithBall is 1 to 5, slots 1 to 5 hold each player exactly once. Holder 3 gives 3,
         ' 2, 1, 4, 5, and holder 1 leaves 1 to 5 unchanged. Index 0 is never used.
-        LooseDefenders(1) = GameState.PlayerWithBall
+        LooseDefenders(1) = Game.PlayerWithBall
         If LooseDefenders(1) = 3 Then
             LooseDefenders(2) = 1
         Else
@@ -445,10 +442,10 @@ Partial Public Class CGameEngine
 
         ' Here the player pictures mirror left to right only, at 1010 - Left with Top unchanged.
         ' 470 becomes 540, 557 becomes 453 and 838 becomes 172.
-        If GameState.Half >= 2 Then
+        If Game.Half >= 2 Then
 
 
-            If GameState.Possession = 0 Then
+            If Game.Possession = 0 Then
                 'Point to what passes are available
                 PicOffense(LooseDefenders(1)).Left = 470
                 PicOffense(LooseDefenders(1)).Top = 468
@@ -462,20 +459,20 @@ Partial Public Class CGameEngine
                 PicOffense(LooseDefenders(5)).Top = 316
 
                 'This is where the players not in the double team are
-                PicDefense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Left = 529
-                PicDefense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Top = 428
+                PicDefense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Left = 529
+                PicDefense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Top = 428
 
-                PicDefense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Left = 591
-                PicDefense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Top = 212
+                PicDefense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Left = 591
+                PicDefense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Top = 212
 
-                PicDefense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Left = 610
-                PicDefense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Top = 504
+                PicDefense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Left = 610
+                PicDefense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Top = 504
 
-                PicDefense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Left = 838
-                PicDefense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Top = 421
+                PicDefense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Left = 838
+                PicDefense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Top = 421
 
-                PicDefense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Left = 839
-                PicDefense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Top = 294
+                PicDefense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Left = 839
+                PicDefense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Top = 294
 
                 'This is where the ball is
                 frmGameScreen.imgBall.Left = 548
@@ -495,20 +492,20 @@ Partial Public Class CGameEngine
                 PicDefense(LooseDefenders(5)).Top = 316
 
                 'This is where the players not in the double team are
-                PicOffense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Left = 481
-                PicOffense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Top = 428
+                PicOffense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Left = 481
+                PicOffense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Top = 428
 
-                PicOffense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Left = 419
-                PicOffense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Top = 212
+                PicOffense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Left = 419
+                PicOffense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Top = 212
 
-                PicOffense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Left = 400
-                PicOffense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Top = 504
+                PicOffense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Left = 400
+                PicOffense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Top = 504
 
-                PicOffense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Left = 172
-                PicOffense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Top = 421
+                PicOffense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Left = 172
+                PicOffense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Top = 421
 
-                PicOffense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Left = 171
-                PicOffense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Top = 294
+                PicOffense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Left = 171
+                PicOffense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Top = 294
 
                 'This is where the ball is
                 frmGameScreen.imgBall.Left = 486
@@ -519,7 +516,7 @@ Partial Public Class CGameEngine
 
             ' As in QuickBreak, the first half swaps the arrays, so PicDefense here holds the side
             ' with the ball and PicOffense holds its markers.
-            If GameState.Possession = 1 Then
+            If Game.Possession = 1 Then
                 'Point to what passes are available
                 PicDefense(LooseDefenders(1)).Left = 470
                 PicDefense(LooseDefenders(1)).Top = 468
@@ -533,20 +530,20 @@ Partial Public Class CGameEngine
                 PicDefense(LooseDefenders(5)).Top = 316
 
                 'This is where the players not in the double team are
-                PicOffense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Left = 529
-                PicOffense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Top = 428
+                PicOffense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Left = 529
+                PicOffense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Top = 428
 
-                PicOffense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Left = 591
-                PicOffense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Top = 212
+                PicOffense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Left = 591
+                PicOffense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Top = 212
 
-                PicOffense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Left = 610
-                PicOffense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Top = 504
+                PicOffense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Left = 610
+                PicOffense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Top = 504
 
-                PicOffense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Left = 838
-                PicOffense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Top = 421
+                PicOffense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Left = 838
+                PicOffense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Top = 421
 
-                PicOffense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Left = 839
-                PicOffense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Top = 294
+                PicOffense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Left = 839
+                PicOffense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Top = 294
 
                 'This is where the ball is
                 frmGameScreen.imgBall.Left = 548
@@ -566,20 +563,20 @@ Partial Public Class CGameEngine
                 PicOffense(LooseDefenders(5)).Top = 316
 
                 'This is where the players not in the double team are
-                PicDefense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Left = 481
-                PicDefense(CurPlayData(0, LooseDefenders(1)).DefendedBy).Top = 428
+                PicDefense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Left = 481
+                PicDefense(CourtPlayers(0, LooseDefenders(1)).DefendedBy).Top = 428
 
-                PicDefense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Left = 419
-                PicDefense(CurPlayData(0, LooseDefenders(2)).DefendedBy).Top = 212
+                PicDefense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Left = 419
+                PicDefense(CourtPlayers(0, LooseDefenders(2)).DefendedBy).Top = 212
 
-                PicDefense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Left = 400
-                PicDefense(CurPlayData(0, LooseDefenders(3)).DefendedBy).Top = 504
+                PicDefense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Left = 400
+                PicDefense(CourtPlayers(0, LooseDefenders(3)).DefendedBy).Top = 504
 
-                PicDefense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Left = 172
-                PicDefense(CurPlayData(0, LooseDefenders(4)).DefendedBy).Top = 421
+                PicDefense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Left = 172
+                PicDefense(CourtPlayers(0, LooseDefenders(4)).DefendedBy).Top = 421
 
-                PicDefense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Left = 171
-                PicDefense(CurPlayData(0, LooseDefenders(5)).DefendedBy).Top = 294
+                PicDefense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Left = 171
+                PicDefense(CourtPlayers(0, LooseDefenders(5)).DefendedBy).Top = 294
 
                 'This is where the ball is
                 frmGameScreen.imgBall.Left = 486
@@ -587,7 +584,7 @@ Partial Public Class CGameEngine
             End If
         End If
 
-        B1AAA()
+        MovePlayerLabels()
 
     End Sub
 
@@ -604,27 +601,27 @@ Partial Public Class CGameEngine
         ' Pass1 to Pass4 are the four team-mates of the ball holder, always in the order set here,
         ' so holder 4 gives 1, 2, 5, 3. A PlayerWithBall outside 1 to 5 matches no branch and
         ' leaves all four at 0.
-        If GameState.PlayerWithBall = 1 Then
+        If Game.PlayerWithBall = 1 Then
             Pass1 = 2
             Pass2 = 3
             Pass3 = 5
             Pass4 = 4
-        ElseIf GameState.PlayerWithBall = 2 Then
+        ElseIf Game.PlayerWithBall = 2 Then
             Pass1 = 1
             Pass2 = 3
             Pass3 = 5
             Pass4 = 4
-        ElseIf GameState.PlayerWithBall = 3 Then
+        ElseIf Game.PlayerWithBall = 3 Then
             Pass1 = 1
             Pass2 = 2
             Pass3 = 5
             Pass4 = 4
-        ElseIf GameState.PlayerWithBall = 4 Then
+        ElseIf Game.PlayerWithBall = 4 Then
             Pass1 = 1
             Pass2 = 2
             Pass3 = 5
             Pass4 = 3
-        ElseIf GameState.PlayerWithBall = 5 Then
+        ElseIf Game.PlayerWithBall = 5 Then
             Pass1 = 1
             Pass2 = 2
             Pass3 = 4
@@ -633,13 +630,13 @@ Partial Public Class CGameEngine
 
         ' This routine uses the same point mirror as QuickBreak. The holder at 736,302 becomes
         ' 263,302 and Pass1 at 523,351 becomes 476,253. The ball goes from 730,310 to 293,310.
-        If GameState.Half >= 2 Then
+        If Game.Half >= 2 Then
             ' Defenders go to fixed spots by their own number, not through DefendedBy. Which
             ' defender stands where therefore does not follow the matchups in CurPlayData.
-            If GameState.Possession = 0 Then
+            If Game.Possession = 0 Then
                 'Point to what players we can pass to
-                PicOffense(GameState.PlayerWithBall).Left = 736
-                PicOffense(GameState.PlayerWithBall).Top = 302
+                PicOffense(Game.PlayerWithBall).Left = 736
+                PicOffense(Game.PlayerWithBall).Top = 302
                 PicOffense(Pass1).Left = 523
                 PicOffense(Pass1).Top = 351
                 PicOffense(Pass2).Left = 560
@@ -667,8 +664,8 @@ Partial Public Class CGameEngine
 
             Else
                 'Point to what players we can pass to
-                PicDefense(GameState.PlayerWithBall).Left = 263
-                PicDefense(GameState.PlayerWithBall).Top = 302
+                PicDefense(Game.PlayerWithBall).Left = 263
+                PicDefense(Game.PlayerWithBall).Top = 302
                 PicDefense(Pass1).Left = 476
                 PicDefense(Pass1).Top = 253
                 PicDefense(Pass2).Left = 439
@@ -698,10 +695,10 @@ Partial Public Class CGameEngine
         Else
             ' First half: PicDefense takes the attacking spots here, the same ones PicOffense
             ' takes in the second half.
-            If GameState.Possession = 1 Then
+            If Game.Possession = 1 Then
                 'Point to what players we can pass to
-                PicDefense(GameState.PlayerWithBall).Left = 736
-                PicDefense(GameState.PlayerWithBall).Top = 302
+                PicDefense(Game.PlayerWithBall).Left = 736
+                PicDefense(Game.PlayerWithBall).Top = 302
                 PicDefense(Pass1).Left = 523
                 PicDefense(Pass1).Top = 351
                 PicDefense(Pass2).Left = 560
@@ -729,8 +726,8 @@ Partial Public Class CGameEngine
 
             Else
                 'Point to what players we can pass to
-                PicOffense(GameState.PlayerWithBall).Left = 263
-                PicOffense(GameState.PlayerWithBall).Top = 302
+                PicOffense(Game.PlayerWithBall).Left = 263
+                PicOffense(Game.PlayerWithBall).Top = 302
                 PicOffense(Pass1).Left = 476
                 PicOffense(Pass1).Top = 253
                 PicOffense(Pass2).Left = 439
@@ -758,7 +755,7 @@ Partial Public Class CGameEngine
             End If
         End If
 
-        B1AAA()
+        MovePlayerLabels()
 
     End Sub
     ''' <summary>
@@ -778,7 +775,7 @@ Partial Public Class CGameEngine
         ' fifth write lands on index 5, past the last index 4, which raises
         ' IndexOutOfRangeException.
         Do While Counter <= 5
-            If Counter <> GameState.PlayerWithBall Then
+            If Counter <> Game.PlayerWithBall Then
                 CntrPlayer = CntrPlayer + 1
                 LooseDefenders(CntrPlayer) = Counter
             End If
@@ -787,13 +784,13 @@ Partial Public Class CGameEngine
         Loop
 
 
-        If GameState.Half >= 2 Then
+        If Game.Half >= 2 Then
 
 
-            If GameState.Possession = 0 Then
+            If Game.Possession = 0 Then
                 'Point to what players we can pass to
-                PicOffense(GameState.PlayerWithBall).Left = 736
-                PicOffense(GameState.PlayerWithBall).Top = 302
+                PicOffense(Game.PlayerWithBall).Left = 736
+                PicOffense(Game.PlayerWithBall).Top = 302
                 PicOffense(LooseDefenders(1)).Left = 410
                 PicOffense(LooseDefenders(1)).Top = 383
                 PicOffense(LooseDefenders(2)).Left = 436
@@ -823,8 +820,8 @@ Partial Public Class CGameEngine
 
             Else
                 'Point to what players we can pass to
-                PicDefense(GameState.PlayerWithBall).Left = 263
-                PicDefense(GameState.PlayerWithBall).Top = 302
+                PicDefense(Game.PlayerWithBall).Left = 263
+                PicDefense(Game.PlayerWithBall).Top = 302
                 PicDefense(LooseDefenders(1)).Left = 589
                 PicDefense(LooseDefenders(1)).Top = 221
                 PicDefense(LooseDefenders(2)).Left = 563
@@ -857,10 +854,10 @@ Partial Public Class CGameEngine
 
             ' First half: PicDefense takes the attacking spots here, the same ones PicOffense
             ' takes in the second half.
-            If GameState.Possession = 1 Then
+            If Game.Possession = 1 Then
                 'Point to what players we can pass to
-                PicDefense(GameState.PlayerWithBall).Left = 736
-                PicDefense(GameState.PlayerWithBall).Top = 302
+                PicDefense(Game.PlayerWithBall).Left = 736
+                PicDefense(Game.PlayerWithBall).Top = 302
                 PicDefense(LooseDefenders(1)).Left = 410
                 PicDefense(LooseDefenders(1)).Top = 383
                 PicDefense(LooseDefenders(2)).Left = 436
@@ -890,8 +887,8 @@ Partial Public Class CGameEngine
 
             Else
                 'Point to what players we can pass to
-                PicOffense(GameState.PlayerWithBall).Left = 263
-                PicOffense(GameState.PlayerWithBall).Top = 302
+                PicOffense(Game.PlayerWithBall).Left = 263
+                PicOffense(Game.PlayerWithBall).Top = 302
                 PicOffense(LooseDefenders(1)).Left = 589
                 PicOffense(LooseDefenders(1)).Top = 221
                 PicOffense(LooseDefenders(2)).Left = 563
@@ -922,7 +919,7 @@ Partial Public Class CGameEngine
             End If
         End If
 
-        B1AAA()
+        MovePlayerLabels()
 
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class CGameEngine
     ''' Fills frmPostGame from the finished or paused game. Team index 0 is always home and 1 is the
     ''' visitor in B7AAA, hjo and C7AA1.
     ''' </summary>
-    Private Sub hmu()
+    Private Sub DisplayBoxScore()
 
         Dim bestScore, score As Short
         Dim topPlayer(2) As Short
@@ -18,7 +18,7 @@ Partial Public Class CGameEngine
             If Tournament Then
                 .labArena.Text = ""
             Else
-                .labArena.Text = B7AAA(0).Arena
+                .labArena.Text = Teams(0).Arena
             End If
 
             ' A rank above 0 prefixes the name, e.g. rank 5 gives "(5) SCHOOL". A rank of 0 or
@@ -44,7 +44,7 @@ Partial Public Class CGameEngine
             End If
 
             .labAwayMascot.Text = TeamList(VisitorID).GetMascotName
-            .labAwayScore.Text = CStr(hjn.ScoreAway)
+            .labAwayScore.Text = CStr(Game.ScoreAway)
             If TeamList(HomeID).Rank > 0 Then
                 .labHomeTeam0.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
                 .labHomeTeam1.Text = "(" & TeamList(HomeID).Rank & ") " & UCase(TeamList(HomeID).GetSchoolName)
@@ -64,7 +64,7 @@ Partial Public Class CGameEngine
             End If
 
             .labHomeMascot.Text = TeamList(HomeID).GetMascotName
-            .labHomeScore.Text = CStr(hjn.ScoreHome)
+            .labHomeScore.Text = CStr(Game.ScoreHome)
 
             UpdateToSubPage()
 
@@ -72,7 +72,7 @@ Partial Public Class CGameEngine
             ' home, paired with B7AAA(0).
             .labTeamStat0.Text = CStr(hiv)
             .labTeamStat1.Text = CStr(hjg)
-            .labTeamStat2.Text = CStr(hjn.AwayFullTimeOuts) & "/" & CStr(hjn.Away30sTimeOuts)
+            .labTeamStat2.Text = CStr(Game.AwayFullTimeOuts) & "/" & CStr(Game.Away30sTimeOuts)
             .labTeamStat3.Text = CStr(hjb)
             .labTeamStat4.Text = CStr(hjb + hjc)
             .labTeamStat5.Text = CStr(hje)
@@ -99,14 +99,14 @@ Partial Public Class CGameEngine
                 .labTeamStat14.Text = ".000"
             End If
 
-            .labTeamStat15.Text = CStr(B7AAA(1).PointsInPaint)
-            .labTeamStat16.Text = CStr(B7AAA(1).SecondChancePoints)
-            .labTeamStat17.Text = CStr(B7AAA(1).FastBreakPoints)
-            .labTeamStat18.Text = CStr(B7AAA(1).BiggestLead)
+            .labTeamStat15.Text = CStr(Teams(1).PointsInPaint)
+            .labTeamStat16.Text = CStr(Teams(1).SecondChancePoints)
+            .labTeamStat17.Text = CStr(Teams(1).FastBreakPoints)
+            .labTeamStat18.Text = CStr(Teams(1).BiggestLead)
 
             .labTeamStat19.Text = CStr(hij)
             .labTeamStat20.Text = CStr(hiu)
-            .labTeamStat21.Text = CStr(hjn.HomeFullTimeOuts) & "/" & CStr(hjn.Home30sTimeOuts)
+            .labTeamStat21.Text = CStr(Game.HomeFullTimeOuts) & "/" & CStr(Game.Home30sTimeOuts)
             .labTeamStat22.Text = CStr(B5AAA)
 
             .labTeamStat23.Text = CStr(B5AAA + C5AA1)
@@ -132,10 +132,10 @@ Partial Public Class CGameEngine
             Else
                 .labTeamStat33.Text = ".000"
             End If
-            .labTeamStat34.Text = CStr(B7AAA(0).PointsInPaint)
-            .labTeamStat35.Text = CStr(B7AAA(0).SecondChancePoints)
-            .labTeamStat36.Text = CStr(B7AAA(0).FastBreakPoints)
-            .labTeamStat37.Text = CStr(B7AAA(0).BiggestLead)
+            .labTeamStat34.Text = CStr(Teams(0).PointsInPaint)
+            .labTeamStat35.Text = CStr(Teams(0).SecondChancePoints)
+            .labTeamStat36.Text = CStr(Teams(0).FastBreakPoints)
+            .labTeamStat37.Text = CStr(Teams(0).BiggestLead)
 
             ' hlm feeds the home grid and hln the away grid through their binding sources.
             .HomeSource.DataSource = hlm
@@ -205,9 +205,9 @@ Partial Public Class CGameEngine
             ' to be picked.
             For idx = 0 To 1
                 bestScore = 0
-                For player = 1 To B7AAA(idx).NumPlayers
+                For player = 1 To Teams(idx).NumPlayers
                     score = 0
-                    score = (hjo(idx, player).Points * 2) + (hjo(idx, player).ORebs + hjo(idx, player).DRebs + hjo(idx, player).Assists + hjo(idx, player).Steals * 2) + (hjo(idx, player).Blocks * 2)
+                    score = (BoxScores(idx, player).Points * 2) + (BoxScores(idx, player).ORebs + BoxScores(idx, player).DRebs + BoxScores(idx, player).Assists + BoxScores(idx, player).Steals * 2) + (BoxScores(idx, player).Blocks * 2)
                     If score > bestScore Then
                         bestPlayer = player
                         bestScore = score
@@ -217,92 +217,92 @@ Partial Public Class CGameEngine
             Next idx
 
             ' Equal scores pick index 1, the visitor.
-            If hjn.ScoreHome > hjn.ScoreAway Then
+            If Game.ScoreHome > Game.ScoreAway Then
                 topPlayer(2) = 0
             Else
                 topPlayer(2) = 1
             End If
 
-            .labAway.Text = B7AAA(1).TeamAbbrev
+            .labAway.Text = Teams(1).TeamAbbrev
             ' VisitorScore holds running totals. Slot 5 is shown as the first half, and the second
             ' half is slot 10 minus slot 5, e.g. 35 and 72 give 37.
-            .labA1.Text = CStr(hjn.VisitorScore(5))
-            .labA2.Text = CStr(hjn.VisitorScore(10) - hjn.VisitorScore(5))
-            If hjn.Half <= 2 Then
+            .labA1.Text = CStr(Game.VisitorScore(5))
+            .labA2.Text = CStr(Game.VisitorScore(10) - Game.VisitorScore(5))
+            If Game.Half <= 2 Then
                 .labAOT.Text = "-"
             Else
                 ' Only runs past two halves. The last nonzero slot from 11 to 15 wins, so overtime
                 ' shows everything scored after slot 10, e.g. 72 at slot 10 and 80 at slot 12 give
                 ' 8.
                 For player = 11 To 15
-                    If hjn.VisitorScore(player) > 0 Then
-                        .labAOT.Text = CStr(hjn.VisitorScore(player) - hjn.VisitorScore(10))
+                    If Game.VisitorScore(player) > 0 Then
+                        .labAOT.Text = CStr(Game.VisitorScore(player) - Game.VisitorScore(10))
                     End If
                 Next player
             End If
-            .labAF.Text = CStr(hjn.ScoreAway)
+            .labAF.Text = CStr(Game.ScoreAway)
 
 
-            .labHome.Text = B7AAA(0).TeamAbbrev
-            .labH1.Text = CStr(hjn.HomeScore(5))
-            .labH2.Text = CStr(hjn.HomeScore(10) - hjn.HomeScore(5))
-            If hjn.Half <= 2 Then
+            .labHome.Text = Teams(0).TeamAbbrev
+            .labH1.Text = CStr(Game.HomeScore(5))
+            .labH2.Text = CStr(Game.HomeScore(10) - Game.HomeScore(5))
+            If Game.Half <= 2 Then
                 .labHOT.Text = "-"
             Else
 
                 ' Same overtime rule as the visitor line: the last nonzero slot from 11 to 15
                 ' minus slot 10.
                 For player = 11 To 15
-                    If hjn.HomeScore(player) > 0 Then
-                        .labHOT.Text = CStr(hjn.HomeScore(player) - hjn.HomeScore(10))
+                    If Game.HomeScore(player) > 0 Then
+                        .labHOT.Text = CStr(Game.HomeScore(player) - Game.HomeScore(10))
                     End If
                 Next player
             End If
-            .labHF.Text = CStr(hjn.ScoreHome)
+            .labHF.Text = CStr(Game.ScoreHome)
 
-            .labLC.Text = CStr(hjn.LeadChanges)
-            .labTie.Text = CStr(hjn.Ties)
+            .labLC.Text = CStr(Game.LeadChanges)
+            .labTie.Text = CStr(Game.Ties)
 
             ' Before the end of the game both teams' top players are shown, and the second-half
             ' cells set above are overwritten with "-". This block has to run after the half
             ' scores are filled.
-            If hjn.IsEndOfGame = False Then
+            If Game.IsEndOfGame = False Then
 
-                .imgPOTHlogo0.Image = Image.FromFile(League.GetLogoPath & B7AAA(0).LogoPath)
-                .imgPlayer0.Image = Image.FromFile(League.GetPhotoPath & C7AA1(0, topPlayer(0)).Photo)
-                .labPlayer0.Text = UCase(C7AA1(0, topPlayer(0)).PlayerName)
-                .labPoints0.Text = CStr(hjo(0, topPlayer(0)).Points)
-                .labRebs0.Text = CStr(hjo(0, topPlayer(0)).ORebs + hjo(0, topPlayer(0)).DRebs)
-                .labBlocks0.Text = CStr(hjo(0, topPlayer(0)).Blocks)
-                .labSteals0.Text = CStr(hjo(0, topPlayer(0)).Steals)
-                .labAssists0.Text = CStr(hjo(0, topPlayer(0)).Assists)
+                .imgPOTHlogo0.Image = Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
+                .imgPlayer0.Image = Image.FromFile(League.GetPhotoPath & TeamRosters(0, topPlayer(0)).Photo)
+                .labPlayer0.Text = UCase(TeamRosters(0, topPlayer(0)).PlayerName)
+                .labPoints0.Text = CStr(BoxScores(0, topPlayer(0)).Points)
+                .labRebs0.Text = CStr(BoxScores(0, topPlayer(0)).ORebs + BoxScores(0, topPlayer(0)).DRebs)
+                .labBlocks0.Text = CStr(BoxScores(0, topPlayer(0)).Blocks)
+                .labSteals0.Text = CStr(BoxScores(0, topPlayer(0)).Steals)
+                .labAssists0.Text = CStr(BoxScores(0, topPlayer(0)).Assists)
 
-                .imgPOTHlogo1.Image = Image.FromFile(League.GetLogoPath & B7AAA(1).LogoPath)
-                .imgPlayer1.Image = Image.FromFile(League.GetPhotoPath & C7AA1(1, topPlayer(1)).Photo)
-                .labPlayer1.Text = UCase(C7AA1(1, topPlayer(1)).PlayerName)
-                .labPoints1.Text = CStr(hjo(1, topPlayer(1)).Points)
-                .labRebs1.Text = CStr(hjo(1, topPlayer(1)).ORebs + hjo(1, topPlayer(1)).DRebs)
-                .labBlocks1.Text = CStr(hjo(1, topPlayer(1)).Blocks)
-                .labSteals1.Text = CStr(hjo(1, topPlayer(1)).Steals)
-                .labAssists1.Text = CStr(hjo(1, topPlayer(1)).Assists)
+                .imgPOTHlogo1.Image = Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
+                .imgPlayer1.Image = Image.FromFile(League.GetPhotoPath & TeamRosters(1, topPlayer(1)).Photo)
+                .labPlayer1.Text = UCase(TeamRosters(1, topPlayer(1)).PlayerName)
+                .labPoints1.Text = CStr(BoxScores(1, topPlayer(1)).Points)
+                .labRebs1.Text = CStr(BoxScores(1, topPlayer(1)).ORebs + BoxScores(1, topPlayer(1)).DRebs)
+                .labBlocks1.Text = CStr(BoxScores(1, topPlayer(1)).Blocks)
+                .labSteals1.Text = CStr(BoxScores(1, topPlayer(1)).Steals)
+                .labAssists1.Text = CStr(BoxScores(1, topPlayer(1)).Assists)
 
                 .labA2.Text = "-"
                 .labH2.Text = "-"
             Else
                 ' topPlayer(2) is 0 or 1, so it also selects that team's entry in topPlayer.
                 idx = topPlayer(2)  'winning team
-                .imgPOTGlogo.Image = Image.FromFile(League.GetLogoPath & B7AAA(idx).LogoPath)
-                .imgPlayer2.Image = Image.FromFile(League.GetPhotoPath & C7AA1(idx, topPlayer(idx)).Photo)
-                .labPlayer2.Text = UCase(C7AA1(idx, topPlayer(idx)).PlayerName)
-                .labPoints2.Text = CStr(hjo(idx, topPlayer(idx)).Points)
-                .labRebs2.Text = CStr(hjo(idx, topPlayer(idx)).ORebs + hjo(idx, topPlayer(idx)).DRebs)
-                .labBlocks2.Text = CStr(hjo(idx, topPlayer(idx)).Blocks)
-                .labSteals2.Text = CStr(hjo(idx, topPlayer(idx)).Steals)
-                .labAssists2.Text = CStr(hjo(idx, topPlayer(idx)).Assists)
+                .imgPOTGlogo.Image = Image.FromFile(League.GetLogoPath & Teams(idx).LogoPath)
+                .imgPlayer2.Image = Image.FromFile(League.GetPhotoPath & TeamRosters(idx, topPlayer(idx)).Photo)
+                .labPlayer2.Text = UCase(TeamRosters(idx, topPlayer(idx)).PlayerName)
+                .labPoints2.Text = CStr(BoxScores(idx, topPlayer(idx)).Points)
+                .labRebs2.Text = CStr(BoxScores(idx, topPlayer(idx)).ORebs + BoxScores(idx, topPlayer(idx)).DRebs)
+                .labBlocks2.Text = CStr(BoxScores(idx, topPlayer(idx)).Blocks)
+                .labSteals2.Text = CStr(BoxScores(idx, topPlayer(idx)).Steals)
+                .labAssists2.Text = CStr(BoxScores(idx, topPlayer(idx)).Assists)
             End If
 
         End With
-        If C4AA1 = True Then
+        If ResumeAfterHalftime = True Then
             frmGameScreen.chkPause.CheckState = CheckState.Unchecked
         End If
     End Sub

@@ -258,10 +258,10 @@ Partial Public Class CGameEngine
         'assign clsCoach variable values to holding variables (HoldingCoach) that will
         ' be used during the game
         '*************
-        HoldingCoach(0).TeamID = HomeID
-        HoldingCoach(1).TeamID = VisitorID
+        Coaches(0).TeamID = HomeID
+        Coaches(1).TeamID = VisitorID
         For x = 0 To 1
-            With HoldingCoach(x)
+            With Coaches(x)
                 .CoachName = CoachList.Item(TeamList.Item(Teams(x).TeamID).GetCoachID(1)).GetFirstName() & " " & CoachList.Item(TeamList.Item(Teams(x).TeamID).GetCoachID(1)).GetLastName()
                 .DefSkill = CoachList.Item(TeamList.Item(Teams(x).TeamID).GetCoachID(1)).GetDefSkill(1)
                 .OffSkill = CoachList.Item(TeamList.Item(Teams(x).TeamID).GetCoachID(1)).GetOffSkill(1)
@@ -343,93 +343,93 @@ Partial Public Class CGameEngine
                     CurPlayer = PlayerList.Item(DepthPlayerID)
                     If Not CurPlayer.Redshirt And CurPlayer.InjuryID < 55 Then
                         PlayerCount = PlayerCount + 1
-                        Players(x, PlayerCount).Initialize()
-                        Players(x, PlayerCount).bBestOption = False
-                        Players(x, PlayerCount).Consistency = CurPlayer.Consistency
-                        Players(x, PlayerCount).DefendedBy = 0
-                        Players(x, PlayerCount).DepthPG = CurPlayer.DepthPG
-                        Players(x, PlayerCount).DepthSG = CurPlayer.DepthSG
-                        Players(x, PlayerCount).DepthSF = CurPlayer.DepthSF
-                        Players(x, PlayerCount).DepthPF = CurPlayer.DepthPF
-                        Players(x, PlayerCount).DepthC = CurPlayer.DepthC
-                        Players(x, PlayerCount).DisplayHeight = CurPlayer.GetDisplayHeight()
-                        Players(x, PlayerCount).Doubled = 0
-                        Players(x, PlayerCount).Durability = CurPlayer.Durability
-                        Players(x, PlayerCount).Ejected = False
-                        Players(x, PlayerCount).Experience = CurPlayer.Experience
-                        Players(x, PlayerCount).FirstName = CurPlayer.GetFirstName()
-                        Players(x, PlayerCount).Height = CurPlayer.Height
-                        Players(x, PlayerCount).IsOutOfGame = False
-                        Players(x, PlayerCount).JerseyNumber = CurPlayer.JerseyNum
-                        Players(x, PlayerCount).LastName = CurPlayer.GetLastName()
-                        Players(x, PlayerCount).Photo = CurPlayer.GetPhoto()
-                        Players(x, PlayerCount).PlayerID = CurPlayer.PlayerID
-                        Players(x, PlayerCount).PlayerName = Players(x, PlayerCount).FirstName & " " & Players(x, PlayerCount).LastName
-                        Players(x, PlayerCount).Position = CurPlayer.Position
-                        Players(x, PlayerCount).Rating_3PT = CurPlayer.GetFG3(1)
+                        TeamRosters(x, PlayerCount).Initialize()
+                        TeamRosters(x, PlayerCount).bBestOption = False
+                        TeamRosters(x, PlayerCount).Consistency = CurPlayer.Consistency
+                        TeamRosters(x, PlayerCount).DefendedBy = 0
+                        TeamRosters(x, PlayerCount).DepthPG = CurPlayer.DepthPG
+                        TeamRosters(x, PlayerCount).DepthSG = CurPlayer.DepthSG
+                        TeamRosters(x, PlayerCount).DepthSF = CurPlayer.DepthSF
+                        TeamRosters(x, PlayerCount).DepthPF = CurPlayer.DepthPF
+                        TeamRosters(x, PlayerCount).DepthC = CurPlayer.DepthC
+                        TeamRosters(x, PlayerCount).DisplayHeight = CurPlayer.GetDisplayHeight()
+                        TeamRosters(x, PlayerCount).Doubled = 0
+                        TeamRosters(x, PlayerCount).Durability = CurPlayer.Durability
+                        TeamRosters(x, PlayerCount).Ejected = False
+                        TeamRosters(x, PlayerCount).Experience = CurPlayer.Experience
+                        TeamRosters(x, PlayerCount).FirstName = CurPlayer.GetFirstName()
+                        TeamRosters(x, PlayerCount).Height = CurPlayer.Height
+                        TeamRosters(x, PlayerCount).IsOutOfGame = False
+                        TeamRosters(x, PlayerCount).JerseyNumber = CurPlayer.JerseyNum
+                        TeamRosters(x, PlayerCount).LastName = CurPlayer.GetLastName()
+                        TeamRosters(x, PlayerCount).Photo = CurPlayer.GetPhoto()
+                        TeamRosters(x, PlayerCount).PlayerID = CurPlayer.PlayerID
+                        TeamRosters(x, PlayerCount).PlayerName = TeamRosters(x, PlayerCount).FirstName & " " & TeamRosters(x, PlayerCount).LastName
+                        TeamRosters(x, PlayerCount).Position = CurPlayer.Position
+                        TeamRosters(x, PlayerCount).Rating_3PT = CurPlayer.GetFG3(1)
                         ' The +4 applies only to a positive rating, so a player with no
                         ' three-point rating stays at 0.
-                        If Players(x, PlayerCount).Rating_3PT > 0 Then
-                            Players(x, PlayerCount).Rating_3PT = Players(x, PlayerCount).Rating_3PT + 4
+                        If TeamRosters(x, PlayerCount).Rating_3PT > 0 Then
+                            TeamRosters(x, PlayerCount).Rating_3PT = TeamRosters(x, PlayerCount).Rating_3PT + 4
                         End If
-                        Players(x, PlayerCount).Rating_Athletic = CurPlayer.GetAthletic(1)
-                        Players(x, PlayerCount).Rating_Block = CurPlayer.GetBlock(1)
-                        Players(x, PlayerCount).Rating_Defender = CurPlayer.GetDefender(1)
+                        TeamRosters(x, PlayerCount).Rating_Athletic = CurPlayer.GetAthletic(1)
+                        TeamRosters(x, PlayerCount).Rating_Block = CurPlayer.GetBlock(1)
+                        TeamRosters(x, PlayerCount).Rating_Defender = CurPlayer.GetDefender(1)
                         ' GameBonus from scouting shifts Discipline, IQ and every offense and
                         ' defense awareness entry by the same amount, from -1 to +1 with computer
                         ' scouting.
-                        Players(x, PlayerCount).Rating_Discipline = CurPlayer.GetDiscipline(1) + Teams(x).GameBonus
-                        Players(x, PlayerCount).Rating_DrawFoul = CurPlayer.GetDrawFoul(1)
-                        Players(x, PlayerCount).Rating_DReb = CurPlayer.GetDReb(1)
-                        Players(x, PlayerCount).Rating_Endurance = CurPlayer.Endurance
-                        Players(x, PlayerCount).Rating_FGD = CurPlayer.GetFGD(1)
-                        Players(x, PlayerCount).Rating_FGI = CurPlayer.GetFGI(1)
-                        Players(x, PlayerCount).Rating_FGJ = CurPlayer.GetFGJ(1)
-                        Players(x, PlayerCount).Rating_FT = CurPlayer.GetFT(1)
+                        TeamRosters(x, PlayerCount).Rating_Discipline = CurPlayer.GetDiscipline(1) + Teams(x).GameBonus
+                        TeamRosters(x, PlayerCount).Rating_DrawFoul = CurPlayer.GetDrawFoul(1)
+                        TeamRosters(x, PlayerCount).Rating_DReb = CurPlayer.GetDReb(1)
+                        TeamRosters(x, PlayerCount).Rating_Endurance = CurPlayer.Endurance
+                        TeamRosters(x, PlayerCount).Rating_FGD = CurPlayer.GetFGD(1)
+                        TeamRosters(x, PlayerCount).Rating_FGI = CurPlayer.GetFGI(1)
+                        TeamRosters(x, PlayerCount).Rating_FGJ = CurPlayer.GetFGJ(1)
+                        TeamRosters(x, PlayerCount).Rating_FT = CurPlayer.GetFT(1)
                         ' Free-throw rating is capped at 99.
-                        If Players(x, PlayerCount).Rating_FT >= 100 Then
-                            Players(x, PlayerCount).Rating_FT = 99
+                        If TeamRosters(x, PlayerCount).Rating_FT >= 100 Then
+                            TeamRosters(x, PlayerCount).Rating_FT = 99
                         End If
-                        Players(x, PlayerCount).Rating_Handling = CurPlayer.GetHandling(1)
-                        Players(x, PlayerCount).Rating_IQ = CurPlayer.GetBballIQ(1) + Teams(x).GameBonus
-                        Players(x, PlayerCount).Rating_OReb = CurPlayer.GetOReb(1)
-                        Players(x, PlayerCount).Rating_Passing = CurPlayer.GetPassing(1)
-                        Players(x, PlayerCount).Rating_PrefDrive = CurPlayer.PrefDrive
-                        Players(x, PlayerCount).Rating_PrefDunk = CurPlayer.PrefDunk
-                        Players(x, PlayerCount).Rating_PrefJumper = CurPlayer.PrefJumper
-                        Players(x, PlayerCount).Rating_PrefPerim = CurPlayer.PrefPerim
-                        If Players(x, PlayerCount).Rating_PrefPerim > 0 Then
+                        TeamRosters(x, PlayerCount).Rating_Handling = CurPlayer.GetHandling(1)
+                        TeamRosters(x, PlayerCount).Rating_IQ = CurPlayer.GetBballIQ(1) + Teams(x).GameBonus
+                        TeamRosters(x, PlayerCount).Rating_OReb = CurPlayer.GetOReb(1)
+                        TeamRosters(x, PlayerCount).Rating_Passing = CurPlayer.GetPassing(1)
+                        TeamRosters(x, PlayerCount).Rating_PrefDrive = CurPlayer.PrefDrive
+                        TeamRosters(x, PlayerCount).Rating_PrefDunk = CurPlayer.PrefDunk
+                        TeamRosters(x, PlayerCount).Rating_PrefJumper = CurPlayer.PrefJumper
+                        TeamRosters(x, PlayerCount).Rating_PrefPerim = CurPlayer.PrefPerim
+                        If TeamRosters(x, PlayerCount).Rating_PrefPerim > 0 Then
                             ' 15% of PrefPerim, rounded down, moves from PrefJumper to PrefPerim,
                             ' so their sum does not change. PrefPerim 33 gives Int(37.95) = 37, a
                             ' shift of 4.
-                            PerimShift = Int(Players(x, PlayerCount).Rating_PrefPerim * 1.15) - Players(x, PlayerCount).Rating_PrefPerim
-                            Players(x, PlayerCount).Rating_PrefPerim = Players(x, PlayerCount).Rating_PrefPerim + PerimShift
-                            Players(x, PlayerCount).Rating_PrefJumper = Players(x, PlayerCount).Rating_PrefJumper - PerimShift
+                            PerimShift = Int(TeamRosters(x, PlayerCount).Rating_PrefPerim * 1.15) - TeamRosters(x, PlayerCount).Rating_PrefPerim
+                            TeamRosters(x, PlayerCount).Rating_PrefPerim = TeamRosters(x, PlayerCount).Rating_PrefPerim + PerimShift
+                            TeamRosters(x, PlayerCount).Rating_PrefJumper = TeamRosters(x, PlayerCount).Rating_PrefJumper - PerimShift
                         End If
-                        Players(x, PlayerCount).Rating_PrefPost = CurPlayer.PrefPost
-                        Players(x, PlayerCount).Rating_Scoring = CurPlayer.GetScoring(1)
-                        Players(x, PlayerCount).Rating_Steal = CurPlayer.GetSteal(1)
+                        TeamRosters(x, PlayerCount).Rating_PrefPost = CurPlayer.PrefPost
+                        TeamRosters(x, PlayerCount).Rating_Scoring = CurPlayer.GetScoring(1)
+                        TeamRosters(x, PlayerCount).Rating_Steal = CurPlayer.GetSteal(1)
                         For z = 1 To 10
-                            Players(x, PlayerCount).Rating_DefenseAware(z) = CurPlayer.GetDefenseAware(z) + Teams(x).GameBonus
-                            Players(x, PlayerCount).Rating_OffenseAware(z) = CurPlayer.GetOffenseAware(z) + Teams(x).GameBonus
+                            TeamRosters(x, PlayerCount).Rating_DefenseAware(z) = CurPlayer.GetDefenseAware(z) + Teams(x).GameBonus
+                            TeamRosters(x, PlayerCount).Rating_OffenseAware(z) = CurPlayer.GetOffenseAware(z) + Teams(x).GameBonus
                         Next
                         ' Energy and health start full. The injury pass below may lower them.
-                        Players(x, PlayerCount).Rating_CurrentEnergy = 100
-                        Players(x, PlayerCount).Rating_MaxHealth = 100
-                        Players(x, PlayerCount).SubOut = CurPlayer.SubOut
-                        Players(x, PlayerCount).Weight = CurPlayer.Weight
-                        Players(x, PlayerCount).InjuryID = CurPlayer.InjuryID
-                        Players(x, PlayerCount).TimeInjured = CurPlayer.TimeInjured
-                        Players(x, PlayerCount).DayInjured = CurPlayer.DayInjured
-                        Players(x, PlayerCount).TotalInjury = CurPlayer.InjuryLength
-                        Players(x, PlayerCount).Today = League.GameDate
-                        PlayerStats(x, PlayerCount).PlayerID = CurPlayer.PlayerID
+                        TeamRosters(x, PlayerCount).Rating_CurrentEnergy = 100
+                        TeamRosters(x, PlayerCount).Rating_MaxHealth = 100
+                        TeamRosters(x, PlayerCount).SubOut = CurPlayer.SubOut
+                        TeamRosters(x, PlayerCount).Weight = CurPlayer.Weight
+                        TeamRosters(x, PlayerCount).InjuryID = CurPlayer.InjuryID
+                        TeamRosters(x, PlayerCount).TimeInjured = CurPlayer.TimeInjured
+                        TeamRosters(x, PlayerCount).DayInjured = CurPlayer.DayInjured
+                        TeamRosters(x, PlayerCount).TotalInjury = CurPlayer.InjuryLength
+                        TeamRosters(x, PlayerCount).Today = League.GameDate
+                        BoxScores(x, PlayerCount).PlayerID = CurPlayer.PlayerID
                     End If
                     CurPlayer = Nothing
                 End If
                 ' All 15 stat rows are zeroed, eligible or not. PlayerID is not touched here, so
                 ' the ID set above stays.
-                With PlayerStats(x, y)
+                With BoxScores(x, y)
                     .SeasonID = 0
                     .GamesPlayedIn = 0
                     .GamesStarted = 0
@@ -473,7 +473,7 @@ Partial Public Class CGameEngine
             ' tournaments.
             For x = 1 To 1
                 For y = 1 To Teams(x).NumPlayers
-                    With Players(x, y)
+                    With TeamRosters(x, y)
                         ' Shooting uses 95 + Int(Consistency / 20) percent. Consistency 60 gives
                         ' 98%, so a 70 FGJ becomes Int(68.6) = 68. Other ratings below use 90 +
                         ' Int(Consistency / 10), which is 96% at 60.
@@ -500,30 +500,30 @@ Partial Public Class CGameEngine
 
         For x = 0 To 1
             For y = 1 To Teams(x).NumPlayers
-                If Players(x, y).InjuryID > 0 Then
+                If TeamRosters(x, y).InjuryID > 0 Then
                     ' Once TimeInjured reaches half of TotalInjury, the full Eff percentage
                     ' applies. Before that, the penalty grows linearly from none at TimeInjured 0.
-                    If Players(x, y).TimeInjured / Players(x, y).TotalInjury >= 0.5 Then
-                        With Players(x, y)
-                            .Rating_FGD = Int(.Rating_FGD * (InjuryList.Item(Players(x, y).InjuryID).EffShooting / 100)) + 1
-                            .Rating_FGI = Int(.Rating_FGI * (InjuryList.Item(Players(x, y).InjuryID).EffShooting / 100)) + 1
-                            .Rating_FGJ = Int(.Rating_FGJ * (InjuryList.Item(Players(x, y).InjuryID).EffShooting / 100)) + 1
-                            .Rating_FT = Int(.Rating_FT * (InjuryList.Item(Players(x, y).InjuryID).EffShooting / 100)) + 1
-                            .Rating_3PT = Int(.Rating_3PT * (InjuryList.Item(Players(x, y).InjuryID).EffShooting / 100)) + 1
-                            .Rating_Scoring = Int(.Rating_Scoring * (InjuryList.Item(Players(x, y).InjuryID).EffScoring / 100)) + 1
-                            .Rating_Passing = Int(.Rating_Passing * (InjuryList.Item(Players(x, y).InjuryID).EffPassing / 100)) + 1
-                            .Rating_Handling = Int(.Rating_Handling * (InjuryList.Item(Players(x, y).InjuryID).EffHandling / 100)) + 1
-                            .Rating_OReb = Int(.Rating_OReb * (InjuryList.Item(Players(x, y).InjuryID).EffRebounding / 100)) + 1
-                            .Rating_DReb = Int(.Rating_DReb * (InjuryList.Item(Players(x, y).InjuryID).EffRebounding / 100)) + 1
-                            .Rating_Block = Int(.Rating_Block * (InjuryList.Item(Players(x, y).InjuryID).EffBlocking / 100)) + 1
-                            .Rating_Steal = Int(.Rating_Steal * (InjuryList.Item(Players(x, y).InjuryID).EffStealing / 100)) + 1
-                            .Rating_Defender = Int(.Rating_Defender * (InjuryList.Item(Players(x, y).InjuryID).EffDefense / 100)) + 1
-                            .Rating_Athletic = Int(.Rating_Athletic * (InjuryList.Item(Players(x, y).InjuryID).EffEndurance / 100)) + 1
-                            .Rating_Endurance = Int(.Rating_Endurance * (InjuryList.Item(Players(x, y).InjuryID).EffEndurance / 100)) + 1
-                            .Rating_MaxHealth = Int(.Rating_MaxHealth * (InjuryList.Item(Players(x, y).InjuryID).EffEndurance / 100)) + 1
+                    If TeamRosters(x, y).TimeInjured / TeamRosters(x, y).TotalInjury >= 0.5 Then
+                        With TeamRosters(x, y)
+                            .Rating_FGD = Int(.Rating_FGD * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffShooting / 100)) + 1
+                            .Rating_FGI = Int(.Rating_FGI * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffShooting / 100)) + 1
+                            .Rating_FGJ = Int(.Rating_FGJ * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffShooting / 100)) + 1
+                            .Rating_FT = Int(.Rating_FT * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffShooting / 100)) + 1
+                            .Rating_3PT = Int(.Rating_3PT * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffShooting / 100)) + 1
+                            .Rating_Scoring = Int(.Rating_Scoring * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffScoring / 100)) + 1
+                            .Rating_Passing = Int(.Rating_Passing * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffPassing / 100)) + 1
+                            .Rating_Handling = Int(.Rating_Handling * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffHandling / 100)) + 1
+                            .Rating_OReb = Int(.Rating_OReb * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffRebounding / 100)) + 1
+                            .Rating_DReb = Int(.Rating_DReb * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffRebounding / 100)) + 1
+                            .Rating_Block = Int(.Rating_Block * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffBlocking / 100)) + 1
+                            .Rating_Steal = Int(.Rating_Steal * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffStealing / 100)) + 1
+                            .Rating_Defender = Int(.Rating_Defender * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffDefense / 100)) + 1
+                            .Rating_Athletic = Int(.Rating_Athletic * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffEndurance / 100)) + 1
+                            .Rating_Endurance = Int(.Rating_Endurance * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffEndurance / 100)) + 1
+                            .Rating_MaxHealth = Int(.Rating_MaxHealth * (InjuryList.Item(TeamRosters(x, y).InjuryID).EffEndurance / 100)) + 1
                         End With
                     Else
-                        With Players(x, y)
+                        With TeamRosters(x, y)
                             ' Scale = Eff + (100 - Eff) * (T/2 - t) / (T/2). With Eff 60, T 10 and
                             ' t 2.5, the scale is 60 + 40 * 0.5 = 80%, so a rating of 50 becomes
                             ' Int(40) + 1 = 41.
@@ -546,9 +546,9 @@ Partial Public Class CGameEngine
                         End With
                     End If
                 End If
-                If Players(x, y).InjuryID <> 0 Then
-                    If Players(x, y).InjuryID < 55 Then
-                        If Players(x, y).Rating_MaxHealth <= Players(x, y).SubOut + 5 Then
+                If TeamRosters(x, y).InjuryID <> 0 Then
+                    If TeamRosters(x, y).InjuryID < 55 Then
+                        If TeamRosters(x, y).Rating_MaxHealth <= TeamRosters(x, y).SubOut + 5 Then
                             ' And binds tighter than Or, so this reads (home And HomeControl = 0)
                             ' Or (visitor And VisitorControl = 0).
                             If x = 0 And HomeControl = 0 Or x = 1 And VisitorControl = 0 Then
@@ -556,18 +556,18 @@ Partial Public Class CGameEngine
                                 ' SubOut is halved. With MaxHealth 60 and SubOut 58, 60 <= 63, so
                                 ' health drops to 30. Either way CurrentEnergy ends equal to
                                 ' MaxHealth.
-                                Players(x, y).Rating_MaxHealth = Int(Players(x, y).Rating_MaxHealth * 0.5)
-                                Players(x, y).Rating_CurrentEnergy = Players(x, y).Rating_MaxHealth
+                                TeamRosters(x, y).Rating_MaxHealth = Int(TeamRosters(x, y).Rating_MaxHealth * 0.5)
+                                TeamRosters(x, y).Rating_CurrentEnergy = TeamRosters(x, y).Rating_MaxHealth
                             Else
-                                Players(x, y).Rating_CurrentEnergy = Players(x, y).Rating_MaxHealth
+                                TeamRosters(x, y).Rating_CurrentEnergy = TeamRosters(x, y).Rating_MaxHealth
                             End If
                         Else
-                            Players(x, y).Rating_CurrentEnergy = Players(x, y).Rating_MaxHealth
+                            TeamRosters(x, y).Rating_CurrentEnergy = TeamRosters(x, y).Rating_MaxHealth
                         End If
-                    ElseIf Players(x, y).InjuryID >= 55 Then
-                        Players(x, y).Rating_CurrentEnergy = 0
-                        Players(x, y).Rating_MaxHealth = 0
-                        Players(x, y).IsOutOfGame = True
+                    ElseIf TeamRosters(x, y).InjuryID >= 55 Then
+                        TeamRosters(x, y).Rating_CurrentEnergy = 0
+                        TeamRosters(x, y).Rating_MaxHealth = 0
+                        TeamRosters(x, y).IsOutOfGame = True
                     End If
                 End If
             Next
@@ -579,12 +579,12 @@ Partial Public Class CGameEngine
         ' ends the inner loop after the first match. DefendedBy takes the slot number.
         For x = 1 To 5
             For y = 1 To Teams(0).NumPlayers
-                If Players(0, y).PlayerID = TeamList.Item(HomeID).GetDepthChart(x) Then
-                    OnCourt(0, x) = Players(0, y)
-                    OnCourt(0, x).DefendedBy = x
-                    OnCourtStats(0, x) = PlayerStats(0, y)
-                    DefenseTotal = DefenseTotal + OnCourt(0, x).Rating_Defender
-                    OffenseTotal = OffenseTotal + OnCourt(0, x).Rating_Scoring
+                If TeamRosters(0, y).PlayerID = TeamList.Item(HomeID).GetDepthChart(x) Then
+                    CourtPlayers(0, x) = TeamRosters(0, y)
+                    CourtPlayers(0, x).DefendedBy = x
+                    CourtStats(0, x) = BoxScores(0, y)
+                    DefenseTotal = DefenseTotal + CourtPlayers(0, x).Rating_Defender
+                    OffenseTotal = OffenseTotal + CourtPlayers(0, x).Rating_Scoring
                     y = Teams(0).NumPlayers
                 End If
             Next
@@ -597,12 +597,12 @@ Partial Public Class CGameEngine
         OffenseTotal = 0
         For x = 1 To 5
             For y = 1 To Teams(1).NumPlayers
-                If Players(1, y).PlayerID = TeamList.Item(VisitorID).GetDepthChart(x) Then
-                    OnCourt(1, x) = Players(1, y)
-                    OnCourt(1, x).DefendedBy = x
-                    OnCourtStats(1, x) = PlayerStats(1, y)
-                    DefenseTotal = DefenseTotal + OnCourt(1, x).Rating_Defender
-                    OffenseTotal = OffenseTotal + OnCourt(1, x).Rating_Scoring
+                If TeamRosters(1, y).PlayerID = TeamList.Item(VisitorID).GetDepthChart(x) Then
+                    CourtPlayers(1, x) = TeamRosters(1, y)
+                    CourtPlayers(1, x).DefendedBy = x
+                    CourtStats(1, x) = BoxScores(1, y)
+                    DefenseTotal = DefenseTotal + CourtPlayers(1, x).Rating_Defender
+                    OffenseTotal = OffenseTotal + CourtPlayers(1, x).Rating_Scoring
                     y = Teams(1).NumPlayers
                 End If
             Next

@@ -21,10 +21,10 @@ Partial Public Class CGameEngine
         For teamIndex = 0 To 1
             ' Player slots run from 1 to NumPlayers, so index 0 of C7AA1 and hjo is never read
             ' here.
-            For playerIndex = 1 To B7AAA(teamIndex).NumPlayers
+            For playerIndex = 1 To Teams(teamIndex).NumPlayers
 
 
-                With PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID)
+                With PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID)
 
                     ' Players under 200 Credits get no attitude change here, but the clamp loop
                     ' below still covers them.
@@ -56,14 +56,14 @@ Partial Public Class CGameEngine
                         ' Team 0 is scored with ScoreHome and team 1 with ScoreAway. Only a loss
                         ' can cause a clash, so a tie causes none.
                         If teamIndex = 0 Then
-                            If hjn.ScoreHome < hjn.ScoreAway Then
-                                If hjo(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
+                            If Game.ScoreHome < Game.ScoreAway Then
+                                If BoxScores(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
                                     didNotPlay = True
                                 End If
                             End If
                         Else
-                            If hjn.ScoreAway < hjn.ScoreHome Then
-                                If hjo(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
+                            If Game.ScoreAway < Game.ScoreHome Then
+                                If BoxScores(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
                                     didNotPlay = True
                                 End If
                             End If
@@ -73,19 +73,19 @@ Partial Public Class CGameEngine
                             ' The competitor is whoever holds slot 1 of this player's Position in
                             ' the team's sub matrix. When that is the player himself, the clash
                             ' step is skipped so he never clashes with himself.
-                            If C7AA1(teamIndex, playerIndex).PlayerID <> TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1) Then
+                            If TeamRosters(teamIndex, playerIndex).PlayerID <> TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1) Then
 
                                 'Lower the player's attitude and the team's attitude toward him.
-                                If .Destiny = PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).Destiny Then
+                                If .Destiny = PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).Destiny Then
                                     .AttitudeT = Int(.AttitudeT * 0.93) - 10
-                                    PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).AttitudeT = Int(PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).AttitudeT * 0.93)
+                                    PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).AttitudeT = Int(PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).AttitudeT * 0.93)
 
                                     'Send an E-Mail in this case if the team is human owned.
-                                    If TeamList.Item(B7AAA(teamIndex).TeamID).HumanOwned And CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).IsHuman Then
+                                    If TeamList.Item(Teams(teamIndex).TeamID).HumanOwned And CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).IsHuman Then
                                         ' The save path is built from the head coach's first and
                                         ' last name. It has to match the name his .coa file was
                                         ' saved under, or the open fails.
-                                        coachFile = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).GetLastName & ".coa"
+                                        coachFile = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).GetLastName & ".coa"
                                         ' The database is opened and closed for each email, so
                                         ' nothing stays locked between players.
                                         db = DAODBEngine_definst.OpenDatabase(coachFile, True, False, ";pwd=YOUR_DB_PASSWORD")
@@ -93,29 +93,29 @@ Partial Public Class CGameEngine
                                         rs.AddNew()
                                         ' The mail comes from coach slot 2 but is filed under the
                                         ' head coach (slot 1) and his TeamID.
-                                        rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(2)).GetLastName
+                                        rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(2)).GetLastName
                                         rs.Fields("Subject").Value = "Post Game Incident Report"
-                                        rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. Apparently " & .GetFirstName & " " & .GetLastName & " started yelling at " & PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).GetLastName & ". He accused him of costing us this game and claimed he could do a far better job if given the chance. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
+                                        rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. Apparently " & .GetFirstName & " " & .GetLastName & " started yelling at " & PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).GetLastName & ". He accused him of costing us this game and claimed he could do a far better job if given the chance. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
                                         rs.Fields("Day").Value = League.GameDate
-                                        rs.Fields("CoachID").Value = TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)
+                                        rs.Fields("CoachID").Value = TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)
                                         rs.Fields("ActionNeeded").Value = 0
                                         rs.Fields("ActionTaken").Value = 0
                                         rs.Fields("Read").Value = 0
                                         rs.Fields("Player").Value = 0
-                                        rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).TeamID
+                                        rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).TeamID
                                         rs.Fields("Type").Value = "incident3"
                                         rs.Update()
                                         rs.Close()
                                         db.Close()
                                         'Play a sound if this is the user's team.
-                                        If CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
+                                        If CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                             PlayNonLoopSound(True, "\audio\interface\email.wav")
                                         End If
                                     End If
 
                                 Else
                                     'It's a random chance whether the attitude gets lowered based on their competitor's personality.
-                                    personalityTotal = .Personality + PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).Personality
+                                    personalityTotal = .Personality + PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).Personality
                                     ' roll is 1 to 200, and the clash needs roll >
                                     ' personalityTotal + 100. With personalities 30 and 40 that
                                     ' means a roll above 170, a 15% chance. A total of 100 or more
@@ -126,27 +126,27 @@ Partial Public Class CGameEngine
                                         .AttitudeT = Int(.AttitudeT * 0.93)
 
                                         'Send an E-Mail in this case if the team is human owned.
-                                        If TeamList.Item(B7AAA(teamIndex).TeamID).HumanOwned And CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).IsHuman Then
-                                            coachFile = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).GetLastName & ".coa"
+                                        If TeamList.Item(Teams(teamIndex).TeamID).HumanOwned And CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).IsHuman Then
+                                            coachFile = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).GetLastName & ".coa"
                                             db = DAODBEngine_definst.OpenDatabase(coachFile, True, False, ";pwd=YOUR_DB_PASSWORD")
                                             rs = db.OpenRecordset("Emails")
                                             rs.AddNew()
-                                            rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(2)).GetLastName
+                                            rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(2)).GetLastName
                                             rs.Fields("Subject").Value = "Post Game Incident Report"
-                                            rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. A couple of the guys came to me and said that " & .GetFirstName & " " & .GetLastName & " was mouthing off about " & PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetSubMatrix(C7AA1(teamIndex, playerIndex).Position, 1)).GetLastName & ". He was saying the usual stuff about how you don't like him and we would be so much better if you played him instead. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
+                                            rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. A couple of the guys came to me and said that " & .GetFirstName & " " & .GetLastName & " was mouthing off about " & PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetSubMatrix(TeamRosters(teamIndex, playerIndex).Position, 1)).GetLastName & ". He was saying the usual stuff about how you don't like him and we would be so much better if you played him instead. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
                                             rs.Fields("Day").Value = League.GameDate
-                                            rs.Fields("CoachID").Value = TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)
+                                            rs.Fields("CoachID").Value = TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)
                                             rs.Fields("ActionNeeded").Value = 0
                                             rs.Fields("ActionTaken").Value = 0
                                             rs.Fields("Read").Value = 0
                                             rs.Fields("Player").Value = 0
-                                            rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).TeamID
+                                            rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).TeamID
                                             rs.Fields("Type").Value = "incident3"
                                             rs.Update()
                                             rs.Close()
                                             db.Close()
                                             'Play a sound if this is the user's team.
-                                            If CoachList.Item(TeamList.Item(B7AAA(teamIndex).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
+                                            If CoachList.Item(TeamList.Item(Teams(teamIndex).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                                 PlayNonLoopSound(True, "\audio\interface\email.wav")
                                             End If
                                         End If
@@ -166,33 +166,33 @@ Partial Public Class CGameEngine
                             If teamIndex = 0 Then
                                 ' A win with enough minutes gives +1 or +2, but only below 100. A
                                 ' win without enough minutes gives -1 or 0.
-                                If Me.hjn.ScoreHome > Me.hjn.ScoreAway Then
-                                    If hjo(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC < 100 Then
+                                If Me.Game.ScoreHome > Me.Game.ScoreAway Then
+                                    If BoxScores(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC < 100 Then
                                         attitudeChange = Int(Rnd() * 2) + 1    '1 - 2
-                                    ElseIf hjo(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
+                                    ElseIf BoxScores(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
                                         attitudeChange = Int(Rnd() * 2) - 1    '(-1) - 0
                                     End If
                                 Else
                                     ' After a loss or tie, the changes apply only while AttitudeC
                                     ' is above 0. Too few minutes gives -2 or -1; enough minutes
                                     ' gives -1 or 0.
-                                    If hjo(teamIndex, playerIndex).SecondsPlayed < expectedSeconds And .AttitudeC > 0 Then
+                                    If BoxScores(teamIndex, playerIndex).SecondsPlayed < expectedSeconds And .AttitudeC > 0 Then
                                         attitudeChange = Int(Rnd() * 2) - 2    '(-2) - (-1)
-                                    ElseIf hjo(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC > 0 Then
+                                    ElseIf BoxScores(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC > 0 Then
                                         attitudeChange = Int(Rnd() * 2) - 1    '(-1) - 0
                                     End If
                                 End If
                             Else
-                                If Me.hjn.ScoreAway > Me.hjn.ScoreHome Then
-                                    If hjo(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC < 100 Then
+                                If Me.Game.ScoreAway > Me.Game.ScoreHome Then
+                                    If BoxScores(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC < 100 Then
                                         attitudeChange = Int(Rnd() * 2) + 1    '1 - 2
-                                    ElseIf hjo(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
+                                    ElseIf BoxScores(teamIndex, playerIndex).SecondsPlayed < expectedSeconds Then
                                         attitudeChange = Int(Rnd() * 2) - 1    '(-1) - 0
                                     End If
                                 Else
-                                    If hjo(teamIndex, playerIndex).SecondsPlayed < expectedSeconds And .AttitudeC > 0 Then
+                                    If BoxScores(teamIndex, playerIndex).SecondsPlayed < expectedSeconds And .AttitudeC > 0 Then
                                         attitudeChange = Int(Rnd() * 2) - 2    '(-2) - (-1)
-                                    ElseIf hjo(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC > 0 Then
+                                    ElseIf BoxScores(teamIndex, playerIndex).SecondsPlayed >= expectedSeconds And .AttitudeC > 0 Then
                                         attitudeChange = Int(Rnd() * 2) - 1    '(-1) - 0
                                     End If
                                 End If
@@ -232,16 +232,16 @@ Partial Public Class CGameEngine
 
         'Ensure that the player's attitude and moral aren't lower than 0 or higher than 100.
         For teamIndex = 0 To 1
-            For playerIndex = 1 To B7AAA(teamIndex).NumPlayers
-                If PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeT > 100 Then
-                    PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeT = 100
-                ElseIf PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeT <= 0 Then
-                    PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeT = 1
+            For playerIndex = 1 To Teams(teamIndex).NumPlayers
+                If PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeT > 100 Then
+                    PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeT = 100
+                ElseIf PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeT <= 0 Then
+                    PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeT = 1
                 End If
-                If PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeC > 100 Then
-                    PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeC = 100
-                ElseIf PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeC <= 0 Then
-                    PlayerList.Item(C7AA1(teamIndex, playerIndex).PlayerID).AttitudeC = 1
+                If PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeC > 100 Then
+                    PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeC = 100
+                ElseIf PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeC <= 0 Then
+                    PlayerList.Item(TeamRosters(teamIndex, playerIndex).PlayerID).AttitudeC = 1
                 End If
 
             Next playerIndex

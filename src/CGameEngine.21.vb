@@ -1,8 +1,5 @@
 Imports DAO
 Partial Public Class CGameEngine
-    Private GameTeams() As TeamStruct
-    Private PlayerRecords(,) As RecordStruct
-    Private BoxScores(,) As BoxScoreStruct
     ''' <summary>
     ''' Despite its name, this only updates team statistics. Each team's box-score totals go to its
     ''' own season totals and to the other team's opponent totals. Index 0 is the home team and
@@ -11,9 +8,9 @@ Partial Public Class CGameEngine
     Private Sub UpdatePlayerRatings()
 
         ' The stored team name is refreshed from GameTeams every game.
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).SetTeamName(GameTeams(0).SchoolName)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).SetTeamName(Teams(0).SchoolName)
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).SetTeamName(GameTeams(1).SchoolName)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).SetTeamName(Teams(1).SchoolName)
 
         '------------------------------------------------------------------------------
         'Cycles through each player on a team add up their stats 
@@ -35,10 +32,10 @@ Partial Public Class CGameEngine
         Dim lIndex As Short
 
         'give each team a game played and init accumulators
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamG = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamG + 1
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamG = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamG + 1
         ' Both teams are credited with a game even when a roster is empty. With NumPlayers of 0
         ' the loops add nothing, and zeros are posted.
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamG = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamG + 1
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamG = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamG + 1
         lTeamPoints = 0
         lTeamFGA = 0
         lTeamFGM = 0
@@ -58,7 +55,7 @@ Partial Public Class CGameEngine
         'Cycle through each player in the boxscores and add their totals to get the teams totals 
 
         'Home Team first
-        For lIndex = 1 To GameTeams(0).NumPlayers
+        For lIndex = 1 To Teams(0).NumPlayers
             ' Player slots run from 1 to NumPlayers, so slot 0 of BoxScores is never summed.
             lTeamPoints = lTeamPoints + (BoxScores(0, lIndex).Points)
             lTeamFGA = lTeamFGA + (BoxScores(0, lIndex).FGA)
@@ -81,50 +78,50 @@ Partial Public Class CGameEngine
         Next
 
         '---------------Add the Home Team's totals to their record
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamPoints = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamPoints + (lTeamPoints)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFGA = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFGA + (lTeamFGA)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFGM = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFGM + (lTeamFGM)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamPoints = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamPoints + (lTeamPoints)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFGA = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFGA + (lTeamFGA)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFGM = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFGM + (lTeamFGM)
 
 
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFTA = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFTA + (lTeamFTA)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFTM = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFTM + (lTeamFTM)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFTA = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFTA + (lTeamFTA)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFTM = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFTM + (lTeamFTM)
 
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFG3PA = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFG3PA + (lTeamFG3PA)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFG3PM = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamFG3PM + (lTeamFG3PM)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFG3PA = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFG3PA + (lTeamFG3PA)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFG3PM = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamFG3PM + (lTeamFG3PM)
 
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamAssists = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamAssists + (lTeamAssists)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamOffRebounds = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamOffRebounds + (lTeamORebounds)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamDefRebounds = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamDefRebounds + (lTeamDRebounds)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamAssists = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamAssists + (lTeamAssists)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamOffRebounds = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamOffRebounds + (lTeamORebounds)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamDefRebounds = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamDefRebounds + (lTeamDRebounds)
 
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamBlocks = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamBlocks + (lTeamBlocks)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamSteals = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamSteals + (lTeamSteals)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamBlocks = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamBlocks + (lTeamBlocks)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamSteals = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamSteals + (lTeamSteals)
 
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamTurnovers = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).TeamTurnovers + (lTeamTurnovers)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamTurnovers = modGlobal.TeamStatsList.Item(Teams(0).TeamID).TeamTurnovers + (lTeamTurnovers)
 
         '---------------Add the Home Team's totals as the away team's opponent totals
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentPoints = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentPoints + (lTeamPoints)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentPoints = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentPoints + (lTeamPoints)
 
         ' These writes must come before the accumulators are reset below. The same variables are
         ' reused for the away team, so moving this block later would post the wrong team's totals.
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFGA = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFGA + (lTeamFGA)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFGM = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFGM + (lTeamFGM)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFGA = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFGA + (lTeamFGA)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFGM = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFGM + (lTeamFGM)
 
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFTA = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFTA + (lTeamFTA)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFTM = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFTM + (lTeamFTM)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFTA = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFTA + (lTeamFTA)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFTM = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFTM + (lTeamFTM)
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFG3PA = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFG3PA + (lTeamFG3PA)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFG3PM = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentFG3PM + (lTeamFG3PM)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFG3PA = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFG3PA + (lTeamFG3PA)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFG3PM = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentFG3PM + (lTeamFG3PM)
 
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentAssists = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentAssists + (lTeamAssists)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentOffRebounds = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentOffRebounds + (lTeamORebounds)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentDefRebounds = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentDefRebounds + (lTeamDRebounds)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentAssists = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentAssists + (lTeamAssists)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentOffRebounds = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentOffRebounds + (lTeamORebounds)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentDefRebounds = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentDefRebounds + (lTeamDRebounds)
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentBlocks = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentBlocks + (lTeamBlocks)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentSteals = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentSteals + (lTeamSteals)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentBlocks = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentBlocks + (lTeamBlocks)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentSteals = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentSteals + (lTeamSteals)
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentTurnovers = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).OpponentTurnovers + (lTeamTurnovers)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentTurnovers = modGlobal.TeamStatsList.Item(Teams(1).TeamID).OpponentTurnovers + (lTeamTurnovers)
 
 
         '****************************************************
@@ -146,7 +143,7 @@ Partial Public Class CGameEngine
         lTeamTurnovers = 0
 
         'Away Team next
-        For lIndex = 1 To GameTeams(1).NumPlayers
+        For lIndex = 1 To Teams(1).NumPlayers
             lTeamPoints = lTeamPoints + (BoxScores(1, lIndex).Points)
             lTeamFGA = lTeamFGA + (BoxScores(1, lIndex).FGA)
             lTeamFGM = lTeamFGM + (BoxScores(1, lIndex).FGM)
@@ -166,39 +163,39 @@ Partial Public Class CGameEngine
 
         Next
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamPoints = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamPoints + (lTeamPoints)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamPoints = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamPoints + (lTeamPoints)
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFGA = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFGA + (lTeamFGA)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFGM = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFGM + (lTeamFGM)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFGA = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFGA + (lTeamFGA)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFGM = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFGM + (lTeamFGM)
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFTA = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFTA + (lTeamFTA)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFTM = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFTM + (lTeamFTM)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFTA = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFTA + (lTeamFTA)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFTM = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFTM + (lTeamFTM)
 
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFG3PA = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFG3PA + (lTeamFG3PA)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFG3PM = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamFG3PM + (lTeamFG3PM)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamAssists = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamAssists + (lTeamAssists)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamOffRebounds = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamOffRebounds + (lTeamORebounds)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamDefRebounds = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamDefRebounds + (lTeamDRebounds)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamBlocks = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamBlocks + (lTeamBlocks)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamSteals = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamSteals + (lTeamSteals)
-        modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamTurnovers = modGlobal.TeamStatsList.Item(GameTeams(1).TeamID).TeamTurnovers + (lTeamTurnovers)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFG3PA = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFG3PA + (lTeamFG3PA)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFG3PM = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamFG3PM + (lTeamFG3PM)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamAssists = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamAssists + (lTeamAssists)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamOffRebounds = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamOffRebounds + (lTeamORebounds)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamDefRebounds = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamDefRebounds + (lTeamDRebounds)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamBlocks = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamBlocks + (lTeamBlocks)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamSteals = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamSteals + (lTeamSteals)
+        modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamTurnovers = modGlobal.TeamStatsList.Item(Teams(1).TeamID).TeamTurnovers + (lTeamTurnovers)
 
         '---------------Add the Away Team's totals as the home team's opponent totals
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentPoints = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentPoints + (lTeamPoints)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFGA = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFGA + (lTeamFGA)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFGM = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFGM + (lTeamFGM)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentPoints = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentPoints + (lTeamPoints)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFGA = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFGA + (lTeamFGA)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFGM = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFGM + (lTeamFGM)
 
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFTA = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFTA + (lTeamFTA)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFTM = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFTM + (lTeamFTM)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFG3PA = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFG3PA + (lTeamFG3PA)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFG3PM = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentFG3PM + (lTeamFG3PM)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFTA = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFTA + (lTeamFTA)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFTM = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFTM + (lTeamFTM)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFG3PA = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFG3PA + (lTeamFG3PA)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFG3PM = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentFG3PM + (lTeamFG3PM)
 
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentAssists = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentAssists + (lTeamAssists)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentOffRebounds = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentOffRebounds + (lTeamORebounds)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentDefRebounds = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentDefRebounds + (lTeamDRebounds)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentBlocks = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentBlocks + (lTeamBlocks)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentSteals = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentSteals + (lTeamSteals)
-        modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentTurnovers = modGlobal.TeamStatsList.Item(GameTeams(0).TeamID).OpponentTurnovers + (lTeamTurnovers)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentAssists = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentAssists + (lTeamAssists)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentOffRebounds = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentOffRebounds + (lTeamORebounds)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentDefRebounds = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentDefRebounds + (lTeamDRebounds)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentBlocks = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentBlocks + (lTeamBlocks)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentSteals = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentSteals + (lTeamSteals)
+        modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentTurnovers = modGlobal.TeamStatsList.Item(Teams(0).TeamID).OpponentTurnovers + (lTeamTurnovers)
 
     End Sub
 
@@ -215,15 +212,15 @@ Partial Public Class CGameEngine
 
         '----------------------------------------------
         'Find out the base for the injury logic
-        If PlayerRecords(InjuredTeam, InjuredPlayer).Durability >= 80 Then
+        If TeamRosters(InjuredTeam, InjuredPlayer).Durability >= 80 Then
             ' Durability bands: 80 and up gives 550, 60 to 79 gives 450, 40 to 59 gives 270, 20 to
             ' 39 gives 200. Anything below 20, including negatives, gives 140.
             slogbase = 550 'Iron Man
-        ElseIf PlayerRecords(InjuredTeam, InjuredPlayer).Durability >= 60 And PlayerRecords(InjuredTeam, InjuredPlayer).Durability < 80 Then
+        ElseIf TeamRosters(InjuredTeam, InjuredPlayer).Durability >= 60 And TeamRosters(InjuredTeam, InjuredPlayer).Durability < 80 Then
             slogbase = 450 'Durable
-        ElseIf PlayerRecords(InjuredTeam, InjuredPlayer).Durability >= 40 And PlayerRecords(InjuredTeam, InjuredPlayer).Durability < 60 Then
+        ElseIf TeamRosters(InjuredTeam, InjuredPlayer).Durability >= 40 And TeamRosters(InjuredTeam, InjuredPlayer).Durability < 60 Then
             slogbase = 270 'Wood Everyman
-        ElseIf PlayerRecords(InjuredTeam, InjuredPlayer).Durability >= 20 And PlayerRecords(InjuredTeam, InjuredPlayer).Durability < 40 Then
+        ElseIf TeamRosters(InjuredTeam, InjuredPlayer).Durability >= 20 And TeamRosters(InjuredTeam, InjuredPlayer).Durability < 40 Then
             slogbase = 200 'Fragile
         Else
             slogbase = 140 'Wasted Talent
@@ -265,7 +262,7 @@ Partial Public Class CGameEngine
         'New Injury Logic September 28, 2012 
         'Start by determining what kind of injury they have 
 
-        If PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured <= 0 Then
+        If PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured <= 0 Then
             'Determine their new injury 
             slogrnd = Int(100 * Rnd()) + 1
             ' slogrnd is 1 to 100. 90 to 100 (11%) is major, 40 to 89 (50%) longer term, 5 to 39
@@ -288,7 +285,7 @@ Partial Public Class CGameEngine
             lInjuryTime = Int(Int(InjuryList.Item(iInjuryID).MaxTime / 2 + 1) * Rnd()) + Int(InjuryList.Item(iInjuryID).MaxTime / 2) + 1
 
             'This player is healthy, give them the new injury
-            With PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID)
+            With PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID)
                 ' TimeInjured and InjuryLength start equal. DayInjured stamps the current game
                 ' date.
                 .TimeInjured = lInjuryTime
@@ -320,7 +317,7 @@ Partial Public Class CGameEngine
         Else
 
             'Aggravate this player's injury 
-            iInjuryID = PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).InjuryID
+            iInjuryID = PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).InjuryID
 
             iInjuryCode = InjuryList.Item(iInjuryID).InjuryCode
 
@@ -328,14 +325,14 @@ Partial Public Class CGameEngine
             lInjuryTime = Int(Int(InjuryList.Item(iInjuryID).MaxTime / 2 + 1) * Rnd()) + Int(InjuryList.Item(iInjuryID).MaxTime / 2) + 1
 
             'If the new injury time is longer than the original, increase it 
-            If lInjuryTime > (PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured) Then
+            If lInjuryTime > (PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured) Then
                 ' The longer time wins, so remaining time never shortens. InjuryLength, DayInjured
                 ' and InjuryID stay as they were.
-                PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured = lInjuryTime
+                PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured = lInjuryTime
             End If
 
             'Add a transaction saying that this player's injury has been aggravated 
-            If PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).InjuryID > 10 Then
+            If PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).InjuryID > 10 Then
 
                 ' Whether a transaction is written depends on the stored injury ID, not on a new
                 ' roll.
@@ -343,8 +340,8 @@ Partial Public Class CGameEngine
                 tRS = tDB.OpenRecordset("Transactions")
 
                 tRS.AddNew()
-                tRS.Fields("PlayerID").Value = PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).UniquePID
-                tRS.Fields("PlayerName").Value = PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).GetFirstName() + " " + PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).GetLastName()
+                tRS.Fields("PlayerID").Value = PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).UniquePID
+                tRS.Fields("PlayerName").Value = PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).GetFirstName() + " " + PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).GetLastName()
                 tRS.Fields("Day").Value = League.GameDate
                 tRS.Fields("Season").Value = League.SeasonID
                 tRS.Fields("Transaction").Value = "+ Aggravated injury (" & ConvertDate(League.GameDate) & ")"
@@ -389,7 +386,7 @@ Partial Public Class CGameEngine
         ' that case it is added to the remaining time, but InjuryID is not replaced.
         lInjuryTime = Int(Int(InjuryList.Item(iInjuryID).MaxTime / 2 + 1) * Rnd()) + Int(InjuryList.Item(iInjuryID).MaxTime / 2) + 1
 
-        With PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID)
+        With PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID)
             ' Zero or negative remaining time counts as healthy.
             If .TimeInjured <= 0 Then
                 'This player is healthy, give them the new injury
@@ -418,10 +415,10 @@ Partial Public Class CGameEngine
                 End If
             Else
                 'Aggravate this player's injury by adding the new injury time
-                PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured = PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured + lInjuryTime
+                PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured = PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).TimeInjured + lInjuryTime
 
                 'Add a transaction saying that this player's injury has been aggravated 
-                If PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).InjuryID > 10 Then
+                If PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).InjuryID > 10 Then
 
                     ' This checks the player's existing injury ID, so a minor original injury
                     ' writes no aggravation entry even when the new roll was above 10.
@@ -429,8 +426,8 @@ Partial Public Class CGameEngine
                     tRS = tDB.OpenRecordset("Transactions")
 
                     tRS.AddNew()
-                    tRS.Fields("PlayerID").Value = PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).UniquePID
-                    tRS.Fields("PlayerName").Value = PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).GetFirstName() + " " + PlayerList.Item(PlayerRecords(InjuredTeam, InjuredPlayer).PlayerID).GetLastName()
+                    tRS.Fields("PlayerID").Value = PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).UniquePID
+                    tRS.Fields("PlayerName").Value = PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).GetFirstName() + " " + PlayerList.Item(TeamRosters(InjuredTeam, InjuredPlayer).PlayerID).GetLastName()
                     tRS.Fields("Day").Value = League.GameDate
                     tRS.Fields("Season").Value = League.SeasonID
                     tRS.Fields("Transaction").Value = "+ Aggravated injury (" & ConvertDate(League.GameDate) & ")"

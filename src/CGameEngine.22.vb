@@ -3,12 +3,6 @@ Partial Public Class CGameEngine
     ''' The first index is the team (0 home, 1 visitor) and the second is the on-court slot 1 to 5,
     ''' so the strategy screen only shows the five players in those slots.
     ''' </summary>
-    Dim TeamArray(,) As Player
-    Dim TeamArrayInfo() As TeamInfo
-    Dim RotationArray(,) As Player
-    Dim AOIArray() As AreaOfImportance
-    Dim GSX As GameSituation
-    Dim PSX As PlayerStrategyX
     Dim lblAttrBarValues0() As PictureBox
     Dim lblAttrBarValues1() As PictureBox
     Dim chkIntFoul() As CheckBox
@@ -31,14 +25,6 @@ Partial Public Class CGameEngine
     ''' Each combo gets its own list even when the contents match, because combos bound to the same
     ''' list share one position and would always select the same player.
     ''' </summary>
-    Dim PlayerBoxArray0 As ArrayList 'Combo boxes for Home Team's players
-    Dim PlayerBoxArray20 As ArrayList 'Combo boxes for Home Team's players
-    Dim PlayerBoxArray1 As ArrayList 'Combo boxes for Visiting Team's players
-    Dim PlayerBoxArray21 As ArrayList 'Combo boxes for Visiting Team's players
-    Dim DefenderBoxArray0 As ArrayList
-    Dim DefenderBoxArray1 As ArrayList
-    Dim TalkTargetArray As ArrayList 'Combo box for Talk targets
-    Dim TalkTargetArray2 As ArrayList 'Combo box for Talk targets
 
 
     Public Sub UpdateToStrategyPage()
@@ -62,8 +48,8 @@ Partial Public Class CGameEngine
 
             'Run through the players and add players
             For i = 1 To 5
-                DefenderBoxArray0.Add(New ValueDescriptionPair(TeamArray(0, i).PlayerID, TeamArray(0, i).PlayerName))
-                DefenderBoxArray1.Add(New ValueDescriptionPair(TeamArray(1, i).PlayerID, TeamArray(1, i).PlayerName))
+                DefenderBoxArray0.Add(New ValueDescriptionPair(CourtPlayers(0, i).PlayerID, CourtPlayers(0, i).PlayerName))
+                DefenderBoxArray1.Add(New ValueDescriptionPair(CourtPlayers(1, i).PlayerID, CourtPlayers(1, i).PlayerName))
             Next i
 
 
@@ -75,14 +61,14 @@ Partial Public Class CGameEngine
                 cmbPlayerDef(i).ValueMember = "Value"
 
                 For j = 1 To 5
-                    cmbPlayerDef(i).Items.Add(TeamArray(0, j).PlayerName)
+                    cmbPlayerDef(i).Items.Add(CourtPlayers(0, j).PlayerName)
                 Next j
 
                 cmbPlayerOff(i).DisplayMember = "Description"
                 cmbPlayerOff(i).ValueMember = "Value"
 
                 For j = 1 To 5
-                    cmbPlayerOff(i).Items.Add(TeamArray(1, j).PlayerName)
+                    cmbPlayerOff(i).Items.Add(CourtPlayers(1, j).PlayerName)
                 Next j
 
             Next i
@@ -93,19 +79,19 @@ Partial Public Class CGameEngine
             ' not changed.
             For i = 1 To 5
                 For j = 1 To 5
-                    If DefenderBoxArray0.Item(j - 1).value = TeamArray(0, TeamArray(1, i).DefendedBy).PlayerID Then
+                    If DefenderBoxArray0.Item(j - 1).value = CourtPlayers(0, CourtPlayers(1, i).DefendedBy).PlayerID Then
                         cmbPlayerDef(i).SelectedIndex = j - 1
                         ' Doubled is stored as a CheckState value and read back unchanged in
                         ' UpdateFromStrategyPage.
-                        chkArray(i).CheckState = TeamArray(1, i).Doubled
+                        chkArray(i).CheckState = CourtPlayers(1, i).Doubled
                         ' Setting j to 5 stops the loop once Next steps it to 6.
                         j = 5
                     End If
                 Next j
                 For j = 1 To 5
-                    If DefenderBoxArray1.Item(j - 1).value = TeamArray(1, TeamArray(0, i).DefendedBy).PlayerID Then
+                    If DefenderBoxArray1.Item(j - 1).value = CourtPlayers(1, CourtPlayers(0, i).DefendedBy).PlayerID Then
                         cmbPlayerOff(i).SelectedIndex = j - 1
-                        chkArray2(i).CheckState = TeamArray(0, i).Doubled
+                        chkArray2(i).CheckState = CourtPlayers(0, i).Doubled
                         j = 5
                     End If
                 Next j
@@ -115,22 +101,22 @@ Partial Public Class CGameEngine
             For i = 0 To 1
                 ' Any nonzero flag shows as checked, but reading the screen back stores the
                 ' CheckState value itself.
-                If TeamArrayInfo(i).ShootThrees = 0 Then
+                If Teams(i).ShootThrees = 0 Then
                     chkShootThrees(i).CheckState = CheckState.Unchecked
                 Else
                     chkShootThrees(i).CheckState = CheckState.Checked
                 End If
-                If TeamArrayInfo(i).IntFoul = 0 Then
+                If Teams(i).IntFoul = 0 Then
                     chkIntFoul(i).CheckState = CheckState.Unchecked
                 Else
                     chkIntFoul(i).CheckState = CheckState.Checked
                 End If
-                If TeamArrayInfo(i).TwoForOne = 0 Then
+                If Teams(i).TwoForOne = 0 Then
                     chkTwoForOne(i).CheckState = CheckState.Unchecked
                 Else
                     chkTwoForOne(i).CheckState = CheckState.Checked
                 End If
-                If TeamArrayInfo(i).LastShot = 0 Then
+                If Teams(i).LastShot = 0 Then
                     chkLastShot(i).CheckState = CheckState.Unchecked
                 Else
                     chkLastShot(i).CheckState = CheckState.Checked
@@ -138,11 +124,11 @@ Partial Public Class CGameEngine
             Next i
 
             'Timekeeper and Scoreboard Names
-            With GSX
+            With Game
                 ' Labels 1 to 5 hold visitor names and labels 6 to 10 hold home names.
                 For j = 1 To 5
-                    lblPlayers(j).Text = TeamArray(1, j).PlayerName
-                    lblPlayers(j + 5).Text = TeamArray(0, j).PlayerName
+                    lblPlayers(j).Text = CourtPlayers(1, j).PlayerName
+                    lblPlayers(j + 5).Text = CourtPlayers(0, j).PlayerName
                 Next j
             End With
 
@@ -165,10 +151,10 @@ Partial Public Class CGameEngine
             'Run through the players and add players to the Play Combo boxes we created
             
             For i = 1 To 5
-                PlayerBoxArray0.Add(New ValueDescriptionPair(TeamArray(0, i).PlayerID, TeamArray(0, i).PlayerName))
-                PlayerBoxArray20.Add(New ValueDescriptionPair(TeamArray(0, i).PlayerID, TeamArray(0, i).PlayerName))
-                PlayerBoxArray1.Add(New ValueDescriptionPair(TeamArray(1, i).PlayerID, TeamArray(1, i).PlayerName))
-                PlayerBoxArray21.Add(New ValueDescriptionPair(TeamArray(1, i).PlayerID, TeamArray(1, i).PlayerName))
+                PlayerBoxArray0.Add(New ValueDescriptionPair(CourtPlayers(0, i).PlayerID, CourtPlayers(0, i).PlayerName))
+                PlayerBoxArray20.Add(New ValueDescriptionPair(CourtPlayers(0, i).PlayerID, CourtPlayers(0, i).PlayerName))
+                PlayerBoxArray1.Add(New ValueDescriptionPair(CourtPlayers(1, i).PlayerID, CourtPlayers(1, i).PlayerName))
+                PlayerBoxArray21.Add(New ValueDescriptionPair(CourtPlayers(1, i).PlayerID, CourtPlayers(1, i).PlayerName))
 
             Next i
 
@@ -226,14 +212,14 @@ Partial Public Class CGameEngine
 
             'Add entire team entry
             TalkTargetArray.Add(New ValueDescriptionPair(-1, "Entire Team"))
-            For i = 1 To TeamArrayInfo(0).NumPlayers
-                TalkTargetArray.Add(New ValueDescriptionPair(RotationArray(0, i).PlayerID, RotationArray(0, i).PlayerName))
+            For i = 1 To Teams(0).NumPlayers
+                TalkTargetArray.Add(New ValueDescriptionPair(TeamRosters(0, i).PlayerID, TeamRosters(0, i).PlayerName))
             Next i
             'Add entire team entry
             TalkTargetArray2.Add(New ValueDescriptionPair(-1, "Entire Team"))
             'Then visitor
-            For i = 1 To TeamArrayInfo(1).NumPlayers
-                TalkTargetArray2.Add(New ValueDescriptionPair(RotationArray(1, i).PlayerID, RotationArray(1, i).PlayerName))
+            For i = 1 To Teams(1).NumPlayers
+                TalkTargetArray2.Add(New ValueDescriptionPair(TeamRosters(1, i).PlayerID, TeamRosters(1, i).PlayerName))
             Next i
 
             'Add the players names to the selection combos from the arrays we created
@@ -246,7 +232,7 @@ Partial Public Class CGameEngine
             .cmbTarget1.DataSource = TalkTargetArray2
 
             'check if timeout
-            If GSX.IsTimeout = True Or GSX.MediaTimeOut = True Then
+            If Game.IsTimeout = True Or Game.MediaTimeOut = True Then
                 .picTimeOutCover0.Visible = True
                 .picTimeOutCover1.Visible = True
             Else
@@ -258,37 +244,37 @@ Partial Public Class CGameEngine
             ' CrashDefReb, txtDef holds OffPace and txtArray holds TransOff.
             ' UpdateFromStrategyPage reads them back with the same mapping, so both must change
             ' together.
-            txtRebound(0).Text = AOIArray(0).CrashOffReb
-            txtOff(0).Text = AOIArray(0).CrashDefReb
-            txtDef(0).Text = TeamArrayInfo(0).OffPace
-            txtArray(0).Text = TeamArrayInfo(0).TransOff
-            txtPressOpt(0).Text = TeamArrayInfo(0).PressOpt
-            txtDefIntensity(0).Text = AOIArray(0).DefIntensity
+            txtRebound(0).Text = Coaches(0).CrashOffReb
+            txtOff(0).Text = Coaches(0).CrashDefReb
+            txtDef(0).Text = Teams(0).OffPace
+            txtArray(0).Text = Teams(0).TransOff
+            txtPressOpt(0).Text = Teams(0).PressOpt
+            txtDefIntensity(0).Text = Coaches(0).DefIntensity
 
             ' A full bar is 75 pixels. Most settings use a 0 to 10 scale, but TransOff uses 0 to
             ' 100. Int truncates, so OffPace 7 gives 52 pixels and TransOff 60 gives 45. Values
             ' above the scale draw wider than 75.
-            lblAttrBarValues0(1).Width = Int((TeamArrayInfo(0).OffPace / 10) * 75)
-            lblAttrBarValues0(2).Width = Int((AOIArray(0).CrashOffReb / 10) * 75)
-            lblAttrBarValues0(3).Width = Int((AOIArray(0).CrashDefReb / 10) * 75)
-            lblAttrBarValues0(4).Width = Int((TeamArrayInfo(0).TransOff / 100) * 75)
-            lblAttrBarValues0(5).Width = Int((TeamArrayInfo(0).PressOpt / 10) * 75)
-            lblAttrBarValues0(6).Width = Int((AOIArray(0).DefIntensity / 10) * 75)
+            lblAttrBarValues0(1).Width = Int((Teams(0).OffPace / 10) * 75)
+            lblAttrBarValues0(2).Width = Int((Coaches(0).CrashOffReb / 10) * 75)
+            lblAttrBarValues0(3).Width = Int((Coaches(0).CrashDefReb / 10) * 75)
+            lblAttrBarValues0(4).Width = Int((Teams(0).TransOff / 100) * 75)
+            lblAttrBarValues0(5).Width = Int((Teams(0).PressOpt / 10) * 75)
+            lblAttrBarValues0(6).Width = Int((Coaches(0).DefIntensity / 10) * 75)
 
             'Enter visiting team offense strategy
-            txtRebound(1).Text = AOIArray(1).CrashOffReb
-            txtOff(1).Text = AOIArray(1).CrashDefReb
-            txtDef(1).Text = TeamArrayInfo(1).OffPace
-            txtArray(1).Text = TeamArrayInfo(1).TransOff
-            txtPressOpt(1).Text = TeamArrayInfo(1).PressOpt
-            txtDefIntensity(1).Text = AOIArray(1).DefIntensity
+            txtRebound(1).Text = Coaches(1).CrashOffReb
+            txtOff(1).Text = Coaches(1).CrashDefReb
+            txtDef(1).Text = Teams(1).OffPace
+            txtArray(1).Text = Teams(1).TransOff
+            txtPressOpt(1).Text = Teams(1).PressOpt
+            txtDefIntensity(1).Text = Coaches(1).DefIntensity
 
-            lblAttrBarValues1(1).Width = Int((TeamArrayInfo(1).OffPace / 10) * 75)
-            lblAttrBarValues1(2).Width = Int((AOIArray(1).CrashOffReb / 10) * 75)
-            lblAttrBarValues1(3).Width = Int((AOIArray(1).CrashDefReb / 10) * 75)
-            lblAttrBarValues1(4).Width = Int((TeamArrayInfo(1).TransOff / 100) * 75)
-            lblAttrBarValues1(5).Width = Int((TeamArrayInfo(1).PressOpt / 10) * 75)
-            lblAttrBarValues1(6).Width = Int((AOIArray(1).DefIntensity / 10 * 75))
+            lblAttrBarValues1(1).Width = Int((Teams(1).OffPace / 10) * 75)
+            lblAttrBarValues1(2).Width = Int((Coaches(1).CrashOffReb / 10) * 75)
+            lblAttrBarValues1(3).Width = Int((Coaches(1).CrashDefReb / 10) * 75)
+            lblAttrBarValues1(4).Width = Int((Teams(1).TransOff / 100) * 75)
+            lblAttrBarValues1(5).Width = Int((Teams(1).PressOpt / 10) * 75)
+            lblAttrBarValues1(6).Width = Int((Coaches(1).DefIntensity / 10 * 75))
 
         End With
 
@@ -305,76 +291,76 @@ Partial Public Class CGameEngine
 
             For i = 0 To 1
                 'Read in defensive strategy
-                TeamArrayInfo(i).ShootThrees = chkShootThrees(i).CheckState
-                TeamArrayInfo(i).IntFoul = chkIntFoul(i).CheckState
-                TeamArrayInfo(i).TwoForOne = chkTwoForOne(i).CheckState
-                TeamArrayInfo(i).LastShot = chkLastShot(i).CheckState
+                Teams(i).ShootThrees = chkShootThrees(i).CheckState
+                Teams(i).IntFoul = chkIntFoul(i).CheckState
+                Teams(i).TwoForOne = chkTwoForOne(i).CheckState
+                Teams(i).LastShot = chkLastShot(i).CheckState
             Next i
 
             ' SelectedValue is the player ID, because these combos use "Value" as the ValueMember.
-            TeamArrayInfo(0).PlayerCalled(1) = .cmbPlayer10.SelectedValue
-            TeamArrayInfo(0).PlayerCalled(2) = .cmbPlayer20.SelectedValue
-            TeamArrayInfo(0).PlayCalled = .cmbChoosePlay0.SelectedValue
+            Teams(0).PlayerCalled(1) = .cmbPlayer10.SelectedValue
+            Teams(0).PlayerCalled(2) = .cmbPlayer20.SelectedValue
+            Teams(0).PlayCalled = .cmbChoosePlay0.SelectedValue
 
-            TeamArrayInfo(1).PlayerCalled(1) = .cmbPlayer11.SelectedValue
-            TeamArrayInfo(1).PlayerCalled(2) = .cmbPlayer21.SelectedValue
+            Teams(1).PlayerCalled(1) = .cmbPlayer11.SelectedValue
+            Teams(1).PlayerCalled(2) = .cmbPlayer21.SelectedValue
 
-            TeamArrayInfo(1).PlayCalled = .cmbChoosePlay1.SelectedValue
+            Teams(1).PlayCalled = .cmbChoosePlay1.SelectedValue
 
             'Reverse of getting the original defensive values. bring id of defender
             ' that is picked into line with the players
             For i = 1 To 5
                 'Enter home team defensive strategy
-                TeamArray(0, i).DefendedBy = cmbPlayerOff(i).SelectedIndex + 1
-                TeamArray(0, i).Doubled = chkArray2(i).CheckState
-                TeamArray(1, i).DefendedBy = cmbPlayerDef(i).SelectedIndex + 1
-                TeamArray(1, i).Doubled = chkArray(i).CheckState
+                CourtPlayers(0, i).DefendedBy = cmbPlayerOff(i).SelectedIndex + 1
+                CourtPlayers(0, i).Doubled = chkArray2(i).CheckState
+                CourtPlayers(1, i).DefendedBy = cmbPlayerDef(i).SelectedIndex + 1
+                CourtPlayers(1, i).Doubled = chkArray(i).CheckState
             Next i
 
             For i = 0 To 1
                 'read in the offensive strategy
-                AOIArray(i).CrashOffReb = Val(txtRebound(i).Text)
-                AOIArray(i).CrashDefReb = Val(txtOff(i).Text)
-                TeamArrayInfo(i).OffPace = Val(txtDef(i).Text)
-                TeamArrayInfo(i).TransOff = Val(txtArray(i).Text)
-                TeamArrayInfo(i).PressOpt = Val(txtPressOpt(i).Text)
-                AOIArray(i).DefIntensity = Val(txtDefIntensity(i).Text)
+                Coaches(i).CrashOffReb = Val(txtRebound(i).Text)
+                Coaches(i).CrashDefReb = Val(txtOff(i).Text)
+                Teams(i).OffPace = Val(txtDef(i).Text)
+                Teams(i).TransOff = Val(txtArray(i).Text)
+                Teams(i).PressOpt = Val(txtPressOpt(i).Text)
+                Coaches(i).DefIntensity = Val(txtDefIntensity(i).Text)
             Next i
 
         End With
 
         'Determine Offense and defense sets if the user is not hitting the button
         If HomeControl = 1 Then 'User Control' Home team
-            If GSX.Possession = 0 Then 'Offense
+            If Game.Possession = 0 Then 'Offense
                 'Determine the offensive set strategy
-                If TeamArrayInfo(0).PlayCalled = 0 Then
-                    PSX.OffenseSet = GetOffenseSet()
+                If Teams(0).PlayCalled = 0 Then
+                    PlayCall.OffenseSet = GetOffenseSet()
                 Else
                     'Play to run already called
                 End If
             Else 'Defense
                 ' A defensive set is only recomputed when DefenseSet is 5 or less. Larger values
                 ' are kept as they are.
-                If GSX.Defenders = 0 And PSX.DefenseSet <= 5 Then
+                If Game.Defenders = 0 And PlayCall.DefenseSet <= 5 Then
                     'Determine the defensive set strategy
-                    PSX.DefenseSet = GetDefenseSet()
+                    PlayCall.DefenseSet = GetDefenseSet()
                 End If
             End If
         End If
 
         ' Mirrors the home logic with team 1 for possession and defenders.
         If VisitorControl = 1 Then  'User Control' Away team
-            If GSX.Possession = 1 Then 'Offense
+            If Game.Possession = 1 Then 'Offense
                 'Determine the offensive set strategy
-                If TeamArrayInfo(1).PlayCalled = 0 Then
-                    PSX.OffenseSet = GetOffenseSet()
+                If Teams(1).PlayCalled = 0 Then
+                    PlayCall.OffenseSet = GetOffenseSet()
                 Else
                     'Play to run already called
                 End If
             Else 'Defense
-                If GSX.Defenders = 1 And PSX.DefenseSet <= 5 Then
+                If Game.Defenders = 1 And PlayCall.DefenseSet <= 5 Then
                     'Determine the defensive set strategy
-                    PSX.DefenseSet = GetDefenseSet()
+                    PlayCall.DefenseSet = GetDefenseSet()
                 End If
             End If
         End If

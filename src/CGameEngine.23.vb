@@ -6,9 +6,6 @@ Partial Public Class CGameEngine
     ''' TBL, PL and BSL are indexed by side 0 or 1. PL and BSL also take a player slot, starting at
     ''' 1 and running up to TBL(t).NumPlayers.
     ''' </summary>
-    Dim TBL As GameTeam()
-    Dim PL As GamePlayer(,)
-    Dim BSL As PlayerBoxScore(,)
 
 #End Region
 
@@ -26,218 +23,218 @@ Partial Public Class CGameEngine
         For t As Int16 = 0 To 1
 
             'loop through players
-            For p As Int16 = 1 To TBL(t).NumPlayers
+            For p As Int16 = 1 To Teams(t).NumPlayers
 
                 ' Double, so the percentage sections keep their fraction, and counts and
                 ' percentages can share one comparison path.
                 Dim tempValue As Double
 
                 'Section: FGM
-                tempValue = BSL(t, p).FGM
+                tempValue = BoxScores(t, p).FGM
 
                 ' Looks up the team table by TBL(t).TeamID, while the conference table below is
                 ' looked up by the team's ConferenceID from TeamList.
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("FGM") Then 'team record
-                    SetRecord("FGM", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("FGM") Then 'team record
+                    SetRecord("FGM", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("FGM") Then 'conf record
-                    SetRecord("FGM", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("FGM") Then 'conf record
+                    SetRecord("FGM", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("FGM") Then 'league record
                     ' The league has one table, so 0 is passed as its ID. SetRecord replaces it
                     ' with the player's own team.
-                    SetRecord("FGM", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("FGM", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FGA
-                tempValue = BSL(t, p).FGA
+                tempValue = BoxScores(t, p).FGA
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("FGA") Then 'team record
-                    SetRecord("FGA", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("FGA") Then 'team record
+                    SetRecord("FGA", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("FGA") Then 'conf record
-                    SetRecord("FGA", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("FGA") Then 'conf record
+                    SetRecord("FGA", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("FGA") Then 'league record
-                    SetRecord("FGA", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("FGA", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FTM
-                tempValue = BSL(t, p).FTM
+                tempValue = BoxScores(t, p).FTM
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("FTM") Then 'team record
-                    SetRecord("FTM", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("FTM") Then 'team record
+                    SetRecord("FTM", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("FTM") Then 'conf record
-                    SetRecord("FTM", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("FTM") Then 'conf record
+                    SetRecord("FTM", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("FTM") Then 'league record
-                    SetRecord("FTM", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("FTM", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FTA
-                tempValue = BSL(t, p).FTA
+                tempValue = BoxScores(t, p).FTA
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("FTA") Then 'team record
-                    SetRecord("FTA", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("FTA") Then 'team record
+                    SetRecord("FTA", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("FTA") Then 'conf record
-                    SetRecord("FTA", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("FTA") Then 'conf record
+                    SetRecord("FTA", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("FTA") Then 'league record
-                    SetRecord("FTA", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("FTA", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FGM3
-                tempValue = BSL(t, p).FGM3
+                tempValue = BoxScores(t, p).FGM3
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("3PM") Then 'team record
-                    SetRecord("3PM", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("3PM") Then 'team record
+                    SetRecord("3PM", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("3PM") Then 'conf record
-                    SetRecord("3PM", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("3PM") Then 'conf record
+                    SetRecord("3PM", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("3PM") Then 'league record
-                    SetRecord("3PM", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("3PM", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FGA3
-                tempValue = BSL(t, p).FGA3
+                tempValue = BoxScores(t, p).FGA3
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("3PA") Then 'team record
-                    SetRecord("3PA", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("3PA") Then 'team record
+                    SetRecord("3PA", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("3PA") Then 'conf record
-                    SetRecord("3PA", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("3PA") Then 'conf record
+                    SetRecord("3PA", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("3PA") Then 'league record
-                    SetRecord("3PA", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("3PA", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FG%
-                If BSL(t, p).FGA > 8 Then
+                If BoxScores(t, p).FGA > 8 Then
                     ' Percentages are stored as fractions from 0 to 1, not multiplied by 100. For
                     ' example, 7 of 9 gives 0.777..., and 9 of 9 gives 1.0. The FGA > 8 check
                     ' needs at least 9 attempts, which also means the division never uses zero.
-                    tempValue = BSL(t, p).FGM / BSL(t, p).FGA
+                    tempValue = BoxScores(t, p).FGM / BoxScores(t, p).FGA
                 Else
                     ' A game with too few attempts gets 0. Because the test is strictly greater, 0
                     ' cannot beat a slot 30 value of 0 or more.
                     tempValue = 0
                 End If
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("FG%") Then 'team record
-                    SetRecord("FG%", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("FG%") Then 'team record
+                    SetRecord("FG%", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("FG%") Then 'conf record
-                    SetRecord("FG%", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("FG%") Then 'conf record
+                    SetRecord("FG%", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("FG%") Then 'league record
-                    SetRecord("FG%", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("FG%", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FT%
-                If BSL(t, p).FTA > 4 Then
+                If BoxScores(t, p).FTA > 4 Then
                     ' Needs at least 5 free throw attempts. For example, 5 of 5 gives 1.0.
-                    tempValue = BSL(t, p).FTM / BSL(t, p).FTA
+                    tempValue = BoxScores(t, p).FTM / BoxScores(t, p).FTA
                 Else
                     tempValue = 0
                 End If
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("FT%") Then 'team record
-                    SetRecord("FT%", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("FT%") Then 'team record
+                    SetRecord("FT%", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("FT%") Then 'conf record
-                    SetRecord("FT%", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("FT%") Then 'conf record
+                    SetRecord("FT%", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("FT%") Then 'league record
-                    SetRecord("FT%", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("FT%", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: FG%3
-                If BSL(t, p).FGA3 > 4 Then
+                If BoxScores(t, p).FGA3 > 4 Then
                     ' Needs at least 5 three-point attempts, so a 1 of 1 game can never set a 3P%
                     ' record.
-                    tempValue = BSL(t, p).FGM3 / BSL(t, p).FGA3
+                    tempValue = BoxScores(t, p).FGM3 / BoxScores(t, p).FGA3
                 Else
                     tempValue = 0
                 End If
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("3P%") Then 'team record
-                    SetRecord("3P%", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("3P%") Then 'team record
+                    SetRecord("3P%", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("3P%") Then 'conf record
-                    SetRecord("3P%", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("3P%") Then 'conf record
+                    SetRecord("3P%", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("3P%") Then 'league record
-                    SetRecord("3P%", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("3P%", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: Points
-                tempValue = BSL(t, p).Points
+                tempValue = BoxScores(t, p).Points
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("Points") Then 'team record
-                    SetRecord("Points", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("Points") Then 'team record
+                    SetRecord("Points", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("Points") Then 'conf record
-                    SetRecord("Points", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("Points") Then 'conf record
+                    SetRecord("Points", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("Points") Then 'league record
-                    SetRecord("Points", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("Points", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: Assists
-                tempValue = BSL(t, p).Assists
+                tempValue = BoxScores(t, p).Assists
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("Assists") Then 'team record
-                    SetRecord("Assists", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("Assists") Then 'team record
+                    SetRecord("Assists", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("Assists") Then 'conf record
-                    SetRecord("Assists", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("Assists") Then 'conf record
+                    SetRecord("Assists", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("Assists") Then 'league record
-                    SetRecord("Assists", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("Assists", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: Rebounds
-                tempValue = BSL(t, p).DRebs + BSL(t, p).ORebs
+                tempValue = BoxScores(t, p).DRebs + BoxScores(t, p).ORebs
 
                 ' The rebounds record uses DRebs plus ORebs. For example, 4 defensive and 3
                 ' offensive give 7.
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("Rebounds") Then 'team record
-                    SetRecord("Rebounds", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("Rebounds") Then 'team record
+                    SetRecord("Rebounds", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("Rebounds") Then 'conf record
-                    SetRecord("Rebounds", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("Rebounds") Then 'conf record
+                    SetRecord("Rebounds", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("Rebounds") Then 'league record
-                    SetRecord("Rebounds", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("Rebounds", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: Steals
-                tempValue = BSL(t, p).Steals
+                tempValue = BoxScores(t, p).Steals
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("Steals") Then 'team record
-                    SetRecord("Steals", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("Steals") Then 'team record
+                    SetRecord("Steals", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("Steals") Then 'conf record
-                    SetRecord("Steals", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("Steals") Then 'conf record
+                    SetRecord("Steals", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("Steals") Then 'league record
-                    SetRecord("Steals", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("Steals", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
                 'Section: Blocks
-                tempValue = BSL(t, p).Blocks
+                tempValue = BoxScores(t, p).Blocks
 
-                If tempValue > TeamGameRecordList.Item(TBL(t).TeamID).Item(30).GetRecordValue("Blocks") Then 'team record
-                    SetRecord("Blocks", PL(t, p).PlayerID, TBL(t).TeamID, tempValue, "game", "team")
+                If tempValue > TeamGameRecordList.Item(Teams(t).TeamID).Item(30).GetRecordValue("Blocks") Then 'team record
+                    SetRecord("Blocks", TeamRosters(t, p).PlayerID, Teams(t).TeamID, tempValue, "game", "team")
                 End If
-                If tempValue > ConfGameRecordList.Item(TeamList.Item(TBL(t).TeamID).ConferenceID).Item(30).GetRecordValue("Blocks") Then 'conf record
-                    SetRecord("Blocks", PL(t, p).PlayerID, TeamList.Item(TBL(t).TeamID).ConferenceID, tempValue, "game", "conf")
+                If tempValue > ConfGameRecordList.Item(TeamList.Item(Teams(t).TeamID).ConferenceID).Item(30).GetRecordValue("Blocks") Then 'conf record
+                    SetRecord("Blocks", TeamRosters(t, p).PlayerID, TeamList.Item(Teams(t).TeamID).ConferenceID, tempValue, "game", "conf")
                 End If
                 If tempValue > LeagueGameRecord.Item(30).GetRecordValue("Blocks") Then 'league record
-                    SetRecord("Blocks", PL(t, p).PlayerID, 0, tempValue, "game", "league")
+                    SetRecord("Blocks", TeamRosters(t, p).PlayerID, 0, tempValue, "game", "league")
                 End If
 
             Next
@@ -274,13 +271,13 @@ Partial Public Class CGameEngine
                 Next
 
                 'Determine Home and Opponent Team
-                If TBL(0).TeamID = TeamID Then
+                If Teams(0).TeamID = TeamID Then
                     ' When the player's team is TBL(0), the opponent recorded is TBL(1).
-                    SRO = TBL(1).TeamID
-                    SRH = TBL(0).TeamID
+                    SRO = Teams(1).TeamID
+                    SRH = Teams(0).TeamID
                 Else
-                    SRO = TBL(0).TeamID
-                    SRH = TBL(0).TeamID
+                    SRO = Teams(0).TeamID
+                    SRH = Teams(0).TeamID
                 End If
 
                 'Set the record value
@@ -317,14 +314,14 @@ Partial Public Class CGameEngine
                 Next
 
                 'Determine Home and Opponent Team
-                If TBL(0).TeamID = PlayerList.Item(playerID).TeamID Then
+                If Teams(0).TeamID = PlayerList.Item(playerID).TeamID Then
                     ' The player's team comes from PlayerList, because the TeamID parameter holds
                     ' a conference in this branch.
-                    SRO = TBL(1).TeamID
-                    SRH = TBL(0).TeamID
+                    SRO = Teams(1).TeamID
+                    SRH = Teams(0).TeamID
                 Else
-                    SRO = TBL(0).TeamID
-                    SRH = TBL(0).TeamID
+                    SRO = Teams(0).TeamID
+                    SRH = Teams(0).TeamID
                 End If
 
                 'Set the record value
@@ -360,12 +357,12 @@ Partial Public Class CGameEngine
                 TeamID = PlayerList.Item(playerID).TeamID
 
                 'Determine Home and Opponent Team
-                If TBL(0).TeamID = TeamID Then
-                    SRO = TBL(1).TeamID
-                    SRH = TBL(0).TeamID
+                If Teams(0).TeamID = TeamID Then
+                    SRO = Teams(1).TeamID
+                    SRH = Teams(0).TeamID
                 Else
-                    SRO = TBL(0).TeamID
-                    SRH = TBL(0).TeamID
+                    SRO = Teams(0).TeamID
+                    SRH = Teams(0).TeamID
                 End If
 
                 'Set the record value

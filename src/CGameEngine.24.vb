@@ -19,13 +19,13 @@ Partial Public Class CGameEngine
         ' branches unless a blowout sets it.
         TimeoutTeam = 100
         For SubTeam = 0 To 1
-            DepthChart(SubTeam, 1) = B7AAA(SubTeam).Depth_PG1
-            DepthChart(SubTeam, 2) = B7AAA(SubTeam).Depth_SG1
-            DepthChart(SubTeam, 3) = B7AAA(SubTeam).Depth_SF1
-            DepthChart(SubTeam, 4) = B7AAA(SubTeam).Depth_PF1
-            DepthChart(SubTeam, 5) = B7AAA(SubTeam).Depth_C1
+            DepthChart(SubTeam, 1) = Teams(SubTeam).Depth_PG1
+            DepthChart(SubTeam, 2) = Teams(SubTeam).Depth_SG1
+            DepthChart(SubTeam, 3) = Teams(SubTeam).Depth_SF1
+            DepthChart(SubTeam, 4) = Teams(SubTeam).Depth_PF1
+            DepthChart(SubTeam, 5) = Teams(SubTeam).Depth_C1
             For Position = 1 To 10
-                DepthChart(SubTeam, Position + 5) = B7AAA(SubTeam).Depth_Bench(Position)
+                DepthChart(SubTeam, Position + 5) = Teams(SubTeam).Depth_Bench(Position)
             Next Position
         Next SubTeam
 
@@ -43,32 +43,32 @@ Partial Public Class CGameEngine
             ' fouls and energy are then what the foul-trouble and fatigue checks read.
             For Position = 1 To 15
                 For PlayerSpot = 1 To 5
-                    If C7AA1(SubTeam, Position).PlayerID = hjj(SubTeam, PlayerSpot).PlayerID Then
-                        C7AA1(SubTeam, Position) = hjj(SubTeam, PlayerSpot)
-                        hjo(SubTeam, Position) = hjk(SubTeam, PlayerSpot)
+                    If TeamRosters(SubTeam, Position).PlayerID = CourtPlayers(SubTeam, PlayerSpot).PlayerID Then
+                        TeamRosters(SubTeam, Position) = CourtPlayers(SubTeam, PlayerSpot)
+                        BoxScores(SubTeam, Position) = CourtStats(SubTeam, PlayerSpot)
                     End If
                 Next PlayerSpot
             Next Position
         Next SubTeam
 
         'check depth to determine which subpattern matrix to look at
-        If hjn.Minutes >= 18 Then
+        If Game.Minutes >= 18 Then
             SubSpot = 1
-        ElseIf hjn.Minutes >= 16 Then
+        ElseIf Game.Minutes >= 16 Then
             SubSpot = 2
-        ElseIf hjn.Minutes >= 14 Then
+        ElseIf Game.Minutes >= 14 Then
             SubSpot = 3
-        ElseIf hjn.Minutes >= 12 Then
+        ElseIf Game.Minutes >= 12 Then
             SubSpot = 4
-        ElseIf hjn.Minutes >= 10 Then
+        ElseIf Game.Minutes >= 10 Then
             SubSpot = 5
-        ElseIf hjn.Minutes >= 8 Then
+        ElseIf Game.Minutes >= 8 Then
             SubSpot = 6
-        ElseIf hjn.Minutes >= 6 Then
+        ElseIf Game.Minutes >= 6 Then
             SubSpot = 7
-        ElseIf hjn.Minutes >= 4 Then
+        ElseIf Game.Minutes >= 4 Then
             SubSpot = 8
-        ElseIf hjn.Minutes >= 2 Then
+        ElseIf Game.Minutes >= 2 Then
             SubSpot = 9
         Else
             SubSpot = 10
@@ -78,31 +78,31 @@ Partial Public Class CGameEngine
         ' The sub matrix column comes from half and clock bucket. For example, Half 2 with 13
         ' minutes gives SubSpot 4 and column 14. Regulation uses columns 1 to 20, Half above 2
         ' uses 21, and blowouts use 22.
-        CurrentDepth = ((hjn.Half - 1) * 10) + SubSpot
+        CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
 
-        If hjn.Half > 2 Then
+        If Game.Half > 2 Then
             CurrentDepth = 21
-        ElseIf hjn.Half = 2 And hjn.Minutes <= 4 Then
-            If hjn.ScoreHome - hjn.ScoreAway >= 30 Or hjn.ScoreAway - hjn.ScoreHome >= 30 Then
+        ElseIf Game.Half = 2 And Game.Minutes <= 4 Then
+            If Game.ScoreHome - Game.ScoreAway >= 30 Or Game.ScoreAway - Game.ScoreHome >= 30 Then
                 CurrentDepth = 22
                 Timeout = False
             End If
-        ElseIf hjn.Half = 2 And hjn.Minutes > 4 Then
+        ElseIf Game.Half = 2 And Game.Minutes > 4 Then
             ' A margin of 40 or more earlier in the second half, or 55 or more in the first
             ' half, sends only the leading team to column 22 through the per-team checks
             ' below. In the last 4 minutes, a margin of 30 or more sends both teams there.
-            If hjn.ScoreHome - hjn.ScoreAway >= 40 Or hjn.ScoreAway - hjn.ScoreHome >= 40 Then
+            If Game.ScoreHome - Game.ScoreAway >= 40 Or Game.ScoreAway - Game.ScoreHome >= 40 Then
                 Timeout = True
-                If hjn.ScoreHome > hjn.ScoreAway Then
+                If Game.ScoreHome > Game.ScoreAway Then
                     TimeoutTeam = 0
                 Else
                     TimeoutTeam = 1
                 End If
             End If
-        ElseIf hjn.Half = 1 Then
-            If hjn.ScoreHome - hjn.ScoreAway >= 55 Or hjn.ScoreAway - hjn.ScoreHome >= 55 Then
+        ElseIf Game.Half = 1 Then
+            If Game.ScoreHome - Game.ScoreAway >= 55 Or Game.ScoreAway - Game.ScoreHome >= 55 Then
                 Timeout = True
-                If hjn.ScoreHome > hjn.ScoreAway Then
+                If Game.ScoreHome > Game.ScoreAway Then
                     TimeoutTeam = 0
                 Else
                     TimeoutTeam = 1
@@ -122,18 +122,18 @@ Partial Public Class CGameEngine
                 ' it. Without this reset, the trailing team would inherit column 22 after the
                 ' leading team's block set it. When Timeout is False, the value from the clock
                 ' logic above stands for both teams.
-                CurrentDepth = ((hjn.Half - 1) * 10) + SubSpot
+                CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
             End If
             For Position = 1 To 5
-                If B7AAA(ShootingTeam).SubMatrix(Position, CurrentDepth) = hjj(ShootingTeam, ShootingPlayer).PlayerID Then
+                If Teams(ShootingTeam).SubMatrix(Position, CurrentDepth) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID Then
                     CantPlay = True
-                    hie(ShootingTeam, Position) = hjj(ShootingTeam, ShootingPlayer).PlayerID
+                    hie(ShootingTeam, Position) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID
                     ShootingPlayer = Position
-                    hjn.PlayerWithBall = ShootingPlayer
+                    Game.PlayerWithBall = ShootingPlayer
                 End If
             Next Position
             If CantPlay = False Then
-                hie(ShootingTeam, ShootingPlayer) = hjj(ShootingTeam, ShootingPlayer).PlayerID
+                hie(ShootingTeam, ShootingPlayer) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID
             End If
         End If
 
@@ -143,18 +143,18 @@ Partial Public Class CGameEngine
                 If Timeout = True And TimeoutTeam = SubTeam Then
                     CurrentDepth = 22
                 ElseIf Timeout = True And TimeoutTeam <> SubTeam Then
-                    CurrentDepth = ((hjn.Half - 1) * 10) + SubSpot
+                    CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
                 End If
                 'determine if a player is a fouled out or in foul trouble or too fatigued to play
                 For Position = 1 To 5
                     ' A matrix pick is taken only if he is neither in foul trouble nor tired.
                     ' Otherwise the slot stays 0 for the bench passes below.
                     If hie(SubTeam, Position) = 0 Then
-                        PlayerInTrouble = IsInFoulTrouble(SubTeam, B7AAA(SubTeam).SubMatrix(Position, CurrentDepth))
+                        PlayerInTrouble = IsInFoulTrouble(SubTeam, Teams(SubTeam).SubMatrix(Position, CurrentDepth))
                         If PlayerInTrouble = False Then
-                            PlayerTired = IsPlayerTired(SubTeam, B7AAA(SubTeam).SubMatrix(Position, CurrentDepth))
+                            PlayerTired = IsPlayerTired(SubTeam, Teams(SubTeam).SubMatrix(Position, CurrentDepth))
                             If PlayerTired = False Then    'player is not fouled out or too tired - go with the checklist
-                                hie(SubTeam, Position) = B7AAA(SubTeam).SubMatrix(Position, CurrentDepth)
+                                hie(SubTeam, Position) = Teams(SubTeam).SubMatrix(Position, CurrentDepth)
                             End If
                         End If
                     End If
@@ -168,14 +168,14 @@ Partial Public Class CGameEngine
                 If Timeout = True And TimeoutTeam = SubTeam Then
                     CurrentDepth = 22
                 ElseIf Timeout = True And TimeoutTeam <> SubTeam Then
-                    CurrentDepth = ((hjn.Half - 1) * 10) + SubSpot
+                    CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
                 End If
                 For Position = 1 To 5
                     If hie(SubTeam, Position) = 0 Then
                         ' Entries 6 and up in DepthChart are the bench, tried in depth order.
                         ' The first eligible player wins, and setting PlayerSpot to NumPlayers
                         ' ends the loop.
-                        For PlayerSpot = 6 To B7AAA(SubTeam).NumPlayers
+                        For PlayerSpot = 6 To Teams(SubTeam).NumPlayers
                             CanSub = CanPlayPosition(SubTeam, DepthChart(SubTeam, PlayerSpot), Position)
                             If CanSub = True Then
                                 PlayerBestPos = IsInGameAlready(SubTeam, DepthChart(SubTeam, PlayerSpot))
@@ -185,7 +185,7 @@ Partial Public Class CGameEngine
                                         PlayerTired = IsPlayerTired(SubTeam, DepthChart(SubTeam, PlayerSpot))
                                         If PlayerTired = False Then 'player can bring back from bench
                                             hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
-                                            PlayerSpot = B7AAA(SubTeam).NumPlayers
+                                            PlayerSpot = Teams(SubTeam).NumPlayers
                                         End If
                                     End If
                                 End If
@@ -202,7 +202,7 @@ Partial Public Class CGameEngine
                 If Timeout = True And TimeoutTeam = SubTeam Then
                     CurrentDepth = 22
                 ElseIf Timeout = True And TimeoutTeam <> SubTeam Then
-                    CurrentDepth = ((hjn.Half - 1) * 10) + SubSpot
+                    CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
                 End If
                 For Position = 1 To 5
                     If hie(SubTeam, Position) = 0 Then
@@ -232,29 +232,29 @@ Partial Public Class CGameEngine
                 If Timeout = True And TimeoutTeam = SubTeam Then
                     CurrentDepth = 22
                 ElseIf Timeout = True And TimeoutTeam <> SubTeam Then
-                    CurrentDepth = ((hjn.Half - 1) * 10) + SubSpot
+                    CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
                 End If
                 For Position = 1 To 5
                     If hie(SubTeam, Position) = 0 Then
                         ' This pass relaxes foul trouble to fouling out. A player marked
                         ' IsOutOfGame is treated as having 5 fouls, and only fewer than 5
                         ' qualifies.
-                        For PlayerSpot = 6 To B7AAA(SubTeam).NumPlayers
+                        For PlayerSpot = 6 To Teams(SubTeam).NumPlayers
                             CanSub = CanPlayPosition(SubTeam, DepthChart(SubTeam, PlayerSpot), Position)
                             If CanSub = True Then
                                 PlayerBestPos = IsInGameAlready(SubTeam, DepthChart(SubTeam, PlayerSpot))
                                 If PlayerBestPos = False Then
-                                    For PlayerIndex = 1 To B7AAA(SubTeam).NumPlayers
-                                        If C7AA1(SubTeam, PlayerIndex).PlayerID = DepthChart(SubTeam, PlayerSpot) Then
-                                            FoulLevel = hjo(SubTeam, PlayerIndex).Fouls
-                                            If C7AA1(SubTeam, PlayerIndex).IsOutOfGame = True Then
+                                    For PlayerIndex = 1 To Teams(SubTeam).NumPlayers
+                                        If TeamRosters(SubTeam, PlayerIndex).PlayerID = DepthChart(SubTeam, PlayerSpot) Then
+                                            FoulLevel = BoxScores(SubTeam, PlayerIndex).Fouls
+                                            If TeamRosters(SubTeam, PlayerIndex).IsOutOfGame = True Then
                                                 FoulLevel = 5
                                             End If
                                         End If
                                     Next PlayerIndex
                                     If FoulLevel < 5 Then 'player has not fouled out
                                         hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
-                                        PlayerSpot = B7AAA(SubTeam).NumPlayers
+                                        PlayerSpot = Teams(SubTeam).NumPlayers
                                     End If
                                 End If
                             End If
@@ -272,20 +272,20 @@ Partial Public Class CGameEngine
                 DidSub = False
                 For Position = 1 To 5
                     If hie(SubTeam, Position) = 0 Then
-                        For PlayerSpot = 1 To B7AAA(SubTeam).NumPlayers
+                        For PlayerSpot = 1 To Teams(SubTeam).NumPlayers
                             PlayerBestPos = IsInGameAlready(SubTeam, DepthChart(SubTeam, PlayerSpot))
                             If PlayerBestPos = False Then
-                                For PlayerIndex = 1 To B7AAA(SubTeam).NumPlayers
-                                    If C7AA1(SubTeam, PlayerIndex).PlayerID = DepthChart(SubTeam, PlayerSpot) Then
-                                        FoulLevel = hjo(SubTeam, PlayerIndex).Fouls
-                                        If C7AA1(SubTeam, PlayerIndex).IsOutOfGame = True Then
+                                For PlayerIndex = 1 To Teams(SubTeam).NumPlayers
+                                    If TeamRosters(SubTeam, PlayerIndex).PlayerID = DepthChart(SubTeam, PlayerSpot) Then
+                                        FoulLevel = BoxScores(SubTeam, PlayerIndex).Fouls
+                                        If TeamRosters(SubTeam, PlayerIndex).IsOutOfGame = True Then
                                             FoulLevel = 5
                                         End If
                                     End If
                                 Next PlayerIndex
                                 If FoulLevel < 5 Then
                                     hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
-                                    PlayerSpot = B7AAA(SubTeam).NumPlayers
+                                    PlayerSpot = Teams(SubTeam).NumPlayers
                                     DidSub = True
                                 End If
                             End If
@@ -320,14 +320,14 @@ Partial Public Class CGameEngine
                         ' A chosen ID counts as an incoming player only if it is nonzero and
                         ' not among the current five. The school header is printed once per
                         ' team, and the buzzer sounds for each incoming player.
-                        If hie(SubTeam, Position) = hjj(SubTeam, PlayerSpot).PlayerID Or hie(SubTeam, Position) = 0 Then
+                        If hie(SubTeam, Position) = CourtPlayers(SubTeam, PlayerSpot).PlayerID Or hie(SubTeam, Position) = 0 Then
                             PlayerFound = False
                         End If
                     Next PlayerSpot
                     If PlayerFound = True Then
-                        PlaySoundEffect("buzzer")
+                        playSound("buzzer")
                         If NeedToSub = False Then
-                            frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text + vbNewLine + vbNewLine + B7AAA(SubTeam).SchoolName + " Substitutions"
+                            frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text + vbNewLine + vbNewLine + Teams(SubTeam).SchoolName + " Substitutions"
                             frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
                             frmGameScreen.txtPBP.ScrollToCaret()
                             NeedToSub = True
@@ -344,29 +344,29 @@ Partial Public Class CGameEngine
         For SubTeam = 0 To 1
             If (SubTeam = 0 And HomeControl = 0) Or (SubTeam = 1 And VisitorControl = 0) Or frmGameScreen.chkAutoSub.CheckState = CheckState.Checked Then
                 For Position = 1 To 5
-                    For PlayerSpot = 1 To B7AAA(SubTeam).NumPlayers
+                    For PlayerSpot = 1 To Teams(SubTeam).NumPlayers
                         ' A slot whose chosen ID matches no roster entry keeps its current
                         ' player and stats.
-                        If C7AA1(SubTeam, PlayerSpot).PlayerID = hie(SubTeam, Position) Then
+                        If TeamRosters(SubTeam, PlayerSpot).PlayerID = hie(SubTeam, Position) Then
                             ' DefendedBy belongs to the slot, not the player. It is carried
                             ' over so the incoming player keeps the slot's matchup.
-                            BufferPlayer = hjj(SubTeam, Position).DefendedBy
-                            hjj(SubTeam, Position) = C7AA1(SubTeam, PlayerSpot)
-                            hjk(SubTeam, Position) = hjo(SubTeam, PlayerSpot)
-                            hjj(SubTeam, Position).DefendedBy = BufferPlayer
+                            BufferPlayer = CourtPlayers(SubTeam, Position).DefendedBy
+                            CourtPlayers(SubTeam, Position) = TeamRosters(SubTeam, PlayerSpot)
+                            CourtStats(SubTeam, Position) = BoxScores(SubTeam, PlayerSpot)
+                            CourtPlayers(SubTeam, Position).DefendedBy = BufferPlayer
                             If SubTeam = 0 Then
                                 frmGameScreen.SetHomeLineup(hie(SubTeam, Position), Position)
                             ElseIf SubTeam = 1 Then
                                 frmGameScreen.SetAwayLineup(hie(SubTeam, Position), Position)
                             End If
-                            PlayerSpot = B7AAA(SubTeam).NumPlayers
+                            PlayerSpot = Teams(SubTeam).NumPlayers
                         End If
                     Next PlayerSpot
                 Next Position
             End If
         Next SubTeam
         ' At the start of the game the scoreboard is not updated here.
-        If hjn.IsStartOfGame = False Then
+        If Game.IsStartOfGame = False Then
             UpdateScoreboard()
         End If
         Call CheckForTimeOut()
@@ -376,12 +376,12 @@ Partial Public Class CGameEngine
         Dim rndNum As Short, rndNum2 As Short
         ' Every branch keys off team 0's Facilities. Higher values give larger home gains and,
         ' in the away branches, smaller away swings.
-        If DefTeam = 0 And hjn.Momentum >= 0 Then
-            If B7AAA(0).Facilities >= 10 Then
+        If DefTeam = 0 And Game.Momentum >= 0 Then
+            If Teams(0).Facilities >= 10 Then
                 rndNum = PlayerSpot
-            ElseIf B7AAA(0).Facilities >= 7 Then
+            ElseIf Teams(0).Facilities >= 7 Then
                 If PlayerSpot > 1 Then rndNum = PlayerSpot - 1 Else rndNum = 1
-            ElseIf B7AAA(0).Facilities >= 4 Then
+            ElseIf Teams(0).Facilities >= 4 Then
                 If PlayerSpot > 1 Then
                     rndNum = PlayerSpot - 1
                 Else
@@ -393,7 +393,7 @@ Partial Public Class CGameEngine
                         rndNum = 0
                     End If
                 End If
-            ElseIf B7AAA(0).Facilities >= 1 Then
+            ElseIf Teams(0).Facilities >= 1 Then
                 If PlayerSpot > 2 Then
                     rndNum = PlayerSpot - 2
                 Else
@@ -412,15 +412,15 @@ Partial Public Class CGameEngine
                     rndNum = 0
                 End If
             End If
-        ElseIf DefTeam = 0 And hjn.Momentum < 0 Then 'reduce steals for over-lead offense
-            If B7AAA(0).Facilities >= 10 Then
+        ElseIf DefTeam = 0 And Game.Momentum < 0 Then 'reduce steals for over-lead offense
+            If Teams(0).Facilities >= 10 Then
                 rndNum = PlayerSpot * 2
-            ElseIf B7AAA(0).Facilities >= 7 Then
+            ElseIf Teams(0).Facilities >= 7 Then
                 ' For example, PlayerSpot 3 gives Int(4.5) + 1 = 5.
                 rndNum = Int(PlayerSpot * 1.5) + 1
-            ElseIf B7AAA(0).Facilities >= 4 Then
+            ElseIf Teams(0).Facilities >= 4 Then
                 rndNum = PlayerSpot + 1
-            ElseIf B7AAA(0).Facilities >= 1 Then
+            ElseIf Teams(0).Facilities >= 1 Then
                 rndNum = PlayerSpot
             Else
                 rndNum = Int(PlayerSpot * 0.5) + 1
@@ -428,34 +428,34 @@ Partial Public Class CGameEngine
             ' The gain is capped so a home steal brings negative momentum back to exactly 0
             ' and no further. For example, Momentum -3 with rndNum 4 becomes rndNum 3, and
             ' Momentum ends at 0.
-            If hjn.Momentum + rndNum > 0 Then
-                rndNum = Int(hjn.Momentum * -1)
+            If Game.Momentum + rndNum > 0 Then
+                rndNum = Int(Game.Momentum * -1)
             End If
-        ElseIf DefTeam = 1 And hjn.Momentum <= 0 Then
+        ElseIf DefTeam = 1 And Game.Momentum <= 0 Then
             If PlayerSpot > 1 Then
                 rndNum = 1
-            ElseIf B7AAA(0).Facilities >= 10 Then
+            ElseIf Teams(0).Facilities >= 10 Then
                 rndNum2 = Int(Rnd() * 10) + 1
                 If rndNum2 <= 2 Then
                     rndNum = 1
                 Else
                     rndNum = 0
                 End If
-            ElseIf B7AAA(0).Facilities >= 7 Then
+            ElseIf Teams(0).Facilities >= 7 Then
                 rndNum2 = Int(Rnd() * 10) + 1
                 If rndNum2 <= 4 Then
                     rndNum = 1
                 Else
                     rndNum = 0
                 End If
-            ElseIf B7AAA(0).Facilities >= 4 Then
+            ElseIf Teams(0).Facilities >= 4 Then
                 rndNum2 = Int(Rnd() * 10) + 1
                 If rndNum2 <= 6 Then
                     rndNum = 1
                 Else
                     rndNum = 0
                 End If
-            ElseIf B7AAA(0).Facilities >= 1 Then
+            ElseIf Teams(0).Facilities >= 1 Then
                 rndNum2 = Int(Rnd() * 10) + 1
                 If rndNum2 <= 8 Then
                     rndNum = 1
@@ -466,33 +466,33 @@ Partial Public Class CGameEngine
                 rndNum = 1
             End If
 
-        ElseIf DefTeam = 1 And hjn.Momentum > 0 Then  'reduce steals for over-lead offense
-            If B7AAA(0).Facilities >= 10 Then
+        ElseIf DefTeam = 1 And Game.Momentum > 0 Then  'reduce steals for over-lead offense
+            If Teams(0).Facilities >= 10 Then
                 rndNum = PlayerSpot
-            ElseIf B7AAA(0).Facilities >= 7 Then
+            ElseIf Teams(0).Facilities >= 7 Then
                 rndNum = PlayerSpot + 1
-            ElseIf B7AAA(0).Facilities >= 4 Then
+            ElseIf Teams(0).Facilities >= 4 Then
                 rndNum = Int(PlayerSpot * 1.5) + 1
-            ElseIf B7AAA(0).Facilities >= 1 Then
+            ElseIf Teams(0).Facilities >= 1 Then
                 rndNum = Int(PlayerSpot * 1.75) + 1
             Else
                 rndNum = PlayerSpot * 2
             End If
             ' The same cap applies in the other direction. For example, Momentum 2 with rndNum
             ' 3 drops to 2, and Momentum ends at 0.
-            If hjn.Momentum - rndNum < 0 Then
-                rndNum = hjn.Momentum
+            If Game.Momentum - rndNum < 0 Then
+                rndNum = Game.Momentum
             End If
         End If
         ' Home steals raise Momentum and away steals lower it. Nothing changes once the
         ' stealing team already leads by 25 or more.
         If DefTeam = 0 Then
-            If hjn.ScoreHome - hjn.ScoreAway < 25 Then
-                hjn.Momentum = hjn.Momentum + rndNum
+            If Game.ScoreHome - Game.ScoreAway < 25 Then
+                Game.Momentum = Game.Momentum + rndNum
             End If
         Else
-            If hjn.ScoreAway - hjn.ScoreHome < 25 Then
-                hjn.Momentum = hjn.Momentum - rndNum
+            If Game.ScoreAway - Game.ScoreHome < 25 Then
+                Game.Momentum = Game.Momentum - rndNum
             End If
         End If
     End Sub
@@ -502,25 +502,25 @@ Partial Public Class CGameEngine
         Dim DefBy, PlayMaker As Short, EnergyToSteal As Short, EnergyToPass As Short
         Dim TeamAware, DefSpot As Short
         'Open Players Only See if Steal Option is Available
-        If hjp.DefenseSet = 1 Or hjp.DefenseSet = 6 Then
+        If PlayCall.DefenseSet = 1 Or PlayCall.DefenseSet = 6 Then
             ' For example, Rating_Steal 80 gives 67.6, which CShort rounds to 68. At
             ' BallPosition 5 or less that becomes Int(68 * 0.65) = 44.
-            AttemptRoll = CShort(hjj(hjn.Defenders, hjj(hjn.Possession, hjn.PlayerWithBall).DefendedBy).Rating_Steal * 0.22 + 50)
-            hib = hjj(hjn.Possession, hjn.PlayerWithBall).DefendedBy
-            If hjn.BallPosition <= 5 Then
+            AttemptRoll = CShort(CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Steal * 0.22 + 50)
+            DefSpot = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
+            If Game.BallPosition <= 5 Then
                 AttemptRoll = Int(AttemptRoll * 0.65)
-            ElseIf hjn.BallPosition <= 9 Then
+            ElseIf Game.BallPosition <= 9 Then
                 AttemptRoll = Int(AttemptRoll * 0.67)
             Else
                 AttemptRoll = Int(AttemptRoll * 0.69)
             End If
-        ElseIf hjp.DefenseSet <= 5 Then
-            hib = hjn.DefenseLocation(hjn.BallPosition)
-            If hib > 0 Then
-                AttemptRoll = CShort((hjj(hjn.Defenders, hib).Rating_Steal * 0.65) + 55)
+        ElseIf PlayCall.DefenseSet <= 5 Then
+            DefSpot = Game.DefenseLocation(Game.BallPosition)
+            If DefSpot > 0 Then
+                AttemptRoll = CShort((CourtPlayers(Game.Defenders, DefSpot).Rating_Steal * 0.65) + 55)
                 TeamAware = 0
                 For DefSpot = 1 To 5
-                    TeamAware = TeamAware + hjj(hjn.Defenders, DefSpot).Rating_DefenseAware(hjp.DefenseSet)
+                    TeamAware = TeamAware + CourtPlayers(Game.Defenders, DefSpot).Rating_DefenseAware(PlayCall.DefenseSet)
                 Next DefSpot
                 ' Team awareness is the average of the five defenders plus 35, capped at 100.
                 ' An average of 50 gives 85, which keeps 85% of the attempt.
@@ -531,13 +531,13 @@ Partial Public Class CGameEngine
                 ' With no defender at the ball's location, hib is 0, and the check below keeps
                 ' the attempt at -100, so no steal occurs.
                 AttemptRoll = -100
-                hib = 0
+                DefSpot = 0
             End If
-            If hjn.BallPosition <= 5 Then
+            If Game.BallPosition <= 5 Then
                 AttemptRoll = Int(AttemptRoll * 1)
-            ElseIf hjn.BallPosition <= 9 Then
+            ElseIf Game.BallPosition <= 9 Then
                 AttemptRoll = Int(AttemptRoll * 1.1)
-            ElseIf hjn.BallPosition <= 11 Or hjn.BallPosition = 14 Then
+            ElseIf Game.BallPosition <= 11 Or Game.BallPosition = 14 Then
                 AttemptRoll = Int(AttemptRoll * 1.15)
             Else
                 AttemptRoll = Int(AttemptRoll * 1.2)
@@ -545,29 +545,29 @@ Partial Public Class CGameEngine
         End If
 
         'See Who can Make the Pass in the First Place
-        PlayMaker = 40 + Int(25 * 0.01 * hjj(hjn.Possession, hjn.PotentialAssistBy).Rating_Handling)
+        PlayMaker = 40 + Int(25 * 0.01 * CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Handling)
         ' Comparing the teams' TeamOffense, a ratio of 1.25 or more cuts the steal attempt by
         ' 20%, and a ratio below 0.75 raises it by 10%.
-        If B7AAA(hjn.Possession).TeamOffense / B7AAA(hjn.Defenders).TeamOffense >= 1.25 Then
+        If Teams(Game.Possession).TeamOffense / Teams(Game.Defenders).TeamOffense >= 1.25 Then
             AttemptRoll = Int(AttemptRoll * 0.8)
-        ElseIf B7AAA(hjn.Possession).TeamOffense / B7AAA(hjn.Defenders).TeamOffense < 0.75 Then
+        ElseIf Teams(Game.Possession).TeamOffense / Teams(Game.Defenders).TeamOffense < 0.75 Then
             AttemptRoll = Int(AttemptRoll * 1.1)
         End If
         'ease steals when the defense already has a big lead
-        If hjn.Defenders = 0 And hjn.ScoreHome - hjn.ScoreAway >= 20 Then
+        If Game.Defenders = 0 And Game.ScoreHome - Game.ScoreAway >= 20 Then
             AttemptRoll = Int(AttemptRoll * 0.5)
-        ElseIf hjn.Defenders = 1 And hjn.ScoreAway - hjn.ScoreHome >= 20 Then
+        ElseIf Game.Defenders = 1 And Game.ScoreAway - Game.ScoreHome >= 20 Then
             AttemptRoll = Int(AttemptRoll * 0.5)
         End If
 
         ' Fatigue costs 1 point per 10 energy below 100. For example, energy 70 costs 3.
-        EnergyToSteal = Int((100 - hjj(hjn.Defenders, hjj(hjn.Possession, hjn.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
+        EnergyToSteal = Int((100 - CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
         AttemptRoll = AttemptRoll - EnergyToSteal
-        EnergyToPass = Int((100 - hjj(hjn.Possession, hjn.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        EnergyToPass = Int((100 - CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_CurrentEnergy) / 10)
         PlayMaker = PlayMaker - EnergyToPass
 
         ' The 1 to 60 random bonus applies only when a defender was assigned.
-        If hib > 0 Then
+        If DefSpot > 0 Then
             PlayerRoll = Int(60 * Rnd()) + 1
             AttemptRoll = AttemptRoll + PlayerRoll
         Else
@@ -585,30 +585,30 @@ Partial Public Class CGameEngine
         End If
 
         If WasStolen Then
-            hjk(hjn.Defenders, hib).Steals = hjk(hjn.Defenders, hib).Steals + 1
-            hjn.BasketScored = False
-            DefBy = hjn.PlayerWithBall
+            CourtStats(Game.Defenders, DefSpot).Steals = CourtStats(Game.Defenders, DefSpot).Steals + 1
+            Game.BasketScored = False
+            DefBy = Game.PlayerWithBall
             ' Possession passes to the stealing defender's slot before the play is processed.
-            hjn.PlayerWithBall = hib
-            ProcessPlay("PassStolen")
+            Game.PlayerWithBall = DefSpot
+            PBP_BallHandling("PassStolen")
         End If
         PassStolen = WasStolen
 
     End Function
     Private Function CheckForSteal(DefType As Short, DefPlayer As Short) As Boolean
-        hib = DefPlayer
+        DefSpot = DefPlayer
         Dim DefBy, PlayMaker As Short, rndNum, AttemptRoll, PlayerRoll As Short
         Dim WasStolen As Boolean
         ' For example, Rating_Steal 60 gives 50. With Rating_Athletic 85 that becomes Int(50 *
         ' 1.3) = 65.
-        AttemptRoll = CShort(hjj(hjn.Defenders, DefPlayer).Rating_Steal * 0.25 + 35)
-        If hjj(hjn.Defenders, DefPlayer).Rating_Athletic >= 90 Then
+        AttemptRoll = CShort(CourtPlayers(Game.Defenders, DefPlayer).Rating_Steal * 0.25 + 35)
+        If CourtPlayers(Game.Defenders, DefPlayer).Rating_Athletic >= 90 Then
             AttemptRoll = Int(AttemptRoll * 1.5)
-        ElseIf hjj(hjn.Defenders, DefPlayer).Rating_Athletic >= 80 Then
+        ElseIf CourtPlayers(Game.Defenders, DefPlayer).Rating_Athletic >= 80 Then
             AttemptRoll = Int(AttemptRoll * 1.3)
-        ElseIf hjj(hjn.Defenders, DefPlayer).Rating_Athletic >= 70 Then
+        ElseIf CourtPlayers(Game.Defenders, DefPlayer).Rating_Athletic >= 70 Then
             AttemptRoll = Int(AttemptRoll * 1.1)
-        ElseIf hjj(hjn.Defenders, DefPlayer).Rating_Athletic >= 50 Then
+        ElseIf CourtPlayers(Game.Defenders, DefPlayer).Rating_Athletic >= 50 Then
             AttemptRoll = Int(AttemptRoll * 1)
         Else 'slow players have tougher time getting to ball
             AttemptRoll = Int(AttemptRoll * 0.9)
@@ -616,13 +616,13 @@ Partial Public Class CGameEngine
 
         ' PlayMaker ranges from 40 to 65 before the energy penalty and the roll, for
         ' Rating_Handling from 0 to 100.
-        PlayMaker = 40 + Int(25 * 0.01 * hjj(hjn.Possession, DefType).Rating_Handling)
+        PlayMaker = 40 + Int(25 * 0.01 * CourtPlayers(Game.Possession, DefType).Rating_Handling)
 
         ' The defender loses 1 point per 5 energy below 100, twice the ball handler's rate on
         ' the next lines.
-        rndNum = Int((100 - hjj(hjn.Defenders, DefPlayer).Rating_CurrentEnergy) / 5)
+        rndNum = Int((100 - CourtPlayers(Game.Defenders, DefPlayer).Rating_CurrentEnergy) / 5)
         AttemptRoll = AttemptRoll - rndNum
-        rndNum = Int((100 - hjj(hjn.Possession, DefType).Rating_CurrentEnergy) / 10)
+        rndNum = Int((100 - CourtPlayers(Game.Possession, DefType).Rating_CurrentEnergy) / 10)
         PlayMaker = PlayMaker - rndNum
         ' The defender rolls 1 to 10 and the ball handler rolls 1 to 15.
         PlayerRoll = Int(10 * Rnd()) + 1
@@ -638,12 +638,12 @@ Partial Public Class CGameEngine
         If WasStolen Then
             ' A stolen dribble is recorded through the same "PassStolen" play, with the
             ' decision set to "Pass" first.
-            hjp.PlayerDecision = "Pass"
-            hjk(hjn.Defenders, DefPlayer).Steals = hjk(hjn.Defenders, DefPlayer).Steals + 1
-            hjn.BasketScored = False
+            PlayCall.PlayerDecision = "Pass"
+            CourtStats(Game.Defenders, DefPlayer).Steals = CourtStats(Game.Defenders, DefPlayer).Steals + 1
+            Game.BasketScored = False
             DefBy = DefType
-            hjn.PlayerWithBall = DefPlayer
-            ProcessPlay("PassStolen")
+            Game.PlayerWithBall = DefPlayer
+            PBP_BallHandling("PassStolen")
         End If
         CheckForSteal = WasStolen
 

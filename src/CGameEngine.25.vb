@@ -2,12 +2,7 @@ Partial Public Class CGameEngine
     ''' <summary>
     ''' Set by CheckForSteal and CheckForOffenseMistake. A value of 0 means no defender.
     ''' </summary>
-    Dim LastStealBy As Short
-    Dim BoxScore(,) As CBoxScore
-    Dim Teams() As CTeamStats
 
-    Dim Simulation As CGameSituation
-    Dim Coach As CCoaching
 #Region "Play"
     Private Function CheckForSteal() As Boolean
         Dim DefenseSkill As Short
@@ -15,32 +10,32 @@ Partial Public Class CGameEngine
         Dim DefensiveEnergy As Short
         ' At position 0 the ball handler's assigned defender tries the steal. Elsewhere it is
         ' whoever occupies the ball's spot.
-        If Simulation.BallPosition = 0 Then
-            DefenseSkill = PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Steal
-            LastStealBy = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy
-        ElseIf Simulation.DefenseLocation(Simulation.BallPosition) > 0 Then
-            DefenseSkill = PlayerStats(Simulation.Defenders, Simulation.DefenseLocation(Simulation.BallPosition)).Rating_Steal
-            LastStealBy = Simulation.DefenseLocation(Simulation.BallPosition)
+        If Game.BallPosition = 0 Then
+            DefenseSkill = CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Steal
+            DefSpot = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
+        ElseIf Game.DefenseLocation(Game.BallPosition) > 0 Then
+            DefenseSkill = CourtPlayers(Game.Defenders, Game.DefenseLocation(Game.BallPosition)).Rating_Steal
+            DefSpot = Game.DefenseLocation(Game.BallPosition)
         Else
             ' No defender covers the ball's spot, so -1000 keeps a steal out of reach and
             ' LastStealBy 0 means nobody is credited.
             DefenseSkill = -1000
-            LastStealBy = 0
+            DefSpot = 0
         End If
 
-        Dim OffenseBHSkill As Short = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling
+        Dim OffenseBHSkill As Short = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Handling
         ' Halves the steal rating, so 80 becomes 40.
         DefenseSkill = Int(DefenseSkill * 0.5)
-        If Coach.DefensePressure <= 2 Then
+        If PlayCall.DefensePressure <= 2 Then
             DefenseSkill -= 5
-        ElseIf Coach.DefensePressure >= 4 Then
+        ElseIf PlayCall.DefensePressure >= 4 Then
             DefenseSkill += 5
         End If
 
         ' Example: energy 65 gives Int(35 / 10) = 3 points lost. Int rounds down.
-        Dim EnergyFactor As Short = Int((100 - PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
+        Dim EnergyFactor As Short = Int((100 - CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
         DefenseSkill -= EnergyFactor
-        EnergyFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        EnergyFactor = Int((100 - CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_CurrentEnergy) / 10)
         OffenseBHSkill -= EnergyFactor
 
         ' The defence rolls 1 to 60 and the ball handler rolls 1 to 180, so handling usually wins.
@@ -50,28 +45,28 @@ Partial Public Class CGameEngine
         OffenseBHSkill += Randomize2
         ' Outside defensive sets 1 and 6 the defender's score is forced to 0, so a steal then
         ' needs OffenseBHSkill below zero.
-        If Coach.DefenseSet <> 1 And Coach.DefenseSet <> 6 Then DefenseSkill = 0
+        If PlayCall.DefenseSet <> 1 And PlayCall.DefenseSet <> 6 Then DefenseSkill = 0
         If DefenseSkill > OffenseBHSkill Then
             CheckForSteal = True
         Else
             CheckForSteal = False
         End If
-        If Coach.DefenseSet <> 1 And Coach.DefenseSet <> 6 Then
-            Simulation.FoulOnPlay = False
+        If PlayCall.DefenseSet <> 1 And PlayCall.DefenseSet <> 6 Then
+            Game.FoulOnPlay = False
         Else
-            Simulation.FoulOnPlay = CheckForFoul()
+            Game.FoulOnPlay = CheckForFoul()
         End If
 
         ' A foul cancels the steal, so the steal is only credited, and the stolen-dribble play
         ' only run, when no foul was called.
-        If Simulation.FoulOnPlay = True Then
+        If Game.FoulOnPlay = True Then
             CheckForSteal = False
-        ElseIf CheckForSteal = True And Simulation.FoulOnPlay = False Then
+        ElseIf CheckForSteal = True And Game.FoulOnPlay = False Then
             ' LastStealBy was set above, so the steal is credited to the same defender the rating
             ' came from.
-            BoxScore(Simulation.Defenders, LastStealBy).Steals += 1
-            Simulation.BasketScored = False
-            RunPlay("DribbleStolen")
+            CourtStats(Game.Defenders, DefSpot).Steals += 1
+            Game.BasketScored = False
+            PBP_BallHandling("DribbleStolen")
         End If
 
     End Function
@@ -84,17 +79,17 @@ Partial Public Class CGameEngine
         Dim OKToFoul As Boolean
         Dim IsFoul As Boolean = False
         'OK to foul?
-        If Coach.DefenseSet = 1 Then
-            If Coach.OffenseSet > 7 Then
+        If PlayCall.DefenseSet = 1 Then
+            If PlayCall.OffenseSet > 7 Then
                 OKToFoul = False
             Else
                 OKToFoul = True
             End If
-        ElseIf Coach.DefenseSet = 2 Then
-            If Coach.OffenseSet < 8 Then
+        ElseIf PlayCall.DefenseSet = 2 Then
+            If PlayCall.OffenseSet < 8 Then
                 Dim oawareness As Short = 0
                 For j As Short = 1 To 5
-                    oawareness += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+                    oawareness += CourtPlayers(Game.Defenders, j).Rating_DefenseAware(PlayCall.DefenseSet)
                 Next
                 ' An average awareness of 50 or more across the five defenders in the current set
                 ' stops the foul outright.
@@ -103,7 +98,7 @@ Partial Public Class CGameEngine
                 Else
                     OKToFoul = True
                 End If
-            ElseIf Coach.OffenseSet = 8 Or Coach.OffenseSet = 10 Then
+            ElseIf PlayCall.OffenseSet = 8 Or PlayCall.OffenseSet = 10 Then
                 ' For these offensive sets there is a 25% chance the foul is allowed (roll 1 to
                 ' 100, at most 25).
                 Dim Block As Short = Int(100 * Rnd()) + 1
@@ -115,18 +110,18 @@ Partial Public Class CGameEngine
             Else
                 OKToFoul = True
             End If
-        ElseIf Coach.DefenseSet = 3 Then
-            If Coach.OffenseSet < 8 Then
+        ElseIf PlayCall.DefenseSet = 3 Then
+            If PlayCall.OffenseSet < 8 Then
                 Dim oawareness As Short = 0
                 For j As Short = 1 To 5
-                    oawareness += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+                    oawareness += CourtPlayers(Game.Defenders, j).Rating_DefenseAware(PlayCall.DefenseSet)
                 Next
                 If Int(oawareness / 5) >= 50 Then
                     OKToFoul = False
                 Else
                     OKToFoul = True
                 End If
-            ElseIf Coach.OffenseSet = 9 Or Coach.OffenseSet = 10 Then
+            ElseIf PlayCall.OffenseSet = 9 Or PlayCall.OffenseSet = 10 Then
                 Dim Block As Short = Int(100 * Rnd()) + 1
                 If Block <= 25 Then
                     OKToFoul = True
@@ -136,18 +131,18 @@ Partial Public Class CGameEngine
             Else
                 OKToFoul = True
             End If
-        ElseIf Coach.DefenseSet = 4 Or Coach.DefenseSet = 5 Then
-            If Coach.OffenseSet < 8 Then
+        ElseIf PlayCall.DefenseSet = 4 Or PlayCall.DefenseSet = 5 Then
+            If PlayCall.OffenseSet < 8 Then
                 Dim oawareness As Short = 0
                 For j As Short = 1 To 5
-                    oawareness += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+                    oawareness += CourtPlayers(Game.Defenders, j).Rating_DefenseAware(PlayCall.DefenseSet)
                 Next
                 If Int(oawareness / 5) >= 50 Then
                     OKToFoul = False
                 Else
                     OKToFoul = True
                 End If
-            ElseIf Coach.OffenseSet = 8 Or Coach.OffenseSet = 9 Then
+            ElseIf PlayCall.OffenseSet = 8 Or PlayCall.OffenseSet = 9 Then
                 Dim Block As Short = Int(100 * Rnd()) + 1
                 If Block <= 25 Then
                     OKToFoul = True
@@ -159,12 +154,12 @@ Partial Public Class CGameEngine
             End If
         End If
         'Check Individually
-        If OKToFoul = True And Coach.OffenseSet <= 10 Then
+        If OKToFoul = True And PlayCall.OffenseSet <= 10 Then
             Dim oawareness As Short = 0
             Dim daware As Short = 0
             For j As Short = 1 To 5
-                oawareness += PlayerStats(Simulation.Possession, j).Rating_OffenseAware(Coach.OffenseSet)
-                daware += PlayerStats(Simulation.Defenders, j).Rating_DefenseAware(Coach.DefenseSet)
+                oawareness += CourtPlayers(Game.Possession, j).Rating_OffenseAware(PlayCall.OffenseSet)
+                daware += CourtPlayers(Game.Defenders, j).Rating_DefenseAware(PlayCall.DefenseSet)
             Next
             oawareness = Int(oawareness / 5)
             ' Example: defender awareness totalling 350 gives 350 / 5 * 0.95 = 66.5, so 66. An
@@ -189,49 +184,49 @@ Partial Public Class CGameEngine
 
         ' Away from position 0, the drive uses the average of handling and scoring. At position 0
         ' it uses handling alone.
-        If Simulation.BallPosition > 0 Then
+        If Game.BallPosition > 0 Then
             Dim RandBoost As Short = Int(10 * Rnd()) + 1
-            OffenseSkill = Int(PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling / 2 + (PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Scoring / 2)) + RandBoost
+            OffenseSkill = Int(CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Handling / 2 + (CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring / 2)) + RandBoost
         Else
             Dim RandBoost As Short = Int(10 * Rnd()) + 1
-            OffenseSkill = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling + RandBoost
+            OffenseSkill = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Handling + RandBoost
         End If
         Dim BoostRandomTwo As Short = Int(45 * Rnd()) + 1
-        DefenseSkill = Int(PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Defender / 2) + BoostRandomTwo
+        DefenseSkill = Int(CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Defender / 2) + BoostRandomTwo
         ' Defensive sets above 5 always get a bonus. Pressure 4 or 5 gives +15, and anything lower
         ' gives +10.
-        If Coach.DefenseSet > 5 Then
-            If Coach.DefensePressure >= 4 Then
+        If PlayCall.DefenseSet > 5 Then
+            If PlayCall.DefensePressure >= 4 Then
                 DefenseSkill += 15
             Else
                 DefenseSkill += 10
             End If
         Else
             ' Pressure 3 leaves the score unchanged.
-            If Coach.DefensePressure = 5 Then
+            If PlayCall.DefensePressure = 5 Then
                 DefenseSkill += 15
-            ElseIf Coach.DefensePressure = 4 Then
+            ElseIf PlayCall.DefensePressure = 4 Then
                 DefenseSkill += 5
-            ElseIf Coach.DefensePressure = 2 Then
+            ElseIf PlayCall.DefensePressure = 2 Then
                 DefenseSkill -= 5
-            ElseIf Coach.DefensePressure = 1 Then
+            ElseIf PlayCall.DefensePressure = 1 Then
                 DefenseSkill -= 15
             End If
         End If
         'Weight
-        Dim WeightFactor As Short = PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Weight - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Weight
+        Dim WeightFactor As Short = CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Weight - CourtPlayers(Game.Possession, Game.PlayerWithBall).Weight
         ' A defender who outweighs the ball handler by more than 40 (for example 250 against 200)
         ' loses 60.
         If WeightFactor > 40 Then DefenseSkill -= 60
         ' DrivesFaced counts every drive. DrivesStopped only counts defensive wins, and both go to
         ' the assigned defender.
-        BoxScore(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).DrivesFaced += 1
+        CourtStats(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).DrivesFaced += 1
         ' Ties go to the offence.
         If OffenseSkill >= DefenseSkill Then
             CheckForOneOnOne = "Offense"
         Else
             CheckForOneOnOne = "Defense"
-            BoxScore(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).DrivesStopped += 1
+            CourtStats(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).DrivesStopped += 1
         End If
 
     End Function
@@ -242,49 +237,49 @@ Partial Public Class CGameEngine
         ' chance.
         Dim FinalMistake As Short = Int(800 * Rnd()) + 1
 
-        If Coach.PlayerDecision = "Shot" Then
+        If PlayCall.PlayerDecision = "Shot" Then
             ' Example: handling 60 on a shot gives (100 - 60) * 0.5 = 20. At energy 70 the bonus
             ' adds 3, for 23.
-            MistakeFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling) * 0.5)
-        ElseIf Coach.PlayerDecision = "Pass" Then
+            MistakeFactor = Int((100 - CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Handling) * 0.5)
+        ElseIf PlayCall.PlayerDecision = "Pass" Then
             ' On a pass the passer's handling is used, not the current ball handler's.
-            MistakeFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PotentialAssistBy).Rating_Handling) * 0.55)
+            MistakeFactor = Int((100 - CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Handling) * 0.55)
         Else
-            MistakeFactor = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_Handling) * 0.45)
+            MistakeFactor = Int((100 - CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Handling) * 0.45)
         End If
-        If Coach.DefenseSet >= 6 Then
+        If PlayCall.DefenseSet >= 6 Then
             MistakeFactor += 2
         End If
         ' Example: a TeamOffense of 50 against 40 gives a ratio of 1.25 and cuts the factor by
         ' 10%. Below 0.55 the factor rises by 15%.
-        If Teams(Simulation.Possession).TeamOffense / Teams(Simulation.Defenders).TeamOffense >= 1.25 Then
+        If Teams(Game.Possession).TeamOffense / Teams(Game.Defenders).TeamOffense >= 1.25 Then
             MistakeFactor = Int(MistakeFactor * 0.9)
-        ElseIf Teams(Simulation.Possession).TeamOffense / Teams(Simulation.Defenders).TeamOffense < 0.55 Then
+        ElseIf Teams(Game.Possession).TeamOffense / Teams(Game.Defenders).TeamOffense < 0.55 Then
             MistakeFactor = Int(MistakeFactor * 1.15)
         End If
 
 
         ' Example: energy 70 adds Int(30 / 10) = 3 to the mistake factor.
-        Dim Ebonus As Short = Int((100 - PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        Dim Ebonus As Short = Int((100 - CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_CurrentEnergy) / 10)
         MistakeFactor += Ebonus
 
         If MistakeFactor >= FinalMistake Then
             CheckForOffenseMistake = True
-            Simulation.IsDeadball = True
-            Simulation.IsInbounds = False
-            Simulation.IsTimeout = False
+            Game.IsDeadball = True
+            Game.IsInbounds = False
+            Game.IsTimeout = False
             ' Dead-ball flags are set and the defence is cleared before the turnover play runs.
             MC_ClearDefense()
-            If Coach.PlayerDecision = "Shot" Then
-                RunPlay("BadShotDribble")
-            ElseIf Coach.PlayerDecision = "Pass" Then
-                RunPlay("BadPass")
+            If PlayCall.PlayerDecision = "Shot" Then
+                PBP_BallHandling("BadShotDribble")
+            ElseIf PlayCall.PlayerDecision = "Pass" Then
+                PBP_BallHandling("BadPass")
             Else
-                RunPlay("BadDribble")
+                PBP_BallHandling("BadDribble")
             End If
 
             ' Names the ball handler's assigned defender after the turnover play has run.
-            LastStealBy = PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy
+            DefSpot = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
 
         Else
             CheckForOffenseMistake = False
@@ -297,13 +292,13 @@ Partial Public Class CGameEngine
         Dim tmpProp As Short = 0
         tmpProp = Int(100 * Rnd()) + 1
 
-        If PlayerStats(Simulation.Defenders, PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).DefendedBy).Rating_Defender >= 90 Then tmpProp += 10
+        If CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Defender >= 90 Then tmpProp += 10
 
         ' Only a roll of 100 passes, which is 1%. A defender rated 90 or more adds 10, so rolls of
         ' 90 to 100 pass, which is 11%.
         If tmpProp > 99 Then
             CheckForTenSeconds = True
-            RunPlay("TenSeconds")
+            PBP_BallHandling("TenSeconds")
         Else
             CheckForTenSeconds = False
         End If
@@ -314,147 +309,147 @@ Partial Public Class CGameEngine
     ''' into DefenseLocation2 at the ball's position.
     ''' </summary>
     Private Sub Play_CheckForDoubleTeam()
-        If PlayerStats(Simulation.Possession, Simulation.PlayerWithBall).Doubled = 1 Then
+        If CourtPlayers(Game.Possession, Game.PlayerWithBall).Doubled = 1 Then
             ' Only positions 2 to 15 have a rotation. Other positions are left untouched.
-            If Simulation.BallPosition > 1 And Simulation.BallPosition < 16 Then
+            If Game.BallPosition > 1 And Game.BallPosition < 16 Then
 
 
-                If Simulation.BallPosition = 2 Then
-                    If Simulation.DefenseLocation(1) > 0 Then
-                        Simulation.DefenseLocation2(2) = Simulation.DefenseLocation(1)
-                        Simulation.DefenseLocation(1) = 0
+                If Game.BallPosition = 2 Then
+                    If Game.DefenseLocation(1) > 0 Then
+                        Game.DefenseLocation2(2) = Game.DefenseLocation(1)
+                        Game.DefenseLocation(1) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 3 Then
-                    If Simulation.DefenseLocation(1) > 0 Then
-                        Simulation.DefenseLocation2(3) = Simulation.DefenseLocation(1)
-                        Simulation.DefenseLocation(1) = 0
+                ElseIf Game.BallPosition = 3 Then
+                    If Game.DefenseLocation(1) > 0 Then
+                        Game.DefenseLocation2(3) = Game.DefenseLocation(1)
+                        Game.DefenseLocation(1) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 4 Then
-                    If Simulation.DefenseLocation(2) > 0 Then
-                        Simulation.DefenseLocation2(4) = Simulation.DefenseLocation(2)
-                        Simulation.DefenseLocation(2) = 0
+                ElseIf Game.BallPosition = 4 Then
+                    If Game.DefenseLocation(2) > 0 Then
+                        Game.DefenseLocation2(4) = Game.DefenseLocation(2)
+                        Game.DefenseLocation(2) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 5 Then
-                    If Simulation.DefenseLocation(3) > 0 Then
-                        Simulation.DefenseLocation2(5) = Simulation.DefenseLocation(3)
-                        Simulation.DefenseLocation(3) = 0
+                ElseIf Game.BallPosition = 5 Then
+                    If Game.DefenseLocation(3) > 0 Then
+                        Game.DefenseLocation2(5) = Game.DefenseLocation(3)
+                        Game.DefenseLocation(3) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 6 Then
+                ElseIf Game.BallPosition = 6 Then
                     ' Nearby spots are tried in the listed order. Only the first occupied one
                     ' moves, and its spot is vacated. If none is occupied, nothing changes.
-                    If Simulation.DefenseLocation(10) > 0 Then
-                        Simulation.DefenseLocation2(6) = Simulation.DefenseLocation(10)
-                        Simulation.DefenseLocation(10) = 0
-                    ElseIf Simulation.DefenseLocation(2) > 0 Then
-                        Simulation.DefenseLocation2(6) = Simulation.DefenseLocation(2)
-                        Simulation.DefenseLocation(2) = 0
+                    If Game.DefenseLocation(10) > 0 Then
+                        Game.DefenseLocation2(6) = Game.DefenseLocation(10)
+                        Game.DefenseLocation(10) = 0
+                    ElseIf Game.DefenseLocation(2) > 0 Then
+                        Game.DefenseLocation2(6) = Game.DefenseLocation(2)
+                        Game.DefenseLocation(2) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 7 Then
-                    If Simulation.DefenseLocation(11) > 0 Then
-                        Simulation.DefenseLocation2(7) = Simulation.DefenseLocation(11)
-                        Simulation.DefenseLocation(11) = 0
-                    ElseIf Simulation.DefenseLocation(3) > 0 Then
-                        Simulation.DefenseLocation2(7) = Simulation.DefenseLocation(3)
-                        Simulation.DefenseLocation(3) = 0
+                ElseIf Game.BallPosition = 7 Then
+                    If Game.DefenseLocation(11) > 0 Then
+                        Game.DefenseLocation2(7) = Game.DefenseLocation(11)
+                        Game.DefenseLocation(11) = 0
+                    ElseIf Game.DefenseLocation(3) > 0 Then
+                        Game.DefenseLocation2(7) = Game.DefenseLocation(3)
+                        Game.DefenseLocation(3) = 0
                     End If
 
-                ElseIf Simulation.BallPosition = 8 Then
-                    If Simulation.DefenseLocation(4) > 0 Then
-                        Simulation.DefenseLocation2(8) = Simulation.DefenseLocation(4)
-                        Simulation.DefenseLocation(4) = 0
-                    ElseIf Simulation.DefenseLocation(6) > 0 Then
-                        Simulation.DefenseLocation2(8) = Simulation.DefenseLocation(6)
-                        Simulation.DefenseLocation(6) = 0
+                ElseIf Game.BallPosition = 8 Then
+                    If Game.DefenseLocation(4) > 0 Then
+                        Game.DefenseLocation2(8) = Game.DefenseLocation(4)
+                        Game.DefenseLocation(4) = 0
+                    ElseIf Game.DefenseLocation(6) > 0 Then
+                        Game.DefenseLocation2(8) = Game.DefenseLocation(6)
+                        Game.DefenseLocation(6) = 0
                     End If
-                ElseIf Simulation.BallPosition = 9 Then
-                    If Simulation.DefenseLocation(5) > 0 Then
-                        Simulation.DefenseLocation2(9) = Simulation.DefenseLocation(5)
-                        Simulation.DefenseLocation(5) = 0
-                    ElseIf Simulation.DefenseLocation(7) > 0 Then
-                        Simulation.DefenseLocation2(9) = Simulation.DefenseLocation(7)
-                        Simulation.DefenseLocation(7) = 0
-                    End If
-
-
-                ElseIf Simulation.BallPosition = 10 Then
-                    If Simulation.DefenseLocation(14) > 0 Then
-                        Simulation.DefenseLocation2(10) = Simulation.DefenseLocation(14)
-                        Simulation.DefenseLocation(14) = 0
-                    ElseIf Simulation.DefenseLocation(6) > 0 Then
-                        Simulation.DefenseLocation2(10) = Simulation.DefenseLocation(6)
-                        Simulation.DefenseLocation(6) = 0
+                ElseIf Game.BallPosition = 9 Then
+                    If Game.DefenseLocation(5) > 0 Then
+                        Game.DefenseLocation2(9) = Game.DefenseLocation(5)
+                        Game.DefenseLocation(5) = 0
+                    ElseIf Game.DefenseLocation(7) > 0 Then
+                        Game.DefenseLocation2(9) = Game.DefenseLocation(7)
+                        Game.DefenseLocation(7) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 11 Then
-                    If Simulation.DefenseLocation(14) > 0 Then
-                        Simulation.DefenseLocation2(11) = Simulation.DefenseLocation(14)
-                        Simulation.DefenseLocation(14) = 0
-                    ElseIf Simulation.DefenseLocation(7) > 0 Then
-                        Simulation.DefenseLocation2(11) = Simulation.DefenseLocation(7)
-                        Simulation.DefenseLocation(7) = 0
+                ElseIf Game.BallPosition = 10 Then
+                    If Game.DefenseLocation(14) > 0 Then
+                        Game.DefenseLocation2(10) = Game.DefenseLocation(14)
+                        Game.DefenseLocation(14) = 0
+                    ElseIf Game.DefenseLocation(6) > 0 Then
+                        Game.DefenseLocation2(10) = Game.DefenseLocation(6)
+                        Game.DefenseLocation(6) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 12 Then
-                    If Simulation.DefenseLocation(6) > 0 Then
-                        Simulation.DefenseLocation2(12) = Simulation.DefenseLocation(6)
-                        Simulation.DefenseLocation(6) = 0
-                    ElseIf Simulation.DefenseLocation(8) > 0 Then
-                        Simulation.DefenseLocation2(12) = Simulation.DefenseLocation(8)
-                        Simulation.DefenseLocation(8) = 0
-                    ElseIf Simulation.DefenseLocation(15) > 0 Then
-                        Simulation.DefenseLocation2(12) = Simulation.DefenseLocation(15)
-                        Simulation.DefenseLocation(15) = 0
+                ElseIf Game.BallPosition = 11 Then
+                    If Game.DefenseLocation(14) > 0 Then
+                        Game.DefenseLocation2(11) = Game.DefenseLocation(14)
+                        Game.DefenseLocation(14) = 0
+                    ElseIf Game.DefenseLocation(7) > 0 Then
+                        Game.DefenseLocation2(11) = Game.DefenseLocation(7)
+                        Game.DefenseLocation(7) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 13 Then
-                    If Simulation.DefenseLocation(7) > 0 Then
-                        Simulation.DefenseLocation2(13) = Simulation.DefenseLocation(7)
-                        Simulation.DefenseLocation(7) = 0
-                    ElseIf Simulation.DefenseLocation(9) > 0 Then
-                        Simulation.DefenseLocation2(13) = Simulation.DefenseLocation(9)
-                        Simulation.DefenseLocation(9) = 0
-                    ElseIf Simulation.DefenseLocation(15) > 0 Then
-                        Simulation.DefenseLocation2(13) = Simulation.DefenseLocation(15)
-                        Simulation.DefenseLocation(15) = 0
+                ElseIf Game.BallPosition = 12 Then
+                    If Game.DefenseLocation(6) > 0 Then
+                        Game.DefenseLocation2(12) = Game.DefenseLocation(6)
+                        Game.DefenseLocation(6) = 0
+                    ElseIf Game.DefenseLocation(8) > 0 Then
+                        Game.DefenseLocation2(12) = Game.DefenseLocation(8)
+                        Game.DefenseLocation(8) = 0
+                    ElseIf Game.DefenseLocation(15) > 0 Then
+                        Game.DefenseLocation2(12) = Game.DefenseLocation(15)
+                        Game.DefenseLocation(15) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 14 Then
-                    If Simulation.DefenseLocation(11) > 0 Then
-                        Simulation.DefenseLocation2(14) = Simulation.DefenseLocation(11)
-                        Simulation.DefenseLocation(11) = 0
-                    ElseIf Simulation.DefenseLocation(10) > 0 Then
-                        Simulation.DefenseLocation2(14) = Simulation.DefenseLocation(10)
-                        Simulation.DefenseLocation(10) = 0
-                    ElseIf Simulation.DefenseLocation(1) > 0 Then
-                        Simulation.DefenseLocation2(14) = Simulation.DefenseLocation(1)
-                        Simulation.DefenseLocation(1) = 0
+                ElseIf Game.BallPosition = 13 Then
+                    If Game.DefenseLocation(7) > 0 Then
+                        Game.DefenseLocation2(13) = Game.DefenseLocation(7)
+                        Game.DefenseLocation(7) = 0
+                    ElseIf Game.DefenseLocation(9) > 0 Then
+                        Game.DefenseLocation2(13) = Game.DefenseLocation(9)
+                        Game.DefenseLocation(9) = 0
+                    ElseIf Game.DefenseLocation(15) > 0 Then
+                        Game.DefenseLocation2(13) = Game.DefenseLocation(15)
+                        Game.DefenseLocation(15) = 0
                     End If
 
 
-                ElseIf Simulation.BallPosition = 15 Then
-                    If Simulation.DefenseLocation(11) > 0 Then
-                        Simulation.DefenseLocation2(15) = Simulation.DefenseLocation(11)
-                        Simulation.DefenseLocation(11) = 0
-                    ElseIf Simulation.DefenseLocation(10) > 0 Then
-                        Simulation.DefenseLocation2(15) = Simulation.DefenseLocation(10)
-                        Simulation.DefenseLocation(10) = 0
-                    ElseIf Simulation.DefenseLocation(14) > 0 Then
-                        Simulation.DefenseLocation2(15) = Simulation.DefenseLocation(14)
-                        Simulation.DefenseLocation(14) = 0
+                ElseIf Game.BallPosition = 14 Then
+                    If Game.DefenseLocation(11) > 0 Then
+                        Game.DefenseLocation2(14) = Game.DefenseLocation(11)
+                        Game.DefenseLocation(11) = 0
+                    ElseIf Game.DefenseLocation(10) > 0 Then
+                        Game.DefenseLocation2(14) = Game.DefenseLocation(10)
+                        Game.DefenseLocation(10) = 0
+                    ElseIf Game.DefenseLocation(1) > 0 Then
+                        Game.DefenseLocation2(14) = Game.DefenseLocation(1)
+                        Game.DefenseLocation(1) = 0
+                    End If
+
+
+                ElseIf Game.BallPosition = 15 Then
+                    If Game.DefenseLocation(11) > 0 Then
+                        Game.DefenseLocation2(15) = Game.DefenseLocation(11)
+                        Game.DefenseLocation(11) = 0
+                    ElseIf Game.DefenseLocation(10) > 0 Then
+                        Game.DefenseLocation2(15) = Game.DefenseLocation(10)
+                        Game.DefenseLocation(10) = 0
+                    ElseIf Game.DefenseLocation(14) > 0 Then
+                        Game.DefenseLocation2(15) = Game.DefenseLocation(14)
+                        Game.DefenseLocation(14) = 0
                     End If
 
                 End If

@@ -32,7 +32,7 @@ Partial Public Class CGameEngine
             ' and so on. Once PlayStage reaches the play's TotalStages, the team drops to
             ' free-lance placement (set 0). So the playbook branch further down is only reached
             ' with a stage below TotalStages.
-            If PlayCall.PlayStage >= PlayList.Item(TeamStrategy(PS.Possession).PlayIDs(PlayCall.OffenseSet - 13)).TotalStages Then
+            If PlayCall.PlayStage >= PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).TotalStages Then
                 PlayCall.OffenseSet = 0
             Else
                 ' j is a draw from 2 to 16, and the play is dropped when j is below PlaybookUse.
@@ -40,7 +40,7 @@ Partial Public Class CGameEngine
                 ' 27 percent. A PlaybookUse of 2 or less never drops the play this way. A
                 ' PlaybookUse of 17 or more always drops it.
                 j = Int(Rnd() * 15) + 2
-                If j < TeamStrategy(PS.Possession).PlaybookUse(PlayCall.OffenseSet - 13) Then
+                If j < Teams(Game.Possession).PlaybookUse(PlayCall.OffenseSet - 13) Then
                     ' This runs before the copy loop, so a dropped play is laid out by the set 0
                     ' branch. From stage 2 on, its last positions also feed playerswitch.
                     PlayCall.OffenseSet = 0
@@ -52,29 +52,29 @@ Partial Public Class CGameEngine
         For j = 1 To 16
             ' This is saved before any branch clears the defense, so the fullcourt set can restore
             ' the layout from before this call.
-            OldDefense(j) = PS.DefenseLocation(j)
+            OldDefense(j) = Game.DefenseLocation(j)
             ' For sets 11 and up at stage 2 nothing is cleared. Sets 11 to 13 skip their placement
             ' at stage 2, so players and defenders keep the spots they had at stage 1. The three
             ' assignments write each value back unchanged.
             If PlayCall.OffenseSet > 10 And PlayCall.PlayStage = 2 Then
-                PS.OffenseLocation(j) = PS.OffenseLocation(j)
-                PS.DefenseLocation(j) = PS.DefenseLocation(j)
-                PS.DefenseLocation2(j) = PS.DefenseLocation2(j)
+                Game.OffenseLocation(j) = Game.OffenseLocation(j)
+                Game.DefenseLocation(j) = Game.DefenseLocation(j)
+                Game.DefenseLocation2(j) = Game.DefenseLocation2(j)
 
             ElseIf PlayCall.OffenseSet = 0 And PlayCall.PlayStage >= 2 Then
                 ' Free-lance play from stage 2 on records who stood on each spot before clearing
                 ' it. A player whose new preference still covers his old spot can then stay where
                 ' he is.
-                playerswitch(j) = PS.OffenseLocation(j)
-                PS.OffenseLocation(j) = 0
-                PS.DefenseLocation(j) = 0
-                PS.DefenseLocation2(j) = 0
+                playerswitch(j) = Game.OffenseLocation(j)
+                Game.OffenseLocation(j) = 0
+                Game.DefenseLocation(j) = 0
+                Game.DefenseLocation2(j) = 0
             Else
                 ' Every other case starts from an empty court, so only the spots written below are
                 ' occupied afterwards.
-                PS.OffenseLocation(j) = 0
-                PS.DefenseLocation(j) = 0
-                PS.DefenseLocation2(j) = 0
+                Game.OffenseLocation(j) = 0
+                Game.DefenseLocation(j) = 0
+                Game.DefenseLocation2(j) = 0
             End If
         Next j
 
@@ -85,11 +85,11 @@ Partial Public Class CGameEngine
                 ' At stage 1 the ball handler always starts on spot 1. The others are placed one
                 ' by one in slot order, and each sees the spots already taken by the players
                 ' before him.
-                PS.OffenseLocation(1) = PS.PlayerWithBall
+                Game.OffenseLocation(1) = Game.PlayerWithBall
                 For j = 1 To 5 'sort offense
-                    If j <> PS.PlayerWithBall Then
+                    If j <> Game.PlayerWithBall Then
                         'choice
-                        If TeamStrategy(PS.Possession).ShootThrees = 1 And PS.Minutes <= 1 Then
+                        If Teams(Game.Possession).ShootThrees = 1 And Game.Minutes <= 1 Then
                             sng1 = 95
                         Else
                             ' The preference ratings act as running bands over a draw from 1 to
@@ -100,7 +100,7 @@ Partial Public Class CGameEngine
                             sng1 = Int(Rnd() * 100) + 1
                         End If
                         GotIt = False
-                        If sng1 <= (PlayerRatings(PS.Possession, j).Rating_PrefPost + PlayerRatings(PS.Possession, j).Rating_PrefDunk) Then
+                        If sng1 <= (CourtPlayers(Game.Possession, j).Rating_PrefPost + CourtPlayers(Game.Possession, j).Rating_PrefDunk) Then
                             ' Post spots are tried in the fixed order 12, 13, 15, 8, 9, and the
                             ' first empty one is taken. At most three other non-handlers can
                             ' already hold one of them, so a free spot is always found by the
@@ -109,50 +109,50 @@ Partial Public Class CGameEngine
                             Do Until GotIt
                                 i = i + 1
                                 If i = 1 Then
-                                    If PS.OffenseLocation(12) = 0 Then
-                                        PS.OffenseLocation(12) = j
+                                    If Game.OffenseLocation(12) = 0 Then
+                                        Game.OffenseLocation(12) = j
                                         GotIt = True
                                     End If
                                 ElseIf i = 2 Then
-                                    If PS.OffenseLocation(13) = 0 Then
-                                        PS.OffenseLocation(13) = j
+                                    If Game.OffenseLocation(13) = 0 Then
+                                        Game.OffenseLocation(13) = j
                                         GotIt = True
                                     End If
                                 ElseIf i = 3 Then
-                                    If PS.OffenseLocation(15) = 0 Then
-                                        PS.OffenseLocation(15) = j
+                                    If Game.OffenseLocation(15) = 0 Then
+                                        Game.OffenseLocation(15) = j
                                         GotIt = True
                                     End If
                                 ElseIf i = 4 Then
-                                    If PS.OffenseLocation(8) = 0 Then
-                                        PS.OffenseLocation(8) = j
+                                    If Game.OffenseLocation(8) = 0 Then
+                                        Game.OffenseLocation(8) = j
                                         GotIt = True
                                     End If
                                 ElseIf i = 5 Then
-                                    If PS.OffenseLocation(9) = 0 Then
-                                        PS.OffenseLocation(9) = j
+                                    If Game.OffenseLocation(9) = 0 Then
+                                        Game.OffenseLocation(9) = j
                                         GotIt = True
                                     End If
                                 End If
                             Loop
-                        ElseIf sng1 <= (PlayerRatings(PS.Possession, j).Rating_PrefPost + PlayerRatings(PS.Possession, j).Rating_PrefDunk + PlayerRatings(PS.Possession, j).Rating_PrefJumper) Then
+                        ElseIf sng1 <= (CourtPlayers(Game.Possession, j).Rating_PrefPost + CourtPlayers(Game.Possession, j).Rating_PrefDunk + CourtPlayers(Game.Possession, j).Rating_PrefJumper) Then
                             Do Until GotIt
                                 ' Int(6 * Rnd()) + 6 gives spots 6 to 11, and the draw repeats
                                 ' until it lands on an empty one. At most three teammates can have
                                 ' been placed before, so an empty spot always exists.
                                 i = Int(6 * Rnd()) + 6
-                                If PS.OffenseLocation(i) = 0 Then
-                                    PS.OffenseLocation(i) = j
+                                If Game.OffenseLocation(i) = 0 Then
+                                    Game.OffenseLocation(i) = j
                                     GotIt = True
                                 End If
                             Loop
-                        ElseIf sng1 <= (PlayerRatings(PS.Possession, j).Rating_PrefPost + PlayerRatings(PS.Possession, j).Rating_PrefDunk + PlayerRatings(PS.Possession, j).Rating_PrefJumper + PlayerRatings(PS.Possession, j).Rating_PrefDrive) Then
+                        ElseIf sng1 <= (CourtPlayers(Game.Possession, j).Rating_PrefPost + CourtPlayers(Game.Possession, j).Rating_PrefDunk + CourtPlayers(Game.Possession, j).Rating_PrefJumper + CourtPlayers(Game.Possession, j).Rating_PrefDrive) Then
                             Do Until GotIt
                                 ' Int(8 * Rnd()) + 2 gives spots 2 to 9, so a driver never lands
                                 ' on spot 1.
                                 i = Int(8 * Rnd()) + 2
-                                If PS.OffenseLocation(i) = 0 Then
-                                    PS.OffenseLocation(i) = j
+                                If Game.OffenseLocation(i) = 0 Then
+                                    Game.OffenseLocation(i) = j
                                     GotIt = True
                                 End If
                             Loop
@@ -163,8 +163,8 @@ Partial Public Class CGameEngine
                                 ' spots still leave one free for each of the three other players
                                 ' that could land here.
                                 i = Int(5 * Rnd()) + 1
-                                If PS.OffenseLocation(i) = 0 Then
-                                    PS.OffenseLocation(i) = j
+                                If Game.OffenseLocation(i) = 0 Then
+                                    Game.OffenseLocation(i) = j
                                     GotIt = True
                                 End If
                             Loop
@@ -173,15 +173,15 @@ Partial Public Class CGameEngine
                 Next j
             Else
                 ' From stage 2 the ball handler stays on the spot the ball already occupies.
-                PS.OffenseLocation(PS.BallPosition) = PS.PlayerWithBall
+                Game.OffenseLocation(Game.BallPosition) = Game.PlayerWithBall
                 For j = 1 To 5
                     ' The ball handler is skipped here, so his previous spot stays marked in
                     ' playerswitch and no teammate is moved onto it this stage.
-                    If j <> PS.PlayerWithBall Then
+                    If j <> Game.PlayerWithBall Then
                         ' No ShootThrees override at this stage; only stage 1 pins the draw.
                         sng1 = Int(Rnd() * 100) + 1
                         GotIt = False
-                        If sng1 <= (PlayerRatings(PS.Possession, j).Rating_PrefPost + PlayerRatings(PS.Possession, j).Rating_PrefDunk) Then
+                        If sng1 <= (CourtPlayers(Game.Possession, j).Rating_PrefPost + CourtPlayers(Game.Possession, j).Rating_PrefDunk) Then
                             ' Find the spot this player held last stage. If it is one of the post
                             ' spots (8, 9, 12, 13, 15), he stays there. Otherwise he takes the
                             ' first post spot, in the order 12, 13, 15, 8, 9, that is empty now
@@ -189,7 +189,7 @@ Partial Public Class CGameEngine
                             For i = 1 To 16
                                 If playerswitch(i) = j Then 'playerj is locked in place
                                     If i = 8 Or i = 9 Or i = 12 Or i = 13 Or i = 15 Then
-                                        PS.OffenseLocation(i) = j
+                                        Game.OffenseLocation(i) = j
                                     Else
                                         k = 0
                                         Do Until GotIt
@@ -199,8 +199,8 @@ Partial Public Class CGameEngine
                                                 ' had no one on it last stage. Its previous holder
                                                 ' may still be placed later in this loop and choose
                                                 ' to stay on it.
-                                                If PS.OffenseLocation(12) = 0 And playerswitch(12) = 0 Then
-                                                    PS.OffenseLocation(12) = j
+                                                If Game.OffenseLocation(12) = 0 And playerswitch(12) = 0 Then
+                                                    Game.OffenseLocation(12) = j
                                                     For m = 1 To 16
                                                         If playerswitch(m) = j Then
                                                             ' Once the player has moved, his old spot is
@@ -213,8 +213,8 @@ Partial Public Class CGameEngine
                                                     GotIt = True
                                                 End If
                                             ElseIf k = 2 Then
-                                                If PS.OffenseLocation(13) = 0 And playerswitch(13) = 0 Then
-                                                    PS.OffenseLocation(13) = j
+                                                If Game.OffenseLocation(13) = 0 And playerswitch(13) = 0 Then
+                                                    Game.OffenseLocation(13) = j
                                                     For m = 1 To 16
                                                         If playerswitch(m) = j Then
                                                             playerswitch(m) = 0
@@ -223,8 +223,8 @@ Partial Public Class CGameEngine
                                                     GotIt = True
                                                 End If
                                             ElseIf k = 3 Then
-                                                If PS.OffenseLocation(15) = 0 And playerswitch(15) = 0 Then
-                                                    PS.OffenseLocation(15) = j
+                                                If Game.OffenseLocation(15) = 0 And playerswitch(15) = 0 Then
+                                                    Game.OffenseLocation(15) = j
                                                     For m = 1 To 16
                                                         If playerswitch(m) = j Then
                                                             playerswitch(m) = 0
@@ -233,8 +233,8 @@ Partial Public Class CGameEngine
                                                     GotIt = True
                                                 End If
                                             ElseIf k = 4 Then
-                                                If PS.OffenseLocation(8) = 0 And playerswitch(8) = 0 Then
-                                                    PS.OffenseLocation(8) = j
+                                                If Game.OffenseLocation(8) = 0 And playerswitch(8) = 0 Then
+                                                    Game.OffenseLocation(8) = j
                                                     For m = 1 To 16
                                                         If playerswitch(m) = j Then
                                                             playerswitch(m) = 0
@@ -243,8 +243,8 @@ Partial Public Class CGameEngine
                                                     GotIt = True
                                                 End If
                                             ElseIf k = 5 Then
-                                                If PS.OffenseLocation(9) = 0 And playerswitch(9) = 0 Then
-                                                    PS.OffenseLocation(9) = j
+                                                If Game.OffenseLocation(9) = 0 And playerswitch(9) = 0 Then
+                                                    Game.OffenseLocation(9) = j
                                                     For m = 1 To 16
                                                         If playerswitch(m) = j Then
                                                             playerswitch(m) = 0
@@ -262,21 +262,21 @@ Partial Public Class CGameEngine
                                     i = 16
                                 End If
                             Next i
-                        ElseIf sng1 <= (PlayerRatings(PS.Possession, j).Rating_PrefPost + PlayerRatings(PS.Possession, j).Rating_PrefDunk + PlayerRatings(PS.Possession, j).Rating_PrefJumper) Then
+                        ElseIf sng1 <= (CourtPlayers(Game.Possession, j).Rating_PrefPost + CourtPlayers(Game.Possession, j).Rating_PrefDunk + CourtPlayers(Game.Possession, j).Rating_PrefJumper) Then
                             For i = 1 To 16
                                 If playerswitch(i) = j Then 'playerj is locked in place
                                     ' Spots 6 to 11 form the jumper range. A player who was
                                     ' already inside it keeps his spot.
                                     If i >= 6 And i <= 11 Then
-                                        PS.OffenseLocation(i) = j
+                                        Game.OffenseLocation(i) = j
                                     Else
                                         Do Until GotIt
                                             ' This is the same 6 to 11 range as at stage 1, but
                                             ' spots still reserved in playerswitch are skipped
                                             ' too.
                                             k = Int(6 * Rnd()) + 6
-                                            If PS.OffenseLocation(k) = 0 And playerswitch(k) = 0 Then
-                                                PS.OffenseLocation(k) = j
+                                            If Game.OffenseLocation(k) = 0 And playerswitch(k) = 0 Then
+                                                Game.OffenseLocation(k) = j
                                                 For m = 1 To 16
                                                     If playerswitch(m) = j Then
                                                         playerswitch(m) = 0
@@ -289,20 +289,20 @@ Partial Public Class CGameEngine
                                     i = 16
                                 End If
                             Next i
-                        ElseIf sng1 <= (PlayerRatings(PS.Possession, j).Rating_PrefPost + PlayerRatings(PS.Possession, j).Rating_PrefDunk + PlayerRatings(PS.Possession, j).Rating_PrefJumper + PlayerRatings(PS.Possession, j).Rating_PrefDrive) Then
+                        ElseIf sng1 <= (CourtPlayers(Game.Possession, j).Rating_PrefPost + CourtPlayers(Game.Possession, j).Rating_PrefDunk + CourtPlayers(Game.Possession, j).Rating_PrefJumper + CourtPlayers(Game.Possession, j).Rating_PrefDrive) Then
                             For i = 1 To 16
                                 If playerswitch(i) = j Then 'playerj is locked in place
                                     ' Spots 2 to 9 form the drive range. A player already inside
                                     ' it stays.
                                     If i >= 2 And i <= 9 Then
-                                        PS.OffenseLocation(i) = j
+                                        Game.OffenseLocation(i) = j
                                     Else
                                         Do Until GotIt
                                             ' Int(8 * Rnd()) + 2 gives spots 2 to 9. Reserved
                                             ' spots are rejected and the draw is repeated.
                                             k = Int(8 * Rnd()) + 2
-                                            If PS.OffenseLocation(k) = 0 And playerswitch(k) = 0 Then
-                                                PS.OffenseLocation(k) = j
+                                            If Game.OffenseLocation(k) = 0 And playerswitch(k) = 0 Then
+                                                Game.OffenseLocation(k) = j
                                                 For m = 1 To 16
                                                     If playerswitch(m) = j Then
                                                         playerswitch(m) = 0
@@ -321,15 +321,15 @@ Partial Public Class CGameEngine
                                     ' Spots 1 to 5 form the perimeter range. A player already
                                     ' inside it stays.
                                     If i >= 1 And i <= 5 Then
-                                        PS.OffenseLocation(i) = j
+                                        Game.OffenseLocation(i) = j
                                     Else
                                         Do Until GotIt
                                             ' Int(5 * Rnd()) + 1 gives spots 1 to 5. Spots
                                             ' reserved in playerswitch or already filled are
                                             ' rejected.
                                             k = Int(5 * Rnd()) + 1
-                                            If PS.OffenseLocation(k) = 0 And playerswitch(k) = 0 Then
-                                                PS.OffenseLocation(k) = j
+                                            If Game.OffenseLocation(k) = 0 And playerswitch(k) = 0 Then
+                                                Game.OffenseLocation(k) = j
                                                 For m = 1 To 16
                                                     If playerswitch(m) = j Then
                                                         playerswitch(m) = 0
@@ -354,83 +354,83 @@ Partial Public Class CGameEngine
             ' share the last layout.
             If PlayCall.PlayVersion = 1 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(8) = 2
-                    PS.OffenseLocation(9) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(8) = 2
+                    Game.OffenseLocation(9) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(15) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(15) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage >= 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(8) = 2
-                    PS.OffenseLocation(9) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(8) = 2
+                    Game.OffenseLocation(9) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(15) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(15) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage >= 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 3 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(8) = 2
-                    PS.OffenseLocation(9) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(8) = 2
+                    Game.OffenseLocation(9) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(7) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(7) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage >= 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(6) = 2
-                    PS.OffenseLocation(7) = 3
-                    PS.OffenseLocation(14) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(6) = 2
+                    Game.OffenseLocation(7) = 3
+                    Game.OffenseLocation(14) = 4
+                    Game.OffenseLocation(12) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(8) = 2
-                    PS.OffenseLocation(9) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(8) = 2
+                    Game.OffenseLocation(9) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(15) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(15) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage >= 3 Then
-                    PS.OffenseLocation(11) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(11) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 End If
             End If
             'Offense 2
@@ -439,131 +439,131 @@ Partial Public Class CGameEngine
             ' and leaves the offense as cleared above.
             If PlayCall.PlayVersion = 1 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(10) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(10) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(11) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(10) = 4
-                    PS.OffenseLocation(5) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(11) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(10) = 4
+                    Game.OffenseLocation(5) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(11) = 2
-                    PS.OffenseLocation(10) = 3
-                    PS.OffenseLocation(4) = 4
-                    PS.OffenseLocation(5) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(11) = 2
+                    Game.OffenseLocation(10) = 3
+                    Game.OffenseLocation(4) = 4
+                    Game.OffenseLocation(5) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(10) = 3
-                    PS.OffenseLocation(4) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(10) = 3
+                    Game.OffenseLocation(4) = 4
+                    Game.OffenseLocation(12) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(11) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(11) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(11) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(11) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(4) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 3 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(4) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(13) = 5
                 End If
             End If
             'Offense 3
@@ -572,119 +572,119 @@ Partial Public Class CGameEngine
             ' layout for every later stage.
             If PlayCall.PlayVersion = 1 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(7) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(7) = 4
+                    Game.OffenseLocation(14) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(15) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(15) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(6) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(6) = 4
+                    Game.OffenseLocation(14) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(6) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(6) = 4
+                    Game.OffenseLocation(14) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(15) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(15) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(7) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(7) = 4
+                    Game.OffenseLocation(14) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 3 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(7) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(7) = 4
+                    Game.OffenseLocation(14) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(7) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(7) = 5
                 ElseIf PlayCall.PlayStage >= 4 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(15) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(7) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(15) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(7) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(6) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(6) = 4
+                    Game.OffenseLocation(14) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(6) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(6) = 5
                 ElseIf PlayCall.PlayStage >= 4 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(15) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(6) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(15) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(6) = 5
                 End If
             End If
             'Offense 4
@@ -692,143 +692,143 @@ Partial Public Class CGameEngine
             ' Set 4: versions 1 and 3 cover stages 1 to 5. Versions 2 and 4 run to stage 6.
             If PlayCall.PlayVersion = 1 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(9) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(9) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(9) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(9) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(10) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(10) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(8) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(10) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(8) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(10) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(11) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(11) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(11) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(9) = 4
-                    PS.OffenseLocation(2) = 5
+                    Game.OffenseLocation(11) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(9) = 4
+                    Game.OffenseLocation(2) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(10) = 4
-                    PS.OffenseLocation(2) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(10) = 4
+                    Game.OffenseLocation(2) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(8) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(10) = 4
-                    PS.OffenseLocation(2) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(8) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(10) = 4
+                    Game.OffenseLocation(2) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(11) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(11) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(11) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(9) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(11) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(9) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(10) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 3 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(8) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(8) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(8) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(8) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(11) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(11) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(9) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(11) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(9) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(11) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(10) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(10) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(10) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(8) = 4
-                    PS.OffenseLocation(3) = 5
+                    Game.OffenseLocation(10) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(8) = 4
+                    Game.OffenseLocation(3) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(3) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(3) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(9) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(3) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(9) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(3) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(8) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(8) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(11) = 5
                 End If
             End If
             'Offense 5
@@ -836,167 +836,167 @@ Partial Public Class CGameEngine
             ' Set 5: versions 1 and 2 run six stages, versions 3 and 4 run seven.
             If PlayCall.PlayVersion = 1 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(4) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(4) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(12) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(5) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(5) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(13) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 3 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(7) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(7) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(7) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(7) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 7 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(6) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(6) = 4
+                    Game.OffenseLocation(11) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(6) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(6) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(13) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(6) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(6) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 7 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(7) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(7) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(10) = 5
                 End If
             End If
             'Offense 6
@@ -1005,155 +1005,155 @@ Partial Public Class CGameEngine
             ' same layout, so the players hold their spots across that step.
             If PlayCall.PlayVersion = 1 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(15) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(15) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(12) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(15) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(15) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(10) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 3 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(6) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(6) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(7) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(7) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(10) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(4) = 3
-                    PS.OffenseLocation(14) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(4) = 3
+                    Game.OffenseLocation(14) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(14) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(14) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 End If
             End If
             'Offense 7
@@ -1161,155 +1161,155 @@ Partial Public Class CGameEngine
             ' Set 7 runs six stages in every version.
             If PlayCall.PlayVersion = 1 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(6) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(1) = 4
-                    PS.OffenseLocation(4) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(6) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(1) = 4
+                    Game.OffenseLocation(4) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(6) = 4
-                    PS.OffenseLocation(2) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(6) = 4
+                    Game.OffenseLocation(2) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(3) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(4) = 4
-                    PS.OffenseLocation(2) = 5
+                    Game.OffenseLocation(3) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(4) = 4
+                    Game.OffenseLocation(2) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(4) = 4
-                    PS.OffenseLocation(2) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(4) = 4
+                    Game.OffenseLocation(2) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(7) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(7) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(7) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(7) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(2) = 1
-                    PS.OffenseLocation(12) = 2
-                    PS.OffenseLocation(1) = 3
-                    PS.OffenseLocation(4) = 4
-                    PS.OffenseLocation(5) = 5
+                    Game.OffenseLocation(2) = 1
+                    Game.OffenseLocation(12) = 2
+                    Game.OffenseLocation(1) = 3
+                    Game.OffenseLocation(4) = 4
+                    Game.OffenseLocation(5) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(13) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(5) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(13) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(5) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 3 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(10) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(10) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(9) = 3
-                    PS.OffenseLocation(10) = 4
-                    PS.OffenseLocation(1) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(9) = 3
+                    Game.OffenseLocation(10) = 4
+                    Game.OffenseLocation(1) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(9) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(9) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(10) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(10) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(13) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(13) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(11) = 5
                 End If
             ElseIf PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(11) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(11) = 5
                 ElseIf PlayCall.PlayStage = 2 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(11) = 3
-                    PS.OffenseLocation(2) = 4
-                    PS.OffenseLocation(3) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(11) = 3
+                    Game.OffenseLocation(2) = 4
+                    Game.OffenseLocation(3) = 5
                 ElseIf PlayCall.PlayStage = 3 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(11) = 3
-                    PS.OffenseLocation(8) = 4
-                    PS.OffenseLocation(3) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(11) = 3
+                    Game.OffenseLocation(8) = 4
+                    Game.OffenseLocation(3) = 5
                 ElseIf PlayCall.PlayStage = 4 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(8) = 2
-                    PS.OffenseLocation(12) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(3) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(8) = 2
+                    Game.OffenseLocation(12) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(3) = 5
                 ElseIf PlayCall.PlayStage = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(10) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(11) = 4
-                    PS.OffenseLocation(3) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(10) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(11) = 4
+                    Game.OffenseLocation(3) = 5
                 ElseIf PlayCall.PlayStage = 6 Then
-                    PS.OffenseLocation(12) = 1
-                    PS.OffenseLocation(1) = 2
-                    PS.OffenseLocation(2) = 3
-                    PS.OffenseLocation(3) = 4
-                    PS.OffenseLocation(10) = 5
+                    Game.OffenseLocation(12) = 1
+                    Game.OffenseLocation(1) = 2
+                    Game.OffenseLocation(2) = 3
+                    Game.OffenseLocation(3) = 4
+                    Game.OffenseLocation(10) = 5
                 End If
             End If
             'Offense 8
@@ -1321,105 +1321,105 @@ Partial Public Class CGameEngine
             ' follows the ball spot left by the previous stage, not the stage number.
             If PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 2 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 Else
-                    If PS.BallPosition = 2 Then
-                        PS.OffenseLocation(2) = 1
+                    If Game.BallPosition = 2 Then
+                        Game.OffenseLocation(2) = 1
                         ' Slot 2 takes spot 4 rather than 8 when the draw is within his PrefPerim
                         ' plus 20. Example: PrefPerim 45 gives spot 4 a 65 percent chance, and 80
                         ' or more makes it certain.
-                        If sng1 <= (PlayerRatings(PS.Possession, 2).Rating_PrefPerim + 20) Then
-                            PS.OffenseLocation(4) = 2
+                        If sng1 <= (CourtPlayers(Game.Possession, 2).Rating_PrefPerim + 20) Then
+                            Game.OffenseLocation(4) = 2
                         Else
-                            PS.OffenseLocation(8) = 2
+                            Game.OffenseLocation(8) = 2
                         End If
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(12) = 4
-                        PS.OffenseLocation(10) = 5
-                    ElseIf PS.BallPosition = 3 Then
-                        PS.OffenseLocation(2) = 1
-                        If sng1 <= (PlayerRatings(PS.Possession, 2).Rating_PrefPerim + 20) Then
-                            PS.OffenseLocation(5) = 2
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(12) = 4
+                        Game.OffenseLocation(10) = 5
+                    ElseIf Game.BallPosition = 3 Then
+                        Game.OffenseLocation(2) = 1
+                        If sng1 <= (CourtPlayers(Game.Possession, 2).Rating_PrefPerim + 20) Then
+                            Game.OffenseLocation(5) = 2
                         Else
-                            PS.OffenseLocation(9) = 2
+                            Game.OffenseLocation(9) = 2
                         End If
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(11) = 4
-                        PS.OffenseLocation(13) = 5
-                    ElseIf PS.BallPosition = 4 Or PS.BallPosition = 8 Or PS.BallPosition = 10 Then
-                        PS.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(11) = 4
+                        Game.OffenseLocation(13) = 5
+                    ElseIf Game.BallPosition = 4 Or Game.BallPosition = 8 Or Game.BallPosition = 10 Then
+                        Game.OffenseLocation(2) = 1
                         ' Slot 2 takes spot 4 when the ball is on 4 or 10, and spot 8 when it is
                         ' on 8.
-                        If PS.BallPosition = 4 Or PS.BallPosition = 10 Then
-                            PS.OffenseLocation(4) = 2
-                        ElseIf PS.BallPosition = 8 Then
-                            PS.OffenseLocation(8) = 2
+                        If Game.BallPosition = 4 Or Game.BallPosition = 10 Then
+                            Game.OffenseLocation(4) = 2
+                        ElseIf Game.BallPosition = 8 Then
+                            Game.OffenseLocation(8) = 2
                         End If
-                        PS.OffenseLocation(13) = 3
-                        PS.OffenseLocation(12) = 4
-                        PS.OffenseLocation(10) = 5
-                    ElseIf PS.BallPosition = 5 Or PS.BallPosition = 9 Or PS.BallPosition = 11 Then
-                        PS.OffenseLocation(12) = 1
+                        Game.OffenseLocation(13) = 3
+                        Game.OffenseLocation(12) = 4
+                        Game.OffenseLocation(10) = 5
+                    ElseIf Game.BallPosition = 5 Or Game.BallPosition = 9 Or Game.BallPosition = 11 Then
+                        Game.OffenseLocation(12) = 1
                         ' Slot 2 takes spot 5 when the ball is on 5 or 11, and spot 9 when it is
                         ' on 9.
-                        If PS.BallPosition = 5 Or PS.BallPosition = 11 Then
-                            PS.OffenseLocation(5) = 2
-                        ElseIf PS.BallPosition = 9 Then
-                            PS.OffenseLocation(9) = 2
+                        If Game.BallPosition = 5 Or Game.BallPosition = 11 Then
+                            Game.OffenseLocation(5) = 2
+                        ElseIf Game.BallPosition = 9 Then
+                            Game.OffenseLocation(9) = 2
                         End If
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(11) = 4
-                        PS.OffenseLocation(13) = 5
-                    ElseIf PS.BallPosition = 12 Then
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(11) = 4
+                        Game.OffenseLocation(13) = 5
+                    ElseIf Game.BallPosition = 12 Then
                         ' With the ball on 12, the layout depends on who holds it. Each case puts
                         ' the ball handler himself on spot 12, so the ball spot scan below finds
                         ' him there.
-                        If PS.PlayerWithBall = 1 Then
-                            PS.OffenseLocation(12) = 1
-                            PS.OffenseLocation(1) = 2
-                            PS.OffenseLocation(3) = 3
-                            PS.OffenseLocation(11) = 4
-                            PS.OffenseLocation(13) = 5
-                        ElseIf PS.PlayerWithBall = 2 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(12) = 2
-                            PS.OffenseLocation(3) = 3
-                            PS.OffenseLocation(11) = 4
-                            PS.OffenseLocation(13) = 5
-                        ElseIf PS.PlayerWithBall = 4 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(4) = 2
-                            PS.OffenseLocation(13) = 3
-                            PS.OffenseLocation(12) = 4
-                            PS.OffenseLocation(10) = 5
-                        ElseIf PS.PlayerWithBall = 5 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(4) = 2
-                            PS.OffenseLocation(13) = 3
+                        If Game.PlayerWithBall = 1 Then
+                            Game.OffenseLocation(12) = 1
+                            Game.OffenseLocation(1) = 2
+                            Game.OffenseLocation(3) = 3
+                            Game.OffenseLocation(11) = 4
+                            Game.OffenseLocation(13) = 5
+                        ElseIf Game.PlayerWithBall = 2 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(12) = 2
+                            Game.OffenseLocation(3) = 3
+                            Game.OffenseLocation(11) = 4
+                            Game.OffenseLocation(13) = 5
+                        ElseIf Game.PlayerWithBall = 4 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(4) = 2
+                            Game.OffenseLocation(13) = 3
+                            Game.OffenseLocation(12) = 4
+                            Game.OffenseLocation(10) = 5
+                        ElseIf Game.PlayerWithBall = 5 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(4) = 2
+                            Game.OffenseLocation(13) = 3
                             ' Here slot 5 holds the ball and takes spot 12, while slot 4 moves to
                             ' 10: the two swap places compared with the case where slot 4 has the
                             ' ball.
-                            PS.OffenseLocation(12) = 5
-                            PS.OffenseLocation(10) = 4
+                            Game.OffenseLocation(12) = 5
+                            Game.OffenseLocation(10) = 4
                         End If
-                    ElseIf PS.BallPosition = 13 Then
+                    ElseIf Game.BallPosition = 13 Then
                         ' Each case puts the ball handler on spot 13.
-                        If PS.PlayerWithBall = 3 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(4) = 2
-                            PS.OffenseLocation(13) = 3
-                            PS.OffenseLocation(12) = 4
-                            PS.OffenseLocation(10) = 5
-                        ElseIf PS.PlayerWithBall = 5 Then
-                            PS.OffenseLocation(12) = 1
-                            PS.OffenseLocation(5) = 2
-                            PS.OffenseLocation(3) = 3
-                            PS.OffenseLocation(11) = 4
-                            PS.OffenseLocation(13) = 5
+                        If Game.PlayerWithBall = 3 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(4) = 2
+                            Game.OffenseLocation(13) = 3
+                            Game.OffenseLocation(12) = 4
+                            Game.OffenseLocation(10) = 5
+                        ElseIf Game.PlayerWithBall = 5 Then
+                            Game.OffenseLocation(12) = 1
+                            Game.OffenseLocation(5) = 2
+                            Game.OffenseLocation(3) = 3
+                            Game.OffenseLocation(11) = 4
+                            Game.OffenseLocation(13) = 5
                         End If
                     Else
                         ' For any other ball spot, the ball handler stays on it and the rest take
@@ -1427,19 +1427,19 @@ Partial Public Class CGameEngine
                         ' ball handler's own default spot is left empty. Ball spots that reach
                         ' this branch (1, 6, 7, 14, 15, 16) are never one of those five defaults,
                         ' so no teammate is written over the ball handler.
-                        PS.OffenseLocation(PS.BallPosition) = PS.PlayerWithBall
+                        Game.OffenseLocation(Game.BallPosition) = Game.PlayerWithBall
                         For j = 1 To 5
-                            If PS.PlayerWithBall <> j Then
+                            If Game.PlayerWithBall <> j Then
                                 If j = 1 Then
-                                    PS.OffenseLocation(2) = j
+                                    Game.OffenseLocation(2) = j
                                 ElseIf j = 2 Then
-                                    PS.OffenseLocation(4) = j
+                                    Game.OffenseLocation(4) = j
                                 ElseIf j = 3 Then
-                                    PS.OffenseLocation(3) = j
+                                    Game.OffenseLocation(3) = j
                                 ElseIf j = 4 Then
-                                    PS.OffenseLocation(12) = j
+                                    Game.OffenseLocation(12) = j
                                 ElseIf j = 5 Then
-                                    PS.OffenseLocation(13) = j
+                                    Game.OffenseLocation(13) = j
                                 End If
                             End If
                         Next j
@@ -1447,113 +1447,113 @@ Partial Public Class CGameEngine
                 End If
             ElseIf PlayCall.PlayVersion = 3 Or PlayCall.PlayVersion = 4 Then
                 If PlayCall.PlayStage = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(3) = 2
-                    PS.OffenseLocation(13) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(14) = 5
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(3) = 2
+                    Game.OffenseLocation(13) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(14) = 5
                 Else
-                    If PS.BallPosition = 2 Then
-                        PS.OffenseLocation(2) = 1
-                        PS.OffenseLocation(3) = 2
-                        PS.OffenseLocation(13) = 3
+                    If Game.BallPosition = 2 Then
+                        Game.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 2
+                        Game.OffenseLocation(13) = 3
                         ' There is no +20 here as in versions 1 and 2, so slot 4 takes spot 4 over
                         ' 8 with a chance equal to his PrefPerim. PrefPerim 45 gives 45 percent.
-                        If sng1 <= PlayerRatings(PS.Possession, 4).Rating_PrefPerim Then
-                            PS.OffenseLocation(4) = 4
+                        If sng1 <= CourtPlayers(Game.Possession, 4).Rating_PrefPerim Then
+                            Game.OffenseLocation(4) = 4
                         Else
-                            PS.OffenseLocation(8) = 4
+                            Game.OffenseLocation(8) = 4
                         End If
-                        PS.OffenseLocation(14) = 5
-                    ElseIf PS.BallPosition = 3 Then
-                        PS.OffenseLocation(2) = 1
-                        PS.OffenseLocation(3) = 2
+                        Game.OffenseLocation(14) = 5
+                    ElseIf Game.BallPosition = 3 Then
+                        Game.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 2
                         ' The same draw decides whether slot 3 takes spot 5 or spot 9, again by
                         ' his PrefPerim.
-                        If sng1 <= PlayerRatings(PS.Possession, 3).Rating_PrefPerim Then
-                            PS.OffenseLocation(5) = 3
+                        If sng1 <= CourtPlayers(Game.Possession, 3).Rating_PrefPerim Then
+                            Game.OffenseLocation(5) = 3
                         Else
-                            PS.OffenseLocation(9) = 3
+                            Game.OffenseLocation(9) = 3
                         End If
-                        PS.OffenseLocation(12) = 4
-                        PS.OffenseLocation(14) = 5
-                    ElseIf PS.BallPosition = 4 Then
-                        PS.OffenseLocation(2) = 1
-                        PS.OffenseLocation(3) = 2
-                        PS.OffenseLocation(13) = 3
-                        PS.OffenseLocation(4) = 4
-                        PS.OffenseLocation(12) = 5
-                    ElseIf PS.BallPosition = 5 Then
-                        PS.OffenseLocation(2) = 1
-                        PS.OffenseLocation(3) = 2
-                        PS.OffenseLocation(5) = 3
-                        PS.OffenseLocation(12) = 4
-                        PS.OffenseLocation(13) = 5
-                    ElseIf PS.BallPosition = 8 Then
-                        PS.OffenseLocation(2) = 1
-                        PS.OffenseLocation(3) = 2
-                        PS.OffenseLocation(13) = 3
-                        PS.OffenseLocation(8) = 4
-                        PS.OffenseLocation(12) = 5
-                    ElseIf PS.BallPosition = 9 Then
-                        PS.OffenseLocation(2) = 1
-                        PS.OffenseLocation(3) = 2
-                        PS.OffenseLocation(9) = 3
-                        PS.OffenseLocation(12) = 4
-                        PS.OffenseLocation(13) = 5
-                    ElseIf PS.BallPosition = 12 Then
+                        Game.OffenseLocation(12) = 4
+                        Game.OffenseLocation(14) = 5
+                    ElseIf Game.BallPosition = 4 Then
+                        Game.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 2
+                        Game.OffenseLocation(13) = 3
+                        Game.OffenseLocation(4) = 4
+                        Game.OffenseLocation(12) = 5
+                    ElseIf Game.BallPosition = 5 Then
+                        Game.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 2
+                        Game.OffenseLocation(5) = 3
+                        Game.OffenseLocation(12) = 4
+                        Game.OffenseLocation(13) = 5
+                    ElseIf Game.BallPosition = 8 Then
+                        Game.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 2
+                        Game.OffenseLocation(13) = 3
+                        Game.OffenseLocation(8) = 4
+                        Game.OffenseLocation(12) = 5
+                    ElseIf Game.BallPosition = 9 Then
+                        Game.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 2
+                        Game.OffenseLocation(9) = 3
+                        Game.OffenseLocation(12) = 4
+                        Game.OffenseLocation(13) = 5
+                    ElseIf Game.BallPosition = 12 Then
                         ' Each case puts the ball handler on spot 12.
-                        If PS.PlayerWithBall = 4 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(3) = 2
-                            PS.OffenseLocation(5) = 3
-                            PS.OffenseLocation(12) = 4
-                            PS.OffenseLocation(13) = 5
-                        ElseIf PS.PlayerWithBall = 5 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(3) = 2
-                            PS.OffenseLocation(13) = 3
-                            PS.OffenseLocation(4) = 4
-                            PS.OffenseLocation(12) = 5
+                        If Game.PlayerWithBall = 4 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(3) = 2
+                            Game.OffenseLocation(5) = 3
+                            Game.OffenseLocation(12) = 4
+                            Game.OffenseLocation(13) = 5
+                        ElseIf Game.PlayerWithBall = 5 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(3) = 2
+                            Game.OffenseLocation(13) = 3
+                            Game.OffenseLocation(4) = 4
+                            Game.OffenseLocation(12) = 5
                         End If
-                    ElseIf PS.BallPosition = 13 Then
+                    ElseIf Game.BallPosition = 13 Then
                         ' Each case puts the ball handler on spot 13.
-                        If PS.PlayerWithBall = 3 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(3) = 2
-                            PS.OffenseLocation(13) = 3
-                            PS.OffenseLocation(4) = 4
-                            PS.OffenseLocation(12) = 5
-                        ElseIf PS.PlayerWithBall = 5 Then
-                            PS.OffenseLocation(2) = 1
-                            PS.OffenseLocation(3) = 2
-                            PS.OffenseLocation(5) = 3
-                            PS.OffenseLocation(12) = 4
-                            PS.OffenseLocation(13) = 5
+                        If Game.PlayerWithBall = 3 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(3) = 2
+                            Game.OffenseLocation(13) = 3
+                            Game.OffenseLocation(4) = 4
+                            Game.OffenseLocation(12) = 5
+                        ElseIf Game.PlayerWithBall = 5 Then
+                            Game.OffenseLocation(2) = 1
+                            Game.OffenseLocation(3) = 2
+                            Game.OffenseLocation(5) = 3
+                            Game.OffenseLocation(12) = 4
+                            Game.OffenseLocation(13) = 5
                         End If
-                    ElseIf PS.BallPosition = 14 Then
-                        PS.OffenseLocation(2) = 1
-                        PS.OffenseLocation(3) = 2
-                        PS.OffenseLocation(13) = 3
-                        PS.OffenseLocation(12) = 4
-                        PS.OffenseLocation(14) = 5
+                    ElseIf Game.BallPosition = 14 Then
+                        Game.OffenseLocation(2) = 1
+                        Game.OffenseLocation(3) = 2
+                        Game.OffenseLocation(13) = 3
+                        Game.OffenseLocation(12) = 4
+                        Game.OffenseLocation(14) = 5
                     Else
                         ' Same defaults as versions 1 and 2. The ball spots that reach here (1, 6,
                         ' 7, 10, 11, 15, 16) are none of spots 2, 3, 4, 12 or 13, so the ball
                         ' handler keeps his spot.
-                        PS.OffenseLocation(PS.BallPosition) = PS.PlayerWithBall
+                        Game.OffenseLocation(Game.BallPosition) = Game.PlayerWithBall
                         For j = 1 To 5
-                            If PS.PlayerWithBall <> j Then
+                            If Game.PlayerWithBall <> j Then
                                 If j = 1 Then
-                                    PS.OffenseLocation(2) = j
+                                    Game.OffenseLocation(2) = j
                                 ElseIf j = 2 Then
-                                    PS.OffenseLocation(4) = j
+                                    Game.OffenseLocation(4) = j
                                 ElseIf j = 3 Then
-                                    PS.OffenseLocation(3) = j
+                                    Game.OffenseLocation(3) = j
                                 ElseIf j = 4 Then
-                                    PS.OffenseLocation(12) = j
+                                    Game.OffenseLocation(12) = j
                                 ElseIf j = 5 Then
-                                    PS.OffenseLocation(13) = j
+                                    Game.OffenseLocation(13) = j
                                 End If
                             End If
                         Next j
@@ -1566,182 +1566,182 @@ Partial Public Class CGameEngine
             ' spot left by the previous stage.
             sng1 = Int(Rnd() * 100) + 1
             If PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 2 Then
-                If PS.BallPosition = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
-                ElseIf PS.BallPosition = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(7) = 3
+                If Game.BallPosition = 1 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
+                ElseIf Game.BallPosition = 2 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(7) = 3
                     ' Slot 4's PrefPerim chooses spot 4 over 8 on this draw, with no +20.
-                    If sng1 <= PlayerRatings(PS.Possession, 4).Rating_PrefPerim Then
-                        PS.OffenseLocation(4) = 4
+                    If sng1 <= CourtPlayers(Game.Possession, 4).Rating_PrefPerim Then
+                        Game.OffenseLocation(4) = 4
                     Else
-                        PS.OffenseLocation(8) = 4
+                        Game.OffenseLocation(8) = 4
                     End If
-                    PS.OffenseLocation(10) = 5
-                ElseIf PS.BallPosition = 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(6) = 2
-                    PS.OffenseLocation(3) = 3
-                    If sng1 <= PlayerRatings(PS.Possession, 4).Rating_PrefPerim Then
-                        PS.OffenseLocation(5) = 4
+                    Game.OffenseLocation(10) = 5
+                ElseIf Game.BallPosition = 3 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(6) = 2
+                    Game.OffenseLocation(3) = 3
+                    If sng1 <= CourtPlayers(Game.Possession, 4).Rating_PrefPerim Then
+                        Game.OffenseLocation(5) = 4
                     Else
-                        PS.OffenseLocation(9) = 4
+                        Game.OffenseLocation(9) = 4
                     End If
-                    PS.OffenseLocation(11) = 5
-                ElseIf PS.BallPosition = 4 Or PS.BallPosition = 12 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(10) = 3
-                    PS.OffenseLocation(4) = 4
-                    PS.OffenseLocation(12) = 5
-                ElseIf PS.BallPosition = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(11) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(5) = 4
-                    PS.OffenseLocation(13) = 5
-                ElseIf PS.BallPosition = 6 Or PS.BallPosition = 9 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(6) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(9) = 4
-                    PS.OffenseLocation(11) = 5
-                ElseIf PS.BallPosition = 7 Or PS.BallPosition = 8 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(7) = 3
-                    PS.OffenseLocation(8) = 4
-                    PS.OffenseLocation(10) = 5
-                ElseIf PS.BallPosition = 10 Then
+                    Game.OffenseLocation(11) = 5
+                ElseIf Game.BallPosition = 4 Or Game.BallPosition = 12 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(10) = 3
+                    Game.OffenseLocation(4) = 4
+                    Game.OffenseLocation(12) = 5
+                ElseIf Game.BallPosition = 5 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(11) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(5) = 4
+                    Game.OffenseLocation(13) = 5
+                ElseIf Game.BallPosition = 6 Or Game.BallPosition = 9 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(6) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(9) = 4
+                    Game.OffenseLocation(11) = 5
+                ElseIf Game.BallPosition = 7 Or Game.BallPosition = 8 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(7) = 3
+                    Game.OffenseLocation(8) = 4
+                    Game.OffenseLocation(10) = 5
+                ElseIf Game.BallPosition = 10 Then
                     ' Each case puts the ball handler on spot 10.
-                    If PS.PlayerWithBall = 3 Then
-                        PS.OffenseLocation(1) = 1
-                        PS.OffenseLocation(2) = 2
-                        PS.OffenseLocation(10) = 3
-                        PS.OffenseLocation(4) = 4
-                        PS.OffenseLocation(12) = 5
-                    ElseIf PS.PlayerWithBall = 5 Then
-                        PS.OffenseLocation(1) = 1
-                        PS.OffenseLocation(2) = 2
-                        PS.OffenseLocation(7) = 3
-                        PS.OffenseLocation(8) = 4
-                        PS.OffenseLocation(10) = 5
+                    If Game.PlayerWithBall = 3 Then
+                        Game.OffenseLocation(1) = 1
+                        Game.OffenseLocation(2) = 2
+                        Game.OffenseLocation(10) = 3
+                        Game.OffenseLocation(4) = 4
+                        Game.OffenseLocation(12) = 5
+                    ElseIf Game.PlayerWithBall = 5 Then
+                        Game.OffenseLocation(1) = 1
+                        Game.OffenseLocation(2) = 2
+                        Game.OffenseLocation(7) = 3
+                        Game.OffenseLocation(8) = 4
+                        Game.OffenseLocation(10) = 5
                     End If
-                ElseIf PS.BallPosition = 11 Then
+                ElseIf Game.BallPosition = 11 Then
                     ' Each case puts the ball handler on spot 11.
-                    If PS.PlayerWithBall = 2 Then
-                        PS.OffenseLocation(1) = 1
-                        PS.OffenseLocation(11) = 2
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(5) = 4
-                        PS.OffenseLocation(13) = 5
-                    ElseIf PS.PlayerWithBall = 5 Then
-                        PS.OffenseLocation(1) = 1
-                        PS.OffenseLocation(6) = 2
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(9) = 4
-                        PS.OffenseLocation(11) = 5
+                    If Game.PlayerWithBall = 2 Then
+                        Game.OffenseLocation(1) = 1
+                        Game.OffenseLocation(11) = 2
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(5) = 4
+                        Game.OffenseLocation(13) = 5
+                    ElseIf Game.PlayerWithBall = 5 Then
+                        Game.OffenseLocation(1) = 1
+                        Game.OffenseLocation(6) = 2
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(9) = 4
+                        Game.OffenseLocation(11) = 5
                     End If
-                ElseIf PS.BallPosition = 13 Then
+                ElseIf Game.BallPosition = 13 Then
                     ' Each case puts the ball handler on spot 13.
-                    If PS.PlayerWithBall = 4 Then
-                        PS.OffenseLocation(1) = 1
-                        PS.OffenseLocation(2) = 2
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(13) = 4
-                        PS.OffenseLocation(14) = 5
-                    ElseIf PS.PlayerWithBall = 5 Then
-                        PS.OffenseLocation(1) = 1
-                        PS.OffenseLocation(11) = 2
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(5) = 4
-                        PS.OffenseLocation(13) = 5
+                    If Game.PlayerWithBall = 4 Then
+                        Game.OffenseLocation(1) = 1
+                        Game.OffenseLocation(2) = 2
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(13) = 4
+                        Game.OffenseLocation(14) = 5
+                    ElseIf Game.PlayerWithBall = 5 Then
+                        Game.OffenseLocation(1) = 1
+                        Game.OffenseLocation(11) = 2
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(5) = 4
+                        Game.OffenseLocation(13) = 5
                     End If
-                ElseIf PS.BallPosition = 14 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
+                ElseIf Game.BallPosition = 14 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
                 Else
                     ' Only ball spots 15 and 16 reach here, and neither is among the defaults 1,
                     ' 2, 3, 13 and 14.
-                    PS.OffenseLocation(PS.BallPosition) = PS.PlayerWithBall
+                    Game.OffenseLocation(Game.BallPosition) = Game.PlayerWithBall
                     For j = 1 To 5
-                        If PS.PlayerWithBall <> j Then
+                        If Game.PlayerWithBall <> j Then
                             If j = 1 Then
-                                PS.OffenseLocation(1) = j
+                                Game.OffenseLocation(1) = j
                             ElseIf j = 2 Then
-                                PS.OffenseLocation(2) = j
+                                Game.OffenseLocation(2) = j
                             ElseIf j = 3 Then
-                                PS.OffenseLocation(3) = j
+                                Game.OffenseLocation(3) = j
                             ElseIf j = 4 Then
-                                PS.OffenseLocation(13) = j
+                                Game.OffenseLocation(13) = j
                             ElseIf j = 5 Then
-                                PS.OffenseLocation(14) = j
+                                Game.OffenseLocation(14) = j
                             End If
                         End If
                     Next j
                 End If
             ElseIf PlayCall.PlayVersion = 3 Or PlayCall.PlayVersion = 4 Then
                 ' With the ball back on 1, 12 or 13, the players return to the starting layout.
-                If PS.BallPosition = 1 Or PS.BallPosition = 12 Or PS.BallPosition = 13 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
-                ElseIf PS.BallPosition = 2 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(14) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
-                ElseIf PS.BallPosition = 3 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(14) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
-                ElseIf PS.BallPosition = 14 Then
-                    PS.OffenseLocation(1) = 1
+                If Game.BallPosition = 1 Or Game.BallPosition = 12 Or Game.BallPosition = 13 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
+                ElseIf Game.BallPosition = 2 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(14) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
+                ElseIf Game.BallPosition = 3 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(14) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
+                ElseIf Game.BallPosition = 14 Then
+                    Game.OffenseLocation(1) = 1
                     ' Slots 1 and 4 keep spots 1 and 13. The ball handler takes 14 and the other
                     ' two fill in around him.
-                    If PS.PlayerWithBall = 2 Then
-                        PS.OffenseLocation(14) = 2
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(12) = 5
-                    ElseIf PS.PlayerWithBall = 3 Then
-                        PS.OffenseLocation(2) = 2
-                        PS.OffenseLocation(14) = 3
-                        PS.OffenseLocation(12) = 5
-                    ElseIf PS.PlayerWithBall = 5 Then
-                        PS.OffenseLocation(2) = 2
-                        PS.OffenseLocation(3) = 3
-                        PS.OffenseLocation(14) = 5
+                    If Game.PlayerWithBall = 2 Then
+                        Game.OffenseLocation(14) = 2
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(12) = 5
+                    ElseIf Game.PlayerWithBall = 3 Then
+                        Game.OffenseLocation(2) = 2
+                        Game.OffenseLocation(14) = 3
+                        Game.OffenseLocation(12) = 5
+                    ElseIf Game.PlayerWithBall = 5 Then
+                        Game.OffenseLocation(2) = 2
+                        Game.OffenseLocation(3) = 3
+                        Game.OffenseLocation(14) = 5
                     End If
-                    PS.OffenseLocation(13) = 4
+                    Game.OffenseLocation(13) = 4
                 Else
                     ' Ball spots 4 to 11, 15 and 16 reach here, none of which is a default spot,
                     ' so the ball handler keeps his.
-                    PS.OffenseLocation(PS.BallPosition) = PS.PlayerWithBall
+                    Game.OffenseLocation(Game.BallPosition) = Game.PlayerWithBall
                     For j = 1 To 5
-                        If PS.PlayerWithBall <> j Then
+                        If Game.PlayerWithBall <> j Then
                             If j = 1 Then
-                                PS.OffenseLocation(1) = j
+                                Game.OffenseLocation(1) = j
                             ElseIf j = 2 Then
-                                PS.OffenseLocation(2) = j
+                                Game.OffenseLocation(2) = j
                             ElseIf j = 3 Then
-                                PS.OffenseLocation(3) = j
+                                Game.OffenseLocation(3) = j
                             ElseIf j = 4 Then
-                                PS.OffenseLocation(13) = j
+                                Game.OffenseLocation(13) = j
                             ElseIf j = 5 Then
-                                PS.OffenseLocation(14) = j
+                                Game.OffenseLocation(14) = j
                             End If
                         End If
                     Next j
@@ -1753,136 +1753,136 @@ Partial Public Class CGameEngine
             ' ball spot.
             sng1 = Int(Rnd() * 100) + 1
             If PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 2 Then
-                If PS.BallPosition = 1 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
-                ElseIf PS.BallPosition = 2 Or PS.BallPosition = 12 Then
-                    PS.OffenseLocation(2) = 1
+                If Game.BallPosition = 1 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
+                ElseIf Game.BallPosition = 2 Or Game.BallPosition = 12 Then
+                    Game.OffenseLocation(2) = 1
                     ' Slot 2 takes the spot on the ball's side, 4 or 8, with a chance of his
                     ' PrefPerim plus 20. PrefPerim 60 makes it 80 percent.
-                    If sng1 <= (PlayerRatings(PS.Possession, 2).Rating_PrefPerim + 20) Then
-                        PS.OffenseLocation(4) = 2
+                    If sng1 <= (CourtPlayers(Game.Possession, 2).Rating_PrefPerim + 20) Then
+                        Game.OffenseLocation(4) = 2
                     Else
-                        PS.OffenseLocation(8) = 2
+                        Game.OffenseLocation(8) = 2
                     End If
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
-                ElseIf PS.BallPosition = 3 Or PS.BallPosition = 13 Then
-                    PS.OffenseLocation(2) = 1
-                    If sng1 <= (PlayerRatings(PS.Possession, 2).Rating_PrefPerim + 20) Then
-                        PS.OffenseLocation(5) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
+                ElseIf Game.BallPosition = 3 Or Game.BallPosition = 13 Then
+                    Game.OffenseLocation(2) = 1
+                    If sng1 <= (CourtPlayers(Game.Possession, 2).Rating_PrefPerim + 20) Then
+                        Game.OffenseLocation(5) = 2
                     Else
-                        PS.OffenseLocation(9) = 2
+                        Game.OffenseLocation(9) = 2
                     End If
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
-                ElseIf PS.BallPosition = 4 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(4) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
-                ElseIf PS.BallPosition = 5 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(5) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
-                ElseIf PS.BallPosition = 8 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(8) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
-                ElseIf PS.BallPosition = 9 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(9) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(12) = 4
-                    PS.OffenseLocation(13) = 5
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
+                ElseIf Game.BallPosition = 4 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(4) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
+                ElseIf Game.BallPosition = 5 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(5) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
+                ElseIf Game.BallPosition = 8 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(8) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
+                ElseIf Game.BallPosition = 9 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(9) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(12) = 4
+                    Game.OffenseLocation(13) = 5
                 Else
                     ' Ball spots 6, 7, 10, 11 and 14 to 16 reach here, none of which is a default
                     ' spot.
-                    PS.OffenseLocation(PS.BallPosition) = PS.PlayerWithBall
+                    Game.OffenseLocation(Game.BallPosition) = Game.PlayerWithBall
                     For j = 1 To 5
-                        If PS.PlayerWithBall <> j Then
+                        If Game.PlayerWithBall <> j Then
                             If j = 1 Then
-                                PS.OffenseLocation(1) = j
+                                Game.OffenseLocation(1) = j
                             ElseIf j = 2 Then
-                                PS.OffenseLocation(2) = j
+                                Game.OffenseLocation(2) = j
                             ElseIf j = 3 Then
-                                PS.OffenseLocation(3) = j
+                                Game.OffenseLocation(3) = j
                             ElseIf j = 4 Then
-                                PS.OffenseLocation(12) = j
+                                Game.OffenseLocation(12) = j
                             ElseIf j = 5 Then
-                                PS.OffenseLocation(13) = j
+                                Game.OffenseLocation(13) = j
                             End If
                         End If
                     Next j
                 End If
             ElseIf PlayCall.PlayVersion = 3 Or PlayCall.PlayVersion = 4 Then
-                If PS.BallPosition = 1 Or PS.BallPosition = 14 Then
-                    PS.OffenseLocation(1) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
-                ElseIf PS.BallPosition = 2 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
-                ElseIf PS.BallPosition = 3 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(14) = 5
-                ElseIf PS.BallPosition = 4 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
-                ElseIf PS.BallPosition = 5 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
-                ElseIf PS.BallPosition = 12 Then
-                    PS.OffenseLocation(4) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
-                ElseIf PS.BallPosition = 13 Then
-                    PS.OffenseLocation(5) = 1
-                    PS.OffenseLocation(2) = 2
-                    PS.OffenseLocation(3) = 3
-                    PS.OffenseLocation(13) = 4
-                    PS.OffenseLocation(12) = 5
+                If Game.BallPosition = 1 Or Game.BallPosition = 14 Then
+                    Game.OffenseLocation(1) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
+                ElseIf Game.BallPosition = 2 Then
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
+                ElseIf Game.BallPosition = 3 Then
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(14) = 5
+                ElseIf Game.BallPosition = 4 Then
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
+                ElseIf Game.BallPosition = 5 Then
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
+                ElseIf Game.BallPosition = 12 Then
+                    Game.OffenseLocation(4) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
+                ElseIf Game.BallPosition = 13 Then
+                    Game.OffenseLocation(5) = 1
+                    Game.OffenseLocation(2) = 2
+                    Game.OffenseLocation(3) = 3
+                    Game.OffenseLocation(13) = 4
+                    Game.OffenseLocation(12) = 5
                 Else
                     ' Ball spots 6 to 11, 15 and 16 reach here, none of which is a default spot.
-                    PS.OffenseLocation(PS.BallPosition) = PS.PlayerWithBall
+                    Game.OffenseLocation(Game.BallPosition) = Game.PlayerWithBall
                     For j = 1 To 5
-                        If PS.PlayerWithBall <> j Then
+                        If Game.PlayerWithBall <> j Then
                             If j = 1 Then
-                                PS.OffenseLocation(1) = j
+                                Game.OffenseLocation(1) = j
                             ElseIf j = 2 Then
-                                PS.OffenseLocation(2) = j
+                                Game.OffenseLocation(2) = j
                             ElseIf j = 3 Then
-                                PS.OffenseLocation(3) = j
+                                Game.OffenseLocation(3) = j
                             ElseIf j = 4 Then
-                                PS.OffenseLocation(12) = j
+                                Game.OffenseLocation(12) = j
                             ElseIf j = 5 Then
-                                PS.OffenseLocation(13) = j
+                                Game.OffenseLocation(13) = j
                             End If
                         End If
                     Next j
@@ -1895,8 +1895,8 @@ Partial Public Class CGameEngine
                 For i = 1 To 5
                     ' Matching is by PlayerID, so the first called player goes on spot 1 whatever
                     ' slot he fills. If no player on the court has that ID, spot 1 stays empty.
-                    If PlayerRatings(PS.Possession, i).PlayerID = TeamStrategy(PS.Possession).PlayerCalled(1) Then
-                        PS.OffenseLocation(1) = i
+                    If CourtPlayers(Game.Possession, i).PlayerID = Teams(Game.Possession).PlayerCalled(1) Then
+                        Game.OffenseLocation(1) = i
                     End If
                 Next i
 
@@ -1904,14 +1904,14 @@ Partial Public Class CGameEngine
                 ' before any draw below, and every draw range has at least four spots. So each
                 ' retry loop finds an empty spot.
                 For i = 1 To 5
-                    If PlayerRatings(PS.Possession, i).PlayerID = TeamStrategy(PS.Possession).PlayerCalled(2) Then
+                    If CourtPlayers(Game.Possession, i).PlayerID = Teams(Game.Possession).PlayerCalled(2) Then
                         sng1 = Int(Rnd() * 100) + 1
                         GotIt = False
                         ' The second called player's bands merge jumper and drive into one.
                         ' Example: PrefPost 25, PrefDunk 5, PrefJumper 30 and PrefDrive 20 give a
                         ' post spot for 1 to 30, one of 6, 7, 10, 11, 14 for 31 to 80, and spots 2
                         ' to 5 for 81 to 100.
-                        If sng1 <= (PlayerRatings(PS.Possession, i).Rating_PrefPost + PlayerRatings(PS.Possession, i).Rating_PrefDunk) Then
+                        If sng1 <= (CourtPlayers(Game.Possession, i).Rating_PrefPost + CourtPlayers(Game.Possession, i).Rating_PrefDunk) Then
                             Do Until GotIt
                                 ' A draw from 1 to 5 is mapped onto the five post spots 8, 9, 12,
                                 ' 13 and 15.
@@ -1927,12 +1927,12 @@ Partial Public Class CGameEngine
                                 ElseIf j = 5 Then
                                     j = 15
                                 End If
-                                If PS.OffenseLocation(j) = 0 Then
-                                    PS.OffenseLocation(j) = i
+                                If Game.OffenseLocation(j) = 0 Then
+                                    Game.OffenseLocation(j) = i
                                     GotIt = True
                                 End If
                             Loop
-                        ElseIf sng1 <= (PlayerRatings(PS.Possession, i).Rating_PrefPost + PlayerRatings(PS.Possession, i).Rating_PrefDunk + PlayerRatings(PS.Possession, i).Rating_PrefJumper + PlayerRatings(PS.Possession, i).Rating_PrefDrive) Then
+                        ElseIf sng1 <= (CourtPlayers(Game.Possession, i).Rating_PrefPost + CourtPlayers(Game.Possession, i).Rating_PrefDunk + CourtPlayers(Game.Possession, i).Rating_PrefJumper + CourtPlayers(Game.Possession, i).Rating_PrefDrive) Then
                             Do Until GotIt
                                 ' A draw from 1 to 5 is mapped onto spots 6, 7, 10, 11 and 14.
                                 j = Int(5 * Rnd()) + 1
@@ -1947,8 +1947,8 @@ Partial Public Class CGameEngine
                                 ElseIf j = 5 Then
                                     j = 14
                                 End If
-                                If PS.OffenseLocation(j) = 0 Then
-                                    PS.OffenseLocation(j) = i
+                                If Game.OffenseLocation(j) = 0 Then
+                                    Game.OffenseLocation(j) = i
                                     GotIt = True
                                 End If
                             Loop
@@ -1956,8 +1956,8 @@ Partial Public Class CGameEngine
                             Do Until GotIt
                                 ' Int(4 * Rnd()) + 2 gives spots 2 to 5, never spot 1.
                                 j = Int(4 * Rnd()) + 2
-                                If PS.OffenseLocation(j) = 0 Then
-                                    PS.OffenseLocation(j) = i
+                                If Game.OffenseLocation(j) = 0 Then
+                                    Game.OffenseLocation(j) = i
                                     GotIt = True
                                 End If
                             Loop
@@ -1966,33 +1966,33 @@ Partial Public Class CGameEngine
                 Next i
 
                 For i = 1 To 5
-                    If PlayerRatings(PS.Possession, i).PlayerID <> TeamStrategy(PS.Possession).PlayerCalled(1) And PlayerRatings(PS.Possession, i).PlayerID <> TeamStrategy(PS.Possession).PlayerCalled(2) Then
+                    If CourtPlayers(Game.Possession, i).PlayerID <> Teams(Game.Possession).PlayerCalled(1) And CourtPlayers(Game.Possession, i).PlayerID <> Teams(Game.Possession).PlayerCalled(2) Then
                         sng1 = Int(Rnd() * 100) + 1
                         GotIt = False
-                        If sng1 <= (PlayerRatings(PS.Possession, i).Rating_PrefPost + PlayerRatings(PS.Possession, i).Rating_PrefDunk) Then
+                        If sng1 <= (CourtPlayers(Game.Possession, i).Rating_PrefPost + CourtPlayers(Game.Possession, i).Rating_PrefDunk) Then
                             Do Until GotIt
                                 ' Int(7 * Rnd()) + 8 gives spots 8 to 14. None of the ranges used
                                 ' for the remaining players includes spot 1, so the first called
                                 ' player keeps it.
                                 j = Int(7 * Rnd()) + 8
-                                If PS.OffenseLocation(j) = 0 Then
-                                    PS.OffenseLocation(j) = i
+                                If Game.OffenseLocation(j) = 0 Then
+                                    Game.OffenseLocation(j) = i
                                     GotIt = True
                                 End If
                             Loop
-                        ElseIf sng1 <= (PlayerRatings(PS.Possession, i).Rating_PrefPost + PlayerRatings(PS.Possession, i).Rating_PrefDunk + PlayerRatings(PS.Possession, i).Rating_PrefJumper + PlayerRatings(PS.Possession, i).Rating_PrefDrive) Then
+                        ElseIf sng1 <= (CourtPlayers(Game.Possession, i).Rating_PrefPost + CourtPlayers(Game.Possession, i).Rating_PrefDunk + CourtPlayers(Game.Possession, i).Rating_PrefJumper + CourtPlayers(Game.Possession, i).Rating_PrefDrive) Then
                             Do Until GotIt
                                 j = Int(8 * Rnd()) + 2
-                                If PS.OffenseLocation(j) = 0 Then
-                                    PS.OffenseLocation(j) = i
+                                If Game.OffenseLocation(j) = 0 Then
+                                    Game.OffenseLocation(j) = i
                                     GotIt = True
                                 End If
                             Loop
                         Else
                             Do Until GotIt
                                 j = Int(4 * Rnd()) + 2
-                                If PS.OffenseLocation(j) = 0 Then
-                                    PS.OffenseLocation(j) = i
+                                If Game.OffenseLocation(j) = 0 Then
+                                    Game.OffenseLocation(j) = i
                                     GotIt = True
                                 End If
                             Loop
@@ -2006,30 +2006,30 @@ Partial Public Class CGameEngine
             ' the rest take fixed spots by slot (3, 5, 7, 11, 13), none of which is 6 or 10.
             If PlayCall.PlayStage <> 2 Then
                 For i = 1 To 5
-                    If PlayerRatings(PS.Possession, i).PlayerID = TeamStrategy(PS.Possession).PlayerCalled(1) Then
-                        PS.OffenseLocation(6) = i
+                    If CourtPlayers(Game.Possession, i).PlayerID = Teams(Game.Possession).PlayerCalled(1) Then
+                        Game.OffenseLocation(6) = i
                         ' The scan that follows the offense placement sets BallPosition again from
                         ' PlayerWithBall. The 6 written here only stands if the ball handler ends
                         ' up on no spot.
-                        PS.BallPosition = 6
+                        Game.BallPosition = 6
                     End If
-                    If PlayerRatings(PS.Possession, i).PlayerID = TeamStrategy(PS.Possession).PlayerCalled(2) Then
-                        PS.OffenseLocation(10) = i
+                    If CourtPlayers(Game.Possession, i).PlayerID = Teams(Game.Possession).PlayerCalled(2) Then
+                        Game.OffenseLocation(10) = i
                     End If
                 Next i
 
                 For i = 1 To 5
-                    If PlayerRatings(PS.Possession, i).PlayerID <> TeamStrategy(PS.Possession).PlayerCalled(1) And PlayerRatings(PS.Possession, i).PlayerID <> TeamStrategy(PS.Possession).PlayerCalled(2) Then
+                    If CourtPlayers(Game.Possession, i).PlayerID <> Teams(Game.Possession).PlayerCalled(1) And CourtPlayers(Game.Possession, i).PlayerID <> Teams(Game.Possession).PlayerCalled(2) Then
                         If i = 1 Then
-                            PS.OffenseLocation(3) = 1
+                            Game.OffenseLocation(3) = 1
                         ElseIf i = 2 Then
-                            PS.OffenseLocation(5) = 2
+                            Game.OffenseLocation(5) = 2
                         ElseIf i = 3 Then
-                            PS.OffenseLocation(7) = 3
+                            Game.OffenseLocation(7) = 3
                         ElseIf i = 4 Then
-                            PS.OffenseLocation(11) = 4
+                            Game.OffenseLocation(11) = 4
                         ElseIf i = 5 Then
-                            PS.OffenseLocation(13) = 5
+                            Game.OffenseLocation(13) = 5
                         End If
                     End If
                 Next i
@@ -2038,30 +2038,30 @@ Partial Public Class CGameEngine
         ElseIf PlayCall.OffenseSet = 13 Then
             If PlayCall.PlayStage <> 2 Then
                 For i = 1 To 5
-                    If PlayerRatings(PS.Possession, i).PlayerID = TeamStrategy(PS.Possession).PlayerCalled(1) Then
-                        PS.OffenseLocation(1) = i
+                    If CourtPlayers(Game.Possession, i).PlayerID = Teams(Game.Possession).PlayerCalled(1) Then
+                        Game.OffenseLocation(1) = i
                     End If
-                    If PlayerRatings(PS.Possession, i).PlayerID = TeamStrategy(PS.Possession).PlayerCalled(2) Then
+                    If CourtPlayers(Game.Possession, i).PlayerID = Teams(Game.Possession).PlayerCalled(2) Then
                         ' Int(2 * Rnd()) + 2 gives spot 2 or 3 with even odds.
                         j = Int(2 * Rnd()) + 2
-                        PS.OffenseLocation(j) = i
+                        Game.OffenseLocation(j) = i
                     End If
                 Next i
 
                 ' The fixed spots 4, 5, 7, 14 and 13 never collide with the called players' spots
                 ' 1, 2 and 3.
                 For i = 1 To 5
-                    If PlayerRatings(PS.Possession, i).PlayerID <> TeamStrategy(PS.Possession).PlayerCalled(1) And PlayerRatings(PS.Possession, i).PlayerID <> TeamStrategy(PS.Possession).PlayerCalled(2) Then
+                    If CourtPlayers(Game.Possession, i).PlayerID <> Teams(Game.Possession).PlayerCalled(1) And CourtPlayers(Game.Possession, i).PlayerID <> Teams(Game.Possession).PlayerCalled(2) Then
                         If i = 1 Then
-                            PS.OffenseLocation(4) = 1
+                            Game.OffenseLocation(4) = 1
                         ElseIf i = 2 Then
-                            PS.OffenseLocation(5) = 2
+                            Game.OffenseLocation(5) = 2
                         ElseIf i = 3 Then
-                            PS.OffenseLocation(7) = 3
+                            Game.OffenseLocation(7) = 3
                         ElseIf i = 4 Then
-                            PS.OffenseLocation(14) = 4
+                            Game.OffenseLocation(14) = 4
                         ElseIf i = 5 Then
-                            PS.OffenseLocation(13) = 5
+                            Game.OffenseLocation(13) = 5
                         End If
                     End If
                 Next i
@@ -2071,7 +2071,7 @@ Partial Public Class CGameEngine
             For i = 1 To 5
                 ' GetLocation gives slot i's spot for this stage. If two slots get the same spot,
                 ' the higher slot is the one left on it.
-                PS.OffenseLocation(PlayList.Item(TeamStrategy(PS.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetLocation(i, PlayCall.PlayStage)) = i
+                Game.OffenseLocation(PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetLocation(i, PlayCall.PlayStage)) = i
             Next i
         End If
 
@@ -2080,19 +2080,19 @@ Partial Public Class CGameEngine
         ' below is keyed off this value, so this scan has to run after the offense is placed and
         ' before the defense.
         For j = 1 To 16
-            If PS.PlayerWithBall = PS.OffenseLocation(j) Then
-                PS.BallPosition = j
+            If Game.PlayerWithBall = Game.OffenseLocation(j) Then
+                Game.BallPosition = j
             End If
         Next j
 
         'Defense 1 Man-2-Man
         If PlayCall.DefenseSet = 1 Then
             For j = 1 To 16 'copy defensive locations from offense locations
-                If PS.OffenseLocation(j) > 0 Then
+                If Game.OffenseLocation(j) > 0 Then
                     ' Each defender takes the same spot index as the attacker he guards, and the
                     ' attacker's DefendedBy names the defending slot. Spots with no attacker keep
                     ' their defense value from above.
-                    PS.DefenseLocation(j) = PlayerRatings(PS.Possession, PS.OffenseLocation(j)).DefendedBy
+                    Game.DefenseLocation(j) = CourtPlayers(Game.Possession, Game.OffenseLocation(j)).DefendedBy
                 End If
             Next j
             'check matchups
@@ -2101,223 +2101,223 @@ Partial Public Class CGameEngine
         ElseIf PlayCall.DefenseSet = 2 Then
             ' The zone places defenders only by ball spot; where the attackers stand plays no
             ' part.
-            If PS.BallPosition = 1 Then
-                PS.DefenseLocation(11) = 1
-                PS.DefenseLocation(10) = 2
-                PS.DefenseLocation(13) = 3
-                PS.DefenseLocation(12) = 4
-                PS.DefenseLocation(15) = 5
-            ElseIf PS.BallPosition = 2 Then
-                PS.DefenseLocation(10) = 1
-                PS.DefenseLocation(2) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(8) = 4
-                PS.DefenseLocation(12) = 5
-            ElseIf PS.BallPosition = 3 Then
-                PS.DefenseLocation(3) = 1
-                PS.DefenseLocation(11) = 2
-                PS.DefenseLocation(9) = 3
-                PS.DefenseLocation(15) = 4
-                PS.DefenseLocation(13) = 5
-            ElseIf PS.BallPosition = 4 Then
-                PS.DefenseLocation(10) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(4) = 4
-                PS.DefenseLocation(12) = 5
-            ElseIf PS.BallPosition = 5 Then
-                PS.DefenseLocation(7) = 1
-                PS.DefenseLocation(11) = 2
-                PS.DefenseLocation(5) = 3
-                PS.DefenseLocation(15) = 4
-                PS.DefenseLocation(13) = 5
-            ElseIf PS.BallPosition Mod 2 <> 1 Then 'even
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(8) = 4
-                PS.DefenseLocation(12) = 5
+            If Game.BallPosition = 1 Then
+                Game.DefenseLocation(11) = 1
+                Game.DefenseLocation(10) = 2
+                Game.DefenseLocation(13) = 3
+                Game.DefenseLocation(12) = 4
+                Game.DefenseLocation(15) = 5
+            ElseIf Game.BallPosition = 2 Then
+                Game.DefenseLocation(10) = 1
+                Game.DefenseLocation(2) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(8) = 4
+                Game.DefenseLocation(12) = 5
+            ElseIf Game.BallPosition = 3 Then
+                Game.DefenseLocation(3) = 1
+                Game.DefenseLocation(11) = 2
+                Game.DefenseLocation(9) = 3
+                Game.DefenseLocation(15) = 4
+                Game.DefenseLocation(13) = 5
+            ElseIf Game.BallPosition = 4 Then
+                Game.DefenseLocation(10) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(4) = 4
+                Game.DefenseLocation(12) = 5
+            ElseIf Game.BallPosition = 5 Then
+                Game.DefenseLocation(7) = 1
+                Game.DefenseLocation(11) = 2
+                Game.DefenseLocation(5) = 3
+                Game.DefenseLocation(15) = 4
+                Game.DefenseLocation(13) = 5
+            ElseIf Game.BallPosition Mod 2 <> 1 Then 'even
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(8) = 4
+                Game.DefenseLocation(12) = 5
             Else
-                PS.DefenseLocation(7) = 1
-                PS.DefenseLocation(14) = 2
-                PS.DefenseLocation(9) = 3
-                PS.DefenseLocation(15) = 4
-                PS.DefenseLocation(13) = 5
+                Game.DefenseLocation(7) = 1
+                Game.DefenseLocation(14) = 2
+                Game.DefenseLocation(9) = 3
+                Game.DefenseLocation(15) = 4
+                Game.DefenseLocation(13) = 5
             End If
             'Defense 3 fullcourt
         ElseIf PlayCall.DefenseSet = 3 Then
             ' The fullcourt set has layouts for ball spots 1 to 11 and 14.
-            If PS.BallPosition = 1 Then '1
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(2) = 2
-                PS.DefenseLocation(3) = 3
-                PS.DefenseLocation(14) = 4
-                PS.DefenseLocation(15) = 5
-            ElseIf PS.BallPosition = 2 Then '2
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(2) = 2
-                PS.DefenseLocation(13) = 3
-                PS.DefenseLocation(10) = 4
-                PS.DefenseLocation(12) = 5
-            ElseIf PS.BallPosition = 3 Then '3
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(12) = 2
-                PS.DefenseLocation(3) = 3
-                PS.DefenseLocation(11) = 4
-                PS.DefenseLocation(13) = 5
-            ElseIf PS.BallPosition = 4 Then '4
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(12) = 4
-                PS.DefenseLocation(4) = 5
-            ElseIf PS.BallPosition = 5 Then '5
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(15) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(13) = 4
-                PS.DefenseLocation(5) = 5
-            ElseIf PS.BallPosition = 6 Then '6
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(15) = 4
-                PS.DefenseLocation(12) = 5
-            ElseIf PS.BallPosition = 7 Then '7
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(15) = 4
-                PS.DefenseLocation(13) = 5
-            ElseIf PS.BallPosition = 8 Then '8
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(12) = 4
-                PS.DefenseLocation(8) = 5
-            ElseIf PS.BallPosition = 9 Then '9
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(15) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(13) = 4
-                PS.DefenseLocation(9) = 5
-            ElseIf PS.BallPosition = 10 Then '10
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(2) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(10) = 4
-                PS.DefenseLocation(12) = 5
-            ElseIf PS.BallPosition = 11 Then '11
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(3) = 3
-                PS.DefenseLocation(11) = 4
-                PS.DefenseLocation(13) = 5
-            ElseIf PS.BallPosition = 14 Then '14
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(14) = 4
-                PS.DefenseLocation(15) = 5
+            If Game.BallPosition = 1 Then '1
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(2) = 2
+                Game.DefenseLocation(3) = 3
+                Game.DefenseLocation(14) = 4
+                Game.DefenseLocation(15) = 5
+            ElseIf Game.BallPosition = 2 Then '2
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(2) = 2
+                Game.DefenseLocation(13) = 3
+                Game.DefenseLocation(10) = 4
+                Game.DefenseLocation(12) = 5
+            ElseIf Game.BallPosition = 3 Then '3
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(12) = 2
+                Game.DefenseLocation(3) = 3
+                Game.DefenseLocation(11) = 4
+                Game.DefenseLocation(13) = 5
+            ElseIf Game.BallPosition = 4 Then '4
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(12) = 4
+                Game.DefenseLocation(4) = 5
+            ElseIf Game.BallPosition = 5 Then '5
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(15) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(13) = 4
+                Game.DefenseLocation(5) = 5
+            ElseIf Game.BallPosition = 6 Then '6
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(15) = 4
+                Game.DefenseLocation(12) = 5
+            ElseIf Game.BallPosition = 7 Then '7
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(15) = 4
+                Game.DefenseLocation(13) = 5
+            ElseIf Game.BallPosition = 8 Then '8
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(12) = 4
+                Game.DefenseLocation(8) = 5
+            ElseIf Game.BallPosition = 9 Then '9
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(15) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(13) = 4
+                Game.DefenseLocation(9) = 5
+            ElseIf Game.BallPosition = 10 Then '10
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(2) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(10) = 4
+                Game.DefenseLocation(12) = 5
+            ElseIf Game.BallPosition = 11 Then '11
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(3) = 3
+                Game.DefenseLocation(11) = 4
+                Game.DefenseLocation(13) = 5
+            ElseIf Game.BallPosition = 14 Then '14
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(14) = 4
+                Game.DefenseLocation(15) = 5
             Else
                 ' For the ball on 12, 13, 15, 16 or any other value, the defenders go back to the
                 ' spots saved in OldDefense before this call.
                 For j = 1 To 16
-                    PS.DefenseLocation(j) = OldDefense(j)
+                    Game.DefenseLocation(j) = OldDefense(j)
                 Next j
             End If
             'Defense 4 box 1
         ElseIf PlayCall.DefenseSet = 4 Then
             ' Box 1 also places defenders only by ball spot, with the same parity split above spot
             ' 5.
-            If PS.BallPosition = 1 Then
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(10) = 2
-                PS.DefenseLocation(11) = 3
-                PS.DefenseLocation(12) = 4
-                PS.DefenseLocation(13) = 5
-            ElseIf PS.BallPosition = 2 Then
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(2) = 2
-                PS.DefenseLocation(14) = 3
-                PS.DefenseLocation(8) = 4
-                PS.DefenseLocation(15) = 5
-            ElseIf PS.BallPosition = 3 Then
-                PS.DefenseLocation(1) = 1
-                PS.DefenseLocation(14) = 2
-                PS.DefenseLocation(3) = 3
-                PS.DefenseLocation(15) = 4
-                PS.DefenseLocation(9) = 5
-            ElseIf PS.BallPosition = 4 Then
-                PS.DefenseLocation(10) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(4) = 4
-                PS.DefenseLocation(12) = 5
-            ElseIf PS.BallPosition = 5 Then
-                PS.DefenseLocation(11) = 1
-                PS.DefenseLocation(15) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(13) = 4
-                PS.DefenseLocation(5) = 5
-            ElseIf PS.BallPosition Mod 2 <> 1 Then
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(8) = 4
-                PS.DefenseLocation(12) = 5
+            If Game.BallPosition = 1 Then
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(10) = 2
+                Game.DefenseLocation(11) = 3
+                Game.DefenseLocation(12) = 4
+                Game.DefenseLocation(13) = 5
+            ElseIf Game.BallPosition = 2 Then
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(2) = 2
+                Game.DefenseLocation(14) = 3
+                Game.DefenseLocation(8) = 4
+                Game.DefenseLocation(15) = 5
+            ElseIf Game.BallPosition = 3 Then
+                Game.DefenseLocation(1) = 1
+                Game.DefenseLocation(14) = 2
+                Game.DefenseLocation(3) = 3
+                Game.DefenseLocation(15) = 4
+                Game.DefenseLocation(9) = 5
+            ElseIf Game.BallPosition = 4 Then
+                Game.DefenseLocation(10) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(4) = 4
+                Game.DefenseLocation(12) = 5
+            ElseIf Game.BallPosition = 5 Then
+                Game.DefenseLocation(11) = 1
+                Game.DefenseLocation(15) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(13) = 4
+                Game.DefenseLocation(5) = 5
+            ElseIf Game.BallPosition Mod 2 <> 1 Then
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(8) = 4
+                Game.DefenseLocation(12) = 5
             Else
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(15) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(13) = 4
-                PS.DefenseLocation(9) = 5
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(15) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(13) = 4
+                Game.DefenseLocation(9) = 5
             End If
             'Defense 5 box 2
         ElseIf PlayCall.DefenseSet = 5 Then
             ' Box 2 uses the same ball-spot keys as box 1, with different defender spots.
-            If PS.BallPosition = 1 Then
-                PS.DefenseLocation(14) = 1
-                PS.DefenseLocation(10) = 2
-                PS.DefenseLocation(11) = 3
-                PS.DefenseLocation(12) = 4
-                PS.DefenseLocation(13) = 5
-            ElseIf PS.BallPosition = 2 Then
-                PS.DefenseLocation(10) = 1
-                PS.DefenseLocation(2) = 2
-                PS.DefenseLocation(14) = 3
-                PS.DefenseLocation(8) = 4
-                PS.DefenseLocation(15) = 5
-            ElseIf PS.BallPosition = 3 Then
-                PS.DefenseLocation(11) = 1
-                PS.DefenseLocation(14) = 2
-                PS.DefenseLocation(3) = 3
-                PS.DefenseLocation(15) = 4
-                PS.DefenseLocation(9) = 5
-            ElseIf PS.BallPosition = 4 Then
-                PS.DefenseLocation(10) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(4) = 4
-                PS.DefenseLocation(12) = 5
-            ElseIf PS.BallPosition = 5 Then
-                PS.DefenseLocation(11) = 1
-                PS.DefenseLocation(15) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(13) = 4
-                PS.DefenseLocation(5) = 5
-            ElseIf PS.BallPosition Mod 2 <> 1 Then 'even
-                PS.DefenseLocation(10) = 1
-                PS.DefenseLocation(6) = 2
-                PS.DefenseLocation(15) = 3
-                PS.DefenseLocation(8) = 4
-                PS.DefenseLocation(12) = 5
+            If Game.BallPosition = 1 Then
+                Game.DefenseLocation(14) = 1
+                Game.DefenseLocation(10) = 2
+                Game.DefenseLocation(11) = 3
+                Game.DefenseLocation(12) = 4
+                Game.DefenseLocation(13) = 5
+            ElseIf Game.BallPosition = 2 Then
+                Game.DefenseLocation(10) = 1
+                Game.DefenseLocation(2) = 2
+                Game.DefenseLocation(14) = 3
+                Game.DefenseLocation(8) = 4
+                Game.DefenseLocation(15) = 5
+            ElseIf Game.BallPosition = 3 Then
+                Game.DefenseLocation(11) = 1
+                Game.DefenseLocation(14) = 2
+                Game.DefenseLocation(3) = 3
+                Game.DefenseLocation(15) = 4
+                Game.DefenseLocation(9) = 5
+            ElseIf Game.BallPosition = 4 Then
+                Game.DefenseLocation(10) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(4) = 4
+                Game.DefenseLocation(12) = 5
+            ElseIf Game.BallPosition = 5 Then
+                Game.DefenseLocation(11) = 1
+                Game.DefenseLocation(15) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(13) = 4
+                Game.DefenseLocation(5) = 5
+            ElseIf Game.BallPosition Mod 2 <> 1 Then 'even
+                Game.DefenseLocation(10) = 1
+                Game.DefenseLocation(6) = 2
+                Game.DefenseLocation(15) = 3
+                Game.DefenseLocation(8) = 4
+                Game.DefenseLocation(12) = 5
             Else
-                PS.DefenseLocation(11) = 1
-                PS.DefenseLocation(15) = 2
-                PS.DefenseLocation(7) = 3
-                PS.DefenseLocation(13) = 4
-                PS.DefenseLocation(9) = 5
+                Game.DefenseLocation(11) = 1
+                Game.DefenseLocation(15) = 2
+                Game.DefenseLocation(7) = 3
+                Game.DefenseLocation(13) = 4
+                Game.DefenseLocation(9) = 5
             End If
         End If
 

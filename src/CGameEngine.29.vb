@@ -8,8 +8,6 @@ Partial Public Class CGameEngine
     ''' These are indexed by team number; MotivatesUsed(team) holds both the per-action use counts
     ''' and that team's starter count.
     ''' </summary>
-    Dim MotivatesUsed() As TeamMotivateData
-    Dim Starters(,) As StarterData
     ''' <summary>
     ''' iMotivation 1 is a team meeting, 2 is running sets and 3 is practice. Any other value only
     ''' raises the used count before the attitude clamp. iTarget 0 acts on all starters; any other
@@ -24,7 +22,7 @@ Partial Public Class CGameEngine
         '********************************************************************************************************
         ' Update Used Count
         '********************************************************************************************************
-        MotivatesUsed(iTeam).MotivatesUsed(iMotivation) = MotivatesUsed(iTeam).MotivatesUsed(iMotivation) + 1
+        Teams(iTeam).MotivatesUsed(iMotivation) = Teams(iTeam).MotivatesUsed(iMotivation) + 1
 
         '********************************************************************************************************
         ' Months Motivation (All Players)
@@ -37,7 +35,7 @@ Partial Public Class CGameEngine
                 ' The count was raised before this check, so "<= 2" lets the first and second
                 ' meetings roll for an effect. From the third meeting on, the only outcome is lost
                 ' attitude.
-                If MotivatesUsed(iTeam).MotivatesUsed(iMotivation) <= 2 Then
+                If Teams(iTeam).MotivatesUsed(iMotivation) <= 2 Then
                     ' Rnd is in [0, 1), so this gives a whole number from 1 to 100. Rolls 1-25
                     ' (25%) boost every rating by 5%, rolls 70-100 (31%) cut it by 5%, and rolls
                     ' 26-69 change nothing.
@@ -45,8 +43,8 @@ Partial Public Class CGameEngine
 
                     If iRating <= 25 Then
                         ' Starter slots are read from 1 to NumPlayers, so slot 0 is never touched.
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 ' VB.Int floors the product, so small ratings can gain nothing: 19
                                 ' * 1.05 = 19.95 becomes 19. Ratings have no upper or lower bound
                                 ' here; only AttitudeC is clamped at the end.
@@ -64,8 +62,8 @@ Partial Public Class CGameEngine
                             End With
                         Next
                     ElseIf iRating >= 70 Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 .Rating_Athletic = VB.Int(.Rating_Athletic * 0.95)
                                 .Rating_Block = VB.Int(.Rating_Block * 0.95)
                                 .Rating_Defender = VB.Int(.Rating_Defender * 0.95)
@@ -86,8 +84,8 @@ Partial Public Class CGameEngine
                 Else
                     ' Past the second meeting, each player rolls on his own: 1-20 loses 2
                     ' attitude, 21-60 loses 1, and 61-100 loses nothing.
-                    For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                        With Starters(iTeam, iLoop)
+                    For iLoop = 1 To Teams(iTeam).NumPlayers
+                        With TeamRosters(iTeam, iLoop)
                             ' iRating is rolled again here for each player, so the outcome differs
                             ' from player to player.
                             iRating = VB.Int(Rnd() * 100) + 1
@@ -106,12 +104,12 @@ Partial Public Class CGameEngine
             ElseIf iMotivation = 2 Then
                 ' Run sets roll for the first five uses. Rolls 1-25 (25%) raise ratings by 3%, and
                 ' rolls 90-100 (11%) lower them by 3% with no attitude cost.
-                If MotivatesUsed(iTeam).MotivatesUsed(iMotivation) <= 5 Then
+                If Teams(iTeam).MotivatesUsed(iMotivation) <= 5 Then
                     iRating = VB.Int(Rnd() * 100) + 1
 
                     If iRating <= 25 Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 .Rating_Athletic = VB.Int(.Rating_Athletic * 1.03)
                                 .Rating_Block = VB.Int(.Rating_Block * 1.03)
                                 .Rating_Defender = VB.Int(.Rating_Defender * 1.03)
@@ -126,8 +124,8 @@ Partial Public Class CGameEngine
                             End With
                         Next
                     ElseIf iRating >= 90 Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 .Rating_Athletic = VB.Int(.Rating_Athletic * 0.97)
                                 .Rating_Block = VB.Int(.Rating_Block * 0.97)
                                 .Rating_Defender = VB.Int(.Rating_Defender * 0.97)
@@ -145,8 +143,8 @@ Partial Public Class CGameEngine
                 Else
                     ' From the sixth use of running sets on, every starter loses 1 attitude, with
                     ' no roll.
-                    For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                        PlayerList.Item(Starters(iTeam, iLoop).PlayerID).AttitudeC = PlayerList.Item(Starters(iTeam, iLoop).PlayerID).AttitudeC - 1
+                    For iLoop = 1 To Teams(iTeam).NumPlayers
+                        PlayerList.Item(TeamRosters(iTeam, iLoop).PlayerID).AttitudeC = PlayerList.Item(TeamRosters(iTeam, iLoop).PlayerID).AttitudeC - 1
                     Next
                 End If
                 '********************************************************************************************************
@@ -155,12 +153,12 @@ Partial Public Class CGameEngine
             ElseIf iMotivation = 3 Then
                 ' Practice rolls for the first ten uses, with a 20% chance of a 2% boost. It never
                 ' lowers ratings or attitude, and after ten uses it does nothing.
-                If MotivatesUsed(iTeam).MotivatesUsed(iMotivation) <= 10 Then
+                If Teams(iTeam).MotivatesUsed(iMotivation) <= 10 Then
                     iRating = VB.Int(Rnd() * 100) + 1
 
                     If iRating <= 20 Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 .Rating_Athletic = VB.Int(.Rating_Athletic * 1.02)
                                 .Rating_Block = VB.Int(.Rating_Block * 1.02)
                                 .Rating_Defender = VB.Int(.Rating_Defender * 1.02)
@@ -190,8 +188,8 @@ Partial Public Class CGameEngine
             ' This looks up the target's thresholds among this team's starters. If a PlayerID
             ' appears in more than one slot, the last match sets iPop and iSlide, and the later
             ' loops change every matching slot.
-            For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                With Starters(iTeam, iLoop)
+            For iLoop = 1 To Teams(iTeam).NumPlayers
+                With TeamRosters(iTeam, iLoop)
                     If .PlayerID = iTarget Then
                         ' A higher Personality gives a wider boost band and a narrower drop band.
                         ' At 85, rolls 1-30 boost and rolls 80-100 drop. Below 20, rolls 1-15
@@ -219,14 +217,14 @@ Partial Public Class CGameEngine
             ' Targeted actions keep the team-wide use limits (2, 5 and 10), counted in the same
             ' per-team tally.
             If iMotivation = 1 Then
-                If MotivatesUsed(iTeam).MotivatesUsed(iMotivation) <= 2 Then
+                If Teams(iTeam).MotivatesUsed(iMotivation) <= 2 Then
                     iRating = VB.Int(Rnd() * 100) + 1
 
                     ' A targeted meeting uses the player's own bands. The drop branch also costs 2
                     ' attitude, where the team-wide drop costs 1.
                     If iRating <= iPop Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = VB.Int(.Rating_Athletic * 1.05)
                                     .Rating_Block = VB.Int(.Rating_Block * 1.05)
@@ -243,8 +241,8 @@ Partial Public Class CGameEngine
                             End With
                         Next
                     ElseIf iRating >= iSlide Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = VB.Int(.Rating_Athletic * 0.95)
                                     .Rating_Block = VB.Int(.Rating_Block * 0.95)
@@ -265,8 +263,8 @@ Partial Public Class CGameEngine
                 Else
                     ' After the second targeted meeting, the player rolls: 1-20 loses 3 attitude,
                     ' 21-60 loses 2, and 61-100 loses nothing.
-                    For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                        With Starters(iTeam, iLoop)
+                    For iLoop = 1 To Teams(iTeam).NumPlayers
+                        With TeamRosters(iTeam, iLoop)
                             If .PlayerID = iTarget Then
                                 iRating = VB.Int(Rnd() * 100) + 1
 
@@ -280,14 +278,14 @@ Partial Public Class CGameEngine
                     Next
                 End If
             ElseIf iMotivation = 2 Then
-                If MotivatesUsed(iTeam).MotivatesUsed(iMotivation) <= 5 Then
+                If Teams(iTeam).MotivatesUsed(iMotivation) <= 5 Then
                     iRating = VB.Int(Rnd() * 100) + 1
 
                     ' Run sets use iSlide + 20 as the drop threshold. With iSlide 80 only a roll
                     ' of 100 drops (1%), and with iSlide 60 rolls 80-100 drop (21%).
                     If iRating <= iPop Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = VB.Int(.Rating_Athletic * 1.03)
                                     .Rating_Block = VB.Int(.Rating_Block * 1.03)
@@ -304,8 +302,8 @@ Partial Public Class CGameEngine
                             End With
                         Next
                     ElseIf iRating >= iSlide + 20 Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = VB.Int(.Rating_Athletic * 0.97)
                                     .Rating_Block = VB.Int(.Rating_Block * 0.97)
@@ -324,8 +322,8 @@ Partial Public Class CGameEngine
                         Next
                     End If
                 Else
-                    For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                        With Starters(iTeam, iLoop)
+                    For iLoop = 1 To Teams(iTeam).NumPlayers
+                        With TeamRosters(iTeam, iLoop)
                             If .PlayerID = iTarget Then
                                 PlayerList.Item(.PlayerID).AttitudeC = PlayerList.Item(.PlayerID).AttitudeC - 1
                             End If
@@ -333,13 +331,13 @@ Partial Public Class CGameEngine
                     Next
                 End If
             ElseIf iMotivation = 3 Then
-                If MotivatesUsed(iTeam).MotivatesUsed(iMotivation) <= 10 Then
+                If Teams(iTeam).MotivatesUsed(iMotivation) <= 10 Then
                     iRating = VB.Int(Rnd() * 100) + 1
 
                     ' Practice uses iPop - 5. With iPop 15 only rolls 1-10 (10%) boost the player.
                     If iRating <= iPop - 5 Then
-                        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-                            With Starters(iTeam, iLoop)
+                        For iLoop = 1 To Teams(iTeam).NumPlayers
+                            With TeamRosters(iTeam, iLoop)
                                 If .PlayerID = iTarget Then
                                     .Rating_Athletic = VB.Int(.Rating_Athletic * 1.02)
                                     .Rating_Block = VB.Int(.Rating_Block * 1.02)
@@ -371,11 +369,11 @@ Partial Public Class CGameEngine
         ' Clamping runs once, after every change, so attitude may go below 0 in between. For
         ' example, a player at 1 who takes -2 ends at 0. Every starter on the team is clamped, not
         ' just the ones changed.
-        For iLoop = 1 To MotivatesUsed(iTeam).NumPlayers
-            If PlayerList.Item(Starters(iTeam, iLoop).PlayerID).AttitudeC < 0 Then
-                PlayerList.Item(Starters(iTeam, iLoop).PlayerID).AttitudeC = 0
-            ElseIf PlayerList.Item(Starters(iTeam, iLoop).PlayerID).AttitudeC > 100 Then
-                PlayerList.Item(Starters(iTeam, iLoop).PlayerID).AttitudeC = 100
+        For iLoop = 1 To Teams(iTeam).NumPlayers
+            If PlayerList.Item(TeamRosters(iTeam, iLoop).PlayerID).AttitudeC < 0 Then
+                PlayerList.Item(TeamRosters(iTeam, iLoop).PlayerID).AttitudeC = 0
+            ElseIf PlayerList.Item(TeamRosters(iTeam, iLoop).PlayerID).AttitudeC > 100 Then
+                PlayerList.Item(TeamRosters(iTeam, iLoop).PlayerID).AttitudeC = 100
             End If
         Next
     End Sub

@@ -5,20 +5,13 @@ Partial Public Class CGameEngine
 
 #Region "Variables"
     'tracking of actions for the teams (score, fouls, etc)
-    Private LocalRosters(,) As PlayerRoster_Structure 'players on the court
     ''' <summary>
     ''' Indexed by team 0 or 1 and court slot 1 to 5, matching LocalRosters, not by roster index.
     ''' </summary>
-    Private MinStats(,) As PlayerMinStats_Structure 'this is per minute stats
-    Private TeamStats() As TeamStats_Structure
-    Private PlayerStats(,) As PlayerRoster_Structure 'full team rosters
 
-    Private StatsTopBar As StatsTopBar_Structure 'tracks top bar
     ''' <summary>
     ''' Indexed by team and roster index, matching PlayerStats.
     ''' </summary>
-    Private TotalStats(,) As PlayerMinStats_Structure 'this is this game only stats
-    Private StatsSummary As StatsSummary_Structure 'tracks summary stats
 
     'for game screen
     Dim HomeDots() As System.Windows.Forms.PictureBox
@@ -60,121 +53,121 @@ Partial Public Class CGameEngine
 
 
         With frmTopBar
-            .labScore0.Text = CStr(StatsTopBar.ScoreHome)
-            .labScore1.Text = CStr(StatsTopBar.ScoreAway)
-            .labClock.Text = CStr(StatsTopBar.Minutes) & ":" & VB.Format(StatsTopBar.Seconds, "00")
+            .labScore0.Text = CStr(Game.ScoreHome)
+            .labScore1.Text = CStr(Game.ScoreAway)
+            .labClock.Text = CStr(Game.Minutes) & ":" & VB.Format(Game.Seconds, "00")
             ' The clamp is written back to StatsTopBar, so a negative shot clock does not survive
             ' this call.
-            If StatsTopBar.ShotClock < 0 Then StatsTopBar.ShotClock = 0
-            .labShotClock.Text = CStr(StatsTopBar.ShotClock)
-            .but30Timeout0.Text = "Timeout-30 (" & CStr(StatsTopBar.Home30sTimeOuts) & ")"
-            .but30Timeout1.Text = "Timeout-30 (" & CStr(StatsTopBar.Away30sTimeOuts) & ")"
-            .butFullTimeout0.Text = "Timeout-F (" & CStr(StatsTopBar.HomeFullTimeOuts) & ")"
-            .butFullTimeout1.Text = "Timeout-F (" & CStr(StatsTopBar.AwayFullTimeOuts) & ")"
+            If Game.ShotClock < 0 Then Game.ShotClock = 0
+            .labShotClock.Text = CStr(Game.ShotClock)
+            .but30Timeout0.Text = "Timeout-30 (" & CStr(Game.Home30sTimeOuts) & ")"
+            .but30Timeout1.Text = "Timeout-30 (" & CStr(Game.Away30sTimeOuts) & ")"
+            .butFullTimeout0.Text = "Timeout-F (" & CStr(Game.HomeFullTimeOuts) & ")"
+            .butFullTimeout1.Text = "Timeout-F (" & CStr(Game.AwayFullTimeOuts) & ")"
 
 
             ' Any Half other than 1 or 2 shows OT.
-            If StatsTopBar.Half = 1 Then
+            If Game.Half = 1 Then
                 .labQuarter.Text = "1"
-            ElseIf StatsTopBar.Half = 2 Then
+            ElseIf Game.Half = 2 Then
                 .labQuarter.Text = "2"
             Else
                 .labQuarter.Text = "OT"
             End If
-            If StatsTopBar.BonusHome = True Then
+            If Game.BonusHome = True Then
                 .imgBonus0.Visible = True
             Else
                 .imgBonus0.Visible = False
             End If
-            If StatsTopBar.BonusAway = True Then
+            If Game.BonusAway = True Then
                 .imgBonus1.Visible = True
             Else
                 .imgBonus1.Visible = False
             End If
             ' A PossessionArrow other than 0 or 1 hides both arrows.
-            If StatsTopBar.PossessionArrow = 0 Then
+            If Game.PossessionArrow = 0 Then
                 .imgArrow0.Visible = True
             Else
                 .imgArrow0.Visible = False
             End If
-            If StatsTopBar.PossessionArrow = 1 Then
+            If Game.PossessionArrow = 1 Then
                 .imgArrow1.Visible = True
             Else
                 .imgArrow1.Visible = False
             End If
 
-            .labFouls0.Text = CStr(StatsTopBar.TeamFoulsHome)
-            .labFouls1.Text = CStr(StatsTopBar.TeamFoulsAway)
+            .labFouls0.Text = CStr(Game.TeamFoulsHome)
+            .labFouls1.Text = CStr(Game.TeamFoulsAway)
 
 
         End With
 
-        If StatsTopBar.Momentum > 0 Then
+        If Game.Momentum > 0 Then
             ' The logo is loaded from disk on every refresh. A missing file makes Image.FromFile
             ' throw.
-            frmGameScreen.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath & TeamStats(0).LogoPath)
+            frmGameScreen.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
             'lets set the % for the momentum logo
-            frmGameScreen.imgMo.Width = Int(StatsTopBar.Momentum / 20 * 75)
+            frmGameScreen.imgMo.Width = Int(Game.Momentum / 20 * 75)
 
-        ElseIf StatsTopBar.Momentum < 0 Then
-            frmGameScreen.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath & TeamStats(1).LogoPath)
-            frmGameScreen.imgMo.Width = Int(StatsTopBar.Momentum * -1 / 20 * 75)
+        ElseIf Game.Momentum < 0 Then
+            frmGameScreen.picMo.Image = System.Drawing.Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
+            frmGameScreen.imgMo.Width = Int(Game.Momentum * -1 / 20 * 75)
         Else
             'no leading team, remove logo
             frmGameScreen.picMo.Image = Nothing
             ' Momentum is 0 in this branch, so the width is always 0.
-            frmGameScreen.imgMo.Width = Int(StatsTopBar.Momentum / 20 * 75)
+            frmGameScreen.imgMo.Width = Int(Game.Momentum / 20 * 75)
         End If
 
         With frmGameScreen
-            .labFouls0.Text = CStr(StatsTopBar.TeamFoulsHome)
-            .labFouls1.Text = CStr(StatsTopBar.TeamFoulsAway)
+            .labFouls0.Text = CStr(Game.TeamFoulsHome)
+            .labFouls1.Text = CStr(Game.TeamFoulsAway)
 
         End With
 
 
         ' go throug the slots of home team
-        For i = 1 To TeamStats(0).NumPlayers
+        For i = 1 To Teams(0).NumPlayers
             ' search each slot and look for the PlayerID
             For X = 1 To 5
                 ' Court slot X maps to grid row X - 1. A slot whose player matches no roster entry
                 ' keeps its icon and grid row from the last call.
-                If LocalRosters(0, X).PlayerID = PlayerStats(0, i).PlayerID Then
+                If CourtPlayers(0, X).PlayerID = TeamRosters(0, i).PlayerID Then
                     ' Dot size grows from a base of 25 at weight 145 and height 65. Example:
                     ' weight 200 gives 25 + Int(8.085) = 33 wide, and height 75 gives 25 +
                     ' Int(11.9) = 36 high. Lighter or shorter players fall below 25, since Int
                     ' rounds negatives down.
-                    HomeDots(X).Width = 25 + Int((PlayerStats(0, i).Weight - 145) * 0.147)
-                    HomeDots(X).Height = 25 + Int((PlayerStats(0, i).Height - 65) * 1.19)
+                    HomeDots(X).Width = 25 + Int((TeamRosters(0, i).Weight - 145) * 0.147)
+                    HomeDots(X).Height = 25 + Int((TeamRosters(0, i).Height - 65) * 1.19)
                     ' This places the number near the centre of the dot, offset by 9. A dot 33
                     ' wide gives Int(7.5) = 7.
                     HomeNum(X).Left = Int(HomeDots(X).Width / 2 - 9)
                     HomeNum(X).Top = Int(HomeDots(X).Height / 2 - 9)
                     With frmGameScreen
-                        .ModHomeStatsGrid.Item(0, X - 1).Value = CStr(PlayerStats(0, i).JerseyNumber)
+                        .ModHomeStatsGrid.Item(0, X - 1).Value = CStr(TeamRosters(0, i).JerseyNumber)
                         'Shorten player name for display on Mod stats.
-                        If Len(PlayerStats(0, i).FirstName & " " & PlayerStats(0, i).LastName) > 14 Then
-                            s = Trim(Mid(PlayerStats(0, i).FirstName, 1, 1)) & ". " & PlayerStats(0, i).LastName
+                        If Len(TeamRosters(0, i).FirstName & " " & TeamRosters(0, i).LastName) > 14 Then
+                            s = Trim(Mid(TeamRosters(0, i).FirstName, 1, 1)) & ". " & TeamRosters(0, i).LastName
                             .ModHomeStatsGrid.Item(1, X - 1).Value = s
                         Else
-                            .ModHomeStatsGrid.Item(1, X - 1).Value = PlayerStats(0, i).FirstName & " " & PlayerStats(0, i).LastName
+                            .ModHomeStatsGrid.Item(1, X - 1).Value = TeamRosters(0, i).FirstName & " " & TeamRosters(0, i).LastName
                         End If
-                        .ModHomeStatsGrid.Item(2, X - 1).Value = CStr(MinStats(0, X).Points)
-                        .ModHomeStatsGrid.Item(3, X - 1).Value = CStr(MinStats(0, X).Assists)
-                        .ModHomeStatsGrid.Item(4, X - 1).Value = CStr(MinStats(0, X).ORebs)
-                        .ModHomeStatsGrid.Item(5, X - 1).Value = CStr(MinStats(0, X).ORebs + MinStats(0, X).DRebs)
-                        .ModHomeStatsGrid.Item(6, X - 1).Value = CStr(MinStats(0, X).Steals)
-                        .ModHomeStatsGrid.Item(7, X - 1).Value = CStr(MinStats(0, X).Blocks)
-                        .ModHomeStatsGrid.Item(8, X - 1).Value = CStr(MinStats(0, X).Turnovers)
-                        .ModHomeStatsGrid.Item(9, X - 1).Value = CStr(MinStats(0, X).Fouls)
-                        .ModHomeStatsGrid.Item(10, X - 1).Value = CStr(Int(LocalRosters(0, X).Rating_CurrentEnergy))
-                        .ModHomeStatsGrid.Item(11, X - 1).Value = CStr(MinStats(0, X).FGM) & "-" & CStr(MinStats(0, X).FGA)
+                        .ModHomeStatsGrid.Item(2, X - 1).Value = CStr(CourtStats(0, X).Points)
+                        .ModHomeStatsGrid.Item(3, X - 1).Value = CStr(CourtStats(0, X).Assists)
+                        .ModHomeStatsGrid.Item(4, X - 1).Value = CStr(CourtStats(0, X).ORebs)
+                        .ModHomeStatsGrid.Item(5, X - 1).Value = CStr(CourtStats(0, X).ORebs + CourtStats(0, X).DRebs)
+                        .ModHomeStatsGrid.Item(6, X - 1).Value = CStr(CourtStats(0, X).Steals)
+                        .ModHomeStatsGrid.Item(7, X - 1).Value = CStr(CourtStats(0, X).Blocks)
+                        .ModHomeStatsGrid.Item(8, X - 1).Value = CStr(CourtStats(0, X).Turnovers)
+                        .ModHomeStatsGrid.Item(9, X - 1).Value = CStr(CourtStats(0, X).Fouls)
+                        .ModHomeStatsGrid.Item(10, X - 1).Value = CStr(Int(CourtPlayers(0, X).Rating_CurrentEnergy))
+                        .ModHomeStatsGrid.Item(11, X - 1).Value = CStr(CourtStats(0, X).FGM) & "-" & CStr(CourtStats(0, X).FGA)
                     End With
 
-                    HomeNum(X).Text = CStr(PlayerStats(0, i).JerseyNumber)
+                    HomeNum(X).Text = CStr(TeamRosters(0, i).JerseyNumber)
                     ' update energy icon (1 to 24)
-                    If Int(((100 - (Int((100 - LocalRosters(0, X).Rating_CurrentEnergy) * 2))) / 100) * 24) >= 0 Then
-                        HomeEne(X).Width = Int(((100 - (Int((100 - LocalRosters(0, X).Rating_CurrentEnergy) * 2))) / 100) * 24)
+                    If Int(((100 - (Int((100 - CourtPlayers(0, X).Rating_CurrentEnergy) * 2))) / 100) * 24) >= 0 Then
+                        HomeEne(X).Width = Int(((100 - (Int((100 - CourtPlayers(0, X).Rating_CurrentEnergy) * 2))) / 100) * 24)
                     Else
                         HomeEne(X).Width = 0
                     End If
@@ -184,38 +177,38 @@ Partial Public Class CGameEngine
         Next i
 
         'go thru away team slots
-        For i = 1 To TeamStats(1).NumPlayers
+        For i = 1 To Teams(1).NumPlayers
             ' search LocalRosters (the one in play) for the PlayerID
             For X = 1 To 5
-                If LocalRosters(1, X).PlayerID = PlayerStats(1, i).PlayerID Then
-                    AwayDots(X).Width = 25 + Int((PlayerStats(1, i).Weight - 145) * 0.147)
-                    AwayDots(X).Height = 25 + Int((PlayerStats(1, i).Height - 65) * 1.19)
+                If CourtPlayers(1, X).PlayerID = TeamRosters(1, i).PlayerID Then
+                    AwayDots(X).Width = 25 + Int((TeamRosters(1, i).Weight - 145) * 0.147)
+                    AwayDots(X).Height = 25 + Int((TeamRosters(1, i).Height - 65) * 1.19)
                     AwayNum(X).Left = Int(AwayDots(X).Width / 2 - 9)
                     AwayNum(X).Top = Int(AwayDots(X).Height / 2 - 9)
                     With frmGameScreen
-                        .ModAwayStatsGrid.Item(0, X - 1).Value = CStr(PlayerStats(1, i).JerseyNumber)
-                        If Len(PlayerStats(1, i).FirstName & " " & PlayerStats(1, i).LastName) > 14 Then
-                            s = Trim(Mid(PlayerStats(1, i).FirstName, 1, 1)) & ". " & PlayerStats(1, i).LastName
+                        .ModAwayStatsGrid.Item(0, X - 1).Value = CStr(TeamRosters(1, i).JerseyNumber)
+                        If Len(TeamRosters(1, i).FirstName & " " & TeamRosters(1, i).LastName) > 14 Then
+                            s = Trim(Mid(TeamRosters(1, i).FirstName, 1, 1)) & ". " & TeamRosters(1, i).LastName
                             .ModAwayStatsGrid.Item(1, X - 1).Value = s
                         Else
-                            .ModAwayStatsGrid.Item(1, X - 1).Value = PlayerStats(1, i).FirstName & " " & PlayerStats(1, i).LastName
+                            .ModAwayStatsGrid.Item(1, X - 1).Value = TeamRosters(1, i).FirstName & " " & TeamRosters(1, i).LastName
                         End If
-                        .ModAwayStatsGrid.Item(2, X - 1).Value = CStr(MinStats(1, X).Points)
-                        .ModAwayStatsGrid.Item(3, X - 1).Value = CStr(MinStats(1, X).Assists)
-                        .ModAwayStatsGrid.Item(4, X - 1).Value = CStr(MinStats(1, X).ORebs)
-                        .ModAwayStatsGrid.Item(5, X - 1).Value = CStr(MinStats(1, X).ORebs + MinStats(1, X).DRebs)
-                        .ModAwayStatsGrid.Item(6, X - 1).Value = CStr(MinStats(1, X).Steals)
-                        .ModAwayStatsGrid.Item(7, X - 1).Value = CStr(MinStats(1, X).Blocks)
-                        .ModAwayStatsGrid.Item(8, X - 1).Value = CStr(MinStats(1, X).Turnovers)
-                        .ModAwayStatsGrid.Item(9, X - 1).Value = CStr(MinStats(1, X).Fouls)
-                        .ModAwayStatsGrid.Item(10, X - 1).Value = CStr(Int(LocalRosters(1, X).Rating_CurrentEnergy))
-                        .ModAwayStatsGrid.Item(11, X - 1).Value = CStr(MinStats(1, X).FGM) & "-" & CStr(MinStats(1, X).FGA)
+                        .ModAwayStatsGrid.Item(2, X - 1).Value = CStr(CourtStats(1, X).Points)
+                        .ModAwayStatsGrid.Item(3, X - 1).Value = CStr(CourtStats(1, X).Assists)
+                        .ModAwayStatsGrid.Item(4, X - 1).Value = CStr(CourtStats(1, X).ORebs)
+                        .ModAwayStatsGrid.Item(5, X - 1).Value = CStr(CourtStats(1, X).ORebs + CourtStats(1, X).DRebs)
+                        .ModAwayStatsGrid.Item(6, X - 1).Value = CStr(CourtStats(1, X).Steals)
+                        .ModAwayStatsGrid.Item(7, X - 1).Value = CStr(CourtStats(1, X).Blocks)
+                        .ModAwayStatsGrid.Item(8, X - 1).Value = CStr(CourtStats(1, X).Turnovers)
+                        .ModAwayStatsGrid.Item(9, X - 1).Value = CStr(CourtStats(1, X).Fouls)
+                        .ModAwayStatsGrid.Item(10, X - 1).Value = CStr(Int(CourtPlayers(1, X).Rating_CurrentEnergy))
+                        .ModAwayStatsGrid.Item(11, X - 1).Value = CStr(CourtStats(1, X).FGM) & "-" & CStr(CourtStats(1, X).FGA)
                     End With
 
-                    AwayNum(X).Text = CStr(PlayerStats(1, i).JerseyNumber)
+                    AwayNum(X).Text = CStr(TeamRosters(1, i).JerseyNumber)
                     ' update energy icon (1 to 24)
-                    If Int(((100 - (Int((100 - LocalRosters(1, X).Rating_CurrentEnergy) * 2))) / 100) * 24) >= 0 Then
-                        AwayEne(X).Width = Int(((100 - (Int((100 - LocalRosters(1, X).Rating_CurrentEnergy) * 2))) / 100) * 24)
+                    If Int(((100 - (Int((100 - CourtPlayers(1, X).Rating_CurrentEnergy) * 2))) / 100) * 24) >= 0 Then
+                        AwayEne(X).Width = Int(((100 - (Int((100 - CourtPlayers(1, X).Rating_CurrentEnergy) * 2))) / 100) * 24)
                     Else
                         AwayEne(X).Width = 0
                     End If
@@ -228,61 +221,61 @@ Partial Public Class CGameEngine
         If Tournament Then
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(0, i).Rating_Defender
+                X = X + CourtPlayers(0, i).Rating_Defender
             Next i
-            TeamStats(0).TeamDefense = CShort(Int(X / 5))
+            Teams(0).TeamDefense = CShort(Int(X / 5))
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(1, i).Rating_Defender
+                X = X + CourtPlayers(1, i).Rating_Defender
             Next i
-            TeamStats(1).TeamDefense = CShort(Int(X / 5))
+            Teams(1).TeamDefense = CShort(Int(X / 5))
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(0, i).Rating_Scoring
+                X = X + CourtPlayers(0, i).Rating_Scoring
             Next i
-            TeamStats(0).TeamOffense = CShort(Int(X / 5))
+            Teams(0).TeamOffense = CShort(Int(X / 5))
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(1, i).Rating_Scoring
+                X = X + CourtPlayers(1, i).Rating_Scoring
             Next i
-            TeamStats(1).TeamOffense = CShort(Int(X / 5))
+            Teams(1).TeamOffense = CShort(Int(X / 5))
         Else
 
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(0, i).Rating_Defender
+                X = X + CourtPlayers(0, i).Rating_Defender
             Next i
-            TeamStats(0).TeamDefense = CShort(Int(X / 5))
+            Teams(0).TeamDefense = CShort(Int(X / 5))
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(1, i).Rating_Defender
+                X = X + CourtPlayers(1, i).Rating_Defender
             Next i
-            TeamStats(1).TeamDefense = CShort(Int(X / 5))
+            Teams(1).TeamDefense = CShort(Int(X / 5))
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(0, i).Rating_Scoring
+                X = X + CourtPlayers(0, i).Rating_Scoring
             Next i
-            TeamStats(0).TeamOffense = CShort(Int(X / 5))
+            Teams(0).TeamOffense = CShort(Int(X / 5))
             X = 0
             For i = 1 To 5
-                X = X + LocalRosters(1, i).Rating_Scoring
+                X = X + CourtPlayers(1, i).Rating_Scoring
             Next i
-            TeamStats(1).TeamOffense = CShort(Int(X / 5))
+            Teams(1).TeamOffense = CShort(Int(X / 5))
 
             'make sure one team is not dominant against other team.
-            If TeamStats(1).TeamOffense / TeamStats(0).TeamOffense >= 1.25 Then
+            If Teams(1).TeamOffense / Teams(0).TeamOffense >= 1.25 Then
                 'Reduce scoring for Away team to account for big difference between rosters.
-                TeamStats(1).TeamOffense = Int(TeamStats(1).TeamOffense * 0.7)
-                TeamStats(1).TeamDefense = Int(TeamStats(1).TeamDefense * 0.85)
-            ElseIf TeamStats(1).TeamOffense / TeamStats(0).TeamOffense < 0.75 Then
+                Teams(1).TeamOffense = Int(Teams(1).TeamOffense * 0.7)
+                Teams(1).TeamDefense = Int(Teams(1).TeamDefense * 0.85)
+            ElseIf Teams(1).TeamOffense / Teams(0).TeamOffense < 0.75 Then
                 ' An away side below 0.75 of the home offense keeps its plain averages. Example:
                 ' away 40 against home 60 gives 0.67.
-                TeamStats(1).TeamOffense = Int(TeamStats(1).TeamOffense * 1)
-                TeamStats(1).TeamDefense = Int(TeamStats(1).TeamDefense * 1)
+                Teams(1).TeamOffense = Int(Teams(1).TeamOffense * 1)
+                Teams(1).TeamDefense = Int(Teams(1).TeamDefense * 1)
             Else
                 ' Any ratio from 0.75 up to 1.25 scales both away ratings by 0.9.
-                TeamStats(1).TeamOffense = Int(TeamStats(1).TeamOffense * 0.9)
-                TeamStats(1).TeamDefense = Int(TeamStats(1).TeamDefense * 0.9)
+                Teams(1).TeamOffense = Int(Teams(1).TeamOffense * 0.9)
+                Teams(1).TeamDefense = Int(Teams(1).TeamDefense * 0.9)
             End If
         End If
 
@@ -295,18 +288,18 @@ Partial Public Class CGameEngine
             i = 0
 
             'lets take the stats of the player lineup
-            For E = 1 To TeamStats(X).NumPlayers
+            For E = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iBackup = 1 To 5
-                    If PlayerStats(X, E).PlayerID = LocalRosters(X, iBackup).PlayerID Then
+                    If TeamRosters(X, E).PlayerID = CourtPlayers(X, iBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iBackup).ORebs
+                        i = i + CourtStats(X, iBackup).ORebs
                     End If
                 Next iBackup
 
                 If Not Advantage Then
-                    i = i + TotalStats(X, E).ORebs
+                    i = i + BoxScores(X, E).ORebs
                 End If
             Next E
 
@@ -319,18 +312,18 @@ Partial Public Class CGameEngine
             ' offensive loop above must run first. Val reads the label text back as a number.
             i = Val(labTeamORebs(X).Text)
             'lets take the stats of the player lineup
-            For E = 1 To TeamStats(X).NumPlayers
+            For E = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iBackup = 1 To 5
-                    If PlayerStats(X, E).PlayerID = LocalRosters(X, iBackup).PlayerID Then
+                    If TeamRosters(X, E).PlayerID = CourtPlayers(X, iBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iBackup).DRebs
+                        i = i + CourtStats(X, iBackup).DRebs
                     End If
                 Next iBackup
 
                 If Advantage = False Then
-                    i = i + TotalStats(X, E).DRebs
+                    i = i + BoxScores(X, E).DRebs
                 End If
             Next E
 
@@ -341,18 +334,18 @@ Partial Public Class CGameEngine
         For X = 0 To 1
             i = 0
             'lets take the stats of the player lineup
-            For E = 1 To TeamStats(X).NumPlayers
+            For E = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iBackup = 1 To 5
-                    If PlayerStats(X, E).PlayerID = LocalRosters(X, iBackup).PlayerID Then
+                    If TeamRosters(X, E).PlayerID = CourtPlayers(X, iBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iBackup).Blocks
+                        i = i + CourtStats(X, iBackup).Blocks
                     End If
                 Next iBackup
 
                 If Advantage = False Then
-                    i = i + TotalStats(X, E).Blocks
+                    i = i + BoxScores(X, E).Blocks
                 End If
             Next E
 
@@ -363,18 +356,18 @@ Partial Public Class CGameEngine
         For X = 0 To 1
             i = 0
             'lets take the stats of the player lineup
-            For E = 1 To TeamStats(X).NumPlayers
+            For E = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iBackup = 1 To 5
-                    If PlayerStats(X, E).PlayerID = LocalRosters(X, iBackup).PlayerID Then
+                    If TeamRosters(X, E).PlayerID = CourtPlayers(X, iBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iBackup).Steals
+                        i = i + CourtStats(X, iBackup).Steals
                     End If
                 Next iBackup
 
                 If Advantage = False Then
-                    i = i + TotalStats(X, E).Steals
+                    i = i + BoxScores(X, E).Steals
                 End If
             Next E
 
@@ -385,18 +378,18 @@ Partial Public Class CGameEngine
         For X = 0 To 1
             i = 0
             'lets take the stats of the player lineup
-            For E = 1 To TeamStats(X).NumPlayers
+            For E = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iBackup = 1 To 5
-                    If PlayerStats(X, E).PlayerID = LocalRosters(X, iBackup).PlayerID Then
+                    If TeamRosters(X, E).PlayerID = CourtPlayers(X, iBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iBackup).Turnovers
+                        i = i + CourtStats(X, iBackup).Turnovers
                     End If
                 Next iBackup
 
                 If Advantage = False Then
-                    i = i + TotalStats(X, E).Turnovers
+                    i = i + BoxScores(X, E).Turnovers
                 End If
             Next E
 
@@ -410,20 +403,20 @@ Partial Public Class CGameEngine
             E = 0
 
             'lets take the stats of the player lineup
-            For iBackup = 1 To TeamStats(X).NumPlayers
+            For iBackup = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iOrigBackup = 1 To 5
-                    If PlayerStats(X, iBackup).PlayerID = LocalRosters(X, iOrigBackup).PlayerID Then
+                    If TeamRosters(X, iBackup).PlayerID = CourtPlayers(X, iOrigBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iOrigBackup).FGA
-                        E = E + MinStats(X, iOrigBackup).FGM
+                        i = i + CourtStats(X, iOrigBackup).FGA
+                        E = E + CourtStats(X, iOrigBackup).FGM
                     End If
                 Next iOrigBackup
 
                 If Advantage = False Then
-                    i = i + TotalStats(X, iBackup).FGA
-                    E = E + TotalStats(X, iBackup).FGM
+                    i = i + BoxScores(X, iBackup).FGA
+                    E = E + BoxScores(X, iBackup).FGM
                 End If
             Next iBackup
 
@@ -443,20 +436,20 @@ Partial Public Class CGameEngine
             E = 0
 
             'lets take the stats of the player lineup
-            For iBackup = 1 To TeamStats(X).NumPlayers
+            For iBackup = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iOrigBackup = 1 To 5
-                    If PlayerStats(X, iBackup).PlayerID = LocalRosters(X, iOrigBackup).PlayerID Then
+                    If TeamRosters(X, iBackup).PlayerID = CourtPlayers(X, iOrigBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iOrigBackup).FTA
-                        E = E + MinStats(X, iOrigBackup).FTM
+                        i = i + CourtStats(X, iOrigBackup).FTA
+                        E = E + CourtStats(X, iOrigBackup).FTM
                     End If
                 Next iOrigBackup
 
                 If Advantage = False Then
-                    i = i + TotalStats(X, iBackup).FTA
-                    E = E + TotalStats(X, iBackup).FTM
+                    i = i + BoxScores(X, iBackup).FTA
+                    E = E + BoxScores(X, iBackup).FTM
                 End If
             Next iBackup
 
@@ -474,20 +467,20 @@ Partial Public Class CGameEngine
             E = 0
 
             'lets take the stats of the player lineup
-            For iBackup = 1 To TeamStats(X).NumPlayers
+            For iBackup = 1 To Teams(X).NumPlayers
 
                 Advantage = False
                 For iOrigBackup = 1 To 5
-                    If PlayerStats(X, iBackup).PlayerID = LocalRosters(X, iOrigBackup).PlayerID Then
+                    If TeamRosters(X, iBackup).PlayerID = CourtPlayers(X, iOrigBackup).PlayerID Then
                         Advantage = True
-                        i = i + MinStats(X, iOrigBackup).FGA3
-                        E = E + MinStats(X, iOrigBackup).FGM3
+                        i = i + CourtStats(X, iOrigBackup).FGA3
+                        E = E + CourtStats(X, iOrigBackup).FGM3
                     End If
                 Next iOrigBackup
 
                 If Advantage = False Then
-                    i = i + TotalStats(X, iBackup).FGA3
-                    E = E + TotalStats(X, iBackup).FGM3
+                    i = i + BoxScores(X, iBackup).FGA3
+                    E = E + BoxScores(X, iBackup).FGM3
                 End If
             Next iBackup
 
@@ -504,14 +497,14 @@ Partial Public Class CGameEngine
                 .butWorkRef0.Enabled = True
                 .butYellRef0.Enabled = True
                 'lets check if we have a timeout
-                If StatsTopBar.Possession = 0 Then
-                    If StatsTopBar.HomeFullTimeOuts > 0 Then
+                If Game.Possession = 0 Then
+                    If Game.HomeFullTimeOuts > 0 Then
                         .butFullTimeout0.Enabled = True
                     Else
                         .butFullTimeout0.Enabled = False
                     End If
                     'lets check if we have a 30 sec timeout
-                    If StatsTopBar.Home30sTimeOuts > 0 Then
+                    If Game.Home30sTimeOuts > 0 Then
                         .but30Timeout0.Enabled = True
                     Else
                         .but30Timeout0.Enabled = False
@@ -531,14 +524,14 @@ Partial Public Class CGameEngine
                 .butWorkRef1.Enabled = True
                 .butYellRef1.Enabled = True
                 'lets check if we have a timeout
-                If StatsTopBar.Possession = 1 Then
-                    If StatsTopBar.AwayFullTimeOuts > 0 Then
+                If Game.Possession = 1 Then
+                    If Game.AwayFullTimeOuts > 0 Then
                         .butFullTimeout1.Enabled = True
                     Else
                         .butFullTimeout1.Enabled = False
                     End If
                     'lets check if we have a 30 sec timeout
-                    If StatsTopBar.Away30sTimeOuts > 0 Then
+                    If Game.Away30sTimeOuts > 0 Then
                         .but30Timeout1.Enabled = True
                     Else
                         .but30Timeout1.Enabled = False
@@ -569,43 +562,43 @@ Partial Public Class CGameEngine
     Private Sub UpdateStats(ByRef Value1 As Short)
         ' Points in the paint need both a ball position of 12 or more and exactly two points.
         ' Threes and single free throws from that position are not added.
-        If StatsTopBar.BallPosition >= 12 And Value1 = 2 Then
+        If Game.BallPosition >= 12 And Value1 = 2 Then
             'layup
-            TeamStats(StatsTopBar.Possession).PointsInPaint = TeamStats(StatsTopBar.Possession).PointsInPaint + Value1
+            Teams(Game.Possession).PointsInPaint = Teams(Game.Possession).PointsInPaint + Value1
             'points in paint
         End If
 
         ' While the second-chance flag is set, every point passed in is added, free throws
         ' included.
-        If StatsSummary.SecondChance = True Then
-            TeamStats(StatsTopBar.Possession).SecondChancePoints = TeamStats(StatsTopBar.Possession).SecondChancePoints + Value1
+        If PlayCall.SecondChance = True Then
+            Teams(Game.Possession).SecondChancePoints = Teams(Game.Possession).SecondChancePoints + Value1
         End If
 
-        If StatsTopBar.Possession = 0 Then
+        If Game.Possession = 0 Then
             'home team in possession
 
-            If StatsTopBar.ScoreHome > StatsTopBar.ScoreAway Then
-                If StatsTopBar.ScoreHome - StatsTopBar.ScoreAway > TeamStats(0).BiggestLead Then
-                    TeamStats(0).BiggestLead = StatsTopBar.ScoreHome - StatsTopBar.ScoreAway
+            If Game.ScoreHome > Game.ScoreAway Then
+                If Game.ScoreHome - Game.ScoreAway > Teams(0).BiggestLead Then
+                    Teams(0).BiggestLead = Game.ScoreHome - Game.ScoreAway
                 End If
                 ' The scores already include this basket, so subtracting Value1 gives the score
                 ' before it. A lead change is counted when the scorer now leads but trailed or was
                 ' tied before. Example: home trails 50-51 and scores 2 to lead 52-51; 52 - 2 = 50
                 ' is not above 51, so it counts. Going from a tie to a lead also counts.
-                If StatsTopBar.ScoreHome - Value1 <= StatsTopBar.ScoreAway Then
-                    StatsTopBar.LeadChanges = StatsTopBar.LeadChanges + 1
+                If Game.ScoreHome - Value1 <= Game.ScoreAway Then
+                    Game.LeadChanges = Game.LeadChanges + 1
                 End If
 
             End If
         Else
             'away team in possession
 
-            If StatsTopBar.ScoreAway > StatsTopBar.ScoreHome Then
-                If StatsTopBar.ScoreAway - StatsTopBar.ScoreHome > TeamStats(1).BiggestLead Then
-                    TeamStats(1).BiggestLead = StatsTopBar.ScoreAway - StatsTopBar.ScoreHome
+            If Game.ScoreAway > Game.ScoreHome Then
+                If Game.ScoreAway - Game.ScoreHome > Teams(1).BiggestLead Then
+                    Teams(1).BiggestLead = Game.ScoreAway - Game.ScoreHome
                 End If
-                If StatsTopBar.ScoreAway - Value1 <= StatsTopBar.ScoreHome Then
-                    StatsTopBar.LeadChanges = StatsTopBar.LeadChanges + 1
+                If Game.ScoreAway - Value1 <= Game.ScoreHome Then
+                    Game.LeadChanges = Game.LeadChanges + 1
                 End If
 
                 'away team is now leading (from whenever)
@@ -613,8 +606,8 @@ Partial Public Class CGameEngine
         End If
 
         ' A tie is counted after every call that leaves the score level, whichever side scored.
-        If StatsTopBar.ScoreHome = StatsTopBar.ScoreAway Then
-            StatsTopBar.Ties = StatsTopBar.Ties + 1
+        If Game.ScoreHome = Game.ScoreAway Then
+            Game.Ties = Game.Ties + 1
         End If
 
     End Sub
@@ -623,7 +616,7 @@ Partial Public Class CGameEngine
 
 #Region "timeout"
     Public Sub CheckForTimeOut()
-        If StatsTopBar.MediaTimeOut = True Then
+        If Game.MediaTimeOut = True Then
             ' The -1 is set before TimeOut runs, so it sees no calling team. The media flag is not
             ' cleared here.
             TimeOutTeam = -1 'no controlling team

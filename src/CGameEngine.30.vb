@@ -16,19 +16,19 @@ Partial Public Class CGameEngine
                 ' These sounds add crowd sounds only for the home side (Possession 0).
                 ' "homeplayer" reads PlayerWithBall, so the scoring sound must be played before
                 ' the possession or the ball handler changes.
-                If m_oPossession.Possession = 0 Then
+                If Game.Possession = 0 Then
                     Me.playSound("cheer")
                     Me.playSound("homeplayer")
                 End If
             ElseIf aSound = "layup" Then
                 PlayInGameNonLoopSound(False, "\audio\ingame\dunk.wav", aSound)
-                If m_oPossession.Possession = 0 Then
+                If Game.Possession = 0 Then
                     Me.playSound("cheer")
                     Me.playSound("homeplayer")
                 End If
             ElseIf aSound = "make" Then
                 PlayInGameNonLoopSound(False, "\audio\ingame\made1.wav", aSound)
-                If m_oPossession.Possession = 0 Then
+                If Game.Possession = 0 Then
                     Me.playSound("cheer")
                     Me.playSound("homeplayer")
                 End If
@@ -63,9 +63,9 @@ Partial Public Class CGameEngine
                         ' With the home side on offense, this plays the chant file named after the
                         ' team of m_oDefense(0) and falls back to chant1 when that file is
                         ' missing.
-                        If m_oPossession.Possession = 0 Then
-                            If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/team" & TeamList.Item(m_oDefense(0).TeamID).GetTeamAbbrev() & "chant.wav") Then
-                                PlayInGameNonLoopSound(False, "/audio/ingame/team" & TeamList.Item(m_oDefense(0).TeamID).GetTeamAbbrev() & "chant.wav", aSound)
+                        If Game.Possession = 0 Then
+                            If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/team" & TeamList.Item(Teams(0).TeamID).GetTeamAbbrev() & "chant.wav") Then
+                                PlayInGameNonLoopSound(False, "/audio/ingame/team" & TeamList.Item(Teams(0).TeamID).GetTeamAbbrev() & "chant.wav", aSound)
                             Else
                                 PlayInGameNonLoopSound(False, "\audio\ingame\chant1.wav", aSound)
                             End If
@@ -77,8 +77,8 @@ Partial Public Class CGameEngine
             ElseIf aSound = "homeplayer" Then
                 ' The file name is the ball handler's first and last names in lower case, joined
                 ' by an underscore. If no such file exists, nothing plays.
-                If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/" & LCase(m_oTeam(m_oPossession.Possession, m_oPossession.PlayerWithBall).FirstName) & "_" & LCase(m_oTeam(m_oPossession.Possession, m_oPossession.PlayerWithBall).LastName) & ".wav") Then
-                    PlayInGameNonLoopSound(False, "/audio/ingame/" & LCase(m_oTeam(m_oPossession.Possession, m_oPossession.PlayerWithBall).FirstName) & "_" & LCase(m_oTeam(m_oPossession.Possession, m_oPossession.PlayerWithBall).LastName) & ".wav", aSound)
+                If fileExists(My.Application.Info.DirectoryPath & "/audio/ingame/" & LCase(CourtPlayers(Game.Possession, Game.PlayerWithBall).FirstName) & "_" & LCase(CourtPlayers(Game.Possession, Game.PlayerWithBall).LastName) & ".wav") Then
+                    PlayInGameNonLoopSound(False, "/audio/ingame/" & LCase(CourtPlayers(Game.Possession, Game.PlayerWithBall).FirstName) & "_" & LCase(CourtPlayers(Game.Possession, Game.PlayerWithBall).LastName) & ".wav", aSound)
                 End If
             End If
         End If
@@ -87,15 +87,11 @@ Partial Public Class CGameEngine
     ''' <summary>
     ''' Indexed by side and slot. Side 0 is home, matching Possession 0 and ScoreHome.
     ''' </summary>
-    Private m_oTeam(,) As PlayerRecord
 
     ''' <summary>
     ''' One record per side, read for the offense by Possession and for the defense by Defenders.
     ''' </summary>
-    Private m_oDefense() As TeamRecord
 
-    Private m_oPossession As GameState
-    Private m_oPlayControl As PlayControl
     ''' <summary>
     ''' These control arrays are indexed by side. The label shows whichever set was picked last for
     ''' that side, offense or defense.
@@ -111,13 +107,13 @@ Partial Public Class CGameEngine
 
     Public ReadOnly Property IsEndOfGame() As Boolean
         Get
-            IsEndOfGame = m_oPossession.IsEndOfGame
+            IsEndOfGame = Game.IsEndOfGame
         End Get
     End Property
 
     Public ReadOnly Property IsStartOfGame() As Boolean
         Get
-            IsStartOfGame = m_oPossession.IsStartOfGame
+            IsStartOfGame = Game.IsStartOfGame
         End Get
     End Property
 
@@ -125,22 +121,22 @@ Partial Public Class CGameEngine
         Get
             ' Reading this property also shows the Play button and enables the timeout buttons of
             ' each human-controlled side that has timeouts left. It never hides or disables them.
-            IsDeadball = m_oPossession.IsDeadball
-            If m_oPossession.IsDeadball Then
+            IsDeadball = Game.IsDeadball
+            If Game.IsDeadball Then
                 frmTopBar.butPlay.Visible = True
                 If HomeControl = 1 Then
-                    If m_oPossession.HomeFullTimeOuts > 0 Then
+                    If Game.HomeFullTimeOuts > 0 Then
                         frmTopBar.butFullTimeout0.Enabled = True
                     End If
-                    If m_oPossession.Home30sTimeOuts > 0 Then
+                    If Game.Home30sTimeOuts > 0 Then
                         frmTopBar.but30Timeout0.Enabled = True
                     End If
                 End If
                 If VisitorControl = 1 Then
-                    If m_oPossession.AwayFullTimeOuts > 0 Then
+                    If Game.AwayFullTimeOuts > 0 Then
                         frmTopBar.butFullTimeout1.Enabled = True
                     End If
-                    If m_oPossession.Away30sTimeOuts > 0 Then
+                    If Game.Away30sTimeOuts > 0 Then
                         frmTopBar.but30Timeout1.Enabled = True
                     End If
                 End If
@@ -150,13 +146,13 @@ Partial Public Class CGameEngine
 
     Public ReadOnly Property Minutes() As Short
         Get
-            Minutes = m_oPossession.Minutes
+            Minutes = Game.Minutes
         End Get
     End Property
 
     Public ReadOnly Property Half() As Short
         Get
-            Half = m_oPossession.Half
+            Half = Game.Half
         End Get
     End Property
 
@@ -164,18 +160,18 @@ Partial Public Class CGameEngine
         ' This compares slot 5 of each team. A height gap over 6 always goes to the taller side,
         ' and a gap over 3 up to 6 gives the taller side 2 chances in 3. Within 3 the result does
         ' not add low, so it falls in 0 to high - low; with low 0 and high 1 it is a coin flip.
-        If m_oTeam(0, 5).Height - m_oTeam(1, 5).Height > 6 Then
+        If CourtPlayers(0, 5).Height - CourtPlayers(1, 5).Height > 6 Then
             GetJumpBall = 0
-        ElseIf m_oTeam(1, 5).Height - m_oTeam(0, 5).Height > 6 Then
+        ElseIf CourtPlayers(1, 5).Height - CourtPlayers(0, 5).Height > 6 Then
             GetJumpBall = 1
-        ElseIf m_oTeam(0, 5).Height - m_oTeam(1, 5).Height > 3 And m_oTeam(0, 5).Height - m_oTeam(1, 5).Height <= 6 Then
+        ElseIf CourtPlayers(0, 5).Height - CourtPlayers(1, 5).Height > 3 And CourtPlayers(0, 5).Height - CourtPlayers(1, 5).Height <= 6 Then
             GetJumpBall = CInt(Int(3 * Rnd()))
             If GetJumpBall = 2 Then
                 GetJumpBall = 1
             Else
                 GetJumpBall = 0
             End If
-        ElseIf m_oTeam(1, 5).Height - m_oTeam(0, 5).Height > 3 And m_oTeam(1, 5).Height - m_oTeam(0, 5).Height <= 6 Then
+        ElseIf CourtPlayers(1, 5).Height - CourtPlayers(0, 5).Height > 3 And CourtPlayers(1, 5).Height - CourtPlayers(0, 5).Height <= 6 Then
             GetJumpBall = CInt(Int(3 * Rnd()))
             If GetJumpBall = 2 Then
                 GetJumpBall = 0
@@ -206,46 +202,46 @@ Partial Public Class CGameEngine
         bSkip = False
         bThree = False
         'First we pick between pressure and half court
-        If (m_oPossession.BallPosition = 0) And (Not m_oPossession.IsInbounds) Then
+        If (Game.BallPosition = 0) And (Not Game.IsInbounds) Then
             ' Presses are only considered in the backcourt before the inbound. A rate of 10 always
             ' presses, 8 or more presses 75% of the time, 6 or more 50%, and 4 or more 25%. From 2
             ' up to 4 it presses only in the second half or later: with 2 or 3 minutes left when
             ' down by more than 3, or with 1 or fewer when behind at all. A rate of 1 or less
             ' never presses.
-            If Val(m_oPressureRate(m_oPossession.Defenders).Text) > 1 Then
+            If Val(m_oPressureRate(Game.Defenders).Text) > 1 Then
                 iRandom = CShort(Int((100 * Rnd()) + 1))
-                If Val(m_oPressureRate(m_oPossession.Defenders).Text) = 10 Then
+                If Val(m_oPressureRate(Game.Defenders).Text) = 10 Then
                     bPressure = True
-                ElseIf Val(m_oPressureRate(m_oPossession.Defenders).Text) >= 8 Then
+                ElseIf Val(m_oPressureRate(Game.Defenders).Text) >= 8 Then
                     If iRandom <= 75 Then
                         bPressure = True
                     End If
-                ElseIf Val(m_oPressureRate(m_oPossession.Defenders).Text) >= 6 Then
+                ElseIf Val(m_oPressureRate(Game.Defenders).Text) >= 6 Then
                     If iRandom <= 50 Then
                         bPressure = True
                     End If
-                ElseIf Val(m_oPressureRate(m_oPossession.Defenders).Text) >= 4 Then
+                ElseIf Val(m_oPressureRate(Game.Defenders).Text) >= 4 Then
                     If iRandom <= 25 Then
                         bPressure = True
                     End If
-                ElseIf Val(m_oPressureRate(m_oPossession.Defenders).Text) >= 2 Then
-                    If m_oPossession.Half >= 2 And (m_oPossession.Minutes <= 3 And m_oPossession.Minutes > 1) Then
-                        If m_oPossession.Defenders = 0 Then
-                            If m_oPossession.ScoreHome + 3 < m_oPossession.ScoreAway Then
+                ElseIf Val(m_oPressureRate(Game.Defenders).Text) >= 2 Then
+                    If Game.Half >= 2 And (Game.Minutes <= 3 And Game.Minutes > 1) Then
+                        If Game.Defenders = 0 Then
+                            If Game.ScoreHome + 3 < Game.ScoreAway Then
                                 bPressure = True
                             End If
                         Else
-                            If m_oPossession.ScoreAway + 3 < m_oPossession.ScoreHome Then
+                            If Game.ScoreAway + 3 < Game.ScoreHome Then
                                 bPressure = True
                             End If
                         End If
-                    ElseIf m_oPossession.Half >= 2 And m_oPossession.Minutes <= 1 Then
-                        If m_oPossession.Defenders = 0 Then
-                            If m_oPossession.ScoreHome < m_oPossession.ScoreAway Then
+                    ElseIf Game.Half >= 2 And Game.Minutes <= 1 Then
+                        If Game.Defenders = 0 Then
+                            If Game.ScoreHome < Game.ScoreAway Then
                                 bPressure = True
                             End If
                         Else
-                            If m_oPossession.ScoreAway < m_oPossession.ScoreHome Then
+                            If Game.ScoreAway < Game.ScoreHome Then
                                 bPressure = True
                             End If
                         End If
@@ -254,31 +250,31 @@ Partial Public Class CGameEngine
                 If bPressure Then
                     ' A press value of 11 means pick among presses 6 to 10 by the team's weights.
                     ' Any other value is used as the set directly.
-                    If m_oPressSets(m_oPossession.Defenders).SelectedValue = 11 Then
+                    If m_oPressSets(Game.Defenders).SelectedValue = 11 Then
                         bThree = True
                     Else
-                        GetDefenseSet = CShort(m_oPressSets(m_oPossession.Defenders).SelectedValue)
+                        GetDefenseSet = CShort(m_oPressSets(Game.Defenders).SelectedValue)
                     End If
                 Else
                     ' A value of 0 means pick automatically from the team's half-court weights.
-                    If m_oDefensiveSets(m_oPossession.Defenders).SelectedValue = 0 Then
+                    If m_oDefensiveSets(Game.Defenders).SelectedValue = 0 Then
                         bSkip = True
                     Else
-                        GetDefenseSet = CShort(m_oDefensiveSets(m_oPossession.Defenders).SelectedValue)
+                        GetDefenseSet = CShort(m_oDefensiveSets(Game.Defenders).SelectedValue)
                     End If
                 End If
             Else
-                If m_oDefensiveSets(m_oPossession.Defenders).SelectedValue = 0 Then
+                If m_oDefensiveSets(Game.Defenders).SelectedValue = 0 Then
                     bSkip = True
                 Else
-                    GetDefenseSet = CShort(m_oDefensiveSets(m_oPossession.Defenders).SelectedValue)
+                    GetDefenseSet = CShort(m_oDefensiveSets(Game.Defenders).SelectedValue)
                 End If
             End If
         Else
-            If m_oDefensiveSets(m_oPossession.Defenders).SelectedValue = 0 Then
+            If m_oDefensiveSets(Game.Defenders).SelectedValue = 0 Then
                 bSkip = True
             Else
-                GetDefenseSet = CShort(m_oDefensiveSets(m_oPossession.Defenders).SelectedValue)
+                GetDefenseSet = CShort(m_oDefensiveSets(Game.Defenders).SelectedValue)
             End If
         End If
 
@@ -287,15 +283,15 @@ Partial Public Class CGameEngine
             ' The previous half-court set is kept 80% of the time. A reroll is forced when there
             ' is no previous set (0) or the last one was a press (above 5), so this path never
             ' keeps a press.
-            If iDenfenseSet <= 20 Or m_oDefense(m_oPossession.Defenders).LastDefense = 0 Or m_oDefense(m_oPossession.Defenders).LastDefense > 5 Then
+            If iDenfenseSet <= 20 Or Teams(Game.Defenders).LastDefense = 0 Or Teams(Game.Defenders).LastDefense > 5 Then
                 iRandom = CShort(Int((100 * Rnd()) + 1))
                 iTotal = 0
                 For iSet = 1 To 5
                     ' The weights become running thresholds. For example, weights 40, 30, 10, 10,
                     ' 10 give 40, 70, 80, 90, 100, so a roll of 55 picks set 2. If the weights add
                     ' up to less than 100, rolls above the total fall to the Else and pick set 1.
-                    aSets(iSet) = CShort(m_oDefense(m_oPossession.Defenders).DefensiveSets(iSet) + iTotal)
-                    iTotal = CShort(iTotal + m_oDefense(m_oPossession.Defenders).DefensiveSets(iSet))
+                    aSets(iSet) = CShort(Teams(Game.Defenders).DefensiveSets(iSet) + iTotal)
+                    iTotal = CShort(iTotal + Teams(Game.Defenders).DefensiveSets(iSet))
                 Next iSet
                 If iRandom <= aSets(1) Then
                     GetDefenseSet = 1
@@ -311,7 +307,7 @@ Partial Public Class CGameEngine
                     GetDefenseSet = 1
                 End If
             Else
-                GetDefenseSet = m_oDefense(m_oPossession.Defenders).LastDefense
+                GetDefenseSet = Teams(Game.Defenders).LastDefense
             End If
         ElseIf bThree Then
             iRandom = CShort(Int((100 * Rnd()) + 1))
@@ -319,8 +315,8 @@ Partial Public Class CGameEngine
             ' This uses weights 6 to 10, which map to sets 6 to 10, and falls back to Man Press
             ' when the roll passes the total.
             For iSet = 1 To 5
-                aSets(iSet) = CShort(m_oDefense(m_oPossession.Defenders).DefensiveSets(iSet + 5) + iTotal)
-                iTotal = CShort(iTotal + m_oDefense(m_oPossession.Defenders).DefensiveSets(iSet + 5))
+                aSets(iSet) = CShort(Teams(Game.Defenders).DefensiveSets(iSet + 5) + iTotal)
+                iTotal = CShort(iTotal + Teams(Game.Defenders).DefensiveSets(iSet + 5))
             Next iSet
             If iRandom <= aSets(1) Then
                 GetDefenseSet = 6
@@ -340,18 +336,18 @@ Partial Public Class CGameEngine
             ' This forces Man Press (6) for a computer-controlled defense with IntFoul set, in the
             ' backcourt before the inbound. It runs after the pick, so it also replaces a
             ' half-court set chosen on screen.
-            If m_oDefense(m_oPossession.Defenders).IntFoul = 1 And m_oPossession.BallPosition = 0 And Not m_oPossession.IsInbounds Then
-                If m_oPossession.Defenders = 0 And HomeControl = 0 Then
+            If Teams(Game.Defenders).IntFoul = 1 And Game.BallPosition = 0 And Not Game.IsInbounds Then
+                If Game.Defenders = 0 And HomeControl = 0 Then
                     GetDefenseSet = 6
-                ElseIf m_oPossession.Defenders = 1 And VisitorControl = 0 Then
+                ElseIf Game.Defenders = 1 And VisitorControl = 0 Then
                     GetDefenseSet = 6
                 End If
             End If
         End If
         ' The set is stored after the IntFoul override, so a forced press makes the next automatic
         ' pick reroll.
-        m_oDefense(m_oPossession.Defenders).LastDefense = GetDefenseSet
-        With m_oSetLabel(m_oPossession.Defenders)
+        Teams(Game.Defenders).LastDefense = GetDefenseSet
+        With m_oSetLabel(Game.Defenders)
             If GetDefenseSet = 1 Then
                 .Text = "Man-to-Man"
             ElseIf GetDefenseSet = 2 Then
@@ -389,43 +385,43 @@ Partial Public Class CGameEngine
             ' 1 that is not a whole number from 2 to 9 reaches the last branch and uses the
             ' 0/20/80 row. Above 10 no row matches, all three weights stay 0 and every roll
             ' returns 4.
-            If Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) <= 1 Then
+            If Val(m_oHalfCourtRate(Game.Defenders).Text) <= 1 Then
                 iPressure = 80
                 iMetal = 20
                 iPlease = 0
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 2 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 2 Then
                 iPressure = 60
                 iMetal = 30
                 iPlease = 10
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 3 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 3 Then
                 iPressure = 40
                 iMetal = 40
                 iPlease = 20
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 4 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 4 Then
                 iPressure = 30
                 iMetal = 50
                 iPlease = 20
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 5 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 5 Then
                 iPressure = 25
                 iMetal = 55
                 iPlease = 20
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 6 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 6 Then
                 iPressure = 20
                 iMetal = 55
                 iPlease = 25
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 7 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 7 Then
                 iPressure = 20
                 iMetal = 40
                 iPlease = 40
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 8 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 8 Then
                 iPressure = 20
                 iMetal = 50
                 iPlease = 30
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) = 9 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) = 9 Then
                 iPressure = 10
                 iMetal = 30
                 iPlease = 60
-            ElseIf Val(m_oHalfCourtRate(m_oPossession.Defenders).Text) <= 10 Then
+            ElseIf Val(m_oHalfCourtRate(Game.Defenders).Text) <= 10 Then
                 iPressure = 0
                 iMetal = 20
                 iPlease = 80
@@ -455,61 +451,61 @@ Partial Public Class CGameEngine
             ' Each row adds up to 100 and maps rolls to paces 1 to 5, with higher rates moving
             ' weight toward 5. Pace 5 takes whatever is left over, so a value that matches no row,
             ' such as 2.5, leaves all weights at 0 and always returns 5.
-            If Val(m_oThreePointRate(m_oPossession.Possession).Text) <= 1 Then
+            If Val(m_oThreePointRate(Game.Possession).Text) <= 1 Then
                 iPlane = 60
                 iDisturb = 35
                 iPRun = 5
                 iHRun = 0
                 iMRun = 0
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 2 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 2 Then
                 iPlane = 50
                 iDisturb = 35
                 iPRun = 10
                 iHRun = 5
                 iMRun = 0
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 3 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 3 Then
                 iPlane = 40
                 iDisturb = 35
                 iPRun = 15
                 iHRun = 5
                 iMRun = 5
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 4 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 4 Then
                 iPlane = 35
                 iDisturb = 30
                 iPRun = 20
                 iHRun = 10
                 iMRun = 5
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 5 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 5 Then
                 iPlane = 25
                 iDisturb = 30
                 iPRun = 20
                 iHRun = 10
                 iMRun = 15
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 6 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 6 Then
                 iPlane = 20
                 iDisturb = 25
                 iPRun = 20
                 iHRun = 15
                 iMRun = 20
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 7 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 7 Then
                 iPlane = 15
                 iDisturb = 20
                 iPRun = 15
                 iHRun = 20
                 iMRun = 30
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 8 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 8 Then
                 iPlane = 10
                 iDisturb = 15
                 iPRun = 15
                 iHRun = 15
                 iMRun = 45
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) = 9 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) = 9 Then
                 iPlane = 5
                 iDisturb = 10
                 iPRun = 15
                 iHRun = 20
                 iMRun = 50
-            ElseIf Val(m_oThreePointRate(m_oPossession.Possession).Text) >= 10 Then
+            ElseIf Val(m_oThreePointRate(Game.Possession).Text) >= 10 Then
                 iPlane = 5
                 iDisturb = 5
                 iPRun = 10
@@ -529,13 +525,13 @@ Partial Public Class CGameEngine
                 iOffensePace = 5
             End If
             'Push the pace late when trailing by a wide margin
-            If m_oPossession.Half >= 2 And m_oPossession.Minutes < 3 Then
-                If m_oPossession.Possession = 0 Then
-                    If m_oPossession.ScoreAway - m_oPossession.ScoreHome > (m_oPossession.Minutes * 2) + 8 Then
+            If Game.Half >= 2 And Game.Minutes < 3 Then
+                If Game.Possession = 0 Then
+                    If Game.ScoreAway - Game.ScoreHome > (Game.Minutes * 2) + 8 Then
                         iOffensePace = 5
                     End If
                 Else
-                    If m_oPossession.ScoreHome - m_oPossession.ScoreAway > (m_oPossession.Minutes * 2) + 8 Then
+                    If Game.ScoreHome - Game.ScoreAway > (Game.Minutes * 2) + 8 Then
                         iOffensePace = 5
                     End If
                 End If
@@ -550,32 +546,32 @@ Partial Public Class CGameEngine
         Dim iRandom As Short
         Dim iPlay As Short = 0
         Dim iSet As Short
-        If m_oPlayControl.DefenseSet = 1 Then
+        If PlayCall.DefenseSet = 1 Then
             iRandom = CShort(Int((100 * Rnd()) + 1))
             ' Against Man-to-Man (1) the offense freelances (set 0) FreelanceRate percent of the
             ' time, and always does when ShootThrees is 1, before the set on screen is looked at.
-            If iRandom <= Val(m_oFreelanceRate(m_oPossession.Possession).Text) Or m_oDefense(m_oPossession.Possession).ShootThrees = 1 Then
+            If iRandom <= Val(m_oFreelanceRate(Game.Possession).Text) Or Teams(Game.Possession).ShootThrees = 1 Then
                 iOffenseSet = 0
-            ElseIf m_oOffensiveSets(m_oPossession.Possession).SelectedValue = 0 Then
+            ElseIf m_oOffensiveSets(Game.Possession).SelectedValue = 0 Then
                 bSkip = True
             Else
-                iOffenseSet = CShort(m_oOffensiveSets(m_oPossession.Possession).SelectedValue)
+                iOffenseSet = CShort(m_oOffensiveSets(Game.Possession).SelectedValue)
             End If
-        ElseIf m_oOffensiveSets(m_oPossession.Possession).SelectedValue = 0 Then
+        ElseIf m_oOffensiveSets(Game.Possession).SelectedValue = 0 Then
             iRandom = CShort(Int((100 * Rnd()) + 1))
-            If iRandom <= Val(m_oFreelanceRate(m_oPossession.Possession).Text) Then
+            If iRandom <= Val(m_oFreelanceRate(Game.Possession).Text) Then
                 iOffenseSet = 0
             Else
                 bSkip = True
             End If
         Else
-            iOffenseSet = CShort(m_oOffensiveSets(m_oPossession.Possession).SelectedValue)
+            iOffenseSet = CShort(m_oOffensiveSets(Game.Possession).SelectedValue)
         End If
         If bSkip Then
-            If m_oPlayControl.DefenseSet = 1 Then
+            If PlayCall.DefenseSet = 1 Then
                 iPlay = 0
                 For iSet = 1 To 7
-                    iPlay = CShort(iPlay + m_oDefense(m_oPossession.Possession).OffensiveSets(iSet))
+                    iPlay = CShort(iPlay + Teams(Game.Possession).OffensiveSets(iSet))
                 Next iSet
                 ' The roll is scaled to the weight total rather than 100. For example, weights 3
                 ' and 1 with the rest 0 give a roll of 1 to 4; 1-3 picks Motion and 4 picks Flex.
@@ -584,15 +580,15 @@ Partial Public Class CGameEngine
                 iRandom = CShort(Int((iPlay * Rnd()) + 1))
                 iPlay = 0
                 For iSet = 1 To 7
-                    iPlay = CShort(iPlay + m_oDefense(m_oPossession.Possession).OffensiveSets(iSet))
+                    iPlay = CShort(iPlay + Teams(Game.Possession).OffensiveSets(iSet))
                     If iRandom <= iPlay Then
                         iOffenseSet = iSet
                         iSet = 7
                     End If
                 Next iSet
-            ElseIf m_oPlayControl.DefenseSet = 2 Then
+            ElseIf PlayCall.DefenseSet = 2 Then
                 iOffenseSet = 9
-            ElseIf m_oPlayControl.DefenseSet = 3 Then
+            ElseIf PlayCall.DefenseSet = 3 Then
                 iOffenseSet = 8
             Else
                 iOffenseSet = 10
@@ -600,57 +596,57 @@ Partial Public Class CGameEngine
         End If
         ' For a computer-controlled offense, the zone counter replaces any set, whether chosen or
         ' freelance. Man-to-Man and presses (6 to 10) are left unchanged here.
-        If m_oPossession.Possession = 0 And HomeControl = 0 Then
-            If m_oPlayControl.DefenseSet = 2 Then
+        If Game.Possession = 0 And HomeControl = 0 Then
+            If PlayCall.DefenseSet = 2 Then
                 iOffenseSet = 9
-            ElseIf m_oPlayControl.DefenseSet = 3 Then
+            ElseIf PlayCall.DefenseSet = 3 Then
                 iOffenseSet = 8
-            ElseIf m_oPlayControl.DefenseSet = 4 Or m_oPlayControl.DefenseSet = 5 Then
+            ElseIf PlayCall.DefenseSet = 4 Or PlayCall.DefenseSet = 5 Then
                 iOffenseSet = 10
             End If
-        ElseIf m_oPossession.Possession = 1 And VisitorControl = 0 Then
-            If m_oPlayControl.DefenseSet = 2 Then
+        ElseIf Game.Possession = 1 And VisitorControl = 0 Then
+            If PlayCall.DefenseSet = 2 Then
                 iOffenseSet = 9
-            ElseIf m_oPlayControl.DefenseSet = 3 Then
+            ElseIf PlayCall.DefenseSet = 3 Then
                 iOffenseSet = 8
-            ElseIf m_oPlayControl.DefenseSet = 4 Or m_oPlayControl.DefenseSet = 5 Then
+            ElseIf PlayCall.DefenseSet = 4 Or PlayCall.DefenseSet = 5 Then
                 iOffenseSet = 10
             End If
         End If
         ' This reads the OffenseSet already stored in m_oPlayControl, not the iOffenseSet just
         ' picked.
-        If m_oPossession.PlayerWithBall > 1 And m_oPossession.IsInbounds And m_oPlayControl.OffenseSet <= 7 Then
+        If Game.PlayerWithBall > 1 And Game.IsInbounds And PlayCall.OffenseSet <= 7 Then
             iOffenseSet = 0
         End If
-        If m_oDefense(m_oPossession.Possession).PlayCalled > 0 Then
-            m_oPlayControl.SpecificPlay = True
+        If Teams(Game.Possession).PlayCalled > 0 Then
+            PlayCall.SpecificPlay = True
         Else
-            m_oPlayControl.SpecificPlay = False
+            PlayCall.SpecificPlay = False
         End If
         ' This must run before PlayCalled is cleared below. A match needs the same play and the
         ' same PlayerCalled(2) on both sides. When neither side called a play, both values are
         ' zero, so that also counts as a match if the two players agree.
-        If m_oDefense(m_oPossession.Possession).PlayCalled = m_oDefense(m_oPossession.Defenders).PlayCalled And m_oDefense(m_oPossession.Possession).PlayerCalled(2) = m_oDefense(m_oPossession.Defenders).PlayerCalled(2) Then
-            m_oPlayControl.MatchedPlay = True
+        If Teams(Game.Possession).PlayCalled = Teams(Game.Defenders).PlayCalled And Teams(Game.Possession).PlayerCalled(2) = Teams(Game.Defenders).PlayerCalled(2) Then
+            PlayCall.MatchedPlay = True
         Else
-            m_oPlayControl.MatchedPlay = False
+            PlayCall.MatchedPlay = False
         End If
         ' A called play overrides everything above and becomes 10 plus the play number, so play 1
         ' returns 11. Those values get the blank label and PlayVersion 0.
-        If m_oDefense(m_oPossession.Possession).PlayCalled > 0 Then
-            iOffenseSet = CShort(m_oDefense(m_oPossession.Possession).PlayCalled + 10)
+        If Teams(Game.Possession).PlayCalled > 0 Then
+            iOffenseSet = CShort(Teams(Game.Possession).PlayCalled + 10)
         End If
         ' Clearing both calls makes a called play last for one possession only.
-        m_oDefense(m_oPossession.Possession).PlayCalled = 0
-        m_oDefense(m_oPossession.Defenders).PlayCalled = 0
-        m_oPlayControl.PlayStage = 1
+        Teams(Game.Possession).PlayCalled = 0
+        Teams(Game.Defenders).PlayCalled = 0
+        PlayCall.PlayStage = 1
         ' Only sets 1 to 10 get a random version from 1 to 4; freelance and called plays use 0.
         If iOffenseSet > 0 And iOffenseSet <= 10 Then
-            m_oPlayControl.PlayVersion = CShort(Int((4 * Rnd()) + 1))
+            PlayCall.PlayVersion = CShort(Int((4 * Rnd()) + 1))
         Else
-            m_oPlayControl.PlayVersion = 0
+            PlayCall.PlayVersion = 0
         End If
-        With m_oSetLabel(m_oPossession.Possession)
+        With m_oSetLabel(Game.Possession)
             If iOffenseSet = 0 Then
                 .Text = "none"
             ElseIf iOffenseSet = 1 Then

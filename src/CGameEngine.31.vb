@@ -37,15 +37,15 @@ Partial Public Class CGameEngine
 
         ' Only this branch weighs ratings and court spots; every other set picks from fixed tables
         ' or lookups.
-        If gPlayCall.OffenseSet = 0 Then
+        If PlayCall.OffenseSet = 0 Then
 
             'If the offense is in passive mode, weight each possible receiver by his scoring and passing ratings
             For PlayerNumber = 1 To 5
-                If gGame.PlayerWithBall <> PlayerNumber Then
+                If Game.PlayerWithBall <> PlayerNumber Then
                     ' Scoring counts more than five times as much as passing, and the sum is
                     ' scaled down by 4. Example: scoring 80 and passing 50 give (272 + 30) / 4 =
                     ' 75.5, which is kept as 75 in a Short.
-                    PlayerRating(PlayerNumber) = Int(((gTeam(gGame.Possession, PlayerNumber).Rating_Scoring * 3.4) + (gTeam(gGame.Possession, PlayerNumber).Rating_Passing * 0.6)) / 4)
+                    PlayerRating(PlayerNumber) = Int(((CourtPlayers(Game.Possession, PlayerNumber).Rating_Scoring * 3.4) + (CourtPlayers(Game.Possession, PlayerNumber).Rating_Passing * 0.6)) / 4)
                 Else
                     ' The ball handler is weighted 0. The court adjustments below still run for
                     ' him, but any factor times 0 stays 0, so his share is always 0.
@@ -53,14 +53,14 @@ Partial Public Class CGameEngine
                 End If
 
                 'Based on offensive or defensive lineups, adjust the players' rankings for scoring possibility
-                If gPlayCall.DefenseSet = 1 Then
+                If PlayCall.DefenseSet = 1 Then
                     'If the defense is in player to player mode, adjust the rating by where the receiver stands and whether he is covered
                     For RNum = 1 To 16
                         ' Every court spot from 1 to 16 that lists this player applies its factor,
                         ' so the factors compound if he is listed at more than one spot. Each step
                         ' truncates, and small weights can lose a point: 9 * 0.95 = 8.55 becomes
                         ' 8.
-                        If gGame.OffenseLocation(RNum) = PlayerNumber Then
+                        If Game.OffenseLocation(RNum) = PlayerNumber Then
                             ' Spots 12 to 16 cut the weight by 5 percent, spots 1 to 5 raise it,
                             ' and spots 6 to 11 leave it unchanged. Example: 75 at spot 12 becomes
                             ' 71.
@@ -68,7 +68,7 @@ Partial Public Class CGameEngine
                                 PlayerRating(PlayerNumber) = Int(PlayerRating(PlayerNumber) * 0.95)
                             ElseIf RNum < 6 Then
                                 'If a player is in a 3 shot offense, make people on the perimeter twice as likely to receive a pass from the ball handler
-                                If gGamePlan(gGame.Possession).ShootThrees = 1 Then
+                                If Teams(Game.Possession).ShootThrees = 1 Then
                                     ' Example: 75 becomes 150 here, and 165 if his spot is also
                                     ' open below.
                                     PlayerRating(PlayerNumber) = Int(PlayerRating(PlayerNumber) * 2)
@@ -78,7 +78,7 @@ Partial Public Class CGameEngine
                             End If
 
                             'If an offensive player is not being covered, they will be more likely to receive a pass
-                            If gGame.DefenseLocation(RNum) = 0 Then
+                            If Game.DefenseLocation(RNum) = 0 Then
                                 ' The open-man bonus applies after the spot factor and only
                                 ' against player to player defense. A spot counts as open when its
                                 ' DefenseLocation entry is 0. Example: 75 at spot 3 without a
@@ -92,12 +92,12 @@ Partial Public Class CGameEngine
                     ' percent, perimeter spots gain 15 percent (or 105 percent with a three-point
                     ' plan), and there is no open-man bonus. Example: 75 at spot 14 becomes 60.
                     For RNum = 1 To 16
-                        If gGame.OffenseLocation(RNum) = PlayerNumber Then
+                        If Game.OffenseLocation(RNum) = PlayerNumber Then
                             If RNum >= 12 Then
                                 PlayerRating(PlayerNumber) = Int(PlayerRating(PlayerNumber) * 0.8)
                             ElseIf RNum < 6 Then
                                 'If a player is in a 3 shot offense, make people on the perimeter twice as likely to receive a pass
-                                If gGamePlan(gGame.Possession).ShootThrees = 1 Then
+                                If Teams(Game.Possession).ShootThrees = 1 Then
                                     PlayerRating(PlayerNumber) = Int(PlayerRating(PlayerNumber) * 2.05)
                                 Else
                                     PlayerRating(PlayerNumber) = Int(PlayerRating(PlayerNumber) * 1.15)
@@ -145,7 +145,7 @@ Partial Public Class CGameEngine
             End If
 
             'Make sure the player doesn't pass to himself!
-            If GetPassOption = gGame.PlayerWithBall Then
+            If GetPassOption = Game.PlayerWithBall Then
                 ' Because the ball handler's band is empty, this fires only when player 5 holds
                 ' the ball and the pick landed in the Else above; the leftover then goes to player
                 ' 4. The branch for player 1 keeps the result inside 1 to 5.
@@ -156,51 +156,51 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 1 Then
+        ElseIf PlayCall.OffenseSet = 1 Then
             'Check Playcalls for read plays
             'For these plays, determine who receives the pass based on the player with the ball and the 'play variation'
-            If gPlayCall.PlayVersion = 1 Then
+            If PlayCall.PlayVersion = 1 Then
                 ' Read plays ignore MakeSafer, and each stage names one fixed receiver. Stages
                 ' other than 1 to 3 and versions other than 1 to 4 leave the result at 0.
-                If gPlayCall.PlayStage = 1 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
                 End If
-            ElseIf gPlayCall.PlayVersion = 2 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 2 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
                 End If
-            ElseIf gPlayCall.PlayVersion = 3 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 4
                 End If
-            ElseIf gPlayCall.PlayVersion = 4 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 4 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 4
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 2 Then
+        ElseIf PlayCall.OffenseSet = 2 Then
             'Check Playcalls for pin down plays
-            If gPlayCall.PlayVersion = 1 Then
-                If gPlayCall.PlayStage = 1 Then
+            If PlayCall.PlayVersion = 1 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     ' When a safer pass is wanted, the alternate receiver is taken and
                     ' MadeRightPass is set. The flag reaches gPlayCall only through the check
                     ' after all branches. Stage 1 has no alternate in any pin down version.
@@ -210,21 +210,21 @@ Partial Public Class CGameEngine
                     Else
                         GetPassOption = 4
                     End If
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 1
                         MadeRightPass = True
                     Else
                         GetPassOption = 3
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                         MadeRightPass = True
@@ -233,31 +233,31 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 2 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 2 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
                     Else
                         GetPassOption = 3
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 1
                         MadeRightPass = True
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
@@ -266,26 +266,26 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 3 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     If MakeSafer = True Then
                         GetPassOption = 1
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
                     Else
                         GetPassOption = 4
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
@@ -295,26 +295,26 @@ Partial Public Class CGameEngine
                 End If
 
 
-            ElseIf gPlayCall.PlayVersion = 4 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 4 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     If MakeSafer = True Then
                         GetPassOption = 1
                         MadeRightPass = True
                     Else
                         GetPassOption = 4
                     End If
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
                     Else
                         GetPassOption = 3
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
@@ -324,15 +324,15 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 3 Then
+        ElseIf PlayCall.OffenseSet = 3 Then
             'Check Playcalls for Curl screens (although Curl Away plays work a little differently than the other ones
             'With Curl plays, the safest choice is the pass to the screener and then curl
-            If gPlayCall.PlayVersion = 1 Then
-                If gPlayCall.PlayStage = 1 Then
+            If PlayCall.PlayVersion = 1 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     ' Curl plays offer a safer alternate only at stages 3 and 4; the other stages
                     ' are fixed.
                     If MakeSafer = True Then
@@ -341,53 +341,53 @@ Partial Public Class CGameEngine
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 1
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 3
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 2 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 2 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 1
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 2
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 3 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         ' A draw of 1 to 100 at or below 50 splits the safer pass evenly between
                         ' two receivers. Either pick still counts as the safer pass for
@@ -404,19 +404,19 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 4 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 4 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -431,17 +431,17 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 4 Then
+        ElseIf PlayCall.OffenseSet = 4 Then
             'Check for fist screen plays
-            If gPlayCall.PlayVersion = 1 Or gPlayCall.PlayVersion = 3 Then
+            If PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 3 Then
                 ' Versions 1 and 3 share this five-stage table, and versions 2 and 4 share a
                 ' six-stage one. Every safer alternate in fist screen plays is an even random
                 ' split.
-                If gPlayCall.PlayStage = 1 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -453,9 +453,9 @@ Partial Public Class CGameEngine
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -468,10 +468,10 @@ Partial Public Class CGameEngine
                         GetPassOption = 3
                     End If
                 End If
-            ElseIf gPlayCall.PlayVersion = 2 Or gPlayCall.PlayVersion = 4 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 2 Or PlayCall.PlayVersion = 4 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -483,9 +483,9 @@ Partial Public Class CGameEngine
                     Else
                         GetPassOption = 1
                     End If
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -497,9 +497,9 @@ Partial Public Class CGameEngine
                     Else
                         GetPassOption = 4
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 1
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -514,31 +514,31 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 5 Then
+        ElseIf PlayCall.OffenseSet = 5 Then
             'Check Playcalls for New Zeeland style plays
-            If gPlayCall.PlayVersion = 1 Then
+            If PlayCall.PlayVersion = 1 Then
                 ' Versions 1 and 2 run to stage 6, and versions 3 and 4 run to stage 7.
-                If gPlayCall.PlayStage = 1 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
                     Else
                         GetPassOption = 1
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
@@ -547,28 +547,28 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 2 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 2 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 1
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 3
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
@@ -577,12 +577,12 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 3 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -594,23 +594,23 @@ Partial Public Class CGameEngine
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 7 Then
+                ElseIf PlayCall.PlayStage = 7 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -624,12 +624,12 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 4 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 4 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -641,23 +641,23 @@ Partial Public Class CGameEngine
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 7 Then
+                ElseIf PlayCall.PlayStage = 7 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -673,127 +673,127 @@ Partial Public Class CGameEngine
 
             End If
 
-        ElseIf gPlayCall.OffenseSet = 6 Then
+        ElseIf PlayCall.OffenseSet = 6 Then
             'Check Playcalls for Box away plays
-            If gPlayCall.PlayVersion = 1 Then
+            If PlayCall.PlayVersion = 1 Then
                 ' Box away plays offer a safer alternate only at stage 5, or at stages 4 and 5 for
                 ' versions 3 and 4. Stage 6 always goes to player 1.
-                If gPlayCall.PlayStage = 1 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                         MadeRightPass = True
                     Else
                         GetPassOption = 4
                     End If
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     GetPassOption = 1
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 2 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 2 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     GetPassOption = 1
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 3 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 3
                     End If
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     GetPassOption = 1
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 4 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 4 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                         MadeRightPass = True
                     Else
                         GetPassOption = 4
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                         MadeRightPass = True
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     GetPassOption = 1
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 7 Then
+        ElseIf PlayCall.OffenseSet = 7 Then
             'Check Playcalls for Box screen plays
-            If gPlayCall.PlayVersion = 1 Then
+            If PlayCall.PlayVersion = 1 Then
                 ' Box screen plays offer safer alternates only at even stages: 2, 4 and 6 for
                 ' versions 1 and 2, and 4 and 6 for versions 3 and 4.
-                If gPlayCall.PlayStage = 1 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
                     Else
                         GetPassOption = 4
                     End If
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 2
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
@@ -802,28 +802,28 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 2 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 2 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 5
                     End If
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 1
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
                     Else
                         GetPassOption = 3
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                         MadeRightPass = True
@@ -832,23 +832,23 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 3 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 3
                         MadeRightPass = True
                     Else
                         GetPassOption = 1
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 1
                         MadeRightPass = True
@@ -857,23 +857,23 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 4 Then
-                If gPlayCall.PlayStage = 1 Then
+            ElseIf PlayCall.PlayVersion = 4 Then
+                If PlayCall.PlayStage = 1 Then
                     GetPassOption = 4
-                ElseIf gPlayCall.PlayStage = 2 Then
+                ElseIf PlayCall.PlayStage = 2 Then
                     GetPassOption = 2
-                ElseIf gPlayCall.PlayStage = 3 Then
+                ElseIf PlayCall.PlayStage = 3 Then
                     GetPassOption = 5
-                ElseIf gPlayCall.PlayStage = 4 Then
+                ElseIf PlayCall.PlayStage = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                         MadeRightPass = True
                     Else
                         GetPassOption = 1
                     End If
-                ElseIf gPlayCall.PlayStage = 5 Then
+                ElseIf PlayCall.PlayStage = 5 Then
                     GetPassOption = 3
-                ElseIf gPlayCall.PlayStage = 6 Then
+                ElseIf PlayCall.PlayStage = 6 Then
                     If MakeSafer = True Then
                         GetPassOption = 1
                         MadeRightPass = True
@@ -883,13 +883,13 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 8 Then
+        ElseIf PlayCall.OffenseSet = 8 Then
             'Check Playcalls for Chin plays
-            If gPlayCall.PlayVersion = 1 Or gPlayCall.PlayVersion = 2 Then
+            If PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 2 Then
                 ' Chin plays choose by the ball handler's slot rather than the stage, and never
                 ' set MadeRightPass. Versions 1 and 2 share this table. A PlayerWithBall outside 1
                 ' to 5 leaves the result at 0.
-                If gGame.PlayerWithBall = 1 Then
+                If Game.PlayerWithBall = 1 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -901,7 +901,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 2 Then
+                ElseIf Game.PlayerWithBall = 2 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -909,13 +909,13 @@ Partial Public Class CGameEngine
                         Else
                             GetPassOption = 5
                         End If
-                    ElseIf gGame.BallPosition = 4 Or gGame.BallPosition = 8 Then
+                    ElseIf Game.BallPosition = 4 Or Game.BallPosition = 8 Then
                         GetPassOption = 1
                     Else
                         GetPassOption = 3
                     End If
 
-                ElseIf gGame.PlayerWithBall = 3 Then
+                ElseIf Game.PlayerWithBall = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                     Else
@@ -927,10 +927,10 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 4 Then
+                ElseIf Game.PlayerWithBall = 4 Then
                     ' From ball position 11 the safer pass goes to player 1; from anywhere else it
                     ' goes to player 3.
-                    If gGame.BallPosition = 11 Then
+                    If Game.BallPosition = 11 Then
                         If MakeSafer = True Then
                             GetPassOption = 1
                         Else
@@ -954,8 +954,8 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 5 Then
-                    If gGame.BallPosition = 10 Then
+                ElseIf Game.PlayerWithBall = 5 Then
+                    If Game.BallPosition = 10 Then
                         If MakeSafer = True Then
                             GetPassOption = 3
                         Else
@@ -980,8 +980,8 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 3 Or gPlayCall.PlayVersion = 4 Then
-                If gGame.PlayerWithBall = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Or PlayCall.PlayVersion = 4 Then
+                If Game.PlayerWithBall = 1 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -993,7 +993,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 2 Then
+                ElseIf Game.PlayerWithBall = 2 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1005,7 +1005,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 3 Then
+                ElseIf Game.PlayerWithBall = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1018,7 +1018,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 4 Then
+                ElseIf Game.PlayerWithBall = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1030,7 +1030,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 5 Then
+                ElseIf Game.PlayerWithBall = 5 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
@@ -1049,10 +1049,10 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 9 Then
+        ElseIf PlayCall.OffenseSet = 9 Then
             'Check Playcalls for Screen Flare Plays
-            If gPlayCall.PlayVersion = 1 Or gPlayCall.PlayVersion = 2 Then
-                If gGame.PlayerWithBall = 1 Then
+            If PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 2 Then
+                If Game.PlayerWithBall = 1 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1064,13 +1064,13 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 2 Then
+                ElseIf Game.PlayerWithBall = 2 Then
                     ' When a safer pass is wanted it goes to player 5. Otherwise, from ball
                     ' position 2 the pass splits evenly between players 1 and 4, and from anywhere
                     ' else it always goes to player 1.
                     If MakeSafer = True Then
                         GetPassOption = 5
-                    ElseIf gGame.BallPosition = 2 Then
+                    ElseIf Game.BallPosition = 2 Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
                             GetPassOption = 1
@@ -1081,10 +1081,10 @@ Partial Public Class CGameEngine
                         GetPassOption = 1
                     End If
 
-                ElseIf gGame.PlayerWithBall = 3 Then
+                ElseIf Game.PlayerWithBall = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
-                    ElseIf gGame.BallPosition = 3 Then
+                    ElseIf Game.BallPosition = 3 Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 50 Then
                             GetPassOption = 1
@@ -1095,10 +1095,10 @@ Partial Public Class CGameEngine
                         GetPassOption = 1
                     End If
 
-                ElseIf gGame.PlayerWithBall = 4 Then
+                ElseIf Game.PlayerWithBall = 4 Then
                     ' From ball position 4 or 8 the risky pass goes to player 2 on 85 draws in 100
                     ' and to player 1 otherwise. From anywhere else, player 3 takes the 85.
-                    If gGame.BallPosition = 4 Or gGame.BallPosition = 8 Then
+                    If Game.BallPosition = 4 Or Game.BallPosition = 8 Then
                         If MakeSafer = True Then
                             RNum = Int(Rnd() * 100) + 1
                             If RNum <= 50 Then
@@ -1132,11 +1132,11 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 5 Then
+                ElseIf Game.PlayerWithBall = 5 Then
                     ' At ball position 14 the only safer receiver is player 4. Elsewhere the safer
                     ' pass goes to player 3, and the risky split depends on whether the ball is at
                     ' position 12, 13 or anywhere else.
-                    If gGame.BallPosition = 14 Then
+                    If Game.BallPosition = 14 Then
                         If MakeSafer = True Then
                             GetPassOption = 4
                         Else
@@ -1155,7 +1155,7 @@ Partial Public Class CGameEngine
                     Else
                         If MakeSafer = True Then
                             GetPassOption = 3
-                        ElseIf gGame.BallPosition = 12 Then
+                        ElseIf Game.BallPosition = 12 Then
                             RNum = Int(Rnd() * 100) + 1
                             If RNum <= 40 Then
                                 GetPassOption = 2
@@ -1164,7 +1164,7 @@ Partial Public Class CGameEngine
                             Else
                                 GetPassOption = 1
                             End If
-                        ElseIf gGame.BallPosition = 13 Then
+                        ElseIf Game.BallPosition = 13 Then
                             RNum = Int(Rnd() * 100) + 1
                             If RNum <= 40 Then
                                 GetPassOption = 3
@@ -1190,8 +1190,8 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-            ElseIf gPlayCall.PlayVersion = 3 Or gPlayCall.PlayVersion = 4 Then
-                If gGame.PlayerWithBall = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Or PlayCall.PlayVersion = 4 Then
+                If Game.PlayerWithBall = 1 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1203,7 +1203,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 2 Then
+                ElseIf Game.PlayerWithBall = 2 Then
                     ' 80 of 100 safer draws go to player 3 and the rest to player 5.
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
@@ -1216,7 +1216,7 @@ Partial Public Class CGameEngine
                         GetPassOption = 1
                     End If
 
-                ElseIf gGame.PlayerWithBall = 3 Then
+                ElseIf Game.PlayerWithBall = 3 Then
                     If MakeSafer = True Then
                         RNum = Int(Rnd() * 100) + 1
                         If RNum <= 80 Then
@@ -1228,7 +1228,7 @@ Partial Public Class CGameEngine
                         GetPassOption = 1
                     End If
 
-                ElseIf gGame.PlayerWithBall = 4 Then
+                ElseIf Game.PlayerWithBall = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 2
                     Else
@@ -1240,8 +1240,8 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 5 Then
-                    If gGame.BallPosition = 14 Then
+                ElseIf Game.PlayerWithBall = 5 Then
+                    If Game.BallPosition = 14 Then
                         If MakeSafer = True Then
                             GetPassOption = 4
                         Else
@@ -1270,10 +1270,10 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 10 Then
+        ElseIf PlayCall.OffenseSet = 10 Then
             'Check Playcalls for "Slot to Post Pick Plays
-            If gPlayCall.PlayVersion = 1 Or gPlayCall.PlayVersion = 2 Then
-                If gGame.PlayerWithBall = 1 Then
+            If PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 2 Then
+                If Game.PlayerWithBall = 1 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1285,10 +1285,10 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 2 Then
+                ElseIf Game.PlayerWithBall = 2 Then
                     ' At ball position 4 or 8 the safer pass goes to player 4 and the risky one to
                     ' player 1. Elsewhere they go to players 5 and 3.
-                    If gGame.BallPosition = 4 Or gGame.BallPosition = 8 Then
+                    If Game.BallPosition = 4 Or Game.BallPosition = 8 Then
                         If MakeSafer = True Then
                             GetPassOption = 4
                         Else
@@ -1302,7 +1302,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 3 Then
+                ElseIf Game.PlayerWithBall = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                     Else
@@ -1314,7 +1314,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 4 Then
+                ElseIf Game.PlayerWithBall = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1326,7 +1326,7 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 5 Then
+                ElseIf Game.PlayerWithBall = 5 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                     Else
@@ -1338,9 +1338,9 @@ Partial Public Class CGameEngine
                         End If
                     End If
                 End If
-            ElseIf gPlayCall.PlayVersion = 3 Or gPlayCall.PlayVersion = 4 Then
-                If gGame.PlayerWithBall = 1 Then
-                    If gGame.BallPosition = 1 Then
+            ElseIf PlayCall.PlayVersion = 3 Or PlayCall.PlayVersion = 4 Then
+                If Game.PlayerWithBall = 1 Then
+                    If Game.BallPosition = 1 Then
                         If MakeSafer = True Then
                             GetPassOption = 5
                         Else
@@ -1351,13 +1351,13 @@ Partial Public Class CGameEngine
                                 GetPassOption = 3
                             End If
                         End If
-                    ElseIf gGame.BallPosition = 4 Then
+                    ElseIf Game.BallPosition = 4 Then
                         If MakeSafer = True Then
                             GetPassOption = 5
                         Else
                             GetPassOption = 2
                         End If
-                    ElseIf gGame.BallPosition = 5 Then
+                    ElseIf Game.BallPosition = 5 Then
                         If MakeSafer = True Then
                             GetPassOption = 4
                         Else
@@ -1378,21 +1378,21 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 2 Then
+                ElseIf Game.PlayerWithBall = 2 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
                         GetPassOption = 1
                     End If
 
-                ElseIf gGame.PlayerWithBall = 3 Then
+                ElseIf Game.PlayerWithBall = 3 Then
                     If MakeSafer = True Then
                         GetPassOption = 4
                     Else
                         GetPassOption = 1
                     End If
 
-                ElseIf gGame.PlayerWithBall = 4 Then
+                ElseIf Game.PlayerWithBall = 4 Then
                     If MakeSafer = True Then
                         GetPassOption = 5
                     Else
@@ -1404,8 +1404,8 @@ Partial Public Class CGameEngine
                         End If
                     End If
 
-                ElseIf gGame.PlayerWithBall = 5 Then
-                    If gGame.BallPosition = 14 Then
+                ElseIf Game.PlayerWithBall = 5 Then
+                    If Game.BallPosition = 14 Then
                         If MakeSafer = True Then
                             GetPassOption = 4
                         Else
@@ -1433,36 +1433,36 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-        ElseIf gPlayCall.OffenseSet = 11 Then
+        ElseIf PlayCall.OffenseSet = 11 Then
             'Check for 2-3 Zone if player that can receive pass from slot is covered
             For PlayerNumber = 1 To 5
                 ' The loop keeps scanning after a match, so if more than one slot carries the
                 ' called PlayerID, the last one wins. If none matches, the result stays 0. The
                 ' same lookup serves all three zone sets.
-                If gTeam(gGame.Possession, PlayerNumber).PlayerID = gGamePlan(gGame.Possession).PlayerCalled(2) Then
+                If CourtPlayers(Game.Possession, PlayerNumber).PlayerID = Teams(Game.Possession).PlayerCalled(2) Then
                     GetPassOption = PlayerNumber
                 End If
             Next PlayerNumber
 
-        ElseIf gPlayCall.OffenseSet = 12 Then
+        ElseIf PlayCall.OffenseSet = 12 Then
             'Check for 3-2 Zone if player that can receive pass from slot is covered
             For PlayerNumber = 1 To 5
-                If gTeam(gGame.Possession, PlayerNumber).PlayerID = gGamePlan(gGame.Possession).PlayerCalled(2) Then
+                If CourtPlayers(Game.Possession, PlayerNumber).PlayerID = Teams(Game.Possession).PlayerCalled(2) Then
                     GetPassOption = PlayerNumber
                 End If
             Next PlayerNumber
 
-        ElseIf gPlayCall.OffenseSet = 13 Then
+        ElseIf PlayCall.OffenseSet = 13 Then
             'Check for 1-3-1 Zone if player that can receive pass from slot is covered
             For PlayerNumber = 1 To 5
-                If gTeam(gGame.Possession, PlayerNumber).PlayerID = gGamePlan(gGame.Possession).PlayerCalled(2) Then
+                If CourtPlayers(Game.Possession, PlayerNumber).PlayerID = Teams(Game.Possession).PlayerCalled(2) Then
                     GetPassOption = PlayerNumber
                 End If
             Next PlayerNumber
 
-        ElseIf gPlayCall.OffenseSet > 13 Then
+        ElseIf PlayCall.OffenseSet > 13 Then
             'Get 'Made it Up' play's get target instructions
-            GetPassOption = PlayList.Item(gGamePlan(gGame.Possession).PlayIDs(gPlayCall.OffenseSet - 13)).GetTarget(gPlayCall.PlayStage)
+            GetPassOption = PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetTarget(PlayCall.PlayStage)
         End If
 
         ' This must stay above the reroll below, because the reroll overwrites the local
@@ -1470,10 +1470,10 @@ Partial Public Class CGameEngine
         ' a table entry in sets 2 to 7. Set 0, the read plays of set 1, Chin, Screen Flare, Slot
         ' to Post, zone and custom plays never raise it, even when MakeSafer is True. This line
         ' only ever sets True and never clears it.
-        If MakeSafer = True And MadeRightPass = True And gPlayCall.OffenseSet <= 7 Then gPlayCall.MadeRightPass = True
+        If MakeSafer = True And MadeRightPass = True And PlayCall.OffenseSet <= 7 Then PlayCall.MadeRightPass = True
 
         'If the player picked to pass to themselves, force the game to pick another player to pass to
-        If GetPassOption = gGame.PlayerWithBall Then
+        If GetPassOption = Game.PlayerWithBall Then
             ' MadeRightPass is reused here as this loop's exit flag, so its earlier meaning is
             ' lost from this point on. When no table entry matched, GetPassOption is still 0, so
             ' this block is skipped and 0 is returned. If PlayerWithBall is outside 1 to 5, the
@@ -1484,7 +1484,7 @@ Partial Public Class CGameEngine
                 ' tables. A draw hits the ball handler one time in five, so the loop takes 1.25
                 ' tries on average.
                 GetPassOption = Int(Rnd() * 5) + 1
-                If GetPassOption <> gGame.PlayerWithBall Then MadeRightPass = True
+                If GetPassOption <> Game.PlayerWithBall Then MadeRightPass = True
             Loop
         End If
 

@@ -2,12 +2,7 @@ Partial Public Class CGameEngine
 
     Private rX1 As Int16 'Defense X Location
     Private rX2 As Int16 'Defense X Location2
-    Private rTeamStats(,) As PlayerRatings
-    Private rTeamOTot() As TeamRatings
-    Private rTeamDTot(,) As PlayerRatings
-    Private rBallPosition As BallPositionData
 
-    Private rSkill As SkillData
 
     ''' <summary>
     ''' Picks the outlet receiver (slot 1 to 5) on the team in possession. Only players with passing
@@ -36,9 +31,9 @@ Partial Public Class CGameEngine
         For i = 1 To 5
 
             ' Both conditions must hold: passing 30 or more and handling strictly above 50.
-            If rTeamStats(rBallPosition.Possession, i).Rating_Passing >= 30 And rTeamStats(rBallPosition.Possession, i).Rating_Handling > 50 Then
+            If CourtPlayers(Game.Possession, i).Rating_Passing >= 30 And CourtPlayers(Game.Possession, i).Rating_Handling > 50 Then
                 BadRebound = True
-                rMatchChance(i) = rTeamStats(rBallPosition.Possession, i).Rating_Passing
+                rMatchChance(i) = CourtPlayers(Game.Possession, i).Rating_Passing
                 tot = tot + rMatchChance(i)
             End If
         Next
@@ -95,7 +90,7 @@ Partial Public Class CGameEngine
         Dim ShotChance As Int16
 
         ' The time used is taken from the shot clock before anything else runs.
-        rBallPosition.SecondsOff = rBallPosition.ShotClock
+        Game.SecondsOff = Game.ShotClock
 
         ShootingPercentage = 0
         rand2 = 0
@@ -103,17 +98,17 @@ Partial Public Class CGameEngine
         ' Base rating by spot: 1-5 three-point, 6-11 and 14 jump shot, 12, 13 and 15 inside, 16
         ' dunk if the shooter prefers dunking and inside otherwise. Any spot above 16 leaves the
         ' rating at 0.
-        If rBallPosition.BallPosition <= 5 Then
-            ShootingPercentage = rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_3PT
-        ElseIf rBallPosition.BallPosition < 12 Or rBallPosition.BallPosition = 14 Then
-            ShootingPercentage = rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_FGJ
-        ElseIf rBallPosition.BallPosition < 16 Then
-            ShootingPercentage = rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_FGI
-        ElseIf rBallPosition.BallPosition = 16 Then
-            If rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_PrefDunk > 0 Then
-                ShootingPercentage = rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_FGD
+        If Game.BallPosition <= 5 Then
+            ShootingPercentage = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_3PT
+        ElseIf Game.BallPosition < 12 Or Game.BallPosition = 14 Then
+            ShootingPercentage = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_FGJ
+        ElseIf Game.BallPosition < 16 Then
+            ShootingPercentage = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_FGI
+        ElseIf Game.BallPosition = 16 Then
+            If CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefDunk > 0 Then
+                ShootingPercentage = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_FGD
             Else
-                ShootingPercentage = rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_FGI
+                ShootingPercentage = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_FGI
             End If
         End If
 
@@ -125,83 +120,83 @@ Partial Public Class CGameEngine
         ' Blowout: the defending side trails by 20 or more. A weaker team defense gives the
         ' shooter a bonus and never a penalty. Example: rating 47 against defense 42 gives Int(47
         ' * 1.1) = 51.
-        If rBallPosition.Defenders = 0 And rBallPosition.ScoreHome - rBallPosition.ScoreAway >= 20 Then
-            If rTeamOTot(rBallPosition.Defenders).TeamDefense >= 50 Then
+        If Game.Defenders = 0 And Game.ScoreHome - Game.ScoreAway >= 20 Then
+            If Teams(Game.Defenders).TeamDefense >= 50 Then
                 ShootingPercentage = Int(ShootingPercentage * 1)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 45 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 45 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.05)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 40 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 40 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.1)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 30 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 30 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.15)
             Else
                 ShootingPercentage = Int(ShootingPercentage * 1.2)
             End If
 
-        ElseIf rBallPosition.Defenders = 1 And rBallPosition.ScoreAway - rBallPosition.ScoreHome >= 20 Then
+        ElseIf Game.Defenders = 1 And Game.ScoreAway - Game.ScoreHome >= 20 Then
 
-            If rTeamOTot(rBallPosition.Defenders).TeamDefense >= 50 Then
+            If Teams(Game.Defenders).TeamDefense >= 50 Then
                 ShootingPercentage = Int(ShootingPercentage * 1)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 45 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 45 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.05)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 40 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 40 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.1)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 30 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 30 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.15)
             Else
                 ShootingPercentage = Int(ShootingPercentage * 1.2)
             End If
 
-        ElseIf rTeamOTot(rBallPosition.Possession).TeamOffense / rTeamOTot(rBallPosition.Defenders).TeamOffense >= 1.25 Then
+        ElseIf Teams(Game.Possession).TeamOffense / Teams(Game.Defenders).TeamOffense >= 1.25 Then
 
             ' The offense holds at least a 1.25 edge in the TeamOffense ratio, for example 60 /
             ' 48. A strong defense still takes off up to 5%.
-            If rTeamOTot(rBallPosition.Defenders).TeamDefense >= 50 Then
+            If Teams(Game.Defenders).TeamDefense >= 50 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.95)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 45 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 45 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.97)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 40 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 40 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.99)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 30 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 30 Then
                 ShootingPercentage = Int(ShootingPercentage * 1)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 25 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 25 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.01)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 20 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 20 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.03)
             Else
                 ShootingPercentage = Int(ShootingPercentage * 1.05)
             End If
 
-        ElseIf rTeamOTot(rBallPosition.Possession).TeamOffense / rTeamOTot(rBallPosition.Defenders).TeamOffense < 0.55 Then
+        ElseIf Teams(Game.Possession).TeamOffense / Teams(Game.Defenders).TeamOffense < 0.55 Then
 
             ' The offense ratio is below 0.55, for example 30 / 60. Every tier here is 1.0 or
             ' lower, so the shooter is never helped.
-            If rTeamOTot(rBallPosition.Defenders).TeamDefense >= 50 Then
+            If Teams(Game.Defenders).TeamDefense >= 50 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.85)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 45 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 45 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.9)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 40 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 40 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.93)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 35 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 35 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.95)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 30 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 30 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.97)
             Else
                 ShootingPercentage = Int(ShootingPercentage * 1)
             End If
         Else
             ' Evenly matched offenses: strong defenses cut by up to 8%, weak ones add up to 10%.
-            If rTeamOTot(rBallPosition.Defenders).TeamDefense >= 50 Then
+            If Teams(Game.Defenders).TeamDefense >= 50 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.92)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 45 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 45 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.95)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 40 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 40 Then
                 ShootingPercentage = Int(ShootingPercentage * 0.98)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 30 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 30 Then
                 ShootingPercentage = Int(ShootingPercentage * 1)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 25 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 25 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.02)
-            ElseIf rTeamOTot(rBallPosition.Defenders).TeamDefense >= 20 Then
+            ElseIf Teams(Game.Defenders).TeamDefense >= 20 Then
                 ShootingPercentage = Int(ShootingPercentage * 1.05)
             Else
                 ShootingPercentage = Int(ShootingPercentage * 1.1)
@@ -211,57 +206,57 @@ Partial Public Class CGameEngine
         ' Each 10 points of energy below 90 costs 1 point, truncated toward negative infinity.
         ' Energy 70 gives -2. Energy 95 gives Int(-0.5) = -1, so energy above 90 adds to the
         ' rating.
-        Fatigue = Int((90 - rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        Fatigue = Int((90 - CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_CurrentEnergy) / 10)
         ShootingPercentage = ShootingPercentage - Fatigue
 
 
         ' A passer rated 90 or higher adds 1 and one rated 45 or lower takes away 1. A value of 0
         ' means no passer.
-        If rBallPosition.PotentialAssistBy <> 0 Then
-            If rTeamDTot(rBallPosition.Possession, rBallPosition.PotentialAssistBy).Rating_Passing >= 90 Then
+        If Game.PotentialAssistBy <> 0 Then
+            If TeamRosters(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 90 Then
                 ShootingPercentage = ShootingPercentage + 1
-            ElseIf rTeamDTot(rBallPosition.Possession, rBallPosition.PotentialAssistBy).Rating_Passing <= 45 Then
+            ElseIf TeamRosters(Game.Possession, Game.PotentialAssistBy).Rating_Passing <= 45 Then
                 ShootingPercentage = ShootingPercentage - 1
             End If
         End If
 
         ' Positive momentum helps team 0 and negative momentum helps team 1, by one third,
         ' truncated. Example: momentum 10 gives +3 and momentum -7 gives +2 to team 1.
-        If rBallPosition.Possession = 0 And rBallPosition.Momentum > 0 Then
-            ShootingPercentage = ShootingPercentage + Int(rBallPosition.Momentum / 3)
-        ElseIf rBallPosition.Possession = 1 And rBallPosition.Momentum < 0 Then
-            ShootingPercentage = ShootingPercentage + (Int(rBallPosition.Momentum * -1 / 3))
+        If Game.Possession = 0 And Game.Momentum > 0 Then
+            ShootingPercentage = ShootingPercentage + Int(Game.Momentum / 3)
+        ElseIf Game.Possession = 1 And Game.Momentum < 0 Then
+            ShootingPercentage = ShootingPercentage + (Int(Game.Momentum * -1 / 3))
         End If
 
         ' The primary defender slot at this spot; 0 means no defender there, so there is no block
         ' chance and no foul check.
-        rX1 = rBallPosition.DefenseLocation(rBallPosition.BallPosition)
+        rX1 = Game.DefenseLocation(Game.BallPosition)
         If rX1 = 0 Then
             blkdx1 = 0
             BlockChance1 = 0
         Else
             ' Rim-contest penalty: Int((Block - 75) / 6). Block 90 gives 2, block 78 gives 0 and
             ' block 60 gives -3; negative values are floored to 0 before use.
-            blkdx1 = Int((rTeamStats(rBallPosition.Defenders, rX1).Rating_Block - 75) / 6)
+            blkdx1 = Int((CourtPlayers(Game.Defenders, rX1).Rating_Block - 75) / 6)
             ' Block chance tiers. Example: block 80 gives Int(80 * 0.82) = 65 before the spot
             ' factor.
-            If rTeamStats(rBallPosition.Defenders, rX1).Rating_Block >= 50 Then
-                BlockChance1 = Int(rTeamStats(rBallPosition.Defenders, rX1).Rating_Block * 0.82)
-            ElseIf rTeamStats(rBallPosition.Defenders, rX1).Rating_Block >= 40 Then
-                BlockChance1 = Int(rTeamStats(rBallPosition.Defenders, rX1).Rating_Block * 0.72)
-            ElseIf rTeamStats(rBallPosition.Defenders, rX1).Rating_Block <= 25 Then
-                BlockChance1 = Int(rTeamStats(rBallPosition.Defenders, rX1).Rating_Block * 0.1)
+            If CourtPlayers(Game.Defenders, rX1).Rating_Block >= 50 Then
+                BlockChance1 = Int(CourtPlayers(Game.Defenders, rX1).Rating_Block * 0.82)
+            ElseIf CourtPlayers(Game.Defenders, rX1).Rating_Block >= 40 Then
+                BlockChance1 = Int(CourtPlayers(Game.Defenders, rX1).Rating_Block * 0.72)
+            ElseIf CourtPlayers(Game.Defenders, rX1).Rating_Block <= 25 Then
+                BlockChance1 = Int(CourtPlayers(Game.Defenders, rX1).Rating_Block * 0.1)
             Else
-                BlockChance1 = Int(rTeamStats(rBallPosition.Defenders, rX1).Rating_Block * 0.425)
+                BlockChance1 = Int(CourtPlayers(Game.Defenders, rX1).Rating_Block * 0.425)
             End If
 
             ' Spot factor: a preferred dunk at 16 halves the chance, 8-11 adds 10%, 12 and up adds
             ' 40%, and perimeter spots keep 30%. A non-dunker at 16 falls into the 12-and-up tier.
-            If rBallPosition.BallPosition = 16 And rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_PrefDunk > 0 Then
+            If Game.BallPosition = 16 And CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefDunk > 0 Then
                 BlockChance1 = Int(BlockChance1 * 0.5)
-            ElseIf rBallPosition.BallPosition > 7 And rBallPosition.BallPosition < 12 Then
+            ElseIf Game.BallPosition > 7 And Game.BallPosition < 12 Then
                 BlockChance1 = Int(BlockChance1 * 1.1)
-            ElseIf rBallPosition.BallPosition >= 12 Then
+            ElseIf Game.BallPosition >= 12 Then
                 BlockChance1 = Int(BlockChance1 * 1.4)
             Else
                 BlockChance1 = Int(BlockChance1 * 0.3)
@@ -269,27 +264,27 @@ Partial Public Class CGameEngine
         End If
 
         ' Second defender, same scheme, with a higher top tier (0.9) and rim factor (1.6).
-        rX2 = rBallPosition.DefenseLocation2(rBallPosition.BallPosition)
+        rX2 = Game.DefenseLocation2(Game.BallPosition)
         If rX2 = 0 Then
             blkdx2 = 0
             BlockChance2 = 0
         Else
-            blkdx2 = Int((rTeamStats(rBallPosition.Defenders, rX2).Rating_Block - 75) / 6)
-            If rTeamStats(rBallPosition.Defenders, rX2).Rating_Block >= 50 Then
-                BlockChance2 = Int(rTeamStats(rBallPosition.Defenders, rX2).Rating_Block * 0.9)
-            ElseIf rTeamStats(rBallPosition.Defenders, rX2).Rating_Block >= 40 Then
-                BlockChance2 = Int(rTeamStats(rBallPosition.Defenders, rX2).Rating_Block * 0.72)
-            ElseIf rTeamStats(rBallPosition.Defenders, rX2).Rating_Block <= 25 Then
-                BlockChance2 = Int(rTeamStats(rBallPosition.Defenders, rX2).Rating_Block * 0.1)
+            blkdx2 = Int((CourtPlayers(Game.Defenders, rX2).Rating_Block - 75) / 6)
+            If CourtPlayers(Game.Defenders, rX2).Rating_Block >= 50 Then
+                BlockChance2 = Int(CourtPlayers(Game.Defenders, rX2).Rating_Block * 0.9)
+            ElseIf CourtPlayers(Game.Defenders, rX2).Rating_Block >= 40 Then
+                BlockChance2 = Int(CourtPlayers(Game.Defenders, rX2).Rating_Block * 0.72)
+            ElseIf CourtPlayers(Game.Defenders, rX2).Rating_Block <= 25 Then
+                BlockChance2 = Int(CourtPlayers(Game.Defenders, rX2).Rating_Block * 0.1)
             Else
-                BlockChance2 = Int(rTeamStats(rBallPosition.Defenders, rX2).Rating_Block * 0.425)
+                BlockChance2 = Int(CourtPlayers(Game.Defenders, rX2).Rating_Block * 0.425)
             End If
 
-            If rBallPosition.BallPosition = 16 And rTeamStats(rBallPosition.Possession, rBallPosition.PlayerWithBall).Rating_PrefDunk > 0 Then
+            If Game.BallPosition = 16 And CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefDunk > 0 Then
                 BlockChance2 = Int(BlockChance2 * 0.5)
-            ElseIf rBallPosition.BallPosition > 7 And rBallPosition.BallPosition < 12 Then
+            ElseIf Game.BallPosition > 7 And Game.BallPosition < 12 Then
                 BlockChance2 = Int(BlockChance2 * 1.1)
-            ElseIf rBallPosition.BallPosition >= 12 Then
+            ElseIf Game.BallPosition >= 12 Then
                 BlockChance2 = Int(BlockChance2 * 1.6)
             Else
                 BlockChance2 = Int(BlockChance2 * 0.3)
@@ -320,7 +315,7 @@ Partial Public Class CGameEngine
         ' With no block, the rim-contest penalty applies only at spots 12 and up, except 14.
         ' BlockChance is 0 on this path, so only the floored blkdx remains.
         If Not ChanceBlock Then
-            If rBallPosition.BallPosition >= 12 And rBallPosition.BallPosition <> 14 Then
+            If Game.BallPosition >= 12 And Game.BallPosition <> 14 Then
                 blkdx1 = BlockChance1 + blkdx1
                 blkdx2 = BlockChance2 + blkdx2
                 If blkdx1 < 0 Then blkdx1 = 0
@@ -339,11 +334,11 @@ Partial Public Class CGameEngine
 
         ' Fouls are checked only when a primary defender exists.
         If rX1 > 0 Then
-            rBallPosition.FoulOnPlay = CheckForFoul()
-            If rBallPosition.FoulOnPlay Then
+            Game.FoulOnPlay = CheckForFoul()
+            If Game.FoulOnPlay Then
                 ' A foul cuts the percentage to 45% at spots above 7 and to 15% at spots 1 to 7.
                 ' Example: 50 becomes 22 inside and 7 outside.
-                If rBallPosition.BallPosition > 7 Then
+                If Game.BallPosition > 7 Then
                     ShootingPercentage = Int(ShootingPercentage * 0.45)
                 Else
                     ShootingPercentage = Int(ShootingPercentage * 0.15)
@@ -352,36 +347,36 @@ Partial Public Class CGameEngine
         End If
 
         'controls chance of shooting percentage
-        If rBallPosition.BallPosition <= 5 Then
+        If Game.BallPosition <= 5 Then
             If rand2 <= ShootingPercentage Then
                 ' DidScore runs before the result flags are set here.
                 DidScore()
                 shotresult = "3 Points"
                 ' A made basket leaves the ball out of bounds; a miss keeps it live for a rebound.
-                rBallPosition.BasketScored = True
-                rBallPosition.IsInbounds = False
+                Game.BasketScored = True
+                Game.IsInbounds = False
             Else
                 shotresult = "Miss"
-                rBallPosition.BasketScored = False
-                rBallPosition.IsInbounds = True
+                Game.BasketScored = False
+                Game.IsInbounds = True
             End If
         Else
             If rand2 <= ShootingPercentage Then
                 DidScore()
                 shotresult = "2 Points"
-                rBallPosition.BasketScored = True
-                rBallPosition.IsInbounds = False
+                Game.BasketScored = True
+                Game.IsInbounds = False
             Else
                 shotresult = "Miss"
-                rBallPosition.BasketScored = False
-                rBallPosition.IsInbounds = True
+                Game.BasketScored = False
+                Game.IsInbounds = True
             End If
         End If
 
 
         ' A blocked shot is relabelled only when there was no foul; a fouled miss stays "Miss"
         ' even when a block was rolled.
-        If shotresult = "Miss" And rBallPosition.FoulOnPlay = False Then
+        If shotresult = "Miss" And Game.FoulOnPlay = False Then
             If ChanceBlock = True And blkdx1 >= 1000 Then
                 shotresult = "Block"
             ElseIf ChanceBlock = True And blkdx2 >= 1000 Then
@@ -393,19 +388,19 @@ Partial Public Class CGameEngine
 
         ' Free throws owed: 3 after a missed three-point attempt, 2 after a missed two, and 1 when
         ' the fouled shot went in.
-        If rBallPosition.FoulOnPlay = True Then
-            rSkill.IsShootingFoul = True
-            If rBallPosition.BallPosition <= 5 And (shotresult = "Miss" Or shotresult = "Block" Or shotresult = "Block2") Then
-                rSkill.FoulShotsLeft = 3
-            ElseIf rBallPosition.BallPosition > 5 And (shotresult = "Miss" Or shotresult = "Block" Or shotresult = "Block2") Then
-                rSkill.FoulShotsLeft = 2
+        If Game.FoulOnPlay = True Then
+            PlayCall.IsShootingFoul = True
+            If Game.BallPosition <= 5 And (shotresult = "Miss" Or shotresult = "Block" Or shotresult = "Block2") Then
+                PlayCall.FoulShotsLeft = 3
+            ElseIf Game.BallPosition > 5 And (shotresult = "Miss" Or shotresult = "Block" Or shotresult = "Block2") Then
+                PlayCall.FoulShotsLeft = 2
             Else
-                rSkill.FoulShotsLeft = 1
+                PlayCall.FoulShotsLeft = 1
             End If
             ' The shooter and team are stored only when a foul occurs; otherwise they keep their
             ' previous values.
-            ShootingPlayer = rBallPosition.PlayerWithBall
-            ShootingTeam = rBallPosition.Possession
+            ShootingPlayer = Game.PlayerWithBall
+            ShootingTeam = Game.Possession
         End If
 
         GetShotResult = shotresult

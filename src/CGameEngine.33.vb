@@ -975,27 +975,27 @@ Partial Public Class CGameEngine
         b = False
         ' Scans every slot. If two slots share a PlayerID, the last one decides. A player not
         ' found keeps 0 fouls and returns False.
-        For i = 1 To B7AAA(intTeam).NumPlayers
-            If C7AA1(intTeam, i).PlayerID = intPlayer Then
-                intPlayerFouls = hjo(intTeam, i).Fouls
+        For i = 1 To Teams(intTeam).NumPlayers
+            If TeamRosters(intTeam, i).PlayerID = intPlayer Then
+                intPlayerFouls = BoxScores(intTeam, i).Fouls
                 ' Forced to 5 so the first branch below always returns True.
-                If C7AA1(intTeam, i).IsOutOfGame = True Then intPlayerFouls = 5
+                If TeamRosters(intTeam, i).IsOutOfGame = True Then intPlayerFouls = 5
             End If
         Next i
         If intPlayerFouls = 5 Then
             b = True
-        ElseIf hjn.Half = 1 And (hjn.Minutes > 6 Or hjn.Minutes <= 1) Then
+        ElseIf Game.Half = 1 And (Game.Minutes > 6 Or Game.Minutes <= 1) Then
             ' Half 1 with Minutes above 6, or at 1 or less: two fouls is trouble.
             If intPlayerFouls >= 2 Then b = True
-        ElseIf hjn.Half = 1 And hjn.Minutes <= 6 Then
+        ElseIf Game.Half = 1 And Game.Minutes <= 6 Then
             ' Reached only for Minutes 2 to 6 of half 1, because the branch above takes the rest.
             ' Three fouls are needed. At Minutes 4, a player with 2 fouls is not in trouble. At
             ' Minutes 1, the same player is.
             If intPlayerFouls >= 3 Then b = True
-        ElseIf hjn.Half = 2 And hjn.Minutes > 14 Then
+        ElseIf Game.Half = 2 And Game.Minutes > 14 Then
             ' Half 2 with Minutes above 14: three fouls.
             If intPlayerFouls >= 3 Then b = True
-        ElseIf hjn.Half = 2 And hjn.Minutes > 5 Then
+        ElseIf Game.Half = 2 And Game.Minutes > 5 Then
             ' Half 2 with Minutes 6 to 14: four fouls. With Minutes 5 or less in half 2, or any
             ' other Half, no branch applies and only the count of 5 returns True.
             If intPlayerFouls >= 4 Then b = True
@@ -1011,11 +1011,11 @@ Partial Public Class CGameEngine
         Dim i As Short
         Dim b As Boolean
         b = False
-        For i = 1 To B7AAA(intTeam).NumPlayers
-            If C7AA1(intTeam, i).PlayerID = intPlayer Then
+        For i = 1 To Teams(intTeam).NumPlayers
+            If TeamRosters(intTeam, i).PlayerID = intPlayer Then
                 ' b is never reset, so any slot with this PlayerID at or under its limit is
                 ' enough.
-                If C7AA1(intTeam, i).Rating_CurrentEnergy <= C7AA1(intTeam, i).SubOut Then b = True
+                If TeamRosters(intTeam, i).Rating_CurrentEnergy <= TeamRosters(intTeam, i).SubOut Then b = True
             End If
         Next i
         Return b
@@ -1029,21 +1029,21 @@ Partial Public Class CGameEngine
         Dim bIsSuitable As Boolean
         Dim i As Short
         bIsSuitable = False
-        For i = 1 To B7AAA(intTeam).NumPlayers
-            If C7AA1(intTeam, i).PlayerID = intPlayer Then
+        For i = 1 To Teams(intTeam).NumPlayers
+            If TeamRosters(intTeam, i).PlayerID = intPlayer Then
                 ' Checked first, so a player listed at the needed position qualifies whatever his
                 ' Depth flags say.
-                If C7AA1(intTeam, i).Position = intPositionNeeded Then
+                If TeamRosters(intTeam, i).Position = intPositionNeeded Then
                     bIsSuitable = True
-                ElseIf C7AA1(intTeam, i).DepthPG And intPositionNeeded = 1 Then
+                ElseIf TeamRosters(intTeam, i).DepthPG And intPositionNeeded = 1 Then
                     bIsSuitable = True
-                ElseIf C7AA1(intTeam, i).DepthSG And intPositionNeeded = 2 Then
+                ElseIf TeamRosters(intTeam, i).DepthSG And intPositionNeeded = 2 Then
                     bIsSuitable = True
-                ElseIf C7AA1(intTeam, i).DepthSF And intPositionNeeded = 3 Then
+                ElseIf TeamRosters(intTeam, i).DepthSF And intPositionNeeded = 3 Then
                     bIsSuitable = True
-                ElseIf C7AA1(intTeam, i).DepthPF And intPositionNeeded = 4 Then
+                ElseIf TeamRosters(intTeam, i).DepthPF And intPositionNeeded = 4 Then
                     bIsSuitable = True
-                ElseIf C7AA1(intTeam, i).DepthC And intPositionNeeded = 5 Then
+                ElseIf TeamRosters(intTeam, i).DepthC And intPositionNeeded = 5 Then
                     bIsSuitable = True
                 End If
 

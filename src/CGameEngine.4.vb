@@ -17,44 +17,44 @@ Partial Public Class CGameEngine
 
         Call hlr()
 
-        Select Case hjn.Minutes
+        Select Case Game.Minutes
             ' Minutes is 20 at the start of both halves, so the play-by-play is cleared at the
             ' second half too, but a jump ball starts only the first half.
             Case 20 ' This event happens at 20:00 in the first half (start of the game)
                 frmGameScreen.txtPBP.Text = " "
-                If hjn.Half = 1 Then
-                    hjp.PlayFlag = "JumpBall"
+                If Game.Half = 1 Then
+                    PlayCall.PlayFlag = "JumpBall"
                 End If
             Case 5  ' This event happens at the beginning of every overtime period
                 ' The 5:00 mark in regulation skips this; only an overtime start at exactly 5:00
                 ' gets a jump ball.
-                If hjn.Seconds = 0 And hjn.Half > 2 Then
-                    hjp.PlayFlag = "JumpBall"
+                If Game.Seconds = 0 And Game.Half > 2 Then
+                    PlayCall.PlayFlag = "JumpBall"
                 End If
             Case Is < 1
                 ' Minutes or seconds that ran below zero are clamped so the final display and the
                 ' checks below see 0:00.
-                If hjn.Minutes <= 0 Then
-                    hjn.Minutes = 0
+                If Game.Minutes <= 0 Then
+                    Game.Minutes = 0
                 End If
-                If hjn.Seconds <= 0 Then
-                    hjn.Seconds = 0
-                    Call hnj("horn")
+                If Game.Seconds <= 0 Then
+                    Game.Seconds = 0
+                    Call playSound("horn")
 
                     ' A tie after the second half or an overtime leaves IsEndOfGame false, so play
                     ' goes on through NewH.
-                    If hjn.Half >= 2 And hjn.ScoreAway <> hjn.ScoreHome Then
-                        hjn.IsEndOfGame = True
+                    If Game.Half >= 2 And Game.ScoreAway <> Game.ScoreHome Then
+                        Game.IsEndOfGame = True
                     End If
-                    If hjn.IsEndOfGame = False Then
-                        If hjn.Half = 1 Then
+                    If Game.IsEndOfGame = False Then
+                        If Game.Half = 1 Then
                             If frmGameScreen.chkHalf.CheckState = System.Windows.Forms.CheckState.Checked Then
                                 If frmGameScreen.chkPause.CheckState = System.Windows.Forms.CheckState.Checked Then
                                     ' This records the pause box's state before it is forced on.
                                     ' True means it was unchecked.
-                                    C4AA1 = False
+                                    ResumeAfterHalftime = False
                                 Else
-                                    C4AA1 = True
+                                    ResumeAfterHalftime = True
                                 End If
                                 frmGameScreen.chkPause.CheckState = System.Windows.Forms.CheckState.Checked
                                 frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & "That's the end of the half." & vbNewLine & vbNewLine & "<< The halftime report is coming up >>"
@@ -63,7 +63,7 @@ Partial Public Class CGameEngine
                             Else
                                 frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & "That's the end of the half."
                             End If
-                        ElseIf hjn.Half = 2 Then
+                        ElseIf Game.Half = 2 Then
                             frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & "That's the end of regulation."
                         Else
                             frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & "That's the end of the overtime period."
@@ -73,43 +73,43 @@ Partial Public Class CGameEngine
                         ' line in view.
                         frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
                         frmGameScreen.txtPBP.ScrollToCaret()
-                        hjp.PlayFlag = "NewH"
+                        PlayCall.PlayFlag = "NewH"
                     Else
                         frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & "That's the end of the game." & vbNewLine & "The final score is " & _
-                        B7AAA(0).SchoolName & " " & hjn.ScoreHome & " and " & B7AAA(1).SchoolName & " " & hjn.ScoreAway & vbNewLine & vbNewLine & "<< Press the play button to continue to post-game wrap-up >>"
+                        Teams(0).SchoolName & " " & Game.ScoreHome & " and " & Teams(1).SchoolName & " " & Game.ScoreAway & vbNewLine & vbNewLine & "<< Press the play button to continue to post-game wrap-up >>"
 
                         frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
                         frmGameScreen.txtPBP.ScrollToCaret()
                         frmTopBar.labPBP.Text = "End Of Game - Press Play Button"
-                        hjp.PlayFlag = "EndGame"
+                        PlayCall.PlayFlag = "EndGame"
                     End If
                 End If
         End Select
 
         ' Each half is split into five 4-minute segments, 1-5 and 6-10. For example, the second
         ' half at 7:xx is segment 9. Overtime leaves Segment at 0 and records nothing.
-        Select Case hjn.Half
+        Select Case Game.Half
 
             Case 1
-                If hjn.Minutes >= 16 Then
+                If Game.Minutes >= 16 Then
                     Segment = 1
-                ElseIf hjn.Minutes >= 12 Then
+                ElseIf Game.Minutes >= 12 Then
                     Segment = 2
-                ElseIf hjn.Minutes >= 8 Then
+                ElseIf Game.Minutes >= 8 Then
                     Segment = 3
-                ElseIf hjn.Minutes >= 4 Then
+                ElseIf Game.Minutes >= 4 Then
                     Segment = 4
                 Else
                     Segment = 5
                 End If
             Case 2
-                If hjn.Minutes >= 16 Then
+                If Game.Minutes >= 16 Then
                     Segment = 6
-                ElseIf hjn.Minutes >= 12 Then
+                ElseIf Game.Minutes >= 12 Then
                     Segment = 7
-                ElseIf hjn.Minutes >= 8 Then
+                ElseIf Game.Minutes >= 8 Then
                     Segment = 8
-                ElseIf hjn.Minutes >= 4 Then
+                ElseIf Game.Minutes >= 4 Then
                     Segment = 9
                 Else
                     Segment = 10
@@ -120,19 +120,19 @@ Partial Public Class CGameEngine
         ' at the last possession in that segment. This runs after the 0:00 handling, so the final
         ' possession fills segment 5 or 10.
         If Segment > 0 Then
-            hjn.HomeScore(Segment) = hjn.ScoreHome
-            hjn.VisitorScore(Segment) = hjn.ScoreAway
+            Game.HomeScore(Segment) = Game.ScoreHome
+            Game.VisitorScore(Segment) = Game.ScoreAway
         End If
 
-        If hjp.PlayFlag = "NewH" Then
-            Call BAAAA()
+        If PlayCall.PlayFlag = "NewH" Then
+            Call StartNewHalf()
             ' The flag is reset only after BAAAA has run, so the next call does not start a new
             ' period again.
-            hjp.PlayFlag = "ContinuePossession"
-        ElseIf hjp.PlayFlag = "EndGame" Then
-            Call hmv()
+            PlayCall.PlayFlag = "ContinuePossession"
+        ElseIf PlayCall.PlayFlag = "EndGame" Then
+            Call EndGame()
         Else
-            Call CAAA1()
+            Call HandleReferee()
         End If
 
     End Sub
@@ -159,12 +159,12 @@ Partial Public Class CGameEngine
             Do
                 Roll = Int(50 * Rnd()) + 1
                 ' Only Temper 9 or 10 can trigger this: 1 in 50 at Temper 9, 2 in 50 at Temper 10.
-                If (hjl(iPosition).Temper = 9 And Roll = 1) Or (hjl(iPosition).Temper = 10 And Roll <= 2) Then
+                If (Coaches(iPosition).Temper = 9 And Roll = 1) Or (Coaches(iPosition).Temper = 10 And Roll <= 2) Then
                     ' Only a side whose control value is 0 acts, and only while it has fewer than
                     ' 2 technicals.
-                    If iPosition = 0 And hjn.HomeTech < 2 And HomeControl = 0 Then
+                    If iPosition = 0 And Game.HomeTech < 2 And HomeControl = 0 Then
                         YellRef(0)
-                    ElseIf iPosition = 1 And hjn.VisitorTech < 2 And VisitorControl = 0 Then
+                    ElseIf iPosition = 1 And Game.VisitorTech < 2 And VisitorControl = 0 Then
                         YellRef(1)
                     End If
                 End If
@@ -177,10 +177,10 @@ Partial Public Class CGameEngine
                 Roll = Int(15 * Rnd()) + 1
                 ' Roll is 1 to 15, so Temper 6 gives a 6 in 15 chance and Temper 15 or more always
                 ' triggers.
-                If Roll <= hjl(iPosition).Temper Then
-                    If iPosition = 0 And hjn.HomeTech < 2 And HomeControl = 0 Then
+                If Roll <= Coaches(iPosition).Temper Then
+                    If iPosition = 0 And Game.HomeTech < 2 And HomeControl = 0 Then
                         WorkRef(0)
-                    ElseIf iPosition = 1 And hjn.VisitorTech < 2 And VisitorControl = 0 Then
+                    ElseIf iPosition = 1 And Game.VisitorTech < 2 And VisitorControl = 0 Then
                         WorkRef(1)
                     End If
                 End If
@@ -192,17 +192,17 @@ Partial Public Class CGameEngine
 
         'Check for Timeouts
 
-        If hjn.Half >= 2 Then
-            If hjn.Minutes = 0 Then
-                If HomeControl = 0 And hjn.Possession = 0 Then
-                    If hjn.FoulOnPlay = False Then
-                        If (hjn.ScoreAway - hjn.ScoreHome) > 0 And (hjn.ScoreAway - hjn.ScoreHome) <= 9 Then
+        If Game.Half >= 2 Then
+            If Game.Minutes = 0 Then
+                If HomeControl = 0 And Game.Possession = 0 Then
+                    If Game.FoulOnPlay = False Then
+                        If (Game.ScoreAway - Game.ScoreHome) > 0 And (Game.ScoreAway - Game.ScoreHome) <= 9 Then
                             ' B7AAA is indexed by Possession here, which is 0 for home inside this
                             ' block. A full timeout is preferred whenever one remains.
-                            If (hjn.Home30sTimeOuts > 0 Or hjn.HomeFullTimeOuts > 0) And hjn.BallPosition = 0 And B7AAA(hjn.Possession).PlayCalled = 0 And hjp.OffenseSet <= 10 Then
+                            If (Game.Home30sTimeOuts > 0 Or Game.HomeFullTimeOuts > 0) And Game.BallPosition = 0 And Teams(Game.Possession).PlayCalled = 0 And PlayCall.OffenseSet <= 10 Then
                                 TimeOutFlag = True
                                 TimeOutTeam = 0
-                                If hjn.HomeFullTimeOuts > 0 Then
+                                If Game.HomeFullTimeOuts > 0 Then
                                     TimeOutLength = 60
                                 Else
                                     TimeOutLength = 30
@@ -212,13 +212,13 @@ Partial Public Class CGameEngine
                     End If
                 End If
 
-                If VisitorControl = 0 And hjn.Possession = 1 Then
-                    If hjn.FoulOnPlay = False Then
-                        If (hjn.ScoreHome - hjn.ScoreAway) > 0 And (hjn.ScoreHome - hjn.ScoreAway) <= 9 Then
-                            If (hjn.Away30sTimeOuts > 0 Or hjn.AwayFullTimeOuts > 0) And hjn.BallPosition = 0 And B7AAA(hjn.Possession).PlayCalled = 0 And hjp.OffenseSet <= 10 Then
+                If VisitorControl = 0 And Game.Possession = 1 Then
+                    If Game.FoulOnPlay = False Then
+                        If (Game.ScoreHome - Game.ScoreAway) > 0 And (Game.ScoreHome - Game.ScoreAway) <= 9 Then
+                            If (Game.Away30sTimeOuts > 0 Or Game.AwayFullTimeOuts > 0) And Game.BallPosition = 0 And Teams(Game.Possession).PlayCalled = 0 And PlayCall.OffenseSet <= 10 Then
                                 TimeOutFlag = True
                                 TimeOutTeam = 1
-                                If hjn.AwayFullTimeOuts > 0 Then
+                                If Game.AwayFullTimeOuts > 0 Then
                                     TimeOutLength = 60
                                 Else
                                     TimeOutLength = 30
@@ -233,17 +233,17 @@ Partial Public Class CGameEngine
         ' ***** Check 'momentum' timeouts
 
         If TimeOutFlag = False Then
-            If HomeControl = 0 And hjn.Possession = 0 Then
-                If hjn.FoulOnPlay = False Then
-                    If hjh >= 240 Then
+            If HomeControl = 0 And Game.Possession = 0 Then
+                If Game.FoulOnPlay = False Then
+                    If HomeCoachTimeoutLength >= 240 Then
                         ' Home reacts when Momentum is -6 or lower; the visitor mirror below
                         ' reacts at +6 or higher.
-                        If hjn.Momentum <= -3 * 2 Then
-                            If hjn.Home30sTimeOuts > 0 Then
+                        If Game.Momentum <= -3 * 2 Then
+                            If Game.Home30sTimeOuts > 0 Then
                                 TimeOutFlag = True
                                 TimeOutTeam = 0
                                 TimeOutLength = 30
-                            ElseIf hjn.HomeFullTimeOuts > 1 And hjn.Momentum <= -4 * 2 Then
+                            ElseIf Game.HomeFullTimeOuts > 1 And Game.Momentum <= -4 * 2 Then
                                 TimeOutFlag = True
                                 TimeOutTeam = 0
                                 TimeOutLength = 60
@@ -253,15 +253,15 @@ Partial Public Class CGameEngine
                 End If
             End If
 
-            If VisitorControl = 0 And hjn.Possession = 1 Then
-                If hjn.FoulOnPlay = False Then
-                    If hji >= 240 Then
-                        If hjn.Momentum >= 3 * 2 Then
-                            If hjn.Away30sTimeOuts > 0 Then
+            If VisitorControl = 0 And Game.Possession = 1 Then
+                If Game.FoulOnPlay = False Then
+                    If VisitorCoachTimeoutLength >= 240 Then
+                        If Game.Momentum >= 3 * 2 Then
+                            If Game.Away30sTimeOuts > 0 Then
                                 TimeOutFlag = True
                                 TimeOutTeam = 1
                                 TimeOutLength = 30
-                            ElseIf hjn.AwayFullTimeOuts > 1 And hjn.Momentum >= 4 * 2 Then
+                            ElseIf Game.AwayFullTimeOuts > 1 And Game.Momentum >= 4 * 2 Then
                                 TimeOutFlag = True
                                 TimeOutTeam = 1
                                 TimeOutLength = 60
@@ -276,61 +276,61 @@ Partial Public Class CGameEngine
         'Check all schedule 'keep in' timeouts
 
         If HomeControl = 0 Then
-            hkl(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+            homebox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         If VisitorControl = 0 Then
-            hkl(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+            homebox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         ' All boxes are first cleared for computer sides, so a box stays checked only while its
         ' window and margin still hold. Home windows: under 0:30 down 1 to 6, 0:31 to 0:59 down 4
         ' to 9, 1:00 to 1:30 down 7 to 12.
-        If hjn.Half >= 2 Then
-            If hjn.Minutes = 0 Then
-                If hjn.Seconds <= 30 Then
+        If Game.Half >= 2 Then
+            If Game.Minutes = 0 Then
+                If Game.Seconds <= 30 Then
                     If HomeControl = 0 Then
-                        If (hjn.ScoreAway - hjn.ScoreHome) > 0 And (hjn.ScoreAway - hjn.ScoreHome) <= 6 Then
-                            hkl(0).CheckState = System.Windows.Forms.CheckState.Checked
+                        If (Game.ScoreAway - Game.ScoreHome) > 0 And (Game.ScoreAway - Game.ScoreHome) <= 6 Then
+                            homebox(0).CheckState = System.Windows.Forms.CheckState.Checked
                         Else
-                            hkl(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                            homebox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
                         End If
                     End If
                     If VisitorControl = 0 Then
-                        If (hjn.ScoreHome - hjn.ScoreAway) > 0 And (hjn.ScoreHome - hjn.ScoreAway) <= 6 Then
-                            hkl(1).CheckState = System.Windows.Forms.CheckState.Checked
+                        If (Game.ScoreHome - Game.ScoreAway) > 0 And (Game.ScoreHome - Game.ScoreAway) <= 6 Then
+                            homebox(1).CheckState = System.Windows.Forms.CheckState.Checked
                         Else
-                            hkl(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+                            homebox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                         End If
                     End If
                 Else
                     If HomeControl = 0 Then
-                        If (hjn.ScoreAway - hjn.ScoreHome) > 3 And (hjn.ScoreAway - hjn.ScoreHome) < 10 Then
-                            hkl(0).CheckState = System.Windows.Forms.CheckState.Checked
+                        If (Game.ScoreAway - Game.ScoreHome) > 3 And (Game.ScoreAway - Game.ScoreHome) < 10 Then
+                            homebox(0).CheckState = System.Windows.Forms.CheckState.Checked
                         Else
-                            hkl(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                            homebox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
                         End If
                     End If
                     If VisitorControl = 0 Then
-                        If (hjn.ScoreHome - hjn.ScoreAway) > 3 And (hjn.ScoreHome - hjn.ScoreAway) < 10 Then
-                            hkl(1).CheckState = System.Windows.Forms.CheckState.Checked
+                        If (Game.ScoreHome - Game.ScoreAway) > 3 And (Game.ScoreHome - Game.ScoreAway) < 10 Then
+                            homebox(1).CheckState = System.Windows.Forms.CheckState.Checked
                         Else
-                            hkl(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+                            homebox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                         End If
                     End If
                 End If
-            ElseIf hjn.Minutes = 1 Then
-                If hjn.Seconds <= 30 Then
+            ElseIf Game.Minutes = 1 Then
+                If Game.Seconds <= 30 Then
                     If HomeControl = 0 Then
-                        If (hjn.ScoreAway - hjn.ScoreHome) > 6 And (hjn.ScoreAway - hjn.ScoreHome) <= 12 Then
-                            hkl(0).CheckState = System.Windows.Forms.CheckState.Checked
+                        If (Game.ScoreAway - Game.ScoreHome) > 6 And (Game.ScoreAway - Game.ScoreHome) <= 12 Then
+                            homebox(0).CheckState = System.Windows.Forms.CheckState.Checked
                         Else
-                            hkl(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                            homebox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
                         End If
                     End If
                     If VisitorControl = 0 Then
-                        If (hjn.ScoreHome - hjn.ScoreAway) > 6 And (hjn.ScoreHome - hjn.ScoreAway) <= 12 Then
-                            hkl(1).CheckState = System.Windows.Forms.CheckState.Checked
+                        If (Game.ScoreHome - Game.ScoreAway) > 6 And (Game.ScoreHome - Game.ScoreAway) <= 12 Then
+                            homebox(1).CheckState = System.Windows.Forms.CheckState.Checked
                         Else
-                            hkl(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+                            homebox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                         End If
                     End If
                 End If
@@ -338,98 +338,98 @@ Partial Public Class CGameEngine
         End If
         'Check all schedule 'keep out' timeouts
         If HomeControl = 0 Then
-            hkm(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+            awaybox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         If VisitorControl = 0 Then
-            hkm(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+            awaybox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         ' The branches are tried in order. In the second half, 0:51 to 0:59 and 1:36 to 1:59 fall
         ' through to the 15-point rule. In overtime those times clear the boxes.
-        If hjn.Half >= 2 Then
-            If hjn.Minutes = 0 And hjn.Seconds <= 50 Then
-                If (hjn.ScoreAway - hjn.ScoreHome) <= -3 And VisitorControl = 0 Then
-                    hkm(1).CheckState = System.Windows.Forms.CheckState.Checked
-                ElseIf (hjn.ScoreAway - hjn.ScoreHome) > -3 And VisitorControl = 0 Then
-                    hkm(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+        If Game.Half >= 2 Then
+            If Game.Minutes = 0 And Game.Seconds <= 50 Then
+                If (Game.ScoreAway - Game.ScoreHome) <= -3 And VisitorControl = 0 Then
+                    awaybox(1).CheckState = System.Windows.Forms.CheckState.Checked
+                ElseIf (Game.ScoreAway - Game.ScoreHome) > -3 And VisitorControl = 0 Then
+                    awaybox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                 End If
-                If (hjn.ScoreHome - hjn.ScoreAway) <= -3 And HomeControl = 0 Then
-                    hkm(0).CheckState = System.Windows.Forms.CheckState.Checked
-                ElseIf (hjn.ScoreHome - hjn.ScoreAway) > -3 And HomeControl = 0 Then
-                    hkm(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                If (Game.ScoreHome - Game.ScoreAway) <= -3 And HomeControl = 0 Then
+                    awaybox(0).CheckState = System.Windows.Forms.CheckState.Checked
+                ElseIf (Game.ScoreHome - Game.ScoreAway) > -3 And HomeControl = 0 Then
+                    awaybox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
                 End If
-            ElseIf hjn.Minutes = 1 And hjn.Seconds <= 35 Then
-                If (hjn.ScoreAway - hjn.ScoreHome) <= -8 And VisitorControl = 0 Then
-                    hkm(1).CheckState = System.Windows.Forms.CheckState.Checked
-                ElseIf (hjn.ScoreAway - hjn.ScoreHome) > -8 And VisitorControl = 0 Then
-                    hkm(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+            ElseIf Game.Minutes = 1 And Game.Seconds <= 35 Then
+                If (Game.ScoreAway - Game.ScoreHome) <= -8 And VisitorControl = 0 Then
+                    awaybox(1).CheckState = System.Windows.Forms.CheckState.Checked
+                ElseIf (Game.ScoreAway - Game.ScoreHome) > -8 And VisitorControl = 0 Then
+                    awaybox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                 End If
-                If (hjn.ScoreHome - hjn.ScoreAway) <= -8 And HomeControl = 0 Then
-                    hkm(0).CheckState = System.Windows.Forms.CheckState.Checked
-                ElseIf (hjn.ScoreHome - hjn.ScoreAway) > -8 And HomeControl = 0 Then
-                    hkm(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                If (Game.ScoreHome - Game.ScoreAway) <= -8 And HomeControl = 0 Then
+                    awaybox(0).CheckState = System.Windows.Forms.CheckState.Checked
+                ElseIf (Game.ScoreHome - Game.ScoreAway) > -8 And HomeControl = 0 Then
+                    awaybox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
                 End If
-            ElseIf hjn.Half = 2 And hjn.Minutes <= 3 Then
-                If (hjn.ScoreAway - hjn.ScoreHome) <= -15 And VisitorControl = 0 Then
-                    hkm(1).CheckState = System.Windows.Forms.CheckState.Checked
-                ElseIf (hjn.ScoreAway - hjn.ScoreHome) > -15 And VisitorControl = 0 Then
-                    hkm(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+            ElseIf Game.Half = 2 And Game.Minutes <= 3 Then
+                If (Game.ScoreAway - Game.ScoreHome) <= -15 And VisitorControl = 0 Then
+                    awaybox(1).CheckState = System.Windows.Forms.CheckState.Checked
+                ElseIf (Game.ScoreAway - Game.ScoreHome) > -15 And VisitorControl = 0 Then
+                    awaybox(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                 End If
-                If (hjn.ScoreHome - hjn.ScoreAway) <= -15 And HomeControl = 0 Then
-                    hkm(0).CheckState = System.Windows.Forms.CheckState.Checked
-                ElseIf (hjn.ScoreHome - hjn.ScoreAway) > -15 And HomeControl = 0 Then
-                    hkm(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                If (Game.ScoreHome - Game.ScoreAway) <= -15 And HomeControl = 0 Then
+                    awaybox(0).CheckState = System.Windows.Forms.CheckState.Checked
+                ElseIf (Game.ScoreHome - Game.ScoreAway) > -15 And HomeControl = 0 Then
+                    awaybox(0).CheckState = System.Windows.Forms.CheckState.Unchecked
                 End If
             End If
         End If
         If HomeControl = 0 Then
-            hkn(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+            homebox_ft(0).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         If VisitorControl = 0 Then
-            hkn(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+            homebox_ft(1).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         ' There is no half check here, so this also runs in the last minute of the first half:
         ' checked when trailing by 4 or more with over 40 seconds left.
-        If hjn.Minutes = 0 And hjn.Seconds > 40 Then
-            If (hjn.ScoreAway - hjn.ScoreHome) < -3 And VisitorControl = 0 Then
-                hkn(1).CheckState = System.Windows.Forms.CheckState.Checked
+        If Game.Minutes = 0 And Game.Seconds > 40 Then
+            If (Game.ScoreAway - Game.ScoreHome) < -3 And VisitorControl = 0 Then
+                homebox_ft(1).CheckState = System.Windows.Forms.CheckState.Checked
             ElseIf VisitorControl = 0 Then
-                hkn(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+                homebox_ft(1).CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
-            If (hjn.ScoreHome - hjn.ScoreAway) < -3 And HomeControl = 0 Then
-                hkn(0).CheckState = System.Windows.Forms.CheckState.Checked
+            If (Game.ScoreHome - Game.ScoreAway) < -3 And HomeControl = 0 Then
+                homebox_ft(0).CheckState = System.Windows.Forms.CheckState.Checked
             ElseIf HomeControl = 0 Then
-                hkn(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                homebox_ft(0).CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
         End If
         If HomeControl = 0 Then
-            hko(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+            awaybox_ft(0).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         If VisitorControl = 0 Then
-            hko(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+            awaybox_ft(1).CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         ' Any lead checks this box in the final 36 seconds of any half. Other times up to 1:59 of
         ' the second half or overtime need a lead of 10 or more.
-        If hjn.Minutes = 0 And hjn.Seconds <= 36 Then
-            If (hjn.ScoreAway - hjn.ScoreHome) > 0 And VisitorControl = 0 Then
-                hko(1).CheckState = System.Windows.Forms.CheckState.Checked
+        If Game.Minutes = 0 And Game.Seconds <= 36 Then
+            If (Game.ScoreAway - Game.ScoreHome) > 0 And VisitorControl = 0 Then
+                awaybox_ft(1).CheckState = System.Windows.Forms.CheckState.Checked
             ElseIf VisitorControl = 0 Then
-                hko(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+                awaybox_ft(1).CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
-            If (hjn.ScoreHome - hjn.ScoreAway) > 0 And HomeControl = 0 Then
-                hko(0).CheckState = System.Windows.Forms.CheckState.Checked
+            If (Game.ScoreHome - Game.ScoreAway) > 0 And HomeControl = 0 Then
+                awaybox_ft(0).CheckState = System.Windows.Forms.CheckState.Checked
             ElseIf HomeControl = 0 Then
-                hko(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                awaybox_ft(0).CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
-        ElseIf hjn.Minutes <= 1 And hjn.Half >= 2 Then
-            If (hjn.ScoreAway - hjn.ScoreHome) > 9 And VisitorControl = 0 Then
-                hko(1).CheckState = System.Windows.Forms.CheckState.Checked
+        ElseIf Game.Minutes <= 1 And Game.Half >= 2 Then
+            If (Game.ScoreAway - Game.ScoreHome) > 9 And VisitorControl = 0 Then
+                awaybox_ft(1).CheckState = System.Windows.Forms.CheckState.Checked
             ElseIf VisitorControl = 0 Then
-                hko(1).CheckState = System.Windows.Forms.CheckState.Unchecked
+                awaybox_ft(1).CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
-            If (hjn.ScoreHome - hjn.ScoreAway) > 9 And HomeControl = 0 Then
-                hko(0).CheckState = System.Windows.Forms.CheckState.Checked
+            If (Game.ScoreHome - Game.ScoreAway) > 9 And HomeControl = 0 Then
+                awaybox_ft(0).CheckState = System.Windows.Forms.CheckState.Checked
             ElseIf HomeControl = 0 Then
-                hko(0).CheckState = System.Windows.Forms.CheckState.Unchecked
+                awaybox_ft(0).CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
         End If
 
@@ -437,20 +437,20 @@ Partial Public Class CGameEngine
         If HomeControl = 0 Then
             ' Only slots 1 to 5 are read; index 0 of the on-court arrays is not used here.
             For ItemQty0 = 1 To 5
-                If hjj(1, ItemQty0).Rating_Scoring >= 50 Then
+                If CourtPlayers(1, ItemQty0).Rating_Scoring >= 50 Then
                     Doubled = Int(100 * Rnd()) + 1
                     ' Roll is 1 to 100: a 20 percent chance below 4 fouls, 10 percent at exactly
                     ' 4, and never at 5 or more. Fouls are read from the home stats at the same
                     ' slot index.
-                    If (Doubled <= 20) And hjk(0, ItemQty0).Fouls < 4 Then
-                        hjj(1, ItemQty0).Doubled = 1
-                    ElseIf (Doubled <= 10) And hjk(0, ItemQty0).Fouls = 4 Then
-                        hjj(1, ItemQty0).Doubled = 1
+                    If (Doubled <= 20) And CourtStats(0, ItemQty0).Fouls < 4 Then
+                        CourtPlayers(1, ItemQty0).Doubled = 1
+                    ElseIf (Doubled <= 10) And CourtStats(0, ItemQty0).Fouls = 4 Then
+                        CourtPlayers(1, ItemQty0).Doubled = 1
                     Else
-                        hjj(1, ItemQty0).Doubled = 0
+                        CourtPlayers(1, ItemQty0).Doubled = 0
                     End If
                 Else
-                    hjj(1, ItemQty0).Doubled = 0
+                    CourtPlayers(1, ItemQty0).Doubled = 0
                 End If
             Next ItemQty0
         End If
@@ -458,18 +458,18 @@ Partial Public Class CGameEngine
         '-- Schedule double teams on the home scorers, or remove them
         If VisitorControl = 0 Then
             For ItemQty0 = 1 To 5
-                If hjj(0, ItemQty0).Rating_Scoring >= 50 Then
+                If CourtPlayers(0, ItemQty0).Rating_Scoring >= 50 Then
 
                     Doubled = Int(100 * Rnd()) + 1
-                    If (Doubled <= 20) And hjk(1, ItemQty0).Fouls < 4 Then
-                        hjj(0, ItemQty0).Doubled = 1
-                    ElseIf (Doubled <= 10) And hjk(1, ItemQty0).Fouls = 4 Then
-                        hjj(0, ItemQty0).Doubled = 1
+                    If (Doubled <= 20) And CourtStats(1, ItemQty0).Fouls < 4 Then
+                        CourtPlayers(0, ItemQty0).Doubled = 1
+                    ElseIf (Doubled <= 10) And CourtStats(1, ItemQty0).Fouls = 4 Then
+                        CourtPlayers(0, ItemQty0).Doubled = 1
                     Else
-                        hjj(0, ItemQty0).Doubled = 0
+                        CourtPlayers(0, ItemQty0).Doubled = 0
                     End If
                 Else
-                    hjj(0, ItemQty0).Doubled = 0
+                    CourtPlayers(0, ItemQty0).Doubled = 0
                 End If
             Next ItemQty0
         End If
@@ -477,26 +477,26 @@ Partial Public Class CGameEngine
         '-- Look for defensive mismatches against the visiting scorers
         If HomeControl = 0 Then
             For ItemQty0 = 1 To 5
-                If hjj(1, ItemQty0).Rating_Scoring >= 50 Then   'offensive player
+                If CourtPlayers(1, ItemQty0).Rating_Scoring >= 50 Then   'offensive player
 
                     'Is the scorer guarded by a weaker defender?
-                    If (hjj(0, hjj(1, ItemQty0).DefendedBy).Rating_Defender < 85) Then
+                    If (CourtPlayers(0, CourtPlayers(1, ItemQty0).DefendedBy).Rating_Defender < 85) Then
 
                         'Look for a strong defender on the court who guards a lesser scorer
                         WalkOn = False
                         For iDefender = 1 To 5
-                            If hjj(0, iDefender).Rating_Defender >= 85 And hjj(0, iDefender).Rating_Scoring < 70 Then
+                            If CourtPlayers(0, iDefender).Rating_Defender >= 85 And CourtPlayers(0, iDefender).Rating_Scoring < 70 Then
                                 For iAttacker = 1 To 5 'LOOK FOR A NON GREAT SCORER TO BE REPLACED
-                                    If hjj(1, iAttacker).DefendedBy = iDefender Then
+                                    If CourtPlayers(1, iAttacker).DefendedBy = iDefender Then
                                         ' Swap only if the strong defender is at most 2 taller and
                                         ' at most 20 lighter than the scorer's current defender.
                                         ' With heights 78 and 80 the difference is -2 and the swap
                                         ' goes ahead; with 81 it is -3 and it does not.
-                                        If hjj(1, iAttacker).Rating_Scoring < 70 And hjj(0, hjj(1, ItemQty0).DefendedBy).Height - hjj(0, hjj(1, iAttacker).DefendedBy).Height >= -2 And hjj(0, hjj(1, ItemQty0).DefendedBy).Weight - hjj(0, hjj(1, iAttacker).DefendedBy).Weight <= 20 Then    'replace them
+                                        If CourtPlayers(1, iAttacker).Rating_Scoring < 70 And CourtPlayers(0, CourtPlayers(1, ItemQty0).DefendedBy).Height - CourtPlayers(0, CourtPlayers(1, iAttacker).DefendedBy).Height >= -2 And CourtPlayers(0, CourtPlayers(1, ItemQty0).DefendedBy).Weight - CourtPlayers(0, CourtPlayers(1, iAttacker).DefendedBy).Weight <= 20 Then    'replace them
                                             '-- Make the swap of offensive players!!!!!!!!
-                                            ItemQty1 = hjj(1, ItemQty0).DefendedBy
-                                            hjj(1, ItemQty0).DefendedBy = hjj(1, iAttacker).DefendedBy
-                                            hjj(1, iAttacker).DefendedBy = ItemQty1
+                                            ItemQty1 = CourtPlayers(1, ItemQty0).DefendedBy
+                                            CourtPlayers(1, ItemQty0).DefendedBy = CourtPlayers(1, iAttacker).DefendedBy
+                                            CourtPlayers(1, iAttacker).DefendedBy = ItemQty1
                                             ' Setting the counter to 5 makes Next step it to 6, so
                                             ' the attacker loop ends after this pass and only one
                                             ' swap is made per scorer.
@@ -520,22 +520,22 @@ Partial Public Class CGameEngine
         '-- Look for defensive mismatches against the home scorers
         If VisitorControl = 0 Then
             For ItemQty0 = 1 To 5
-                If hjj(0, ItemQty0).Rating_Scoring >= 50 Then   'offensive player
+                If CourtPlayers(0, ItemQty0).Rating_Scoring >= 50 Then   'offensive player
 
                     'Is the scorer guarded by a weaker defender?
-                    If (hjj(1, hjj(0, ItemQty0).DefendedBy).Rating_Defender < 85) Then
+                    If (CourtPlayers(1, CourtPlayers(0, ItemQty0).DefendedBy).Rating_Defender < 85) Then
 
                         'Look for a strong defender on the court who guards a lesser scorer
                         WalkOn = False
                         For iDefender = 1 To 5
-                            If hjj(1, iDefender).Rating_Defender >= 85 And hjj(1, iDefender).Rating_Scoring < 70 Then
+                            If CourtPlayers(1, iDefender).Rating_Defender >= 85 And CourtPlayers(1, iDefender).Rating_Scoring < 70 Then
                                 For iAttacker = 1 To 5 'LOOK FOR A NON GREAT SCORER TO BE REPLACED
-                                    If hjj(0, iAttacker).DefendedBy = iDefender Then
-                                        If hjj(0, iAttacker).Rating_Scoring < 70 And hjj(1, hjj(0, ItemQty0).DefendedBy).Height - hjj(1, hjj(0, iAttacker).DefendedBy).Height >= -2 And hjj(1, hjj(0, ItemQty0).DefendedBy).Weight - hjj(1, hjj(0, iAttacker).DefendedBy).Weight <= 20 Then    'replace them
+                                    If CourtPlayers(0, iAttacker).DefendedBy = iDefender Then
+                                        If CourtPlayers(0, iAttacker).Rating_Scoring < 70 And CourtPlayers(1, CourtPlayers(0, ItemQty0).DefendedBy).Height - CourtPlayers(1, CourtPlayers(0, iAttacker).DefendedBy).Height >= -2 And CourtPlayers(1, CourtPlayers(0, ItemQty0).DefendedBy).Weight - CourtPlayers(1, CourtPlayers(0, iAttacker).DefendedBy).Weight <= 20 Then    'replace them
                                             '-- Make the swap of offensive players!!!!!!!!
-                                            ItemQty1 = hjj(0, ItemQty0).DefendedBy
-                                            hjj(0, ItemQty0).DefendedBy = hjj(0, iAttacker).DefendedBy
-                                            hjj(0, iAttacker).DefendedBy = ItemQty1
+                                            ItemQty1 = CourtPlayers(0, ItemQty0).DefendedBy
+                                            CourtPlayers(0, ItemQty0).DefendedBy = CourtPlayers(0, iAttacker).DefendedBy
+                                            CourtPlayers(0, iAttacker).DefendedBy = ItemQty1
                                             iAttacker = 5 'potential bug but trying to avoid a loop within a loop
                                             WalkOn = True
                                         End If
@@ -555,26 +555,26 @@ Partial Public Class CGameEngine
         If HomeControl = 0 Then
             For ItemQty0 = 1 To 5
                 'offensive player
-                If hjj(1, ItemQty0).Rating_Scoring >= 50 Then
+                If CourtPlayers(1, ItemQty0).Rating_Scoring >= 50 Then
                     ' Only defenders whose PlayerList Credits are 1600 or more are considered for
                     ' this move.
-                    If modGlobal.PlayerList.Item(hjj(0, hjj(1, ItemQty0).DefendedBy).PlayerID).Credits >= 1600 Then    '**HARDCODED SET!!**
+                    If modGlobal.PlayerList.Item(CourtPlayers(0, CourtPlayers(1, ItemQty0).DefendedBy).PlayerID).Credits >= 1600 Then    '**HARDCODED SET!!**
                         'The defender of this scorer has fouls
-                        If (hjk(0, hjj(1, ItemQty0).DefendedBy).Fouls >= 2 And hjn.Half = 1) Or (hjk(0, hjj(1, ItemQty0).DefendedBy).Fouls = 4 And hjn.Half = 2 And hjn.Minutes >= 5) Then
+                        If (CourtStats(0, CourtPlayers(1, ItemQty0).DefendedBy).Fouls >= 2 And Game.Half = 1) Or (CourtStats(0, CourtPlayers(1, ItemQty0).DefendedBy).Fouls = 4 And Game.Half = 2 And Game.Minutes >= 5) Then
                             ' WalkOn is reset for each scorer so that a swap made for an earlier
                             ' scorer does not end this search at once.
                             WalkOn = False
                             For iDefender = 1 To 5
                                 'look for a good defender on the court
-                                If hjj(0, iDefender).Rating_Defender >= 65 Then
+                                If CourtPlayers(0, iDefender).Rating_Defender >= 65 Then
                                     For iAttacker = 1 To 5
-                                        If hjj(1, iAttacker).DefendedBy = iDefender Then
+                                        If CourtPlayers(1, iAttacker).DefendedBy = iDefender Then
                                             'swap only for a lesser scorer of a similar size
-                                            If hjj(1, iAttacker).Rating_Scoring < hjj(1, ItemQty0).Rating_Scoring And hjj(0, hjj(1, ItemQty0).DefendedBy).Height - hjj(0, hjj(1, iAttacker).DefendedBy).Height >= -2 And hjj(0, hjj(1, ItemQty0).DefendedBy).Weight - hjj(0, hjj(1, iAttacker).DefendedBy).Weight <= 20 Then    '-- Replace them check 2
+                                            If CourtPlayers(1, iAttacker).Rating_Scoring < CourtPlayers(1, ItemQty0).Rating_Scoring And CourtPlayers(0, CourtPlayers(1, ItemQty0).DefendedBy).Height - CourtPlayers(0, CourtPlayers(1, iAttacker).DefendedBy).Height >= -2 And CourtPlayers(0, CourtPlayers(1, ItemQty0).DefendedBy).Weight - CourtPlayers(0, CourtPlayers(1, iAttacker).DefendedBy).Weight <= 20 Then    '-- Replace them check 2
                                                 '-- Make the swap of offensive players!!!!!!!!
-                                                ItemQty1 = hjj(1, ItemQty0).DefendedBy
-                                                hjj(1, ItemQty0).DefendedBy = hjj(1, iAttacker).DefendedBy
-                                                hjj(1, iAttacker).DefendedBy = ItemQty1
+                                                ItemQty1 = CourtPlayers(1, ItemQty0).DefendedBy
+                                                CourtPlayers(1, ItemQty0).DefendedBy = CourtPlayers(1, iAttacker).DefendedBy
+                                                CourtPlayers(1, iAttacker).DefendedBy = ItemQty1
                                                 iAttacker = 5 ' potential bug but trying to avoid a loop within a loop
                                                 WalkOn = True
                                             End If
@@ -595,22 +595,22 @@ Partial Public Class CGameEngine
         If VisitorControl = 0 Then
             For ItemQty0 = 1 To 5
                 'offensive player
-                If hjj(0, ItemQty0).Rating_Scoring >= 50 Then
-                    If modGlobal.PlayerList.Item(hjj(1, hjj(0, ItemQty0).DefendedBy).PlayerID).Credits >= 1600 Then
+                If CourtPlayers(0, ItemQty0).Rating_Scoring >= 50 Then
+                    If modGlobal.PlayerList.Item(CourtPlayers(1, CourtPlayers(0, ItemQty0).DefendedBy).PlayerID).Credits >= 1600 Then
                         'The defender of this scorer has fouls
-                        If (hjk(1, hjj(0, ItemQty0).DefendedBy).Fouls >= 2 And hjn.Half = 1) Or (hjk(1, hjj(0, ItemQty0).DefendedBy).Fouls = 4 And hjn.Half = 2 And hjn.Minutes >= 5) Then
+                        If (CourtStats(1, CourtPlayers(0, ItemQty0).DefendedBy).Fouls >= 2 And Game.Half = 1) Or (CourtStats(1, CourtPlayers(0, ItemQty0).DefendedBy).Fouls = 4 And Game.Half = 2 And Game.Minutes >= 5) Then
                             WalkOn = False
                             For iDefender = 1 To 5
                                 'look for a good defender on the court
-                                If hjj(1, iDefender).Rating_Defender >= 65 Then
+                                If CourtPlayers(1, iDefender).Rating_Defender >= 65 Then
                                     For iAttacker = 1 To 5
-                                        If hjj(0, iAttacker).DefendedBy = iDefender Then
+                                        If CourtPlayers(0, iAttacker).DefendedBy = iDefender Then
                                             'swap only for a lesser scorer of a similar size
-                                            If hjj(0, iAttacker).Rating_Scoring < hjj(0, ItemQty0).Rating_Scoring And hjj(1, hjj(0, ItemQty0).DefendedBy).Height - hjj(1, hjj(0, iAttacker).DefendedBy).Height >= -2 And hjj(1, hjj(0, ItemQty0).DefendedBy).Weight - hjj(1, hjj(0, iAttacker).DefendedBy).Weight <= 20 Then    '-- Replace them check 2
+                                            If CourtPlayers(0, iAttacker).Rating_Scoring < CourtPlayers(0, ItemQty0).Rating_Scoring And CourtPlayers(1, CourtPlayers(0, ItemQty0).DefendedBy).Height - CourtPlayers(1, CourtPlayers(0, iAttacker).DefendedBy).Height >= -2 And CourtPlayers(1, CourtPlayers(0, ItemQty0).DefendedBy).Weight - CourtPlayers(1, CourtPlayers(0, iAttacker).DefendedBy).Weight <= 20 Then    '-- Replace them check 2
                                                 '-- Make the swap of offensive players!!!!!!!!
-                                                ItemQty1 = hjj(0, ItemQty0).DefendedBy
-                                                hjj(0, ItemQty0).DefendedBy = hjj(0, iAttacker).DefendedBy
-                                                hjj(0, iAttacker).DefendedBy = ItemQty1
+                                                ItemQty1 = CourtPlayers(0, ItemQty0).DefendedBy
+                                                CourtPlayers(0, ItemQty0).DefendedBy = CourtPlayers(0, iAttacker).DefendedBy
+                                                CourtPlayers(0, iAttacker).DefendedBy = ItemQty1
                                                 iAttacker = 5 'potential bug but trying to avoid a loop within a loop
                                                 WalkOn = True
                                             End If

@@ -8,17 +8,6 @@ Imports System.Math
 Partial Public Class CGameEngine
     '***SCRIPTED OUTCOMES VARIABLES***
     Private iOldPossessionTeam As Short
-    Private sGameAction As String
-    Private iInGameScript As Short
-    Private oaOldTeamStats(,) As CTeamOffenseStats
-    Private oaStatTeam(,) As CPlayerPerformance
-    Private oaTeam() As CTeam
-    Private oaTeamStats(,) As CTeamOffenseStats
-    Private oaTeamCoach() As CCoach
-    Private oRefereeInfo As CRefereeInfo
-    Private oGameResults As CGameResults
-    Private oaGameStats(,) As CPlayerPerformance
-    Private oPlayInfo As CPlayInfo
 
     '***PLAYFLOW VARIABLES***
     'TRUE if coach wants a timeout
@@ -46,67 +35,67 @@ Partial Public Class CGameEngine
 
         'if home team worked
         If intTeam = 0 Then
-            oRefereeInfo.HomeTimesWorked = oRefereeInfo.HomeTimesWorked + 1
+            Referee.HomeTimesWorked = Referee.HomeTimesWorked + 1
             ' WorkRef adds 1 and YellRef adds 10 to this same counter. Tolerance drops by 5 only
             ' when the count lands exactly on 20, and the counter then restarts at 0.
-            If oRefereeInfo.HomeTimesWorked = 20 Then
-                oRefereeInfo.Tolerance = oRefereeInfo.Tolerance - 5
-                oRefereeInfo.HomeTimesWorked = 0
+            If Referee.HomeTimesWorked = 20 Then
+                Referee.Tolerance = Referee.Tolerance - 5
+                Referee.HomeTimesWorked = 0
             End If
             ' The roll is 1..100. With Tolerance 70, a roll of 71..100 warns (30%), 1..9 (below
             ' Int(70/7) = 10) sways the referee (9%), and the rest is ignored. Lower tolerance
             ' makes warnings likelier.
             intModNumber = Int(100 * Rnd()) + 1
-            If intModNumber > oRefereeInfo.Tolerance Then
-                oRefereeInfo.HomeFavor = oRefereeInfo.HomeFavor - 1
-                frmGameScreen.labPopUp1.Text = oaTeam(0).SchoolName & " - The referee warns the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(0).LogoPath)
+            If intModNumber > Referee.Tolerance Then
+                Referee.HomeFavor = Referee.HomeFavor - 1
+                frmGameScreen.labPopUp1.Text = Teams(0).SchoolName & " - The referee warns the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
-            ElseIf intModNumber < Int(oRefereeInfo.Tolerance / 7) Then
-                oRefereeInfo.HomeFavor = oRefereeInfo.HomeFavor + 1
-                frmGameScreen.labPopUp1.Text = oaTeam(0).SchoolName & " - The referee considers the complaint."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(0).LogoPath)
+            ElseIf intModNumber < Int(Referee.Tolerance / 7) Then
+                Referee.HomeFavor = Referee.HomeFavor + 1
+                frmGameScreen.labPopUp1.Text = Teams(0).SchoolName & " - The referee considers the complaint."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
             Else
-                frmGameScreen.labPopUp1.Text = oaTeam(0).SchoolName & " - The referee ignores the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(0).LogoPath)
+                frmGameScreen.labPopUp1.Text = Teams(0).SchoolName & " - The referee ignores the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
             End If
 
             ' A favor of -8 or worse flags a technical, as long as the team has at most 2 techs so
             ' far.
-            If oRefereeInfo.HomeFavor <= -8 And oRefereeInfo.HomeTechs <= 2 Then
-                oGameResults.HomeTech = True
+            If Referee.HomeFavor <= -8 And Referee.HomeTechs <= 2 Then
+                Game.HomeTech = True
             End If
 
         Else
             'visitor is working the ref
-            oRefereeInfo.VisitorTimesWorked = oRefereeInfo.VisitorTimesWorked + 1
-            If oRefereeInfo.VisitorTimesWorked = 20 Then
-                oRefereeInfo.Tolerance = oRefereeInfo.Tolerance - 5
-                oRefereeInfo.VisitorTimesWorked = 0
+            Referee.VisitorTimesWorked = Referee.VisitorTimesWorked + 1
+            If Referee.VisitorTimesWorked = 20 Then
+                Referee.Tolerance = Referee.Tolerance - 5
+                Referee.VisitorTimesWorked = 0
             End If
             ' The visitor roll runs 1..130, so with Tolerance 70 the visitor is warned 60 times in
             ' 130, against 30 in 100 for home.
             intModNumber = Int(130 * Rnd()) + 1
-            If intModNumber > oRefereeInfo.Tolerance Then
-                oRefereeInfo.VisitorFavor = oRefereeInfo.VisitorFavor - 1
-                frmGameScreen.labPopUp1.Text = oaTeam(1).SchoolName & " - The referee warns the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(1).LogoPath)
+            If intModNumber > Referee.Tolerance Then
+                Referee.VisitorFavor = Referee.VisitorFavor - 1
+                frmGameScreen.labPopUp1.Text = Teams(1).SchoolName & " - The referee warns the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
-            ElseIf intModNumber < Int(oRefereeInfo.Tolerance / 7) Then
-                oRefereeInfo.VisitorFavor = oRefereeInfo.VisitorFavor + 1
-                frmGameScreen.labPopUp1.Text = oaTeam(1).SchoolName & " - The referee considers the complaint."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(1).LogoPath)
+            ElseIf intModNumber < Int(Referee.Tolerance / 7) Then
+                Referee.VisitorFavor = Referee.VisitorFavor + 1
+                frmGameScreen.labPopUp1.Text = Teams(1).SchoolName & " - The referee considers the complaint."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
             Else
-                frmGameScreen.labPopUp1.Text = oaTeam(1).SchoolName & " - The referee ignores the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(1).LogoPath)
+                frmGameScreen.labPopUp1.Text = Teams(1).SchoolName & " - The referee ignores the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
             End If
 
-            If oRefereeInfo.VisitorFavor <= -8 And oRefereeInfo.VisitorTechs <= 2 Then
-                oGameResults.VisitorTech = True
+            If Referee.VisitorFavor <= -8 And Referee.VisitorTechs <= 2 Then
+                Game.VisitorTech = True
             End If
         End If
 
@@ -126,142 +115,142 @@ Partial Public Class CGameEngine
 
         'if home team worked
         If intTeam = 0 Then
-            oRefereeInfo.HomeTimesWorked = oRefereeInfo.HomeTimesWorked + 10
-            If oRefereeInfo.HomeTimesWorked = 20 Then
-                oRefereeInfo.Tolerance = oRefereeInfo.Tolerance - 5
-                oRefereeInfo.HomeTimesWorked = 0
+            Referee.HomeTimesWorked = Referee.HomeTimesWorked + 10
+            If Referee.HomeTimesWorked = 20 Then
+                Referee.Tolerance = Referee.Tolerance - 5
+                Referee.HomeTimesWorked = 0
             End If
             ' With Tolerance 70 the home roll gives 1..34 a stern warning (favor -2, no tech),
             ' 35..98 a threat with a tech flagged, and 99..100 nothing.
             intRandomNum = Int(100 * Rnd()) + 1
-            If intRandomNum < Int(oRefereeInfo.Tolerance / 2) Then
-                oRefereeInfo.HomeFavor = oRefereeInfo.HomeFavor - 2
-                frmGameScreen.labPopUp1.Text = oaTeam(0).SchoolName & " - The referee sternly warns the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(0).LogoPath)
+            If intRandomNum < Int(Referee.Tolerance / 2) Then
+                Referee.HomeFavor = Referee.HomeFavor - 2
+                frmGameScreen.labPopUp1.Text = Teams(0).SchoolName & " - The referee sternly warns the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
                 blnTech = False
             ElseIf intRandomNum < 99 Then
                 ' Int(Rnd() * 7) is 0..6, so the favor moves by -3..+3 on a threat.
-                oRefereeInfo.HomeFavor = oRefereeInfo.HomeFavor + Int(Rnd() * 7) - 3
-                frmGameScreen.labPopUp1.Text = oaTeam(0).SchoolName & " - The referee threatens the coach!"
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(0).LogoPath)
+                Referee.HomeFavor = Referee.HomeFavor + Int(Rnd() * 7) - 3
+                frmGameScreen.labPopUp1.Text = Teams(0).SchoolName & " - The referee threatens the coach!"
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
                 blnTech = True
             Else
-                frmGameScreen.labPopUp1.Text = oaTeam(0).SchoolName & " - The referee ignores the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(0).LogoPath)
+                frmGameScreen.labPopUp1.Text = Teams(0).SchoolName & " - The referee ignores the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(0).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
                 blnTech = False
             End If
 
-            If blnTech = True And oRefereeInfo.HomeTechs <= 2 Then
-                oGameResults.HomeTech = True
+            If blnTech = True And Referee.HomeTechs <= 2 Then
+                Game.HomeTech = True
             End If
 
         Else
 
             'visitor is working the ref
-            oRefereeInfo.VisitorTimesWorked = oRefereeInfo.VisitorTimesWorked + 10
-            If oRefereeInfo.VisitorTimesWorked = 20 Then
-                oRefereeInfo.Tolerance = oRefereeInfo.Tolerance - 5
-                oRefereeInfo.VisitorTimesWorked = 0
+            Referee.VisitorTimesWorked = Referee.VisitorTimesWorked + 10
+            If Referee.VisitorTimesWorked = 20 Then
+                Referee.Tolerance = Referee.Tolerance - 5
+                Referee.VisitorTimesWorked = 0
             End If
             ' The visitor roll runs 1..130, so every roll of 99 or above (32 in 130) is ignored,
             ' and the stern-warning band is a smaller share than for home.
             intRandomNum = Int(130 * Rnd()) + 1
-            If intRandomNum < Int(oRefereeInfo.Tolerance / 2) Then
-                oRefereeInfo.VisitorFavor = oRefereeInfo.VisitorFavor - 2
-                frmGameScreen.labPopUp1.Text = oaTeam(1).SchoolName & " - The referee sternly warns the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(1).LogoPath)
+            If intRandomNum < Int(Referee.Tolerance / 2) Then
+                Referee.VisitorFavor = Referee.VisitorFavor - 2
+                frmGameScreen.labPopUp1.Text = Teams(1).SchoolName & " - The referee sternly warns the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
                 blnTech = False
             ElseIf intRandomNum < 99 Then
-                oRefereeInfo.VisitorFavor = oRefereeInfo.VisitorFavor + Int(Rnd() * 7) - 3
-                frmGameScreen.labPopUp1.Text = oaTeam(1).SchoolName & " - The referee threatens the coach!"
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(1).LogoPath)
+                Referee.VisitorFavor = Referee.VisitorFavor + Int(Rnd() * 7) - 3
+                frmGameScreen.labPopUp1.Text = Teams(1).SchoolName & " - The referee threatens the coach!"
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
                 blnTech = True
             Else
-                frmGameScreen.labPopUp1.Text = oaTeam(1).SchoolName & " - The referee ignores the coach."
-                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & oaTeam(1).LogoPath)
+                frmGameScreen.labPopUp1.Text = Teams(1).SchoolName & " - The referee ignores the coach."
+                frmGameScreen.imgPopupLogo.Image = Image.FromFile(League.GetLogoPath & Teams(1).LogoPath)
                 frmGameScreen.PopupTimer.Enabled = True
                 blnTech = False
             End If
 
-            If blnTech = True And oRefereeInfo.VisitorTechs <= 2 Then
-                oGameResults.VisitorTech = True
+            If blnTech = True And Referee.VisitorTechs <= 2 Then
+                Game.VisitorTech = True
             End If
         End If 'End Visitor
 
     End Sub
 
     Private Sub StartNewHalf()
-        If oGameResults.Half <= 2 Then
+        If Game.Half <= 2 Then
             ' Regulation halves store the running score at index 5 (after half 1) and 10 (after
             ' half 2). Momentum is clamped to -2..2 only here; overtime carries it as it is.
-            oGameResults.HomeScore(oGameResults.Half * 5) = oGameResults.ScoreHome
-            oGameResults.VisitorScore(oGameResults.Half * 5) = oGameResults.ScoreAway
-            If oGameResults.Momentum > 2 Then
-                oGameResults.Momentum = 2
-            ElseIf oGameResults.Momentum < -2 Then
-                oGameResults.Momentum = -2
+            Game.HomeScore(Game.Half * 5) = Game.ScoreHome
+            Game.VisitorScore(Game.Half * 5) = Game.ScoreAway
+            If Game.Momentum > 2 Then
+                Game.Momentum = 2
+            ElseIf Game.Momentum < -2 Then
+                Game.Momentum = -2
             End If
-        ElseIf oGameResults.Half <= 7 Then
+        ElseIf Game.Half <= 7 Then
             ' Overtime periods 3 to 7 store their score at indices 11 to 15. Any later overtime
             ' keeps overwriting index 15.
-            oGameResults.HomeScore(oGameResults.Half - 2 + 10) = oGameResults.ScoreHome
-            oGameResults.VisitorScore(oGameResults.Half - 2 + 10) = oGameResults.ScoreAway
+            Game.HomeScore(Game.Half - 2 + 10) = Game.ScoreHome
+            Game.VisitorScore(Game.Half - 2 + 10) = Game.ScoreAway
         Else
-            oGameResults.HomeScore(15) = oGameResults.ScoreHome
-            oGameResults.VisitorScore(15) = oGameResults.ScoreAway
+            Game.HomeScore(15) = Game.ScoreHome
+            Game.VisitorScore(15) = Game.ScoreAway
         End If
 
-        oGameResults.IsDeadball = True
-        oGameResults.IsInbounds = False
-        oGameResults.IsTimeout = False
-        oGameResults.BallPosition = 1
+        Game.IsDeadball = True
+        Game.IsInbounds = False
+        Game.IsTimeout = False
+        Game.BallPosition = 1
         ' Bonus flags clear every period, even though overtime keeps the team foul totals.
-        oGameResults.BonusHome = False
-        oGameResults.BonusAway = False
+        Game.BonusHome = False
+        Game.BonusAway = False
 
-        oGameResults.Half = oGameResults.Half + 1
+        Game.Half = Game.Half + 1
 
         ' Team fouls are cleared only when the new period is a regulation half. Overtime keeps the
         ' second-half totals.
-        If oGameResults.Half <= 2 Then
-            oGameResults.TeamFoulsHome = 0
-            oGameResults.TeamFoulsAway = 0
+        If Game.Half <= 2 Then
+            Game.TeamFoulsHome = 0
+            Game.TeamFoulsAway = 0
         End If
-        oGameResults.ShotClock = 35
-        If oGameResults.Half <= 2 Then
-            oGameResults.Minutes = 20
-            oGameResults.Seconds = 0
+        Game.ShotClock = 35
+        If Game.Half <= 2 Then
+            Game.Minutes = 20
+            Game.Seconds = 0
             ' HSeconds holds the period length in seconds: 20 minutes = 1200, overtime 5 minutes =
             ' 300.
-            oGameResults.HSeconds = 1200
+            Game.HSeconds = 1200
             ' Entering the second half caps 30-second timeouts at 3. Each overtime adds one to
             ' whatever is left.
-            If oGameResults.Half = 2 Then
-                If oGameResults.Home30sTimeOuts > 3 Then oGameResults.Home30sTimeOuts = 3
-                If oGameResults.Away30sTimeOuts > 3 Then oGameResults.Away30sTimeOuts = 3
+            If Game.Half = 2 Then
+                If Game.Home30sTimeOuts > 3 Then Game.Home30sTimeOuts = 3
+                If Game.Away30sTimeOuts > 3 Then Game.Away30sTimeOuts = 3
             End If
         Else
-            oGameResults.Minutes = 5
-            oGameResults.Seconds = 0
-            oGameResults.HSeconds = 300
-            oGameResults.Home30sTimeOuts = oGameResults.Home30sTimeOuts + 1
-            oGameResults.Away30sTimeOuts = oGameResults.Away30sTimeOuts + 1
+            Game.Minutes = 5
+            Game.Seconds = 0
+            Game.HSeconds = 300
+            Game.Home30sTimeOuts = Game.Home30sTimeOuts + 1
+            Game.Away30sTimeOuts = Game.Away30sTimeOuts + 1
         End If
 
         ' Alternating possession: the team named by the arrow takes the ball, the arrow flips to
         ' the other team, and that team defends.
-        oGameResults.Possession = oGameResults.PossessionArrow
-        If oGameResults.PossessionArrow = 0 Then
-            oGameResults.PossessionArrow = 1
-            oGameResults.Defenders = 1
+        Game.Possession = Game.PossessionArrow
+        If Game.PossessionArrow = 0 Then
+            Game.PossessionArrow = 1
+            Game.Defenders = 1
         Else
-            oGameResults.PossessionArrow = 0
-            oGameResults.Defenders = 0
+            Game.PossessionArrow = 0
+            Game.Defenders = 0
         End If
 
         Dim a As Integer
@@ -277,13 +266,13 @@ Partial Public Class CGameEngine
 
         'reduce current energy ratings (endurance factor) after a half
         For a = 0 To 1
-            For b = 1 To oaTeam(a).NumPlayers
+            For b = 1 To Teams(a).NumPlayers
                 ' Half has already been advanced, so entering half 2 tests 15 or more minutes
                 ' played and entering the first overtime (half 3) tests 30 or more. For example,
                 ' 1000 seconds is Int(16.67) = 16 minutes, which costs 1 endurance at halftime but
                 ' not at the first overtime.
-                If Int(oaGameStats(a, b).SecondsPlayed / 60) >= (15 * (oGameResults.Half - 1)) Then
-                    oaTeamStats(a, b).Rating_Endurance = oaTeamStats(a, b).Rating_Endurance - 1
+                If Int(BoxScores(a, b).SecondsPlayed / 60) >= (15 * (Game.Half - 1)) Then
+                    TeamRosters(a, b).Rating_Endurance = TeamRosters(a, b).Rating_Endurance - 1
                 End If
             Next
         Next
@@ -294,14 +283,14 @@ Partial Public Class CGameEngine
 
         ' Only halftime refills energy: uninjured players go to 100, injured ones to their
         ' MaxHealth cap. Overtime periods get no refill.
-        If oGameResults.Half = 2 Then
+        If Game.Half = 2 Then
             'if new half = 2 then reset curr energy to max health rating
             For a = 0 To 1
-                For b = 1 To oaTeam(a).NumPlayers
-                    If oaTeamStats(a, b).InjuryID = 0 Then
-                        oaTeamStats(a, b).Rating_CurrentEnergy = 100
+                For b = 1 To Teams(a).NumPlayers
+                    If TeamRosters(a, b).InjuryID = 0 Then
+                        TeamRosters(a, b).Rating_CurrentEnergy = 100
                     Else
-                        oaTeamStats(a, b).Rating_CurrentEnergy = oaTeamStats(a, b).Rating_MaxHealth
+                        TeamRosters(a, b).Rating_CurrentEnergy = TeamRosters(a, b).Rating_MaxHealth
                     End If
                 Next
             Next
@@ -309,10 +298,10 @@ Partial Public Class CGameEngine
             ' oaOldTeamStats gets the same refill, but only for slots 1 to 5.
             For a = 0 To 1
                 For b = 1 To 5
-                    If oaOldTeamStats(a, b).InjuryID = 0 Then
-                        oaOldTeamStats(a, b).Rating_CurrentEnergy = 100
+                    If CourtPlayers(a, b).InjuryID = 0 Then
+                        CourtPlayers(a, b).Rating_CurrentEnergy = 100
                     Else
-                        oaOldTeamStats(a, b).Rating_CurrentEnergy = oaOldTeamStats(a, b).Rating_MaxHealth
+                        CourtPlayers(a, b).Rating_CurrentEnergy = CourtPlayers(a, b).Rating_MaxHealth
                     End If
                 Next
             Next
@@ -327,31 +316,31 @@ Partial Public Class CGameEngine
     ''' is checked first, so when both are set only the home tech is handled on this call.
     ''' </summary>
     Private Sub HandleReferee()
-        If oGameResults.HomeTech = True Then
-            Call PlaySoundRef("whistle")
+        If Game.HomeTech = True Then
+            Call playSound("whistle")
             frmGameScreen.imgRef.Image = frmGameScreen.imgRef_tech.Image
             frmGameScreen.imgRef.Visible = True
-            frmGameScreen.txtPBP.Text = "The ref has called a technical foul on " & oaTeamCoach(0).CoachName & "."
+            frmGameScreen.txtPBP.Text = "The ref has called a technical foul on " & Coaches(0).CoachName & "."
             frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
             frmGameScreen.txtPBP.ScrollToCaret()
-            frmTopBar.labPBP.Text = "Technical Foul - " & oaTeamCoach(0).CoachName
+            frmTopBar.labPBP.Text = "Technical Foul - " & Coaches(0).CoachName
 
             ' The possessing team is saved here before Possession is replaced by the team that
             ' shoots the technical.
-            iOldPossessionTeam = oGameResults.Possession
-            oGameResults.Possession = 1 ' allows coaches to be taken directly to the FT rather than inbounding the ball
-            oGameResults.Defenders = 0
-            oGameResults.IsDeadball = True
-            oGameResults.IsInbounds = False
-            oGameResults.IsTimeout = False
-            oGameResults.BallPosition = 1
+            iOldPossessionTeam = Game.Possession
+            Game.Possession = 1 ' allows coaches to be taken directly to the FT rather than inbounding the ball
+            Game.Defenders = 0
+            Game.IsDeadball = True
+            Game.IsInbounds = False
+            Game.IsTimeout = False
+            Game.BallPosition = 1
             ' Techs are counted before the check, so the second technical ejects. A third or later
             ' tech leaves favor as it is.
-            oRefereeInfo.HomeTechs = oRefereeInfo.HomeTechs + 1
+            Referee.HomeTechs = Referee.HomeTechs + 1
 
-            If oRefereeInfo.HomeTechs = 2 Then
+            If Referee.HomeTechs = 2 Then
                 'Eject Home Team Coach
-                frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbCrLf & oRefereeInfo.RefName & " has ejected " & oaTeamCoach(0).CoachName & " from the game."
+                frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbCrLf & Referee.RefName & " has ejected " & Coaches(0).CoachName & " from the game."
                 frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
                 frmGameScreen.txtPBP.ScrollToCaret()
 
@@ -359,47 +348,47 @@ Partial Public Class CGameEngine
                     MsgBox("ATTENTION : You have been ejected from the game." & vbCrLf & "You no longer have control over your team for the remainder of this game.", MsgBoxStyle.Exclamation)
                 End If
                 'replace coach with assistant coach
-                oaTeamCoach(0).CoachName = CoachList.Item(TeamList.Item(oaTeam(0).TeamID).GetCoachID(2)).GetFirstName & " " & CoachList.Item(TeamList.Item(oaTeam(0).TeamID).GetCoachID(2)).GetLastName
-                oaTeamCoach(0).DefSkill = CoachList.Item(TeamList.Item(oaTeam(0).TeamID).GetCoachID(2)).GetDefSkill(1)
-                oaTeamCoach(0).OffSkill = CoachList.Item(TeamList.Item(oaTeam(0).TeamID).GetCoachID(2)).GetOffSkill(1)
-                oaTeamCoach(0).Temper = CoachList.Item(TeamList.Item(oaTeam(0).TeamID).GetCoachID(2)).Temper
-                oaTeamCoach(0).CoachPhoto = CoachList.Item(TeamList.Item(oaTeam(0).TeamID).GetCoachID(2)).GetCoachPhoto
+                Coaches(0).CoachName = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(2)).GetFirstName & " " & CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(2)).GetLastName
+                Coaches(0).DefSkill = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(2)).GetDefSkill(1)
+                Coaches(0).OffSkill = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(2)).GetOffSkill(1)
+                Coaches(0).Temper = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(2)).Temper
+                Coaches(0).CoachPhoto = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(2)).GetCoachPhoto
 
                 ' With control at 0, the user loses this team for the rest of the game, including
                 ' the timeout buttons in JumpBall.
                 HomeControl = 0
-                oRefereeInfo.HomeFavor = -2
-            ElseIf oRefereeInfo.HomeTechs < 2 Then
+                Referee.HomeFavor = -2
+            ElseIf Referee.HomeTechs < 2 Then
                 ' After a first technical the favor restarts at -2, six steps above the -8
                 ' threshold that flags another one in WorkRef.
-                oRefereeInfo.HomeFavor = -2
+                Referee.HomeFavor = -2
             End If
 
-            iInGameScript = 2
-            oPlayInfo.PlayFlag = "ShootTech"
+            g_TechShotsLeft = 2
+            PlayCall.PlayFlag = "ShootTech"
 
-        ElseIf oGameResults.VisitorTech = True Then
+        ElseIf Game.VisitorTech = True Then
 
-            Call PlaySoundRef("whistle")
+            Call playSound("whistle")
             frmGameScreen.imgRef.Image = frmGameScreen.imgRef_tech.Image
             frmGameScreen.imgRef.Visible = True
-            frmGameScreen.txtPBP.Text = "The ref has called a technical foul on " & oaTeamCoach(1).CoachName & "."
+            frmGameScreen.txtPBP.Text = "The ref has called a technical foul on " & Coaches(1).CoachName & "."
             frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
             frmGameScreen.txtPBP.ScrollToCaret()
-            frmTopBar.labPBP.Text = "Technical Foul - " & oaTeamCoach(1).CoachName
+            frmTopBar.labPBP.Text = "Technical Foul - " & Coaches(1).CoachName
 
-            iOldPossessionTeam = oGameResults.Possession
-            oGameResults.Possession = 0 ' allows coaches to be taken directly to the FT rather than inbounding the ball
-            oGameResults.Defenders = 1
-            oGameResults.IsDeadball = True
-            oGameResults.IsInbounds = False
-            oGameResults.IsTimeout = False
-            oGameResults.BallPosition = 1
-            oRefereeInfo.VisitorTechs = oRefereeInfo.VisitorTechs + 1
+            iOldPossessionTeam = Game.Possession
+            Game.Possession = 0 ' allows coaches to be taken directly to the FT rather than inbounding the ball
+            Game.Defenders = 1
+            Game.IsDeadball = True
+            Game.IsInbounds = False
+            Game.IsTimeout = False
+            Game.BallPosition = 1
+            Referee.VisitorTechs = Referee.VisitorTechs + 1
 
-            If oRefereeInfo.VisitorTechs = 2 Then
+            If Referee.VisitorTechs = 2 Then
                 'Eject Away Team Coach
-                frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbCrLf & oRefereeInfo.RefName & " has ejected " & oaTeamCoach(1).CoachName & " from the game."
+                frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbCrLf & Referee.RefName & " has ejected " & Coaches(1).CoachName & " from the game."
                 frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
                 frmGameScreen.txtPBP.ScrollToCaret()
 
@@ -407,20 +396,20 @@ Partial Public Class CGameEngine
                     MsgBox("ATTENTION : You have been ejected from the game." & vbCrLf & "You no longer have control over your team for the remainder of this game.", MsgBoxStyle.Exclamation)
                 End If
                 'replace coach with assistant coach
-                oaTeamCoach(1).CoachName = CoachList.Item(TeamList.Item(oaTeam(1).TeamID).GetCoachID(2)).GetFirstName & " " & CoachList.Item(TeamList.Item(oaTeam(1).TeamID).GetCoachID(2)).GetLastName
-                oaTeamCoach(1).DefSkill = CoachList.Item(TeamList.Item(oaTeam(1).TeamID).GetCoachID(2)).GetDefSkill(1)
-                oaTeamCoach(1).OffSkill = CoachList.Item(TeamList.Item(oaTeam(1).TeamID).GetCoachID(2)).GetOffSkill(1)
-                oaTeamCoach(1).Temper = CoachList.Item(TeamList.Item(oaTeam(1).TeamID).GetCoachID(2)).Temper
-                oaTeamCoach(1).CoachPhoto = CoachList.Item(TeamList.Item(oaTeam(1).TeamID).GetCoachID(2)).GetCoachPhoto
+                Coaches(1).CoachName = CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(2)).GetFirstName & " " & CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(2)).GetLastName
+                Coaches(1).DefSkill = CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(2)).GetDefSkill(1)
+                Coaches(1).OffSkill = CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(2)).GetOffSkill(1)
+                Coaches(1).Temper = CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(2)).Temper
+                Coaches(1).CoachPhoto = CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(2)).GetCoachPhoto
 
                 VisitorControl = 0
-                oRefereeInfo.VisitorFavor = -2
-            ElseIf oRefereeInfo.VisitorTechs < 2 Then
-                oRefereeInfo.VisitorFavor = -2
+                Referee.VisitorFavor = -2
+            ElseIf Referee.VisitorTechs < 2 Then
+                Referee.VisitorFavor = -2
             End If
 
-            iInGameScript = 2
-            oPlayInfo.PlayFlag = "ShootTech"
+            g_TechShotsLeft = 2
+            PlayCall.PlayFlag = "ShootTech"
         End If
 
 
@@ -428,48 +417,48 @@ Partial Public Class CGameEngine
         ' set so the shots resume; otherwise the play becomes a new dead-ball possession to
         ' inbound.
         If TimeOutFlag = True Then
-            If oPlayInfo.PlayFlag = "ShootFreeThrow" Then
-                oGameResults.IsTimeout = True
+            If PlayCall.PlayFlag = "ShootFreeThrow" Then
+                Game.IsTimeout = True
             Else
-                oGameResults.IsNewPossession = True
-                oGameResults.IsInbounds = False
-                oGameResults.IsDeadball = True
-                oGameResults.IsTimeout = True
-                oPlayInfo.PlayFlag = "ContinuePossession"
+                Game.IsNewPossession = True
+                Game.IsInbounds = False
+                Game.IsDeadball = True
+                Game.IsTimeout = True
+                PlayCall.PlayFlag = "ContinuePossession"
             End If
             Call TimeOut()
         Else
             ' A PlayFlag not listed here runs nothing on this call.
-            If oPlayInfo.PlayFlag = "JumpBall" Then
+            If PlayCall.PlayFlag = "JumpBall" Then
                 Call JumpBall()
-            ElseIf oPlayInfo.PlayFlag = "ContinuePossession" Then
+            ElseIf PlayCall.PlayFlag = "ContinuePossession" Then
                 Call ContinuePossession()
-            ElseIf oPlayInfo.PlayFlag = "InboundBall" Then
-                Call InboundBall()
-            ElseIf oPlayInfo.PlayFlag = "RunPress" Then
-                Call RunPress()
-            ElseIf oPlayInfo.PlayFlag = "BringBallUp" Then
+            ElseIf PlayCall.PlayFlag = "InboundBall" Then
+                Call BallUp()
+            ElseIf PlayCall.PlayFlag = "RunPress" Then
+                Call ResolvePressPlay()
+            ElseIf PlayCall.PlayFlag = "BringBallUp" Then
                 Call BringBallUp()
-            ElseIf oPlayInfo.PlayFlag = "DetermineAction" Then
-                Call DetermineAction()
-            ElseIf oPlayInfo.PlayFlag = "DetermineAction2" Then
-                Call DetermineAction2()
-            ElseIf oPlayInfo.PlayFlag = "CarryOutAction" Then
-                Call CarryOutAction()
-            ElseIf oPlayInfo.PlayFlag = "ReboundBall" Then
-                Call ReboundBall()
-            ElseIf oPlayInfo.PlayFlag = "ReboundBallFT" Then
-                Call ReboundBallFT()
-            ElseIf oPlayInfo.PlayFlag = "ShootFreeThrow" Then
-                Call ShootFreeThrow()
-            ElseIf oPlayInfo.PlayFlag = "ShootTech" Then
-                Call ShootTech()
-            ElseIf oPlayInfo.PlayFlag = "FastBreak" Then
-                Call FastBreak()
-            ElseIf oPlayInfo.PlayFlag = "FastBreakShot" Then
-                Call FastBreakShot()
-            ElseIf oPlayInfo.PlayFlag = "PassStealFastBreak" Then
-                Call PassStealFastBreak()
+            ElseIf PlayCall.PlayFlag = "DetermineAction" Then
+                Call hlz()
+            ElseIf PlayCall.PlayFlag = "DetermineAction2" Then
+                Call hma()
+            ElseIf PlayCall.PlayFlag = "CarryOutAction" Then
+                Call hmb()
+            ElseIf PlayCall.PlayFlag = "ReboundBall" Then
+                Call SelectRebounder()
+            ElseIf PlayCall.PlayFlag = "ReboundBallFT" Then
+                Call RunReboundPlay()
+            ElseIf PlayCall.PlayFlag = "ShootFreeThrow" Then
+                Call RunFreeThrowPlay()
+            ElseIf PlayCall.PlayFlag = "ShootTech" Then
+                Call RunTechPlay()
+            ElseIf PlayCall.PlayFlag = "FastBreak" Then
+                Call SetupFastBreakShot()
+            ElseIf PlayCall.PlayFlag = "FastBreakShot" Then
+                Call ProcessFastBreakShot()
+            ElseIf PlayCall.PlayFlag = "PassStealFastBreak" Then
+                Call ProcessFastBreakHalfcourt()
             End If
         End If
     End Sub
@@ -488,7 +477,7 @@ Partial Public Class CGameEngine
 
         ' Overtime puts all ten player images back at a fixed tip-off layout. In half 1 their
         ' positions are left as they are.
-        If oGameResults.Half > 2 Then 'if overtime
+        If Game.Half > 2 Then 'if overtime
             With frmGameScreen
                 .imgHome1.Left = 380
                 .imgHome1.Top = 292
@@ -515,40 +504,40 @@ Partial Public Class CGameEngine
         End If
 
 
-        oGameResults.IsNewPossession = True
-        oGameResults.BasketScored = False
-        oGameResults.IsInbounds = True
-        oGameResults.IsDeadball = False
-        oGameResults.IsTimeout = False
-        oGameResults.IsStartOfGame = False
+        Game.IsNewPossession = True
+        Game.BasketScored = False
+        Game.IsInbounds = True
+        Game.IsDeadball = False
+        Game.IsTimeout = False
+        Game.IsStartOfGame = False
         ' The jump loser gets the arrow and defends.
         intWinnerOfJump = GetJumpBall(0, 1)
-        oGameResults.Possession = intWinnerOfJump
+        Game.Possession = intWinnerOfJump
         If intWinnerOfJump = 0 Then
-            oGameResults.PossessionArrow = 1
-            oGameResults.Defenders = 1
+            Game.PossessionArrow = 1
+            Game.Defenders = 1
         Else
-            oGameResults.PossessionArrow = 0
-            oGameResults.Defenders = 0
+            Game.PossessionArrow = 0
+            Game.Defenders = 0
         End If
         ' Only the opening tip marks players 1..5 of each team as starters, at positions 1..5.
-        If oGameResults.Half = 1 Then
+        If Game.Half = 1 Then
             For i = 0 To 1
                 For intNum = 1 To 5
-                    oaStatTeam(i, intNum).GamesStarted = 1
-                    oaStatTeam(i, intNum).StartingPosition = intNum
+                    CourtStats(i, intNum).GamesStarted = 1
+                    CourtStats(i, intNum).StartingPosition = intNum
                 Next
             Next
         End If
 
-        oGameResults.PlayerWithBall = 1 'Set to center for jumpballs
-        oGameResults.BallPosition = 1 ' In to ensure correct shooting FG %
+        Game.PlayerWithBall = 1 'Set to center for jumpballs
+        Game.BallPosition = 1 ' In to ensure correct shooting FG %
         Dim time As Short = GetTimeOffClock(1, 2)
         Call TakeTimeOff(time)
-        oPlayInfo.PlayFlag = "ContinuePossession"
+        PlayCall.PlayFlag = "ContinuePossession"
 
         ' The arrow images follow the arrow, not the ball, so a home win shows imgArrow1.
-        If oGameResults.Possession = 0 Then
+        If Game.Possession = 0 Then
             frmTopBar.imgArrow1.Visible = True
             frmTopBar.imgArrow0.Visible = False
         Else
@@ -559,12 +548,12 @@ Partial Public Class CGameEngine
         'Allows the user to access a timeout only if his team has the ball
         If intWinnerOfJump = 0 Then
             If HomeControl = 1 Then
-                If oGameResults.HomeFullTimeOuts > 0 Then
+                If Game.HomeFullTimeOuts > 0 Then
                     frmTopBar.butFullTimeout0.Enabled = True
                 Else
                     frmTopBar.butFullTimeout0.Enabled = False
                 End If
-                If oGameResults.Home30sTimeOuts > 0 Then
+                If Game.Home30sTimeOuts > 0 Then
                     frmTopBar.but30Timeout0.Enabled = True
                 Else
                     frmTopBar.but30Timeout0.Enabled = False
@@ -578,12 +567,12 @@ Partial Public Class CGameEngine
             frmTopBar.but30Timeout1.Enabled = False
         Else
             If VisitorControl = 1 Then
-                If oGameResults.AwayFullTimeOuts > 0 Then
+                If Game.AwayFullTimeOuts > 0 Then
                     frmTopBar.butFullTimeout1.Enabled = True
                 Else
                     frmTopBar.butFullTimeout1.Enabled = False
                 End If
-                If oGameResults.Away30sTimeOuts > 0 Then
+                If Game.Away30sTimeOuts > 0 Then
                     frmTopBar.but30Timeout1.Enabled = True
                 Else
                     frmTopBar.but30Timeout1.Enabled = False
@@ -596,9 +585,9 @@ Partial Public Class CGameEngine
             frmTopBar.but30Timeout0.Enabled = False
         End If
 
-        Call PlayAnimation("JumpBall")
+        Call PBP_BallHandling("JumpBall")
 
-        sGameAction = "JumpBall"
+        MoveName = "JumpBall"
         frmGameScreen.MoveTimer.Enabled = True
     End Sub
 
@@ -608,36 +597,36 @@ Partial Public Class CGameEngine
     ''' </summary>
     Private Sub ContinuePossession()
 
-        oPlayInfo.PlayerDecision = "" ' reset player decision
-        oPlayInfo.DesiredLocation = "" ' reset desired location
-        oPlayInfo.PlayResult = ""
-        oPlayInfo.PassTarget = 0
-        oPlayInfo.IsShootingFoul = False
-        oPlayInfo.FoulShotsLeft = 0
-        oPlayInfo.PassesNeeded = 0
-        oPlayInfo.NewPlayStarted = True
-        oPlayInfo.PassedOffDrive = False
-        oPlayInfo.PassedOffDouble = False
-        oPlayInfo.MadeRightPass = False
-        oGameResults.FoulOnPlay = False
+        PlayCall.PlayerDecision = "" ' reset player decision
+        PlayCall.DesiredLocation = "" ' reset desired location
+        PlayCall.PlayResult = ""
+        PlayCall.PassTarget = 0
+        PlayCall.IsShootingFoul = False
+        PlayCall.FoulShotsLeft = 0
+        PlayCall.PassesNeeded = 0
+        PlayCall.NewPlayStarted = True
+        PlayCall.PassedOffDrive = False
+        PlayCall.PassedOffDouble = False
+        PlayCall.MadeRightPass = False
+        Game.FoulOnPlay = False
         ShootingTeam = 0
         ShootingPlayer = 0
         TimeOutFlag = False
         TimeOutTeam = -1
 
-        If oGameResults.IsNewPossession = True Then
+        If Game.IsNewPossession = True Then
             Call PossessionChange()
         End If
 
-        If oGameResults.IsInbounds = False Then
-            oPlayInfo.PlayFlag = "InboundBall"
+        If Game.IsInbounds = False Then
+            PlayCall.PlayFlag = "InboundBall"
         Else
             ' BallPosition 0 needs a bring-up. Any other value, such as the 1 set at dead balls,
             ' goes straight to choosing an action.
-            If oGameResults.BallPosition = 0 Then
-                oPlayInfo.PlayFlag = "BringBallUp"
+            If Game.BallPosition = 0 Then
+                PlayCall.PlayFlag = "BringBallUp"
             Else
-                oPlayInfo.PlayFlag = "DetermineAction"
+                PlayCall.PlayFlag = "DetermineAction"
             End If
         End If
     End Sub

@@ -18,26 +18,26 @@ Partial Public Class CGameEngine
 
         ' A foul is only rolled when the defending team's checkbox is checked. Otherwise
         ' FoulOnPlay is forced False for the whole step.
-        If chkFoulsOn(Defenders).CheckState = System.Windows.Forms.CheckState.Checked Then
-            FoulOnPlay = CheckForFoul()
+        If chkFoulsOn(Game.Defenders).CheckState = System.Windows.Forms.CheckState.Checked Then
+            Game.FoulOnPlay = CheckForFoul()
         Else
-            FoulOnPlay = False
+            Game.FoulOnPlay = False
         End If
 
-        If FoulOnPlay = False Then
-            If DefenseSet = 6 Then
+        If Game.FoulOnPlay = False Then
+            If PlayCall.DefenseSet = 6 Then
 
                 ' Stage 1 only starts the "HalfUp" animation and takes no clock time. The press is
                 ' resolved on the next call at stage 2.
-                If PressStage = 1 Then
+                If PlayCall.PressStage = 1 Then
 
-                    FoulOnPlay = False
+                    Game.FoulOnPlay = False
 
                     OMationFlag = False
                     DMationFlag = False
 
-                    PlayFlag = "RunPress"
-                    PressStage = 2
+                    PlayCall.PlayFlag = "RunPress"
+                    PlayCall.PressStage = 2
 
                     MoveName = "HalfUp"
                     frmGameScreen.MoveTimer.Enabled = True
@@ -46,7 +46,7 @@ Partial Public Class CGameEngine
                     ' Uses only the ball handler's defender, plus 10. Unlike the full-court
                     ' presses this value is not capped at 90, so a rating of 90 or more makes the
                     ' check below always pass.
-                    TestVal1 = aBPlayer(Defenders, aBPlayer(Possession, PlayerWithBall).DefendedBy).Rating_DefenseAware(DefenseSet) + 10
+                    TestVal1 = CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_DefenseAware(PlayCall.DefenseSet) + 10
 
                     ' Rnd is in [0, 1), so this roll is 1 to 100 and "rndSelect <= X" succeeds X
                     ' percent of the time.
@@ -57,13 +57,13 @@ Partial Public Class CGameEngine
 
                         ' Only the exact string "Offense" skips the contested play. Any other
                         ' result goes on to LetPlayHappen.
-                        TestVal4 = B3AAA()
+                        TestVal4 = CheckForOneOnOne()
                         If TestVal4 = "Offense" Then
-                            BallPosition = 1
-                            PlayFlag = "DetermineAction"
+                            Game.BallPosition = 1
+                            PlayCall.PlayFlag = "DetermineAction"
                             Call SetOffensePositions("BallUp")
                             OCTELogoFlag = True
-                            B4AAA = False
+                            SwishYet = False
                             MoveName = "BallUp"
                             frmGameScreen.MoveTimer.Enabled = True
                         Else
@@ -75,9 +75,9 @@ Partial Public Class CGameEngine
 
                             ' Assigned after LetPlayHappen has run, so only the calls later in
                             ' this step see "Drive".
-                            PlayerDecision = "Drive"
+                            PlayCall.PlayerDecision = "Drive"
 
-                            If OMationFlag = False And FoulOnPlay = False Then
+                            If OMationFlag = False And Game.FoulOnPlay = False Then
                                 DMationFlag = CheckForOffenseMistake()
 
                                 If DMationFlag = False Then
@@ -86,7 +86,7 @@ Partial Public Class CGameEngine
                                 End If
                             End If
 
-                            If OMationFlag = True And FoulOnPlay = False Then
+                            If OMationFlag = True And Game.FoulOnPlay = False Then
 
                                 RunResolution()
 
@@ -96,11 +96,11 @@ Partial Public Class CGameEngine
 
                                 If BreakRoll > 10 Then
 
-                                    PlayFlag = "FastBreak"
+                                    PlayCall.PlayFlag = "FastBreak"
                                 Else
 
-                                    BallPosition = 1
-                                    PlayFlag = "ContinuePossession"
+                                    Game.BallPosition = 1
+                                    PlayCall.PlayFlag = "ContinuePossession"
 
                                 End If
 
@@ -108,72 +108,72 @@ Partial Public Class CGameEngine
                                 ' horizontal offset used for each Possession value swap after
                                 ' halftime.
                                 If Half = 1 Then
-                                    If Possession = 0 Then
-                                        frmGameScreen.imgBall.Left = PBasket2(PlayerWithBall).Left - 90
-                                        frmGameScreen.imgBall.Top = PBasket2(PlayerWithBall).Top + 120
+                                    If Game.Possession = 0 Then
+                                        frmGameScreen.imgBall.Left = PlayerImagesAway(Game.PlayerWithBall).Left - 90
+                                        frmGameScreen.imgBall.Top = PlayerImagesAway(Game.PlayerWithBall).Top + 120
                                     Else
-                                        frmGameScreen.imgBall.Left = PBasket1(PlayerWithBall).Left + 450
-                                        frmGameScreen.imgBall.Top = PBasket1(PlayerWithBall).Top + 120
+                                        frmGameScreen.imgBall.Left = PlayerImagesHome(Game.PlayerWithBall).Left + 450
+                                        frmGameScreen.imgBall.Top = PlayerImagesHome(Game.PlayerWithBall).Top + 120
                                     End If
                                 Else
-                                    If Possession = 1 Then
-                                        frmGameScreen.imgBall.Left = PBasket1(PlayerWithBall).Left - 90
-                                        frmGameScreen.imgBall.Top = PBasket1(PlayerWithBall).Top + 120
+                                    If Game.Possession = 1 Then
+                                        frmGameScreen.imgBall.Left = PlayerImagesHome(Game.PlayerWithBall).Left - 90
+                                        frmGameScreen.imgBall.Top = PlayerImagesHome(Game.PlayerWithBall).Top + 120
                                     Else
-                                        frmGameScreen.imgBall.Left = PBasket2(PlayerWithBall).Left + 450
-                                        frmGameScreen.imgBall.Top = PBasket2(PlayerWithBall).Top + 120
+                                        frmGameScreen.imgBall.Left = PlayerImagesAway(Game.PlayerWithBall).Left + 450
+                                        frmGameScreen.imgBall.Top = PlayerImagesAway(Game.PlayerWithBall).Top + 120
                                     End If
                                 End If
 
                                 Call SetHomeAway()
-                            ElseIf OMationFlag = False And DMationFlag = True And FoulOnPlay = False Then
+                            ElseIf OMationFlag = False And DMationFlag = True And Game.FoulOnPlay = False Then
                                 RunResolution()
                                 Call SetHomeAway()
 
-                                BallPosition = 1
-                                PlayFlag = "ContinuePossession"
-                            ElseIf OMationFlag = False And TenSecondsFlag = True And FoulOnPlay = False Then
+                                Game.BallPosition = 1
+                                PlayCall.PlayFlag = "ContinuePossession"
+                            ElseIf OMationFlag = False And TenSecondsFlag = True And Game.FoulOnPlay = False Then
                                 RunResolution()
                                 Call SetHomeAway()
 
-                                BallPosition = 1
-                                PlayFlag = "ContinuePossession"
-                            ElseIf OMationFlag = False And DMationFlag = False And TenSecondsFlag = False And FoulOnPlay = False Then
-                                BallPosition = 1
-                                PlayFlag = "DetermineAction"
+                                Game.BallPosition = 1
+                                PlayCall.PlayFlag = "ContinuePossession"
+                            ElseIf OMationFlag = False And DMationFlag = False And TenSecondsFlag = False And Game.FoulOnPlay = False Then
+                                Game.BallPosition = 1
+                                PlayCall.PlayFlag = "DetermineAction"
                                 Call SetOffensePositions("BallUp")
                                 OCTELogoFlag = True
-                                B4AAA = False
+                                SwishYet = False
 
                                 MoveName = "BallUp"
                                 frmGameScreen.MoveTimer.Enabled = True
-                            ElseIf FoulOnPlay = True Then
+                            ElseIf Game.FoulOnPlay = True Then
                                 ' Team fouls are counted per defending side: Defenders 0 reads
                                 ' TeamFoulsHome and Defenders 1 reads TeamFoulsAway. Fewer than 7
                                 ' keeps possession. 7 to 9 sets FoulShotsLeft to 11, and 10 or
                                 ' more sets it to 2.
-                                If Defenders = 0 And TeamFoulsHome >= 7 Then
-                                    IsShootingFoul = True
-                                    If TeamFoulsHome < 10 Then
-                                        FoulShotsLeft = 11
+                                If Game.Defenders = 0 And Game.TeamFoulsHome >= 7 Then
+                                    PlayCall.IsShootingFoul = True
+                                    If Game.TeamFoulsHome < 10 Then
+                                        PlayCall.FoulShotsLeft = 11
                                     Else
-                                        FoulShotsLeft = 2
+                                        PlayCall.FoulShotsLeft = 2
                                     End If
-                                    PlayFlag = "ShootFreeThrow"
-                                ElseIf Defenders = 0 And TeamFoulsHome < 7 Then
-                                    PlayFlag = "ContinuePossession"
+                                    PlayCall.PlayFlag = "ShootFreeThrow"
+                                ElseIf Game.Defenders = 0 And Game.TeamFoulsHome < 7 Then
+                                    PlayCall.PlayFlag = "ContinuePossession"
                                 End If
 
-                                If Defenders = 1 And TeamFoulsAway >= 7 Then
-                                    IsShootingFoul = True
-                                    If TeamFoulsAway < 10 Then
-                                        FoulShotsLeft = 11
+                                If Game.Defenders = 1 And Game.TeamFoulsAway >= 7 Then
+                                    PlayCall.IsShootingFoul = True
+                                    If Game.TeamFoulsAway < 10 Then
+                                        PlayCall.FoulShotsLeft = 11
                                     Else
-                                        FoulShotsLeft = 2
+                                        PlayCall.FoulShotsLeft = 2
                                     End If
-                                    PlayFlag = "ShootFreeThrow"
-                                ElseIf Defenders = 1 And TeamFoulsAway < 7 Then
-                                    PlayFlag = "ContinuePossession"
+                                    PlayCall.PlayFlag = "ShootFreeThrow"
+                                ElseIf Game.Defenders = 1 And Game.TeamFoulsAway < 7 Then
+                                    PlayCall.PlayFlag = "ContinuePossession"
                                 End If
                             End If
 
@@ -185,40 +185,40 @@ Partial Public Class CGameEngine
                         ' roll.
                         TimeOff = GetTimeOffClock(3, 5)
                         Call TakeTimeOff(TimeOff)
-                        BallPosition = 1
-                        PlayFlag = "DetermineAction"
+                        Game.BallPosition = 1
+                        PlayCall.PlayFlag = "DetermineAction"
                         Call SetOffensePositions("BallUp")
                         OCTELogoFlag = True
-                        B4AAA = False
+                        SwishYet = False
                         MoveName = "BallUp"
                         frmGameScreen.MoveTimer.Enabled = True
                     End If
                 End If
 
-            ElseIf DefenseSet = 7 Then
+            ElseIf PlayCall.DefenseSet = 7 Then
                 ' Stage map for presses 7 to 9. Stage 1 or 7 starts the setup animation, 2 or 4
                 ' resolves the pass, 3 completes a reversal, and 5 brings the ball up. Entering
                 ' from 7 goes to stage 4, so no second reversal.
-                If PressStage = 1 Or PressStage = 7 Then
-                    FoulOnPlay = False
+                If PlayCall.PressStage = 1 Or PlayCall.PressStage = 7 Then
+                    Game.FoulOnPlay = False
 
                     OMationFlag = False
                     DMationFlag = False
 
-                    PlayFlag = "RunPress"
-                    If PressStage = 1 Then
-                        PressStage = 2
+                    PlayCall.PlayFlag = "RunPress"
+                    If PlayCall.PressStage = 1 Then
+                        PlayCall.PressStage = 2
                     Else
-                        PressStage = 4
+                        PlayCall.PressStage = 4
                     End If
                     MoveName = "Start1211"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf PressStage = 2 Or PressStage = 4 Then
+                ElseIf PlayCall.PressStage = 2 Or PlayCall.PressStage = 4 Then
                     TestVal1 = 0
                     ' Sums all five defenders' awareness for this set. Ratings well under 6553
                     ' keep the sum inside Short.
                     For NumB = 1 To 5
-                        TestVal1 = TestVal1 + aBPlayer(Defenders, NumB).Rating_DefenseAware(DefenseSet)
+                        TestVal1 = TestVal1 + CourtPlayers(Game.Defenders, NumB).Rating_DefenseAware(PlayCall.DefenseSet)
                     Next NumB
                     ' Average plus 10. Example: ratings 70, 60, 80, 50 and 65 sum to 325, which
                     ' gives 65 and then 75.
@@ -247,34 +247,34 @@ Partial Public Class CGameEngine
                             TimeOff = GetTimeOffClock(1, 2)
 
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
+                            If Game.PlayerWithBall = 1 Then
                                 ' In the 1-2-1-1 a roll of 20 or less sends the ball to player 4,
                                 ' otherwise to player 2.
                                 If rndSelect <= 20 Then
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 4
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 4
 
                                     ' A True result from StealResponse means the pass is stolen
                                     ' and possession changes through RunResolution. False means
                                     ' the pass completes.
-                                    OMationFlag = StealResponse(1, 1)
+                                    OMationFlag = CheckForSteal(1, 1)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         ' 30 or more is 71 of 100 rolls, so most steals in this
                                         ' press become fast breaks.
                                         If BreakRoll >= 30 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
@@ -283,40 +283,40 @@ Partial Public Class CGameEngine
                                         ' The pass got through, so the press moves on to stage 5,
                                         ' which brings the ball up on the next call.
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     End If
                                 Else
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 2
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 2
 
-                                    OMationFlag = StealResponse(1, 2)
+                                    OMationFlag = CheckForSteal(1, 2)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 30 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -324,65 +324,65 @@ Partial Public Class CGameEngine
                                 End If
                             Else
                                 If rndSelect <= 20 Then
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 5
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 5
 
-                                    OMationFlag = StealResponse(2, 1)
+                                    OMationFlag = CheckForSteal(2, 1)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 30 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     End If
                                 Else
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 1
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 1
 
-                                    OMationFlag = StealResponse(2, 3)
+                                    OMationFlag = CheckForSteal(2, 3)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 30 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -394,19 +394,19 @@ Partial Public Class CGameEngine
                             ' A reversal is only allowed on stage 2. Stage 3 leads to 7 and then
                             ' 4, and stage 4 never reverses, so each press has at most one
                             ' reversal.
-                            If rndSelect <= 40 And PressStage = 2 Then
+                            If rndSelect <= 40 And PlayCall.PressStage = 2 Then
                                 'Reversal, go into a 1 2 1 1 Reversal
                                 TimeOff = GetTimeOffClock(1, 2)
                                 Call TakeTimeOff(TimeOff)
 
                                 ' Keeps the guard who threw to player 3. Stage 3 reads this to
                                 ' send the ball back to the other guard.
-                                PotentialAssistBy = PlayerWithBall
-                                PlayerWithBall = 3
+                                Game.PotentialAssistBy = Game.PlayerWithBall
+                                Game.PlayerWithBall = 3
 
                                 Call SetOffensePositions("PressPass")
-                                PlayFlag = "RunPress"
-                                PressStage = 3
+                                PlayCall.PlayFlag = "RunPress"
+                                PlayCall.PressStage = 3
 
                                 MoveName = "Reverse1211"
                                 frmGameScreen.MoveTimer.Enabled = True
@@ -417,17 +417,17 @@ Partial Public Class CGameEngine
 
                                 ' A normal pass swaps the ball between guards 1 and 2, and the
                                 ' passer is kept as the possible assist.
-                                If PlayerWithBall = 1 Then
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 2
+                                If Game.PlayerWithBall = 1 Then
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 2
                                 Else
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 1
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 1
                                 End If
 
                                 Call SetOffensePositions("PressPass")
-                                PlayFlag = "RunPress"
-                                PressStage = 5
+                                PlayCall.PlayFlag = "RunPress"
+                                PlayCall.PressStage = 5
 
                                 MoveName = "Pass"
                                 frmGameScreen.MoveTimer.Enabled = True
@@ -444,12 +444,12 @@ Partial Public Class CGameEngine
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
 
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
@@ -457,88 +457,88 @@ Partial Public Class CGameEngine
                             ' Unlike the steal paths, no RunResolution is called here. The
                             ' turnover is left for the "PassStealFastBreak" handling after the
                             ' pass animation.
-                            PlayFlag = "PassStealFastBreak"
+                            PlayCall.PlayFlag = "PassStealFastBreak"
 
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
                         Else
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "RunPress"
-                            PressStage = 5
+                            PlayCall.PlayFlag = "RunPress"
+                            PlayCall.PressStage = 5
 
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
                         End If
                     End If
 
-                ElseIf PressStage = 3 Then
+                ElseIf PlayCall.PressStage = 3 Then
 
                     TimeOff = GetTimeOffClock(1, 2)
                     Call TakeTimeOff(TimeOff)
 
                     ' Finishes the reversal: the ball goes to whichever of players 1 and 2 did not
                     ' start it, and player 3 becomes the passer.
-                    If PotentialAssistBy = 1 Then
-                        PlayerWithBall = 2
+                    If Game.PotentialAssistBy = 1 Then
+                        Game.PlayerWithBall = 2
                     Else
-                        PlayerWithBall = 1
+                        Game.PlayerWithBall = 1
                     End If
 
-                    PotentialAssistBy = 3
+                    Game.PotentialAssistBy = 3
 
                     Call SetOffensePositions("PressPass")
 
-                    PlayFlag = "RunPress"
-                    PressStage = 7
+                    PlayCall.PlayFlag = "RunPress"
+                    PlayCall.PressStage = 7
                     MoveName = "Pass"
                     frmGameScreen.MoveTimer.Enabled = True
 
-                ElseIf PressStage = 5 Then
+                ElseIf PlayCall.PressStage = 5 Then
                     ' Stage 5 ends the press: 2 to 4 units off the clock, then a normal ball-up.
                     TimeOff = GetTimeOffClock(2, 4)
                     Call TakeTimeOff(TimeOff)
-                    BallPosition = 1
-                    PlayFlag = "DetermineAction"
+                    Game.BallPosition = 1
+                    PlayCall.PlayFlag = "DetermineAction"
                     Call SetOffensePositions("BallUp")
                     OCTELogoFlag = True
-                    B4AAA = False
+                    SwishYet = False
                     MoveName = "BallUp"
                     frmGameScreen.MoveTimer.Enabled = True
                 End If
 
-            ElseIf DefenseSet = 8 Then
+            ElseIf PlayCall.DefenseSet = 8 Then
 
                 ' Same stage map as the 1-2-1-1 press, with the "Start122" setup animation.
-                If PressStage = 1 Or PressStage = 7 Then
-                    FoulOnPlay = False
+                If PlayCall.PressStage = 1 Or PlayCall.PressStage = 7 Then
+                    Game.FoulOnPlay = False
 
                     OMationFlag = False
                     DMationFlag = False
 
-                    PlayFlag = "RunPress"
+                    PlayCall.PlayFlag = "RunPress"
 
-                    If PressStage = 1 Then
-                        PressStage = 2
+                    If PlayCall.PressStage = 1 Then
+                        PlayCall.PressStage = 2
                     Else
-                        PressStage = 4
+                        PlayCall.PressStage = 4
                     End If
 
                     MoveName = "Start122"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf PressStage = 2 Or PressStage = 4 Then
+                ElseIf PlayCall.PressStage = 2 Or PlayCall.PressStage = 4 Then
                     TestVal1 = 0
                     For NumB = 1 To 5
-                        TestVal1 = TestVal1 + aBPlayer(Defenders, NumB).Rating_DefenseAware(DefenseSet)
+                        TestVal1 = TestVal1 + CourtPlayers(Game.Defenders, NumB).Rating_DefenseAware(PlayCall.DefenseSet)
                     Next NumB
                     TestVal1 = Int(TestVal1 / 5) + 10
 
@@ -557,21 +557,21 @@ Partial Public Class CGameEngine
                             'Take Timeoff Clock
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
+                            If Game.PlayerWithBall = 1 Then
                                 ' In the 1-2-2 press the pass goes to the wing 30 percent of the
                                 ' time instead of 20.
                                 If rndSelect <= 30 Then
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 4
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 4
 
-                                    OMationFlag = StealResponse(1, 4)
+                                    OMationFlag = CheckForSteal(1, 4)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
@@ -579,51 +579,51 @@ Partial Public Class CGameEngine
                                         ' roll of 60 or more (41 of 100) and that player's
                                         ' Rating_Athletic of at least 60. Steals by the guards
                                         ' only need the roll.
-                                        If BreakRoll >= 60 And aBPlayer(Possession, 4).Rating_Athletic >= 60 Then
-                                            PlayFlag = "FastBreak"
+                                        If BreakRoll >= 60 And CourtPlayers(Game.Possession, 4).Rating_Athletic >= 60 Then
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     End If
                                 Else
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 2
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 2
 
-                                    OMationFlag = StealResponse(1, 3)
+                                    OMationFlag = CheckForSteal(1, 3)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 60 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -631,65 +631,65 @@ Partial Public Class CGameEngine
                                 End If
                             Else
                                 If rndSelect <= 30 Then
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 5
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 5
 
-                                    OMationFlag = StealResponse(2, 5)
+                                    OMationFlag = CheckForSteal(2, 5)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
-                                        If BreakRoll >= 60 And aBPlayer(Possession, 5).Rating_Athletic >= 60 Then
-                                            PlayFlag = "FastBreak"
+                                        If BreakRoll >= 60 And CourtPlayers(Game.Possession, 5).Rating_Athletic >= 60 Then
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     End If
                                 Else
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 1
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 1
 
-                                    OMationFlag = StealResponse(2, 2)
+                                    OMationFlag = CheckForSteal(2, 2)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 60 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -698,16 +698,16 @@ Partial Public Class CGameEngine
                             End If
                         Else
                             rndSelect = Int(Rnd() * 100) + 1
-                            If rndSelect <= 40 And PressStage = 2 Then
+                            If rndSelect <= 40 And PlayCall.PressStage = 2 Then
                                 'Reversal, go into a 1 2 2 Reversal
                                 TimeOff = GetTimeOffClock(1, 2)
                                 Call TakeTimeOff(TimeOff)
-                                PotentialAssistBy = PlayerWithBall
-                                PlayerWithBall = 3
+                                Game.PotentialAssistBy = Game.PlayerWithBall
+                                Game.PlayerWithBall = 3
 
                                 Call SetOffensePositions("PressPass")
-                                PlayFlag = "RunPress"
-                                PressStage = 3
+                                PlayCall.PlayFlag = "RunPress"
+                                PlayCall.PressStage = 3
 
                                 MoveName = "Reverse122"
                                 frmGameScreen.MoveTimer.Enabled = True
@@ -715,17 +715,17 @@ Partial Public Class CGameEngine
                                 'Take TimeOff Clock
                                 TimeOff = GetTimeOffClock(1, 2)
                                 Call TakeTimeOff(TimeOff)
-                                If PlayerWithBall = 1 Then
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 2
+                                If Game.PlayerWithBall = 1 Then
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 2
                                 Else
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 1
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 1
                                 End If
 
                                 Call SetOffensePositions("PressPass")
-                                PlayFlag = "RunPress"
-                                PressStage = 5
+                                PlayCall.PlayFlag = "RunPress"
+                                PlayCall.PressStage = 5
 
                                 MoveName = "Pass"
                                 frmGameScreen.MoveTimer.Enabled = True
@@ -742,16 +742,16 @@ Partial Public Class CGameEngine
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
 
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "PassStealFastBreak"
+                            PlayCall.PlayFlag = "PassStealFastBreak"
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
                         Else
@@ -759,67 +759,67 @@ Partial Public Class CGameEngine
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
 
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "RunPress"
-                            PressStage = 5
+                            PlayCall.PlayFlag = "RunPress"
+                            PlayCall.PressStage = 5
 
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
                         End If
                     End If
-                ElseIf PressStage = 3 Then
+                ElseIf PlayCall.PressStage = 3 Then
                     TimeOff = GetTimeOffClock(1, 2)
                     Call TakeTimeOff(TimeOff)
-                    If PotentialAssistBy = 1 Then
-                        PlayerWithBall = 2
+                    If Game.PotentialAssistBy = 1 Then
+                        Game.PlayerWithBall = 2
                     Else
-                        PlayerWithBall = 1
+                        Game.PlayerWithBall = 1
                     End If
-                    PotentialAssistBy = 3
+                    Game.PotentialAssistBy = 3
                     Call SetOffensePositions("PressPass")
-                    PlayFlag = "RunPress"
-                    PressStage = 7
+                    PlayCall.PlayFlag = "RunPress"
+                    PlayCall.PressStage = 7
                     MoveName = "Pass"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf PressStage = 5 Then
+                ElseIf PlayCall.PressStage = 5 Then
                     TimeOff = GetTimeOffClock(2, 4)
                     Call TakeTimeOff(TimeOff)
-                    BallPosition = 1
-                    PlayFlag = "DetermineAction"
+                    Game.BallPosition = 1
+                    PlayCall.PlayFlag = "DetermineAction"
                     Call SetOffensePositions("BallUp")
                     OCTELogoFlag = True
-                    B4AAA = False
+                    SwishYet = False
                     MoveName = "BallUp"
                     frmGameScreen.MoveTimer.Enabled = True
                 End If
-            ElseIf DefenseSet = 9 Then
+            ElseIf PlayCall.DefenseSet = 9 Then
 
-                If PressStage = 1 Or PressStage = 7 Then
-                    FoulOnPlay = False
+                If PlayCall.PressStage = 1 Or PlayCall.PressStage = 7 Then
+                    Game.FoulOnPlay = False
 
                     OMationFlag = False
                     DMationFlag = False
 
-                    PlayFlag = "RunPress"
-                    If PressStage = 1 Then
-                        PressStage = 2
+                    PlayCall.PlayFlag = "RunPress"
+                    If PlayCall.PressStage = 1 Then
+                        PlayCall.PressStage = 2
                     Else
-                        PressStage = 4
+                        PlayCall.PressStage = 4
                     End If
                     MoveName = "Start221"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf PressStage = 2 Or PressStage = 4 Then
+                ElseIf PlayCall.PressStage = 2 Or PlayCall.PressStage = 4 Then
                     TestVal1 = 0
                     For NumB = 1 To 5
-                        TestVal1 = TestVal1 + aBPlayer(Defenders, NumB).Rating_DefenseAware(DefenseSet)
+                        TestVal1 = TestVal1 + CourtPlayers(Game.Defenders, NumB).Rating_DefenseAware(PlayCall.DefenseSet)
                     Next NumB
                     TestVal1 = Int(TestVal1 / 5) + 10
 
@@ -838,49 +838,49 @@ Partial Public Class CGameEngine
                             'Take Timeoff Clock
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
+                            If Game.PlayerWithBall = 1 Then
                                 ' In the 2-2-1 press a pass to the wing never gets a steal check
                                 ' and always completes to stage 5.
                                 If rndSelect <= 30 Then
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 4
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 4
 
                                     Call SetOffensePositions("PressPass")
-                                    PlayFlag = "RunPress"
-                                    PressStage = 5
+                                    PlayCall.PlayFlag = "RunPress"
+                                    PlayCall.PressStage = 5
 
                                     MoveName = "Pass"
                                     frmGameScreen.MoveTimer.Enabled = True
                                 Else
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 2
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 2
 
-                                    OMationFlag = StealResponse(1, 2)
+                                    OMationFlag = CheckForSteal(1, 2)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         ' 90 or more is 11 of 100 rolls, so steals in this press
                                         ' rarely become fast breaks.
                                         If BreakRoll >= 90 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -888,44 +888,44 @@ Partial Public Class CGameEngine
                                 End If
                             Else
                                 If rndSelect <= 30 Then
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 5
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 5
 
                                     Call SetOffensePositions("PressPass")
-                                    PlayFlag = "RunPress"
-                                    PressStage = 5
+                                    PlayCall.PlayFlag = "RunPress"
+                                    PlayCall.PressStage = 5
 
                                     MoveName = "Pass"
                                     frmGameScreen.MoveTimer.Enabled = True
 
                                 Else
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 1
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 1
 
-                                    OMationFlag = StealResponse(2, 1)
+                                    OMationFlag = CheckForSteal(2, 1)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 90 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 1
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 1
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -934,16 +934,16 @@ Partial Public Class CGameEngine
                             End If
                         Else
                             rndSelect = Int(Rnd() * 100) + 1
-                            If rndSelect <= 40 And PressStage = 2 Then
+                            If rndSelect <= 40 And PlayCall.PressStage = 2 Then
                                 'Reversal, go into a 2 2 1 Reversal
                                 TimeOff = GetTimeOffClock(1, 2)
                                 Call TakeTimeOff(TimeOff)
-                                PotentialAssistBy = PlayerWithBall
-                                PlayerWithBall = 3
+                                Game.PotentialAssistBy = Game.PlayerWithBall
+                                Game.PlayerWithBall = 3
 
                                 Call SetOffensePositions("PressPass")
-                                PlayFlag = "RunPress"
-                                PressStage = 3
+                                PlayCall.PlayFlag = "RunPress"
+                                PlayCall.PressStage = 3
 
                                 MoveName = "Reverse221"
                                 frmGameScreen.MoveTimer.Enabled = True
@@ -951,17 +951,17 @@ Partial Public Class CGameEngine
                                 'Takes Timeoff clock
                                 TimeOff = GetTimeOffClock(1, 2)
                                 Call TakeTimeOff(TimeOff)
-                                If PlayerWithBall = 1 Then
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 2
+                                If Game.PlayerWithBall = 1 Then
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 2
                                 Else
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 1
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 1
                                 End If
 
                                 Call SetOffensePositions("PressPass")
-                                PlayFlag = "RunPress"
-                                PressStage = 5
+                                PlayCall.PlayFlag = "RunPress"
+                                PlayCall.PressStage = 5
 
                                 MoveName = "Pass"
                                 frmGameScreen.MoveTimer.Enabled = True
@@ -976,76 +976,76 @@ Partial Public Class CGameEngine
                         If rndSelect <= SumSpot Then
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "PassStealFastBreak"
+                            PlayCall.PlayFlag = "PassStealFastBreak"
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
                         Else
 
                             TimeOff = GetTimeOffClock(1, 2)
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "RunPress"
-                            PressStage = 5
+                            PlayCall.PlayFlag = "RunPress"
+                            PlayCall.PressStage = 5
 
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
                         End If
                     End If
-                ElseIf PressStage = 3 Then
+                ElseIf PlayCall.PressStage = 3 Then
                     TimeOff = GetTimeOffClock(1, 2)
                     Call TakeTimeOff(TimeOff)
-                    If PotentialAssistBy = 1 Then
-                        PlayerWithBall = 2
+                    If Game.PotentialAssistBy = 1 Then
+                        Game.PlayerWithBall = 2
                     Else
-                        PlayerWithBall = 1
+                        Game.PlayerWithBall = 1
                     End If
-                    PotentialAssistBy = 3
+                    Game.PotentialAssistBy = 3
                     Call SetOffensePositions("PressPass")
-                    PlayFlag = "RunPress"
-                    PressStage = 7
+                    PlayCall.PlayFlag = "RunPress"
+                    PlayCall.PressStage = 7
                     MoveName = "Pass"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf PressStage = 5 Then
+                ElseIf PlayCall.PressStage = 5 Then
                     TimeOff = GetTimeOffClock(2, 4)
                     Call TakeTimeOff(TimeOff)
-                    BallPosition = 1
+                    Game.BallPosition = 1
 
-                    PlayFlag = "DetermineAction"
+                    PlayCall.PlayFlag = "DetermineAction"
                     Call SetOffensePositions("BallUp")
                     OCTELogoFlag = True
-                    B4AAA = False
+                    SwishYet = False
                     MoveName = "BallUp"
                     frmGameScreen.MoveTimer.Enabled = True
                 End If
-            ElseIf DefenseSet = 10 Then
+            ElseIf PlayCall.DefenseSet = 10 Then
 
                 ' The trap is only entered at stage 1 and has no stage 3 or 7, so it never
                 ' reverses. Unlike the other presses, its setup takes 4 to 6 units of clock.
-                If PressStage = 1 Then
-                    FoulOnPlay = False
+                If PlayCall.PressStage = 1 Then
+                    Game.FoulOnPlay = False
                     OMationFlag = False
                     DMationFlag = False
 
-                    PlayFlag = "RunPress"
-                    If PressStage = 1 Then
-                        PressStage = 2
+                    PlayCall.PlayFlag = "RunPress"
+                    If PlayCall.PressStage = 1 Then
+                        PlayCall.PressStage = 2
                     End If
 
                     TimeOff = GetTimeOffClock(4, 6)
@@ -1054,10 +1054,10 @@ Partial Public Class CGameEngine
 
                     MoveName = "StartHCTrap"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf PressStage = 2 Then
+                ElseIf PlayCall.PressStage = 2 Then
                     TestVal1 = 0
                     For NumB = 1 To 5
-                        TestVal1 = TestVal1 + aBPlayer(Defenders, NumB).Rating_DefenseAware(DefenseSet)
+                        TestVal1 = TestVal1 + CourtPlayers(Game.Defenders, NumB).Rating_DefenseAware(PlayCall.DefenseSet)
                     Next NumB
                     TestVal1 = Int(TestVal1 / 5) + 10
 
@@ -1076,49 +1076,49 @@ Partial Public Class CGameEngine
                             TimeOff = GetTimeOffClock(1, 2)
 
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
+                            If Game.PlayerWithBall = 1 Then
                                 ' In the trap, a roll of 30 or less gives a pass to the other
                                 ' guard with no steal check. The rest goes to player 4 with a
                                 ' steal check.
                                 If rndSelect <= 30 Then
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 2
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 2
 
                                     Call SetOffensePositions("PressPass")
-                                    PlayFlag = "RunPress"
-                                    PressStage = 5
+                                    PlayCall.PlayFlag = "RunPress"
+                                    PlayCall.PressStage = 5
 
                                     MoveName = "Pass"
                                     frmGameScreen.MoveTimer.Enabled = True
 
                                 Else
-                                    PotentialAssistBy = 1
-                                    PlayerWithBall = 4
+                                    Game.PotentialAssistBy = 1
+                                    Game.PlayerWithBall = 4
 
-                                    OMationFlag = StealResponse(1, 2)
+                                    OMationFlag = CheckForSteal(1, 2)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 90 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 0
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 0
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -1126,42 +1126,42 @@ Partial Public Class CGameEngine
                                 End If
                             Else
                                 If rndSelect <= 30 Then
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 1
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 1
 
                                     Call SetOffensePositions("PressPass")
-                                    PlayFlag = "RunPress"
-                                    PressStage = 5
+                                    PlayCall.PlayFlag = "RunPress"
+                                    PlayCall.PressStage = 5
 
                                     MoveName = "Pass"
                                     frmGameScreen.MoveTimer.Enabled = True
                                 Else
-                                    PotentialAssistBy = 2
-                                    PlayerWithBall = 4
-                                    OMationFlag = StealResponse(2, 1)
+                                    Game.PotentialAssistBy = 2
+                                    Game.PlayerWithBall = 4
+                                    OMationFlag = CheckForSteal(2, 1)
 
                                     If OMationFlag = True Then
 
                                         RunResolution()
                                         Call SetHomeAway()
 
-                                        PlayResult = "PassStolen"
+                                        PlayCall.PlayResult = "PassStolen"
 
                                         BreakRoll = Int(100 * Rnd()) + 1
 
                                         If BreakRoll >= 90 Then
-                                            PlayFlag = "FastBreak"
+                                            PlayCall.PlayFlag = "FastBreak"
                                         Else
-                                            BallPosition = 0
-                                            PlayFlag = "ContinuePossession"
+                                            Game.BallPosition = 0
+                                            PlayCall.PlayFlag = "ContinuePossession"
                                         End If
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
                                     Else
                                         Call SetOffensePositions("PressPass")
-                                        PlayFlag = "RunPress"
-                                        PressStage = 5
+                                        PlayCall.PlayFlag = "RunPress"
+                                        PlayCall.PressStage = 5
 
                                         MoveName = "Pass"
                                         frmGameScreen.MoveTimer.Enabled = True
@@ -1175,17 +1175,17 @@ Partial Public Class CGameEngine
                             ' The steal attempt was passed up, so the ball swaps between the
                             ' guards and the trap moves to stage 5.
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "RunPress"
-                            PressStage = 5
+                            PlayCall.PlayFlag = "RunPress"
+                            PlayCall.PressStage = 5
 
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
@@ -1199,16 +1199,16 @@ Partial Public Class CGameEngine
                             TimeOff = GetTimeOffClock(1, 2)
 
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 4
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 4
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 4
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 4
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "PassStealFastBreak"
+                            PlayCall.PlayFlag = "PassStealFastBreak"
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
 
@@ -1216,28 +1216,28 @@ Partial Public Class CGameEngine
                             TimeOff = GetTimeOffClock(1, 2)
 
                             Call TakeTimeOff(TimeOff)
-                            If PlayerWithBall = 1 Then
-                                PotentialAssistBy = 1
-                                PlayerWithBall = 2
+                            If Game.PlayerWithBall = 1 Then
+                                Game.PotentialAssistBy = 1
+                                Game.PlayerWithBall = 2
                             Else
-                                PotentialAssistBy = 2
-                                PlayerWithBall = 1
+                                Game.PotentialAssistBy = 2
+                                Game.PlayerWithBall = 1
                             End If
 
                             Call SetOffensePositions("PressPass")
-                            PlayFlag = "RunPress"
-                            PressStage = 5
+                            PlayCall.PlayFlag = "RunPress"
+                            PlayCall.PressStage = 5
 
                             MoveName = "Pass"
                             frmGameScreen.MoveTimer.Enabled = True
                         End If
                     End If
-                ElseIf PressStage = 5 Then
-                    BallPosition = 1
+                ElseIf PlayCall.PressStage = 5 Then
+                    Game.BallPosition = 1
 
-                    PlayFlag = "DetermineAction"
+                    PlayCall.PlayFlag = "DetermineAction"
                     OCTELogoFlag = True
-                    B4AAA = False
+                    SwishYet = False
                 End If
             End If
 
@@ -1246,17 +1246,17 @@ Partial Public Class CGameEngine
             If OCTELogoFlag = True Then
                 ' DefenseSet is replaced before the checks below, so they test the newly chosen
                 ' defense, not the press that just ended.
-                DefenseSet = GetDefenseSet()
+                PlayCall.DefenseSet = GetDefenseSet()
 
                 ' When the ball is not with player 1 and OffenseSet is 7 or less, the offense is
                 ' reset to set 0 and stage 1 instead of choosing a new set.
-                If PlayerWithBall > 1 And OffenseSet <= 7 Then
-                    OffenseSet = 0
-                    PlayStage = 1
-                ElseIf DefenseSet > 1 Then
-                    OffenseSet = GetOffenseSet()
-                ElseIf OffenseSet > 7 And DefenseSet = 1 Then
-                    OffenseSet = GetOffenseSet()
+                If Game.PlayerWithBall > 1 And PlayCall.OffenseSet <= 7 Then
+                    PlayCall.OffenseSet = 0
+                    PlayCall.PlayStage = 1
+                ElseIf PlayCall.DefenseSet > 1 Then
+                    PlayCall.OffenseSet = GetOffenseSet()
+                ElseIf PlayCall.OffenseSet > 7 And PlayCall.DefenseSet = 1 Then
+                    PlayCall.OffenseSet = GetOffenseSet()
                 End If
             End If
         Else
@@ -1266,35 +1266,35 @@ Partial Public Class CGameEngine
             Call TakeTimeOff(TimeOff)
             ' IsDeadball is set before the free-throw decision below and stays set whichever
             ' PlayFlag is chosen.
-            IsDeadball = True
+            Game.IsDeadball = True
 
             'Check for subs
             Call CheckForSubs()
 
             ' Same team-foul rule as in the half-court branch: under 7 keeps possession, 7 to 9
             ' sets FoulShotsLeft to 11, 10 or more sets it to 2.
-            If Defenders = 0 And TeamFoulsHome >= 7 Then
-                IsShootingFoul = True
-                If TeamFoulsHome < 10 Then
-                    FoulShotsLeft = 11
+            If Game.Defenders = 0 And Game.TeamFoulsHome >= 7 Then
+                PlayCall.IsShootingFoul = True
+                If Game.TeamFoulsHome < 10 Then
+                    PlayCall.FoulShotsLeft = 11
                 Else
-                    FoulShotsLeft = 2
+                    PlayCall.FoulShotsLeft = 2
                 End If
-                PlayFlag = "ShootFreeThrow"
-            ElseIf Defenders = 0 And TeamFoulsHome < 7 Then
-                PlayFlag = "ContinuePossession"
+                PlayCall.PlayFlag = "ShootFreeThrow"
+            ElseIf Game.Defenders = 0 And Game.TeamFoulsHome < 7 Then
+                PlayCall.PlayFlag = "ContinuePossession"
             End If
 
-            If Defenders = 1 And TeamFoulsAway >= 7 Then
-                IsShootingFoul = True
-                If TeamFoulsAway < 10 Then
-                    FoulShotsLeft = 11
+            If Game.Defenders = 1 And Game.TeamFoulsAway >= 7 Then
+                PlayCall.IsShootingFoul = True
+                If Game.TeamFoulsAway < 10 Then
+                    PlayCall.FoulShotsLeft = 11
                 Else
-                    FoulShotsLeft = 2
+                    PlayCall.FoulShotsLeft = 2
                 End If
-                PlayFlag = "ShootFreeThrow"
-            ElseIf Defenders = 1 And TeamFoulsAway < 7 Then
-                PlayFlag = "ContinuePossession"
+                PlayCall.PlayFlag = "ShootFreeThrow"
+            ElseIf Game.Defenders = 1 And Game.TeamFoulsAway < 7 Then
+                PlayCall.PlayFlag = "ContinuePossession"
             End If
         End If
 

@@ -12,55 +12,55 @@ Partial Public Class CGameEngine
     Private Sub hlz()
         'in determine action portion of play, second
         'now determine player decision
-        If hjn.BallPosition > 0 Then
-            hni()
+        If Game.BallPosition > 0 Then
+            DefenseMod()
         End If
-        hjp.PlayFlag = "DetermineAction2"
+        PlayCall.PlayFlag = "DetermineAction2"
     End Sub
     ''' <summary>
     ''' Picks the ball handler's decision. It then routes to free throws, a continued possession, a
     ''' shot-clock violation, or carrying out the action.
     ''' </summary>
     Private Sub hma()
-        hjp.PlayerDecision = GetPlayerDecision()
+        PlayCall.PlayerDecision = GetPlayerDecision()
         ' Only a Pass draws a fresh foul check. For other decisions FoulOnPlay keeps the value it
         ' already holds when tested below.
-        If hjp.PlayerDecision = "Pass" Then
-            hjn.FoulOnPlay = CheckForFoul()
+        If PlayCall.PlayerDecision = "Pass" Then
+            Game.FoulOnPlay = CheckForFoul()
         End If
-        If hjn.FoulOnPlay = True Then
-            hjn.IsDeadball = True
+        If Game.FoulOnPlay = True Then
+            Game.IsDeadball = True
             CheckForSubs()
             ' Defenders 0 pairs with BonusAway and TeamFoulsHome, and Defenders 1 with BonusHome
             ' and TeamFoulsAway. Without the bonus, no free throws are shot and hng is called
             ' instead.
-            If hjn.Defenders = 0 And hjn.BonusAway = True Then
-                hjp.IsShootingFoul = True
-                If hjn.TeamFoulsHome < 10 Then
+            If Game.Defenders = 0 And Game.BonusAway = True Then
+                PlayCall.IsShootingFoul = True
+                If Game.TeamFoulsHome < 10 Then
                     ' Set when the fouling side has under 10 team fouls; at 10 or more it is 2.
                     ' Here the home count is checked against the away bonus flag, and the next
                     ' branch does the reverse.
-                    hjp.FoulShotsLeft = 11
+                    PlayCall.FoulShotsLeft = 11
                 Else
-                    hjp.FoulShotsLeft = 2
+                    PlayCall.FoulShotsLeft = 2
                 End If
-                hjp.PlayFlag = "ShootFreeThrow"
-            ElseIf hjn.Defenders = 1 And hjn.BonusHome = True Then
-                hjp.IsShootingFoul = True
-                If hjn.TeamFoulsAway < 10 Then
-                    hjp.FoulShotsLeft = 11
+                PlayCall.PlayFlag = "ShootFreeThrow"
+            ElseIf Game.Defenders = 1 And Game.BonusHome = True Then
+                PlayCall.IsShootingFoul = True
+                If Game.TeamFoulsAway < 10 Then
+                    PlayCall.FoulShotsLeft = 11
                 Else
-                    hjp.FoulShotsLeft = 2
+                    PlayCall.FoulShotsLeft = 2
                 End If
-                hjp.PlayFlag = "ShootFreeThrow"
+                PlayCall.PlayFlag = "ShootFreeThrow"
             Else
-                hjp.IsShootingFoul = False
-                hjp.FoulShotsLeft = 0
-                hjp.PlayFlag = "ContinuePossession"
-                hng()
+                PlayCall.IsShootingFoul = False
+                PlayCall.FoulShotsLeft = 0
+                PlayCall.PlayFlag = "ContinuePossession"
+                ResetShotClock()
             End If
-        ElseIf hjn.ShotClock <= 0 And hjp.PlayerDecision <> "Shot" Then
-            hnj("horn")
+        ElseIf Game.ShotClock <= 0 And PlayCall.PlayerDecision <> "Shot" Then
+            playSound("horn")
             frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text & vbNewLine & _
             "The ref blows the whistle...a shot-clock violation has been called!"
             frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
@@ -68,35 +68,35 @@ Partial Public Class CGameEngine
             frmTopBar.labPBP.Text = "Shot Clock violation"
             ' Read before hml and hlu are called, so it holds the defender of the ball holder at
             ' the moment of the violation.
-            hib = hjj(hjn.Possession, hjn.PlayerWithBall).DefendedBy
-            hjp.PlayerDecision = "Dribble"
-            hml()
-            hlu()
-            hjn.BasketScored = False
-            hjn.IsDeadball = True
-            hjn.IsInbounds = False
-            hjn.IsTimeout = False
+            DefSpot = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
+            PlayCall.PlayerDecision = "Dribble"
+            HandleFoulOnPlay()
+            StartNewPeriod()
+            Game.BasketScored = False
+            Game.IsDeadball = True
+            Game.IsInbounds = False
+            Game.IsTimeout = False
             ' Position 0 means the ball is on no court spot. hlz skips hni while it stays 0.
-            hjn.BallPosition = 0
-            hjp.PlayFlag = "ContinuePossession"
-            hjn.IsNewPossession = True
-            hjp.NewPlayStarted = True
+            Game.BallPosition = 0
+            PlayCall.PlayFlag = "ContinuePossession"
+            Game.IsNewPossession = True
+            PlayCall.NewPlayStarted = True
             CheckForSubs()
         Else
-            hjp.PlayFlag = "CarryOutAction"
+            PlayCall.PlayFlag = "CarryOutAction"
         End If
     End Sub
     ''' <summary>
     ''' Any decision other than these four does nothing.
     ''' </summary>
     Private Sub hmb()
-        If hjp.PlayerDecision = "Pass" Then
+        If PlayCall.PlayerDecision = "Pass" Then
             B0AAA()
-        ElseIf hjp.PlayerDecision = "Drive" Then
+        ElseIf PlayCall.PlayerDecision = "Drive" Then
             hmc()
-        ElseIf hjp.PlayerDecision = "Dribble" Then
+        ElseIf PlayCall.PlayerDecision = "Dribble" Then
             C0AA1()
-        ElseIf hjp.PlayerDecision = "Shot" Then
+        ElseIf PlayCall.PlayerDecision = "Shot" Then
             hmd()
         End If
     End Sub
@@ -109,7 +109,7 @@ Partial Public Class CGameEngine
         Dim passcheck As Short
         Dim passstolen As Boolean = False
         Dim checkforoffensemistake As Boolean = False
-        hjn.FoulOnPlay = False
+        Game.FoulOnPlay = False
         Dim i As Integer
 
         'takes time off clock based on reason (1-pass(non-trav))
@@ -120,20 +120,20 @@ Partial Public Class CGameEngine
 
         ' The passer is recorded before PlayerWithBall switches to the target. After the switch
         ' the passer can no longer be read.
-        hjn.PotentialAssistBy = hjn.PlayerWithBall
-        hjn.PlayerWithBall = hjp.PassTarget
+        Game.PotentialAssistBy = Game.PlayerWithBall
+        Game.PlayerWithBall = PlayCall.PassTarget
         ' Scans all 16 slots and the last match wins. If the target is in no slot, BallPosition
         ' keeps its old value.
         For i = 1 To 16
-            If hjn.PlayerWithBall = hjn.OffenseLocation(i) Then
-                hjn.BallPosition = i
+            If Game.PlayerWithBall = Game.OffenseLocation(i) Then
+                Game.BallPosition = i
             End If
         Next
 
         ' Passes off a drive or a double team are never checked for a steal here.
-        If hjp.PassedOffDrive = False And hjp.PassedOffDouble = False Then
+        If PlayCall.PassedOffDrive = False And PlayCall.PassedOffDouble = False Then
             'Check if pass is stolen
-            passstolen = hnc()
+            passstolen = PassStolen()
         End If
         If passstolen = False Then
             'check for pass out of bounds
@@ -141,256 +141,256 @@ Partial Public Class CGameEngine
         End If
 
         If passstolen = True Then
-            hml()
-            hlu()
-            hjp.PlayResult = "PassStolen"
+            HandleFoulOnPlay()
+            StartNewPeriod()
+            PlayCall.PlayResult = "PassStolen"
             ' ran is 1 to 100, so 55 and up gives a 46 percent chance of a fast break. Otherwise
             ' the ball is reset to position 0.
             Dim ran As Short = Int(100 * Rnd()) + 1
             If ran >= 55 Then
-                hjp.PlayFlag = "PassStealFastBreak"
+                PlayCall.PlayFlag = "PassStealFastBreak"
             Else
-                hjn.BallPosition = 0
-                hjp.PlayFlag = "ContinuePossession"
+                Game.BallPosition = 0
+                PlayCall.PlayFlag = "ContinuePossession"
             End If
-            hig = "Pass"
+            MoveName = "Pass"
             frmGameScreen.MoveTimer.Enabled = True
         ElseIf passstolen = False And checkforoffensemistake = True Then
-            hml()
-            hlu()
-            hjn.IsInbounds = False
-            hjn.BallPosition = 0
+            HandleFoulOnPlay()
+            StartNewPeriod()
+            Game.IsInbounds = False
+            Game.BallPosition = 0
             CheckForSubs()
-            hjp.PlayFlag = "ContinuePossession"
-            hig = "PassOB"
+            PlayCall.PlayFlag = "ContinuePossession"
+            MoveName = "PassOB"
             frmGameScreen.MoveTimer.Enabled = True
         Else
             ' The checkbox indexed by Defenders decides whether a foul is checked on this pass at
             ' all. The Else branch below repeats the pass outcome without it, so changes there
             ' must be made in both places.
-            If hkl(hjn.Defenders).CheckState = CheckState.Checked And passstolen = False Then
+            If homebox(Game.Defenders).CheckState = CheckState.Checked And passstolen = False Then
                 'CheckForFoul returns true or false depending on if ball-handler was fouled
                 'or not.
-                hjn.FoulOnPlay = CheckForFoul()
-                If hjn.FoulOnPlay = True Then
-                    hjn.IsDeadball = True
+                Game.FoulOnPlay = CheckForFoul()
+                If Game.FoulOnPlay = True Then
+                    Game.IsDeadball = True
                     CheckForSubs()
                     'since there is a foul, we determine if it is a ball
                     'defense foul or an in the act foul
-                    If hjn.Defenders = 0 And hjn.BonusAway = True Then
+                    If Game.Defenders = 0 And Game.BonusAway = True Then
                         'ball defense foul
-                        hjp.IsShootingFoul = True
-                        If hjn.TeamFoulsHome < 10 Then
-                            hjp.FoulShotsLeft = 11
+                        PlayCall.IsShootingFoul = True
+                        If Game.TeamFoulsHome < 10 Then
+                            PlayCall.FoulShotsLeft = 11
                         Else
-                            hjp.FoulShotsLeft = 2
+                            PlayCall.FoulShotsLeft = 2
                         End If
-                        hjp.PlayFlag = "ShootFreeThrow"
-                    ElseIf hjn.Defenders = 1 And hjn.BonusHome = True Then
+                        PlayCall.PlayFlag = "ShootFreeThrow"
+                    ElseIf Game.Defenders = 1 And Game.BonusHome = True Then
                         'ball defense foul
-                        hjp.IsShootingFoul = True
-                        If hjn.TeamFoulsAway < 10 Then
-                            hjp.FoulShotsLeft = 11
+                        PlayCall.IsShootingFoul = True
+                        If Game.TeamFoulsAway < 10 Then
+                            PlayCall.FoulShotsLeft = 11
                         Else
-                            hjp.FoulShotsLeft = 2
+                            PlayCall.FoulShotsLeft = 2
                         End If
-                        hjp.PlayFlag = "ShootFreeThrow"
+                        PlayCall.PlayFlag = "ShootFreeThrow"
                     Else
                         'in the act foul
-                        hjp.IsShootingFoul = False
-                        hjp.FoulShotsLeft = 0
-                        hjp.PlayFlag = "ContinuePossession"
+                        PlayCall.IsShootingFoul = False
+                        PlayCall.FoulShotsLeft = 0
+                        PlayCall.PlayFlag = "ContinuePossession"
                         'Call to make defenders suffer foul in foulmatrix
-                        hng()
+                        ResetShotClock()
 
                     End If
 
-                ElseIf hjp.PassedOffDrive = False And hjp.PassedOffDouble = False Then
+                ElseIf PlayCall.PassedOffDrive = False And PlayCall.PassedOffDouble = False Then
                     '-------------------------------------------------------
                     'in case pass is successful
                     passcheck = Int(100 * Rnd()) + 1
                     'through 7
-                    If hjp.DefenseSet >= 2 Then
+                    If PlayCall.DefenseSet >= 2 Then
                         passcheck = 100
                     End If
                     If passcheck > 2 Then
                         ' Each completed pass advances the play. Once the stage passes the limit
                         ' for the set and version, hmn is called with that set. For example,
                         ' OffenseSet 1 going from stage 3 to 4 calls hmn(1).
-                        hjp.PlayStage += 1
-                        If hjp.OffenseSet = 1 Then
-                            If hjp.PlayStage > 3 Then
-                                hmn(1)
+                        PlayCall.PlayStage += 1
+                        If PlayCall.OffenseSet = 1 Then
+                            If PlayCall.PlayStage > 3 Then
+                                TransitionPlay(1)
                             End If
-                        ElseIf hjp.OffenseSet = 2 Then
-                            If hjp.PlayStage > 5 Then
-                                hmn(2)
+                        ElseIf PlayCall.OffenseSet = 2 Then
+                            If PlayCall.PlayStage > 5 Then
+                                TransitionPlay(2)
                             End If
-                        ElseIf hjp.OffenseSet = 3 Then
-                            If hjp.PlayStage > 5 And hjp.PlayVersion <= 2 Then
-                                hmn(3)
-                            ElseIf hjp.PlayStage > 4 And hjp.PlayVersion > 2 Then
-                                hmn(3)
+                        ElseIf PlayCall.OffenseSet = 3 Then
+                            If PlayCall.PlayStage > 5 And PlayCall.PlayVersion <= 2 Then
+                                TransitionPlay(3)
+                            ElseIf PlayCall.PlayStage > 4 And PlayCall.PlayVersion > 2 Then
+                                TransitionPlay(3)
                             End If
-                        ElseIf hjp.OffenseSet = 4 Then
-                            If hjp.PlayStage > 5 And (hjp.PlayVersion = 1 Or hjp.PlayVersion = 3) Then
-                                hmn(4)
-                            ElseIf hjp.PlayStage > 6 And (hjp.PlayVersion = 2 Or hjp.PlayVersion = 4) Then
-                                hmn(4)
+                        ElseIf PlayCall.OffenseSet = 4 Then
+                            If PlayCall.PlayStage > 5 And (PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 3) Then
+                                TransitionPlay(4)
+                            ElseIf PlayCall.PlayStage > 6 And (PlayCall.PlayVersion = 2 Or PlayCall.PlayVersion = 4) Then
+                                TransitionPlay(4)
                             End If
-                        ElseIf hjp.OffenseSet = 5 Then
-                            If hjp.PlayStage > 6 And hjp.PlayVersion <= 2 Then
-                                hmn(5)
-                            ElseIf hjp.PlayStage > 7 And hjp.PlayVersion > 2 Then
-                                hmn(5)
+                        ElseIf PlayCall.OffenseSet = 5 Then
+                            If PlayCall.PlayStage > 6 And PlayCall.PlayVersion <= 2 Then
+                                TransitionPlay(5)
+                            ElseIf PlayCall.PlayStage > 7 And PlayCall.PlayVersion > 2 Then
+                                TransitionPlay(5)
                             End If
-                        ElseIf hjp.OffenseSet = 6 Then
-                            If hjp.PlayStage > 6 Then
-                                hmn(6)
+                        ElseIf PlayCall.OffenseSet = 6 Then
+                            If PlayCall.PlayStage > 6 Then
+                                TransitionPlay(6)
                             End If
-                        ElseIf hjp.OffenseSet = 7 Then
-                            If hjp.PlayStage > 6 Then
-                                hmn(7)
+                        ElseIf PlayCall.OffenseSet = 7 Then
+                            If PlayCall.PlayStage > 6 Then
+                                TransitionPlay(7)
                             End If
                         End If
-                        hnh("PassOK")
-                        hjp.PlayResult = "PassOK"
-                        hjp.PlayFlag = "DetermineAction"
+                        PBP_BallHandling("PassOK")
+                        PlayCall.PlayResult = "PassOK"
+                        PlayCall.PlayFlag = "DetermineAction"
                         ' PlayerWithBall is already the receiver here, so the touch is credited to
                         ' him, not the passer.
-                        hjk(hjn.Possession, hjn.PlayerWithBall).Touches = hjk(hjn.Possession, hjn.PlayerWithBall).Touches + 1
-                        hni()
+                        CourtStats(Game.Possession, Game.PlayerWithBall).Touches = CourtStats(Game.Possession, Game.PlayerWithBall).Touches + 1
+                        DefenseMod()
                     Else
                         ' A stopped pass ends the possession as a dead ball with a new play
                         ' started.
-                        hnh("PassStop")
-                        hjn.IsDeadball = True
-                        hjn.IsInbounds = False
-                        hjn.IsTimeout = False
-                        hjn.IsNewPossession = True
-                        hjp.NewPlayStarted = True
+                        PBP_BallHandling("PassStop")
+                        Game.IsDeadball = True
+                        Game.IsInbounds = False
+                        Game.IsTimeout = False
+                        Game.IsNewPossession = True
+                        PlayCall.NewPlayStarted = True
                         CheckForSubs()
-                        hjp.PlayFlag = "ContinuePossession"
-                        hig = "PassOB"
+                        PlayCall.PlayFlag = "ContinuePossession"
+                        MoveName = "PassOB"
                         frmGameScreen.MoveTimer.Enabled = True
                     End If
-                ElseIf hjp.PassedOffDrive = True Then
+                ElseIf PlayCall.PassedOffDrive = True Then
                     'Determines ball position after pass depending on rest of play
                     For i = 1 To 16
-                        If hjn.PlayerWithBall = hjn.OffenseLocation(i) Then
-                            hjn.BallPosition = i
+                        If Game.PlayerWithBall = Game.OffenseLocation(i) Then
+                            Game.BallPosition = i
                         End If
                     Next i
-                    hnh("PassHelp")
-                    hjp.PlayResult = "PassOK"
-                    hjp.PlayFlag = "DetermineAction"
-                    hjk(hjn.Possession, hjn.PlayerWithBall).Touches = hjk(hjn.Possession, hjn.PlayerWithBall).Touches + 1
-                    hig = "Pass"
+                    PBP_BallHandling("PassHelp")
+                    PlayCall.PlayResult = "PassOK"
+                    PlayCall.PlayFlag = "DetermineAction"
+                    CourtStats(Game.Possession, Game.PlayerWithBall).Touches = CourtStats(Game.Possession, Game.PlayerWithBall).Touches + 1
+                    MoveName = "Pass"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf hjp.PassedOffDouble = True Then
+                ElseIf PlayCall.PassedOffDouble = True Then
                     'Determines ball position after pass depending on rest of play
                     For i = 1 To 16
-                        If hjn.PlayerWithBall = hjn.OffenseLocation(i) Then
-                            hjn.BallPosition = i
+                        If Game.PlayerWithBall = Game.OffenseLocation(i) Then
+                            Game.BallPosition = i
                         End If
                     Next i
-                    hnh("PassOK")
-                    hjp.PlayResult = "PassOK"
-                    hjp.PlayFlag = "DetermineAction"
-                    hjk(hjn.Possession, hjn.PlayerWithBall).Touches = hjk(hjn.Possession, hjn.PlayerWithBall).Touches + 1
+                    PBP_BallHandling("PassOK")
+                    PlayCall.PlayResult = "PassOK"
+                    PlayCall.PlayFlag = "DetermineAction"
+                    CourtStats(Game.Possession, Game.PlayerWithBall).Touches = CourtStats(Game.Possession, Game.PlayerWithBall).Touches + 1
                 End If
                 ' Runs after every branch of the foul check, so hig ends as "Pass" even where a
                 ' branch above set "PassOB".
-                hig = "Pass"
+                MoveName = "Pass"
                 frmGameScreen.MoveTimer.Enabled = True
             Else 'if Not frmTopBar.chkDeadBall.Checked
-                If hjp.PassedOffDrive = False And hjp.PassedOffDouble = False Then
+                If PlayCall.PassedOffDrive = False And PlayCall.PassedOffDouble = False Then
                     '-------------------------------------------------------
                     'in case pass is successful
                     passcheck = Int(100 * Rnd()) + 1
                     'through 7
-                    If hjp.DefenseSet >= 2 Then
+                    If PlayCall.DefenseSet >= 2 Then
                         passcheck = 100
                     End If
                     If passcheck > 2 Then
-                        hjp.PlayStage += 1
-                        If hjp.OffenseSet = 1 Then
-                            If hjp.PlayStage > 3 Then
-                                hmn(1)
+                        PlayCall.PlayStage += 1
+                        If PlayCall.OffenseSet = 1 Then
+                            If PlayCall.PlayStage > 3 Then
+                                TransitionPlay(1)
                             End If
-                        ElseIf hjp.OffenseSet = 2 Then
-                            If hjp.PlayStage > 5 Then
-                                hmn(2)
+                        ElseIf PlayCall.OffenseSet = 2 Then
+                            If PlayCall.PlayStage > 5 Then
+                                TransitionPlay(2)
                             End If
-                        ElseIf hjp.OffenseSet = 3 Then
-                            If hjp.PlayStage > 5 And hjp.PlayVersion <= 2 Then
-                                hmn(3)
-                            ElseIf hjp.PlayStage > 4 And hjp.PlayVersion > 2 Then
-                                hmn(3)
+                        ElseIf PlayCall.OffenseSet = 3 Then
+                            If PlayCall.PlayStage > 5 And PlayCall.PlayVersion <= 2 Then
+                                TransitionPlay(3)
+                            ElseIf PlayCall.PlayStage > 4 And PlayCall.PlayVersion > 2 Then
+                                TransitionPlay(3)
                             End If
-                        ElseIf hjp.OffenseSet = 4 Then
-                            If hjp.PlayStage > 5 And (hjp.PlayVersion = 1 Or hjp.PlayVersion = 3) Then
-                                hmn(4)
-                            ElseIf hjp.PlayStage > 6 And (hjp.PlayVersion = 2 Or hjp.PlayVersion = 4) Then
-                                hmn(4)
+                        ElseIf PlayCall.OffenseSet = 4 Then
+                            If PlayCall.PlayStage > 5 And (PlayCall.PlayVersion = 1 Or PlayCall.PlayVersion = 3) Then
+                                TransitionPlay(4)
+                            ElseIf PlayCall.PlayStage > 6 And (PlayCall.PlayVersion = 2 Or PlayCall.PlayVersion = 4) Then
+                                TransitionPlay(4)
                             End If
-                        ElseIf hjp.OffenseSet = 5 Then
-                            If hjp.PlayStage > 6 And hjp.PlayVersion <= 2 Then
-                                hmn(5)
-                            ElseIf hjp.PlayStage > 7 And hjp.PlayVersion > 2 Then
-                                hmn(5)
+                        ElseIf PlayCall.OffenseSet = 5 Then
+                            If PlayCall.PlayStage > 6 And PlayCall.PlayVersion <= 2 Then
+                                TransitionPlay(5)
+                            ElseIf PlayCall.PlayStage > 7 And PlayCall.PlayVersion > 2 Then
+                                TransitionPlay(5)
                             End If
-                        ElseIf hjp.OffenseSet = 6 Then
-                            If hjp.PlayStage > 6 Then
-                                hmn(6)
+                        ElseIf PlayCall.OffenseSet = 6 Then
+                            If PlayCall.PlayStage > 6 Then
+                                TransitionPlay(6)
                             End If
-                        ElseIf hjp.OffenseSet = 7 Then
-                            If hjp.PlayStage > 6 Then
-                                hmn(7)
+                        ElseIf PlayCall.OffenseSet = 7 Then
+                            If PlayCall.PlayStage > 6 Then
+                                TransitionPlay(7)
                             End If
                         End If
-                        hnh("PassOK")
-                        hjp.PlayResult = "PassOK"
-                        hjp.PlayFlag = "DetermineAction"
-                        hjk(hjn.Possession, hjn.PlayerWithBall).Touches = hjk(hjn.Possession, hjn.PlayerWithBall).Touches + 1
-                        hni()
+                        PBP_BallHandling("PassOK")
+                        PlayCall.PlayResult = "PassOK"
+                        PlayCall.PlayFlag = "DetermineAction"
+                        CourtStats(Game.Possession, Game.PlayerWithBall).Touches = CourtStats(Game.Possession, Game.PlayerWithBall).Touches + 1
+                        DefenseMod()
                     Else
-                        hnh("PassStop")
-                        hjn.IsDeadball = True
-                        hjn.IsInbounds = False
-                        hjn.IsTimeout = False
-                        hjn.IsNewPossession = True
-                        hjp.NewPlayStarted = True
+                        PBP_BallHandling("PassStop")
+                        Game.IsDeadball = True
+                        Game.IsInbounds = False
+                        Game.IsTimeout = False
+                        Game.IsNewPossession = True
+                        PlayCall.NewPlayStarted = True
                         CheckForSubs()
-                        hjp.PlayFlag = "ContinuePossession"
-                        hig = "PassOB"
+                        PlayCall.PlayFlag = "ContinuePossession"
+                        MoveName = "PassOB"
                         frmGameScreen.MoveTimer.Enabled = True
                     End If
-                ElseIf hjp.PassedOffDrive = True Then
+                ElseIf PlayCall.PassedOffDrive = True Then
                     'Determines ball position after pass depending on rest of play
                     For i = 1 To 16
-                        If hjn.PlayerWithBall = hjn.OffenseLocation(i) Then
-                            hjn.BallPosition = i
+                        If Game.PlayerWithBall = Game.OffenseLocation(i) Then
+                            Game.BallPosition = i
                         End If
                     Next i
-                    hnh("PassHelp")
-                    hjp.PlayResult = "PassOK"
-                    hjp.PlayFlag = "DetermineAction"
-                    hjk(hjn.Possession, hjn.PlayerWithBall).Touches = hjk(hjn.Possession, hjn.PlayerWithBall).Touches + 1
-                    hig = "Pass"
+                    PBP_BallHandling("PassHelp")
+                    PlayCall.PlayResult = "PassOK"
+                    PlayCall.PlayFlag = "DetermineAction"
+                    CourtStats(Game.Possession, Game.PlayerWithBall).Touches = CourtStats(Game.Possession, Game.PlayerWithBall).Touches + 1
+                    MoveName = "Pass"
                     frmGameScreen.MoveTimer.Enabled = True
-                ElseIf hjp.PassedOffDouble = True Then
+                ElseIf PlayCall.PassedOffDouble = True Then
                     'Determines ball position after pass depending on rest of play
                     For i = 1 To 16
-                        If hjn.PlayerWithBall = hjn.OffenseLocation(i) Then
-                            hjn.BallPosition = i
+                        If Game.PlayerWithBall = Game.OffenseLocation(i) Then
+                            Game.BallPosition = i
                         End If
                     Next i
-                    hnh("PassOK")
-                    hjp.PlayResult = "PassOK"
-                    hjp.PlayFlag = "DetermineAction"
-                    hjk(hjn.Possession, hjn.PlayerWithBall).Touches = hjk(hjn.Possession, hjn.PlayerWithBall).Touches + 1
-                    hig = "Pass"
+                    PBP_BallHandling("PassOK")
+                    PlayCall.PlayResult = "PassOK"
+                    PlayCall.PlayFlag = "DetermineAction"
+                    CourtStats(Game.Possession, Game.PlayerWithBall).Touches = CourtStats(Game.Possession, Game.PlayerWithBall).Touches + 1
+                    MoveName = "Pass"
                     frmGameScreen.MoveTimer.Enabled = True
                 End If
             End If
@@ -405,23 +405,23 @@ Partial Public Class CGameEngine
         Dim timeoffclock As Short = GetTimeOffClock(1, 2)
         TakeTimeOff(timeoffclock)
         '-------------------------------------------------
-        If PlayList.Item(B7AAA(hjn.Possession).PlayIDs(hjp.OffenseSet - 13)).GetTarget(hjp.PlayStage) = hjn.BallPosition Then
+        If PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetTarget(PlayCall.PlayStage) = Game.BallPosition Then
         Else
             'Take player who's getting rotated and give him defender who was guarding dribbler - so they continue fight.
-            hjn.OffenseLocation(hjn.BallPosition) = 0
-            hjn.OffenseLocation(PlayList.Item(B7AAA(hjn.Possession).PlayIDs(hjp.OffenseSet - 13)).GetTarget(hjp.PlayStage)) = hjn.PlayerWithBall
+            Game.OffenseLocation(Game.BallPosition) = 0
+            Game.OffenseLocation(PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetTarget(PlayCall.PlayStage)) = Game.PlayerWithBall
             ' The defender follows only if one stood at the old slot. His old slot is cleared
             ' after he is copied to the target.
-            If hjn.DefenseLocation(hjn.BallPosition) > 0 Then
-                hjn.DefenseLocation(PlayList.Item(B7AAA(hjn.Possession).PlayIDs(hjp.OffenseSet - 13)).GetTarget(hjp.PlayStage)) = hjn.DefenseLocation(hjn.BallPosition)
-                hjn.DefenseLocation(hjn.BallPosition) = 0
+            If Game.DefenseLocation(Game.BallPosition) > 0 Then
+                Game.DefenseLocation(PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetTarget(PlayCall.PlayStage)) = Game.DefenseLocation(Game.BallPosition)
+                Game.DefenseLocation(Game.BallPosition) = 0
             End If
-            hjn.BallPosition = PlayList.Item(B7AAA(hjn.Possession).PlayIDs(hjp.OffenseSet - 13)).GetTarget(hjp.PlayStage)
+            Game.BallPosition = PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetTarget(PlayCall.PlayStage)
         End If
-        hjp.PlayFlag = "ContinuePossession"
+        PlayCall.PlayFlag = "ContinuePossession"
         ' The stage advances whether or not the ball moved.
-        hjp.PlayStage += 1
-        hig = "HC"
+        PlayCall.PlayStage += 1
+        MoveName = "HC"
         frmGameScreen.MoveTimer.Enabled = True
     End Sub
 End Class

@@ -1,17 +1,17 @@
 Partial Public Class CGameEngine
-    Dim hib As Short
-    Dim hic As Short
+    Dim DefSpot As Short
+    Dim PlayerWithThird As Short
     Dim hid As Short
     ''' <summary>
     ''' Visual Basic array bounds are upper indices, so this holds 2 by 6 entries, indices 0 to 1
-    ''' and 0 to 5; hjj and hjk share this shape.
+    ''' and 0 to 5; CourtPlayers and CourtStats share this shape.
     ''' </summary>
     Dim hie(1, 5) As Short
     Dim hif As Short
-    Dim hig As String
-    Dim B4AAA As Boolean
-    Dim C4AA1 As Boolean
-    Dim hih As String
+    Dim MoveName As String
+    Dim SwishYet As Boolean
+    Dim ResumeAfterHalftime As Boolean
+    Dim CurrentPlay As String
     Dim hii As Short
     Dim hij As Short
     Dim hik As Short
@@ -41,24 +41,24 @@ Partial Public Class CGameEngine
     Dim hje As Short
     Dim hjf As Short
     Dim hjg As Short
-    Dim hjh As Short
-    Dim hji As Short
-    Dim hjj(1, 5) As ᙄ
-    Dim hjk(1, 5) As h
+    Dim HomeCoachTimeoutLength As Short
+    Dim VisitorCoachTimeoutLength As Short
+    Dim CourtPlayers(1, 5) As GamePlayer
+    Dim CourtStats(1, 5) As GamePlayerStats
     ''' <summary>
     ''' Bound 1 gives two entries, indices 0 and 1, as with hjl.
     ''' </summary>
-    Dim B7AAA(1) As f
+    Dim Teams(1) As GameTeam
     ''' <summary>
     ''' Declared (1, 15), giving 2 by 16 entries; hjo has the same shape, so an index valid here is
     ''' valid there.
     ''' </summary>
-    Dim C7AA1(1, 15) As ᙄ
-    Dim hjl(1) As ᙅ
-    Dim hjm As g
-    Dim hjn As ᙃ
-    Dim hjo(1, 15) As h
-    Dim hjp As k
+    Dim TeamRosters(1, 15) As GamePlayer
+    Dim Coaches(1) As GameCoach
+    Dim Referee As GameReferee
+    Dim Game As GameSituation
+    Dim BoxScores(1, 15) As GamePlayerStats
+    Dim PlayCall As PlayState
     ''' <summary>
     ''' Public fields run no checks, so any Short value or Boolean is accepted as set.
     ''' </summary>
@@ -88,12 +88,10 @@ Partial Public Class CGameEngine
     Dim hjq() As Windows.Forms.Label
     Dim hjr() As Windows.Forms.Label
     Dim hjs() As Windows.Forms.Label
-    Dim hjt() As Windows.Forms.PictureBox
-    Dim hju() As Windows.Forms.PictureBox
     Dim B8AAA() As Windows.Forms.Label
     Dim C8AA1() As Windows.Forms.Label
-    Dim hjv() As Windows.Forms.PictureBox
-    Dim hjw() As Windows.Forms.PictureBox
+    Dim LabelHome() As Windows.Forms.PictureBox
+    Dim LabelVisitor() As Windows.Forms.PictureBox
     Dim hjx() As Windows.Forms.Label
     Dim hjy() As Windows.Forms.Label
     Dim hjz() As Windows.Forms.Label
@@ -110,10 +108,6 @@ Partial Public Class CGameEngine
     Dim hki() As Windows.Forms.PictureBox
     Dim hkj() As Windows.Forms.Label
     Dim hkk() As Windows.Forms.PictureBox
-    Dim hkl() As Windows.Forms.CheckBox
-    Dim hkm() As Windows.Forms.CheckBox
-    Dim hkn() As Windows.Forms.CheckBox
-    Dim hko() As Windows.Forms.CheckBox
     Dim BBAAA() As Windows.Forms.TextBox
     Dim CBAA1() As Windows.Forms.TextBox
     Dim hkp() As Windows.Forms.TextBox
@@ -137,14 +131,14 @@ Partial Public Class CGameEngine
     ''' These lists and tables are created along with the instance, so they start empty rather than
     ''' Nothing.
     ''' </summary>
-    Dim hle As New ArrayList
-    Dim hlf As New ArrayList
-    Dim hlg As New ArrayList
-    Dim hlh As New ArrayList
-    Dim hli As New ArrayList
-    Dim BDAAA As New ArrayList
-    Dim CDAA1 As New ArrayList
-    Dim hlj As New ArrayList
+    Dim PlayerBoxArray0 As New ArrayList
+    Dim PlayerBoxArray20 As New ArrayList
+    Dim PlayerBoxArray1 As New ArrayList
+    Dim PlayerBoxArray21 As New ArrayList
+    Dim DefenderBoxArray0 As New ArrayList
+    Dim DefenderBoxArray1 As New ArrayList
+    Dim TalkTargetArray As New ArrayList
+    Dim TalkTargetArray2 As New ArrayList
     Dim hlk As New DataTable
     Dim hll As New DataTable
     Dim hlm As New DataTable

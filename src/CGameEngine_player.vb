@@ -1,7 +1,5 @@
 Partial Public Class CGameEngine
 
-    Dim Coaches() As CCoach
-    Dim PlayState As CPlayState
     ''' <summary>
     ''' Indexed by team; its SelectedValue from 1 to 5 selects the shot weighting by court zone.
     ''' </summary>
@@ -37,16 +35,16 @@ Partial Public Class CGameEngine
         ' After stage 1 a scripted play is dropped when the roll beats the coach's OffSkill. A
         ' matched play uses a threshold 5 lower, so it is dropped more often. Example: OffSkill 70
         ' keeps an unmatched play on rolls up to 70 and a matched play on rolls up to 65.
-        If PlayState.SpecificPlay = True And PlayState.PlayStage > 1 Then
-            If PlayState.MatchedPlay Then
-                If Chance > Coaches(GameState.Possession).OffSkill - 5 Then
-                    PlayState.SpecificPlay = False
-                    PlayState.OffenseSet = 0
+        If PlayCall.SpecificPlay = True And PlayCall.PlayStage > 1 Then
+            If PlayCall.MatchedPlay Then
+                If Chance > Coaches(Game.Possession).OffSkill - 5 Then
+                    PlayCall.SpecificPlay = False
+                    PlayCall.OffenseSet = 0
                 End If
             Else
-                If Chance > Coaches(GameState.Possession).OffSkill Then
-                    PlayState.SpecificPlay = False
-                    PlayState.OffenseSet = 0
+                If Chance > Coaches(Game.Possession).OffSkill Then
+                    PlayCall.SpecificPlay = False
+                    PlayCall.OffenseSet = 0
                 End If
             End If
 
@@ -54,15 +52,15 @@ Partial Public Class CGameEngine
 
         ' Only sets 11, 12 and 13 have scripted actions here; for any other set Action stays
         ' empty.
-        If PlayState.SpecificPlay = True Then
-            If PlayState.OffenseSet = 11 Then
-                If PlayState.PlayStage = 1 Then
+        If PlayCall.SpecificPlay = True Then
+            If PlayCall.OffenseSet = 11 Then
+                If PlayCall.PlayStage = 1 Then
                     Action = "Pass"
                 Else
                     Action = "Shot"
                 End If
-            ElseIf PlayState.OffenseSet = 12 Then
-                If PlayState.PlayStage = 1 Then
+            ElseIf PlayCall.OffenseSet = 12 Then
+                If PlayCall.PlayStage = 1 Then
                     ' Stage 1 of set 12 splits as 35% drive, 15% shot and 50% pass.
                     If Chance <= 35 Then
                         Action = "Drive"
@@ -74,8 +72,8 @@ Partial Public Class CGameEngine
                 Else
                     Action = "Shot"
                 End If
-            ElseIf PlayState.OffenseSet = 13 Then
-                If PlayState.PlayStage = 1 Then
+            ElseIf PlayCall.OffenseSet = 13 Then
+                If PlayCall.PlayStage = 1 Then
                     Action = "Pass"
                 Else
                     Action = "Shot"
@@ -89,7 +87,7 @@ Partial Public Class CGameEngine
 
             For K = 1 To 5
                 ' Player slots run from 1 to 5; index 0 of these arrays is never used.
-                PercentageScorers(K) = Players(GameState.Possession, K).Rating_Scoring
+                PercentageScorers(K) = CourtPlayers(Game.Possession, K).Rating_Scoring
                 TempInt = TempInt + PercentageScorers(K)
             Next K
 
@@ -102,13 +100,13 @@ Partial Public Class CGameEngine
                 UseList(K) = CShort(Int(PercentageScorers(K) / TempInt * 100))
             Next K
 
-            If PlayState.OffenseSet = 0 Then
+            If PlayCall.OffenseSet = 0 Then
 
                 'Get the chance the player will pass
                 UsageRand = CShort(Int(100 * Rnd()) + 1)
                 ' The roll passes when it is at or under 40% of the ball handler's share. Example:
                 ' a share of 30 gives 12, a 12% chance.
-                If UsageRand <= UseList(GameState.PlayerWithBall) * 0.4 Then
+                If UsageRand <= UseList(Game.PlayerWithBall) * 0.4 Then
                     WillPass = True
                 End If
 
@@ -126,46 +124,46 @@ Partial Public Class CGameEngine
             ' At the start of a new play the ball is passed unless WillPass is set or only 5
             ' seconds or less remain. NewPlayStarted is cleared on every call, so this applies
             ' once per play.
-            If PlayState.NewPlayStarted = True And WillPass = False And (GameState.Minutes > 0 Or (GameState.Minutes = 0 And GameState.Seconds > 5)) Then
+            If PlayCall.NewPlayStarted = True And WillPass = False And (Game.Minutes > 0 Or (Game.Minutes = 0 And Game.Seconds > 5)) Then
                 Action = "Pass"
             Else
 
 
                 'Adjust for ball possession location
-                If PassingTeamBox(GameState.Possession).SelectedValue = 1 Then
-                    If GameState.BallPosition <= 5 Then
+                If PassingTeamBox(Game.Possession).SelectedValue = 1 Then
+                    If Game.BallPosition <= 5 Then
                         ShotChance = 65
-                    ElseIf GameState.BallPosition <= 11 Then
+                    ElseIf Game.BallPosition <= 11 Then
                         ShotChance = 95
                     Else
                         ShotChance = 105
                     End If
 
-                ElseIf PassingTeamBox(GameState.Possession).SelectedValue = 2 Then
-                    If GameState.BallPosition <= 5 Then
+                ElseIf PassingTeamBox(Game.Possession).SelectedValue = 2 Then
+                    If Game.BallPosition <= 5 Then
                         ShotChance = 85
-                    ElseIf GameState.BallPosition <= 11 Then
+                    ElseIf Game.BallPosition <= 11 Then
                         ShotChance = 97
                     Else
                         ShotChance = 100
                     End If
 
-                ElseIf PassingTeamBox(GameState.Possession).SelectedValue = 3 Then
+                ElseIf PassingTeamBox(Game.Possession).SelectedValue = 3 Then
                     ShotChance = 100
 
-                ElseIf PassingTeamBox(GameState.Possession).SelectedValue = 4 Then
-                    If GameState.BallPosition <= 5 Then
+                ElseIf PassingTeamBox(Game.Possession).SelectedValue = 4 Then
+                    If Game.BallPosition <= 5 Then
                         ShotChance = 105
-                    ElseIf GameState.BallPosition <= 11 Then
+                    ElseIf Game.BallPosition <= 11 Then
                         ShotChance = 100
                     Else
                         ShotChance = 97
                     End If
 
-                ElseIf PassingTeamBox(GameState.Possession).SelectedValue = 5 Then
-                    If GameState.BallPosition <= 5 Then
+                ElseIf PassingTeamBox(Game.Possession).SelectedValue = 5 Then
+                    If Game.BallPosition <= 5 Then
                         ShotChance = 110
-                    ElseIf GameState.BallPosition <= 11 Then
+                    ElseIf Game.BallPosition <= 11 Then
                         ShotChance = 100
                     Else
                         ShotChance = 90
@@ -173,43 +171,43 @@ Partial Public Class CGameEngine
                 End If
 
                 'Offensive pace
-                If PlayState.OffensePace = 1 Then 'Very Slow
+                If PlayCall.OffensePace = 1 Then 'Very Slow
                     ' Each multiplier truncates before the next one applies. Example: setting 2 at
                     ' position 8 gives 97, pace 2 gives Int(82.45) = 82, scoring 70 gives
                     ' Int(94.3) = 94, and a top scorer then gets Int(164.5) = 164. Anything at or
                     ' above 100 always passes the roll at the shot test.
                     ShotChance = CShort(Int(ShotChance * 0.7))
-                ElseIf PlayState.OffensePace = 2 Then 'Slow
+                ElseIf PlayCall.OffensePace = 2 Then 'Slow
                     ShotChance = CShort(Int(ShotChance * 0.85))
-                ElseIf PlayState.OffensePace = 3 Then 'Average
+                ElseIf PlayCall.OffensePace = 3 Then 'Average
                     ShotChance = CShort(Int(ShotChance * 0.95))
-                ElseIf PlayState.OffensePace = 4 Then 'Fast
+                ElseIf PlayCall.OffensePace = 4 Then 'Fast
                     ShotChance = CShort(Int(ShotChance * 1))
-                ElseIf PlayState.OffensePace = 5 Then 'Very Fast
+                ElseIf PlayCall.OffensePace = 5 Then 'Very Fast
                     ShotChance = CShort(Int(ShotChance * 1.1))
                 End If
 
                 'Offensive Set
-                If PlayState.OffenseSet > 0 And PlayState.OffenseSet < 11 And PlayState.PlayStage = 2 Then
+                If PlayCall.OffenseSet > 0 And PlayCall.OffenseSet < 11 And PlayCall.PlayStage = 2 Then
                     ShotChance = CShort(Int(ShotChance * 0.8))
                 End If
 
                 'Reflect player's ability to shoot
-                If Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 75 Then
+                If CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 75 Then
                     ShotChance = CShort(Int(ShotChance * 1.25))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 65 Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 65 Then
                     ShotChance = CShort(Int(ShotChance * 1.15))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 55 Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 55 Then
                     ShotChance = CShort(Int(ShotChance * 1.1))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 45 Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 45 Then
                     ShotChance = CShort(Int(ShotChance * 1.05))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 35 Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 35 Then
                     ShotChance = CShort(Int(ShotChance * 1))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 25 Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 25 Then
                     ShotChance = CShort(Int(ShotChance * 0.95))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 20 Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 20 Then
                     ShotChance = CShort(Int(ShotChance * 0.9))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring >= 15 Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring >= 15 Then
                     ShotChance = CShort(Int(ShotChance * 0.85))
                 Else
                     ShotChance = CShort(Int(ShotChance * 0.8))
@@ -218,84 +216,84 @@ Partial Public Class CGameEngine
                 'Make less likely to pass to worst shooter
                 HighestChance = 0
                 For K = 1 To 5
-                    If Players(GameState.Possession, K).Rating_Scoring > HighestChance Then HighestChance = Players(GameState.Possession, K).Rating_Scoring
+                    If CourtPlayers(Game.Possession, K).Rating_Scoring > HighestChance Then HighestChance = CourtPlayers(Game.Possession, K).Rating_Scoring
                 Next K
 
                 ' The test is equality, so every player tied for the top rating gets the 1.75
                 ' boost. Example: a top rating of 80 gives 0.35 below 32 and 0.7 below 56.
-                If Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring = HighestChance Then
+                If CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring = HighestChance Then
                     'only somewhat more likely to shoot
                     ShotChance = CShort(Int(ShotChance * 1.75))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring < Int(HighestChance * 0.4) Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring < Int(HighestChance * 0.4) Then
                     'much less likely to shoot is bad shooters
                     ShotChance = CShort(Int(ShotChance * 0.35))
-                ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Rating_Scoring < Int(HighestChance * 0.7) Then
+                ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_Scoring < Int(HighestChance * 0.7) Then
                     ShotChance = CShort(Int(ShotChance * 0.7))
                 End If
 
                 'Reflect Defensive rating. The more defensive team is better at defense
                 'the less likely offense shoots
-                If Teams(GameState.Defenders).TeamDefense - Teams(GameState.Possession).TeamOffense >= 20 Then
-                    If Teams(GameState.Defenders).TeamDefense >= 50 Then
+                If Teams(Game.Defenders).TeamDefense - Teams(Game.Possession).TeamOffense >= 20 Then
+                    If Teams(Game.Defenders).TeamDefense >= 50 Then
                         ShotChance = CShort(Int(ShotChance * 0.7))
-                    ElseIf Teams(GameState.Defenders).TeamDefense >= 40 Then
+                    ElseIf Teams(Game.Defenders).TeamDefense >= 40 Then
                         ShotChance = CShort(Int(ShotChance * 0.8))
-                    ElseIf Teams(GameState.Defenders).TeamDefense >= 30 Then
+                    ElseIf Teams(Game.Defenders).TeamDefense >= 30 Then
                         ShotChance = CShort(Int(ShotChance * 0.9))
                     End If
-                ElseIf Teams(GameState.Defenders).TeamDefense - Teams(GameState.Possession).TeamOffense >= 15 Then
-                    If Teams(GameState.Defenders).TeamDefense >= 50 Then
+                ElseIf Teams(Game.Defenders).TeamDefense - Teams(Game.Possession).TeamOffense >= 15 Then
+                    If Teams(Game.Defenders).TeamDefense >= 50 Then
                         ShotChance = CShort(Int(ShotChance * 0.85))
-                    ElseIf Teams(GameState.Defenders).TeamDefense >= 40 Then
+                    ElseIf Teams(Game.Defenders).TeamDefense >= 40 Then
                         ShotChance = CShort(Int(ShotChance * 0.9))
-                    ElseIf Teams(GameState.Defenders).TeamDefense >= 30 Then
+                    ElseIf Teams(Game.Defenders).TeamDefense >= 30 Then
                         ShotChance = CShort(Int(ShotChance * 0.95))
                     End If
                 End If
 
                 'Score Differential
-                If GameState.Minutes = 0 Then
-                    If GameState.Possession = 0 Then
-                        If GameState.ScoreHome - GameState.ScoreAway < -3 Then
+                If Game.Minutes = 0 Then
+                    If Game.Possession = 0 Then
+                        If Game.ScoreHome - Game.ScoreAway < -3 Then
                             ShotChance = 100 'Much more likely if losing big
-                        ElseIf GameState.ScoreHome - GameState.ScoreAway > 3 Then
+                        ElseIf Game.ScoreHome - Game.ScoreAway > 3 Then
                             ShotChance = CShort(Int(ShotChance * 0.5)) 'less likely if ahead big
                         End If
                     Else
-                        If GameState.ScoreAway - GameState.ScoreHome < -3 Then
+                        If Game.ScoreAway - Game.ScoreHome < -3 Then
                             ShotChance = 100 'Much more likely if losing big
-                        ElseIf GameState.ScoreAway - GameState.ScoreHome > 3 Then
+                        ElseIf Game.ScoreAway - Game.ScoreHome > 3 Then
                             ShotChance = CShort(Int(ShotChance * 0.5)) 'less likely if ahead big
                         End If
                     End If
                 End If
 
                 ' Position 16 always shoots, whatever the roll.
-                If Chance <= ShotChance Or GameState.BallPosition = 16 Then
+                If Chance <= ShotChance Or Game.BallPosition = 16 Then
                     Action = "Shot"
                 Else
                     Action = "Pass"
                 End If
 
                 'Make him shoot if too close to basket, regardless
-                If GameState.BallPosition >= 14 And GameState.DefenseLocation(GameState.BallPosition) = 0 Then
+                If Game.BallPosition >= 14 And Game.DefenseLocation(Game.BallPosition) = 0 Then
                     Action = "Shot"
                 End If
 
                 'Make him shoot in last shot seconds, regardless
-                If GameState.Minutes = 0 And GameState.Seconds <= 3 Or GameState.ShotClock <= 3 Then
+                If Game.Minutes = 0 And Game.Seconds <= 3 Or Game.ShotClock <= 3 Then
                     Action = "Shot"
                 End If
 
                 'Make him shoot if just passed off a drive - no need to pass it off again
-                If PlayState.PassedOffDrive = True Then
+                If PlayCall.PassedOffDrive = True Then
                     Action = "Shot"
-                    PlayState.PassedOffDrive = False
+                    PlayCall.PassedOffDrive = False
                 End If
 
                 'Reset Passed off a double
-                If PlayState.PassedOffDouble = True Then
-                    PlayState.PassedOffDouble = False
+                If PlayCall.PassedOffDouble = True Then
+                    PlayCall.PassedOffDouble = False
                 End If
 
                 'Reset Player Decision if shooting
@@ -306,15 +304,15 @@ Partial Public Class CGameEngine
                     ' GetShotDesire can replace Shot with a pass, drive or other label here, so
                     ' every forced shot set above can still end as a pass; only the MadeRightPass
                     ' and final-seconds overrides further down cannot be undone by it.
-                    Action = PlayState.PlayerDecision
+                    Action = PlayCall.PlayerDecision
 
                 End If
 
                 'Make him shoot if just passed off to get a good shot
-                If PlayState.MadeRightPass = True Then
-                    PlayState.PlayerDecision = "Shot"
-                    Action = PlayState.PlayerDecision
-                    PlayState.MadeRightPass = False
+                If PlayCall.MadeRightPass = True Then
+                    PlayCall.PlayerDecision = "Shot"
+                    Action = PlayCall.PlayerDecision
+                    PlayCall.MadeRightPass = False
                 End If
 
             End If
@@ -323,22 +321,22 @@ Partial Public Class CGameEngine
         End If
 
         'Reset Special situations
-        If GameState.Minutes = 0 And GameState.Seconds <= 3 Then
+        If Game.Minutes = 0 And Game.Seconds <= 3 Then
             Action = "Shot"
         End If
 
         ' From the second half on, with 10 seconds or less left and trailing by 3 or more, a shot
         ' is forced only when the ball is at position 5 or below.
-        If GameState.Half >= 2 And GameState.Minutes = 0 And GameState.Seconds <= 10 Then
-            If GameState.Possession = 0 Then
-                If GameState.ScoreAway - GameState.ScoreHome >= 3 Then
-                    If GameState.BallPosition <= 5 Then
+        If Game.Half >= 2 And Game.Minutes = 0 And Game.Seconds <= 10 Then
+            If Game.Possession = 0 Then
+                If Game.ScoreAway - Game.ScoreHome >= 3 Then
+                    If Game.BallPosition <= 5 Then
                         Action = "Shot"
                     End If
                 End If
             Else
-                If GameState.ScoreHome - GameState.ScoreAway >= 3 Then
-                    If GameState.BallPosition <= 5 Then
+                If Game.ScoreHome - Game.ScoreAway >= 3 Then
+                    If Game.BallPosition <= 5 Then
                         Action = "Shot"
                     End If
                 End If
@@ -346,12 +344,12 @@ Partial Public Class CGameEngine
         End If
 
         'Reset New Play Started
-        PlayState.NewPlayStarted = False
+        PlayCall.NewPlayStarted = False
 
         'Check if player just got the ball and potential assist var to see who passed it to him
         'This is important when trying to find active flex targets
-        If GameState.PotentialAssistBy > 0 Then
-            If PlayState.MadeRightPass = False Then
+        If Game.PotentialAssistBy > 0 Then
+            If PlayCall.MadeRightPass = False Then
                 'Determine the player's possible target
                 DeterminePossiblePassTarget(2)
             Else
@@ -361,10 +359,10 @@ Partial Public Class CGameEngine
         End If
 
         'Alter decision if in a special play
-        If PlayState.OffenseSet > 13 And (Action = "Pass" Or Action = "PassDef" Or Action = "PassHt" Or Action = "PassWt" Or Action = "PassDoubled") Then
-            If PlayList.Item(Teams(GameState.Possession).PlayIDs(PlayState.OffenseSet - 13)).GetAction(PlayState.PlayStage) = 0 Then
+        If PlayCall.OffenseSet > 13 And (Action = "Pass" Or Action = "PassDef" Or Action = "PassHt" Or Action = "PassWt" Or Action = "PassDoubled") Then
+            If PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetAction(PlayCall.PlayStage) = 0 Then
                 Action = "Pass"
-            ElseIf PlayList.Item(Teams(GameState.Possession).PlayIDs(PlayState.OffenseSet - 13)).GetAction(PlayState.PlayStage) = 1 Then
+            ElseIf PlayList.Item(Teams(Game.Possession).PlayIDs(PlayCall.OffenseSet - 13)).GetAction(PlayCall.PlayStage) = 1 Then
                 Action = "Dribble"
             End If
         End If
@@ -378,15 +376,15 @@ Partial Public Class CGameEngine
 
             'Determine Passing Target
             TargetNumber = GetPassOption()
-            PlayState.PassTarget = TargetNumber
+            PlayCall.PassTarget = TargetNumber
 
             'Determine Animation
-            StartAnimation("PassNormal")
+            PBP_BallHandling("PassNormal")
 
         ElseIf Action = "PassDef" Then
             TargetNumber = GetPassOption()
-            PlayState.PassTarget = TargetNumber
-            StartAnimation("PassDef")
+            PlayCall.PassTarget = TargetNumber
+            PBP_BallHandling("PassDef")
 
             'If shooting is unlikely change play decision
             Action = "Pass"
@@ -394,9 +392,9 @@ Partial Public Class CGameEngine
 
         ElseIf Action = "PassHt" Then
             TargetNumber = GetPassOption()
-            PlayState.PassTarget = TargetNumber
+            PlayCall.PassTarget = TargetNumber
 
-            StartAnimation("PassHt")
+            PBP_BallHandling("PassHt")
 
             'If shooting is unlikely change play decision
             Action = "Pass"
@@ -404,9 +402,9 @@ Partial Public Class CGameEngine
 
         ElseIf Action = "PassWt" Then
             TargetNumber = GetPassOption()
-            PlayState.PassTarget = TargetNumber
+            PlayCall.PassTarget = TargetNumber
 
-            StartAnimation("PassWt")
+            PBP_BallHandling("PassWt")
 
 
             'If shooting is unlikely change play decision
@@ -415,9 +413,9 @@ Partial Public Class CGameEngine
 
         ElseIf Action = "PassDoubled" Then
             TargetNumber = GetPassOption()
-            PlayState.PassTarget = TargetNumber
+            PlayCall.PassTarget = TargetNumber
 
-            StartAnimation("PassDoubled")
+            PBP_BallHandling("PassDoubled")
 
 
             'If shooting is unlikely change play decision
@@ -427,40 +425,40 @@ Partial Public Class CGameEngine
         ElseIf Action = "Shot" Then
 
             'Determine Animation
-            StartAnimation("ShotNormal")
+            PBP_BallHandling("ShotNormal")
 
         ElseIf Action = "ShotDef" Then
-            StartAnimation("ShotDef")
+            PBP_BallHandling("ShotDef")
 
             'If shooting is unlikely change play decision
             Action = "Shot"
 
         ElseIf Action = "ShotHt" Then
-            StartAnimation("ShotHt")
+            PBP_BallHandling("ShotHt")
 
             'If shooting is unlikely change play decision
             Action = "Shot"
 
         ElseIf Action = "ShotWt" Then
-            StartAnimation("ShotWt")
+            PBP_BallHandling("ShotWt")
 
             'If shooting is unlikely change play decision
             Action = "Shot"
 
         ElseIf Action = "ShotOpen" Then
-            StartAnimation("ShotOpen")
+            PBP_BallHandling("ShotOpen")
 
             'If shooting is unlikely change play decision
             Action = "Shot"
 
         ElseIf Action = "Drive" Then
             'Determine Animation
-            StartAnimation("DriveNormal")
+            PBP_BallHandling("DriveNormal")
 
         ElseIf Action = "Dribble" Then
 
             'Determine Animation
-            StartAnimation("Dribble")
+            PBP_BallHandling("Dribble")
 
         End If
 
@@ -495,51 +493,51 @@ Partial Public Class CGameEngine
         'Determine Shot Desire
         'Return true to shoot, else false to pass
         'Take base shooting percentage
-        If GameState.BallPosition < 6 Then
-            BASE = Players(GameState.Possession, GameState.PlayerWithBall).Rating_PrefPerim
-        ElseIf (GameState.BallPosition >= 6 And GameState.BallPosition < 12) Or GameState.BallPosition = 14 Then
-            BASE = Players(GameState.Possession, GameState.PlayerWithBall).Rating_PrefJumper
+        If Game.BallPosition < 6 Then
+            BASE = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefPerim
+        ElseIf (Game.BallPosition >= 6 And Game.BallPosition < 12) Or Game.BallPosition = 14 Then
+            BASE = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefJumper
         Else
-            BASE = Players(GameState.Possession, GameState.PlayerWithBall).Rating_PrefPost
+            BASE = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefPost
         End If
 
 
         ' DoubledPenalty starts at 0 and only man-to-man sets it. No defender at the spot adds
         ' BASE again, which doubles it later. A second defender subtracts 30%.
-        If PlayState.DefenseSet = 1 Then 'Man to Man
-            If GameState.DefenseLocation(GameState.BallPosition) = 0 Then
+        If PlayCall.DefenseSet = 1 Then 'Man to Man
+            If Game.DefenseLocation(Game.BallPosition) = 0 Then
                 DoubledPenalty = BASE
-            ElseIf GameState.DefenseLocation2(GameState.BallPosition) > 0 Then
+            ElseIf Game.DefenseLocation2(Game.BallPosition) > 0 Then
                 DoubledPenalty = CShort(Int(BASE * -0.3))
             End If
-        ElseIf PlayState.DefenseSet = 2 Then 'Zone Combination
-            If GameState.BallPosition >= 12 Then
+        ElseIf PlayCall.DefenseSet = 2 Then 'Zone Combination
+            If Game.BallPosition >= 12 Then
                 BASE = CShort(Int(BASE * 0.8))
             Else
                 BASE = CShort(Int(BASE * 1.3))
             End If
-        ElseIf PlayState.DefenseSet = 3 Then 'Zone Combination
-            If (GameState.BallPosition = 10 Or GameState.BallPosition = 11) Or GameState.BallPosition <= 3 Then
+        ElseIf PlayCall.DefenseSet = 3 Then 'Zone Combination
+            If (Game.BallPosition = 10 Or Game.BallPosition = 11) Or Game.BallPosition <= 3 Then
                 BASE = CShort(Int(BASE * 0.8))
-            ElseIf GameState.BallPosition <= 7 Then
+            ElseIf Game.BallPosition <= 7 Then
                 BASE = CShort(Int(BASE * 0.9))
-            ElseIf GameState.BallPosition = 8 Or GameState.BallPosition = 9 Or GameState.BallPosition = 12 Or GameState.BallPosition = 13 Then
+            ElseIf Game.BallPosition = 8 Or Game.BallPosition = 9 Or Game.BallPosition = 12 Or Game.BallPosition = 13 Then
                 BASE = CShort(Int(BASE * 1.3))
             End If
-        ElseIf PlayState.DefenseSet = 4 Then 'Zone Combination
-            If GameState.BallPosition >= 15 Then
+        ElseIf PlayCall.DefenseSet = 4 Then 'Zone Combination
+            If Game.BallPosition >= 15 Then
                 BASE = CShort(Int(BASE * 0.9))
-            ElseIf GameState.BallPosition <= 3 Or GameState.BallPosition = 6 Or GameState.BallPosition = 7 Then
+            ElseIf Game.BallPosition <= 3 Or Game.BallPosition = 6 Or Game.BallPosition = 7 Then
                 BASE = CShort(Int(BASE * 0.85))
-            ElseIf GameState.BallPosition = 4 Or GameState.BallPosition = 5 Or GameState.BallPosition = 8 Or GameState.BallPosition = 9 Or GameState.BallPosition = 10 Or GameState.BallPosition = 11 Then
+            ElseIf Game.BallPosition = 4 Or Game.BallPosition = 5 Or Game.BallPosition = 8 Or Game.BallPosition = 9 Or Game.BallPosition = 10 Or Game.BallPosition = 11 Then
                 BASE = CShort(Int(BASE * 1.3))
             End If
-        ElseIf PlayState.DefenseSet = 5 Then 'Zone Combination
-            If GameState.BallPosition >= 15 Then
+        ElseIf PlayCall.DefenseSet = 5 Then 'Zone Combination
+            If Game.BallPosition >= 15 Then
                 BASE = CShort(Int(BASE * 0.9))
-            ElseIf GameState.BallPosition = 2 Or GameState.BallPosition = 3 Or GameState.BallPosition = 6 Or GameState.BallPosition = 7 Or GameState.BallPosition = 10 Or GameState.BallPosition = 11 Then
+            ElseIf Game.BallPosition = 2 Or Game.BallPosition = 3 Or Game.BallPosition = 6 Or Game.BallPosition = 7 Or Game.BallPosition = 10 Or Game.BallPosition = 11 Then
                 BASE = CShort(Int(BASE * 0.85))
-            ElseIf GameState.BallPosition = 1 Or GameState.BallPosition = 4 Or GameState.BallPosition = 5 Or GameState.BallPosition = 8 Or GameState.BallPosition = 9 Then
+            ElseIf Game.BallPosition = 1 Or Game.BallPosition = 4 Or Game.BallPosition = 5 Or Game.BallPosition = 8 Or Game.BallPosition = 9 Then
                 BASE = CShort(Int(BASE * 1.3))
             End If
         End If
@@ -548,19 +546,19 @@ Partial Public Class CGameEngine
         ' With ShootThrees set, perimeter BASE is multiplied by 10 in the final minute and by 3
         ' otherwise. Inside the perimeter BASE drops to 0 with a minute or less left, and to 10%
         ' otherwise.
-        If GameState.BallPosition < 6 Then
+        If Game.BallPosition < 6 Then
             'Shooting threes is more likely
             'and given a boost
-            If Teams(GameState.Possession).ShootThrees = 1 Then
-                If GameState.Minutes <= 0 Then
+            If Teams(Game.Possession).ShootThrees = 1 Then
+                If Game.Minutes <= 0 Then
                     BASE = BASE * 10
                 Else
                     BASE = BASE * 3
                 End If
             End If
         Else
-            If Teams(GameState.Possession).ShootThrees = 1 Then
-                If GameState.Minutes <= 1 Then
+            If Teams(Game.Possession).ShootThrees = 1 Then
+                If Game.Minutes <= 1 Then
                     BASE = 0
                 Else
                     BASE = CShort(Int(BASE * 0.1))
@@ -569,24 +567,24 @@ Partial Public Class CGameEngine
         End If
 
         'Convert some 3's to a 2 for one
-        If GameState.Minutes = 0 And GameState.Seconds >= 45 Then
-            If Teams(GameState.Possession).TwoForOne = 1 Then
+        If Game.Minutes = 0 And Game.Seconds >= 45 Then
+            If Teams(Game.Possession).TwoForOne = 1 Then
                 BASE = BASE * 2
             End If
         End If
 
         'Make team only shoot last second shot
-        If GameState.Minutes = 0 And GameState.Seconds <= 35 And GameState.ShotClock <= GameState.Seconds Then
-            If Teams(GameState.Possession).LastShot = 1 Then
-                If GameState.Seconds > 5 Then
+        If Game.Minutes = 0 And Game.Seconds <= 35 And Game.ShotClock <= Game.Seconds Then
+            If Teams(Game.Possession).LastShot = 1 Then
+                If Game.Seconds > 5 Then
                     BASE = CShort(Int(BASE * 0.1))
                     LastShot = True
                 End If
 
             End If
         Else
-            If Teams(GameState.Possession).LastShot = 1 Then
-                If GameState.Seconds > 5 Then
+            If Teams(Game.Possession).LastShot = 1 Then
+                If Game.Seconds > 5 Then
                     BASE = CShort(Int(BASE * 0.15))
                     LastShot = True
                 End If
@@ -600,7 +598,7 @@ Partial Public Class CGameEngine
         End If
 
         'Make him shoot if last second of shot clock
-        If GameState.Minutes = 0 And GameState.Seconds <= 3 Or GameState.ShotClock <= 2 Then
+        If Game.Minutes = 0 And Game.Seconds <= 3 Or Game.ShotClock <= 2 Then
             BASE = BASE + 100
             GetShotDesire = True
         Else
@@ -608,31 +606,31 @@ Partial Public Class CGameEngine
         End If
 
         'Reflect Defensive Players' competency on shot percentage
-        If Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Rating_Defender <= 45 Then
+        If CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Defender <= 45 Then
             DefBoost = 10
-        ElseIf Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Rating_Defender <= 60 Then
+        ElseIf CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Defender <= 60 Then
             DefBoost = 5
-        ElseIf Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Rating_Defender <= 70 Then
+        ElseIf CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Defender <= 70 Then
             DefBoost = 0
-        ElseIf Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Rating_Defender <= 85 Then
+        ElseIf CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Defender <= 85 Then
             DefBoost = -5
-        ElseIf Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Rating_Defender <= 100 Then
+        ElseIf CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_Defender <= 100 Then
             DefBoost = -10
         End If
 
         'Bigger/Stronger players are more likely to shoot from the post
-        If GameState.BallPosition >= 12 Then
+        If Game.BallPosition >= 12 Then
             'Height
-            If Players(GameState.Possession, GameState.PlayerWithBall).Height - Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Height >= 4 Then
+            If CourtPlayers(Game.Possession, Game.PlayerWithBall).Height - CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Height >= 4 Then
                 HeightBoost = 3
-            ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Height - Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Height <= -4 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Height - CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Height <= -4 Then
                 HeightBoost = -3
             End If
 
             'Weight
-            If Players(GameState.Possession, GameState.PlayerWithBall).Weight - Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Weight >= 30 Then
+            If CourtPlayers(Game.Possession, Game.PlayerWithBall).Weight - CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Weight >= 30 Then
                 WeightBoost = 3
-            ElseIf Players(GameState.Possession, GameState.PlayerWithBall).Weight - Players(GameState.Defenders, Players(GameState.Possession, GameState.PlayerWithBall).DefendedBy).Weight <= -30 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PlayerWithBall).Weight - CourtPlayers(Game.Defenders, CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy).Weight <= -30 Then
                 WeightBoost = -3
             End If
         End If
@@ -643,20 +641,20 @@ Partial Public Class CGameEngine
         ' below 58, so the result is PassDef.
         If Temp5 = True Then
 
-            PlayState.PlayerDecision = "Shot"
+            PlayCall.PlayerDecision = "Shot"
 
             'Reflect open statues on % chance
             BASE = CShort(Int(BASE * ((100 + DefBoost) / 100)))
             If Rando > BASE Then
                 Temp5 = False
-                PlayState.PlayerDecision = "PassDef"
+                PlayCall.PlayerDecision = "PassDef"
             End If
 
             If Temp5 = True Then
                 BASE = CShort(Int(BASE * ((100 + HeightBoost) / 100)))
                 If Rando > BASE Then
                     Temp5 = False
-                    PlayState.PlayerDecision = "PassHt"
+                    PlayCall.PlayerDecision = "PassHt"
                 End If
             End If
 
@@ -664,7 +662,7 @@ Partial Public Class CGameEngine
                 BASE = CShort(Int(BASE * ((100 + WeightBoost) / 100)))
                 If Rando > BASE Then
                     Temp5 = False
-                    PlayState.PlayerDecision = "PassWt"
+                    PlayCall.PlayerDecision = "PassWt"
                 End If
             End If
 
@@ -674,7 +672,7 @@ Partial Public Class CGameEngine
                 BASE = BASE + DoubledPenalty
                 If Rando > BASE Then
                     Temp5 = False
-                    PlayState.PlayerDecision = "PassDoubled"
+                    PlayCall.PlayerDecision = "PassDoubled"
                 End If
             End If
 
@@ -689,7 +687,7 @@ Partial Public Class CGameEngine
             If Rando <= BASE Then
                 Temp5 = True
 
-                PlayState.PlayerDecision = "ShotDef"
+                PlayCall.PlayerDecision = "ShotDef"
 
 
             End If
@@ -701,7 +699,7 @@ Partial Public Class CGameEngine
                 If Rando <= BASE Then
                     Temp5 = True
 
-                    PlayState.PlayerDecision = "ShotHt"
+                    PlayCall.PlayerDecision = "ShotHt"
 
 
                 End If
@@ -713,7 +711,7 @@ Partial Public Class CGameEngine
                 If Rando <= BASE Then
                     Temp5 = True
 
-                    PlayState.PlayerDecision = "ShotWt"
+                    PlayCall.PlayerDecision = "ShotWt"
 
 
                 End If
@@ -725,7 +723,7 @@ Partial Public Class CGameEngine
                 BASE = BASE + DoubledPenalty
                 If Rando <= BASE Then
                     Temp5 = True
-                    PlayState.PlayerDecision = "ShotOpen"
+                    PlayCall.PlayerDecision = "ShotOpen"
 
                 End If
             End If
@@ -735,7 +733,7 @@ Partial Public Class CGameEngine
                 GetShotDesire = Temp5
                 ' Any ShotDef, ShotHt, ShotWt or ShotOpen label set above is replaced with plain
                 ' Shot here, so this branch only ever hands back Shot, Drive or Pass.
-                PlayState.PlayerDecision = "Shot"
+                PlayCall.PlayerDecision = "Shot"
 
             Else
 
@@ -744,30 +742,30 @@ Partial Public Class CGameEngine
                 Temp5 = True
 
                 'Get chance to drive
-                If GameState.BallPosition < 12 Or GameState.BallPosition = 14 Then
+                If Game.BallPosition < 12 Or Game.BallPosition = 14 Then
                     ' CShort rounds the half to even. Example: 50 + 45 / 2 = 72.5 becomes 72.
-                    BASE = CShort(Players(GameState.Possession, GameState.PlayerWithBall).Rating_PrefDrive + (Players(GameState.Possession, GameState.PlayerWithBall).Rating_PrefDunk / 2))
+                    BASE = CShort(CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefDrive + (CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefDunk / 2))
                 Else
-                    BASE = Players(GameState.Possession, GameState.PlayerWithBall).Rating_PrefDunk
+                    BASE = CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_PrefDunk
                 End If
 
 
                 'Shooting 3pters is less likely
-                If Teams(GameState.Possession).ShootThrees = 1 Then
+                If Teams(Game.Possession).ShootThrees = 1 Then
                     BASE = CShort(Int(BASE * 0.1))
                 End If
 
                 'Make him drive 3's vs 2's
-                If GameState.Minutes = 0 And GameState.Seconds >= 45 Then
-                    If Teams(GameState.Possession).TwoForOne = 1 Then
+                If Game.Minutes = 0 And Game.Seconds >= 45 Then
+                    If Teams(Game.Possession).TwoForOne = 1 Then
                         BASE = BASE * 2
                     End If
                 End If
 
                 'Make him drive 2's vs 3's if shotclock is low
-                If GameState.Minutes = 0 And GameState.Seconds <= 35 And GameState.ShotClock <= GameState.Seconds Then
-                    If Teams(GameState.Possession).LastShot = 1 Then
-                        If GameState.Seconds > 5 Then
+                If Game.Minutes = 0 And Game.Seconds <= 35 And Game.ShotClock <= Game.Seconds Then
+                    If Teams(Game.Possession).LastShot = 1 Then
+                        If Game.Seconds > 5 Then
                             'minimize
                             BASE = CShort(Int(BASE * 0.1))
                             LastShot = True
@@ -779,16 +777,16 @@ Partial Public Class CGameEngine
                 BASE = CShort(Int(BASE * ((100 + DefBoost) / 100)))
                 If Rando > BASE Then
                     Temp5 = False
-                    PlayState.PlayerDecision = "Pass"
+                    PlayCall.PlayerDecision = "Pass"
 
                 Else 'IF DRIVING THEN FORCE TO DRIVE
 
-                    PlayState.PlayerDecision = "Drive"
+                    PlayCall.PlayerDecision = "Drive"
                 End If
 
                 ' A second defender at the spot overrides the drive roll and forces a pass.
-                If GameState.DefenseLocation2(GameState.BallPosition) > 0 Then
-                    PlayState.PlayerDecision = "Pass"
+                If Game.DefenseLocation2(Game.BallPosition) > 0 Then
+                    PlayCall.PlayerDecision = "Pass"
                     Temp5 = False
                 End If
 
