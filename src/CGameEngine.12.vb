@@ -222,7 +222,7 @@ Partial Public Class CGameEngine
 
         time = GetTimeOffClock(2, 3)
         TakeTimeOff(time)
-        UpDateClock()
+        UpdateScoreboard()
         ' This must follow the box score check, which still needs this play's foul flag.
         Game.FoulOnPlay = False
 

@@ -190,7 +190,7 @@ Partial Public Class CGameEngine
         AddOn = 0
         ' An offensive foul ends the possession with no shot attempt recorded.
         If Game.FoulOnPlay = True Then
-            Call UpdateGameHot()
+            Call HandleFoulOnPlay()
             Call StartNewPeriod()
             Call CheckForSubs()
 

@@ -393,7 +393,7 @@ Partial Public Class CGameEngine
                     CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(1)).CoachLosses = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(1)).CoachLosses + 1
                 End If
 
-                CheckTeamShift()
+                CheckForGameRecords()
             End If
 
             ' Season totals go to CurrentStatsList for game types 1 and 4. Types 2/5, 31/61 and
@@ -404,7 +404,7 @@ Partial Public Class CGameEngine
                 PlayerList.Item(TeamRosters(POTGArray(2), POTGArray(POTGArray(2))).PlayerID).PlayerOfGame = PlayerList.Item(TeamRosters(POTGArray(2), POTGArray(POTGArray(2))).PlayerID).PlayerOfGame + 1
                 LeagueID = League.SeasonID
 
-                CreatePostGamePlayerList()
+                UpdatePlayerRatings()
                 For i = 0 To 1
                     For j = 1 To Teams(i).NumPlayers
                         'UPGRADE_WARNING: Couldn't resolve default property of object CurPlayer(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'

@@ -11,6 +11,7 @@ Partial Public Class CGameEngine
         'initializes all ints and bools
         '*********
         Game.Initialize()
+        Dim HomeIndex, SetIndex As Short
 
         '-----Time
         Game.Half = 1

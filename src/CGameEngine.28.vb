@@ -2323,7 +2323,7 @@ Partial Public Class CGameEngine
 
         ' All locations and the ball spot are set before the move timer is enabled, because
         ' enabling it resumes the animation.
-        strStatus = "HC"
+        MoveName = "HC"
         frmGameScreen.MoveTimer.Enabled = True
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class CGameEngine
 
 
     Private Sub StartNewPeriod()
-        ExtendFatigue()
+        PlayerLeavesCourt()
         ' BallPosition 0 is the backcourt, so every new period starts with the ball there.
         Game.BallPosition = 0
         Game.PotentialAssistBy = 0
@@ -139,7 +139,7 @@ Partial Public Class CGameEngine
             End If
             TakeTimeOff(Outlet)
         End If
-        ExtendFatigue() 'Increases fatigue for players after time is taken off the clock
+        PlayerLeavesCourt() 'Increases fatigue for players after time is taken off the clock
     End Sub
 
     Private Sub BallUp()

@@ -107,7 +107,7 @@ Partial Public Class CGameEngine
     Private Sub B0AAA()
         '******************PASS*************************
         Dim passcheck As Short
-        Dim passstolen As Boolean = False
+        Dim bPassStolen As Boolean = False
         Dim checkforoffensemistake As Boolean = False
         Game.FoulOnPlay = False
         Dim i As Integer
@@ -133,14 +133,14 @@ Partial Public Class CGameEngine
         ' Passes off a drive or a double team are never checked for a steal here.
         If PlayCall.PassedOffDrive = False And PlayCall.PassedOffDouble = False Then
             'Check if pass is stolen
-            passstolen = PassStolen()
+            bPassStolen = PassStolen()
         End If
-        If passstolen = False Then
+        If bPassStolen = False Then
             'check for pass out of bounds
             checkforoffensemistake = Me.CheckForOffenseMistake()
         End If
 
-        If passstolen = True Then
+        If bPassStolen = True Then
             HandleFoulOnPlay()
             StartNewPeriod()
             PlayCall.PlayResult = "PassStolen"
@@ -155,7 +155,7 @@ Partial Public Class CGameEngine
             End If
             MoveName = "Pass"
             frmGameScreen.MoveTimer.Enabled = True
-        ElseIf passstolen = False And checkforoffensemistake = True Then
+        ElseIf bPassStolen = False And checkforoffensemistake = True Then
             HandleFoulOnPlay()
             StartNewPeriod()
             Game.IsInbounds = False
@@ -168,7 +168,7 @@ Partial Public Class CGameEngine
             ' The checkbox indexed by Defenders decides whether a foul is checked on this pass at
             ' all. The Else branch below repeats the pass outcome without it, so changes there
             ' must be made in both places.
-            If homebox(Game.Defenders).CheckState = CheckState.Checked And passstolen = False Then
+            If homebox(Game.Defenders).CheckState = CheckState.Checked And bPassStolen = False Then
                 'CheckForFoul returns true or false depending on if ball-handler was fouled
                 'or not.
                 Game.FoulOnPlay = CheckForFoul()
