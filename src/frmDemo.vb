@@ -2,14 +2,6 @@ Option Strict Off
 Option Explicit On
 Public Class frmDemo
 
-    Private Declare Function ShellExecute Lib "shell32.dll" Alias _
-                                    "ShellExecuteA" (ByVal hWnd As Integer, _
-                                                     ByVal lpOperation As String, _
-                                                     ByVal lpFile As String, _
-                                                     ByVal lpParameters As String, _
-                                                     ByVal lpDirectory As String, _
-                                                     ByVal nShowCmd As Integer) As _
-                                                    Integer
 
 
     Private Sub frmDemo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -18,7 +18,6 @@ Public Class frmSplash
 
     Const strCVR As String = "SERIAL_VALIDATION_KEY_PLACEHOLDER"
 
-    Private Declare Ansi Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
 
 #End Region
 

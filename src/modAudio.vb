@@ -22,7 +22,6 @@ Module modAudio
     Public Const PHONERING_SOUND As String = "\audio\interface\phone.wav"
 
     'function that plays the sounds
-    Public Declare Auto Function sndPlaySound Lib "WINMM.DLL" (ByVal FileName As String, ByVal Options As Integer) As Integer
 
     ''' <summary>
     ''' The email popup is shown before the sound setting is checked, so new mail still gets a popup

@@ -20,7 +20,6 @@ Module modAudioNew
     Public Const DEFENSE_SOUND As String = "\audio\ingame\defense.wav"
     Public Const OHH_SOUND As String = "\audio\ingame\ohh.wav"
 
-    Public Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
 
 
     ''' <summary>
