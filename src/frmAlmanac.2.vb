@@ -8,11 +8,6 @@ Partial Public Class frmAlmanac
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Gate read by the conference handlers: while False they skip rebuilding the award list and
-    ''' reloading the record tables.
-    ''' </summary>
-    Private C7AA1 As Boolean
-    ''' <summary>
     ''' Award id of the selected row, 1-14; 0 means no award is selected.
     ''' </summary>
     Private cc As Int16
@@ -31,50 +26,45 @@ Partial Public Class frmAlmanac
     Private cg As Int16
     Private cq As DAO.Database
     Private cr As DAO.Recordset
-    Private cs As DataTable
-    ''' <summary>
-    ''' Award rows built in dd: display text and award id.
-    ''' </summary>
-    Private cv As DataTable
 
     Private Sub dd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAwardsConferences.SelectedIndexChanged
         ' Drops the previous award id so the display at the end is reloaded only if something has
         ' set it again for the new list.
         cc = 0
         cd = cmbAwardsConferences.SelectedValue
-        ' While C7AA1 is False the list is not rebuilt; the display below is still cleared.
-        If C7AA1 = True Then
-            cv.Clear()
+        ' While validForm is False the list is not rebuilt; the display below is still cleared.
+        If validForm = True Then
+            awardsSourceTable.Clear()
 
             Dim slot As Integer
 
-            ' Ids 1-8 are national and 9-14 conference. dg maps each id back to the AwardName
+            ' Ids 1-8 are national and 9-14 conference. DisplayAwards maps each id back to the AwardName
             ' stored in the database, so ids here must match that mapping. Each team award gets
             ' five rows, one per slot.
             If cd = 0 Then
-                cv.Rows.Add("Norton Award", 1)
-                cv.Rows.Add("WS Player of the Year", 2)
-                cv.Rows.Add(League.GetMainTourn() & " Tournament MOP", 3)
-                cv.Rows.Add("WS Defensive Player of the Year", 4)
-                cv.Rows.Add("WS Freshman of the Year", 5)
-                cv.Rows.Add("WS Coach of the Year", 6)
+                awardsSourceTable.Rows.Add("Norton Award", 1)
+                awardsSourceTable.Rows.Add("WS Player of the Year", 2)
+                awardsSourceTable.Rows.Add(League.GetMainTourn() & " Tournament MOP", 3)
+                awardsSourceTable.Rows.Add("WS Defensive Player of the Year", 4)
+                awardsSourceTable.Rows.Add("WS Freshman of the Year", 5)
+                awardsSourceTable.Rows.Add("WS Coach of the Year", 6)
                 For slot = 1 To 5
-                    cv.Rows.Add("All-American 1st Team", 7)
+                    awardsSourceTable.Rows.Add("All-American 1st Team", 7)
                 Next
                 For slot = 1 To 5
-                    cv.Rows.Add("All-American 2nd Team", 8)
+                    awardsSourceTable.Rows.Add("All-American 2nd Team", 8)
                 Next
             Else
-                cv.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Player of the Year", 9)
-                cv.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Defensive Player of the Year", 10)
-                cv.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Freshman of the Year", 11)
-                cv.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Coach of the Year", 12)
+                awardsSourceTable.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Player of the Year", 9)
+                awardsSourceTable.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Defensive Player of the Year", 10)
+                awardsSourceTable.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Freshman of the Year", 11)
+                awardsSourceTable.Rows.Add(ConferenceList(cd).GetConfAbbrev & " Coach of the Year", 12)
 
                 For slot = 1 To 5
-                    cv.Rows.Add("All-Conference 1st Team", 13)
+                    awardsSourceTable.Rows.Add("All-Conference 1st Team", 13)
                 Next
                 For slot = 1 To 5
-                    cv.Rows.Add("All-Conference 2nd Team", 14)
+                    awardsSourceTable.Rows.Add("All-Conference 2nd Team", 14)
                 Next
             End If
         End If
@@ -84,7 +74,7 @@ Partial Public Class frmAlmanac
         labAwardPlayer.Text = " "
         labAwardSchool.Text = " "
 
-        If cmbAwardsYear.SelectedIndex >= 0 And cc > 0 Then Call dg()
+        If cmbAwardsYear.SelectedIndex >= 0 And cc > 0 Then Call DisplayAwards()
     End Sub
     Private Sub de(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles AwardsGrid.CellClick
         If e.RowIndex > -1 Then
@@ -102,7 +92,7 @@ Partial Public Class frmAlmanac
                         cg = AwardsGrid.CurrentRow.Index - 10
                     End If
                 Else
-                    ' Slot 0 makes dg show the first matching record instead of counting rows.
+                    ' Slot 0 makes DisplayAwards show the first matching record instead of counting rows.
                     cg = 0
                 End If
             Else
@@ -119,7 +109,7 @@ Partial Public Class frmAlmanac
                     cg = 0
                 End If
             End If
-            If cmbAwardsYear.SelectedIndex >= 0 And cc > 0 Then Call dg()
+            If cmbAwardsYear.SelectedIndex >= 0 And cc > 0 Then Call DisplayAwards()
         End If
     End Sub
     Private Sub df(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AwardsGrid.SelectionChanged
@@ -148,11 +138,11 @@ Partial Public Class frmAlmanac
                         cg = 0
                     End If
                 End If
-                If cmbAwardsYear.SelectedIndex >= 0 And cc > 0 Then Call dg()
+                If cmbAwardsYear.SelectedIndex >= 0 And cc > 0 Then Call DisplayAwards()
             End If
         End If
     End Sub
-    Private Sub dg()
+    Private Sub DisplayAwards()
         Dim i, rowNumber As Int16
         Dim currentAward As String = ""
         ' The year combo's SelectedValue is the season number used in the query.
@@ -272,7 +262,7 @@ Partial Public Class frmAlmanac
         End If
         ' The coach-records conference handler also writes ce, so dk uses whichever conference
         ' combo changed last.
-        If C7AA1 = True Then dk()
+        If validForm = True Then dk()
     End Sub
     Private Sub di(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPlayerRecordsCategory.SelectedIndexChanged
         dk()
@@ -339,52 +329,52 @@ Partial Public Class frmAlmanac
         End If
     End Sub
     ''' <summary>
-    ''' Fills cs with up to 30 ranked entries for the chosen conference (0 = league), record type
+    ''' Fills playerRecSourceTable with up to 30 ranked entries for the chosen conference (0 = league), record type
     ''' and category. Ranks whose value is 0 or less are skipped, so empty slots give no row.
     ''' </summary>
     Private Sub dk()
         Dim recordText As String
         Dim gameRank, seasonRank, careerRank, confGameRank, confSeasonRank, confCareerRank As Integer
-        cs.Clear()
+        playerRecSourceTable.Clear()
 
         If ce = 0 Then
             If cmbPlayerRecordsType.SelectedIndex = 0 Then
                 For gameRank = 1 To 30
-                    If LeagueGameRecord(gameRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
+                    If LeagueGameRecord(gameRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
                         ' Categories 7-9 (1-based) are the three percentages, shown with three
                         ' decimals, e.g. 0.4567 as ".457".
                         If cmbPlayerRecordsCategory.SelectedIndex + 1 > 6 And cmbPlayerRecordsCategory.SelectedIndex + 1 < 10 Then
-                            recordText = Format(LeagueGameRecord(gameRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
+                            recordText = Format(LeagueGameRecord(gameRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
                         Else
-                            recordText = LeagueGameRecord(gameRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))
+                            recordText = LeagueGameRecord(gameRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))
                         End If
                         ' Columns: rank label, player, school, value, year, opponent, rank. Only
                         ' game records name an opponent.
-                        cs.Rows.Add("  " & CStr(gameRank) & ".", LeagueGameRecord(gameRank).GetRecordFullName(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(LeagueGameRecord(gameRank).GetRecordTeam(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, LeagueGameRecord(gameRank).GetRecordYear(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(LeagueGameRecord(gameRank).GetRecordOpp(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), gameRank)
+                        playerRecSourceTable.Rows.Add("  " & CStr(gameRank) & ".", LeagueGameRecord(gameRank).GetRecordFullName(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(LeagueGameRecord(gameRank).GetRecordTeam(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, LeagueGameRecord(gameRank).GetRecordYear(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(LeagueGameRecord(gameRank).GetRecordOpp(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), gameRank)
                     End If
                 Next
             ElseIf cmbPlayerRecordsType.SelectedIndex = 1 Then
                 For seasonRank = 1 To 30
-                    If LeagueSeasonRecord(seasonRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
+                    If LeagueSeasonRecord(seasonRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
                         If cmbPlayerRecordsCategory.SelectedIndex + 1 > 6 And cmbPlayerRecordsCategory.SelectedIndex + 1 < 10 Then
-                            recordText = Format(LeagueSeasonRecord(seasonRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
+                            recordText = Format(LeagueSeasonRecord(seasonRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
                         Else
-                            recordText = LeagueSeasonRecord(seasonRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))
+                            recordText = LeagueSeasonRecord(seasonRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))
                         End If
                         ' Season rows put a space in the opponent column.
-                        cs.Rows.Add("  " & CStr(seasonRank) & ".", LeagueSeasonRecord(seasonRank).GetRecordFullName(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(LeagueSeasonRecord(seasonRank).GetRecordTeam(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, LeagueSeasonRecord(seasonRank).GetRecordYear(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", seasonRank)
+                        playerRecSourceTable.Rows.Add("  " & CStr(seasonRank) & ".", LeagueSeasonRecord(seasonRank).GetRecordFullName(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(LeagueSeasonRecord(seasonRank).GetRecordTeam(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, LeagueSeasonRecord(seasonRank).GetRecordYear(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", seasonRank)
                     End If
                 Next
             ElseIf cmbPlayerRecordsType.SelectedIndex = 2 Then
                 For careerRank = 1 To 30
-                    If LeagueCareerRecord(careerRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
+                    If LeagueCareerRecord(careerRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
                         If cmbPlayerRecordsCategory.SelectedIndex + 1 > 6 And cmbPlayerRecordsCategory.SelectedIndex + 1 < 10 Then
-                            recordText = Format(LeagueCareerRecord(careerRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
+                            recordText = Format(LeagueCareerRecord(careerRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
                         Else
-                            recordText = LeagueCareerRecord(careerRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))
+                            recordText = LeagueCareerRecord(careerRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))
                         End If
                         ' Career rows leave the school blank.
-                        cs.Rows.Add("  " & CStr(careerRank) & ".", LeagueCareerRecord(careerRank).GetRecordFullName(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), "", recordText, LeagueCareerRecord(careerRank).GetRecordYear(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", careerRank)
+                        playerRecSourceTable.Rows.Add("  " & CStr(careerRank) & ".", LeagueCareerRecord(careerRank).GetRecordFullName(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), "", recordText, LeagueCareerRecord(careerRank).GetRecordYear(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", careerRank)
                     End If
                 Next
             End If
@@ -393,35 +383,35 @@ Partial Public Class frmAlmanac
                 For confGameRank = 1 To 30
                     ' Conference lists are indexed by conference id, then by rank 1-30 as in the
                     ' league arrays.
-                    If ConfGameRecordList.Item(ce)(confGameRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
+                    If ConfGameRecordList.Item(ce)(confGameRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
                         If cmbPlayerRecordsCategory.SelectedIndex + 1 > 6 And cmbPlayerRecordsCategory.SelectedIndex + 1 < 10 Then
-                            recordText = Format(ConfGameRecordList.Item(ce)(confGameRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
+                            recordText = Format(ConfGameRecordList.Item(ce)(confGameRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
                         Else
-                            recordText = ConfGameRecordList.Item(ce)(confGameRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))
+                            recordText = ConfGameRecordList.Item(ce)(confGameRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))
                         End If
-                        cs.Rows.Add("  " & CStr(confGameRank) & ".", ConfGameRecordList.Item(ce)(confGameRank).GetRecordFullName(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(ConfGameRecordList.Item(ce)(confGameRank).GetRecordTeam(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, ConfGameRecordList.Item(ce)(confGameRank).GetRecordYear(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(ConfGameRecordList.Item(ce)(confGameRank).GetRecordOpp(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), confGameRank)
+                        playerRecSourceTable.Rows.Add("  " & CStr(confGameRank) & ".", ConfGameRecordList.Item(ce)(confGameRank).GetRecordFullName(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(ConfGameRecordList.Item(ce)(confGameRank).GetRecordTeam(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, ConfGameRecordList.Item(ce)(confGameRank).GetRecordYear(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(ConfGameRecordList.Item(ce)(confGameRank).GetRecordOpp(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), confGameRank)
                     End If
                 Next
             ElseIf cmbPlayerRecordsType.SelectedIndex = 1 Then
                 For confSeasonRank = 1 To 30
-                    If ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
+                    If ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
                         If cmbPlayerRecordsCategory.SelectedIndex + 1 > 6 And cmbPlayerRecordsCategory.SelectedIndex + 1 < 10 Then
-                            recordText = Format(ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
+                            recordText = Format(ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
                         Else
-                            recordText = ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))
+                            recordText = ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))
                         End If
-                        cs.Rows.Add("  " & CStr(confSeasonRank) & ".", ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordFullName(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordTeam(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordYear(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", confSeasonRank)
+                        playerRecSourceTable.Rows.Add("  " & CStr(confSeasonRank) & ".", ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordFullName(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordTeam(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName(), recordText, ConfSeasonRecordList.Item(ce)(confSeasonRank).GetRecordYear(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", confSeasonRank)
                     End If
                 Next
             ElseIf cmbPlayerRecordsType.SelectedIndex = 2 Then
                 For confCareerRank = 1 To 30
-                    If ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
+                    If ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)) > 0 Then
                         If cmbPlayerRecordsCategory.SelectedIndex + 1 > 6 And cmbPlayerRecordsCategory.SelectedIndex + 1 < 10 Then
-                            recordText = Format(ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
+                            recordText = Format(ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), ".000")
                         Else
-                            recordText = ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordValue(dq(cmbPlayerRecordsCategory.SelectedIndex + 1))
+                            recordText = ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordValue(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))
                         End If
-                        cs.Rows.Add("  " & CStr(confCareerRank) & ".", ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordFullName(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), "", recordText, ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordYear(dq(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", confCareerRank)
+                        playerRecSourceTable.Rows.Add("  " & CStr(confCareerRank) & ".", ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordFullName(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), "", recordText, ConfCareerRecordList.Item(ce)(confCareerRank).GetRecordYear(frmTeamHistory.GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), " ", confCareerRank)
                     End If
                 Next
             End If
@@ -435,7 +425,7 @@ Partial Public Class frmAlmanac
         Else
             imgConfLogo2.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & "assn/" & ConferenceList(ce).GetLogoPath())
         End If
-        If C7AA1 = True Then C0AA1()
+        If validForm = True Then C0AA1()
     End Sub
     Private Sub B0AAA(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoachRecordsCategory.SelectedIndexChanged
         C0AA1()

@@ -3,10 +3,9 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Partial Public Class frmAlmanac
     Inherits System.Windows.Forms.Form
-    Dim ct As DataTable
 
     ''' <summary>
-    ''' Refills ct for the category chosen in cmbCoachRecordsCategory. With ce at 0 it lists every
+    ''' Refills coachRecSourceTable for the category chosen in cmbCoachRecordsCategory. With ce at 0 it lists every
     ''' coach with at least one game, followed by any retired coaches. Otherwise it lists the coach
     ''' in slot 1 of each team in conference ce. The rows are then sorted and renumbered.
     ''' </summary>
@@ -17,7 +16,7 @@ Partial Public Class frmAlmanac
         Dim rank As Short
         Dim statText As String = " "
 
-        ct.Clear()
+        coachRecSourceTable.Clear()
 
         Dim hasRetiredCoaches As Boolean = False
 
@@ -120,8 +119,8 @@ Partial Public Class frmAlmanac
 
 
                     ' Values go in the order rank, name, school, stat text, numeric stat, which
-                    ' must match the column order of ct.
-                    ct.Rows.Add(CStr(rank) & ".", CoachList.Item(i).GetFirstName & " " & CoachList.Item(i).GetLastName, schoolName, statText, statValue)
+                    ' must match the column order of coachRecSourceTable.
+                    coachRecSourceTable.Rows.Add(CStr(rank) & ".", CoachList.Item(i).GetFirstName & " " & CoachList.Item(i).GetLastName, schoolName, statText, statValue)
                 End If
             Next
 
@@ -201,7 +200,7 @@ Partial Public Class frmAlmanac
 
                     ' The trailing "*" marks a retired coach, and the school is left as a single
                     ' space.
-                    ct.Rows.Add(CStr(rank) & ".", cr.Fields("FirstName").Value & " " & cr.Fields("LastName").Value & "*", " ", statText, statValue)
+                    coachRecSourceTable.Rows.Add(CStr(rank) & ".", cr.Fields("FirstName").Value & " " & cr.Fields("LastName").Value & "*", " ", statText, statValue)
 
                     cr.MoveNext()
                 Loop
@@ -293,7 +292,7 @@ Partial Public Class frmAlmanac
                         statValue = CoachList.Item(TeamList.Item(ConferenceList.Item(ce).GetTeams(i)).GetCoachID(1)).TwentyWinSeasons
                     End If
 
-                    ct.Rows.Add(CStr(rank) & ".", CoachList.Item(TeamList.Item(ConferenceList.Item(ce).GetTeams(i)).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(ConferenceList.Item(ce).GetTeams(i)).GetCoachID(1)).GetLastName, schoolName, statText, statValue)
+                    coachRecSourceTable.Rows.Add(CStr(rank) & ".", CoachList.Item(TeamList.Item(ConferenceList.Item(ce).GetTeams(i)).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(ConferenceList.Item(ce).GetTeams(i)).GetCoachID(1)).GetLastName, schoolName, statText, statValue)
                 End If
             Next
         End If
@@ -322,15 +321,74 @@ Partial Public Class frmAlmanac
         Else
             imgConfLogo3.Image = Image.FromFile(League.GetLogoPath & "assn/" & ConferenceList.Item(ce).GetLogoPath)
         End If
-        ' The logo changes on every selection, but dp() runs only when C7AA1 is True.
-        If C7AA1 = True Then
+        ' The logo changes on every selection, but dp() runs only when validForm is True.
+        If validForm = True Then
             dp()
         End If
     End Sub
 
     Private Sub cmbTeamRecordsCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTeamRecordsCategory.SelectedIndexChanged
-        ' Unlike the conference handler, this calls dp() without checking C7AA1.
+        ' Unlike the conference handler, this calls dp() without checking validForm.
         dp()
     End Sub
+
+    ''' <summary>
+    ''' Refills the team records table for the category chosen in cmbTeamRecordsCategory: every
+    ''' team when ce is 0, otherwise the teams of conference ce. The rows are then sorted on the
+    ''' numeric stat and renumbered, as the coach records are.
+    ''' </summary>
+    Private Sub dp()
+        Dim i, teamID As Short
+        Dim statValue As Double
+
+        teamRecSourceTable.Clear()
+        If ce = 0 Then
+            For i = 1 To TeamList.Count
+                teamID = TeamList.Item(i).TeamID
+                statValue = TeamRecordValue(teamID)
+                teamRecSourceTable.Rows.Add(CStr(i) & ".", TeamList.Item(teamID).GetSchoolName, TeamRecordText(statValue), statValue)
+            Next
+        Else
+            For i = 1 To ConferenceList.Item(ce).NumTeams
+                teamID = ConferenceList.Item(ce).GetTeams(i)
+                statValue = TeamRecordValue(teamID)
+                teamRecSourceTable.Rows.Add(CStr(i) & ".", TeamList.Item(teamID).GetSchoolName, TeamRecordText(statValue), statValue)
+            Next
+        End If
+
+        TeamRecordsGrid.Sort(TeamRecordsGrid.Columns("dStat"), System.ComponentModel.ListSortDirection.Descending)
+        For i = 1 To CShort(TeamRecordsGrid.RowCount)
+            TeamRecordsGrid.Item(0, i - 1).Value = CStr(i) & "."
+        Next i
+    End Sub
+
+    ''' <summary>
+    ''' The team's value for the chosen category; the indices follow the items of
+    ''' cmbTeamRecordsCategory.
+    ''' </summary>
+    Private Function TeamRecordValue(ByVal teamID As Short) As Double
+        With TeamList.Item(teamID)
+            Select Case cmbTeamRecordsCategory.SelectedIndex
+                Case 0 : Return .TeamWins
+                Case 1 : Return .TeamLosses
+                Case 2 : If .TeamWins + .TeamLosses > 0 Then Return .TeamWins / (.TeamWins + .TeamLosses) Else Return 0
+                Case 3 : Return .TeamConfChamp
+                Case 4 : Return .TeamMainTournAppear
+                Case 5 : Return .TeamChampionships
+                Case 6 : Return .TeamFinal4s
+                Case 7 : Return .TeamSweet16s
+                Case 8 : Return .TeamSecondTournAppear
+                Case 9 : Return .TeamSecondTournChamps
+                Case 10 : Return .TeamThirdTournAppear
+                Case 11 : Return .TeamThirdTournChamps
+            End Select
+        End With
+        Return 0
+    End Function
+
+    Private Function TeamRecordText(ByVal statValue As Double) As String
+        If cmbTeamRecordsCategory.SelectedIndex = 2 Then Return Format(statValue, "0.000")
+        Return CStr(statValue)
+    End Function
 
 End Class

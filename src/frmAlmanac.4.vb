@@ -7,12 +7,6 @@ Partial Public Class frmAlmanac
     ''' Sort must move all five together. Slot 17 is Sort's swap scratch, so the teams must fit in
     ''' slots 1 to 16.
     ''' </summary>
-    Dim oTeam() As Short
-    Dim oCW() As Short
-    Dim oCL() As Short
-    Dim oCP() As Short
-    Dim oVal() As Double
-    Dim oT As DataTable
 
 
     Private Sub getStandings()
@@ -28,7 +22,7 @@ Partial Public Class frmAlmanac
 
         ' The table is cleared before the selection check, so an empty selection leaves an empty
         ' table.
-        oT.Clear()
+        standingsSourceTable.Clear()
         If cmbStandingsYear.SelectedIndex <= -1 Then Exit Sub
 
         Y = cmbStandingsYear.SelectedValue
@@ -76,12 +70,12 @@ Partial Public Class frmAlmanac
             Call Sort(NoOfTeams, 1)
 
             ' The first row holds the column labels: conference record, then overall record.
-            oT.Rows.Add(" ", "W", "L", "PCT", "W", "L", "PCT")
+            standingsSourceTable.Rows.Add(" ", "W", "L", "PCT", "W", "L", "PCT")
 
             For x = 1 To NoOfTeams
                 cRS = daodb.OpenRecordset("SELECT * FROM PastStandings Where Season = " & Y & " AND ConferenceID = " & conf & " AND TeamID = " & oTeam(x))
                 ' WinPct is stored in thousandths, so 625 displays as 0.625.
-                oT.Rows.Add(cRS.Fields("Team").Value, cRS.Fields("ConfWins").Value, cRS.Fields("ConfLosses").Value, Format(cRS.Fields("ConfWins").Value / (cRS.Fields("ConfWins").Value + cRS.Fields("ConfLosses").Value), "0.000"), cRS.Fields("Wins").Value, cRS.Fields("Losses").Value, Format(cRS.Fields("WinPct").Value / 1000, "0.000"))
+                standingsSourceTable.Rows.Add(cRS.Fields("Team").Value, cRS.Fields("ConfWins").Value, cRS.Fields("ConfLosses").Value, Format(cRS.Fields("ConfWins").Value / (cRS.Fields("ConfWins").Value + cRS.Fields("ConfLosses").Value), "0.000"), cRS.Fields("Wins").Value, cRS.Fields("Losses").Value, Format(cRS.Fields("WinPct").Value / 1000, "0.000"))
                 cRS.Close()
             Next
         Else
@@ -113,26 +107,26 @@ Partial Public Class frmAlmanac
 
             ' Each division gets a label row with its name in capitals, and a blank spacer row
             ' follows its teams.
-            oT.Rows.Add(UCase(ConferenceList.Item(conf).GetDivName(1)), "W", "L", "PCT", "W", "L", "PCT")
+            standingsSourceTable.Rows.Add(UCase(ConferenceList.Item(conf).GetDivName(1)), "W", "L", "PCT", "W", "L", "PCT")
             For x = 1 To dx
                 cRS = daodb.OpenRecordset("SELECT * FROM PastStandings Where Season = " & Y & " AND ConferenceID = " & conf & " AND TeamID = " & oTeam(x))
-                oT.Rows.Add(cRS.Fields("Team").Value, cRS.Fields("ConfWins").Value, cRS.Fields("ConfLosses").Value, _
+                standingsSourceTable.Rows.Add(cRS.Fields("Team").Value, cRS.Fields("ConfWins").Value, cRS.Fields("ConfLosses").Value, _
                             Format(cRS.Fields("ConfWins").Value / (cRS.Fields("ConfWins").Value + cRS.Fields("ConfLosses").Value), "0.000"), _
                             cRS.Fields("Wins").Value, cRS.Fields("Losses").Value, _
                             Format(cRS.Fields("WinPct").Value / 1000, "0.000"))
                 cRS.Close()
             Next
-            oT.Rows.Add(" ", " ", " ", " ", " ", " ", " ")
-            oT.Rows.Add(UCase(ConferenceList.Item(conf).GetDivName(2)), "W", "L", "PCT", "W", "L", "PCT")
+            standingsSourceTable.Rows.Add(" ", " ", " ", " ", " ", " ", " ")
+            standingsSourceTable.Rows.Add(UCase(ConferenceList.Item(conf).GetDivName(2)), "W", "L", "PCT", "W", "L", "PCT")
             For x = dx + 1 To NoOfTeams
                 cRS = daodb.OpenRecordset("SELECT * FROM PastStandings Where Season = " & Y & " AND ConferenceID = " & conf & " AND TeamID = " & oTeam(x))
-                oT.Rows.Add(cRS.Fields("Team").Value, cRS.Fields("ConfWins").Value, cRS.Fields("ConfLosses").Value, _
+                standingsSourceTable.Rows.Add(cRS.Fields("Team").Value, cRS.Fields("ConfWins").Value, cRS.Fields("ConfLosses").Value, _
                             Format(cRS.Fields("ConfWins").Value / (cRS.Fields("ConfWins").Value + cRS.Fields("ConfLosses").Value), "0.000"), _
                             cRS.Fields("Wins").Value, cRS.Fields("Losses").Value, _
                             Format(cRS.Fields("WinPct").Value / 1000, "0.000"))
                 cRS.Close()
             Next
-            oT.Rows.Add(" ", " ", " ", " ", " ", " ", " ")
+            standingsSourceTable.Rows.Add(" ", " ", " ", " ", " ", " ", " ")
         End If
         daodb.Close()
 

@@ -91,32 +91,32 @@ Partial Class frmAlmanac
     Private p12AA1 As System.Windows.Forms.PictureBox
     Private p12AA2 As System.Windows.Forms.PictureBox
 
-    Private blnFlag1 As Boolean
-    Private blnFlag2 As Boolean
+    Private initDone As Boolean
+    Private validForm As Boolean
     Private blnFlag3 As Boolean
-    Private intValue1 As Short
+    Private selectingYear As Short
     Private intValue2 As Short
     Private intValue3 As Short
     Private intValue4 As Short
     Private intValue5 As Short
-    Private intArray1(17) As Short
-    Private intArray2(17) As Short
-    Private intArray3(17) As Short
-    Private intArray4(17) As Short
-    Private dblArray1(17) As Double
-    Private arrList1 As New ArrayList()
-    Private arrList2 As New ArrayList()
-    Private arrList3 As New ArrayList()
-    Private arrList4 As New ArrayList()
-    Private arrList5 As New ArrayList()
-    Private arrList6 As New ArrayList()
-    Private db As DAO.Database
-    Private rs As DAO.Recordset
-    Private dt1 As New DataTable()
-    Private dt2 As New DataTable()
-    Private dt3 As New DataTable()
-    Private dt4 As New DataTable()
-    Private dt5 As New DataTable()
-    Private dt6 As New DataTable()
+    Private oTeam(17) As Short
+    Private oCW(17) As Short
+    Private oCL(17) As Short
+    Private oCP(17) As Short
+    Private oVal(17) As Double
+    Private ConferenceStandingsList As New ArrayList()
+    Private awardsConferences As New ArrayList()
+    Private Tournaments As New ArrayList()
+    Private awardsYear As New ArrayList()
+    Private standingsYear As New ArrayList()
+    Private tournamentYear As New ArrayList()
+    Private ChampionsDB As DAO.Database
+    Private ChampionsRS As DAO.Recordset
+    Private playerRecSourceTable As New DataTable()
+    Private coachRecSourceTable As New DataTable()
+    Private teamRecSourceTable As New DataTable()
+    Private standingsSourceTable As New DataTable()
+    Private champsSourceTable As New DataTable()
+    Private awardsSourceTable As New DataTable()
 
 End Class

@@ -726,4 +726,63 @@ Partial Public Class frmAlmanac
         
     #End Region
 
+    #Region "Standings and champions"
+
+        Private Sub cmbStandingsConferences_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbStandingsConferences.SelectedIndexChanged, cmbStandingsYear.SelectedIndexChanged
+            If cmbStandingsConferences.SelectedIndex < 0 Then Exit Sub
+            conf = CShort(cmbStandingsConferences.SelectedValue)
+            getStandings()
+        End Sub
+
+        ''' <summary>
+        ''' Lists the champion and runner-up of the chosen tournament in the chosen season.
+        ''' </summary>
+        Private Sub cmbTournaments_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTournaments.SelectedIndexChanged, cmbTournamentYear.SelectedIndexChanged
+            champsSourceTable.Clear()
+            labChampSchool.Text = " "
+            labChampMascot.Text = " "
+            labRunnerUp.Text = " "
+            imgChampLogo.Image = Nothing
+            If cmbTournaments.SelectedIndex < 0 Or cmbTournamentYear.SelectedIndex < 0 Then Exit Sub
+
+            ChampionsRS = OpenChampions(CShort(cmbTournamentYear.SelectedValue))
+            Do Until ChampionsRS.EOF
+                champsSourceTable.Rows.Add(ChampionsRS.Fields("SeasonID").Value, ChampionsRS.Fields("ChampSchool").Value, ChampionsRS.Fields("Loser").Value)
+                ChampionsRS.MoveNext()
+            Loop
+            ChampionsRS.Close()
+            ChampionsDB.Close()
+        End Sub
+
+        ''' <summary>
+        ''' Shows the chosen row's champion: school, mascot and logo, and the runner-up with the score.
+        ''' </summary>
+        Private Sub ChampsGrid_CellClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChampsGrid.CellClick, ChampsGrid.SelectionChanged
+            If ChampsGrid.CurrentRow Is Nothing OrElse ChampsGrid.CurrentRow.Index < 0 Then Exit Sub
+
+            ChampionsRS = OpenChampions(CShort(ChampsGrid.Item(0, ChampsGrid.CurrentRow.Index).Value))
+            If Not ChampionsRS.EOF Then
+                labChampSchool.Text = ChampionsRS.Fields("ChampSchool").Value
+                labChampMascot.Text = ChampionsRS.Fields("ChampMascot").Value
+                labRunnerUp.Text = "Runner Up: " & ChampionsRS.Fields("Loser").Value & " (" & ChampionsRS.Fields("ChampScore").Value & "-" & ChampionsRS.Fields("LoserScore").Value & ")"
+                If fileExists(League.GetLogoPath() & TeamList.Item(ChampionsRS.Fields("ChampID").Value).GetLogoPath) Then imgChampLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamList.Item(ChampionsRS.Fields("ChampID").Value).GetLogoPath) Else imgChampLogo.Image = Nothing
+            End If
+            ChampionsRS.Close()
+            ChampionsDB.Close()
+        End Sub
+
+        ''' <summary>
+        ''' Opens the Champions rows of the chosen tournament in the given season; ChampionsDB stays
+        ''' open for the caller to close.
+        ''' </summary>
+        Private Function OpenChampions(ByVal season As Short) As DAO.Recordset
+            Dim query As DAO.QueryDef
+            ChampionsDB = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, True)
+            query = ChampionsDB.CreateQueryDef("", "PARAMETERS pTourn Short, pSeason Short; SELECT * FROM Champions WHERE TournID = pTourn AND SeasonID = pSeason")
+            query.Parameters("pTourn").Value = CShort(cmbTournaments.SelectedValue)
+            query.Parameters("pSeason").Value = season
+            Return query.OpenRecordset()
+        End Function
+
+    #End Region
 End Class

@@ -849,7 +849,7 @@ Public Class frmTeamHistory
     ''' other record lookups. The order must match the category items added in
     ''' cmbPlayerRecordsType_SelectedIndexChanged. Any other number returns "".
     ''' </summary>
-    Private Function GetBoxName(ByVal I As Integer) As String
+    Friend Shared Function GetBoxName(ByVal I As Integer) As String
         Dim TempBoxName As String = ""
         If I = 1 Then
             TempBoxName = "FGM"

@@ -401,7 +401,7 @@ Public Class frmTeamStats
         End If
     End Sub
 
-    Private Sub chkRegSeason_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkRegSeason_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRegSeason.CheckedChanged
         If bFlag Then
             ' Clearing bFlag keeps the four CheckState changes below from running each other's
             ' handlers. It must be set back to True before anything else reacts to a click.
@@ -416,7 +416,7 @@ Public Class frmTeamStats
             Call fillStatNumbers()
         End If
     End Sub
-    Private Sub chkTourn1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkTourn1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkTourn1.CheckedChanged
         If bFlag Then
             bFlag = False
             chkRegSeason.CheckState = CheckState.Unchecked
@@ -429,7 +429,7 @@ Public Class frmTeamStats
             Call fillStatNumbers()
         End If
     End Sub
-    Private Sub chkTourn2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkTourn2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkTourn2.CheckedChanged
         If bFlag Then
             bFlag = False
             chkRegSeason.CheckState = CheckState.Unchecked
@@ -442,7 +442,7 @@ Public Class frmTeamStats
             Call fillStatNumbers()
         End If
     End Sub
-    Private Sub chkTourn3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkTourn3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkTourn3.CheckedChanged
         If bFlag Then
             bFlag = False
             chkRegSeason.CheckState = CheckState.Unchecked
