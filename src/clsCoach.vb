@@ -18,6 +18,12 @@ Public Class clsCoachList
     ''' <summary>
     ''' The result is a Short, so a count above 32,767 would fail in the conversion.
     ''' </summary>
+    Default Public ReadOnly Property Item(ByVal Index As Object) As clsCoach
+        Get
+            Return m_CoachList.Item(Index)
+        End Get
+    End Property
+
     Public Function Count() As Short
         Count = m_CoachList.Count
     End Function

@@ -6,15 +6,17 @@ Public Class clsConferenceList
     ''' Any failed lookup, such as a missing key or an index outside the collection, returns Nothing
     ''' instead of raising an error, so callers must check for Nothing.
     ''' </summary>
-    Public Function Item(ByVal Index As Object) As clsConference
+    Default Public ReadOnly Property Item(ByVal Index As Object) As clsConference
+        Get
         On Error GoTo L0
         'Given the paramter Index for the collection, return the proper clsConference object
         Item = rootCol.Item(Index)
-        Exit Function
+        Exit Property
 
 L0:
         Item = Nothing
-    End Function
+        End Get
+    End Property
 
     Public Sub Add(ByVal oConference As clsConference)
         ' The key is CStr(ConferenceID). Adding a second conference with the same ID raises an

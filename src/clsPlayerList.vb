@@ -14,6 +14,12 @@ Public Sub Add(ByVal oPlayer As clsPlayer)
     colPlayers.Add(oPlayer, CStr(oPlayer.PlayerID))
 End Sub
 
+Default Public ReadOnly Property Item(ByVal Index As Object) As clsPlayer
+    Get
+        Return colPlayers.Item(Index)
+    End Get
+End Property
+
 Public Function Count() As Short
     Count = colPlayers.Count
 End Function

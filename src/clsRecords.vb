@@ -7,7 +7,7 @@ Public Class clsTeamRecord
     ''' </summary>
     Private record(31) As clsTeamRecordInd
     'Array of information for each team
-    Default Public Property Records(ByVal iIndex As Short) As clsTeamRecordInd
+    Default Public Property Item(ByVal iIndex As Short) As clsTeamRecordInd
         Get
             ' Slots are created on first read, so this getter never returns Nothing for an index
             ' from 0 to 31.

@@ -14,6 +14,12 @@ Public Class clsRecruitList
         rootUdt.Add(oRecruit, CStr(oRecruit.RecruitID))
     End Sub
 
+    Default Public ReadOnly Property Item(ByVal Index As Object) As clsRecruit
+        Get
+            Return rootUdt.Item(Index)
+        End Get
+    End Property
+
     Public Function Count() As Short
         'Returns the number of clsRecruit objects that are stored in the collection.
 

@@ -12,6 +12,12 @@ Public Sub Add(ByVal oStat As clsStat)
     colStatsPlayers.Add(oStat, CStr(oStat.PlayerID))
 End Sub
 
+Default Public ReadOnly Property Item(ByVal Index As Object) As clsStat
+    Get
+        Return colStatsPlayers.Item(Index)
+    End Get
+End Property
+
 Public Function Count() As Short
     Count = colStatsPlayers.Count
 End Function

@@ -8,15 +8,17 @@ Private colTeams As New Collection
 ''' <summary>
 ''' A number picks by position from 1, not by TeamID; any failed lookup returns Nothing.
 ''' </summary>
-Public Function Item(ByVal Index) As clsTeam
+Default Public ReadOnly Property Item(ByVal Index) As clsTeam
+Get
     On Error GoTo Err_Renamed
 
     Item = colTeams.Item(Index)
-    Exit Function
+    Exit Property
 
 Err_Renamed:
     Item = Nothing
-End Function
+End Get
+End Property
 
 Public Sub Add(ByVal oTeam As clsTeam)
     ' A repeated TeamID throws, because Collection keys must be unique.

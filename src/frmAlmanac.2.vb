@@ -240,7 +240,7 @@ Partial Public Class frmAlmanac
                 imgAwardTeamLogo.Image = Nothing
             End If
             cr.Close()
-            Marshal.ReleaseComObject(cr)
+            ReleaseComObject(cr)
         Else
             ' Counts records from 1 so the count lines up with the 1-based slot in cg.
             rowNumber = 0
@@ -257,10 +257,10 @@ Partial Public Class frmAlmanac
                 cr.MoveNext()
             Loop
             cr.Close()
-            Marshal.ReleaseComObject(cr)
+            ReleaseComObject(cr)
         End If
         cq.Close()
-        Marshal.ReleaseComObject(cq)
+        ReleaseComObject(cq)
     End Sub
     Private Sub dh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPlayerRecordsConferences.SelectedIndexChanged
         ce = cmbPlayerRecordsConferences.SelectedValue

@@ -209,9 +209,9 @@ Partial Public Class frmAlmanac
                 'close temp recordset and database
                 cr.Close()
                 ' Releases the COM references at once instead of waiting for garbage collection.
-                Runtime.InteropServices.Marshal.ReleaseComObject(cr)
+                ReleaseComObject(cr)
                 db.Close()
-                Runtime.InteropServices.Marshal.ReleaseComObject(db)
+                ReleaseComObject(db)
             End If
         Else
             rank = 0

@@ -137,7 +137,7 @@ Partial Public Class frmAlmanac
         daodb.Close()
 
         ' Frees the DAO object now rather than when the garbage collector runs.
-        Runtime.InteropServices.Marshal.ReleaseComObject(daodb)
+        ReleaseComObject(daodb)
 
     End Sub
 

@@ -19,6 +19,7 @@ Partial Public Class frmAlmanac
             ' 35 conferences would run past the end of both arrays.
             Dim confAbbrevs(0 To 35) As String
             Dim confID(0 To 35) As Short
+            Dim ChampionsDB As DAO.Database, ChampionsRS As DAO.Recordset
             
             Dim confName As String
             Dim i, j As Short
@@ -334,9 +335,9 @@ Partial Public Class frmAlmanac
             
             ChampionsRS.Close()
             ' Releases the DAO COM wrappers now rather than waiting for garbage collection.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(ChampionsRS)
+            ReleaseComObject(ChampionsRS)
             ChampionsDB.Close()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(ChampionsDB)
+            ReleaseComObject(ChampionsDB)
             
             awardsYear.Clear()
             standingsYear.Clear()

@@ -249,9 +249,9 @@ Partial Public Class frmCoachOffice
         ' Close and release both COM objects here, so the exclusive hold on the file ends before
         ' the next open.
         EmailRS.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(EmailRS)
+        ReleaseComObject(EmailRS)
         EmailDB.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(EmailDB)
+        ReleaseComObject(EmailDB)
 
         If unreadCount > 0 Then
             labNewEmail.Text = unreadCount
@@ -307,10 +307,10 @@ Partial Public Class frmCoachOffice
             emailRS.Delete()
 
             emailRS.Close()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(emailRS)
+            ReleaseComObject(emailRS)
 
             coachDB.Close()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(coachDB)
+            ReleaseComObject(coachDB)
         End If
 
         ' The selection is cleared and the list rebuilt even when the delete was refused.
@@ -352,10 +352,10 @@ Partial Public Class frmCoachOffice
         emailRS.Fields("Read").Value = 1
         emailRS.Update(1)
         emailRS.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(emailRS)
+        ReleaseComObject(emailRS)
 
         thedb.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(thedb)
+        ReleaseComObject(thedb)
 
         ' Row 0 is the newest email, so Last is off at the top of the list and Next is off at the
         ' bottom.

@@ -427,9 +427,9 @@ Partial Public Class frmCoachOffice
 
 			' The COM objects are released right after Close because the same file is opened
 			' exclusively on later clicks.
-			System.Runtime.InteropServices.Marshal.ReleaseComObject(nRS)
+			ReleaseComObject(nRS)
 			nDB.Close()
-			System.Runtime.InteropServices.Marshal.ReleaseComObject(nDB)
+			ReleaseComObject(nDB)
 
 		End If
 
@@ -563,10 +563,10 @@ Partial Public Class frmCoachOffice
 
 			nRS.Close()
 
-			System.Runtime.InteropServices.Marshal.ReleaseComObject(nRS)
+			ReleaseComObject(nRS)
 
 			.Close()
-			System.Runtime.InteropServices.Marshal.ReleaseComObject(nDB)
+			ReleaseComObject(nDB)
 
 		End With
 
@@ -635,10 +635,10 @@ Partial Public Class frmCoachOffice
 
 			nRS.Close()
 
-			System.Runtime.InteropServices.Marshal.ReleaseComObject(nRS)
+			ReleaseComObject(nRS)
 
 			.Close()
-			System.Runtime.InteropServices.Marshal.ReleaseComObject(nDB)
+			ReleaseComObject(nDB)
 
 		End With
 

@@ -85,7 +85,7 @@ Partial Public Class frmCoachOffice
         rsNews.Close()
         ' This releases the DAO recordset now rather than at garbage collection. The same variable
         ' is then reused for the conference query.
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(rsNews)
+        ReleaseComObject(rsNews)
 
         CurrentStory = 0
         CurrentRow = 0
@@ -109,13 +109,13 @@ Partial Public Class frmCoachOffice
             Loop
 
             rsNews.Close()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(rsNews)
+            ReleaseComObject(rsNews)
 
         End If
 
         tDao.Close()
         ' The database is released only after both recordsets are closed and released.
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(tDao)
+        ReleaseComObject(tDao)
 
     End Sub
 

@@ -412,10 +412,10 @@ Partial Public Class frmCommishOffice
             ' Close the recordset before its database. ReleaseComObject drops the file lock now
             ' instead of at garbage collection, since CheckEmail reopens the file straight after.
             Mailfile.Close()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(Mailfile)
+            ReleaseComObject(Mailfile)
 
             dbMailDB.Close()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(dbMailDB)
+            ReleaseComObject(dbMailDB)
 
         End If
 
@@ -603,11 +603,11 @@ Partial Public Class frmCommishOffice
         Loop
 
         Mailfile.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(Mailfile)
+        ReleaseComObject(Mailfile)
 
         'cleanup
         dbMailDB.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(dbMailDB)
+        ReleaseComObject(dbMailDB)
 
         EmailSoundPlay = True
 

@@ -31,9 +31,9 @@ Partial Public Class frmCommishOffice
             EmailRS.Close()
             ' Releasing the COM objects after Close keeps them from holding the save file until
             ' garbage collection.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(EmailRS)
+            ReleaseComObject(EmailRS)
             EmailDB.Close()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(EmailDB)
+            ReleaseComObject(EmailDB)
         End If
         ' -1 means no row is selected. The old index no longer holds once the list is reloaded.
         EmailRow = -1
@@ -67,9 +67,9 @@ Partial Public Class frmCommishOffice
         EmailRS.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
 
         EmailRS.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(EmailRS)
+        ReleaseComObject(EmailRS)
         EmailDB.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(EmailDB)
+        ReleaseComObject(EmailDB)
 
         ' Previous is disabled on the first row and Next on the last, so navigation cannot leave
         ' the grid.

@@ -139,7 +139,7 @@ Partial Public Class frmCommishOffice
         Next
 
         nw.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(nw)
+        ReleaseComObject(nw)
 
         'Export the coaches
 
@@ -213,7 +213,7 @@ Partial Public Class frmCommishOffice
         Next j
 
         nw.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(nw)
+        ReleaseComObject(nw)
 
         'Export the teams
 
@@ -268,7 +268,7 @@ Partial Public Class frmCommishOffice
         Next j
 
         nw.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(nw)
+        ReleaseComObject(nw)
 
         'Export the Conferences
 
@@ -298,10 +298,10 @@ Partial Public Class frmCommishOffice
         Next j
 
         nw.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(nw)
+        ReleaseComObject(nw)
 
         i.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(i)
+        ReleaseComObject(i)
 
         MsgBox("Your export is complete and can be found at " & My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\DB\" & League.GetSaveName & "edit.mdb - WARNING: DO NOT ADD OR DELETE ENTRIES IF YOU PLAN ON IMPORTING YOUR CHANGES. Simply edit the info that is there or else your file will become corrupt. Also, do not edit the first ID column for any table - you may edit other IDs in the tables in order to reference the proper field of another table.")
 

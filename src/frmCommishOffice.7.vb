@@ -217,9 +217,9 @@ Partial Public Class frmCommishOffice
         ' Both databases are closed and their COM objects released before the file copy below, so
         ' the .coa file is no longer held open.
         dbsNew.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(dbsNew)
+        ReleaseComObject(dbsNew)
         dbsOld.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(dbsOld)
+        ReleaseComObject(dbsOld)
         Dim SourcePath As String = My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\" & akv.GetFirstName & " " & akv.GetLastName & ".coa"
         ' A second copy of the finished file is placed in the saves root, outside the league
         ' folder.

@@ -7,6 +7,7 @@ Partial Public Class frmPlayerCard
         'This Sub will calculate a players Career Stats
 
         Dim X As Short
+        Dim db As DAO.Database, rsSeason As DAO.Recordset
         ' Each index matches a column position in dtSeasonStats: 0 is SeasonID, 1 Team, 2 G, and
         ' so on up to 29 DQ. Slot 4 holds total Minutes rather than MPG, and slot 5 stays unused
         ' because PPG is derived from slot 6. Keep these indices in step with the column order of

@@ -413,9 +413,9 @@ Public Class frmTeamHistory
         rsProject.Close()
         ' Releasing the COM objects right after Close frees the DAO references now, rather than
         ' when the garbage collector runs.
-        Runtime.InteropServices.Marshal.ReleaseComObject(rsProject)
+        ReleaseComObject(rsProject)
         dbProject.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(dbProject)
+        ReleaseComObject(dbProject)
 
         ' With GameDate 363 or less, the list runs from the previous season down to the earliest
         ' one. Otherwise it also includes the current season. Either way the list is newest first.
@@ -1199,9 +1199,9 @@ Public Class frmTeamHistory
             rsProject.MoveNext()
         Loop
         rsProject.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(rsProject)
+        ReleaseComObject(rsProject)
         dbProject.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(dbProject)
+        ReleaseComObject(dbProject)
 
     End Sub
 
@@ -1283,9 +1283,9 @@ Public Class frmTeamHistory
         Loop
 
         rsProject.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(rsProject)
+        ReleaseComObject(rsProject)
         dbProject.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(dbProject)
+        ReleaseComObject(dbProject)
 
     End Sub
 
@@ -1309,9 +1309,9 @@ Public Class frmTeamHistory
         Loop
 
         rsProject.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(rsProject)
+        ReleaseComObject(rsProject)
         dbProject.Close()
-        Runtime.InteropServices.Marshal.ReleaseComObject(dbProject)
+        ReleaseComObject(dbProject)
 
     End Sub
 

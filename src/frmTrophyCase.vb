@@ -341,8 +341,8 @@ Public Class frmTrophyCase
             Loop
             ' The COM references are released right away instead of waiting for garbage collection
             ' to drop them.
-            winner.Close() : Runtime.InteropServices.Marshal.ReleaseComObject(winner)
-            UserDB.Close() : Runtime.InteropServices.Marshal.ReleaseComObject(UserDB)
+            winner.Close() : ReleaseComObject(winner)
+            UserDB.Close() : ReleaseComObject(UserDB)
         Else
             'Convert LoadID to ConfID
             TempConfID = TeamList.Item(League.TeamLoaded).ConferenceID
@@ -411,7 +411,7 @@ Public Class frmTrophyCase
             UserDB = DAODBEngine_definst.OpenDatabase((My.Application.Info.DirectoryPath & "\saves\working.cbb"), True, True)
 
             'put the record set together for the award data
-            winner = UserDB.OpenRecordset("SELECT * FROM Awards Where AwardName = '" & Replace(AwardName, "'", "''") & "' AND TeamID = " & League.TeamLoaded & " ORDER BY SeasonID Desc")
+            winner = UserDB.OpenRecordset("SELECT * FROM Awards Where AwardName = '" & Replace(AwardName, "'", "''") & "' AND TeamID = " & League.TeamLoaded & " ORDER BY Season Desc")
             Do While Not winner.EOF
                 i = i + 1
 
@@ -420,8 +420,8 @@ Public Class frmTrophyCase
                 winner.MoveNext()
             Loop
 
-            winner.Close() : Runtime.InteropServices.Marshal.ReleaseComObject(winner)
-            UserDB.Close() : Runtime.InteropServices.Marshal.ReleaseComObject(UserDB)
+            winner.Close() : ReleaseComObject(winner)
+            UserDB.Close() : ReleaseComObject(UserDB)
         End If
 
     End Sub

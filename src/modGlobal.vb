@@ -1400,4 +1400,12 @@ Module modGlobal
         End If
 
     End Function
+
+    ''' <summary>
+    ''' The DAO objects are no COM objects here (stubs/DAO.vb): Close frees them, so there is
+    ''' nothing left to release.
+    ''' </summary>
+    Public Function ReleaseComObject(ByVal o As Object) As Integer
+        Return 0
+    End Function
 End Module
