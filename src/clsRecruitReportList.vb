@@ -3,14 +3,16 @@ Option Explicit On
 Public Class clsRecruitReportList
     Private Col As New Collection
     
-    Public Function Item(ByVal Index As Object) As clsRecruitReport
+    Default Public ReadOnly Property Item(ByVal Index As Object) As clsRecruitReport
+        Get
         On Error GoTo InvalidIndex
         Item = Col.Item(Index)
-        Exit Function
+        Exit Property
 InvalidIndex:
         Item = Nothing
-        Exit Function
-    End Function
+        Exit Property
+        End Get
+    End Property
     Public Sub Add(ByVal oRecruitReport As clsRecruitReport)
         ' Report IDs must be unique, because a repeated ID raises an error from Add.
         Col.Add(oRecruitReport, CStr(oRecruitReport.ReportID))

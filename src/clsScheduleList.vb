@@ -29,3 +29,21 @@ Public Sub Delete(ByVal Index)
     colScheduleGames.Remove(Index)
 End Sub
 End Class
+
+''' <summary>
+''' The season by day, 0 to 142 (see modGlobal.ScheduleList): ScheduleList(d) and
+''' ScheduleList.Item(d) are both day d's games.
+''' </summary>
+Public Class clsScheduleDays
+
+Private colDays(142) As clsScheduleList
+
+Default Public Property Item(ByVal Index As Integer) As clsScheduleList
+    Get
+        Return colDays(Index)
+    End Get
+    Set(ByVal value As clsScheduleList)
+        colDays(Index) = value
+    End Set
+End Property
+End Class

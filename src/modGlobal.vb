@@ -76,7 +76,7 @@ Module modGlobal
     ''' <summary>
     ''' 143 slots, indexes 0–142, each Nothing until a list is assigned to it.
     ''' </summary>
-    Public ScheduleList(142) As clsScheduleList
+    Public ScheduleList As New clsScheduleDays
     Public CurrentStatsList As New clsStatsList
     Public Tourn1StatsList As New clsStatsList
     Public Tourn2StatsList As New clsStatsList
