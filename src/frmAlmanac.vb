@@ -19,7 +19,6 @@ Partial Public Class frmAlmanac
             ' 35 conferences would run past the end of both arrays.
             Dim confAbbrevs(0 To 35) As String
             Dim confID(0 To 35) As Short
-            Dim ChampionsDB As DAO.Database, ChampionsRS As DAO.Recordset
             
             Dim confName As String
             Dim i, j As Short
