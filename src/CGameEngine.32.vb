@@ -213,9 +213,9 @@ Partial Public Class CGameEngine
         ' A passer rated 90 or higher adds 1 and one rated 45 or lower takes away 1. A value of 0
         ' means no passer.
         If Game.PotentialAssistBy <> 0 Then
-            If TeamRosters(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 90 Then
+            If CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing >= 90 Then
                 ShootingPercentage = ShootingPercentage + 1
-            ElseIf TeamRosters(Game.Possession, Game.PotentialAssistBy).Rating_Passing <= 45 Then
+            ElseIf CourtPlayers(Game.Possession, Game.PotentialAssistBy).Rating_Passing <= 45 Then
                 ShootingPercentage = ShootingPercentage - 1
             End If
         End If

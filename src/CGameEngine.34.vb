@@ -136,14 +136,6 @@ Partial Public Class CGameEngine
             labTeamFG3Pct(i) = ScreenControl("lab3PPct" & i, GetType(Label))
         Next i
 
-        PlayerBoxArray0 = New ArrayList
-        PlayerBoxArray20 = New ArrayList
-        PlayerBoxArray1 = New ArrayList
-        PlayerBoxArray21 = New ArrayList
-        DefenderBoxArray0 = New ArrayList
-        DefenderBoxArray1 = New ArrayList
-        TalkTargetArray = New ArrayList
-        TalkTargetArray2 = New ArrayList
 
         Game.Possession = 0
         SetHomeAway()
