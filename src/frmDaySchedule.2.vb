@@ -6,6 +6,18 @@ Partial Public Class frmDaySchedule
     Friend WithEvents imgBase As PictureBox
     Friend WithEvents imgStripBase As PictureBox
 #End Region
+    Dim BoxID() As System.Windows.Forms.PictureBox
+    Dim GameLabel() As System.Windows.Forms.Label
+    Dim GameChk() As System.Windows.Forms.CheckBox
+    ' Game numbers of the games listed for the day, two pages of 16.
+    Dim daGames(32) As Short
+    Dim iOldGameDay_Counter As Short
+    Dim iScreenLoadFlag As Short
+    Dim iDayPickFlag As Short
+    Dim DoneLoadFlag As Boolean
+    Dim Schedule_Dates As ArrayList = New ArrayList
+    Dim DayOfSim As ArrayList = New ArrayList
+    Dim ConfListLoaded As ArrayList = New ArrayList
 
     Private Sub Schedule_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim o As Short
@@ -34,11 +46,11 @@ Partial Public Class frmDaySchedule
         BoxID = ControlArrayUtils.getControlArray(Me, "imgBoxScore", "")
         GameLabel = ControlArrayUtils.getControlArray(Me, "labGame", "")
         GameChk = ControlArrayUtils.getControlArray(Me, "chkPlay", "")
-        LeaderPPG = ControlArrayUtils.getControlArray(Me, "labPPG", "")
-        LeaderRPG = ControlArrayUtils.getControlArray(Me, "labRPG", "")
-        LeaderAPG = ControlArrayUtils.getControlArray(Me, "labAPG", "")
-        LeaderBPG = ControlArrayUtils.getControlArray(Me, "labBPG", "")
-        LeaderSPG = ControlArrayUtils.getControlArray(Me, "labSPG", "")
+        labPoints = ControlArrayUtils.getControlArray(Me, "labPPG", "")
+        labRebounds = ControlArrayUtils.getControlArray(Me, "labRPG", "")
+        labAssists = ControlArrayUtils.getControlArray(Me, "labAPG", "")
+        labBlocks = ControlArrayUtils.getControlArray(Me, "labBPG", "")
+        labSteals = ControlArrayUtils.getControlArray(Me, "labSPG", "")
 
         ' The location is converted to the header's coordinates before the parent changes, while
         ' it is still relative to the form. If the parent were changed first, the old numbers
@@ -57,21 +69,21 @@ Partial Public Class frmDaySchedule
 
         For o = 1 To 10
 
-            LeaderPPG(o).Location = imgBase.PointToClient(Me.PointToScreen(LeaderPPG(o).Location))
-            LeaderPPG(o).Parent = imgBase
+            labPoints(o).Location = imgBase.PointToClient(Me.PointToScreen(labPoints(o).Location))
+            labPoints(o).Parent = imgBase
 
         Next o
 
         For o = 1 To 5
 
-            LeaderRPG(o).Location = imgBase.PointToClient(Me.PointToScreen(LeaderRPG(o).Location))
-            LeaderRPG(o).Parent = imgBase
-            LeaderAPG(o).Location = imgBase.PointToClient(Me.PointToScreen(LeaderAPG(o).Location))
-            LeaderAPG(o).Parent = imgBase
-            LeaderBPG(o).Location = imgBase.PointToClient(Me.PointToScreen(LeaderBPG(o).Location))
-            LeaderBPG(o).Parent = imgBase
-            LeaderSPG(o).Location = imgBase.PointToClient(Me.PointToScreen(LeaderSPG(o).Location))
-            LeaderSPG(o).Parent = imgBase
+            labRebounds(o).Location = imgBase.PointToClient(Me.PointToScreen(labRebounds(o).Location))
+            labRebounds(o).Parent = imgBase
+            labAssists(o).Location = imgBase.PointToClient(Me.PointToScreen(labAssists(o).Location))
+            labAssists(o).Parent = imgBase
+            labBlocks(o).Location = imgBase.PointToClient(Me.PointToScreen(labBlocks(o).Location))
+            labBlocks(o).Parent = imgBase
+            labSteals(o).Location = imgBase.PointToClient(Me.PointToScreen(labSteals(o).Location))
+            labSteals(o).Parent = imgBase
 
         Next o
 
@@ -774,22 +786,22 @@ Partial Public Class frmDaySchedule
 
             For j = 1 To 10
 
-                LeaderPPG(j).Text = ""
+                labPoints(j).Text = ""
 
             Next j
 
             For j = 1 To 5
 
-                LeaderRPG(j).Text = ""
-                LeaderAPG(j).Text = ""
-                LeaderBPG(j).Text = ""
-                LeaderSPG(j).Text = ""
+                labRebounds(j).Text = ""
+                labAssists(j).Text = ""
+                labBlocks(j).Text = ""
+                labSteals(j).Text = ""
 
             Next j
 
         Else
 
-            ShowLeaders()
+            ShowDailySchedule()
 
         End If
 

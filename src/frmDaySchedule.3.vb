@@ -9,14 +9,14 @@ Partial Public Class frmDaySchedule
     ''' Schedule day index that is shown and simulated. It is the same scale as League.GameDate -
     ''' 196.
     ''' </summary>
-    Dim bdl As Short
+    Dim iGameDay_Counter As Short
     Dim bdn As Short
     ''' <summary>
     ''' Set to 1 whenever a day is picked.
     ''' </summary>
-    Dim bdp As Short
+    Dim iStartDayDisplay As Short
     ''' <summary>
-    ''' Message shown when bew returns False.
+    ''' Message shown when CheckRosters returns False.
     ''' </summary>
     Dim bdr As String
     Dim bdv As Boolean
@@ -50,18 +50,18 @@ Partial Public Class frmDaySchedule
     End Sub
 
     Private Sub cmbPickDay_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPickDay.SelectedIndexChanged
-        bdl = CShort(cmbPickDay.SelectedValue)
-        ' Changing the day resets bdp to 1.
-        bdp = 1
+        iGameDay_Counter = CShort(cmbPickDay.SelectedValue)
+        ' Changing the day resets iStartDayDisplay to 1.
+        iStartDayDisplay = 1
         DisplayDaysGames()
     End Sub
 
     Private Sub cmbDaysToSim_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDaysToSim.SelectedIndexChanged
         If cmbDaysToSim.Text = "Sim To Date" Then
-            ' Uses the old bdl before bdl is moved to today. Swapping the two lines would always
-            ' give 0. Example: bdl 20, GameDate 206 gives 20 - 10 = 10 days.
-            DaysToSim = CShort(bdl - (League.GameDate - 196))
-            bdl = CShort(League.GameDate - 196)
+            ' Uses the old iGameDay_Counter before iGameDay_Counter is moved to today. Swapping the two lines would always
+            ' give 0. Example: iGameDay_Counter 20, GameDate 206 gives 20 - 10 = 10 days.
+            DaysToSim = CShort(iGameDay_Counter - (League.GameDate - 196))
+            iGameDay_Counter = CShort(League.GameDate - 196)
             DisplayDaysGames()
         Else
             DaysToSim = CShort(cmbDaysToSim.SelectedValue)
@@ -113,9 +113,9 @@ Partial Public Class frmDaySchedule
             iIncrements2 = 0
             dayCount = DaysToSim
             gameTotal = 0
-            ' Totals games over days bdl to bdl + dayCount - 1. Empty days are skipped, e.g. 5,
+            ' Totals games over days iGameDay_Counter to iGameDay_Counter + dayCount - 1. Empty days are skipped, e.g. 5,
             ' nothing, 7 gives 12.
-            For dayIndex = bdl To CShort(bdl + dayCount) - 1
+            For dayIndex = iGameDay_Counter To CShort(iGameDay_Counter + dayCount) - 1
                 If ScheduleList(dayIndex) IsNot Nothing Then
                     gameTotal = gameTotal + ScheduleList(dayIndex).Count()
                 End If
@@ -139,10 +139,10 @@ Partial Public Class frmDaySchedule
         PSDoevents()
         cmbPickDay.Enabled = False
         cmbDaysToSim.Enabled = False
-        For gameSlot = 1 To ScheduleList(bdl).Count()
+        For gameSlot = 1 To ScheduleList(iGameDay_Counter).Count()
             ' First pass: only unwatched games with no visitor score yet are simulated here.
-            If Not ScheduleList(bdl).Item(gameSlot).PlayWatch And ScheduleList(bdl).Item(gameSlot).VisitorScore = 0 Then
-                gameReady = bew(gameSlot)
+            If Not ScheduleList(iGameDay_Counter).Item(gameSlot).PlayWatch And ScheduleList(iGameDay_Counter).Item(gameSlot).VisitorScore = 0 Then
+                gameReady = CheckRosters(gameSlot)
                 If gameReady Then
                     gameToPlay = gameSlot
                 Else
@@ -150,9 +150,9 @@ Partial Public Class frmDaySchedule
                     MsgBox(bdr, MsgBoxStyle.OkOnly)
                     ' Setting the loop variable to Count ends the For after this pass. It also
                     ' makes the gameSlot = Count test below true, so SetupDay runs.
-                    gameSlot = ScheduleList(bdl).Count()
+                    gameSlot = ScheduleList(iGameDay_Counter).Count()
                 End If
-            ElseIf ScheduleList(bdl).Item(gameSlot).PlayWatch Then
+            ElseIf ScheduleList(iGameDay_Counter).Item(gameSlot).PlayWatch Then
                 ' -2 defers a watched game to the second pass. -3 marks a game already scored.
                 gameToPlay = -2
             Else
@@ -164,29 +164,29 @@ Partial Public Class frmDaySchedule
             imgProgressBar.Width = CInt(iIncrements2 / iProgress2 * 228)
             If gameToPlay >= 0 Then
                 g_iProgress = 0
-                If fileExists(League.GetLogoPath() & TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Visitor).GetLogoPath()) Then
-                    imgAwayLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Visitor).GetLogoPath())
+                If fileExists(League.GetLogoPath() & TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor).GetLogoPath()) Then
+                    imgAwayLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor).GetLogoPath())
                 Else
                     imgAwayLogo.Image = Nothing
                 End If
-                If fileExists(League.GetLogoPath() & TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Home).GetLogoPath()) Then
-                    imgHomeLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Home).GetLogoPath())
+                If fileExists(League.GetLogoPath() & TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Home).GetLogoPath()) Then
+                    imgHomeLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Home).GetLogoPath())
                 Else
                     imgHomeLogo.Image = Nothing
                 End If
                 labHomeScore.Text = " "
                 labAwayScore.Text = " "
-                labHomeColor.BackColor = ColorTranslator.FromOle(TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Home).PrimeColor)
-                labAwayColor.BackColor = ColorTranslator.FromOle(TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Visitor).PrimeColor)
-                If TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Home).Rank > 0 Then
-                    labHomeTeam.Text = "#" & CStr(TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Home).Rank) & " " & TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Home).GetSchoolName()
+                labHomeColor.BackColor = ColorTranslator.FromOle(TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Home).PrimeColor)
+                labAwayColor.BackColor = ColorTranslator.FromOle(TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor).PrimeColor)
+                If TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Home).Rank > 0 Then
+                    labHomeTeam.Text = "#" & CStr(TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Home).Rank) & " " & TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Home).GetSchoolName()
                 Else
-                    labHomeTeam.Text = TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Home).GetSchoolName()
+                    labHomeTeam.Text = TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Home).GetSchoolName()
                 End If
-                If TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Visitor).Rank > 0 Then
-                    labAwayTeam.Text = "#" & CStr(TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Visitor).Rank) & " " & TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Visitor).GetSchoolName()
+                If TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor).Rank > 0 Then
+                    labAwayTeam.Text = "#" & CStr(TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor).Rank) & " " & TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor).GetSchoolName()
                 Else
-                    labAwayTeam.Text = TeamList.Item(ScheduleList(bdl).Item(gameToPlay).Visitor).GetSchoolName()
+                    labAwayTeam.Text = TeamList.Item(ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor).GetSchoolName()
                 End If
                 labHomeScore.ForeColor = Color.White
                 labAwayScore.ForeColor = Color.White
@@ -197,24 +197,24 @@ Partial Public Class frmDaySchedule
                 fraSimming1.Visible = True
                 SimGame = New CSimEngine()
                 GamePosition = gameToPlay
-                GamePlayedID = CStr(ScheduleList(bdl).Item(gameToPlay).GameNo)
+                GamePlayedID = CStr(ScheduleList(iGameDay_Counter).Item(gameToPlay).GameNo)
                 HomeBonus = 0
                 AwayBonus = 0
-                SimGame.HomeID = ScheduleList(bdl).Item(gameToPlay).Home
-                SimGame.VisitorID = ScheduleList(bdl).Item(gameToPlay).Visitor
-                SimGame.Tournament = ScheduleList(bdl).Item(gameToPlay).Tournament
-                SimGame.TournamentNumber = ScheduleList(bdl).Item(gameToPlay).TournamentNumber
-                SimGame.TournamentRegion = ScheduleList(bdl).Item(gameToPlay).Region
+                SimGame.HomeID = ScheduleList(iGameDay_Counter).Item(gameToPlay).Home
+                SimGame.VisitorID = ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor
+                SimGame.Tournament = ScheduleList(iGameDay_Counter).Item(gameToPlay).Tournament
+                SimGame.TournamentNumber = ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber
+                SimGame.TournamentRegion = ScheduleList(iGameDay_Counter).Item(gameToPlay).Region
                 ' The first condition wins regardless of TournamentNumber, so the 10/91/92 codes
                 ' only apply past that date. This ladder and the two in the second pass must stay
                 ' matched: 4/5/61/62 here, 1/2/31/32 there.
                 If League.GameDate - 196 <= 106 Then
                     SimGame.GameType = 4
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 10 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 10 Then
                     SimGame.GameType = 5
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 91 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 91 Then
                     SimGame.GameType = 61
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 92 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 92 Then
                     SimGame.GameType = 62
                 Else
                     SimGame.GameType = 4
@@ -226,14 +226,14 @@ Partial Public Class frmDaySchedule
                     PSDoevents()
                 Loop
                 SimGame = Nothing
-            ElseIf gameToPlay = -1 And gameSlot = ScheduleList(bdl).Count() Then
+            ElseIf gameToPlay = -1 And gameSlot = ScheduleList(iGameDay_Counter).Count() Then
                 SetupDay()
             End If
         Next
         ' Second pass: watched games wait until all other games of the day have been simulated.
-        For gameSlot = 1 To ScheduleList(bdl).Count()
-            If ScheduleList(bdl).Item(gameSlot).PlayWatch And ScheduleList(bdl).Item(gameSlot).VisitorScore = 0 Then
-                gameReady = bew(gameSlot)
+        For gameSlot = 1 To ScheduleList(iGameDay_Counter).Count()
+            If ScheduleList(iGameDay_Counter).Item(gameSlot).PlayWatch And ScheduleList(iGameDay_Counter).Item(gameSlot).VisitorScore = 0 Then
+                gameReady = CheckRosters(gameSlot)
                 If gameReady Then
                     gameToPlay = gameSlot
                 Else
@@ -242,7 +242,7 @@ Partial Public Class frmDaySchedule
                 End If
                 ' Applies to every watched game it reaches, so at most one watched game is handed
                 ' over per call.
-                gameSlot = ScheduleList(bdl).Count()
+                gameSlot = ScheduleList(iGameDay_Counter).Count()
             Else
                 ' When the last slot lands here, SetupDay runs, so SetupDay can also run after the
                 ' first pass has called it.
@@ -253,37 +253,37 @@ Partial Public Class frmDaySchedule
                 PlayGame = New CGameEngine()
                 PlayGameCast = New CGameCastEngine()
                 GamePosition = gameToPlay
-                GamePlayedID = CStr(ScheduleList(bdl).Item(gameToPlay).GameNo)
+                GamePlayedID = CStr(ScheduleList(iGameDay_Counter).Item(gameToPlay).GameNo)
                 HomeBonus = 0
                 AwayBonus = 0
-                PlayGame.HomeID = ScheduleList(bdl).Item(gameToPlay).Home
-                PlayGame.VisitorID = ScheduleList(bdl).Item(gameToPlay).Visitor
-                PlayGame.Tournament = ScheduleList(bdl).Item(gameToPlay).Tournament
-                PlayGame.TournamentNumber = ScheduleList(bdl).Item(gameToPlay).TournamentNumber
-                PlayGame.TournamentRegion = ScheduleList(bdl).Item(gameToPlay).Region
+                PlayGame.HomeID = ScheduleList(iGameDay_Counter).Item(gameToPlay).Home
+                PlayGame.VisitorID = ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor
+                PlayGame.Tournament = ScheduleList(iGameDay_Counter).Item(gameToPlay).Tournament
+                PlayGame.TournamentNumber = ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber
+                PlayGame.TournamentRegion = ScheduleList(iGameDay_Counter).Item(gameToPlay).Region
                 If League.GameDate - 196 <= 106 Then
                     PlayGame.GameType = 1
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 10 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 10 Then
                     PlayGame.GameType = 2
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 91 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 91 Then
                     PlayGame.GameType = 31
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 92 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 92 Then
                     PlayGame.GameType = 32
                 Else
                     PlayGame.GameType = 1
                 End If
-                PlayGameCast.HomeID = ScheduleList(bdl).Item(gameToPlay).Home
-                PlayGameCast.VisitorID = ScheduleList(bdl).Item(gameToPlay).Visitor
-                PlayGameCast.Tournament = ScheduleList(bdl).Item(gameToPlay).Tournament
-                PlayGameCast.TournamentNumber = ScheduleList(bdl).Item(gameToPlay).TournamentNumber
-                PlayGameCast.TournamentRegion = ScheduleList(bdl).Item(gameToPlay).Region
+                PlayGameCast.HomeID = ScheduleList(iGameDay_Counter).Item(gameToPlay).Home
+                PlayGameCast.VisitorID = ScheduleList(iGameDay_Counter).Item(gameToPlay).Visitor
+                PlayGameCast.Tournament = ScheduleList(iGameDay_Counter).Item(gameToPlay).Tournament
+                PlayGameCast.TournamentNumber = ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber
+                PlayGameCast.TournamentRegion = ScheduleList(iGameDay_Counter).Item(gameToPlay).Region
                 If League.GameDate - 196 <= 106 Then
                     PlayGameCast.GameType = 1
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 10 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 10 Then
                     PlayGameCast.GameType = 2
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 91 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 91 Then
                     PlayGameCast.GameType = 31
-                ElseIf ScheduleList(bdl).Item(gameToPlay).TournamentNumber = 92 Then
+                ElseIf ScheduleList(iGameDay_Counter).Item(gameToPlay).TournamentNumber = 92 Then
                     PlayGameCast.GameType = 32
                 Else
                     PlayGameCast.GameType = 1
@@ -299,11 +299,11 @@ Partial Public Class frmDaySchedule
                 Do While g_iProgress = 0
                     PSDoevents()
                 Loop
-            ElseIf gameToPlay = -1 And gameSlot = ScheduleList(bdl).Count() Then
+            ElseIf gameToPlay = -1 And gameSlot = ScheduleList(iGameDay_Counter).Count() Then
                 SetupDay()
             End If
         Next
         ' Runs after both passes, even when a game could not be readied.
-        bet()
+        SimNextDay()
     End Sub
 End Class

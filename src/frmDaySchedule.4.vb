@@ -4,7 +4,6 @@ Imports System.Runtime.InteropServices.Marshal
 Partial Public Class frmDaySchedule
     Inherits System.Windows.Forms.Form
 
-    Dim DaySelected As Short
     Dim WeekSelected As Short
     Dim CustomTourney As Boolean
     Dim RunFromBeginning As Boolean
@@ -27,10 +26,10 @@ Partial Public Class frmDaySchedule
         selGames = True
         PSDoevents()
         ' A game counts as unplayed while its VisitorScore is 0. The day is processed only when
-        ' every game on DaySelected has a nonzero visitor score. A day with no games passes this
+        ' every game on iGameDay_Counter has a nonzero visitor score. A day with no games passes this
         ' check.
-        For i = 1 To ScheduleList(DaySelected).Count
-            If ScheduleList(DaySelected).Item(i).VisitorScore = 0 Then
+        For i = 1 To ScheduleList(iGameDay_Counter).Count
+            If ScheduleList(iGameDay_Counter).Item(i).VisitorScore = 0 Then
                 selGames = False
             End If
         Next i
@@ -50,13 +49,13 @@ Partial Public Class frmDaySchedule
 
             'Determine if any other teams are in this schedule
             'and update their depth chart
-            SetupScheduledTeams()
+            C0AA1()
 
             For i = 1 To 21
-                ' Academic testing runs when DaySelected is a multiple of 7 from 7 through 147.
+                ' The weekly step (awards, practice, recruiting) runs when iGameDay_Counter is a multiple of 7.
                 ' For example, days 7, 14 and 147 run it, and day 154 does not.
-                If DaySelected = i * 7 Then
-                    CheckForAcademicTesting()
+                If iGameDay_Counter = i * 7 Then
+                    bfa()
                 End If
             Next i
 
@@ -129,9 +128,9 @@ Partial Public Class frmDaySchedule
             End If
 
             'initiate the NIT
-            If DaySelected = 42 Then
+            If iGameDay_Counter = 42 Then
                 RunNITPrelim()
-            ElseIf DaySelected = 77 Then
+            ElseIf iGameDay_Counter = 77 Then
                 For i = 1 To RecruitList.Count()
                     ' Only first-year recruits (Year 0) with an SAT under 800 are unqualified.
                     ' Every recruit with another Year is marked qualified whatever the score.
@@ -159,7 +158,7 @@ Partial Public Class frmDaySchedule
             'but only on non-tourney dates
             If League.GameDate <> 316 Then
                 ' Every date check after this point reads League.GameDate after it has moved on.
-                ' The checks above use DaySelected, which was fixed before the advance.
+                ' The checks above use iGameDay_Counter, which was fixed before the advance.
                 AdvanceDate(1)
             Else
                 'if we are about to advance from date 316
@@ -214,19 +213,19 @@ Partial Public Class frmDaySchedule
             g_iProgress = 1
             If League.GameDate <= 239 Then
                 g_iProgress = 0
-                ShowProgressBar()
+                GetWinners()
             ElseIf League.GameDate = 274 Then
                 g_iProgress = 0
-                ShowAIBattleOfTheBarns()
+                bfb()
             ElseIf League.GameDate = 302 Then
                 g_iProgress = 0
-                ShowConferenceTourneys()
+                bfd()
             ElseIf League.GameDate >= 306 And League.GameDate <= 316 Then
                 g_iProgress = 0
-                ShowTheCommishShow()
+                DC_Start()
             ElseIf League.GameDate >= 318 And League.GameDate <= 338 Then
                 g_iProgress = 0
-                ShowIndividualAwards()
+                NextDayF()
             ElseIf League.GameDate = 339 Then
                 For i = 1 To CoachList.Count
                     If CoachList.Item(i).IsHuman = True Then
@@ -325,7 +324,7 @@ Partial Public Class frmDaySchedule
                 SetupDay()
 
                 'update the pick day combo to say todays date is selected
-                cmbPickDay.SelectedIndex = DaySelected - 1
+                cmbPickDay.SelectedIndex = iGameDay_Counter - 1
 
                 ' The daily games are listed only on the final date, 339.
                 If League.GameDate = 339 Then
@@ -375,7 +374,7 @@ Partial Public Class frmDaySchedule
 
     ''' <summary>
     ''' Builds the day's top 10 scorers and top 5 in rebounds, assists, blocks and steals for
-    ''' DaySelected. Every array is used from index 1, and index 0 is never read.
+    ''' iGameDay_Counter. Every array is used from index 1, and index 0 is never read.
     ''' </summary>
     Private Sub ShowDailySchedule()
         'This sub module shows the daily schedule result.
@@ -430,14 +429,14 @@ Partial Public Class frmDaySchedule
         Dim tstPlayerStats As clsPlayerGameStats 'class module of all of a players game stats
         ' Leaders are gathered only for days 1 through 142. Outside that range all labels stay
         ' hidden.
-        If DaySelected >= 1 And DaySelected <= 142 Then
+        If iGameDay_Counter >= 1 And iGameDay_Counter <= 142 Then
             For i = 1 To PlayerList.Count
                 tstPlayerStats = PlayerList.Item(i).clsGameStatsList
 
                 'Add the current days overall stats to the overall players
                 'stats
                 For j = 1 To tstPlayerStats.Count
-                    If tstPlayerStats.Item(j).GameDate = DaySelected Then
+                    If tstPlayerStats.Item(j).GameDate = iGameDay_Counter Then
                         'If this player leads the league in points
                         If tstPlayerStats.Item(j).Points > TopPoints(10) Then
 

@@ -14,8 +14,8 @@ Partial Public Class frmDaySchedule
         CheckRosters = True
         MissType = 0
         ' With zero players this loop does not run, so the depth chart check passes.
-        For p = 1 To TeamList(ScheduleList(bdl).Item(GameNum).Visitor).NumPlayers
-            If TeamList(ScheduleList(bdl).Item(GameNum).Visitor).GetDepthChart(p) = 0 Then
+        For p = 1 To TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Visitor).NumPlayers
+            If TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Visitor).GetDepthChart(p) = 0 Then
                 CheckRosters = False
                 MissType = 1
             End If
@@ -24,21 +24,21 @@ Partial Public Class frmDaySchedule
         ' player.
         For p = 1 To 5
             For m = 1 To 22
-                If TeamList(ScheduleList(bdl).Item(GameNum).Visitor).GetSubMatrix(p, m) = 0 Then
+                If TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Visitor).GetSubMatrix(p, m) = 0 Then
                     CheckRosters = False
                     MissType = 2
                 End If
             Next
         Next
-        For p = 1 To TeamList(ScheduleList(bdl).Item(GameNum).Home).NumPlayers
-            If TeamList(ScheduleList(bdl).Item(GameNum).Home).GetDepthChart(p) = 0 Then
+        For p = 1 To TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Home).NumPlayers
+            If TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Home).GetDepthChart(p) = 0 Then
                 CheckRosters = False
                 MissType = 3
             End If
         Next
         For p = 1 To 5
             For m = 1 To 22
-                If TeamList(ScheduleList(bdl).Item(GameNum).Home).GetSubMatrix(p, m) = 0 Then
+                If TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Home).GetSubMatrix(p, m) = 0 Then
                     CheckRosters = False
                     MissType = 4
                 End If
@@ -47,13 +47,13 @@ Partial Public Class frmDaySchedule
         ' MissType keeps only the last failing check, so the message names one problem: home sub
         ' matrix over home depth chart over visitor sub matrix over visitor depth chart.
         If MissType = 1 Then
-            bdr = bdr & " " & TeamList(ScheduleList(bdl).Item(GameNum).Visitor).GetSchoolName & " is missing a player on their depth chart."
+            bdr = bdr & " " & TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Visitor).GetSchoolName & " is missing a player on their depth chart."
         ElseIf MissType = 2 Then
-            bdr = bdr & " " & TeamList(ScheduleList(bdl).Item(GameNum).Visitor).GetSchoolName & " is missing a player in their sub matrix."
+            bdr = bdr & " " & TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Visitor).GetSchoolName & " is missing a player in their sub matrix."
         ElseIf MissType = 3 Then
-            bdr = bdr & " " & TeamList(ScheduleList(bdl).Item(GameNum).Home).GetSchoolName & " is missing a player on their depth chart."
+            bdr = bdr & " " & TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Home).GetSchoolName & " is missing a player on their depth chart."
         ElseIf MissType = 4 Then
-            bdr = bdr & " " & TeamList(ScheduleList(bdl).Item(GameNum).Home).GetSchoolName & " is missing a player in their sub matrix."
+            bdr = bdr & " " & TeamList(ScheduleList(iGameDay_Counter).Item(GameNum).Home).GetSchoolName & " is missing a player in their sub matrix."
         End If
     End Function
 
@@ -77,15 +77,15 @@ Partial Public Class frmDaySchedule
 
     Private Sub butNextGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butNextGroup.Click
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
-        ' Only the opposite group button stays enabled, so bdp is always 1 or 2.
-        bdp = 2
+        ' Only the opposite group button stays enabled, so iStartDayDisplay is always 1 or 2.
+        iStartDayDisplay = 2
         butPrevGroup.Enabled = True
         butNextGroup.Enabled = False
     End Sub
 
     Private Sub butPrevGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butPrevGroup.Click
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
-        bdp = 1
+        iStartDayDisplay = 1
         butPrevGroup.Enabled = False
         butNextGroup.Enabled = True
     End Sub

@@ -30,11 +30,11 @@ Partial Public Class frmDaySchedule
 
         iSeasonStart = modGlobal.League.SeasonID
         If modGlobal.League.GameDate = 308 Then
-            bfh()
+            PlayerDeclare()
         End If
 
         If modGlobal.League.GameDate <= 316 Then
-            bfg()
+            Finals()
             modGameActions.UpdateRankings()
         End If
 

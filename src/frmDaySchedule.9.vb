@@ -2,6 +2,9 @@ Option Strict Off
 Option Explicit On
 Partial Public Class frmDaySchedule
 	Inherits System.Windows.Forms.Form
+	' Teams of the conference being seeded, and their conference wins, slots 1 to 16.
+	Dim CCAA1(16) As Short
+	Dim bdu(16) As Short
 	
 	Private Sub bfd()
 		'20152-built tournament games
