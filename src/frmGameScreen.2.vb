@@ -103,15 +103,15 @@ Partial Public Class frmGameScreen
         ' Indexes start at 1, so each defender array must reach index 5 and each two-panel array
         ' must reach index 10.
         For A1 = 1 To 5
-            AddHandler cmbAwayDefender(A1).SelectedIndexChanged, AddressOf AwayDefError
-            AddHandler cmbHomeDefender(A1).SelectedIndexChanged, AddressOf HomeDefError
+            AddHandler cmbAwayDefender(A1).SelectedIndexChanged, AddressOf cmbVisitorAggression_TextChanged
+            AddHandler cmbHomeDefender(A1).SelectedIndexChanged, AddressOf cmbHomeAggression_TextChanged
         Next A1
 
         ' imgPlayer and labPlayerName are collected across both strategy panels, so one loop to 10
         ' covers both teams.
         For A1 = 1 To 10
-            AddHandler imgPlayer(A1).Click, AddressOf PlayerPic_Click
-            AddHandler labPlayerName(A1).Click, AddressOf PlayerPic_Click
+            AddHandler imgPlayer(A1).Click, AddressOf imgHomePhoto_clicked
+            AddHandler labPlayerName(A1).Click, AddressOf imgHomePhoto_clicked
         Next A1
 
         mChangeFlag = "No"
@@ -126,7 +126,7 @@ Partial Public Class frmGameScreen
         ' designer setting.
         If PlayGame.GameType > 0 Then TickerTimer.Enabled = True
 
-        Call CleanForms()
+        Call FillComboBoxes()
 
         Me.MdiParent = frmBackground
         Me.Dock = DockStyle.Fill

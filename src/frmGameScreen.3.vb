@@ -1,6 +1,12 @@
 Partial Class frmGameScreen
     Inherits System.Windows.Forms.Form
 
+    ' Who runs a side of the game (CGameEngine.HomeControl / VisitorControl).
+    Private Enum PlayerTypeEnum As Short
+        AI = 0
+        Human = 1
+    End Enum
+
     Private Sub FillComboBoxes()
         Dim DefaultChoice As Short
 

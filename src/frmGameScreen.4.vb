@@ -99,7 +99,7 @@ Partial Public Class frmGameScreen
         For Scan = 1 To 5
             ' The caller is found by control Name. An unknown sender leaves CallerNumber at 0 and
             ' nothing is changed.
-            If cfd(Scan).Name = sender.name Then
+            If cmbHomeDefender(Scan).Name = sender.name Then
                 CallerNumber = Scan
             End If
         Next
@@ -117,7 +117,7 @@ Partial Public Class frmGameScreen
 
             For Scan = 1 To 5
                 For LoopScan As Short = 1 To 5
-                    If cfd(LoopScan).SelectedIndex = Scan - 1 Then
+                    If cmbHomeDefender(LoopScan).SelectedIndex = Scan - 1 Then
                         TakenChoices(Scan) = True
                     End If
                 Next
@@ -134,7 +134,7 @@ Partial Public Class frmGameScreen
                 If Scan <> CallerNumber Then
                     ' Any other dropdown that shares the caller's value is moved to the free
                     ' index, so the five choices stay distinct.
-                    If cfd(Scan).SelectedIndex = cfd(CallerNumber).SelectedIndex Then cfd(Scan).SelectedIndex = NewChoiceNumber
+                    If cmbHomeDefender(Scan).SelectedIndex = cmbHomeDefender(CallerNumber).SelectedIndex Then cmbHomeDefender(Scan).SelectedIndex = NewChoiceNumber
                 End If
             Next
 
@@ -147,7 +147,7 @@ Partial Public Class frmGameScreen
 
         'what Away minute dropown triggered this call??
         For Scan = 1 To 5
-            If cfe(Scan).Name = sender.name Then
+            If cmbAwayDefender(Scan).Name = sender.name Then
                 CallerNumber = Scan
             End If
         Next
@@ -163,7 +163,7 @@ Partial Public Class frmGameScreen
 
             For Scan = 1 To 5
                 For LoopScan As Short = 1 To 5
-                    If cfe(LoopScan).SelectedIndex = Scan - 1 Then
+                    If cmbAwayDefender(LoopScan).SelectedIndex = Scan - 1 Then
                         TakenChoices(Scan) = True
                     End If
                 Next
@@ -176,7 +176,7 @@ Partial Public Class frmGameScreen
             'now correct all duplicates based on the caller choice
             For Scan = 1 To 5
                 If Scan <> CallerNumber Then
-                    If cfe(Scan).SelectedIndex = cfe(CallerNumber).SelectedIndex Then cfe(Scan).SelectedIndex = NewChoiceNumber
+                    If cmbAwayDefender(Scan).SelectedIndex = cmbAwayDefender(CallerNumber).SelectedIndex Then cmbAwayDefender(Scan).SelectedIndex = NewChoiceNumber
                 End If
             Next
 
@@ -186,25 +186,25 @@ Partial Public Class frmGameScreen
     Private Sub HomeRosterGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles HomeRosterGrid.CellClick
         If e.RowIndex > -1 Then
             ' Column 1 holds the player ID. Header clicks give RowIndex -1 and are ignored.
-            cfc.PlayerChosen = HomeRosterGrid.Item(1, e.RowIndex).Value
+            TimeoutAutoSubForm.PlayerChosen = HomeRosterGrid.Item(1, e.RowIndex).Value
         End If
     End Sub
 
     Private Sub HomeStatsGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles HomeStatsGrid.CellClick
         If e.RowIndex > -1 Then
-            cfc.PlayerChosen = HomeStatsGrid.Item(1, e.RowIndex).Value
+            TimeoutAutoSubForm.PlayerChosen = HomeStatsGrid.Item(1, e.RowIndex).Value
         End If
     End Sub
 
     Private Sub VisitorRosterGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles VisitorRosterGrid.CellClick
         If e.RowIndex > -1 Then
-            cfc.PlayerChosen = VisitorRosterGrid.Item(1, e.RowIndex).Value
+            TimeoutAutoSubForm.PlayerChosen = VisitorRosterGrid.Item(1, e.RowIndex).Value
         End If
     End Sub
 
     Private Sub VisitorStatsGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles VisitorStatsGrid.CellClick
         If e.RowIndex > -1 Then
-            cfc.PlayerChosen = VisitorStatsGrid.Item(1, e.RowIndex).Value
+            TimeoutAutoSubForm.PlayerChosen = VisitorStatsGrid.Item(1, e.RowIndex).Value
         End If
     End Sub
 
@@ -213,18 +213,18 @@ Partial Public Class frmGameScreen
         Dim Scan As Integer
         For Scan = 1 To 10
             ' A click on either a slot's photo or its name label selects that slot.
-            If cff(Scan).Name = sender.name Or cfg(Scan).Name = sender.name Then
+            If imgPlayer(Scan).Name = sender.name Or labPlayerName(Scan).Name = sender.name Then
                 CallerNumber = Scan
             End If
         Next
 
         ' Clicking a slot does nothing until a player has been picked in one of the grids.
-        If cfc.PlayerChosen > 0 Then CheckPhotoClick(CallerNumber)
+        If TimeoutAutoSubForm.PlayerChosen > 0 Then CheckPhotoClick(CallerNumber)
 
     End Sub
 
     ''' <summary>
-    ''' Puts the picked player (cfc.PlayerChosen) into the clicked slot. PassedValue 1–5 is a home
+    ''' Puts the picked player (TimeoutAutoSubForm.PlayerChosen) into the clicked slot. PassedValue 1–5 is a home
     ''' slot and 6–10 a visitor slot; lineup positions are always 1–5, so visitor slots subtract 5.
     ''' </summary>
     Private Sub CheckPhotoClick(ByVal PassedValue As Short)
@@ -240,13 +240,13 @@ Partial Public Class frmGameScreen
             'did we click on a home tbl???
             If PassedValue <= 5 Then
                 'Sub of player from home position - look for new player in home table
-                If cfc.PlayerChosen = GetHomeLineup(Looper) Then
+                If TimeoutAutoSubForm.PlayerChosen = GetHomeLineup(Looper) Then
                     FoundRenumberedSlot = True
                     FoundRenumberedChoice = Looper
                 End If
             Else
                 'Sub of player from away position - look for new player in away table
-                If cfc.PlayerChosen = GetAwayLineup(Looper) Then
+                If TimeoutAutoSubForm.PlayerChosen = GetAwayLineup(Looper) Then
                     FoundRenumberedSlot = True
                     FoundRenumberedChoice = Looper
                 End If
@@ -262,30 +262,30 @@ Partial Public Class frmGameScreen
             If PassedValue <= 5 Then
                 ' If either slot's name label is disabled, the sub exits before anything changes,
                 ' so the new player is not placed either.
-                If cfg(FoundRenumberedChoice).Enabled = False Or cfg(PassedValue).Enabled = False Then
+                If labPlayerName(FoundRenumberedChoice).Enabled = False Or labPlayerName(PassedValue).Enabled = False Then
                     Exit Sub
                 Else
                     'Replace graphic of NEW playerlocation in OLD space
-                    cfg(FoundRenumberedChoice).Text = cfg(PassedValue).Text
+                    labPlayerName(FoundRenumberedChoice).Text = labPlayerName(PassedValue).Text
                 End If
                 ' The clicked slot's current player ID moves into the slot the picked player held.
                 SetHomeLineup(GetHomeLineup(PassedValue), FoundRenumberedChoice)
-                cff(FoundRenumberedChoice).Image = cff(PassedValue).Image
-                cfh(FoundRenumberedChoice).Text = cfh(PassedValue).Text
-                cfi(FoundRenumberedChoice).Width = cfi(PassedValue).Width
+                imgPlayer(FoundRenumberedChoice).Image = imgPlayer(PassedValue).Image
+                labPFs(FoundRenumberedChoice).Text = labPFs(PassedValue).Text
+                imgEN(FoundRenumberedChoice).Width = imgEN(PassedValue).Width
             Else
                 ' Visitor label, photo, foul and bar controls sit 5 places above their lineup
                 ' position.
-                If cfg(FoundRenumberedChoice + 5).Enabled = False Or cfg(PassedValue).Enabled = False Then
+                If labPlayerName(FoundRenumberedChoice + 5).Enabled = False Or labPlayerName(PassedValue).Enabled = False Then
                     Exit Sub
                 Else
                     'Replace graphic of NEW playerlocation in OLD space
-                    cfg(FoundRenumberedChoice + 5).Text = cfg(PassedValue).Text
+                    labPlayerName(FoundRenumberedChoice + 5).Text = labPlayerName(PassedValue).Text
                 End If
                 SetAwayLineup(GetAwayLineup(PassedValue - 5), FoundRenumberedChoice)
-                cff(FoundRenumberedChoice + 5).Image = cff(PassedValue).Image
-                cfh(FoundRenumberedChoice + 5).Text = cfh(PassedValue).Text
-                cfi(FoundRenumberedChoice + 5).Width = cfi(PassedValue).Width
+                imgPlayer(FoundRenumberedChoice + 5).Image = imgPlayer(PassedValue).Image
+                labPFs(FoundRenumberedChoice + 5).Text = labPFs(PassedValue).Text
+                imgEN(FoundRenumberedChoice + 5).Width = imgEN(PassedValue).Width
             End If
         End If
 
@@ -293,18 +293,18 @@ Partial Public Class frmGameScreen
         If PassedValue <= 5 Then
             ' Always runs, whether or not a swap happened, so the clicked position ends up holding
             ' the picked player.
-            SetHomeLineup(cfc.PlayerChosen, PassedValue)
+            SetHomeLineup(TimeoutAutoSubForm.PlayerChosen, PassedValue)
         Else
-            SetAwayLineup(cfc.PlayerChosen, PassedValue - 5)
+            SetAwayLineup(TimeoutAutoSubForm.PlayerChosen, PassedValue - 5)
         End If
 
         'Now finish with normal execution
         If PassedValue <= 5 Then
             For Looper = 0 To HomeStatsGrid.RowCount - 1
-                If cfc.PlayerChosen = HomeStatsGrid.Item(1, Looper).Value Then
+                If TimeoutAutoSubForm.PlayerChosen = HomeStatsGrid.Item(1, Looper).Value Then
                     ' Column 17 of the stats grid holds fouls; the roster grid holds energy in
                     ' column 22 and the name in column 3.
-                    cfc.Fouls = HomeStatsGrid.Item(17, Looper).Value
+                    TimeoutAutoSubForm.Fouls = HomeStatsGrid.Item(17, Looper).Value
                     ' Setting the counter to its last value ends the For after this pass, so the
                     ' first matching row wins.
                     Looper = HomeStatsGrid.RowCount - 1
@@ -312,53 +312,53 @@ Partial Public Class frmGameScreen
             Next
 
             For Looper = 0 To HomeRosterGrid.RowCount - 1
-                If cfc.PlayerChosen = HomeRosterGrid.Item(1, Looper).Value Then
-                    cfc.EN = HomeRosterGrid.Item(22, Looper).Value
-                    cfc.PlayerName = HomeRosterGrid.Item(3, Looper).Value
+                If TimeoutAutoSubForm.PlayerChosen = HomeRosterGrid.Item(1, Looper).Value Then
+                    TimeoutAutoSubForm.EN = HomeRosterGrid.Item(22, Looper).Value
+                    TimeoutAutoSubForm.PlayerName = HomeRosterGrid.Item(3, Looper).Value
                     Looper = HomeStatsGrid.RowCount - 1
                 End If
             Next
 
             ' The photo file name from PlayerList is appended to the league photo folder.
-            cff(PassedValue).Image = Image.FromFile(League.GetPhotoPath() & PlayerList.Item(cfc.PlayerChosen).GetPhoto)
-            cfg(PassedValue).Text = cfc.PlayerName
-            cfh(PassedValue).Text = cfc.Fouls
-            If cfc.EN > 0 Then
+            imgPlayer(PassedValue).Image = Image.FromFile(League.GetPhotoPath() & PlayerList.Item(TimeoutAutoSubForm.PlayerChosen).GetPhoto)
+            labPlayerName(PassedValue).Text = TimeoutAutoSubForm.PlayerName
+            labPFs(PassedValue).Text = TimeoutAutoSubForm.Fouls
+            If TimeoutAutoSubForm.EN > 0 Then
                 ' Energy maps one-to-one to pixels, e.g. energy 73 gives a 73 px bar. Zero or
                 ' negative energy gives an empty bar.
-                cfi(PassedValue).Width = Int((cfc.EN / 100) * 100)
+                imgEN(PassedValue).Width = Int((TimeoutAutoSubForm.EN / 100) * 100)
             Else
-                cfi(PassedValue).Width = 0
+                imgEN(PassedValue).Width = 0
             End If
 
             For Looper = 1 To 5
-                GetMinutes(Looper) = cfe(Looper).SelectedIndex
+                GetMinutes(Looper) = cmbAwayDefender(Looper).SelectedIndex
             Next
         Else
             For Looper = 0 To VisitorStatsGrid.RowCount - 1
-                If cfc.PlayerChosen = VisitorStatsGrid.Item(1, Looper).Value Then
-                    cfc.Fouls = VisitorStatsGrid.Item(17, Looper).Value
+                If TimeoutAutoSubForm.PlayerChosen = VisitorStatsGrid.Item(1, Looper).Value Then
+                    TimeoutAutoSubForm.Fouls = VisitorStatsGrid.Item(17, Looper).Value
                     Looper = VisitorStatsGrid.RowCount - 1
                 End If
             Next
             For Looper = 0 To VisitorRosterGrid.RowCount - 1
-                If cfc.PlayerChosen = VisitorRosterGrid.Item(1, Looper).Value Then
-                    cfc.EN = VisitorRosterGrid.Item(22, Looper).Value
-                    cfc.PlayerName = VisitorRosterGrid.Item(3, Looper).Value
+                If TimeoutAutoSubForm.PlayerChosen = VisitorRosterGrid.Item(1, Looper).Value Then
+                    TimeoutAutoSubForm.EN = VisitorRosterGrid.Item(22, Looper).Value
+                    TimeoutAutoSubForm.PlayerName = VisitorRosterGrid.Item(3, Looper).Value
                     Looper = VisitorStatsGrid.RowCount - 1
                 End If
             Next
-            cff(PassedValue).Image = Image.FromFile(League.GetPhotoPath() & PlayerList.Item(cfc.PlayerChosen).GetPhoto)
-            cfg(PassedValue).Text = cfc.PlayerName
-            cfh(PassedValue).Text = cfc.Fouls
-            If cfc.EN > 0 Then
-                cfi(PassedValue).Width = Int((cfc.EN / 100) * 100)
+            imgPlayer(PassedValue).Image = Image.FromFile(League.GetPhotoPath() & PlayerList.Item(TimeoutAutoSubForm.PlayerChosen).GetPhoto)
+            labPlayerName(PassedValue).Text = TimeoutAutoSubForm.PlayerName
+            labPFs(PassedValue).Text = TimeoutAutoSubForm.Fouls
+            If TimeoutAutoSubForm.EN > 0 Then
+                imgEN(PassedValue).Width = Int((TimeoutAutoSubForm.EN / 100) * 100)
             Else
-                cfi(PassedValue).Width = 0
+                imgEN(PassedValue).Width = 0
             End If
 
             For Looper = 1 To 5
-                GetMinutes(Looper) = cfd(Looper).SelectedIndex
+                GetMinutes(Looper) = cmbHomeDefender(Looper).SelectedIndex
             Next
         End If
 
@@ -369,18 +369,18 @@ Partial Public Class frmGameScreen
         'Restore players minutes
         If PassedValue <= 5 Then
             For Looper = 1 To 5
-                cfe(Looper).SelectedIndex = GetMinutes(Looper)
+                cmbAwayDefender(Looper).SelectedIndex = GetMinutes(Looper)
             Next
         Else
             For Looper = 1 To 5
-                cfd(Looper).SelectedIndex = GetMinutes(Looper)
+                cmbHomeDefender(Looper).SelectedIndex = GetMinutes(Looper)
             Next
         End If
 
     End Sub
 
     Public Sub ClearSub()
-        cfc.PlayerChosen = 0
+        TimeoutAutoSubForm.PlayerChosen = 0
     End Sub
 
 End Class

@@ -286,61 +286,55 @@ Partial Public Class frmGameScreen
     ''' This starts as Nothing, not an empty string. VB's = operator treats Nothing as equal to "",
     ''' but calling a member such as Length on it throws.
     ''' </summary>
-    Private ceu As String
+    Private strConfirm As String
     ''' <summary>
     ''' Short holds -32768 to 32767. With VB's default overflow checking, a Short sum past the range
-    ''' throws OverflowException rather than wrapping; for example, 32767 + 1 fails. cew, cex, cfb
+    ''' throws OverflowException rather than wrapping; for example, 32767 + 1 fails. iMoveCounter, iScrollerCount, cfb
     ''' and B70AA share this limit.
     ''' </summary>
-    Private cev As Short
-    Private cew As Short
-    Private cex As Short
+    Private iHalftimer As Short
+    Private iMoveCounter As Short
+    Private iScrollerCount As Short
     ''' <summary>
     ''' Boolean fields start as False until set.
     ''' </summary>
     Private cey As Boolean
     ''' <summary>
     ''' An upper bound of 5 gives six elements, indexes 0 through 5, all starting at 0. Index 6
-    ''' throws IndexOutOfRangeException. cfa has the same bounds, so one index can walk both arrays.
+    ''' throws IndexOutOfRangeException. iAwayLineup has the same bounds, so one index can walk both arrays.
     ''' </summary>
-    Private cez(5) As Short
-    Private cfa(5) As Short
+    Private iHomeLineup(5) As Short
+    Private iAwayLineup(5) As Short
     Private cfb As Short
     Private B70AA As Short
     Private C70A1 As Boolean
-    Private cfc As ᙃ
+    Private TimeoutAutoSubForm As udtSubstitutionType
     ''' <summary>
     ''' These arrays are declared without a size, so they are Nothing until assigned. Reading Length
     ''' or indexing them before then throws NullReferenceException.
     ''' </summary>
-    Private cfd() As System.Windows.Forms.ComboBox
-    Private cfe() As System.Windows.Forms.ComboBox
-    Private cff() As System.Windows.Forms.PictureBox
-    Private cfg() As System.Windows.Forms.Label
-    Private cfh() As System.Windows.Forms.Label
-    Private cfi() As System.Windows.Forms.PictureBox
     ''' <summary>
     ''' Every list here is created at declaration, so it is empty rather than Nothing at start.
     ''' ArrayList stores Object, so value types are boxed on Add and items need a cast when read
     ''' back.
     ''' </summary>
-    Private cfj As New System.Collections.ArrayList()
-    Private cfk As New System.Collections.ArrayList()
-    Private cfl As New System.Collections.ArrayList()
-    Private B80AA As New System.Collections.ArrayList()
-    Private C80A1 As New System.Collections.ArrayList()
-    Private cfm As New System.Collections.ArrayList()
-    Private cfn As New System.Collections.ArrayList()
-    Private cfo As New System.Collections.ArrayList()
-    Private cfp As New System.Collections.ArrayList()
-    Private cfq As New System.Collections.ArrayList()
+    Private colChoosePlay0 As New System.Collections.ArrayList()
+    Private colChoosePlay1 As New System.Collections.ArrayList()
+    Private colOffFocus0 As New System.Collections.ArrayList()
+    Private colOffFocus1 As New System.Collections.ArrayList()
+    Private colOffSet0 As New System.Collections.ArrayList()
+    Private colOffSet1 As New System.Collections.ArrayList()
+    Private colDefSet0 As New System.Collections.ArrayList()
+    Private colDefSet1 As New System.Collections.ArrayList()
+    Private colPressureSet0 As New System.Collections.ArrayList()
+    Private colPressureSet1 As New System.Collections.ArrayList()
 
     ''' <summary>
     ''' Field initializers such as the New ArrayList declarations run before the rest of Sub New, so
-    ''' those lists already exist when ᙄ is called.
+    ''' those lists already exist when InitializeComponent is called.
     ''' </summary>
     Public Sub New()
-        ᙄ()
+        InitializeComponent()
     End Sub
 
     ''' <summary>
