@@ -12,8 +12,11 @@ Partial Public Class frmTournament
     '********************************************************************************
     '   Form Variables
     Private CC0A1 As Short                 'Tournament Index
+    ' Game number and game date of each bracket slot, by result label index.
+    Private ghp(64) As Integer
+    Private ghq(64) As Integer
     'Lists
-    Private ghr As ArrayList
+    Private ghr As New ArrayList
     'globals for dynamic labels
     Private ghs As Boolean
     'Dynamic Labels (Array of Labels)
