@@ -5,7 +5,7 @@ Partial Public Class frmGameScreen
     ''' Dispose releases only the components registered in this container, such as timers or binding
     ''' sources added to it. Controls are released through the form's Controls collection instead.
     ''' </summary>
-    Private bwf As System.ComponentModel.IContainer
+    Private components As System.ComponentModel.IContainer
     Private B2AAA As System.Windows.Forms.Panel
     Private C2AA1 As System.Windows.Forms.Button
     Private bwg As System.Windows.Forms.Button
@@ -346,10 +346,10 @@ Partial Public Class frmGameScreen
         ' it, the window handle and child controls would not be released.
         Try
             ' disposing is False only when the finalizer calls this. Other managed objects may
-            ' already be finalized then, so only the base class runs. bwf stays Nothing when no
+            ' already be finalized then, so only the base class runs. components stays Nothing when no
             ' component was ever added to it.
-            If disposing AndAlso bwf IsNot Nothing Then
-                bwf.Dispose()
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
             End If
         Finally
             ' The base Form Dispose releases the child controls and the window handle, so controls
