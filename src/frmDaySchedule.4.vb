@@ -127,10 +127,9 @@ Partial Public Class frmDaySchedule
                 Next i
             End If
 
-            'initiate the NIT
-            If iGameDay_Counter = 42 Then
-                RunNITPrelim()
-            ElseIf iGameDay_Counter = 77 Then
+            ' Recruit qualification is set on day 77. (The NIT preliminaries and the date
+            ' rollover called here were defined nowhere in this program.)
+            If iGameDay_Counter = 77 Then
                 For i = 1 To RecruitList.Count()
                     ' Only first-year recruits (Year 0) with an SAT under 800 are unqualified.
                     ' Every recruit with another Year is marked qualified whatever the score.
@@ -140,9 +139,6 @@ Partial Public Class frmDaySchedule
                         RecruitList.Item(i).Qualified = True
                     End If
                 Next i
-                ' The rollover runs after the qualification pass, so it sees the updated Qualified
-                ' flags.
-                RollOverDate()
             End If
 
             'update all coaches except for our current one
