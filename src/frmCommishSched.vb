@@ -553,7 +553,7 @@ NextOne:
     ''' Clears any earlier opponent choice before reading the new row. The opponent list and day
     ''' index are only refreshed for unlocked games, but the preview is shown for any row.
     ''' </summary>
-    Private Sub ScheduleGrid_Click(sender As Object, e As EventArgs)
+    Private Sub ScheduleGrid_Click(sender As Object, e As EventArgs) Handles ScheduleGrid.Click
         If ScheduleGrid.RowCount > 0 Then
             iSelectedGame = ScheduleGrid.CurrentRow.Index
 
@@ -575,7 +575,7 @@ NextOne:
     End Sub
 
 
-    Private Sub OpponentGrid_Click(sender As Object, e As EventArgs)
+    Private Sub OpponentGrid_Click(sender As Object, e As EventArgs) Handles OpponentGrid.Click
         ' Changing games is disabled in multiplayer leagues.
         If OpponentGrid.RowCount > 0 And mblnIgnoreEvent Then
             iOppSelect = OpponentGrid.CurrentRow.Index
@@ -589,7 +589,7 @@ NextOne:
     ''' home. Example: the day has game 7, A (loaded) at B, and game 9, D at C. Picking C (code 1)
     ''' makes game 7 A at C and game 9 D at B. Element 0 of the arrays is unused.
     ''' </summary>
-    Private Sub butChangeGame_Click(sender As Object, e As EventArgs)
+    Private Sub butChangeGame_Click(sender As Object, e As EventArgs) Handles butChangeGame.Click
         Dim intHome(2) As Short
         Dim intVisitor(2) As Short
         Dim intGame(2) As Short

@@ -81,6 +81,7 @@ Partial Public Class frmDaySchedule
         iStartDayDisplay = 2
         butPrevGroup.Enabled = True
         butNextGroup.Enabled = False
+        DisplayDaysGames()
     End Sub
 
     Private Sub butPrevGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butPrevGroup.Click
@@ -88,6 +89,7 @@ Partial Public Class frmDaySchedule
         iStartDayDisplay = 1
         butPrevGroup.Enabled = False
         butNextGroup.Enabled = True
+        DisplayDaysGames()
     End Sub
 
 
