@@ -13,7 +13,7 @@ Partial Public Class CSimEngine
     ''' Settles a missed shot: picks the rebounding side and player by weight, moves the ball to
     ''' him, credits the stat, runs the clock and sets the next play.
     ''' </summary>
-    Private Sub hrd()
+    Private Sub ReboundBallFT()
         Dim i As Short
         Dim HomeReb(5) As Short
         Dim AwayReb(5) As Short
@@ -36,68 +36,68 @@ Partial Public Class CSimEngine
         Next i
         TotalReb = 0
         RebRoll = 0
-        hqk.BasketScored = False
+        GameStatus.BasketScored = False
 
         ' Offense weights are half of OReb and go to only two of slots 3 to 5, never the shooter;
         ' a ball handler outside 1 to 5 leaves them all zero. Slot 1 has weight zero on both sides
         ' and can never rebound. Offense ratings come from the Possession row and defense ratings
         ' from the Defenders row.
-        If hqk.Possession = 0 Then
+        If GameStatus.Possession = 0 Then
             'home offense
-            If hqk.PlayerWithBall <= 3 Then
+            If GameStatus.PlayerWithBall <= 3 Then
                 HomeReb(1) = 0
                 HomeReb(2) = 0
                 HomeReb(3) = 0
-                HomeReb(4) = VB.Int(hqe(hqk.Possession, 4).Rating_OReb / 2)
-                HomeReb(5) = VB.Int(hqe(hqk.Possession, 5).Rating_OReb / 2)
-            ElseIf hqk.PlayerWithBall = 4 Then
+                HomeReb(4) = VB.Int(OnCourt(GameStatus.Possession, 4).Rating_OReb / 2)
+                HomeReb(5) = VB.Int(OnCourt(GameStatus.Possession, 5).Rating_OReb / 2)
+            ElseIf GameStatus.PlayerWithBall = 4 Then
                 HomeReb(1) = 0
                 HomeReb(2) = 0
-                HomeReb(3) = VB.Int(hqe(hqk.Possession, 3).Rating_OReb / 2)
+                HomeReb(3) = VB.Int(OnCourt(GameStatus.Possession, 3).Rating_OReb / 2)
                 HomeReb(4) = 0
-                HomeReb(5) = VB.Int(hqe(hqk.Possession, 5).Rating_OReb / 2)
+                HomeReb(5) = VB.Int(OnCourt(GameStatus.Possession, 5).Rating_OReb / 2)
 
-            ElseIf hqk.PlayerWithBall = 5 Then
+            ElseIf GameStatus.PlayerWithBall = 5 Then
                 HomeReb(1) = 0
                 HomeReb(2) = 0
-                HomeReb(3) = VB.Int(hqe(hqk.Possession, 3).Rating_OReb / 2)
-                HomeReb(4) = VB.Int(hqe(hqk.Possession, 4).Rating_OReb / 2)
+                HomeReb(3) = VB.Int(OnCourt(GameStatus.Possession, 3).Rating_OReb / 2)
+                HomeReb(4) = VB.Int(OnCourt(GameStatus.Possession, 4).Rating_OReb / 2)
                 HomeReb(5) = 0
             End If
             'away defense
             AwayReb(1) = 0
-            AwayReb(2) = VB.Int(hqe(hqk.Defenders, 2).Rating_DReb)
-            AwayReb(3) = VB.Int(hqe(hqk.Defenders, 3).Rating_DReb)
-            AwayReb(4) = VB.Int(hqe(hqk.Defenders, 4).Rating_DReb)
-            AwayReb(5) = VB.Int(hqe(hqk.Defenders, 5).Rating_DReb)
+            AwayReb(2) = VB.Int(OnCourt(GameStatus.Defenders, 2).Rating_DReb)
+            AwayReb(3) = VB.Int(OnCourt(GameStatus.Defenders, 3).Rating_DReb)
+            AwayReb(4) = VB.Int(OnCourt(GameStatus.Defenders, 4).Rating_DReb)
+            AwayReb(5) = VB.Int(OnCourt(GameStatus.Defenders, 5).Rating_DReb)
         Else
             'away offense
-            If hqk.PlayerWithBall <= 3 Then
+            If GameStatus.PlayerWithBall <= 3 Then
                 AwayReb(1) = 0
                 AwayReb(2) = 0
                 AwayReb(3) = 0
-                AwayReb(4) = VB.Int(hqe(hqk.Possession, 4).Rating_OReb / 2)
-                AwayReb(5) = VB.Int(hqe(hqk.Possession, 5).Rating_OReb / 2)
-            ElseIf hqk.PlayerWithBall = 4 Then
+                AwayReb(4) = VB.Int(OnCourt(GameStatus.Possession, 4).Rating_OReb / 2)
+                AwayReb(5) = VB.Int(OnCourt(GameStatus.Possession, 5).Rating_OReb / 2)
+            ElseIf GameStatus.PlayerWithBall = 4 Then
                 AwayReb(1) = 0
                 AwayReb(2) = 0
-                AwayReb(3) = VB.Int(hqe(hqk.Possession, 3).Rating_OReb / 2)
+                AwayReb(3) = VB.Int(OnCourt(GameStatus.Possession, 3).Rating_OReb / 2)
                 AwayReb(4) = 0
-                AwayReb(5) = VB.Int(hqe(hqk.Possession, 5).Rating_OReb / 2)
+                AwayReb(5) = VB.Int(OnCourt(GameStatus.Possession, 5).Rating_OReb / 2)
 
-            ElseIf hqk.PlayerWithBall = 5 Then
+            ElseIf GameStatus.PlayerWithBall = 5 Then
                 AwayReb(1) = 0
                 AwayReb(2) = 0
-                AwayReb(3) = VB.Int(hqe(hqk.Possession, 3).Rating_OReb / 2)
-                AwayReb(4) = VB.Int(hqe(hqk.Possession, 4).Rating_OReb / 2)
+                AwayReb(3) = VB.Int(OnCourt(GameStatus.Possession, 3).Rating_OReb / 2)
+                AwayReb(4) = VB.Int(OnCourt(GameStatus.Possession, 4).Rating_OReb / 2)
                 AwayReb(5) = 0
             End If
             'home defense
             HomeReb(1) = 0
-            HomeReb(2) = VB.Int(hqe(hqk.Defenders, 2).Rating_DReb)
-            HomeReb(3) = VB.Int(hqe(hqk.Defenders, 3).Rating_DReb)
-            HomeReb(4) = VB.Int(hqe(hqk.Defenders, 4).Rating_DReb)
-            HomeReb(5) = VB.Int(hqe(hqk.Defenders, 5).Rating_DReb)
+            HomeReb(2) = VB.Int(OnCourt(GameStatus.Defenders, 2).Rating_DReb)
+            HomeReb(3) = VB.Int(OnCourt(GameStatus.Defenders, 3).Rating_DReb)
+            HomeReb(4) = VB.Int(OnCourt(GameStatus.Defenders, 4).Rating_DReb)
+            HomeReb(5) = VB.Int(OnCourt(GameStatus.Defenders, 5).Rating_DReb)
         End If
 
 
@@ -113,14 +113,14 @@ Partial Public Class CSimEngine
         RebRoll = VB.Int(TotalReb * VB.Rnd) + 1
         If RebRoll <= HomeTotal Then
             RebTeam = "Home"
-            If hqk.Possession = 0 Then
+            If GameStatus.Possession = 0 Then
                 RebType = "Offensive"
             Else : RebType = "Defensive"
             End If
 
         ElseIf RebRoll > HomeTotal Then
             RebTeam = "Away"
-            If hqk.Possession = 1 Then
+            If GameStatus.Possession = 1 Then
                 RebType = "Offensive"
             Else : RebType = "Defensive"
             End If
@@ -131,26 +131,26 @@ Partial Public Class CSimEngine
             ' gives an empty range; the final Else takes slot 5.
             PlayerRoll = VB.Int(HomeTotal * VB.Rnd) + 1
             If PlayerRoll <= HomeReb(1) Then
-                hqk.PlayerWithBall = 1
+                GameStatus.PlayerWithBall = 1
             ElseIf PlayerRoll > HomeReb(1) And PlayerRoll <= (HomeReb(1) + HomeReb(2)) Then
-                hqk.PlayerWithBall = 2
+                GameStatus.PlayerWithBall = 2
             ElseIf PlayerRoll > (HomeReb(1) + HomeReb(2)) And PlayerRoll <= (HomeReb(1) + HomeReb(2) + HomeReb(3)) Then
-                hqk.PlayerWithBall = 3
+                GameStatus.PlayerWithBall = 3
             ElseIf PlayerRoll > (HomeReb(1) + HomeReb(2) + HomeReb(3)) And PlayerRoll <= (HomeReb(1) + HomeReb(2) + HomeReb(3) + HomeReb(4)) Then
-                hqk.PlayerWithBall = 4
-            Else : hqk.PlayerWithBall = 5
+                GameStatus.PlayerWithBall = 4
+            Else : GameStatus.PlayerWithBall = 5
             End If
         ElseIf RebTeam = "Away" Then
             PlayerRoll = VB.Int(AwayTotal * VB.Rnd) + 1
             If PlayerRoll <= AwayReb(1) Then
-                hqk.PlayerWithBall = 1
+                GameStatus.PlayerWithBall = 1
             ElseIf PlayerRoll > AwayReb(1) And PlayerRoll <= (AwayReb(1) + AwayReb(2)) Then
-                hqk.PlayerWithBall = 2
+                GameStatus.PlayerWithBall = 2
             ElseIf PlayerRoll > (AwayReb(1) + AwayReb(2)) And PlayerRoll <= (AwayReb(1) + AwayReb(2) + AwayReb(3)) Then
-                hqk.PlayerWithBall = 3
+                GameStatus.PlayerWithBall = 3
             ElseIf PlayerRoll > (AwayReb(1) + AwayReb(2) + AwayReb(3)) And PlayerRoll <= (AwayReb(1) + AwayReb(2) + AwayReb(3) + AwayReb(4)) Then
-                hqk.PlayerWithBall = 4
-            Else : hqk.PlayerWithBall = 5
+                GameStatus.PlayerWithBall = 4
+            Else : GameStatus.PlayerWithBall = 5
             End If
         End If
 
@@ -158,59 +158,59 @@ Partial Public Class CSimEngine
         ' BallPosition keeps its previous value.
         For X = 1 To 16
             If RebType = "Offensive" Then
-                If hqk.OffenseLocation(X) = hqk.PlayerWithBall Then hqk.BallPosition = X
-            ElseIf hqk.DefenseLocation(X) = hqk.PlayerWithBall Or hqk.DefenseLocation2(X) = hqk.PlayerWithBall Then
-                hqk.BallPosition = X
+                If GameStatus.OffenseLocation(X) = GameStatus.PlayerWithBall Then GameStatus.BallPosition = X
+            ElseIf GameStatus.DefenseLocation(X) = GameStatus.PlayerWithBall Or GameStatus.DefenseLocation2(X) = GameStatus.PlayerWithBall Then
+                GameStatus.BallPosition = X
             End If
         Next X
 
         ' VB And binds tighter than Or, so the rebound is credited when the play was neither a
         ' block nor fouled, or when it followed a missed free throw with the foul flag still set.
         ' Blocked or fouled misses reach here with no rebound stat.
-        If hqm.PlayResult <> "Block" And hqm.PlayResult <> "Block2" And hqk.FoulOnPlay = False _
-            Or (hqm.PlayResult = "FT Miss" And hqk.FoulOnPlay = True) Then
+        If CurrentPlay.PlayResult <> "Block" And CurrentPlay.PlayResult <> "Block2" And GameStatus.FoulOnPlay = False _
+            Or (CurrentPlay.PlayResult = "FT Miss" And GameStatus.FoulOnPlay = True) Then
             If RebTeam = "Home" And RebType = "Defensive" Then
-                hqf(0, hqk.PlayerWithBall).DRebs = hqf(0, hqk.PlayerWithBall).DRebs + 1
+                OnCourtStats(0, GameStatus.PlayerWithBall).DRebs = OnCourtStats(0, GameStatus.PlayerWithBall).DRebs + 1
             ElseIf RebTeam = "Home" And RebType = "Offensive" Then
-                hqf(0, hqk.PlayerWithBall).ORebs = hqf(0, hqk.PlayerWithBall).ORebs + 1
+                OnCourtStats(0, GameStatus.PlayerWithBall).ORebs = OnCourtStats(0, GameStatus.PlayerWithBall).ORebs + 1
             ElseIf RebTeam = "Away" And RebType = "Defensive" Then
-                hqf(1, hqk.PlayerWithBall).DRebs = hqf(1, hqk.PlayerWithBall).DRebs + 1
+                OnCourtStats(1, GameStatus.PlayerWithBall).DRebs = OnCourtStats(1, GameStatus.PlayerWithBall).DRebs + 1
             ElseIf RebTeam = "Away" And RebType = "Offensive" Then
-                hqf(1, hqk.PlayerWithBall).ORebs = hqf(1, hqk.PlayerWithBall).ORebs + 1
+                OnCourtStats(1, GameStatus.PlayerWithBall).ORebs = OnCourtStats(1, GameStatus.PlayerWithBall).ORebs + 1
             End If
         End If
 
         Dim TimeOffClock As Short
         TimeOffClock = GetTimeOffClock(2, 3)
         TakeTimeOff(TimeOffClock)
-        hrz()
+        SetShotClock()
         ' This must stay after the stat check above, which reads the flag for the play just
         ' finished.
-        hqk.FoulOnPlay = False
+        GameStatus.FoulOnPlay = False
 
 
         If RebType = "Defensive" Then
-            hqs()
-            hqm.PlayFlag = "ContinuePossession"
-            hsa("DefRebound")
+            EndPossession()
+            CurrentPlay.PlayFlag = "ContinuePossession"
+            WriteGameLogPhrase("DefRebound")
         Else
-            If hqk.BallPosition < 10 Then hqk.IsNewPossession = True
-            If hqk.BallPosition = 12 Or hqk.BallPosition = 13 Or hqk.BallPosition >= 15 Then
+            If GameStatus.BallPosition < 10 Then GameStatus.IsNewPossession = True
+            If GameStatus.BallPosition = 12 Or GameStatus.BallPosition = 13 Or GameStatus.BallPosition >= 15 Then
                 Dim RandomNum As Short
                 ' RandomNum is 1 to 100, and 10 or more (91 of the 100 values) forces an immediate
                 ' putback shot.
                 RandomNum = VB.Int(100 * VB.Rnd) + 1
                 If RandomNum >= 10 Then
-                    hqm.PlayerDecision = "Shot"
-                    hqm.PlayFlag = "CarryOutAction"
-                Else : hqm.PlayFlag = "ContinuePossession"
+                    CurrentPlay.PlayerDecision = "Shot"
+                    CurrentPlay.PlayFlag = "CarryOutAction"
+                Else : CurrentPlay.PlayFlag = "ContinuePossession"
                 End If
-            Else : hqm.PlayFlag = "ContinuePossession"
+            Else : CurrentPlay.PlayFlag = "ContinuePossession"
             End If
-            hqm.SecondChance = True
+            CurrentPlay.SecondChance = True
             ' Only offensive rebounds add a touch.
-            hqf(hqk.Possession, hqk.PlayerWithBall).Touches = hqf(hqk.Possession, hqk.PlayerWithBall).Touches + 1
-            hsa("OffRebound")
+            OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Touches = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Touches + 1
+            WriteGameLogPhrase("OffRebound")
         End If
     End Sub
 #End Region
@@ -219,7 +219,7 @@ Partial Public Class CSimEngine
     ''' Shoots one free throw of a fouled trip, keeps score and plus/minus, and ends the trip when
     ''' FoulShotsLeft reaches 0.
     ''' </summary>
-    Private Sub hre()
+    Private Sub ShootFreeThrow()
         Dim Slot As Short
         Dim Fatigue As Short
         Dim Roll As Short
@@ -229,62 +229,62 @@ Partial Public Class CSimEngine
         Dim HomeBasket As Short
 
         HomeBasket = 0
-        hqk.BallPosition = 14     '14 = FT
+        GameStatus.BallPosition = 14     '14 = FT
         Roll = 0
         ' Base roll 1 to 93 plus a tenth of missing energy, made when the total is at most
         ' Rating_FT. Example: energy 62 gives 38 / 10 = 3.8, stored as 4, so Rating_FT 80 scores
         ' on base rolls up to 76. Storing into a Short rounds halves to even, so 2.5 becomes 2.
         Roll = VB.Int(93 * VB.Rnd) + 1
-        Fatigue = VB.Int(100 - hqe(hqk.Possession, hqk.PlayerWithBall).Rating_CurrentEnergy)
+        Fatigue = VB.Int(100 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_CurrentEnergy)
         Fatigue = Fatigue / 10
         Roll = Roll + Fatigue
         'free throws attempted
-        hqf(hqk.Possession, hqk.PlayerWithBall).FTA = hqf(hqk.Possession, hqk.PlayerWithBall).FTA + 1
+        OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FTA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FTA + 1
 
-        If Roll <= hqe(hqk.Possession, hqk.PlayerWithBall).Rating_FT Then
+        If Roll <= OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_FT Then
             'free throws made
-            hqf(hqk.Possession, hqk.PlayerWithBall).FTM = hqf(hqk.Possession, hqk.PlayerWithBall).FTM + 1
-            hqf(hqk.Possession, hqk.PlayerWithBall).Points = hqf(hqk.Possession, hqk.PlayerWithBall).Points + 1
-            If hqk.Possession = 0 Then
-                hqk.ScoreHome = hqk.ScoreHome + 1
-            ElseIf hqk.Possession = 1 Then
-                hqk.ScoreAway = hqk.ScoreAway + 1
+            OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FTM = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FTM + 1
+            OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Points = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Points + 1
+            If GameStatus.Possession = 0 Then
+                GameStatus.ScoreHome = GameStatus.ScoreHome + 1
+            ElseIf GameStatus.Possession = 1 Then
+                GameStatus.ScoreAway = GameStatus.ScoreAway + 1
             End If
-            hqo(1)
+            RecordPointsScored(1)
             HomeBasket = 1
-            hqk.BasketScored = True
-            hqm.PlayResult = "1 Point"
+            GameStatus.BasketScored = True
+            CurrentPlay.PlayResult = "1 Point"
 
 
         Else
-            hqm.PlayResult = "FT Miss"
-            hqk.BasketScored = False
+            CurrentPlay.PlayResult = "FT Miss"
+            GameStatus.BasketScored = False
         End If
 
         ' A count of 11 means a miss ends the trip at once and a make leaves exactly one more
         ' shot. Any other count drops by one per attempt.
-        If hqm.FoulShotsLeft = 11 Then
-            If hqm.PlayResult = "FT Miss" Then
-                hqm.FoulShotsLeft = 0
-            Else : hqm.FoulShotsLeft = 1
+        If CurrentPlay.FoulShotsLeft = 11 Then
+            If CurrentPlay.PlayResult = "FT Miss" Then
+                CurrentPlay.FoulShotsLeft = 0
+            Else : CurrentPlay.FoulShotsLeft = 1
             End If
-        Else : hqm.FoulShotsLeft = hqm.FoulShotsLeft - 1
+        Else : CurrentPlay.FoulShotsLeft = CurrentPlay.FoulShotsLeft - 1
         End If
 
         TextChoice = VB.Int(3 * VB.Rnd) + 1
-        If hqm.PlayResult = "1 Point" Then
+        If CurrentPlay.PlayResult = "1 Point" Then
             If TextChoice = 1 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " hits the free throw")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " hits the free throw")
             ElseIf TextChoice = 2 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).PlayerName & " drops one in from the line")
-            Else : GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " sinks one from the charity stripe")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).PlayerName & " drops one in from the line")
+            Else : GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " sinks one from the charity stripe")
             End If
         Else
             If TextChoice = 1 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " misses the free throw")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " misses the free throw")
             ElseIf TextChoice = 2 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).PlayerName & " throws up a brick from the line")
-            Else : GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " bounces the free throw off the rim")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).PlayerName & " throws up a brick from the line")
+            Else : GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " bounces the free throw off the rim")
             End If
         End If
 
@@ -293,8 +293,8 @@ Partial Public Class CSimEngine
         If HomeBasket > 0 Then
             ' minutes on the floor - only if something happened
             For X = 1 To 5
-                hqf(hqk.Possession, X).OnFloor = hqf(hqk.Possession, X).OnFloor + HomeBasket
-                hqf(hqk.Defenders, X).OnFloor = hqf(hqk.Defenders, X).OnFloor - HomeBasket
+                OnCourtStats(GameStatus.Possession, X).OnFloor = OnCourtStats(GameStatus.Possession, X).OnFloor + HomeBasket
+                OnCourtStats(GameStatus.Defenders, X).OnFloor = OnCourtStats(GameStatus.Defenders, X).OnFloor - HomeBasket
             Next X
             ' minutes off the floor
             For X = 1 To 12
@@ -303,35 +303,35 @@ Partial Public Class CSimEngine
                 Found = False
                 Slot = 1
                 Do Until Slot > 5
-                    If hqh(hqk.Possession, X).PlayerID = hqe(hqk.Possession, Slot).PlayerID Then Found = True
+                    If GamePlayers(GameStatus.Possession, X).PlayerID = OnCourt(GameStatus.Possession, Slot).PlayerID Then Found = True
                     Slot = Slot + 1
                 Loop
-                If Found = False Then hql(hqk.Possession, X).OffFloor = hql(hqk.Possession, X).OffFloor + HomeBasket
+                If Found = False Then GamePlayerStats(GameStatus.Possession, X).OffFloor = GamePlayerStats(GameStatus.Possession, X).OffFloor + HomeBasket
                 Found = False
                 Slot = 1
                 Do Until Slot > 5
-                    If hqh(hqk.Defenders, X).PlayerID = hqe(hqk.Defenders, Slot).PlayerID Then Found = True
+                    If GamePlayers(GameStatus.Defenders, X).PlayerID = OnCourt(GameStatus.Defenders, Slot).PlayerID Then Found = True
                     Slot = Slot + 1
                 Loop
-                If Found = False Then hql(hqk.Defenders, X).OffFloor = hql(hqk.Defenders, X).OffFloor - HomeBasket
+                If Found = False Then GamePlayerStats(GameStatus.Defenders, X).OffFloor = GamePlayerStats(GameStatus.Defenders, X).OffFloor - HomeBasket
             Next X
         End If
 
         ' On a miss with the last shot, ReboundBallFT hands play to the rebound routine, where FT
         ' Miss with the foul flag set still credits the rebound.
-        If hqm.FoulShotsLeft = 0 Then
+        If CurrentPlay.FoulShotsLeft = 0 Then
             ShootingPlayer = 0
             ShootingTeam = 0
-            If hqk.BasketScored Then
+            If GameStatus.BasketScored Then
                 CheckForSubs()
-                hqk.IsInbounds = False
-                hqs()
-                hqm.PlayFlag = "ContinuePossession"
+                GameStatus.IsInbounds = False
+                EndPossession()
+                CurrentPlay.PlayFlag = "ContinuePossession"
             Else
                 'let rebound ballfunction handle rebound
-                hqk.IsInbounds = True
-                hqk.IsDeadball = False
-                hqm.PlayFlag = "ReboundBallFT"
+                GameStatus.IsInbounds = True
+                GameStatus.IsDeadball = False
+                CurrentPlay.PlayFlag = "ReboundBallFT"
             End If
         End If
 
@@ -344,7 +344,7 @@ Partial Public Class CSimEngine
     ''' Shoots one free throw by the best shooter among the five on the floor, not the player
     ''' holding the ball, then may switch possession.
     ''' </summary>
-    Private Sub hrf()
+    Private Sub ShootTech()
         Dim Fatigue As Short
         Dim BestFT As Short
         Dim Shooter As Short
@@ -353,10 +353,10 @@ Partial Public Class CSimEngine
         Dim HomeBasket As Short
         Dim TextChoice As Short
 
-        hqk.IsDeadball = True
-        hqk.IsInbounds = False
-        hqk.HomeTech = False
-        hqk.VisitorTech = False
+        GameStatus.IsDeadball = True
+        GameStatus.IsInbounds = False
+        GameStatus.HomeTech = False
+        GameStatus.VisitorTech = False
 
         HomeBasket = 0
         'identify best free thrower
@@ -364,68 +364,68 @@ Partial Public Class CSimEngine
         ' Strict greater-than gives ties to the lowest slot, and the ball moves to the shooter as
         ' he is found.
         For X = 1 To 5
-            If hqe(hqk.Possession, X).Rating_FT > BestFT Then
+            If OnCourt(GameStatus.Possession, X).Rating_FT > BestFT Then
                 Shooter = X
-                hqk.PlayerWithBall = Shooter
-                BestFT = hqe(hqk.Possession, X).Rating_FT
+                GameStatus.PlayerWithBall = Shooter
+                BestFT = OnCourt(GameStatus.Possession, X).Rating_FT
             End If
         Next X
-        hqk.BallPosition = 14     '14 = FT
+        GameStatus.BallPosition = 14     '14 = FT
         Roll = VB.Int(100 * VB.Rnd) + 1
         ' Here fatigue is half the missing energy on a 1 to 100 roll. Example: energy 62 gives 38
         ' * 5 / 10 = 19, so Rating_FT 80 scores only on base rolls up to 61.
-        Fatigue = VB.Int(100 - hqe(hqk.Possession, Shooter).Rating_CurrentEnergy) * 5
+        Fatigue = VB.Int(100 - OnCourt(GameStatus.Possession, Shooter).Rating_CurrentEnergy) * 5
         Fatigue = Fatigue / 10
         Roll = Roll + Fatigue
         'free throws attempted
-        hqf(hqk.Possession, Shooter).FTA = hqf(hqk.Possession, Shooter).FTA + 1
+        OnCourtStats(GameStatus.Possession, Shooter).FTA = OnCourtStats(GameStatus.Possession, Shooter).FTA + 1
         TextChoice = VB.Int(3 * VB.Rnd) + 1
-        If Roll <= hqe(hqk.Possession, hqk.PlayerWithBall).Rating_FT Then
+        If Roll <= OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_FT Then
             'free throws made
-            hqf(hqk.Possession, Shooter).FTM = hqf(hqk.Possession, Shooter).FTM + 1
-            hqf(hqk.Possession, Shooter).Points = hqf(hqk.Possession, Shooter).Points + 1
-            If hqk.Possession = 0 Then
-                hqk.ScoreHome = hqk.ScoreHome + 1
-            ElseIf hqk.Possession = 1 Then
-                hqk.ScoreAway = hqk.ScoreAway + 1
+            OnCourtStats(GameStatus.Possession, Shooter).FTM = OnCourtStats(GameStatus.Possession, Shooter).FTM + 1
+            OnCourtStats(GameStatus.Possession, Shooter).Points = OnCourtStats(GameStatus.Possession, Shooter).Points + 1
+            If GameStatus.Possession = 0 Then
+                GameStatus.ScoreHome = GameStatus.ScoreHome + 1
+            ElseIf GameStatus.Possession = 1 Then
+                GameStatus.ScoreAway = GameStatus.ScoreAway + 1
             End If
-            hqo(1)
+            RecordPointsScored(1)
             HomeBasket = 1
             If TextChoice = 1 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " hits the free throw")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " hits the free throw")
             ElseIf TextChoice = 2 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).PlayerName & " drops one in from the line")
-            Else : GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " sinks one from the charity stripe")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).PlayerName & " drops one in from the line")
+            Else : GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " sinks one from the charity stripe")
             End If
         Else
             If TextChoice = 1 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " misses the free throw")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " misses the free throw")
             ElseIf TextChoice = 2 Then
-                GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).PlayerName & " throws up a brick from the line")
-            Else : GameLog.WriteLine(hqe(hqk.Possession, hqk.PlayerWithBall).LastName & " bounces the free throw off the rim")
+                GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).PlayerName & " throws up a brick from the line")
+            Else : GameLog.WriteLine(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).LastName & " bounces the free throw off the rim")
             End If
         End If
 
         ' Possession passes to hpa only on the call that brings hpf to exactly 0, so hpf must be
         ' at least 1 on entry.
-        hpf = hpf - 1
-        If hpf = 0 Then
-            hqk.Possession = hpa  'changes possession
-            If hqk.Possession = 0 Then
-                hqk.Defenders = 1
-            Else : hqk.Defenders = 0
+        TechShots = TechShots - 1
+        If TechShots = 0 Then
+            GameStatus.Possession = SavedPossession  'changes possession
+            If GameStatus.Possession = 0 Then
+                GameStatus.Defenders = 1
+            Else : GameStatus.Defenders = 0
             End If
-            hpa = 0
+            SavedPossession = 0
             CheckForSubs()
             ' Remaining foul shots chain straight into another sequence for the new possession;
             ' otherwise it inbounds from spot 1.
-            If hqm.FoulShotsLeft > 0 Then
-                hqm.PlayFlag = "ShootFreeThrow"
+            If CurrentPlay.FoulShotsLeft > 0 Then
+                CurrentPlay.PlayFlag = "ShootFreeThrow"
             Else
-                hqk.IsInbounds = False
-                hqk.BallPosition = 1
-                hqk.IsNewPossession = True
-                hqm.PlayFlag = "ContinuePossession"
+                GameStatus.IsInbounds = False
+                GameStatus.BallPosition = 1
+                GameStatus.IsNewPossession = True
+                CurrentPlay.PlayFlag = "ContinuePossession"
             End If
         End If
     End Sub
@@ -434,7 +434,7 @@ Partial Public Class CSimEngine
     ''' <summary>
     ''' Places both sides for a fast-break shot, with the ball handler at the basket.
     ''' </summary>
-    Private Sub hrg()
+    Private Sub PassStealFastBreak()
         'fast break basket
         Dim W As Short
         Dim Slot As Short
@@ -445,26 +445,26 @@ Partial Public Class CSimEngine
         Dim DefSpots(5) As Short
         Dim Taken(5) As Boolean
 
-        hqk.PotentialAssistBy = 0
+        GameStatus.PotentialAssistBy = 0
         ' C3AA1 is the defender slot set at the basket. Set 6 keeps the last defender whose
         ' DefendedBy is the handler. Set 6 without a match, or a set above 10, leaves the value
         ' from an earlier call. Only zero falls back to slot 1.
-        If hqm.DefenseSet <= 5 Then
-            C3AA1 = 0
+        If CurrentPlay.DefenseSet <= 5 Then
+            FastBreakDefender = 0
             For W = 1 To 16
-                If hqk.OffenseLocation(W) > 0 AndAlso C3AA1 = 0 Then C3AA1 = hqk.OffenseLocation(W)
+                If GameStatus.OffenseLocation(W) > 0 AndAlso FastBreakDefender = 0 Then FastBreakDefender = GameStatus.OffenseLocation(W)
             Next W
-        ElseIf hqm.DefenseSet = 6 Then
+        ElseIf CurrentPlay.DefenseSet = 6 Then
             For W = 1 To 5
-                If hqe(hqk.Defenders, W).DefendedBy = hqk.PlayerWithBall Then C3AA1 = W
+                If OnCourt(GameStatus.Defenders, W).DefendedBy = GameStatus.PlayerWithBall Then FastBreakDefender = W
             Next W
-        ElseIf hqm.DefenseSet <= 9 Then
+        ElseIf CurrentPlay.DefenseSet <= 9 Then
             'full court press
-            C3AA1 = 3
-        ElseIf hqm.DefenseSet = 10 Then 'triangle and two
-            C3AA1 = 1
+            FastBreakDefender = 3
+        ElseIf CurrentPlay.DefenseSet = 10 Then 'triangle and two
+            FastBreakDefender = 1
         End If
-        If C3AA1 = 0 Then C3AA1 = 1
+        If FastBreakDefender = 0 Then FastBreakDefender = 1
         For Slot = 1 To 4
             OffSpots(Slot) = 0
             DefSpots(Slot) = 0
@@ -475,7 +475,7 @@ Partial Public Class CSimEngine
         Next Slot
 
         'determine locations to fill
-        If hqm.DefenseSet <= 6 Then
+        If CurrentPlay.DefenseSet <= 6 Then
             ' This reads the current spots, so it must run before they are wiped below. Defensive
             ' slots come from the numbers in OffenseLocation, skipping C3AA1. Offensive slots come
             ' from DefenseLocation, skipping the handler, with Taken keeping each once. Spot 16 is
@@ -483,49 +483,49 @@ Partial Public Class CSimEngine
             For Team = 0 To 1
                 Count = 0
                 For Spot = 1 To 15
-                    If hqk.Defenders = Team Then
-                        If hqk.OffenseLocation(Spot) > 0 And hqk.OffenseLocation(Spot) <> C3AA1 Then
+                    If GameStatus.Defenders = Team Then
+                        If GameStatus.OffenseLocation(Spot) > 0 And GameStatus.OffenseLocation(Spot) <> FastBreakDefender Then
                             Count = Count + 1
-                            DefSpots(Count) = hqk.OffenseLocation(Spot)
+                            DefSpots(Count) = GameStatus.OffenseLocation(Spot)
                         End If
                     Else
-                        If hqk.DefenseLocation(Spot) > 0 And hqk.DefenseLocation(Spot) <> hqk.PlayerWithBall Then
-                            If Taken(hqk.DefenseLocation(Spot)) = False Then
-                                Taken(hqk.DefenseLocation(Spot)) = True
+                        If GameStatus.DefenseLocation(Spot) > 0 And GameStatus.DefenseLocation(Spot) <> GameStatus.PlayerWithBall Then
+                            If Taken(GameStatus.DefenseLocation(Spot)) = False Then
+                                Taken(GameStatus.DefenseLocation(Spot)) = True
                                 Count = Count + 1
-                                OffSpots(Count) = hqk.DefenseLocation(Spot)
+                                OffSpots(Count) = GameStatus.DefenseLocation(Spot)
                             End If
                         End If
                     End If
 
                 Next Spot
             Next Team
-        ElseIf hqm.DefenseSet = 7 Then 'Rebound Positions
+        ElseIf CurrentPlay.DefenseSet = 7 Then 'Rebound Positions
             ' Only the listed ball handlers get a preset here and in the sets below. Any other
             ' handler leaves OffSpots at zero, so those spots stay empty.
-            If hqk.PlayerWithBall = 1 Then
+            If GameStatus.PlayerWithBall = 1 Then
                 OffSpots(1) = 4 : OffSpots(2) = 2 : OffSpots(3) = 3 : OffSpots(4) = 5
-            ElseIf hqk.PlayerWithBall = 2 Then
+            ElseIf GameStatus.PlayerWithBall = 2 Then
                 OffSpots(1) = 4 : OffSpots(2) = 1 : OffSpots(3) = 3 : OffSpots(4) = 5
-            ElseIf hqk.PlayerWithBall = 3 Then
+            ElseIf GameStatus.PlayerWithBall = 3 Then
                 OffSpots(1) = 4 : OffSpots(2) = 2 : OffSpots(3) = 1 : OffSpots(4) = 5
             End If
             DefSpots(1) = 2 : DefSpots(2) = 1 : DefSpots(3) = 4 : DefSpots(4) = 5
-        ElseIf hqm.DefenseSet <= 9 Then 'full court press
-            If hqk.PlayerWithBall = 2 Then
+        ElseIf CurrentPlay.DefenseSet <= 9 Then 'full court press
+            If GameStatus.PlayerWithBall = 2 Then
                 OffSpots(1) = 1 : OffSpots(2) = 3 : OffSpots(3) = 4 : OffSpots(4) = 5
-            ElseIf hqk.PlayerWithBall = 3 Then
+            ElseIf GameStatus.PlayerWithBall = 3 Then
                 OffSpots(1) = 1 : OffSpots(2) = 5 : OffSpots(3) = 2 : OffSpots(4) = 4
-            ElseIf hqk.PlayerWithBall = 4 Then
+            ElseIf GameStatus.PlayerWithBall = 4 Then
                 OffSpots(1) = 1 : OffSpots(2) = 3 : OffSpots(3) = 2 : OffSpots(4) = 5
-            ElseIf hqk.PlayerWithBall = 5 Then
+            ElseIf GameStatus.PlayerWithBall = 5 Then
                 OffSpots(1) = 1 : OffSpots(2) = 3 : OffSpots(3) = 2 : OffSpots(4) = 4
             End If
             DefSpots(1) = 2 : DefSpots(2) = 1 : DefSpots(3) = 4 : DefSpots(4) = 5
-        ElseIf hqm.DefenseSet = 10 Then 'triangle and 2
-            If hqk.PlayerWithBall = 1 Then
+        ElseIf CurrentPlay.DefenseSet = 10 Then 'triangle and 2
+            If GameStatus.PlayerWithBall = 1 Then
                 OffSpots(1) = 2 : OffSpots(2) = 3 : OffSpots(3) = 4 : OffSpots(4) = 5
-            ElseIf hqk.PlayerWithBall = 2 Then
+            ElseIf GameStatus.PlayerWithBall = 2 Then
                 OffSpots(1) = 1 : OffSpots(2) = 4 : OffSpots(3) = 3 : OffSpots(4) = 5
             End If
             DefSpots(1) = 2 : DefSpots(2) = 4 : DefSpots(3) = 3 : DefSpots(4) = 5
@@ -534,25 +534,25 @@ Partial Public Class CSimEngine
         ' This clears all three arrays, so DefenseLocation2 stays empty after the break.
         For W = 1 To 16
             'wipe all old positions
-            hqk.OffenseLocation(W) = 0
-            hqk.DefenseLocation(W) = 0
-            hqk.DefenseLocation2(W) = 0
+            GameStatus.OffenseLocation(W) = 0
+            GameStatus.DefenseLocation(W) = 0
+            GameStatus.DefenseLocation2(W) = 0
         Next W
 
-        hqk.BallPosition = 16     '16 = basket
+        GameStatus.BallPosition = 16     '16 = basket
         ' The handler and C3AA1 meet at the basket. The other four of each side fill spots 15, 6,
         ' 11 and 1 in that order, and a zero leaves a spot empty.
-        hqk.OffenseLocation(16) = hqk.PlayerWithBall
-        hqk.DefenseLocation(16) = C3AA1
-        hqk.OffenseLocation(15) = OffSpots(1)
-        hqk.OffenseLocation(6) = OffSpots(2)
-        hqk.OffenseLocation(11) = OffSpots(3)
-        hqk.OffenseLocation(1) = OffSpots(4)
-        hqk.DefenseLocation(15) = DefSpots(1)
-        hqk.DefenseLocation(6) = DefSpots(2)
-        hqk.DefenseLocation(11) = DefSpots(3)
-        hqk.DefenseLocation(1) = DefSpots(4)
-        hqm.PlayFlag = "FastBreakShot"
+        GameStatus.OffenseLocation(16) = GameStatus.PlayerWithBall
+        GameStatus.DefenseLocation(16) = FastBreakDefender
+        GameStatus.OffenseLocation(15) = OffSpots(1)
+        GameStatus.OffenseLocation(6) = OffSpots(2)
+        GameStatus.OffenseLocation(11) = OffSpots(3)
+        GameStatus.OffenseLocation(1) = OffSpots(4)
+        GameStatus.DefenseLocation(15) = DefSpots(1)
+        GameStatus.DefenseLocation(6) = DefSpots(2)
+        GameStatus.DefenseLocation(11) = DefSpots(3)
+        GameStatus.DefenseLocation(1) = DefSpots(4)
+        CurrentPlay.PlayFlag = "FastBreakShot"
     End Sub
 
 

@@ -8,21 +8,12 @@ Imports System.Data.OleDb
 Imports System.Windows.Forms
 
 Partial Public Class CSimEngine
-	Private LastDefender As Short
-	Private BallDefender As Short
-	Private FloorPlayers As PlayerRating(,)
-	Private FloorStats As PlayerStat(,)
-	Private TeamTotals As TeamStat()
-	Private RosterPlayers As PlayerRating(,)
-	Private CurrentGame As GameStatus
-	Private RosterStats As PlayerStat(,)
-	Private CurrentPlay As PlayStatus
 
 	''' <summary>
 	''' Resolves a fast-break finish. The clock runs first, then an offensive foul is checked, then
 	''' a defensive foul, then a make, miss or block. The result sets PlayFlag for the next step.
 	''' </summary>
-	Private Sub FastBreakFoulShot()
+	Private Sub FastBreakShot()
 		Dim IsOnFloor As Boolean
 		Dim BlockChance, BlockRoll, Counter, i, PointsScoredThisPlay, Secs, k, FoulRoll As Short
 		'UPGRADE_NOTE: ShotType was upgraded to ShotType_Renamed. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="A9E4979A-37FA-4718-9994-97DD76ED70A7"'
@@ -34,18 +25,18 @@ Partial Public Class CSimEngine
 		FoulRoll = Int(Rnd() * 10) + 1
 		' FoulRoll is 1 to 10, so 5 or more gives a 6 in 10 chance of checking for an offensive
 		' foul. When BallDefender is above 1 the check always runs.
-		If FoulRoll >= 5 Or BallDefender > 1 Then
-			CurrentGame.FoulOnPlay = CheckForOffFoul()
+		If FoulRoll >= 5 Or FastBreakDefender > 1 Then
+			GameStatus.FoulOnPlay = CheckForOffFoul()
 		Else
-			CurrentGame.FoulOnPlay = False
+			GameStatus.FoulOnPlay = False
 		End If
 
 		PointsScoredThisPlay = 0
-		If CurrentGame.FoulOnPlay = True Then
+		If GameStatus.FoulOnPlay = True Then
 			' HandleCharge sees FoulOnPlay already True, so it takes its charge branch and credits
 			' LastDefender, not BallDefender.
 			HandleCharge()
-			ScoreChanges()
+			EndPossession()
 			CheckForSubs()
 			CurrentPlay.PlayFlag = "ContinuePossession"
 		Else
@@ -53,37 +44,37 @@ Partial Public Class CSimEngine
 			' Rating_DrawFoul works as a percent chance against a 1 to 100 roll. A defender with 5
 			' or more fouls in RosterStats cannot be called here, and the new foul is added to
 			' FloorStats.
-			If Counter <= FloorPlayers(CurrentGame.Possession, CurrentGame.PlayerWithBall).Rating_DrawFoul And RosterStats(CurrentGame.Defenders, BallDefender).Fouls < 5 Then
-				CurrentGame.FoulOnPlay = True
-				HandleFoulOnPlay()
-				CurrentGame.IsDeadball = True
-				CurrentGame.IsInbounds = False
-				CurrentGame.IsTimeout = False
-				CurrentGame.IsNewPossession = True
+			If Counter <= OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_DrawFoul And GamePlayerStats(GameStatus.Defenders, FastBreakDefender).Fouls < 5 Then
+				GameStatus.FoulOnPlay = True
+				HandleCharge()
+				GameStatus.IsDeadball = True
+				GameStatus.IsInbounds = False
+				GameStatus.IsTimeout = False
+				GameStatus.IsNewPossession = True
 				CurrentPlay.NewPlayStarted = True
-				FloorStats(CurrentGame.Defenders, BallDefender).Fouls = FloorStats(CurrentGame.Defenders, BallDefender).Fouls + 1
+				OnCourtStats(GameStatus.Defenders, FastBreakDefender).Fouls = OnCourtStats(GameStatus.Defenders, FastBreakDefender).Fouls + 1
 
-				If CurrentGame.Defenders = 0 Then
-					CurrentGame.TeamFoulsHome = CurrentGame.TeamFoulsHome + 1
+				If GameStatus.Defenders = 0 Then
+					GameStatus.TeamFoulsHome = GameStatus.TeamFoulsHome + 1
 					' Team fouls stop at 10. A home-defense foul puts the away side in the bonus
 					' once the count reaches 7.
-					If CurrentGame.TeamFoulsHome > 10 Then
-						CurrentGame.TeamFoulsHome = 10
+					If GameStatus.TeamFoulsHome > 10 Then
+						GameStatus.TeamFoulsHome = 10
 					End If
-					If CurrentGame.TeamFoulsHome >= 7 Then
-						CurrentGame.BonusAway = True
-						ShootingPlayer = CurrentGame.PlayerWithBall
-						ShootingTeam = CurrentGame.Possession
+					If GameStatus.TeamFoulsHome >= 7 Then
+						GameStatus.BonusAway = True
+						ShootingPlayer = GameStatus.PlayerWithBall
+						ShootingTeam = GameStatus.Possession
 					End If
 				Else
-					CurrentGame.TeamFoulsAway = CurrentGame.TeamFoulsAway + 1
-					If CurrentGame.TeamFoulsAway > 10 Then
-						CurrentGame.TeamFoulsAway = 10
+					GameStatus.TeamFoulsAway = GameStatus.TeamFoulsAway + 1
+					If GameStatus.TeamFoulsAway > 10 Then
+						GameStatus.TeamFoulsAway = 10
 					End If
-					If CurrentGame.TeamFoulsAway >= 7 Then
-						CurrentGame.BonusHome = True
-						ShootingPlayer = CurrentGame.PlayerWithBall
-						ShootingTeam = CurrentGame.Possession
+					If GameStatus.TeamFoulsAway >= 7 Then
+						GameStatus.BonusHome = True
+						ShootingPlayer = GameStatus.PlayerWithBall
+						ShootingTeam = GameStatus.Possession
 					End If
 				End If
 
@@ -91,38 +82,38 @@ Partial Public Class CSimEngine
 				' A fouled shooter scores anyway on 25 of 100 rolls, which leads to a single free
 				' throw below.
 				If Counter <= 25 Then
-					CurrentGame.BasketScored = True
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGM = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGM + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIM = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIM + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Points = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Points + 2
-					If CurrentGame.Possession = 0 Then
-						CurrentGame.ScoreHome = CurrentGame.ScoreHome + 2
+					GameStatus.BasketScored = True
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGM = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGM + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIM = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIM + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Points = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Points + 2
+					If GameStatus.Possession = 0 Then
+						GameStatus.ScoreHome = GameStatus.ScoreHome + 2
 					Else
-						CurrentGame.ScoreAway = CurrentGame.ScoreAway + 2
+						GameStatus.ScoreAway = GameStatus.ScoreAway + 2
 					End If
-					TeamTotals(CurrentGame.Possession).FastBreakPoints = TeamTotals(CurrentGame.Possession).FastBreakPoints + 2
+					GameTeams(GameStatus.Possession).FastBreakPoints = GameTeams(GameStatus.Possession).FastBreakPoints + 2
 					RecordPointsScored(2)
 					ShotType_Renamed = "FBMake"
 					PointsScoredThisPlay = 2
 				Else
 					'layup missed
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA + 1
-					CurrentGame.BasketScored = False
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA + 1
+					GameStatus.BasketScored = False
 					' On a fouled miss IsInbounds stays False because free throws follow, not a
 					' rebound.
-					CurrentGame.IsInbounds = False
+					GameStatus.IsInbounds = False
 					ShotType_Renamed = "FBMiss"
 				End If
 			Else
-				CurrentGame.FoulOnPlay = False
+				GameStatus.FoulOnPlay = False
 				Counter = Int(100 * Rnd()) + 1
 				' Block percent is 30 percent of the rating above 30. For example, Rating_Block 80
 				' gives Int(50 * 0.3) = 15, a 15 in 100 chance. Ratings of 33 or less give 0 or
 				' less, so those defenders never block.
-				BlockChance = Int((FloorPlayers(CurrentGame.Defenders, BallDefender).Rating_Block - 30) * 0.3)
+				BlockChance = Int((OnCourt(GameStatus.Defenders, FastBreakDefender).Rating_Block - 30) * 0.3)
 				BlockRoll = Int(Rnd() * 100) + 1
 				If BlockRoll <= BlockChance Then
 					' Pushing Counter past 100 forces the blocked branch, whatever the make roll
@@ -133,47 +124,47 @@ Partial Public Class CSimEngine
 				' With no block, an unfouled fast-break layup goes in on 95 of 100 rolls.
 				If Counter <= 95 Then
 					'if basket made
-					CurrentGame.BasketScored = True
-					CurrentGame.IsInbounds = False
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGM = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGM + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIM = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIM + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Points = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Points + 2
-					If CurrentGame.Possession = 0 Then
-						CurrentGame.ScoreHome = CurrentGame.ScoreHome + 2
+					GameStatus.BasketScored = True
+					GameStatus.IsInbounds = False
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGM = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGM + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIM = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIM + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Points = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Points + 2
+					If GameStatus.Possession = 0 Then
+						GameStatus.ScoreHome = GameStatus.ScoreHome + 2
 					Else
-						CurrentGame.ScoreAway = CurrentGame.ScoreAway + 2
+						GameStatus.ScoreAway = GameStatus.ScoreAway + 2
 					End If
-					TeamTotals(CurrentGame.Possession).FastBreakPoints = TeamTotals(CurrentGame.Possession).FastBreakPoints + 2
+					GameTeams(GameStatus.Possession).FastBreakPoints = GameTeams(GameStatus.Possession).FastBreakPoints + 2
 					RecordPointsScored(2)
 					ShotType_Renamed = "FBMake"
 					PointsScoredThisPlay = 2
 				ElseIf Counter <= 100 Then
 					'layup missed
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA + 1
-					CurrentGame.BasketScored = False
-					CurrentGame.IsInbounds = True
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA + 1
+					GameStatus.BasketScored = False
+					GameStatus.IsInbounds = True
 					ShotType_Renamed = "FBMiss"
 				Else
 					'layup blocked
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGA + 1
-					FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).FGIA + 1
-					FloorStats(CurrentGame.Defenders, BallDefender).Blocks = FloorStats(CurrentGame.Defenders, BallDefender).Blocks + 1
-					CurrentGame.BasketScored = False
-					CurrentGame.IsInbounds = True
-					LastDefender = BallDefender
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA + 1
+					OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGIA + 1
+					OnCourtStats(GameStatus.Defenders, FastBreakDefender).Blocks = OnCourtStats(GameStatus.Defenders, FastBreakDefender).Blocks + 1
+					GameStatus.BasketScored = False
+					GameStatus.IsInbounds = True
+					HelpNeeded = FastBreakDefender
 					ShotType_Renamed = "Blocked"
 				End If
 			End If
 
 			' PotentialAssistBy is non-zero only when FastBreakShot made a pass. The passer gets
 			' an assist on any make, including one that was fouled.
-			If CurrentGame.PotentialAssistBy > 0 Then
+			If GameStatus.PotentialAssistBy > 0 Then
 
-				If CurrentGame.BasketScored = True Then
-					FloorStats(CurrentGame.Possession, CurrentGame.PotentialAssistBy).Assists = FloorStats(CurrentGame.Possession, CurrentGame.PotentialAssistBy).Assists + 1
+				If GameStatus.BasketScored = True Then
+					OnCourtStats(GameStatus.Possession, GameStatus.PotentialAssistBy).Assists = OnCourtStats(GameStatus.Possession, GameStatus.PotentialAssistBy).Assists + 1
 				End If
 
 				' A blocked shot keeps the "Blocked" text even after a pass.
@@ -185,14 +176,14 @@ Partial Public Class CSimEngine
 
 			End If
 
-			DisplayPlayToScreen(ShotType_Renamed)
+			WriteGameLogPhrase(ShotType_Renamed)
 
 			' Plus/minus update. All five on the floor for the scoring side gain the points, and
 			' all five defenders lose them.
 			If PointsScoredThisPlay > 0 Then
 				For i = 1 To 5
-					FloorStats(CurrentGame.Possession, i).OnFloor = FloorStats(CurrentGame.Possession, i).OnFloor + PointsScoredThisPlay
-					FloorStats(CurrentGame.Defenders, i).OnFloor = FloorStats(CurrentGame.Defenders, i).OnFloor - PointsScoredThisPlay
+					OnCourtStats(GameStatus.Possession, i).OnFloor = OnCourtStats(GameStatus.Possession, i).OnFloor + PointsScoredThisPlay
+					OnCourtStats(GameStatus.Defenders, i).OnFloor = OnCourtStats(GameStatus.Defenders, i).OnFloor - PointsScoredThisPlay
 				Next i
 
 				' Every roster spot from 1 to 12 is checked by PlayerID against the five on the
@@ -200,37 +191,37 @@ Partial Public Class CSimEngine
 				For i = 1 To 12
 					IsOnFloor = False
 					For k = 1 To 5
-						If RosterPlayers(CurrentGame.Possession, i).PlayerID = FloorPlayers(CurrentGame.Possession, k).PlayerID Then
+						If GamePlayers(GameStatus.Possession, i).PlayerID = OnCourt(GameStatus.Possession, k).PlayerID Then
 							IsOnFloor = True
 						End If
 					Next k
 					If IsOnFloor = False Then
-						RosterStats(CurrentGame.Possession, i).OffFloor = RosterStats(CurrentGame.Possession, i).OffFloor + PointsScoredThisPlay
+						GamePlayerStats(GameStatus.Possession, i).OffFloor = GamePlayerStats(GameStatus.Possession, i).OffFloor + PointsScoredThisPlay
 					End If
 
 					IsOnFloor = False
 					For k = 1 To 5
-						If RosterPlayers(CurrentGame.Defenders, i).PlayerID = FloorPlayers(CurrentGame.Defenders, k).PlayerID Then
+						If GamePlayers(GameStatus.Defenders, i).PlayerID = OnCourt(GameStatus.Defenders, k).PlayerID Then
 							IsOnFloor = True
 						End If
 					Next k
 					If IsOnFloor = False Then
-						RosterStats(CurrentGame.Defenders, i).OffFloor = RosterStats(CurrentGame.Defenders, i).OffFloor - PointsScoredThisPlay
+						GamePlayerStats(GameStatus.Defenders, i).OffFloor = GamePlayerStats(GameStatus.Defenders, i).OffFloor - PointsScoredThisPlay
 					End If
 				Next i
 			End If
 
 			' A clean miss goes to a rebound. A foul goes to the line: one shot if the basket
 			' counted, two if it did not. A clean make keeps play going.
-			If CurrentGame.BasketScored = False And CurrentGame.FoulOnPlay = False Then
+			If GameStatus.BasketScored = False And GameStatus.FoulOnPlay = False Then
 				CurrentPlay.PlayFlag = "ReboundBall"
 
-			ElseIf CurrentGame.FoulOnPlay = True Then
+			ElseIf GameStatus.FoulOnPlay = True Then
 
-				ShootingPlayer = CurrentGame.PlayerWithBall
-				ShootingTeam = CurrentGame.Possession
+				ShootingPlayer = GameStatus.PlayerWithBall
+				ShootingTeam = GameStatus.Possession
 				CheckForSubs()
-				If CurrentGame.BasketScored = True Then
+				If GameStatus.BasketScored = True Then
 					CurrentPlay.IsShootingFoul = True
 					CurrentPlay.FoulShotsLeft = 1
 					CurrentPlay.PlayFlag = "ShootFreeThrow"
@@ -241,7 +232,7 @@ Partial Public Class CSimEngine
 				End If
 			Else
 				CurrentPlay.PlayResult = "2 Points"
-				ScoreChanges()
+				EndPossession()
 				CurrentPlay.PlayFlag = "ContinuePossession"
 			End If
 		End If
@@ -251,37 +242,37 @@ Partial Public Class CSimEngine
 	''' Sets up a fast-break shot. It picks the defender at the basket, may pass to a teammate, and
 	''' redraws both sides' court spots with the ball at spot 16.
 	''' </summary>
-	Private Sub FastBreakShot()
+	Private Sub FastBreak()
 		Dim valid As Boolean
 		Dim UsedPositions(5) As Boolean
 		Dim Swap, Counter, i, ValHolder, G As Short
 		Dim NewPositions_Renamed(4) As Short
 		Dim NewDefensePositions_Renamed(4) As Short
 
-		CurrentGame.PotentialAssistBy = 0
-		BallDefender = 0
+		GameStatus.PotentialAssistBy = 0
+		FastBreakDefender = 0
 
 		'First determine who is defending under the basket
 		If CurrentPlay.DefenseSet <= 6 Then
 			For i = 1 To 16
-				If CurrentGame.OffenseLocation(i) > 0 AndAlso BallDefender = 0 Then
-					BallDefender = CurrentGame.OffenseLocation(i)
+				If GameStatus.OffenseLocation(i) > 0 AndAlso FastBreakDefender = 0 Then
+					FastBreakDefender = GameStatus.OffenseLocation(i)
 				End If
 			Next i
-			If BallDefender = 0 Then
-				BallDefender = 1
+			If FastBreakDefender = 0 Then
+				FastBreakDefender = 1
 			End If
 		ElseIf CurrentPlay.DefenseSet = 7 Or CurrentPlay.DefenseSet = 9 Or CurrentPlay.DefenseSet = 10 Then
-			BallDefender = 5
+			FastBreakDefender = 5
 		ElseIf CurrentPlay.DefenseSet = 8 Then
-			If CurrentGame.PlayerWithBall = 1 Then
-				BallDefender = 4
+			If GameStatus.PlayerWithBall = 1 Then
+				FastBreakDefender = 4
 			Else
-				BallDefender = 5
+				FastBreakDefender = 5
 			End If
 		End If
 
-		CurrentGame.BallPosition = 16
+		GameStatus.BallPosition = 16
 		CurrentPlay.PlayFlag = "FastBreakShot"
 		Counter = Int(100 * Rnd()) + 1
 		'Don't allow for passing in the fullcourt trapping defenseset
@@ -297,7 +288,7 @@ Partial Public Class CSimEngine
 				' this loop always ends.
 				While valid = False
 					ValHolder = Int(5 * Rnd()) + 1
-					If ValHolder <> CurrentGame.PlayerWithBall Then valid = True
+					If ValHolder <> GameStatus.PlayerWithBall Then valid = True
 				End While
 
 			ElseIf CurrentPlay.DefenseSet <= 9 Then    'New Half Court Trap Defenses
@@ -312,9 +303,9 @@ Partial Public Class CSimEngine
 
 			' The passer is stored so the shot can credit an assist or turn a pass into a
 			' turnover.
-			CurrentGame.PotentialAssistBy = CurrentGame.PlayerWithBall
-			CurrentGame.PlayerWithBall = ValHolder
-			FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Touches = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Touches + 1
+			GameStatus.PotentialAssistBy = GameStatus.PlayerWithBall
+			GameStatus.PlayerWithBall = ValHolder
+			OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Touches = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Touches + 1
 
 		End If
 
@@ -336,42 +327,42 @@ Partial Public Class CSimEngine
 				For G = 1 To 15
 					' Across i = 0 and 1, one pass fills the defense and the other fills the
 					' offense. Swap restarts at 0 for each.
-					If CurrentGame.Defenders = i Then
-						If CurrentGame.OffenseLocation(G) > 0 And CurrentGame.OffenseLocation(G) <> BallDefender Then
-							If UsedPositions(CurrentGame.OffenseLocation(G)) = False Then
-								UsedPositions(CurrentGame.OffenseLocation(G)) = True
+					If GameStatus.Defenders = i Then
+						If GameStatus.OffenseLocation(G) > 0 And GameStatus.OffenseLocation(G) <> FastBreakDefender Then
+							If UsedPositions(GameStatus.OffenseLocation(G)) = False Then
+								UsedPositions(GameStatus.OffenseLocation(G)) = True
 								Swap = Swap + 1
-								NewDefensePositions_Renamed(Swap) = CurrentGame.OffenseLocation(G)
+								NewDefensePositions_Renamed(Swap) = GameStatus.OffenseLocation(G)
 							End If
 						End If
 					Else
-						If CurrentGame.DefenseLocation(G) > 0 And CurrentGame.DefenseLocation(G) <> CurrentGame.PlayerWithBall Then
-							If UsedPositions(CurrentGame.DefenseLocation(G)) = False Then
-								UsedPositions(CurrentGame.DefenseLocation(G)) = True
+						If GameStatus.DefenseLocation(G) > 0 And GameStatus.DefenseLocation(G) <> GameStatus.PlayerWithBall Then
+							If UsedPositions(GameStatus.DefenseLocation(G)) = False Then
+								UsedPositions(GameStatus.DefenseLocation(G)) = True
 								Swap = Swap + 1
-								NewPositions_Renamed(Swap) = CurrentGame.DefenseLocation(G)
+								NewPositions_Renamed(Swap) = GameStatus.DefenseLocation(G)
 							End If
 						End If
 					End If
 				Next G
 			Next i
 		ElseIf CurrentPlay.DefenseSet = 7 Then
-			If CurrentGame.PlayerWithBall = 1 Then
+			If GameStatus.PlayerWithBall = 1 Then
 				NewPositions_Renamed(1) = 5
 				NewPositions_Renamed(2) = 4
 				NewPositions_Renamed(3) = 2
 				NewPositions_Renamed(4) = 3
-			ElseIf CurrentGame.PlayerWithBall = 2 Then
+			ElseIf GameStatus.PlayerWithBall = 2 Then
 				NewPositions_Renamed(1) = 5
 				NewPositions_Renamed(2) = 4
 				NewPositions_Renamed(3) = 1
 				NewPositions_Renamed(4) = 3
-			ElseIf CurrentGame.PlayerWithBall = 4 Then
+			ElseIf GameStatus.PlayerWithBall = 4 Then
 				NewPositions_Renamed(1) = 5
 				NewPositions_Renamed(2) = 1
 				NewPositions_Renamed(3) = 2
 				NewPositions_Renamed(4) = 3
-			ElseIf CurrentGame.PlayerWithBall = 5 Then
+			ElseIf GameStatus.PlayerWithBall = 5 Then
 				NewPositions_Renamed(1) = 4
 				NewPositions_Renamed(2) = 1
 				NewPositions_Renamed(3) = 2
@@ -384,29 +375,29 @@ Partial Public Class CSimEngine
 			NewDefensePositions_Renamed(4) = 4
 
 		ElseIf CurrentPlay.DefenseSet <= 9 Then     ' New Half Court Trap Defense
-			If CurrentGame.PlayerWithBall = 1 Then
+			If GameStatus.PlayerWithBall = 1 Then
 				NewPositions_Renamed(1) = 5
 				NewPositions_Renamed(2) = 4
 				NewPositions_Renamed(3) = 2
 				NewPositions_Renamed(4) = 3
-			ElseIf CurrentGame.PlayerWithBall = 2 Then
+			ElseIf GameStatus.PlayerWithBall = 2 Then
 				NewPositions_Renamed(1) = 5
 				NewPositions_Renamed(2) = 4
 				NewPositions_Renamed(3) = 1
 				NewPositions_Renamed(4) = 3
-			ElseIf CurrentGame.PlayerWithBall = 4 Then
+			ElseIf GameStatus.PlayerWithBall = 4 Then
 				NewPositions_Renamed(1) = 5
 				NewPositions_Renamed(2) = 1
 				NewPositions_Renamed(3) = 2
 				NewPositions_Renamed(4) = 3
-			ElseIf CurrentGame.PlayerWithBall = 5 Then
+			ElseIf GameStatus.PlayerWithBall = 5 Then
 				NewPositions_Renamed(1) = 4
 				NewPositions_Renamed(2) = 1
 				NewPositions_Renamed(3) = 2
 				NewPositions_Renamed(4) = 3
 			End If
 
-			If BallDefender = 4 Then
+			If FastBreakDefender = 4 Then
 				NewDefensePositions_Renamed(1) = 5
 			Else
 				NewDefensePositions_Renamed(1) = 4
@@ -416,18 +407,18 @@ Partial Public Class CSimEngine
 			NewDefensePositions_Renamed(4) = 1
 
 		ElseIf CurrentPlay.DefenseSet = 10 Then ' New Full Court Trap Defense
-			If CurrentGame.PlayerWithBall = 3 Then
+			If GameStatus.PlayerWithBall = 3 Then
 				NewPositions_Renamed(1) = 5
 				NewPositions_Renamed(2) = 4
 				NewPositions_Renamed(3) = 2
 				NewPositions_Renamed(4) = 1
-			ElseIf CurrentGame.PlayerWithBall = 5 Then
+			ElseIf GameStatus.PlayerWithBall = 5 Then
 				NewPositions_Renamed(1) = 3
 				NewPositions_Renamed(2) = 4
 				NewPositions_Renamed(3) = 2
 				NewPositions_Renamed(4) = 1
 			End If
-			If CurrentGame.PlayerWithBall = 3 Then
+			If GameStatus.PlayerWithBall = 3 Then
 				NewDefensePositions_Renamed(1) = 3
 				NewDefensePositions_Renamed(2) = 4
 			Else
@@ -440,25 +431,25 @@ Partial Public Class CSimEngine
 
 		'Record the position of all of the players
 		For i = 1 To 16
-			CurrentGame.OffenseLocation(i) = 0
-			CurrentGame.DefenseLocation(i) = 0
-			CurrentGame.DefenseLocation2(i) = 0
+			GameStatus.OffenseLocation(i) = 0
+			GameStatus.DefenseLocation(i) = 0
+			GameStatus.DefenseLocation2(i) = 0
 		Next i
 
 		' Slot 16 matches BallPosition 16. The other four players go to slots 15, 6, 11 and 1 in
 		' that order.
-		CurrentGame.OffenseLocation(16) = CurrentGame.PlayerWithBall
-		CurrentGame.DefenseLocation(16) = BallDefender
+		GameStatus.OffenseLocation(16) = GameStatus.PlayerWithBall
+		GameStatus.DefenseLocation(16) = FastBreakDefender
 
-		CurrentGame.OffenseLocation(15) = NewPositions_Renamed(1)
-		CurrentGame.OffenseLocation(6) = NewPositions_Renamed(2)
-		CurrentGame.OffenseLocation(11) = NewPositions_Renamed(3)
-		CurrentGame.OffenseLocation(1) = NewPositions_Renamed(4)
+		GameStatus.OffenseLocation(15) = NewPositions_Renamed(1)
+		GameStatus.OffenseLocation(6) = NewPositions_Renamed(2)
+		GameStatus.OffenseLocation(11) = NewPositions_Renamed(3)
+		GameStatus.OffenseLocation(1) = NewPositions_Renamed(4)
 
-		CurrentGame.DefenseLocation(15) = NewDefensePositions_Renamed(1)
-		CurrentGame.DefenseLocation(6) = NewDefensePositions_Renamed(2)
-		CurrentGame.DefenseLocation(11) = NewDefensePositions_Renamed(3)
-		CurrentGame.DefenseLocation(1) = NewDefensePositions_Renamed(4)
+		GameStatus.DefenseLocation(15) = NewDefensePositions_Renamed(1)
+		GameStatus.DefenseLocation(6) = NewDefensePositions_Renamed(2)
+		GameStatus.DefenseLocation(11) = NewDefensePositions_Renamed(3)
+		GameStatus.DefenseLocation(1) = NewDefensePositions_Renamed(4)
 
 	End Sub
 	''CHARGE CALL FUNCTION
@@ -466,27 +457,27 @@ Partial Public Class CSimEngine
 	Private Sub HandleCharge()
 		'****************CREDIT FOUL AGAINST PLAYER WHO HAS BALL CREDIT PLAYER WHO HAS BALL WITH A CHARGE***********************************************************
 		'**************************CREDIT TURNOVER TO PLAYER WHO HAD BALL *********************************************************
-		If CurrentGame.FoulOnPlay = False Then
+		If GameStatus.FoulOnPlay = False Then
 
 			If CurrentPlay.PlayerDecision = "Pass" Then
-				FloorStats(CurrentGame.Possession, CurrentGame.PotentialAssistBy).Turnovers = FloorStats(CurrentGame.Possession, CurrentGame.PotentialAssistBy).Turnovers + 1
-				FloorStats(CurrentGame.Defenders, LastDefender).TOForced = FloorStats(CurrentGame.Defenders, LastDefender).TOForced + 1
-				FloorStats(CurrentGame.Defenders, LastDefender).Touches = FloorStats(CurrentGame.Defenders, LastDefender).Touches + 1
+				OnCourtStats(GameStatus.Possession, GameStatus.PotentialAssistBy).Turnovers = OnCourtStats(GameStatus.Possession, GameStatus.PotentialAssistBy).Turnovers + 1
+				OnCourtStats(GameStatus.Defenders, HelpNeeded).TOForced = OnCourtStats(GameStatus.Defenders, HelpNeeded).TOForced + 1
+				OnCourtStats(GameStatus.Defenders, HelpNeeded).Touches = OnCourtStats(GameStatus.Defenders, HelpNeeded).Touches + 1
 			Else
-				FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Turnovers = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Turnovers + 1
-				FloorStats(CurrentGame.Defenders, LastDefender).TOForced = FloorStats(CurrentGame.Defenders, LastDefender).TOForced + 1
-				FloorStats(CurrentGame.Defenders, LastDefender).Touches = FloorStats(CurrentGame.Defenders, LastDefender).Touches + 1
+				OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Turnovers = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Turnovers + 1
+				OnCourtStats(GameStatus.Defenders, HelpNeeded).TOForced = OnCourtStats(GameStatus.Defenders, HelpNeeded).TOForced + 1
+				OnCourtStats(GameStatus.Defenders, HelpNeeded).Touches = OnCourtStats(GameStatus.Defenders, HelpNeeded).Touches + 1
 			End If
 
 
-			CurrentGame.IsNewPossession = True
+			GameStatus.IsNewPossession = True
 		Else
 			'**************************CREDIT CHARGE AND TURNOVER TO PLAYER HAS BALL *********************************************************
 
-			FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Turnovers = FloorStats(CurrentGame.Possession, CurrentGame.PlayerWithBall).Turnovers + 1
-			FloorStats(CurrentGame.Defenders, LastDefender).TOForced = FloorStats(CurrentGame.Defenders, LastDefender).TOForced + 1
-			FloorStats(CurrentGame.Defenders, LastDefender).Charges = FloorStats(CurrentGame.Defenders, LastDefender).Charges + 1
-			CurrentGame.IsNewPossession = True
+			OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Turnovers = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Turnovers + 1
+			OnCourtStats(GameStatus.Defenders, HelpNeeded).TOForced = OnCourtStats(GameStatus.Defenders, HelpNeeded).TOForced + 1
+			OnCourtStats(GameStatus.Defenders, HelpNeeded).Charges = OnCourtStats(GameStatus.Defenders, HelpNeeded).Charges + 1
+			GameStatus.IsNewPossession = True
 		End If
 
 	End Sub

@@ -17,88 +17,88 @@ Partial Public Class CSimEngine
         Dim TOPlayerCatch(5) As Short
 
         ' Every timeout, media or team, starts a new possession.
-        hqk.IsNewPossession = True
+        GameStatus.IsNewPossession = True
 
         ''Determine if it's a Real Timeout (not a MediaTimeOut (when TimeOutTeam = -1))
         If TimeOutTeam = -1 Then
-            If hqk.Momentum < 0 Then
+            If GameStatus.Momentum < 0 Then
                 ' Media timeouts move momentum toward zero with no clamp after, so -2 ends at +2.
-                hqk.Momentum = hqk.Momentum + 4
-            ElseIf hqk.Momentum > 0 Then
+                GameStatus.Momentum = GameStatus.Momentum + 4
+            ElseIf GameStatus.Momentum > 0 Then
                 If Tournament Then
-                    hqk.Momentum = hqk.Momentum - 3
+                    GameStatus.Momentum = GameStatus.Momentum - 3
                 Else
-                    hqk.Momentum = hqk.Momentum - 2
+                    GameStatus.Momentum = GameStatus.Momentum - 2
                 End If
             End If
 
             GameLog.WriteLine("*** Media Timeout ***")
 
-            hqk.IsDeadball = True
+            GameStatus.IsDeadball = True
             GoTo bypass
         End If
 
         'If TimeOutTeam = 0, then its the home team that's calling the timeout
         If TimeOutTeam = 0 Then
-            C6AA1 = 0
+            MediaTOClock = 0
             ' Only a length of exactly 60 uses a full timeout. Every other length is charged as a
             ' 30-second timeout.
             If TimeOutLength = 60 Then
-                hqk.HomeFullTimeOuts = hqk.HomeFullTimeOuts - 1
+                GameStatus.HomeFullTimeOuts = GameStatus.HomeFullTimeOuts - 1
             Else
-                hqk.Home30sTimeOuts = hqk.Home30sTimeOuts - 1
+                GameStatus.Home30sTimeOuts = GameStatus.Home30sTimeOuts - 1
             End If
 
-            If hqk.Momentum < 0 Then
+            If GameStatus.Momentum < 0 Then
                 If TimeOutLength = 60 Then
-                    hqk.Momentum = hqk.Momentum + 7
+                    GameStatus.Momentum = GameStatus.Momentum + 7
                 Else
-                    hqk.Momentum = hqk.Momentum + 3
+                    GameStatus.Momentum = GameStatus.Momentum + 3
                 End If
             End If
             ' After a home timeout, momentum is never positive: a negative value is raised by 7 or
             ' 3, and any positive result is set to 0.
-            If hqk.Momentum > 0 Then
-                hqk.Momentum = 0
+            If GameStatus.Momentum > 0 Then
+                GameStatus.Momentum = 0
             End If
 
-            GameLog.WriteLine(TimeOutLength & " second timeout called by " & hqg(0).SchoolName & ".")
-            hqk.IsDeadball = True
+            GameLog.WriteLine(TimeOutLength & " second timeout called by " & GameTeams(0).SchoolName & ".")
+            GameStatus.IsDeadball = True
             GoTo bypass
         End If
 
         'If TimeOutTeam = 1, then its the visitor that's calling the timeout
         If TimeOutTeam = 1 Then
-            hqd = 0
+            AdvancedClock = 0
             If TimeOutLength = 60 Then
-                hqk.AwayFullTimeOuts = hqk.AwayFullTimeOuts - 1
+                GameStatus.AwayFullTimeOuts = GameStatus.AwayFullTimeOuts - 1
             Else
-                hqk.Away30sTimeOuts = hqk.Away30sTimeOuts - 1
+                GameStatus.Away30sTimeOuts = GameStatus.Away30sTimeOuts - 1
             End If
-            If hqk.Momentum > 0 Then
+            If GameStatus.Momentum > 0 Then
                 If Tournament Then
                     If TimeOutLength = 60 Then
-                        hqk.Momentum = hqk.Momentum - 6
+                        GameStatus.Momentum = GameStatus.Momentum - 6
                     Else
-                        hqk.Momentum = hqk.Momentum - 3
+                        GameStatus.Momentum = GameStatus.Momentum - 3
                     End If
                 Else
                     If TimeOutLength = 60 Then
-                        hqk.Momentum = hqk.Momentum - 5
+                        GameStatus.Momentum = GameStatus.Momentum - 5
                     Else
-                        hqk.Momentum = hqk.Momentum - 2
+                        GameStatus.Momentum = GameStatus.Momentum - 2
                     End If
                 End If
             End If
 
             ' After a visitor timeout, momentum is never negative: a positive value is cut by 6/3
             ' (tournament) or 5/2, and any negative result is set to 0.
-            If hqk.Momentum < 0 Then
-                hqk.Momentum = 0
+            If GameStatus.Momentum < 0 Then
+                GameStatus.Momentum = 0
             End If
 
-            GameLog.WriteLine(TimeOutLength & " second timeout called by " & hqg(1).SchoolName & ".")
-            hqk.IsDeadball = True
+            GameLog.WriteLine(TimeOutLength & " second timeout called by " & GameTeams(1).SchoolName & ".")
+            GameStatus.IsDeadball = True
             GoTo bypass
         End If
 
@@ -112,11 +112,11 @@ bypass:
             ' A roster entry whose PlayerID matches an on-court player is overwritten with that
             ' player's current data. This runs before the recovery loops, so both copies then gain
             ' the same 3%.
-            For j = 1 To hqg(i).NumPlayers
+            For j = 1 To GameTeams(i).NumPlayers
                 For k = 1 To 5
-                    If hqh(i, j).PlayerID = hqe(i, k).PlayerID Then
-                        hqh(i, j) = hqe(i, k)
-                        hql(i, j) = hqf(i, k)
+                    If GamePlayers(i, j).PlayerID = OnCourt(i, k).PlayerID Then
+                        GamePlayers(i, j) = OnCourt(i, k)
+                        GamePlayerStats(i, j) = OnCourtStats(i, k)
                     End If
                 Next k
             Next j
@@ -127,50 +127,50 @@ bypass:
             For j = 1 To 5
                 ' Int truncates after the 3% gain, so an energy of 33 gives 33.99 and stays 33.
                 ' Only values of 34 or more gain anything: 34 becomes 35 and 80 becomes 82.
-                hqe(i, j).Rating_CurrentEnergy = Int(hqe(i, j).Rating_CurrentEnergy * 1.03)
-                If hqe(i, j).Rating_CurrentEnergy > hqe(i, j).Rating_MaxHealth Then
-                    hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_MaxHealth
+                OnCourt(i, j).Rating_CurrentEnergy = Int(OnCourt(i, j).Rating_CurrentEnergy * 1.03)
+                If OnCourt(i, j).Rating_CurrentEnergy > OnCourt(i, j).Rating_MaxHealth Then
+                    OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_MaxHealth
                 End If
             Next j
         Next i
         For i = 0 To 1
-            For j = 1 To hqg(i).NumPlayers
-                hqh(i, j).Rating_CurrentEnergy = Int(hqh(i, j).Rating_CurrentEnergy * 1.03)
-                If hqh(i, j).Rating_CurrentEnergy > hqh(i, j).Rating_MaxHealth Then
-                    hqh(i, j).Rating_CurrentEnergy = hqh(i, j).Rating_MaxHealth
+            For j = 1 To GameTeams(i).NumPlayers
+                GamePlayers(i, j).Rating_CurrentEnergy = Int(GamePlayers(i, j).Rating_CurrentEnergy * 1.03)
+                If GamePlayers(i, j).Rating_CurrentEnergy > GamePlayers(i, j).Rating_MaxHealth Then
+                    GamePlayers(i, j).Rating_CurrentEnergy = GamePlayers(i, j).Rating_MaxHealth
                 End If
             Next j
         Next i
 
         For i = 0 To 1
             For j = 1 To 5
-                If hqe(i, j).InjuryID > 0 Then
-                    If hqe(i, j).Rating_CurrentEnergy > hqe(i, j).Rating_MaxHealth Then
-                        hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_MaxHealth
+                If OnCourt(i, j).InjuryID > 0 Then
+                    If OnCourt(i, j).Rating_CurrentEnergy > OnCourt(i, j).Rating_MaxHealth Then
+                        OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_MaxHealth
                     End If
                 End If
                 ' This 0..100 clamp covers only roster slots 1 to 5 of hqh. The other roster slots
                 ' were capped by MaxHealth in the loop above.
-                If hqh(i, j).Rating_CurrentEnergy > 100 Then
-                    hqh(i, j).Rating_CurrentEnergy = 100
-                ElseIf hqh(i, j).Rating_CurrentEnergy < 0 Then
-                    hqh(i, j).Rating_CurrentEnergy = 0
+                If GamePlayers(i, j).Rating_CurrentEnergy > 100 Then
+                    GamePlayers(i, j).Rating_CurrentEnergy = 100
+                ElseIf GamePlayers(i, j).Rating_CurrentEnergy < 0 Then
+                    GamePlayers(i, j).Rating_CurrentEnergy = 0
                 End If
             Next j
         Next i
 
         For i = 0 To 1
-            For j = 1 To hqg(i).NumPlayers
-                If hqh(i, j).InjuryID > 0 Then
-                    If hqh(i, j).Rating_CurrentEnergy > hqh(i, j).Rating_MaxHealth Then
-                        hqh(i, j).Rating_CurrentEnergy = hqh(i, j).Rating_MaxHealth
+            For j = 1 To GameTeams(i).NumPlayers
+                If GamePlayers(i, j).InjuryID > 0 Then
+                    If GamePlayers(i, j).Rating_CurrentEnergy > GamePlayers(i, j).Rating_MaxHealth Then
+                        GamePlayers(i, j).Rating_CurrentEnergy = GamePlayers(i, j).Rating_MaxHealth
                     End If
                 End If
             Next j
         Next i
 
         'After a team's timeout without a foul on the play, set the play calls of the computer-controlled teams
-        If TimeOutTeam >= 0 And Not hqk.FoulOnPlay Then
+        If TimeOutTeam >= 0 And Not GameStatus.FoulOnPlay Then
             ' Reached only for a team timeout with no foul on the play. Media timeouts never reset
             ' the computer play calls.
             Dim PlayCallingRandomNumber As Short
@@ -181,66 +181,66 @@ bypass:
             PlayCallingRandomNumber = Int(Rnd() * 100) + 1
             If HomeControl = 0 Then
                 'Set Shoot A Three auto-call
-                If hqk.Possession = 0 Then
+                If GameStatus.Possession = 0 Then
 
                     ' In the last 30 seconds, a margin of exactly 3 or ShootThrees = 1 forces play
                     ' 3. A margin of exactly 2 splits 50/50 between plays 1 and 2. Any other
                     ' margin uses the default split.
-                    If hqk.Minutes = 0 And hqk.Seconds < 30 Then
-                        If hqk.ScoreAway - hqk.ScoreHome = 3 Or hqg(0).ShootThrees = 1 Then
-                            hqg(0).PlayCalled = 3
-                        ElseIf hqk.ScoreAway - hqk.ScoreHome = 2 Then
+                    If GameStatus.Minutes = 0 And GameStatus.Seconds < 30 Then
+                        If GameStatus.ScoreAway - GameStatus.ScoreHome = 3 Or GameTeams(0).ShootThrees = 1 Then
+                            GameTeams(0).PlayCalled = 3
+                        ElseIf GameStatus.ScoreAway - GameStatus.ScoreHome = 2 Then
                             If PlayCallingRandomNumber > 50 Then
-                                hqg(0).PlayCalled = 1
+                                GameTeams(0).PlayCalled = 1
                             Else
-                                hqg(0).PlayCalled = 2
+                                GameTeams(0).PlayCalled = 2
                             End If
                         Else
                             If PlayCallingRandomNumber > 60 Then
-                                hqg(0).PlayCalled = 1
+                                GameTeams(0).PlayCalled = 1
                             ElseIf PlayCallingRandomNumber > 20 Then
-                                hqg(0).PlayCalled = 2
+                                GameTeams(0).PlayCalled = 2
                             Else
-                                hqg(0).PlayCalled = 3
+                                GameTeams(0).PlayCalled = 3
                             End If
                         End If
                     Else
                         If PlayCallingRandomNumber > 60 Then
-                            hqg(0).PlayCalled = 1
+                            GameTeams(0).PlayCalled = 1
                         ElseIf PlayCallingRandomNumber > 20 Then
-                            hqg(0).PlayCalled = 2
+                            GameTeams(0).PlayCalled = 2
                         Else
-                            hqg(0).PlayCalled = 3
+                            GameTeams(0).PlayCalled = 3
                         End If
                     End If
                 Else
                     ' When home is not in possession, the margin is taken as ScoreHome minus
                     ' ScoreAway.
-                    If hqk.Minutes = 0 And hqk.Seconds < 30 Then
-                        If hqk.ScoreHome - hqk.ScoreAway = 3 Or hqg(0).ShootThrees = 1 Then
-                            hqg(0).PlayCalled = 3
-                        ElseIf hqk.ScoreHome - hqk.ScoreAway = 2 Then
+                    If GameStatus.Minutes = 0 And GameStatus.Seconds < 30 Then
+                        If GameStatus.ScoreHome - GameStatus.ScoreAway = 3 Or GameTeams(0).ShootThrees = 1 Then
+                            GameTeams(0).PlayCalled = 3
+                        ElseIf GameStatus.ScoreHome - GameStatus.ScoreAway = 2 Then
                             If PlayCallingRandomNumber > 50 Then
-                                hqg(0).PlayCalled = 1
+                                GameTeams(0).PlayCalled = 1
                             Else
-                                hqg(0).PlayCalled = 2
+                                GameTeams(0).PlayCalled = 2
                             End If
                         Else
                             If PlayCallingRandomNumber > 60 Then
-                                hqg(0).PlayCalled = 1
+                                GameTeams(0).PlayCalled = 1
                             ElseIf PlayCallingRandomNumber > 20 Then
-                                hqg(0).PlayCalled = 2
+                                GameTeams(0).PlayCalled = 2
                             Else
-                                hqg(0).PlayCalled = 3
+                                GameTeams(0).PlayCalled = 3
                             End If
                         End If
                     Else
                         If PlayCallingRandomNumber > 60 Then
-                            hqg(0).PlayCalled = 1
+                            GameTeams(0).PlayCalled = 1
                         ElseIf PlayCallingRandomNumber > 20 Then
-                            hqg(0).PlayCalled = 2
+                            GameTeams(0).PlayCalled = 2
                         Else
-                            hqg(0).PlayCalled = 3
+                            GameTeams(0).PlayCalled = 3
                         End If
                     End If
                 End If
@@ -250,14 +250,14 @@ bypass:
                 PlayCallingRandomNumber = Int(Rnd() * 100) + 1
                 ' Weights come from the five on-court players of the team in possession. Plays 1
                 ' and 2 weight by Rating_Scoring and play 3 by Rating_PrefPerim.
-                If hqg(0).PlayCalled < 3 Then
+                If GameTeams(0).PlayCalled < 3 Then
                     For j = 1 To 5
-                        TOPlayerArray(j) = hqe(hqk.Possession, j).Rating_Scoring
+                        TOPlayerArray(j) = OnCourt(GameStatus.Possession, j).Rating_Scoring
                         TOPlayerArray(0) = TOPlayerArray(0) + TOPlayerArray(j)
                     Next j
                 Else
                     For j = 1 To 5
-                        TOPlayerArray(j) = hqe(hqk.Possession, j).Rating_PrefPerim
+                        TOPlayerArray(j) = OnCourt(GameStatus.Possession, j).Rating_PrefPerim
                         TOPlayerArray(0) = TOPlayerArray(0) + TOPlayerArray(j)
                     Next j
                 End If
@@ -275,15 +275,15 @@ bypass:
                 Next j
 
                 If PlayCallingRandomNumber <= TOPlayerCatch(1) Then
-                    hqg(0).PlayerCalled(2) = 1
+                    GameTeams(0).PlayerCalled(2) = 1
                 ElseIf PlayCallingRandomNumber <= TOPlayerCatch(1) + TOPlayerCatch(2) Then
-                    hqg(0).PlayerCalled(2) = 2
+                    GameTeams(0).PlayerCalled(2) = 2
                 ElseIf PlayCallingRandomNumber <= TOPlayerCatch(1) + TOPlayerCatch(2) + TOPlayerCatch(3) Then
-                    hqg(0).PlayerCalled(2) = 3
+                    GameTeams(0).PlayerCalled(2) = 3
                 ElseIf PlayCallingRandomNumber <= TOPlayerCatch(1) + TOPlayerCatch(2) + TOPlayerCatch(3) + TOPlayerCatch(4) Then
-                    hqg(0).PlayerCalled(2) = 4
+                    GameTeams(0).PlayerCalled(2) = 4
                 Else
-                    hqg(0).PlayerCalled(2) = 5
+                    GameTeams(0).PlayerCalled(2) = 5
                 End If
 
                 'Find the best passer other than the called player
@@ -293,17 +293,17 @@ bypass:
                     ' With a strict > and a start of 0, ties go to the lower slot. If no other
                     ' player rates above 0, TOBestPasserChoice stays 0 and slot 0's PlayerID is
                     ' used.
-                    If hqe(hqk.Possession, j).Rating_Passing > TOBestPasser And j <> hqg(0).PlayerCalled(2) Then
-                        TOBestPasser = hqe(hqk.Possession, j).Rating_Passing
+                    If OnCourt(GameStatus.Possession, j).Rating_Passing > TOBestPasser And j <> GameTeams(0).PlayerCalled(2) Then
+                        TOBestPasser = OnCourt(GameStatus.Possession, j).Rating_Passing
                         TOBestPasserChoice = j
                     End If
                 Next j
-                hqg(0).PlayerCalled(1) = hqe(hqk.Possession, TOBestPasserChoice).PlayerID
+                GameTeams(0).PlayerCalled(1) = OnCourt(GameStatus.Possession, TOBestPasserChoice).PlayerID
 
                 ' PlayerCalled(2) holds a slot index from 1 to 5 until this line turns it into a
                 ' PlayerID. The passer search above compares j against that slot index, so this
                 ' conversion has to stay after it.
-                hqg(0).PlayerCalled(2) = hqe(hqk.Possession, hqg(0).PlayerCalled(2)).PlayerID
+                GameTeams(0).PlayerCalled(2) = OnCourt(GameStatus.Possession, GameTeams(0).PlayerCalled(2)).PlayerID
 
             End If
             ' The visitor play call reads PlayCallingRandomNumber as it stands. If the home side
@@ -312,60 +312,60 @@ bypass:
                 'Set the PlayCalled
 
                 'Set Shoot A Three auto-call
-                If hqk.Possession = 0 Then
-                    If hqk.Minutes = 0 And hqk.Seconds < 30 Then
-                        If hqk.ScoreAway - hqk.ScoreHome = 3 Or hqg(1).ShootThrees = 1 Then
-                            hqg(1).PlayCalled = 3
-                        ElseIf hqk.ScoreAway - hqk.ScoreHome = 2 Then
+                If GameStatus.Possession = 0 Then
+                    If GameStatus.Minutes = 0 And GameStatus.Seconds < 30 Then
+                        If GameStatus.ScoreAway - GameStatus.ScoreHome = 3 Or GameTeams(1).ShootThrees = 1 Then
+                            GameTeams(1).PlayCalled = 3
+                        ElseIf GameStatus.ScoreAway - GameStatus.ScoreHome = 2 Then
                             If PlayCallingRandomNumber > 50 Then
-                                hqg(1).PlayCalled = 1
+                                GameTeams(1).PlayCalled = 1
                             Else
-                                hqg(1).PlayCalled = 2
+                                GameTeams(1).PlayCalled = 2
                             End If
                         Else
                             If PlayCallingRandomNumber > 60 Then
-                                hqg(1).PlayCalled = 1
+                                GameTeams(1).PlayCalled = 1
                             ElseIf PlayCallingRandomNumber > 20 Then
-                                hqg(1).PlayCalled = 2
+                                GameTeams(1).PlayCalled = 2
                             Else
-                                hqg(1).PlayCalled = 3
+                                GameTeams(1).PlayCalled = 3
                             End If
                         End If
                     Else
                         If PlayCallingRandomNumber > 60 Then
-                            hqg(1).PlayCalled = 1
+                            GameTeams(1).PlayCalled = 1
                         ElseIf PlayCallingRandomNumber > 20 Then
-                            hqg(1).PlayCalled = 2
+                            GameTeams(1).PlayCalled = 2
                         Else
-                            hqg(1).PlayCalled = 3
+                            GameTeams(1).PlayCalled = 3
                         End If
                     End If
                 Else
-                    If hqk.Minutes = 0 And hqk.Seconds < 30 Then
-                        If hqk.ScoreHome - hqk.ScoreAway = 3 Or hqg(1).ShootThrees = 1 Then
-                            hqg(1).PlayCalled = 3
-                        ElseIf hqk.ScoreHome - hqk.ScoreAway = 2 Then
+                    If GameStatus.Minutes = 0 And GameStatus.Seconds < 30 Then
+                        If GameStatus.ScoreHome - GameStatus.ScoreAway = 3 Or GameTeams(1).ShootThrees = 1 Then
+                            GameTeams(1).PlayCalled = 3
+                        ElseIf GameStatus.ScoreHome - GameStatus.ScoreAway = 2 Then
                             If PlayCallingRandomNumber > 50 Then
-                                hqg(1).PlayCalled = 1
+                                GameTeams(1).PlayCalled = 1
                             Else
-                                hqg(1).PlayCalled = 2
+                                GameTeams(1).PlayCalled = 2
                             End If
                         Else
                             If PlayCallingRandomNumber > 60 Then
-                                hqg(1).PlayCalled = 1
+                                GameTeams(1).PlayCalled = 1
                             ElseIf PlayCallingRandomNumber > 20 Then
-                                hqg(1).PlayCalled = 2
+                                GameTeams(1).PlayCalled = 2
                             Else
-                                hqg(1).PlayCalled = 3
+                                GameTeams(1).PlayCalled = 3
                             End If
                         End If
                     Else
                         If PlayCallingRandomNumber > 60 Then
-                            hqg(1).PlayCalled = 1
+                            GameTeams(1).PlayCalled = 1
                         ElseIf PlayCallingRandomNumber > 20 Then
-                            hqg(1).PlayCalled = 2
+                            GameTeams(1).PlayCalled = 2
                         Else
-                            hqg(1).PlayCalled = 3
+                            GameTeams(1).PlayCalled = 3
                         End If
                     End If
                 End If
@@ -373,14 +373,14 @@ bypass:
                 'Set the PlayerCalled
                 TOPlayerArray(0) = 0
                 PlayCallingRandomNumber = Int(Rnd() * 100) + 1
-                If hqg(1).PlayCalled < 3 Then
+                If GameTeams(1).PlayCalled < 3 Then
                     For j = 1 To 5
-                        TOPlayerArray(j) = hqe(hqk.Possession, j).Rating_Scoring
+                        TOPlayerArray(j) = OnCourt(GameStatus.Possession, j).Rating_Scoring
                         TOPlayerArray(0) = TOPlayerArray(0) + TOPlayerArray(j)
                     Next j
                 Else
                     For j = 1 To 5
-                        TOPlayerArray(j) = hqe(hqk.Possession, j).Rating_PrefPerim
+                        TOPlayerArray(j) = OnCourt(GameStatus.Possession, j).Rating_PrefPerim
                         TOPlayerArray(0) = TOPlayerArray(0) + TOPlayerArray(j)
                     Next j
                 End If
@@ -392,29 +392,29 @@ bypass:
                 Next j
 
                 If PlayCallingRandomNumber <= TOPlayerCatch(1) Then
-                    hqg(1).PlayerCalled(2) = 1
+                    GameTeams(1).PlayerCalled(2) = 1
                 ElseIf PlayCallingRandomNumber <= TOPlayerCatch(1) + TOPlayerCatch(2) Then
-                    hqg(1).PlayerCalled(2) = 2
+                    GameTeams(1).PlayerCalled(2) = 2
                 ElseIf PlayCallingRandomNumber <= TOPlayerCatch(1) + TOPlayerCatch(2) + TOPlayerCatch(3) Then
-                    hqg(1).PlayerCalled(2) = 3
+                    GameTeams(1).PlayerCalled(2) = 3
                 ElseIf PlayCallingRandomNumber <= TOPlayerCatch(1) + TOPlayerCatch(2) + TOPlayerCatch(3) + TOPlayerCatch(4) Then
-                    hqg(1).PlayerCalled(2) = 4
+                    GameTeams(1).PlayerCalled(2) = 4
                 Else
-                    hqg(1).PlayerCalled(2) = 5
+                    GameTeams(1).PlayerCalled(2) = 5
                 End If
 
                 'Find the best passer other than the called player
                 TOBestPasser = 0
                 TOBestPasserChoice = 0
                 For j = 1 To 5
-                    If hqe(hqk.Possession, j).Rating_Passing > TOBestPasser And j <> hqg(1).PlayerCalled(2) Then
-                        TOBestPasser = hqe(hqk.Possession, j).Rating_Passing
+                    If OnCourt(GameStatus.Possession, j).Rating_Passing > TOBestPasser And j <> GameTeams(1).PlayerCalled(2) Then
+                        TOBestPasser = OnCourt(GameStatus.Possession, j).Rating_Passing
                         TOBestPasserChoice = j
                     End If
                 Next j
-                hqg(1).PlayerCalled(1) = hqe(hqk.Possession, TOBestPasserChoice).PlayerID
+                GameTeams(1).PlayerCalled(1) = OnCourt(GameStatus.Possession, TOBestPasserChoice).PlayerID
 
-                hqg(1).PlayerCalled(2) = hqe(hqk.Possession, hqg(1).PlayerCalled(2)).PlayerID
+                GameTeams(1).PlayerCalled(2) = OnCourt(GameStatus.Possession, GameTeams(1).PlayerCalled(2)).PlayerID
             End If
         End If
 
@@ -438,17 +438,17 @@ bypass:
 
         If shotresult = 1 Then
 
-            If hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 90 Then
+            If OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 90 Then
                 AssistChance = 0
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 80 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 80 Then
                 AssistChance = 15
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 70 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 70 Then
                 AssistChance = 20
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 60 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 60 Then
                 AssistChance = 25
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 50 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 50 Then
                 AssistChance = 30
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 40 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 40 Then
                 AssistChance = 35
             Else
                 AssistChance = 40
@@ -456,17 +456,17 @@ bypass:
 
         Else
 
-            If hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 90 Then
+            If OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 90 Then
                 AssistChance = 0
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 80 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 80 Then
                 AssistChance = 0
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 70 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 70 Then
                 AssistChance = 4
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 60 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 60 Then
                 AssistChance = 8
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 50 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 50 Then
                 AssistChance = 13
-            ElseIf hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 40 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 40 Then
                 AssistChance = 17
             Else
                 AssistChance = 26
@@ -482,7 +482,7 @@ bypass:
             ' A roll within AssistChance clears the passer, so no assist is credited. With
             ' shotresult = 1 and passing 65, the assist is dropped 25% of the time. Passing of 90
             ' or more (80 or more on other results) never loses it.
-            hqk.PotentialAssistBy = 0
+            GameStatus.PotentialAssistBy = 0
         End If
 
     End Sub
@@ -501,57 +501,57 @@ bypass:
         For i = 0 To 1
             ' The team with the ball, and defenders playing with DefensePressure below 4, use the
             ' lower drain factors. Defenders at pressure 4 or more use the higher ones.
-            If hqk.Possession = i Or (hqk.Defenders = i And hqm.DefensePressure < 4) Then
+            If GameStatus.Possession = i Or (GameStatus.Defenders = i And CurrentPlay.DefensePressure < 4) Then
                 'If the Team has possession, check the stamina of each player to deplete energy accordingly
                 For j = 1 To 5
-                    If hqe(i, j).Rating_Scoring > 30 Then
+                    If OnCourt(i, j).Rating_Scoring > 30 Then
                         ' DefenseSet 6 to 9 raises every factor. On defence it roughly doubles the
                         ' drain: 3.07 against 1.54.
-                        If hqm.DefenseSet >= 6 And hqm.DefenseSet <= 9 Then
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
                             ' The drain is (0.075 - energy * endurance / 150000) * 9 * factor.
                             ' Energy 100 and endurance 75 give 0.025 * 9 * 1.15 ≈ 0.26. Energy 50
                             ' and endurance 50 give about 0.60, so fresher and fitter players
                             ' drain more slowly. The bracket stays positive only while energy
                             ' times endurance is below 11250.
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 1.66)
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 1.66)
                         Else
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 1.15)
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 1.15)
                         End If
                         ' The drain step only floors at 0, because the formula cannot raise energy
                         ' here.
-                        If hqe(i, j).Rating_CurrentEnergy < 0 Then
-                            hqe(i, j).Rating_CurrentEnergy = 0
+                        If OnCourt(i, j).Rating_CurrentEnergy < 0 Then
+                            OnCourt(i, j).Rating_CurrentEnergy = 0
                         End If
                     Else
-                        If hqm.DefenseSet >= 6 And hqm.DefenseSet <= 9 Then
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 1.92)
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 1.92)
                         Else
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 1.41)
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 1.41)
                         End If
-                        If hqe(i, j).Rating_CurrentEnergy < 0 Then
-                            hqe(i, j).Rating_CurrentEnergy = 0
+                        If OnCourt(i, j).Rating_CurrentEnergy < 0 Then
+                            OnCourt(i, j).Rating_CurrentEnergy = 0
                         End If
                     End If
                 Next j
             Else
                 For j = 1 To 5
-                    If hqe(i, j).Rating_Scoring > 30 Then
-                        If hqm.DefenseSet >= 6 And hqm.DefenseSet <= 9 Then
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 3.07)
+                    If OnCourt(i, j).Rating_Scoring > 30 Then
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 3.07)
                         Else
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 1.54)
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 1.54)
                         End If
-                        If hqe(i, j).Rating_CurrentEnergy < 0 Then
-                            hqe(i, j).Rating_CurrentEnergy = 0
+                        If OnCourt(i, j).Rating_CurrentEnergy < 0 Then
+                            OnCourt(i, j).Rating_CurrentEnergy = 0
                         End If
                     Else
-                        If hqm.DefenseSet >= 6 And hqm.DefenseSet <= 9 Then
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 3.71)
+                        If CurrentPlay.DefenseSet >= 6 And CurrentPlay.DefenseSet <= 9 Then
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 3.71)
                         Else
-                            hqe(i, j).Rating_CurrentEnergy = hqe(i, j).Rating_CurrentEnergy - ((0.075 - (hqe(i, j).Rating_CurrentEnergy * hqe(i, j).Rating_Endurance / 150000)) * 9 * 1.92)
+                            OnCourt(i, j).Rating_CurrentEnergy = OnCourt(i, j).Rating_CurrentEnergy - ((0.075 - (OnCourt(i, j).Rating_CurrentEnergy * OnCourt(i, j).Rating_Endurance / 150000)) * 9 * 1.92)
                         End If
-                        If hqe(i, j).Rating_CurrentEnergy < 0 Then
-                            hqe(i, j).Rating_CurrentEnergy = 0
+                        If OnCourt(i, j).Rating_CurrentEnergy < 0 Then
+                            OnCourt(i, j).Rating_CurrentEnergy = 0
                         End If
                     End If
                 Next j
@@ -560,37 +560,37 @@ bypass:
 
         'This Loop increases the Energy of the current players
         For i = 0 To 1
-            For j = 1 To hqg(i).NumPlayers
-                If hqh(i, j).Rating_Scoring > 30 Then
+            For j = 1 To GameTeams(i).NumPlayers
+                If GamePlayers(i, j).Rating_Scoring > 30 Then
                     ' The gain uses the same bracket as the drain, so it shrinks as energy rises.
                     ' Energy 100 and endurance 75 gain 0.025 * 9 * 2 = 0.45.
-                    hqh(i, j).Rating_CurrentEnergy = hqh(i, j).Rating_CurrentEnergy + ((0.075 - (hqh(i, j).Rating_CurrentEnergy * hqh(i, j).Rating_Endurance / 150000)) * 9 * 2)
+                    GamePlayers(i, j).Rating_CurrentEnergy = GamePlayers(i, j).Rating_CurrentEnergy + ((0.075 - (GamePlayers(i, j).Rating_CurrentEnergy * GamePlayers(i, j).Rating_Endurance / 150000)) * 9 * 2)
                 Else
-                    hqh(i, j).Rating_CurrentEnergy = hqh(i, j).Rating_CurrentEnergy + ((0.075 - (hqh(i, j).Rating_CurrentEnergy * hqh(i, j).Rating_Endurance / 150000)) * 9 * 1.2)
+                    GamePlayers(i, j).Rating_CurrentEnergy = GamePlayers(i, j).Rating_CurrentEnergy + ((0.075 - (GamePlayers(i, j).Rating_CurrentEnergy * GamePlayers(i, j).Rating_Endurance / 150000)) * 9 * 1.2)
                 End If
-                If hqh(i, j).Rating_CurrentEnergy > 100 Then
-                    hqh(i, j).Rating_CurrentEnergy = 100
-                ElseIf hqh(i, j).Rating_CurrentEnergy < 0 Then
-                    hqh(i, j).Rating_CurrentEnergy = 0
+                If GamePlayers(i, j).Rating_CurrentEnergy > 100 Then
+                    GamePlayers(i, j).Rating_CurrentEnergy = 100
+                ElseIf GamePlayers(i, j).Rating_CurrentEnergy < 0 Then
+                    GamePlayers(i, j).Rating_CurrentEnergy = 0
                 End If
             Next j
         Next i
 
         'This keeps the Energy of the current players within its limits
         For i = 0 To 1
-            For j = 1 To hqg(i).NumPlayers
+            For j = 1 To GameTeams(i).NumPlayers
                 'Force Injured Players to not exceed their max Health
-                If hqh(i, j).InjuryID > 0 Then
+                If GamePlayers(i, j).InjuryID > 0 Then
                     ' The injury cap is applied before the 0..100 clamp, so an injured player
                     ' never ends above Rating_MaxHealth.
-                    If hqh(i, j).Rating_CurrentEnergy > hqh(i, j).Rating_MaxHealth Then
-                        hqh(i, j).Rating_CurrentEnergy = hqh(i, j).Rating_MaxHealth
+                    If GamePlayers(i, j).Rating_CurrentEnergy > GamePlayers(i, j).Rating_MaxHealth Then
+                        GamePlayers(i, j).Rating_CurrentEnergy = GamePlayers(i, j).Rating_MaxHealth
                     End If
                 End If
-                If hqh(i, j).Rating_CurrentEnergy > 100 Then
-                    hqh(i, j).Rating_CurrentEnergy = 100
-                ElseIf hqh(i, j).Rating_CurrentEnergy < 0 Then
-                    hqh(i, j).Rating_CurrentEnergy = 0
+                If GamePlayers(i, j).Rating_CurrentEnergy > 100 Then
+                    GamePlayers(i, j).Rating_CurrentEnergy = 100
+                ElseIf GamePlayers(i, j).Rating_CurrentEnergy < 0 Then
+                    GamePlayers(i, j).Rating_CurrentEnergy = 0
                 End If
             Next j
         Next i
@@ -605,85 +605,85 @@ bypass:
         If subtype = 1 Then
 
             'This is code if the Possession team got the ball moving on a path to automatic offense
-            hqm.OffenseSet = 0
-            hqm.PlayStage = 1
+            CurrentPlay.OffenseSet = 0
+            CurrentPlay.PlayStage = 1
 
         ElseIf subtype = 2 Then
 
             'This is code for an Offensive Rebound variant
-            hqm.PlayStage = 1
+            CurrentPlay.PlayStage = 1
             ' An offensive rebound restarts stage 1 and swaps versions 1↔2 and 3↔4. Any other
             ' version is left unchanged.
-            If hqm.PlayVersion = 1 Then
-                hqm.PlayVersion = 2
-            ElseIf hqm.PlayVersion = 2 Then
-                hqm.PlayVersion = 1
-            ElseIf hqm.PlayVersion = 3 Then
-                hqm.PlayVersion = 4
-            ElseIf hqm.PlayVersion = 4 Then
-                hqm.PlayVersion = 3
+            If CurrentPlay.PlayVersion = 1 Then
+                CurrentPlay.PlayVersion = 2
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayVersion = 1
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                CurrentPlay.PlayVersion = 4
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                CurrentPlay.PlayVersion = 3
             End If
 
         ElseIf subtype = 3 Then
 
             'This is code for a missed shot followed by a malfunction
-            If hqm.PlayVersion = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
                 ' A miss on version 1 or 2 moves on to stage 2 with the paired version. Any other
                 ' version drops the set.
-                hqm.PlayStage = 2
-                hqm.PlayVersion = 2
-            ElseIf hqm.PlayVersion = 2 Then
-                hqm.PlayStage = 2
-                hqm.PlayVersion = 1
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 2
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 1
             Else
-                hqm.OffenseSet = 0
-                hqm.PlayStage = 1
+                CurrentPlay.OffenseSet = 0
+                CurrentPlay.PlayStage = 1
             End If
 
         ElseIf subtype = 4 Then
 
             'This is code for an immediate foul call
-            If hqm.PlayVersion = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
                 ' An immediate foul cycles versions 1→2→3→4→1, with the stage alternating 1, 2, 1,
                 ' 2.
-                hqm.PlayStage = 1
-                hqm.PlayVersion = 2
-            ElseIf hqm.PlayVersion = 2 Then
-                hqm.PlayStage = 2
-                hqm.PlayVersion = 3
-            ElseIf hqm.PlayVersion = 3 Then
-                hqm.PlayStage = 1
-                hqm.PlayVersion = 4
-            ElseIf hqm.PlayVersion = 4 Then
-                hqm.PlayStage = 2
-                hqm.PlayVersion = 1
+                CurrentPlay.PlayStage = 1
+                CurrentPlay.PlayVersion = 2
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 3
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                CurrentPlay.PlayStage = 1
+                CurrentPlay.PlayVersion = 4
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                CurrentPlay.PlayStage = 2
+                CurrentPlay.PlayVersion = 1
             End If
 
         ElseIf subtype = 5 Then
             'This is code for a steal
-            If hqm.PlayVersion = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
                 ' A steal keeps versions 1 and 2 at stage 1. Any other version resets the offence.
-                hqm.PlayStage = 1
-            ElseIf hqm.PlayVersion = 2 Then
-                hqm.PlayStage = 1
+                CurrentPlay.PlayStage = 1
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                CurrentPlay.PlayStage = 1
             Else
-                hqm.OffenseSet = 0
-                hqm.PlayStage = 1
+                CurrentPlay.OffenseSet = 0
+                CurrentPlay.PlayStage = 1
             End If
 
         ElseIf subtype = 6 Then
             'This is code for a Normal Offense call
-            hqm.PlayStage = 1
+            CurrentPlay.PlayStage = 1
             Dim tmpRandom As Short
             ' Rnd is below 1, so this gives 1 to 4 with equal odds.
             tmpRandom = Int(Rnd() * 4) + 1
-            hqm.PlayVersion = tmpRandom
+            CurrentPlay.PlayVersion = tmpRandom
 
         ElseIf subtype = 7 Then
             'This is code if the Possession team gathers the ball off of a rebound
             'and gets the ball moving on a path to automatic offense
-            hqm.OffenseSet = 0
-            hqm.PlayStage = 1
+            CurrentPlay.OffenseSet = 0
+            CurrentPlay.PlayStage = 1
         End If
 
     End Sub

@@ -44,14 +44,14 @@ Partial Public Class CSimEngine
         v = VisitorID
 
         'if we pressed end game early, huge issues arrise
-        If hGame.EndGameCalled = True Then Exit Sub
+        If GameStatus.EndGameCalled = True Then Exit Sub
 
         If GameType > 0 Then
             frmDaySchedule.DisplayDaysGames()
-            frmDaySchedule.labAwayScore.Text = CStr(hGame.ScoreAway)
-            frmDaySchedule.labHomeScore.Text = CStr(hGame.ScoreHome)
+            frmDaySchedule.labAwayScore.Text = CStr(GameStatus.ScoreAway)
+            frmDaySchedule.labHomeScore.Text = CStr(GameStatus.ScoreHome)
             ' The winner's score and name turn yellow; a tie highlights the visitor.
-            If hGame.ScoreHome > hGame.ScoreAway Then
+            If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                 frmDaySchedule.labHomeScore.ForeColor = Color.Yellow
                 frmDaySchedule.labHomeTeam.ForeColor = Color.Yellow
             Else
@@ -61,7 +61,7 @@ Partial Public Class CSimEngine
             PSDoevents()
         End If
 
-        hGame.IsDeadball = True
+        GameStatus.IsDeadball = True
 
         '- all players who were at time of final score have the final stats entered
         '- all players which are sitting on the bench currently, but have been subbed
@@ -70,14 +70,14 @@ Partial Public Class CSimEngine
 
         'go through both teams, the first 5 players, and update their game stats
         For team = 0 To 1
-            For p1 = 1 To GameTeam(team).NumPlayers
+            For p1 = 1 To GameTeams(team).NumPlayers
                 For p2 = 1 To 5
                     ' Only the five on-court slots are copied back, matched by PlayerID. Bench
                     ' players keep the stats already in PlrGmSt. Every later step reads TeamPlayer
                     ' and PlrGmSt, so this has to run first.
-                    If TeamPlayer(team, p1).PlayerID = PlayerGameStats(team, p2).PlayerID Then
-                        TeamPlayer(team, p1) = PlayerGameStats(team, p2)
-                        PlrGmSt(team, p1) = CourtGmSt(team, p2)
+                    If GamePlayers(team, p1).PlayerID = OnCourt(team, p2).PlayerID Then
+                        GamePlayers(team, p1) = OnCourt(team, p2)
+                        GamePlayerStats(team, p1) = OnCourtStats(team, p2)
                     End If
                 Next p2
             Next p1
@@ -86,12 +86,12 @@ Partial Public Class CSimEngine
         'determine Player of the Game
         For team = 0 To 1
             bestpog = 0
-            For p1 = 1 To GameTeam(team).NumPlayers
+            For p1 = 1 To GameTeams(team).NumPlayers
                 playerpog = 0
                 ' Score = 2 x points + rebounds + assists + 2 x steals + 2 x blocks. E.g. 20 pts,
                 ' 8 reb, 4 ast, 2 stl and 1 blk gives 40 + 8 + 4 + 4 + 2 = 58. Strict > keeps the
                 ' earlier roster slot on a tie. The same weighting feeds WeekScore and MonthScore.
-                playerpog = (PlrGmSt(team, p1).Points * 2) + PlrGmSt(team, p1).ORebs + PlrGmSt(team, p1).DRebs + PlrGmSt(team, p1).Assists + (PlrGmSt(team, p1).Steals * 2) + (PlrGmSt(team, p1).Blocks * 2)
+                playerpog = (GamePlayerStats(team, p1).Points * 2) + GamePlayerStats(team, p1).ORebs + GamePlayerStats(team, p1).DRebs + GamePlayerStats(team, p1).Assists + (GamePlayerStats(team, p1).Steals * 2) + (GamePlayerStats(team, p1).Blocks * 2)
                 If playerpog > bestpog Then
                     pogplayer = p1
                     bestpog = playerpog
@@ -101,7 +101,7 @@ Partial Public Class CSimEngine
             hpog(team) = pogplayer
         Next team
         'hpog(2) is the winning team
-        If hGame.ScoreHome > hGame.ScoreAway Then
+        If GameStatus.ScoreHome > GameStatus.ScoreAway Then
             ' Only a home lead counts as a home win; equal scores fall to the visitor. The same
             ' ScoreHome > ScoreAway test decides every win, loss, coach and championship update
             ' below.
@@ -113,18 +113,18 @@ Partial Public Class CSimEngine
         'this values are kept track of for frmGameOptions and Quick Lookup Screens
         'these can be different per game situation
         'updated MAY 32006
-        If hGame.Half <= 2 Then
+        If GameStatus.Half <= 2 Then
             ' Period scores are running totals stored at fixed slots: end of half 1 goes to 5,
             ' half 2 to 10, and overtimes (Half 3 to 7) to 11 through 15, e.g. Half 4 goes to 12.
             ' Any later overtime overwrites slot 15.
-            hGame.HomeScore(hGame.Half * 5) = hGame.ScoreHome
-            hGame.VisitorScore(hGame.Half * 5) = hGame.ScoreAway
-        ElseIf hGame.Half <= 7 Then
-            hGame.HomeScore(((hGame.Half - 2) + 10)) = hGame.ScoreHome
-            hGame.VisitorScore(((hGame.Half - 2) + 10)) = hGame.ScoreAway
+            GameStatus.HomeScore(GameStatus.Half * 5) = GameStatus.ScoreHome
+            GameStatus.VisitorScore(GameStatus.Half * 5) = GameStatus.ScoreAway
+        ElseIf GameStatus.Half <= 7 Then
+            GameStatus.HomeScore(((GameStatus.Half - 2) + 10)) = GameStatus.ScoreHome
+            GameStatus.VisitorScore(((GameStatus.Half - 2) + 10)) = GameStatus.ScoreAway
         Else
-            hGame.HomeScore(15) = hGame.ScoreHome
-            hGame.VisitorScore(15) = hGame.ScoreAway
+            GameStatus.HomeScore(15) = GameStatus.ScoreHome
+            GameStatus.VisitorScore(15) = GameStatus.ScoreAway
         End If
 
         'End Of Original Game Simulation
@@ -132,22 +132,22 @@ Partial Public Class CSimEngine
         If GameType > 0 Then
             'check for highs
             For team = 0 To 1
-                For p1 = 1 To GameTeam(team).NumPlayers
+                For p1 = 1 To GameTeams(team).NumPlayers
                     ' Highs only ever rise. Rebounds are compared as offensive plus defensive.
-                    If PlrGmSt(team, p1).Points > PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighPoints Then
-                        PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighPoints = PlrGmSt(team, p1).Points
+                    If GamePlayerStats(team, p1).Points > PlayerList.Item(GamePlayers(team, p1).PlayerID).HighPoints Then
+                        PlayerList.Item(GamePlayers(team, p1).PlayerID).HighPoints = GamePlayerStats(team, p1).Points
                     End If
-                    If PlrGmSt(team, p1).ORebs + PlrGmSt(team, p1).DRebs > PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighRebounds Then
-                        PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighRebounds = PlrGmSt(team, p1).ORebs + PlrGmSt(team, p1).DRebs
+                    If GamePlayerStats(team, p1).ORebs + GamePlayerStats(team, p1).DRebs > PlayerList.Item(GamePlayers(team, p1).PlayerID).HighRebounds Then
+                        PlayerList.Item(GamePlayers(team, p1).PlayerID).HighRebounds = GamePlayerStats(team, p1).ORebs + GamePlayerStats(team, p1).DRebs
                     End If
-                    If PlrGmSt(team, p1).Assists > PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighAssists Then
-                        PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighAssists = PlrGmSt(team, p1).Assists
+                    If GamePlayerStats(team, p1).Assists > PlayerList.Item(GamePlayers(team, p1).PlayerID).HighAssists Then
+                        PlayerList.Item(GamePlayers(team, p1).PlayerID).HighAssists = GamePlayerStats(team, p1).Assists
                     End If
-                    If PlrGmSt(team, p1).Steals > PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighSteals Then
-                        PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighSteals = PlrGmSt(team, p1).Steals
+                    If GamePlayerStats(team, p1).Steals > PlayerList.Item(GamePlayers(team, p1).PlayerID).HighSteals Then
+                        PlayerList.Item(GamePlayers(team, p1).PlayerID).HighSteals = GamePlayerStats(team, p1).Steals
                     End If
-                    If PlrGmSt(team, p1).Blocks > PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighBlocks Then
-                        PlayerList.Item(TeamPlayer(team, p1).PlayerID).HighBlocks = PlrGmSt(team, p1).Blocks
+                    If GamePlayerStats(team, p1).Blocks > PlayerList.Item(GamePlayers(team, p1).PlayerID).HighBlocks Then
+                        PlayerList.Item(GamePlayers(team, p1).PlayerID).HighBlocks = GamePlayerStats(team, p1).Blocks
                     End If
                 Next p1
             Next team
@@ -162,24 +162,24 @@ Partial Public Class CSimEngine
             ' Home leaders land in j (points), hpwin (assists) and startpos (rebounds), whatever
             ' their names suggest. Strict > gives ties to the earlier roster slot. If nobody has
             ' more than 0 in a category, that index stays 0.
-            For p1 = 1 To GameTeam(0).NumPlayers
-                If PlrGmSt(0, p1).Points > mostpoints Then
-                    mostpoints = PlrGmSt(0, p1).Points
+            For p1 = 1 To GameTeams(0).NumPlayers
+                If GamePlayerStats(0, p1).Points > mostpoints Then
+                    mostpoints = GamePlayerStats(0, p1).Points
                     j = p1
                 End If
             Next p1
 
             mostpoints = 0
-            For p1 = 1 To GameTeam(0).NumPlayers
-                If PlrGmSt(0, p1).Assists > mostpoints Then
-                    mostpoints = PlrGmSt(0, p1).Assists
+            For p1 = 1 To GameTeams(0).NumPlayers
+                If GamePlayerStats(0, p1).Assists > mostpoints Then
+                    mostpoints = GamePlayerStats(0, p1).Assists
                     hpwin = p1
                 End If
             Next p1
             mostpoints = 0
-            For p1 = 1 To GameTeam(0).NumPlayers
-                If PlrGmSt(0, p1).ORebs + PlrGmSt(0, p1).DRebs > mostpoints Then
-                    mostpoints = PlrGmSt(0, p1).ORebs + PlrGmSt(0, p1).DRebs
+            For p1 = 1 To GameTeams(0).NumPlayers
+                If GamePlayerStats(0, p1).ORebs + GamePlayerStats(0, p1).DRebs > mostpoints Then
+                    mostpoints = GamePlayerStats(0, p1).ORebs + GamePlayerStats(0, p1).DRebs
                     startpos = p1
                 End If
             Next p1
@@ -188,23 +188,23 @@ Partial Public Class CSimEngine
             mostpoints = 0
             ' Visitor leaders go to hlp (points), hla (assists) and hlr (rebounds), with the same
             ' tie and zero rules as the home loops.
-            For p1 = 1 To GameTeam(1).NumPlayers
-                If PlrGmSt(1, p1).Points > mostpoints Then
-                    mostpoints = PlrGmSt(1, p1).Points
+            For p1 = 1 To GameTeams(1).NumPlayers
+                If GamePlayerStats(1, p1).Points > mostpoints Then
+                    mostpoints = GamePlayerStats(1, p1).Points
                     hlp = p1
                 End If
             Next p1
             mostpoints = 0
-            For p1 = 1 To GameTeam(1).NumPlayers
-                If PlrGmSt(1, p1).Assists > mostpoints Then
-                    mostpoints = PlrGmSt(1, p1).Assists
+            For p1 = 1 To GameTeams(1).NumPlayers
+                If GamePlayerStats(1, p1).Assists > mostpoints Then
+                    mostpoints = GamePlayerStats(1, p1).Assists
                     hla = p1
                 End If
             Next p1
             mostpoints = 0
-            For p1 = 1 To GameTeam(1).NumPlayers
-                If PlrGmSt(1, p1).ORebs + PlrGmSt(1, p1).DRebs > mostpoints Then
-                    mostpoints = PlrGmSt(1, p1).ORebs + PlrGmSt(1, p1).DRebs
+            For p1 = 1 To GameTeams(1).NumPlayers
+                If GamePlayerStats(1, p1).ORebs + GamePlayerStats(1, p1).DRebs > mostpoints Then
+                    mostpoints = GamePlayerStats(1, p1).ORebs + GamePlayerStats(1, p1).DRebs
                     hlr = p1
                 End If
             Next p1
@@ -212,65 +212,65 @@ Partial Public Class CSimEngine
             ' League.GameDate - 196 is the schedule day index. The same offset is used for
             ' gs.GameDate and the log file name, so all three have to change together.
             For pl = 1 To ScheduleList(League.GameDate - 196).Count
-                If (ScheduleList(League.GameDate - 196).Item(pl).Home = GameTeam(0).TeamID) And _
-                    (ScheduleList(League.GameDate - 196).Item(pl).Visitor = GameTeam(1).TeamID) Then
+                If (ScheduleList(League.GameDate - 196).Item(pl).Home = GameTeams(0).TeamID) And _
+                    (ScheduleList(League.GameDate - 196).Item(pl).Visitor = GameTeams(1).TeamID) Then
 
                     ' NumTournGame is only set here, when Tournament is on and a matching schedule
                     ' entry is found. Otherwise it stays 0 and no tournament round is recorded
                     ' below.
                     If Tournament Then NumTournGame = ScheduleList(League.GameDate - 196).Item(pl).TournamentNumber
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeScore = hGame.ScoreHome
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorScore = hGame.ScoreAway
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeScore = GameStatus.ScoreHome
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorScore = GameStatus.ScoreAway
 
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeRank = GameTeam(0).Rank
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorRank = GameTeam(1).Rank
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeRank = GameTeams(0).Rank
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorRank = GameTeams(1).Rank
 
                     ' hpog(2) picks the winning side and hpog(that side) gives its POG roster
                     ' slot, e.g. a visitor win reads TeamPlayer(1, hpog(1)). The award always goes
                     ' to someone on the winning team.
-                    ScheduleList(League.GameDate - 196).Item(pl).POTG = TeamPlayer(hpog(2), hpog(hpog(2))).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).POTG = GamePlayers(hpog(2), hpog(hpog(2))).PlayerID
 
                     'this is for stats on Scoreboard
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPointsPlayer = TeamPlayer(1, hlp).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPoints = PlrGmSt(1, hlp).Points
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPointsPlayer = GamePlayers(1, hlp).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPoints = GamePlayerStats(1, hlp).Points
 
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighReboundsPlayer = TeamPlayer(1, hlr).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighRebounds = PlrGmSt(1, hlr).ORebs + PlrGmSt(1, hlr).DRebs
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighReboundsPlayer = GamePlayers(1, hlr).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighRebounds = GamePlayerStats(1, hlr).ORebs + GamePlayerStats(1, hlr).DRebs
 
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssistsPlayer = TeamPlayer(1, hla).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssists = PlrGmSt(1, hla).Assists
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssistsPlayer = GamePlayers(1, hla).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssists = GamePlayerStats(1, hla).Assists
 
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighPointsPlayer = TeamPlayer(0, j).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighPoints = PlrGmSt(0, j).Points
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighPointsPlayer = GamePlayers(0, j).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighPoints = GamePlayerStats(0, j).Points
 
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighReboundsPlayer = TeamPlayer(0, startpos).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighRebounds = PlrGmSt(0, startpos).ORebs + PlrGmSt(0, startpos).DRebs
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighReboundsPlayer = GamePlayers(0, startpos).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighRebounds = GamePlayerStats(0, startpos).ORebs + GamePlayerStats(0, startpos).DRebs
 
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighAssistsPlayer = TeamPlayer(0, hpwin).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighAssists = PlrGmSt(0, hpwin).Assists
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighAssistsPlayer = GamePlayers(0, hpwin).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeHighAssists = GamePlayerStats(0, hpwin).Assists
 
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorH1 = hGame.VisitorScore(5)
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorH2 = hGame.VisitorScore(10)
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorH1 = GameStatus.VisitorScore(5)
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorH2 = GameStatus.VisitorScore(10)
                     ' Slots 11 to 15 hold running totals after each overtime, so the first zero
                     ' slot is taken as the end and VisitorOT gets the total before it. E.g. two
                     ' overtimes fill 11 and 12, slot 13 is 0, so VisitorOT = VisitorScore(12). If
                     ' all five slots are nonzero, nothing is written.
-                    If hGame.VisitorScore(11) <> 0 Then
+                    If GameStatus.VisitorScore(11) <> 0 Then
                         For period = 11 To 15
-                            If hGame.VisitorScore(period) = 0 Then
-                                ScheduleList(League.GameDate - 196).Item(pl).VisitorOT = hGame.VisitorScore(period - 1)
+                            If GameStatus.VisitorScore(period) = 0 Then
+                                ScheduleList(League.GameDate - 196).Item(pl).VisitorOT = GameStatus.VisitorScore(period - 1)
                                 Exit For
                             End If
                         Next period
                     End If
 
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeH1 = hGame.HomeScore(5)
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeH2 = hGame.HomeScore(10)
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeH1 = GameStatus.HomeScore(5)
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeH2 = GameStatus.HomeScore(10)
                     ' Same overtime rule as the visitor block above, applied to the home totals.
-                    If hGame.HomeScore(11) <> 0 Then
+                    If GameStatus.HomeScore(11) <> 0 Then
                         For period = 11 To 15
-                            If hGame.HomeScore(period) = 0 Then
-                                ScheduleList(League.GameDate - 196).Item(pl).HomeOT = hGame.HomeScore(period - 1)
+                            If GameStatus.HomeScore(period) = 0 Then
+                                ScheduleList(League.GameDate - 196).Item(pl).HomeOT = GameStatus.HomeScore(period - 1)
                                 Exit For
                             End If
                         Next period
@@ -278,25 +278,25 @@ Partial Public Class CSimEngine
 
                     ' Slots 1 to 9 are copied as they are and slot 10 always gets the final score.
                     For period = 1 To 9
-                        ScheduleList(League.GameDate - 196).Item(pl).SetHomeInc(hGame.HomeScore(period), period)
-                        ScheduleList(League.GameDate - 196).Item(pl).SetVisitorInc(hGame.VisitorScore(period), period)
+                        ScheduleList(League.GameDate - 196).Item(pl).SetHomeInc(GameStatus.HomeScore(period), period)
+                        ScheduleList(League.GameDate - 196).Item(pl).SetVisitorInc(GameStatus.VisitorScore(period), period)
                     Next period
 
-                    ScheduleList(League.GameDate - 196).Item(pl).SetHomeInc(hGame.ScoreHome, 10)
-                    ScheduleList(League.GameDate - 196).Item(pl).SetVisitorInc(hGame.ScoreAway, 10)
+                    ScheduleList(League.GameDate - 196).Item(pl).SetHomeInc(GameStatus.ScoreHome, 10)
+                    ScheduleList(League.GameDate - 196).Item(pl).SetVisitorInc(GameStatus.ScoreAway, 10)
 
-                    ScheduleList(League.GameDate - 196).Item(pl).LeadChanges = hGame.LeadChanges
-                    ScheduleList(League.GameDate - 196).Item(pl).Ties = hGame.Ties
+                    ScheduleList(League.GameDate - 196).Item(pl).LeadChanges = GameStatus.LeadChanges
+                    ScheduleList(League.GameDate - 196).Item(pl).Ties = GameStatus.Ties
 
                     'gen game stats import
-                    ScheduleList(League.GameDate - 196).Item(pl).HomePointsInPaint = GameTeam(0).PointsInPaint
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeSecondChancePoints = GameTeam(0).SecondChancePoints
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeFastBreakPoints = GameTeam(0).FastBreakPoints
-                    ScheduleList(League.GameDate - 196).Item(pl).HomeBiggestLead = GameTeam(0).BiggestLead
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorPointsInPaint = GameTeam(1).PointsInPaint
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorSecondChancePoints = GameTeam(1).SecondChancePoints
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorFastBreakPoints = GameTeam(1).FastBreakPoints
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorBiggestLead = GameTeam(1).BiggestLead
+                    ScheduleList(League.GameDate - 196).Item(pl).HomePointsInPaint = GameTeams(0).PointsInPaint
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeSecondChancePoints = GameTeams(0).SecondChancePoints
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeFastBreakPoints = GameTeams(0).FastBreakPoints
+                    ScheduleList(League.GameDate - 196).Item(pl).HomeBiggestLead = GameTeams(0).BiggestLead
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorPointsInPaint = GameTeams(1).PointsInPaint
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorSecondChancePoints = GameTeams(1).SecondChancePoints
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorFastBreakPoints = GameTeams(1).FastBreakPoints
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorBiggestLead = GameTeams(1).BiggestLead
 
                     ' Setting pl to Count ends the loop after the first entry matching this home
                     ' and visitor pair, so only one schedule entry per day is updated for these
@@ -312,66 +312,66 @@ Partial Public Class CSimEngine
             'this populates the gamestatlist per player
             '************************************************************
             For team = 0 To 1 'for each team
-                For player = 1 To GameTeam(team).NumPlayers
+                For player = 1 To GameTeams(team).NumPlayers
                     ' A new object is made for every player, so each entry added to a player's
                     ' list is filled from scratch and Starter and Rookie start unset.
                     gs = New clsGameStat
 
-                    gs.PlayerID = TeamPlayer(team, player).PlayerID
+                    gs.PlayerID = GamePlayers(team, player).PlayerID
                     gs.GameDate = League.GameDate - 196
                     gs.SetGameID(GamePlayedID)
-                    gs.SetTeam(GameTeam(team).SchoolName)
-                    gs.TeamID = GameTeam(team).TeamID
+                    gs.SetTeam(GameTeams(team).SchoolName)
+                    gs.TeamID = GameTeams(team).TeamID
                     If team = 0 Then
-                        gs.SetOpponent(GameTeam(1).SchoolName)
-                        gs.OpponentID = GameTeam(1).TeamID
+                        gs.SetOpponent(GameTeams(1).SchoolName)
+                        gs.OpponentID = GameTeams(1).TeamID
                     Else
-                        gs.SetOpponent(GameTeam(0).SchoolName)
-                        gs.OpponentID = GameTeam(0).TeamID
+                        gs.SetOpponent(GameTeams(0).SchoolName)
+                        gs.OpponentID = GameTeams(0).TeamID
                     End If
                     'NOTE: this will work, but if a team is host every game, is always the home team
                     'NOTE: to determine 'home' et al (neutral sites), Visitor comes first
-                    gs.HomeID = GameTeam(0).TeamID
+                    gs.HomeID = GameTeams(0).TeamID
                     ' GameTeam(0) is always stored as home and GameTeam(1) as visitor, whichever
                     ' side this player is on.
-                    gs.VisitorID = GameTeam(1).TeamID
+                    gs.VisitorID = GameTeams(1).TeamID
                     ' Whole minutes are rounded down above 60 seconds, and any time from 1 to 60
                     ' seconds counts as one minute. E.g. 125 s gives 2, 60 s gives 1 and 45 s
                     ' gives 1.
-                    If PlrGmSt(team, player).SecondsPlayed > 60 Then
-                        gs.Minutes = Int(PlrGmSt(team, player).SecondsPlayed / 60)
-                    ElseIf PlrGmSt(team, player).SecondsPlayed > 0 Then
+                    If GamePlayerStats(team, player).SecondsPlayed > 60 Then
+                        gs.Minutes = Int(GamePlayerStats(team, player).SecondsPlayed / 60)
+                    ElseIf GamePlayerStats(team, player).SecondsPlayed > 0 Then
                         gs.Minutes = 1
                     Else
                         gs.Minutes = 0
                     End If
-                    gs.FGA = PlrGmSt(team, player).FGA
-                    gs.FGM = PlrGmSt(team, player).FGM
-                    gs.FTA = PlrGmSt(team, player).FTA
-                    gs.FTM = PlrGmSt(team, player).FTM
-                    gs.FG3PA = PlrGmSt(team, player).FGA3
-                    gs.FG3PM = PlrGmSt(team, player).FGM3
-                    gs.Points = PlrGmSt(team, player).Points
-                    gs.ORebs = PlrGmSt(team, player).ORebs
-                    gs.DRebs = PlrGmSt(team, player).DRebs
-                    gs.Assists = PlrGmSt(team, player).Assists
-                    gs.Steals = PlrGmSt(team, player).Steals
-                    gs.Blocks = PlrGmSt(team, player).Blocks
-                    gs.Turnovers = PlrGmSt(team, player).Turnovers
-                    gs.Fouls = PlrGmSt(team, player).Fouls
-                    gs.Position = TeamPlayer(team, player).Position
+                    gs.FGA = GamePlayerStats(team, player).FGA
+                    gs.FGM = GamePlayerStats(team, player).FGM
+                    gs.FTA = GamePlayerStats(team, player).FTA
+                    gs.FTM = GamePlayerStats(team, player).FTM
+                    gs.FG3PA = GamePlayerStats(team, player).FGA3
+                    gs.FG3PM = GamePlayerStats(team, player).FGM3
+                    gs.Points = GamePlayerStats(team, player).Points
+                    gs.ORebs = GamePlayerStats(team, player).ORebs
+                    gs.DRebs = GamePlayerStats(team, player).DRebs
+                    gs.Assists = GamePlayerStats(team, player).Assists
+                    gs.Steals = GamePlayerStats(team, player).Steals
+                    gs.Blocks = GamePlayerStats(team, player).Blocks
+                    gs.Turnovers = GamePlayerStats(team, player).Turnovers
+                    gs.Fouls = GamePlayerStats(team, player).Fouls
+                    gs.Position = GamePlayers(team, player).Position
                     ' Starter and Rookie are only ever set to True, never cleared.
-                    If PlrGmSt(team, player).GamesStarted = 1 Then
+                    If GamePlayerStats(team, player).GamesStarted = 1 Then
                         gs.Starter = True
                     End If
-                    If TeamPlayer(team, player).Experience = 0 Then
+                    If GamePlayers(team, player).Experience = 0 Then
                         gs.Rookie = True
                     End If
-                    gs.StartingPosition = PlrGmSt(team, player).StartingPosition
+                    gs.StartingPosition = GamePlayerStats(team, player).StartingPosition
 
                     ' Each player's line is appended to that player's own list, found by PlayerID,
                     ' once per call.
-                    PlayerList.Item(TeamPlayer(team, player).PlayerID).clsGameStatsList.Add(gs)
+                    PlayerList.Item(GamePlayers(team, player).PlayerID).clsGameStatsList.Add(gs)
                 Next player
             Next team
 
@@ -379,22 +379,22 @@ Partial Public Class CSimEngine
             'Do injury check here
             'improved injury logic to exclude players from being possibly hurt more than once
             For team = 0 To 1
-                For pl = 1 To GameTeam(team).NumPlayers
+                For pl = 1 To GameTeams(team).NumPlayers
                     Dim bInjured As Boolean = False
                     ' Players with endurance 0 and InjuryID below 51 go to GameInjury. Everyone
                     ' else gets a post-game roll only while TimeInjured is 0, so a player already
                     ' out is never rolled again by PostGameInjury.
-                    If TeamPlayer(team, pl).Rating_Endurance = 0 And TeamPlayer(team, pl).InjuryID < 51 Then
-                        GameInjury(team, pl)
+                    If GamePlayers(team, pl).Rating_Endurance = 0 And GamePlayers(team, pl).InjuryID < 51 Then
+                        InGameInjury(team, pl)
                     Else
                         'first gets the injury status
-                        If (PlayerList.Item(TeamPlayer(team, pl).PlayerID).TimeInjured = 0) Then
+                        If (PlayerList.Item(GamePlayers(team, pl).PlayerID).TimeInjured = 0) Then
                             bInjured = PostGameInjury(team, pl)
 
                             ' InjuryCheck runs only when PostGameInjury reports a new injury.
                             If bInjured = True Then
                                 'call subroutine to set Player's details in gamestat list
-                                InjuryCheck(team, pl)
+                                LongTermInjury(team, pl)
 
                             End If
 
@@ -403,18 +403,18 @@ Partial Public Class CSimEngine
                 Next pl
             Next team
 
-            TeamSingleGameWinLossStreak()
+            sim_FinishGameRecords()
 
-            If hGame.ScoreHome > hGame.ScoreAway Then
+            If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                 ' Coach records go to the coach in slot 1 of each team.
-                CoachList.Item(TeamList.Item(GameTeam(0).TeamID).GetCoachID(1)).CoachWins += 1
-                CoachList.Item(TeamList.Item(GameTeam(1).TeamID).GetCoachID(1)).CoachLosses += 1
+                CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetCoachID(1)).CoachWins += 1
+                CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetCoachID(1)).CoachLosses += 1
             Else
-                CoachList.Item(TeamList.Item(GameTeam(1).TeamID).GetCoachID(1)).CoachWins += 1
-                CoachList.Item(TeamList.Item(GameTeam(0).TeamID).GetCoachID(1)).CoachLosses += 1
+                CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetCoachID(1)).CoachWins += 1
+                CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetCoachID(1)).CoachLosses += 1
             End If
 
-            UpdateCoachTeamPreference()
+            PostGameCoachingEffect()
 
         End If  'if (gametype > 0) then
 
@@ -425,16 +425,16 @@ Partial Public Class CSimEngine
             ' The POG count and the totals below are only updated for GameType 1/4, 2/5, 31/61 and
             ' 32/62. Other positive GameTypes still get schedule, game line, injury and coach
             ' updates, but no totals.
-            PlayerList.Item(TeamPlayer(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
+            PlayerList.Item(GamePlayers(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
             seasonnum = League.SeasonID
             ' Only regular-season games call this. The tournament branches skip it, along with
             ' WeekG, MonthG, WeekScore, MonthScore and the home/away splits.
-            UpdateSeasonGameNumberTotals()
+            PostGameTeamRecord()
 
             For team = 0 To 1
-                For pl = 1 To GameTeam(team).NumPlayers
+                For pl = 1 To GameTeams(team).NumPlayers
                     Dim oCS As clsStat
-                    oCS = CurrentStatsList.Item(TeamPlayer(team, pl).PlayerID)
+                    oCS = CurrentStatsList.Item(GamePlayers(team, pl).PlayerID)
                     'peice of code that increments a players "games" category, only if the
                     'player played in that game and
                     'adds the current game stats to the CURRENT SEASON stats
@@ -443,43 +443,43 @@ Partial Public Class CSimEngine
                     ' GamesPlayedIn is set to 1 only for players with time on court, and G below
                     ' adds whatever it holds. Any playing time adds at least one minute, rounded
                     ' the same way as the game line.
-                    If PlrGmSt(team, pl).SecondsPlayed > 0 Then
-                        PlrGmSt(team, pl).GamesPlayedIn = 1
+                    If GamePlayerStats(team, pl).SecondsPlayed > 0 Then
+                        GamePlayerStats(team, pl).GamesPlayedIn = 1
 
-                        If PlrGmSt(team, pl).SecondsPlayed > 60 Then
-                            oCS.Minutes += Int(PlrGmSt(team, pl).SecondsPlayed / 60)
+                        If GamePlayerStats(team, pl).SecondsPlayed > 60 Then
+                            oCS.Minutes += Int(GamePlayerStats(team, pl).SecondsPlayed / 60)
                         Else : oCS.Minutes += 1
                         End If
 
                         'increments the matching player's week game total
                         'week count
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).WeekG += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).WeekG += 1
                         'month count
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).MonthG += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).MonthG += 1
                     End If
 
-                    oCS.G += PlrGmSt(team, pl).GamesPlayedIn
-                    oCS.GS += PlrGmSt(team, pl).GamesStarted
-                    oCS.FGA += PlrGmSt(team, pl).FGA
-                    oCS.FGM += PlrGmSt(team, pl).FGM
+                    oCS.G += GamePlayerStats(team, pl).GamesPlayedIn
+                    oCS.GS += GamePlayerStats(team, pl).GamesStarted
+                    oCS.FGA += GamePlayerStats(team, pl).FGA
+                    oCS.FGM += GamePlayerStats(team, pl).FGM
                     ' Percentages are recomputed from the running totals, not averaged per game,
                     ' e.g. 45 made of 100 gives 0.45. With no attempts yet, the old value is left
                     ' in place.
                     If oCS.FGA > 0 Then oCS.FGPct = CDbl(oCS.FGM) / CDbl(oCS.FGA)
-                    oCS.FTA += PlrGmSt(team, pl).FTA
-                    oCS.FTM += PlrGmSt(team, pl).FTM
+                    oCS.FTA += GamePlayerStats(team, pl).FTA
+                    oCS.FTM += GamePlayerStats(team, pl).FTM
                     If oCS.FTA > 0 Then oCS.FTPct = CDbl(oCS.FTM) / CDbl(oCS.FTA)
-                    oCS.FG3PA += PlrGmSt(team, pl).FGA3
-                    oCS.FG3PM += PlrGmSt(team, pl).FGM3
+                    oCS.FG3PA += GamePlayerStats(team, pl).FGA3
+                    oCS.FG3PM += GamePlayerStats(team, pl).FGM3
                     If oCS.FG3PA > 0 Then oCS.FG3PPct = CDbl(oCS.FG3PM) / CDbl(oCS.FG3PA)
-                    oCS.Points += PlrGmSt(team, pl).Points
-                    oCS.Assists += PlrGmSt(team, pl).Assists
-                    oCS.ORebs += PlrGmSt(team, pl).ORebs
-                    oCS.DRebs += PlrGmSt(team, pl).DRebs
-                    oCS.Steals += PlrGmSt(team, pl).Steals
-                    oCS.Blocks += PlrGmSt(team, pl).Blocks
-                    oCS.Turnovers += PlrGmSt(team, pl).Turnovers
-                    oCS.Fouls += PlrGmSt(team, pl).Fouls
+                    oCS.Points += GamePlayerStats(team, pl).Points
+                    oCS.Assists += GamePlayerStats(team, pl).Assists
+                    oCS.ORebs += GamePlayerStats(team, pl).ORebs
+                    oCS.DRebs += GamePlayerStats(team, pl).DRebs
+                    oCS.Steals += GamePlayerStats(team, pl).Steals
+                    oCS.Blocks += GamePlayerStats(team, pl).Blocks
+                    oCS.Turnovers += GamePlayerStats(team, pl).Turnovers
+                    oCS.Fouls += GamePlayerStats(team, pl).Fouls
                     ' Averages divide the running totals by games played. While G is 0 they are
                     ' left unchanged.
                     If oCS.G > 0 Then
@@ -495,25 +495,25 @@ Partial Public Class CSimEngine
                     End If
 
                     ' Only exactly five fouls counts as a disqualification.
-                    If PlrGmSt(team, pl).Fouls = 5 Then
+                    If GamePlayerStats(team, pl).Fouls = 5 Then
                         oCS.DQ += 1
                     End If
 
                     '----------------------------------------------------
                     ' Triple Doubles.
-                    If PlrGmSt(team, pl).Points >= 10 Then
+                    If GamePlayerStats(team, pl).Points >= 10 Then
                         hpg += 1
                     End If
-                    If (PlrGmSt(team, pl).ORebs + PlrGmSt(team, pl).DRebs) >= 10 Then
+                    If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Assists >= 10 Then
+                    If GamePlayerStats(team, pl).Assists >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Steals >= 10 Then
+                    If GamePlayerStats(team, pl).Steals >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Blocks >= 10 Then
+                    If GamePlayerStats(team, pl).Blocks >= 10 Then
                         hpg += 1
                     End If
 
@@ -524,38 +524,38 @@ Partial Public Class CSimEngine
                     ' clsStat counters rise only in that branch's list.
                     If hpg = 2 Then
                         oCS.DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
                     ElseIf hpg >= 3 Then
                         oCS.DoubleDoubles += 1
                         oCS.TripleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).TripleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).TripleDoubles += 1
                     End If
 
-                    oCS.FGIA += PlrGmSt(team, pl).FGIA
-                    oCS.FGIM += PlrGmSt(team, pl).FGIM
+                    oCS.FGIA += GamePlayerStats(team, pl).FGIA
+                    oCS.FGIM += GamePlayerStats(team, pl).FGIM
 
-                    oCS.FGJA += PlrGmSt(team, pl).FGJA
-                    oCS.FGJM += PlrGmSt(team, pl).FGJM
+                    oCS.FGJA += GamePlayerStats(team, pl).FGJA
+                    oCS.FGJM += GamePlayerStats(team, pl).FGJM
 
-                    oCS.Touches += PlrGmSt(team, pl).Touches
-                    oCS.OnFloor += PlrGmSt(team, pl).OnFloor
-                    oCS.OffFloor += PlrGmSt(team, pl).OffFloor
+                    oCS.Touches += GamePlayerStats(team, pl).Touches
+                    oCS.OnFloor += GamePlayerStats(team, pl).OnFloor
+                    oCS.OffFloor += GamePlayerStats(team, pl).OffFloor
 
-                    oCS.DrivesFaced += PlrGmSt(team, pl).DrivesFaced
-                    oCS.DrivesStopped += PlrGmSt(team, pl).DrivesStopped
-                    oCS.ShotsFaced += PlrGmSt(team, pl).ShotsFaced
-                    oCS.PointsAllowed += PlrGmSt(team, pl).PointsAllowed
+                    oCS.DrivesFaced += GamePlayerStats(team, pl).DrivesFaced
+                    oCS.DrivesStopped += GamePlayerStats(team, pl).DrivesStopped
+                    oCS.ShotsFaced += GamePlayerStats(team, pl).ShotsFaced
+                    oCS.PointsAllowed += GamePlayerStats(team, pl).PointsAllowed
 
-                    oCS.TOForced += PlrGmSt(team, pl).TOForced
+                    oCS.TOForced += GamePlayerStats(team, pl).TOForced
 
-                    oCS.Charges += PlrGmSt(team, pl).Charges
-                    oCS.Techs += PlrGmSt(team, pl).Techs
+                    oCS.Charges += GamePlayerStats(team, pl).Charges
+                    oCS.Techs += GamePlayerStats(team, pl).Techs
 
                     ' Uses the same weighting as the player-of-the-game score, added to the weekly
                     ' and monthly running scores.
-                    PlayerList.Item(TeamPlayer(team, pl).PlayerID).WeekScore += (PlrGmSt(team, pl).Points * 2) + PlrGmSt(team, pl).Assists + PlrGmSt(team, pl).ORebs + PlrGmSt(team, pl).DRebs + (PlrGmSt(team, pl).Steals * 2) + (PlrGmSt(team, pl).Blocks * 2)
-                    PlayerList.Item(TeamPlayer(team, pl).PlayerID).MonthScore += (PlrGmSt(team, pl).Points * 2) + PlrGmSt(team, pl).Assists + PlrGmSt(team, pl).ORebs + PlrGmSt(team, pl).DRebs + (PlrGmSt(team, pl).Steals * 2) + (PlrGmSt(team, pl).Blocks * 2)
+                    PlayerList.Item(GamePlayers(team, pl).PlayerID).WeekScore += (GamePlayerStats(team, pl).Points * 2) + GamePlayerStats(team, pl).Assists + GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs + (GamePlayerStats(team, pl).Steals * 2) + (GamePlayerStats(team, pl).Blocks * 2)
+                    PlayerList.Item(GamePlayers(team, pl).PlayerID).MonthScore += (GamePlayerStats(team, pl).Points * 2) + GamePlayerStats(team, pl).Assists + GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs + (GamePlayerStats(team, pl).Steals * 2) + (GamePlayerStats(team, pl).Blocks * 2)
 
                     oCS = Nothing
                 Next pl
@@ -564,41 +564,41 @@ Partial Public Class CSimEngine
             ',,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,
             'THE REGULAR SEASON WIN - LOSS RECORD IS ENTERED HERE HERE
 
-            If hGame.ScoreHome > hGame.ScoreAway Then
+            If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                 ' Home and away splits are only kept in this branch. The tournament branches
                 ' update only overall and head-to-head records.
-                TeamList.Item(GameTeam(0).TeamID).Wins += 1
-                TeamList.Item(GameTeam(1).TeamID).Losses += 1
-                TeamList.Item(GameTeam(0).TeamID).HomeWins += 1
-                TeamList.Item(GameTeam(1).TeamID).AwayLosses += 1
+                TeamList.Item(GameTeams(0).TeamID).Wins += 1
+                TeamList.Item(GameTeams(1).TeamID).Losses += 1
+                TeamList.Item(GameTeams(0).TeamID).HomeWins += 1
+                TeamList.Item(GameTeams(1).TeamID).AwayLosses += 1
                 ' Head-to-head counts are kept per opponent: read the count against this opponent,
                 ' add 1, and store it back under the same opponent ID.
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamW(TeamList.Item(GameTeam(0).TeamID).GetvsTeamW(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamL(TeamList.Item(GameTeam(1).TeamID).GetvsTeamL(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamW(TeamList.Item(GameTeams(0).TeamID).GetvsTeamW(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamL(TeamList.Item(GameTeams(1).TeamID).GetvsTeamL(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
             Else
-                TeamList.Item(GameTeam(1).TeamID).Wins += 1
-                TeamList.Item(GameTeam(0).TeamID).Losses += 1
-                TeamList.Item(GameTeam(1).TeamID).AwayWins += 1
-                TeamList.Item(GameTeam(0).TeamID).HomeLosses += 1
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamW(TeamList.Item(GameTeam(1).TeamID).GetvsTeamW(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamL(TeamList.Item(GameTeam(0).TeamID).GetvsTeamL(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).Wins += 1
+                TeamList.Item(GameTeams(0).TeamID).Losses += 1
+                TeamList.Item(GameTeams(1).TeamID).AwayWins += 1
+                TeamList.Item(GameTeams(0).TeamID).HomeLosses += 1
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamW(TeamList.Item(GameTeams(1).TeamID).GetvsTeamW(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamL(TeamList.Item(GameTeams(0).TeamID).GetvsTeamL(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
             End If
             ' Win percentage is scaled to 1000, e.g. 15-5 gives 750. The divisor is never 0 here,
             ' since Wins or Losses has just risen.
-            TeamList.Item(GameTeam(0).TeamID).WinPct = (TeamList.Item(GameTeam(0).TeamID).Wins / (TeamList.Item(GameTeam(0).TeamID).Wins + TeamList.Item(GameTeam(0).TeamID).Losses)) * 1000
-            TeamList.Item(GameTeam(1).TeamID).WinPct = (TeamList.Item(GameTeam(1).TeamID).Wins / (TeamList.Item(GameTeam(1).TeamID).Wins + TeamList.Item(GameTeam(1).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(0).TeamID).WinPct = (TeamList.Item(GameTeams(0).TeamID).Wins / (TeamList.Item(GameTeams(0).TeamID).Wins + TeamList.Item(GameTeams(0).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(1).TeamID).WinPct = (TeamList.Item(GameTeams(1).TeamID).Wins / (TeamList.Item(GameTeams(1).TeamID).Wins + TeamList.Item(GameTeams(1).TeamID).Losses)) * 1000
 
             'this determines if CONFERENCE games are counted
-            If (TeamList.Item(GameTeam(0).TeamID).ConferenceID = TeamList.Item(GameTeam(1).TeamID).ConferenceID) And ((League.GameDate > 239) And (League.GameDate < 305)) And (ConferenceList.Item(TeamList.Item(GameTeam(0).TeamID).ConferenceID).GetConfAbbrev) <> "Ind" Then 'jan 15 - mar 1, regular season
+            If (TeamList.Item(GameTeams(0).TeamID).ConferenceID = TeamList.Item(GameTeams(1).TeamID).ConferenceID) And ((League.GameDate > 239) And (League.GameDate < 305)) And (ConferenceList.Item(TeamList.Item(GameTeams(0).TeamID).ConferenceID).GetConfAbbrev) <> "Ind" Then 'jan 15 - mar 1, regular season
                 ' Conference results count only when both teams share a conference whose
                 ' abbreviation is not "Ind" and GameDate is 240 through 304. Games on 239 or
                 ' earlier, or on 305 or later, count only toward the overall record.
-                If hGame.ScoreHome > hGame.ScoreAway Then
-                    TeamList.Item(GameTeam(0).TeamID).ConfWins += 1
-                    TeamList.Item(GameTeam(1).TeamID).ConfLosses += 1
+                If GameStatus.ScoreHome > GameStatus.ScoreAway Then
+                    TeamList.Item(GameTeams(0).TeamID).ConfWins += 1
+                    TeamList.Item(GameTeams(1).TeamID).ConfLosses += 1
                 Else
-                    TeamList.Item(GameTeam(1).TeamID).ConfWins += 1
-                    TeamList.Item(GameTeam(0).TeamID).ConfLosses += 1
+                    TeamList.Item(GameTeams(1).TeamID).ConfWins += 1
+                    TeamList.Item(GameTeams(0).TeamID).ConfLosses += 1
                 End If
             End If
 
@@ -607,52 +607,52 @@ Partial Public Class CSimEngine
                 ' and 3 both fall on 204. Any other pairing records nothing. ChangesInTeamStats
                 ' takes winner, loser, round, winner score and loser score in that order.
                 If (NumTournGame = 1) And (League.GameDate = 203) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 1, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 1, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 1, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 1, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 2) And (League.GameDate = 204) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 2, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 2, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 2, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 2, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 3) And (League.GameDate = 204) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 3, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 3, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 3, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 3, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 4) And (League.GameDate = 207) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 4, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 4, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 4, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 4, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 5) And (League.GameDate = 211) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 5, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 5, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 5, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 5, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 6) And (League.GameDate = 225) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 6, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 6, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 6, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 6, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 7) And (League.GameDate = 232) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 7, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 7, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 7, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 7, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 8) And (League.GameDate = 239) Then
-                    If (hGame.ScoreHome > hGame.ScoreAway) Then
-                        ChangesInTeamStats(hpo, v, 8, hGame.ScoreHome, hGame.ScoreAway)
+                    If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
+                        UpdateChampions(hpo, v, 8, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        ChangesInTeamStats(v, hpo, 8, hGame.ScoreAway, hGame.ScoreHome)
+                        UpdateChampions(v, hpo, 8, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 End If
             End If
@@ -663,48 +663,48 @@ Partial Public Class CSimEngine
         ElseIf (GameType = 2) Or (GameType = 5) Then
 
             ' Conference tournament totals go to Tourn1StatsList, not the season list.
-            PlayerList.Item(TeamPlayer(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
+            PlayerList.Item(GamePlayers(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
             seasonnum = League.SeasonID
             For team = 0 To 1
-                For pl = 1 To GameTeam(team).NumPlayers
+                For pl = 1 To GameTeams(team).NumPlayers
                     Dim oTS As clsStat
-                    oTS = Tourn1StatsList.Item(TeamPlayer(team, pl).PlayerID)
+                    oTS = Tourn1StatsList.Item(GamePlayers(team, pl).PlayerID)
 
                     hpg = 0
 
-                    If PlrGmSt(team, pl).SecondsPlayed > 0 Then
-                        PlrGmSt(team, pl).GamesPlayedIn = 1
+                    If GamePlayerStats(team, pl).SecondsPlayed > 0 Then
+                        GamePlayerStats(team, pl).GamesPlayedIn = 1
 
-                        If PlrGmSt(team, pl).SecondsPlayed > 60 Then
-                            oTS.Minutes += Int(PlrGmSt(team, pl).SecondsPlayed / 60)
+                        If GamePlayerStats(team, pl).SecondsPlayed > 60 Then
+                            oTS.Minutes += Int(GamePlayerStats(team, pl).SecondsPlayed / 60)
                         Else : oTS.Minutes += 1
                         End If
 
                     End If
 
-                    oTS.G += PlrGmSt(team, pl).GamesPlayedIn
-                    oTS.GS += PlrGmSt(team, pl).GamesStarted
+                    oTS.G += GamePlayerStats(team, pl).GamesPlayedIn
+                    oTS.GS += GamePlayerStats(team, pl).GamesStarted
 
-                    oTS.FGA += PlrGmSt(team, pl).FGA
-                    oTS.FGM += PlrGmSt(team, pl).FGM
+                    oTS.FGA += GamePlayerStats(team, pl).FGA
+                    oTS.FGM += GamePlayerStats(team, pl).FGM
                     If oTS.FGA > 0 Then oTS.FGPct = CDbl(oTS.FGM) / CDbl(oTS.FGA)
 
-                    oTS.FTA += PlrGmSt(team, pl).FTA
-                    oTS.FTM += PlrGmSt(team, pl).FTM
+                    oTS.FTA += GamePlayerStats(team, pl).FTA
+                    oTS.FTM += GamePlayerStats(team, pl).FTM
                     If oTS.FTA > 0 Then oTS.FTPct = CDbl(oTS.FTM) / CDbl(oTS.FTA)
 
-                    oTS.FG3PA += PlrGmSt(team, pl).FGA3
-                    oTS.FG3PM += PlrGmSt(team, pl).FGM3
+                    oTS.FG3PA += GamePlayerStats(team, pl).FGA3
+                    oTS.FG3PM += GamePlayerStats(team, pl).FGM3
                     If oTS.FG3PA > 0 Then oTS.FG3PPct = CDbl(oTS.FG3PM) / CDbl(oTS.FG3PA)
 
-                    oTS.Points += PlrGmSt(team, pl).Points
-                    oTS.Assists += PlrGmSt(team, pl).Assists
-                    oTS.ORebs += PlrGmSt(team, pl).ORebs
-                    oTS.DRebs += PlrGmSt(team, pl).DRebs
-                    oTS.Steals += PlrGmSt(team, pl).Steals
-                    oTS.Blocks += PlrGmSt(team, pl).Blocks
-                    oTS.Turnovers += PlrGmSt(team, pl).Turnovers
-                    oTS.Fouls += PlrGmSt(team, pl).Fouls
+                    oTS.Points += GamePlayerStats(team, pl).Points
+                    oTS.Assists += GamePlayerStats(team, pl).Assists
+                    oTS.ORebs += GamePlayerStats(team, pl).ORebs
+                    oTS.DRebs += GamePlayerStats(team, pl).DRebs
+                    oTS.Steals += GamePlayerStats(team, pl).Steals
+                    oTS.Blocks += GamePlayerStats(team, pl).Blocks
+                    oTS.Turnovers += GamePlayerStats(team, pl).Turnovers
+                    oTS.Fouls += GamePlayerStats(team, pl).Fouls
 
                     If oTS.G > 0 Then
                         oTS.MPG = CDbl(oTS.Minutes) / CDbl(oTS.G)
@@ -718,57 +718,57 @@ Partial Public Class CSimEngine
                         oTS.TOPG = CDbl(oTS.Turnovers) / CDbl(oTS.G)
                     End If
 
-                    If PlrGmSt(team, pl).Fouls = 5 Then
+                    If GamePlayerStats(team, pl).Fouls = 5 Then
                         oTS.DQ += 1
                     End If
 
                     '----------------------------------------------------
                     ' Triple Doubles.
-                    If PlrGmSt(team, pl).Points >= 10 Then
+                    If GamePlayerStats(team, pl).Points >= 10 Then
                         hpg += 1
                     End If
-                    If (PlrGmSt(team, pl).ORebs + PlrGmSt(team, pl).DRebs) >= 10 Then
+                    If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Assists >= 10 Then
+                    If GamePlayerStats(team, pl).Assists >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Steals >= 10 Then
+                    If GamePlayerStats(team, pl).Steals >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Blocks >= 10 Then
+                    If GamePlayerStats(team, pl).Blocks >= 10 Then
                         hpg += 1
                     End If
 
                     If hpg = 2 Then
                         oTS.DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
                     ElseIf hpg >= 3 Then
                         oTS.DoubleDoubles += 1
                         oTS.TripleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).TripleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).TripleDoubles += 1
                     End If
 
-                    oTS.FGIA += PlrGmSt(team, pl).FGIA
-                    oTS.FGIM += PlrGmSt(team, pl).FGIM
+                    oTS.FGIA += GamePlayerStats(team, pl).FGIA
+                    oTS.FGIM += GamePlayerStats(team, pl).FGIM
 
-                    oTS.FGJA += PlrGmSt(team, pl).FGJA
-                    oTS.FGJM += PlrGmSt(team, pl).FGJM
+                    oTS.FGJA += GamePlayerStats(team, pl).FGJA
+                    oTS.FGJM += GamePlayerStats(team, pl).FGJM
 
-                    oTS.Touches += PlrGmSt(team, pl).Touches
-                    oTS.OnFloor += PlrGmSt(team, pl).OnFloor
-                    oTS.OffFloor += PlrGmSt(team, pl).OffFloor
+                    oTS.Touches += GamePlayerStats(team, pl).Touches
+                    oTS.OnFloor += GamePlayerStats(team, pl).OnFloor
+                    oTS.OffFloor += GamePlayerStats(team, pl).OffFloor
 
-                    oTS.DrivesFaced += PlrGmSt(team, pl).DrivesFaced
-                    oTS.DrivesStopped += PlrGmSt(team, pl).DrivesStopped
-                    oTS.ShotsFaced += PlrGmSt(team, pl).ShotsFaced
-                    oTS.PointsAllowed += PlrGmSt(team, pl).PointsAllowed
+                    oTS.DrivesFaced += GamePlayerStats(team, pl).DrivesFaced
+                    oTS.DrivesStopped += GamePlayerStats(team, pl).DrivesStopped
+                    oTS.ShotsFaced += GamePlayerStats(team, pl).ShotsFaced
+                    oTS.PointsAllowed += GamePlayerStats(team, pl).PointsAllowed
 
-                    oTS.TOForced += PlrGmSt(team, pl).TOForced
+                    oTS.TOForced += GamePlayerStats(team, pl).TOForced
 
-                    oTS.Charges += PlrGmSt(team, pl).Charges
-                    oTS.Techs += PlrGmSt(team, pl).Techs
+                    oTS.Charges += GamePlayerStats(team, pl).Charges
+                    oTS.Techs += GamePlayerStats(team, pl).Techs
 
                     oTS = Nothing
                 Next pl
@@ -777,31 +777,31 @@ Partial Public Class CSimEngine
             ',,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,
             'THE WIN - LOSS RECORD IS ENTERED HERE
 
-            If hGame.ScoreHome > hGame.ScoreAway Then
-                TeamList.Item(GameTeam(0).TeamID).Wins += 1
-                TeamList.Item(GameTeam(1).TeamID).Losses += 1
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamW(TeamList.Item(GameTeam(0).TeamID).GetvsTeamW(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamL(TeamList.Item(GameTeam(1).TeamID).GetvsTeamL(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
+            If GameStatus.ScoreHome > GameStatus.ScoreAway Then
+                TeamList.Item(GameTeams(0).TeamID).Wins += 1
+                TeamList.Item(GameTeams(1).TeamID).Losses += 1
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamW(TeamList.Item(GameTeams(0).TeamID).GetvsTeamW(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamL(TeamList.Item(GameTeams(1).TeamID).GetvsTeamL(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
             Else
-                TeamList.Item(GameTeam(1).TeamID).Wins += 1
-                TeamList.Item(GameTeam(0).TeamID).Losses += 1
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamW(TeamList.Item(GameTeam(1).TeamID).GetvsTeamW(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamL(TeamList.Item(GameTeam(0).TeamID).GetvsTeamL(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).Wins += 1
+                TeamList.Item(GameTeams(0).TeamID).Losses += 1
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamW(TeamList.Item(GameTeams(1).TeamID).GetvsTeamW(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamL(TeamList.Item(GameTeams(0).TeamID).GetvsTeamL(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
             End If
-            TeamList.Item(GameTeam(0).TeamID).WinPct = (TeamList.Item(GameTeam(0).TeamID).Wins / (TeamList.Item(GameTeam(0).TeamID).Wins + TeamList.Item(GameTeam(0).TeamID).Losses)) * 1000
-            TeamList.Item(GameTeam(1).TeamID).WinPct = (TeamList.Item(GameTeam(1).TeamID).Wins / (TeamList.Item(GameTeam(1).TeamID).Wins + TeamList.Item(GameTeam(1).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(0).TeamID).WinPct = (TeamList.Item(GameTeams(0).TeamID).Wins / (TeamList.Item(GameTeams(0).TeamID).Wins + TeamList.Item(GameTeams(0).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(1).TeamID).WinPct = (TeamList.Item(GameTeams(1).TeamID).Wins / (TeamList.Item(GameTeams(1).TeamID).Wins + TeamList.Item(GameTeams(1).TeamID).Losses)) * 1000
 
             ' Only the game on GameDate 338 awards the title. It adds to the team's and the slot-1
             ' coach's championships and calls ChangesInTeamStats with code 10.
             If League.GameDate = 338 Then
-                If hGame.ScoreHome > hGame.ScoreAway Then
+                If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                     TeamList.Item(hpo).TeamChampionships += 1
                     CoachList.Item(TeamList.Item(hpo).GetCoachID(1)).Championships += 1
-                    ChangesInTeamStats(hpo, v, 10, hGame.ScoreHome, hGame.ScoreAway)
+                    UpdateChampions(hpo, v, 10, GameStatus.ScoreHome, GameStatus.ScoreAway)
                 Else
                     TeamList.Item(v).TeamChampionships += 1
                     CoachList.Item(TeamList.Item(v).GetCoachID(1)).Championships += 1
-                    ChangesInTeamStats(v, hpo, 10, hGame.ScoreAway, hGame.ScoreHome)
+                    UpdateChampions(v, hpo, 10, GameStatus.ScoreAway, GameStatus.ScoreHome)
                 End If
             End If
 
@@ -812,48 +812,48 @@ Partial Public Class CSimEngine
 
             ' These totals go to Tourn2StatsList. The title game is on GameDate 334 and uses code
             ' 91.
-            PlayerList.Item(TeamPlayer(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
+            PlayerList.Item(GamePlayers(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
             seasonnum = League.SeasonID
             For team = 0 To 1
-                For pl = 1 To GameTeam(team).NumPlayers
+                For pl = 1 To GameTeams(team).NumPlayers
                     Dim oTS As clsStat
-                    oTS = Tourn2StatsList.Item(TeamPlayer(team, pl).PlayerID)
+                    oTS = Tourn2StatsList.Item(GamePlayers(team, pl).PlayerID)
 
                     hpg = 0
 
-                    If PlrGmSt(team, pl).SecondsPlayed > 0 Then
-                        PlrGmSt(team, pl).GamesPlayedIn = 1
+                    If GamePlayerStats(team, pl).SecondsPlayed > 0 Then
+                        GamePlayerStats(team, pl).GamesPlayedIn = 1
 
-                        If PlrGmSt(team, pl).SecondsPlayed > 60 Then
-                            oTS.Minutes += Int(PlrGmSt(team, pl).SecondsPlayed / 60)
+                        If GamePlayerStats(team, pl).SecondsPlayed > 60 Then
+                            oTS.Minutes += Int(GamePlayerStats(team, pl).SecondsPlayed / 60)
                         Else : oTS.Minutes += 1
                         End If
 
                     End If
 
-                    oTS.G += PlrGmSt(team, pl).GamesPlayedIn
-                    oTS.GS += PlrGmSt(team, pl).GamesStarted
+                    oTS.G += GamePlayerStats(team, pl).GamesPlayedIn
+                    oTS.GS += GamePlayerStats(team, pl).GamesStarted
 
-                    oTS.FGA += PlrGmSt(team, pl).FGA
-                    oTS.FGM += PlrGmSt(team, pl).FGM
+                    oTS.FGA += GamePlayerStats(team, pl).FGA
+                    oTS.FGM += GamePlayerStats(team, pl).FGM
                     If oTS.FGA > 0 Then oTS.FGPct = CDbl(oTS.FGM) / CDbl(oTS.FGA)
 
-                    oTS.FTA += PlrGmSt(team, pl).FTA
-                    oTS.FTM += PlrGmSt(team, pl).FTM
+                    oTS.FTA += GamePlayerStats(team, pl).FTA
+                    oTS.FTM += GamePlayerStats(team, pl).FTM
                     If oTS.FTA > 0 Then oTS.FTPct = CDbl(oTS.FTM) / CDbl(oTS.FTA)
 
-                    oTS.FG3PA += PlrGmSt(team, pl).FGA3
-                    oTS.FG3PM += PlrGmSt(team, pl).FGM3
+                    oTS.FG3PA += GamePlayerStats(team, pl).FGA3
+                    oTS.FG3PM += GamePlayerStats(team, pl).FGM3
                     If oTS.FG3PA > 0 Then oTS.FG3PPct = CDbl(oTS.FG3PM) / CDbl(oTS.FG3PA)
 
-                    oTS.Points += PlrGmSt(team, pl).Points
-                    oTS.Assists += PlrGmSt(team, pl).Assists
-                    oTS.ORebs += PlrGmSt(team, pl).ORebs
-                    oTS.DRebs += PlrGmSt(team, pl).DRebs
-                    oTS.Steals += PlrGmSt(team, pl).Steals
-                    oTS.Blocks += PlrGmSt(team, pl).Blocks
-                    oTS.Turnovers += PlrGmSt(team, pl).Turnovers
-                    oTS.Fouls += PlrGmSt(team, pl).Fouls
+                    oTS.Points += GamePlayerStats(team, pl).Points
+                    oTS.Assists += GamePlayerStats(team, pl).Assists
+                    oTS.ORebs += GamePlayerStats(team, pl).ORebs
+                    oTS.DRebs += GamePlayerStats(team, pl).DRebs
+                    oTS.Steals += GamePlayerStats(team, pl).Steals
+                    oTS.Blocks += GamePlayerStats(team, pl).Blocks
+                    oTS.Turnovers += GamePlayerStats(team, pl).Turnovers
+                    oTS.Fouls += GamePlayerStats(team, pl).Fouls
 
                     If oTS.G > 0 Then
                         oTS.MPG = CDbl(oTS.Minutes) / CDbl(oTS.G)
@@ -868,57 +868,57 @@ Partial Public Class CSimEngine
                     End If
 
 
-                    If PlrGmSt(team, pl).Fouls = 5 Then
+                    If GamePlayerStats(team, pl).Fouls = 5 Then
                         oTS.DQ += 1
                     End If
 
                     '----------------------------------------------------
                     ' Triple Doubles.
-                    If PlrGmSt(team, pl).Points >= 10 Then
+                    If GamePlayerStats(team, pl).Points >= 10 Then
                         hpg += 1
                     End If
-                    If (PlrGmSt(team, pl).ORebs + PlrGmSt(team, pl).DRebs) >= 10 Then
+                    If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Assists >= 10 Then
+                    If GamePlayerStats(team, pl).Assists >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Steals >= 10 Then
+                    If GamePlayerStats(team, pl).Steals >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Blocks >= 10 Then
+                    If GamePlayerStats(team, pl).Blocks >= 10 Then
                         hpg += 1
                     End If
 
                     If hpg = 2 Then
                         oTS.DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
                     ElseIf hpg >= 3 Then
                         oTS.DoubleDoubles += 1
                         oTS.TripleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).TripleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).TripleDoubles += 1
                     End If
 
-                    oTS.FGIA += PlrGmSt(team, pl).FGIA
-                    oTS.FGIM += PlrGmSt(team, pl).FGIM
+                    oTS.FGIA += GamePlayerStats(team, pl).FGIA
+                    oTS.FGIM += GamePlayerStats(team, pl).FGIM
 
-                    oTS.FGJA += PlrGmSt(team, pl).FGJA
-                    oTS.FGJM += PlrGmSt(team, pl).FGJM
+                    oTS.FGJA += GamePlayerStats(team, pl).FGJA
+                    oTS.FGJM += GamePlayerStats(team, pl).FGJM
 
-                    oTS.Touches += PlrGmSt(team, pl).Touches
-                    oTS.OnFloor += PlrGmSt(team, pl).OnFloor
-                    oTS.OffFloor += PlrGmSt(team, pl).OffFloor
+                    oTS.Touches += GamePlayerStats(team, pl).Touches
+                    oTS.OnFloor += GamePlayerStats(team, pl).OnFloor
+                    oTS.OffFloor += GamePlayerStats(team, pl).OffFloor
 
-                    oTS.DrivesFaced += PlrGmSt(team, pl).DrivesFaced
-                    oTS.DrivesStopped += PlrGmSt(team, pl).DrivesStopped
-                    oTS.ShotsFaced += PlrGmSt(team, pl).ShotsFaced
-                    oTS.PointsAllowed += PlrGmSt(team, pl).PointsAllowed
+                    oTS.DrivesFaced += GamePlayerStats(team, pl).DrivesFaced
+                    oTS.DrivesStopped += GamePlayerStats(team, pl).DrivesStopped
+                    oTS.ShotsFaced += GamePlayerStats(team, pl).ShotsFaced
+                    oTS.PointsAllowed += GamePlayerStats(team, pl).PointsAllowed
 
-                    oTS.TOForced += PlrGmSt(team, pl).TOForced
+                    oTS.TOForced += GamePlayerStats(team, pl).TOForced
 
-                    oTS.Charges += PlrGmSt(team, pl).Charges
-                    oTS.Techs += PlrGmSt(team, pl).Techs
+                    oTS.Charges += GamePlayerStats(team, pl).Charges
+                    oTS.Techs += GamePlayerStats(team, pl).Techs
 
                     oTS = Nothing
                 Next pl
@@ -927,31 +927,31 @@ Partial Public Class CSimEngine
             ',,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,
             'THE WIN - LOSS RECORD IS ENTERED HERE
 
-            If hGame.ScoreHome > hGame.ScoreAway Then
-                TeamList.Item(GameTeam(0).TeamID).Wins += 1
-                TeamList.Item(GameTeam(1).TeamID).Losses += 1
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamW(TeamList.Item(GameTeam(0).TeamID).GetvsTeamW(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamL(TeamList.Item(GameTeam(1).TeamID).GetvsTeamL(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
+            If GameStatus.ScoreHome > GameStatus.ScoreAway Then
+                TeamList.Item(GameTeams(0).TeamID).Wins += 1
+                TeamList.Item(GameTeams(1).TeamID).Losses += 1
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamW(TeamList.Item(GameTeams(0).TeamID).GetvsTeamW(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamL(TeamList.Item(GameTeams(1).TeamID).GetvsTeamL(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
             Else
-                TeamList.Item(GameTeam(1).TeamID).Wins += 1
-                TeamList.Item(GameTeam(0).TeamID).Losses += 1
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamW(TeamList.Item(GameTeam(1).TeamID).GetvsTeamW(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamL(TeamList.Item(GameTeam(0).TeamID).GetvsTeamL(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).Wins += 1
+                TeamList.Item(GameTeams(0).TeamID).Losses += 1
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamW(TeamList.Item(GameTeams(1).TeamID).GetvsTeamW(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamL(TeamList.Item(GameTeams(0).TeamID).GetvsTeamL(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
             End If
-            TeamList.Item(GameTeam(0).TeamID).WinPct = (TeamList.Item(GameTeam(0).TeamID).Wins / (TeamList.Item(GameTeam(0).TeamID).Wins + TeamList.Item(GameTeam(0).TeamID).Losses)) * 1000
-            TeamList.Item(GameTeam(1).TeamID).WinPct = (TeamList.Item(GameTeam(1).TeamID).Wins / (TeamList.Item(GameTeam(1).TeamID).Wins + TeamList.Item(GameTeam(1).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(0).TeamID).WinPct = (TeamList.Item(GameTeams(0).TeamID).Wins / (TeamList.Item(GameTeams(0).TeamID).Wins + TeamList.Item(GameTeams(0).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(1).TeamID).WinPct = (TeamList.Item(GameTeams(1).TeamID).Wins / (TeamList.Item(GameTeams(1).TeamID).Wins + TeamList.Item(GameTeams(1).TeamID).Losses)) * 1000
 
             ' Only the game on GameDate 334 adds to TeamSecondTournChamps and to the slot-1
             ' coach's SecondTournChamps.
             If League.GameDate = 334 Then
-                If hGame.ScoreHome > hGame.ScoreAway Then
+                If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                     TeamList.Item(hpo).TeamSecondTournChamps += 1
                     CoachList.Item(TeamList.Item(hpo).GetCoachID(1)).SecondTournChamps += 1
-                    ChangesInTeamStats(hpo, v, 91, hGame.ScoreHome, hGame.ScoreAway)
+                    UpdateChampions(hpo, v, 91, GameStatus.ScoreHome, GameStatus.ScoreAway)
                 Else
                     TeamList.Item(v).TeamSecondTournChamps += 1
                     CoachList.Item(TeamList.Item(v).GetCoachID(1)).SecondTournChamps += 1
-                    ChangesInTeamStats(v, hpo, 91, hGame.ScoreAway, hGame.ScoreHome)
+                    UpdateChampions(v, hpo, 91, GameStatus.ScoreAway, GameStatus.ScoreHome)
                 End If
             End If
 
@@ -962,48 +962,48 @@ Partial Public Class CSimEngine
 
             ' These totals go to Tourn3StatsList. The title game is on GameDate 333 and uses code
             ' 92.
-            PlayerList.Item(TeamPlayer(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
+            PlayerList.Item(GamePlayers(hpog(2), hpog(hpog(2))).PlayerID).PlayerOfGame += 1
             seasonnum = League.SeasonID
             For team = 0 To 1
-                For pl = 1 To GameTeam(team).NumPlayers
+                For pl = 1 To GameTeams(team).NumPlayers
                     Dim oTS As clsStat
-                    oTS = Tourn3StatsList.Item(TeamPlayer(team, pl).PlayerID)
+                    oTS = Tourn3StatsList.Item(GamePlayers(team, pl).PlayerID)
 
                     hpg = 0
 
-                    If PlrGmSt(team, pl).SecondsPlayed > 0 Then
-                        PlrGmSt(team, pl).GamesPlayedIn = 1
+                    If GamePlayerStats(team, pl).SecondsPlayed > 0 Then
+                        GamePlayerStats(team, pl).GamesPlayedIn = 1
 
-                        If PlrGmSt(team, pl).SecondsPlayed > 60 Then
-                            oTS.Minutes += Int(PlrGmSt(team, pl).SecondsPlayed / 60)
+                        If GamePlayerStats(team, pl).SecondsPlayed > 60 Then
+                            oTS.Minutes += Int(GamePlayerStats(team, pl).SecondsPlayed / 60)
                         Else : oTS.Minutes += 1
                         End If
 
                     End If
 
-                    oTS.G += PlrGmSt(team, pl).GamesPlayedIn
-                    oTS.GS += PlrGmSt(team, pl).GamesStarted
+                    oTS.G += GamePlayerStats(team, pl).GamesPlayedIn
+                    oTS.GS += GamePlayerStats(team, pl).GamesStarted
 
-                    oTS.FGA += PlrGmSt(team, pl).FGA
-                    oTS.FGM += PlrGmSt(team, pl).FGM
+                    oTS.FGA += GamePlayerStats(team, pl).FGA
+                    oTS.FGM += GamePlayerStats(team, pl).FGM
                     If oTS.FGA > 0 Then oTS.FGPct = CDbl(oTS.FGM) / CDbl(oTS.FGA)
 
-                    oTS.FTA += PlrGmSt(team, pl).FTA
-                    oTS.FTM += PlrGmSt(team, pl).FTM
+                    oTS.FTA += GamePlayerStats(team, pl).FTA
+                    oTS.FTM += GamePlayerStats(team, pl).FTM
                     If oTS.FTA > 0 Then oTS.FTPct = CDbl(oTS.FTM) / CDbl(oTS.FTA)
 
-                    oTS.FG3PA += PlrGmSt(team, pl).FGA3
-                    oTS.FG3PM += PlrGmSt(team, pl).FGM3
+                    oTS.FG3PA += GamePlayerStats(team, pl).FGA3
+                    oTS.FG3PM += GamePlayerStats(team, pl).FGM3
                     If oTS.FG3PA > 0 Then oTS.FG3PPct = CDbl(oTS.FG3PM) / CDbl(oTS.FG3PA)
 
-                    oTS.Points += PlrGmSt(team, pl).Points
-                    oTS.Assists += PlrGmSt(team, pl).Assists
-                    oTS.ORebs += PlrGmSt(team, pl).ORebs
-                    oTS.DRebs += PlrGmSt(team, pl).DRebs
-                    oTS.Steals += PlrGmSt(team, pl).Steals
-                    oTS.Blocks += PlrGmSt(team, pl).Blocks
-                    oTS.Turnovers += PlrGmSt(team, pl).Turnovers
-                    oTS.Fouls += PlrGmSt(team, pl).Fouls
+                    oTS.Points += GamePlayerStats(team, pl).Points
+                    oTS.Assists += GamePlayerStats(team, pl).Assists
+                    oTS.ORebs += GamePlayerStats(team, pl).ORebs
+                    oTS.DRebs += GamePlayerStats(team, pl).DRebs
+                    oTS.Steals += GamePlayerStats(team, pl).Steals
+                    oTS.Blocks += GamePlayerStats(team, pl).Blocks
+                    oTS.Turnovers += GamePlayerStats(team, pl).Turnovers
+                    oTS.Fouls += GamePlayerStats(team, pl).Fouls
 
                     If oTS.G > 0 Then
                         oTS.MPG = CDbl(oTS.Minutes) / CDbl(oTS.G)
@@ -1018,57 +1018,57 @@ Partial Public Class CSimEngine
                     End If
 
 
-                    If PlrGmSt(team, pl).Fouls = 5 Then
+                    If GamePlayerStats(team, pl).Fouls = 5 Then
                         oTS.DQ += 1
                     End If
 
                     '----------------------------------------------------
                     ' Triple Doubles.
-                    If PlrGmSt(team, pl).Points >= 10 Then
+                    If GamePlayerStats(team, pl).Points >= 10 Then
                         hpg += 1
                     End If
-                    If (PlrGmSt(team, pl).ORebs + PlrGmSt(team, pl).DRebs) >= 10 Then
+                    If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Assists >= 10 Then
+                    If GamePlayerStats(team, pl).Assists >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Steals >= 10 Then
+                    If GamePlayerStats(team, pl).Steals >= 10 Then
                         hpg += 1
                     End If
-                    If PlrGmSt(team, pl).Blocks >= 10 Then
+                    If GamePlayerStats(team, pl).Blocks >= 10 Then
                         hpg += 1
                     End If
 
                     If hpg = 2 Then
                         oTS.DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
                     ElseIf hpg >= 3 Then
                         oTS.DoubleDoubles += 1
                         oTS.TripleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).DoubleDoubles += 1
-                        PlayerList.Item(TeamPlayer(team, pl).PlayerID).TripleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
+                        PlayerList.Item(GamePlayers(team, pl).PlayerID).TripleDoubles += 1
                     End If
 
-                    oTS.FGIA += PlrGmSt(team, pl).FGIA
-                    oTS.FGIM += PlrGmSt(team, pl).FGIM
+                    oTS.FGIA += GamePlayerStats(team, pl).FGIA
+                    oTS.FGIM += GamePlayerStats(team, pl).FGIM
 
-                    oTS.FGJA += PlrGmSt(team, pl).FGJA
-                    oTS.FGJM += PlrGmSt(team, pl).FGJM
+                    oTS.FGJA += GamePlayerStats(team, pl).FGJA
+                    oTS.FGJM += GamePlayerStats(team, pl).FGJM
 
-                    oTS.Touches += PlrGmSt(team, pl).Touches
-                    oTS.OnFloor += PlrGmSt(team, pl).OnFloor
-                    oTS.OffFloor += PlrGmSt(team, pl).OffFloor
+                    oTS.Touches += GamePlayerStats(team, pl).Touches
+                    oTS.OnFloor += GamePlayerStats(team, pl).OnFloor
+                    oTS.OffFloor += GamePlayerStats(team, pl).OffFloor
 
-                    oTS.DrivesFaced += PlrGmSt(team, pl).DrivesFaced
-                    oTS.DrivesStopped += PlrGmSt(team, pl).DrivesStopped
-                    oTS.ShotsFaced += PlrGmSt(team, pl).ShotsFaced
-                    oTS.PointsAllowed += PlrGmSt(team, pl).PointsAllowed
+                    oTS.DrivesFaced += GamePlayerStats(team, pl).DrivesFaced
+                    oTS.DrivesStopped += GamePlayerStats(team, pl).DrivesStopped
+                    oTS.ShotsFaced += GamePlayerStats(team, pl).ShotsFaced
+                    oTS.PointsAllowed += GamePlayerStats(team, pl).PointsAllowed
 
-                    oTS.TOForced += PlrGmSt(team, pl).TOForced
+                    oTS.TOForced += GamePlayerStats(team, pl).TOForced
 
-                    oTS.Charges += PlrGmSt(team, pl).Charges
-                    oTS.Techs += PlrGmSt(team, pl).Techs
+                    oTS.Charges += GamePlayerStats(team, pl).Charges
+                    oTS.Techs += GamePlayerStats(team, pl).Techs
 
                     oTS = Nothing
                 Next pl
@@ -1077,31 +1077,31 @@ Partial Public Class CSimEngine
             ',,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,,
             'THE WIN - LOSS RECORD IS ENTERED HERE
 
-            If hGame.ScoreHome > hGame.ScoreAway Then
-                TeamList.Item(GameTeam(0).TeamID).Wins += 1
-                TeamList.Item(GameTeam(1).TeamID).Losses += 1
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamW(TeamList.Item(GameTeam(0).TeamID).GetvsTeamW(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamL(TeamList.Item(GameTeam(1).TeamID).GetvsTeamL(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
+            If GameStatus.ScoreHome > GameStatus.ScoreAway Then
+                TeamList.Item(GameTeams(0).TeamID).Wins += 1
+                TeamList.Item(GameTeams(1).TeamID).Losses += 1
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamW(TeamList.Item(GameTeams(0).TeamID).GetvsTeamW(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamL(TeamList.Item(GameTeams(1).TeamID).GetvsTeamL(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
             Else
-                TeamList.Item(GameTeam(1).TeamID).Wins += 1
-                TeamList.Item(GameTeam(0).TeamID).Losses += 1
-                TeamList.Item(GameTeam(1).TeamID).SetvsTeamW(TeamList.Item(GameTeam(1).TeamID).GetvsTeamW(GameTeam(0).TeamID) + 1, GameTeam(0).TeamID)
-                TeamList.Item(GameTeam(0).TeamID).SetvsTeamL(TeamList.Item(GameTeam(0).TeamID).GetvsTeamL(GameTeam(1).TeamID) + 1, GameTeam(1).TeamID)
+                TeamList.Item(GameTeams(1).TeamID).Wins += 1
+                TeamList.Item(GameTeams(0).TeamID).Losses += 1
+                TeamList.Item(GameTeams(1).TeamID).SetvsTeamW(TeamList.Item(GameTeams(1).TeamID).GetvsTeamW(GameTeams(0).TeamID) + 1, GameTeams(0).TeamID)
+                TeamList.Item(GameTeams(0).TeamID).SetvsTeamL(TeamList.Item(GameTeams(0).TeamID).GetvsTeamL(GameTeams(1).TeamID) + 1, GameTeams(1).TeamID)
             End If
-            TeamList.Item(GameTeam(0).TeamID).WinPct = (TeamList.Item(GameTeam(0).TeamID).Wins / (TeamList.Item(GameTeam(0).TeamID).Wins + TeamList.Item(GameTeam(0).TeamID).Losses)) * 1000
-            TeamList.Item(GameTeam(1).TeamID).WinPct = (TeamList.Item(GameTeam(1).TeamID).Wins / (TeamList.Item(GameTeam(1).TeamID).Wins + TeamList.Item(GameTeam(1).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(0).TeamID).WinPct = (TeamList.Item(GameTeams(0).TeamID).Wins / (TeamList.Item(GameTeams(0).TeamID).Wins + TeamList.Item(GameTeams(0).TeamID).Losses)) * 1000
+            TeamList.Item(GameTeams(1).TeamID).WinPct = (TeamList.Item(GameTeams(1).TeamID).Wins / (TeamList.Item(GameTeams(1).TeamID).Wins + TeamList.Item(GameTeams(1).TeamID).Losses)) * 1000
 
             ' Only the game on GameDate 333 adds to TeamThirdTournChamps and to the slot-1 coach's
             ' ThirdTournChamps.
             If League.GameDate = 333 Then
-                If hGame.ScoreHome > hGame.ScoreAway Then
+                If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                     TeamList.Item(hpo).TeamThirdTournChamps += 1
                     CoachList.Item(TeamList.Item(hpo).GetCoachID(1)).ThirdTournChamps += 1
-                    ChangesInTeamStats(hpo, v, 92, hGame.ScoreHome, hGame.ScoreAway)
+                    UpdateChampions(hpo, v, 92, GameStatus.ScoreHome, GameStatus.ScoreAway)
                 Else
                     TeamList.Item(v).TeamThirdTournChamps += 1
                     CoachList.Item(TeamList.Item(v).GetCoachID(1)).ThirdTournChamps += 1
-                    ChangesInTeamStats(v, hpo, 92, hGame.ScoreAway, hGame.ScoreHome)
+                    UpdateChampions(v, hpo, 92, GameStatus.ScoreAway, GameStatus.ScoreHome)
                 End If
             End If
 
@@ -1110,7 +1110,7 @@ Partial Public Class CSimEngine
         End If
         '==============================================================================================
 
-        hGame.EndGameCalled = True
+        GameStatus.EndGameCalled = True
 
         'MakeGameStory creates the DAY story
         MakeGameStory(League.GameDate, GamePlayedID)

@@ -3,9 +3,6 @@ Option Explicit On
 
 Partial Public Class CSimEngine
 
-    Private GameTeamInfo() As GameTeamData
-    Private GameTeam(,) As GameTeamPlayer
-    Private SimResult As SimResultInfo
 
     Private Sub PostGameCoachingEffect()
         Dim hTeam As Short
@@ -20,9 +17,9 @@ Partial Public Class CSimEngine
         Dim filename As String
 
         For hTeam = 0 To 1 'Do process once for each team.
-            With GameTeamInfo(hTeam)
+            With GameTeams(hTeam)
                 For h = 1 To .NumPlayers 'Cycle through players on team
-                    With PlayerList.Item(GameTeam(hTeam, h).PlayerID)
+                    With PlayerList.Item(GamePlayers(hTeam, h).PlayerID)
                         ' Players under 200 credits get no attitude or chemistry change, but the
                         ' clamp below still applies to them.
                         If .Credits >= 200 Then
@@ -53,14 +50,14 @@ Partial Public Class CSimEngine
                             ' Team 0 is scored as home and team 1 as away. A tied score counts as
                             ' no loss here, so no penalty is applied.
                             If hTeam = 0 Then
-                                If SimResult.ScoreHome < SimResult.ScoreAway Then
-                                    If GameStats(hTeam, h).SecondsPlayed < RatingComponent Then
+                                If GameStatus.ScoreHome < GameStatus.ScoreAway Then
+                                    If GamePlayerStats(hTeam, h).SecondsPlayed < RatingComponent Then
                                         bHTeamPenalty = True
                                     End If
                                 End If
                             Else
-                                If SimResult.ScoreAway < SimResult.ScoreHome Then
-                                    If GameStats(hTeam, h).SecondsPlayed < RatingComponent Then
+                                If GameStatus.ScoreAway < GameStatus.ScoreHome Then
+                                    If GamePlayerStats(hTeam, h).SecondsPlayed < RatingComponent Then
                                         bHTeamPenalty = True
                                     End If
                                 End If
@@ -70,41 +67,41 @@ Partial Public Class CSimEngine
                                 ' The penalty applies only when the player is not himself the
                                 ' first entry of GetSubMatrix for his Position. That entry is the
                                 ' player he is compared against below.
-                                If GameTeam(hTeam, h).PlayerID <> TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1) Then
+                                If GamePlayers(hTeam, h).PlayerID <> TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1) Then
                                     ' When the two Destiny values match, the outburst always
                                     ' happens and both players lose attitude. Otherwise it depends
                                     ' on the Personality roll in the Else branch.
-                                    If .Destiny = PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).Destiny Then
+                                    If .Destiny = PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).Destiny Then
                                         ' This can go below zero. For example, AttitudeT 8 gives
                                         ' Int(7.44) - 10 = -3. The clamp loop after both teams are
                                         ' processed corrects it.
                                         .AttitudeT = Int(.AttitudeT * 0.93) - 10
 
                                         ' But the coach getting angry changes the starters attitude
-                                        PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).AttitudeT = Int(PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).AttitudeT * 0.93)
+                                        PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).AttitudeT = Int(PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).AttitudeT * 0.93)
 
                                         ' Send coach an email
-                                        If TeamList.Item(GameTeamInfo(hTeam).TeamID).HumanOwned = True And CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).IsHuman = True Then
+                                        If TeamList.Item(GameTeams(hTeam).TeamID).HumanOwned = True And CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).IsHuman = True Then
                                             ' The message goes to the save file named after coach
                                             ' 1's first and last name, and it is signed by coach
                                             ' 2.
-                                            filename = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).GetLastName & ".coa"
+                                            filename = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).GetLastName & ".coa"
                                             ' The file is opened exclusively and writable. The
                                             ' recordset and the database are closed right after
                                             ' the single row is written.
                                             db = DAODBEngine_definst.OpenDatabase(filename, True, False, ";pwd=YOUR_DB_PASSWORD")
                                             rs = db.OpenRecordset("Emails")
                                             rs.AddNew()
-                                            rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(2)).GetLastName
+                                            rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(2)).GetLastName
                                             rs.Fields("Subject").Value = "Post Game Incident Report"
-                                            rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. Apparently " & .GetFirstName & " " & .GetLastName & " started yelling at " & PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).GetLastName & ". He accused him of costing us this game and claimed he could do a far better job if given the chance. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
+                                            rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. Apparently " & .GetFirstName & " " & .GetLastName & " started yelling at " & PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).GetLastName & ". He accused him of costing us this game and claimed he could do a far better job if given the chance. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
                                             rs.Fields("Day").Value = League.GameDate
-                                            rs.Fields("CoachID").Value = TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)
+                                            rs.Fields("CoachID").Value = TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)
                                             rs.Fields("ActionNeeded").Value = 0
                                             rs.Fields("ActionTaken").Value = 0
                                             rs.Fields("Read").Value = 0
                                             rs.Fields("Player").Value = 0
-                                            rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).TeamID
+                                            rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).TeamID
                                             rs.Fields("Type").Value = "incident3"
                                             rs.Update()
                                             rs.Close()
@@ -112,7 +109,7 @@ Partial Public Class CSimEngine
                                             ' The sound plays only when the recipient is the coach
                                             ' currently loaded. Other human coaches still get the
                                             ' stored message.
-                                            If CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
+                                            If CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                                 PlayNonLoopSound(True, "\audio\interface\email.wav")
                                             End If
                                         End If
@@ -120,7 +117,7 @@ Partial Public Class CSimEngine
                                         ' CoachingModifier is the sum of both players' Personality
                                         ' values. A higher combined Personality makes the incident
                                         ' less likely.
-                                        CoachingModifier = .Personality + PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).Personality
+                                        CoachingModifier = .Personality + PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).Personality
                                         bProb = Int(Rnd() * 200) + 1
                                         ' This fires only when the roll (1 to 200) beats the two
                                         ' Personalities plus 100. For example, 30 + 40 = 70 needs
@@ -129,26 +126,26 @@ Partial Public Class CSimEngine
                                         If bProb > CoachingModifier + 100 Then
                                             .AttitudeT = Int(.AttitudeT * 0.93)
                                             ' Send coach an email
-                                            If TeamList.Item(GameTeamInfo(hTeam).TeamID).HumanOwned = True And CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).IsHuman = True Then
-                                                filename = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).GetLastName & ".coa"
+                                            If TeamList.Item(GameTeams(hTeam).TeamID).HumanOwned = True And CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).IsHuman = True Then
+                                                filename = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).GetLastName & ".coa"
                                                 db = DAODBEngine_definst.OpenDatabase(filename, True, False, ";pwd=YOUR_DB_PASSWORD")
                                                 rs = db.OpenRecordset("Emails")
                                                 rs.AddNew()
-                                                rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(2)).GetLastName
+                                                rs.Fields("From").Value = "Coach " & CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(2)).GetLastName
                                                 rs.Fields("Subject").Value = "Post Game Incident Report"
-                                                rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. A couple of the guys came to me and said that " & .GetFirstName & " " & .GetLastName & " was mouthing off about " & PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetSubMatrix(GameTeam(hTeam, h).Position, 1)).GetLastName & ". He was saying the usual stuff about how you don't like him and we would be so much better if you played him instead. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
+                                                rs.Fields("Message").Value = "Coach - I think you need to know about something that happened after you left the locker room. A couple of the guys came to me and said that " & .GetFirstName & " " & .GetLastName & " was mouthing off about " & PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).GetFirstName & " " & PlayerList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetSubMatrix(GamePlayers(hTeam, h).Position, 1)).GetLastName & ". He was saying the usual stuff about how you don't like him and we would be so much better if you played him instead. I'll leave it up to you to handle this one but be careful, this probably won't be the only instance like this."
                                                 rs.Fields("Day").Value = League.GameDate
-                                                rs.Fields("CoachID").Value = TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)
+                                                rs.Fields("CoachID").Value = TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)
                                                 rs.Fields("ActionNeeded").Value = 0
                                                 rs.Fields("ActionTaken").Value = 0
                                                 rs.Fields("Read").Value = 0
                                                 rs.Fields("Player").Value = 0
-                                                rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).TeamID
+                                                rs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).TeamID
                                                 rs.Fields("Type").Value = "incident3"
                                                 rs.Update()
                                                 rs.Close()
                                                 db.Close()
-                                                If CoachList.Item(TeamList.Item(GameTeamInfo(hTeam).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
+                                                If CoachList.Item(TeamList.Item(GameTeams(hTeam).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                                     PlayNonLoopSound(True, "\audio\interface\email.wav")
                                                 End If
                                             End If
@@ -165,13 +162,13 @@ Partial Public Class CSimEngine
                             cb = 0
                             If .InjuryID = 0 Then
                                 If hTeam = 0 Then
-                                    If SimResult.ScoreHome > SimResult.ScoreAway Then
-                                        If GameStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC < 100 Then
+                                    If GameStatus.ScoreHome > GameStatus.ScoreAway Then
+                                        If GamePlayerStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC < 100 Then
                                             ' A win with expected seconds met gives +1 or +2. At
                                             ' AttitudeC 100 the ElseIf is false too, so cb stays
                                             ' 0.
                                             cb = Int(Rnd() * 2) + 1
-                                        ElseIf GameStats(hTeam, h).SecondsPlayed < RatingComponent Then
+                                        ElseIf GamePlayerStats(hTeam, h).SecondsPlayed < RatingComponent Then
                                             ' A win with fewer seconds than expected gives -1 or
                                             ' 0.
                                             cb = Int(Rnd() * 2) - 1
@@ -180,23 +177,23 @@ Partial Public Class CSimEngine
                                         ' This branch also covers ties, because only a strictly
                                         ' higher score counts as a win. cb is -2 or -1 when short
                                         ' of expected seconds, and -1 or 0 otherwise.
-                                        If GameStats(hTeam, h).SecondsPlayed < RatingComponent And .AttitudeC > 0 Then
+                                        If GamePlayerStats(hTeam, h).SecondsPlayed < RatingComponent And .AttitudeC > 0 Then
                                             cb = Int(Rnd() * 2) - 2
-                                        ElseIf GameStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC > 0 Then
+                                        ElseIf GamePlayerStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC > 0 Then
                                             cb = Int(Rnd() * 2) - 1
                                         End If
                                     End If
                                 Else
-                                    If SimResult.ScoreAway > SimResult.ScoreHome Then
-                                        If GameStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC < 100 Then
+                                    If GameStatus.ScoreAway > GameStatus.ScoreHome Then
+                                        If GamePlayerStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC < 100 Then
                                             cb = Int(Rnd() * 2) + 1
-                                        ElseIf GameStats(hTeam, h).SecondsPlayed < RatingComponent Then
+                                        ElseIf GamePlayerStats(hTeam, h).SecondsPlayed < RatingComponent Then
                                             cb = Int(Rnd() * 2) - 1
                                         End If
                                     Else
-                                        If GameStats(hTeam, h).SecondsPlayed < RatingComponent And .AttitudeC > 0 Then
+                                        If GamePlayerStats(hTeam, h).SecondsPlayed < RatingComponent And .AttitudeC > 0 Then
                                             cb = Int(Rnd() * 2) - 2
-                                        ElseIf GameStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC > 0 Then
+                                        ElseIf GamePlayerStats(hTeam, h).SecondsPlayed >= RatingComponent And .AttitudeC > 0 Then
                                             cb = Int(Rnd() * 2) - 1
                                         End If
                                     End If
@@ -235,18 +232,18 @@ Partial Public Class CSimEngine
         For hTeam = 0 To 1
             ' The clamp runs only after both teams are done, because penalties can change another
             ' player's AttitudeT after that player has already been processed.
-            With GameTeamInfo(hTeam)
+            With GameTeams(hTeam)
                 For h = 1 To .NumPlayers
-                    If PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeT > 100 Then
-                        PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeT = 100
-                    ElseIf PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeT <= 0 Then
+                    If PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeT > 100 Then
+                        PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeT = 100
+                    ElseIf PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeT <= 0 Then
                         ' The floor is 1, not 0, so any zero or negative value becomes 1.
-                        PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeT = 1
+                        PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeT = 1
                     End If
-                    If PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeC > 100 Then
-                        PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeC = 100
-                    ElseIf PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeC <= 0 Then
-                        PlayerList.Item(GameTeam(hTeam, h).PlayerID).AttitudeC = 1
+                    If PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeC > 100 Then
+                        PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeC = 100
+                    ElseIf PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeC <= 0 Then
+                        PlayerList.Item(GamePlayers(hTeam, h).PlayerID).AttitudeC = 1
                     End If
                 Next h
             End With

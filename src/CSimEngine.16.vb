@@ -4,16 +4,6 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Partial Public Class CSimEngine
 
-    ''' <summary>
-    ''' Index 0 and 1 are the two sides of the game. Index 0 is also always recorded as the home
-    ''' team in the record books.
-    ''' </summary>
-    Dim DefaultTeams() As clsTeamBoxScore
-    Dim PlayerBoxScores(,) As clsPlayerBoxScore
-    ''' <summary>
-    ''' Shares the (side, player) indexing with PlayerBoxScores. Players start at 1, not 0.
-    ''' </summary>
-    Dim PlayerGames(,) As clsPlayerGame
 
 
 #Region "Finish funcs"
@@ -36,7 +26,7 @@ Partial Public Class CSimEngine
         For i = 0 To 1
 
             '/// Check each player in the tean for their total Achievements.
-            For ii = 1 To DefaultTeams(i).NumPlayers
+            For ii = 1 To GameTeams(i).NumPlayers
                 '/// Players always rank higher then the teams from which they
                 '/// Gets their accomplishments. To prevent our records from
                 '/// going out of sync we want to check that the player's
@@ -47,261 +37,261 @@ Partial Public Class CSimEngine
                 '/// All of them follow the same syntax
 
                 '/// FGM
-                newVal = PlayerGames(i, ii).FGM
+                newVal = GamePlayerStats(i, ii).FGM
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("FGM") Then
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FGM") Then
                     '/// The player has ranked higher we should add this record back
-                    B2AAA("FGM", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                    B2AAA("FGM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FGM") Then
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FGM") Then
                     ' For the conference book, the TeamID argument carries the conference ID.
                     ' B2AAA looks up the player's own team separately.
-                    B2AAA("FGM", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    B2AAA("FGM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FGM") Then
                     ' For the league book, 0 is passed as the team. B2AAA replaces it with the
                     ' player's team.
-                    B2AAA("FGM", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("FGM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// Now the repeats
 
                 '/// FGA
-                newVal = PlayerGames(i, ii).FGA
+                newVal = GamePlayerStats(i, ii).FGA
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("FGA") Then
-                    B2AAA("FGA", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FGA") Then
+                    B2AAA("FGA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FGA") Then
-                    B2AAA("FGA", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FGA") Then
+                    B2AAA("FGA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FGA") Then
-                    B2AAA("FGA", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("FGA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
 
                 '/// FTM
-                newVal = PlayerGames(i, ii).FTM
+                newVal = GamePlayerStats(i, ii).FTM
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("FTM") Then
-                    B2AAA("FTM", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FTM") Then
+                    B2AAA("FTM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FTM") Then
-                    B2AAA("FTM", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FTM") Then
+                    B2AAA("FTM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FTM") Then
-                    B2AAA("FTM", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("FTM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// FTA
-                newVal = PlayerGames(i, ii).FTA
+                newVal = GamePlayerStats(i, ii).FTA
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("FTA") Then
-                    B2AAA("FTA", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FTA") Then
+                    B2AAA("FTA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FTA") Then
-                    B2AAA("FTA", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FTA") Then
+                    B2AAA("FTA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FTA") Then
-                    B2AAA("FTA", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("FTA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// 3PM
-                newVal = PlayerGames(i, ii).FGM3
+                newVal = GamePlayerStats(i, ii).FGM3
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("3PM") Then
-                    B2AAA("3PM", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("3PM") Then
+                    B2AAA("3PM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3PM") Then
-                    B2AAA("3PM", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3PM") Then
+                    B2AAA("3PM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("3PM") Then
-                    B2AAA("3PM", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("3PM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// 3PA
-                newVal = PlayerGames(i, ii).FGA3
+                newVal = GamePlayerStats(i, ii).FGA3
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("3PA") Then
-                    B2AAA("3PA", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("3PA") Then
+                    B2AAA("3PA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3PA") Then
-                    B2AAA("3PA", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3PA") Then
+                    B2AAA("3PA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("3PA") Then
-                    B2AAA("3PA", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("3PA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// The non-repeats
 
                 '/// FG%
-                If PlayerGames(i, ii).FGA > 8 Then
+                If GamePlayerStats(i, ii).FGA > 8 Then
                     ' Needs more than 8 attempts, e.g. 6 of 9 gives 0.667. The value is stored as
                     ' a 0 to 1 fraction, not a percent.
-                    newVal = PlayerGames(i, ii).FGM / PlayerGames(i, ii).FGA
+                    newVal = GamePlayerStats(i, ii).FGM / GamePlayerStats(i, ii).FGA
                 Else
                     ' Too few attempts also avoids dividing by zero. A 0 can never beat the 30th
                     ' entry, even in an empty book, so the check below never passes.
                     newVal = 0
                 End If
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("FG%") Then
-                    B2AAA("FG%", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FG%") Then
+                    B2AAA("FG%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FG%") Then
-                    B2AAA("FG%", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FG%") Then
+                    B2AAA("FG%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FG%") Then
-                    B2AAA("FG%", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("FG%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
 
                 '/// FT%
-                If PlayerGames(i, ii).FTA > 4 Then
+                If GamePlayerStats(i, ii).FTA > 4 Then
                     ' Needs more than 4 free throw attempts, e.g. 5 of 5 gives 1.0.
-                    newVal = PlayerGames(i, ii).FTM / PlayerGames(i, ii).FTA
+                    newVal = GamePlayerStats(i, ii).FTM / GamePlayerStats(i, ii).FTA
                 Else
                     newVal = 0
                 End If
 
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("FT%") Then
-                    B2AAA("FT%", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FT%") Then
+                    B2AAA("FT%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FT%") Then
-                    B2AAA("FT%", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FT%") Then
+                    B2AAA("FT%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FT%") Then
-                    B2AAA("FT%", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("FT%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// 3P%
-                If PlayerGames(i, ii).FGA3 > 4 Then
+                If GamePlayerStats(i, ii).FGA3 > 4 Then
                     ' Needs more than 4 three point attempts, e.g. 4 of 5 gives 0.8.
-                    newVal = PlayerGames(i, ii).FGM3 / PlayerGames(i, ii).FGA3
+                    newVal = GamePlayerStats(i, ii).FGM3 / GamePlayerStats(i, ii).FGA3
                 Else
                     newVal = 0
                 End If
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("3P%") Then
-                    B2AAA("3P%", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("3P%") Then
+                    B2AAA("3P%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3P%") Then
-                    B2AAA("3P%", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3P%") Then
+                    B2AAA("3P%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("3P%") Then
-                    B2AAA("3P%", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("3P%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// The repeats again...
 
                 '/// PTS
-                newVal = PlayerGames(i, ii).Points
+                newVal = GamePlayerStats(i, ii).Points
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("Points") Then
-                    B2AAA("Points", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Points") Then
+                    B2AAA("Points", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Points") Then
-                    B2AAA("Points", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Points") Then
+                    B2AAA("Points", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Points") Then
-                    B2AAA("Points", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("Points", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// ASS
-                newVal = PlayerGames(i, ii).Assists
+                newVal = GamePlayerStats(i, ii).Assists
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("Assists") Then
-                    B2AAA("Assists", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Assists") Then
+                    B2AAA("Assists", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Assists") Then
-                    B2AAA("Assists", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Assists") Then
+                    B2AAA("Assists", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Assists") Then
-                    B2AAA("Assists", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("Assists", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// REBS
-                newVal = PlayerGames(i, ii).DRebs + PlayerGames(i, ii).ORebs
+                newVal = GamePlayerStats(i, ii).DRebs + GamePlayerStats(i, ii).ORebs
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("Rebounds") Then
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Rebounds") Then
                     ' The rebound total is DRebs plus ORebs, e.g. 4 + 7 gives 11. The same sum is
                     ' tested against all three books.
-                    B2AAA("Rebounds", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                    B2AAA("Rebounds", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Rebounds") Then
-                    B2AAA("Rebounds", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Rebounds") Then
+                    B2AAA("Rebounds", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Rebounds") Then
-                    B2AAA("Rebounds", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("Rebounds", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// Steals
-                newVal = PlayerGames(i, ii).Steals
+                newVal = GamePlayerStats(i, ii).Steals
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("Steals") Then
-                    B2AAA("Steals", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Steals") Then
+                    B2AAA("Steals", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Steals") Then
-                    B2AAA("Steals", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Steals") Then
+                    B2AAA("Steals", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Steals") Then
-                    B2AAA("Steals", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("Steals", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
 
                 '/// Block
-                newVal = PlayerGames(i, ii).Blocks
+                newVal = GamePlayerStats(i, ii).Blocks
                 '/// TEAM FIRST
-                If newVal > TeamGameRecordList.Item(DefaultTeams(i).TeamID)(30).GetRecordValue("Blocks") Then
+                If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Blocks") Then
 
-                    B2AAA("Blocks", PlayerBoxScores(i, ii).PlayerID, DefaultTeams(i).TeamID, newVal, "game", "team")
+                    B2AAA("Blocks", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
-                If newVal > ConfGameRecordList.Item(TeamList.Item(DefaultTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Blocks") Then
-                    B2AAA("Blocks", PlayerBoxScores(i, ii).PlayerID, TeamList.Item(DefaultTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Blocks") Then
+                    B2AAA("Blocks", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Blocks") Then
-                    B2AAA("Blocks", PlayerBoxScores(i, ii).PlayerID, 0, newVal, "game", "league")
+                    B2AAA("Blocks", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
             Next ii 'players
@@ -353,14 +343,14 @@ Partial Public Class CSimEngine
 
                 ' In the team branch TeamID is the player's own team. If it is side 0, the
                 ' opponent is side 1; otherwise the opponent is side 0.
-                If DefaultTeams(0).TeamID = TeamID Then
-                    TOpp = DefaultTeams(1).TeamID
-                    THome = DefaultTeams(0).TeamID
+                If GameTeams(0).TeamID = TeamID Then
+                    TOpp = GameTeams(1).TeamID
+                    THome = GameTeams(0).TeamID
                 Else
-                    TOpp = DefaultTeams(0).TeamID
+                    TOpp = GameTeams(0).TeamID
                     ' Both branches record side 0 as home, so only the opponent depends on which
                     ' side the player is on.
-                    THome = DefaultTeams(0).TeamID
+                    THome = GameTeams(0).TeamID
                 End If
 
                 ' Name, teams and value are written to entry 0 of this team's book, keyed by
@@ -402,12 +392,12 @@ Partial Public Class CSimEngine
 
                 ' The conference ID cannot identify the player's side, so the player's own TeamID
                 ' is used to pick the opponent.
-                If DefaultTeams(0).TeamID = PlayerList.Item(PlayerID).TeamID Then
-                    TOpp = DefaultTeams(1).TeamID
-                    THome = DefaultTeams(0).TeamID
+                If GameTeams(0).TeamID = PlayerList.Item(PlayerID).TeamID Then
+                    TOpp = GameTeams(1).TeamID
+                    THome = GameTeams(0).TeamID
                 Else
-                    TOpp = DefaultTeams(0).TeamID
-                    THome = DefaultTeams(0).TeamID
+                    TOpp = GameTeams(0).TeamID
+                    THome = GameTeams(0).TeamID
                 End If
 
                 With PlayerList.Item(CStr(PlayerID))
@@ -449,12 +439,12 @@ Partial Public Class CSimEngine
 
                 ' Home is again always side 0, and the opponent is whichever side the player is
                 ' not on.
-                If DefaultTeams(0).TeamID = TeamID Then
-                    TOpp = DefaultTeams(1).TeamID
-                    THome = DefaultTeams(0).TeamID
+                If GameTeams(0).TeamID = TeamID Then
+                    TOpp = GameTeams(1).TeamID
+                    THome = GameTeams(0).TeamID
                 Else
-                    TOpp = DefaultTeams(0).TeamID
-                    THome = DefaultTeams(0).TeamID
+                    TOpp = GameTeams(0).TeamID
+                    THome = GameTeams(0).TeamID
                 End If
 
                 With PlayerList.Item(CStr(PlayerID))

@@ -24,13 +24,13 @@ Partial Public Class CSimEngine
         PossSub = False
         Temp = 100
         For i = 0 To 1
-            PlayersOrig(i, 1) = hqg(i).Depth_PG1
-            PlayersOrig(i, 2) = hqg(i).Depth_SG1
-            PlayersOrig(i, 3) = hqg(i).Depth_SF1
-            PlayersOrig(i, 4) = hqg(i).Depth_PF1
-            PlayersOrig(i, 5) = hqg(i).Depth_C1
+            PlayersOrig(i, 1) = GameTeams(i).Depth_PG1
+            PlayersOrig(i, 2) = GameTeams(i).Depth_SG1
+            PlayersOrig(i, 3) = GameTeams(i).Depth_SF1
+            PlayersOrig(i, 4) = GameTeams(i).Depth_PF1
+            PlayersOrig(i, 5) = GameTeams(i).Depth_C1
             For Count = 1 To 10
-                PlayersOrig(i, Count + 5) = hqg(i).Depth_Bench(Count)
+                PlayersOrig(i, Count + 5) = GameTeams(i).Depth_Bench(Count)
             Next Count
         Next i
         'Creating the "matrix"
@@ -50,10 +50,10 @@ Partial Public Class CSimEngine
                     ' Copy each on-court entry and its game stats back into the roster arrays
                     ' first, because the lineup is rebuilt from hqh and hql at the end; without
                     ' this copy, stats earned since the last substitution would be overwritten.
-                    If hqh(i, Count).PlayerID = hqe(i, k).PlayerID Then
-                        hqh(i, Count) = hqe(i, k)
+                    If GamePlayers(i, Count).PlayerID = OnCourt(i, k).PlayerID Then
+                        GamePlayers(i, Count) = OnCourt(i, k)
                         'set up the player's games stats
-                        hql(i, Count) = hqf(i, k)
+                        GamePlayerStats(i, Count) = OnCourtStats(i, k)
                     End If
                 Next k
             Next Count
@@ -61,23 +61,23 @@ Partial Public Class CSimEngine
 
         ' Each two-minute band of hqk.Minutes selects one row from 1 to 10. Minutes of 18 or more
         ' gives 1, and Minutes under 2 gives 10.
-        If hqk.Minutes >= 18 Then
+        If GameStatus.Minutes >= 18 Then
             RowLimit = 1
-        ElseIf hqk.Minutes >= 16 Then
+        ElseIf GameStatus.Minutes >= 16 Then
             RowLimit = 2
-        ElseIf hqk.Minutes >= 14 Then
+        ElseIf GameStatus.Minutes >= 14 Then
             RowLimit = 3
-        ElseIf hqk.Minutes >= 12 Then
+        ElseIf GameStatus.Minutes >= 12 Then
             RowLimit = 4
-        ElseIf hqk.Minutes >= 10 Then
+        ElseIf GameStatus.Minutes >= 10 Then
             RowLimit = 5
-        ElseIf hqk.Minutes >= 8 Then
+        ElseIf GameStatus.Minutes >= 8 Then
             RowLimit = 6
-        ElseIf hqk.Minutes >= 6 Then
+        ElseIf GameStatus.Minutes >= 6 Then
             RowLimit = 7
-        ElseIf hqk.Minutes >= 4 Then
+        ElseIf GameStatus.Minutes >= 4 Then
             RowLimit = 8
-        ElseIf hqk.Minutes >= 2 Then
+        ElseIf GameStatus.Minutes >= 2 Then
             RowLimit = 9
         Else
             RowLimit = 10
@@ -85,34 +85,34 @@ Partial Public Class CSimEngine
         j = 0
         ' The column is (Half - 1) * 10 + RowLimit, so the first half uses columns 1-10 and the
         ' second half uses 11-20. For example, Half 2 with Minutes 7 gives RowLimit 7 and j = 17.
-        j = (hqk.Half - 1) * 10 + RowLimit
+        j = (GameStatus.Half - 1) * 10 + RowLimit
 
         ' Any half after the second uses column 21. Column 22 is the blowout column.
-        If hqk.Half > 2 Then
+        If GameStatus.Half > 2 Then
             j = 21
-        ElseIf hqk.Half = 2 And hqk.Minutes <= 4 Then
+        ElseIf GameStatus.Half = 2 And GameStatus.Minutes <= 4 Then
             ' In the second half with Minutes at 4 or less, a margin of 30 or more puts both teams
             ' on column 22. PossSub stays False, so the per-team loops never reset j.
-            If (hqk.ScoreHome - hqk.ScoreAway >= 30 Or hqk.ScoreAway - hqk.ScoreHome >= 30) Then
+            If (GameStatus.ScoreHome - GameStatus.ScoreAway >= 30 Or GameStatus.ScoreAway - GameStatus.ScoreHome >= 30) Then
                 j = 22
                 PossSub = False
             End If
-        ElseIf hqk.Half = 2 And hqk.Minutes > 4 Then
+        ElseIf GameStatus.Half = 2 And GameStatus.Minutes > 4 Then
             ' A 40-point margin here, or 55 in the first half, sends only the leading team (Temp)
             ' to column 22. The trailing team keeps the regular column. A Temp of 100 matches no
             ' team.
-            If (hqk.ScoreHome - hqk.ScoreAway >= 40 Or hqk.ScoreAway - hqk.ScoreHome >= 40) Then
+            If (GameStatus.ScoreHome - GameStatus.ScoreAway >= 40 Or GameStatus.ScoreAway - GameStatus.ScoreHome >= 40) Then
                 PossSub = True
-                If hqk.ScoreHome > hqk.ScoreAway Then
+                If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                     Temp = 0
                 Else
                     Temp = 1
                 End If
             End If
-        ElseIf hqk.Half = 1 Then
-            If (hqk.ScoreHome - hqk.ScoreAway >= 55 Or hqk.ScoreAway - hqk.ScoreHome >= 55) Then
+        ElseIf GameStatus.Half = 1 Then
+            If (GameStatus.ScoreHome - GameStatus.ScoreAway >= 55 Or GameStatus.ScoreAway - GameStatus.ScoreHome >= 55) Then
                 PossSub = True
-                If hqk.ScoreHome > hqk.ScoreAway Then
+                If GameStatus.ScoreHome > GameStatus.ScoreAway Then
                     Temp = 0
                 Else
                     Temp = 1
@@ -129,18 +129,18 @@ Partial Public Class CSimEngine
                 ' PlayerWithBall are renumbered to it. Otherwise he keeps his current slot, so he
                 ' stays on the floor either way.
                 If PossSub = True And Temp = ShootingTeam Then j = 22
-                If PossSub = True And Temp <> ShootingTeam Then j = (hqk.Half - 1) * 10 + RowLimit
+                If PossSub = True And Temp <> ShootingTeam Then j = (GameStatus.Half - 1) * 10 + RowLimit
 
                 For i = 1 To 5
-                    If hqg(ShootingTeam).SubMatrix(i, j) = hqe(ShootingTeam, ShootingPlayer).PlayerID Then
+                    If GameTeams(ShootingTeam).SubMatrix(i, j) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID Then
                         IncludeShootingPlayer = True
-                        hoz(ShootingTeam, i) = hqe(ShootingTeam, ShootingPlayer).PlayerID
+                        hoz(ShootingTeam, i) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID
                         ShootingPlayer = i
-                        hqk.PlayerWithBall = ShootingPlayer
+                        GameStatus.PlayerWithBall = ShootingPlayer
                     End If
                 Next i
                 If IncludeShootingPlayer = False Then
-                    hoz(ShootingTeam, ShootingPlayer) = hqe(ShootingTeam, ShootingPlayer).PlayerID
+                    hoz(ShootingTeam, ShootingPlayer) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID
                 End If
             End If
         End If
@@ -151,18 +151,18 @@ Partial Public Class CSimEngine
                 If PossSub = True And Temp = i Then
                     j = 22
                 ElseIf PossSub = True And Temp <> i Then
-                    j = (hqk.Half - 1) * 10 + RowLimit
+                    j = (GameStatus.Half - 1) * 10 + RowLimit
                 End If
                 For Count = 1 To 5
                     'If the player has not played Already ..
                     If hoz(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
-                        FoulTroubleSub = IsInFoulTrouble(i, hqg(i).SubMatrix(Count, j))
+                        FoulTroubleSub = IsInFoulTrouble(i, GameTeams(i).SubMatrix(Count, j))
                         'if player not in foul trouble then check if the player is tired, if tired is in play, then make this the sub
                         If FoulTroubleSub = False Then
-                            IsTired = IsPlayerTired(i, hqg(i).SubMatrix(Count, j))
+                            IsTired = IsPlayerTired(i, GameTeams(i).SubMatrix(Count, j))
                             If IsTired = False Then
-                                hoz(i, Count) = hqg(i).SubMatrix(Count, j)
+                                hoz(i, Count) = GameTeams(i).SubMatrix(Count, j)
                             End If
                         End If
                     End If
@@ -174,14 +174,14 @@ Partial Public Class CSimEngine
                 If PossSub = True And Temp = i Then
                     j = 22
                 ElseIf PossSub = True And Temp <> i Then
-                    j = (hqk.Half - 1) * 10 + RowLimit
+                    j = (GameStatus.Half - 1) * 10 + RowLimit
                 End If
                 For Count = 1 To 5
                     'If the player has not played  ..
                     If hoz(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
                         'Have to check to see if the depth position needed to be subbed in has ever played in the game
-                        For k = 6 To hqg(i).NumPlayers
+                        For k = 6 To GameTeams(i).NumPlayers
                             CanPlay = CanPlayPosition(i, PlayersOrig(i, k), Count)
                             If CanPlay = True Then
                                 InGameAlready = IsInGameAlready(i, PlayersOrig(i, k))
@@ -195,7 +195,7 @@ Partial Public Class CSimEngine
                                             ' Setting k to the loop limit ends this For loop after
                                             ' the current pass, so the first player who qualifies
                                             ' takes the slot.
-                                            k = hqg(i).NumPlayers
+                                            k = GameTeams(i).NumPlayers
                                         End If
                                     End If
                                 End If
@@ -213,7 +213,7 @@ Partial Public Class CSimEngine
                 If PossSub = True And Temp = i Then
                     j = 22
                 ElseIf PossSub = True And Temp <> i Then
-                    j = (hqk.Half - 1) * 10 + RowLimit
+                    j = (GameStatus.Half - 1) * 10 + RowLimit
                 End If
                 ' This pass considers only the five first-string players and ignores fatigue, so a
                 ' tired starter is used before a player who cannot play the position.
@@ -244,7 +244,7 @@ Partial Public Class CSimEngine
                 If PossSub = True And Temp = i Then
                     j = 22
                 ElseIf PossSub = True And Temp <> i Then
-                    j = (hqk.Half - 1) * 10 + RowLimit
+                    j = (GameStatus.Half - 1) * 10 + RowLimit
                 End If
                 ' Here foul trouble and fatigue are ignored. The only bar is disqualification.
                 For Count = 1 To 5
@@ -252,24 +252,24 @@ Partial Public Class CSimEngine
                     If hoz(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
                         'Have to check to see if the depth position needed to be subbed in has ever played in the game
-                        For k = 6 To hqg(i).NumPlayers
+                        For k = 6 To GameTeams(i).NumPlayers
                             CanPlay = CanPlayPosition(i, PlayersOrig(i, k), Count)
                             If CanPlay = True Then
                                 InGameAlready = IsInGameAlready(i, PlayersOrig(i, k))
                                 If InGameAlready = False Then
-                                    For m = 1 To hqg(i).NumPlayers
-                                        If hqh(i, m).PlayerID = PlayersOrig(i, k) Then
-                                            Fouls = hql(i, m).Fouls
+                                    For m = 1 To GameTeams(i).NumPlayers
+                                        If GamePlayers(i, m).PlayerID = PlayersOrig(i, k) Then
+                                            Fouls = GamePlayerStats(i, m).Fouls
                                             ' A player marked out of game counts as 5 fouls, so he
                                             ' is never chosen.
-                                            If hqh(i, m).IsOutOfGame = True Then
+                                            If GamePlayers(i, m).IsOutOfGame = True Then
                                                 Fouls = 5
                                             End If
                                         End If
                                     Next m
                                     If Fouls < 5 Then
                                         hoz(i, Count) = PlayersOrig(i, k)
-                                        k = hqg(i).NumPlayers
+                                        k = GameTeams(i).NumPlayers
                                     End If
                                 End If
                             End If
@@ -289,20 +289,20 @@ Partial Public Class CSimEngine
                     If hoz(i, Count) = 0 Then
                         ' Last resort: any roster player under 5 fouls fills the slot, whatever
                         ' his position.
-                        For k = 1 To hqg(i).NumPlayers
+                        For k = 1 To GameTeams(i).NumPlayers
                             InGameAlready = IsInGameAlready(i, PlayersOrig(i, k))
                             If InGameAlready = False Then
-                                For m = 1 To hqg(i).NumPlayers
-                                    If hqh(i, m).PlayerID = PlayersOrig(i, k) Then
-                                        Fouls = hql(i, m).Fouls
-                                        If hqh(i, m).IsOutOfGame = True Then
+                                For m = 1 To GameTeams(i).NumPlayers
+                                    If GamePlayers(i, m).PlayerID = PlayersOrig(i, k) Then
+                                        Fouls = GamePlayerStats(i, m).Fouls
+                                        If GamePlayers(i, m).IsOutOfGame = True Then
                                             Fouls = 5
                                         End If
                                     End If
                                 Next m
                                 If Fouls < 5 Then
                                     hoz(i, Count) = PlayersOrig(i, k)
-                                    k = hqg(i).NumPlayers
+                                    k = GameTeams(i).NumPlayers
                                     ' FoulTroubleSub is reused here to record that this last pass
                                     ' filled a slot.
                                     FoulTroubleSub = True
@@ -341,13 +341,13 @@ Partial Public Class CSimEngine
                     FoulTroubleSub = True
                     'If the player is not equal to the position in one of the game lineup arrays OR the position is an out of bounds player
                     For k = 1 To 5
-                        If hoz(i, Count) = hqe(i, k).PlayerID Or hoz(i, Count) = 0 Then FoulTroubleSub = False
+                        If hoz(i, Count) = OnCourt(i, k).PlayerID Or hoz(i, Count) = 0 Then FoulTroubleSub = False
                     Next k
                     If FoulTroubleSub = True Then
                         ' The school heading is written once per team, before the first entering
                         ' player.
                         If Subbed = False Then
-                            GameLog.WriteLine(hqg(i).SchoolName & " Substitutions")
+                            GameLog.WriteLine(GameTeams(i).SchoolName & " Substitutions")
                             Subbed = True
                         End If
                         GameLog.WriteLine("#" & modGlobal.PlayerList.Item(hoz(i, Count)).JerseyNum & " " & modGlobal.PlayerList.Item(hoz(i, Count)).GetFirstName() & " " & modGlobal.PlayerList.Item(hoz(i, Count)).GetLastName())
@@ -357,21 +357,21 @@ Partial Public Class CSimEngine
         Next i
         For i = 0 To 1
             For Count = 1 To 5
-                For k = 1 To hqg(i).NumPlayers
-                    If hqh(i, k).PlayerID = hoz(i, Count) Then
+                For k = 1 To GameTeams(i).NumPlayers
+                    If GamePlayers(i, k).PlayerID = hoz(i, Count) Then
                         ' DefendedBy belongs to the slot, not the player, so the incoming player
                         ' inherits the matchup.
-                        DefenderTemp = hqe(i, Count).DefendedBy
-                        hqe(i, Count) = hqh(i, k)
-                        hqf(i, Count) = hql(i, k)
-                        hqe(i, Count).DefendedBy = DefenderTemp
-                        k = hqg(i).NumPlayers
+                        DefenderTemp = OnCourt(i, Count).DefendedBy
+                        OnCourt(i, Count) = GamePlayers(i, k)
+                        OnCourtStats(i, Count) = GamePlayerStats(i, k)
+                        OnCourt(i, Count).DefendedBy = DefenderTemp
+                        k = GameTeams(i).NumPlayers
                     End If
                 Next k
             Next Count
         Next i
         ' The depth chart is not adjusted at the start of the game.
-        If hqk.IsStartOfGame = False Then
+        If GameStatus.IsStartOfGame = False Then
             Call AutoChangeDepthChart()
         End If
         Call CheckForTimeOut()
@@ -384,16 +384,16 @@ Partial Public Class CSimEngine
     Private Sub ChangeMomentum(ByVal Team As Short, ByVal Amount As Short)
         'initializing variables
         Dim i, j As Short
-        If (Team = 0 And hqk.Momentum >= 0) Then
-            If hqg(0).Facilities >= 10 Then
+        If (Team = 0 And GameStatus.Momentum >= 0) Then
+            If GameTeams(0).Facilities >= 10 Then
                 i = Amount
-            ElseIf hqg(0).Facilities >= 7 Then
+            ElseIf GameTeams(0).Facilities >= 7 Then
                 If Amount > 1 Then
                     i = Amount - 1
                 Else
                     i = 1
                 End If
-            ElseIf hqg(0).Facilities >= 4 Then
+            ElseIf GameTeams(0).Facilities >= 4 Then
                 If Amount > 1 Then
                     i = Amount - 1
                 Else
@@ -406,7 +406,7 @@ Partial Public Class CSimEngine
                         i = 0
                     End If
                 End If
-            ElseIf hqg(0).Facilities >= 1 Then
+            ElseIf GameTeams(0).Facilities >= 1 Then
                 If Amount > 2 Then
                     i = Amount - 2
                 Else
@@ -425,16 +425,16 @@ Partial Public Class CSimEngine
                     i = 0
                 End If
             End If
-        ElseIf (Team = 0 And hqk.Momentum < 0) Then
-            If hqg(0).Facilities >= 10 Then
+        ElseIf (Team = 0 And GameStatus.Momentum < 0) Then
+            If GameTeams(0).Facilities >= 10 Then
                 ' The home team recovering from negative momentum gets an amplified gain. Better
                 ' facilities mean a bigger swing.
                 i = Amount * 2
-            ElseIf hqg(0).Facilities >= 7 Then
+            ElseIf GameTeams(0).Facilities >= 7 Then
                 i = Int(Amount * 1.5) + 1
-            ElseIf hqg(0).Facilities >= 4 Then
+            ElseIf GameTeams(0).Facilities >= 4 Then
                 i = Amount + 1
-            ElseIf hqg(0).Facilities >= 1 Then
+            ElseIf GameTeams(0).Facilities >= 1 Then
                 i = Amount
             Else
                 i = Int(Amount * 0.5) + 1
@@ -442,36 +442,36 @@ Partial Public Class CSimEngine
             ' The gain is capped so it only brings momentum back to zero. For example, Momentum
             ' -3, Facilities 10 and Amount 2 give i = 4, which is cut to 3 and leaves Momentum at
             ' 0.
-            If hqk.Momentum + i > 0 Then
-                i = Int(hqk.Momentum * -1)
+            If GameStatus.Momentum + i > 0 Then
+                i = Int(GameStatus.Momentum * -1)
             End If
-        ElseIf (Team = 1 And hqk.Momentum <= 0) Then
+        ElseIf (Team = 1 And GameStatus.Momentum <= 0) Then
             ' The visitor extending its own momentum gains at most 1 per call. When Amount is 1 or
             ' less, the chance falls as the home Facilities rise: 100%, 80%, 60%, 40%, then 20%.
             If Amount > 1 Then
                 i = 1
-            ElseIf hqg(0).Facilities >= 10 Then
+            ElseIf GameTeams(0).Facilities >= 10 Then
                 j = Int(Rnd() * 10) + 1
                 If j <= 2 Then
                     i = 1
                 Else
                     i = 0
                 End If
-            ElseIf hqg(0).Facilities >= 7 Then
+            ElseIf GameTeams(0).Facilities >= 7 Then
                 j = Int(Rnd() * 10) + 1
                 If j <= 4 Then
                     i = 1
                 Else
                     i = 0
                 End If
-            ElseIf hqg(0).Facilities >= 4 Then
+            ElseIf GameTeams(0).Facilities >= 4 Then
                 j = Int(Rnd() * 10) + 1
                 If j <= 6 Then
                     i = 1
                 Else
                     i = 0
                 End If
-            ElseIf hqg(0).Facilities >= 1 Then
+            ElseIf GameTeams(0).Facilities >= 1 Then
                 j = Int(Rnd() * 10) + 1
                 If j <= 8 Then
                     i = 1
@@ -481,34 +481,34 @@ Partial Public Class CSimEngine
             Else
                 i = 1
             End If
-        ElseIf (Team = 1 And hqk.Momentum > 0) Then
-            If hqg(0).Facilities >= 10 Then
+        ElseIf (Team = 1 And GameStatus.Momentum > 0) Then
+            If GameTeams(0).Facilities >= 10 Then
                 i = Amount
-            ElseIf hqg(0).Facilities >= 7 Then
+            ElseIf GameTeams(0).Facilities >= 7 Then
                 i = Amount + 1
-            ElseIf hqg(0).Facilities >= 4 Then
+            ElseIf GameTeams(0).Facilities >= 4 Then
                 ' The visitor cutting into home momentum is damped by good facilities. For
                 ' example, Facilities 5 and Amount 2 give Int(3) + 1 = 4.
                 i = Int(Amount * 1.5) + 1
-            ElseIf hqg(0).Facilities >= 1 Then
+            ElseIf GameTeams(0).Facilities >= 1 Then
                 i = Int(Amount * 1.75) + 1
             Else
                 i = Amount * 2
             End If
             ' As with the home team, the cut stops at zero and never flips the sign in one call.
-            If hqk.Momentum - i < 0 Then
-                i = hqk.Momentum
+            If GameStatus.Momentum - i < 0 Then
+                i = GameStatus.Momentum
             End If
         End If
 
         If Team = 0 Then
             ' No shift is applied when the gaining team already leads by 25 or more.
-            If hqk.ScoreHome - hqk.ScoreAway < 25 Then
-                hqk.Momentum = hqk.Momentum + i
+            If GameStatus.ScoreHome - GameStatus.ScoreAway < 25 Then
+                GameStatus.Momentum = GameStatus.Momentum + i
             End If
         Else
-            If hqk.ScoreAway - hqk.ScoreHome < 25 Then
-                hqk.Momentum = hqk.Momentum - i
+            If GameStatus.ScoreAway - GameStatus.ScoreHome < 25 Then
+                GameStatus.Momentum = GameStatus.Momentum - i
             End If
         End If
     End Sub
@@ -524,25 +524,25 @@ Partial Public Class CSimEngine
         ' at the ball's floor location, and values above 6 leave the base rating at 0. For
         ' example, Rating_Steal 80 gives 80 * 0.22 + 50 = 67.6, which is stored as 68, and at
         ' BallPosition 3 Int(68 * 0.65) = 44.
-        If hqm.DefenseSet = 1 Or hqm.DefenseSet = 6 Then
-            StealRating = hqe(hqk.Defenders, hqe(hqk.Possession, hqk.PlayerWithBall).DefendedBy).Rating_Steal * 0.22 + 50
-            hoy = hqe(hqk.Possession, hqk.PlayerWithBall).DefendedBy
-            If hqk.BallPosition <= 5 Then
+        If CurrentPlay.DefenseSet = 1 Or CurrentPlay.DefenseSet = 6 Then
+            StealRating = OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_Steal * 0.22 + 50
+            HelpNeeded = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy
+            If GameStatus.BallPosition <= 5 Then
                 StealRating = Int(StealRating * 0.65)
-            ElseIf hqk.BallPosition <= 9 Then
+            ElseIf GameStatus.BallPosition <= 9 Then
                 StealRating = Int(StealRating * 0.67)
             Else
                 StealRating = Int(StealRating * 0.69)
             End If
-        ElseIf hqm.DefenseSet <= 5 Then
-            hoy = hqk.DefenseLocation(hqk.BallPosition)
+        ElseIf CurrentPlay.DefenseSet <= 5 Then
+            HelpNeeded = GameStatus.DefenseLocation(GameStatus.BallPosition)
             ' An empty location gives no defender. hoy becomes 0 and the rating becomes -100,
             ' which the check at the end forces to a non-steal.
-            If hoy > 0 Then
-                StealRating = hqe(hqk.Defenders, hoy).Rating_Steal * 0.65 + 55
+            If HelpNeeded > 0 Then
+                StealRating = OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Steal * 0.65 + 55
                 TeamAwareness = 0
                 For Count = 1 To 5
-                    TeamAwareness = TeamAwareness + hqe(hqk.Defenders, Count).Rating_DefenseAware(hqm.DefenseSet)
+                    TeamAwareness = TeamAwareness + OnCourt(GameStatus.Defenders, Count).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next Count
                 ' Team awareness is the five defenders' average for this set plus 35, capped at
                 ' 100. An average of 70 gives 105, which is cut to 100.
@@ -553,13 +553,13 @@ Partial Public Class CSimEngine
                 StealRating = Int(StealRating * (TeamAwareness / 100))
             Else
                 StealRating = -100
-                hoy = 0
+                HelpNeeded = 0
             End If
-            If hqk.BallPosition <= 5 Then
+            If GameStatus.BallPosition <= 5 Then
                 StealRating = Int(StealRating * 1)
-            ElseIf hqk.BallPosition <= 9 Then
+            ElseIf GameStatus.BallPosition <= 9 Then
                 StealRating = Int(StealRating * 1.1)
-            ElseIf hqk.BallPosition <= 11 Or hqk.BallPosition = 14 Then
+            ElseIf GameStatus.BallPosition <= 11 Or GameStatus.BallPosition = 14 Then
                 StealRating = Int(StealRating * 1.15)
             Else
                 StealRating = Int(StealRating * 1.2)
@@ -569,28 +569,28 @@ Partial Public Class CSimEngine
         'added 4/24/06
         Dim BallTempo As Short
         ' The pass is rated on the handling of PotentialAssistBy, not of the ball handler.
-        BallTempo = 40 + Int(0.25 * hqe(hqk.Possession, hqk.PotentialAssistBy).Rating_Handling)
+        BallTempo = 40 + Int(0.25 * OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Handling)
 
         ' A possession team rated 1.25 times the defense's TeamOffense or more lowers the rating
         ' by 20%. Below 0.75 raises it by 10%.
-        If hqg(hqk.Possession).TeamOffense / hqg(hqk.Defenders).TeamOffense >= 1.25 Then
+        If GameTeams(GameStatus.Possession).TeamOffense / GameTeams(GameStatus.Defenders).TeamOffense >= 1.25 Then
             StealRating = Int(StealRating * 0.8)
-        ElseIf hqg(hqk.Possession).TeamOffense / hqg(hqk.Defenders).TeamOffense < 0.75 Then
+        ElseIf GameTeams(GameStatus.Possession).TeamOffense / GameTeams(GameStatus.Defenders).TeamOffense < 0.75 Then
             StealRating = Int(StealRating * 1.1)
         End If
         ' A defense leading by 20 or more has its steal chance halved.
-        If hqk.Defenders = 0 And hqk.ScoreHome - hqk.ScoreAway >= 20 Then
+        If GameStatus.Defenders = 0 And GameStatus.ScoreHome - GameStatus.ScoreAway >= 20 Then
             StealRating = Int(StealRating * 0.5)
-        ElseIf hqk.Defenders = 1 And hqk.ScoreAway - hqk.ScoreHome >= 20 Then
+        ElseIf GameStatus.Defenders = 1 And GameStatus.ScoreAway - GameStatus.ScoreHome >= 20 Then
             StealRating = Int(StealRating * 0.5)
         End If
         'checking for tired defensive player penalty
-        DefenseTempo = Int((100 - hqe(hqk.Defenders, hqe(hqk.Possession, hqk.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
+        DefenseTempo = Int((100 - OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
         StealRating = StealRating - DefenseTempo
-        DefenseTempo = Int((100 - hqe(hqk.Possession, hqk.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        DefenseTempo = Int((100 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_CurrentEnergy) / 10)
         BallTempo = BallTempo - DefenseTempo
         Dim RandomNumber As Short
-        If hoy > 0 Then
+        If HelpNeeded > 0 Then
             ' The steal roll adds 1-60 and the ball roll adds 15-194. A tie goes to the offense.
             RandomNumber = Int(60 * Rnd()) + 1
             StealRating = StealRating + RandomNumber
@@ -607,13 +607,13 @@ Partial Public Class CSimEngine
             DoesPlayerSteal = False
         End If
         If DoesPlayerSteal = True Then
-            hqf(hqk.Defenders, hoy).Steals = hqf(hqk.Defenders, hoy).Steals + 1
-            hqk.BasketScored = False
+            OnCourtStats(GameStatus.Defenders, HelpNeeded).Steals = OnCourtStats(GameStatus.Defenders, HelpNeeded).Steals + 1
+            GameStatus.BasketScored = False
             Dim temppossession As Short
-            temppossession = hqk.PlayerWithBall
+            temppossession = GameStatus.PlayerWithBall
             ' The ball is given to the defender's slot number before the play-by-play is written.
-            hqk.PlayerWithBall = hoy
-            Call PlayByPlay("PassStolen")
+            GameStatus.PlayerWithBall = HelpNeeded
+            Call WriteGameLogPhrase("PassStolen")
         End If
         CheckForPostScreenStealZone = DoesPlayerSteal
     End Function
@@ -622,19 +622,19 @@ Partial Public Class CSimEngine
         Dim DoesPlayerSteal As Boolean
         Dim StealRating As Short
         Dim RandomNumber As Short
-        hoy = DefendedBy
+        HelpNeeded = DefendedBy
         ' For example, Rating_Steal 80 gives 55, and Rating_Athletic 85 then gives Int(55 * 1.3) =
         ' 71, against a base of 60 for a ball handler with 80 Handling.
-        StealRating = hqe(hqk.Defenders, DefendedBy).Rating_Steal * 0.25 + 35
+        StealRating = OnCourt(GameStatus.Defenders, DefendedBy).Rating_Steal * 0.25 + 35
         'If the post player is guarded closely, then the steal rating will be higher.  The higher
         'the defenders athletic rating, the more success he'll have
-        If hqe(hqk.Defenders, DefendedBy).Rating_Athletic >= 90 Then
+        If OnCourt(GameStatus.Defenders, DefendedBy).Rating_Athletic >= 90 Then
             StealRating = Int(StealRating * 1.5)
-        ElseIf hqe(hqk.Defenders, DefendedBy).Rating_Athletic >= 80 Then
+        ElseIf OnCourt(GameStatus.Defenders, DefendedBy).Rating_Athletic >= 80 Then
             StealRating = Int(StealRating * 1.3)
-        ElseIf hqe(hqk.Defenders, DefendedBy).Rating_Athletic >= 70 Then
+        ElseIf OnCourt(GameStatus.Defenders, DefendedBy).Rating_Athletic >= 70 Then
             StealRating = Int(StealRating * 1.1)
-        ElseIf hqe(hqk.Defenders, DefendedBy).Rating_Athletic >= 50 Then
+        ElseIf OnCourt(GameStatus.Defenders, DefendedBy).Rating_Athletic >= 50 Then
             StealRating = Int(StealRating * 1)
         Else
             StealRating = Int(StealRating * 0.9)
@@ -643,13 +643,13 @@ Partial Public Class CSimEngine
         'added 4/24/06
         Dim BallTempo As Short
         Dim DefenseTempo As Short
-        BallTempo = 40 + Int(0.25 * hqe(hqk.Possession, PlayerWithBall).Rating_Handling)
+        BallTempo = 40 + Int(0.25 * OnCourt(GameStatus.Possession, PlayerWithBall).Rating_Handling)
 
         'checking for tired defensive player penalty
-        DefenseTempo = Int((100 - hqe(hqk.Defenders, DefendedBy).Rating_CurrentEnergy) / 5)
+        DefenseTempo = Int((100 - OnCourt(GameStatus.Defenders, DefendedBy).Rating_CurrentEnergy) / 5)
         StealRating = StealRating - DefenseTempo
         'checking for tired ball player penalty
-        DefenseTempo = Int((100 - hqe(hqk.Possession, PlayerWithBall).Rating_CurrentEnergy) / 10)
+        DefenseTempo = Int((100 - OnCourt(GameStatus.Possession, PlayerWithBall).Rating_CurrentEnergy) / 10)
         BallTempo = BallTempo - DefenseTempo
         RandomNumber = Int(10 * Rnd()) + 1
         StealRating = StealRating + RandomNumber
@@ -664,13 +664,13 @@ Partial Public Class CSimEngine
         If DoesPlayerSteal = True Then
             ' PlayerDecision is set before the play-by-play so the stolen post entry is recorded
             ' as a pass.
-            hqm.PlayerDecision = "Pass"
-            hqf(hqk.Defenders, DefendedBy).Steals = hqf(hqk.Defenders, DefendedBy).Steals + 1
-            hqk.BasketScored = False
+            CurrentPlay.PlayerDecision = "Pass"
+            OnCourtStats(GameStatus.Defenders, DefendedBy).Steals = OnCourtStats(GameStatus.Defenders, DefendedBy).Steals + 1
+            GameStatus.BasketScored = False
             Dim temppossession As Short
             temppossession = PlayerWithBall
-            hqk.PlayerWithBall = DefendedBy
-            Call PlayByPlay("PassStolen")
+            GameStatus.PlayerWithBall = DefendedBy
+            Call WriteGameLogPhrase("PassStolen")
         End If
         CheckForPostScreenSteal = DoesPlayerSteal
     End Function
@@ -683,31 +683,31 @@ Partial Public Class CSimEngine
 
         ' At BallPosition 0 the ball handler's own defender contests. Elsewhere it is whoever
         ' guards that location, and with nobody there -1000, halved to -500, can never win.
-        If hqk.BallPosition = 0 Then
-            StealRating = hqe(hqk.Defenders, hqe(hqk.Possession, hqk.PlayerWithBall).DefendedBy).Rating_Steal
-            hoy = hqe(hqk.Possession, hqk.PlayerWithBall).DefendedBy
-        ElseIf hqk.DefenseLocation(hqk.BallPosition) > 0 Then
-            StealRating = hqe(hqk.Defenders, hqk.DefenseLocation(hqk.BallPosition)).Rating_Steal
-            hoy = hqk.DefenseLocation(hqk.BallPosition)
+        If GameStatus.BallPosition = 0 Then
+            StealRating = OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_Steal
+            HelpNeeded = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy
+        ElseIf GameStatus.DefenseLocation(GameStatus.BallPosition) > 0 Then
+            StealRating = OnCourt(GameStatus.Defenders, GameStatus.DefenseLocation(GameStatus.BallPosition)).Rating_Steal
+            HelpNeeded = GameStatus.DefenseLocation(GameStatus.BallPosition)
         Else
             StealRating = -1000
-            hoy = 0
+            HelpNeeded = 0
         End If
 
         ' Unlike a pass, the dribble starts from full Handling against half the steal rating, with
         ' rolls of 1-60 and 1-180.
-        DribbleTempo = hqe(hqk.Possession, hqk.PlayerWithBall).Rating_Handling
+        DribbleTempo = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Handling
         StealRating = Int(StealRating * 0.5)
 
-        If hqm.DefensePressure <= 2 Then
+        If CurrentPlay.DefensePressure <= 2 Then
             StealRating = StealRating - 5
-        ElseIf hqm.DefensePressure >= 4 Then
+        ElseIf CurrentPlay.DefensePressure >= 4 Then
             StealRating = StealRating + 5
         End If
 
-        TempoLoss = Int((100 - hqe(hqk.Defenders, hqe(hqk.Possession, hqk.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
+        TempoLoss = Int((100 - OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_CurrentEnergy) / 10)
         StealRating = StealRating - TempoLoss
-        TempoLoss = Int((100 - hqe(hqk.Possession, hqk.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        TempoLoss = Int((100 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_CurrentEnergy) / 10)
         DribbleTempo = DribbleTempo - TempoLoss
 
         Dim RandomNumber As Short
@@ -718,7 +718,7 @@ Partial Public Class CSimEngine
         DribbleTempo = DribbleTempo + RandomNumber
 
         ' Outside sets 1 and 6 the rating is zeroed and no foul is checked.
-        If Not (hqm.DefenseSet = 1 Or hqm.DefenseSet = 6) Then
+        If Not (CurrentPlay.DefenseSet = 1 Or CurrentPlay.DefenseSet = 6) Then
             StealRating = 0
         End If
         If StealRating > DribbleTempo Then
@@ -727,19 +727,19 @@ Partial Public Class CSimEngine
             IsDribbleStolen = False
         End If
         'determine if the defender fouls
-        If Not (hqm.DefenseSet = 1 Or hqm.DefenseSet = 6) Then
-            hqk.FoulOnPlay = False
+        If Not (CurrentPlay.DefenseSet = 1 Or CurrentPlay.DefenseSet = 6) Then
+            GameStatus.FoulOnPlay = False
         Else
-            hqk.FoulOnPlay = CheckForFoul()
+            GameStatus.FoulOnPlay = CheckForFoul()
         End If
 
         ' A foul cancels the steal. FoulOnPlay is left set for the caller.
-        If hqk.FoulOnPlay = True Then
+        If GameStatus.FoulOnPlay = True Then
             IsDribbleStolen = False
-        ElseIf IsDribbleStolen = True And hqk.FoulOnPlay = False Then
-            hqf(hqk.Defenders, hoy).Steals = hqf(hqk.Defenders, hoy).Steals + 1
-            hqk.BasketScored = False
-            Call PlayByPlay("DribbleStolen")
+        ElseIf IsDribbleStolen = True And GameStatus.FoulOnPlay = False Then
+            OnCourtStats(GameStatus.Defenders, HelpNeeded).Steals = OnCourtStats(GameStatus.Defenders, HelpNeeded).Steals + 1
+            GameStatus.BasketScored = False
+            Call WriteGameLogPhrase("DribbleStolen")
         End If
         CheckForDribbleSteal = IsDribbleStolen
     End Function

@@ -2,15 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class CSimEngine
-    ''' <summary>
-    ''' Set by CheckForOffenseMistake when a mistake occurs.
-    ''' </summary>
-    Private iDefendedBy As Short
-    Private clsPlayers(,) As CPlayer
-    Private clsPerformance(,) As CPerformance
-    Private clsTeamInfo() As CTeamInfo
-    Private clsBall As CBall
-    Private clsSimSwitches As CSimSwitches
 
     ''' <summary>
     ''' Decides whether the offense picks off a screen. An automatic gate is set for each defense
@@ -25,21 +16,21 @@ Partial Public Class CSimEngine
 
         iTemp = False
 
-        If clsSimSwitches.DefenseSet = 1 Then
-            If clsSimSwitches.OffenseSet > 7 Then
+        If CurrentPlay.DefenseSet = 1 Then
+            If CurrentPlay.OffenseSet > 7 Then
                 CheckForScreenPick = False
             Else
                 CheckForScreenPick = True
             End If
-        ElseIf clsSimSwitches.DefenseSet = 2 Then
-            If clsSimSwitches.OffenseSet < 8 Then
+        ElseIf CurrentPlay.DefenseSet = 2 Then
+            If CurrentPlay.OffenseSet < 8 Then
                 'determine the screen defense rating (defense aware rating of defense) and the
                 'screen pick rating (offense aware rating of offense)
                 defRating = 0
                 For x = 1 To 5
                     ' The awareness rating is looked up by the current DefenseSet, so the same
                     ' players can block screens in one set and not in another.
-                    defRating = defRating + clsPlayers(clsBall.Defenders, x).Rating_DefenseAware(clsSimSwitches.DefenseSet)
+                    defRating = defRating + OnCourt(GameStatus.Defenders, x).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next x
 
                 'if defense rating is 50 or greater then defense picks up off screen
@@ -48,7 +39,7 @@ Partial Public Class CSimEngine
                 Else
                     CheckForScreenPick = True 'send data back to module level
                 End If
-            ElseIf clsSimSwitches.OffenseSet = 8 Or clsSimSwitches.OffenseSet = 10 Then
+            ElseIf CurrentPlay.OffenseSet = 8 Or CurrentPlay.OffenseSet = 10 Then
                 'hold break (defense) versus pick and roll (offense)
                 'if generated random number is less then or equal to 25 then take break away from pick
                 iRandom = Int((100 - 1 + 1) * Rnd()) + 1
@@ -60,13 +51,13 @@ Partial Public Class CSimEngine
             Else
                 CheckForScreenPick = True
             End If
-        ElseIf clsSimSwitches.DefenseSet = 3 Then
-            If clsSimSwitches.OffenseSet < 8 Then
+        ElseIf CurrentPlay.DefenseSet = 3 Then
+            If CurrentPlay.OffenseSet < 8 Then
                 'determine the screen defense rating (defense aware rating of defense) and the
                 'screen pick rating (offense aware rating of offense)
                 defRating = 0
                 For x = 1 To 5
-                    defRating = defRating + clsPlayers(clsBall.Defenders, x).Rating_DefenseAware(clsSimSwitches.DefenseSet)
+                    defRating = defRating + OnCourt(GameStatus.Defenders, x).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next x
 
                 'if defense rating is 50 or greater then defense picks up off screen
@@ -75,7 +66,7 @@ Partial Public Class CSimEngine
                 Else
                     CheckForScreenPick = True 'send data back to module level
                 End If
-            ElseIf clsSimSwitches.OffenseSet = 9 Or clsSimSwitches.OffenseSet = 10 Then
+            ElseIf CurrentPlay.OffenseSet = 9 Or CurrentPlay.OffenseSet = 10 Then
                 'hold break (defense) versus pick and roll (offense)
                 'if generated random number is less then or equal to 25 then take break away from pick
                 iRandom = Int((100 - 1 + 1) * Rnd()) + 1
@@ -87,13 +78,13 @@ Partial Public Class CSimEngine
             Else
                 CheckForScreenPick = True
             End If
-        ElseIf clsSimSwitches.DefenseSet = 4 Or clsSimSwitches.DefenseSet = 5 Then
-            If clsSimSwitches.OffenseSet < 8 Then
+        ElseIf CurrentPlay.DefenseSet = 4 Or CurrentPlay.DefenseSet = 5 Then
+            If CurrentPlay.OffenseSet < 8 Then
                 'determine the screen defense rating (defense aware rating of defense) and the
                 'screen pick rating (offense aware rating of offense)
                 defRating = 0
                 For x = 1 To 5
-                    defRating = defRating + clsPlayers(clsBall.Defenders, x).Rating_DefenseAware(clsSimSwitches.DefenseSet)
+                    defRating = defRating + OnCourt(GameStatus.Defenders, x).Rating_DefenseAware(CurrentPlay.DefenseSet)
                 Next x
 
                 'if defense rating is 50 or greater then defense picks up off screen
@@ -102,7 +93,7 @@ Partial Public Class CSimEngine
                 Else
                     CheckForScreenPick = True 'send data back to module level
                 End If
-            ElseIf clsSimSwitches.OffenseSet = 8 Or clsSimSwitches.OffenseSet = 9 Then
+            ElseIf CurrentPlay.OffenseSet = 8 Or CurrentPlay.OffenseSet = 9 Then
                 'hold break (defense) versus pick and roll (offense)
                 'if generated random number is less then or equal to 25 then take break away from pick
                 iRandom = Int((100 - 1 + 1) * Rnd()) + 1
@@ -117,14 +108,14 @@ Partial Public Class CSimEngine
         End If
 
         'proceed if automatic screen rating is met
-        If CheckForScreenPick = True And clsSimSwitches.OffenseSet <= 10 Then 'automatic screen rating has been met
+        If CheckForScreenPick = True And CurrentPlay.OffenseSet <= 10 Then 'automatic screen rating has been met
             'determine screen pick rating (offense aware rating of offense) and screen defense rating
             '(defense aware rating of defense)
             pickRating = 0
             defRating = 0
             For x = 1 To 5
-                pickRating = pickRating + clsPlayers(clsBall.Possession, x).Rating_OffenseAware(clsSimSwitches.OffenseSet)
-                defRating = defRating + clsPlayers(clsBall.Defenders, x).Rating_DefenseAware(clsSimSwitches.DefenseSet)
+                pickRating = pickRating + OnCourt(GameStatus.Possession, x).Rating_OffenseAware(CurrentPlay.OffenseSet)
+                defRating = defRating + OnCourt(GameStatus.Defenders, x).Rating_DefenseAware(CurrentPlay.DefenseSet)
             Next x
             pickRating = Int(pickRating / 5)
             ' Worked example: five defense-aware ratings summing to 300 average 60, and 60 * 0.95
@@ -161,7 +152,7 @@ Partial Public Class CSimEngine
         'the possession team ballhandling/passing rating is determined by averaging the 
         '	ballhandling rating of the ball handler and the offensive aware rating of every other
         '	offensive player
-        If clsBall.BallPosition > 0 Then ' BallPosition is a offense zone (only in fs,fb,tfb,td)
+        If GameStatus.BallPosition > 0 Then ' BallPosition is a offense zone (only in fs,fb,tfb,td)
             'possession team steal rating is determined by averaging ballhandling and scoring ability of
             '   possession team.  The personal foul rating is determined by averaging defense skill
             '   rating of opposing players with one defender (self).
@@ -169,7 +160,7 @@ Partial Public Class CSimEngine
             ' Ball in play: the offense rating is half handling plus half scoring, truncated, plus
             ' a roll of 1 to 10. Handling 81 and scoring 60 give Int(70.5) = 70, for a range of 71
             ' to 80.
-            iStealRate = Int(clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Rating_Handling / 2 + clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Rating_Scoring / 2) + x
+            iStealRate = Int(OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Handling / 2 + OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Scoring / 2) + x
         Else ' BallPosition is a out-of-bounds zone (only in ob)
             'no scoring fund for out of bounds plays
             'possession team steal rating is determined by averaging ballhandling and scoring ability of
@@ -178,35 +169,35 @@ Partial Public Class CSimEngine
             x = Int((10 - 1 + 1) * Rnd()) + 1
             ' Out of bounds: the full handling rating is used with no scoring part, so the same 1
             ' to 10 roll sits on a larger base.
-            iStealRate = clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Rating_Handling + x
+            iStealRate = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Handling + x
         End If
 
         'the defense defensive rating is simply the 4st primary skill of the defensive man.
         x = Int((45 - 1 + 1) * Rnd()) + 1
-        iHandlingRate = Int(clsPlayers(clsBall.Defenders, clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(clsPlayers(clsBall.Defenders, clsBall.PlayerWithBall).Rating_Defender / 2) + x
+        iHandlingRate = Int(OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(OnCourt(GameStatus.Defenders, GameStatus.PlayerWithBall).Rating_Defender / 2) + x
 
         'decrease defensive rating for team defense that causes high pressure
-        If clsSimSwitches.DefenseSet > 5 Then ' 11=full court, 12=half court
-            If clsSimSwitches.DefensePressure >= 4 Then iHandlingRate = iHandlingRate + 15
-            If clsSimSwitches.DefensePressure < 4 Then iHandlingRate = iHandlingRate + 10
+        If CurrentPlay.DefenseSet > 5 Then ' 11=full court, 12=half court
+            If CurrentPlay.DefensePressure >= 4 Then iHandlingRate = iHandlingRate + 15
+            If CurrentPlay.DefensePressure < 4 Then iHandlingRate = iHandlingRate + 10
         Else
-            If clsSimSwitches.DefensePressure = 5 Then iHandlingRate = iHandlingRate + 15
-            If clsSimSwitches.DefensePressure = 4 Then iHandlingRate = iHandlingRate + 5
-            If clsSimSwitches.DefensePressure = 2 Then iHandlingRate = iHandlingRate - 5
-            If clsSimSwitches.DefensePressure = 1 Then iHandlingRate = iHandlingRate - 15
+            If CurrentPlay.DefensePressure = 5 Then iHandlingRate = iHandlingRate + 15
+            If CurrentPlay.DefensePressure = 4 Then iHandlingRate = iHandlingRate + 5
+            If CurrentPlay.DefensePressure = 2 Then iHandlingRate = iHandlingRate - 5
+            If CurrentPlay.DefensePressure = 1 Then iHandlingRate = iHandlingRate - 15
         End If
 
         'decrease defensive rating if defensive man is much smaller/weaker then offensive man
-        If (clsPlayers(clsBall.Defenders, clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy).Weight - clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Weight) > 40 Then iHandlingRate = iHandlingRate - 60
+        If (OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Weight - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Weight) > 40 Then iHandlingRate = iHandlingRate - 60
 
         'increment amount of drives faced, for defense
-        clsPerformance(clsBall.Defenders, clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy).DrivesFaced = clsPerformance(clsBall.Defenders, clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy).DrivesFaced + 1
+        OnCourtStats(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).DrivesFaced = OnCourtStats(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).DrivesFaced + 1
         'we have the handling ratings for each team(possession and defense).  Highest handling rating steals the ball.
         If iStealRate >= iHandlingRate Then  'offense steals the ball
             GetDoubleSteal = "Offense"
         Else 'defense steals the ball
             GetDoubleSteal = "Defense"
-            clsPerformance(clsBall.Defenders, clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy).DrivesStopped = clsPerformance(clsBall.Defenders, clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy).DrivesStopped + 1
+            OnCourtStats(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).DrivesStopped = OnCourtStats(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).DrivesStopped + 1
         End If
 
         Return GetDoubleSteal
@@ -225,32 +216,32 @@ Partial Public Class CSimEngine
         iRandomNumRange = Int((800 - 1 + 1) * Rnd()) + 1
 
         'get handle modifier based upon the type of action
-        If clsSimSwitches.PlayerDecision = "Shot" Then
+        If CurrentPlay.PlayerDecision = "Shot" Then
             ' Each action uses its own handling weight: 0.5 for a shot, 0.55 for a pass, 0.45 for
             ' a dribble. With handling 70 on a pass, (100 - 70) * 0.55 = 16.5 truncates to 16.
-            x = Int((100 - clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Rating_Handling) * 0.5)
-        ElseIf clsSimSwitches.PlayerDecision = "Pass" Then
+            x = Int((100 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Handling) * 0.5)
+        ElseIf CurrentPlay.PlayerDecision = "Pass" Then
             ' For a pass the handling rating comes from PotentialAssistBy, not from
             ' PlayerWithBall.
-            x = Int((100 - clsPlayers(clsBall.Possession, clsBall.PotentialAssistBy).Rating_Handling) * 0.55)
+            x = Int((100 - OnCourt(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Handling) * 0.55)
         Else 'dribble
-            x = Int((100 - clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Rating_Handling) * 0.45)
+            x = Int((100 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Handling) * 0.45)
         End If
 
         'increase the handle modifier for zone or trap defenses
-        If clsSimSwitches.DefenseSet >= 6 Then
+        If CurrentPlay.DefenseSet >= 6 Then
             x = x + 2
         End If
 
         'decrease the mistake modifier based upon teams relative to each other
-        If (clsTeamInfo(clsBall.Possession).TeamOffense / clsTeamInfo(clsBall.Defenders).TeamOffense) >= 1.25 Then 'possession team signif superior
+        If (GameTeams(GameStatus.Possession).TeamOffense / GameTeams(GameStatus.Defenders).TeamOffense) >= 1.25 Then 'possession team signif superior
             x = Int(x * 0.9)
-        ElseIf (clsTeamInfo(clsBall.Possession).TeamOffense / clsTeamInfo(clsBall.Defenders).TeamOffense) < 0.55 Then  'possession team signif inferior
+        ElseIf (GameTeams(GameStatus.Possession).TeamOffense / GameTeams(GameStatus.Defenders).TeamOffense) < 0.55 Then  'possession team signif inferior
             x = Int(x * 1.15)
         End If
 
         'increase the mistake modifier for fatigue
-        iFatigueMod = Int((100 - clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        iFatigueMod = Int((100 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_CurrentEnergy) / 10)
 
         x = x + iFatigueMod
 
@@ -259,20 +250,20 @@ Partial Public Class CSimEngine
             CheckForOffenseMistake = True
             ' The ball is marked dead, out of bounds and not in a timeout before
             ' DeadballHousekeeping runs. The event is added after that.
-            clsBall.IsDeadball = True
-            clsBall.IsInbounds = False
-            clsBall.IsTimeout = False
+            GameStatus.IsDeadball = True
+            GameStatus.IsInbounds = False
+            GameStatus.IsTimeout = False
             DeadballHousekeeping()
             'the type of mistake is based upon what the player is trying to do
-            If clsSimSwitches.PlayerDecision = "Shot" Then
-                AddEventToPlay("BadShotDribble")
-            ElseIf clsSimSwitches.PlayerDecision = "Pass" Then
-                AddEventToPlay("BadPass")
+            If CurrentPlay.PlayerDecision = "Shot" Then
+                WriteGameLogPhrase("BadShotDribble")
+            ElseIf CurrentPlay.PlayerDecision = "Pass" Then
+                WriteGameLogPhrase("BadPass")
             Else 'dribble
-                AddEventToPlay("BadDribble")
+                WriteGameLogPhrase("BadDribble")
             End If
             ' The defender of the ball handler is kept in iDefendedBy only when a mistake is made.
-            iDefendedBy = clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy
+            HelpNeeded = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy
         Else
             CheckForOffenseMistake = False
         End If
@@ -290,14 +281,14 @@ Partial Public Class CSimEngine
         iRandomNumRange = Int((100 - 1 + 1) * Rnd()) + 1
 
         'if the ball handler is defending a great defensive player then increase the range
-        If clsPlayers(clsBall.Defenders, clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).DefendedBy).Rating_Defender >= 90 Then
+        If OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_Defender >= 90 Then
             iRandomNumRange = iRandomNumRange + 10
         End If
 
         'if generated random number is less then or equal to modifier, mistake has been made
         If iRandomNumRange > 99 Then 'mistake has been made
             CheckForTenSeconds = True
-            AddEventToPlay("TenSeconds")
+            WriteGameLogPhrase("TenSeconds")
         Else
             CheckForTenSeconds = False
         End If
@@ -320,165 +311,165 @@ Partial Public Class CSimEngine
         '   passes to the post then, the player on the creaseswitch (rtdefender)
         '   is posting up the closest defender to the top will pick up the zone.
 
-        If clsPlayers(clsBall.Possession, clsBall.PlayerWithBall).Doubled = 1 Then
-            If clsBall.BallPosition > 1 And clsBall.BallPosition < 16 Then
-                If clsBall.BallPosition = 2 Then 'rtd
-                    If clsBall.DefenseLocation(1) > 0 Then
-                        iTemp = clsBall.DefenseLocation(1)
-                        clsBall.DefenseLocation2(2) = iTemp
-                        clsBall.DefenseLocation(1) = 0
+        If OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Doubled = 1 Then
+            If GameStatus.BallPosition > 1 And GameStatus.BallPosition < 16 Then
+                If GameStatus.BallPosition = 2 Then 'rtd
+                    If GameStatus.DefenseLocation(1) > 0 Then
+                        iTemp = GameStatus.DefenseLocation(1)
+                        GameStatus.DefenseLocation2(2) = iTemp
+                        GameStatus.DefenseLocation(1) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 3 Then 'ltd
-                    If clsBall.DefenseLocation(1) > 0 Then
-                        iTemp = clsBall.DefenseLocation(1)
-                        clsBall.DefenseLocation2(3) = iTemp
-                        clsBall.DefenseLocation(1) = 0
+                If GameStatus.BallPosition = 3 Then 'ltd
+                    If GameStatus.DefenseLocation(1) > 0 Then
+                        iTemp = GameStatus.DefenseLocation(1)
+                        GameStatus.DefenseLocation2(3) = iTemp
+                        GameStatus.DefenseLocation(1) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 4 Then 'd4
-                    If clsBall.DefenseLocation(2) > 0 Then
-                        iTemp = clsBall.DefenseLocation(2)
-                        clsBall.DefenseLocation2(4) = iTemp
-                        clsBall.DefenseLocation(2) = 0
+                If GameStatus.BallPosition = 4 Then 'd4
+                    If GameStatus.DefenseLocation(2) > 0 Then
+                        iTemp = GameStatus.DefenseLocation(2)
+                        GameStatus.DefenseLocation2(4) = iTemp
+                        GameStatus.DefenseLocation(2) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 5 Then 'd5
-                    If clsBall.DefenseLocation(3) > 0 Then
-                        iTemp = clsBall.DefenseLocation(3)
-                        clsBall.DefenseLocation2(5) = iTemp
-                        clsBall.DefenseLocation(3) = 0
+                If GameStatus.BallPosition = 5 Then 'd5
+                    If GameStatus.DefenseLocation(3) > 0 Then
+                        iTemp = GameStatus.DefenseLocation(3)
+                        GameStatus.DefenseLocation2(5) = iTemp
+                        GameStatus.DefenseLocation(3) = 0
                     End If
                 End If
                 ' From 6 on, each position has fallback sources that are tried in order, so an
                 ' earlier slot always wins over a later one.
-                If clsBall.BallPosition = 6 Then  'right block
-                    If clsBall.DefenseLocation(10) > 0 Then 'check for c
-                        iTemp = clsBall.DefenseLocation(10)
-                        clsBall.DefenseLocation2(6) = iTemp
-                        clsBall.DefenseLocation(10) = 0
-                    ElseIf clsBall.DefenseLocation(2) > 0 Then 'check for d4
-                        iTemp = clsBall.DefenseLocation(2)
-                        clsBall.DefenseLocation2(6) = iTemp
-                        clsBall.DefenseLocation(2) = 0
+                If GameStatus.BallPosition = 6 Then  'right block
+                    If GameStatus.DefenseLocation(10) > 0 Then 'check for c
+                        iTemp = GameStatus.DefenseLocation(10)
+                        GameStatus.DefenseLocation2(6) = iTemp
+                        GameStatus.DefenseLocation(10) = 0
+                    ElseIf GameStatus.DefenseLocation(2) > 0 Then 'check for d4
+                        iTemp = GameStatus.DefenseLocation(2)
+                        GameStatus.DefenseLocation2(6) = iTemp
+                        GameStatus.DefenseLocation(2) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 7 Then  'left block
-                    If clsBall.DefenseLocation(11) > 0 Then 'check for b
-                        iTemp = clsBall.DefenseLocation(11)
-                        clsBall.DefenseLocation2(7) = iTemp
-                        clsBall.DefenseLocation(11) = 0
-                    ElseIf clsBall.DefenseLocation(3) > 0 Then 'check for d5
-                        iTemp = clsBall.DefenseLocation(3)
-                        clsBall.DefenseLocation2(7) = iTemp
-                        clsBall.DefenseLocation(3) = 0
+                If GameStatus.BallPosition = 7 Then  'left block
+                    If GameStatus.DefenseLocation(11) > 0 Then 'check for b
+                        iTemp = GameStatus.DefenseLocation(11)
+                        GameStatus.DefenseLocation2(7) = iTemp
+                        GameStatus.DefenseLocation(11) = 0
+                    ElseIf GameStatus.DefenseLocation(3) > 0 Then 'check for d5
+                        iTemp = GameStatus.DefenseLocation(3)
+                        GameStatus.DefenseLocation2(7) = iTemp
+                        GameStatus.DefenseLocation(3) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 8 Then  'right short corner
-                    If clsBall.DefenseLocation(4) > 0 Then 'check for d1
-                        iTemp = clsBall.DefenseLocation(4)
-                        clsBall.DefenseLocation2(8) = iTemp
-                        clsBall.DefenseLocation(4) = 0
-                    ElseIf clsBall.DefenseLocation(6) > 0 Then 'check for rtd
-                        iTemp = clsBall.DefenseLocation(6)
-                        clsBall.DefenseLocation2(8) = iTemp
-                        clsBall.DefenseLocation(6) = 0
+                If GameStatus.BallPosition = 8 Then  'right short corner
+                    If GameStatus.DefenseLocation(4) > 0 Then 'check for d1
+                        iTemp = GameStatus.DefenseLocation(4)
+                        GameStatus.DefenseLocation2(8) = iTemp
+                        GameStatus.DefenseLocation(4) = 0
+                    ElseIf GameStatus.DefenseLocation(6) > 0 Then 'check for rtd
+                        iTemp = GameStatus.DefenseLocation(6)
+                        GameStatus.DefenseLocation2(8) = iTemp
+                        GameStatus.DefenseLocation(6) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 9 Then  'left short corner
-                    If clsBall.DefenseLocation(5) > 0 Then 'check for d2
-                        iTemp = clsBall.DefenseLocation(5)
-                        clsBall.DefenseLocation2(9) = iTemp
-                        clsBall.DefenseLocation(5) = 0
-                    ElseIf clsBall.DefenseLocation(7) > 0 Then 'check for ltd
-                        iTemp = clsBall.DefenseLocation(7)
-                        clsBall.DefenseLocation2(9) = iTemp
-                        clsBall.DefenseLocation(7) = 0
+                If GameStatus.BallPosition = 9 Then  'left short corner
+                    If GameStatus.DefenseLocation(5) > 0 Then 'check for d2
+                        iTemp = GameStatus.DefenseLocation(5)
+                        GameStatus.DefenseLocation2(9) = iTemp
+                        GameStatus.DefenseLocation(5) = 0
+                    ElseIf GameStatus.DefenseLocation(7) > 0 Then 'check for ltd
+                        iTemp = GameStatus.DefenseLocation(7)
+                        GameStatus.DefenseLocation2(9) = iTemp
+                        GameStatus.DefenseLocation(7) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 10 Then  'right sideline
-                    If clsBall.DefenseLocation(14) > 0 Then 'check for e
-                        iTemp = clsBall.DefenseLocation(14)
-                        clsBall.DefenseLocation2(10) = iTemp
-                        clsBall.DefenseLocation(14) = 0
-                    ElseIf clsBall.DefenseLocation(6) > 0 Then 'check for rtd
-                        iTemp = clsBall.DefenseLocation(6)
-                        clsBall.DefenseLocation2(10) = iTemp
-                        clsBall.DefenseLocation(6) = 0
+                If GameStatus.BallPosition = 10 Then  'right sideline
+                    If GameStatus.DefenseLocation(14) > 0 Then 'check for e
+                        iTemp = GameStatus.DefenseLocation(14)
+                        GameStatus.DefenseLocation2(10) = iTemp
+                        GameStatus.DefenseLocation(14) = 0
+                    ElseIf GameStatus.DefenseLocation(6) > 0 Then 'check for rtd
+                        iTemp = GameStatus.DefenseLocation(6)
+                        GameStatus.DefenseLocation2(10) = iTemp
+                        GameStatus.DefenseLocation(6) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 11 Then  'left sideline
-                    If clsBall.DefenseLocation(14) > 0 Then 'check for e
-                        iTemp = clsBall.DefenseLocation(14)
-                        clsBall.DefenseLocation2(11) = iTemp
-                        clsBall.DefenseLocation(14) = 0
-                    ElseIf clsBall.DefenseLocation(7) > 0 Then 'check for ltd
-                        iTemp = clsBall.DefenseLocation(7)
-                        clsBall.DefenseLocation2(11) = iTemp
-                        clsBall.DefenseLocation(7) = 0
+                If GameStatus.BallPosition = 11 Then  'left sideline
+                    If GameStatus.DefenseLocation(14) > 0 Then 'check for e
+                        iTemp = GameStatus.DefenseLocation(14)
+                        GameStatus.DefenseLocation2(11) = iTemp
+                        GameStatus.DefenseLocation(14) = 0
+                    ElseIf GameStatus.DefenseLocation(7) > 0 Then 'check for ltd
+                        iTemp = GameStatus.DefenseLocation(7)
+                        GameStatus.DefenseLocation2(11) = iTemp
+                        GameStatus.DefenseLocation(7) = 0
                     End If
                 End If
                 ' Positions 12 to 15 have three candidate sources. Slots 15 and 14 also act as
                 ' fallbacks for 10 and 11, so a defender taken here is no longer available
                 ' elsewhere.
-                If clsBall.BallPosition = 12 Then  'right top
-                    If clsBall.DefenseLocation(6) > 0 Then 'check for rtd
-                        iTemp = clsBall.DefenseLocation(6)
-                        clsBall.DefenseLocation2(12) = iTemp
-                        clsBall.DefenseLocation(6) = 0
-                    ElseIf clsBall.DefenseLocation(8) > 0 Then 'check for rtsc
-                        iTemp = clsBall.DefenseLocation(8)
-                        clsBall.DefenseLocation2(12) = iTemp
-                        clsBall.DefenseLocation(8) = 0
-                    ElseIf clsBall.DefenseLocation(15) > 0 Then 'check for a
-                        iTemp = clsBall.DefenseLocation(15)
-                        clsBall.DefenseLocation2(12) = iTemp
-                        clsBall.DefenseLocation(15) = 0
+                If GameStatus.BallPosition = 12 Then  'right top
+                    If GameStatus.DefenseLocation(6) > 0 Then 'check for rtd
+                        iTemp = GameStatus.DefenseLocation(6)
+                        GameStatus.DefenseLocation2(12) = iTemp
+                        GameStatus.DefenseLocation(6) = 0
+                    ElseIf GameStatus.DefenseLocation(8) > 0 Then 'check for rtsc
+                        iTemp = GameStatus.DefenseLocation(8)
+                        GameStatus.DefenseLocation2(12) = iTemp
+                        GameStatus.DefenseLocation(8) = 0
+                    ElseIf GameStatus.DefenseLocation(15) > 0 Then 'check for a
+                        iTemp = GameStatus.DefenseLocation(15)
+                        GameStatus.DefenseLocation2(12) = iTemp
+                        GameStatus.DefenseLocation(15) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 13 Then  'left top
-                    If clsBall.DefenseLocation(7) > 0 Then 'check for ltd
-                        iTemp = clsBall.DefenseLocation(7)
-                        clsBall.DefenseLocation2(13) = iTemp
-                        clsBall.DefenseLocation(7) = 0
-                    ElseIf clsBall.DefenseLocation(9) > 0 Then 'check for ltsc
-                        iTemp = clsBall.DefenseLocation(9)
-                        clsBall.DefenseLocation2(13) = iTemp
-                        clsBall.DefenseLocation(9) = 0
-                    ElseIf clsBall.DefenseLocation(15) > 0 Then 'check for a
-                        iTemp = clsBall.DefenseLocation(15)
-                        clsBall.DefenseLocation2(13) = iTemp
-                        clsBall.DefenseLocation(15) = 0
+                If GameStatus.BallPosition = 13 Then  'left top
+                    If GameStatus.DefenseLocation(7) > 0 Then 'check for ltd
+                        iTemp = GameStatus.DefenseLocation(7)
+                        GameStatus.DefenseLocation2(13) = iTemp
+                        GameStatus.DefenseLocation(7) = 0
+                    ElseIf GameStatus.DefenseLocation(9) > 0 Then 'check for ltsc
+                        iTemp = GameStatus.DefenseLocation(9)
+                        GameStatus.DefenseLocation2(13) = iTemp
+                        GameStatus.DefenseLocation(9) = 0
+                    ElseIf GameStatus.DefenseLocation(15) > 0 Then 'check for a
+                        iTemp = GameStatus.DefenseLocation(15)
+                        GameStatus.DefenseLocation2(13) = iTemp
+                        GameStatus.DefenseLocation(15) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 14 Then  'top key
-                    If clsBall.DefenseLocation(11) > 0 Then 'check for b
-                        iTemp = clsBall.DefenseLocation(11)
-                        clsBall.DefenseLocation2(14) = iTemp
-                        clsBall.DefenseLocation(11) = 0
-                    ElseIf clsBall.DefenseLocation(10) > 0 Then 'check for c
-                        iTemp = clsBall.DefenseLocation(10)
-                        clsBall.DefenseLocation2(14) = iTemp
-                        clsBall.DefenseLocation(10) = 0
-                    ElseIf clsBall.DefenseLocation(1) > 0 Then 'check for ctd
-                        iTemp = clsBall.DefenseLocation(1)
-                        clsBall.DefenseLocation2(14) = iTemp
-                        clsBall.DefenseLocation(1) = 0
+                If GameStatus.BallPosition = 14 Then  'top key
+                    If GameStatus.DefenseLocation(11) > 0 Then 'check for b
+                        iTemp = GameStatus.DefenseLocation(11)
+                        GameStatus.DefenseLocation2(14) = iTemp
+                        GameStatus.DefenseLocation(11) = 0
+                    ElseIf GameStatus.DefenseLocation(10) > 0 Then 'check for c
+                        iTemp = GameStatus.DefenseLocation(10)
+                        GameStatus.DefenseLocation2(14) = iTemp
+                        GameStatus.DefenseLocation(10) = 0
+                    ElseIf GameStatus.DefenseLocation(1) > 0 Then 'check for ctd
+                        iTemp = GameStatus.DefenseLocation(1)
+                        GameStatus.DefenseLocation2(14) = iTemp
+                        GameStatus.DefenseLocation(1) = 0
                     End If
                 End If
-                If clsBall.BallPosition = 15 Then 'wings
-                    If clsBall.DefenseLocation(11) > 0 Then 'check for b
-                        iTemp = clsBall.DefenseLocation(11)
-                        clsBall.DefenseLocation2(15) = iTemp
-                        clsBall.DefenseLocation(11) = 0
-                    ElseIf clsBall.DefenseLocation(10) > 0 Then 'check for c
-                        iTemp = clsBall.DefenseLocation(10)
-                        clsBall.DefenseLocation2(15) = iTemp
-                        clsBall.DefenseLocation(10) = 0
-                    ElseIf clsBall.DefenseLocation(14) > 0 Then 'check for e
-                        iTemp = clsBall.DefenseLocation(14)
-                        clsBall.DefenseLocation2(15) = iTemp
-                        clsBall.DefenseLocation(14) = 0
+                If GameStatus.BallPosition = 15 Then 'wings
+                    If GameStatus.DefenseLocation(11) > 0 Then 'check for b
+                        iTemp = GameStatus.DefenseLocation(11)
+                        GameStatus.DefenseLocation2(15) = iTemp
+                        GameStatus.DefenseLocation(11) = 0
+                    ElseIf GameStatus.DefenseLocation(10) > 0 Then 'check for c
+                        iTemp = GameStatus.DefenseLocation(10)
+                        GameStatus.DefenseLocation2(15) = iTemp
+                        GameStatus.DefenseLocation(10) = 0
+                    ElseIf GameStatus.DefenseLocation(14) > 0 Then 'check for e
+                        iTemp = GameStatus.DefenseLocation(14)
+                        GameStatus.DefenseLocation2(15) = iTemp
+                        GameStatus.DefenseLocation(14) = 0
                     End If
                 End If
             End If

@@ -6,19 +6,9 @@ Imports System.Math
 Partial Public Class CSimEngine
 
 #Region " Variable Declares "
-    Private MediaTOClock As Short
-    Private AdvancedClock As Short
 
 #End Region
 
-    Private DefFouledPlayer As Short
-    Private Players2(,) As PlayerStats
-    Private TeamSB() As TeamInfo
-    Private Players_CB(,) As PlayerRecord
-    Private fouls As FoulInfo
-    Private GameClock As ClockInfo
-    Private Players_SB(,) As PlayerStats
-    Private typPlayNow As PlayInfo
 
     ''' <summary>
     ''' Decides whether the defense fouls on the current play. On a foul it makes the ball dead,
@@ -41,24 +31,24 @@ Partial Public Class CSimEngine
         Dim boolFound As Boolean
 
         ' The flag is cleared first so that every path out of the function leaves it correct.
-        GameClock.FoulOnPlay = False
+        GameStatus.FoulOnPlay = False
 
-        If typPlayNow.PlayerDecision = "Pass" Then
+        If CurrentPlay.PlayerDecision = "Pass" Then
             intFoulProb = 5
-            bytDefBallPosition = GameClock.DefenseLocation(GameClock.BallPosition)
-            If GameClock.DefenseLocation(GameClock.BallPosition) = 0 Then bytDefBallPosition = 0
+            bytDefBallPosition = GameStatus.DefenseLocation(GameStatus.BallPosition)
+            If GameStatus.DefenseLocation(GameStatus.BallPosition) = 0 Then bytDefBallPosition = 0
             If bytDefBallPosition > 0 Then
-                If Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 90 Then
+                If OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 90 Then
                     intFoulProb = intFoulProb - 3
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 80 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 90 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 80 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 90 Then
                     intFoulProb = intFoulProb - 2
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 70 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 80 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 70 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 80 Then
                     intFoulProb = intFoulProb - 1
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 60 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 70 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 60 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 70 Then
                     intFoulProb = intFoulProb - 0
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 50 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 60 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 50 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 60 Then
                     intFoulProb = intFoulProb + 1
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 40 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 50 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 40 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 50 Then
                     intFoulProb = intFoulProb + 2
                 Else
                     intFoulProb = intFoulProb + 3
@@ -68,25 +58,25 @@ Partial Public Class CSimEngine
             If bytDefBallPosition > 0 Then
                 ' On a pass an intentional foul sets 100, but the later steps can still move it
                 ' below 100 or to 0.
-                If TeamSB(GameClock.Defenders).IntFoul = 1 Then intFoulProb = 100
-                If Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 65 Then
-                    If GameClock.Half = 1 Then
-                        If Players2(GameClock.Defenders, bytDefBallPosition).Fouls >= 2 Then intFoulProb = intFoulProb - 1
-                    ElseIf GameClock.Half >= 2 Then
-                        If Players2(GameClock.Defenders, bytDefBallPosition).Fouls >= 4 Then intFoulProb = intFoulProb - 1
+                If GameTeams(GameStatus.Defenders).IntFoul = 1 Then intFoulProb = 100
+                If OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 65 Then
+                    If GameStatus.Half = 1 Then
+                        If OnCourtStats(GameStatus.Defenders, bytDefBallPosition).Fouls >= 2 Then intFoulProb = intFoulProb - 1
+                    ElseIf GameStatus.Half >= 2 Then
+                        If OnCourtStats(GameStatus.Defenders, bytDefBallPosition).Fouls >= 4 Then intFoulProb = intFoulProb - 1
                     End If
                 End If
-                If GameClock.BallPosition <= 5 Then
+                If GameStatus.BallPosition <= 5 Then
                     intFoulProb = intFoulProb - 1
-                ElseIf GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
+                ElseIf GameStatus.BallPosition >= 12 And GameStatus.BallPosition <> 14 Then
                     intFoulProb = intFoulProb + 2
                 Else
                     intFoulProb = intFoulProb + 1
                 End If
-                If GameClock.Minutes = 0 And GameClock.Seconds < 5 Then intFoulProb = 0
+                If GameStatus.Minutes = 0 And GameStatus.Seconds < 5 Then intFoulProb = 0
                 ' When the defense's combined prestige leads by 50 or more, the chance drops, for
                 ' example from 5 to Int(4.5) = 4.
-                If TeamList.Item(TeamSB(GameClock.Defenders).TeamID).CurrentPrestige + TeamList.Item(TeamSB(GameClock.Defenders).TeamID).HistoricalPrestige - TeamList.Item(TeamSB(GameClock.Possession).TeamID).CurrentPrestige - TeamList.Item(TeamSB(GameClock.Possession).TeamID).HistoricalPrestige >= 50 Then
+                If TeamList.Item(GameTeams(GameStatus.Defenders).TeamID).CurrentPrestige + TeamList.Item(GameTeams(GameStatus.Defenders).TeamID).HistoricalPrestige - TeamList.Item(GameTeams(GameStatus.Possession).TeamID).CurrentPrestige - TeamList.Item(GameTeams(GameStatus.Possession).TeamID).HistoricalPrestige >= 50 Then
                     intFoulProb = Int(intFoulProb * 0.9)
                 End If
                 ' The roll is 1 to 100 and a foul needs roll <= intFoulProb, so a value of 0 or
@@ -94,20 +84,20 @@ Partial Public Class CSimEngine
                 intRanNum = CShort(Int(Rnd() * 100) + 1)
                 If intRanNum <= intFoulProb Then
                     boolFoul = True
-                    GameClock.FoulOnPlay = True
+                    GameStatus.FoulOnPlay = True
                     SetShotClock()
-                    GameClock.IsDeadball = True
-                    GameClock.IsInbounds = False
-                    GameClock.IsTimeout = False
-                    GameClock.IsNewPossession = True
-                    typPlayNow.NewPlayStarted = True
+                    GameStatus.IsDeadball = True
+                    GameStatus.IsInbounds = False
+                    GameStatus.IsTimeout = False
+                    GameStatus.IsNewPossession = True
+                    CurrentPlay.NewPlayStarted = True
                 Else
                     boolFoul = False
-                    GameClock.FoulOnPlay = False
+                    GameStatus.FoulOnPlay = False
                 End If
             Else
                 boolFoul = False
-                GameClock.FoulOnPlay = False
+                GameStatus.FoulOnPlay = False
             End If
         Else
             ' Outside a pass, intFoulProb starts as a 1 to 100 roll, and the adjustments below
@@ -119,28 +109,28 @@ Partial Public Class CSimEngine
             ' Players on the floor (slots 1 to 5) are matched to the roster by PlayerID and
             ' counted from Players2; everyone else is counted from Players_SB, so no player is
             ' counted twice.
-            For intLoopNum = 1 To TeamSB(PlayerLocation.HomeTeam).NumPlayers
+            For intLoopNum = 1 To GameTeams(PlayerLocation.HomeTeam).NumPlayers
                 boolFound = False
                 For bytPlayerOnFloor = 1 To 5
-                    If Players_CB(PlayerLocation.HomeTeam, intLoopNum).PlayerID = Players(PlayerLocation.HomeTeam, bytPlayerOnFloor).PlayerID Then
+                    If GamePlayers(PlayerLocation.HomeTeam, intLoopNum).PlayerID = OnCourt(PlayerLocation.HomeTeam, bytPlayerOnFloor).PlayerID Then
                         boolFound = True
-                        intNumHomeFTAs = intNumHomeFTAs + Players2(PlayerLocation.HomeTeam, bytPlayerOnFloor).FTA
+                        intNumHomeFTAs = intNumHomeFTAs + OnCourtStats(PlayerLocation.HomeTeam, bytPlayerOnFloor).FTA
                     End If
                 Next bytPlayerOnFloor
                 If boolFound = False Then
-                    intNumHomeFTAs = intNumHomeFTAs + Players_SB(PlayerLocation.HomeTeam, intLoopNum).FTA
+                    intNumHomeFTAs = intNumHomeFTAs + GamePlayerStats(PlayerLocation.HomeTeam, intLoopNum).FTA
                 End If
             Next intLoopNum
-            For intLoopNum = 1 To TeamSB(PlayerLocation.VisitingTeam).NumPlayers
+            For intLoopNum = 1 To GameTeams(PlayerLocation.VisitingTeam).NumPlayers
                 boolFound = False
                 For bytPlayerOnFloor = 1 To 5
-                    If Players_CB(PlayerLocation.VisitingTeam, intLoopNum).PlayerID = Players(PlayerLocation.VisitingTeam, bytPlayerOnFloor).PlayerID Then
+                    If GamePlayers(PlayerLocation.VisitingTeam, intLoopNum).PlayerID = OnCourt(PlayerLocation.VisitingTeam, bytPlayerOnFloor).PlayerID Then
                         boolFound = True
-                        intNumVisitorFTAs = intNumVisitorFTAs + Players2(PlayerLocation.VisitingTeam, bytPlayerOnFloor).FTA
+                        intNumVisitorFTAs = intNumVisitorFTAs + OnCourtStats(PlayerLocation.VisitingTeam, bytPlayerOnFloor).FTA
                     End If
                 Next bytPlayerOnFloor
                 If boolFound = False Then
-                    intNumVisitorFTAs = intNumVisitorFTAs + Players_SB(PlayerLocation.VisitingTeam, intLoopNum).FTA
+                    intNumVisitorFTAs = intNumVisitorFTAs + GamePlayerStats(PlayerLocation.VisitingTeam, intLoopNum).FTA
                 End If
             Next intLoopNum
 
@@ -149,7 +139,7 @@ Partial Public Class CSimEngine
             ' raised by a quarter. For example, home 9 and visitors 3 with home in possession
             ' gives Int(80 * 0.1) = 8.
             If (intNumHomeFTAs + intNumVisitorFTAs) >= 10 Then
-                If GameClock.Possession = PlayerLocation.HomeTeam Then
+                If GameStatus.Possession = PlayerLocation.HomeTeam Then
                     If intNumHomeFTAs >= (intNumVisitorFTAs * 3) Then
                         intFoulProb = Int(intFoulProb * 0.1)
                     ElseIf intNumVisitorFTAs >= (intNumHomeFTAs * 3) Then
@@ -167,22 +157,22 @@ Partial Public Class CSimEngine
 
             ' bytDefBallPosition starts at 0 on each call, so with no ball position and DefenseSet
             ' other than 6 no foul can happen.
-            If GameClock.BallPosition > 0 Then
-                bytDefBallPosition = GameClock.DefenseLocation(GameClock.BallPosition)
-                If GameClock.DefenseLocation(GameClock.BallPosition) = 0 Then bytDefBallPosition = 0
+            If GameStatus.BallPosition > 0 Then
+                bytDefBallPosition = GameStatus.DefenseLocation(GameStatus.BallPosition)
+                If GameStatus.DefenseLocation(GameStatus.BallPosition) = 0 Then bytDefBallPosition = 0
             Else
-                If typPlayNow.DefenseSet = 6 Then
-                    bytDefBallPosition = Players(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy
+                If CurrentPlay.DefenseSet = 6 Then
+                    bytDefBallPosition = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy
                 End If
             End If
             If bytDefBallPosition > 0 Then
-                If Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 85 Then
+                If OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 85 Then
                     intFoulProb = Int(intFoulProb * 0.95)
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 70 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 85 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 70 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 85 Then
                     intFoulProb = Int(intFoulProb * 0.975)
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 60 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 70 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 60 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 70 Then
                     intFoulProb = Int(intFoulProb * 1)
-                ElseIf Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline >= 45 And Players(GameClock.Defenders, bytDefBallPosition).Rating_Discipline < 60 Then
+                ElseIf OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline >= 45 And OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Discipline < 60 Then
                     intFoulProb = Int(intFoulProb * 1.025)
                 Else
                     intFoulProb = Int(intFoulProb * 1.05)
@@ -192,21 +182,21 @@ Partial Public Class CSimEngine
             End If
 
             If bytDefBallPosition > 0 Then
-                If typPlayNow.DefensePressure = 5 Then
+                If CurrentPlay.DefensePressure = 5 Then
                     intFoulProb = intFoulProb + 3
-                ElseIf typPlayNow.DefensePressure = 4 Then
+                ElseIf CurrentPlay.DefensePressure = 4 Then
                     intFoulProb = intFoulProb + 1
-                ElseIf typPlayNow.DefensePressure <= 2 Then
+                ElseIf CurrentPlay.DefensePressure <= 2 Then
                     intFoulProb = intFoulProb - 3
                 End If
-                If typPlayNow.DefenseSet > 1 And typPlayNow.DefenseSet < 6 And GameClock.BallPosition <= 12 Then
+                If CurrentPlay.DefenseSet > 1 And CurrentPlay.DefenseSet < 6 And GameStatus.BallPosition <= 12 Then
                     intFoulProb = intFoulProb - 15
-                ElseIf typPlayNow.DefenseSet >= 6 Then
+                ElseIf CurrentPlay.DefenseSet >= 6 Then
                     intFoulProb = intFoulProb + 2
                 End If
-                If GameClock.BallPosition <= 5 Then
+                If GameStatus.BallPosition <= 5 Then
                     intFoulProb = Int(intFoulProb * 0.4)
-                ElseIf GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
+                ElseIf GameStatus.BallPosition >= 12 And GameStatus.BallPosition <> 14 Then
                     intFoulProb = Int(intFoulProb * 1.15)
                 Else
                     intFoulProb = Int(intFoulProb * 1.05)
@@ -214,115 +204,115 @@ Partial Public Class CSimEngine
                 ' Fatigue adds (100 - energy) / 10, rounded by CShort to the nearest even number
                 ' on a half. Energy 70 gives 150 / 50 = 3, and energy 75 gives 2.5, which becomes
                 ' 2.
-                intRanNum2 = CShort(Int(100 - Players(GameClock.Defenders, bytDefBallPosition).Rating_CurrentEnergy) * 5)
+                intRanNum2 = CShort(Int(100 - OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_CurrentEnergy) * 5)
                 intRanNum2 = CShort(intRanNum2 / 50)
                 intFoulProb = intFoulProb + intRanNum2
                 ' FoulRate 10 is neutral. FoulRate 20 adds Int(x + 3.5), which is 3, and FoulRate
                 ' 0 subtracts 4 because Int rounds down.
-                intFoulProb = CShort(Int(intFoulProb + ((fouls.FoulRate - 10) * 0.35)))
+                intFoulProb = CShort(Int(intFoulProb + ((GameReferee.FoulRate - 10) * 0.35)))
                 ' Referee favour for the offense is capped at +5, but a negative difference is not
                 ' capped.
-                If GameClock.Possession = PlayerLocation.HomeTeam Then
-                    If fouls.HomeFavor - fouls.VisitorFavor > 5 Then
+                If GameStatus.Possession = PlayerLocation.HomeTeam Then
+                    If GameReferee.HomeFavor - GameReferee.VisitorFavor > 5 Then
                         intFoulProb = intFoulProb + 5
                     Else
-                        intFoulProb = intFoulProb + fouls.HomeFavor - fouls.VisitorFavor
+                        intFoulProb = intFoulProb + GameReferee.HomeFavor - GameReferee.VisitorFavor
                     End If
                 Else
-                    If fouls.VisitorFavor - fouls.HomeFavor > 5 Then
+                    If GameReferee.VisitorFavor - GameReferee.HomeFavor > 5 Then
                         intFoulProb = intFoulProb + 5
                     Else
-                        intFoulProb = intFoulProb + fouls.VisitorFavor - fouls.HomeFavor
+                        intFoulProb = intFoulProb + GameReferee.VisitorFavor - GameReferee.HomeFavor
                     End If
                 End If
 
                 ' An intentional foul forces 100. A defender with four or more fouls then drops it
                 ' to 10, and the multipliers and late-game overrides below still apply.
-                If TeamSB(GameClock.Defenders).IntFoul = 1 Then intFoulProb = 100
-                If Players2(GameClock.Defenders, bytDefBallPosition).Fouls >= 4 Then
+                If GameTeams(GameStatus.Defenders).IntFoul = 1 Then intFoulProb = 100
+                If OnCourtStats(GameStatus.Defenders, bytDefBallPosition).Fouls >= 4 Then
                     If intFoulProb >= 100 Then
                         intFoulProb = 10
                     Else
                         intFoulProb = Int(intFoulProb * 0.9)
                     End If
                 End If
-                If Players(GameClock.Defenders, bytDefBallPosition).Rating_Scoring >= 45 Then intFoulProb = Int(intFoulProb * 0.9)
-                If Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 45 Then intFoulProb = Int(intFoulProb * 1.3)
-                If TeamList.Item(TeamSB(GameClock.Possession).TeamID).HistoricalPrestige - TeamList.Item(TeamSB(GameClock.Defenders).TeamID).HistoricalPrestige >= 50 Then
+                If OnCourt(GameStatus.Defenders, bytDefBallPosition).Rating_Scoring >= 45 Then intFoulProb = Int(intFoulProb * 0.9)
+                If OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Scoring >= 45 Then intFoulProb = Int(intFoulProb * 1.3)
+                If TeamList.Item(GameTeams(GameStatus.Possession).TeamID).HistoricalPrestige - TeamList.Item(GameTeams(GameStatus.Defenders).TeamID).HistoricalPrestige >= 50 Then
                     intFoulProb = Int(intFoulProb * 1.15)
-                ElseIf TeamList.Item(TeamSB(GameClock.Possession).TeamID).HistoricalPrestige - TeamList.Item(TeamSB(GameClock.Defenders).TeamID).HistoricalPrestige >= 30 Then
+                ElseIf TeamList.Item(GameTeams(GameStatus.Possession).TeamID).HistoricalPrestige - TeamList.Item(GameTeams(GameStatus.Defenders).TeamID).HistoricalPrestige >= 30 Then
                     intFoulProb = Int(intFoulProb * 1.1)
-                ElseIf TeamList.Item(TeamSB(GameClock.Possession).TeamID).HistoricalPrestige - TeamList.Item(TeamSB(GameClock.Defenders).TeamID).HistoricalPrestige <= -50 Then
+                ElseIf TeamList.Item(GameTeams(GameStatus.Possession).TeamID).HistoricalPrestige - TeamList.Item(GameTeams(GameStatus.Defenders).TeamID).HistoricalPrestige <= -50 Then
                     intFoulProb = Int(intFoulProb * 0.95)
-                ElseIf TeamList.Item(TeamSB(GameClock.Possession).TeamID).HistoricalPrestige - TeamList.Item(TeamSB(GameClock.Defenders).TeamID).HistoricalPrestige <= -30 Then
+                ElseIf TeamList.Item(GameTeams(GameStatus.Possession).TeamID).HistoricalPrestige - TeamList.Item(GameTeams(GameStatus.Defenders).TeamID).HistoricalPrestige <= -30 Then
                     intFoulProb = Int(intFoulProb * 1.02)
                 Else
                     intFoulProb = Int(intFoulProb * 1.07)
                 End If
                 ' The last 5 seconds of a period and a 20-point lead by the offense set the value
                 ' to 0, even for intentional fouls.
-                If GameClock.Minutes = 0 And GameClock.Seconds < 5 Then intFoulProb = 0
+                If GameStatus.Minutes = 0 And GameStatus.Seconds < 5 Then intFoulProb = 0
                 ' In periods after the second, the value is halved unless the defense is fouling
                 ' intentionally.
-                If GameClock.Half > 2 And TeamSB(GameClock.Defenders).IntFoul <> 1 Then intFoulProb = Int(intFoulProb * 0.5)
-                If GameClock.Possession = PlayerLocation.HomeTeam And GameClock.ScoreHome - GameClock.ScoreAway >= 20 Then
+                If GameStatus.Half > 2 And GameTeams(GameStatus.Defenders).IntFoul <> 1 Then intFoulProb = Int(intFoulProb * 0.5)
+                If GameStatus.Possession = PlayerLocation.HomeTeam And GameStatus.ScoreHome - GameStatus.ScoreAway >= 20 Then
                     intFoulProb = 0
-                ElseIf GameClock.Possession = PlayerLocation.VisitingTeam And GameClock.ScoreAway - GameClock.ScoreHome >= 20 Then
+                ElseIf GameStatus.Possession = PlayerLocation.VisitingTeam And GameStatus.ScoreAway - GameStatus.ScoreHome >= 20 Then
                     intFoulProb = 0
                 End If
 
 
                 ' Higher intFoulProb means a foul on this branch, and the bar drops as the ball
                 ' handler's DrawFoul rises; for example, DrawFoul 60 needs a value of 41 or more.
-                If intFoulProb >= (101 - Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_DrawFoul) Then
+                If intFoulProb >= (101 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_DrawFoul) Then
                     boolFoul = True
                     ' Injuries are rolled only when a defensive foul is drawn. An injured player's
                     ' energy and endurance are set to 0.
-                    Players(GameClock.Possession, GameClock.PlayerWithBall).IsOutOfGame = CheckForInjury()
-                    If Players(GameClock.Possession, GameClock.PlayerWithBall).IsOutOfGame Then
-                        Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_CurrentEnergy = 0
-                        Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Endurance = 0
+                    OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).IsOutOfGame = CheckForInjury()
+                    If OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).IsOutOfGame Then
+                        OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_CurrentEnergy = 0
+                        OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Endurance = 0
                     End If
-                    GameClock.FoulOnPlay = True
+                    GameStatus.FoulOnPlay = True
                     SetShotClock()
-                    GameClock.IsDeadball = True
-                    GameClock.IsInbounds = False
-                    GameClock.IsTimeout = False
-                    GameClock.IsNewPossession = True
-                    typPlayNow.NewPlayStarted = True
+                    GameStatus.IsDeadball = True
+                    GameStatus.IsInbounds = False
+                    GameStatus.IsTimeout = False
+                    GameStatus.IsNewPossession = True
+                    CurrentPlay.NewPlayStarted = True
                 Else
                     boolFoul = False
-                    GameClock.FoulOnPlay = False
+                    GameStatus.FoulOnPlay = False
                 End If
             Else
                 boolFoul = False
-                GameClock.FoulOnPlay = False
+                GameStatus.FoulOnPlay = False
             End If
         End If
         If boolFoul = True Then
-            Players2(GameClock.Defenders, bytDefBallPosition).Fouls = Players2(GameClock.Defenders, bytDefBallPosition).Fouls + 1
-            If GameClock.Defenders = PlayerLocation.HomeTeam Then
-                GameClock.TeamFoulsHome = GameClock.TeamFoulsHome + 1
+            OnCourtStats(GameStatus.Defenders, bytDefBallPosition).Fouls = OnCourtStats(GameStatus.Defenders, bytDefBallPosition).Fouls + 1
+            If GameStatus.Defenders = PlayerLocation.HomeTeam Then
+                GameStatus.TeamFoulsHome = GameStatus.TeamFoulsHome + 1
                 ' Team fouls stop at 10. From 7 the opponent is in the bonus and the fouled ball
                 ' handler is recorded as the shooter.
-                If GameClock.TeamFoulsHome > 10 Then GameClock.TeamFoulsHome = 10
-                If GameClock.TeamFoulsHome >= 7 Then
-                    GameClock.BonusAway = True
-                    ShootingPlayer = GameClock.PlayerWithBall
-                    ShootingTeam = GameClock.Possession
+                If GameStatus.TeamFoulsHome > 10 Then GameStatus.TeamFoulsHome = 10
+                If GameStatus.TeamFoulsHome >= 7 Then
+                    GameStatus.BonusAway = True
+                    ShootingPlayer = GameStatus.PlayerWithBall
+                    ShootingTeam = GameStatus.Possession
                 End If
             Else
-                GameClock.TeamFoulsAway = GameClock.TeamFoulsAway + 1
-                If GameClock.TeamFoulsAway > 10 Then GameClock.TeamFoulsAway = 10
-                If GameClock.TeamFoulsAway >= 7 Then
-                    GameClock.BonusHome = True
-                    ShootingPlayer = GameClock.PlayerWithBall
-                    ShootingTeam = GameClock.Possession
+                GameStatus.TeamFoulsAway = GameStatus.TeamFoulsAway + 1
+                If GameStatus.TeamFoulsAway > 10 Then GameStatus.TeamFoulsAway = 10
+                If GameStatus.TeamFoulsAway >= 7 Then
+                    GameStatus.BonusHome = True
+                    ShootingPlayer = GameStatus.PlayerWithBall
+                    ShootingTeam = GameStatus.Possession
                 End If
             End If
             ' DefFouledPlayer holds the defender's floor slot, which BoxScoreEvent may read.
-            DefFouledPlayer = bytDefBallPosition
-            BoxScoreEvent("Foul")
+            HelpNeeded = bytDefBallPosition
+            WriteGameLogPhrase("Foul")
         End If
         Return boolFoul
     End Function
@@ -336,23 +326,23 @@ Partial Public Class CSimEngine
         Dim intRanNum As Short
         Dim bytDefPos As Short
 
-        GameClock.FoulOnPlay = False
+        GameStatus.FoulOnPlay = False
 
         ' The roll is 1 to 97. A foul needs at least 100 - Rating_Defender / 10, so a defender
         ' rated 80 needs 92.
         intRanNum = CShort(Int(97 * Rnd()) + 1)
 
-        bytDefPos = GameClock.DefenseLocation(GameClock.BallPosition)
+        bytDefPos = GameStatus.DefenseLocation(GameStatus.BallPosition)
         ' With no defender at the ball position, the roll becomes -1000 and cannot reach the
         ' threshold.
         If bytDefPos > 0 Then
-            If Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Discipline >= 85 Then
+            If OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Discipline >= 85 Then
                 intRanNum = Int(intRanNum * 0.85)
-            ElseIf Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Discipline >= 70 And Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Discipline < 85 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Discipline >= 70 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Discipline < 85 Then
                 intRanNum = Int(intRanNum * 0.9)
-            ElseIf Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Discipline >= 60 And Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Discipline < 70 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Discipline >= 60 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Discipline < 70 Then
                 intRanNum = Int(intRanNum * 1)
-            ElseIf Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Discipline >= 45 And Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Discipline < 60 Then
+            ElseIf OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Discipline >= 45 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Discipline < 60 Then
                 intRanNum = Int(intRanNum * 1.025)
             Else
                 intRanNum = Int(intRanNum * 1.05)
@@ -360,48 +350,48 @@ Partial Public Class CSimEngine
         Else : intRanNum = -1000
         End If
 
-        intRanNum2 = CShort(Int(100 - Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_CurrentEnergy) * 5)
+        intRanNum2 = CShort(Int(100 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_CurrentEnergy) * 5)
         intRanNum2 = CShort(intRanNum2 / 50)
         intRanNum = intRanNum + intRanNum2
         ' Unlike the defensive check, referee favour is added here without a cap.
-        intRanNum = intRanNum + Int((fouls.FoulRate - 10) * 0.35)
-        If GameClock.Possession = PlayerLocation.HomeTeam Then
-            intRanNum = intRanNum + fouls.HomeFavor - fouls.VisitorFavor
+        intRanNum = intRanNum + Int((GameReferee.FoulRate - 10) * 0.35)
+        If GameStatus.Possession = PlayerLocation.HomeTeam Then
+            intRanNum = intRanNum + GameReferee.HomeFavor - GameReferee.VisitorFavor
         Else
-            intRanNum = intRanNum + fouls.VisitorFavor - fouls.HomeFavor
+            intRanNum = intRanNum + GameReferee.VisitorFavor - GameReferee.HomeFavor
         End If
 
         ' Only exactly four fouls reduce the roll; five or more do not.
-        If Players2(GameClock.Possession, GameClock.PlayerWithBall).Fouls = 4 Then intRanNum = Int(intRanNum * 0.65)
-        If Players(GameClock.Possession, GameClock.PlayerWithBall).Rating_Scoring >= 85 Then intRanNum = Int(intRanNum * 0.85)
-        If GameClock.Minutes = 0 And GameClock.Seconds < 5 Then intRanNum = 0
+        If OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Fouls = 4 Then intRanNum = Int(intRanNum * 0.65)
+        If OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_Scoring >= 85 Then intRanNum = Int(intRanNum * 0.85)
+        If GameStatus.Minutes = 0 And GameStatus.Seconds < 5 Then intRanNum = 0
 
-        If intRanNum >= (100 - (Players(GameClock.Defenders, bytDefPos).Rating_Defender / 10)) Then
+        If intRanNum >= (100 - (OnCourt(GameStatus.Defenders, bytDefPos).Rating_Defender / 10)) Then
             boolFoul = True
-            GameClock.FoulOnPlay = True
+            GameStatus.FoulOnPlay = True
             SetShotClock()
-            GameClock.IsDeadball = True
-            GameClock.IsInbounds = False
-            GameClock.IsTimeout = False
-            GameClock.IsNewPossession = True
-            typPlayNow.NewPlayStarted = True
+            GameStatus.IsDeadball = True
+            GameStatus.IsInbounds = False
+            GameStatus.IsTimeout = False
+            GameStatus.IsNewPossession = True
+            CurrentPlay.NewPlayStarted = True
         Else
             boolFoul = False
-            GameClock.FoulOnPlay = False
+            GameStatus.FoulOnPlay = False
         End If
         If boolFoul = True Then
-            Players2(GameClock.Possession, GameClock.PlayerWithBall).Fouls = Players2(GameClock.Possession, GameClock.PlayerWithBall).Fouls + 1
+            OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Fouls = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).Fouls + 1
             ' An offensive foul counts against the offense's team fouls but never sets a bonus
             ' flag.
-            If GameClock.Possession = PlayerLocation.HomeTeam Then
-                GameClock.TeamFoulsHome = GameClock.TeamFoulsHome + 1
-                If GameClock.TeamFoulsHome > 10 Then GameClock.TeamFoulsHome = 10
+            If GameStatus.Possession = PlayerLocation.HomeTeam Then
+                GameStatus.TeamFoulsHome = GameStatus.TeamFoulsHome + 1
+                If GameStatus.TeamFoulsHome > 10 Then GameStatus.TeamFoulsHome = 10
             Else
-                GameClock.TeamFoulsAway = GameClock.TeamFoulsAway + 1
-                If GameClock.TeamFoulsAway > 10 Then GameClock.TeamFoulsAway = 10
+                GameStatus.TeamFoulsAway = GameStatus.TeamFoulsAway + 1
+                If GameStatus.TeamFoulsAway > 10 Then GameStatus.TeamFoulsAway = 10
             End If
-            DefFouledPlayer = bytDefPos
-            BoxScoreEvent("OffFoul")
+            HelpNeeded = bytDefPos
+            WriteGameLogPhrase("OffFoul")
         End If
         Return boolFoul
     End Function
@@ -421,13 +411,13 @@ Partial Public Class CSimEngine
 
         ' The chance of injury is 1 in intMaxInjRoll, from 1 in 650 at durability 80 or more to 1
         ' in 80 below 20.
-        If Players(GameClock.Possession, GameClock.PlayerWithBall).Durability >= 80 Then
+        If OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Durability >= 80 Then
             intMaxInjRoll = 650
-        ElseIf Players(GameClock.Possession, GameClock.PlayerWithBall).Durability >= 60 And Players(GameClock.Possession, GameClock.PlayerWithBall).Durability < 80 Then
+        ElseIf OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Durability >= 60 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Durability < 80 Then
             intMaxInjRoll = 450
-        ElseIf Players(GameClock.Possession, GameClock.PlayerWithBall).Durability >= 40 And Players(GameClock.Possession, GameClock.PlayerWithBall).Durability < 60 Then
+        ElseIf OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Durability >= 40 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Durability < 60 Then
             intMaxInjRoll = 300
-        ElseIf Players(GameClock.Possession, GameClock.PlayerWithBall).Durability >= 20 And Players(GameClock.Possession, GameClock.PlayerWithBall).Durability < 40 Then
+        ElseIf OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Durability >= 20 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Durability < 40 Then
             intMaxInjRoll = 180
         Else : intMaxInjRoll = 80
         End If
@@ -436,7 +426,7 @@ Partial Public Class CSimEngine
         intInjRoll = CShort(Int(intMaxInjRoll * Rnd()) + 1)
         If intInjRoll = 1 Then
             Inj = True
-            BoxScoreEvent("Injury")
+            WriteGameLogPhrase("Injury")
         Else
             Inj = False
         End If
@@ -459,46 +449,46 @@ Partial Public Class CSimEngine
         Dim intLoopNum2 As Short
 
         'Run clock down by passed seconds
-        PrevMinutes = GameClock.Minutes
+        PrevMinutes = GameStatus.Minutes
         ' HSeconds holds the total seconds left in the period. Both clocks are reduced before the
         ' overrun clamp, so the shot clock always loses the full intSecs.
-        GameClock.HSeconds = GameClock.HSeconds - intSecs
-        GameClock.ShotClock = GameClock.ShotClock - intSecs
+        GameStatus.HSeconds = GameStatus.HSeconds - intSecs
+        GameStatus.ShotClock = GameStatus.ShotClock - intSecs
 
         'Fix tenths overruns
-        If GameClock.HSeconds < 0 Then
+        If GameStatus.HSeconds < 0 Then
             'Put negative number in time of possession
-            intSecs = intSecs + GameClock.HSeconds
+            intSecs = intSecs + GameStatus.HSeconds
             ' intSecs is cut to the time actually left: with 3 seconds left and intSecs 5,
             ' HSeconds reaches -2 and intSecs becomes 3, so playing time is not over-credited.
-            GameClock.HSeconds = 0
+            GameStatus.HSeconds = 0
         End If
 
         'Calculate resulting Minutes and Seconds values
-        GameClock.Seconds = GameClock.HSeconds Mod 60
+        GameStatus.Seconds = GameStatus.HSeconds Mod 60
         ' For example, 935 seconds gives 15 minutes and 35 seconds.
-        GameClock.Minutes = Int(GameClock.HSeconds / 60)
+        GameStatus.Minutes = Int(GameStatus.HSeconds / 60)
 
         'Fix no time left showing (0 instead of -0 seconds values)
-        If GameClock.Seconds <= 0 And GameClock.Minutes <= 0 Then
-            GameClock.Seconds = 0
-            GameClock.Minutes = 0
+        If GameStatus.Seconds <= 0 And GameStatus.Minutes <= 0 Then
+            GameStatus.Seconds = 0
+            GameStatus.Minutes = 0
         End If
 
         'Set time left on time of possession clock for this possession.
-        GameClock.TimeOffClock = GameClock.TimeOffClock + intSecs
+        GameStatus.TimeOffClock = GameStatus.TimeOffClock + intSecs
 
         ' Only floor slots 1 to 5 on each side gain seconds played.
         For intLoopNum = 0 To 1
             For intLoopNum2 = 1 To 5
-                Players2(intLoopNum, intLoopNum2).SecondsPlayed = Players2(intLoopNum, intLoopNum2).SecondsPlayed + intSecs
+                OnCourtStats(intLoopNum, intLoopNum2).SecondsPlayed = OnCourtStats(intLoopNum, intLoopNum2).SecondsPlayed + intSecs
             Next intLoopNum2
         Next intLoopNum
 
         ' Check for media time out
-        If (PrevMinutes = 16 And GameClock.Minutes = 15) Or (PrevMinutes = 12 And GameClock.Minutes = 11) _
-          Or (PrevMinutes = 8 And GameClock.Minutes = 7) Or (PrevMinutes = 4 And GameClock.Minutes = 3) Then
-            GameClock.MediaTimeOut = True
+        If (PrevMinutes = 16 And GameStatus.Minutes = 15) Or (PrevMinutes = 12 And GameStatus.Minutes = 11) _
+          Or (PrevMinutes = 8 And GameStatus.Minutes = 7) Or (PrevMinutes = 4 And GameStatus.Minutes = 3) Then
+            GameStatus.MediaTimeOut = True
         End If
 
         ' CShort throws OverflowException if either running total passes 32767.
@@ -513,12 +503,12 @@ Partial Public Class CSimEngine
     ''' For example, 0:20 left gives 20.
     ''' </summary>
     Private Sub SetShotClock()
-        If GameClock.Minutes > 0 Then
-            GameClock.ShotClock = 35
+        If GameStatus.Minutes > 0 Then
+            GameStatus.ShotClock = 35
         Else
-            If GameClock.Seconds >= 35 Then
-                GameClock.ShotClock = 35
-            Else : GameClock.ShotClock = GameClock.Seconds
+            If GameStatus.Seconds >= 35 Then
+                GameStatus.ShotClock = 35
+            Else : GameStatus.ShotClock = GameStatus.Seconds
             End If
         End If
     End Sub

@@ -25,36 +25,36 @@ Partial Public Class CSimEngine
         ' SGDefense is called once per call, before any branch, so the scripted tables and the
         ' logging check all read the same value. It is called even for offense sets that never
         ' look at it.
-        DefSG = SGDefense()
+        DefSG = CheckForScreenPick()
 
         ' Set 0 weighs teammates by ratings and court spot. Sets 1 to 10 follow fixed tables, 11
         ' to 13 pass to the called player, and anything above 13 asks the team's play list.
-        If RBS.OffenseSet = 0 Then
+        If CurrentPlay.OffenseSet = 0 Then
             ' Standard Man Passing rules
             For PassTo = 1 To 5
                 ' The carrier gets weight 0, so his share is 0 and the draw below can reach him
                 ' only through the final Else.
-                If PassTo = RBC.PlayerWithBall Then
+                If PassTo = GameStatus.PlayerWithBall Then
                     PassWeight(PassTo) = 0
                 Else
                     ' The weight is 85% scoring and 15% passing on the ratings' own scale,
                     ' truncated. Example: Scoring 80 and Passing 60 give Int((272 + 36) / 4) = 77.
-                    PassWeight(PassTo) = Int((Player(RBC.Possession, PassTo).Rating_Scoring * 3.4# + Player(RBC.Possession, PassTo).Rating_Passing * 0.6#) / 4)
+                    PassWeight(PassTo) = Int((OnCourt(GameStatus.Possession, PassTo).Rating_Scoring * 3.4# + OnCourt(GameStatus.Possession, PassTo).Rating_Passing * 0.6#) / 4)
                 End If
 
                 ' Defense set 1 uses milder location factors than the other defense sets and adds
                 ' a bonus for an unguarded spot. Every factor is truncated at once, so small
                 ' weights may not move: Int(19 * 1.05) is still 19.
-                If RBS.DefenseSet = 1 Then
+                If CurrentPlay.DefenseSet = 1 Then
                     ' All 16 spots are scanned, and every spot the player holds applies its factor
                     ' again, so a player listed at two spots is scaled twice. Spots 6 to 11 carry
                     ' no location factor. The carrier's weight stays 0 whatever his spot.
                     For I = 1 To 16
-                        If RBC.OffenseLocation(I) = PassTo Then
+                        If GameStatus.OffenseLocation(I) = PassTo Then
                             If I >= 12 Then
                                 PassWeight(PassTo) = Int(PassWeight(PassTo) * 0.95#)
                             ElseIf I < 6 Then
-                                If AITeam(RBC.Possession).ShootThrees = 1 Then
+                                If GameTeams(GameStatus.Possession).ShootThrees = 1 Then
                                     PassWeight(PassTo) = Int(PassWeight(PassTo) * 2)
                                 Else
                                     PassWeight(PassTo) = Int(PassWeight(PassTo) * 1.05#)
@@ -65,7 +65,7 @@ Partial Public Class CSimEngine
                             ' including 6 to 11, and stacks on the location factor. Example: 77 at
                             ' spot 3 with ShootThrees = 1 doubles to 154, and then becomes
                             ' Int(169.4) = 169 when DefenseLocation(3) is 0.
-                            If RBC.DefenseLocation(I) = 0 Then
+                            If GameStatus.DefenseLocation(I) = 0 Then
                                 PassWeight(PassTo) = Int(PassWeight(PassTo) * 1.1#)
                             End If
                         End If
@@ -75,11 +75,11 @@ Partial Public Class CSimEngine
                     ' for spots below 6, and no unguarded bonus. Example: 77 at spot 14 becomes
                     ' Int(61.6) = 61.
                     For I = 1 To 16
-                        If RBC.OffenseLocation(I) = PassTo Then
+                        If GameStatus.OffenseLocation(I) = PassTo Then
                             If I >= 12 Then
                                 PassWeight(PassTo) = Int(PassWeight(PassTo) * 0.8#)
                             ElseIf I < 6 Then
-                                If AITeam(RBC.Possession).ShootThrees = 1 Then
+                                If GameTeams(GameStatus.Possession).ShootThrees = 1 Then
                                     PassWeight(PassTo) = Int(PassWeight(PassTo) * 2.05#)
                                 Else
                                     PassWeight(PassTo) = Int(PassWeight(PassTo) * 1.15#)
@@ -123,7 +123,7 @@ Partial Public Class CSimEngine
             ' The carrier's share is 0, so no band test can select him. Pick can match him only
             ' through the Else, that is, when he is player 5, and the shift then passes to player
             ' 4.
-            If Pick = RBC.PlayerWithBall Then
+            If Pick = GameStatus.PlayerWithBall Then
                 If Pick = 1 Then
                     Pick = 2
                 Else
@@ -134,72 +134,72 @@ Partial Public Class CSimEngine
             ' The For loop above left PassTo at 6, so it is overwritten with the drawn target
             ' here.
             PassTo = Pick
-        ElseIf RBS.OffenseSet = 1 Then
+        ElseIf CurrentPlay.OffenseSet = 1 Then
             ' Set Plays Passing rules
-            If RBS.PlayVersion = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
                 ' Set 1 never looks at DefSG and defines only stages 1 to 3. Any other stage, or a
                 ' PlayVersion outside 1 to 4, leaves PassTo at 0.
-                If RBS.PlayStage = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
                 End If
-            ElseIf RBS.PlayVersion = 2 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
                 End If
-            ElseIf RBS.PlayVersion = 3 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 4
                 End If
-            ElseIf RBS.PlayVersion = 4 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 4
                 End If
             End If
-        ElseIf RBS.OffenseSet = 2 Then
+        ElseIf CurrentPlay.OffenseSet = 2 Then
             ' Fill Play 1 passing rules
-            If RBS.PlayVersion = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
                 ' Sets 2 to 7 look up PlayVersion and then PlayStage. Where a stage tests DefSG,
                 ' only the DefSG target sets MadePass; the other target is a plain pass.
-                If RBS.PlayStage = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 4
                     End If
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 1
                         MadePass = True
                     Else
                         PassTo = 3
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 5
                         MadePass = True
@@ -207,31 +207,31 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 2 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 3
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 1
                         MadePass = True
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
@@ -239,26 +239,26 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 3 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     If DefSG Then
                         PassTo = 1
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 4
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
@@ -266,26 +266,26 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 4 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     If DefSG Then
                         PassTo = 1
                         MadePass = True
                     Else
                         PassTo = 4
                     End If
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 3
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
@@ -294,67 +294,67 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 3 Then
+        ElseIf CurrentPlay.OffenseSet = 3 Then
             ' Fill Play 2 passing rules
-            If RBS.PlayVersion = 1 Then
-                If RBS.PlayStage = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 3
                 End If
-            ElseIf RBS.PlayVersion = 2 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 2
                 End If
-            ElseIf RBS.PlayVersion = 3 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Then
                 ' Versions 3 and 4 of this set define stages 1 to 4 only, so stage 5 leaves PassTo
                 ' at 0.
-                If RBS.PlayStage = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         ' DefChoice runs from 1 to 100, so <= 50 splits the two targets evenly.
                         ' MadePass is set whichever one is drawn.
@@ -369,19 +369,19 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 4 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -395,16 +395,16 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 4 Then
+        ElseIf CurrentPlay.OffenseSet = 4 Then
             ' Fill Out Zone passing rules
-            If RBS.PlayVersion = 1 Or RBS.PlayVersion = 3 Then
+            If CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 3 Then
                 ' Versions 1 and 3 share one table, and versions 2 and 4 share another. Only the
                 ' second goes on to stage 6, so stage 6 under versions 1 or 3 gives 0.
-                If RBS.PlayStage = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -416,9 +416,9 @@ Partial Public Class CSimEngine
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -431,10 +431,10 @@ Partial Public Class CSimEngine
                         PassTo = 3
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 2 Or RBS.PlayVersion = 4 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 2 Or CurrentPlay.PlayVersion = 4 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -446,9 +446,9 @@ Partial Public Class CSimEngine
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -460,9 +460,9 @@ Partial Public Class CSimEngine
                     Else
                         PassTo = 4
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 1
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -476,30 +476,30 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 5 Then
+        ElseIf CurrentPlay.OffenseSet = 5 Then
             ' Tall Ball 1 passing rules
-            If RBS.PlayVersion = 1 Then
-                If RBS.PlayStage = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
@@ -507,28 +507,28 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 2 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 3
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
@@ -536,14 +536,14 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 3 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Then
                 ' Versions 3 and 4 of this set run to stage 7, while versions 1 and 2 stop at
                 ' stage 6.
-                If RBS.PlayStage = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -555,23 +555,23 @@ Partial Public Class CSimEngine
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 7 Then
+                ElseIf CurrentPlay.PlayStage = 7 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -584,12 +584,12 @@ Partial Public Class CSimEngine
                         PassTo = 2
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 4 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -601,23 +601,23 @@ Partial Public Class CSimEngine
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 7 Then
+                ElseIf CurrentPlay.PlayStage = 7 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -631,122 +631,122 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 6 Then
+        ElseIf CurrentPlay.OffenseSet = 6 Then
             ' Tall Ball 2 passing rules
-            If RBS.PlayVersion = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
                 ' Every version of this set ends stage 6 with a pass to player 1 and tests DefSG
                 ' only on stages 4 and 5.
-                If RBS.PlayStage = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 5
                         MadePass = True
                     Else
                         PassTo = 4
                     End If
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     PassTo = 1
                 End If
-            ElseIf RBS.PlayVersion = 2 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     PassTo = 1
                 End If
-            ElseIf RBS.PlayVersion = 3 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 3
                     End If
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     PassTo = 1
                 End If
-            ElseIf RBS.PlayVersion = 4 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 5
                         MadePass = True
                     Else
                         PassTo = 4
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     If DefSG Then
                         PassTo = 5
                         MadePass = True
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     PassTo = 1
                 End If
             End If
-        ElseIf RBS.OffenseSet = 7 Then
+        ElseIf CurrentPlay.OffenseSet = 7 Then
             ' DefSG is tested on stages 2, 4 and 6 in versions 1 and 2, and on stages 4 and 6 in
             ' versions 3 and 4. All versions stop at stage 6.
-            If RBS.PlayVersion = 1 Then
-                If RBS.PlayStage = 1 Then
+            If CurrentPlay.PlayVersion = 1 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 4
                     End If
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 2
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
@@ -754,28 +754,28 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 2 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 2 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 5
                     End If
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 1
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
                     Else
                         PassTo = 3
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 2
                         MadePass = True
@@ -783,23 +783,23 @@ Partial Public Class CSimEngine
                         PassTo = 1
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 3 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 3
                         MadePass = True
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 1
                         MadePass = True
@@ -807,23 +807,23 @@ Partial Public Class CSimEngine
                         PassTo = 2
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 4 Then
-                If RBS.PlayStage = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 4 Then
+                If CurrentPlay.PlayStage = 1 Then
                     PassTo = 4
-                ElseIf RBS.PlayStage = 2 Then
+                ElseIf CurrentPlay.PlayStage = 2 Then
                     PassTo = 2
-                ElseIf RBS.PlayStage = 3 Then
+                ElseIf CurrentPlay.PlayStage = 3 Then
                     PassTo = 5
-                ElseIf RBS.PlayStage = 4 Then
+                ElseIf CurrentPlay.PlayStage = 4 Then
                     If DefSG Then
                         PassTo = 4
                         MadePass = True
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBS.PlayStage = 5 Then
+                ElseIf CurrentPlay.PlayStage = 5 Then
                     PassTo = 3
-                ElseIf RBS.PlayStage = 6 Then
+                ElseIf CurrentPlay.PlayStage = 6 Then
                     If DefSG Then
                         PassTo = 1
                         MadePass = True
@@ -832,13 +832,13 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 8 Then
+        ElseIf CurrentPlay.OffenseSet = 8 Then
             ' Sets 8 to 10 ignore PlayStage and choose by who holds the ball and, for some
             ' carriers, by RBC.BallPosition. DefSG changes the target in these sets but never sets
             ' MadePass, so they are never logged as a right pass. Each carrier's table names only
             ' teammates. A carrier outside 1 to 5 matches nothing and the result is 0.
-            If RBS.PlayVersion = 1 Or RBS.PlayVersion = 2 Then
-                If RBC.PlayerWithBall = 1 Then
+            If CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 2 Then
+                If GameStatus.PlayerWithBall = 1 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -849,7 +849,7 @@ Partial Public Class CSimEngine
                             PassTo = 3
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 2 Then
+                ElseIf GameStatus.PlayerWithBall = 2 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -858,13 +858,13 @@ Partial Public Class CSimEngine
                             PassTo = 5
                         End If
                     Else
-                        If RBC.BallPosition = 4 Or RBC.BallPosition = 8 Then
+                        If GameStatus.BallPosition = 4 Or GameStatus.BallPosition = 8 Then
                             PassTo = 1
                         Else
                             PassTo = 3
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 3 Then
+                ElseIf GameStatus.PlayerWithBall = 3 Then
                     If DefSG Then
                         PassTo = 4
                     Else
@@ -875,8 +875,8 @@ Partial Public Class CSimEngine
                             PassTo = 1
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 4 Then
-                    If RBC.BallPosition = 11 Then
+                ElseIf GameStatus.PlayerWithBall = 4 Then
+                    If GameStatus.BallPosition = 11 Then
                         If DefSG Then
                             PassTo = 1
                         Else
@@ -899,8 +899,8 @@ Partial Public Class CSimEngine
                             End If
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 5 Then
-                    If RBC.BallPosition = 10 Then
+                ElseIf GameStatus.PlayerWithBall = 5 Then
+                    If GameStatus.BallPosition = 10 Then
                         If DefSG Then
                             PassTo = 3
                         Else
@@ -924,8 +924,8 @@ Partial Public Class CSimEngine
                         End If
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 3 Or RBS.PlayVersion = 4 Then
-                If RBC.PlayerWithBall = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Or CurrentPlay.PlayVersion = 4 Then
+                If GameStatus.PlayerWithBall = 1 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -936,7 +936,7 @@ Partial Public Class CSimEngine
                             PassTo = 4
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 2 Then
+                ElseIf GameStatus.PlayerWithBall = 2 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -947,7 +947,7 @@ Partial Public Class CSimEngine
                             PassTo = 3
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 3 Then
+                ElseIf GameStatus.PlayerWithBall = 3 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -959,7 +959,7 @@ Partial Public Class CSimEngine
                             PassTo = 1
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 4 Then
+                ElseIf GameStatus.PlayerWithBall = 4 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -970,7 +970,7 @@ Partial Public Class CSimEngine
                             PassTo = 2
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 5 Then
+                ElseIf GameStatus.PlayerWithBall = 5 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 50 Then
@@ -988,9 +988,9 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 9 Then
-            If RBS.PlayVersion = 1 Or RBS.PlayVersion = 2 Then
-                If RBC.PlayerWithBall = 1 Then
+        ElseIf CurrentPlay.OffenseSet = 9 Then
+            If CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 2 Then
+                If GameStatus.PlayerWithBall = 1 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -1001,11 +1001,11 @@ Partial Public Class CSimEngine
                             PassTo = 3
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 2 Then
+                ElseIf GameStatus.PlayerWithBall = 2 Then
                     If DefSG Then
                         PassTo = 5
                     Else
-                        If RBC.BallPosition = 2 Then
+                        If GameStatus.BallPosition = 2 Then
                             DefChoice = CShort(Int(100 * Rnd) + 1)
                             If DefChoice <= 50 Then
                                 PassTo = 1
@@ -1016,11 +1016,11 @@ Partial Public Class CSimEngine
                             PassTo = 1
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 3 Then
+                ElseIf GameStatus.PlayerWithBall = 3 Then
                     If DefSG Then
                         PassTo = 5
                     Else
-                        If RBC.BallPosition = 3 Then
+                        If GameStatus.BallPosition = 3 Then
                             DefChoice = CShort(Int(100 * Rnd) + 1)
                             If DefChoice <= 50 Then
                                 PassTo = 1
@@ -1031,8 +1031,8 @@ Partial Public Class CSimEngine
                             PassTo = 1
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 4 Then
-                    If RBC.BallPosition = 4 Or RBC.BallPosition = 8 Then
+                ElseIf GameStatus.PlayerWithBall = 4 Then
+                    If GameStatus.BallPosition = 4 Or GameStatus.BallPosition = 8 Then
                         If DefSG Then
                             DefChoice = CShort(Int(100 * Rnd) + 1)
                             If DefChoice <= 50 Then
@@ -1066,8 +1066,8 @@ Partial Public Class CSimEngine
                             End If
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 5 Then
-                    If RBC.BallPosition = 14 Then
+                ElseIf GameStatus.PlayerWithBall = 5 Then
+                    If GameStatus.BallPosition = 14 Then
                         If DefSG Then
                             PassTo = 4
                         Else
@@ -1085,7 +1085,7 @@ Partial Public Class CSimEngine
                         If DefSG Then
                             PassTo = 3
                         Else
-                            If RBC.BallPosition = 12 Then
+                            If GameStatus.BallPosition = 12 Then
                                 DefChoice = CShort(Int(100 * Rnd) + 1)
                                 If DefChoice <= 40 Then
                                     PassTo = 2
@@ -1094,7 +1094,7 @@ Partial Public Class CSimEngine
                                 Else
                                     PassTo = 1
                                 End If
-                            ElseIf RBC.BallPosition = 13 Then
+                            ElseIf GameStatus.BallPosition = 13 Then
                                 DefChoice = CShort(Int(100 * Rnd) + 1)
                                 If DefChoice <= 40 Then
                                     PassTo = 3
@@ -1120,8 +1120,8 @@ Partial Public Class CSimEngine
                         End If
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 3 Or RBS.PlayVersion = 4 Then
-                If RBC.PlayerWithBall = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Or CurrentPlay.PlayVersion = 4 Then
+                If GameStatus.PlayerWithBall = 1 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -1132,7 +1132,7 @@ Partial Public Class CSimEngine
                             PassTo = 3
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 2 Then
+                ElseIf GameStatus.PlayerWithBall = 2 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 80 Then
@@ -1143,7 +1143,7 @@ Partial Public Class CSimEngine
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBC.PlayerWithBall = 3 Then
+                ElseIf GameStatus.PlayerWithBall = 3 Then
                     If DefSG Then
                         DefChoice = CShort(Int(100 * Rnd) + 1)
                         If DefChoice <= 80 Then
@@ -1154,7 +1154,7 @@ Partial Public Class CSimEngine
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBC.PlayerWithBall = 4 Then
+                ElseIf GameStatus.PlayerWithBall = 4 Then
                     If DefSG Then
                         PassTo = 2
                     Else
@@ -1165,8 +1165,8 @@ Partial Public Class CSimEngine
                             PassTo = 1
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 5 Then
-                    If RBC.BallPosition = 14 Then
+                ElseIf GameStatus.PlayerWithBall = 5 Then
+                    If GameStatus.BallPosition = 14 Then
                         If DefSG Then
                             PassTo = 4
                         Else
@@ -1193,9 +1193,9 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 10 Then
-            If RBS.PlayVersion = 1 Or RBS.PlayVersion = 2 Then
-                If RBC.PlayerWithBall = 1 Then
+        ElseIf CurrentPlay.OffenseSet = 10 Then
+            If CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 2 Then
+                If GameStatus.PlayerWithBall = 1 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -1206,8 +1206,8 @@ Partial Public Class CSimEngine
                             PassTo = 3
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 2 Then
-                    If RBC.BallPosition = 4 Or RBC.BallPosition = 8 Then
+                ElseIf GameStatus.PlayerWithBall = 2 Then
+                    If GameStatus.BallPosition = 4 Or GameStatus.BallPosition = 8 Then
                         If DefSG Then
                             PassTo = 4
                         Else
@@ -1220,7 +1220,7 @@ Partial Public Class CSimEngine
                             PassTo = 3
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 3 Then
+                ElseIf GameStatus.PlayerWithBall = 3 Then
                     If DefSG Then
                         PassTo = 4
                     Else
@@ -1231,7 +1231,7 @@ Partial Public Class CSimEngine
                             PassTo = 2
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 4 Then
+                ElseIf GameStatus.PlayerWithBall = 4 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -1242,7 +1242,7 @@ Partial Public Class CSimEngine
                             PassTo = 1
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 5 Then
+                ElseIf GameStatus.PlayerWithBall = 5 Then
                     If DefSG Then
                         PassTo = 4
                     Else
@@ -1254,9 +1254,9 @@ Partial Public Class CSimEngine
                         End If
                     End If
                 End If
-            ElseIf RBS.PlayVersion = 3 Or RBS.PlayVersion = 4 Then
-                If RBC.PlayerWithBall = 1 Then
-                    If RBC.BallPosition = 1 Then
+            ElseIf CurrentPlay.PlayVersion = 3 Or CurrentPlay.PlayVersion = 4 Then
+                If GameStatus.PlayerWithBall = 1 Then
+                    If GameStatus.BallPosition = 1 Then
                         If DefSG Then
                             PassTo = 5
                         Else
@@ -1267,13 +1267,13 @@ Partial Public Class CSimEngine
                                 PassTo = 3
                             End If
                         End If
-                    ElseIf RBC.BallPosition = 4 Then
+                    ElseIf GameStatus.BallPosition = 4 Then
                         If DefSG Then
                             PassTo = 5
                         Else
                             PassTo = 2
                         End If
-                    ElseIf RBC.BallPosition = 5 Then
+                    ElseIf GameStatus.BallPosition = 5 Then
                         If DefSG Then
                             PassTo = 4
                         Else
@@ -1293,19 +1293,19 @@ Partial Public Class CSimEngine
                             PassTo = 5
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 2 Then
+                ElseIf GameStatus.PlayerWithBall = 2 Then
                     If DefSG Then
                         PassTo = 5
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBC.PlayerWithBall = 3 Then
+                ElseIf GameStatus.PlayerWithBall = 3 Then
                     If DefSG Then
                         PassTo = 4
                     Else
                         PassTo = 1
                     End If
-                ElseIf RBC.PlayerWithBall = 4 Then
+                ElseIf GameStatus.PlayerWithBall = 4 Then
                     If DefSG Then
                         PassTo = 5
                     Else
@@ -1316,8 +1316,8 @@ Partial Public Class CSimEngine
                             PassTo = 1
                         End If
                     End If
-                ElseIf RBC.PlayerWithBall = 5 Then
-                    If RBC.BallPosition = 14 Then
+                ElseIf GameStatus.PlayerWithBall = 5 Then
+                    If GameStatus.BallPosition = 14 Then
                         If DefSG Then
                             PassTo = 4
                         Else
@@ -1344,10 +1344,10 @@ Partial Public Class CSimEngine
                     End If
                 End If
             End If
-        ElseIf RBS.OffenseSet = 11 Then
+        ElseIf CurrentPlay.OffenseSet = 11 Then
             ' Triple Screen passing rules
             For PassTo = 1 To 5
-                If Player(RBC.Possession, PassTo).PlayerID = AITeam(RBC.Possession).PlayerCalled(2) Then
+                If OnCourt(GameStatus.Possession, PassTo).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then
                     Pick = PassTo
                 End If
             Next PassTo
@@ -1356,50 +1356,50 @@ Partial Public Class CSimEngine
             ' result is no pass. If several match, the last one wins. A called player who already
             ' holds the ball is replaced by the random redraw at the end.
             PassTo = Pick
-        ElseIf RBS.OffenseSet = 12 Then
+        ElseIf CurrentPlay.OffenseSet = 12 Then
             ' Piggy Back 1 passing rules
             For PassTo = 1 To 5
                 ' This uses the same lookup as set 11, with the same no-match and carrier cases.
-                If Player(RBC.Possession, PassTo).PlayerID = AITeam(RBC.Possession).PlayerCalled(2) Then
+                If OnCourt(GameStatus.Possession, PassTo).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then
                     Pick = PassTo
                 End If
             Next PassTo
             PassTo = Pick
-        ElseIf RBS.OffenseSet = 13 Then
+        ElseIf CurrentPlay.OffenseSet = 13 Then
             ' Box and One passing rules
             For PassTo = 1 To 5
                 ' This uses the same lookup as set 11, with the same no-match and carrier cases.
-                If Player(RBC.Possession, PassTo).PlayerID = AITeam(RBC.Possession).PlayerCalled(2) Then
+                If OnCourt(GameStatus.Possession, PassTo).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then
                     Pick = PassTo
                 End If
             Next PassTo
             PassTo = Pick
-        ElseIf RBS.OffenseSet > 13 Then
+        ElseIf CurrentPlay.OffenseSet > 13 Then
             ' Sets above 13 map to the team's own plays: set 14 reads PlayIDs(1), set 15 reads
             ' PlayIDs(2), and so on. The returned target is used as it is unless it equals the
             ' carrier.
-            PassTo = PlayList(AITeam(RBC.Possession).PlayIDs(RBS.OffenseSet - 13)).GetTarget(RBS.PlayStage)
+            PassTo = PlayList(GameTeams(GameStatus.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetTarget(CurrentPlay.PlayStage)
         End If
 
         ' Logging
-        If DefSG And MadePass And RBS.OffenseSet <= 7 Then
+        If DefSG And MadePass And CurrentPlay.OffenseSet <= 7 Then
             ' This flag is set before the redraw below. If the scripted DefSG target turns out to
             ' be the ball carrier, another player gets the ball, but the pass is still recorded as
             ' the right one. This function only ever sets the flag to True and never clears it.
-            RBS.MadeRightPass = True
+            CurrentPlay.MadeRightPass = True
         End If
 
         ' Set plays pick targets by stage without checking who holds the ball, so a target equal
         ' to the carrier is replaced here by a uniform draw over the other four players, 1 in 4
         ' each. A 0 (no pass) result goes through unchanged as long as the carrier is numbered 1
         ' to 5.
-        If PassTo = RBC.PlayerWithBall Then
+        If PassTo = GameStatus.PlayerWithBall Then
             ExitFunction = False
             Do Until ExitFunction = True
                 ' Rnd is below 1, so this draws from 1 to 5. The loop repeats until the draw is
                 ' not the carrier.
                 PassTo = CShort(Int(Rnd() * 5) + 1)
-                If PassTo <> RBC.PlayerWithBall Then
+                If PassTo <> GameStatus.PlayerWithBall Then
                     ExitFunction = True
                 End If
             Loop

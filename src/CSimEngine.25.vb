@@ -327,11 +327,11 @@ Partial Public Class CSimEngine
         ' To be eligible, Passing must be at least 30 and Handling must be strictly above 50.
         ' Ineligible slots keep weight 0.
         For i = 1 To 5
-            If hqe(hqk.Possession, i).Rating_Passing >= 30 And _
-               hqe(hqk.Possession, i).Rating_Handling > 50 Then
+            If OnCourt(GameStatus.Possession, i).Rating_Passing >= 30 And _
+               OnCourt(GameStatus.Possession, i).Rating_Handling > 50 Then
 
                 CanThrowOutlet = True
-                Ratings(i) = hqe(hqk.Possession, i).Rating_Passing
+                Ratings(i) = OnCourt(GameStatus.Possession, i).Rating_Passing
                 TotalRating += Ratings(i)
             End If
         Next
@@ -374,7 +374,7 @@ Partial Public Class CSimEngine
     ''' rating scores. The result is "3 Points", "2 Points", "Miss", "Block" or "Block2".
     ''' </summary>
     Public Function GetShotResult() As String
-        hqk.SecondsOff = hqk.ShotClock
+        GameStatus.SecondsOff = GameStatus.ShotClock
 
         Dim bResult As Boolean
         Dim BlockMod As Short
@@ -388,18 +388,18 @@ Partial Public Class CSimEngine
 
         ' Positions 0..5 use 3PT. Positions 6..11 and 14 use FGJ. Positions 12, 13 and 15 use FGI.
         ' Position 16 uses FGD only for players with a dunk preference, and FGI otherwise.
-        If hqk.BallPosition <= 5 Then
-            ShootingRating = hqe(hqk.Possession, hqk.PlayerWithBall).Rating_3PT
-        ElseIf hqk.BallPosition < 12 Or
-                hqk.BallPosition = 14 Then
-            ShootingRating = hqe(hqk.Possession, hqk.PlayerWithBall).Rating_FGJ
-        ElseIf hqk.BallPosition < 16 Then
-            ShootingRating = hqe(hqk.Possession, hqk.PlayerWithBall).Rating_FGI
-        ElseIf hqk.BallPosition = 16 Then
-            If hqe(hqk.Possession, hqk.PlayerWithBall).Rating_PrefDunk > 0 Then
-                ShootingRating = hqe(hqk.Possession, hqk.PlayerWithBall).Rating_FGD
+        If GameStatus.BallPosition <= 5 Then
+            ShootingRating = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_3PT
+        ElseIf GameStatus.BallPosition < 12 Or
+                GameStatus.BallPosition = 14 Then
+            ShootingRating = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_FGJ
+        ElseIf GameStatus.BallPosition < 16 Then
+            ShootingRating = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_FGI
+        ElseIf GameStatus.BallPosition = 16 Then
+            If OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_PrefDunk > 0 Then
+                ShootingRating = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_FGD
             Else
-                ShootingRating = hqe(hqk.Possession, hqk.PlayerWithBall).Rating_FGI
+                ShootingRating = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_FGI
             End If
         End If
 
@@ -409,73 +409,73 @@ Partial Public Class CSimEngine
 
         ' When the defending side leads by 20 or more, the shooter gets 0% to 20% extra. The
         ' weaker that side's TeamDefense, the bigger the boost.
-        If hqk.Defenders = 0 And hqk.ScoreHome - hqk.ScoreAway >= 20 Then
-            If hqg(hqk.Defenders).TeamDefense >= 50 Then
+        If GameStatus.Defenders = 0 And GameStatus.ScoreHome - GameStatus.ScoreAway >= 20 Then
+            If GameTeams(GameStatus.Defenders).TeamDefense >= 50 Then
                 ShootingRating = Int(ShootingRating * 1)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 45 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 45 Then
                 ShootingRating = Int(ShootingRating * 1.05)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 40 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 40 Then
                 ShootingRating = Int(ShootingRating * 1.1)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 30 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 30 Then
                 ShootingRating = Int(ShootingRating * 1.15)
             Else
                 ShootingRating = Int(ShootingRating * 1.2)
             End If
-        ElseIf hqk.Defenders = 1 And hqk.ScoreAway - hqk.ScoreHome >= 20 Then
-            If hqg(hqk.Defenders).TeamDefense >= 50 Then
+        ElseIf GameStatus.Defenders = 1 And GameStatus.ScoreAway - GameStatus.ScoreHome >= 20 Then
+            If GameTeams(GameStatus.Defenders).TeamDefense >= 50 Then
                 ShootingRating = Int(ShootingRating * 1)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 45 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 45 Then
                 ShootingRating = Int(ShootingRating * 1.05)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 40 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 40 Then
                 ShootingRating = Int(ShootingRating * 1.1)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 30 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 30 Then
                 ShootingRating = Int(ShootingRating * 1.15)
             Else
                 ShootingRating = Int(ShootingRating * 1.2)
             End If
-        ElseIf hqg(hqk.Possession).TeamOffense / hqg(hqk.Defenders).TeamOffense >= 1.25 Then
-            If hqg(hqk.Defenders).TeamDefense >= 50 Then
+        ElseIf GameTeams(GameStatus.Possession).TeamOffense / GameTeams(GameStatus.Defenders).TeamOffense >= 1.25 Then
+            If GameTeams(GameStatus.Defenders).TeamDefense >= 50 Then
                 ShootingRating = Int(ShootingRating * 0.95)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 45 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 45 Then
                 ShootingRating = Int(ShootingRating * 0.97)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 40 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 40 Then
                 ShootingRating = Int(ShootingRating * 0.99)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 30 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 30 Then
                 ShootingRating = Int(ShootingRating * 1)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 25 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 25 Then
                 ShootingRating = Int(ShootingRating * 1.01)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 20 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 20 Then
                 ShootingRating = Int(ShootingRating * 1.03)
             Else
                 ShootingRating = Int(ShootingRating * 1.05)
             End If
-        ElseIf hqg(hqk.Possession).TeamOffense / hqg(hqk.Defenders).TeamOffense < 0.55 Then
-            If hqg(hqk.Defenders).TeamDefense >= 50 Then
+        ElseIf GameTeams(GameStatus.Possession).TeamOffense / GameTeams(GameStatus.Defenders).TeamOffense < 0.55 Then
+            If GameTeams(GameStatus.Defenders).TeamDefense >= 50 Then
                 ShootingRating = Int(ShootingRating * 0.85)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 45 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 45 Then
                 ShootingRating = Int(ShootingRating * 0.9)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 40 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 40 Then
                 ShootingRating = Int(ShootingRating * 0.93)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 35 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 35 Then
                 ShootingRating = Int(ShootingRating * 0.95)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 30 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 30 Then
                 ShootingRating = Int(ShootingRating * 0.97)
             Else
                 ShootingRating = Int(ShootingRating * 1)
             End If
         Else
             ' Example: a rating of 70 against a TeamDefense of 47 gives Int(70 * 0.95) = 66.
-            If hqg(hqk.Defenders).TeamDefense >= 50 Then
+            If GameTeams(GameStatus.Defenders).TeamDefense >= 50 Then
                 ShootingRating = Int(ShootingRating * 0.92)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 45 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 45 Then
                 ShootingRating = Int(ShootingRating * 0.95)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 40 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 40 Then
                 ShootingRating = Int(ShootingRating * 0.98)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 30 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 30 Then
                 ShootingRating = Int(ShootingRating * 1)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 25 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 25 Then
                 ShootingRating = Int(ShootingRating * 1.02)
-            ElseIf hqg(hqk.Defenders).TeamDefense >= 20 Then
+            ElseIf GameTeams(GameStatus.Defenders).TeamDefense >= 20 Then
                 ShootingRating = Int(ShootingRating * 1.05)
             Else
                 ShootingRating = Int(ShootingRating * 1.1)
@@ -483,90 +483,90 @@ Partial Public Class CSimEngine
         End If
 
         'Criterion 4 Deduction for Low Energy
-        Deduction = Int((90 - hqe(hqk.Possession, hqk.PlayerWithBall).Rating_CurrentEnergy) / 10)
+        Deduction = Int((90 - OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_CurrentEnergy) / 10)
         ' Example: energy 62 gives Int(2.8) = 2 off. Int rounds down, so energy 95 gives Int(-0.5)
         ' = -1, which adds a point.
         ShootingRating = ShootingRating - Deduction
 
         'Criterion 5 Adjustment for the passing rating of the potential assist
-        If hqk.PotentialAssistBy <> 0 Then
+        If GameStatus.PotentialAssistBy <> 0 Then
             ' A PotentialAssistBy of 0 means no passer. Otherwise it is a roster index into hqh,
             ' not a floor slot.
-            If hqh(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing >= 90 Then
+            If GamePlayers(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing >= 90 Then
                 ShootingRating = ShootingRating + 1
-            ElseIf hqh(hqk.Possession, hqk.PotentialAssistBy).Rating_Passing <= 45 Then
+            ElseIf GamePlayers(GameStatus.Possession, GameStatus.PotentialAssistBy).Rating_Passing <= 45 Then
                 ShootingRating = ShootingRating - 1
             End If
         End If
 
         ' Positive momentum favours team 0 and negative favours team 1. Each 3 points adds 1, so a
         ' momentum of 8 gives 2.
-        If hqk.Possession = 0 And hqk.Momentum > 0 Then
-            ShootingRating = ShootingRating + Int(hqk.Momentum / 3)
-        ElseIf hqk.Possession = 1 And hqk.Momentum < 0 Then
-            ShootingRating = ShootingRating + Int((hqk.Momentum * -1) / 3)
+        If GameStatus.Possession = 0 And GameStatus.Momentum > 0 Then
+            ShootingRating = ShootingRating + Int(GameStatus.Momentum / 3)
+        ElseIf GameStatus.Possession = 1 And GameStatus.Momentum < 0 Then
+            ShootingRating = ShootingRating + Int((GameStatus.Momentum * -1) / 3)
         End If
 
         ' Primary defender at the shot spot. Its slot indexes hqe for the defending team.
-        hoy = hqk.DefenseLocation(hqk.BallPosition)
+        HelpNeeded = GameStatus.DefenseLocation(GameStatus.BallPosition)
 
-        If hoy = 0 Then
+        If HelpNeeded = 0 Then
             BlockMod = 0
             BlockChance = 0
         Else
             ' This can go negative. Block 87 gives 2, and block 60 gives Int(-2.5) = -3.
-            BlockMod = Int((hqe(hqk.Defenders, hoy).Rating_Block - 75) / 6)      'Calculation out of 75
+            BlockMod = Int((OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block - 75) / 6)      'Calculation out of 75
 
             ' Example: block 60 gives Int(49.2) = 49. At position 9 that becomes Int(49 * 1.1) =
             ' 53.
-            If hqe(hqk.Defenders, hoy).Rating_Block >= 50 Then                    'Calculation out of 100
-                BlockChance = Int(hqe(hqk.Defenders, hoy).Rating_Block * 0.82)
-            ElseIf hqe(hqk.Defenders, hoy).Rating_Block >= 40 Then
-                BlockChance = Int(hqe(hqk.Defenders, hoy).Rating_Block * 0.72)
-            ElseIf hqe(hqk.Defenders, hoy).Rating_Block <= 25 Then
-                BlockChance = Int(hqe(hqk.Defenders, hoy).Rating_Block * 0.1)
+            If OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block >= 50 Then                    'Calculation out of 100
+                BlockChance = Int(OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block * 0.82)
+            ElseIf OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block >= 40 Then
+                BlockChance = Int(OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block * 0.72)
+            ElseIf OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block <= 25 Then
+                BlockChance = Int(OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block * 0.1)
             Else
-                BlockChance = Int(hqe(hqk.Defenders, hoy).Rating_Block * 0.425)
+                BlockChance = Int(OnCourt(GameStatus.Defenders, HelpNeeded).Rating_Block * 0.425)
             End If
 
             ' A dunk at 16 halves the chance. Positions 8..11 scale it by 1.1, positions 12 and up
             ' by 1.4, and positions 7 and below by 0.3.
-            If hqk.BallPosition = 16 And hqe(hqk.Possession, hqk.PlayerWithBall).Rating_PrefDunk > 0 Then
+            If GameStatus.BallPosition = 16 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_PrefDunk > 0 Then
                 BlockChance = Int(BlockChance * 0.5)
-            ElseIf hqk.BallPosition > 7 And hqk.BallPosition < 12 Then
+            ElseIf GameStatus.BallPosition > 7 And GameStatus.BallPosition < 12 Then
                 BlockChance = Int(BlockChance * 1.1)
-            ElseIf hqk.BallPosition >= 12 Then
+            ElseIf GameStatus.BallPosition >= 12 Then
                 BlockChance = Int(BlockChance * 1.4)
             Else
                 BlockChance = Int(BlockChance * 0.3)
             End If
         End If
 
-        B3AAA = hqk.DefenseLocation2(hqk.BallPosition)
+        Blocker = GameStatus.DefenseLocation2(GameStatus.BallPosition)
 
-        If B3AAA = 0 Then
+        If Blocker = 0 Then
             BlockMod2 = 0
             BlockChance2 = 0
         Else
-            BlockMod2 = Int((hqe(hqk.Defenders, B3AAA).Rating_Block - 75) / 6)      'Calculation out of 75
+            BlockMod2 = Int((OnCourt(GameStatus.Defenders, Blocker).Rating_Block - 75) / 6)      'Calculation out of 75
 
-            If hqe(hqk.Defenders, B3AAA).Rating_Block >= 50 Then                    'Calculation out of 100
+            If OnCourt(GameStatus.Defenders, Blocker).Rating_Block >= 50 Then                    'Calculation out of 100
                 ' The second defender uses 0.9 here and 1.6 close in. Otherwise it follows the
                 ' primary rules.
-                BlockChance2 = Int(hqe(hqk.Defenders, B3AAA).Rating_Block * 0.9)
-            ElseIf hqe(hqk.Defenders, B3AAA).Rating_Block >= 40 Then
-                BlockChance2 = Int(hqe(hqk.Defenders, B3AAA).Rating_Block * 0.72)
-            ElseIf hqe(hqk.Defenders, B3AAA).Rating_Block <= 25 Then
-                BlockChance2 = Int(hqe(hqk.Defenders, B3AAA).Rating_Block * 0.1)
+                BlockChance2 = Int(OnCourt(GameStatus.Defenders, Blocker).Rating_Block * 0.9)
+            ElseIf OnCourt(GameStatus.Defenders, Blocker).Rating_Block >= 40 Then
+                BlockChance2 = Int(OnCourt(GameStatus.Defenders, Blocker).Rating_Block * 0.72)
+            ElseIf OnCourt(GameStatus.Defenders, Blocker).Rating_Block <= 25 Then
+                BlockChance2 = Int(OnCourt(GameStatus.Defenders, Blocker).Rating_Block * 0.1)
             Else
-                BlockChance2 = Int(hqe(hqk.Defenders, B3AAA).Rating_Block * 0.425)
+                BlockChance2 = Int(OnCourt(GameStatus.Defenders, Blocker).Rating_Block * 0.425)
             End If
 
-            If hqk.BallPosition = 16 And hqe(hqk.Possession, hqk.PlayerWithBall).Rating_PrefDunk > 0 Then
+            If GameStatus.BallPosition = 16 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_PrefDunk > 0 Then
                 BlockChance2 = Int(BlockChance2 * 0.5)
-            ElseIf hqk.BallPosition > 7 And hqk.BallPosition < 12 Then
+            ElseIf GameStatus.BallPosition > 7 And GameStatus.BallPosition < 12 Then
                 BlockChance2 = Int(BlockChance2 * 1.1)
-            ElseIf hqk.BallPosition >= 12 Then
+            ElseIf GameStatus.BallPosition >= 12 Then
                 BlockChance2 = Int(BlockChance2 * 1.6)
             Else
                 BlockChance2 = Int(BlockChance2 * 0.3)
@@ -602,7 +602,7 @@ Partial Public Class CSimEngine
         ' With no block, only shots at 12 and up (except 14) lose rating, and only from a positive
         ' BlockMod. Negative mods clamp to 0 rather than helping the shooter.
         If bResult = False Then
-            If hqk.BallPosition >= 12 And hqk.BallPosition <> 14 Then
+            If GameStatus.BallPosition >= 12 And GameStatus.BallPosition <> 14 Then
                 BlockMod = BlockMod + BlockChance
                 BlockMod2 = BlockMod2 + BlockChance2
                 If BlockMod < 0 Then
@@ -624,12 +624,12 @@ Partial Public Class CSimEngine
 
         ' The foul check runs only when a primary defender exists. With no defender, FoulOnPlay
         ' keeps its prior value.
-        If hoy > 0 Then
-            hqk.FoulOnPlay = CheckForFoul()
-            If hqk.FoulOnPlay = True Then
+        If HelpNeeded > 0 Then
+            GameStatus.FoulOnPlay = CheckForFoul()
+            If GameStatus.FoulOnPlay = True Then
                 ' Positions 8 and up keep 45% of the rating, so 60 becomes 27. Positions 7 and
                 ' below, including every three-point spot, keep 15%.
-                If hqk.BallPosition > 7 Then
+                If GameStatus.BallPosition > 7 Then
                     ShootingRating = Int(ShootingRating * 0.45)
                 Else
                     ShootingRating = Int(ShootingRating * 0.15)
@@ -638,33 +638,33 @@ Partial Public Class CSimEngine
         End If
 
         'Check for shot result
-        If hqk.BallPosition <= 5 Then
+        If GameStatus.BallPosition <= 5 Then
             If ShootingRoll <= ShootingRating Then
-                UpdateForBasket()
+                CheckAssist()
                 GetShotResult = "3 Points"
-                hqk.BasketScored = True
-                hqk.IsInbounds = False
+                GameStatus.BasketScored = True
+                GameStatus.IsInbounds = False
             Else
                 GetShotResult = "Miss"
-                hqk.BasketScored = False
-                hqk.IsInbounds = True
+                GameStatus.BasketScored = False
+                GameStatus.IsInbounds = True
             End If
         Else
             If ShootingRoll <= ShootingRating Then
-                UpdateForBasket()
+                CheckAssist()
                 GetShotResult = "2 Points"
-                hqk.BasketScored = True
-                hqk.IsInbounds = False
+                GameStatus.BasketScored = True
+                GameStatus.IsInbounds = False
             Else
                 GetShotResult = "Miss"
-                hqk.BasketScored = False
-                hqk.IsInbounds = True
+                GameStatus.BasketScored = False
+                GameStatus.IsInbounds = True
             End If
         End If
 
         ' Inside this function, the bare name reads the pending return value; it is not a
         ' recursive call. A fouled miss keeps the label "Miss" even after a block.
-        If GetShotResult = "Miss" And hqk.FoulOnPlay = False Then
+        If GetShotResult = "Miss" And GameStatus.FoulOnPlay = False Then
             If bResult = True And BlockMod >= 1000 Then
                 GetShotResult = "Block"
             ElseIf bResult = True And BlockMod2 >= 1000 Then
@@ -674,18 +674,18 @@ Partial Public Class CSimEngine
             End If
         End If
 
-        If hqk.FoulOnPlay = True Then
-            hqm.IsShootingFoul = True
+        If GameStatus.FoulOnPlay = True Then
+            CurrentPlay.IsShootingFoul = True
             ' A missed fouled three gives 3 shots and a missed two gives 2. A made basket gives 1.
-            If hqk.BallPosition <= 5 And (GetShotResult = "Miss" Or GetShotResult = "Block" Or GetShotResult = "Block2") Then
-                hqm.FoulShotsLeft = 3
-            ElseIf hqk.BallPosition > 5 And (GetShotResult = "Miss" Or GetShotResult = "Block" Or GetShotResult = "Block2") Then
-                hqm.FoulShotsLeft = 2
+            If GameStatus.BallPosition <= 5 And (GetShotResult = "Miss" Or GetShotResult = "Block" Or GetShotResult = "Block2") Then
+                CurrentPlay.FoulShotsLeft = 3
+            ElseIf GameStatus.BallPosition > 5 And (GetShotResult = "Miss" Or GetShotResult = "Block" Or GetShotResult = "Block2") Then
+                CurrentPlay.FoulShotsLeft = 2
             Else
-                hqm.FoulShotsLeft = 1
+                CurrentPlay.FoulShotsLeft = 1
             End If
-            ShootingPlayer = hqk.PlayerWithBall
-            ShootingTeam = hqk.Possession
+            ShootingPlayer = GameStatus.PlayerWithBall
+            ShootingTeam = GameStatus.Possession
         End If
 
     End Function
@@ -715,10 +715,10 @@ Partial Public Class CSimEngine
         Dim x As Short
         IsInFoulTrouble = False
 
-        For x = 1 To hqg(intTeam).NumPlayers
-            If hqh(intTeam, x).PlayerID = intPlayer Then
-                Fouls = hql(intTeam, x).Fouls
-                If hqh(intTeam, x).IsOutOfGame Then
+        For x = 1 To GameTeams(intTeam).NumPlayers
+            If GamePlayers(intTeam, x).PlayerID = intPlayer Then
+                Fouls = GamePlayerStats(intTeam, x).Fouls
+                If GamePlayers(intTeam, x).IsOutOfGame Then
                     Fouls = 5
                 End If
             End If
@@ -730,13 +730,13 @@ Partial Public Class CSimEngine
         ' fouls is not trouble.
         If Fouls = 5 Then
             IsInFoulTrouble = True                                  'Player fouled out
-        ElseIf hqk.Half = 1 And (hqk.Minutes > 6 Or hqk.Minutes <= 1) Then
+        ElseIf GameStatus.Half = 1 And (GameStatus.Minutes > 6 Or GameStatus.Minutes <= 1) Then
             If Fouls >= 2 Then IsInFoulTrouble = True
-        ElseIf hqk.Half = 1 And hqk.Minutes <= 6 Then
+        ElseIf GameStatus.Half = 1 And GameStatus.Minutes <= 6 Then
             If Fouls >= 3 Then IsInFoulTrouble = True
-        ElseIf hqk.Half = 2 And hqk.Minutes > 14 Then
+        ElseIf GameStatus.Half = 2 And GameStatus.Minutes > 14 Then
             If Fouls >= 3 Then IsInFoulTrouble = True
-        ElseIf hqk.Half = 2 And hqk.Minutes > 5 Then    'Last 5 minutes can remain in up to 4 fouls
+        ElseIf GameStatus.Half = 2 And GameStatus.Minutes > 5 Then    'Last 5 minutes can remain in up to 4 fouls
             If Fouls >= 4 Then IsInFoulTrouble = True
         End If
 
@@ -751,9 +751,9 @@ Partial Public Class CSimEngine
 
         IsPlayerTired = False
 
-        For x = 1 To hqg(intTeam).NumPlayers
-            If hqh(intTeam, x).PlayerID = intPlayer Then
-                If hqh(intTeam, x).Rating_CurrentEnergy <= hqh(intTeam, x).SubOut Then
+        For x = 1 To GameTeams(intTeam).NumPlayers
+            If GamePlayers(intTeam, x).PlayerID = intPlayer Then
+                If GamePlayers(intTeam, x).Rating_CurrentEnergy <= GamePlayers(intTeam, x).SubOut Then
                     IsPlayerTired = True
                 End If
             End If
@@ -769,19 +769,19 @@ Partial Public Class CSimEngine
 
         CanPlayPosition = False
 
-        For x = 1 To hqg(intTeam).NumPlayers
-            If hqh(intTeam, x).PlayerID = intPlayer Then
-                If hqh(intTeam, x).Position = intPositionNeeded Then
+        For x = 1 To GameTeams(intTeam).NumPlayers
+            If GamePlayers(intTeam, x).PlayerID = intPlayer Then
+                If GamePlayers(intTeam, x).Position = intPositionNeeded Then
                     CanPlayPosition = True
-                ElseIf hqh(intTeam, x).DepthPG = True And intPositionNeeded = 1 Then
+                ElseIf GamePlayers(intTeam, x).DepthPG = True And intPositionNeeded = 1 Then
                     CanPlayPosition = True
-                ElseIf hqh(intTeam, x).DepthSG = True And intPositionNeeded = 2 Then
+                ElseIf GamePlayers(intTeam, x).DepthSG = True And intPositionNeeded = 2 Then
                     CanPlayPosition = True
-                ElseIf hqh(intTeam, x).DepthSF = True And intPositionNeeded = 3 Then
+                ElseIf GamePlayers(intTeam, x).DepthSF = True And intPositionNeeded = 3 Then
                     CanPlayPosition = True
-                ElseIf hqh(intTeam, x).DepthPF = True And intPositionNeeded = 4 Then
+                ElseIf GamePlayers(intTeam, x).DepthPF = True And intPositionNeeded = 4 Then
                     CanPlayPosition = True
-                ElseIf hqh(intTeam, x).DepthC = True And intPositionNeeded = 5 Then
+                ElseIf GamePlayers(intTeam, x).DepthC = True And intPositionNeeded = 5 Then
                     CanPlayPosition = True
                 End If
             End If

@@ -3,12 +3,12 @@ Imports EVBEMEX.modGlobal
 
 Partial Public Class CSimEngine
 
-    Private Sub hqn()
+    Private Sub UpdateScoreboard()
         Dim intCount As Short
         Dim SRec As Short
 
-        If hqk.ShotClock < 0 Then
-            hqk.ShotClock = 0
+        If GameStatus.ShotClock < 0 Then
+            GameStatus.ShotClock = 0
         End If
 
         ' Averages are rebuilt from player ratings on every possession, so the visitor scaling
@@ -18,38 +18,38 @@ Partial Public Class CSimEngine
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(0, intCount).Rating_Defender)
+                SRec = SRec + CShort(OnCourt(0, intCount).Rating_Defender)
             Next intCount
 
             ' Int truncates the average, so defender ratings summing to 352 give 70.
-            hqg(0).TeamDefense = CShort(Int(SRec / 5))
+            GameTeams(0).TeamDefense = CShort(Int(SRec / 5))
 
             SRec = 0
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(1, intCount).Rating_Defender)
+                SRec = SRec + CShort(OnCourt(1, intCount).Rating_Defender)
             Next intCount
 
-            hqg(1).TeamDefense = CShort(Int(SRec / 5))
+            GameTeams(1).TeamDefense = CShort(Int(SRec / 5))
 
             SRec = 0
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(0, intCount).Rating_Scoring)
+                SRec = SRec + CShort(OnCourt(0, intCount).Rating_Scoring)
             Next intCount
 
-            hqg(0).TeamOffense = CShort(Int(SRec / 5))
+            GameTeams(0).TeamOffense = CShort(Int(SRec / 5))
 
             SRec = 0
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(1, intCount).Rating_Scoring)
+                SRec = SRec + CShort(OnCourt(1, intCount).Rating_Scoring)
             Next intCount
 
-            hqg(1).TeamOffense = CShort(Int(SRec / 5))
+            GameTeams(1).TeamOffense = CShort(Int(SRec / 5))
 
 
         Else
@@ -57,51 +57,51 @@ Partial Public Class CSimEngine
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(0, intCount).Rating_Defender)
+                SRec = SRec + CShort(OnCourt(0, intCount).Rating_Defender)
             Next intCount
 
-            hqg(0).TeamDefense = CShort(Int(SRec / 5))
+            GameTeams(0).TeamDefense = CShort(Int(SRec / 5))
 
             SRec = 0
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(1, intCount).Rating_Defender)
+                SRec = SRec + CShort(OnCourt(1, intCount).Rating_Defender)
             Next intCount
 
-            hqg(1).TeamDefense = CShort(Int(SRec / 5))
+            GameTeams(1).TeamDefense = CShort(Int(SRec / 5))
 
             SRec = 0
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(0, intCount).Rating_Scoring)
+                SRec = SRec + CShort(OnCourt(0, intCount).Rating_Scoring)
             Next intCount
 
-            hqg(0).TeamOffense = CShort(Int(SRec / 5))
+            GameTeams(0).TeamOffense = CShort(Int(SRec / 5))
 
             SRec = 0
 
 
             For intCount = 1 To 5
-                SRec = SRec + CShort(hqe(1, intCount).Rating_Scoring)
+                SRec = SRec + CShort(OnCourt(1, intCount).Rating_Scoring)
             Next intCount
 
-            hqg(1).TeamOffense = CShort(Int(SRec / 5))
+            GameTeams(1).TeamOffense = CShort(Int(SRec / 5))
 
             ' Outside tournaments the visitor is scaled against the home offense. Home 60 and
             ' visitor 80 give a ratio of 1.33, so visitor offense drops to 56 and a defense of 70
             ' drops to 59 (70 x 0.85 = 59.5, truncated). A ratio under 0.75 leaves the visitor
             ' unchanged, and anything in between takes 10 percent off both.
-            If hqg(1).TeamOffense / hqg(0).TeamOffense >= 1.25 Then
-                hqg(1).TeamOffense = CShort(Int(hqg(1).TeamOffense * 0.7))
-                hqg(1).TeamDefense = CShort(Int(hqg(1).TeamDefense * 0.85))
-            ElseIf hqg(1).TeamOffense / hqg(0).TeamOffense < 0.75 Then
-                hqg(1).TeamOffense = CShort(Int(hqg(1).TeamOffense * 1))
-                hqg(1).TeamDefense = CShort(Int(hqg(1).TeamDefense * 1))
+            If GameTeams(1).TeamOffense / GameTeams(0).TeamOffense >= 1.25 Then
+                GameTeams(1).TeamOffense = CShort(Int(GameTeams(1).TeamOffense * 0.7))
+                GameTeams(1).TeamDefense = CShort(Int(GameTeams(1).TeamDefense * 0.85))
+            ElseIf GameTeams(1).TeamOffense / GameTeams(0).TeamOffense < 0.75 Then
+                GameTeams(1).TeamOffense = CShort(Int(GameTeams(1).TeamOffense * 1))
+                GameTeams(1).TeamDefense = CShort(Int(GameTeams(1).TeamDefense * 1))
             Else
-                hqg(1).TeamOffense = CShort(Int(hqg(1).TeamOffense * 0.9))
-                hqg(1).TeamDefense = CShort(Int(hqg(1).TeamDefense * 0.9))
+                GameTeams(1).TeamOffense = CShort(Int(GameTeams(1).TeamOffense * 0.9))
+                GameTeams(1).TeamDefense = CShort(Int(GameTeams(1).TeamDefense * 0.9))
             End If
 
         End If
@@ -111,43 +111,43 @@ Partial Public Class CSimEngine
     ''' <summary>
     ''' Call this once the points are already on the scoreboard.
     ''' </summary>
-    Private Sub hqo(ByVal Points As Short)
+    Private Sub RecordPointsScored(ByVal Points As Short)
 
         ' Paint points count only 2-point scores with BallPosition 12 or more.
-        If hqk.BallPosition >= 12 And Points = 2 Then
-            hqg(hqk.Possession).PointsInPaint = hqg(hqk.Possession).PointsInPaint + Points
+        If GameStatus.BallPosition >= 12 And Points = 2 Then
+            GameTeams(GameStatus.Possession).PointsInPaint = GameTeams(GameStatus.Possession).PointsInPaint + Points
         End If
 
-        If hqm.SecondChance = True Then
-            hqg(hqk.Possession).SecondChancePoints = hqg(hqk.Possession).SecondChancePoints + Points
+        If CurrentPlay.SecondChance = True Then
+            GameTeams(GameStatus.Possession).SecondChancePoints = GameTeams(GameStatus.Possession).SecondChancePoints + Points
         End If
 
-        If hqk.Possession = 0 Then
-            If hqk.ScoreHome > hqk.ScoreAway Then
-                If hqk.ScoreHome - hqk.ScoreAway > hqg(0).BiggestLead Then
-                    hqg(0).BiggestLead = hqk.ScoreHome - hqk.ScoreAway
+        If GameStatus.Possession = 0 Then
+            If GameStatus.ScoreHome > GameStatus.ScoreAway Then
+                If GameStatus.ScoreHome - GameStatus.ScoreAway > GameTeams(0).BiggestLead Then
+                    GameTeams(0).BiggestLead = GameStatus.ScoreHome - GameStatus.ScoreAway
                 End If
                 ' The score already includes Points at this point. A lead change counts when this
                 ' side now leads but did not before the basket. Going from 50-50 to 52-50 counts,
                 ' because 52 - 2 <= 50.
-                If hqk.ScoreHome - Points <= hqk.ScoreAway Then
-                    hqk.LeadChanges = hqk.LeadChanges + 1
+                If GameStatus.ScoreHome - Points <= GameStatus.ScoreAway Then
+                    GameStatus.LeadChanges = GameStatus.LeadChanges + 1
                 End If
             End If
         Else
-            If hqk.ScoreAway > hqk.ScoreHome Then
-                If hqk.ScoreAway - hqk.ScoreHome > hqg(1).BiggestLead Then
-                    hqg(1).BiggestLead = hqk.ScoreAway - hqk.ScoreHome
+            If GameStatus.ScoreAway > GameStatus.ScoreHome Then
+                If GameStatus.ScoreAway - GameStatus.ScoreHome > GameTeams(1).BiggestLead Then
+                    GameTeams(1).BiggestLead = GameStatus.ScoreAway - GameStatus.ScoreHome
                 End If
-                If hqk.ScoreAway - Points <= hqk.ScoreHome Then
-                    hqk.LeadChanges = hqk.LeadChanges + 1
+                If GameStatus.ScoreAway - Points <= GameStatus.ScoreHome Then
+                    GameStatus.LeadChanges = GameStatus.LeadChanges + 1
                 End If
             End If
         End If
 
         ' A tie is counted each time a basket leaves the scores level.
-        If hqk.ScoreHome = hqk.ScoreAway Then
-            hqk.Ties = hqk.Ties + 1
+        If GameStatus.ScoreHome = GameStatus.ScoreAway Then
+            GameStatus.Ties = GameStatus.Ties + 1
         End If
 
     End Sub
@@ -157,10 +157,10 @@ Partial Public Class CSimEngine
     ''' each media timeout is handled once.
     ''' </summary>
     Public Sub CheckForTimeOut()
-        If hqk.MediaTimeOut = True Then
+        If GameStatus.MediaTimeOut = True Then
             TimeOutTeam = -1
-            Call C1AA1()
-            hqk.MediaTimeOut = False
+            Call AddTimeOuts()
+            GameStatus.MediaTimeOut = False
         End If
 
     End Sub
@@ -173,30 +173,30 @@ Partial Public Class CSimEngine
 
         Dim intPeriod As Short
 
-        Call hqn()
+        Call UpdateScoreboard()
         Call BAAAA()
-        Select Case hqk.Minutes
+        Select Case GameStatus.Minutes
             Case 20
-                If hqk.Half = 1 Then hqm.PlayFlag = "JumpBall"
+                If GameStatus.Half = 1 Then CurrentPlay.PlayFlag = "JumpBall"
             Case 5
                 ' A 5:00 mark with Half above 2 is the start of an overtime period and opens with
                 ' a jump ball.
-                If hqk.Seconds = 0 And hqk.Half > 2 Then hqm.PlayFlag = "JumpBall"
+                If GameStatus.Seconds = 0 And GameStatus.Half > 2 Then CurrentPlay.PlayFlag = "JumpBall"
             Case Is < 1
-                If hqk.Minutes <= 0 Then hqk.Minutes = 0
-                If hqk.Seconds <= 0 Then
-                    hqk.Seconds = 0
+                If GameStatus.Minutes <= 0 Then GameStatus.Minutes = 0
+                If GameStatus.Seconds <= 0 Then
+                    GameStatus.Seconds = 0
                     ' The game ends only with a winner. A tie sends the flow to NewH for another
                     ' period.
-                    If hqk.Half >= 2 And hqk.ScoreAway <> hqk.ScoreHome Then
-                        hqk.IsEndOfGame = True
+                    If GameStatus.Half >= 2 And GameStatus.ScoreAway <> GameStatus.ScoreHome Then
+                        GameStatus.IsEndOfGame = True
                     End If
-                    If hqk.IsEndOfGame = False Then
-                        hqm.PlayFlag = "NewH"
+                    If GameStatus.IsEndOfGame = False Then
+                        CurrentPlay.PlayFlag = "NewH"
                     Else
-                        hqm.PlayFlag = "EndGame"
+                        CurrentPlay.PlayFlag = "EndGame"
 
-                        GameLog.WriteLine("That's the end of the game." & vbCrLf & "The final score is " & CStr(hqg(0).SchoolName) & " " & CStr(hqk.ScoreHome) & " and " & CStr(hqg(1).SchoolName) & " " & CStr(hqk.ScoreAway))
+                        GameLog.WriteLine("That's the end of the game." & vbCrLf & "The final score is " & CStr(GameTeams(0).SchoolName) & " " & CStr(GameStatus.ScoreHome) & " and " & CStr(GameTeams(1).SchoolName) & " " & CStr(GameStatus.ScoreAway))
 
 
                     End If
@@ -210,26 +210,26 @@ Partial Public Class CSimEngine
         ' possession, so it keeps the score from the last possession in its window. For example, 9
         ' minutes left in the second half writes slot 8.
         intPeriod = 0
-        If hqk.Half = 1 Then
-            If hqk.Minutes >= 16 Then
+        If GameStatus.Half = 1 Then
+            If GameStatus.Minutes >= 16 Then
                 intPeriod = 1
-            ElseIf hqk.Minutes >= 12 Then
+            ElseIf GameStatus.Minutes >= 12 Then
                 intPeriod = 2
-            ElseIf hqk.Minutes >= 8 Then
+            ElseIf GameStatus.Minutes >= 8 Then
                 intPeriod = 3
-            ElseIf hqk.Minutes >= 4 Then
+            ElseIf GameStatus.Minutes >= 4 Then
                 intPeriod = 4
             Else
                 intPeriod = 5
             End If
-        ElseIf hqk.Half = 2 Then
-            If hqk.Minutes >= 16 Then
+        ElseIf GameStatus.Half = 2 Then
+            If GameStatus.Minutes >= 16 Then
                 intPeriod = 6
-            ElseIf hqk.Minutes >= 12 Then
+            ElseIf GameStatus.Minutes >= 12 Then
                 intPeriod = 7
-            ElseIf hqk.Minutes >= 8 Then
+            ElseIf GameStatus.Minutes >= 8 Then
                 intPeriod = 8
-            ElseIf hqk.Minutes >= 4 Then
+            ElseIf GameStatus.Minutes >= 4 Then
                 intPeriod = 9
             Else
                 intPeriod = 10
@@ -237,19 +237,19 @@ Partial Public Class CSimEngine
         End If
 
         If intPeriod > 0 Then
-            hqk.HomeScore(intPeriod) = hqk.ScoreHome
-            hqk.VisitorScore(intPeriod) = hqk.ScoreAway
+            GameStatus.HomeScore(intPeriod) = GameStatus.ScoreHome
+            GameStatus.VisitorScore(intPeriod) = GameStatus.ScoreAway
         End If
-        If hqm.PlayFlag = "NewH" Then
-            Call CAAA1()
-            hqm.PlayFlag = "ContinuePossession"
-        ElseIf hqm.PlayFlag = "EndGame" Then
-            Call hrm()
+        If CurrentPlay.PlayFlag = "NewH" Then
+            Call EndHalf()
+            CurrentPlay.PlayFlag = "ContinuePossession"
+        ElseIf CurrentPlay.PlayFlag = "EndGame" Then
+            Call FinishGame()
         Else
-            Call hqp()
+            Call SimulatePlay()
         End If
 
-        If hqk.IsEndOfGame = False Then
+        If GameStatus.IsEndOfGame = False Then
             Call RunPossession()
         End If
 
@@ -276,10 +276,10 @@ Partial Public Class CSimEngine
         If Dice = 1 Then
             For DXY = 0 To 1
                 DX = CShort(Int(50 * Rnd()) + 1)
-                If (hqi(DXY).Temper = 9 And DX = 1) Or (hqi(DXY).Temper = 10 And DX <= 2) Then
-                    If DXY = 0 And CShort(hqk.HomeTech) < 2 And HomeControl = 0 Then
+                If (GameCoaches(DXY).Temper = 9 And DX = 1) Or (GameCoaches(DXY).Temper = 10 And DX <= 2) Then
+                    If DXY = 0 And CShort(GameStatus.HomeTech) < 2 And HomeControl = 0 Then
                         YellRef(0)
-                    ElseIf DXY = 1 And CShort(hqk.VisitorTech) < 2 And VisitorControl = 0 Then
+                    ElseIf DXY = 1 And CShort(GameStatus.VisitorTech) < 2 And VisitorControl = 0 Then
                         YellRef(1)
                     End If
 
@@ -290,10 +290,10 @@ Partial Public Class CSimEngine
             ' gives 40 percent, and 15 or more always does.
             For DXY = 0 To 1
                 DX = CShort(Int(15 * Rnd()) + 1)
-                If DX <= hqi(DXY).Temper Then
-                    If DXY = 0 And CShort(hqk.HomeTech) < 2 And HomeControl = 0 Then
+                If DX <= GameCoaches(DXY).Temper Then
+                    If DXY = 0 And CShort(GameStatus.HomeTech) < 2 And HomeControl = 0 Then
                         Call WorkRef(0)
-                    ElseIf DXY = 1 And CShort(hqk.VisitorTech) < 2 And VisitorControl = 0 Then
+                    ElseIf DXY = 1 And CShort(GameStatus.VisitorTech) < 2 And VisitorControl = 0 Then
                         Call WorkRef(1)
                     End If
 
@@ -302,19 +302,19 @@ Partial Public Class CSimEngine
         End If
 
         '****************************************************************************************************************************
-        If hqk.Half >= 2 Then
+        If GameStatus.Half >= 2 Then
             ' The computer-run side with the ball, trailing by 1 to 9 at position 0 with no play
             ' called, takes a full timeout if it has one and otherwise a 30-second one. Only the
             ' side in possession can qualify, so the two blocks never both fire.
-            If hqk.Minutes = 0 Then
+            If GameStatus.Minutes = 0 Then
                 'HOME
-                If HomeControl = 0 And hqk.Possession = 0 _
-                And hqk.FoulOnPlay = False And hqk.ScoreAway - hqk.ScoreHome > 0 And hqk.ScoreAway - hqk.ScoreHome <= 9 _
-                And (hqk.Home30sTimeOuts > 0 Or hqk.HomeFullTimeOuts > 0) And hqk.BallPosition = 0 _
-                And hqg(hqk.Possession).PlayCalled = 0 And hqm.OffenseSet <= 10 Then 'DA NEW ONE
+                If HomeControl = 0 And GameStatus.Possession = 0 _
+                And GameStatus.FoulOnPlay = False And GameStatus.ScoreAway - GameStatus.ScoreHome > 0 And GameStatus.ScoreAway - GameStatus.ScoreHome <= 9 _
+                And (GameStatus.Home30sTimeOuts > 0 Or GameStatus.HomeFullTimeOuts > 0) And GameStatus.BallPosition = 0 _
+                And GameTeams(GameStatus.Possession).PlayCalled = 0 And CurrentPlay.OffenseSet <= 10 Then 'DA NEW ONE
                     TimeOutFlag = True
                     TimeOutTeam = 0
-                    If hqk.HomeFullTimeOuts > 0 Then
+                    If GameStatus.HomeFullTimeOuts > 0 Then
                         TimeOutLength = 60
                     Else
                         TimeOutLength = 30
@@ -322,13 +322,13 @@ Partial Public Class CSimEngine
                 End If
 
                 'VISITOR
-                If VisitorControl = 0 And hqk.Possession = 1 _
-                And hqk.FoulOnPlay = False And hqk.ScoreHome - hqk.ScoreAway > 0 And hqk.ScoreHome - hqk.ScoreAway <= 9 _
-                And (hqk.Away30sTimeOuts > 0 Or hqk.AwayFullTimeOuts > 0) And hqk.BallPosition = 0 _
-                And hqg(hqk.Possession).PlayCalled = 0 And hqm.OffenseSet <= 10 Then 'DA NEW ONE
+                If VisitorControl = 0 And GameStatus.Possession = 1 _
+                And GameStatus.FoulOnPlay = False And GameStatus.ScoreHome - GameStatus.ScoreAway > 0 And GameStatus.ScoreHome - GameStatus.ScoreAway <= 9 _
+                And (GameStatus.Away30sTimeOuts > 0 Or GameStatus.AwayFullTimeOuts > 0) And GameStatus.BallPosition = 0 _
+                And GameTeams(GameStatus.Possession).PlayCalled = 0 And CurrentPlay.OffenseSet <= 10 Then 'DA NEW ONE
                     TimeOutFlag = True
                     TimeOutTeam = 1
-                    If hqk.AwayFullTimeOuts > 0 Then
+                    If GameStatus.AwayFullTimeOuts > 0 Then
                         TimeOutLength = 60
                     Else
                         TimeOutLength = 30
@@ -343,14 +343,14 @@ Partial Public Class CSimEngine
             ' This is skipped if a timeout is already set. Momentum is signed: home reacts at -6
             ' or lower, the visitor at +6 or higher. A full timeout is spent only at 8 or beyond
             ' and only while more than one remains, so this block never uses the last one.
-            If HomeControl = 0 And hqk.Possession = 0 _
-            And hqk.FoulOnPlay = False And C6AA1 >= 240 And hqk.Momentum <= -6 Then
+            If HomeControl = 0 And GameStatus.Possession = 0 _
+            And GameStatus.FoulOnPlay = False And MediaTOClock >= 240 And GameStatus.Momentum <= -6 Then
 
-                If hqk.Home30sTimeOuts > 0 Then
+                If GameStatus.Home30sTimeOuts > 0 Then
                     TimeOutFlag = True
                     TimeOutTeam = 0
                     TimeOutLength = 30
-                ElseIf hqk.HomeFullTimeOuts > 1 And hqk.Momentum <= -8 Then
+                ElseIf GameStatus.HomeFullTimeOuts > 1 And GameStatus.Momentum <= -8 Then
                     TimeOutFlag = True
                     TimeOutTeam = 0
                     TimeOutLength = 60
@@ -358,13 +358,13 @@ Partial Public Class CSimEngine
 
             End If
 
-            If VisitorControl = 0 And hqk.Possession = 1 _
-            And hqk.FoulOnPlay = False And hqd >= 240 And hqk.Momentum >= 6 Then
-                If hqk.Away30sTimeOuts > 0 Then
+            If VisitorControl = 0 And GameStatus.Possession = 1 _
+            And GameStatus.FoulOnPlay = False And AdvancedClock >= 240 And GameStatus.Momentum >= 6 Then
+                If GameStatus.Away30sTimeOuts > 0 Then
                     TimeOutFlag = True
                     TimeOutTeam = 1
                     TimeOutLength = 30
-                ElseIf hqk.AwayFullTimeOuts > 1 And hqk.Momentum >= 8 Then
+                ElseIf GameStatus.AwayFullTimeOuts > 1 And GameStatus.Momentum >= 8 Then
                     TimeOutFlag = True
                     TimeOutTeam = 1
                     TimeOutLength = 60
@@ -373,59 +373,59 @@ Partial Public Class CSimEngine
         End If
         '****************************************************************************************************************************
         'Intentional Fouls:
-        hqg(0).IntFoul = 0
-        hqg(1).IntFoul = 0
+        GameTeams(0).IntFoul = 0
+        GameTeams(1).IntFoul = 0
         ' Both IntFoul flags were just cleared for every side, including one the engine does not
         ' control. The deficit windows shift as time grows: a deficit of 1 to 6 in the last 30
         ' seconds, 4 to 9 from 0:31 to 0:59, and 7 to 12 from 1:00 to 1:30. With more than 1:30
         ' left no side fouls on purpose.
-        If hqk.Half >= 2 Then
-            If hqk.Minutes = 0 Then
-                If hqk.Seconds <= 30 Then
+        If GameStatus.Half >= 2 Then
+            If GameStatus.Minutes = 0 Then
+                If GameStatus.Seconds <= 30 Then
                     If HomeControl = 0 Then
-                        If hqk.ScoreAway - hqk.ScoreHome > 0 And hqk.ScoreAway - hqk.ScoreHome <= 6 Then
-                            hqg(0).IntFoul = 1
+                        If GameStatus.ScoreAway - GameStatus.ScoreHome > 0 And GameStatus.ScoreAway - GameStatus.ScoreHome <= 6 Then
+                            GameTeams(0).IntFoul = 1
                         Else
-                            hqg(0).IntFoul = 0
+                            GameTeams(0).IntFoul = 0
                         End If
                     End If
                     If VisitorControl = 0 Then
-                        If hqk.ScoreHome - hqk.ScoreAway > 0 And hqk.ScoreHome - hqk.ScoreAway <= 6 Then
-                            hqg(1).IntFoul = 1
+                        If GameStatus.ScoreHome - GameStatus.ScoreAway > 0 And GameStatus.ScoreHome - GameStatus.ScoreAway <= 6 Then
+                            GameTeams(1).IntFoul = 1
                         Else
-                            hqg(1).IntFoul = 0
+                            GameTeams(1).IntFoul = 0
                         End If
                     End If
                 Else
                     If HomeControl = 0 Then
-                        If hqk.ScoreAway - hqk.ScoreHome > 3 And hqk.ScoreAway - hqk.ScoreHome < 10 Then
-                            hqg(0).IntFoul = 1
+                        If GameStatus.ScoreAway - GameStatus.ScoreHome > 3 And GameStatus.ScoreAway - GameStatus.ScoreHome < 10 Then
+                            GameTeams(0).IntFoul = 1
                         Else
-                            hqg(0).IntFoul = 0
+                            GameTeams(0).IntFoul = 0
                         End If
                     End If
                     If VisitorControl = 0 Then
-                        If hqk.ScoreHome - hqk.ScoreAway > 3 And hqk.ScoreHome - hqk.ScoreAway < 10 Then
-                            hqg(1).IntFoul = 1
+                        If GameStatus.ScoreHome - GameStatus.ScoreAway > 3 And GameStatus.ScoreHome - GameStatus.ScoreAway < 10 Then
+                            GameTeams(1).IntFoul = 1
                         Else
-                            hqg(1).IntFoul = 0
+                            GameTeams(1).IntFoul = 0
                         End If
                     End If
                 End If
-            ElseIf hqk.Minutes = 1 Then
-                If hqk.Seconds <= 30 Then
+            ElseIf GameStatus.Minutes = 1 Then
+                If GameStatus.Seconds <= 30 Then
                     If HomeControl = 0 Then
-                        If hqk.ScoreAway - hqk.ScoreHome > 6 And hqk.ScoreAway - hqk.ScoreHome <= 12 Then
-                            hqg(0).IntFoul = 1
+                        If GameStatus.ScoreAway - GameStatus.ScoreHome > 6 And GameStatus.ScoreAway - GameStatus.ScoreHome <= 12 Then
+                            GameTeams(0).IntFoul = 1
                         Else
-                            hqg(0).IntFoul = 0
+                            GameTeams(0).IntFoul = 0
                         End If
                     End If
                     If VisitorControl = 0 Then
-                        If hqk.ScoreHome - hqk.ScoreAway > 6 And hqk.ScoreHome - hqk.ScoreAway <= 12 Then
-                            hqg(1).IntFoul = 1
+                        If GameStatus.ScoreHome - GameStatus.ScoreAway > 6 And GameStatus.ScoreHome - GameStatus.ScoreAway <= 12 Then
+                            GameTeams(1).IntFoul = 1
                         Else
-                            hqg(1).IntFoul = 0
+                            GameTeams(1).IntFoul = 0
                         End If
                     End If
                 End If
@@ -433,97 +433,97 @@ Partial Public Class CSimEngine
         End If
         '****************************************************************************************************************************
         'Shoot Three:
-        hqg(0).ShootThrees = 0
-        hqg(1).ShootThrees = 0
+        GameTeams(0).ShootThrees = 0
+        GameTeams(1).ShootThrees = 0
         ' The windows are checked in order. The last 50 seconds need a deficit of 3 or more, and
         ' 1:00 to 1:35 left needs 8 or more. Any other time with 3 minutes or fewer left in the
         ' second half needs 15 or more. The third branch requires Half = 2, so in overtime only
         ' the first two apply.
-        If hqk.Half >= 2 Then
-            If hqk.Minutes = 0 And hqk.Seconds <= 50 Then
-                If hqk.ScoreAway - hqk.ScoreHome <= -3 And VisitorControl = 0 Then
-                    hqg(1).ShootThrees = 1
-                ElseIf hqk.ScoreAway - hqk.ScoreHome > -3 And VisitorControl = 0 Then
-                    hqg(1).ShootThrees = 0
+        If GameStatus.Half >= 2 Then
+            If GameStatus.Minutes = 0 And GameStatus.Seconds <= 50 Then
+                If GameStatus.ScoreAway - GameStatus.ScoreHome <= -3 And VisitorControl = 0 Then
+                    GameTeams(1).ShootThrees = 1
+                ElseIf GameStatus.ScoreAway - GameStatus.ScoreHome > -3 And VisitorControl = 0 Then
+                    GameTeams(1).ShootThrees = 0
                 End If
-                If hqk.ScoreHome - hqk.ScoreAway <= -3 And HomeControl = 0 Then
-                    hqg(0).ShootThrees = 1
-                ElseIf hqk.ScoreHome - hqk.ScoreAway > -3 And HomeControl = 0 Then
-                    hqg(0).ShootThrees = 0
+                If GameStatus.ScoreHome - GameStatus.ScoreAway <= -3 And HomeControl = 0 Then
+                    GameTeams(0).ShootThrees = 1
+                ElseIf GameStatus.ScoreHome - GameStatus.ScoreAway > -3 And HomeControl = 0 Then
+                    GameTeams(0).ShootThrees = 0
                 End If
-            ElseIf hqk.Minutes = 1 And hqk.Seconds <= 35 Then
-                If hqk.ScoreAway - hqk.ScoreHome <= -8 And VisitorControl = 0 Then
-                    hqg(1).ShootThrees = 1
-                ElseIf hqk.ScoreAway - hqk.ScoreHome > -8 And VisitorControl = 0 Then
-                    hqg(1).ShootThrees = 0
+            ElseIf GameStatus.Minutes = 1 And GameStatus.Seconds <= 35 Then
+                If GameStatus.ScoreAway - GameStatus.ScoreHome <= -8 And VisitorControl = 0 Then
+                    GameTeams(1).ShootThrees = 1
+                ElseIf GameStatus.ScoreAway - GameStatus.ScoreHome > -8 And VisitorControl = 0 Then
+                    GameTeams(1).ShootThrees = 0
                 End If
-                If hqk.ScoreHome - hqk.ScoreAway <= -8 And HomeControl = 0 Then
-                    hqg(0).ShootThrees = 1
-                ElseIf hqk.ScoreHome - hqk.ScoreAway > -8 And HomeControl = 0 Then
-                    hqg(0).ShootThrees = 0
+                If GameStatus.ScoreHome - GameStatus.ScoreAway <= -8 And HomeControl = 0 Then
+                    GameTeams(0).ShootThrees = 1
+                ElseIf GameStatus.ScoreHome - GameStatus.ScoreAway > -8 And HomeControl = 0 Then
+                    GameTeams(0).ShootThrees = 0
                 End If
-            ElseIf hqk.Half = 2 And hqk.Minutes <= 3 Then
-                If hqk.ScoreAway - hqk.ScoreHome <= -15 And VisitorControl = 0 Then
-                    hqg(1).ShootThrees = 1
-                ElseIf hqk.ScoreAway - hqk.ScoreHome > -15 And VisitorControl = 0 Then
-                    hqg(1).ShootThrees = 0
+            ElseIf GameStatus.Half = 2 And GameStatus.Minutes <= 3 Then
+                If GameStatus.ScoreAway - GameStatus.ScoreHome <= -15 And VisitorControl = 0 Then
+                    GameTeams(1).ShootThrees = 1
+                ElseIf GameStatus.ScoreAway - GameStatus.ScoreHome > -15 And VisitorControl = 0 Then
+                    GameTeams(1).ShootThrees = 0
                 End If
-                If hqk.ScoreHome - hqk.ScoreAway <= -15 And HomeControl = 0 Then
-                    hqg(0).ShootThrees = 1
-                ElseIf hqk.ScoreHome - hqk.ScoreAway > -15 And HomeControl = 0 Then
-                    hqg(0).ShootThrees = 0
+                If GameStatus.ScoreHome - GameStatus.ScoreAway <= -15 And HomeControl = 0 Then
+                    GameTeams(0).ShootThrees = 1
+                ElseIf GameStatus.ScoreHome - GameStatus.ScoreAway > -15 And HomeControl = 0 Then
+                    GameTeams(0).ShootThrees = 0
                 End If
             End If
         End If
         '****************************************************************************************************************************
         'Two for One:
-        hqg(0).TwoForOne = 0
-        hqg(1).TwoForOne = 0
+        GameTeams(0).TwoForOne = 0
+        GameTeams(1).TwoForOne = 0
         ' There is no half check, so this also fires before halftime. It needs more than 40
         ' seconds left in the final minute and a deficit larger than 3.
-        If hqk.Minutes = 0 And hqk.Seconds > 40 Then
+        If GameStatus.Minutes = 0 And GameStatus.Seconds > 40 Then
 
-            If hqk.ScoreAway - hqk.ScoreHome < -3 And VisitorControl = 0 Then
-                hqg(1).TwoForOne = 1
+            If GameStatus.ScoreAway - GameStatus.ScoreHome < -3 And VisitorControl = 0 Then
+                GameTeams(1).TwoForOne = 1
             ElseIf VisitorControl = 0 Then
-                hqg(1).TwoForOne = 0
+                GameTeams(1).TwoForOne = 0
             End If
-            If hqk.ScoreHome - hqk.ScoreAway < -3 And HomeControl = 0 Then
-                hqg(0).TwoForOne = 1
+            If GameStatus.ScoreHome - GameStatus.ScoreAway < -3 And HomeControl = 0 Then
+                GameTeams(0).TwoForOne = 1
             ElseIf HomeControl = 0 Then
-                hqg(0).TwoForOne = 0
+                GameTeams(0).TwoForOne = 0
             End If
         End If
         '****************************************************************************************************************************
         'Last Shot:
-        hqg(0).LastShot = 0
-        hqg(1).LastShot = 0
+        GameTeams(0).LastShot = 0
+        GameTeams(1).LastShot = 0
         ' The final 36 seconds of any half qualify, and any lead is enough. The ElseIf covers the
         ' rest of the last two minutes of the second half or overtime, where the lead must exceed
         ' 9.
-        If hqk.Minutes = 0 And hqk.Seconds <= 36 Then
+        If GameStatus.Minutes = 0 And GameStatus.Seconds <= 36 Then
 
-            If hqk.ScoreAway - hqk.ScoreHome > 0 And VisitorControl = 0 Then
-                hqg(1).LastShot = 1
+            If GameStatus.ScoreAway - GameStatus.ScoreHome > 0 And VisitorControl = 0 Then
+                GameTeams(1).LastShot = 1
             ElseIf VisitorControl = 0 Then
-                hqg(1).LastShot = 0
+                GameTeams(1).LastShot = 0
             End If
-            If hqk.ScoreHome - hqk.ScoreAway > 0 And HomeControl = 0 Then
-                hqg(0).LastShot = 1
+            If GameStatus.ScoreHome - GameStatus.ScoreAway > 0 And HomeControl = 0 Then
+                GameTeams(0).LastShot = 1
             ElseIf HomeControl = 0 Then
-                hqg(0).LastShot = 0
+                GameTeams(0).LastShot = 0
             End If
-        ElseIf hqk.Minutes <= 1 And hqk.Half >= 2 Then
+        ElseIf GameStatus.Minutes <= 1 And GameStatus.Half >= 2 Then
 
-            If hqk.ScoreAway - hqk.ScoreHome > 9 And VisitorControl = 0 Then
-                hqg(1).LastShot = 1
+            If GameStatus.ScoreAway - GameStatus.ScoreHome > 9 And VisitorControl = 0 Then
+                GameTeams(1).LastShot = 1
             ElseIf VisitorControl = 0 Then
-                hqg(1).LastShot = 0
+                GameTeams(1).LastShot = 0
             End If
-            If hqk.ScoreHome - hqk.ScoreAway > 9 And HomeControl = 0 Then
-                hqg(0).LastShot = 1
+            If GameStatus.ScoreHome - GameStatus.ScoreAway > 9 And HomeControl = 0 Then
+                GameTeams(0).LastShot = 1
             ElseIf HomeControl = 0 Then
-                hqg(0).LastShot = 0
+                GameTeams(0).LastShot = 0
             End If
 
         End If
@@ -533,20 +533,20 @@ Partial Public Class CSimEngine
         'Sets Doubled points for zone
         If HomeControl = 0 Then
             For DX = 1 To 5
-                If hqe(1, DX).Rating_Scoring >= 50 Then
+                If OnCourt(1, DX).Rating_Scoring >= 50 Then
                     Dice = CShort(Int(100 * Rnd()) + 1)
                     ' Fouls are read for the defending side's player in the same slot number DX.
                     ' Under 4 fouls gives a 20 percent chance to double, exactly 4 gives 10
                     ' percent, and 5 or more never doubles.
-                    If Dice <= 20 And hqf(0, DX).Fouls < 4 Then
-                        hqe(1, DX).Doubled = 1
-                    ElseIf Dice <= 10 And hqf(0, DX).Fouls = 4 Then
-                        hqe(1, DX).Doubled = 1
+                    If Dice <= 20 And OnCourtStats(0, DX).Fouls < 4 Then
+                        OnCourt(1, DX).Doubled = 1
+                    ElseIf Dice <= 10 And OnCourtStats(0, DX).Fouls = 4 Then
+                        OnCourt(1, DX).Doubled = 1
                     Else
-                        hqe(1, DX).Doubled = 0
+                        OnCourt(1, DX).Doubled = 0
                     End If
                 Else
-                    hqe(1, DX).Doubled = 0
+                    OnCourt(1, DX).Doubled = 0
                 End If
             Next DX
         End If
@@ -556,17 +556,17 @@ Partial Public Class CSimEngine
 
         If VisitorControl = 0 Then
             For DX = 1 To 5
-                If hqe(0, DX).Rating_Scoring >= 50 Then
+                If OnCourt(0, DX).Rating_Scoring >= 50 Then
                     Dice = CShort(Int(100 * Rnd()) + 1)
-                    If Dice <= 20 And hqf(1, DX).Fouls < 4 Then
-                        hqe(0, DX).Doubled = 1
-                    ElseIf Dice <= 10 And hqf(1, DX).Fouls = 4 Then
-                        hqe(0, DX).Doubled = 1
+                    If Dice <= 20 And OnCourtStats(1, DX).Fouls < 4 Then
+                        OnCourt(0, DX).Doubled = 1
+                    ElseIf Dice <= 10 And OnCourtStats(1, DX).Fouls = 4 Then
+                        OnCourt(0, DX).Doubled = 1
                     Else
-                        hqe(0, DX).Doubled = 0
+                        OnCourt(0, DX).Doubled = 0
                     End If
                 Else
-                    hqe(0, DX).Doubled = 0
+                    OnCourt(0, DX).Doubled = 0
                 End If
             Next DX
         End If
@@ -580,21 +580,21 @@ Partial Public Class CSimEngine
             ' considered. The stopper must rate 85 or more on defense, under 70 on scoring, and
             ' currently be guarding a player under 70.
             For RecNum1 = 1 To 5
-                If hqe(1, RecNum1).Rating_Scoring >= 50 Then
-                    If hqe(0, hqe(1, RecNum1).DefendedBy).Rating_Defender < 85 Then
+                If OnCourt(1, RecNum1).Rating_Scoring >= 50 Then
+                    If OnCourt(0, OnCourt(1, RecNum1).DefendedBy).Rating_Defender < 85 Then
                         GChk = False
                         For RecNum2 = 1 To 5
-                            If hqe(0, RecNum2).Rating_Defender >= 85 And hqe(0, RecNum2).Rating_Scoring < 70 Then
+                            If OnCourt(0, RecNum2).Rating_Defender >= 85 And OnCourt(0, RecNum2).Rating_Scoring < 70 Then
                                 For ChkI = 1 To 5
-                                    If hqe(1, ChkI).DefendedBy = RecNum2 And hqe(1, ChkI).Rating_Scoring < 70 Then
+                                    If OnCourt(1, ChkI).DefendedBy = RecNum2 And OnCourt(1, ChkI).Rating_Scoring < 70 Then
                                         ' The defender being moved off may be at most 2 shorter
                                         ' and at most 20 heavier than the one taking over. Heights
                                         ' 76 against 78 pass, and 75 against 78 do not.
-                                        If hqe(0, hqe(1, RecNum1).DefendedBy).Height - hqe(0, hqe(1, ChkI).DefendedBy).Height >= -2 And hqe(0, hqe(1, RecNum1).DefendedBy).Weight - hqe(0, hqe(1, ChkI).DefendedBy).Weight <= 20 Then 'DA NEW ONE
+                                        If OnCourt(0, OnCourt(1, RecNum1).DefendedBy).Height - OnCourt(0, OnCourt(1, ChkI).DefendedBy).Height >= -2 And OnCourt(0, OnCourt(1, RecNum1).DefendedBy).Weight - OnCourt(0, OnCourt(1, ChkI).DefendedBy).Weight <= 20 Then 'DA NEW ONE
 
-                                            intSwap = hqe(1, RecNum1).DefendedBy
-                                            hqe(1, RecNum1).DefendedBy = hqe(1, ChkI).DefendedBy
-                                            hqe(1, ChkI).DefendedBy = intSwap
+                                            intSwap = OnCourt(1, RecNum1).DefendedBy
+                                            OnCourt(1, RecNum1).DefendedBy = OnCourt(1, ChkI).DefendedBy
+                                            OnCourt(1, ChkI).DefendedBy = intSwap
                                             ' Setting the loop variables to their end values makes
                                             ' Next leave both loops, so each scorer gets at most
                                             ' one swap. Swaps apply at once, so later scorers in
@@ -617,17 +617,17 @@ Partial Public Class CSimEngine
         'VISITOR:
         If VisitorControl = 0 Then
             For RecNum1 = 1 To 5
-                If hqe(0, RecNum1).Rating_Scoring >= 50 Then
-                    If hqe(1, hqe(0, RecNum1).DefendedBy).Rating_Defender < 85 Then
+                If OnCourt(0, RecNum1).Rating_Scoring >= 50 Then
+                    If OnCourt(1, OnCourt(0, RecNum1).DefendedBy).Rating_Defender < 85 Then
                         GChk = False
                         For RecNum2 = 1 To 5
-                            If hqe(1, RecNum2).Rating_Defender >= 85 And hqe(1, RecNum2).Rating_Scoring < 70 Then
+                            If OnCourt(1, RecNum2).Rating_Defender >= 85 And OnCourt(1, RecNum2).Rating_Scoring < 70 Then
                                 For ChkI = 1 To 5
-                                    If hqe(0, ChkI).DefendedBy = RecNum2 And hqe(0, ChkI).Rating_Scoring < 70 Then
-                                        If hqe(1, hqe(0, RecNum1).DefendedBy).Height - hqe(1, hqe(0, ChkI).DefendedBy).Height >= -2 And hqe(1, hqe(0, RecNum1).DefendedBy).Weight - hqe(1, hqe(0, ChkI).DefendedBy).Weight <= 20 Then
-                                            intSwap = hqe(0, RecNum1).DefendedBy
-                                            hqe(0, RecNum1).DefendedBy = hqe(0, ChkI).DefendedBy
-                                            hqe(0, ChkI).DefendedBy = intSwap
+                                    If OnCourt(0, ChkI).DefendedBy = RecNum2 And OnCourt(0, ChkI).Rating_Scoring < 70 Then
+                                        If OnCourt(1, OnCourt(0, RecNum1).DefendedBy).Height - OnCourt(1, OnCourt(0, ChkI).DefendedBy).Height >= -2 And OnCourt(1, OnCourt(0, RecNum1).DefendedBy).Weight - OnCourt(1, OnCourt(0, ChkI).DefendedBy).Weight <= 20 Then
+                                            intSwap = OnCourt(0, RecNum1).DefendedBy
+                                            OnCourt(0, RecNum1).DefendedBy = OnCourt(0, ChkI).DefendedBy
+                                            OnCourt(0, ChkI).DefendedBy = intSwap
                                             ChkI = 5
                                             GChk = True
                                         End If
@@ -649,23 +649,23 @@ Partial Public Class CSimEngine
             ' that defender's Credits in PlayerList are 1600 or more. The replacement needs a
             ' defense rating of 65 and must now be guarding a weaker scorer.
             For RecNum1 = 1 To 5
-                If hqe(1, RecNum1).Rating_Scoring >= 50 _
-                    AndAlso PlayerList.Item(hqe(0, hqe(1, RecNum1).DefendedBy).PlayerID).Credits >= 1600 Then
+                If OnCourt(1, RecNum1).Rating_Scoring >= 50 _
+                    AndAlso PlayerList.Item(OnCourt(0, OnCourt(1, RecNum1).DefendedBy).PlayerID).Credits >= 1600 Then
                     ' And binds tighter than Or here, so this means two or more fouls in the first
                     ' half, or exactly four fouls in the second half with at least five minutes
                     ' left. Overtime never qualifies.
-                    If hqf(0, hqe(1, RecNum1).DefendedBy).Fouls >= 2 And hqk.Half = 1 _
-                    Or hqf(0, hqe(1, RecNum1).DefendedBy).Fouls = 4 And hqk.Half = 2 And hqk.Minutes >= 5 Then
+                    If OnCourtStats(0, OnCourt(1, RecNum1).DefendedBy).Fouls >= 2 And GameStatus.Half = 1 _
+                    Or OnCourtStats(0, OnCourt(1, RecNum1).DefendedBy).Fouls = 4 And GameStatus.Half = 2 And GameStatus.Minutes >= 5 Then
                         GChk = False
                         For RecNum2 = 1 To 5
-                            If hqe(0, RecNum2).Rating_Defender >= 65 Then
+                            If OnCourt(0, RecNum2).Rating_Defender >= 65 Then
                                 For ChkI = 1 To 5
-                                    If hqe(1, ChkI).DefendedBy = RecNum2 And hqe(1, ChkI).Rating_Scoring < hqe(1, RecNum1).Rating_Scoring Then
-                                        If hqe(0, hqe(1, RecNum1).DefendedBy).Height - hqe(0, hqe(1, ChkI).DefendedBy).Height >= -2 And hqe(0, hqe(1, RecNum1).DefendedBy).Weight - hqe(0, hqe(1, ChkI).DefendedBy).Weight <= 20 Then 'DA NEW ONE
+                                    If OnCourt(1, ChkI).DefendedBy = RecNum2 And OnCourt(1, ChkI).Rating_Scoring < OnCourt(1, RecNum1).Rating_Scoring Then
+                                        If OnCourt(0, OnCourt(1, RecNum1).DefendedBy).Height - OnCourt(0, OnCourt(1, ChkI).DefendedBy).Height >= -2 And OnCourt(0, OnCourt(1, RecNum1).DefendedBy).Weight - OnCourt(0, OnCourt(1, ChkI).DefendedBy).Weight <= 20 Then 'DA NEW ONE
 
-                                            intSwap = hqe(1, RecNum1).DefendedBy
-                                            hqe(1, RecNum1).DefendedBy = hqe(1, ChkI).DefendedBy
-                                            hqe(1, ChkI).DefendedBy = intSwap
+                                            intSwap = OnCourt(1, RecNum1).DefendedBy
+                                            OnCourt(1, RecNum1).DefendedBy = OnCourt(1, ChkI).DefendedBy
+                                            OnCourt(1, ChkI).DefendedBy = intSwap
                                             ChkI = 5
                                             GChk = True
                                         End If
@@ -684,20 +684,20 @@ Partial Public Class CSimEngine
         'VISITOR:
         If VisitorControl = 0 Then
             For RecNum1 = 1 To 5
-                If hqe(0, RecNum1).Rating_Scoring >= 50 _
-                    AndAlso PlayerList.Item(hqe(1, hqe(0, RecNum1).DefendedBy).PlayerID).Credits >= 1600 Then
-                    If hqf(1, hqe(0, RecNum1).DefendedBy).Fouls >= 2 And hqk.Half = 1 _
-                    Or hqf(1, hqe(0, RecNum1).DefendedBy).Fouls = 4 And hqk.Half = 2 And hqk.Minutes >= 5 Then
+                If OnCourt(0, RecNum1).Rating_Scoring >= 50 _
+                    AndAlso PlayerList.Item(OnCourt(1, OnCourt(0, RecNum1).DefendedBy).PlayerID).Credits >= 1600 Then
+                    If OnCourtStats(1, OnCourt(0, RecNum1).DefendedBy).Fouls >= 2 And GameStatus.Half = 1 _
+                    Or OnCourtStats(1, OnCourt(0, RecNum1).DefendedBy).Fouls = 4 And GameStatus.Half = 2 And GameStatus.Minutes >= 5 Then
                         GChk = False
                         For RecNum2 = 1 To 5
-                            If hqe(1, RecNum2).Rating_Defender >= 65 Then
+                            If OnCourt(1, RecNum2).Rating_Defender >= 65 Then
                                 For ChkI = 1 To 5
-                                    If hqe(0, ChkI).DefendedBy = RecNum2 And hqe(0, ChkI).Rating_Scoring < hqe(0, RecNum1).Rating_Scoring Then
-                                        If hqe(1, hqe(0, RecNum1).DefendedBy).Height - hqe(1, hqe(0, ChkI).DefendedBy).Height >= -2 And hqe(1, hqe(0, RecNum1).DefendedBy).Weight - hqe(1, hqe(0, ChkI).DefendedBy).Weight <= 20 Then 'DA NEW ONE
+                                    If OnCourt(0, ChkI).DefendedBy = RecNum2 And OnCourt(0, ChkI).Rating_Scoring < OnCourt(0, RecNum1).Rating_Scoring Then
+                                        If OnCourt(1, OnCourt(0, RecNum1).DefendedBy).Height - OnCourt(1, OnCourt(0, ChkI).DefendedBy).Height >= -2 And OnCourt(1, OnCourt(0, RecNum1).DefendedBy).Weight - OnCourt(1, OnCourt(0, ChkI).DefendedBy).Weight <= 20 Then 'DA NEW ONE
 
-                                            intSwap = hqe(0, RecNum1).DefendedBy
-                                            hqe(0, RecNum1).DefendedBy = hqe(0, ChkI).DefendedBy
-                                            hqe(0, ChkI).DefendedBy = intSwap
+                                            intSwap = OnCourt(0, RecNum1).DefendedBy
+                                            OnCourt(0, RecNum1).DefendedBy = OnCourt(0, ChkI).DefendedBy
+                                            OnCourt(0, ChkI).DefendedBy = intSwap
                                             ChkI = 5
                                             GChk = True
                                         End If
@@ -729,44 +729,44 @@ Partial Public Class CSimEngine
 
 
         If intTeam = 0 Then
-            hqj.HomeTimesWorked = hqj.HomeTimesWorked + 1
+            GameReferee.HomeTimesWorked = GameReferee.HomeTimesWorked + 1
             ' Tolerance is shared by both benches and is only ever lowered here. Every 20th call
             ' from either side takes 5 off it for both.
-            If hqj.HomeTimesWorked = 20 Then
-                hqj.Tolerance = hqj.Tolerance - 5
-                hqj.HomeTimesWorked = 0
+            If GameReferee.HomeTimesWorked = 20 Then
+                GameReferee.Tolerance = GameReferee.Tolerance - 5
+                GameReferee.HomeTimesWorked = 0
             End If
 
             ' Home rolls 1 to 100 against Tolerance. With Tolerance 80 it loses a point on 81-100
             ' (20 percent) and gains one on 1-10, since Int(80 / 7) = 11 and the test is strict.
             RecNum1 = CShort(Int(100 * Rnd()) + 1)
-            If RecNum1 > hqj.Tolerance Then
-                hqj.HomeFavor = hqj.HomeFavor - 1
-            ElseIf RecNum1 < Int(hqj.Tolerance / 7) Then
-                hqj.HomeFavor = hqj.HomeFavor + 1
+            If RecNum1 > GameReferee.Tolerance Then
+                GameReferee.HomeFavor = GameReferee.HomeFavor - 1
+            ElseIf RecNum1 < Int(GameReferee.Tolerance / 7) Then
+                GameReferee.HomeFavor = GameReferee.HomeFavor + 1
             End If
             ' Favor is not reset after HomeTech is set, so further calls at -8 or lower keep
             ' setting it.
-            If hqj.HomeFavor <= -8 And hqj.HomeTechs <= 2 Then
-                hqk.HomeTech = True
+            If GameReferee.HomeFavor <= -8 And GameReferee.HomeTechs <= 2 Then
+                GameStatus.HomeTech = True
             End If
         Else
-            hqj.VisitorTimesWorked = hqj.VisitorTimesWorked + 1
-            If hqj.VisitorTimesWorked = 20 Then
-                hqj.Tolerance = hqj.Tolerance - 5
-                hqj.VisitorTimesWorked = 0
+            GameReferee.VisitorTimesWorked = GameReferee.VisitorTimesWorked + 1
+            If GameReferee.VisitorTimesWorked = 20 Then
+                GameReferee.Tolerance = GameReferee.Tolerance - 5
+                GameReferee.VisitorTimesWorked = 0
             End If
 
             ' The visitor rolls 1 to 130 instead, so with Tolerance 80 it loses favor on 81-130,
             ' about 38 percent of calls.
             RecNum1 = CShort(Int(130 * Rnd()) + 1)
-            If RecNum1 > hqj.Tolerance Then
-                hqj.VisitorFavor = hqj.VisitorFavor - 1
-            ElseIf RecNum1 < Int(hqj.Tolerance / 7) Then
-                hqj.VisitorFavor = hqj.VisitorFavor + 1
+            If RecNum1 > GameReferee.Tolerance Then
+                GameReferee.VisitorFavor = GameReferee.VisitorFavor - 1
+            ElseIf RecNum1 < Int(GameReferee.Tolerance / 7) Then
+                GameReferee.VisitorFavor = GameReferee.VisitorFavor + 1
             End If
-            If hqj.VisitorFavor <= -8 And hqj.VisitorTechs <= 2 Then
-                hqk.VisitorTech = True
+            If GameReferee.VisitorFavor <= -8 And GameReferee.VisitorTechs <= 2 Then
+                GameStatus.VisitorTech = True
             End If
         End If
 

@@ -17,22 +17,22 @@ Partial Public Class CSimEngine
 		' A foul is only rolled when the defense plays for intentional fouls. Otherwise the flag
 		' is cleared, so a value left from an earlier step cannot send this step into the foul
 		' branch.
-		If TeamStrategy(Game.Defenders).IntFoul = 1 Then
-			Game.FoulOnPlay = CheckForFoul()
+		If GameTeams(GameStatus.Defenders).IntFoul = 1 Then
+			GameStatus.FoulOnPlay = CheckForFoul()
 		Else
-			Game.FoulOnPlay = False
+			GameStatus.FoulOnPlay = False
 		End If
 		
 		Dim TenSeconds As Boolean
 		Dim DefenseAware, BreakRoll, Roll, StealOdds, PlayerIndex, PassOdds, TimeOff As Short
 		Dim PressResult As String
 		
-		If Not Game.FoulOnPlay Then
+		If Not GameStatus.FoulOnPlay Then
 			' Only DefenseSet 6 to 10 are handled. Any other value changes nothing here, and
 			' BallUp stays False.
 			If CurrentPlay.DefenseSet = 6 Then
 				If CurrentPlay.PressStage = 1 Then
-					Game.FoulOnPlay = False
+					GameStatus.FoulOnPlay = False
 					Stolen = False
 					OffenseMistake = False
 					CurrentPlay.PlayFlag = "RunPress"
@@ -40,7 +40,7 @@ Partial Public Class CSimEngine
 				Else
 					' Set 6 rates only the defender guarding the ball handler, plus 10, with no
 					' cap. A score of 100 or more makes the roll below always succeed.
-					DefenseAware = Players(Game.Defenders, Players(Game.Possession, Game.PlayerWithBall).DefendedBy).Rating_DefenseAware(CurrentPlay.DefenseSet) + 10
+					DefenseAware = OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_DefenseAware(CurrentPlay.DefenseSet) + 10
 					' Int(Rnd() * 100) + 1 gives 1 to 100, so Roll <= N succeeds N times in 100.
 					Roll = CShort(Int(Rnd() * 100) + 1)
 					' A failed roll means the offense beats the press outright and brings the ball
@@ -50,81 +50,81 @@ Partial Public Class CSimEngine
 						TakeTimeOff(TimeOff)
 						' Only the "Offense" result brings the ball up; any other result runs the
 						' steal, mistake and ten-second checks.
-						PressResult = GetPressOutcome()
+						PressResult = GetDoubleSteal()
 						If PressResult = "Offense" Then
-							Game.BallPosition = 1
+							GameStatus.BallPosition = 1
 							CurrentPlay.PlayFlag = "DetermineAction"
-							AddPlayByPlay("BallUp")
+							WriteGameLogPhrase("BallUp")
 							BallUp = True
 							PressActive = False
 						Else
 							' PlayerDecision is set to Drive whatever the steal check returns.
-							Stolen = CheckForPressSteal()
+							Stolen = CheckForDribbleSteal()
 							CurrentPlay.PlayerDecision = "Drive"
 							' Game.FoulOnPlay was False on entering this block, so the foul branch
 							' below is reached only if one of these calls sets it. The steal is
 							' checked first, then the offensive mistake, then ten seconds. Each
 							' later check runs only when the earlier ones came up empty.
-							If Not Stolen And Not Game.FoulOnPlay Then
+							If Not Stolen And Not GameStatus.FoulOnPlay Then
 								OffenseMistake = CheckForOffenseMistake()
 								If Not OffenseMistake Then
 									TenSeconds = CheckForTenSeconds()
 								End If
 							End If
-							If Stolen And Not Game.FoulOnPlay Then
-								B1AAA()
+							If Stolen And Not GameStatus.FoulOnPlay Then
+								HandleCharge()
 								BreakRoll = CShort(Int(100 * Rnd()) + 1)
 								' Rolls of 11 to 100 run a fast break, 90 in 100.
 								If BreakRoll > 10 Then
 									CurrentPlay.PlayFlag = "FastBreak"
 								Else
-									Game.BallPosition = 1
+									GameStatus.BallPosition = 1
 									CurrentPlay.PlayFlag = "ContinuePossession"
 								End If
 								' Both outcomes count as a turnover; only the flag and the ball
 								' position differ.
-								RecordTurnover()
-							ElseIf Not Stolen And OffenseMistake And Not Game.FoulOnPlay Then
-								B1AAA()
-								RecordTurnover()
-								Game.BallPosition = 1
+								EndPossession()
+							ElseIf Not Stolen And OffenseMistake And Not GameStatus.FoulOnPlay Then
+								HandleCharge()
+								EndPossession()
+								GameStatus.BallPosition = 1
 								CurrentPlay.PlayFlag = "ContinuePossession"
-							ElseIf Not Stolen And TenSeconds And Not Game.FoulOnPlay Then
-								B1AAA()
-								RecordTurnover()
-								Game.BallPosition = 1
+							ElseIf Not Stolen And TenSeconds And Not GameStatus.FoulOnPlay Then
+								HandleCharge()
+								EndPossession()
+								GameStatus.BallPosition = 1
 								CurrentPlay.PlayFlag = "ContinuePossession"
-							ElseIf Not Stolen And Not OffenseMistake And Not TenSeconds And Not Game.FoulOnPlay Then
-								Game.BallPosition = 1
+							ElseIf Not Stolen And Not OffenseMistake And Not TenSeconds And Not GameStatus.FoulOnPlay Then
+								GameStatus.BallPosition = 1
 								CurrentPlay.PlayFlag = "DetermineAction"
-								AddPlayByPlay("BallUp")
+								WriteGameLogPhrase("BallUp")
 								BallUp = True
 								PressActive = False
-							ElseIf Game.FoulOnPlay Then
+							ElseIf GameStatus.FoulOnPlay Then
 								' These are the same thresholds as the foul path at the end: 7
 								' fouls for free throws, 10 to change FoulShotsLeft. The two If
 								' blocks are separate, but Defenders holds only one value, so at
 								' most one applies.
-								If Game.Defenders = 0 And Game.TeamFoulsHome >= 7 Then
+								If GameStatus.Defenders = 0 And GameStatus.TeamFoulsHome >= 7 Then
 									CurrentPlay.IsShootingFoul = True
-									If Game.TeamFoulsHome < 10 Then
+									If GameStatus.TeamFoulsHome < 10 Then
 										CurrentPlay.FoulShotsLeft = 11
 									Else
 										CurrentPlay.FoulShotsLeft = 2
 									End If
 									CurrentPlay.PlayFlag = "ShootFreeThrow"
-								ElseIf Game.Defenders = 0 And Game.TeamFoulsHome < 7 Then
+								ElseIf GameStatus.Defenders = 0 And GameStatus.TeamFoulsHome < 7 Then
 									CurrentPlay.PlayFlag = "ContinuePossession"
 								End If
-								If Game.Defenders = 1 And Game.TeamFoulsAway >= 7 Then
+								If GameStatus.Defenders = 1 And GameStatus.TeamFoulsAway >= 7 Then
 									CurrentPlay.IsShootingFoul = True
-									If Game.TeamFoulsAway < 10 Then
+									If GameStatus.TeamFoulsAway < 10 Then
 										CurrentPlay.FoulShotsLeft = 11
 									Else
 										CurrentPlay.FoulShotsLeft = 2
 									End If
 									CurrentPlay.PlayFlag = "ShootFreeThrow"
-								ElseIf Game.Defenders = 1 And Game.TeamFoulsAway < 7 Then
+								ElseIf GameStatus.Defenders = 1 And GameStatus.TeamFoulsAway < 7 Then
 									CurrentPlay.PlayFlag = "ContinuePossession"
 								End If
 							End If
@@ -132,9 +132,9 @@ Partial Public Class CSimEngine
 					Else
 						TimeOff = CShort(GetTimeOffClock(3, 5))
 						TakeTimeOff(TimeOff)
-						Game.BallPosition = 1
+						GameStatus.BallPosition = 1
 						CurrentPlay.PlayFlag = "DetermineAction"
-						AddPlayByPlay("BallUp")
+						WriteGameLogPhrase("BallUp")
 						BallUp = True
 						PressActive = False
 					End If
@@ -143,7 +143,7 @@ Partial Public Class CSimEngine
 				' Stage 7 follows the pass back out of player 3 and reruns the press roll as stage
 				' 4, where the pass to player 3 is no longer offered.
 				If CurrentPlay.PressStage = 1 Or CurrentPlay.PressStage = 7 Then
-					Game.FoulOnPlay = False
+					GameStatus.FoulOnPlay = False
 					Stolen = False
 					OffenseMistake = False
 					CurrentPlay.PlayFlag = "RunPress"
@@ -157,7 +157,7 @@ Partial Public Class CSimEngine
 					' set 6.
 					DefenseAware = 0
 					For PlayerIndex = 1 To 5
-						DefenseAware = DefenseAware + Players(Game.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
+						DefenseAware = DefenseAware + OnCourt(GameStatus.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
 					Next PlayerIndex
 					' Average of the five defenders plus 10, capped at 90 so the offense always
 					' keeps at least a 10 in 100 roll to beat the press. Example: ratings summing
@@ -178,88 +178,88 @@ Partial Public Class CSimEngine
 							' Clock runs before the receiver is set, for stolen and completed
 							' passes alike.
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
+							If GameStatus.PlayerWithBall = 1 Then
 								' 20 in 100 of the risky passes from player 1 go to player 4; the
 								' rest go to player 2.
 								If Roll <= 20 Then
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 4
-									Stolen = CheckForPassSteal(1, 1)
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 4
+									Stolen = CheckForPostScreenSteal(1, 1)
 									If Stolen Then
-										B1AAA()
-										RecordTurnover()
+										HandleCharge()
+										EndPossession()
 										CurrentPlay.PlayResult = "PassStolen"
 										BreakRoll = CShort(Int(100 * Rnd()) + 1)
 										' Rolls of 30 to 100 run a fast break, 71 in 100.
 										If BreakRoll >= 30 Then
 											CurrentPlay.PlayFlag = "FastBreak"
 										Else
-											Game.BallPosition = 1
+											GameStatus.BallPosition = 1
 											CurrentPlay.PlayFlag = "ContinuePossession"
 										End If
 									Else
-										AddPlayByPlay("PressPass")
+										WriteGameLogPhrase("PressPass")
 										CurrentPlay.PlayFlag = "RunPress"
 										CurrentPlay.PressStage = 5
 									End If
 								Else
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 2
-									Stolen = CheckForPassSteal(1, 2)
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 2
+									Stolen = CheckForPostScreenSteal(1, 2)
 									If Stolen Then
-										B1AAA()
-										RecordTurnover()
+										HandleCharge()
+										EndPossession()
 										CurrentPlay.PlayResult = "PassStolen"
 										BreakRoll = CShort(Int(100 * Rnd()) + 1)
 										If BreakRoll >= 30 Then
 											CurrentPlay.PlayFlag = "FastBreak"
 										Else
-											Game.BallPosition = 1
+											GameStatus.BallPosition = 1
 											CurrentPlay.PlayFlag = "ContinuePossession"
 										End If
 									Else
-										AddPlayByPlay("PressPass")
+										WriteGameLogPhrase("PressPass")
 										CurrentPlay.PlayFlag = "RunPress"
 										CurrentPlay.PressStage = 5
 									End If
 								End If
 							ElseIf Roll <= 20 Then
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 5
-								Stolen = CheckForPassSteal(2, 1)
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 5
+								Stolen = CheckForPostScreenSteal(2, 1)
 								If Stolen Then
-									B1AAA()
-									RecordTurnover()
+									HandleCharge()
+									EndPossession()
 									CurrentPlay.PlayResult = "PassStolen"
 									BreakRoll = CShort(Int(100 * Rnd()) + 1)
 									If BreakRoll >= 30 Then
 										CurrentPlay.PlayFlag = "FastBreak"
 									Else
-										Game.BallPosition = 1
+										GameStatus.BallPosition = 1
 										CurrentPlay.PlayFlag = "ContinuePossession"
 									End If
 								Else
-									AddPlayByPlay("PressPass")
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								End If
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
-								Stolen = CheckForPassSteal(2, 3)
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
+								Stolen = CheckForPostScreenSteal(2, 3)
 								If Stolen Then
-									B1AAA()
-									RecordTurnover()
+									HandleCharge()
+									EndPossession()
 									CurrentPlay.PlayResult = "PassStolen"
 									BreakRoll = CShort(Int(100 * Rnd()) + 1)
 									If BreakRoll >= 30 Then
 										CurrentPlay.PlayFlag = "FastBreak"
 									Else
-										Game.BallPosition = 1
+										GameStatus.BallPosition = 1
 										CurrentPlay.PlayFlag = "ContinuePossession"
 									End If
 								Else
-									AddPlayByPlay("PressPass")
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								End If
@@ -274,22 +274,22 @@ Partial Public Class CSimEngine
 								TakeTimeOff(TimeOff)
 								' Record the passer before the ball moves; stage 3 reads this
 								' value to send the ball back to the other guard.
-								Game.PotentialAssistBy = Game.PlayerWithBall
-								Game.PlayerWithBall = 3
-								AddPlayByPlay("PressPass")
+								GameStatus.PotentialAssistBy = GameStatus.PlayerWithBall
+								GameStatus.PlayerWithBall = 3
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 3
 							Else
 								TimeOff = CShort(GetTimeOffClock(1, 2))
 								TakeTimeOff(TimeOff)
-								If Game.PlayerWithBall = 1 Then
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 2
+								If GameStatus.PlayerWithBall = 1 Then
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 2
 								Else
-									Game.PotentialAssistBy = 2
-									Game.PlayerWithBall = 1
+									GameStatus.PotentialAssistBy = 2
+									GameStatus.PlayerWithBall = 1
 								End If
-								AddPlayByPlay("PressPass")
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 5
 							End If
@@ -303,28 +303,28 @@ Partial Public Class CSimEngine
 						If Roll <= StealOdds Then
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							' No turnover is recorded and B1AAA is not called in this step; the
 							' flag carries the steal forward.
 							CurrentPlay.PlayFlag = "PassStealFastBreak"
 						Else
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "RunPress"
 							CurrentPlay.PressStage = 5
 						End If
@@ -332,30 +332,30 @@ Partial Public Class CSimEngine
 				ElseIf CurrentPlay.PressStage = 3 Then
 					TimeOff = CShort(GetTimeOffClock(1, 2))
 					TakeTimeOff(TimeOff)
-					If Game.PotentialAssistBy = 1 Then
-						Game.PlayerWithBall = 2
+					If GameStatus.PotentialAssistBy = 1 Then
+						GameStatus.PlayerWithBall = 2
 					Else
-						Game.PlayerWithBall = 1
+						GameStatus.PlayerWithBall = 1
 					End If
 					' Overwrite PotentialAssistBy only after the receiver is chosen, because the
 					' choice reads the guard who passed to player 3. If player 1 passed in, the
 					' ball goes to player 2, and the reverse.
-					Game.PotentialAssistBy = 3
-					AddPlayByPlay("PressPass")
+					GameStatus.PotentialAssistBy = 3
+					WriteGameLogPhrase("PressPass")
 					CurrentPlay.PlayFlag = "RunPress"
 					CurrentPlay.PressStage = 7
 				ElseIf CurrentPlay.PressStage = 5 Then
 					TimeOff = CShort(GetTimeOffClock(2, 4))
 					TakeTimeOff(TimeOff)
-					Game.BallPosition = 1
+					GameStatus.BallPosition = 1
 					CurrentPlay.PlayFlag = "DetermineAction"
-					AddPlayByPlay("BallUp")
+					WriteGameLogPhrase("BallUp")
 					BallUp = True
 					PressActive = False
 				End If
 			ElseIf CurrentPlay.DefenseSet = 8 Then
 				If CurrentPlay.PressStage = 1 Or CurrentPlay.PressStage = 7 Then
-					Game.FoulOnPlay = False
+					GameStatus.FoulOnPlay = False
 					Stolen = False
 					OffenseMistake = False
 					CurrentPlay.PlayFlag = "RunPress"
@@ -367,7 +367,7 @@ Partial Public Class CSimEngine
 				ElseIf CurrentPlay.PressStage = 2 Or CurrentPlay.PressStage = 4 Then
 					DefenseAware = 0
 					For PlayerIndex = 1 To 5
-						DefenseAware = DefenseAware + Players(Game.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
+						DefenseAware = DefenseAware + OnCourt(GameStatus.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
 					Next PlayerIndex
 					DefenseAware = CShort(Int(DefenseAware / 5) + 10)
 					If DefenseAware > 90 Then
@@ -381,89 +381,89 @@ Partial Public Class CSimEngine
 							Roll = CShort(Int(Rnd() * 100) + 1)
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
+							If GameStatus.PlayerWithBall = 1 Then
 								' Sets 8 and 9 send 30 in 100 of these passes deep instead of 20.
 								If Roll <= 30 Then
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 4
-									Stolen = CheckForPassSteal(1, 4)
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 4
+									Stolen = CheckForPostScreenSteal(1, 4)
 									If Stolen Then
-										B1AAA()
-										RecordTurnover()
+										HandleCharge()
+										EndPossession()
 										CurrentPlay.PlayResult = "PassStolen"
 										BreakRoll = CShort(Int(100 * Rnd()) + 1)
 										' Rolls of 60 to 100 give 41 in 100, and the fast break
 										' also needs player 4 on the Game.Possession side to rate
 										' at least 60 athletic.
-										If BreakRoll >= 60 And Players(Game.Possession, 4).Rating_Athletic >= 60 Then
+										If BreakRoll >= 60 And OnCourt(GameStatus.Possession, 4).Rating_Athletic >= 60 Then
 											CurrentPlay.PlayFlag = "FastBreak"
 										Else
-											Game.BallPosition = 1
+											GameStatus.BallPosition = 1
 											CurrentPlay.PlayFlag = "ContinuePossession"
 										End If
 									Else
-										AddPlayByPlay("PressPass")
+										WriteGameLogPhrase("PressPass")
 										CurrentPlay.PlayFlag = "RunPress"
 										CurrentPlay.PressStage = 5
 									End If
 								Else
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 2
-									Stolen = CheckForPassSteal(1, 3)
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 2
+									Stolen = CheckForPostScreenSteal(1, 3)
 									If Stolen Then
-										B1AAA()
-										RecordTurnover()
+										HandleCharge()
+										EndPossession()
 										CurrentPlay.PlayResult = "PassStolen"
 										BreakRoll = CShort(Int(100 * Rnd()) + 1)
 										If BreakRoll >= 60 Then
 											CurrentPlay.PlayFlag = "FastBreak"
 										Else
-											Game.BallPosition = 1
+											GameStatus.BallPosition = 1
 											CurrentPlay.PlayFlag = "ContinuePossession"
 										End If
 									Else
-										AddPlayByPlay("PressPass")
+										WriteGameLogPhrase("PressPass")
 										CurrentPlay.PlayFlag = "RunPress"
 										CurrentPlay.PressStage = 5
 									End If
 								End If
 							ElseIf Roll <= 30 Then
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 5
-								Stolen = CheckForPassSteal(2, 5)
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 5
+								Stolen = CheckForPostScreenSteal(2, 5)
 								If Stolen Then
-									B1AAA()
-									RecordTurnover()
+									HandleCharge()
+									EndPossession()
 									CurrentPlay.PlayResult = "PassStolen"
 									BreakRoll = CShort(Int(100 * Rnd()) + 1)
-									If BreakRoll >= 60 And Players(Game.Possession, 5).Rating_Athletic >= 60 Then
+									If BreakRoll >= 60 And OnCourt(GameStatus.Possession, 5).Rating_Athletic >= 60 Then
 										CurrentPlay.PlayFlag = "FastBreak"
 									Else
-										Game.BallPosition = 1
+										GameStatus.BallPosition = 1
 										CurrentPlay.PlayFlag = "ContinuePossession"
 									End If
 								Else
-									AddPlayByPlay("PressPass")
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								End If
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
-								Stolen = CheckForPassSteal(2, 2)
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
+								Stolen = CheckForPostScreenSteal(2, 2)
 								If Stolen Then
-									B1AAA()
-									RecordTurnover()
+									HandleCharge()
+									EndPossession()
 									CurrentPlay.PlayResult = "PassStolen"
 									BreakRoll = CShort(Int(100 * Rnd()) + 1)
 									If BreakRoll >= 60 Then
 										CurrentPlay.PlayFlag = "FastBreak"
 									Else
-										Game.BallPosition = 1
+										GameStatus.BallPosition = 1
 										CurrentPlay.PlayFlag = "ContinuePossession"
 									End If
 								Else
-									AddPlayByPlay("PressPass")
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								End If
@@ -473,22 +473,22 @@ Partial Public Class CSimEngine
 							If Roll <= 40 And CurrentPlay.PressStage = 2 Then
 								TimeOff = CShort(GetTimeOffClock(1, 2))
 								TakeTimeOff(TimeOff)
-								Game.PotentialAssistBy = Game.PlayerWithBall
-								Game.PlayerWithBall = 3
-								AddPlayByPlay("PressPass")
+								GameStatus.PotentialAssistBy = GameStatus.PlayerWithBall
+								GameStatus.PlayerWithBall = 3
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 3
 							Else
 								TimeOff = CShort(GetTimeOffClock(1, 2))
 								TakeTimeOff(TimeOff)
-								If Game.PlayerWithBall = 1 Then
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 2
+								If GameStatus.PlayerWithBall = 1 Then
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 2
 								Else
-									Game.PotentialAssistBy = 2
-									Game.PlayerWithBall = 1
+									GameStatus.PotentialAssistBy = 2
+									GameStatus.PlayerWithBall = 1
 								End If
-								AddPlayByPlay("PressPass")
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 5
 							End If
@@ -500,26 +500,26 @@ Partial Public Class CSimEngine
 						If Roll <= StealOdds Then
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "PassStealFastBreak"
 						Else
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "RunPress"
 							CurrentPlay.PressStage = 5
 						End If
@@ -527,27 +527,27 @@ Partial Public Class CSimEngine
 				ElseIf CurrentPlay.PressStage = 3 Then
 					TimeOff = CShort(GetTimeOffClock(1, 2))
 					TakeTimeOff(TimeOff)
-					If Game.PotentialAssistBy = 1 Then
-						Game.PlayerWithBall = 2
+					If GameStatus.PotentialAssistBy = 1 Then
+						GameStatus.PlayerWithBall = 2
 					Else
-						Game.PlayerWithBall = 1
+						GameStatus.PlayerWithBall = 1
 					End If
-					Game.PotentialAssistBy = 3
-					AddPlayByPlay("PressPass")
+					GameStatus.PotentialAssistBy = 3
+					WriteGameLogPhrase("PressPass")
 					CurrentPlay.PlayFlag = "RunPress"
 					CurrentPlay.PressStage = 7
 				ElseIf CurrentPlay.PressStage = 5 Then
 					TimeOff = CShort(GetTimeOffClock(2, 4))
 					TakeTimeOff(TimeOff)
-					Game.BallPosition = 1
+					GameStatus.BallPosition = 1
 					CurrentPlay.PlayFlag = "DetermineAction"
-					AddPlayByPlay("BallUp")
+					WriteGameLogPhrase("BallUp")
 					BallUp = True
 					PressActive = False
 				End If
 			ElseIf CurrentPlay.DefenseSet = 9 Then
 				If CurrentPlay.PressStage = 1 Or CurrentPlay.PressStage = 7 Then
-					Game.FoulOnPlay = False
+					GameStatus.FoulOnPlay = False
 					Stolen = False
 					OffenseMistake = False
 					CurrentPlay.PlayFlag = "RunPress"
@@ -559,7 +559,7 @@ Partial Public Class CSimEngine
 				ElseIf CurrentPlay.PressStage = 2 Or CurrentPlay.PressStage = 4 Then
 					DefenseAware = 0
 					For PlayerIndex = 1 To 5
-						DefenseAware = DefenseAware + Players(Game.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
+						DefenseAware = DefenseAware + OnCourt(GameStatus.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
 					Next PlayerIndex
 					DefenseAware = CShort(Int(DefenseAware / 5) + 10)
 					If DefenseAware > 90 Then
@@ -573,27 +573,27 @@ Partial Public Class CSimEngine
 							Roll = CShort(Int(Rnd() * 100) + 1)
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
+							If GameStatus.PlayerWithBall = 1 Then
 								If Roll <= 30 Then
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 4
-									AddPlayByPlay("PressPass")
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 4
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								Else
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 2
-									Stolen = CheckForPassSteal(1, 2)
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 2
+									Stolen = CheckForPostScreenSteal(1, 2)
 									If Stolen Then
-										B1AAA()
-										RecordTurnover()
+										HandleCharge()
+										EndPossession()
 										CurrentPlay.PlayResult = "PassStolen"
 										BreakRoll = CShort(Int(100 * Rnd()) + 1)
 										' Only rolls of 90 to 100, 11 in 100, run a fast break.
 										If BreakRoll >= 90 Then
 											CurrentPlay.PlayFlag = "FastBreak"
 										Else
-											Game.BallPosition = 1
+											GameStatus.BallPosition = 1
 											CurrentPlay.PlayFlag = "ContinuePossession"
 										End If
 									Else
@@ -602,28 +602,28 @@ Partial Public Class CSimEngine
 									End If
 								End If
 							ElseIf Roll <= 30 Then
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 5
-								AddPlayByPlay("PressPass")
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 5
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 5
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
-								Stolen = CheckForPassSteal(2, 1)
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
+								Stolen = CheckForPostScreenSteal(2, 1)
 								If Stolen Then
-									B1AAA()
-									RecordTurnover()
+									HandleCharge()
+									EndPossession()
 									CurrentPlay.PlayResult = "PassStolen"
 									BreakRoll = CShort(Int(100 * Rnd()) + 1)
 									If BreakRoll >= 90 Then
 										CurrentPlay.PlayFlag = "FastBreak"
 									Else
-										Game.BallPosition = 1
+										GameStatus.BallPosition = 1
 										CurrentPlay.PlayFlag = "ContinuePossession"
 									End If
 								Else
-									AddPlayByPlay("PressPass")
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								End If
@@ -633,22 +633,22 @@ Partial Public Class CSimEngine
 							If Roll <= 40 And CurrentPlay.PressStage = 2 Then
 								TimeOff = CShort(GetTimeOffClock(1, 2))
 								TakeTimeOff(TimeOff)
-								Game.PotentialAssistBy = Game.PlayerWithBall
-								Game.PlayerWithBall = 3
-								AddPlayByPlay("PressPass")
+								GameStatus.PotentialAssistBy = GameStatus.PlayerWithBall
+								GameStatus.PlayerWithBall = 3
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 3
 							Else
 								TimeOff = CShort(GetTimeOffClock(1, 2))
 								TakeTimeOff(TimeOff)
-								If Game.PlayerWithBall = 1 Then
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 2
+								If GameStatus.PlayerWithBall = 1 Then
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 2
 								Else
-									Game.PotentialAssistBy = 2
-									Game.PlayerWithBall = 1
+									GameStatus.PotentialAssistBy = 2
+									GameStatus.PlayerWithBall = 1
 								End If
-								AddPlayByPlay("PressPass")
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 5
 							End If
@@ -660,26 +660,26 @@ Partial Public Class CSimEngine
 						If Roll <= StealOdds Then
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "PassStealFastBreak"
 						Else
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "RunPress"
 							CurrentPlay.PressStage = 5
 						End If
@@ -687,21 +687,21 @@ Partial Public Class CSimEngine
 				ElseIf CurrentPlay.PressStage = 3 Then
 					TimeOff = CShort(GetTimeOffClock(1, 2))
 					TakeTimeOff(TimeOff)
-					If Game.PotentialAssistBy = 1 Then
-						Game.PlayerWithBall = 2
+					If GameStatus.PotentialAssistBy = 1 Then
+						GameStatus.PlayerWithBall = 2
 					Else
-						Game.PlayerWithBall = 1
+						GameStatus.PlayerWithBall = 1
 					End If
-					Game.PotentialAssistBy = 3
-					AddPlayByPlay("PressPass")
+					GameStatus.PotentialAssistBy = 3
+					WriteGameLogPhrase("PressPass")
 					CurrentPlay.PlayFlag = "RunPress"
 					CurrentPlay.PressStage = 7
 				ElseIf CurrentPlay.PressStage = 5 Then
 					TimeOff = CShort(GetTimeOffClock(2, 4))
 					TakeTimeOff(TimeOff)
-					Game.BallPosition = 1
+					GameStatus.BallPosition = 1
 					CurrentPlay.PlayFlag = "DetermineAction"
-					AddPlayByPlay("BallUp")
+					WriteGameLogPhrase("BallUp")
 					BallUp = True
 					PressActive = False
 				End If
@@ -709,7 +709,7 @@ Partial Public Class CSimEngine
 				' Set 10 never moves to stage 3, 4 or 7. Stage 2 ends at stage 5 or with a
 				' turnover flag.
 				If CurrentPlay.PressStage = 1 Then
-					Game.FoulOnPlay = False
+					GameStatus.FoulOnPlay = False
 					Stolen = False
 					OffenseMistake = False
 					CurrentPlay.PlayFlag = "RunPress"
@@ -720,11 +720,11 @@ Partial Public Class CSimEngine
 					' press running. BallUp and PressActive change only at stage 5.
 					TimeOff = CShort(GetTimeOffClock(4, 6))
 					TakeTimeOff(TimeOff)
-					AddPlayByPlay("BallUp")
+					WriteGameLogPhrase("BallUp")
 				ElseIf CurrentPlay.PressStage = 2 Then
 					DefenseAware = 0
 					For PlayerIndex = 1 To 5
-						DefenseAware = DefenseAware + Players(Game.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
+						DefenseAware = DefenseAware + OnCourt(GameStatus.Defenders, PlayerIndex).Rating_DefenseAware(CurrentPlay.DefenseSet)
 					Next PlayerIndex
 					DefenseAware = CShort(Int(DefenseAware / 5) + 10)
 					If DefenseAware > 90 Then
@@ -738,57 +738,57 @@ Partial Public Class CSimEngine
 							Roll = CShort(Int(Rnd() * 100) + 1)
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
+							If GameStatus.PlayerWithBall = 1 Then
 								If Roll <= 30 Then
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 2
-									AddPlayByPlay("PressPass")
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 2
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								Else
-									Game.PotentialAssistBy = 1
-									Game.PlayerWithBall = 4
-									Stolen = CheckForPassSteal(1, 2)
+									GameStatus.PotentialAssistBy = 1
+									GameStatus.PlayerWithBall = 4
+									Stolen = CheckForPostScreenSteal(1, 2)
 									If Stolen Then
-										B1AAA()
-										RecordTurnover()
+										HandleCharge()
+										EndPossession()
 										CurrentPlay.PlayResult = "PassStolen"
 										BreakRoll = CShort(Int(100 * Rnd()) + 1)
 										If BreakRoll >= 90 Then
 											CurrentPlay.PlayFlag = "FastBreak"
 										Else
-											Game.BallPosition = 0
+											GameStatus.BallPosition = 0
 											CurrentPlay.PlayFlag = "ContinuePossession"
 										End If
 									Else
-										AddPlayByPlay("PressPass")
+										WriteGameLogPhrase("PressPass")
 										CurrentPlay.PlayFlag = "RunPress"
 										CurrentPlay.PressStage = 5
 									End If
 								End If
 							ElseIf Roll <= 30 Then
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
-								AddPlayByPlay("PressPass")
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
+								WriteGameLogPhrase("PressPass")
 								CurrentPlay.PlayFlag = "RunPress"
 								CurrentPlay.PressStage = 5
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 4
-								Stolen = CheckForPassSteal(2, 1)
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 4
+								Stolen = CheckForPostScreenSteal(2, 1)
 								If Stolen Then
-									B1AAA()
-									RecordTurnover()
+									HandleCharge()
+									EndPossession()
 									CurrentPlay.PlayResult = "PassStolen"
 									BreakRoll = CShort(Int(100 * Rnd()) + 1)
 									If BreakRoll >= 90 Then
 										CurrentPlay.PlayFlag = "FastBreak"
 									Else
-										Game.BallPosition = 0
+										GameStatus.BallPosition = 0
 										CurrentPlay.PlayFlag = "ContinuePossession"
 									End If
 								Else
-									AddPlayByPlay("PressPass")
+									WriteGameLogPhrase("PressPass")
 									CurrentPlay.PlayFlag = "RunPress"
 									CurrentPlay.PressStage = 5
 								End If
@@ -796,14 +796,14 @@ Partial Public Class CSimEngine
 						Else
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "RunPress"
 							CurrentPlay.PressStage = 5
 						End If
@@ -813,26 +813,26 @@ Partial Public Class CSimEngine
 						If Roll <= StealOdds Then
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 4
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 4
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 4
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 4
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "PassStealFastBreak"
 						Else
 							TimeOff = CShort(GetTimeOffClock(1, 2))
 							TakeTimeOff(TimeOff)
-							If Game.PlayerWithBall = 1 Then
-								Game.PotentialAssistBy = 1
-								Game.PlayerWithBall = 2
+							If GameStatus.PlayerWithBall = 1 Then
+								GameStatus.PotentialAssistBy = 1
+								GameStatus.PlayerWithBall = 2
 							Else
-								Game.PotentialAssistBy = 2
-								Game.PlayerWithBall = 1
+								GameStatus.PotentialAssistBy = 2
+								GameStatus.PlayerWithBall = 1
 							End If
-							AddPlayByPlay("PressPass")
+							WriteGameLogPhrase("PressPass")
 							CurrentPlay.PlayFlag = "RunPress"
 							CurrentPlay.PressStage = 5
 						End If
@@ -840,7 +840,7 @@ Partial Public Class CSimEngine
 				ElseIf CurrentPlay.PressStage = 5 Then
 					' Stage 5 in set 10 takes no clock and adds no play-by-play entry, because
 					' stage 1 already did both.
-					Game.BallPosition = 1
+					GameStatus.BallPosition = 1
 					CurrentPlay.PlayFlag = "DetermineAction"
 					BallUp = True
 					PressActive = False
@@ -855,7 +855,7 @@ Partial Public Class CSimEngine
 				' to set 0 at stage 1. Otherwise a new offense is chosen when the defense is above
 				' 1, or when it is 1 and OffenseSet is above 7. In every other case the previous
 				' OffenseSet stays.
-				If Game.PlayerWithBall > 1 And CurrentPlay.OffenseSet <= 7 Then
+				If GameStatus.PlayerWithBall > 1 And CurrentPlay.OffenseSet <= 7 Then
 					CurrentPlay.OffenseSet = 0
 					CurrentPlay.PlayStage = 1
 				ElseIf CurrentPlay.DefenseSet > 1 Then
@@ -869,31 +869,31 @@ Partial Public Class CSimEngine
 			' throws are set up.
 			TimeOff = CShort(GetTimeOffClock(1, 2))
 			TakeTimeOff(TimeOff)
-			Game.IsDeadball = True
+			GameStatus.IsDeadball = True
 			CheckForSubs()
 			' Defenders 0 is matched with home team fouls and 1 with away fouls. Seven or more
 			' fouls award free throws, and the FoulShotsLeft value switches from 11 to 2 at ten
 			' fouls.
-			If Game.Defenders = 0 And Game.TeamFoulsHome >= 7 Then
+			If GameStatus.Defenders = 0 And GameStatus.TeamFoulsHome >= 7 Then
 				CurrentPlay.IsShootingFoul = True
-				If Game.TeamFoulsHome < 10 Then
+				If GameStatus.TeamFoulsHome < 10 Then
 					CurrentPlay.FoulShotsLeft = 11
 				Else
 					CurrentPlay.FoulShotsLeft = 2
 				End If
 				CurrentPlay.PlayFlag = "ShootFreeThrow"
-			ElseIf Game.Defenders = 0 And Game.TeamFoulsHome < 5 Then
+			ElseIf GameStatus.Defenders = 0 And GameStatus.TeamFoulsHome < 5 Then
 				CurrentPlay.PlayFlag = "ContinuePossession"
 			End If
-			If Game.Defenders = 1 And Game.TeamFoulsAway >= 7 Then
+			If GameStatus.Defenders = 1 And GameStatus.TeamFoulsAway >= 7 Then
 				CurrentPlay.IsShootingFoul = True
-				If Game.TeamFoulsAway < 10 Then
+				If GameStatus.TeamFoulsAway < 10 Then
 					CurrentPlay.FoulShotsLeft = 11
 				Else
 					CurrentPlay.FoulShotsLeft = 2
 				End If
 				CurrentPlay.PlayFlag = "ShootFreeThrow"
-			ElseIf Game.Defenders = 1 And Game.TeamFoulsAway < 5 Then
+			ElseIf GameStatus.Defenders = 1 And GameStatus.TeamFoulsAway < 5 Then
 				CurrentPlay.PlayFlag = "ContinuePossession"
 			End If
 		End If

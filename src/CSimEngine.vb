@@ -4,19 +4,19 @@ Imports EVBEMEX.RandomNumberEngine
 Imports System.Math
 
 Partial Public Class CSimEngine
-    Private hoy As Int16
-    Private B3AAA As Int16
-    Private C3AA1 As Int16
+    Private HelpNeeded As Int16
+    Private Blocker As Int16
+    Private FastBreakDefender As Int16
     ''' <summary>
     ''' Inclusive bounds give 2 by 6 values, indices 0 to 1 and 0 to 5.
     ''' </summary>
     Private hoz(1, 5) As Int16
-    Private hpa As Int16
+    Private SavedPossession As Int16
     Private hpb As String
-    Private hpc As Boolean
+    Private PressActive As Boolean
     Private hpd As Boolean
-    Private hpe As String
-    Private hpf As Int16
+    Private LeadPassStealAttempt As String
+    Private TechShots As Int16
     Private hpg As Int16
     Private hph As Int16
     Private hpi As Int16
@@ -45,30 +45,30 @@ Partial Public Class CSimEngine
     Private hqb As Int16
     Private hqc As Int16
     Private B6AAA As Int16
-    Private C6AA1 As Int16
-    Private hqd As Int16
+    Private MediaTOClock As Int16
+    Private AdvancedClock As Int16
     ''' <summary>
     ''' Same 2 by 6 shape as hoz and hqf.
     ''' </summary>
-    Private hqe(1, 5) As ᙄ
+    Private OnCourt(1, 5) As PlayerData
 
-    Private hqf(1, 5) As n
+    Private OnCourtStats(1, 5) As StatsData
     ''' <summary>
     ''' Upper bound 1 gives two elements, indices 0 and 1.
     ''' </summary>
-    Private hqg(1) As l
+    Private GameTeams(1) As TeamData
 
     ''' <summary>
     ''' Upper bounds 1 and 15 are inclusive in Visual Basic, so this holds 2 by 16 elements, and
     ''' loops over the second index must run through 15.
     ''' </summary>
-    Private hqh(1, 15) As ᙄ
-    Private hqi(1) As ᙅ
-    Private hqj As m
+    Private GamePlayers(1, 15) As PlayerData
+    Private GameCoaches(1) As CoachData
+    Private GameReferee As RefData
 
-    Private hqk As ᙃ
-    Private hql(1, 15) As n
-    Private hqm As p
+    Private GameStatus As GameData
+    Private GamePlayerStats(1, 15) As StatsData
+    Private CurrentPlay As PlayData
 
     Public HomeID As Int16
     Public VisitorID As Int16
