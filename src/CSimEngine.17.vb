@@ -743,4 +743,59 @@ Partial Public Class CSimEngine
         End If
         CheckForDribbleSteal = IsDribbleStolen
     End Function
+
+    ''' <summary>
+    ''' For a side run by the computer, a first-string depth slot (PG to C) whose player can no
+    ''' longer play, being out of the game or on five fouls, goes to the player who now holds that
+    ''' court slot; the player who cannot play takes the newcomer's old place on the bench. A
+    ''' player already in another first-string slot is not moved.
+    ''' </summary>
+    Private Sub AutoChangeDepthChart()
+        Dim i, Count, k, m As Short
+        Dim FloorID As Short
+        Dim CannotPlay As Boolean
+        Dim Depth(15) As Short
+
+        For i = 0 To 1
+            If (i = 0 And HomeControl = 0) Or (i = 1 And VisitorControl = 0) Then
+                Depth(1) = GameTeams(i).Depth_PG1
+                Depth(2) = GameTeams(i).Depth_SG1
+                Depth(3) = GameTeams(i).Depth_SF1
+                Depth(4) = GameTeams(i).Depth_PF1
+                Depth(5) = GameTeams(i).Depth_C1
+                For k = 1 To 10
+                    Depth(k + 5) = GameTeams(i).Depth_Bench(k)
+                Next k
+
+                For Count = 1 To 5
+                    CannotPlay = False
+                    For m = 1 To GameTeams(i).NumPlayers
+                        If GamePlayers(i, m).PlayerID = Depth(Count) Then
+                            If GamePlayers(i, m).IsOutOfGame = True Or GamePlayerStats(i, m).Fouls >= 5 Then CannotPlay = True
+                        End If
+                    Next m
+                    FloorID = OnCourt(i, Count).PlayerID
+                    If CannotPlay = True And FloorID > 0 And FloorID <> Depth(Count) Then
+                        For k = 6 To 15
+                            If Depth(k) = FloorID Then
+                                Depth(k) = Depth(Count)
+                                Depth(Count) = FloorID
+                                GameLog.WriteLine(GameTeams(i).SchoolName & " moves #" & modGlobal.PlayerList.Item(FloorID).JerseyNum & " " & OnCourt(i, Count).PlayerName & " into the starting five")
+                                k = 15
+                            End If
+                        Next k
+                    End If
+                Next Count
+
+                GameTeams(i).Depth_PG1 = Depth(1)
+                GameTeams(i).Depth_SG1 = Depth(2)
+                GameTeams(i).Depth_SF1 = Depth(3)
+                GameTeams(i).Depth_PF1 = Depth(4)
+                GameTeams(i).Depth_C1 = Depth(5)
+                For k = 1 To 10
+                    GameTeams(i).Depth_Bench(k) = Depth(k + 5)
+                Next k
+            End If
+        Next i
+    End Sub
 End Class

@@ -476,4 +476,16 @@ Partial Public Class CSimEngine
         End If
     End Sub
 
+
+    ''' <summary>
+    ''' Runs when an offensive mistake kills the ball. The double-team help that CheckForDefensePick
+    ''' set in DefenseLocation2 is called off.
+    ''' </summary>
+    Private Sub DeadballHousekeeping()
+        Dim i As Short
+
+        For i = 1 To 16
+            GameStatus.DefenseLocation2(i) = 0
+        Next i
+    End Sub
 End Class

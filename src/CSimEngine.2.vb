@@ -615,6 +615,43 @@ Partial Public Class CSimEngine
         GameLog.WriteLine("It's time for the opening tip")
         Call RunPossession()
     End Sub
+
+    ''' <summary>
+    ''' Sets the play state for the opening tip: no set, scheme, decision or pass yet, stage 1,
+    ''' and no play or player called by either bench, so the first StartPossession draws fresh.
+    ''' </summary>
+    Private Sub Setup_Plays()
+        Dim i As Int16
+
+        CurrentPlay.DefenseSet = 0
+        CurrentPlay.DefensePressure = 0
+        CurrentPlay.OffensePace = 0
+        CurrentPlay.OffenseSet = 0
+        CurrentPlay.SpecificPlay = False
+        CurrentPlay.MatchedPlay = False
+        CurrentPlay.PlayStage = 1
+        CurrentPlay.PlayVersion = 0
+        CurrentPlay.PressStage = 0
+        CurrentPlay.PlayerDecision = ""
+        CurrentPlay.DesiredLocation = ""
+        CurrentPlay.PlayResult = ""
+        CurrentPlay.PassTarget = 0
+        CurrentPlay.IsShootingFoul = False
+        CurrentPlay.FoulShotsLeft = 0
+        CurrentPlay.PassesNeeded = 0
+        CurrentPlay.NewPlayStarted = True
+        CurrentPlay.PassedOffDrive = False
+        CurrentPlay.PassedOffDouble = False
+        CurrentPlay.MadeRightPass = False
+        CurrentPlay.SecondChance = False
+        CurrentPlay.PlayFlag = "JumpBall"
+
+        For i = 0 To 1
+            GameTeams(i).PlayCalled = 0
+            GameTeams(i).PlayerCalled(1) = 0
+            GameTeams(i).PlayerCalled(2) = 0
+        Next i
+    End Sub
 #End Region
 
 End Class

@@ -803,7 +803,7 @@ Partial Public Class CSimEngine
         'make sure not to race another player against a pass
         If GameStatus.PotentialAssistBy > 0 Then
             If CurrentPlay.MadeRightPass = False Then
-                GetPassOption(2)
+                GetPassOption()
             Else
                 DecisionGen = 0
             End If

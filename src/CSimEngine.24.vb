@@ -1378,7 +1378,7 @@ Partial Public Class CSimEngine
             ' Sets above 13 map to the team's own plays: set 14 reads PlayIDs(1), set 15 reads
             ' PlayIDs(2), and so on. The returned target is used as it is unless it equals the
             ' carrier.
-            PassTo = PlayList(GameTeams(GameStatus.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetTarget(CurrentPlay.PlayStage)
+            PassTo = PlayList.Item(GameTeams(GameStatus.Possession).PlayIDs(CurrentPlay.OffenseSet - 13)).GetTarget(CurrentPlay.PlayStage)
         End If
 
         ' Logging

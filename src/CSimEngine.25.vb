@@ -295,6 +295,14 @@ Partial Public Class CSimEngine
         Dim CrashOffReb As Short
     End Structure
 
+    ''' <summary>
+    ''' The team index of the game arrays: 0 is always home and 1 always visitor.
+    ''' </summary>
+    Private Enum PlayerLocation As Short
+        HomeTeam = 0
+        VisitingTeam = 1
+    End Enum
+
 #End Region
 
 #End Region
@@ -640,7 +648,7 @@ Partial Public Class CSimEngine
         'Check for shot result
         If GameStatus.BallPosition <= 5 Then
             If ShootingRoll <= ShootingRating Then
-                CheckAssist()
+                CheckAssist(1)
                 GetShotResult = "3 Points"
                 GameStatus.BasketScored = True
                 GameStatus.IsInbounds = False
@@ -651,7 +659,7 @@ Partial Public Class CSimEngine
             End If
         Else
             If ShootingRoll <= ShootingRating Then
-                CheckAssist()
+                CheckAssist(2)
                 GetShotResult = "2 Points"
                 GameStatus.BasketScored = True
                 GameStatus.IsInbounds = False

@@ -617,4 +617,28 @@ Partial Public Class CSimEngine
         End If
     End Sub
 
+
+    ''' <summary>
+    ''' Names the kind of shot the handler takes when the shot is forced on him rather than chosen
+    ''' by GetPlayerDecision, and writes it to the log as GetPlayerDecision does. Source 1 is the
+    ''' shot at the end of a drive: with no defender on his spot he is open; near the basket (spot
+    ''' 12 and up) a gap of 4 in height or 30 in weight over his man counts; a weak man (Defender
+    ''' 45 or less) gives a shot over the defender; anything else is a normal shot.
+    ''' </summary>
+    Private Sub ChooseShotType(ByVal Source As Short)
+        Dim Defender As Short
+
+        Defender = OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy
+        If Source = 1 And GameStatus.DefenseLocation(GameStatus.BallPosition) = 0 And GameStatus.DefenseLocation2(GameStatus.BallPosition) = 0 Then
+            WriteGameLogPhrase("ShotOpen")
+        ElseIf Defender > 0 And GameStatus.BallPosition >= 12 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Height - OnCourt(GameStatus.Defenders, Defender).Height >= 4 Then
+            WriteGameLogPhrase("ShotHt")
+        ElseIf Defender > 0 And GameStatus.BallPosition >= 12 And OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Weight - OnCourt(GameStatus.Defenders, Defender).Weight >= 30 Then
+            WriteGameLogPhrase("ShotWt")
+        ElseIf Defender > 0 And OnCourt(GameStatus.Defenders, Defender).Rating_Defender <= 45 Then
+            WriteGameLogPhrase("ShotDef")
+        Else
+            WriteGameLogPhrase("ShotNormal")
+        End If
+    End Sub
 End Class
