@@ -76,7 +76,7 @@ Module modGlobal
     ''' <summary>
     ''' 143 slots, indexes 0–142, each Nothing until a list is assigned to it.
     ''' </summary>
-    Public ScheduleList(142) As clsScheduleList
+    Public ScheduleList As New clsScheduleDays
     Public CurrentStatsList As New clsStatsList
     Public Tourn1StatsList As New clsStatsList
     Public Tourn2StatsList As New clsStatsList
@@ -1399,5 +1399,13 @@ Module modGlobal
             Return 1
         End If
 
+    End Function
+
+    ''' <summary>
+    ''' The DAO objects are no COM objects here (stubs/DAO.vb): Close frees them, so there is
+    ''' nothing left to release.
+    ''' </summary>
+    Public Function ReleaseComObject(ByVal o As Object) As Integer
+        Return 0
     End Function
 End Module
