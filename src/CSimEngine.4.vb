@@ -374,6 +374,7 @@ Partial Public Class CSimEngine
 
         GameStatus.IsNewPossession = True
         GameStatus.TimeOffClock = 0
+        SetShotClock()
 
         ' After a made basket the new offense must inbound, otherwise IsInbounds is left as it
         ' was. BasketScored is kept for InboundBall and BringBallUp.
