@@ -22,7 +22,7 @@ Partial Module modCreatePlayers
 
         Dim NewStar As Short
 
-        Hsr = New clsPlayer
+        CurrentPlayer = New clsPlayer
 
         ' Each cutoff is a running total compared with a roll from 1 to 100. At prestige 90, a
         ' roll of 1-3 gives 4.5 or 5 star, 4-13 gives 4 or 3.5, 14-29 gives 3 or 2.5, 30-52 gives
@@ -286,9 +286,9 @@ Partial Module modCreatePlayers
             ExpNum = 17 + NewElite
         End If
 
-        With Hsr
+        With CurrentPlayer
             ' The ID is one past the current count, so it equals the list position this player
-            ' gets from the Add below. Later lookups through PlayerList.Item(Hsr.PlayerID) depend
+            ' gets from the Add below. Later lookups through PlayerList.Item(CurrentPlayer.PlayerID) depend
             ' on that.
             .PlayerID = PlayerList.Count + 1
 
@@ -589,51 +589,51 @@ Partial Module modCreatePlayers
 
         End With
 
-        GenerateBasicShooter()
+        ApplyAttributesToRandomPlayers()
 
         If iPos = 1 Then '... Assign attributes - Position 1 (PG)
-            GeneratePG()
+            GenerateSkills()
         ElseIf iPos = 2 Then  '... Assign attributes - Position 2 (SG)
-            GenerateSG()
+            RollPlayerProfile()
         ElseIf iPos = 3 Then  '... Assign attributes - Position 3 (SF)
-            GenerateSF()
+            hsu()
         ElseIf iPos = 4 Then  '... Assign attributes - Position 4 (PF)
-            GeneratePF()
+            PopulateStandardAttributes()
         Else   '... Assign attributes - Position 5 (C)
             ' Any position other than 1 to 4 gets center skills.
-            GenerateC()
+            hsw()
         End If
 
         GenerateDefense()
 
         ' Runs one improvement per year past the first, so class year 3 runs two.
-        If Hsr.Experience > 1 Then
-            For num = 2 To Hsr.Experience
+        If CurrentPlayer.Experience > 1 Then
+            For num = 2 To CurrentPlayer.Experience
                 ImproveShooter()
             Next num
         End If
 
         ' Takes the next number before TotalPIDs is raised below, so UniquePID equals the new
         ' TotalPIDs.
-        Hsr.UniquePID = League.TotalPIDs + 1
+        CurrentPlayer.UniquePID = League.TotalPIDs + 1
 
         '... Update the player database
-        PlayerList.Add(Hsr)
+        PlayerList.Add(CurrentPlayer)
         League.TotalPIDs = League.TotalPIDs + 1
 
         '... Update the team's player list
         TeamList.Item(iTeam).NumPlayers = TeamList.Item(iTeam).NumPlayers + 1
         ' NumPlayers is raised first, so the new player goes into the next free slot, the one the
         ' count now names.
-        TeamList.Item(iTeam).SetCurrentPlayers(Hsr.PlayerID, TeamList.Item(iTeam).NumPlayers)
-        PlayerList.Item(Hsr.PlayerID).JerseyNum = MakeJerseyNumber(iTeam, iPos)
+        TeamList.Item(iTeam).SetCurrentPlayers(CurrentPlayer.PlayerID, TeamList.Item(iTeam).NumPlayers)
+        PlayerList.Item(CurrentPlayer.PlayerID).JerseyNum = MakeJerseyNumber(iTeam, iPos)
 
         '... CREDITS
 
 
 
         '' CREDITS SCRIPT START
-        With PlayerList.Item(Hsr.PlayerID)
+        With PlayerList.Item(CurrentPlayer.PlayerID)
             ' Each stat adds nothing below 10 and 0.053 per point from 10 to 29. From 30 up it
             ' adds its own rate on top of a base that puts 30 at about 1.0. The stats use index 1,
             ' and this first block sets Credits.
@@ -746,7 +746,7 @@ Partial Module modCreatePlayers
 
         ''CREDITS SCRIPT END
 
-        Hsr = Nothing
+        CurrentPlayer = Nothing
 
     End Sub
 

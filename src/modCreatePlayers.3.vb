@@ -1,19 +1,19 @@
 Partial Module modCreatePlayers
 
-    Dim mPlayer As clsPlayer
+    Dim CurrentPlayer As clsPlayer
     ''' <summary>
-    ''' mPrestige has to be one of the exact strings tested below, such as "4.5star" or "sub0star".
+    ''' PlayerStar has to be one of the exact strings tested below, such as "4.5star" or "sub0star".
     ''' </summary>
-    Dim mPrestige As String, mSeasonValue As Integer, mPerGameValue As Double
+    Dim PlayerStar As String, mSeasonValue As Integer, mPerGameValue As Double
     ''' <summary>
-    ''' Fills mPlayer's hidden ratings from mPrestige and Position and sets mSeasonValue and
-    ''' mPerGameValue; mPlayer and mPrestige must be set before the call.
+    ''' Fills CurrentPlayer's hidden ratings from PlayerStar and Position and sets mSeasonValue and
+    ''' mPerGameValue; CurrentPlayer and PlayerStar must be set before the call.
     ''' </summary>
     Private Sub ApplyAttributesToRandomPlayers()
 
         Dim defenseBase, index, positionAdjust, roll, roll2, roll3 As Short
 
-        With mPlayer
+        With CurrentPlayer
             .Declaring = False
 
             'randomly assign consistency rating
@@ -98,21 +98,21 @@ Partial Module modCreatePlayers
             End If
 
             'randomly assign playing time and popularity rating based on prestige rating
-            If mPrestige = "4star" Or mPrestige = "4.5star" Or mPrestige = "5star" Then
+            If PlayerStar = "4star" Or PlayerStar = "4.5star" Or PlayerStar = "5star" Then
                 'randomly assign playing time rating
                 .PlayingTime = Int(Rnd() * 20 + 71)
 
                 'popularity
                 .Popularity = Int(Rnd() * 25 + 70)
 
-            ElseIf mPrestige = "3star" Or mPrestige = "3.5star" Then
+            ElseIf PlayerStar = "3star" Or PlayerStar = "3.5star" Then
                 'randomly assign playing time rating
                 .PlayingTime = Int(Rnd() * 30 + 41)
 
                 'popularity
                 .Popularity = Int(Rnd() * 20 + 61)
 
-            ElseIf mPrestige = "2star" Or mPrestige = "2.5star" Then
+            ElseIf PlayerStar = "2star" Or PlayerStar = "2.5star" Then
                 'randomly assign playing time rating
                 .PlayingTime = Int(Rnd() * 20 + 21)
 
@@ -131,7 +131,7 @@ Partial Module modCreatePlayers
             roll = Int(Rnd() * 10) + 1
 
             'randomly assign defense rating
-            If mPrestige = "5star" Or mPrestige = "4.5star" Or mPrestige = "4star" Or mPrestige = "3.5star" Or mPrestige = "3star" Then
+            If PlayerStar = "5star" Or PlayerStar = "4.5star" Or PlayerStar = "4star" Or PlayerStar = "3.5star" Or PlayerStar = "3star" Then
                 ' Thresholds are tested from the top, so each band means at least this value and
                 ' below the band above it.
                 If .WorkEthic >= 80 Then
@@ -159,7 +159,7 @@ Partial Module modCreatePlayers
                 Else
                     defenseBase = 45
                 End If
-            ElseIf mPrestige = "2.5star" Or mPrestige = "2star" Then
+            ElseIf PlayerStar = "2.5star" Or PlayerStar = "2star" Then
                 If .WorkEthic >= 80 Then
                     If roll <= 4 Then
                         defenseBase = 75
@@ -186,7 +186,7 @@ Partial Module modCreatePlayers
                     defenseBase = 40
                 End If
 
-            ElseIf mPrestige = "1.5star" Or mPrestige = "1star" Then
+            ElseIf PlayerStar = "1.5star" Or PlayerStar = "1star" Then
                 If .WorkEthic >= 80 Then
                     If roll <= 4 Then
                         defenseBase = 65
@@ -213,7 +213,7 @@ Partial Module modCreatePlayers
                     defenseBase = 30
                 End If
 
-            ElseIf mPrestige = "0star" Then
+            ElseIf PlayerStar = "0star" Then
                 If .WorkEthic >= 80 Then
                     If roll <= 2 Then
                         defenseBase = 40
@@ -297,7 +297,7 @@ Partial Module modCreatePlayers
             roll2 = Int(Rnd() * 100) + 1
             If roll2 >= 90 Then
                 ' A prestige with no Case here sets no scoring and leaves the season value at 0.
-                Select Case mPrestige
+                Select Case PlayerStar
                     Case "5star"
                         .SetScoring(Int(Rnd() * 20 + 80 - positionAdjust), 2)
                         roll3 = Int(Rnd() * 100) + 1
@@ -351,7 +351,7 @@ Partial Module modCreatePlayers
                 End Select
 
             ElseIf roll2 > 5 Then
-                Select Case mPrestige
+                Select Case PlayerStar
                     Case "5star"
                         .SetScoring(Int(Rnd() * 20 + 75 - positionAdjust), 2)
                         roll3 = Int(Rnd() * 100) + 1
@@ -403,7 +403,7 @@ Partial Module modCreatePlayers
 
                 End Select
             Else
-                Select Case mPrestige
+                Select Case PlayerStar
                     Case "5star"
                         .SetScoring(Int(Rnd() * 20 + 65 - positionAdjust), 2)
                         roll3 = Int(Rnd() * 100) + 1

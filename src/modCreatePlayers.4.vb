@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Module modCreatePlayers
-    Dim CurrentPlayer As clsPlayer
-    Dim StarLevel As String
-    Dim StatTotal As Double
     Private Sub GenerateSkills()
         Dim idx As Short
         Dim roll As Short
@@ -216,30 +213,30 @@ Partial Module modCreatePlayers
                 ' 100. shares(6) is at least 57, so the division never hits zero.
                 shares(idx) = Int (shares(idx) / shares(6) * 100)
             Next
-            ' Rating = 30 + 70 * (share% * StatTotal / divisor). Example: share 10 and StatTotal
-            ' 45 give 0.1 * 45 / 4.5 = 1, so the rating is 100. A zero share or zero StatTotal
+            ' Rating = 30 + 70 * (share% * mPerGameValue / divisor). Example: share 10 and mPerGameValue
+            ' 45 give 0.1 * 45 / 4.5 = 1, so the rating is 100. A zero share or zero mPerGameValue
             ' leaves the base of 30.
-            .SetOReb(Int ((shares(1) / 100 * StatTotal / 4.5) * 70 + 30), 2)
-            .SetDReb(Int ((shares(2) / 100 * StatTotal / 11) * 70 + 30), 2)
-            .SetBlock(Int ((shares(3) / 100 * StatTotal / 3.5) * 70 + 30), 2)
-            .SetSteal(Int ((shares(4) / 100 * StatTotal / 2.5) * 70 + 30), 2)
-            .SetPassing(Int ((shares(5) / 100 * StatTotal / 11) * 70 + 30), 2)
+            .SetOReb(Int ((shares(1) / 100 * mPerGameValue / 4.5) * 70 + 30), 2)
+            .SetDReb(Int ((shares(2) / 100 * mPerGameValue / 11) * 70 + 30), 2)
+            .SetBlock(Int ((shares(3) / 100 * mPerGameValue / 3.5) * 70 + 30), 2)
+            .SetSteal(Int ((shares(4) / 100 * mPerGameValue / 2.5) * 70 + 30), 2)
+            .SetPassing(Int ((shares(5) / 100 * mPerGameValue / 11) * 70 + 30), 2)
             ' A rating of exactly 30 means the share term was under 1/70. The lower tiers replace
             ' that base with something lower: sub0star 10-19, 0star 15-29, 1star 25-34. Any other
             ' tier keeps 30.
-            If StarLevel = "sub0star" Then
+            If PlayerStar = "sub0star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int (10 * Rnd) + 10, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int (10 * Rnd) + 10, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int (10 * Rnd) + 10, 2)
                 If .GetSteal(2) = 30 Then .SetSteal(Int (10 * Rnd) + 10, 2)
                 If .GetPassing(2) = 30 Then .SetPassing(Int (10 * Rnd) + 10, 2)
-            ElseIf StarLevel = "0star" Then
+            ElseIf PlayerStar = "0star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int (15 * Rnd) + 15, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int (15 * Rnd) + 15, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int (15 * Rnd) + 15, 2)
                 If .GetSteal(2) = 30 Then .SetSteal(Int (15 * Rnd) + 15, 2)
                 If .GetPassing(2) = 30 Then .SetPassing(Int (15 * Rnd) + 15, 2)
-            ElseIf StarLevel = "1star" Then
+            ElseIf PlayerStar = "1star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int (10 * Rnd) + 25, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int (10 * Rnd) + 25, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int (10 * Rnd) + 25, 2)

@@ -1,9 +1,8 @@
 Partial Module modCreatePlayers
     ''' <summary>
-    ''' StatScale multiplies every share in the rebound, block, steal and passing formulas, so
+    ''' mPerGameValue multiplies every share in the rebound, block, steal and passing formulas, so
     ''' larger values raise all five ratings together.
     ''' </summary>
-    Private StatScale As Double
 
     Private Sub RollPlayerProfile()
 
@@ -233,32 +232,32 @@ Partial Module modCreatePlayers
             ' Each share is truncated to a whole percent, so the five shares can total slightly
             ' under 100.
             For I = 1 To 5 : Z(I) = Int(Z(I) / Z(6) * 100) : Next I
-            ' Each rating is 30 plus up to 70, scaled by share times StatScale over a per-stat
-            ' divisor. OReb reaches 100 when Z(1) times StatScale divided by 100 equals 4.5.
-            .SetOReb(Int(Z(1) / 100 * StatScale / 4.5 * 70 + 30), 2)
-            .SetDReb(Int(Z(2) / 100 * StatScale / 11 * 70 + 30), 2)
-            .SetBlock(Int(Z(3) / 100 * StatScale / 3.5 * 70 + 30), 2)
-            .SetSteal(Int(Z(4) / 100 * StatScale / 2.5 * 70 + 30), 2)
-            .SetPassing(Int(Z(5) / 100 * StatScale / 11 * 70 + 30), 2)
+            ' Each rating is 30 plus up to 70, scaled by share times mPerGameValue over a per-stat
+            ' divisor. OReb reaches 100 when Z(1) times mPerGameValue divided by 100 equals 4.5.
+            .SetOReb(Int(Z(1) / 100 * mPerGameValue / 4.5 * 70 + 30), 2)
+            .SetDReb(Int(Z(2) / 100 * mPerGameValue / 11 * 70 + 30), 2)
+            .SetBlock(Int(Z(3) / 100 * mPerGameValue / 3.5 * 70 + 30), 2)
+            .SetSteal(Int(Z(4) / 100 * mPerGameValue / 2.5 * 70 + 30), 2)
+            .SetPassing(Int(Z(5) / 100 * mPerGameValue / 11 * 70 + 30), 2)
 
             'adjusts star players boxscore stat averages downwards
-            If StarLevel = "sub0star" Then
+            If PlayerStar = "sub0star" Then
                 ' A rating of exactly 30 means the scaled term came out below one point. Only
                 ' those floor ratings are rerolled: 10 to 19 here, 15 to 29 for 0star, and 25 to
-                ' 34 for 1star, so a 1star player can end above 30. Any other StarLevel keeps the
+                ' 34 for 1star, so a 1star player can end above 30. Any other PlayerStar keeps the
                 ' 30.
                 If .GetOReb(2) = 30 Then .SetOReb(Int(10 * Rnd()) + 10, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int(10 * Rnd()) + 10, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int(10 * Rnd()) + 10, 2)
                 If .GetSteal(2) = 30 Then .SetSteal(Int(10 * Rnd()) + 10, 2)
                 If .GetPassing(2) = 30 Then .SetPassing(Int(10 * Rnd()) + 10, 2)
-            ElseIf StarLevel = "0star" Then
+            ElseIf PlayerStar = "0star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int(15 * Rnd()) + 15, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int(15 * Rnd()) + 15, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int(15 * Rnd()) + 15, 2)
                 If .GetSteal(2) = 30 Then .SetSteal(Int(15 * Rnd()) + 15, 2)
                 If .GetPassing(2) = 30 Then .SetPassing(Int(15 * Rnd()) + 15, 2)
-            ElseIf StarLevel = "1star" Then
+            ElseIf PlayerStar = "1star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int(10 * Rnd()) + 25, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int(10 * Rnd()) + 25, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int(10 * Rnd()) + 25, 2)

@@ -9,7 +9,7 @@ Partial Module modCreatePlayers
 		Dim j As Short
 		Dim gg(6) As Short
 		
-		With hsr
+		With CurrentPlayer
 			
 			'PREFERRED TENDENCIES [dunk, drive, post, perim, jumper]
 			
@@ -242,29 +242,29 @@ Partial Module modCreatePlayers
 				gg(z) = Int((gg(z) / gg(6)) * 100)
 			Next 
 			
-			' A skill is 30 plus share times hss over a divisor, times 70. E.g. share 20, hss 10:
+			' A skill is 30 plus share times mPerGameValue over a divisor, times 70. E.g. share 20, mPerGameValue 10:
 			' 0.2 * 10 / 4.5 * 70 + 30 = 61.
-			.SetOReb(Int(gg(1) / 100 * hss / 4.5 * 70 + 30), 2)
-			.SetDReb(Int(gg(2) / 100 * hss / 11 * 70 + 30), 2)
-			.SetBlock(Int(gg(3) / 100 * hss / 3.5 * 70 + 30), 2)
-			.SetSteal(Int(gg(4) / 100 * hss / 2.5 * 70 + 30), 2)
-			.SetPassing(Int(gg(5) / 100 * hss / 11 * 70 + 30), 2)
+			.SetOReb(Int(gg(1) / 100 * mPerGameValue / 4.5 * 70 + 30), 2)
+			.SetDReb(Int(gg(2) / 100 * mPerGameValue / 11 * 70 + 30), 2)
+			.SetBlock(Int(gg(3) / 100 * mPerGameValue / 3.5 * 70 + 30), 2)
+			.SetSteal(Int(gg(4) / 100 * mPerGameValue / 2.5 * 70 + 30), 2)
+			.SetPassing(Int(gg(5) / 100 * mPerGameValue / 11 * 70 + 30), 2)
 			
 			' A value of exactly 30 means the added term truncated to zero. Only these three star
 			' levels re-roll it, each within its own band; any other level keeps 30.
-			If BAAAA = "sub0star" Then
+			If PlayerStar = "sub0star" Then
 				If .GetOReb(2) = 30 Then .SetOReb(Int(10 * Rnd()) + 10, 2)
 				If .GetDReb(2) = 30 Then .SetDReb(Int(10 * Rnd()) + 10, 2)
 				If .GetBlock(2) = 30 Then .SetBlock(Int(10 * Rnd()) + 10, 2)
 				If .GetSteal(2) = 30 Then .SetSteal(Int(10 * Rnd()) + 10, 2)
 				If .GetPassing(2) = 30 Then .SetPassing(Int(10 * Rnd()) + 10, 2)
-			ElseIf BAAAA = "0star" Then 
+			ElseIf PlayerStar = "0star" Then 
 				If .GetOReb(2) = 30 Then .SetOReb(Int(15 * Rnd()) + 15, 2)
 				If .GetDReb(2) = 30 Then .SetDReb(Int(15 * Rnd()) + 15, 2)
 				If .GetBlock(2) = 30 Then .SetBlock(Int(15 * Rnd()) + 15, 2)
 				If .GetSteal(2) = 30 Then .SetSteal(Int(15 * Rnd()) + 15, 2)
 				If .GetPassing(2) = 30 Then .SetPassing(Int(15 * Rnd()) + 15, 2)
-			ElseIf BAAAA = "1star" Then 
+			ElseIf PlayerStar = "1star" Then 
 				If .GetOReb(2) = 30 Then .SetOReb(Int(10 * Rnd()) + 25, 2)
 				If .GetDReb(2) = 30 Then .SetDReb(Int(10 * Rnd()) + 25, 2)
 				If .GetBlock(2) = 30 Then .SetBlock(Int(10 * Rnd()) + 25, 2)

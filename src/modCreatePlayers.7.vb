@@ -3,12 +3,9 @@ Option Explicit On
 Partial Module modCreatePlayers
 	
 	
-	Private newPlayer As clsPlayer
-	Private starTier As String
-	Private statFactor As Double
 	
 	''' <summary>
-	''' Fills the player held in newPlayer and reads statFactor and starTier, so all three must be
+	''' Fills the player held in CurrentPlayer and reads mPerGameValue and PlayerStar, so all three must be
 	''' set before this is called. Each roll is 1 to 100 and picks a band by cumulative percentage.
 	''' </summary>
 	Private Sub PopulateStandardAttributes()
@@ -17,7 +14,7 @@ Partial Module modCreatePlayers
 		Dim roll, prefTotal As Short
 		Dim statShare(6) As Short
 		Dim player As clsPlayer
-		player = newPlayer
+		player = CurrentPlayer
 		prefTotal = 0
 		roll = Int(Rnd() * 100) + 1
 		' Players 74 or shorter never get a dunk preference, which later also fixes their dunk
@@ -253,17 +250,17 @@ Partial Module modCreatePlayers
 		For idx = 1 To 5
 			statShare(idx) = Int(statShare(idx) / statShare(6) * 100)
 		Next idx
-		' Rating = share% / 100 * statFactor / divisor * 70 + 30. For example, a 20% share with
-		' statFactor 9 gives 0.2*9/4.5*70+30 = 58. A zero share gives exactly the floor of 30.
-		player.SetOReb(Int(statShare(1) / 100 * statFactor / 4.5 * 70 + 30), 2)
-		player.SetDReb(Int(statShare(2) / 100 * statFactor / 11 * 70 + 30), 2)
-		player.SetBlock(Int(statShare(3) / 100 * statFactor / 3.5 * 70 + 30), 2)
-		player.SetSteal(Int(statShare(4) / 100 * statFactor / 2.5 * 70 + 30), 2)
-		player.SetPassing(Int(statShare(5) / 100 * statFactor / 11 * 70 + 30), 2)
+		' Rating = share% / 100 * mPerGameValue / divisor * 70 + 30. For example, a 20% share with
+		' mPerGameValue 9 gives 0.2*9/4.5*70+30 = 58. A zero share gives exactly the floor of 30.
+		player.SetOReb(Int(statShare(1) / 100 * mPerGameValue / 4.5 * 70 + 30), 2)
+		player.SetDReb(Int(statShare(2) / 100 * mPerGameValue / 11 * 70 + 30), 2)
+		player.SetBlock(Int(statShare(3) / 100 * mPerGameValue / 3.5 * 70 + 30), 2)
+		player.SetSteal(Int(statShare(4) / 100 * mPerGameValue / 2.5 * 70 + 30), 2)
+		player.SetPassing(Int(statShare(5) / 100 * mPerGameValue / 11 * 70 + 30), 2)
 		' A rating of exactly 30 marks the floor. The lower tiers replace it with a random value:
 		' sub0star gets 10 to 19, 0star 15 to 29, and 1star 25 to 34, which can land above 30.
 		' Other tiers keep 30.
-		If starTier = "sub0star" Then
+		If PlayerStar = "sub0star" Then
 			If player.GetOReb(2) = 30 Then
 				player.SetOReb(Int(10 * Rnd()) + 10, 2)
 			End If
@@ -279,7 +276,7 @@ Partial Module modCreatePlayers
 			If player.GetPassing(2) = 30 Then
 				player.SetPassing(Int(10 * Rnd()) + 10, 2)
 			End If
-		ElseIf starTier = "0star" Then 
+		ElseIf PlayerStar = "0star" Then 
 			If player.GetOReb(2) = 30 Then
 				player.SetOReb(Int(15 * Rnd()) + 15, 2)
 			End If
@@ -295,7 +292,7 @@ Partial Module modCreatePlayers
 			If player.GetPassing(2) = 30 Then
 				player.SetPassing(Int(15 * Rnd()) + 15, 2)
 			End If
-		ElseIf starTier = "1star" Then 
+		ElseIf PlayerStar = "1star" Then 
 			If player.GetOReb(2) = 30 Then
 				player.SetOReb(Int(10 * Rnd()) + 25, 2)
 			End If
@@ -361,7 +358,7 @@ Partial Module modCreatePlayers
 		Else
 			player.SetAthletic(Int(Rnd() * 26) + 40, 2)
 		End If
-		' Clears only this local reference, and newPlayer still holds the player.
+		' Clears only this local reference, and CurrentPlayer still holds the player.
 		player = Nothing
 	End Sub
 	

@@ -1,8 +1,8 @@
 Partial Module modCreatePlayers
 
     ''' <summary>
-    ''' Fills in the shot preferences and ratings of hsr, which must already be set with its Height.
-    ''' hss scales the rebounding, block, steal and passing ratings, and BAAAA picks their floors.
+    ''' Fills in the shot preferences and ratings of CurrentPlayer, which must already be set with its Height.
+    ''' mPerGameValue scales the rebounding, block, steal and passing ratings, and PlayerStar picks their floors.
     ''' </summary>
     Private Sub hsw()
         'Offense
@@ -12,7 +12,7 @@ Partial Module modCreatePlayers
         'Types of shots: Prefers to drive vs shoot
         'Total = total points to take for normalization to 100
         Total = 0
-        With hsr
+        With CurrentPlayer
             ' Rnd is in [0, 1), so Chance is 1 to 100 and each Case bound reads as a cumulative
             ' percent. Here 5% roll no dunking, the next 5% roll 1-4, and so on.
             Chance = Int(Rnd * 100) + 1
@@ -235,30 +235,30 @@ Partial Module modCreatePlayers
             For i = 1 To 5 'convert to ~100 basis
                 Rebounds(i) = Int(Rebounds(i) / Rebounds(6) * 100)
             Next
-            ' Each rating is share/100 * hss / divisor * 70 + 30. With hss 4.5 and an offensive
-            ' share of 20 this gives 0.2 * 1 * 70 + 30 = 44. For any hss of 0 or more the result
+            ' Each rating is share/100 * mPerGameValue / divisor * 70 + 30. With mPerGameValue 4.5 and an offensive
+            ' share of 20 this gives 0.2 * 1 * 70 + 30 = 44. For any mPerGameValue of 0 or more the result
             ' is never below 30.
-            .SetOReb(Int(Rebounds(1) / 100 * hss / 4.5 * 70 + 30), 2)
-            .SetDReb(Int(Rebounds(2) / 100 * hss / 11 * 70 + 30), 2)
-            .SetBlock(Int(Rebounds(3) / 100 * hss / 3.5 * 70 + 30), 2)
-            .SetSteal(Int(Rebounds(4) / 100 * hss / 2.5 * 70 + 30), 2)
-            .SetPassing(Int(Rebounds(5) / 100 * hss / 11 * 70 + 30), 2)
+            .SetOReb(Int(Rebounds(1) / 100 * mPerGameValue / 4.5 * 70 + 30), 2)
+            .SetDReb(Int(Rebounds(2) / 100 * mPerGameValue / 11 * 70 + 30), 2)
+            .SetBlock(Int(Rebounds(3) / 100 * mPerGameValue / 3.5 * 70 + 30), 2)
+            .SetSteal(Int(Rebounds(4) / 100 * mPerGameValue / 2.5 * 70 + 30), 2)
+            .SetPassing(Int(Rebounds(5) / 100 * mPerGameValue / 11 * 70 + 30), 2)
             ' Only a rating that landed on exactly 30 is re-rolled to the tier's floor. In
-            ' "sub0star" that is 10-19, in "0star" 15-29 and in "1star" 25-34. Any other BAAAA
+            ' "sub0star" that is 10-19, in "0star" 15-29 and in "1star" 25-34. Any other PlayerStar
             ' value keeps the 30.
-            If BAAAA = "sub0star" Then
+            If PlayerStar = "sub0star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int(10 * Rnd) + 10, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int(10 * Rnd) + 10, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int(10 * Rnd) + 10, 2)
                 If .GetSteal(2) = 30 Then .SetSteal(Int(10 * Rnd) + 10, 2)
                 If .GetPassing(2) = 30 Then .SetPassing(Int(10 * Rnd) + 10, 2)
-            ElseIf BAAAA = "0star" Then
+            ElseIf PlayerStar = "0star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int(15 * Rnd) + 15, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int(15 * Rnd) + 15, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int(15 * Rnd) + 15, 2)
                 If .GetSteal(2) = 30 Then .SetSteal(Int(15 * Rnd) + 15, 2)
                 If .GetPassing(2) = 30 Then .SetPassing(Int(15 * Rnd) + 15, 2)
-            ElseIf BAAAA = "1star" Then
+            ElseIf PlayerStar = "1star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(Int(10 * Rnd) + 25, 2)
                 If .GetDReb(2) = 30 Then .SetDReb(Int(10 * Rnd) + 25, 2)
                 If .GetBlock(2) = 30 Then .SetBlock(Int(10 * Rnd) + 25, 2)
