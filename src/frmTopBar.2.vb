@@ -9,7 +9,7 @@ Partial Public Class frmTopBar
 
     Friend WithEvents butWidgets As System.Windows.Forms.Button
 
-    Private Sub butTimeoutTeam0Short_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam0Short_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but30Timeout0.Click
         ' The beep plays before the mode check, so it sounds even when PlayType is neither "2D"
         ' nor "GC".
         modAudio.PlayNonLoopSound(True, "\audio" & "\interface" & "\beep.wav")
@@ -28,7 +28,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butTimeoutTeam1Short_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam1Short_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but30Timeout1.Click
         modAudio.PlayNonLoopSound(True, "\audio" & "\interface" & "\beep.wav")
         If PlayType = "2D" Then
             PlayGame.TimeOutFlag = True   ' raise timeout flag
@@ -43,7 +43,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butTimeoutTeam0_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butFullTimeout0.Click
         modAudio.PlayNonLoopSound(True, "\audio" & "\interface" & "\beep.wav")
         If PlayType = "2D" Then
             PlayGame.TimeOutFlag = True   ' raise timeout flag
@@ -58,7 +58,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butTimeoutTeam1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butFullTimeout1.Click
         modAudio.PlayNonLoopSound(True, "\audio" & "\interface" & "\beep.wav")
         If PlayType = "2D" Then
             PlayGame.TimeOutFlag = True   ' raise timeout flag
@@ -73,7 +73,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butTimeoutTeam0ForceWork_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam0ForceWork_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butWorkRef0.Click
         If PlayType = "2D" Then
             ' The team index is 0 or 1, as in the timeout handlers.
             Call PlayGame.WorkRef(0)
@@ -84,7 +84,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butTimeoutTeam1ForceWork_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam1ForceWork_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butWorkRef1.Click
         If PlayType = "2D" Then
             Call PlayGame.WorkRef(1)
         ElseIf PlayType = "GC" Then
@@ -94,7 +94,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butTimeoutTeam0YellRef_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam0YellRef_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butYellRef0.Click
         modAudio.PlayNonLoopSound(True, "\audio" & "\interface" & "\beep.wav")
         If PlayType = "2D" Then
             Call PlayGame.YellRef(0)
@@ -105,7 +105,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butTimeoutTeam1YellRef_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butTimeoutTeam1YellRef_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butYellRef1.Click
         modAudio.PlayNonLoopSound(True, "\audio" & "\interface" & "\beep.wav")
         If PlayType = "2D" Then
             Call PlayGame.YellRef(1)
@@ -116,7 +116,7 @@ Partial Public Class frmTopBar
         End If
     End Sub
 
-    Private Sub butWidgets_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butWidgets_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butWidgets.Click
         modAudio.PlayNonLoopSound(True, "\audio" & "\interface" & "\beep.wav")
 
         ' The button text holds the current widget state, and any text other than exactly "Widgets
