@@ -21,7 +21,6 @@ Public Class frmCreate2
     ''' Copies the first page's name, options and paths into League. The season starts on day 1.
     ''' </summary>
     Private Sub SetupLeague()
-        Dim i As Short
 
         With frmCreate
             League.SetLeagueName(.txtAssnName.Text)
@@ -59,9 +58,6 @@ Public Class frmCreate2
         League.SetCoachPhotoPath(My.Application.Info.DirectoryPath & "\graphics\coaches\")
         League.SetJerseyPath(My.Application.Info.DirectoryPath & "\graphics\jerseys\")
         League.SetFTPSite("none")
-        For i = 1 To 4
-            ChooseRegion(i)
-        Next i
 
     End Sub
 

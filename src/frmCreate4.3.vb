@@ -104,25 +104,25 @@ Partial Public Class frmCreate4
         PSDoevents()
 
         frmPopup.labMessage.Text = "Creating Coaches"
-        CreateCoach()
+        CreateNewCoaches()
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
         PSDoevents()
 
         frmPopup.labMessage.Text = "Creating Players"
-        CreatePlayer()
+        LoadPlayers()
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
         PSDoevents()
 
         frmPopup.labMessage.Text = "Creating Recruits"
-        CreateRecruit()
+        CreateRecruitList()
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
         PSDoevents()
 
         frmPopup.labMessage.Text = "Initializing Teams"
-        InitializeTeams()
+        CreateTSO()
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
 

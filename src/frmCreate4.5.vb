@@ -112,7 +112,7 @@ Partial Class frmCreate4
 		If frmCreate.chkImportedRosters.CheckState = System.Windows.Forms.CheckState.Checked Then
 			'' Hey look, if you point to a database of a different version than your own, you WILL crash
 			'' when it attempts to write something that version doesn't have.
-			db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\" & frmCreate.txtRosterSource.Text)
+			db = DAODBEngine_definst.OpenDatabase(frmCreate.txtRosterSource.Text)
 			' Ordering by PlayerID fixes the order in which each team's roster slots are filled.
 			rs = db.OpenRecordset("SELECT * FROM Players ORDER BY PlayerID")
 			' Only a roster with records skips generation; an empty roster falls through to
