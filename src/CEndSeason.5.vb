@@ -251,7 +251,7 @@ Partial Public Class CEndSeason
                             ' j held the GPA change. It can be reused as the coach slot (1 to 4)
                             ' only because .GPA has already been updated.
                             For j = 1 To 4
-                                If CoachList.Item(TeamList.Item(k).GetCoachID(j)).IsHuman() Then
+                                If CoachList.Item(TeamList.Item(k).GetCoachID(j)).IsHuman Then
 
                                     ' Each human coach's mailbox is a .coa file named from the
                                     ' coach's first and last name.
@@ -322,68 +322,68 @@ Partial Public Class CEndSeason
                 lTemp = CurrentStatsList.Item(k).FGM
                 ' Record lists are keyed by the team or conference ID converted to a string.
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("FGM") Then
-                    ReplaceRecord("FGM", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("FGM", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("FGM") Then
-                    ReplaceRecord("FGM", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("FGM", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("FGM") Then
-                    ReplaceRecord("FGM", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("FGM", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).FGA
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("FGA") Then
-                    ReplaceRecord("FGA", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("FGA", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("FGA") Then
-                    ReplaceRecord("FGA", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("FGA", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("FGA") Then
-                    ReplaceRecord("FGA", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("FGA", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).FTM
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("FTM") Then
-                    ReplaceRecord("FTM", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("FTM", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("FTM") Then
-                    ReplaceRecord("FTM", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("FTM", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("FTM") Then
-                    ReplaceRecord("FTM", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("FTM", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).FTA
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("FTA") Then
-                    ReplaceRecord("FTA", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("FTA", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("FTA") Then
-                    ReplaceRecord("FTA", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("FTA", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("FTA") Then
-                    ReplaceRecord("FTA", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("FTA", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).FG3PM
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("3PM") Then
-                    ReplaceRecord("3PM", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("3PM", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("3PM") Then
-                    ReplaceRecord("3PM", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("3PM", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("3PM") Then
-                    ReplaceRecord("3PM", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("3PM", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).FG3PA
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("3PA") Then
-                    ReplaceRecord("3PA", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("3PA", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("3PA") Then
-                    ReplaceRecord("3PA", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("3PA", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("3PA") Then
-                    ReplaceRecord("3PA", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("3PA", k, 0, lTemp, "season", "league")
                 End If
 
                 ' Percentages count only above a volume floor: 225 field-goal attempts, or 110
@@ -395,13 +395,13 @@ Partial Public Class CEndSeason
                     lTemp = 0
                 End If
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("FG%") Then
-                    ReplaceRecord("FG%", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("FG%", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("FG%") Then
-                    ReplaceRecord("FG%", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("FG%", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("FG%") Then
-                    ReplaceRecord("FG%", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("FG%", k, 0, lTemp, "season", "league")
                 End If
 
                 If CurrentStatsList.Item(k).FTA > 110 Then
@@ -410,13 +410,13 @@ Partial Public Class CEndSeason
                     lTemp = 0
                 End If
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("FT%") Then
-                    ReplaceRecord("FT%", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("FT%", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("FT%") Then
-                    ReplaceRecord("FT%", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("FT%", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("FT%") Then
-                    ReplaceRecord("FT%", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("FT%", k, 0, lTemp, "season", "league")
                 End If
 
                 If CurrentStatsList.Item(k).FG3PA > 110 Then
@@ -425,102 +425,102 @@ Partial Public Class CEndSeason
                     lTemp = 0
                 End If
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("3P%") Then
-                    ReplaceRecord("3P%", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("3P%", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("3P%") Then
-                    ReplaceRecord("3P%", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("3P%", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("3P%") Then
-                    ReplaceRecord("3P%", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("3P%", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).Points
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("Points") Then
-                    ReplaceRecord("Points", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("Points", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("Points") Then
-                    ReplaceRecord("Points", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("Points", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("Points") Then
-                    ReplaceRecord("Points", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("Points", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).Assists
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("Assists") Then
-                    ReplaceRecord("Assists", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("Assists", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("Assists") Then
-                    ReplaceRecord("Assists", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("Assists", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("Assists") Then
-                    ReplaceRecord("Assists", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("Assists", k, 0, lTemp, "season", "league")
                 End If
 
                 ' Rebounds are defensive plus offensive.
                 lTemp = CurrentStatsList.Item(k).DRebs + CurrentStatsList.Item(k).ORebs
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("Rebounds") Then
-                    ReplaceRecord("Rebounds", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("Rebounds", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("Rebounds") Then
-                    ReplaceRecord("Rebounds", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("Rebounds", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("Rebounds") Then
-                    ReplaceRecord("Rebounds", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("Rebounds", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).Steals
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("Steals") Then
-                    ReplaceRecord("Steals", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("Steals", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("Steals") Then
-                    ReplaceRecord("Steals", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("Steals", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("Steals") Then
-                    ReplaceRecord("Steals", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("Steals", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).Blocks
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("Blocks") Then
-                    ReplaceRecord("Blocks", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("Blocks", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("Blocks") Then
-                    ReplaceRecord("Blocks", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("Blocks", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("Blocks") Then
-                    ReplaceRecord("Blocks", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("Blocks", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).DoubleDoubles
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("DoubleDoubles") Then
-                    ReplaceRecord("DoubleDoubles", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("DoubleDoubles", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("DoubleDoubles") Then
-                    ReplaceRecord("DoubleDoubles", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("DoubleDoubles", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("DoubleDoubles") Then
-                    ReplaceRecord("DoubleDoubles", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("DoubleDoubles", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).TripleDoubles
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("TripleDoubles") Then
-                    ReplaceRecord("TripleDoubles", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("TripleDoubles", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("TripleDoubles") Then
-                    ReplaceRecord("TripleDoubles", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("TripleDoubles", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("TripleDoubles") Then
-                    ReplaceRecord("TripleDoubles", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("TripleDoubles", k, 0, lTemp, "season", "league")
                 End If
 
                 lTemp = CurrentStatsList.Item(k).G
                 If lTemp > TeamSeasonRecordList.Item(CStr(TeamList.Item(i).TeamID)).Item(10).GetRecordValue("Games") Then
-                    ReplaceRecord("Games", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
+                    AmendRecord_Renamed("Games", k, TeamList.Item(i).TeamID, lTemp, "season", "team")
                 End If
                 If lTemp > ConfSeasonRecordList.Item(CStr(TeamList.Item(i).ConferenceID)).Item(10).GetRecordValue("Games") Then
-                    ReplaceRecord("Games", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
+                    AmendRecord_Renamed("Games", k, TeamList.Item(i).ConferenceID, lTemp, "season", "conf")
                 End If
                 If lTemp > LeagueSeasonRecord.Item(10).GetRecordValue("Games") Then
-                    ReplaceRecord("Games", k, 0, lTemp, "season", "league")
+                    AmendRecord_Renamed("Games", k, 0, lTemp, "season", "league")
                 End If
 
             Next j

@@ -12,7 +12,7 @@ Partial Public Class CEndSeason
     ''' entries, highest first. RecType and TeamLevel are compared case-sensitively, and any other
     ''' value changes nothing.
     ''' </summary>
-    Private Sub AmendRecord_Renamed(ByVal RecordKey As String, ByVal PlayerNum As Short, ByVal TeamNum As Short, ByVal Value As Double, ByVal RecType As String, ByVal TeamLevel As String)
+    Private Sub AmendRecord_Renamed(ByVal RecordKey As String, ByVal PlayerNum As Short, Optional ByVal TeamNum As Short = 0, Optional ByVal Value As Double = 0, Optional ByVal RecType As String = "career", Optional ByVal TeamLevel As String = "team")
 
         Dim RecordFound As Boolean
         Dim NewValue As Double

@@ -74,68 +74,68 @@ Partial Public Class CEndSeason
             ' Each stat is checked against the team, conference and league books in turn. A value
             ' equal to the standing record is not submitted, only one that is higher.
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FGM") Then
-                BAAAA("FGM", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("FGM", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FGM") Then
-                BAAAA("FGM", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("FGM", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("FGM") Then 'since all 3 season records are the same, i only need to check this one
-                BAAAA("FGM", i, , x, , "league")
+                AmendRecord_Renamed("FGM", i, , x, , "league")
             End If
             'FGA
             x = G18
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FGA") Then
-                BAAAA("FGA", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("FGA", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FGA") Then
-                BAAAA("FGA", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("FGA", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("FGA") Then
-                BAAAA("FGA", i, , x, , "league")
+                AmendRecord_Renamed("FGA", i, , x, , "league")
             End If
             'FTM
             x = G20
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FTM") Then
-                BAAAA("FTM", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("FTM", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FTM") Then
-                BAAAA("FTM", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("FTM", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("FTM") Then
-                BAAAA("FTM", i, , x, , "league")
+                AmendRecord_Renamed("FTM", i, , x, , "league")
             End If
             'FTA
             x = G21
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FTA") Then
-                BAAAA("FTA", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("FTA", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FTA") Then
-                BAAAA("FTA", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("FTA", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("FTA") Then
-                BAAAA("FTA", i, , x, , "league")
+                AmendRecord_Renamed("FTA", i, , x, , "league")
             End If
             'FG3PM
             x = G22
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("3PM") Then
-                BAAAA("3PM", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("3PM", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("3PM") Then
-                BAAAA("3PM", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("3PM", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("3PM") Then
-                BAAAA("3PM", i, , x, , "league")
+                AmendRecord_Renamed("3PM", i, , x, , "league")
             End If
             'FG3PA
             x = G23
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("3PA") Then
-                BAAAA("3PA", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("3PA", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("3PA") Then
-                BAAAA("3PA", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("3PA", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("3PA") Then
-                BAAAA("3PA", i, , x, , "league")
+                AmendRecord_Renamed("3PA", i, , x, , "league")
             End If
 
             'FGP
@@ -151,13 +151,13 @@ Partial Public Class CEndSeason
                 x = 0
             End If
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FG%") Then
-                BAAAA("FG%", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("FG%", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FG%") Then
-                BAAAA("FG%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("FG%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("FG%") Then
-                BAAAA("FG%", i, , x, , "league")
+                AmendRecord_Renamed("FG%", i, , x, , "league")
             End If
 
             'FTP
@@ -171,13 +171,13 @@ Partial Public Class CEndSeason
                 x = 0
             End If
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FT%") Then
-                BAAAA("FT%", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("FT%", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FT%") Then
-                BAAAA("FT%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("FT%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("FT%") Then
-                BAAAA("FT%", i, , x, , "league")
+                AmendRecord_Renamed("FT%", i, , x, , "league")
             End If
 
             'FG3P
@@ -191,110 +191,110 @@ Partial Public Class CEndSeason
                 x = 0
             End If
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("3P%") Then
-                BAAAA("3P%", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("3P%", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("3P%") Then
-                BAAAA("3P%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("3P%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("3P%") Then
-                BAAAA("3P%", i, , x, , "league")
+                AmendRecord_Renamed("3P%", i, , x, , "league")
             End If
 
             'POINTS
             x = G3
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("Points") Then
-                BAAAA("Points", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("Points", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("Points") Then
-                BAAAA("Points", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("Points", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("Points") Then
-                BAAAA("Points", i, , x, , "league")
+                AmendRecord_Renamed("Points", i, , x, , "league")
             End If
 
             'Assists
             x = G4
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("Assists") Then
-                BAAAA("Assists", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("Assists", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("Assists") Then
-                BAAAA("Assists", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("Assists", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("Assists") Then
-                BAAAA("Assists", i, , x, , "league")
+                AmendRecord_Renamed("Assists", i, , x, , "league")
             End If
 
             'rebounds
             x = G5
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("Rebounds") Then
-                BAAAA("Rebounds", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("Rebounds", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("Rebounds") Then
-                BAAAA("Rebounds", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("Rebounds", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("Rebounds") Then
-                BAAAA("Rebounds", i, , x, , "league")
+                AmendRecord_Renamed("Rebounds", i, , x, , "league")
             End If
 
             'Steals
             x = G7
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("Steals") Then
-                BAAAA("Steals", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("Steals", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("Steals") Then
-                BAAAA("Steals", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("Steals", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("Steals") Then
-                BAAAA("Steals", i, , x, , "league")
+                AmendRecord_Renamed("Steals", i, , x, , "league")
             End If
 
             'Blocks
             x = G6
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("Blocks") Then
-                BAAAA("Blocks", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("Blocks", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("Blocks") Then
-                BAAAA("Blocks", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("Blocks", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("Blocks") Then
-                BAAAA("Blocks", i, , x, , "league")
+                AmendRecord_Renamed("Blocks", i, , x, , "league")
             End If
 
             'DoubleDoubles
             x = G8
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("DoubleDoubles") Then
-                BAAAA("DoubleDoubles", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("DoubleDoubles", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("DoubleDoubles") Then
-                BAAAA("DoubleDoubles", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("DoubleDoubles", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("DoubleDoubles") Then
-                BAAAA("DoubleDoubles", i, , x, , "league")
+                AmendRecord_Renamed("DoubleDoubles", i, , x, , "league")
             End If
 
             'TripleDoubles
             x = G9
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("TripleDoubles") Then
-                BAAAA("TripleDoubles", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("TripleDoubles", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("TripleDoubles") Then
-                BAAAA("TripleDoubles", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("TripleDoubles", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("TripleDoubles") Then
-                BAAAA("TripleDoubles", i, , x, , "league")
+                AmendRecord_Renamed("TripleDoubles", i, , x, , "league")
             End If
 
             'GAMES
             x = G1
             ' Games are checked last and use G1, the same count that gates every check above.
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("Games") Then
-                BAAAA("Games", i, TeamList.Item(ST).TeamID, x)
+                AmendRecord_Renamed("Games", i, TeamList.Item(ST).TeamID, x)
             End If
             If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("Games") Then
-                BAAAA("Games", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
+                AmendRecord_Renamed("Games", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
             If x > LeagueSeasonRecord(30).GetRecordValue("Games") Then
-                BAAAA("Games", i, , x, , "league")
+                AmendRecord_Renamed("Games", i, , x, , "league")
             End If
 
         End If

@@ -209,17 +209,17 @@ Partial Public Class CRecruiting
                                         ' level below (70000 for 35000, 5000 for 1000), so an
                                         ' accepted offer leaves the budget at 0 or more. A budget
                                         ' under 5000 gives level 0.
-                                        If CurTeam.CurrentBudget() >= 70000 Then
+                                        If CurTeam.CurrentBudget >= 70000 Then
                                             iSkillPoints = 6
-                                        ElseIf CurTeam.CurrentBudget() >= 40000 Then
+                                        ElseIf CurTeam.CurrentBudget >= 40000 Then
                                             iSkillPoints = 5
-                                        ElseIf CurTeam.CurrentBudget() >= 15000 Then
+                                        ElseIf CurTeam.CurrentBudget >= 15000 Then
                                             iSkillPoints = 4
-                                        ElseIf CurTeam.CurrentBudget() >= 7500 Then
+                                        ElseIf CurTeam.CurrentBudget >= 7500 Then
                                             iSkillPoints = 3
-                                        ElseIf CurTeam.CurrentBudget() >= 6000 Then
+                                        ElseIf CurTeam.CurrentBudget >= 6000 Then
                                             iSkillPoints = 2
-                                        ElseIf CurTeam.CurrentBudget() >= 5000 Then
+                                        ElseIf CurTeam.CurrentBudget >= 5000 Then
                                             iSkillPoints = 1
                                         Else
                                             iSkillPoints = 0

@@ -80,7 +80,7 @@ Partial Public Class CRecruiting
                         If .HumanOwned Then
                             i = Int(Rnd() * 100) + 1
                             If i <= CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetScouting(1) Then
-                                Call ScoutRecruit(.TeamID, .GetGameTapes(y))
+                                Call NoteScouting(.TeamID, .GetGameTapes(y))
                             End If
                         End If
                     End If
@@ -101,7 +101,7 @@ Partial Public Class CRecruiting
                             End If
                         Next x1
                         If .HumanOwned Then
-                            Call ScoutRecruit(.TeamID, .GetScoutLive(y))
+                            Call NoteScouting(.TeamID, .GetScoutLive(y))
                         End If
                     End If
                 Next y
@@ -218,73 +218,73 @@ Partial Public Class CRecruiting
                                 ' DAO opens the file exclusive and writable, so it must not be
                                 ' held open elsewhere. It is opened and closed again for every
                                 ' single email.
-                                BAAAB = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                BAAAC = BAAAB.OpenRecordset("Emails")
-                                BAAAC.AddNew()
-                                BAAAC.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
-                                BAAAC.Fields("Subject").Value = "My Visit"
+                                hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                hnt = hns.OpenRecordset("Emails")
+                                hnt.AddNew()
+                                hnt.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
+                                hnt.Fields("Subject").Value = "My Visit"
                                 ' Hosting message bands are 40 or more, 20, 10, 0, and below
                                 ' 0. They read the clamped change, so the negative message
                                 ' covers a loss of 1 to 5.
                                 If ttt1 >= 40 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
                                 ElseIf ttt1 >= 20 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
                                 ElseIf ttt1 >= 10 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
                                 ElseIf ttt1 >= 0 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
                                 ElseIf ttt1 < 0 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
                                 End If
-                                BAAAC.Fields("Day").Value = League.GameDate
-                                BAAAC.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
+                                hnt.Fields("Day").Value = League.GameDate
+                                hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
                                 ' A new email starts unread, with no action requested or
                                 ' taken.
-                                BAAAC.Fields("ActionNeeded").Value = 0
-                                BAAAC.Fields("ActionTaken").Value = 0
-                                BAAAC.Fields("Read").Value = 0
-                                BAAAC.Fields("Player").Value = 0
-                                BAAAC.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
-                                BAAAC.Fields("Type").Value = "campusvisit"
+                                hnt.Fields("ActionNeeded").Value = 0
+                                hnt.Fields("ActionTaken").Value = 0
+                                hnt.Fields("Read").Value = 0
+                                hnt.Fields("Player").Value = 0
+                                hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
+                                hnt.Fields("Type").Value = "campusvisit"
                                 ' Update commits the new row before the recordset and database
                                 ' are closed.
-                                BAAAC.Update(1, False)
-                                BAAAC.Close()
-                                BAAAB.Close()
+                                hnt.Update(1, False)
+                                hnt.Close()
+                                hns.Close()
                                 ' The sound plays only when the mailed coach is the one
                                 ' currently loaded.
                                 If CoachList.Item(.GetCoachID(1)).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                             End If
                             If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).IsHuman Then
                                 BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetLastName & ".coa"
-                                BAAAB = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                BAAAC = BAAAB.OpenRecordset("Emails")
-                                BAAAC.AddNew()
-                                BAAAC.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
-                                BAAAC.Fields("Subject").Value = "My Visit"
+                                hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                hnt = hns.OpenRecordset("Emails")
+                                hnt.AddNew()
+                                hnt.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
+                                hnt.Fields("Subject").Value = "My Visit"
                                 If ttt1 >= 40 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
                                 ElseIf ttt1 >= 20 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
                                 ElseIf ttt1 >= 10 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
                                 ElseIf ttt1 >= 0 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
                                 ElseIf ttt1 < 0 Then
-                                    BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
+                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
                                 End If
-                                BAAAC.Fields("Day").Value = League.GameDate
-                                BAAAC.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
-                                BAAAC.Fields("ActionNeeded").Value = 0
-                                BAAAC.Fields("ActionTaken").Value = 0
-                                BAAAC.Fields("Read").Value = 0
-                                BAAAC.Fields("Player").Value = 0
-                                BAAAC.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
-                                BAAAC.Fields("Type").Value = "campusvisit"
-                                BAAAC.Update(1, False)
-                                BAAAC.Close()
-                                BAAAB.Close()
+                                hnt.Fields("Day").Value = League.GameDate
+                                hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
+                                hnt.Fields("ActionNeeded").Value = 0
+                                hnt.Fields("ActionTaken").Value = 0
+                                hnt.Fields("Read").Value = 0
+                                hnt.Fields("Player").Value = 0
+                                hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
+                                hnt.Fields("Type").Value = "campusvisit"
+                                hnt.Update(1, False)
+                                hnt.Close()
+                                hns.Close()
                                 If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                             End If
                         End If
@@ -622,40 +622,40 @@ Partial Public Class CRecruiting
                             If .GetCoachID(1) > 0 Then
                                 If CoachList.Item(.GetCoachID(1)).IsHuman Then
                                     BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(1)).GetFirstName & " " & CoachList.Item(.GetCoachID(1)).GetLastName & ".coa"
-                                    BAAAB = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                    BAAAC = BAAAB.OpenRecordset("Emails")
-                                    BAAAC.AddNew()
-                                    BAAAC.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
-                                    BAAAC.Fields("Subject").Value = "Your Visit"
+                                    hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                    hnt = hns.OpenRecordset("Emails")
+                                    hnt.AddNew()
+                                    hnt.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
+                                    hnt.Fields("Subject").Value = "Your Visit"
                                     ' Home-visit message bands are 50 or more, 25, 10 and 0. A
                                     ' loss sends the parents' message when ParentInfluence is
                                     ' 4 or more.
                                     If ttt1 >= 50 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
                                     ElseIf ttt1 >= 25 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
                                     ElseIf ttt1 >= 10 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
                                     ElseIf ttt1 >= 0 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
                                     ElseIf ttt1 < 0 Then
                                         If RecruitList.Item(.GetVisiting(y)).ParentInfluence < 4 Then
-                                            BAAAC.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
+                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
                                         Else
-                                            BAAAC.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
+                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
                                         End If
                                     End If
-                                    BAAAC.Fields("Day").Value = League.GameDate
-                                    BAAAC.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
-                                    BAAAC.Fields("ActionNeeded").Value = 0
-                                    BAAAC.Fields("ActionTaken").Value = 0
-                                    BAAAC.Fields("Read").Value = 0
-                                    BAAAC.Fields("Player").Value = 0
-                                    BAAAC.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
-                                    BAAAC.Fields("Type").Value = "homevisit"
-                                    BAAAC.Update(1, False)
-                                    BAAAC.Close()
-                                    BAAAB.Close()
+                                    hnt.Fields("Day").Value = League.GameDate
+                                    hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
+                                    hnt.Fields("ActionNeeded").Value = 0
+                                    hnt.Fields("ActionTaken").Value = 0
+                                    hnt.Fields("Read").Value = 0
+                                    hnt.Fields("Player").Value = 0
+                                    hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
+                                    hnt.Fields("Type").Value = "homevisit"
+                                    hnt.Update(1, False)
+                                    hnt.Close()
+                                    hns.Close()
                                     If CoachList.Item(.GetCoachID(1)).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                                 End If
                             End If
@@ -664,37 +664,37 @@ Partial Public Class CRecruiting
                             If .GetCoachID(.GetAssignedCoach(1)) > 0 Then
                                 If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).IsHuman Then
                                     BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetLastName & ".coa"
-                                    BAAAB = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                    BAAAC = BAAAB.OpenRecordset("Emails")
-                                    BAAAC.AddNew()
-                                    BAAAC.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
-                                    BAAAC.Fields("Subject").Value = "Your Visit"
+                                    hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                    hnt = hns.OpenRecordset("Emails")
+                                    hnt.AddNew()
+                                    hnt.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
+                                    hnt.Fields("Subject").Value = "Your Visit"
                                     If ttt1 >= 50 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
                                     ElseIf ttt1 >= 25 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
                                     ElseIf ttt1 >= 10 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
                                     ElseIf ttt1 >= 0 Then
-                                        BAAAC.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
+                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
                                     ElseIf ttt1 < 0 Then
                                         If RecruitList.Item(.GetVisiting(y)).ParentInfluence < 4 Then
-                                            BAAAC.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
+                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
                                         Else
-                                            BAAAC.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
+                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
                                         End If
                                     End If
-                                    BAAAC.Fields("Day").Value = League.GameDate
-                                    BAAAC.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
-                                    BAAAC.Fields("ActionNeeded").Value = 0
-                                    BAAAC.Fields("ActionTaken").Value = 0
-                                    BAAAC.Fields("Read").Value = 0
-                                    BAAAC.Fields("Player").Value = 0
-                                    BAAAC.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
-                                    BAAAC.Fields("Type").Value = "homevisit"
-                                    BAAAC.Update(1, False)
-                                    BAAAC.Close()
-                                    BAAAB.Close()
+                                    hnt.Fields("Day").Value = League.GameDate
+                                    hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
+                                    hnt.Fields("ActionNeeded").Value = 0
+                                    hnt.Fields("ActionTaken").Value = 0
+                                    hnt.Fields("Read").Value = 0
+                                    hnt.Fields("Player").Value = 0
+                                    hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
+                                    hnt.Fields("Type").Value = "homevisit"
+                                    hnt.Update(1, False)
+                                    hnt.Close()
+                                    hns.Close()
                                     If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                                 End If
                             End If
@@ -773,9 +773,9 @@ Partial Public Class CRecruiting
                                 ' already has interest in this team, as it stands after this
                                 ' period's changes.
                                 If RecruitList.Item(.GetCallList(y)).Interest(.TeamID) > 0 Then
-                                    Call RecruitCall(True, .TeamID, .GetCallList(y))
+                                    Call Recruit_Contact_Player(True, .TeamID, .GetCallList(y))
                                 Else
-                                    Call RecruitCall(False, .TeamID, .GetCallList(y))
+                                    Call Recruit_Contact_Player(False, .TeamID, .GetCallList(y))
                                 End If
                             End If
                         End If

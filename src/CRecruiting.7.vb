@@ -5,7 +5,6 @@ Imports VB = Microsoft.VisualBasic
 Imports System.Math
 Imports DAO
 Partial Public Class CRecruiting
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Records one staff contact with a recruit in the save of the team's human coach. A refusal

@@ -213,13 +213,13 @@ Partial Public Class frmRecruitCard
         labVisitLeft.Location = imgBase.PointToClient(Me.PointToScreen(labVisitLeft.Location))
         labVisitLeft.Parent = imgBase
 
-        ' butSubject and labSubject are Nothing until FormatCard has run, and each needs at least
+        ' cmdButtons and LblLabels are Nothing until FormatCard has run, and each needs at least
         ' six entries or this loop fails.
         For intCount As Integer = 0 To 5
-            butSubject(intCount).Location = Me.PointToClient(Me.PointToScreen(butSubject(intCount).Location))
-            butSubject(intCount).Parent = fraCall
-            labSubject(intCount).Location = Me.PointToClient(Me.PointToScreen(labSubject(intCount).Location))
-            labSubject(intCount).Parent = fraCall
+            cmdButtons(intCount).Location = Me.PointToClient(Me.PointToScreen(cmdButtons(intCount).Location))
+            cmdButtons(intCount).Parent = fraCall
+            LblLabels(intCount).Location = Me.PointToClient(Me.PointToScreen(LblLabels(intCount).Location))
+            LblLabels(intCount).Parent = fraCall
         Next
 
         'set me as an mdi child
@@ -251,13 +251,13 @@ Partial Public Class frmRecruitCard
                 butNext.Visible = False
                 PSDoevents()
                 butNext.Visible = True
-                butNext_Click()
+                butNext_Click(butNext, EventArgs.Empty)
                 'prev
             ElseIf iKey = 188 And butPrev.Enabled = True Then
                 butPrev.Visible = False
                 PSDoevents()
                 butPrev.Visible = True
-                butPrev_Click()
+                butPrev_Click(butPrev, EventArgs.Empty)
                 'exit
             ElseIf iKey = 88 Then
                 ' sActiveForm is cleared before Close because Load set it to "RecruitCard".
@@ -322,14 +322,14 @@ Partial Public Class frmRecruitCard
     ''' </summary>
     Public Sub FormatCard()
         'format all the response buttons and labels (resp #)
-        butSubject = ControlArrayUtils.getControlArrayPanel(Me, fraCall, "butResponse", "")
-        labSubject = ControlArrayUtils.getControlArrayPanel(Me, fraCall, "labResponse", "")
+        cmdButtons = ControlArrayUtils.getControlArrayPanel(Me, fraCall, "butResponse", "")
+        LblLabels = ControlArrayUtils.getControlArrayPanel(Me, fraCall, "labResponse", "")
         labSchools = ControlArrayUtils.getControlArray(Me, "labSchool", "")
 
         ' Each call to FormatCard adds another Click handler to the same six buttons, so one click
         ' would run butSubjectAttempt_Click more than once. Call this once per form instance.
         For intCount As Integer = 0 To 5
-            AddHandler butSubject(intCount).Click, AddressOf butSubjectAttempt_Click
+            AddHandler cmdButtons(intCount).Click, AddressOf cmdNegotiate_Click
         Next
 
     End Sub

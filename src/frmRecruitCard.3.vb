@@ -12,21 +12,21 @@ Partial Public Class frmRecruitCard
     Dim dkq As Recordset
     Dim dkr As String
 
-    Dim CEAA1 As Short
-    Dim dku As Boolean
-    Dim dkv As Short
+    Dim RecruitingTeam As Short
+    Dim IsCall As Boolean
+    Dim RN As Short
 
     ''' <summary>
     ''' Fills the card for the recruit whose ID is already in txtPID, then shows the form. txtPID
     ''' must be set before calling, since every lookup below keys on its text.
     ''' </summary>
     Public Sub ShowCard(ByVal intStart As Short, ByVal bList As Boolean)
-        dkv = intStart
-        dku = bList
+        RN = intStart
+        IsCall = bList
 
         ' Reports and points use the loaded coach's team. The time bar below uses
         ' League.TeamLoaded instead.
-        CEAA1 = CoachList.Item(League.CoachLoaded).TeamID
+        RecruitingTeam = CoachList.Item(League.CoachLoaded).TeamID
 
         Dim bDispAll As Boolean = False
 
@@ -55,22 +55,22 @@ Partial Public Class frmRecruitCard
 
         ' Any points this team has spent on the recruit unlock the full display. The report checks
         ' only run for a team ID above 0.
-        If RecruitList.Item(txtPID.Text).GetPointsSpent(CEAA1) > 0 Then
+        If RecruitList.Item(txtPID.Text).GetPointsSpent(RecruitingTeam) > 0 Then
             bDispAll = True
-        ElseIf CEAA1 > 0 Then
+        ElseIf RecruitingTeam > 0 Then
 
             ' A report held at either intRegion or intRegion + 6 unlocks full display for this
             ' recruit's home region.
-            If TeamList.Item(CEAA1).GetRecReport(intRegion) = True Or _
-        TeamList.Item(CEAA1).GetRecReport(intRegion + 6) = True Then
+            If TeamList.Item(RecruitingTeam).GetRecReport(intRegion) = True Or _
+        TeamList.Item(RecruitingTeam).GetRecReport(intRegion + 6) = True Then
                 bDispAll = True
             End If
 
             'win top players
             For i = 1 To 150
                 If RecruitReportList.Item(6).GetPlayer(i) = txtPID.Text And _
-                (TeamList.Item(CEAA1).GetRecReport(6) = True Or _
-                  TeamList.Item(CEAA1).GetRecReport(12) = True) Then
+                (TeamList.Item(RecruitingTeam).GetRecReport(6) = True Or _
+                  TeamList.Item(RecruitingTeam).GetRecReport(12) = True) Then
                     bDispAll = True
                     bTeamFocus = True
                 ElseIf RecruitReportList.Item(6).GetPlayer(i) = txtPID.Text Then
@@ -172,8 +172,8 @@ Partial Public Class frmRecruitCard
 
         ' These populate steps run before the form is made visible, so the card appears complete.
         PopulateScout()
-        PopulateMatrix()
-        PopulateRatings()
+        ShowRecruitOptions()
+        PopulateNotes()
         PopulateRankings()
 
 

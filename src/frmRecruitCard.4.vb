@@ -1,13 +1,13 @@
 Partial Public Class frmRecruitCard
     Inherits System.Windows.Forms.Form
 
-    Private dlc() As Label
+    Private labSchools() As Label
 
     ''' <summary>
     ''' Fills the card for the recruit whose ID is in txtPID. The ID must be numeric because it is
-    ''' also compared through CDbl, and dlc must hold at least ten labels, indexed 0 to 9.
+    ''' also compared through CDbl, and labSchools must hold at least ten labels, indexed 0 to 9.
     ''' </summary>
-    Private Sub dlg()
+    Private Sub PopulateRankings()
         Dim recruit As clsRecruit
         Dim I As Short
         Dim J As Short
@@ -166,18 +166,18 @@ Partial Public Class frmRecruitCard
             'prospect list
             If TeamList.Item(teamID).GetRecReport(regionID) = True Then
                 For J = 0 To 9
-                    dlc(J).Text = "?"
+                    labSchools(J).Text = "?"
                 Next
 
                 For I = 1 To 200
                     If RecruitReportList.Item(regionID).GetPlayer(I) = CDbl(Me.txtPID.Text) Then
                         For J = 0 To 9
-                            ' GetPlayerTop positions 1 to 10 map to dlc(0) to dlc(9). An empty
+                            ' GetPlayerTop positions 1 to 10 map to labSchools(0) to labSchools(9). An empty
                             ' position shows "N/A".
                             If recruit.GetPlayerTop(CShort(J + 1)) > 0 Then
-                                dlc(J).Text = TeamList.Item(recruit.GetPlayerTop(CShort(J + 1))).GetSchoolName
+                                labSchools(J).Text = TeamList.Item(recruit.GetPlayerTop(CShort(J + 1))).GetSchoolName
                             Else
-                                dlc(J).Text = "N/A"
+                                labSchools(J).Text = "N/A"
                             End If
                         Next J
                         I = 200
@@ -185,16 +185,16 @@ Partial Public Class frmRecruitCard
                 Next I
             ElseIf TeamList.Item(teamID).GetRecReport(6) = True Then
                 For J = 0 To 9
-                    dlc(J).Text = "?"
+                    labSchools(J).Text = "?"
                 Next
 
                 For I = 1 To 150
                     If RecruitReportList.Item(6).GetPlayer(I) = CDbl(Me.txtPID.Text) Then
                         For J = 0 To 9
                             If recruit.GetPlayerTop(CShort(J + 1)) > 0 Then
-                                dlc(J).Text = TeamList.Item(recruit.GetPlayerTop(CShort(J + 1))).GetSchoolName
+                                labSchools(J).Text = TeamList.Item(recruit.GetPlayerTop(CShort(J + 1))).GetSchoolName
                             Else
-                                dlc(J).Text = "N/A"
+                                labSchools(J).Text = "N/A"
                             End If
                         Next J
                         I = 150
@@ -202,7 +202,7 @@ Partial Public Class frmRecruitCard
                 Next I
             Else
                 For J = 0 To 9
-                    dlc(J).Text = "?"
+                    labSchools(J).Text = "?"
                 Next
             End If
 
@@ -210,7 +210,7 @@ Partial Public Class frmRecruitCard
             If recruit.GetPointsSpent(teamID) > 0 Then
                 For I = 1 To 10
                     If recruit.GetPlayerTop(I) = teamID Then
-                        dlc(I - 1).Text = TeamList.Item(recruit.GetPlayerTop(I)).GetSchoolName
+                        labSchools(I - 1).Text = TeamList.Item(recruit.GetPlayerTop(I)).GetSchoolName
                     End If
                 Next I
             End If
@@ -247,7 +247,7 @@ Partial Public Class frmRecruitCard
             labRanking7.Text = "N/A"
 
             For J = 0 To 9
-                dlc(J).Text = "N/A"
+                labSchools(J).Text = "N/A"
             Next J
         End If
 
@@ -259,7 +259,7 @@ Partial Public Class frmRecruitCard
     ''' &lt;last&gt;.coa" in the saves folder. DAO opens it exclusive and read-only, so another open
     ''' handle on that file makes this call fail.
     ''' </summary>
-    Private Sub dlh()
+    Private Sub PopulateNotes()
         Dim flg As Boolean
 
         flg = False

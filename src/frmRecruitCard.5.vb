@@ -547,9 +547,9 @@ Partial Public Class frmRecruitCard
 
     Private Sub StartCall()
         ' Val gives 0 for non-numeric text, and CShort throws for an ID above 32767.
-        CallerID = CShort(Val(txtPID.Text))
+        PlayerLoaded = CShort(Val(txtPID.Text))
         Dim i As Short
-        Dim Recruit As clsRecruit = modGlobal.RecruitList.Item(CallerID)
+        Dim Recruit As clsRecruit = modGlobal.RecruitList.Item(PlayerLoaded)
 
         If modGlobal.fileExists(modGlobal.League.GetPhotoPath() & Recruit.GetPhoto()) Then
             imgCaller.Image = System.Drawing.Image.FromFile(modGlobal.League.GetPhotoPath() & Recruit.GetPhoto())
@@ -565,7 +565,7 @@ Partial Public Class frmRecruitCard
         ' A recruit with zero or negative interest answers with the two-choice refusal instead of
         ' the subject menu.
         If Recruit.GetInterest(modGlobal.League.TeamLoaded) > 0 Then
-            CallState = "recruit_ok"
+            sTempAnswer = "recruit_ok"
             labCallerResponse.Text = "Hey Coach, good to hear from you. What would you like to talk about?"
             cmbSubject.Items.Clear()
             cmbSubject.Items.Add("Gen. Info")
@@ -578,20 +578,20 @@ Partial Public Class frmRecruitCard
             cmbSubject.Items.Add("End Call")
             cmbSubject.SelectedIndex = 0
         ElseIf Recruit.GetInterest(modGlobal.League.TeamLoaded) <= 0 Then
-            CallState = "recruit_noint"
+            sTempAnswer = "recruit_noint"
             labCallerResponse.Text = "Hello Coach. Look, I don't want to waste either your time or mine. I'm really not interested in coming to your school."
-            AnswerLabels(0).Text = "OK, good luck"
-            AnswerLabels(1).Text = "Give me five minutes of your time"
+            LblLabels(0).Text = "OK, good luck"
+            LblLabels(1).Text = "Give me five minutes of your time"
             For i = 0 To 1
-                AnswerButtons(i).Visible = True
-                AnswerLabels(i).Visible = True
+                cmdButtons(i).Visible = True
+                LblLabels(i).Visible = True
             Next
             ' Only the first two of the six answer slots are used here. The rest are cleared so
             ' text from an earlier call does not show.
             For i = 2 To 5
-                AnswerLabels(i).Text = ""
-                AnswerButtons(i).Visible = False
-                AnswerLabels(i).Visible = False
+                LblLabels(i).Text = ""
+                cmdButtons(i).Visible = False
+                LblLabels(i).Visible = False
             Next
         End If
 
@@ -619,8 +619,8 @@ Partial Public Class frmRecruitCard
         Dim i As Short
 
         For i = 0 To 5
-            AnswerButtons(i).Visible = False
-            AnswerLabels(i).Visible = False
+            cmdButtons(i).Visible = False
+            LblLabels(i).Visible = False
         Next
         cmbSubject.Enabled = False
 

@@ -13,11 +13,6 @@ Partial Public Class frmRecruitCard
     Dim j As Short
     Dim sTempAnswer As String
     Dim PlayerLoaded As Short
-	''' <summary>
-	''' The two arrays are paired by index 0-5: a button and the label showing its option text.
-	''' </summary>
-	Dim btnButtonArray() As System.Windows.Forms.Label
-    Dim cmdButtonArray() As System.Windows.Forms.Button
 #End Region
 	''' <summary>
 	''' Handles a click on one of the six answer buttons. Conversation state is kept in sTempAnswer:
@@ -31,7 +26,7 @@ Partial Public Class frmRecruitCard
 		' tempRN is the index of the clicked button, found by matching its Name. If no name
 		' matches, it stays 0, which selects the first option in every branch below.
 		For i = 0 To 5
-			If cmdButtonArray(i).Name = eventSender.name Then
+			If cmdButtons(i).Name = eventSender.name Then
 				tempRN = i
 			End If
 		Next 
@@ -44,12 +39,12 @@ Partial Public Class frmRecruitCard
             ' All six buttons are hidden and their labels cleared so no option can be clicked once
             ' the line is dead.
             For i = 0 To 5
-                cmdButtonArray(i).Visible = False
-                btnButtonArray(i).Visible = False
-                btnButtonArray(i).Text = ""
+                cmdButtons(i).Visible = False
+                LblLabels(i).Visible = False
+                LblLabels(i).Text = ""
             Next
             PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-            HangUp()
+            EndCall()
             Exit Sub
         End If
         ' This check runs before any conversation state is read, so a coach with no questions left
@@ -57,12 +52,12 @@ Partial Public Class frmRecruitCard
         If TEAMLIST.Item(LEAGUE.TeamLoaded).QuestionsLeft <= 0 Then
             labCallerResponse.Text = "Coach, don't you have to spend some time actually coaching your team? Later."
             For i = 0 To 5
-                cmdButtonArray(i).Visible = False
-                btnButtonArray(i).Visible = False
-                btnButtonArray(i).Text = ""
+                cmdButtons(i).Visible = False
+                LblLabels(i).Visible = False
+                LblLabels(i).Text = ""
             Next
             PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-            HangUp()
+            EndCall()
             sTempAnswer = ""
             Exit Sub
         End If
@@ -74,12 +69,12 @@ Partial Public Class frmRecruitCard
             If tempRN = 0 Then
                 labCallerResponse.Text = "Thank you Coach. Good luck to you as well."
                 For i = 0 To 5
-                    cmdButtonArray(i).Visible = False
-                    btnButtonArray(i).Visible = False
-                    btnButtonArray(i).Text = ""
+                    cmdButtons(i).Visible = False
+                    LblLabels(i).Visible = False
+                    LblLabels(i).Text = ""
                 Next
                 PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                HangUp()
+                EndCall()
                 ChangePhoto(1)
             Else
                 tempAns = Int(Rnd() * 100) + 1
@@ -101,12 +96,12 @@ Partial Public Class frmRecruitCard
                 Else
                     labCallerResponse.Text = "Coach, do me a favor and don't call me again."
                     For i = 0 To 5
-                        cmdButtonArray(i).Visible = False
-                        btnButtonArray(i).Visible = False
-                        btnButtonArray(i).Text = ""
+                        cmdButtons(i).Visible = False
+                        LblLabels(i).Visible = False
+                        LblLabels(i).Text = ""
                     Next
                     PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                    HangUp()
+                    EndCall()
                     ChangePhoto(Int(Rnd() * 2) + 2)
                 End If
             End If
@@ -134,21 +129,21 @@ Partial Public Class frmRecruitCard
                 ElseIf i3pic = 4 Then
                     labCallerResponse.Text = "Sorry Coach but I don't feel like talking about that. I think I'm going to go shoot some hoops. Later."
                     For i = 0 To 5
-                        cmdButtonArray(i).Visible = False
-                        btnButtonArray(i).Visible = False
-                        btnButtonArray(i).Text = ""
+                        cmdButtons(i).Visible = False
+                        LblLabels(i).Visible = False
+                        LblLabels(i).Text = ""
                     Next
                     PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                    HangUp()
+                    EndCall()
                 ElseIf i3pic = 5 Then
                     labCallerResponse.Text = "Coach, I gotta run and grab something to eat. Call me back later, ok?"
                     For i = 0 To 5
-                        cmdButtonArray(i).Visible = False
-                        btnButtonArray(i).Visible = False
-                        btnButtonArray(i).Text = ""
+                        cmdButtons(i).Visible = False
+                        LblLabels(i).Visible = False
+                        LblLabels(i).Text = ""
                     Next
                     PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                    HangUp()
+                    EndCall()
                 End If
                 If i3pic <= 3 Then
                     ChangePhoto(1)
@@ -376,14 +371,14 @@ Partial Public Class frmRecruitCard
                             End If
                         End If
                         For i = 0 To 5
-                            cmdButtonArray(i).Visible = False
-                            btnButtonArray(i).Visible = False
-                            btnButtonArray(i).Text = ""
+                            cmdButtons(i).Visible = False
+                            LblLabels(i).Visible = False
+                            LblLabels(i).Text = ""
                         Next
                         PlayNonLoopSound(True, "\audio\interface\hangup.wav")
                         FRS.Close()
                         FDB.Close()
-                        HangUp()
+                        EndCall()
                     Else
                         labCallerResponse.Text = "Coach, that's a tempting offer and I'll definitely factor it into my decision. I'm going to hold you to that if I sign with you guys."
                         ' The accepted offer is stored as level tempRN+1, from 1 to 6.

@@ -4,8 +4,6 @@ Option Explicit On
 Partial Public Class frmRecruitCard
 	Inherits System.Windows.Forms.Form
 	
-	Private midcurrentplay As String
-	Private currentRecruit As Short
 	
 	Private LblLabels() As Label
 	Private cmdButtons() As Button
@@ -30,7 +28,7 @@ Partial Public Class frmRecruitCard
                 LblLabels(cntr).Visible = False
                 LblLabels(cntr).Text = ""
             Next
-        ElseIf midcurrentplay = "recruit_ok" Then
+        ElseIf sTempAnswer = "recruit_ok" Then
             If cmbSubject.SelectedIndex = 0 Then 'end recruiting - Parent_Info, Interst level
                 LblLabels(0).Text = "Parent Info"
                 LblLabels(1).Text = "Interest Level"
@@ -73,12 +71,12 @@ Partial Public Class frmRecruitCard
                     LblLabels(cntr).Visible = True
                 Next
                 'if already used a bribe turn off cmdbutton
-                If RecruitList.Item(currentRecruit).GetBribes(League.TeamLoaded) > 0 Then
+                If RecruitList.Item(PlayerLoaded).GetBribes(League.TeamLoaded) > 0 Then
                     For cntr = 0 To 5
                         cmdButtons(cntr).Visible = False
                         ' GetBribes holds the 1-based slot of the bribe already given, so only
                         ' that label stays visible. For example, 4 keeps "Cash ($10k)" shown.
-                        If RecruitList.Item(currentRecruit).GetBribes(League.TeamLoaded) <> cntr + 1 Then
+                        If RecruitList.Item(PlayerLoaded).GetBribes(League.TeamLoaded) <> cntr + 1 Then
                             LblLabels(cntr).Visible = False
                         End If
                     Next

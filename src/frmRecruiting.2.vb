@@ -24,24 +24,10 @@ Partial Public Class frmRecruiting
     Friend WithEvents labState47 As System.Windows.Forms.Label
     Friend WithEvents labState46 As System.Windows.Forms.Label
     Friend WithEvents butUpdate As System.Windows.Forms.Button
-    Private dsk As String
-    Private dsl As String
-    Private dsm As String
-    Private dsn As Short
-    Private dso As Short
-    Private dsp As String
-    Private dst As Boolean
     Private BDAAA As Short
     Private CDAA1 As Short
     Private dsv As Boolean
     Private dsw As System.Data.DataTable
-    Private dsz() As System.Windows.Forms.Label
-    Private dta() As System.Windows.Forms.Label
-    Private dtb() As System.Windows.Forms.Label
-    Private dtc() As System.Windows.Forms.Label
-    Private dtd() As System.Windows.Forms.PictureBox
-    Private BEAAA() As System.Windows.Forms.PictureBox
-    Private CEAA1() As System.Windows.Forms.CheckBox
 
     Private Sub frmRecruiting_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         PassedKey(e.KeyCode)
@@ -198,26 +184,26 @@ Partial Public Class frmRecruiting
 
         ' All these control arrays are used from index 1 in the loops below: 6 report and region
         ' buttons, 5 position boxes and 50 state labels.
-        dsz = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labTopPos", "")
-        dta = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labTopPlayer", "")
-        dtb = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labTopRank", "")
-        dtc = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labState", "")
-        dtd = ControlArrayUtils.getControlArray(Me, "butReport", "")
-        BEAAA = ControlArrayUtils.getControlArray(Me, "butRegion", "")
-        CEAA1 = ControlArrayUtils.getControlArray(Me, "chkPosition", "")
+        labTopPos = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labTopPos", "")
+        labTopName = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labTopPlayer", "")
+        labTopRank = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labTopRank", "")
+        labStateNames = ControlArrayUtils.getControlArrayPanel(Me, fraMap, "labState", "")
+        imgMap = ControlArrayUtils.getControlArray(Me, "butReport", "")
+        imgFlag = ControlArrayUtils.getControlArray(Me, "butRegion", "")
+        chkSubInt = ControlArrayUtils.getControlArray(Me, "chkPosition", "")
 
         'Add labels to arrays
         For iloop = 1 To 6
-            AddHandler dtd(iloop).Click, AddressOf butReport_Click
-            AddHandler BEAAA(iloop).Click, AddressOf butRegion_Click
+            AddHandler imgMap(iloop).Click, AddressOf labAtLarges_Click
+            AddHandler imgFlag(iloop).Click, AddressOf imgFlag_Click
         Next
 
         For iloop = 1 To 5
-            AddHandler CEAA1(iloop).CheckedChanged, AddressOf chkPosition_CheckedChanged
+            AddHandler chkSubInt(iloop).CheckedChanged, AddressOf chkSubInt_Click
         Next
         For iloop = 1 To 50
-            AddHandler dtc(iloop).Click, AddressOf labState_Click
-            AddHandler dtc(iloop).MouseEnter, AddressOf labState_MouseEnter
+            AddHandler labStateNames(iloop).Click, AddressOf labStates_Click
+            AddHandler labStateNames(iloop).MouseMove, AddressOf labStates_MouseMove
         Next
 
         'Fix up the header
@@ -403,12 +389,12 @@ Partial Public Class frmRecruiting
     Public Sub SetupPage()
         Dim _iloop As Integer
 
-        dsk = ""
-        dsl = " "
-        dsm = " "
-        dsn = 0
-        dso = 0
-        dsp = " "
+        DisplayState = ""
+        DisplayStateName = " "
+        DisplayName = " "
+        DisplayRegion = 0
+        SelectedState = 0
+        DisplayCode = " "
         ' No recruit is selected after setup, so key presses do nothing until one is chosen.
         BDAAA = 0
 
@@ -417,12 +403,12 @@ Partial Public Class frmRecruiting
         ' Region buttons are shown and report buttons hidden here. FillForm then shows each report
         ' button for which GetRecReport is true.
         For _iloop = 1 To 6
-            BEAAA(_iloop).Visible = True
-            dtd(_iloop).Visible = False
+            imgFlag(_iloop).Visible = True
+            imgMap(_iloop).Visible = False
         Next
-        ' dst stays False while both star combos are cleared, refilled and reset to "any". It
+        ' FirstDraw stays False while both star combos are cleared, refilled and reset to "any". It
         ' becomes True only once both have a selection.
-        dst = False
+        FirstDraw = False
         cmbMinStar.Items.Clear()
         cmbMaxStar.Items.Clear()
         cmbMinStar.Items.Add("any")
@@ -451,7 +437,7 @@ Partial Public Class frmRecruiting
         cmbMaxStar.Items.Add("5 star")
 
         cmbMaxStar.SelectedIndex = 0
-        dst = True
+        FirstDraw = True
 
         FillForm()
 
@@ -529,9 +515,9 @@ Partial Public Class frmRecruiting
 
         For _iloop = 1 To 6
             If TeamList.Item(League.TeamLoaded).GetRecReport(_iloop) Then
-                dtd(_iloop).Visible = True
+                imgMap(_iloop).Visible = True
             Else
-                dtd(_iloop).Visible = False
+                imgMap(_iloop).Visible = False
             End If
         Next
 

@@ -2,7 +2,7 @@ Imports DAO
 Partial Public Class frmRecruiting
     Inherits System.Windows.Forms.Form
 
-    Dim dsq() As Short
+    Dim dsq(1800) As Short
 
     Public Sub ShowRecruits(ByVal bNew As Boolean)
         Dim db As Database
@@ -53,32 +53,32 @@ Partial Public Class frmRecruiting
                 dsq(x) = 0
                 RecruitOrder(x) = 0
             Next x
-            ' The candidate list comes from one source. If dsn is above zero, it is report dsn. If
-            ' dso is above zero, it is region dso, where 6 takes every recruit. Otherwise it is
-            ' recruits whose home state equals dsp.
-            If dsn > 0 Then
+            ' The candidate list comes from one source. If DisplayRegion is above zero, it is report DisplayRegion. If
+            ' SelectedState is above zero, it is region SelectedState, where 6 takes every recruit. Otherwise it is
+            ' recruits whose home state equals DisplayCode.
+            If DisplayRegion > 0 Then
                 For x = 1 To 200
-                    dsq(x) = RecruitReportList.Item(dsn).GetPlayer(x)
+                    dsq(x) = RecruitReportList.Item(DisplayRegion).GetPlayer(x)
                     m = m + 1
                     ' Report 6 holds 150 players, so setting x to 200 ends the loop early. Other
                     ' reports are read to 200.
-                    If dsn = 6 And x = 150 Then
+                    If DisplayRegion = 6 And x = 150 Then
                         x = 200
                     End If
                 Next x
-            ElseIf dso > 0 Then
+            ElseIf SelectedState > 0 Then
                 For x = 1 To RecruitList.Count
-                    If dso = 6 Then
+                    If SelectedState = 6 Then
                         dsq(x) = x
                         m = m + 1
-                    ElseIf dso = GetRegionByGroup(RecruitList.Item(x).GetHomeState) Then
+                    ElseIf SelectedState = GetRegionByGroup(RecruitList.Item(x).GetHomeState) Then
                         m = m + 1
                         dsq(m) = x
                     End If
                 Next x
             Else
                 For x = 1 To RecruitList.Count
-                    If dsp = RecruitList.Item(x).GetHomeState Then
+                    If DisplayCode = RecruitList.Item(x).GetHomeState Then
                         m = m + 1
                         dsq(m) = x
                     End If
@@ -87,25 +87,25 @@ Partial Public Class frmRecruiting
             'Clean up this array!
             For x = 1 To m
                 If dsq(x) <> 0 Then
-                    ' Each position has its own check box in CEAA1. An unchecked box drops every
+                    ' Each position has its own check box in chkSubInt. An unchecked box drops every
                     ' recruit at that position.
-                    If CEAA1(RecruitList.Item(dsq(x)).Position).CheckState = CheckState.Unchecked Then
+                    If chkSubInt(RecruitList.Item(dsq(x)).Position).CheckState = CheckState.Unchecked Then
                         dsq(x) = 0
                         GoTo NextRecGuy
                     End If
 
-                    ' The star filters apply only to report lists (dsn above zero). The report
+                    ' The star filters apply only to report lists (DisplayRegion above zero). The report
                     ' rank is compared directly with the combo box index.
-                    If cmbMinStar.SelectedIndex > 1 And dsn > 0 Then
-                        NationalRank = RecruitReportList.Item(dsn).GetRank(x)
+                    If cmbMinStar.SelectedIndex > 1 And DisplayRegion > 0 Then
+                        NationalRank = RecruitReportList.Item(DisplayRegion).GetRank(x)
                         If NationalRank < cmbMinStar.SelectedIndex Then
                             dsq(x) = 0
                             GoTo NextRecGuy
                         End If
                     End If
 
-                    If cmbMaxStar.SelectedIndex > 0 And dsn > 0 Then
-                        NationalRank = RecruitReportList.Item(dsn).GetRank(x)
+                    If cmbMaxStar.SelectedIndex > 0 And DisplayRegion > 0 Then
+                        NationalRank = RecruitReportList.Item(DisplayRegion).GetRank(x)
                         If NationalRank > cmbMaxStar.SelectedIndex Then
                             dsq(x) = 0
                             GoTo NextRecGuy
@@ -254,8 +254,8 @@ NextRecGuy:
                     ' report 6. The third rank is the recruit's position in the report. Without a
                     ' report, WSSN ranks are used, the third rank is "-", and scouted2(3) is set
                     ' to 10000.
-                    If dsn > 0 Then
-                        If dsn < 6 Then
+                    If DisplayRegion > 0 Then
+                        If DisplayRegion < 6 Then
                             ShowRank(1) = .GetRegionRank(1)
                             ShowRank(2) = .GetRegionRank(2)
                             scouted2(1) = .GetRegionRank(1)
@@ -267,9 +267,9 @@ NextRecGuy:
                             scouted2(2) = .GetNationalRank(2)
                         End If
                         For x2 = 1 To 200
-                            If RecruitReportList.Item(dsn).GetPlayer(x2) = dsq(x) Then
-                                ShowRank(3) = RecruitReportList.Item(dsn).GetRank(x2)
-                                scouted2(3) = RecruitReportList.Item(dsn).GetRank(x2)
+                            If RecruitReportList.Item(DisplayRegion).GetPlayer(x2) = dsq(x) Then
+                                ShowRank(3) = RecruitReportList.Item(DisplayRegion).GetRank(x2)
+                                scouted2(3) = RecruitReportList.Item(DisplayRegion).GetRank(x2)
                                 x2 = 200
                             End If
                         Next x2

@@ -24,7 +24,7 @@ Partial Public Class frmRecruiting
     ''' <summary>
     ''' SavedRecruit is 1-based and holds recruit numbers in the grid's current order.
     ''' </summary>
-    Dim SavedRecruit() As Short
+    Dim SavedRecruit(1800) As Short
     Dim FirstDraw As Boolean
     Dim seltab As Short
     Dim TimerCount As Short
@@ -167,6 +167,8 @@ Partial Public Class frmRecruiting
         For counter = 1 To 5
             If chkSubInt(counter).Name = CType(sender, Object).name Then labCode = counter
         Next counter
+
+        CheckSorting(0)
 
     End Sub
 
@@ -454,32 +456,33 @@ Partial Public Class frmRecruiting
     End Sub
 
     Private Sub chkCallList_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCallList.CheckedChanged
-
+        CheckSorting(1)
     End Sub
 
     Private Sub chkContacted_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkContacted.CheckedChanged
-
+        CheckSorting(2)
     End Sub
 
     Private Sub chkHideCommitted_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHideCommitted.CheckedChanged
-
+        CheckSorting(3)
     End Sub
 
     Private Sub chkHideSigned_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHideSigned.CheckedChanged
-
+        CheckSorting(4)
     End Sub
 
     Private Sub chkInterest_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkInterest.CheckedChanged
-
+        CheckSorting(5)
     End Sub
 
     Private Sub chkWatching_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWatching.CheckedChanged
-
+        CheckSorting(6)
     End Sub
 
     Private Sub cmbMaxStar_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMaxStar.SelectedIndexChanged
 
         If FirstDraw = True Then
+            CheckSorting(0)
         End If
 
     End Sub
@@ -487,6 +490,7 @@ Partial Public Class frmRecruiting
     Private Sub cmbMinStar_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMinStar.SelectedIndexChanged
 
         If FirstDraw = True Then
+            CheckSorting(0)
         End If
 
     End Sub

@@ -13,8 +13,8 @@ Partial Public Class frmYearAwards
         ' The timer is switched off first. Only the five-player branches (7, 8, 15 and 16) switch
         ' it back on, so moving to any other award leaves it off.
         AwardTimer.Enabled = False
-        ' gxg goes back to zero on every call, before any branch can turn the timer on again.
-        gxg = 0
+        ' InfoCount goes back to zero on every call, before any branch can turn the timer on again.
+        InfoCount = 0
         ' Slot 2_5 is cleared here and no branch below fills it. The five-player awards use slots
         ' 2_0 to 2_4 only, so this slot stays blank.
         labPlayerName2_5.Text = ""

@@ -49,20 +49,20 @@ Partial Public Class frmYearAwards
 
         frmPopup.labMessage.Text = "Saving Awards..."
         ' Coach award counters are incremented inside this call, so they are already updated when
-        ' PopCoachLeaders runs.
+        ' gxs runs.
         SaveYearAwards()
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
         PSDoevents()
 
         frmPopup.labMessage.Text = "Updating Coaches..."
-        PopCoachLeaders()
+        gxs()
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
         PSDoevents()
 
         frmPopup.labMessage.Text = "Updating Teams..."
-        PopTeamLeaders()
+        AdvanceCoaches()
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
 

@@ -268,8 +268,8 @@ Partial Public Class frmYearAwards
                     ' The save file name is built from the coach's first and last name, and the
                     ' file is opened exclusive and writable. Each message opens and closes its own
                     ' connection.
-                    gxf = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
-                    B8AAA = gxf.OpenRecordset("Emails")
+                    mstDBREAL = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
+                    B8AAA = mstDBREAL.OpenRecordset("Emails")
                     B8AAA.AddNew()
                     B8AAA.Fields("From").Value = "Athletic Director"
                     B8AAA.Fields("Subject").Value = "Congratulations Coach!"
@@ -284,7 +284,7 @@ Partial Public Class frmYearAwards
                     B8AAA.Fields("Type").Value = "wond2"
                     B8AAA.Update()
                     B8AAA.Close()
-                    gxf.Close()
+                    mstDBREAL.Close()
                     ' The sound plays only for the coach who is loaded.
                     If CoachList.Item(tempTeam.GetCoachID(1)).CoachID = League.CoachLoaded Then
                         PlayNonLoopSound(True, "\audio\interface\email.wav")
@@ -718,8 +718,8 @@ Partial Public Class frmYearAwards
             If tempTeam.GetCoachID(1) > 0 Then
                 If CoachList.Item(tempTeam.GetCoachID(1)).IsHuman = True Then
                     C8AA1 = My.Application.Info.DirectoryPath + "\saves\" + CoachList.Item(tempTeam.GetCoachID(1)).GetFirstName + " " + CoachList.Item(tempTeam.GetCoachID(1)).GetLastName + ".coa"
-                    gxf = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
-                    B8AAA = gxf.OpenRecordset("Emails")
+                    mstDBREAL = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
+                    B8AAA = mstDBREAL.OpenRecordset("Emails")
                     B8AAA.AddNew()
                     B8AAA.Fields("From").Value = "Athletic Director"
                     B8AAA.Fields("Subject").Value = "Season Review"
@@ -734,7 +734,7 @@ Partial Public Class frmYearAwards
                     B8AAA.Fields("Type").Value = "seasonreview"
                     B8AAA.Update()
                     B8AAA.Close()
-                    gxf.Close()
+                    mstDBREAL.Close()
                 End If
                 ' Combined prestige under 25 softens a negative review by 1. Example: -3 becomes
                 ' -2.
@@ -829,8 +829,8 @@ Partial Public Class frmYearAwards
                         CoachList.Item(TeamList.Item(cnum).GetCoachID(1)).FireRating = 0
                         If CoachList.Item(TeamList.Item(cnum).GetCoachID(1)).IsHuman = True Then
                             C8AA1 = My.Application.Info.DirectoryPath + "\saves\" + CoachList.Item(TeamList.Item(cnum).GetCoachID(1)).GetFirstName + " " + CoachList.Item(TeamList.Item(cnum).GetCoachID(1)).GetLastName + ".coa"
-                            gxf = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
-                            B8AAA = gxf.OpenRecordset("Emails")
+                            mstDBREAL = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
+                            B8AAA = mstDBREAL.OpenRecordset("Emails")
                             B8AAA.AddNew()
                             B8AAA.Fields("From").Value = "Athletic Director"
                             B8AAA.Fields("Subject").Value = "Removal as Head Basketball Coach"
@@ -845,7 +845,7 @@ Partial Public Class frmYearAwards
                             B8AAA.Fields("Type").Value = "headcoachfired"
                             B8AAA.Update()
                             B8AAA.Close()
-                            gxf.Close()
+                            mstDBREAL.Close()
                             If CoachList.Item(TeamList.Item(cnum).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                 PlayNonLoopSound(True, "\audio\interface\email.wav")
                                 ' The loaded human coach loses their team, so the loaded team is
@@ -922,8 +922,8 @@ Partial Public Class frmYearAwards
                             If TeamList.Item(cnum).GetCoachID(x) > 0 Then
                                 If CoachList.Item(TeamList.Item(cnum).GetCoachID(x)).IsHuman = True Then
                                     C8AA1 = My.Application.Info.DirectoryPath + "\saves\" + CoachList.Item(TeamList.Item(cnum).GetCoachID(x)).GetFirstName + " " + CoachList.Item(TeamList.Item(cnum).GetCoachID(x)).GetLastName + ".coa"
-                                    gxf = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
-                                    B8AAA = gxf.OpenRecordset("Emails")
+                                    mstDBREAL = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
+                                    B8AAA = mstDBREAL.OpenRecordset("Emails")
                                     B8AAA.AddNew()
                                     B8AAA.Fields("From").Value = "Athletic Director"
                                     B8AAA.Fields("Subject").Value = "Contract Extension"
@@ -938,7 +938,7 @@ Partial Public Class frmYearAwards
                                     B8AAA.Fields("Type").Value = "coachextension"
                                     B8AAA.Update()
                                     B8AAA.Close()
-                                    gxf.Close()
+                                    mstDBREAL.Close()
                                     If CoachList.Item(TeamList.Item(cnum).GetCoachID(x)).CoachID = League.CoachLoaded Then
                                         PlayNonLoopSound(True, "\audio\interface\email.wav")
                                     End If
@@ -990,8 +990,8 @@ Partial Public Class frmYearAwards
                         ' RetiredCoaches, keyed by their current UniqueCID.
                         If .CoachWins + .CoachLosses > 0 Then
                             'lets keep this info
-                            gxf = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath + "\saves\working.cbb", True, False)
-                            B8AAA = gxf.OpenRecordset("RetiredCoaches")
+                            mstDBREAL = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath + "\saves\working.cbb", True, False)
+                            B8AAA = mstDBREAL.OpenRecordset("RetiredCoaches")
                             B8AAA.AddNew()
                             B8AAA.Fields("CoachID").Value = .UniqueCID
                             B8AAA.Fields("FirstName").Value = .GetFirstName
@@ -1011,7 +1011,7 @@ Partial Public Class frmYearAwards
                             B8AAA.Fields("TwentyWins").Value = .TwentyWinSeasons
                             B8AAA.Update()
                             B8AAA.Close()
-                            gxf.Close()
+                            mstDBREAL.Close()
                         End If
                     End With
                     ' The retiring coach is taken out of every staff slot first. If they held the
@@ -1026,8 +1026,8 @@ Partial Public Class frmYearAwards
                             If TeamList.Item(CoachList.Item(cnum).TeamID).GetCoachID(1) > 0 Then
                                 If CoachList.Item(TeamList.Item(CoachList.Item(cnum).TeamID).GetCoachID(1)).IsHuman = True Then
                                     C8AA1 = My.Application.Info.DirectoryPath + "\saves\" + CoachList.Item(TeamList.Item(CoachList.Item(cnum).TeamID).GetCoachID(1)).GetFirstName + " " + CoachList.Item(TeamList.Item(CoachList.Item(cnum).TeamID).GetCoachID(1)).GetLastName + ".coa"
-                                    gxf = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
-                                    B8AAA = gxf.OpenRecordset("Emails")
+                                    mstDBREAL = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
+                                    B8AAA = mstDBREAL.OpenRecordset("Emails")
                                     B8AAA.AddNew()
                                     B8AAA.Fields("From").Value = CoachList.Item(cnum).GetFirstName + " " + CoachList.Item(cnum).GetLastName
                                     B8AAA.Fields("Subject").Value = "Retirement"
@@ -1042,7 +1042,7 @@ Partial Public Class frmYearAwards
                                     B8AAA.Fields("Type").Value = "coachretire"
                                     B8AAA.Update()
                                     B8AAA.Close()
-                                    gxf.Close()
+                                    mstDBREAL.Close()
                                     If CoachList.Item(TeamList.Item(CoachList.Item(cnum).TeamID).GetCoachID(1)).CoachID = League.CoachLoaded Then
                                         PlayNonLoopSound(True, "\audio\interface\email.wav")
                                     End If
@@ -1188,24 +1188,24 @@ Partial Public Class frmYearAwards
                         .ThirdTournChamps = 0
                         ' default.dat supplies the name tables and stays open until the skills are
                         ' set.
-                        gxf = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath + "\default.dat")
-                        B8AAA = gxf.OpenRecordset("USFirstName")
+                        mstDBREAL = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath + "\default.dat")
+                        B8AAA = mstDBREAL.OpenRecordset("USFirstName")
                         ' Ids are drawn from 1 to the row count, so each name table's Id column
                         ' must run without gaps from 1. hiscore is a Short, so tables over 32,767
                         ' rows would overflow it.
                         namecount = B8AAA.RecordCount
                         B8AAA.Close()
                         hiscore = CShort(Int(namecount * Rnd()) + 1)
-                        nameQuery = gxf.CreateQueryDef("", "PARAMETERS pId Long; SELECT FirstName FROM USFirstName WHERE Id = pId")
+                        nameQuery = mstDBREAL.CreateQueryDef("", "PARAMETERS pId Long; SELECT FirstName FROM USFirstName WHERE Id = pId")
                         nameQuery.Parameters("pId").Value = hiscore
                         B8AAA = nameQuery.OpenRecordset()
                         .SetFirstName(B8AAA.Fields("FirstName").Value)
                         B8AAA.Close()
-                        B8AAA = gxf.OpenRecordset("USLastName")
+                        B8AAA = mstDBREAL.OpenRecordset("USLastName")
                         namecount = B8AAA.RecordCount
                         B8AAA.Close()
                         hiscore = CShort(Int(namecount * Rnd()) + 1)
-                        nameQuery = gxf.CreateQueryDef("", "PARAMETERS pId Long; SELECT LastName FROM USLastName WHERE Id = pId")
+                        nameQuery = mstDBREAL.CreateQueryDef("", "PARAMETERS pId Long; SELECT LastName FROM USLastName WHERE Id = pId")
                         nameQuery.Parameters("pId").Value = hiscore
                         B8AAA = nameQuery.OpenRecordset()
                         .SetLastName(B8AAA.Fields("LastName").Value)
@@ -1270,7 +1270,7 @@ Partial Public Class frmYearAwards
                         If .GetScouting(1) < 20 Then
                             .SetScouting(20, 1)
                         End If
-                        gxf.Close()
+                        mstDBREAL.Close()
 
                         ' The reputation starts from the new skills. Example: all five skills at
                         ' the 20 floor give TSC 100, which makes CurrentRep 4 and HistoricalRep 4.
@@ -1323,8 +1323,8 @@ Partial Public Class frmYearAwards
                     'player has proteges
                     'send the player an email
                     C8AA1 = My.Application.Info.DirectoryPath + "\saves\" + CoachList.Item(cnum).GetFirstName + " " + CoachList.Item(cnum).GetLastName + ".coa"
-                    gxf = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
-                    B8AAA = gxf.OpenRecordset("Emails")
+                    mstDBREAL = DAODBEngine_definst.OpenDatabase(C8AA1, True, False, ";pwd=tcbenter")
+                    B8AAA = mstDBREAL.OpenRecordset("Emails")
                     B8AAA.AddNew()
                     B8AAA.Fields("From").Value = "DDS:CB2 Developer"
                     B8AAA.Fields("Subject").Value = "Lineage Option"
@@ -1341,7 +1341,7 @@ Partial Public Class frmYearAwards
                     B8AAA.Fields("Type").Value = "lineageoption"
                     B8AAA.Update()
                     B8AAA.Close()
-                    gxf.Close()
+                    mstDBREAL.Close()
                     If CoachList.Item(cnum).CoachID = League.CoachLoaded Then
                         PlayNonLoopSound(True, "\audio\interface\email.wav")
                     End If
