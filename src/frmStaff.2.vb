@@ -36,36 +36,10 @@ Partial Public Class frmStaff
 
     Dim faq As Boolean
     Dim BEAAA As Boolean
-    Dim CEAA1() As PictureBox
-    Dim far() As Label
-    Dim fas() As Label
-    Dim fat() As Label
-    Dim fau() As Label
-    Dim fav() As Label
-    Dim faw() As Label
-    Dim fax() As Label
-    Dim fay() As Label
-    Dim faz() As Label
-    Dim fba() As Label
-    Dim BFAAA() As Label
-    Dim CFAA1() As Label
-    Dim fbb() As Label
-    Dim fbc() As Label
-    Dim fbd() As Label
-    Dim fbe() As Label
-    Dim fbf() As PictureBox
-    Dim fbg() As PictureBox
-    Dim fbh() As PictureBox
-    Dim fbi() As PictureBox
-    Dim fbj() As PictureBox
-    Dim fbk() As Button
-    Dim BGAAA() As Button
-    Dim CGAA1() As Button
-    Dim fbl() As Button
     Dim fbm() As CheckBox
-    Dim fbn As ArrayList
-    Dim fbo As ArrayList
-    Private fbq As DataTable
+    Dim fbn As New ArrayList
+    Dim fbo As New ArrayList
+    Private fbq As New DataTable
 
     Private Sub frmStaff_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sWork As String
@@ -76,37 +50,37 @@ Partial Public Class frmStaff
         sActiveForm = ""
 
         ' faq stays False until the conference and team combos are filled, so
-        ' cmbTeams_SelectedIndexChanged does not change League.TeamLoaded or call fbu while
+        ' cmbTeams_SelectedIndexChanged does not change League.TeamLoaded or call DrawTeam while
         ' binding. BEAAA keeps Resize from running fbr before the controls below are reparented,
         ' because setting Dock to Fill raises Resize.
         faq = False
         BEAAA = False
-        CEAA1 = ControlArrayUtils.getControlArray(Me, "imgCoach", "")
-        far = ControlArrayUtils.getControlArray(Me, "labCoachName", "")
-        fas = ControlArrayUtils.getControlArray(Me, "labCoachAge", "")
-        fat = ControlArrayUtils.getControlArray(Me, "labCoachExperience", "")
-        fau = ControlArrayUtils.getControlArray(Me, "labContract", "")
-        fav = ControlArrayUtils.getControlArray(Me, "labContractYears", "")
-        faw = ControlArrayUtils.getControlArray(Me, "labCareerEarnings", "")
-        fax = ControlArrayUtils.getControlArray(Me, "labReputation", "")
-        fay = ControlArrayUtils.getControlArray(Me, "labAmbition", "")
-        faz = ControlArrayUtils.getControlArray(Me, "labAcademics", "")
-        fba = ControlArrayUtils.getControlArray(Me, "labDiscipline", "")
-        BFAAA = ControlArrayUtils.getControlArray(Me, "labTemper", "")
-        CFAA1 = ControlArrayUtils.getControlArray(Me, "labOffense", "")
-        fbb = ControlArrayUtils.getControlArray(Me, "labDefense", "")
-        fbc = ControlArrayUtils.getControlArray(Me, "labRecruiting", "")
-        fbd = ControlArrayUtils.getControlArray(Me, "labScouting", "")
-        fbe = ControlArrayUtils.getControlArray(Me, "labPlayerDev", "")
-        fbf = ControlArrayUtils.getControlArray(Me, "imgOffense", "")
-        fbg = ControlArrayUtils.getControlArray(Me, "imgDefense", "")
-        fbh = ControlArrayUtils.getControlArray(Me, "imgRecruiting", "")
-        fbi = ControlArrayUtils.getControlArray(Me, "imgScouting", "")
-        fbj = ControlArrayUtils.getControlArray(Me, "imgPlayerDev", "")
-        fbk = ControlArrayUtils.getControlArray(Me, "butDemote", "")
-        BGAAA = ControlArrayUtils.getControlArray(Me, "butPromote", "")
-        CGAA1 = ControlArrayUtils.getControlArray(Me, "butFire", "")
-        fbl = ControlArrayUtils.getControlArray(Me, "butNegotiate", "")
+        PosPic = ControlArrayUtils.getControlArray(Me, "imgCoach", "")
+        PosName = ControlArrayUtils.getControlArray(Me, "labCoachName", "")
+        PosAge = ControlArrayUtils.getControlArray(Me, "labCoachAge", "")
+        PosExp = ControlArrayUtils.getControlArray(Me, "labCoachExperience", "")
+        PosSalary = ControlArrayUtils.getControlArray(Me, "labContract", "")
+        PosContract = ControlArrayUtils.getControlArray(Me, "labContractYears", "")
+        PosEarnings = ControlArrayUtils.getControlArray(Me, "labCareerEarnings", "")
+        PosReputation = ControlArrayUtils.getControlArray(Me, "labReputation", "")
+        PosAmbition = ControlArrayUtils.getControlArray(Me, "labAmbition", "")
+        PosAcademics = ControlArrayUtils.getControlArray(Me, "labAcademics", "")
+        PosDiscipline = ControlArrayUtils.getControlArray(Me, "labDiscipline", "")
+        PosTemper = ControlArrayUtils.getControlArray(Me, "labTemper", "")
+        PosOffSkill = ControlArrayUtils.getControlArray(Me, "labOffense", "")
+        PosDefSkill = ControlArrayUtils.getControlArray(Me, "labDefense", "")
+        PosRecruiting = ControlArrayUtils.getControlArray(Me, "labRecruiting", "")
+        PosScouting = ControlArrayUtils.getControlArray(Me, "labScouting", "")
+        PosTeaching = ControlArrayUtils.getControlArray(Me, "labPlayerDev", "")
+        PosOff = ControlArrayUtils.getControlArray(Me, "imgOffense", "")
+        PosDef = ControlArrayUtils.getControlArray(Me, "imgDefense", "")
+        PosRec = ControlArrayUtils.getControlArray(Me, "imgRecruiting", "")
+        PosSco = ControlArrayUtils.getControlArray(Me, "imgScouting", "")
+        PosTea = ControlArrayUtils.getControlArray(Me, "imgPlayerDev", "")
+        PosDemote = ControlArrayUtils.getControlArray(Me, "butDemote", "")
+        PosPromote = ControlArrayUtils.getControlArray(Me, "butPromote", "")
+        PosCoach = ControlArrayUtils.getControlArray(Me, "butFire", "")
+        PosExtend = ControlArrayUtils.getControlArray(Me, "butNegotiate", "")
         fbm = ControlArrayUtils.getControlArrayPanel(Me, fraAvailable, "chkPosition", "")
 
         ' The location is converted to imgHeader client coordinates before Parent changes, so the
@@ -120,101 +94,101 @@ Partial Public Class frmStaff
 
         ' Each control array must hold at least four entries (indices 0 to 3), or this throws.
         For i = 0 To 3
-            CEAA1(i).Location = imgBase.PointToClient(Me.PointToScreen(CEAA1(i).Location))
-            CEAA1(i).Parent = imgBase
+            PosPic(i).Location = imgBase.PointToClient(Me.PointToScreen(PosPic(i).Location))
+            PosPic(i).Parent = imgBase
 
-            far(i).Location = imgBase.PointToClient(Me.PointToScreen(far(i).Location))
-            far(i).Parent = imgBase
+            PosName(i).Location = imgBase.PointToClient(Me.PointToScreen(PosName(i).Location))
+            PosName(i).Parent = imgBase
 
-            fas(i).Location = imgBase.PointToClient(Me.PointToScreen(fas(i).Location))
-            fas(i).Parent = imgBase
+            PosAge(i).Location = imgBase.PointToClient(Me.PointToScreen(PosAge(i).Location))
+            PosAge(i).Parent = imgBase
 
-            fat(i).Location = imgBase.PointToClient(Me.PointToScreen(fat(i).Location))
-            fat(i).Parent = imgBase
+            PosExp(i).Location = imgBase.PointToClient(Me.PointToScreen(PosExp(i).Location))
+            PosExp(i).Parent = imgBase
 
-            fau(i).Location = imgBase.PointToClient(Me.PointToScreen(fau(i).Location))
-            fau(i).Parent = imgBase
+            PosSalary(i).Location = imgBase.PointToClient(Me.PointToScreen(PosSalary(i).Location))
+            PosSalary(i).Parent = imgBase
 
-            fav(i).Location = imgBase.PointToClient(Me.PointToScreen(fav(i).Location))
-            fav(i).Parent = imgBase
+            PosContract(i).Location = imgBase.PointToClient(Me.PointToScreen(PosContract(i).Location))
+            PosContract(i).Parent = imgBase
 
-            faw(i).Location = imgBase.PointToClient(Me.PointToScreen(faw(i).Location))
-            faw(i).Parent = imgBase
+            PosEarnings(i).Location = imgBase.PointToClient(Me.PointToScreen(PosEarnings(i).Location))
+            PosEarnings(i).Parent = imgBase
 
-            fax(i).Location = imgBase.PointToClient(Me.PointToScreen(fax(i).Location))
-            fax(i).Parent = imgBase
+            PosReputation(i).Location = imgBase.PointToClient(Me.PointToScreen(PosReputation(i).Location))
+            PosReputation(i).Parent = imgBase
 
-            faz(i).Location = imgBase.PointToClient(Me.PointToScreen(faz(i).Location))
-            faz(i).Parent = imgBase
+            PosAcademics(i).Location = imgBase.PointToClient(Me.PointToScreen(PosAcademics(i).Location))
+            PosAcademics(i).Parent = imgBase
 
-            fay(i).Location = imgBase.PointToClient(Me.PointToScreen(fay(i).Location))
-            fay(i).Parent = imgBase
+            PosAmbition(i).Location = imgBase.PointToClient(Me.PointToScreen(PosAmbition(i).Location))
+            PosAmbition(i).Parent = imgBase
 
-            fba(i).Location = imgBase.PointToClient(Me.PointToScreen(fba(i).Location))
-            fba(i).Parent = imgBase
+            PosDiscipline(i).Location = imgBase.PointToClient(Me.PointToScreen(PosDiscipline(i).Location))
+            PosDiscipline(i).Parent = imgBase
 
-            BFAAA(i).Location = imgBase.PointToClient(Me.PointToScreen(BFAAA(i).Location))
-            BFAAA(i).Parent = imgBase
+            PosTemper(i).Location = imgBase.PointToClient(Me.PointToScreen(PosTemper(i).Location))
+            PosTemper(i).Parent = imgBase
 
-            CFAA1(i).Location = imgBase.PointToClient(Me.PointToScreen(CFAA1(i).Location))
-            CFAA1(i).Parent = imgBase
+            PosOffSkill(i).Location = imgBase.PointToClient(Me.PointToScreen(PosOffSkill(i).Location))
+            PosOffSkill(i).Parent = imgBase
 
-            fbb(i).Location = imgBase.PointToClient(Me.PointToScreen(fbb(i).Location))
-            fbb(i).Parent = imgBase
+            PosDefSkill(i).Location = imgBase.PointToClient(Me.PointToScreen(PosDefSkill(i).Location))
+            PosDefSkill(i).Parent = imgBase
 
-            fbc(i).Location = imgBase.PointToClient(Me.PointToScreen(fbc(i).Location))
-            fbc(i).Parent = imgBase
+            PosRecruiting(i).Location = imgBase.PointToClient(Me.PointToScreen(PosRecruiting(i).Location))
+            PosRecruiting(i).Parent = imgBase
 
-            fbd(i).Location = imgBase.PointToClient(Me.PointToScreen(fbd(i).Location))
-            fbd(i).Parent = imgBase
+            PosScouting(i).Location = imgBase.PointToClient(Me.PointToScreen(PosScouting(i).Location))
+            PosScouting(i).Parent = imgBase
 
-            fbe(i).Location = imgBase.PointToClient(Me.PointToScreen(fbe(i).Location))
-            fbe(i).Parent = imgBase
+            PosTeaching(i).Location = imgBase.PointToClient(Me.PointToScreen(PosTeaching(i).Location))
+            PosTeaching(i).Parent = imgBase
 
-            fbf(i).Location = imgBase.PointToClient(Me.PointToScreen(fbf(i).Location))
-            fbf(i).Parent = imgBase
+            PosOff(i).Location = imgBase.PointToClient(Me.PointToScreen(PosOff(i).Location))
+            PosOff(i).Parent = imgBase
 
-            fbg(i).Location = imgBase.PointToClient(Me.PointToScreen(fbg(i).Location))
-            fbg(i).Parent = imgBase
+            PosDef(i).Location = imgBase.PointToClient(Me.PointToScreen(PosDef(i).Location))
+            PosDef(i).Parent = imgBase
 
-            fbh(i).Location = imgBase.PointToClient(Me.PointToScreen(fbh(i).Location))
-            fbh(i).Parent = imgBase
+            PosRec(i).Location = imgBase.PointToClient(Me.PointToScreen(PosRec(i).Location))
+            PosRec(i).Parent = imgBase
 
-            fbi(i).Location = imgBase.PointToClient(Me.PointToScreen(fbi(i).Location))
-            fbi(i).Parent = imgBase
+            PosSco(i).Location = imgBase.PointToClient(Me.PointToScreen(PosSco(i).Location))
+            PosSco(i).Parent = imgBase
 
-            fbj(i).Location = imgBase.PointToClient(Me.PointToScreen(fbj(i).Location))
-            fbj(i).Parent = imgBase
+            PosTea(i).Location = imgBase.PointToClient(Me.PointToScreen(PosTea(i).Location))
+            PosTea(i).Parent = imgBase
 
-            BGAAA(i).Location = imgBase.PointToClient(Me.PointToScreen(BGAAA(i).Location))
-            BGAAA(i).Parent = imgBase
+            PosPromote(i).Location = imgBase.PointToClient(Me.PointToScreen(PosPromote(i).Location))
+            PosPromote(i).Parent = imgBase
 
-            fbk(i).Location = imgBase.PointToClient(Me.PointToScreen(fbk(i).Location))
-            fbk(i).Parent = imgBase
+            PosDemote(i).Location = imgBase.PointToClient(Me.PointToScreen(PosDemote(i).Location))
+            PosDemote(i).Parent = imgBase
 
-            CGAA1(i).Location = imgBase.PointToClient(Me.PointToScreen(CGAA1(i).Location))
-            CGAA1(i).Parent = imgBase
+            PosCoach(i).Location = imgBase.PointToClient(Me.PointToScreen(PosCoach(i).Location))
+            PosCoach(i).Parent = imgBase
 
-            fbl(i).Location = imgBase.PointToClient(Me.PointToScreen(fbl(i).Location))
-            fbl(i).Parent = imgBase
+            PosExtend(i).Location = imgBase.PointToClient(Me.PointToScreen(PosExtend(i).Location))
+            PosExtend(i).Parent = imgBase
         Next i
 
 
         ' Only entries 2 to 4 of fbm get this handler, so fbm needs at least five entries.
         For i = 2 To 4
-            AddHandler fbm(i).Click, AddressOf C0AA1
+            AddHandler fbm(i).Click, AddressOf Handles_chkCoachAvailable_CheckedChanged
         Next i
 
         ' Each handler is shared by all four cards of its kind.
         For i = 0 To 3
-            AddHandler fbk(i).Click, AddressOf fbx
-            AddHandler BGAAA(i).Click, AddressOf fbw
-            AddHandler CGAA1(i).Click, AddressOf fcd
-            AddHandler fbl(i).Click, AddressOf fca
+            AddHandler PosDemote(i).Click, AddressOf butDemote_Click
+            AddHandler PosPromote(i).Click, AddressOf butPromote_Click
+            AddHandler PosCoach(i).Click, AddressOf Handles_butFire_Click
+            AddHandler PosExtend(i).Click, AddressOf Handles_butExtend_Click
         Next i
 
         For i = 0 To 3
-            AddHandler far(i).DoubleClick, AddressOf fbv
+            AddHandler PosName(i).DoubleClick, AddressOf PosName_Click
         Next i
 
         fbn.Clear()
@@ -267,7 +241,7 @@ Partial Public Class frmStaff
             End If
         Next i2
 
-        ' From here on, a change of team by the user reloads the staff through fbu.
+        ' From here on, a change of team by the user reloads the staff through DrawTeam.
         faq = True
 
         ' The column order matters, because the widths below are set by index. cid and lname are
@@ -300,7 +274,7 @@ Partial Public Class frmStaff
         CoachGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         CoachGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
 
-        fbu()
+        DrawTeam()
 
         Me.MdiParent = frmBackground
         Me.Dock = DockStyle.Fill
@@ -416,7 +390,7 @@ Partial Public Class frmStaff
         ' calls before Load sets faq.
         If faq And cmbTeams.SelectedValue <> Nothing Then
             League.TeamLoaded = CShort(cmbTeams.SelectedValue)
-            fbu()
+            DrawTeam()
         End If
     End Sub
 

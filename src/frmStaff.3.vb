@@ -13,7 +13,7 @@ Partial Public Class frmStaff
 	''' </summary>
 	Dim PromoteID As Short
 	Dim PromotePos As Short
-	Dim CoachPos() As Short
+	Dim CoachPos(4) As Short
 	''' <summary>
 	''' Each control array is indexed 0 to 3, and index n shows staff slot n + 1. Slot 1 is the head
 	''' coach.

@@ -4,17 +4,16 @@ Partial Public Class frmStaff
     Dim CDAA1 As Short, fah As Short
     Dim fai As Integer
     Dim fal As Short
-    Dim fan() As Short
     Dim fao As Short
     Dim fap As Boolean
-    Dim fbp As Collections.ArrayList
+    Dim fbp As New Collections.ArrayList
 
     Private Sub Handles_butExtend_Click(sender As System.Object, e As System.EventArgs)
         Call PlayNonLoopSound(True, "\audio\interface\beep.wav")
         Dim ii As Short
         Dim xx As Short
         For xx = 0 To 3
-            If fbl(xx).Name = sender.name Then
+            If PosExtend(xx).Name = sender.name Then
                 ii = xx
             End If
         Next
@@ -93,12 +92,12 @@ Partial Public Class frmStaff
             CoachList.Item(CDAA1).ContractYears = CoachList.Item(CDAA1).ContractYears + fal
             CoachList.Item(CDAA1).ContractPerYear = fai
         End If
-        Call RedisplayMyCoaches()
+        Call DrawTeam()
         fraExtend.Visible = False
     End Sub
     Private Sub Handles_butNoExtend_Click(sender As System.Object, e As System.EventArgs) Handles butNoExtend.Click
         Call PlayNonLoopSound(True, "\audio\interface\beep.wav")
-        Call RedisplayMyCoaches()
+        Call DrawTeam()
         fraExtend.Visible = False
     End Sub
 
@@ -107,7 +106,7 @@ Partial Public Class frmStaff
         Dim ii As Short
         Dim xx As Short
         For xx = 0 To 3
-            If CGAA1(xx).Name = sender.name Then
+            If PosCoach(xx).Name = sender.name Then
                 ii = xx
             End If
         Next
@@ -152,13 +151,13 @@ Partial Public Class frmStaff
         CoachList.Item(CDAA1).ContractPerYear = 0
         TeamList(League.TeamLoaded).SetCoachID(0, fah)
 
-        Call RedisplayMyCoaches()
+        Call DrawTeam()
         fraFire.Visible = False
     End Sub
 
     Private Sub Handles_butNoFire_Click(sender As System.Object, e As System.EventArgs) Handles butNoFire.Click
         Call PlayNonLoopSound(True, "\audio\interface\beep.wav")
-        Call RedisplayMyCoaches()
+        Call DrawTeam()
         fraFire.Visible = False
     End Sub
 
@@ -239,11 +238,11 @@ Partial Public Class frmStaff
                 CoachRating = CoachList.Item(ix).GetOffSkill(1) + CoachList.Item(ix).GetDefSkill(1) + CoachList.Item(ix).GetDevPlayer(1) + CoachList.Item(ix).GetRecruiting(1) + CoachList.Item(ix).GetScouting(1)
 
                 validCoach = False
-                ' A coach is shown if his rating is at or below the fan cap of any checked slot
+                ' A coach is shown if his rating is at or below the CoachPos cap of any checked slot
                 ' from 2 to 4. With no box checked, no one passes.
                 For LineNo = 2 To 4
                     If fbm(LineNo).CheckState = CheckState.Checked Then
-                        If CoachRating <= fan(LineNo) Then
+                        If CoachRating <= CoachPos(LineNo) Then
                             validCoach = True
                         End If
                     End If
@@ -330,9 +329,9 @@ Partial Public Class frmStaff
             Dim RatingOK As Boolean
             If fao > 0 Then
                 MaxRating = CoachList.Item(fao).GetOffSkill(1) + CoachList.Item(fao).GetDefSkill(1) + CoachList.Item(fao).GetDevPlayer(1) + CoachList.Item(fao).GetRecruiting(1) + CoachList.Item(fao).GetScouting(1)
-                ' fan is indexed by slot number. A coach rated above the cap for the chosen slot
+                ' CoachPos is indexed by slot number. A coach rated above the cap for the chosen slot
                 ' refuses it.
-                If MaxRating <= fan(cmbPosition.SelectedValue) Then
+                If MaxRating <= CoachPos(cmbPosition.SelectedValue) Then
                     RatingOK = True
                 Else
                     RatingOK = False
@@ -355,7 +354,7 @@ Partial Public Class frmStaff
             End If
         End If
 
-        Call RedisplayMyCoaches()
+        Call DrawTeam()
         fraAvailable.Visible = False
     End Sub
 
