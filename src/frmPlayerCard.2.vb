@@ -91,7 +91,7 @@ Partial Public Class frmPlayerCard
         Me.Close()
     End Sub
 
-    Private Sub butGameLogs_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub butGameLogs_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles butGameLogs.MouseDown
         'this should display the player game logs
         modAudio.PlayNonLoopSound(True, "\audio\interface\beep.wav")
         ' Show the pressed image and let it paint before restoring the normal one, so the click
@@ -120,7 +120,7 @@ Partial Public Class frmPlayerCard
         PSDoevents()
         butDial.Image = CallImages.Images.Item(0)
 
-        InitializeSubjects()
+        CheckSuggestionLength()
         'set subject to nothing
         CurrentSubject = ""
         'clear out combobox items here
@@ -139,7 +139,7 @@ Partial Public Class frmPlayerCard
         modAudio.PlayNonLoopSound(True, "\audio\interface\tone.wav")
         'start the timer after which the recruit answers their phone
         AnswerTimer.Enabled = True
-        InitializeSubMenu()
+        InitializeSubjects()
         ' Dialing stays disabled while a call is in progress, so a second call cannot start on top
         ' of it.
         butDial.Enabled = False
@@ -217,9 +217,9 @@ Partial Public Class frmPlayerCard
 
     Private Sub butPostSeason_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butPostSeason.Click
         modAudio.PlayNonLoopSound(True, "\audio\interface\beep.wav")
-        ' CardMode 1 selects the postseason card. SearchCard reloads the card for that mode.
+        ' CardMode 1 selects the postseason card. FillCareerStats reloads the card for that mode.
         CardMode = 1
-        SearchCard()
+        FillCareerStats()
     End Sub
 
     Private Sub SearchPrev()
@@ -270,7 +270,7 @@ Partial Public Class frmPlayerCard
         modAudio.PlayNonLoopSound(True, "\audio\interface\beep.wav")
         ' CardMode 0 selects the regular-season card.
         CardMode = 0
-        SearchCard()
+        FillCareerStats()
     End Sub
 
     Private Sub frmPlayerCard_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

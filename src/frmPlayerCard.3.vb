@@ -15,12 +15,10 @@ Partial Public Class frmPlayerCard
     ''' Only slots 1 to 3 are used. Slot 1 is the first 1-based choice, slot 2 the second choice,
     ''' and slot 3 the duration in weeks (1 to 4).
     ''' </summary>
-    Dim CallerAction() As Short
+    Dim CallerAction(3) As Short
     ''' <summary>
-    ''' Buttons and labels share indexes 0 to 5, so cmbValue(i) always answers for labValue(i).
+    ''' Buttons and labels share indexes 0 to 5, so butResponse(i) always answers for labResponse(i).
     ''' </summary>
-    Dim cmbValue() As Button
-    Dim labValue() As Label
 
 
     ''' <summary>
@@ -34,13 +32,14 @@ Partial Public Class frmPlayerCard
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
         Dim problem, yesno As Boolean
         Dim temp, temp2 As Int16
+        Dim x As Short
 
 
         ' Finds which button raised the click by matching names. temp2 stays 0 if no name matches,
         ' which is then read as the first option.
         Dim intChoice As Short = 0
         Do While intChoice <= 5
-            If cmbValue(intChoice).Name = sender.name Then
+            If butResponse(intChoice).Name = sender.name Then
                 temp2 = intChoice
             End If
             intChoice = intChoice + 1
@@ -53,9 +52,9 @@ Partial Public Class frmPlayerCard
             labCallerResponse.Text = "Goodbye Coach, thanks for calling."
             intChoice = 0
             Do While intChoice <= 5
-                cmbValue(intChoice).Visible = False
-                labValue(intChoice).Visible = False
-                labValue(intChoice).Text = ""
+                butResponse(intChoice).Visible = False
+                labResponse(intChoice).Visible = False
+                labResponse(intChoice).Text = ""
                 intChoice = intChoice + 1
             Loop
 
@@ -68,23 +67,23 @@ Partial Public Class frmPlayerCard
                 ' "more" list shown on subject change, and the next one is the area to do less of.
                 CallerAction(1) = temp2 + 1
                 labCallerResponse.Text = "OK and what would area of my game should I expense in working on this?"
-                labValue(0).Text = "Shoot fewer threes"
-                labValue(1).Text = "Shoot fewer jumpers"
-                labValue(2).Text = "Post up less"
-                labValue(3).Text = "Drive less"
+                labResponse(0).Text = "Shoot fewer threes"
+                labResponse(1).Text = "Shoot fewer jumpers"
+                labResponse(2).Text = "Post up less"
+                labResponse(3).Text = "Drive less"
 
                 intChoice = 0
                 Do While intChoice <= 3
-                    cmbValue(intChoice).Visible = True
-                    labValue(intChoice).Visible = True
+                    butResponse(intChoice).Visible = True
+                    labResponse(intChoice).Visible = True
                     intChoice = intChoice + 1
                 Loop
 
                 intChoice = 4
                 Do While intChoice <= 5
-                    cmbValue(intChoice).Visible = False
-                    labValue(intChoice).Visible = False
-                    labValue(intChoice).Text = ""
+                    butResponse(intChoice).Visible = False
+                    labResponse(intChoice).Visible = False
+                    labResponse(intChoice).Text = ""
                     intChoice = intChoice + 1
                 Loop
 
@@ -92,23 +91,23 @@ Partial Public Class frmPlayerCard
                 intState = "instruct_a3"
                 CallerAction(2) = temp2 + 1
                 labCallerResponse.Text = "OK and how long do you want me working on this change?"
-                labValue(0).Text = "1 week"
-                labValue(1).Text = "2 weeks"
-                labValue(2).Text = "3 weeks"
-                labValue(3).Text = "1 month"
+                labResponse(0).Text = "1 week"
+                labResponse(1).Text = "2 weeks"
+                labResponse(2).Text = "3 weeks"
+                labResponse(3).Text = "1 month"
 
                 intChoice = 0
                 Do While intChoice <= 3
-                    cmbValue(intChoice).Visible = True
-                    labValue(intChoice).Visible = True
+                    butResponse(intChoice).Visible = True
+                    labResponse(intChoice).Visible = True
                     intChoice = intChoice + 1
                 Loop
 
                 intChoice = 4
                 Do While intChoice <= 5
-                    cmbValue(intChoice).Visible = False
-                    labValue(intChoice).Visible = False
-                    labValue(intChoice).Text = ""
+                    butResponse(intChoice).Visible = False
+                    labResponse(intChoice).Visible = False
+                    labResponse(intChoice).Text = ""
                     intChoice = intChoice + 1
                 Loop
 
@@ -129,22 +128,22 @@ Partial Public Class frmPlayerCard
                 If yesno = False Then
                     intState = "player_rejected"
                     labCallerResponse.Text = "Coach, I don't like the sounds of that change. I don't think it's going to help my game."
-                    labValue(0).Text = "Alright, no big deal"
-                    labValue(1).Text = "You're going to do it!"
+                    labResponse(0).Text = "Alright, no big deal"
+                    labResponse(1).Text = "You're going to do it!"
 
 
                     intChoice = 0
                     Do While intChoice <= 1
-                        cmbValue(intChoice).Visible = True
-                        labValue(intChoice).Visible = True
+                        butResponse(intChoice).Visible = True
+                        labResponse(intChoice).Visible = True
                         intChoice = intChoice + 1
                     Loop
 
                     intChoice = 2
                     Do While intChoice <= 5
-                        cmbValue(intChoice).Visible = False
-                        labValue(intChoice).Visible = False
-                        labValue(intChoice).Text = ""
+                        butResponse(intChoice).Visible = False
+                        labResponse(intChoice).Visible = False
+                        labResponse(intChoice).Text = ""
                         intChoice = intChoice + 1
                     Loop
 
@@ -152,9 +151,9 @@ Partial Public Class frmPlayerCard
                     labCallerResponse.Text = "OK Coach, I'll do the best I can. Is there anything else you wanted?"
                     intChoice = 0
                     Do While intChoice <= 5
-                        cmbValue(intChoice).Visible = False
-                        labValue(intChoice).Visible = False
-                        labValue(intChoice).Text = ""
+                        butResponse(intChoice).Visible = False
+                        labResponse(intChoice).Visible = False
+                        labResponse(intChoice).Text = ""
                         intChoice = intChoice + 1
                     Loop
 
@@ -261,9 +260,9 @@ Partial Public Class frmPlayerCard
                     labCallerResponse.Text = "Forget it coach, I'm not doing it!"
                     intChoice = 0
                     Do While intChoice <= 5
-                        cmbValue(intChoice).Visible = False
-                        labValue(intChoice).Visible = False
-                        labValue(intChoice).Text = ""
+                        butResponse(intChoice).Visible = False
+                        labResponse(intChoice).Visible = False
+                        labResponse(intChoice).Text = ""
                         intChoice = intChoice + 1
                     Loop
 
@@ -279,9 +278,9 @@ Partial Public Class frmPlayerCard
                     labCallerResponse.Text = "OK Coach, I'll do the best I can. Is there anything else you wanted?"
                     intChoice = 0
                     Do While intChoice <= 5
-                        cmbValue(intChoice).Visible = False
-                        labValue(intChoice).Visible = False
-                        labValue(intChoice).Text = ""
+                        butResponse(intChoice).Visible = False
+                        labResponse(intChoice).Visible = False
+                        labResponse(intChoice).Text = ""
                         intChoice = intChoice + 1
                     Loop
 
@@ -425,9 +424,9 @@ Partial Public Class frmPlayerCard
 
             intChoice = 0
             Do While intChoice <= 5
-                cmbValue(intChoice).Visible = False
-                labValue(intChoice).Visible = False
-                labValue(intChoice).Text = ""
+                butResponse(intChoice).Visible = False
+                labResponse(intChoice).Visible = False
+                labResponse(intChoice).Text = ""
                 intChoice = intChoice + 1
             Loop
 
@@ -521,23 +520,23 @@ Partial Public Class frmPlayerCard
                 CallerAction(1) = temp2 + 1
                 labCallerResponse.Text = "And how long is this going to last?"
 
-                labValue(0).Text = "1 week"
-                labValue(1).Text = "2 weeks"
-                labValue(2).Text = "3 weeks"
-                labValue(3).Text = "1 month"
+                labResponse(0).Text = "1 week"
+                labResponse(1).Text = "2 weeks"
+                labResponse(2).Text = "3 weeks"
+                labResponse(3).Text = "1 month"
 
                 intChoice = 0
                 Do While intChoice <= 3
-                    cmbValue(intChoice).Visible = True
-                    labValue(intChoice).Visible = True
+                    butResponse(intChoice).Visible = True
+                    labResponse(intChoice).Visible = True
                     intChoice = intChoice + 1
                 Loop
 
                 intChoice = 4
                 Do While intChoice <= 5
-                    cmbValue(intChoice).Visible = False
-                    labValue(intChoice).Visible = False
-                    labValue(intChoice).Text = ""
+                    butResponse(intChoice).Visible = False
+                    labResponse(intChoice).Visible = False
+                    labResponse(intChoice).Text = ""
                     intChoice = intChoice + 1
                 Loop
 
@@ -580,9 +579,9 @@ Partial Public Class frmPlayerCard
 
                 intChoice = 0
                 Do While intChoice <= 5
-                    cmbValue(intChoice).Visible = False
-                    labValue(intChoice).Visible = False
-                    labValue(intChoice).Text = ""
+                    butResponse(intChoice).Visible = False
+                    labResponse(intChoice).Visible = False
+                    labResponse(intChoice).Text = ""
                     intChoice = intChoice + 1
                 Loop
 
@@ -674,79 +673,79 @@ Partial Public Class frmPlayerCard
 
         ' Index 3 is "End Call", and any click while it is selected ends the call.
         If cmbSubject.SelectedIndex = 3 Then
-            labValue(0).Text = "End Call"
-            cmbValue(0).Visible = True
-            labValue(0).Visible = True
+            labResponse(0).Text = "End Call"
+            butResponse(0).Visible = True
+            labResponse(0).Visible = True
             i = 1
             Do While i <= 5
-                cmbValue(i).Visible = False
-                labValue(i).Visible = False
-                labValue(i).Text = ""
+                butResponse(i).Visible = False
+                labResponse(i).Visible = False
+                labResponse(i).Text = ""
                 i = i + 1
             Loop
         ElseIf intState = "player_ok" Then
             ' These options are worded "more", while the follow-up step asks which area to do less
             ' of. CallerAction(1) is the raised area and CallerAction(2) the lowered one.
             If cmbSubject.SelectedIndex = 0 Then
-                labValue(0).Text = "Shoot more threes"
-                labValue(1).Text = "Shoot more jumpers"
-                labValue(2).Text = "Post up more"
-                labValue(3).Text = "Drive more"
+                labResponse(0).Text = "Shoot more threes"
+                labResponse(1).Text = "Shoot more jumpers"
+                labResponse(2).Text = "Post up more"
+                labResponse(3).Text = "Drive more"
 
                 i = 0
                 Do While i <= 3
-                    cmbValue(i).Visible = True
-                    labValue(i).Visible = True
+                    butResponse(i).Visible = True
+                    labResponse(i).Visible = True
                     i = i + 1
                 Loop
 
                 i = 4
                 Do While i <= 5
-                    cmbValue(i).Visible = False
-                    labValue(i).Visible = False
-                    labValue(i).Text = ""
+                    butResponse(i).Visible = False
+                    labResponse(i).Visible = False
+                    labResponse(i).Text = ""
                     i = i + 1
                 Loop
 
             ElseIf cmbSubject.SelectedIndex = 1 Then
-                labValue(0).Text = "Be more personable"
-                labValue(1).Text = "Stop getting in fights"
-                labValue(2).Text = "1 Week Suspension"
-                labValue(3).Text = "2 Weeks Suspension"
+                labResponse(0).Text = "Be more personable"
+                labResponse(1).Text = "Stop getting in fights"
+                labResponse(2).Text = "1 Week Suspension"
+                labResponse(3).Text = "2 Weeks Suspension"
 
                 i = 0
                 Do While i <= 3
-                    cmbValue(i).Visible = True
-                    labValue(i).Visible = True
+                    butResponse(i).Visible = True
+                    labResponse(i).Visible = True
                     i = i + 1
                 Loop
 
                 i = 4
                 Do While i <= 5
-                    cmbValue(i).Visible = False
-                    labValue(i).Visible = False
-                    labValue(i).Text = ""
+                    butResponse(i).Visible = False
+                    labResponse(i).Visible = False
+                    labResponse(i).Text = ""
                     i = i + 1
                 Loop
 
             ElseIf cmbSubject.SelectedIndex = 2 Then
                 ' Academics has only three actions, so buttons 3 to 5 are hidden.
-                labValue(0).Text = "Study More"
-                labValue(1).Text = "Get A Tutor"
-                labValue(2).Text = "Suspension"
+                labResponse(0).Text = "Study More"
+                labResponse(1).Text = "Get A Tutor"
+                labResponse(2).Text = "Suspension"
 
                 i = 0
                 Do While i <= 2
-                    cmbValue(i).Visible = True
-                    labValue(i).Visible = True
+                    butResponse(i).Visible = True
+                    labResponse(i).Visible = True
                     i = i + 1
                 Loop
 
                 i = 3
                 Do While i <= 5
-                    cmbValue(i).Visible = False
-                    labValue(i).Visible = False
-                    labValue(i).Text = ""
+                    butResponse(i).Visible = False
+                    labResponse(i).Visible = False
+                    labResponse(i).Text = ""
                     i = i + 1
                 Loop
 

@@ -11,7 +11,7 @@ Partial Public Class frmPlayerCard
     ''' Reset to zero on every FormatCard call.
     ''' </summary>
     Private iCount As Short
-    Private tblStatsGrid, tblGamesGrid As DataTable
+    Private tblStatsGrid, tblGamesGrid As New DataTable
 
     ''' <summary>
     ''' Filled by FormatCard from the controls whose names start with these prefixes; these arrays
@@ -373,7 +373,7 @@ Partial Public Class frmPlayerCard
 
     ''' <summary>
     ''' Call once per form instance. A second call adds the click handlers again, so one click would
-    ''' run butResponse_Click twice. Adding a column name that a DataTable already holds throws
+    ''' run cmbCaller_Click twice. Adding a column name that a DataTable already holds throws
     ''' DuplicateNameException.
     ''' </summary>
     Public Sub FormatCard()
@@ -398,7 +398,7 @@ Partial Public Class frmPlayerCard
         ' Requires at least six response buttons, six response labels and four instruction labels;
         ' shorter arrays throw IndexOutOfRangeException in these loops.
         For iIndex = 0 To 5
-            AddHandler butResponse(iIndex).Click, AddressOf butResponse_Click
+            AddHandler butResponse(iIndex).Click, AddressOf cmbCaller_Click
         Next
 
         For iIndex = 0 To 5

@@ -145,7 +145,7 @@ Partial Public Class frmPlayerCard
         End With
 
         ShowRatings()
-        ShowCareerStats()
+        FillCareerStats()
         ShowGameLog()
         ShowAwards()
         ShowTransactions()

@@ -7,7 +7,7 @@ Partial Public Class frmPlayerCard
         'This Sub will calculate a players Career Stats
 
         Dim X As Short
-        ' Each index matches a column position in dtSeasonStats: 0 is SeasonID, 1 Team, 2 G, and
+        ' Each index matches a column position in tblStatsGrid: 0 is SeasonID, 1 Team, 2 G, and
         ' so on up to 29 DQ. Slot 4 holds total Minutes rather than MPG, and slot 5 stays unused
         ' because PPG is derived from slot 6. Keep these indices in step with the column order of
         ' every Rows.Add call.
@@ -23,19 +23,19 @@ Partial Public Class frmPlayerCard
         Next X
 
         ' Clearing the table first stops repeated calls from stacking duplicate rows in the grid.
-        dtSeasonStats.Clear()
+        tblStatsGrid.Clear()
 
         Dim objSeasonStat As clsStat
 
         ' A value of 0 selects the regular-season view, backed by SeasonStats. Any other value
         ' selects the tournament view, backed by TourneyStats.
-        If CurrentGameStatView = 0 Then
+        If CardMode = 0 Then
 
             'Current Season Stats will always be the CurrentStatsList
             objSeasonStat = CurrentStatsList.Item(PlayerList.Item(txtPID.Text).PlayerID)
             ' The in-memory current season goes first, labelled "Current Season" in the Team
             ' column. The saved database rows are appended after it.
-            dtSeasonStats.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
+            tblStatsGrid.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
             TempSum(2) = TempSum(2) + objSeasonStat.G
             TempSum(3) = TempSum(3) + objSeasonStat.GS
             ' Total minutes are summed instead of MPG, so career MPG can later be computed as
@@ -64,13 +64,13 @@ Partial Public Class frmPlayerCard
             db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb")
             ' Newest seasons come first, directly below the current-season row. A season may have
             ' several rows, and Key Desc orders them within that season.
-            rsSeason = db.OpenRecordset("SELECT SeasonID, Team, G, GS, Minutes, MPG, PPG, Points, FGA, FGM, FGPct, FTA, FTM, FTPct, FG3PA, FG3PM, FG3PPCt, APG, Assists, RPG, DRPG, DRebs, ORPG, ORebs, SPG, Steals, BPG, Blocks, TOPG, Turnovers, DQ FROM SeasonStats Where PlayerID = " & pid & " ORDER BY SeasonID Desc, Key Desc")
+            rsSeason = db.OpenRecordset("SELECT SeasonID, Team, G, GS, Minutes, MPG, PPG, Points, FGA, FGM, FGPct, FTA, FTM, FTPct, FG3PA, FG3PM, FG3PPCt, APG, Assists, RPG, DRPG, DRebs, ORPG, ORebs, SPG, Steals, BPG, Blocks, TOPG, Turnovers, DQ FROM SeasonStats Where PlayerID = " & intPlayerID & " ORDER BY SeasonID Desc, Key Desc")
 
             ' If the player has no saved rows, the loop does nothing and the career row reflects
             ' only the current season.
             Do While rsSeason.EOF = False
                 'Add Row with each seasons individual values
-                dtSeasonStats.Rows.Add(rsSeason.Fields("SeasonID").Value, rsSeason.Fields("Team").Value, rsSeason.Fields("G").Value, rsSeason.Fields("GS").Value, Format(rsSeason.Fields("MPG").Value, "0.0"), Format(rsSeason.Fields("PPG").Value, "0.0"), rsSeason.Fields("Points").Value, rsSeason.Fields("FGA").Value, rsSeason.Fields("FGM").Value, Format(rsSeason.Fields("FGPct").Value, ".000"), rsSeason.Fields("FTA").Value, rsSeason.Fields("FTM").Value, Format(rsSeason.Fields("FTPct").Value, ".000"), rsSeason.Fields("FG3PA").Value, rsSeason.Fields("FG3PM").Value, Format(rsSeason.Fields("FG3PPct").Value, ".000"), Format(rsSeason.Fields("APG").Value, "0.0"), rsSeason.Fields("Assists").Value, Format(rsSeason.Fields("RPG").Value, "0.0"), Format(rsSeason.Fields("DRPG").Value, "0.0"), rsSeason.Fields("DRebs").Value, Format(rsSeason.Fields("ORPG").Value, "0.0"), rsSeason.Fields("ORebs").Value, Format(rsSeason.Fields("SPG").Value, "0.0"), rsSeason.Fields("Steals").Value, Format(rsSeason.Fields("BPG").Value, "0.0"), rsSeason.Fields("Blocks").Value, Format(rsSeason.Fields("TOPG").Value, "0.0"), rsSeason.Fields("Turnovers").Value, rsSeason.Fields("DQ").Value)
+                tblStatsGrid.Rows.Add(rsSeason.Fields("SeasonID").Value, rsSeason.Fields("Team").Value, rsSeason.Fields("G").Value, rsSeason.Fields("GS").Value, Format(rsSeason.Fields("MPG").Value, "0.0"), Format(rsSeason.Fields("PPG").Value, "0.0"), rsSeason.Fields("Points").Value, rsSeason.Fields("FGA").Value, rsSeason.Fields("FGM").Value, Format(rsSeason.Fields("FGPct").Value, ".000"), rsSeason.Fields("FTA").Value, rsSeason.Fields("FTM").Value, Format(rsSeason.Fields("FTPct").Value, ".000"), rsSeason.Fields("FG3PA").Value, rsSeason.Fields("FG3PM").Value, Format(rsSeason.Fields("FG3PPct").Value, ".000"), Format(rsSeason.Fields("APG").Value, "0.0"), rsSeason.Fields("Assists").Value, Format(rsSeason.Fields("RPG").Value, "0.0"), Format(rsSeason.Fields("DRPG").Value, "0.0"), rsSeason.Fields("DRebs").Value, Format(rsSeason.Fields("ORPG").Value, "0.0"), rsSeason.Fields("ORebs").Value, Format(rsSeason.Fields("SPG").Value, "0.0"), rsSeason.Fields("Steals").Value, Format(rsSeason.Fields("BPG").Value, "0.0"), rsSeason.Fields("Blocks").Value, Format(rsSeason.Fields("TOPG").Value, "0.0"), rsSeason.Fields("Turnovers").Value, rsSeason.Fields("DQ").Value)
                 ' Rows for the current SeasonID are still shown but left out of the sums, because
                 ' the current season was already added from the in-memory list. Without this
                 ' check, a saved row for the current season would be counted twice in the career
@@ -155,7 +155,7 @@ Partial Public Class frmPlayerCard
             End If
             ' The CAREER label goes in the SeasonID column and Team is left blank. Integer totals
             ' and formatted averages alternate here in the same column order as the season rows.
-            dtSeasonStats.Rows.Add("CAREER", "", TempSum(2), TempSum(3), TempStat(4), TempStat(5), TempSum(6), TempSum(7), TempSum(8), TempStat(9), TempSum(10), TempSum(11), TempStat(12), TempSum(13), TempSum(14), TempStat(15), TempStat(16), TempSum(17), TempStat(18), TempStat(19), TempSum(20), TempStat(21), TempSum(22), TempStat(23), TempSum(24), TempStat(25), TempSum(26), TempStat(27), TempSum(28), TempSum(29))
+            tblStatsGrid.Rows.Add("CAREER", "", TempSum(2), TempSum(3), TempStat(4), TempStat(5), TempSum(6), TempSum(7), TempSum(8), TempStat(9), TempSum(10), TempSum(11), TempStat(12), TempSum(13), TempSum(14), TempStat(15), TempStat(16), TempSum(17), TempStat(18), TempStat(19), TempSum(20), TempStat(21), TempSum(22), TempStat(23), TempSum(24), TempStat(25), TempSum(26), TempStat(27), TempSum(28), TempSum(29))
         Else
             ' Only one current tournament row is shown. Tourn1 is used if the player has games
             ' there, then Tourn2. Otherwise Tourn3 is used even when it also has zero games, which
@@ -163,7 +163,7 @@ Partial Public Class frmPlayerCard
             If Tourn1StatsList.Item(PlayerList.Item(txtPID.Text).PlayerID).G > 0 Then
 
                 objSeasonStat = Tourn1StatsList.Item(PlayerList.Item(txtPID.Text).PlayerID)
-                dtSeasonStats.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
+                tblStatsGrid.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
                 TempSum(2) = TempSum(2) + objSeasonStat.G
                 TempSum(3) = TempSum(3) + objSeasonStat.GS
                 TempSum(4) = TempSum(4) + objSeasonStat.Minutes
@@ -190,7 +190,7 @@ Partial Public Class frmPlayerCard
             ElseIf Tourn2StatsList.Item(PlayerList.Item(txtPID.Text).PlayerID).G > 0 Then
 
                 objSeasonStat = Tourn2StatsList.Item(PlayerList.Item(txtPID.Text).PlayerID)
-                dtSeasonStats.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
+                tblStatsGrid.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
                 TempSum(2) = TempSum(2) + objSeasonStat.G
                 TempSum(3) = TempSum(3) + objSeasonStat.GS
                 TempSum(4) = TempSum(4) + objSeasonStat.Minutes
@@ -216,7 +216,7 @@ Partial Public Class frmPlayerCard
             Else
 
                 objSeasonStat = Tourn3StatsList.Item(PlayerList.Item(txtPID.Text).PlayerID)
-                dtSeasonStats.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
+                tblStatsGrid.Rows.Add(League.SeasonID, "Current Season", objSeasonStat.G, objSeasonStat.GS, Format(objSeasonStat.MPG, "0.0"), Format(objSeasonStat.PPG, "0.0"), objSeasonStat.Points, objSeasonStat.FGA, objSeasonStat.FGM, Format(objSeasonStat.FGPct, ".000"), objSeasonStat.FTA, objSeasonStat.FTM, Format(objSeasonStat.FTPct, ".000"), objSeasonStat.FG3PA, objSeasonStat.FG3PM, Format(objSeasonStat.FG3PPct, ".000"), Format(objSeasonStat.APG, "0.0"), objSeasonStat.Assists, Format(objSeasonStat.RPG, "0.0"), Format(objSeasonStat.dRPG, "0.0"), objSeasonStat.DRebs, Format(objSeasonStat.ORPG, "0.0"), objSeasonStat.ORebs, Format(objSeasonStat.SPG, "0.0"), objSeasonStat.Steals, Format(objSeasonStat.BPG, "0.0"), objSeasonStat.Blocks, Format(objSeasonStat.TOPG, "0.0"), objSeasonStat.Turnovers, objSeasonStat.DQ)
                 TempSum(2) = TempSum(2) + objSeasonStat.G
                 TempSum(3) = TempSum(3) + objSeasonStat.GS
                 TempSum(4) = TempSum(4) + objSeasonStat.Minutes
@@ -248,11 +248,11 @@ Partial Public Class frmPlayerCard
             db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, True)
             ' Same ordering as the regular-season query, but read from TourneyStats instead of
             ' SeasonStats.
-            rsSeason = db.OpenRecordset("SELECT SeasonID, Team, G, GS, Minutes, MPG, PPG, Points, FGA, FGM, FGPct, FTA, FTM, FTPct, FG3PA, FG3PM, FG3PPCt, APG, Assists, RPG, DRPG, DRebs, ORPG, ORebs, SPG, Steals, BPG, Blocks, TOPG, Turnovers, DQ FROM TourneyStats Where PlayerID = " & pid & " ORDER BY SeasonID Desc, Key Desc")
+            rsSeason = db.OpenRecordset("SELECT SeasonID, Team, G, GS, Minutes, MPG, PPG, Points, FGA, FGM, FGPct, FTA, FTM, FTPct, FG3PA, FG3PM, FG3PPCt, APG, Assists, RPG, DRPG, DRebs, ORPG, ORebs, SPG, Steals, BPG, Blocks, TOPG, Turnovers, DQ FROM TourneyStats Where PlayerID = " & intPlayerID & " ORDER BY SeasonID Desc, Key Desc")
 
             Do While rsSeason.EOF = False
                 'Add Row with each seasons individual values
-                dtSeasonStats.Rows.Add(rsSeason.Fields("SeasonID").Value, rsSeason.Fields("Team").Value, rsSeason.Fields("G").Value, rsSeason.Fields("GS").Value, Format(rsSeason.Fields("MPG").Value, "0.0"), Format(rsSeason.Fields("PPG").Value, "0.0"), rsSeason.Fields("Points").Value, rsSeason.Fields("FGA").Value, rsSeason.Fields("FGM").Value, Format(rsSeason.Fields("FGPct").Value, ".000"), rsSeason.Fields("FTA").Value, rsSeason.Fields("FTM").Value, Format(rsSeason.Fields("FTPct").Value, ".000"), rsSeason.Fields("FG3PA").Value, rsSeason.Fields("FG3PM").Value, Format(rsSeason.Fields("FG3PPct").Value, ".000"), Format(rsSeason.Fields("APG").Value, "0.0"), rsSeason.Fields("Assists").Value, Format(rsSeason.Fields("RPG").Value, "0.0"), Format(rsSeason.Fields("DRPG").Value, "0.0"), rsSeason.Fields("DRebs").Value, Format(rsSeason.Fields("ORPG").Value, "0.0"), rsSeason.Fields("ORebs").Value, Format(rsSeason.Fields("SPG").Value, "0.0"), rsSeason.Fields("Steals").Value, Format(rsSeason.Fields("BPG").Value, "0.0"), rsSeason.Fields("Blocks").Value, Format(rsSeason.Fields("TOPG").Value, "0.0"), rsSeason.Fields("Turnovers").Value, rsSeason.Fields("DQ").Value)
+                tblStatsGrid.Rows.Add(rsSeason.Fields("SeasonID").Value, rsSeason.Fields("Team").Value, rsSeason.Fields("G").Value, rsSeason.Fields("GS").Value, Format(rsSeason.Fields("MPG").Value, "0.0"), Format(rsSeason.Fields("PPG").Value, "0.0"), rsSeason.Fields("Points").Value, rsSeason.Fields("FGA").Value, rsSeason.Fields("FGM").Value, Format(rsSeason.Fields("FGPct").Value, ".000"), rsSeason.Fields("FTA").Value, rsSeason.Fields("FTM").Value, Format(rsSeason.Fields("FTPct").Value, ".000"), rsSeason.Fields("FG3PA").Value, rsSeason.Fields("FG3PM").Value, Format(rsSeason.Fields("FG3PPct").Value, ".000"), Format(rsSeason.Fields("APG").Value, "0.0"), rsSeason.Fields("Assists").Value, Format(rsSeason.Fields("RPG").Value, "0.0"), Format(rsSeason.Fields("DRPG").Value, "0.0"), rsSeason.Fields("DRebs").Value, Format(rsSeason.Fields("ORPG").Value, "0.0"), rsSeason.Fields("ORebs").Value, Format(rsSeason.Fields("SPG").Value, "0.0"), rsSeason.Fields("Steals").Value, Format(rsSeason.Fields("BPG").Value, "0.0"), rsSeason.Fields("Blocks").Value, Format(rsSeason.Fields("TOPG").Value, "0.0"), rsSeason.Fields("Turnovers").Value, rsSeason.Fields("DQ").Value)
                 ' Rows for the current SeasonID are shown but not summed, because the current
                 ' tournament season was already added from the in-memory list above. Without this
                 ' check it would be counted twice.
@@ -330,7 +330,7 @@ Partial Public Class frmPlayerCard
             End If
             ' Same layout as the regular-season CAREER row, with the label in SeasonID and a blank
             ' Team.
-            dtSeasonStats.Rows.Add("CAREER", "", TempSum(2), TempSum(3), TempStat(4), TempStat(5), TempSum(6), TempSum(7), TempSum(8), TempStat(9), TempSum(10), TempSum(11), TempStat(12), TempSum(13), TempSum(14), TempStat(15), TempStat(16), TempSum(17), TempStat(18), TempStat(19), TempSum(20), TempStat(21), TempSum(22), TempStat(23), TempSum(24), TempStat(25), TempSum(26), TempStat(27), TempSum(28), TempSum(29))
+            tblStatsGrid.Rows.Add("CAREER", "", TempSum(2), TempSum(3), TempStat(4), TempStat(5), TempSum(6), TempSum(7), TempSum(8), TempStat(9), TempSum(10), TempSum(11), TempStat(12), TempSum(13), TempSum(14), TempStat(15), TempStat(16), TempSum(17), TempStat(18), TempStat(19), TempSum(20), TempStat(21), TempSum(22), TempStat(23), TempSum(24), TempStat(25), TempSum(26), TempStat(27), TempSum(28), TempSum(29))
         End If
 
     End Sub

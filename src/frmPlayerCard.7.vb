@@ -5,13 +5,13 @@ Partial Public Class frmPlayerCard
     ''' Draws the personality and shot-preference bars. Each rating on a 0-100 scale maps to a bar
     ''' up to 75 px wide; a rating of 60 gives Int(60 / 100 * 75) = 45 px.
     ''' </summary>
-    Private Sub C0AA1()
+    Private Sub ShowTransactions()
         Dim i As Short
         ' The bars are hidden and reset to full width before resizing, then shown again once every
         ' width is set.
         For i = 1 To 5
-            cxg(i).Visible = False
-            cxg(i).Width = 75
+            imgProfile(i).Visible = False
+            imgProfile(i).Width = 75
         Next
 
         imgShot0.Visible = False
@@ -26,11 +26,11 @@ Partial Public Class frmPlayerCard
         With PlayerList.Item(txtPID.Text)
             imgRelationship0.Width = CInt(Int(.AttitudeC / 100 * 75))
             imgRelationship1.Width = CInt(Int(.AttitudeT / 100 * 75))
-            cxg(1).Width = CInt(Int(.Durability / 100 * 75))
-            cxg(2).Width = CInt(Int(.WorkEthic / 100 * 75))
-            cxg(3).Width = CInt(Int(.Personality / 100 * 75))
-            cxg(4).Width = CInt(Int(.PlayingTime / 100 * 75))
-            cxg(5).Width = CInt(Int(.Popularity / 100 * 75))
+            imgProfile(1).Width = CInt(Int(.Durability / 100 * 75))
+            imgProfile(2).Width = CInt(Int(.WorkEthic / 100 * 75))
+            imgProfile(3).Width = CInt(Int(.Personality / 100 * 75))
+            imgProfile(4).Width = CInt(Int(.PlayingTime / 100 * 75))
+            imgProfile(5).Width = CInt(Int(.Popularity / 100 * 75))
             ' Dunk and post preferences share one bar, so their sum is what gets scaled.
             imgShot0.Width = CInt(Int((.PrefDunk + .PrefPost) / 100 * 75))
             imgShot1.Width = CInt(Int(.PrefDrive / 100 * 75))
@@ -39,7 +39,7 @@ Partial Public Class frmPlayerCard
         End With
 
         For i = 1 To 5
-            cxg(i).Visible = True
+            imgProfile(i).Visible = True
         Next
         imgShot0.Visible = True
         imgShot1.Visible = True
@@ -50,23 +50,23 @@ Partial Public Class frmPlayerCard
         txtTransactions.Text = ""
         ' The working save is opened exclusive and read-only just for this query, and closed again
         ' below.
-        CHAA1 = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, True)
+        db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, True)
         ' Newest first: latest season, then latest day within that season.
-        cwp = CHAA1.OpenRecordset("SELECT Transaction FROM Transactions Where PlayerID = " & cwu & " ORDER BY Season DESC, Day DESC")
-        Do Until cwp.EOF
-            txtTransactions.Text = txtTransactions.Text & cwp.Fields("Transaction").Value & vbCrLf
-            cwp.MoveNext()
+        rsSeason = db.OpenRecordset("SELECT Transaction FROM Transactions Where PlayerID = " & intPlayerID & " ORDER BY Season DESC, Day DESC")
+        Do Until rsSeason.EOF
+            txtTransactions.Text = txtTransactions.Text & rsSeason.Fields("Transaction").Value & vbCrLf
+            rsSeason.MoveNext()
         Loop
         ' The recordset is closed before its database.
-        cwp.Close()
-        CHAA1.Close()
+        rsSeason.Close()
+        db.Close()
     End Sub
 
    
     ''' <summary>
     ''' Fills the scouting report text and the current and potential star bars.
     ''' </summary>
-    Private Sub cxz()
+    Private Sub ShowInterest()
 
         ' A CoachLoaded of zero means commissioner mode, which has no coach file and so no
         ' scouting data.
@@ -74,24 +74,24 @@ Partial Public Class frmPlayerCard
             Dim coachFile As String
             coachFile = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(League.CoachLoaded).GetFirstName & " " & _
                 CoachList.Item(League.CoachLoaded).GetLastName & ".coa"
-            CHAA1 = DAODBEngine_definst.OpenDatabase(coachFile, True, True, ";pwd=PASSWORD_PLACEHOLDER") ' set up database
-            cwp = CHAA1.OpenRecordset("SELECT * FROM Scouted WHERE PlayerID = " & Val(txtPID.Text))
+            db = DAODBEngine_definst.OpenDatabase(coachFile, True, True, ";pwd=PASSWORD_PLACEHOLDER") ' set up database
+            rsSeason = db.OpenRecordset("SELECT * FROM Scouted WHERE PlayerID = " & Val(txtPID.Text))
             ' This default text stays only when the coach has no Scouted row for this player.
             labStrengths.Text = "You do not have a scouting report on this player"
-            If cwp.EOF = False Then
+            If rsSeason.EOF = False Then
                 ' With no strengths text, the weaknesses still show after the " ...... "
                 ' separator.
-                If cwp.Fields("Strengths").Value <> "" Then
-                    labStrengths.Text = cwp.Fields("Strengths").Value
+                If rsSeason.Fields("Strengths").Value <> "" Then
+                    labStrengths.Text = rsSeason.Fields("Strengths").Value
                 Else
                     labStrengths.Text = ""
                 End If
-                If cwp.Fields("Weaknesses").Value <> "" Then
-                    labStrengths.Text = labStrengths.Text & " ...... " & cwp.Fields("Weaknesses").Value
+                If rsSeason.Fields("Weaknesses").Value <> "" Then
+                    labStrengths.Text = labStrengths.Text & " ...... " & rsSeason.Fields("Weaknesses").Value
                 End If
             End If
-            cwp.Close()
-            CHAA1.Close()
+            rsSeason.Close()
+            db.Close()
         Else
             labStrengths.Text = "N/A in commish mode"
         End If
@@ -167,29 +167,29 @@ Partial Public Class frmPlayerCard
     ''' <summary>
     ''' Labels 0-9 hold offensive awareness 1-10 and labels 10-19 hold defensive awareness 1-10.
     ''' </summary>
-    Private Sub cya()
+    Private Sub ShowMorale()
         Dim i As Short
         For i = 0 To 19
-            cxh(i).Visible = False
+            labProficiency(i).Visible = False
         Next
 
         With PlayerList.Item(txtPID.Text)
             For i = 1 To 10
-                cxh(i - 1).Text = .GetOffenseAware(i)
+                labProficiency(i - 1).Text = .GetOffenseAware(i)
             Next
             For i = 1 To 10
-                cxh(i + 9).Text = .GetDefenseAware(i)
+                labProficiency(i + 9).Text = .GetDefenseAware(i)
             Next
         End With
 
         For i = 0 To 19
-            cxh(i).Visible = True
+            labProficiency(i).Visible = True
         Next
     End Sub
     ''' <summary>
     ''' Fills career highs, honor counts and the award list.
     ''' </summary>
-    Private Sub cyb()
+    Private Sub ShowAwards()
         Dim showAward As Boolean
         Dim i As Short
         With PlayerList.Item(txtPID.Text)
@@ -206,38 +206,38 @@ Partial Public Class frmPlayerCard
             labPlayerofMonth.Text = CInt(.PlayerOfMonth + .RookieOfMonth)
 
             txtAwards.Text = ""
-            CHAA1 = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb")
-            cwp = CHAA1.OpenRecordset("SELECT Season, AwardName FROM Awards Where PlayerID = " & cwu)
-            Do Until cwp.EOF
+            db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb")
+            rsSeason = db.OpenRecordset("SELECT Season, AwardName FROM Awards Where PlayerID = " & intPlayerID)
+            Do Until rsSeason.EOF
                 showAward = True
                 ' Coach-of-the-year awards are left out: the WS one and every conference's one.
-                If cwp.Fields("AwardName").Value = "WS Coach of the Year" Then
+                If rsSeason.Fields("AwardName").Value = "WS Coach of the Year" Then
                     showAward = False
                 Else
                     For i = 1 To ConferenceList.Count
-                        If cwp.Fields("AwardName").Value = ConferenceList.Item(i).GetConfAbbrev & " Coach of the Year" Then
+                        If rsSeason.Fields("AwardName").Value = ConferenceList.Item(i).GetConfAbbrev & " Coach of the Year" Then
                             showAward = False
                         End If
                     Next
                 End If
                 If showAward = True Then
-                    txtAwards.Text = txtAwards.Text & cwp.Fields("Season").Value & " - " & cwp.Fields("AwardName").Value & vbCrLf
+                    txtAwards.Text = txtAwards.Text & rsSeason.Fields("Season").Value & " - " & rsSeason.Fields("AwardName").Value & vbCrLf
                 End If
-                cwp.MoveNext()
+                rsSeason.MoveNext()
             Loop
-            cwp.Close()
-            CHAA1.Close()
+            rsSeason.Close()
+            db.Close()
         End With
     End Sub
     ''' <summary>
     ''' Rebuilds the game log table from the player's game stats.
     ''' </summary>
-    Private Sub cyc()
+    Private Sub ShowGameLog()
         Dim i As Short
         Dim minutes As String
         Dim starter As String
         ' The table is cleared first so reopening the log does not duplicate rows.
-        cxb.Clear()
+        tblGamesGrid.Clear()
 
         With PlayerList.Item(txtPID.Text)
             For i = 1 To .clsGameStatsList.Count
@@ -252,8 +252,8 @@ Partial Public Class frmPlayerCard
                 Else
                     minutes = .clsGameStatsList.Item(i).Minutes
                 End If
-                ' Values go in cxb's column order. Total rebounds is ORebs + DRebs.
-                cxb.Rows.Add({TeamList.Item(.clsGameStatsList.Item(i).TeamID).GetSchoolName, ConvertShortDate(.clsGameStatsList.Item(i).GameDate + 196), _
+                ' Values go in tblGamesGrid's column order. Total rebounds is ORebs + DRebs.
+                tblGamesGrid.Rows.Add({TeamList.Item(.clsGameStatsList.Item(i).TeamID).GetSchoolName, ConvertShortDate(.clsGameStatsList.Item(i).GameDate + 196), _
                              TeamList.Item(.clsGameStatsList.Item(i).OpponentID).GetSchoolName, starter, minutes, .clsGameStatsList.Item(i).FGM, _
                              .clsGameStatsList.Item(i).FGA, .clsGameStatsList.Item(i).FG3PM, .clsGameStatsList.Item(i).FG3PA, _
                              .clsGameStatsList.Item(i).FTM, .clsGameStatsList.Item(i).FTA, .clsGameStatsList.Item(i).ORebs, .clsGameStatsList.Item(i).DRebs, _
@@ -268,11 +268,11 @@ Partial Public Class frmPlayerCard
     ''' <summary>
     ''' Sets up the phone call with the player.
     ''' </summary>
-    Private Sub cyd()
+    Private Sub InitializeSubjects()
         ' The conversion to Short throws if txtPID does not hold a number in Short range.
-        cwy = txtPID.Text
+        intPlayer = txtPID.Text
 
-        With PlayerList.Item(cwy)
+        With PlayerList.Item(intPlayer)
 
             ' Photo fallback order: the player's own photo, then the league default.jpg, then no
             ' image.
@@ -292,7 +292,7 @@ Partial Public Class frmPlayerCard
 
             Dim roll As Short = CShort(Int(Rnd() * 100) + 1)
             ' Every call starts in the player_ok state with the neutral greeting.
-            cwx = "player_ok"
+            intState = "player_ok"
             labCallerResponse.Text = "Hey Coach, what's up?"
 
             cmbSubject.Items.Clear()
@@ -307,29 +307,29 @@ Partial Public Class frmPlayerCard
     ''' Ends the call: the six response buttons and their labels are hidden, and the card is redrawn
     ''' with the saved arguments.
     ''' </summary>
-    Private Sub cye()
+    Private Sub PlayerCardClose()
 
         Dim i As Short
 
         For i = 0 To 5
-            cxi(i).Visible = False
-            B00AA(i).Visible = False
+            butResponse(i).Visible = False
+            labResponse(i).Visible = False
         Next
         cmbSubject.Enabled = False
         butCloseCall.Visible = True
 
-        ShowCard(cws, cwt)
+        ShowCard(intCheckStart, bCheckOrder)
 
     End Sub
     ''' <summary>
-    ''' Lists up to four active suggestions for this player in C00A1(0) to C00A1(3).
+    ''' Lists up to four active suggestions for this player in labCurrentInstruction(0) to labCurrentInstruction(3).
     ''' </summary>
-    Private Sub cyf()
+    Private Sub CheckSuggestionLength()
 
         Dim i As Short
 
         For i = 0 To 3
-            C00A1(i).Text = ""
+            labCurrentInstruction(i).Text = ""
         Next
 
         ' Starts at -1 so the first match lands in slot 0. Matches past the fourth are counted but
@@ -342,7 +342,7 @@ Partial Public Class frmPlayerCard
                 If count <= 3 Then
                     ' End date is the game date plus the days left. Length 14 with TimeExpired 5
                     ' ends 9 days after League.GameDate.
-                    C00A1(count).Text = GetSuggestionName(SuggestionList.Item(i).SuggestionID) & " - ends " & ConvertDate(League.GameDate + SuggestionList.Item(i).Length - SuggestionList.Item(i).TimeExpired)
+                    labCurrentInstruction(count).Text = GetSuggestionName(SuggestionList.Item(i).SuggestionID) & " - ends " & ConvertDate(League.GameDate + SuggestionList.Item(i).Length - SuggestionList.Item(i).TimeExpired)
                 End If
             End If
         Next
@@ -376,9 +376,9 @@ Partial Public Class frmPlayerCard
 
     End Sub
 
-    Private Sub butGameLogs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butGameLogs.Click
+    Private Sub butGameLogs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 
 
-        cxj(sender, CType(e, MouseEventArgs))
+        butGameLogs_MouseDown(sender, CType(e, MouseEventArgs))
 
     End Sub
 

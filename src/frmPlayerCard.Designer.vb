@@ -6,8 +6,8 @@ Partial Class frmPlayerCard
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            If disposing AndAlso C1AA1 IsNot Nothing Then
-                C1AA1.Dispose()
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
             End If
         Finally
             MyBase.Dispose(disposing)
@@ -15,7 +15,7 @@ Partial Class frmPlayerCard
     End Sub
 
     'Required by the Windows Form Designer
-    Private C1AA1 As System.ComponentModel.IContainer
+    Private components As System.ComponentModel.IContainer
 
     Private cqv As System.Windows.Forms.Panel
     Private cqw As System.Windows.Forms.Label
