@@ -11,8 +11,8 @@ Partial Public Class frmRoster
     ''' These are parallel arrays indexed 1 to 15: player IDs and their positions, kept slot for
     ''' slot.
     ''' </summary>
-    Private CurDepthChart() As Short
-    Private CurPosChart() As Short
+    Private CurDepthChart(15) As Short
+    Private CurPosChart(15) As Short
     Private TempPass As Short
 
     Private Sub DisplayWidgets()

@@ -7,24 +7,24 @@ Partial Public Class frmRoster
         Dim i As Short
         Dim tmname(4) As String
 
-        prpg = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPGNum", "")
-        prpgn = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPGName", "")
-        prsg = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSGNum", "")
-        prsgn = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSGName", "")
-        prsf = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSFNum", "")
-        prsfn = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSFName", "")
-        prpf = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPFNum", "")
-        prpfn = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPFName", "")
-        prc = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labCNum", "")
-        prcn = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labCName", "")
+        labOn1No = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPGNum", "")
+        labOn1 = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPGName", "")
+        labOn2No = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSGNum", "")
+        labOn2 = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSGName", "")
+        labOn3No = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSFNum", "")
+        labOn3 = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labSFName", "")
+        labOn4No = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPFNum", "")
+        labOn4 = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labPFName", "")
+        labOn5No = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labCNum", "")
+        labOn5 = ControlArrayUtils.getControlArrayPanel(Me, fraSubMatrix, "labCName", "")
 
-        prlp = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "labPlayer", "")
-        prchklp = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkPG", "")
-        prchkrp = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkSG", "")
-        prchklg = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkSF", "")
-        prchkrg = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkPF", "")
-        prchklw = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkC", "")
-        prsubin = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "txtSubOut", "")
+        labCPPlayer = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "labPlayer", "")
+        chkCPPG = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkPG", "")
+        chkCPSG = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkSG", "")
+        chkCPSF = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkSF", "")
+        chkCPPF = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkPF", "")
+        chkCPC = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "chkC", "")
+        txtCPSubOut = ControlArrayUtils.getControlArrayPanel(Me, fraDepthChart, "txtSubOut", "")
         proffset = ControlArrayUtils.getControlArrayPanel(Me, fraStrategies, "txtOffSet", "")
         prdefset = ControlArrayUtils.getControlArrayPanel(Me, fraStrategies, "txtDefSet", "")
 
@@ -33,16 +33,16 @@ Partial Public Class frmRoster
             ' PointToScreen and PointToClient are both called on the form, so the Location value
             ' comes out unchanged. After the Parent change, that same value is measured from the
             ' frame.
-            prpg(i).Location = Me.PointToClient(Me.PointToScreen(prpg(i).Location))
-            prpg(i).Parent = Me.fraSubMatrix
-            prsg(i).Location = Me.PointToClient(Me.PointToScreen(prsg(i).Location))
-            prsg(i).Parent = Me.fraSubMatrix
-            prsf(i).Location = Me.PointToClient(Me.PointToScreen(prsf(i).Location))
-            prsf(i).Parent = Me.fraSubMatrix
-            prpf(i).Location = Me.PointToClient(Me.PointToScreen(prpf(i).Location))
-            prpf(i).Parent = Me.fraSubMatrix
-            prc(i).Location = Me.PointToClient(Me.PointToScreen(prc(i).Location))
-            prc(i).Parent = Me.fraSubMatrix
+            labOn1No(i).Location = Me.PointToClient(Me.PointToScreen(labOn1No(i).Location))
+            labOn1No(i).Parent = Me.fraSubMatrix
+            labOn2No(i).Location = Me.PointToClient(Me.PointToScreen(labOn2No(i).Location))
+            labOn2No(i).Parent = Me.fraSubMatrix
+            labOn3No(i).Location = Me.PointToClient(Me.PointToScreen(labOn3No(i).Location))
+            labOn3No(i).Parent = Me.fraSubMatrix
+            labOn4No(i).Location = Me.PointToClient(Me.PointToScreen(labOn4No(i).Location))
+            labOn4No(i).Parent = Me.fraSubMatrix
+            labOn5No(i).Location = Me.PointToClient(Me.PointToScreen(labOn5No(i).Location))
+            labOn5No(i).Parent = Me.fraSubMatrix
         Next i
 
         labOffSets.Location = Me.PointToClient(Me.PointToScreen(labOffSets.Location))
@@ -55,39 +55,39 @@ Partial Public Class frmRoster
         ' Each position's labels get their own DragOver and DragDrop handlers, so a drop target's
         ' position is known from the handler that fires.
         For i = 1 To 5
-            AddHandler prpg(i).DragOver, AddressOf Me.PGLabel_DragOver
-            AddHandler prsg(i).DragOver, AddressOf Me.SGLabel_DragOver
-            AddHandler prsf(i).DragOver, AddressOf Me.SFLabel_DragOver
-            AddHandler prpf(i).DragOver, AddressOf Me.PFLabel_DragOver
-            AddHandler prc(i).DragOver, AddressOf Me.CLabel_DragOver
+            AddHandler labOn1No(i).DragOver, AddressOf Me.PGLabel_DragOver
+            AddHandler labOn2No(i).DragOver, AddressOf Me.SGLabel_DragOver
+            AddHandler labOn3No(i).DragOver, AddressOf Me.frmRoster_DragDrop
+            AddHandler labOn4No(i).DragOver, AddressOf Me.frmRoster_DragDrop_2
+            AddHandler labOn5No(i).DragOver, AddressOf Me.seSF_DragDrop
 
-            AddHandler prpg(i).DragDrop, AddressOf Me.PGLabel_DragDrop
-            AddHandler prsg(i).DragDrop, AddressOf Me.SGLabel_DragDrop
-            AddHandler prsf(i).DragDrop, AddressOf Me.SFLabel_DragDrop
-            AddHandler prpf(i).DragDrop, AddressOf Me.PFLabel_DragDrop
-            AddHandler prc(i).DragDrop, AddressOf Me.CLabel_DragDrop
+            AddHandler labOn1No(i).DragDrop, AddressOf Me.PGLabel_DragDrop
+            AddHandler labOn2No(i).DragDrop, AddressOf Me.SGLabel_DragDrop
+            AddHandler labOn3No(i).DragDrop, AddressOf Me.SFLabel_DragDrop
+            AddHandler labOn4No(i).DragDrop, AddressOf Me.frmRoster_DragEnter
+            AddHandler labOn5No(i).DragDrop, AddressOf Me.frmRoster_DragEnter_2
         Next i
 
         ' The depth-chart arrays (labels, check boxes and txtSubOut boxes) are each indexed 1 to
         ' 15.
         For i = 1 To 15
-            AddHandler prlp(i).DoubleClick, AddressOf Me.PlayerLabel_DoubleClick
-            AddHandler prlp(i).DragOver, AddressOf Me.PlayerLabel_DragOver
-            AddHandler prlp(i).DragDrop, AddressOf Me.PlayerLabel_DragDrop
+            AddHandler labCPPlayer(i).DoubleClick, AddressOf Me.SeText_DragEnter
+            AddHandler labCPPlayer(i).DragOver, AddressOf Me.SeText_DragDrop
+            AddHandler labCPPlayer(i).DragDrop, AddressOf Me.SeText_DragOver
 
-            AddHandler prsubin(i).TextChanged, AddressOf Me.txtSubOut_TextChanged
+            AddHandler txtCPSubOut(i).TextChanged, AddressOf Me.seSubOut_TextChanged
 
-            AddHandler prchklp(i).CheckedChanged, AddressOf Me.cbLeft_CheckedChanged
-            AddHandler prchkrp(i).CheckedChanged, AddressOf Me.cbRight_CheckedChanged
-            AddHandler prchklg(i).CheckedChanged, AddressOf Me.cbLeftGuard_CheckedChanged
-            AddHandler prchkrg(i).CheckedChanged, AddressOf Me.cbRightGuard_CheckedChanged
-            AddHandler prchklw(i).CheckedChanged, AddressOf Me.cbLeftWing_CheckedChanged
+            AddHandler chkCPPG(i).CheckedChanged, AddressOf Me.sePG_CheckedChanged
+            AddHandler chkCPSG(i).CheckedChanged, AddressOf Me.seSF_CheckedChanged
+            AddHandler chkCPSF(i).CheckedChanged, AddressOf Me.sePG_CheckedChanged_2
+            AddHandler chkCPPF(i).CheckedChanged, AddressOf Me.SeLG_CheckedChanged
+            AddHandler chkCPC(i).CheckedChanged, AddressOf Me.seC_CheckedChanged
         Next i
 
         ' The offense and defense set text boxes are indexed 1 to 10.
         For i = 1 To 10
-            AddHandler proffset(i).TextChanged, AddressOf Me.txtOffSet_TextChanged
-            AddHandler prdefset(i).TextChanged, AddressOf Me.txtDefSet_TextChanged
+            AddHandler proffset(i).TextChanged, AddressOf Me.TextBox_LostFocus_Sets_Offense
+            AddHandler prdefset(i).TextChanged, AddressOf Me.TextBox_LostFocus_Sets_Defense
         Next i
 
         ' DataColumnCollection.Add throws on a duplicate column name, so SetupPage must run only
@@ -460,7 +460,7 @@ Partial Public Class frmRoster
         ' ConferenceLoaded is set before the list is rebuilt, because every lookup below reads it.
         modGlobal.ConferenceLoaded = CType(cmbConferences.SelectedValue, Short)
 
-        TeamList.Clear()
+        TeamVectors.Clear()
 
         ' DataSource is cleared before Items.Clear because a ComboBox refuses changes to Items
         ' while it is data-bound.
@@ -488,38 +488,38 @@ Partial Public Class frmRoster
             Next i
         Next x
 
-        ' TeamList is rebuilt in sorted order, so its zero-based index matches the combo index
+        ' TeamVectors is rebuilt in sorted order, so its zero-based index matches the combo index
         ' after binding.
         For x = 1 To modGlobal.ConferenceList.Item(modGlobal.ConferenceLoaded).NumTeams
             dummy = tmname(CInt(x))
-            TeamList.Add(New ValueDescriptionPair(tmid(CInt(x)), dummy))
+            TeamVectors.Add(New ValueDescriptionPair(tmid(CInt(x)), dummy))
         Next x
 
         With Me.cmbTeams
             .DisplayMember = "Description"
             .ValueMember = "Value"
             ' Assigning DataSource selects the first item and raises
-            ' cmbTeams_SelectedIndexChanged. Once bolLoaded is set, that handler writes that team
-            ' into TeamLoaded and calls SetRoster before the loop below compares against
+            ' cmbTeams_SelectedIndexChanged. Once blnEventsReady is set, that handler writes that team
+            ' into TeamLoaded and calls LoadRoster before the loop below compares against
             ' TeamLoaded.
-            .DataSource = TeamList
+            .DataSource = TeamVectors
         End With
 
         ' After the For loop above, x is one past NumTeams, so x - 2 is the last zero-based index
         ' of TeamList. For example, 12 teams leave x at 13 and scan indexes 0 to 11. With no
         ' teams, x is 1 and this loop does not run.
         For i = 0 To x - 2
-            If TeamList(CInt(i)).value = League.TeamLoaded Then
+            If TeamVectors(CInt(i)).value = League.TeamLoaded Then
                 cmbTeams.SelectedIndex = i
             End If
         Next i
     End Sub
     Private Sub cmbTeams_SelectedIndexChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles cmbTeams.SelectedIndexChanged
-        ' Changes are ignored until bolLoaded is set and while no team is selected. This keeps the
+        ' Changes are ignored until blnEventsReady is set and while no team is selected. This keeps the
         ' rebinding done in cmbConferences_SelectedIndexChanged from loading a roster too early.
-        If bolLoaded And cmbTeams.SelectedValue <> Nothing Then
+        If blnEventsReady And cmbTeams.SelectedValue <> Nothing Then
             league.TeamLoaded = CType(cmbTeams.SelectedValue, Short)
-            SetRoster()
+            LoadRoster()
         End If
     End Sub
     Private Sub cmbNormalOff_SelectedIndexChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles cmbNormalOff.SelectedIndexChanged

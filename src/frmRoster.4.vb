@@ -94,31 +94,31 @@ Partial Public Class frmRoster
 		
 		Dim i, j, pval2 As Short
 		For i = 1 To TeamList.Item(League.TeamLoaded).NumPlayers
-			pnum(i) = TeamList.Item(League.TeamLoaded).GetCurrentPlayers(i)
-			pval1(i) = PlayerList.Item(pnum(i)).Position
+			CurDepthChart(i) = TeamList.Item(League.TeamLoaded).GetCurrentPlayers(i)
+			CurPosChart(i) = PlayerList.Item(CurDepthChart(i)).Position
 		Next i
 
 		' Unused slots get player 0 and position 100 so the sort pushes them to the end. This
-		' needs pnum and pval1 to hold indexes 1 to 15.
+		' needs CurDepthChart and CurPosChart to hold indexes 1 to 15.
 		If TeamList.Item(League.TeamLoaded).NumPlayers < 15 Then
 			For i = TeamList.Item(League.TeamLoaded).NumPlayers + 1 To 15
-				pnum(i) = 0
-				pval1(i) = 100
+				CurDepthChart(i) = 0
+				CurPosChart(i) = 100
 			Next i
 		End If
-		' This bubble sort runs 15 passes over the 14 neighbouring pairs, and pnum moves with
-		' pval1 so each player stays with his position. It only swaps on a strict greater-than, so
+		' This bubble sort runs 15 passes over the 14 neighbouring pairs, and CurDepthChart moves with
+		' CurPosChart so each player stays with his position. It only swaps on a strict greater-than, so
 		' players with the same position keep their roster order. For example, positions 3,1,1
 		' become 1,1,3.
 		For i = 1 To 15
 			For j = 1 To 14
-				If pval1(j) > pval1(j + 1) Then
-					pval2 = pval1(j)
-					pval1(j) = pval1(j + 1)
-					pval1(j + 1) = pval2
-					pval2 = pnum(j)
-					pnum(j) = pnum(j + 1)
-					pnum(j + 1) = pval2
+				If CurPosChart(j) > CurPosChart(j + 1) Then
+					pval2 = CurPosChart(j)
+					CurPosChart(j) = CurPosChart(j + 1)
+					CurPosChart(j + 1) = pval2
+					pval2 = CurDepthChart(j)
+					CurDepthChart(j) = CurDepthChart(j + 1)
+					CurDepthChart(j + 1) = pval2
 				End If
 			Next j
 		Next i
@@ -174,7 +174,7 @@ Partial Public Class frmRoster
 		' refilled from the loaded team.
 		Call ShowRosterOption
 		Call UpdateCPChart
-		Call UpdateSubMatrix
+		Call ResetStrategies
 		
     End Sub
     Private Sub RosterMenu()
@@ -216,12 +216,12 @@ Partial Public Class frmRoster
     Public Sub ShowRosterOption()
 
         ' Cut and redshirt start disabled on every option change.
-        RoRoster = 0
+        CutPlayer = 0
         butCutPlayer.Enabled = False
         butRedshirt.Enabled = False
 
-        If AllowClick = True Then
-            ' Only the text "1" to "5" shows a list. Any other text, or AllowClick being False,
+        If blnEventsReady = True Then
+            ' Only the text "1" to "5" shows a list. Any other text, or blnEventsReady being False,
             ' leaves the list unchanged.
             If txtRosterOption.Text = "1" Then
                 ShowCurrent()

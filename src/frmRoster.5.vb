@@ -9,25 +9,10 @@ Partial Public Class frmRoster
     Private iLeagueMode As Short
     Private iRosterMode As Short
     Private iTourn As Short
-    Private iPlayerList() As Short
-    Private iAllowEvents As Boolean
-    Private iSituationCode As Short
-    Private iRedshirtUsed(,) As Short
-    Private ListItems As System.Collections.ArrayList
-    Private StrategiesTable As DataTable
-    Private SBCTable As DataTable
+    Private ListItems As New System.Collections.ArrayList
+    Private RosterPage As New DataTable
+    Private RatingsPage As New DataTable
 
-    'mpLabel Arrays
-    Private mp1Array() As Label
-    Private mp2Array() As Label
-    Private mp3Array() As Label
-    Private mp4Array() As Label
-    Private mp5Array() As Label
-    Private mp6Array() As Label
-    Private mp7Array() As Label
-    Private mp8Array() As Label
-    Private mp9Array() As Label
-    Private mp10Array() As Label
 
     Private Sub ResetStrategies()
 
@@ -38,14 +23,14 @@ Partial Public Class frmRoster
 
         ' -1 matches none of the combo values 0-4, so no situation counts as chosen until the
         ' combo is rebound below.
-        iSituationCode = -1
+        LatestSituation = -1
         ' Held False for the whole reset and set True again only at the end, so the combo events
         ' raised by the rebinding below fire while it is still False.
-        iAllowEvents = False
+        blnEventsReady = False
         For i = 1 To 5
             For j = 1 To 5
                 ' Only indices 1-5 in both dimensions are cleared; index 0 is left as it was.
-                iRedshirtUsed(i, j) = 0
+                SubMatrix(i, j) = 0
             Next j
         Next i
         'turn the strategy grid off
@@ -53,22 +38,22 @@ Partial Public Class frmRoster
         ' All ten label arrays are used from index 1 to 5. Every array is blanked, but only the
         ' odd-numbered ones are disabled here and recolored below.
         For i = 1 To 5
-            mp2Array(i).Text = " "
-            mp4Array(i).Text = " "
-            mp6Array(i).Text = " "
-            mp8Array(i).Text = " "
-            mp10Array(i).Text = " "
-            mp1Array(i).Text = " "
-            mp3Array(i).Text = " "
-            mp5Array(i).Text = " "
-            mp7Array(i).Text = " "
-            mp9Array(i).Text = " "
+            labOn1(i).Text = " "
+            labOn2(i).Text = " "
+            labOn3(i).Text = " "
+            labOn4(i).Text = " "
+            labOn5(i).Text = " "
+            labOn1No(i).Text = " "
+            labOn2No(i).Text = " "
+            labOn3No(i).Text = " "
+            labOn4No(i).Text = " "
+            labOn5No(i).Text = " "
 
-            mp1Array(i).Enabled = False
-            mp3Array(i).Enabled = False
-            mp5Array(i).Enabled = False
-            mp7Array(i).Enabled = False
-            mp9Array(i).Enabled = False
+            labOn1No(i).Enabled = False
+            labOn2No(i).Enabled = False
+            labOn3No(i).Enabled = False
+            labOn4No(i).Enabled = False
+            labOn5No(i).Enabled = False
         Next i
 
         butAISuggest.Enabled = False
@@ -123,15 +108,15 @@ Partial Public Class frmRoster
         For i = 1 To 5
             ' NumberColorAway holds an OLE color value, so it goes through
             ' ColorTranslator.FromOle.
-            mp1Array(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
-            mp3Array(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
-            mp5Array(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
-            mp7Array(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
-            mp9Array(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
+            labOn1No(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
+            labOn2No(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
+            labOn3No(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
+            labOn4No(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
+            labOn5No(i).ForeColor = ColorTranslator.FromOle(TeamList.Item(League.TeamLoaded).NumberColorAway)
         Next i
 
         ' Set last, after the DataSource and SelectedIndex changes above have raised their events.
-        iAllowEvents = True
+        blnEventsReady = True
 
 
     End Sub
@@ -145,13 +130,13 @@ Partial Public Class frmRoster
 
         ' Each roster row takes its display text first, then the raw PlayerID, Position, Height,
         ' Weight, Experience and last name.
-        StrategiesTable.Clear()
+        RosterPage.Clear()
 
         For i = 1 To TeamList.Item(League.TeamLoaded).NumPlayers
             
             ' Slots run from 1 to NumPlayers, and any slot that is 0 or below is skipped.
-            If iPlayerList(i) > 0 Then
-                With PlayerList.Item(iPlayerList(i))
+            If CurDepthChart(i) > 0 Then
+                With PlayerList.Item(CurDepthChart(i))
                     'Return name as First Last
                     strName = .GetFirstName & " " & .GetLastName
                     ' InjuryID 1-54 adds " (+)" and 55 or more adds " (I)". ShowRatings uses the
@@ -171,8 +156,8 @@ Partial Public Class frmRoster
                     End If
 
                     ' The values are positional, so their order must match the columns of
-                    ' StrategiesTable.
-                    StrategiesTable.Rows.Add(.JerseyNum, ConvertPosition(.Position), strName, _
+                    ' RosterPage.
+                    RosterPage.Rows.Add(.JerseyNum, ConvertPosition(.Position), strName, _
                        .GetDisplayHeight(), CStr(.Weight) & " lbs", iYear, _
                           Format(.GPA, "0.0"), .GetHomeTown & ", " & .GetHomeState, _
                        .PlayerID, .Position, .Height, .Weight, .Experience, .GetLastName)
@@ -227,11 +212,11 @@ Partial Public Class frmRoster
         Dim rat2 As Short
         Dim strRating As String
 
-        SBCTable.Clear()
+        RatingsPage.Clear()
 
         For i = 1 To TeamList.Item(League.TeamLoaded).NumPlayers
-            If iPlayerList(i) > 0 Then
-                With PlayerList.Item(iPlayerList(i))
+            If CurDepthChart(i) > 0 Then
+                With PlayerList.Item(CurDepthChart(i))
 
                     'Return name as First Last
                     strName = .GetFirstName & " " & .GetLastName
@@ -250,12 +235,12 @@ Partial Public Class frmRoster
                         ' Ratings are kept doubled and shown halved. For example, rat 7 and rat2 9
                         ' give "3.5/4.5". The raw rat also goes in the last column.
                         strRating = Format(rat / 2, "0.0") & "/" & Format(rat2 / 2, "0.0")
-                        SBCTable.Rows.Add(ConvertPosition(.Position), strName, .GetFGI(3), .GetFGJ(3), .GetFT(3), .GetScoring(3), .GetPassing(3), _
+                        RatingsPage.Rows.Add(ConvertPosition(.Position), strName, .GetFGI(3), .GetFGJ(3), .GetFT(3), .GetScoring(3), .GetPassing(3), _
                               .GetHandling(3), .GetOReb(3), .GetDReb(3), .GetDefender(3), .GetBlock(3), .GetSteal(3), .GetDrawFoul(3), _
                               .GetDiscipline(3), .GetBballIQ(3), .GetAthletic(3), .PlayerID, .Position, .GetLastName, strRating, rat)
                     Else
 
-                        SBCTable.Rows.Add(ConvertPosition(.Position), strName, 0, 0, 0, 0, 0, _
+                        RatingsPage.Rows.Add(ConvertPosition(.Position), strName, 0, 0, 0, 0, 0, _
                               0, 0, 0, 0, 0, 0, 0, _
                               0, 0, 0, .PlayerID, .Position, .GetLastName, "", 0)
                     End If
@@ -308,9 +293,9 @@ Partial Public Class frmRoster
         If iTourn = 1 Then
             DummyStatsList = CurrentStatsList
         Else
-            If Tourn1StatsList.Item(iPlayerList(1)).G > 0 Then
+            If Tourn1StatsList.Item(CurDepthChart(1)).G > 0 Then
                 DummyStatsList = Tourn1StatsList
-            ElseIf Tourn2StatsList.Item(iPlayerList(1)).G > 0 Then
+            ElseIf Tourn2StatsList.Item(CurDepthChart(1)).G > 0 Then
                 DummyStatsList = Tourn2StatsList
             Else
                 DummyStatsList = Tourn3StatsList

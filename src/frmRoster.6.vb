@@ -2,33 +2,33 @@ Partial Public Class frmRoster
     Inherits System.Windows.Forms.Form
 
     Dim een As Short
-    Dim eeq() As Short
+    Dim eeq(15) As Short
     ''' <summary>
     ''' The depth-chart checkbox and SubOut handlers write to players only while this is True.
     ''' </summary>
-    Dim ees As Boolean
-    Dim CD0A1(,) As Short
+    Dim DepthUpdating As Boolean
+    Dim SubMatrix(5, 5) As Short
     ''' <summary>
     ''' frmRoster_DragOver changes the sub matrix only while this is True.
     ''' </summary>
-    Dim eey As Boolean
-    Dim efl() As Label
-    Dim efm() As Label
-    Dim BF0AA() As Label
-    Dim CF0A1() As Label
-    Dim efn() As Label
-    Dim efo() As Label
-    Dim efp() As Label
-    Dim efq() As Label
-    Dim efr() As Label
-    Dim efs() As Label
-    Dim eft() As Label
-    Dim efu() As CheckBox
-    Dim efv() As CheckBox
-    Dim efw() As CheckBox
-    Dim BG0AA() As CheckBox
-    Dim CG0A1() As CheckBox
-    Dim efx() As TextBox
+    Dim StratEntry As Boolean
+    Dim labOn1No() As Label
+    Dim labOn1() As Label
+    Dim labOn2No() As Label
+    Dim labOn2() As Label
+    Dim labOn3No() As Label
+    Dim labOn3() As Label
+    Dim labOn4No() As Label
+    Dim labOn4() As Label
+    Dim labOn5No() As Label
+    Dim labOn5() As Label
+    Dim labCPPlayer() As Label
+    Dim chkCPPG() As CheckBox
+    Dim chkCPSG() As CheckBox
+    Dim chkCPSF() As CheckBox
+    Dim chkCPPF() As CheckBox
+    Dim chkCPC() As CheckBox
+    Dim txtCPSubOut() As TextBox
 
     Private Sub frmRoster_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
 
@@ -36,7 +36,7 @@ Partial Public Class frmRoster
         Dim i As Short
 
         For i = 1 To 5
-            If efn(i).Name = sender.name Then
+            If labOn3No(i).Name = sender.name Then
                 j = i
             End If
         Next
@@ -50,12 +50,12 @@ Partial Public Class frmRoster
         Dim j As Short
 
         For j = 1 To 5
-            If efp(j).Name = sender.name Then
+            If labOn4No(j).Name = sender.name Then
                 i = j
             End If
         Next
 
-        ' This always fills row 4 of the matrix, in the column whose efp label matches the sender.
+        ' This always fills row 4 of the matrix, in the column whose labOn4No label matches the sender.
         frmRoster_DragOver(4, i)
 
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class frmRoster
         Dim i As Short
 
         For i = 1 To 5
-            If efp(i).Name = sender.name Then
+            If labOn4No(i).Name = sender.name Then
                 j = i
             End If
         Next
@@ -81,12 +81,12 @@ Partial Public Class frmRoster
         Dim j As Short
 
         For j = 1 To 5
-            If efr(j).Name = sender.name Then
+            If labOn5No(j).Name = sender.name Then
                 i = j
             End If
         Next
 
-        ' This always fills row 5 of the matrix, in the column whose efr label matches the sender.
+        ' This always fills row 5 of the matrix, in the column whose labOn5No label matches the sender.
         frmRoster_DragOver(5, i)
 
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class frmRoster
         Dim j As Short
         Dim i As Short
         For i = 1 To 5
-            If efr(i).Name = sender.name Then
+            If labOn5No(i).Name = sender.name Then
                 j = i
             End If
         Next
@@ -109,11 +109,11 @@ Partial Public Class frmRoster
     ''' Puts the player keyed by een into row "position" of matrix column "slot" (rows 1 to 5). If
     ''' that player already sits in another row k of the same column, the player now in row
     ''' "position" moves to row k. This keeps each player in a column at most once. Nothing changes
-    ''' unless eey is True.
+    ''' unless StratEntry is True.
     ''' </summary>
     Private Sub frmRoster_DragOver(ByVal position As Short, ByVal slot As Short)
 
-        If eey = True Then
+        If StratEntry = True Then
             ' Redshirted players and players with InjuryID of 55 or more are rejected before
             ' anything changes, so the matrix and labels stay as they were.
             If (PlayerList.Item(een).Redshirt = True Or PlayerList.Item(een).InjuryID >= 55) Then
@@ -127,13 +127,13 @@ Partial Public Class frmRoster
             ' If een is not in this column, i stays False and k stays 0, so the swap branch below
             ' is skipped.
             For j = 1 To 5
-                If een = CD0A1(j, slot) Then
+                If een = SubMatrix(j, slot) Then
                     i = True
                     k = j
                 End If
             Next
-            ' Each row has a label pair: 1 efm/efl, 2 CF0A1/BF0AA, 3 efo/efn, 4 efq/efp, 5
-            ' efs/efr. The first label takes the last name and the second the jersey number. All
+            ' Each row has a label pair: 1 labOn1/labOn1No, 2 labOn2/labOn2No, 3 labOn3/labOn3No, 4 labOn4/labOn4No, 5
+            ' labOn5/labOn5No. The first label takes the last name and the second the jersey number. All
             ' five branches follow the same pattern.
             If position = 1 Then
                 If i Then
@@ -141,130 +141,130 @@ Partial Public Class frmRoster
                     ' k before row "position" is overwritten with een below. Reversed, row k would
                     ' get een twice. When k equals position the copy is onto itself and only the
                     ' later write takes effect.
-                    CD0A1(k, slot) = CD0A1(1, slot)
+                    SubMatrix(k, slot) = SubMatrix(1, slot)
                     If k = 1 Then
-                        efm(slot).Text = efm(slot).Text
-                        efl(slot).Text = efl(slot).Text
+                        labOn1(slot).Text = labOn1(slot).Text
+                        labOn1No(slot).Text = labOn1No(slot).Text
                     ElseIf k = 2 Then
-                        CF0A1(slot).Text = efm(slot).Text
-                        BF0AA(slot).Text = efl(slot).Text
+                        labOn2(slot).Text = labOn1(slot).Text
+                        labOn2No(slot).Text = labOn1No(slot).Text
                     ElseIf k = 3 Then
-                        efo(slot).Text = efm(slot).Text
-                        efn(slot).Text = efl(slot).Text
+                        labOn3(slot).Text = labOn1(slot).Text
+                        labOn3No(slot).Text = labOn1No(slot).Text
                     ElseIf k = 4 Then
-                        efq(slot).Text = efm(slot).Text
-                        efp(slot).Text = efl(slot).Text
+                        labOn4(slot).Text = labOn1(slot).Text
+                        labOn4No(slot).Text = labOn1No(slot).Text
                     ElseIf k = 5 Then
-                        efs(slot).Text = efm(slot).Text
-                        efr(slot).Text = efl(slot).Text
+                        labOn5(slot).Text = labOn1(slot).Text
+                        labOn5No(slot).Text = labOn1No(slot).Text
                     End If
                     ' The matrix index is situation times 5 plus slot, so each situation owns five
                     ' consecutive slots. For example, situation 2 and slot 3 give 13.
-                    TeamList.Item(League.TeamLoaded).SetSubMatrix(CD0A1(1, slot), k, (cmbSituation.SelectedValue * 5) + slot)
+                    TeamList.Item(League.TeamLoaded).SetSubMatrix(SubMatrix(1, slot), k, (cmbSituation.SelectedValue * 5) + slot)
                 End If
-                CD0A1(1, slot) = een
-                efm(slot).Text = PlayerList.Item(een).GetLastName
-                efl(slot).Text = PlayerList.Item(een).JerseyNum
+                SubMatrix(1, slot) = een
+                labOn1(slot).Text = PlayerList.Item(een).GetLastName
+                labOn1No(slot).Text = PlayerList.Item(een).JerseyNum
                 TeamList.Item(League.TeamLoaded).SetSubMatrix(een, 1, (cmbSituation.SelectedValue * 5) + slot)
             ElseIf position = 2 Then
                 If i Then
-                    CD0A1(k, slot) = CD0A1(2, slot)
+                    SubMatrix(k, slot) = SubMatrix(2, slot)
                     If k = 1 Then
-                        efm(slot).Text = CF0A1(slot).Text
-                        efl(slot).Text = BF0AA(slot).Text
+                        labOn1(slot).Text = labOn2(slot).Text
+                        labOn1No(slot).Text = labOn2No(slot).Text
                     ElseIf k = 2 Then
-                        CF0A1(slot).Text = CF0A1(slot).Text
-                        BF0AA(slot).Text = BF0AA(slot).Text
+                        labOn2(slot).Text = labOn2(slot).Text
+                        labOn2No(slot).Text = labOn2No(slot).Text
                     ElseIf k = 3 Then
-                        efo(slot).Text = CF0A1(slot).Text
-                        efn(slot).Text = BF0AA(slot).Text
+                        labOn3(slot).Text = labOn2(slot).Text
+                        labOn3No(slot).Text = labOn2No(slot).Text
                     ElseIf k = 4 Then
-                        efq(slot).Text = CF0A1(slot).Text
-                        efp(slot).Text = BF0AA(slot).Text
+                        labOn4(slot).Text = labOn2(slot).Text
+                        labOn4No(slot).Text = labOn2No(slot).Text
                     ElseIf k = 5 Then
-                        efs(slot).Text = CF0A1(slot).Text
-                        efr(slot).Text = BF0AA(slot).Text
+                        labOn5(slot).Text = labOn2(slot).Text
+                        labOn5No(slot).Text = labOn2No(slot).Text
                     End If
-                    TeamList.Item(League.TeamLoaded).SetSubMatrix(CD0A1(2, slot), k, (cmbSituation.SelectedValue * 5) + slot)
+                    TeamList.Item(League.TeamLoaded).SetSubMatrix(SubMatrix(2, slot), k, (cmbSituation.SelectedValue * 5) + slot)
                 End If
-                CD0A1(2, slot) = een
-                CF0A1(slot).Text = PlayerList.Item(een).GetLastName
-                BF0AA(slot).Text = PlayerList.Item(een).JerseyNum
+                SubMatrix(2, slot) = een
+                labOn2(slot).Text = PlayerList.Item(een).GetLastName
+                labOn2No(slot).Text = PlayerList.Item(een).JerseyNum
                 TeamList.Item(League.TeamLoaded).SetSubMatrix(een, 2, (cmbSituation.SelectedValue * 5) + slot)
             ElseIf position = 3 Then
                 If i Then
-                    CD0A1(k, slot) = CD0A1(3, slot)
+                    SubMatrix(k, slot) = SubMatrix(3, slot)
                     If k = 1 Then
-                        efm(slot).Text = efo(slot).Text
-                        efl(slot).Text = efn(slot).Text
+                        labOn1(slot).Text = labOn3(slot).Text
+                        labOn1No(slot).Text = labOn3No(slot).Text
                     ElseIf k = 2 Then
-                        CF0A1(slot).Text = efo(slot).Text
-                        BF0AA(slot).Text = efn(slot).Text
+                        labOn2(slot).Text = labOn3(slot).Text
+                        labOn2No(slot).Text = labOn3No(slot).Text
                     ElseIf k = 3 Then
-                        efo(slot).Text = efo(slot).Text
-                        efn(slot).Text = efn(slot).Text
+                        labOn3(slot).Text = labOn3(slot).Text
+                        labOn3No(slot).Text = labOn3No(slot).Text
                     ElseIf k = 4 Then
-                        efq(slot).Text = efo(slot).Text
-                        efp(slot).Text = efn(slot).Text
+                        labOn4(slot).Text = labOn3(slot).Text
+                        labOn4No(slot).Text = labOn3No(slot).Text
                     ElseIf k = 5 Then
-                        efs(slot).Text = efo(slot).Text
-                        efr(slot).Text = efn(slot).Text
+                        labOn5(slot).Text = labOn3(slot).Text
+                        labOn5No(slot).Text = labOn3No(slot).Text
                     End If
-                    TeamList.Item(League.TeamLoaded).SetSubMatrix(CD0A1(3, slot), k, (cmbSituation.SelectedValue * 5) + slot)
+                    TeamList.Item(League.TeamLoaded).SetSubMatrix(SubMatrix(3, slot), k, (cmbSituation.SelectedValue * 5) + slot)
                 End If
-                CD0A1(3, slot) = een
-                efo(slot).Text = PlayerList.Item(een).GetLastName
-                efn(slot).Text = PlayerList.Item(een).JerseyNum
+                SubMatrix(3, slot) = een
+                labOn3(slot).Text = PlayerList.Item(een).GetLastName
+                labOn3No(slot).Text = PlayerList.Item(een).JerseyNum
                 TeamList.Item(League.TeamLoaded).SetSubMatrix(een, 3, (cmbSituation.SelectedValue * 5) + slot)
             ElseIf position = 4 Then
                 If i Then
-                    CD0A1(k, slot) = CD0A1(4, slot)
+                    SubMatrix(k, slot) = SubMatrix(4, slot)
                     If k = 1 Then
-                        efm(slot).Text = efq(slot).Text
-                        efl(slot).Text = efp(slot).Text
+                        labOn1(slot).Text = labOn4(slot).Text
+                        labOn1No(slot).Text = labOn4No(slot).Text
                     ElseIf k = 2 Then
-                        CF0A1(slot).Text = efq(slot).Text
-                        BF0AA(slot).Text = efp(slot).Text
+                        labOn2(slot).Text = labOn4(slot).Text
+                        labOn2No(slot).Text = labOn4No(slot).Text
                     ElseIf k = 3 Then
-                        efo(slot).Text = efq(slot).Text
-                        efn(slot).Text = efp(slot).Text
+                        labOn3(slot).Text = labOn4(slot).Text
+                        labOn3No(slot).Text = labOn4No(slot).Text
                     ElseIf k = 4 Then
-                        efq(slot).Text = efq(slot).Text
-                        efp(slot).Text = efp(slot).Text
+                        labOn4(slot).Text = labOn4(slot).Text
+                        labOn4No(slot).Text = labOn4No(slot).Text
                     ElseIf k = 5 Then
-                        efs(slot).Text = efq(slot).Text
-                        efr(slot).Text = efp(slot).Text
+                        labOn5(slot).Text = labOn4(slot).Text
+                        labOn5No(slot).Text = labOn4No(slot).Text
                     End If
-                    TeamList.Item(League.TeamLoaded).SetSubMatrix(CD0A1(4, slot), k, (cmbSituation.SelectedValue * 5) + slot)
+                    TeamList.Item(League.TeamLoaded).SetSubMatrix(SubMatrix(4, slot), k, (cmbSituation.SelectedValue * 5) + slot)
                 End If
-                CD0A1(4, slot) = een
-                efq(slot).Text = PlayerList.Item(een).GetLastName
-                efp(slot).Text = PlayerList.Item(een).JerseyNum
+                SubMatrix(4, slot) = een
+                labOn4(slot).Text = PlayerList.Item(een).GetLastName
+                labOn4No(slot).Text = PlayerList.Item(een).JerseyNum
                 TeamList.Item(League.TeamLoaded).SetSubMatrix(een, 4, (cmbSituation.SelectedValue * 5) + slot)
             ElseIf position = 5 Then
                 If i Then
-                    CD0A1(k, slot) = CD0A1(5, slot)
+                    SubMatrix(k, slot) = SubMatrix(5, slot)
                     If k = 1 Then
-                        efm(slot).Text = efs(slot).Text
-                        efl(slot).Text = efr(slot).Text
+                        labOn1(slot).Text = labOn5(slot).Text
+                        labOn1No(slot).Text = labOn5No(slot).Text
                     ElseIf k = 2 Then
-                        CF0A1(slot).Text = efs(slot).Text
-                        BF0AA(slot).Text = efr(slot).Text
+                        labOn2(slot).Text = labOn5(slot).Text
+                        labOn2No(slot).Text = labOn5No(slot).Text
                     ElseIf k = 3 Then
-                        efo(slot).Text = efs(slot).Text
-                        efn(slot).Text = efr(slot).Text
+                        labOn3(slot).Text = labOn5(slot).Text
+                        labOn3No(slot).Text = labOn5No(slot).Text
                     ElseIf k = 4 Then
-                        efq(slot).Text = efs(slot).Text
-                        efp(slot).Text = efr(slot).Text
+                        labOn4(slot).Text = labOn5(slot).Text
+                        labOn4No(slot).Text = labOn5No(slot).Text
                     ElseIf k = 5 Then
-                        efs(slot).Text = efs(slot).Text
-                        efr(slot).Text = efr(slot).Text
+                        labOn5(slot).Text = labOn5(slot).Text
+                        labOn5No(slot).Text = labOn5No(slot).Text
                     End If
-                    TeamList.Item(League.TeamLoaded).SetSubMatrix(CD0A1(5, slot), k, (cmbSituation.SelectedValue * 5) + slot)
+                    TeamList.Item(League.TeamLoaded).SetSubMatrix(SubMatrix(5, slot), k, (cmbSituation.SelectedValue * 5) + slot)
                 End If
-                CD0A1(5, slot) = een
-                efs(slot).Text = PlayerList.Item(een).GetLastName
-                efr(slot).Text = PlayerList.Item(een).JerseyNum
+                SubMatrix(5, slot) = een
+                labOn5(slot).Text = PlayerList.Item(een).GetLastName
+                labOn5No(slot).Text = PlayerList.Item(een).JerseyNum
                 TeamList.Item(League.TeamLoaded).SetSubMatrix(een, 5, (cmbSituation.SelectedValue * 5) + slot)
             End If
         End If
@@ -277,7 +277,7 @@ Partial Public Class frmRoster
         Dim i As Short
 
         For i = 1 To 15
-            If eft(i).Name = sender.name Then
+            If labCPPlayer(i).Name = sender.name Then
                 j = i
             End If
         Next
@@ -311,7 +311,7 @@ Partial Public Class frmRoster
         Dim i As Short
 
         For i = 1 To 15
-            If eft(i).Name = sender.name Then
+            If labCPPlayer(i).Name = sender.name Then
                 j = i
             End If
         Next
@@ -326,7 +326,7 @@ Partial Public Class frmRoster
         Dim i As Short
 
         For i = 1 To 15
-            If eft(i).Name = sender.name Then
+            If labCPPlayer(i).Name = sender.name Then
                 j = i
             End If
         Next
@@ -345,13 +345,13 @@ Partial Public Class frmRoster
 
         ' A disabled box at either end blocks the swap, so the text and the depth chart both stay
         ' unchanged.
-        If eft(j).Enabled = False Or eft(src).Enabled = False Then
+        If labCPPlayer(j).Enabled = False Or labCPPlayer(src).Enabled = False Then
             Exit Sub
         End If
 
-        Dim temp As String = eft(j).Text
-        eft(j).Text = eft(src).Text
-        eft(src).Text = temp
+        Dim temp As String = labCPPlayer(j).Text
+        labCPPlayer(j).Text = labCPPlayer(src).Text
+        labCPPlayer(src).Text = temp
         Dim d As Short
         ' The old entry at src is saved before the first SetDepthChart overwrites it. Without d
         ' both positions would end up with the same player.
@@ -359,39 +359,39 @@ Partial Public Class frmRoster
         TeamList.Item(League.TeamLoaded).SetDepthChart(TeamList.Item(League.TeamLoaded).GetDepthChart(j), src)
         TeamList.Item(League.TeamLoaded).SetDepthChart(d, j)
         ' Setting Checked and Text below raises the CheckedChanged and TextChanged handlers. With
-        ' ees False they skip writing back to the players while the boxes are being refreshed.
-        ees = False
+        ' DepthUpdating False they skip writing back to the players while the boxes are being refreshed.
+        DepthUpdating = False
         With PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j))
-            efu(j).Checked = .DepthPG
-            efv(j).Checked = .DepthSG
-            efw(j).Checked = .DepthSF
-            BG0AA(j).Checked = .DepthPF
-            CG0A1(j).Checked = .DepthC
-            efx(j).Text = .SubOut
+            chkCPPG(j).Checked = .DepthPG
+            chkCPSG(j).Checked = .DepthSG
+            chkCPSF(j).Checked = .DepthSF
+            chkCPPF(j).Checked = .DepthPF
+            chkCPC(j).Checked = .DepthC
+            txtCPSubOut(j).Text = .SubOut
         End With
 
         With PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(src))
-            efu(src).Checked = .DepthPG
-            efv(src).Checked = .DepthSG
-            efw(src).Checked = .DepthSF
-            BG0AA(src).Checked = .DepthPF
-            CG0A1(src).Checked = .DepthC
-            efx(src).Text = .SubOut
+            chkCPPG(src).Checked = .DepthPG
+            chkCPSG(src).Checked = .DepthSG
+            chkCPSF(src).Checked = .DepthSF
+            chkCPPF(src).Checked = .DepthPF
+            chkCPC(src).Checked = .DepthC
+            txtCPSubOut(src).Text = .SubOut
         End With
         ' This must be restored, or every later user edit to these boxes would be ignored.
-        ees = True
+        DepthUpdating = True
 
 
     End Sub
 
     Private Sub seSubOut_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If ees Then
+        If DepthUpdating Then
             Dim j As Short
             Dim i As Short
 
             For i = 1 To 15
-                If efx(i).Name = sender.name Then
+                If txtCPSubOut(i).Name = sender.name Then
                     j = i
                 End If
             Next
@@ -400,15 +400,15 @@ Partial Public Class frmRoster
             ' second pass finds the value in range. For example, "150" becomes 100 and "-5"
             ' becomes 0. Val gives 0 for text with no leading number, so "abc" stores SubOut 0 and
             ' leaves the text as typed.
-            If Val(efx(j).Text) < 0 Then
-                efx(j).Text = 0
-            ElseIf Val(efx(j).Text) > 100 Then
-                efx(j).Text = 100
+            If Val(txtCPSubOut(j).Text) < 0 Then
+                txtCPSubOut(j).Text = 0
+            ElseIf Val(txtCPSubOut(j).Text) > 100 Then
+                txtCPSubOut(j).Text = 100
             End If
 
             ' An empty depth-chart position (0) has no player, so nothing is stored.
             If TeamList.Item(League.TeamLoaded).GetDepthChart(j) > 0 Then
-                PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).SubOut = Val(efx(j).Text)
+                PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).SubOut = Val(txtCPSubOut(j).Text)
             End If
         End If
 
@@ -417,89 +417,89 @@ Partial Public Class frmRoster
 
     Private Sub sePG_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        ' Only user edits reach the player; refreshes made while ees is False are ignored.
-        If ees Then
+        ' Only user edits reach the player; refreshes made while DepthUpdating is False are ignored.
+        If DepthUpdating Then
             Dim j As Short
             Dim i As Short
 
             For i = 1 To 15
-                If efu(i).Name = sender.name Then
+                If chkCPPG(i).Name = sender.name Then
                     j = i
                 End If
             Next
 
-            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthPG = efu(j).Checked
+            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthPG = chkCPPG(j).Checked
         End If
 
     End Sub
 
     Private Sub seSF_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If ees Then
+        If DepthUpdating Then
             Dim j As Short
             Dim i As Short
 
             For i = 1 To 15
-                If efv(i).Name = sender.name Then
+                If chkCPSG(i).Name = sender.name Then
                     j = i
                 End If
             Next
 
-            ' This writes DepthSG from the efv boxes, whatever the handler name says.
-            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthSG = efv(j).Checked
+            ' This writes DepthSG from the chkCPSG boxes, whatever the handler name says.
+            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthSG = chkCPSG(j).Checked
         End If
 
     End Sub
 
     Private Sub sePG_CheckedChanged_2(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If ees Then
+        If DepthUpdating Then
             Dim j As Short
             Dim i As Short
 
             For i = 1 To 15
-                If efw(i).Name = sender.name Then
+                If chkCPSF(i).Name = sender.name Then
                     j = i
                 End If
             Next
 
-            ' This writes DepthSF from the efw boxes, whatever the handler name says.
-            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthSF = efw(j).Checked
+            ' This writes DepthSF from the chkCPSF boxes, whatever the handler name says.
+            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthSF = chkCPSF(j).Checked
         End If
 
     End Sub
 
     Private Sub SeLG_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If ees Then
+        If DepthUpdating Then
             Dim j As Short
             Dim i As Short
 
             For i = 1 To 15
-                If BG0AA(i).Name = sender.name Then
+                If chkCPPF(i).Name = sender.name Then
                     j = i
                 End If
             Next
 
-            ' This writes DepthPF from the BG0AA boxes, whatever the handler name says.
-            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthPF = BG0AA(j).Checked
+            ' This writes DepthPF from the chkCPPF boxes, whatever the handler name says.
+            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthPF = chkCPPF(j).Checked
         End If
 
     End Sub
 
     Private Sub seC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If ees Then
+        If DepthUpdating Then
             Dim j As Short
             Dim i As Short
 
             For i = 1 To 15
-                If CG0A1(i).Name = sender.name Then
+                If chkCPC(i).Name = sender.name Then
                     j = i
                 End If
             Next
 
-            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthC = CG0A1(j).Checked
+            PlayerList.Item(TeamList.Item(League.TeamLoaded).GetDepthChart(j)).DepthC = chkCPC(j).Checked
         End If
 
     End Sub

@@ -3,8 +3,8 @@ Imports System.ComponentModel
 Partial Public Class frmRoster
     Inherits System.Windows.Forms.Form
 
-    Dim efy() As TextBox
-    Dim efz() As TextBox
+    Dim proffset() As TextBox
+    Dim prdefset() As TextBox
 
     Private Sub Grid2_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles StatsGrid3.ColumnHeaderMouseClick
         ' The first column, "lname", sorts A to Z. Every stat column sorts highest first.
@@ -154,28 +154,28 @@ Partial Public Class frmRoster
         ' The sending box is found by matching its name. If several boxes share a name, the last
         ' match wins.
         For i = 1 To 10
-            If efy(i).Name = sender.name Then
+            If proffset(i).Name = sender.name Then
                 j = i
             End If
         Next
 
         'This section is coded to check the number input by the user against the allowable min or max
-        If Val(efy(j).Text) < 0 Then
-            efy(j).Text = 0
-        ElseIf Val(efy(j).Text) > 100 Then
-            efy(j).Text = 100
+        If Val(proffset(j).Text) < 0 Then
+            proffset(j).Text = 0
+        ElseIf Val(proffset(j).Text) > 100 Then
+            proffset(j).Text = 100
         End If
 
         'check for an empty line
-        If efy(j).Text = "" Then
-            efy(j).Text = 0
-        ElseIf efy(j).Text = " " Then
-            efy(j).Text = 0
+        If proffset(j).Text = "" Then
+            proffset(j).Text = 0
+        ElseIf proffset(j).Text = " " Then
+            proffset(j).Text = 0
         End If
 
         ' The entered value is saved before the total is checked, so the total includes the new
         ' value.
-        TeamList.Item(League.TeamLoaded).SetOffenseSets(CShort(Val(efy(j).Text)), j)
+        TeamList.Item(League.TeamLoaded).SetOffenseSets(CShort(Val(proffset(j).Text)), j)
 
         Dim TotalSSPergntg As Short
         Dim k As Short
@@ -188,8 +188,8 @@ Partial Public Class frmRoster
         ' 120, the box drops to 30, and the total becomes 100.
         If TotalSSPergntg > 100 Then
             'To assign the excees % to the wrong textbox:
-            efy(j).Text = Val(efy(j).Text) - (TotalSSPergntg - 100)
-            TeamList.Item(League.TeamLoaded).SetOffenseSets(CShort(Val(efy(j).Text)), j)
+            proffset(j).Text = Val(proffset(j).Text) - (TotalSSPergntg - 100)
+            TeamList.Item(League.TeamLoaded).SetOffenseSets(CShort(Val(proffset(j).Text)), j)
 
             ' The total is summed again from the stored values so the label shows what was
             ' actually saved.
@@ -208,26 +208,26 @@ Partial Public Class frmRoster
         Dim j As Short
 
         For i = 1 To 10
-            If efz(i).Name = sender.name Then
+            If prdefset(i).Name = sender.name Then
                 j = i
             End If
         Next
 
         'This section is coded to check the number input by the user against the allowable min or max
-        If Val(efz(j).Text) < 0 Then
-            efz(j).Text = 0
-        ElseIf Val(efz(j).Text) > 100 Then
-            efz(j).Text = 100
+        If Val(prdefset(j).Text) < 0 Then
+            prdefset(j).Text = 0
+        ElseIf Val(prdefset(j).Text) > 100 Then
+            prdefset(j).Text = 100
         End If
 
         'check for an empty line
-        If efz(j).Text = "" Then
-            efz(j).Text = 0
-        ElseIf efz(j).Text = " " Then
-            efz(j).Text = 0
+        If prdefset(j).Text = "" Then
+            prdefset(j).Text = 0
+        ElseIf prdefset(j).Text = " " Then
+            prdefset(j).Text = 0
         End If
 
-        TeamList.Item(League.TeamLoaded).SetDefenseSets(CShort(Val(efz(j).Text)), j)
+        TeamList.Item(League.TeamLoaded).SetDefenseSets(CShort(Val(prdefset(j).Text)), j)
 
         Dim TotalSSPergntg As Short
         Dim TotalPPPergntg As Short
@@ -246,8 +246,8 @@ Partial Public Class frmRoster
         ' excess is taken from the box just edited.
         If TotalSSPergntg > 100 Then
             'To assign the excees % to the wrong textbox:
-            efz(j).Text = Val(efz(j).Text) - (TotalSSPergntg - 100)
-            TeamList.Item(League.TeamLoaded).SetDefenseSets(CShort(Val(efz(j).Text)), j)
+            prdefset(j).Text = Val(prdefset(j).Text) - (TotalSSPergntg - 100)
+            TeamList.Item(League.TeamLoaded).SetDefenseSets(CShort(Val(prdefset(j).Text)), j)
 
             TotalSSPergntg = 0
             For k = 1 To 5
@@ -256,8 +256,8 @@ Partial Public Class frmRoster
         End If
         If TotalPPPergntg > 100 Then
             'To assign the excees % to the wrong textbox:
-            efz(j).Text = Val(efz(j).Text) - (TotalPPPergntg - 100)
-            TeamList.Item(League.TeamLoaded).SetDefenseSets(CShort(Val(efz(j).Text)), j)
+            prdefset(j).Text = Val(prdefset(j).Text) - (TotalPPPergntg - 100)
+            TeamList.Item(League.TeamLoaded).SetDefenseSets(CShort(Val(prdefset(j).Text)), j)
 
             TotalPPPergntg = 0
             For k = 6 To 10

@@ -248,7 +248,7 @@ Partial Public Class frmRoster
 
         'reset screen back to normal
         txtRosterOption.Text = "1"
-        ShowRosterOption()
+        LoadRoster()
 
         'set position of form
         MdiParent = frmBackground
