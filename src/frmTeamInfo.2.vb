@@ -370,8 +370,8 @@ Partial Public Class frmTeamInfo
             End If
         Next
 
-        PopulateStateList()
-        PopulateTeamInfo()
+        SetupAdmin()
+        SetupTeamData()
 
         ' The form is docked before ResizeThisForm runs, so the layout uses the size it gets
         ' inside the MDI parent.
@@ -513,7 +513,7 @@ Partial Public Class frmTeamInfo
         ' rebound, SelectedValue can be Nothing.
         If bFormLoading And cmbTeams.SelectedValue <> Nothing Then
             League.TeamLoaded = cmbTeams.SelectedValue
-            PopulateTeamInfo()
+            SetupTeamData()
         End If
 
     End Sub
@@ -571,7 +571,7 @@ Partial Public Class frmTeamInfo
         ' image shows.
         If choice <> DialogResult.Cancel Then
             TeamList.Item(League.TeamLoaded).SetAlternateJerseyPath(altJ.SafeFileName)
-            PopulateTeamInfo()
+            SetupTeamData()
         End If
 
     End Sub
@@ -589,7 +589,7 @@ Partial Public Class frmTeamInfo
 
         If choice <> DialogResult.Cancel Then
             TeamList.Item(League.TeamLoaded).SetAwayJerseyPath(awayJ.SafeFileName)
-            PopulateTeamInfo()
+            SetupTeamData()
         End If
 
     End Sub
@@ -607,7 +607,7 @@ Partial Public Class frmTeamInfo
 
         If choice <> DialogResult.Cancel Then
             TeamList.Item(League.TeamLoaded).SetHomeJerseyPath(homeJ.SafeFileName)
-            PopulateTeamInfo()
+            SetupTeamData()
         End If
 
     End Sub
@@ -626,7 +626,7 @@ Partial Public Class frmTeamInfo
 
         If choice <> DialogResult.Cancel Then
             TeamList.Item(League.TeamLoaded).SetLogoPath(logo.SafeFileName)
-            PopulateTeamInfo()
+            SetupTeamData()
         End If
 
     End Sub
@@ -644,7 +644,7 @@ Partial Public Class frmTeamInfo
 
         If choice <> DialogResult.Cancel Then
             TeamList.Item(League.TeamLoaded).SetCourtPath(court.SafeFileName)
-            PopulateTeamInfo()
+            SetupTeamData()
         End If
 
     End Sub

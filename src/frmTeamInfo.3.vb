@@ -6,20 +6,23 @@ Partial Public Class frmTeamInfo
     Dim flj As Integer
     Dim flk As Integer
 
-    Dim BCAAA() As Integer
-    Dim CCAA1() As Integer
-    Dim fll() As Integer
-    Dim flm() As Integer
-    Dim flo As Boolean
+    Dim BCAAA(200) As Integer
+    Dim CCAA1(200) As Integer
+    Dim fll(200) As Integer
+    Dim flm(200) As Integer
+    Dim bFormLoading As Boolean
 
-    Dim fls As ArrayList
-    Dim flt() As Label
-    Dim flu() As Label
+    Dim RivalList As New ArrayList
+    Dim cmbConferencesGroupList As New ArrayList
+    Dim cmbTeamsDropDownList As New ArrayList
+    Dim bFormLoaded As Boolean
+    Dim aryChampYears() As Label
+    Dim aryLabGoals() As Label
 
     ''' <summary>
     ''' Runs on every change to the mascot box, including when SetupTeamData fills it, so the loaded
     ''' team's mascot is rewritten on each keystroke. Unlike the state and rival handlers, it has no
-    ''' flo check.
+    ''' bFormLoading check.
     ''' </summary>
     Private Sub frmTeamInfo_Load1(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSchoolMascot.TextChanged
 
@@ -32,9 +35,9 @@ Partial Public Class frmTeamInfo
     ''' </summary>
     Private Sub cmbRival_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbRival.SelectedIndexChanged
 
-        ' flo is False only while SetupTeamData rebinds the list, so binding does not overwrite
+        ' bFormLoading is False only while SetupTeamData rebinds the list, so binding does not overwrite
         ' saved rivals.
-        If flo = True Then
+        If bFormLoading = True Then
 
             ' The "None" entry has value 0 and takes the Else branch, which unlinks both sides.
             If cmbRival.SelectedValue > 0 Then
@@ -84,9 +87,9 @@ Partial Public Class frmTeamInfo
 
     Private Sub cmbState_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbState.SelectedIndexChanged
 
-        ' This only writes when flo is True, so it also runs when SetupTeamData selects the stored
+        ' This only writes when bFormLoading is True, so it also runs when SetupTeamData selects the stored
         ' state on a repeat load, writing the same value back.
-        If flo = True Then TeamList.Item(League.TeamLoaded).SetState(cmbState.Text)
+        If bFormLoading = True Then TeamList.Item(League.TeamLoaded).SetState(cmbState.Text)
 
     End Sub
 
@@ -210,10 +213,10 @@ Partial Public Class frmTeamInfo
 
         'Show any probation setups
         For x = 0 To 23
-            ' flt holds four pages of six year labels. 0-5 are TournID 10, 6-11 are other
+            ' aryChampYears holds four pages of six year labels. 0-5 are TournID 10, 6-11 are other
             ' TournIDs, 12-17 are 91 and 18-23 are 92. SetButtonStatus fills them again at the
             ' end.
-            flt(x).Text = " "
+            aryChampYears(x).Text = " "
         Next
 
         If tTeam.NoScholYearsLeft > 0 Or tTeam.NoTournYearsLeft > 0 Then
@@ -383,10 +386,10 @@ Partial Public Class frmTeamInfo
 
         For x = 1 To 5
             If tTeam.GetTeamGoals(x) > 0 Then
-                ' Goal slots 1-5 map to flu(0)-flu(4). A goal of 0 shows a blank.
-                flu(x - 1).Text = ShowGoal(tTeam.GetTeamGoals(x))
+                ' Goal slots 1-5 map to aryLabGoals(0)-aryLabGoals(4). A goal of 0 shows a blank.
+                aryLabGoals(x - 1).Text = ShowGoal(tTeam.GetTeamGoals(x))
             Else
-                flu(x - 1).Text = " "
+                aryLabGoals(x - 1).Text = " "
             End If
         Next x
 
@@ -536,9 +539,9 @@ Partial Public Class frmTeamInfo
 
         ' Stops cmbRival_SelectedIndexChanged from writing while the list is rebound, since
         ' binding fires selection changes.
-        flo = False
+        bFormLoading = False
 
-        fls.Clear()
+        RivalList.Clear()
 
         ' Items cannot be cleared while a DataSource is set, so the binding is dropped first.
         cmbRival.DataSource = Nothing
@@ -549,32 +552,32 @@ Partial Public Class frmTeamInfo
             ' Only teams from other conferences can be chosen as non-conference rivals.
             If TeamList.Item(i).ConferenceID <> tTeam.ConferenceID Then
 
-                fls.Add(New ValueDescriptionPair(TeamList.Item(i).TeamID, TeamList.Item(i).GetSchoolName))
+                RivalList.Add(New ValueDescriptionPair(TeamList.Item(i).TeamID, TeamList.Item(i).GetSchoolName))
 
             End If
 
         Next
 
         ' "None" is added last, with value 0, so it is the final item.
-        fls.Add(New ValueDescriptionPair(0, "None"))
+        RivalList.Add(New ValueDescriptionPair(0, "None"))
 
         With cmbRival
             .DisplayMember = "Description"
             .ValueMember = "Value"
             ' The members are set before DataSource so the bound items show names and carry team
             ' IDs.
-            .DataSource = fls
+            .DataSource = RivalList
         End With
 
-        ' flo is turned on before the selection below, so that selection goes through the rival
+        ' bFormLoading is turned on before the selection below, so that selection goes through the rival
         ' handler and rewrites the stored pair both ways.
-        flo = True
+        bFormLoading = True
 
         'Select the proper rival
         For x = 0 To cmbRival.Items.Count - 1
 
-            ' Item x is fls(x), because the combo is bound to fls.
-            If fls(x).value = tTeam.NCRival Then cmbRival.SelectedIndex = x
+            ' Item x is RivalList(x), because the combo is bound to RivalList.
+            If RivalList(x).value = tTeam.NCRival Then cmbRival.SelectedIndex = x
 
         Next
 
@@ -608,11 +611,11 @@ Partial Public Class frmTeamInfo
 
                 If BCAAA(flh + x) > 0 Then
 
-                    flt(x).Text = CStr(BCAAA(flh + x))
+                    aryChampYears(x).Text = CStr(BCAAA(flh + x))
 
                 Else
 
-                    flt(x).Text = " "
+                    aryChampYears(x).Text = " "
 
                 End If
 
@@ -665,11 +668,11 @@ Partial Public Class frmTeamInfo
 
                 If flm(flk + x) > 0 Then
 
-                    flt(x + 6).Text = CStr(flm(flk + x))
+                    aryChampYears(x + 6).Text = CStr(flm(flk + x))
 
                 Else
 
-                    flt(x + 6).Text = " "
+                    aryChampYears(x + 6).Text = " "
 
                 End If
 
@@ -720,11 +723,11 @@ Partial Public Class frmTeamInfo
 
                 If CCAA1(fli + x) > 0 Then
 
-                    flt(x + 12).Text = CStr(CCAA1(fli + x))
+                    aryChampYears(x + 12).Text = CStr(CCAA1(fli + x))
 
                 Else
 
-                    flt(x + 12).Text = " "
+                    aryChampYears(x + 12).Text = " "
 
                 End If
 
@@ -775,11 +778,11 @@ Partial Public Class frmTeamInfo
 
                 If fll(flj + x) > 0 Then
 
-                    flt(x + 18).Text = CStr(fll(flj + x))
+                    aryChampYears(x + 18).Text = CStr(fll(flj + x))
 
                 Else
 
-                    flt(x + 18).Text = " "
+                    aryChampYears(x + 18).Text = " "
 
                 End If
 
