@@ -2,16 +2,15 @@ Imports DAO
 Partial Public Class frmCoachOffice
     Inherits System.Windows.Forms.Form
 
-    Dim acf As String
+    Dim callStage As String
     Dim ack As Short
     Dim acp As Short
     Dim acy As Short
-    Dim adf As Short
-    Dim adp As DataTable
-    Dim aeh() As Label
-    Dim aei() As Button
+    Dim PollsNum As Short
+    Dim labResponse() As Label
+    Dim optResponse() As Button
 
-    Private Sub agq()
+    Private Sub UpdatePolls()
         Dim i, k As Short
         Dim ArrayX() As Object
         Dim arrayZ() As Short
@@ -28,7 +27,7 @@ Partial Public Class frmCoachOffice
 
         ' The table is cleared first so switching views replaces the rows instead of appending to
         ' them.
-        adp.Clear()
+        RPIGridRecords.Clear()
 
 
         Dim swapa As Object
@@ -36,7 +35,7 @@ Partial Public Class frmCoachOffice
         Dim loadTeam As clsTeam
         Dim wpos As String
 
-        If adf = 1 Then
+        If PollsNum = 1 Then
             Me.imgRPI.Visible = False
             For i = 1 To 25
                 loadTeam = TeamList.Item(League.GetAPPoll(i, 1))
@@ -51,10 +50,10 @@ Partial Public Class frmCoachOffice
                         k = 25
                     End If
                 Next
-                adp.Rows.Add(New Object() {i & ".", loadTeam.GetSchoolName() & " " & loadTeam.GetMascotName() & " (" & loadTeam.Wins & "-" & loadTeam.Losses & ", " & loadTeam.ConfWins & "-" & loadTeam.ConfLosses & ")", wpos})
+                RPIGridRecords.Rows.Add(New Object() {i & ".", loadTeam.GetSchoolName() & " " & loadTeam.GetMascotName() & " (" & loadTeam.Wins & "-" & loadTeam.Losses & ", " & loadTeam.ConfWins & "-" & loadTeam.ConfLosses & ")", wpos})
                 loadTeam = Nothing
             Next
-        ElseIf adf = 2 Then
+        ElseIf PollsNum = 2 Then
             Me.imgRPI.Visible = False
             For i = 1 To 25
                 loadTeam = TeamList.Item(League.GetWSPoll(i, 1))
@@ -65,10 +64,10 @@ Partial Public Class frmCoachOffice
                         k = 25
                     End If
                 Next
-                adp.Rows.Add(New Object() {i & ".", loadTeam.GetSchoolName() & " " & loadTeam.GetMascotName() & " (" & loadTeam.Wins & "-" & loadTeam.Losses & ", " & loadTeam.ConfWins & "-" & loadTeam.ConfLosses & ")", wpos})
+                RPIGridRecords.Rows.Add(New Object() {i & ".", loadTeam.GetSchoolName() & " " & loadTeam.GetMascotName() & " (" & loadTeam.Wins & "-" & loadTeam.Losses & ", " & loadTeam.ConfWins & "-" & loadTeam.ConfLosses & ")", wpos})
                 loadTeam = Nothing
             Next
-        ElseIf adf = 3 Then
+        ElseIf PollsNum = 3 Then
             For i = 1 To TeamList.Count()
                 ArrayX(i) = TeamList.Item(i).RPI
                 arrayZ(i) = TeamList.Item(i).TeamID
@@ -92,7 +91,7 @@ Partial Public Class frmCoachOffice
             For i = 1 To TeamList.Count()
                 Dim tempTeam As clsTeam = TeamList.Item(arrayZ(i))
                 ' RPI is shown to three places, so 0.5678 appears as ".568".
-                adp.Rows.Add(New Object() {i & ".", (tempTeam.GetSchoolName() & " " & tempTeam.GetMascotName() & " (" & tempTeam.Wins & "-" & tempTeam.Losses & ", " & tempTeam.ConfWins & "-" & tempTeam.ConfLosses & ")"), Format(tempTeam.RPI, ".000")})
+                RPIGridRecords.Rows.Add(New Object() {i & ".", (tempTeam.GetSchoolName() & " " & tempTeam.GetMascotName() & " (" & tempTeam.Wins & "-" & tempTeam.Losses & ", " & tempTeam.ConfWins & "-" & tempTeam.ConfLosses & ")"), Format(tempTeam.RPI, ".000")})
                 tempTeam = Nothing
             Next
         End If
@@ -113,22 +112,22 @@ Partial Public Class frmCoachOffice
 
     Private Sub CallTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CallTimer.Tick
         acp += 1
-        ' On the fifth tick the call panel resets. aeh and aei need at least six entries, 0 to 5.
+        ' On the fifth tick the call panel resets. labResponse and optResponse need at least six entries, 0 to 5.
         If acp = 5 Then
             acp = 0
             Me.CallTimer.Enabled = False
             CallLoaded = 0
             Me.cmbCallGroup.Enabled = True
             Me.cmbCallList.Enabled = True
-            acf = ""
+            callStage = ""
             Me.butDial.Enabled = True
             Me.imgCaller.Image = Nothing
             Me.labCaller.Text = ""
             Me.labCallerResponse.Text = ""
             For i As Short = 0 To 5
-                Me.aeh(i).Text = ""
-                Me.aei(i).Visible = False
-                Me.aeh(i).Visible = False
+                Me.labResponse(i).Text = ""
+                Me.optResponse(i).Visible = False
+                Me.labResponse(i).Visible = False
             Next
         End If
     End Sub
@@ -172,7 +171,7 @@ Partial Public Class frmCoachOffice
                 ack = 0
                 PlayNonLoopSound(True, "\audio\interface\tone.wav")
                 Me.AnswerTimer.Enabled = True
-                ahd()
+                StartCall()
             Else
                 ' With no questions left, or a repeat call, the dial button stays disabled.
                 Me.butDial.Enabled = False

@@ -599,7 +599,7 @@ Partial Public Class frmCoachOffice
                     labResponse(idx).Text = ""
                 Next idx
                 PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                callStatus = 0
+                CallLoaded = 0
                 CallTimer.Enabled = True
             ElseIf TeamList.Item(League.TeamLoaded).QuestionsLeft > 0 Then
                 If callStage = "schedule1" Then
@@ -612,7 +612,7 @@ Partial Public Class frmCoachOffice
                         labResponse(idx).Text = ""
                     Next idx
                     PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                    callStatus = 0
+                    CallLoaded = 0
                     CallTimer.Enabled = True
                     ' Every recruit-side answer charges AddCommitment: 1 for short replies, a
                     ' random 1 to 3 for longer ones.
@@ -626,7 +626,7 @@ Partial Public Class frmCoachOffice
                             labResponse(idx).Text = ""
                         Next idx
                         PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                        callStatus = 0
+                        CallLoaded = 0
                         CallTimer.Enabled = True
                         AddCommitment(1)
                     Else
@@ -664,7 +664,7 @@ Partial Public Class frmCoachOffice
                                 labResponse(idx).Text = ""
                             Next idx
                             PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                            callStatus = 0
+                            CallLoaded = 0
                             CallTimer.Enabled = True
                             ' A refusal costs 2 or 3.
                             AddCommitment(VB.Int(Rnd() * 2) + 2)
@@ -697,7 +697,7 @@ Partial Public Class frmCoachOffice
                                 labResponse(idx).Text = ""
                             Next idx
                             PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                            callStatus = 0
+                            CallLoaded = 0
                             CallTimer.Enabled = True
                         ElseIf amount = 5 Then
                             labCallerResponse.Text = "Coach, I gotta run and grab something to eat. Call me back later, ok?"
@@ -707,7 +707,7 @@ Partial Public Class frmCoachOffice
                                 labResponse(idx).Text = ""
                             Next idx
                             PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                            callStatus = 0
+                            CallLoaded = 0
                             CallTimer.Enabled = True
                         End If
                         If amount <= 3 Then
@@ -1000,7 +1000,7 @@ Partial Public Class frmCoachOffice
                     labResponse(idx).Text = ""
                 Next idx
                 PlayNonLoopSound(True, "\audio\interface\hangup.wav")
-                callStatus = 0
+                CallLoaded = 0
                 CallTimer.Enabled = True
                 callStage = ""
             End If

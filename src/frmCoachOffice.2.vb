@@ -159,18 +159,18 @@ Partial Public Class frmCoachOffice
         labRating = getControlArrayPicture(Me, picLeftBar, "labRating", "")
         imgRatingS = getControlArrayPicture(Me, picLeftBar, "imgRatingS", "")
         imgRatingP = getControlArrayPicture(Me, picLeftBar, "imgRatingP", "")
-        labHeadlineN = getControlArrayPanel(Me, fraNews, "labHeadlineN", "")
-        labHeadlineC = getControlArrayPanel(Me, fraNews, "labHeadlineC", "")
+        labHead = getControlArrayPanel(Me, fraNews, "labHeadlineN", "")
+        labStory = getControlArrayPanel(Me, fraNews, "labHeadlineC", "")
 
-        imgMag = getControlArrayPicture(Me, picRightBar, "imgMag", "")
-        labMagName = getControlArrayPicture(Me, picRightBar, "labMagName", "")
+        magazineButtons = getControlArrayPicture(Me, picRightBar, "imgMag", "")
+        magazineLabels = getControlArrayPicture(Me, picRightBar, "labMagName", "")
 
-        labGame = getControlArrayPanel(Me, fraHeader, "labGame", "")
-        labDay = getControlArrayPanel(Me, fraHeader, "labDay", "")
-        imgLogo = getControlArrayPanel(Me, fraHeader, "imgLogo", "")
+        dayGameLabels = getControlArrayPanel(Me, fraHeader, "labGame", "")
+        dayDateLabels = getControlArrayPanel(Me, fraHeader, "labDay", "")
+        dayLogoImages = getControlArrayPanel(Me, fraHeader, "imgLogo", "")
 
         labResponse = getControlArrayPanel(Me, fraPhone, "labResponse", "")
-        butResponse = getControlArrayPanel(Me, fraPhone, "butResponse", "")
+        optResponse = getControlArrayPanel(Me, fraPhone, "butResponse", "")
 
         ' Index ranges must match the control arrays: butAction 1 to 3, butResponse 0 to 5, imgMag
         ' 1 to 6, and headlines 1 to 21.
@@ -179,16 +179,16 @@ Partial Public Class frmCoachOffice
         Next
 
         For tmpIndex As Short = 0 To 5
-            AddHandler butResponse(tmpIndex).Click, AddressOf butResponse_Click
+            AddHandler optResponse(tmpIndex).Click, AddressOf optResponse_Click
         Next
 
         For tmpIndex As Short = 1 To 6
-            AddHandler imgMag(tmpIndex).Click, AddressOf imgMag_Click
+            AddHandler magazineButtons(tmpIndex).Click, AddressOf MagazineSection_Click
         Next
 
         For tmpIndex As Short = 1 To 21
-            AddHandler labHeadlineN(tmpIndex).Click, AddressOf labHeadlineN_Click
-            AddHandler labHeadlineC(tmpIndex).Click, AddressOf labHeadlineC_Click
+            AddHandler labHead(tmpIndex).Click, AddressOf CReadNews_Click
+            AddHandler labStory(tmpIndex).Click, AddressOf CReadEmailNews_Click
         Next
 
         ' DataSource is cleared before Items.Clear because Windows Forms does not allow the Items

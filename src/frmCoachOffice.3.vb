@@ -191,7 +191,7 @@ Partial Public Class frmCoachOffice
 
         Dim CoachTeam As Short
 
-        aep()
+        ShowNews()
 
         CheckMag()
 
@@ -218,7 +218,7 @@ Partial Public Class frmCoachOffice
             labHomeRecord.Text = TeamList.Item(CoachTeam).HomeWins & " - " & TeamList.Item(CoachTeam).HomeLosses
             labAwayRecord.Text = TeamList.Item(CoachTeam).AwayWins & " - " & TeamList.Item(CoachTeam).AwayLosses
 
-            ael()
+            LoadTeamStats()
 
         Else
             ' This also clears the top bar logo, which DisplayCoach sets to the league logo when

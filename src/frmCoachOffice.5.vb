@@ -160,8 +160,8 @@ Partial Public Class frmCoachOffice
         labDate.Text = ""
 
         For actionIndex As Integer = 1 To 3
-            emailActionButtons(actionIndex).Text = ""
-            emailActionButtons(actionIndex).Enabled = False
+            butAction(actionIndex).Text = ""
+            butAction(actionIndex).Enabled = False
         Next actionIndex
 
         butLast.Enabled = False
@@ -197,7 +197,7 @@ Partial Public Class frmCoachOffice
 
         ' The table is rebuilt from scratch each call, so grid row numbers always start at 0 for
         ' the newest email.
-        emailTable.Clear()
+        EmailGridRecords.Clear()
 
         ' Opened exclusive and read-only, so it must be closed before any other OpenDatabase on
         ' the same file.
@@ -229,7 +229,7 @@ Partial Public Class frmCoachOffice
 
                 ' Column 3 holds the action flag and column 4 the email ID. DeleteCurrentEmail and
                 ' ShowCurrentEmail read column 3 by index, so keep this order.
-                emailTable.Rows.Add(ConvertDate(CShort(EmailRS.Fields("Day").Value)), EmailRS.Fields("Subject").Value, EmailRS.Fields("From").Value, _
+                EmailGridRecords.Rows.Add(ConvertDate(CShort(EmailRS.Fields("Day").Value)), EmailRS.Fields("Subject").Value, EmailRS.Fields("From").Value, _
                                    actionFlag, EmailRS.Fields("ID").Value)
 
                 If EmailRS.Fields("Read").Value = 0 Then
@@ -281,11 +281,11 @@ Partial Public Class frmCoachOffice
 
     Private Sub DeleteCurrentEmail()
 
-        ' An email still owing an action cannot be deleted. emailDeleteBlocked tells the caller
+        ' An email still owing an action cannot be deleted. nEndEmail tells the caller
         ' the delete was refused.
-        If EmailGrid(3, selectedEmailRow).Value = "Y" Then
+        If EmailGrid(3, nEmailItem).Value = "Y" Then
             MsgBox("You cannot delete this email until you perform an action!")
-            emailDeleteBlocked = True
+            nEndEmail = True
 
         Else
 
@@ -302,7 +302,7 @@ Partial Public Class frmCoachOffice
             coachDB = DAODBEngine_definst.OpenDatabase(DB1, True, False, ";pwd=YOUR_DB_PASSWORD")
 
             Dim emailRS As DAO.Recordset
-            emailRS = coachDB.OpenRecordset("SELECT * FROM Emails WHERE ID = " & selectedEmailID)
+            emailRS = coachDB.OpenRecordset("SELECT * FROM Emails WHERE ID = " & nEmail)
 
             emailRS.Delete()
 
@@ -314,7 +314,7 @@ Partial Public Class frmCoachOffice
         End If
 
         ' The selection is cleared and the list rebuilt even when the delete was refused.
-        selectedEmailRow = -1
+        nEmailItem = -1
 
         ClearEmailView()
         ' Hidden here; CheckEmail shows the grid again if any emails remain.
@@ -337,7 +337,7 @@ Partial Public Class frmCoachOffice
                                                                          ";pwd=YOUR_DB_PASSWORD")
 
         Dim emailRS As DAO.Recordset
-        emailRS = thedb.OpenRecordset("SELECT * FROM Emails WHERE ID = " & selectedEmailID)
+        emailRS = thedb.OpenRecordset("SELECT * FROM Emails WHERE ID = " & nEmail)
         labFrom.Text = emailRS.Fields("From").Value
         labDate.Text = ConvertDate(CShort(emailRS.Fields("Day").Value))
         emailDay = emailRS.Fields("Day").Value
@@ -359,13 +359,13 @@ Partial Public Class frmCoachOffice
 
         ' Row 0 is the newest email, so Last is off at the top of the list and Next is off at the
         ' bottom.
-        If selectedEmailRow = 0 Then
+        If nEmailItem = 0 Then
             butLast.Enabled = False
         Else
             butLast.Enabled = True
         End If
 
-        If selectedEmailRow = (EmailGrid.RowCount - 1) Then
+        If nEmailItem = (EmailGrid.RowCount - 1) Then
             butNext.Enabled = False
         Else
             butNext.Enabled = True
@@ -376,45 +376,45 @@ Partial Public Class frmCoachOffice
 
         ' Choice buttons appear only for flagged petitionboard and lineageoption emails. Transfer
         ' sessions can be skipped only on the day their email arrives, flagged or not.
-        If EmailGrid(3, selectedEmailRow).Value = "Y" Then
+        If EmailGrid(3, nEmailItem).Value = "Y" Then
 
             If emailType = "petitionboard" Then
-                emailActionButtons(1).Text = "Facilities"
-                emailActionButtons(2).Text = "Budget"
-                emailActionButtons(3).Text = "Time"
-                emailActionButtons(1).Enabled = True
-                emailActionButtons(2).Enabled = True
-                emailActionButtons(3).Enabled = True
+                butAction(1).Text = "Facilities"
+                butAction(2).Text = "Budget"
+                butAction(3).Text = "Time"
+                butAction(1).Enabled = True
+                butAction(2).Enabled = True
+                butAction(3).Enabled = True
             ElseIf emailType = "lineageoption" Then
-                emailActionButtons(1).Text = "Retire"
-                emailActionButtons(2).Text = ""
-                emailActionButtons(3).Text = "Continue"
-                emailActionButtons(1).Enabled = True
-                emailActionButtons(2).Enabled = False
-                emailActionButtons(3).Enabled = True
+                butAction(1).Text = "Retire"
+                butAction(2).Text = ""
+                butAction(3).Text = "Continue"
+                butAction(1).Enabled = True
+                butAction(2).Enabled = False
+                butAction(3).Enabled = True
             End If
 
         ElseIf emailType = "transfersession" And emailDay = League.GameDate Then
-            emailActionButtons(1).Text = "Skip Sessions"
-            emailActionButtons(2).Text = " "
-            emailActionButtons(3).Text = " "
-            emailActionButtons(1).Enabled = True
-            emailActionButtons(2).Enabled = False
-            emailActionButtons(3).Enabled = False
+            butAction(1).Text = "Skip Sessions"
+            butAction(2).Text = " "
+            butAction(3).Text = " "
+            butAction(1).Enabled = True
+            butAction(2).Enabled = False
+            butAction(3).Enabled = False
         ElseIf emailType = "scoutreport" Then
-            emailActionButtons(1).Text = "View Report"
-            emailActionButtons(2).Text = " "
-            emailActionButtons(3).Text = " "
-            emailActionButtons(1).Enabled = True
-            emailActionButtons(2).Enabled = False
-            emailActionButtons(3).Enabled = False
+            butAction(1).Text = "View Report"
+            butAction(2).Text = " "
+            butAction(3).Text = " "
+            butAction(1).Enabled = True
+            butAction(2).Enabled = False
+            butAction(3).Enabled = False
         Else
-            emailActionButtons(1).Text = " "
-            emailActionButtons(2).Text = " "
-            emailActionButtons(3).Text = " "
-            emailActionButtons(1).Enabled = False
-            emailActionButtons(2).Enabled = False
-            emailActionButtons(3).Enabled = False
+            butAction(1).Text = " "
+            butAction(2).Text = " "
+            butAction(3).Text = " "
+            butAction(1).Enabled = False
+            butAction(2).Enabled = False
+            butAction(3).Enabled = False
         End If
 
     End Sub
@@ -501,16 +501,16 @@ Partial Public Class frmCoachOffice
     Private Sub ShowNews()
         ' Item 0 of the news list is day 1.
         cmbNewsDay.SelectedIndex = League.GameDate - 1
-        labNews1.Text = newsHeadlines(1).Text
-        labNews2.Text = newsHeadlines(2).Text
-        labNews3.Text = newsHeadlines(3).Text
-        labNews4.Text = newsHeadlines(4).Text
-        labNews5.Text = newsHeadlines(5).Text
-        labNews6.Text = newsBriefs(1).Text
-        labNews7.Text = newsBriefs(2).Text
-        labNews8.Text = newsBriefs(3).Text
-        labNews9.Text = newsBriefs(4).Text
-        labNews10.Text = newsBriefs(5).Text
+        labNews1.Text = labHead(1).Text
+        labNews2.Text = labHead(2).Text
+        labNews3.Text = labHead(3).Text
+        labNews4.Text = labHead(4).Text
+        labNews5.Text = labHead(5).Text
+        labNews6.Text = labStory(1).Text
+        labNews7.Text = labStory(2).Text
+        labNews8.Text = labStory(3).Text
+        labNews9.Text = labStory(4).Text
+        labNews10.Text = labStory(5).Text
     End Sub
 
     Private Sub HideAlerts()

@@ -236,7 +236,7 @@ Partial Public Class frmCoachOffice
 		nEmailItem = nEmailItem + 1
 		' Column 4 of the grid holds the email ID that the Emails table is queried by.
 		nEmail = EmailGrid.Item(4, nEmailItem).Value
-		DisplayEmail()
+		ShowCurrentEmail()
 
 	End Sub
 
@@ -245,7 +245,7 @@ Partial Public Class frmCoachOffice
 		PlayNonLoopSound(True, "\audio\interface\beep.wav")
 		nEmailItem = nEmailItem - 1
 		nEmail = EmailGrid.Item(4, nEmailItem).Value
-		DisplayEmail()
+		ShowCurrentEmail()
 
 	End Sub
 
@@ -261,7 +261,7 @@ Partial Public Class frmCoachOffice
 			MsgBox("You cannot delete this email until you perform an action!")
 
 		Else
-			DeleteEmail()
+			DeleteCurrentEmail()
 
 		End If
 
@@ -281,7 +281,7 @@ Partial Public Class frmCoachOffice
 				nEndEmail = True
 
 			Else
-				DeleteEmail()
+				DeleteCurrentEmail()
 
 			End If
 		End While
@@ -295,7 +295,7 @@ Partial Public Class frmCoachOffice
 
 			nEmailItem = EmailGrid.CurrentRow.Index
 			nEmail = EmailGrid.Item(4, nEmailItem).Value
-			DisplayEmail()
+			ShowCurrentEmail()
 
 		End If
 	End Sub
@@ -306,7 +306,7 @@ Partial Public Class frmCoachOffice
 
 			nEmailItem = EmailGrid.CurrentRow.Index
 			nEmail = EmailGrid.Item(4, nEmailItem).Value
-			DisplayEmail()
+			ShowCurrentEmail()
 
 		End If
 
@@ -447,7 +447,7 @@ Partial Public Class frmCoachOffice
 		' 21, and counter 1 gives 20 down to 0.
 		nStartWeek = nweekcounter * 21 - 1
 		nEndWeek = nStartWeek - 20
-		DisplayNews()
+		UpdateNews()
 
 	End Sub
 
@@ -457,7 +457,7 @@ Partial Public Class frmCoachOffice
 		nweekcounter = nweekcounter + 1
 		nStartWeek = nweekcounter * 21 - 1
 		nEndWeek = nStartWeek - 20
-		DisplayNews()
+		UpdateNews()
 
 	End Sub
 
@@ -469,7 +469,7 @@ Partial Public Class frmCoachOffice
 		' nEndDay.
 		nStartDay = nEmailCounter * 21 - 1
 		nEndDay = nStartDay - 20
-		DisplayNews()
+		UpdateNews()
 
 	End Sub
 
@@ -479,7 +479,7 @@ Partial Public Class frmCoachOffice
 		nEmailCounter = nEmailCounter + 1
 		nStartDay = nEmailCounter * 21 - 1
 		nEndDay = nStartDay - 20
-		DisplayNews()
+		UpdateNews()
 
 	End Sub
 

@@ -8,18 +8,18 @@ Partial Public Class frmCoachOffice
 
     Private Sub UpdateNews()
 
-        ' MediaDay comes from the item's value, not its index. The paging buttons rely on the two
+        ' nNewsDay comes from the item's value, not its index. The paging buttons rely on the two
         ' agreeing as day = index + 1.
-        MediaDay = CShort(cmbNewsDay.SelectedValue)
+        nNewsDay = CShort(cmbNewsDay.SelectedValue)
 
-        If MediaDay = 1 Then
+        If nNewsDay = 1 Then
             butLastDay.Enabled = False
         Else
             butLastDay.Enabled = True
         End If
 
         ' The last day that can be paged to is the current game date.
-        If MediaDay >= League.GameDate Then
+        If nNewsDay >= League.GameDate Then
             butNextDay.Enabled = False
         Else
             butNextDay.Enabled = True
@@ -27,7 +27,7 @@ Partial Public Class frmCoachOffice
 
         ' A value of 1 means the first conference page is shown, so there is nothing earlier to
         ' page back to.
-        If NewsButC = 1 Then
+        If nEmailCounter = 1 Then
             butLastC.Visible = False
             imgLastC.Visible = False
         Else
@@ -35,7 +35,7 @@ Partial Public Class frmCoachOffice
             imgLastC.Visible = True
         End If
 
-        If NewsButN = 1 Then
+        If nweekcounter = 1 Then
             butLastN.Visible = False
             imgLastN.Visible = False
         Else
@@ -48,11 +48,11 @@ Partial Public Class frmCoachOffice
         ' Only labels 1 to 21 exist. Any page window must cover at most 21 stories, or CurrentRow
         ' will index past the last label.
         For [Loop] As Short = 1 To 21
-            labNational(CInt([Loop])).Text = ""
+            labHead(CInt([Loop])).Text = ""
         Next
 
         For [Loop] As Short = 1 To 21
-            labConference(CInt([Loop])).Text = ""
+            labStory(CInt([Loop])).Text = ""
         Next
 
         Dim CurrentStory As Short
@@ -65,7 +65,7 @@ Partial Public Class frmCoachOffice
         ' can open working.cbb.
         tDao = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, True)
 
-        Dim rsNews As Recordset = tDao.OpenRecordset("SELECT * FROM MediaNews WHERE Day = " & MediaDay & " ORDER BY StoryValue Desc")
+        Dim rsNews As Recordset = tDao.OpenRecordset("SELECT * FROM MediaNews WHERE Day = " & nNewsDay & " ORDER BY StoryValue Desc")
 
         Do Until rsNews.EOF = True
             ' Stories with a negative StoryValue are skipped without being counted, so they do not
@@ -74,9 +74,9 @@ Partial Public Class frmCoachOffice
                 CurrentStory = CurrentStory + 1
                 ' The window is inclusive at both ends and the story count starts at 1. With the
                 ' reset values 0 and 20, stories 1 to 20 are shown, so the 0 never matches.
-                If CurrentStory >= NewsNatFirst And CurrentStory <= NewsNatLast Then
+                If CurrentStory >= nEndWeek And CurrentStory <= nStartWeek Then
                     CurrentRow = CurrentRow + 1
-                    labNational(CInt(CurrentRow)).Text = rsNews.Fields("Title").Value
+                    labHead(CInt(CurrentRow)).Text = rsNews.Fields("Title").Value
                 End If
             End If
             rsNews.MoveNext()
@@ -96,14 +96,14 @@ Partial Public Class frmCoachOffice
             ' Here stories match the team's conference through either Conf or Conf2. Unlike the
             ' national query, no StoryValue >= 0 test is applied, so stories of any value count
             ' toward the conference window.
-            rsNews = tDao.OpenRecordset("SELECT * FROM MediaNews WHERE Day = " & MediaDay & " AND (Conf = " & TeamList.Item(League.TeamLoaded).ConferenceID & " OR Conf2 = " & TeamList.Item(League.TeamLoaded).ConferenceID & ") ORDER BY StoryValue Desc")
+            rsNews = tDao.OpenRecordset("SELECT * FROM MediaNews WHERE Day = " & nNewsDay & " AND (Conf = " & TeamList.Item(League.TeamLoaded).ConferenceID & " OR Conf2 = " & TeamList.Item(League.TeamLoaded).ConferenceID & ") ORDER BY StoryValue Desc")
 
             Do Until rsNews.EOF = True
 
                 CurrentStory = CurrentStory + 1
-                If CurrentStory >= NewsConfFirst And CurrentStory <= NewsConfLast Then
+                If CurrentStory >= nEndDay And CurrentStory <= nStartDay Then
                     CurrentRow = CurrentRow + 1
-                    labConference(CInt(CurrentRow)).Text = rsNews.Fields("Title").Value
+                    labStory(CInt(CurrentRow)).Text = rsNews.Fields("Title").Value
                 End If
                 rsNews.MoveNext()
             Loop
@@ -133,37 +133,37 @@ Partial Public Class frmCoachOffice
     End Sub
 
     Private Sub butLastDay_Click(sender As System.Object, e As System.EventArgs) Handles butLastDay.Click
-        ' Day d sits at combo index d - 1, so index MediaDay - 2 is the previous day. For example,
+        ' Day d sits at combo index d - 1, so index nNewsDay - 2 is the previous day. For example,
         ' day 5 selects index 3, which is day 4. Changing the index fires
         ' cmbNewsDay_SelectedIndexChanged, which resets paging and redraws.
-        cmbNewsDay.SelectedIndex = MediaDay - 2
+        cmbNewsDay.SelectedIndex = nNewsDay - 2
     End Sub
 
     Private Sub butNextDay_Click(sender As System.Object, e As System.EventArgs) Handles butNextDay.Click
-        ' Index MediaDay is the day after the shown one. For example, day 5 selects index 5, which
+        ' Index nNewsDay is the day after the shown one. For example, day 5 selects index 5, which
         ' is day 6. This only works while the combo lists days in order starting at day 1.
-        cmbNewsDay.SelectedIndex = MediaDay
+        cmbNewsDay.SelectedIndex = nNewsDay
     End Sub
 
     Private Sub cmbNewsDay_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbNewsDay.SelectedIndexChanged
         ' Any change of day starts both lists on their first page, showing stories 1 to 20, and
         ' hides the back buttons.
-        NewsNatFirst = 0
-        NewsNatLast = 20
-        NewsConfFirst = 0
-        NewsConfLast = 20
-        NewsButN = 1
-        NewsButC = 1
+        nEndWeek = 0
+        nStartWeek = 20
+        nEndDay = 0
+        nStartDay = 20
+        nweekcounter = 1
+        nEmailCounter = 1
         UpdateNews()
     End Sub
 
     Private Sub cmbAwardsConf_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbAwardsConf.SelectedIndexChanged
 
-        ' AwardsConf is shared by the awards, injuries and signings tabs. Each tab reloads it from
+        ' intReportConf is shared by the awards, injuries and signings tabs. Each tab reloads it from
         ' its own combo when opened, so a hidden tab only stores the value here.
-        AwardsConf = CShort(cmbAwardsConf.SelectedValue)
+        intReportConf = CShort(cmbAwardsConf.SelectedValue)
         If fraAwards.Visible = True Then
-            Call UpdateAwards()
+            Call CreateAwardDataSet()
         End If
 
     End Sub
@@ -211,9 +211,9 @@ Partial Public Class frmCoachOffice
 
     Private Sub cmbInjuryConf_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbInjuryConf.SelectedIndexChanged
 
-        AwardsConf = CShort(cmbInjuryConf.SelectedValue)
+        intReportConf = CShort(cmbInjuryConf.SelectedValue)
         If fraInjuries.Visible = True Then
-            Call UpdateInjuries()
+            Call CreateInjuryDataSet()
         End If
 
     End Sub
@@ -260,9 +260,9 @@ Partial Public Class frmCoachOffice
 
     Private Sub cmbSigningsConf_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbSigningsConf.SelectedIndexChanged
 
-        AwardsConf = CShort(cmbSigningsConf.SelectedValue)
+        intReportConf = CShort(cmbSigningsConf.SelectedValue)
         If fraSignings.Visible = True Then
-            Call UpdateSignings()
+            Call ShowSignings()
         End If
 
     End Sub
@@ -374,8 +374,8 @@ Partial Public Class frmCoachOffice
         fraBubble.Visible = False
         fraSignings.Visible = False
 
-        AwardsConf = CShort(cmbInjuryConf.SelectedValue)
-        Call UpdateInjuries()
+        intReportConf = CShort(cmbInjuryConf.SelectedValue)
+        Call CreateInjuryDataSet()
 
     End Sub
 
@@ -396,10 +396,10 @@ Partial Public Class frmCoachOffice
         fraBubble.Visible = False
         fraSignings.Visible = False
 
-        ' AwardsConf must be set before UpdateAwards, because another tab's combo may have left a
+        ' intReportConf must be set before CreateAwardDataSet, because another tab's combo may have left a
         ' different conference in it.
-        AwardsConf = CShort(cmbAwardsConf.SelectedValue)
-        Call UpdateAwards()
+        intReportConf = CShort(cmbAwardsConf.SelectedValue)
+        Call CreateAwardDataSet()
 
     End Sub
 
@@ -420,7 +420,7 @@ Partial Public Class frmCoachOffice
         fraBubble.Visible = False
         fraSignings.Visible = False
 
-        UpdateBubble()
+        ShowBubble()
 
     End Sub
 
@@ -441,8 +441,8 @@ Partial Public Class frmCoachOffice
         fraBubble.Visible = False
         fraSignings.Visible = False
 
-        AwardsConf = CShort(cmbSigningsConf.SelectedValue)
-        Call UpdateSignings()
+        intReportConf = CShort(cmbSigningsConf.SelectedValue)
+        Call ShowSignings()
 
     End Sub
 

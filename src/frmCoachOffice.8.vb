@@ -5,15 +5,6 @@ Partial Public Class frmCoachOffice
 
 	Private [to] As System.Windows.Forms.Button
 	Private up As System.Windows.Forms.Label
-	Private adg As Short 'Store that team index that is send to this form
-	''' <summary>
-	''' adn holds the injury report rows, and the text goes in the first column.
-	''' </summary>
-	Private adn As DataTable
-	''' <summary>
-	''' ado holds the award winner rows, in the same two-column form as adn.
-	''' </summary>
-	Private ado As DataTable
 
 	Private Sub CreateInjuryDataSet()
 		Dim i, j As Short
@@ -28,10 +19,10 @@ Partial Public Class frmCoachOffice
 
 		' Clearing first stops a second call from adding a second copy of the report to the old
 		' rows.
-		adn.Clear()
+		InjuryGridRecords.Clear()
 
 		'If we are looking for all conferences...
-		If adg = 0 Then
+		If intReportConf = 0 Then
 
 			'We want to list by team so that is first
 			'So get the team name and order them appropriately
@@ -58,15 +49,15 @@ Partial Public Class frmCoachOffice
 			Next i
 
 			'Add the title of the page and a blank space to be used as a separator between teams
-			adn.Rows.Add(League.GetLeagueName & " - Injury Report", 10000)
-			adn.Rows.Add(" ", 10000)
+			InjuryGridRecords.Rows.Add(League.GetLeagueName & " - Injury Report", 10000)
+			InjuryGridRecords.Rows.Add(" ", 10000)
 
 			For i = 1 To TeamList.Count
-				adn.Rows.Add(" ", 10000)
+				InjuryGridRecords.Rows.Add(" ", 10000)
 				' TempID holds TeamID, yet it is used as the TeamList key, so each TeamID must
 				' also be that team's key in TeamList.
-				adn.Rows.Add(TeamList.Item(TempID(i)).GetSchoolName & " " & TeamList.Item(TempID(i)).GetMascotName & " Injury Report", 10000)
-				adn.Rows.Add("-----------------------------------------------------------", 10000)
+				InjuryGridRecords.Rows.Add(TeamList.Item(TempID(i)).GetSchoolName & " " & TeamList.Item(TempID(i)).GetMascotName & " Injury Report", 10000)
+				InjuryGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
 				FoundOne = False
 				' Player rows put the player's PlayerList key in the second column, while titles,
 				' blanks and dashes put 10000 there.
@@ -99,9 +90,9 @@ Partial Public Class frmCoachOffice
 						' Below 55 is a real injury and is named from InjuryList; exactly 55 is a
 						' suspension and prints days only, never an injury name.
 						If PlayerList.Item(TeamList.Item(TempID(i)).GetCurrentPlayers(j)).InjuryID < 55 Then
-							adn.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is injured with " & TempInjury.InjuryName & " and could miss up to " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
+							InjuryGridRecords.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is injured with " & TempInjury.InjuryName & " and could miss up to " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
 						ElseIf PlayerList.Item(TeamList.Item(TempID(i)).GetCurrentPlayers(j)).InjuryID = 55 Then
-							adn.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is suspended for " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
+							InjuryGridRecords.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is suspended for " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
 						End If
 					End If
 				Next j
@@ -109,20 +100,20 @@ Partial Public Class frmCoachOffice
 				' A team with no listed injury or suspension still gets one line, so its section
 				' is never left empty.
 				If Not FoundOne Then
-					adn.Rows.Add("No injuries reported", 10000)
+					InjuryGridRecords.Rows.Add("No injuries reported", 10000)
 				End If
 			Next i
 		Else
 			'Get their names and change from team id to index
-			For i = 1 To ConferenceList.Item(adg).NumTeams
+			For i = 1 To ConferenceList.Item(intReportConf).NumTeams
 				' GetTeams(i) gives TeamList keys for this conference only, so the sort and report
 				' cover just its teams.
-				TeamNames(i) = TeamList.Item(ConferenceList.Item(adg).GetTeams(i)).GetSchoolName
-				TempID(i) = TeamList.Item(ConferenceList.Item(adg).GetTeams(i)).TeamID
+				TeamNames(i) = TeamList.Item(ConferenceList.Item(intReportConf).GetTeams(i)).GetSchoolName
+				TempID(i) = TeamList.Item(ConferenceList.Item(intReportConf).GetTeams(i)).TeamID
 			Next i
 
-			For i = 1 To ConferenceList.Item(adg).NumTeams
-				For j = 1 To ConferenceList.Item(adg).NumTeams - 1
+			For i = 1 To ConferenceList.Item(intReportConf).NumTeams
+				For j = 1 To ConferenceList.Item(intReportConf).NumTeams - 1
 					If TeamNames(j) > TeamNames(j + 1) Then
 						'Bubble sort everything accordingly
 						TempName = TeamNames(j)
@@ -136,13 +127,13 @@ Partial Public Class frmCoachOffice
 			Next i
 
 			'Add the title of the page and a blank space to be used as a separator between teams
-			adn.Rows.Add(ConferenceList.Item(adg).GetConfName & " - Injury Report", 10000)
-			adn.Rows.Add(" ", 10000)
+			InjuryGridRecords.Rows.Add(ConferenceList.Item(intReportConf).GetConfName & " - Injury Report", 10000)
+			InjuryGridRecords.Rows.Add(" ", 10000)
 
-			For i = 1 To ConferenceList.Item(adg).NumTeams
-				adn.Rows.Add(" ", 10000)
-				adn.Rows.Add(TeamList.Item(TempID(i)).GetSchoolName & " " & TeamList.Item(TempID(i)).GetMascotName & " Injury Report", 10000)
-				adn.Rows.Add("-----------------------------------------------------------", 10000)
+			For i = 1 To ConferenceList.Item(intReportConf).NumTeams
+				InjuryGridRecords.Rows.Add(" ", 10000)
+				InjuryGridRecords.Rows.Add(TeamList.Item(TempID(i)).GetSchoolName & " " & TeamList.Item(TempID(i)).GetMascotName & " Injury Report", 10000)
+				InjuryGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
 				FoundOne = False
 
 				For j = 1 To TeamList.Item(TempID(i)).NumPlayers
@@ -168,16 +159,16 @@ Partial Public Class frmCoachOffice
 						TempInjury.InjuryName = InjuryList.Item(PlayerList.Item(TeamList.Item(TempID(i)).GetCurrentPlayers(j)).InjuryID).GetInjuryName
 
 						If PlayerList.Item(TeamList.Item(TempID(i)).GetCurrentPlayers(j)).InjuryID < 55 Then
-							adn.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is injured with " & TempInjury.InjuryName & " and could miss up to " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
+							InjuryGridRecords.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is injured with " & TempInjury.InjuryName & " and could miss up to " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
 						ElseIf PlayerList.Item(TeamList.Item(TempID(i)).GetCurrentPlayers(j)).InjuryID = 55 Then
 							'Is a suspension, list is as such
-							adn.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is suspended for " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
+							InjuryGridRecords.Rows.Add(TempInjury.PositionName & " " & TempInjury.PlayerName & " is suspended for " & TempInjury.TimeInjured & " days", TeamList.Item(TempID(i)).GetCurrentPlayers(j))
 						End If
 					End If
 				Next j
 
 				If Not FoundOne Then
-					adn.Rows.Add("No injuries reported", 10000)
+					InjuryGridRecords.Rows.Add("No injuries reported", 10000)
 				End If
 			Next i
 		End If
@@ -190,12 +181,12 @@ Partial Public Class frmCoachOffice
 		Dim i As Short
 		Dim TempString As String
 
-		ado.Clear()
+		AwardGridRecords.Clear()
 
 		'If we are getting info on all teams...
-		If adg = 0 Then
+		If intReportConf = 0 Then
 
-			ado.Rows.Add("National Player Of The Week Award Winners", 10000)
+			AwardGridRecords.Rows.Add("National Player Of The Week Award Winners", 10000)
 			TempString = "National Player of the Week"
 
 			' The list is walked from the end, so entries added later are shown first.
@@ -203,48 +194,48 @@ Partial Public Class frmCoachOffice
 				' GetAward must match exactly, including the lower-case "of", or the award is
 				' skipped without notice.
 				If AwardList.Item(i).GetAward = TempString Then
-					ado.Rows.Add(" ", 10000)
+					AwardGridRecords.Rows.Add(" ", 10000)
 					' Week * 7 turns a week number into the day count given to ConvertDate; week 3
 					' gives day 21.
-					ado.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
-					ado.Rows.Add("-----------------------------------------------------------", 10000)
-					ado.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
+					AwardGridRecords.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
+					AwardGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
+					AwardGridRecords.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
 				End If
 			Next i
 
-			ado.Rows.Add("National Freshman Of The Week Award Winners", 10000)
+			AwardGridRecords.Rows.Add("National Freshman Of The Week Award Winners", 10000)
 			TempString = "National Freshman of the Week"
 			For i = AwardList.Count To 1 Step -1
 				If AwardList.Item(i).GetAward = TempString Then
-					ado.Rows.Add(" ", 10000)
-					ado.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
-					ado.Rows.Add("-----------------------------------------------------------", 10000)
-					ado.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
+					AwardGridRecords.Rows.Add(" ", 10000)
+					AwardGridRecords.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
+					AwardGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
+					AwardGridRecords.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
 				End If
 			Next i
 		Else
 			'Else, we looking for a specific conference
-			ado.Rows.Add(ConferenceList.Item(adg).GetConfName & " Player Of The Week Award Winners", 10000)
+			AwardGridRecords.Rows.Add(ConferenceList.Item(intReportConf).GetConfName & " Player Of The Week Award Winners", 10000)
 			' The conference name must match the one stored in the award text word for word.
-			TempString = ConferenceList.Item(adg).GetConfName & " Player of the Week"
+			TempString = ConferenceList.Item(intReportConf).GetConfName & " Player of the Week"
 
 			For i = AwardList.Count To 1 Step -1
 				If AwardList.Item(i).GetAward = TempString Then
-					ado.Rows.Add(" ", 10000)
-					ado.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
-					ado.Rows.Add("-----------------------------------------------------------", 10000)
-					ado.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
+					AwardGridRecords.Rows.Add(" ", 10000)
+					AwardGridRecords.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
+					AwardGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
+					AwardGridRecords.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
 				End If
 			Next i
-			ado.Rows.Add(ConferenceList.Item(adg).GetConfName & " Freshman Of The Week Award Winners", 10000)
-			TempString = ConferenceList.Item(adg).GetConfName & " Freshman of the Week"
+			AwardGridRecords.Rows.Add(ConferenceList.Item(intReportConf).GetConfName & " Freshman Of The Week Award Winners", 10000)
+			TempString = ConferenceList.Item(intReportConf).GetConfName & " Freshman of the Week"
 
 			For i = AwardList.Count To 1 Step -1
 				If AwardList.Item(i).GetAward = TempString Then
-					ado.Rows.Add(" ", 10000)
-					ado.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
-					ado.Rows.Add("-----------------------------------------------------------", 10000)
-					ado.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
+					AwardGridRecords.Rows.Add(" ", 10000)
+					AwardGridRecords.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
+					AwardGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
+					AwardGridRecords.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
 				End If
 			Next i
 		End If

@@ -6,12 +6,6 @@ Partial Public Class frmCoachOffice
 
     Private btnReport As System.Windows.Forms.Button
     Private intReportConf As Short
-    Private intCurrentRank As Short()
-    Private intRPIRank As Short()
-    Private intConfChamp As Short()
-    Private dtCurrentRank As DataTable
-    Private dtRPISort As DataTable
-    Private dtSignings As DataTable
 
     Private Sub ShowSignings()
 
@@ -27,10 +21,10 @@ Partial Public Class frmCoachOffice
         Dim oRecruit As clsRecruit
 
         fraSignings.Visible = True
-        ' The grid stays hidden while dtSignings is refilled and is shown again after all rows are
+        ' The grid stays hidden while SigningsGridRecords is refilled and is shown again after all rows are
         ' added.
         SigningsGrid.Visible = False
-        dtSignings.Clear()
+        SigningsGridRecords.Clear()
 
         ' An intReportConf of 0 reports the whole league; any other value is a ConferenceList
         ' index.
@@ -59,13 +53,13 @@ Partial Public Class frmCoachOffice
 
             ' Title, divider and blank rows carry 10000 in the second column, while recruit rows
             ' carry the recruit's index j.
-            dtSignings.Rows.Add(League.GetLeagueName & " - Recruit Signings Report", 10000)
-            dtSignings.Rows.Add(" ", 10000)
+            SigningsGridRecords.Rows.Add(League.GetLeagueName & " - Recruit Signings Report", 10000)
+            SigningsGridRecords.Rows.Add(" ", 10000)
 
             For i = 1 To TeamList.Count
-                dtSignings.Rows.Add(" ", 10000)
-                dtSignings.Rows.Add(TeamList.Item(iTeamID(i)).GetSchoolName & " " & TeamList.Item(iTeamID(i)).GetMascotName & " Recruit Signings Report", 10000)
-                dtSignings.Rows.Add("-----------------------------------------------------------", 10000)
+                SigningsGridRecords.Rows.Add(" ", 10000)
+                SigningsGridRecords.Rows.Add(TeamList.Item(iTeamID(i)).GetSchoolName & " " & TeamList.Item(iTeamID(i)).GetMascotName & " Recruit Signings Report", 10000)
+                SigningsGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
                 bFound = False
 
                 For j = 1 To RecruitList.Count
@@ -82,9 +76,9 @@ Partial Public Class frmCoachOffice
                         ' A Type other than "V" or "S" adds no line, yet bFound stays True, so the
                         ' "No recruits" line is also skipped.
                         If rsSigning.Fields("Type").Value = "V" Then
-                            dtSignings.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has given a verbal to attend", j)
+                            SigningsGridRecords.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has given a verbal to attend", j)
                         ElseIf rsSigning.Fields("Type").Value = "S" Then
-                            dtSignings.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has signed a letter of intent", j)
+                            SigningsGridRecords.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has signed a letter of intent", j)
                         End If
                         rsSigning.Close()
                         qdSigning.Close()
@@ -94,7 +88,7 @@ Partial Public Class frmCoachOffice
                 Next
 
                 If Not bFound Then
-                    dtSignings.Rows.Add("No recruits signed at this time", 10000)
+                    SigningsGridRecords.Rows.Add("No recruits signed at this time", 10000)
                 End If
             Next
 
@@ -120,13 +114,13 @@ Partial Public Class frmCoachOffice
                 Next
             Next
 
-            dtSignings.Rows.Add(ConferenceList.Item(intReportConf).GetConfName & " - Recruit Report", 10000)
-            dtSignings.Rows.Add(" ", 10000)
+            SigningsGridRecords.Rows.Add(ConferenceList.Item(intReportConf).GetConfName & " - Recruit Report", 10000)
+            SigningsGridRecords.Rows.Add(" ", 10000)
 
             For i = 1 To ConferenceList.Item(intReportConf).NumTeams
-                dtSignings.Rows.Add(" ", 10000)
-                dtSignings.Rows.Add(TeamList.Item(iTeamID(i)).GetSchoolName & " " & TeamList.Item(iTeamID(i)).GetMascotName & " Recruit Signings Report", 10000)
-                dtSignings.Rows.Add("-----------------------------------------------------------", 10000)
+                SigningsGridRecords.Rows.Add(" ", 10000)
+                SigningsGridRecords.Rows.Add(TeamList.Item(iTeamID(i)).GetSchoolName & " " & TeamList.Item(iTeamID(i)).GetMascotName & " Recruit Signings Report", 10000)
+                SigningsGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
                 bFound = False
 
                 For j = 1 To RecruitList.Count
@@ -138,9 +132,9 @@ Partial Public Class frmCoachOffice
                         qdSigning.Parameters("pRecruit").Value = CInt(j)
                         rsSigning = qdSigning.OpenRecordset()
                         If rsSigning.Fields("Type").Value = "V" Then
-                            dtSignings.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has given a verbal to attend", j)
+                            SigningsGridRecords.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has given a verbal to attend", j)
                         ElseIf rsSigning.Fields("Type").Value = "S" Then
-                            dtSignings.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has signed a letter of intent", j)
+                            SigningsGridRecords.Rows.Add(ConvertPosition(oRecruit.Position) & " " & oRecruit.GetFirstName & " " & oRecruit.GetLastName & " has signed a letter of intent", j)
                         End If
                         rsSigning.Close()
                         qdSigning.Close()
@@ -150,7 +144,7 @@ Partial Public Class frmCoachOffice
                 Next
 
                 If Not bFound Then
-                    dtSignings.Rows.Add("No recruits signed at this time", 10000)
+                    SigningsGridRecords.Rows.Add("No recruits signed at this time", 10000)
                 End If
             Next
 
@@ -190,8 +184,8 @@ Partial Public Class frmCoachOffice
 
             imgBubbleOverlay.Visible = False
 
-            dtCurrentRank.Clear()
-            dtRPISort.Clear()
+            BubbleInGridRecords.Clear()
+            BubbleOutGridRecords.Clear()
 
             i = 1
             Do
@@ -202,7 +196,7 @@ Partial Public Class frmCoachOffice
                 Else
                     str = ""
                 End If
-                dtCurrentRank.Rows.Add(CStr(i) & ".", TeamList.Item(intCurrentRank(i)).GetSchoolName & " (" & CStr(TeamList.Item(intCurrentRank(i)).Wins) & "-" & CStr(TeamList.Item(intCurrentRank(i)).Losses) & ")", str)
+                BubbleInGridRecords.Rows.Add(CStr(i) & ".", TeamList.Item(intCurrentRank(i)).GetSchoolName & " (" & CStr(TeamList.Item(intCurrentRank(i)).Wins) & "-" & CStr(TeamList.Item(intCurrentRank(i)).Losses) & ")", str)
                 i = i + 1
             Loop Until i > 68
 
@@ -210,7 +204,7 @@ Partial Public Class frmCoachOffice
             ' decimals; for example, 0.6127 shows as .613.
             i = 1
             Do
-                dtRPISort.Rows.Add(CStr(i) & ".", TeamList.Item(intRPIRank(i)).GetSchoolName & " (" & CStr(TeamList.Item(intRPIRank(i)).Wins) & "-" & CStr(TeamList.Item(intRPIRank(i)).Losses) & ")", Format(TeamList.Item(intRPIRank(i)).RPI, ".000"))
+                BubbleOutGridRecords.Rows.Add(CStr(i) & ".", TeamList.Item(intRPIRank(i)).GetSchoolName & " (" & CStr(TeamList.Item(intRPIRank(i)).Wins) & "-" & CStr(TeamList.Item(intRPIRank(i)).Losses) & ")", Format(TeamList.Item(intRPIRank(i)).RPI, ".000"))
                 i = i + 1
             Loop Until i > 25
 

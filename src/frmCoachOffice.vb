@@ -358,16 +358,16 @@ Partial Public Class frmCoachOffice
     ''' The Short fields below hold −32768 to 32767. With Visual Basic's default overflow checking,
     ''' going past that range throws OverflowException rather than wrapping.
     ''' </summary>
-    Private bolFlag1 As Boolean
+    Private Open As Boolean
     Private strValue1 As String
-    Private intValue1 As Short
-    Private intValue2 As Short
-    Private intValue3 As Short
-    Private intValue4 As Short
-    Private intValue5 As Short
-    Private intValue6 As Short
-    Private intValue7 As Short
-    Private intValue8 As Short
+    Private rightNow As Short
+    Private currentDay As Short
+    Private currentWeek As Short
+    Private weekOffset As Short
+    Private callerID As Short
+    Private callerType As Short
+    Private emailPlayerID As Short
+    Private dudNewsStoryCount As Short
     ''' <summary>
     ''' Visual Basic array bounds are upper indices, not counts. (200) gives 201 elements, indices 0
     ''' to 200, and intList2 has the same size.
@@ -389,11 +389,11 @@ Partial Public Class frmCoachOffice
     Private intValue17 As Short
     Private intValue18 As Short
     Private strValue2 As String
-    Private bolFlag2 As Boolean
+    Private hoverActive As Boolean
     ''' <summary>
     ''' (3) gives 4 elements, indices 0 to 3.
     ''' </summary>
-    Private intList4(3) As Short
+    Private suggestionInfo(3) As Short
     Private intValue19 As Short
     Private intValue20 As Short
     Private intValue21 As Short
@@ -404,10 +404,10 @@ Partial Public Class frmCoachOffice
     ''' These four arrays hold 69, 33, 17 and 34 elements, indices 0 to 68, 0 to 32, 0 to 16 and 0
     ''' to 33. Indexing one past the upper bound throws IndexOutOfRangeException.
     ''' </summary>
-    Private intList5(68) As Short
-    Private intList6(32) As Short
+    Private intCurrentRank(68) As Short
+    Private intRPIRank(32) As Short
     Private intList7(16) As Short
-    Private intList8(33) As Short
+    Private intConfChamp(33) As Short
     Private intValue25 As Short
     Private intValue26 As Short
     Private bolFlag3 As Boolean
@@ -415,39 +415,39 @@ Partial Public Class frmCoachOffice
     ''' Each DataTable is created with the form, so these fields are never Nothing at first use.
     ''' Reloading one into the same instance keeps any rows and columns not cleared first.
     ''' </summary>
-    Private dtTable1 As New DataTable
-    Private dtTable2 As New DataTable
-    Private dtTable3 As New DataTable
-    Private dtTable4 As New DataTable
-    Private dtTable5 As New DataTable
-    Private dtTable6 As New DataTable
-    Private dtTable7 As New DataTable
+    Private EmailGridRecords As New DataTable
+    Private RPIGridRecords As New DataTable
+    Private BubbleInGridRecords As New DataTable
+    Private BubbleOutGridRecords As New DataTable
+    Private SigningsGridRecords As New DataTable
+    Private InjuryGridRecords As New DataTable
+    Private AwardGridRecords As New DataTable
     ''' <summary>
     ''' ArrayList stores Object, so values read back must be cast to their real type. Value types
     ''' such as Short are boxed on the way in.
     ''' </summary>
-    Private alList1 As New ArrayList
-    Private alList2 As New ArrayList
-    Private alList3 As New ArrayList
-    Private alList4 As New ArrayList
-    Private alList5 As New ArrayList
-    Private alList6 As New ArrayList
-    Private alList7 As New ArrayList
+    Private cmbNewsDayRecords As New ArrayList
+    Private cmbInjuryConfRecords As New ArrayList
+    Private cmbAwardsConfRecords As New ArrayList
+    Private cmbSigningsConfRecords As New ArrayList
+    Private callGroupItems As New ArrayList
+    Private callListItems As New ArrayList
+    Private subjectItems As New ArrayList
     ''' <summary>
     ''' The control arrays are declared without a size and are Nothing until an array is assigned.
     ''' Indexing or reading Length before that throws NullReferenceException.
     ''' </summary>
     Private btnArray1() As System.Windows.Forms.Button
-    Private lblArray1() As System.Windows.Forms.Label
-    Private picArray1() As System.Windows.Forms.PictureBox
-    Private picArray2() As System.Windows.Forms.PictureBox
+    Private labRating() As System.Windows.Forms.Label
+    Private imgRatingS() As System.Windows.Forms.PictureBox
+    Private imgRatingP() As System.Windows.Forms.PictureBox
     Private lblArray2() As System.Windows.Forms.Label
     Private lblArray3() As System.Windows.Forms.Label
-    Private picArray3() As System.Windows.Forms.PictureBox
-    Private lblArray4() As System.Windows.Forms.Label
-    Private lblArray5() As System.Windows.Forms.Label
-    Private lblArray6() As System.Windows.Forms.Label
-    Private picArray4() As System.Windows.Forms.PictureBox
+    Private magazineButtons() As System.Windows.Forms.PictureBox
+    Private magazineLabels() As System.Windows.Forms.Label
+    Private dayGameLabels() As System.Windows.Forms.Label
+    Private dayDateLabels() As System.Windows.Forms.Label
+    Private dayLogoImages() As System.Windows.Forms.PictureBox
     Private lblArray7() As System.Windows.Forms.Label
     Private btnArray2() As System.Windows.Forms.Button
 
