@@ -7,81 +7,81 @@ Imports VB = Microsoft.VisualBasic
 Imports Microsoft.VisualBasic.ControlChars
 Partial Module modReports
     ''' <summary>
-    ''' Orders slots firstTeam to firstTeam+teamCount-1 of the parallel arrays hsz, hta, htb, htc
-    ''' and htd, which are always swapped together. Slot 17 is scratch space for every swap, so the
+    ''' Orders slots firstTeam to firstTeam+teamCount-1 of the parallel arrays GetID, GetWins, GetLosses, GetPct
+    ''' and GetGB, which are always swapped together. Slot 17 is scratch space for every swap, so the
     ''' sorted range must not include it.
     ''' </summary>
-    Private Sub hte(ByVal teamCount As Short, ByVal firstTeam As Short)
+    Private Sub SortStandings(ByVal teamCount As Short, ByVal firstTeam As Short)
         Dim pass As Short
         Dim i, j, o, game, headWins, headLosses, pointsFor, pointsAgainst As Short
 
-        htd(firstTeam) = 0
+        GetGB(firstTeam) = 0
         For i = firstTeam + 1 To firstTeam + teamCount - 1 Step 1
             ' Games behind is measured from whichever team sits in slot firstTeam. The "/" keeps
             ' half games, so 10-4 against 8-6 gives (10-8)/2 + (6-4)/2 = 2. Values can be negative
             ' before sorting, which still orders correctly because each one shifts by the same
             ' amount.
-            htd(i) = ((hta(firstTeam) - hta(i)) / 2) + ((htb(i) - htb(firstTeam)) / 2)
+            GetGB(i) = ((GetWins(firstTeam) - GetWins(i)) / 2) + ((GetLosses(i) - GetLosses(firstTeam)) / 2)
         Next i
 
-        ' Bubble sort over teamCount passes. It sorts ascending by htd, puts the larger htc first
-        ' on an htd tie, and puts the larger hta minus htb first when htc ties.
+        ' Bubble sort over teamCount passes. It sorts ascending by GetGB, puts the larger GetPct first
+        ' on an GetGB tie, and puts the larger GetWins minus GetLosses first when GetPct ties.
         For j = 1 To teamCount Step 1
             For o = firstTeam To firstTeam + teamCount - 2 Step 1
-                If htd(o) > htd(o + 1) Then
-                    ' htd must move with its team so the tie checks below compare the right pair.
-                    htd(17) = htd(o)
-                    htd(o) = htd(o + 1)
-                    htd(o + 1) = htd(17)
-                    htc(17) = htc(o)
-                    htc(o) = htc(o + 1)
-                    htc(o + 1) = htc(17)
-                    hsz(17) = hsz(o)
-                    hsz(o) = hsz(o + 1)
-                    hsz(o + 1) = hsz(17)
-                    htb(17) = htb(o)
-                    htb(o) = htb(o + 1)
-                    htb(o + 1) = htb(17)
-                    hta(17) = hta(o)
-                    hta(o) = hta(o + 1)
-                    hta(o + 1) = hta(17)
-                ElseIf htd(o) = htd(o + 1) Then
-                    If htc(o) < htc(o + 1) Then
-                        htd(17) = htd(o)
-                        htd(o) = htd(o + 1)
-                        htd(o + 1) = htd(17)
-                        htc(17) = htc(o)
-                        htc(o) = htc(o + 1)
-                        htc(o + 1) = htc(17)
-                        hsz(17) = hsz(o)
-                        hsz(o) = hsz(o + 1)
-                        hsz(o + 1) = hsz(17)
-                        htb(17) = htb(o)
-                        htb(o) = htb(o + 1)
-                        htb(o + 1) = htb(17)
-                        hta(17) = hta(o)
-                        hta(o) = hta(o + 1)
-                        hta(o + 1) = hta(17)
+                If GetGB(o) > GetGB(o + 1) Then
+                    ' GetGB must move with its team so the tie checks below compare the right pair.
+                    GetGB(17) = GetGB(o)
+                    GetGB(o) = GetGB(o + 1)
+                    GetGB(o + 1) = GetGB(17)
+                    GetPct(17) = GetPct(o)
+                    GetPct(o) = GetPct(o + 1)
+                    GetPct(o + 1) = GetPct(17)
+                    GetID(17) = GetID(o)
+                    GetID(o) = GetID(o + 1)
+                    GetID(o + 1) = GetID(17)
+                    GetLosses(17) = GetLosses(o)
+                    GetLosses(o) = GetLosses(o + 1)
+                    GetLosses(o + 1) = GetLosses(17)
+                    GetWins(17) = GetWins(o)
+                    GetWins(o) = GetWins(o + 1)
+                    GetWins(o + 1) = GetWins(17)
+                ElseIf GetGB(o) = GetGB(o + 1) Then
+                    If GetPct(o) < GetPct(o + 1) Then
+                        GetGB(17) = GetGB(o)
+                        GetGB(o) = GetGB(o + 1)
+                        GetGB(o + 1) = GetGB(17)
+                        GetPct(17) = GetPct(o)
+                        GetPct(o) = GetPct(o + 1)
+                        GetPct(o + 1) = GetPct(17)
+                        GetID(17) = GetID(o)
+                        GetID(o) = GetID(o + 1)
+                        GetID(o + 1) = GetID(17)
+                        GetLosses(17) = GetLosses(o)
+                        GetLosses(o) = GetLosses(o + 1)
+                        GetLosses(o + 1) = GetLosses(17)
+                        GetWins(17) = GetWins(o)
+                        GetWins(o) = GetWins(o + 1)
+                        GetWins(o + 1) = GetWins(17)
                     End If
 
                 End If
-                If htc(o) = htc(o + 1) Then
-                    If (hta(o) - htb(o)) < (hta(o + 1) - htb(o + 1)) Then
-                        htd(17) = htd(o)
-                        htd(o) = htd(o + 1)
-                        htd(o + 1) = htd(17)
-                        htc(17) = htc(o)
-                        htc(o) = htc(o + 1)
-                        htc(o + 1) = htc(17)
-                        hsz(17) = hsz(o)
-                        hsz(o) = hsz(o + 1)
-                        hsz(o + 1) = hsz(17)
-                        htb(17) = htb(o)
-                        htb(o) = htb(o + 1)
-                        htb(o + 1) = htb(17)
-                        hta(17) = hta(o)
-                        hta(o) = hta(o + 1)
-                        hta(o + 1) = hta(17)
+                If GetPct(o) = GetPct(o + 1) Then
+                    If (GetWins(o) - GetLosses(o)) < (GetWins(o + 1) - GetLosses(o + 1)) Then
+                        GetGB(17) = GetGB(o)
+                        GetGB(o) = GetGB(o + 1)
+                        GetGB(o + 1) = GetGB(17)
+                        GetPct(17) = GetPct(o)
+                        GetPct(o) = GetPct(o + 1)
+                        GetPct(o + 1) = GetPct(17)
+                        GetID(17) = GetID(o)
+                        GetID(o) = GetID(o + 1)
+                        GetID(o + 1) = GetID(17)
+                        GetLosses(17) = GetLosses(o)
+                        GetLosses(o) = GetLosses(o + 1)
+                        GetLosses(o + 1) = GetLosses(17)
+                        GetWins(17) = GetWins(o)
+                        GetWins(o) = GetWins(o + 1)
+                        GetWins(o + 1) = GetWins(17)
                     End If
                 End If
 
@@ -90,14 +90,14 @@ Partial Module modReports
         Next j
 
         ' Recomputed so the team now on top reads 0 and every other team is measured from it.
-        htd(firstTeam) = 0
+        GetGB(firstTeam) = 0
         For i = firstTeam + 1 To firstTeam + teamCount - 1 Step 1
-            htd(i) = ((hta(firstTeam) - hta(i)) / 2) + ((htb(i) - htb(firstTeam)) / 2)
+            GetGB(i) = ((GetWins(firstTeam) - GetWins(i)) / 2) + ((GetLosses(i) - GetLosses(firstTeam)) / 2)
         Next i
-        ' This stage only changes the order of neighbours whose htd is exactly equal.
+        ' This stage only changes the order of neighbours whose GetGB is exactly equal.
         For pass = 1 To teamCount Step 1
             For o = firstTeam To firstTeam + teamCount - 2 Step 1
-                If htd(o) = htd(o + 1) Then
+                If GetGB(o) = GetGB(o + 1) Then
                     headWins = 0
                     headLosses = 0
                     pointsFor = 0
@@ -106,7 +106,7 @@ Partial Module modReports
                     ' A list with fewer than two items adds nothing.
                     For j = 43 To 106 Step 1
                         For game = 2 To ScheduleList(j).Count Step 1
-                            If ScheduleList(j).Item(game).Home = hsz(o) And ScheduleList(j).Item(game).Visitor = hsz(o + 1) Then
+                            If ScheduleList(j).Item(game).Home = GetID(o) And ScheduleList(j).Item(game).Visitor = GetID(o + 1) Then
                                 ' A drawn score counts as a home loss, which in turn credits the
                                 ' visiting side with a win.
                                 If ScheduleList(j).Item(game).HomeScore > ScheduleList(j).Item(game).VisitorScore Then
@@ -116,7 +116,7 @@ Partial Module modReports
                                 End If
                                 pointsFor += ScheduleList(j).Item(game).HomeScore
                                 pointsAgainst += ScheduleList(j).Item(game).VisitorScore
-                            ElseIf ScheduleList(j).Item(game).Visitor = hsz(o) And ScheduleList(j).Item(game).Home = hsz(o + 1) Then
+                            ElseIf ScheduleList(j).Item(game).Visitor = GetID(o) And ScheduleList(j).Item(game).Home = GetID(o + 1) Then
                                 If ScheduleList(j).Item(game).HomeScore > ScheduleList(j).Item(game).VisitorScore Then
                                     headLosses += 1
                                 Else
@@ -131,54 +131,54 @@ Partial Module modReports
                     ' through to the head-to-head points, and equal points fall through to RPI.
                     If headWins <= headLosses Then
                         If headLosses > headWins Then
-                            htd(17) = htd(o)
-                            htd(o) = htd(o + 1)
-                            htd(o + 1) = htd(17)
-                            htc(17) = htc(o)
-                            htc(o) = htc(o + 1)
-                            htc(o + 1) = htc(17)
-                            hsz(17) = hsz(o)
-                            hsz(o) = hsz(o + 1)
-                            hsz(o + 1) = hsz(17)
-                            htb(17) = htb(o)
-                            htb(o) = htb(o + 1)
-                            htb(o + 1) = htb(17)
-                            hta(17) = hta(o)
-                            hta(o) = hta(o + 1)
-                            hta(o + 1) = hta(17)
+                            GetGB(17) = GetGB(o)
+                            GetGB(o) = GetGB(o + 1)
+                            GetGB(o + 1) = GetGB(17)
+                            GetPct(17) = GetPct(o)
+                            GetPct(o) = GetPct(o + 1)
+                            GetPct(o + 1) = GetPct(17)
+                            GetID(17) = GetID(o)
+                            GetID(o) = GetID(o + 1)
+                            GetID(o + 1) = GetID(17)
+                            GetLosses(17) = GetLosses(o)
+                            GetLosses(o) = GetLosses(o + 1)
+                            GetLosses(o + 1) = GetLosses(17)
+                            GetWins(17) = GetWins(o)
+                            GetWins(o) = GetWins(o + 1)
+                            GetWins(o + 1) = GetWins(17)
                         ElseIf pointsFor <= pointsAgainst Then
                             If pointsAgainst > pointsFor Then
-                                htd(17) = htd(o)
-                                htd(o) = htd(o + 1)
-                                htd(o + 1) = htd(17)
-                                htc(17) = htc(o)
-                                htc(o) = htc(o + 1)
-                                htc(o + 1) = htc(17)
-                                hsz(17) = hsz(o)
-                                hsz(o) = hsz(o + 1)
-                                hsz(o + 1) = hsz(17)
-                                htb(17) = htb(o)
-                                htb(o) = htb(o + 1)
-                                htb(o + 1) = htb(17)
-                                hta(17) = hta(o)
-                                hta(o) = hta(o + 1)
-                                hta(o + 1) = hta(17)
-                            ElseIf TeamList.Item(hsz(o + 1)).RPI > TeamList.Item(hsz(o)).RPI Then
-                                htd(17) = htd(o)
-                                htd(o) = htd(o + 1)
-                                htd(o + 1) = htd(17)
-                                htc(17) = htc(o)
-                                htc(o) = htc(o + 1)
-                                htc(o + 1) = htc(17)
-                                hsz(17) = hsz(o)
-                                hsz(o) = hsz(o + 1)
-                                hsz(o + 1) = hsz(17)
-                                htb(17) = htb(o)
-                                htb(o) = htb(o + 1)
-                                htb(o + 1) = htb(17)
-                                hta(17) = hta(o)
-                                hta(o) = hta(o + 1)
-                                hta(o + 1) = hta(17)
+                                GetGB(17) = GetGB(o)
+                                GetGB(o) = GetGB(o + 1)
+                                GetGB(o + 1) = GetGB(17)
+                                GetPct(17) = GetPct(o)
+                                GetPct(o) = GetPct(o + 1)
+                                GetPct(o + 1) = GetPct(17)
+                                GetID(17) = GetID(o)
+                                GetID(o) = GetID(o + 1)
+                                GetID(o + 1) = GetID(17)
+                                GetLosses(17) = GetLosses(o)
+                                GetLosses(o) = GetLosses(o + 1)
+                                GetLosses(o + 1) = GetLosses(17)
+                                GetWins(17) = GetWins(o)
+                                GetWins(o) = GetWins(o + 1)
+                                GetWins(o + 1) = GetWins(17)
+                            ElseIf TeamList.Item(GetID(o + 1)).RPI > TeamList.Item(GetID(o)).RPI Then
+                                GetGB(17) = GetGB(o)
+                                GetGB(o) = GetGB(o + 1)
+                                GetGB(o + 1) = GetGB(17)
+                                GetPct(17) = GetPct(o)
+                                GetPct(o) = GetPct(o + 1)
+                                GetPct(o + 1) = GetPct(17)
+                                GetID(17) = GetID(o)
+                                GetID(o) = GetID(o + 1)
+                                GetID(o + 1) = GetID(17)
+                                GetLosses(17) = GetLosses(o)
+                                GetLosses(o) = GetLosses(o + 1)
+                                GetLosses(o + 1) = GetLosses(17)
+                                GetWins(17) = GetWins(o)
+                                GetWins(o) = GetWins(o + 1)
+                                GetWins(o + 1) = GetWins(17)
                             End If
                         End If
                     End If
@@ -188,10 +188,10 @@ Partial Module modReports
             Next o
         Next pass
 
-        ' Recomputed once more so the htd column matches the final order.
-        htd(firstTeam) = 0
+        ' Recomputed once more so the GetGB column matches the final order.
+        GetGB(firstTeam) = 0
         For i = firstTeam + 1 To firstTeam + teamCount - 1 Step 1
-            htd(i) = ((hta(firstTeam) - hta(i)) / 2) + ((htb(i) - htb(firstTeam)) / 2)
+            GetGB(i) = ((GetWins(firstTeam) - GetWins(i)) / 2) + ((GetLosses(i) - GetLosses(firstTeam)) / 2)
         Next i
     End Sub
 End Module

@@ -68,7 +68,7 @@ Partial Module modReports
         End If
         PrintLine(4, "        </tr>")
         ' This empty band takes the team's primary color; the footer below uses the same color.
-        PrintLine(4, "        <tr bgcolor=" & ColorToHtml(modGlobal.TeamList.Item(iTeam).PrimeColor) & ">")
+        PrintLine(4, "        <tr bgcolor=" & GetHTMLColor(modGlobal.TeamList.Item(iTeam).PrimeColor) & ">")
         PrintLine(4, "          <td height=""15"">&nbsp;</td>")
         PrintLine(4, "        </tr>")
         PrintLine(4, "        <tr>")
@@ -116,7 +116,7 @@ Partial Module modReports
         OutputRosterInfo(iTeam)
         PrintLine(4, "<br>")
         PrintLine(4, "<table width=""795"" border=""0"">")
-        PrintLine(4, "  <table bgcolor=" & ColorToHtml(modGlobal.TeamList.Item(iTeam).PrimeColor) & ">")
+        PrintLine(4, "  <table bgcolor=" & GetHTMLColor(modGlobal.TeamList.Item(iTeam).PrimeColor) & ">")
         PrintLine(4, "    <td width=""795"">")
         PrintLine(4, "      <img src =""html-footer.gif"" width=""309"" height=""24""></div>")
         PrintLine(4, "    </td>")

@@ -70,7 +70,7 @@ Partial Module modReports
             PrintLine(4, "          <td height=""35""><font size=""5""><b><font face=""Verdana"" color=""#000000"">" & "#" & TeamList.Item(iTeam).Rank & " " & TeamList.Item(iTeam).GetSchoolName() & " " & TeamList.Item(iTeam).GetMascotName() & " " & TeamList.Item(iTeam).Wins & "-" & TeamList.Item(iTeam).Losses & " (" & TeamList.Item(iTeam).ConfWins & "-" & TeamList.Item(iTeam).ConfLosses & ")</font></b></td>")
         End If
         PrintLine(4, "        </tr>")
-        PrintLine(4, "        <tr bgcolor=" & ColorToHtml(TeamList.Item(iTeam).PrimeColor) & ">")
+        PrintLine(4, "        <tr bgcolor=" & GetHTMLColor(TeamList.Item(iTeam).PrimeColor) & ">")
         PrintLine(4, "          <td height=""15"">&nbsp;</td>")
         PrintLine(4, "        </tr>")
         PrintLine(4, "        <tr>")
@@ -128,7 +128,7 @@ Partial Module modReports
 
         PrintLine(4, "<br>")
         PrintLine(4, "<table width=""795"" border=""0"">")
-        PrintLine(4, "  <table bgcolor=" & ColorToHtml(TeamList.Item(iTeam).PrimeColor) & ">")
+        PrintLine(4, "  <table bgcolor=" & GetHTMLColor(TeamList.Item(iTeam).PrimeColor) & ">")
         PrintLine(4, "    <td width=""795"">")
         ' The footer image is loaded from the page's own folder, not from sImage.
         PrintLine(4, "      <img src =""html-footer.gif"" width=""309"" height=""24""></div>")

@@ -130,7 +130,7 @@ Partial Module modReports
 				' added here, so its text must already be valid in that place.
 				If iTeamID > 0 Then
 					iColor = TeamList.ITem(iTeamID).PrimeColor
-					PrintLine(4, "        <tr bgcolor=" & ConvertToHTMLColor(iColor) & ">")
+					PrintLine(4, "        <tr bgcolor=" & GetHTMLColor(iColor) & ">")
 				Else
 					PrintLine(4, "        <tr bgcolor=""#000000"">")
 				End If
@@ -214,7 +214,7 @@ Partial Module modReports
 				
 				If iTeamID > 0 Then
 					iColor = TeamList.ITem(iTeamID).PrimeColor
-					PrintLine(4, "  <tr bgcolor=" & ConvertToHTMLColor(iColor) & ">")
+					PrintLine(4, "  <tr bgcolor=" & GetHTMLColor(iColor) & ">")
 				Else
 					PrintLine(4, "  <tr bgcolor=""#000000"">")
 				End If
@@ -260,7 +260,7 @@ Partial Module modReports
 				
 				If iTeamID > 0 Then
 					iColor = TeamList.ITem(iTeamID).PrimeColor
-					PrintLine(4, "  <tr bgcolor=" & ConvertToHTMLColor(iColor) & ">")
+					PrintLine(4, "  <tr bgcolor=" & GetHTMLColor(iColor) & ">")
 				Else
 					PrintLine(4, "  <tr bgcolor=""#000000"">")
 				End If
@@ -515,7 +515,7 @@ Partial Module modReports
 				
 				If iTeamID > 0 Then
 					iColor = TeamList.ITem(iTeamID).PrimeColor
-					PrintLine(4, "  <tr bgcolor=" & ConvertToHTMLColor(iColor) & ">")
+					PrintLine(4, "  <tr bgcolor=" & GetHTMLColor(iColor) & ">")
 				Else
 					PrintLine(4, "  <tr bgcolor=""#000000"">")
 				End If

@@ -3,11 +3,11 @@ Option Explicit On
 Partial Module modReports
 	
 	Private BAAAA As Boolean
-	Private hsz(17) As Short
-	Private hta(17) As Short
-	Private htb(17) As Short
-	Private htc(17) As Short
-	Private htd(17) As Double
+	Private GetID(17) As Short
+	Private GetWins(17) As Short
+	Private GetLosses(17) As Short
+	Private GetPct(17) As Double
+	Private GetGB(17) As Double
 	
 	Public Sub CreateWebPages(ByRef bType As Boolean)
 		frmPowerBar.Timer1.Enabled = False
@@ -189,7 +189,7 @@ Partial Module modReports
 				PrintLine(4, "<br>")
 				
 				'Create a table for the Teams
-				GetStandings(Counter)
+				CBStandingsEmail(Counter)
 				
 				PrintLine(4, "<br>")
 				PrintLine(4, "<table width=""795"" border=""0"">")
