@@ -147,7 +147,7 @@ Partial Public Class CEndSeason
         'Check Conferences
         frmPopup.labMessage.Text = "Checking Conferences..."
         PSDoevents()
-        UpdateConferences()
+        ConferenceMovement()
 
         'clear all game stats
         frmPopup.labMessage.Text = "Clearing Stats..."
@@ -157,7 +157,7 @@ Partial Public Class CEndSeason
         'Create new recruits
         frmPopup.labMessage.Text = "Creating New Recruits..."
         PSDoevents()
-        CreateNewRecruits()
+        CreateNewCollege()
 
         ' Incremented after recruits are created and before the welcome mail, so the budget and
         ' scouting subjects carry the new season number.

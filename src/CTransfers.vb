@@ -939,4 +939,28 @@ Public Class CTransfers
         Next j
     End Sub
 
+    ''' <summary>
+    ''' Makes one walk-on for a team through CreatePlayer, which appends him to PlayerList and the
+    ''' roster, and gives him the season and tournament stat rows every player has. iOpenSlot, the
+    ''' first player slot without a team, is not reused: CreatePlayer always appends.
+    ''' </summary>
+    Private Sub CreateWalkOn(ByVal iPos As Short, ByVal iPrestige As Short, ByVal iTeam As Short, ByVal bScholarship As Boolean, ByVal iOpenSlot As Short)
+        Dim cStat As clsStat
+
+        CreatePlayer(iPos, iPrestige, iTeam, bScholarship)
+
+        cStat = New clsStat
+        cStat.PlayerID = PlayerList.Item(PlayerList.Count).PlayerID
+        CurrentStatsList.Add(cStat)
+        cStat = New clsStat
+        cStat.PlayerID = PlayerList.Item(PlayerList.Count).PlayerID
+        Tourn1StatsList.Add(cStat)
+        cStat = New clsStat
+        cStat.PlayerID = PlayerList.Item(PlayerList.Count).PlayerID
+        Tourn2StatsList.Add(cStat)
+        cStat = New clsStat
+        cStat.PlayerID = PlayerList.Item(PlayerList.Count).PlayerID
+        Tourn3StatsList.Add(cStat)
+    End Sub
+
 End Class

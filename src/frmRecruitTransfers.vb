@@ -381,6 +381,8 @@ Public Class frmRecruitTransfers
     Private Sub ShowCard()
 
         Dim playerIndex As Short
+        Dim x As Short
+        Dim z As Short
 
         If League.TeamLoaded > 0 Then
 
@@ -470,6 +472,7 @@ Public Class frmRecruitTransfers
 #Region "Page Events"
 
     Private Sub butContact_Click(sender As Object, e As EventArgs) Handles butContact.Click
+        Dim x As Short
 
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
 
@@ -538,6 +541,7 @@ Public Class frmRecruitTransfers
     End Sub
 
     Private Sub TransferGrid_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles TransferGrid.ColumnHeaderMouseClick
+        Dim cnt As Short
 
         If e.ColumnIndex = 0 Then
             TransferGrid.Sort(TransferGrid.Columns("dpos"), System.ComponentModel.ListSortDirection.Ascending)

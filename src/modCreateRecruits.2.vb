@@ -340,17 +340,17 @@ Partial Module modCreateRecruits
         End With
 
         'generate ratings for offense and defense
-        gen_Attributes(cRecruit)
+        CreateRecruit1(cRecruit)
         If iPos = 1 Then
-            Generate_PG(cRecruit)
+            assignDunkPerimPref(cRecruit)
         ElseIf iPos = 2 Then
-            Generate_SG(cRecruit)
+            r_setdef(cRecruit)
         ElseIf iPos = 3 Then
-            Generate_SF(cRecruit)
+            SetRecruitRatings(cRecruit)
         ElseIf iPos = 4 Then
-            Generate_PF(cRecruit)
+            GenerateSkills(cRecruit)
         Else
-            Generate_C(cRecruit)
+            GenerateRecruitStats(cRecruit)
         End If
         'determine the style of play the recruit tends to prefer
         Determine_Style(cRecruit)

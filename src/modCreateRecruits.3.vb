@@ -1,6 +1,6 @@
 Partial Module modCreateRecruits
     ''' <summary>
-    ''' Fills G's rolled attributes, value and recruiting state from hcd, Position, GPA and home
+    ''' Fills G's rolled attributes, value and recruiting state from RecruitStars, Position, GPA and home
     ''' state. Position, GPA and GetHomeState are only read here, so they must hold their final
     ''' values before the call. Later blocks read WorkEthic, scoring and defender written earlier in
     ''' this method, so the block order matters. R is reused as each band roll and as a loop
@@ -14,7 +14,7 @@ Partial Module modCreateRecruits
         With G
             ' The bands split a 1..100 roll 2/3/13/67/15. Int(Rnd() * 20 + base) gives
             ' base..base+19, so the top band is 80..99 and shares 80 with the band below.
-            R = Int(hcg.Next(1, 101))
+            R = Int(RecruitRandom.Next(1, 101))
             If R <= 2 Then
                 .Consistency = Int(Rnd() * 20 + 1)
             ElseIf R <= 5 Then
@@ -27,7 +27,7 @@ Partial Module modCreateRecruits
                 .Consistency = Int(Rnd() * 20 + 80)
             End If
 
-            R = Int(hcg.Next(1, 101))
+            R = Int(RecruitRandom.Next(1, 101))
             ' Split 1/4/15/50/20/10. The two lowest bands span ten values each: 1..10 and 11..20.
             If R = 1 Then
                 .Personality = Int(Rnd() * 10 + 1)
@@ -43,7 +43,7 @@ Partial Module modCreateRecruits
                 .Personality = Int(Rnd() * 20 + 80)
             End If
 
-            R = Int(hcg.Next(1, 101))
+            R = Int(RecruitRandom.Next(1, 101))
             ' Split 1/4/15/50/30, with no separate top tenth as Personality has.
             If R <= 1 Then
                 .Durability = Int(Rnd() * 20 + 1)
@@ -57,7 +57,7 @@ Partial Module modCreateRecruits
                 .Durability = Int(Rnd() * 20 + 80)
             End If
 
-            R = Int(hcg.Next(1, 101))
+            R = Int(RecruitRandom.Next(1, 101))
             ' Split 5/15/40/35/5, so most recruits land in 41..80. The defender step below reads
             ' this value.
             If R <= 5 Then
@@ -72,13 +72,13 @@ Partial Module modCreateRecruits
                 .WorkEthic = Int(Rnd() * 20 + 80)
             End If
 
-            ' Popularity depends only on hcd: 4 and 4.5 star give 70..94, 3 and 3.5 give 61..80,
+            ' Popularity depends only on RecruitStars: 4 and 4.5 star give 70..94, 3 and 3.5 give 61..80,
             ' and 2 and 2.5 give 41..60.
-            If hcd = "4star" Or hcd = "4.5star" Then
+            If RecruitStars = "4star" Or RecruitStars = "4.5star" Then
                 .Popularity = Int(Rnd() * 25 + 70)
-            ElseIf hcd = "3star" Or hcd = "3.5star" Then
+            ElseIf RecruitStars = "3star" Or RecruitStars = "3.5star" Then
                 .Popularity = Int(Rnd() * 20 + 61)
-            ElseIf hcd = "2star" Or hcd = "2.5star" Then
+            ElseIf RecruitStars = "2star" Or RecruitStars = "2.5star" Then
                 .Popularity = Int(Rnd() * 20 + 41)
             Else
                 .Popularity = Int(Rnd() * 20 + 21)
@@ -86,8 +86,8 @@ Partial Module modCreateRecruits
 
             ' One 1..10 roll serves every tier below. R <= 4 is a 40% chance of the higher base
             ' and R <= 2 a 20% chance.
-            R = Int(hcg.Next(1, 11))
-            If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Then
+            R = Int(RecruitRandom.Next(1, 11))
+            If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Then
                 If .WorkEthic >= 80 Then
                     If R <= 4 Then tv = 85 Else tv = 75
                 ElseIf .WorkEthic >= 65 Then
@@ -101,7 +101,7 @@ Partial Module modCreateRecruits
                 Else
                     tv = 45
                 End If
-            ElseIf hcd = "2.5star" Or hcd = "2star" Then
+            ElseIf RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                 If .WorkEthic >= 80 Then
                     If R <= 4 Then tv = 75 Else tv = 70
                 ElseIf .WorkEthic >= 65 Then
@@ -115,7 +115,7 @@ Partial Module modCreateRecruits
                 Else
                     tv = 40
                 End If
-            ElseIf hcd = "1.5star" Or hcd = "1star" Then
+            ElseIf RecruitStars = "1.5star" Or RecruitStars = "1star" Then
                 If .WorkEthic >= 80 Then
                     If R <= 4 Then tv = 65 Else tv = 60
                 ElseIf .WorkEthic >= 65 Then
@@ -158,7 +158,7 @@ Partial Module modCreateRecruits
             ElseIf .Position = 5 Then
                 tv2 = 10
             End If
-            R = Int(hcg.Next(1, 101))
+            R = Int(RecruitRandom.Next(1, 101))
             ' 5% draw 40..99 minus the penalty and the rest 55..79 minus it. For example, position
             ' 5 gets 45..69 in the common case.
             If R <= 5 Then
@@ -167,9 +167,9 @@ Partial Module modCreateRecruits
                 .SetBballIQ(Int(Rnd() * 25) + 55 - tv2, 2)
             End If
 
-            ' CAAA1 and hce are not locals, so they are zeroed first. An hcd outside the ten
-            ' labels below matches no Case, leaving CAAA1 at 0 and scoring unset.
-            CAAA1 = 0 : hce = 0
+            ' mSeasonValue and positionStatScale are not locals, so they are zeroed first. An RecruitStars outside the ten
+            ' labels below matches no Case, leaving mSeasonValue at 0 and scoring unset.
+            mSeasonValue = 0 : positionStatScale = 0
             ' tv2 now has a new meaning and is subtracted from scoring: position 2 gets +3,
             ' position 1 gets -4, position 5 gets -8 and the others get 0.
             If .Position = 1 Then
@@ -181,157 +181,157 @@ Partial Module modCreateRecruits
             Else
                 tv2 = 0
             End If
-            R = Int(hcg.Next(1, 101))
+            R = Int(RecruitRandom.Next(1, 101))
             Dim E As Short
             ' R >= 90 (11%) is the high scoring band, 6..89 (84%) the middle and 1..5 (5%) the
-            ' low. The CAAA1 range for each rating is the same in all three bands; only scoring
+            ' low. The mSeasonValue range for each rating is the same in all three bands; only scoring
             ' changes. Some cases do not subtract tv2.
             If R >= 90 Then
-                Select Case hcd
+                Select Case RecruitStars
                     Case "5star"
                         .SetScoring(Int(Rnd() * 20 + 80 - tv2), 2)
                         E = Int(Rnd() * 100) + 1
                         ' 16% of 5-stars get 2340..3599 and the rest get 2340..2999.
                         If E <= 16 Then
-                            CAAA1 = Int(Rnd() * 1260 + 2340)
+                            mSeasonValue = Int(Rnd() * 1260 + 2340)
                         Else
-                            CAAA1 = Int(Rnd() * 660 + 2340)
+                            mSeasonValue = Int(Rnd() * 660 + 2340)
                         End If
                     Case "4.5star"
                         .SetScoring(Int(Rnd() * 13 + 75 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 199 + 2140)
+                        mSeasonValue = Int(Rnd() * 199 + 2140)
                     Case "4star"
                         .SetScoring(Int(Rnd() * 10 + 70 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 189 + 1950)
+                        mSeasonValue = Int(Rnd() * 189 + 1950)
                     Case "3.5star"
                         .SetScoring(Int(Rnd() * 10 + 65 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 349 + 1600)
+                        mSeasonValue = Int(Rnd() * 349 + 1600)
                     Case "3star"
                         .SetScoring(Int(Rnd() * 10 + 60 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 349 + 1250)
+                        mSeasonValue = Int(Rnd() * 349 + 1250)
                     Case "2.5star"
                         .SetScoring(Int(Rnd() * 10 + 50 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 319 + 930)
+                        mSeasonValue = Int(Rnd() * 319 + 930)
                     Case "2star"
                         .SetScoring(Int(Rnd() * 5 + 45 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 299 + 630)
+                        mSeasonValue = Int(Rnd() * 299 + 630)
                     Case "1.5star"
                         .SetScoring(Int(Rnd() * 7 + 40 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 259 + 370)
+                        mSeasonValue = Int(Rnd() * 259 + 370)
                     Case "1star"
                         .SetScoring(Int(Rnd() * 12 + 30), 2)
-                        CAAA1 = Int(Rnd() * 169 + 200)
+                        mSeasonValue = Int(Rnd() * 169 + 200)
                     Case "0star"
                         .SetScoring(Int(Rnd() * 20 + 10), 2)
-                        CAAA1 = Int(Rnd() * 129 + 200)
+                        mSeasonValue = Int(Rnd() * 129 + 200)
                 End Select
             ElseIf R > 5 Then
-                Select Case hcd
+                Select Case RecruitStars
                     Case "5star"
                         .SetScoring(Int(Rnd() * 20 + 75 - tv2), 2)
                         E = Int(Rnd() * 100) + 1
                         If E <= 16 Then
-                            CAAA1 = Int(Rnd() * 1260 + 2340)
+                            mSeasonValue = Int(Rnd() * 1260 + 2340)
                         Else
-                            CAAA1 = Int(Rnd() * 660 + 2340)
+                            mSeasonValue = Int(Rnd() * 660 + 2340)
                         End If
                     Case "4.5star"
                         .SetScoring(Int(Rnd() * 8 + 77 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 199 + 2140)
+                        mSeasonValue = Int(Rnd() * 199 + 2140)
                     Case "4star"
                         .SetScoring(Int(Rnd() * 5 + 68 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 189 + 1950)
+                        mSeasonValue = Int(Rnd() * 189 + 1950)
                     Case "3.5star"
                         .SetScoring(Int(Rnd() * 10 + 60 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 349 + 1600)
+                        mSeasonValue = Int(Rnd() * 349 + 1600)
                     Case "3star"
                         .SetScoring(Int(Rnd() * 8 + 55 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 349 + 1250)
+                        mSeasonValue = Int(Rnd() * 349 + 1250)
                     Case "2.5star"
                         .SetScoring(Int(Rnd() * 10 + 48 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 319 + 930)
+                        mSeasonValue = Int(Rnd() * 319 + 930)
                     Case "2star"
                         .SetScoring(Int(Rnd() * 5 + 42 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 299 + 630)
+                        mSeasonValue = Int(Rnd() * 299 + 630)
                     Case "1.5star"
                         .SetScoring(Int(Rnd() * 5 + 40 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 259 + 370)
+                        mSeasonValue = Int(Rnd() * 259 + 370)
                     Case "1star"
                         .SetScoring(Int(Rnd() * 10 + 30), 2)
-                        CAAA1 = Int(Rnd() * 169 + 200)
+                        mSeasonValue = Int(Rnd() * 169 + 200)
                     Case "0star"
                         .SetScoring(Int(Rnd() * 15 + 15), 2)
-                        CAAA1 = Int(Rnd() * 129 + 200)
+                        mSeasonValue = Int(Rnd() * 129 + 200)
                 End Select
             Else
-                Select Case hcd
+                Select Case RecruitStars
                     Case "5star"
                         .SetScoring(Int(Rnd() * 20 + 65 - tv2), 2)
                         E = Int(Rnd() * 100) + 1
                         If E <= 16 Then
-                            CAAA1 = Int(Rnd() * 1260 + 2340)
+                            mSeasonValue = Int(Rnd() * 1260 + 2340)
                         Else
-                            CAAA1 = Int(Rnd() * 660 + 2340)
+                            mSeasonValue = Int(Rnd() * 660 + 2340)
                         End If
                     Case "4.5star"
                         .SetScoring(Int(Rnd() * 15 + 65 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 199 + 2140)
+                        mSeasonValue = Int(Rnd() * 199 + 2140)
                     Case "4star"
                         .SetScoring(Int(Rnd() * 10 + 63 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 189 + 1950)
+                        mSeasonValue = Int(Rnd() * 189 + 1950)
                     Case "3.5star"
                         .SetScoring(Int(Rnd() * 10 + 55 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 349 + 1600)
+                        mSeasonValue = Int(Rnd() * 349 + 1600)
                     Case "3star"
                         .SetScoring(Int(Rnd() * 10 + 50 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 349 + 1250)
+                        mSeasonValue = Int(Rnd() * 349 + 1250)
                     Case "2.5star"
                         .SetScoring(Int(Rnd() * 15 + 30 - tv2), 2)
-                        CAAA1 = Int(Rnd() * 319 + 930)
+                        mSeasonValue = Int(Rnd() * 319 + 930)
                     Case "2star"
                         .SetScoring(Int(Rnd() * 10 + 30), 2)
-                        CAAA1 = Int(Rnd() * 299 + 630)
+                        mSeasonValue = Int(Rnd() * 299 + 630)
                     Case "1.5star"
                         .SetScoring(Int(Rnd() * 8 + 30), 2)
-                        CAAA1 = Int(Rnd() * 259 + 370)
+                        mSeasonValue = Int(Rnd() * 259 + 370)
                     Case "1star"
                         .SetScoring(Int(Rnd() * 5 + 30), 2)
-                        CAAA1 = Int(Rnd() * 169 + 200)
+                        mSeasonValue = Int(Rnd() * 169 + 200)
                     Case "0star"
                         .SetScoring(Int(Rnd() * 15 + 10), 2)
-                        CAAA1 = Int(Rnd() * 129 + 200)
+                        mSeasonValue = Int(Rnd() * 129 + 200)
                 End Select
             End If
 
             ' Dividing by 0.8 scales up by 1.25, and Int truncates. For example, 2600 becomes
             ' 3250.
-            CAAA1 = Int(CAAA1 / 0.8)
+            mSeasonValue = Int(mSeasonValue / 0.8)
             ' Position 5 loses a flat 200 above 3000 and 7% at or below it. For example, 3250
             ' becomes 3050 and 2500 becomes 2325.
             If .Position = 5 Then
-                If CAAA1 > 3000 Then
-                    CAAA1 = CAAA1 - 200
+                If mSeasonValue > 3000 Then
+                    mSeasonValue = mSeasonValue - 200
                 Else
-                    CAAA1 = Int(CAAA1 * 0.93)
+                    mSeasonValue = Int(mSeasonValue * 0.93)
                 End If
             End If
             ' Each scoring point over 30 costs 2460/70, about 35.1, so scoring 100 costs 2460 and
             ' scoring 65 costs 1230. Nothing floors the result: a 1-star at 250 with scoring 41
             ' ends at 250 - 386 = -136.
             If .GetScoring(2) >= 30 Then
-                CAAA1 = CAAA1 - Int((.GetScoring(2) - 30) / 70 * 2460)
+                mSeasonValue = mSeasonValue - Int((.GetScoring(2) - 30) / 70 * 2460)
             Else
-                CAAA1 = CAAA1 - 0
+                mSeasonValue = mSeasonValue - 0
             End If
 
             ' Defender 85 costs 200 and each point above adds 15, so 94 costs 335.
             If .GetDefender(2) >= 85 Then
-                CAAA1 = CAAA1 - (200 + (.GetDefender(2) - 85) * 15)
+                mSeasonValue = mSeasonValue - (200 + (.GetDefender(2) - 85) * 15)
             End If
             ' Worked example: 2600 becomes 3250, scoring 90 subtracts 2108 to give 1142, and
             ' defender 88 subtracts 245 to give 897. That gives 897/82, about 10.9, before
-            ' conversion to hce's type.
-            hce = CAAA1 / 82
+            ' conversion to positionStatScale's type.
+            positionStatScale = mSeasonValue / 82
 
             ' Slots 1..10 of both awareness arrays are zeroed.
             For R = 1 To 10
@@ -377,7 +377,7 @@ Partial Module modCreateRecruits
             Next R
 
             ' 87% have two parents. Wealth runs 1..10 with two parents and 1..8 with one.
-            R = hcg.Next(1, 101)
+            R = RecruitRandom.Next(1, 101)
             If R <= 87 Then
                 .NumParents = 2
                 R = Int(100 * Rnd()) + 1
@@ -495,7 +495,7 @@ Partial Module modCreateRecruits
                 .SetParentsSchools(0, 2)
             End If
 
-            R = hcg.Next(1, 101)
+            R = RecruitRandom.Next(1, 101)
             ' Influence splits 3/7/20/55/15 for values 5 down to 1.
             If R <= 3 Then
                 .ParentInfluence = 5
@@ -525,15 +525,15 @@ Partial Module modCreateRecruits
 
             ' Slots 2, 4 and 6 rise with star rating. For example, 4-star to 5-star parents get
             ' 6..10 in slot 2 and 7..10 in slots 4 and 6.
-            If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Then
+            If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Then
                 .SetParentWants(Int(Rnd() * 5) + 6, 2)
                 .SetParentWants(Int(Rnd() * 4) + 7, 4)
                 .SetParentWants(Int(Rnd() * 4) + 7, 6)
-            ElseIf hcd = "3.5star" Or hcd = "3star" Then
+            ElseIf RecruitStars = "3.5star" Or RecruitStars = "3star" Then
                 .SetParentWants(Int(Rnd() * 5) + 3, 2)
                 .SetParentWants(Int(Rnd() * 5) + 4, 4)
                 .SetParentWants(Int(Rnd() * 5) + 4, 6)
-            ElseIf hcd = "2.5star" Or hcd = "2star" Then
+            ElseIf RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                 .SetParentWants(Int(Rnd() * 5) + 1, 2)
                 .SetParentWants(Int(Rnd() * 8) + 1, 4)
                 .SetParentWants(Int(Rnd() * 8) + 1, 6)
@@ -543,7 +543,7 @@ Partial Module modCreateRecruits
                 .SetParentWants(Int(Rnd() * 8) + 1, 6)
             End If
 
-            R = hcg.Next(1, 101)
+            R = RecruitRandom.Next(1, 101)
             If R <= 5 Then
                 .SetParentWants(Int(Rnd() * 3) + 7, 3)
             ElseIf R <= 25 Then
@@ -556,11 +556,11 @@ Partial Module modCreateRecruits
                 .SetParentWants(Int(Rnd() * 5) + 1, 3)
             End If
 
-            R = hcg.Next(1, 101)
+            R = RecruitRandom.Next(1, 101)
             ' For 3 star and up, 10% draw 1..10, 11% draw 8..10 and the rest draw 4..8. For lower
             ' ratings R >= 10 already gives 8..10, so 91 in 100 land there, 5 in 100 on 1..10 and
             ' 4 in 100 on 4..8.
-            If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Then
+            If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Then
                 If R <= 10 Then
                     .SetParentWants(Int(Rnd() * 10) + 1, 5)
                 ElseIf R >= 90 Then
@@ -582,45 +582,45 @@ Partial Module modCreateRecruits
             ' 2 star and up draw lower values than 1.5 star and below; at 3.5 GPA, for example,
             ' 1..6 against 6..10.
             If .GPA >= 3.5 Then
-                If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Or hcd = "2.5star" Or hcd = "2star" Then
+                If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Or RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                     .SetPlayerWants(Int(Rnd() * 6) + 1, 1)
                 Else
                     .SetPlayerWants(Int(Rnd() * 5) + 6, 1)
                 End If
             ElseIf .GPA >= 3 Then
-                If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Or hcd = "2.5star" Or hcd = "2star" Then
+                If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Or RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                     .SetPlayerWants(Int(Rnd() * 5) + 1, 1)
                 Else
                     .SetPlayerWants(Int(Rnd() * 5) + 5, 1)
                 End If
             ElseIf .GPA >= 2.5 Then
-                If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Or hcd = "2.5star" Or hcd = "2star" Then
+                If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Or RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                     .SetPlayerWants(Int(Rnd() * 4) + 1, 1)
                 Else
                     .SetPlayerWants(Int(Rnd() * 4) + 3, 1)
                 End If
             ElseIf .GPA >= 2 Then
-                If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Or hcd = "2.5star" Or hcd = "2star" Then
+                If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Or RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                     .SetPlayerWants(Int(Rnd() * 3) + 1, 1)
                 Else
                     .SetPlayerWants(Int(Rnd() * 4) + 2, 1)
                 End If
             Else
-                If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Or hcd = "2.5star" Or hcd = "2star" Then
+                If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Or RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                     .SetPlayerWants(Int(Rnd() * 2) + 1, 1)
                 Else
                     .SetPlayerWants(Int(Rnd() * 3) + 1, 1)
                 End If
             End If
-            If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Then
+            If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Then
                 .SetPlayerWants(Int(Rnd() * 2) + 9, 2)
                 .SetPlayerWants(Int(Rnd() * 6) + 5, 4)
                 .SetPlayerWants(Int(Rnd() * 5) + 6, 6)
-            ElseIf hcd = "3.5star" Or hcd = "3star" Then
+            ElseIf RecruitStars = "3.5star" Or RecruitStars = "3star" Then
                 .SetPlayerWants(Int(Rnd() * 4) + 7, 2)
                 .SetPlayerWants(Int(Rnd() * 6) + 4, 4)
                 .SetPlayerWants(Int(Rnd() * 6) + 5, 6)
-            ElseIf hcd = "2.5star" Or hcd = "2star" Then
+            ElseIf RecruitStars = "2.5star" Or RecruitStars = "2star" Then
                 .SetPlayerWants(Int(Rnd() * 4) + 4, 2)
                 .SetPlayerWants(Int(Rnd() * 7) + 3, 4)
                 .SetPlayerWants(Int(Rnd() * 6) + 3, 6)
@@ -631,7 +631,7 @@ Partial Module modCreateRecruits
             End If
 
             ' Slot 3 leans low: 60% draw 1..5.
-            R = hcg.Next(1, 101)
+            R = RecruitRandom.Next(1, 101)
             If R <= 2 Then
                 .SetPlayerWants(Int(Rnd() * 3) + 7, 3)
             ElseIf R <= 10 Then
@@ -644,10 +644,10 @@ Partial Module modCreateRecruits
                 .SetPlayerWants(Int(Rnd() * 5) + 1, 3)
             End If
 
-            R = hcg.Next(1, 101)
+            R = RecruitRandom.Next(1, 101)
             ' For 3 star and up, 25% draw 1..10, 16% draw 8..10 and 59% draw 5..8. For lower
             ' ratings, 5% draw 1..10, 86% draw 8..10 and 9% draw 5..8.
-            If hcd = "5star" Or hcd = "4.5star" Or hcd = "4star" Or hcd = "3.5star" Or hcd = "3star" Then
+            If RecruitStars = "5star" Or RecruitStars = "4.5star" Or RecruitStars = "4star" Or RecruitStars = "3.5star" Or RecruitStars = "3star" Then
                 If R <= 25 Then
                     .SetPlayerWants(Int(Rnd() * 10) + 1, 5)
                 ElseIf R >= 85 Then

@@ -239,14 +239,14 @@ Partial Module modCreateRecruits
             Next cnt
 
             'Change the recruit to be ~(30 + 17/4.5*70/100*attrib) in subattribs
-            .SetOReb(Int(attrib(1) / 100 * hce / 4.5 * 70 + 30), 2)
-            .SetDReb(Int(attrib(2) / 100 * hce / 11 * 70 + 30), 2)
-            .SetBlock(Int(attrib(3) / 100 * hce / 3.5 * 70 + 30), 2)
-            .SetSteal(Int(attrib(4) / 100 * hce / 2.5 * 70 + 30), 2)
-            .SetPassing(Int(attrib(5) / 100 * hce / 11 * 70 + 30), 2)
-            ' Only "0star" (15-29) and "1star" (25-34) replace a floor of 30. Any other hcd keeps
+            .SetOReb(Int(attrib(1) / 100 * positionStatScale / 4.5 * 70 + 30), 2)
+            .SetDReb(Int(attrib(2) / 100 * positionStatScale / 11 * 70 + 30), 2)
+            .SetBlock(Int(attrib(3) / 100 * positionStatScale / 3.5 * 70 + 30), 2)
+            .SetSteal(Int(attrib(4) / 100 * positionStatScale / 2.5 * 70 + 30), 2)
+            .SetPassing(Int(attrib(5) / 100 * positionStatScale / 11 * 70 + 30), 2)
+            ' Only "0star" (15-29) and "1star" (25-34) replace a floor of 30. Any other RecruitStars keeps
             ' 30.
-            If hcd = "0star" Then
+            If RecruitStars = "0star" Then
                 If .GetOReb(2) = 30 Then
                     .SetOReb(Int(15 * Rnd()) + 15, 2)
                 End If
@@ -262,7 +262,7 @@ Partial Module modCreateRecruits
                 If .GetPassing(2) = 30 Then
                     .SetPassing(Int(15 * Rnd()) + 15, 2)
                 End If
-            ElseIf hcd = "1star" Then
+            ElseIf RecruitStars = "1star" Then
                 If .GetOReb(2) = 30 Then
                     .SetOReb(Int(10 * Rnd()) + 25, 2)
                 End If

@@ -2,7 +2,7 @@ Partial Module modCreateRecruits
 
     ''' <summary>
     ''' Fills recruit r's shot preferences, shooting values and ratings, always passing 2 as the
-    ''' second argument. It reads the module fields hcd and hce, which must be set before the call.
+    ''' second argument. It reads the module fields RecruitStars and positionStatScale, which must be set before the call.
     ''' Each table rolls tempi from 1 to 100, so a test such as "tempi &lt;= 15" is a 15 percent
     ''' band.
     ''' </summary>
@@ -334,26 +334,26 @@ Partial Module modCreateRecruits
             ' 182.
             For i As Short = 1 To 5 : tempa(i) = CShort(Int((tempa(i) / tempa(6)) * 100)) : Next
 
-            ' Each rating is share / 100 * hce / divisor * 70 + 30, truncated. Any product from 0
-            ' up to just under 1 lands on exactly 30. Example: a DReb share of 40 with hce 11
+            ' Each rating is share / 100 * positionStatScale / divisor * 70 + 30, truncated. Any product from 0
+            ' up to just under 1 lands on exactly 30. Example: a DReb share of 40 with positionStatScale 11
             ' gives 0.4 * 11 / 11 * 70 + 30 = 58.
-            .SetOReb(CShort(Int(tempa(1) / 100 * hce / 4.5 * 70 + 30)), 2)
-            .SetDReb(CShort(Int(tempa(2) / 100 * hce / 11 * 70 + 30)), 2)
-            .SetBlock(CShort(Int(tempa(3) / 100 * hce / 3.5 * 70 + 30)), 2)
-            .SetSteal(CShort(Int(tempa(4) / 100 * hce / 2.5 * 70 + 30)), 2)
-            .SetPassing(CShort(Int(tempa(5) / 100 * hce / 11 * 70 + 30)), 2)
+            .SetOReb(CShort(Int(tempa(1) / 100 * positionStatScale / 4.5 * 70 + 30)), 2)
+            .SetDReb(CShort(Int(tempa(2) / 100 * positionStatScale / 11 * 70 + 30)), 2)
+            .SetBlock(CShort(Int(tempa(3) / 100 * positionStatScale / 3.5 * 70 + 30)), 2)
+            .SetSteal(CShort(Int(tempa(4) / 100 * positionStatScale / 2.5 * 70 + 30)), 2)
+            .SetPassing(CShort(Int(tempa(5) / 100 * positionStatScale / 11 * 70 + 30)), 2)
 
             ' Only ratings that landed exactly on 30 are redrawn: "0star" gives 15 to 29 and
-            ' "1star" gives 25 to 34. Any other hcd value leaves them at 30, and a rating above 30
+            ' "1star" gives 25 to 34. Any other RecruitStars value leaves them at 30, and a rating above 30
             ' is never lowered.
-            If hcd = "0star" Then
+            If RecruitStars = "0star" Then
                 If .GetOReb(2) = 30 Then .SetOReb(CShort(Int(15 * Rnd()) + 15), 2)
                 If .GetDReb(2) = 30 Then .SetDReb(CShort(Int(15 * Rnd()) + 15), 2)
                 If .GetBlock(2) = 30 Then .SetBlock(CShort(Int(15 * Rnd()) + 15), 2)
                 If .GetSteal(2) = 30 Then .SetSteal(CShort(Int(15 * Rnd()) + 15), 2)
                 If .GetPassing(2) = 30 Then .SetPassing(CShort(Int(15 * Rnd()) + 15), 2)
             Else
-                If hcd = "1star" Then
+                If RecruitStars = "1star" Then
                     If .GetOReb(2) = 30 Then .SetOReb(CShort(Int(10 * Rnd()) + 25), 2)
                     If .GetDReb(2) = 30 Then .SetDReb(CShort(Int(10 * Rnd()) + 25), 2)
                     If .GetBlock(2) = 30 Then .SetBlock(CShort(Int(10 * Rnd()) + 25), 2)

@@ -2,8 +2,6 @@ Option Strict Off
 Option Explicit On
 Partial Module modCreateRecruits
 
-    Dim recruitStarLevel As String
-    Dim ratingScale As Double
     
     Private Sub SetRecruitRatings(ByVal recruit As clsRecruit)
 
@@ -246,24 +244,24 @@ Partial Module modCreateRecruits
             ' than 100.
             o(e) = Int(o(e) / o(6) * 100)
         Next e
-        ' Each rating is its rounded share, times ratingScale over a per-skill divisor, mapped
-        ' onto 30 plus up to 70. Example: a share of 20 with ratingScale 10 gives Int(0.2 * 10 /
-        ' 4.5 * 70 + 30) = 61. A share of 0, or a ratingScale of 0, leaves the floor of 30.
-        ' ratingScale must already be set before this method runs.
-        recruit.SetOReb(Int(o(1) / 100 * ratingScale / 4.5 * 70 + 30), 2)
-        recruit.SetDReb(Int(o(2) / 100 * ratingScale / 11 * 70 + 30), 2)
-        recruit.SetBlock(Int(o(3) / 100 * ratingScale / 3.5 * 70 + 30), 2)
-        recruit.SetSteal(Int(o(4) / 100 * ratingScale / 2.5 * 70 + 30), 2)
-        recruit.SetPassing(Int(o(5) / 100 * ratingScale / 11 * 70 + 30), 2)
+        ' Each rating is its rounded share, times positionStatScale over a per-skill divisor, mapped
+        ' onto 30 plus up to 70. Example: a share of 20 with positionStatScale 10 gives Int(0.2 * 10 /
+        ' 4.5 * 70 + 30) = 61. A share of 0, or a positionStatScale of 0, leaves the floor of 30.
+        ' positionStatScale must already be set before this method runs.
+        recruit.SetOReb(Int(o(1) / 100 * positionStatScale / 4.5 * 70 + 30), 2)
+        recruit.SetDReb(Int(o(2) / 100 * positionStatScale / 11 * 70 + 30), 2)
+        recruit.SetBlock(Int(o(3) / 100 * positionStatScale / 3.5 * 70 + 30), 2)
+        recruit.SetSteal(Int(o(4) / 100 * positionStatScale / 2.5 * 70 + 30), 2)
+        recruit.SetPassing(Int(o(5) / 100 * positionStatScale / 11 * 70 + 30), 2)
 
         '*** ADJUST POSITIONAL ABILITIES FOR WEAK STARS
-        If recruitStarLevel = "0star" Then
+        If RecruitStars = "0star" Then
             If recruit.GetOReb(2) = 30 Then recruit.SetOReb(Int(15 * Rnd()) + 15, 2)
             If recruit.GetDReb(2) = 30 Then recruit.SetDReb(Int(15 * Rnd()) + 15, 2)
             If recruit.GetBlock(2) = 30 Then recruit.SetBlock(Int(15 * Rnd()) + 15, 2)
             If recruit.GetSteal(2) = 30 Then recruit.SetSteal(Int(15 * Rnd()) + 15, 2)
             If recruit.GetPassing(2) = 30 Then recruit.SetPassing(Int(15 * Rnd()) + 15, 2)
-        ElseIf recruitStarLevel = "1star" Then
+        ElseIf RecruitStars = "1star" Then
             If recruit.GetOReb(2) = 30 Then recruit.SetOReb(Int(10 * Rnd()) + 25, 2)
             If recruit.GetDReb(2) = 30 Then recruit.SetDReb(Int(10 * Rnd()) + 25, 2)
             If recruit.GetBlock(2) = 30 Then recruit.SetBlock(Int(10 * Rnd()) + 25, 2)

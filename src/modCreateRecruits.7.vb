@@ -1,9 +1,7 @@
 Partial Module modCreateRecruits
-    Dim starRating As String
-    Dim skillFactor As Double
     ''' <summary>
-    ''' Rolls shot tendencies and ratings for one recruit. It reads the module-level skillFactor and
-    ''' starRating, so those must be set before this is called.
+    ''' Rolls shot tendencies and ratings for one recruit. It reads the module-level positionStatScale and
+    ''' RecruitStars, so those must be set before this is called.
     ''' </summary>
     Private Sub GenerateSkills(recruit As clsRecruit)
         Dim e As Int16, i As Int16, j As Int16
@@ -261,18 +259,18 @@ Partial Module modCreateRecruits
                 o(e) = Int(o(e) / o(6) * 100)
             Next e
 
-            ' A zero share maps to the floor of 30. The share grows by skillFactor over a
-            ' per-rating divisor, times 70. Example: o(1) = 20 with skillFactor 4.5 gives
+            ' A zero share maps to the floor of 30. The share grows by positionStatScale over a
+            ' per-rating divisor, times 70. Example: o(1) = 20 with positionStatScale 4.5 gives
             ' Int(0.2*1*70+30) = 44.
-            .SetOReb(Int(o(1) / 100 * skillFactor / 4.5 * 70 + 30), 2)
-            .SetDReb(Int(o(2) / 100 * skillFactor / 11 * 70 + 30), 2)
-            .SetBlock(Int(o(3) / 100 * skillFactor / 3.5 * 70 + 30), 2)
-            .SetSteal(Int(o(4) / 100 * skillFactor / 2.5 * 70 + 30), 2)
-            .SetPassing(Int(o(5) / 100 * skillFactor / 11 * 70 + 30), 2)
+            .SetOReb(Int(o(1) / 100 * positionStatScale / 4.5 * 70 + 30), 2)
+            .SetDReb(Int(o(2) / 100 * positionStatScale / 11 * 70 + 30), 2)
+            .SetBlock(Int(o(3) / 100 * positionStatScale / 3.5 * 70 + 30), 2)
+            .SetSteal(Int(o(4) / 100 * positionStatScale / 2.5 * 70 + 30), 2)
+            .SetPassing(Int(o(5) / 100 * positionStatScale / 11 * 70 + 30), 2)
 
             ' Only ratings sitting exactly on the floor of 30 are re-rolled: 15–29 for "0star" and
-            ' 25–34 for "1star". Any other starRating string leaves them at 30.
-            If starRating = "0star" Then
+            ' 25–34 for "1star". Any other RecruitStars string leaves them at 30.
+            If RecruitStars = "0star" Then
                 If .GetOReb(2) = 30 Then
                     .SetOReb(Int(Rnd() * 15) + 15, 2)
                 End If
@@ -288,7 +286,7 @@ Partial Module modCreateRecruits
                 If .GetPassing(2) = 30 Then
                     .SetPassing(Int(Rnd() * 15) + 15, 2)
                 End If
-            ElseIf starRating = "1star" Then
+            ElseIf RecruitStars = "1star" Then
                 If .GetOReb(2) = 30 Then
                     .SetOReb(Int(Rnd() * 10) + 25, 2)
                 End If

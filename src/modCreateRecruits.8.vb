@@ -1,12 +1,7 @@
 Partial Module modCreateRecruits
 
     ''' <summary>
-    ''' Only "0star" and "1star" change anything here. Any other value leaves floor stats at 30.
-    ''' </summary>
-    Dim recruitStarRating As String
-    Dim positionStatScale As Double
-    ''' <summary>
-    ''' This depends on the module fields positionStatScale and recruitStarRating, which must be set
+    ''' This depends on the module fields positionStatScale and RecruitStars, which must be set
     ''' before the call. If positionStatScale is 0, all five rebound, block, steal and passing
     ''' ratings sit at 30 before the star-rating reroll.
     ''' </summary>
@@ -260,7 +255,7 @@ Partial Module modCreateRecruits
         rec.SetPassing(Int((shares(5) / 100) * positionStatScale / 11 * 70 + 30), 2) '30-100 passing
         ' A stat equals exactly 30 whenever its scaled term is under 1, and only those stats are
         ' rerolled. Ratings above 30 are kept even when they are lower than the new roll could be.
-        If recruitStarRating = "0star" Then 'all stats start at least 15
+        If RecruitStars = "0star" Then 'all stats start at least 15
             If rec.GetOReb(2) = 30 Then
                 rec.SetOReb(Int(Rnd() * 15) + 15, 2)
             End If
@@ -276,7 +271,7 @@ Partial Module modCreateRecruits
             If rec.GetPassing(2) = 30 Then
                 rec.SetPassing(Int(Rnd() * 15) + 15, 2)
             End If
-        ElseIf recruitStarRating = "1star" Then
+        ElseIf RecruitStars = "1star" Then
             If rec.GetOReb(2) = 30 Then
                 rec.SetOReb(Int(Rnd() * 10) + 25, 2)
             End If

@@ -4,13 +4,13 @@ Imports FlexBagLib
 Imports ESELLERATECONTROL365Lib
 Partial Module modCreateRecruits
 
-    Private hcd As String
+    Private RecruitStars As String
     Private BAAAA As String
-    Private CAAA1 As Integer
-    Private hce As Double
+    Private mSeasonValue As Integer
+    Private positionStatScale As Double
     Private hcf As Short
     ''' <summary>
     ''' One shared instance, because Random objects created moments apart repeat sequences.
     ''' </summary>
-    Private hcg As New Random()
+    Private RecruitRandom As New Random()
 End Module
