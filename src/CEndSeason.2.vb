@@ -14,7 +14,6 @@ Partial Public Class CEndSeason
 
         Dim TourneyCode(352) As Short
         Dim TeamString As String
-        Dim gxvar1 As DAO.Recordset
 
         ' Passing True as the options argument opens the save in exclusive mode, so no other
         ' connection can hold working.cbb open while the season is archived.

@@ -8,7 +8,6 @@ Partial Public Class CRecruiting
     ''' </summary>
     Private Sub UpdateSchoolList()
         Dim chk As Boolean
-        Dim BAAAB As DAO.Database, BAAAC As DAO.Recordset
         Dim x, y As Short
         ' AAA holds team IDs and t the matching interest values while one recruit is ranked.
         ' Both are filled from index 1 by the count of interested schools, so at most 352

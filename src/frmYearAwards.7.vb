@@ -9,7 +9,6 @@ Partial Public Class frmYearAwards
     ''' </summary>
     Private Sub gxs()
         Dim newProgram As Boolean
-        Dim gxf As DAO.Database
         Dim hasProteges As Boolean
         Dim teamnum2 As Boolean
         Dim hibid As Short
