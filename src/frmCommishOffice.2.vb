@@ -440,11 +440,11 @@ Partial Public Class frmCommishOffice
         'get next email and display
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
 
-        ' EmailSelected is a 0-based grid row and must stay within 0 to RowCount-1, or
+        ' EmailRow is a 0-based grid row and must stay within 0 to RowCount-1, or
         ' EmailGrid.Item throws.
-        EmailSelected = EmailSelected + 1
-        EmailID = CShort(EmailGrid.Item(4, EmailSelected).Value)
-        Call LoadEmail()
+        EmailRow = EmailRow + 1
+        EmailID = CShort(EmailGrid.Item(4, EmailRow).Value)
+        Call DisplayEmail()
 
     End Sub
 
@@ -453,9 +453,9 @@ Partial Public Class frmCommishOffice
         'get last email and display
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
 
-        EmailSelected = EmailSelected - 1
-        EmailID = CShort(EmailGrid.Item(4, EmailSelected).Value)
-        Call LoadEmail()
+        EmailRow = EmailRow - 1
+        EmailID = CShort(EmailGrid.Item(4, EmailRow).Value)
+        Call DisplayEmail()
 
     End Sub
 
@@ -463,7 +463,7 @@ Partial Public Class frmCommishOffice
 
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
 
-        EmailID = CShort(EmailGrid.Item(4, EmailSelected).Value)
+        EmailID = CShort(EmailGrid.Item(4, EmailRow).Value)
 
         'If email action needed button is visible and not complete then display error message
         If butAction(1).Enabled And butAction(1).Text <> "View Report" Or butAction(2).Enabled Or butAction(3).Enabled Then
@@ -484,8 +484,8 @@ Partial Public Class frmCommishOffice
 
             ' Always takes the top row. The loop relies on DeleteEmail shrinking RowCount, and it
             ' stops at the first email still needing an action.
-            EmailSelected = 0
-            EmailID = CShort(EmailGrid.Item(4, EmailSelected).Value)
+            EmailRow = 0
+            EmailID = CShort(EmailGrid.Item(4, EmailRow).Value)
 
             'If email action needed button is visible and not complete then display error message again and exit sub
             If butAction(1).Enabled And butAction(1).Text <> "View Report" Or butAction(2).Enabled Or butAction(3).Enabled Then
@@ -503,9 +503,9 @@ Partial Public Class frmCommishOffice
         'get email selected and display if email window visible
 
         If fraEmail.Visible = True And EmailGrid.RowCount > 0 Then
-            EmailSelected = CShort(EmailGrid.CurrentRow.Index)
-            EmailID = CShort(EmailGrid.Item(4, EmailSelected).Value)
-            Call LoadEmail()
+            EmailRow = CShort(EmailGrid.CurrentRow.Index)
+            EmailID = CShort(EmailGrid.Item(4, EmailRow).Value)
+            Call DisplayEmail()
         End If
 
     End Sub
@@ -513,9 +513,9 @@ Partial Public Class frmCommishOffice
     Private Sub EmailGrid_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailGrid.SelectionChanged
         'this is in case the selected email is deleted.
         If fraEmail.Visible = True And EmailGrid.Visible = True And EmailGrid.RowCount > 0 Then
-            EmailSelected = CShort(EmailGrid.CurrentRow.Index)
-            EmailID = CShort(EmailGrid.Item(4, EmailSelected).Value)
-            Call LoadEmail()
+            EmailRow = CShort(EmailGrid.CurrentRow.Index)
+            EmailID = CShort(EmailGrid.Item(4, EmailRow).Value)
+            Call DisplayEmail()
         End If
 
     End Sub

@@ -196,7 +196,7 @@ Partial Public Class frmCommishOffice
         Dim Budget As Long
         ' The array runs 0 to 352 and is indexed by position in TeamList from 1, so TeamList.Count
         ' must not exceed 352.
-        Dim BoardArray() As BoardRequestType = New BoardRequestType(352) {}
+        Dim BoardArray() As Board_Type = New Board_Type(352) {}
         Dim TeamFileID As String
         Dim RecruitClass As New CRecruiting
 

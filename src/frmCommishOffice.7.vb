@@ -3,37 +3,37 @@ Imports DAO
 Partial Public Class frmCommishOffice
     Inherits System.Windows.Forms.Form
 
-    Dim akv As clsCoach
-    Dim BDAAA As Short
-    Dim CDAA1 As Short
+    Dim NewCoach As clsCoach
+    Dim CoachPotPoints As Short
+    Dim CoachCurPoints As Short
     Dim aky As Short
-    Dim alb As Boolean
+    Dim bMouseDown As Boolean
 
     Private Sub cmbModel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbModel.SelectedIndexChanged
-        ' alb stays False while the skill boxes are refilled and is set back to True afterwards.
-        alb = False
-        CDAA1 = cmbModel.SelectedValue
+        ' bMouseDown stays False while the skill boxes are refilled and is set back to True afterwards.
+        bMouseDown = False
+        CoachCurPoints = cmbModel.SelectedValue
         ' Spreads the model total evenly over the five current skills. A value of 252 gives
         ' Int(50.4) = 50 each, and the remainder is dropped.
-        txtEvalOff.Text = Int(CDAA1 / 5)
-        txtEvalDef.Text = Int(CDAA1 / 5)
-        txtEvalPot.Text = Int(CDAA1 / 5)
-        txtRecruit.Text = Int(CDAA1 / 5)
-        txtDevPlayers.Text = Int(CDAA1 / 5)
+        txtEvalOff.Text = Int(CoachCurPoints / 5)
+        txtEvalDef.Text = Int(CoachCurPoints / 5)
+        txtEvalPot.Text = Int(CoachCurPoints / 5)
+        txtRecruit.Text = Int(CoachCurPoints / 5)
+        txtDevPlayers.Text = Int(CoachCurPoints / 5)
         labCurrent0.Text = 0
-        alb = True
+        bMouseDown = True
     End Sub
     Private Sub cmbPotential_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPotential.SelectedIndexChanged
-        alb = False
-        BDAAA = cmbPotential.SelectedValue
+        bMouseDown = False
+        CoachPotPoints = cmbPotential.SelectedValue
         ' Same even split as the model, applied to the five potential skills.
-        txtEvalOff_POT.Text = Int(BDAAA / 5)
-        txtEvalDef_POT.Text = Int(BDAAA / 5)
-        txtEvalPot_POT.Text = Int(BDAAA / 5)
-        txtRecruit_POT.Text = Int(BDAAA / 5)
-        txtDevPlayers_POT.Text = Int(BDAAA / 5)
+        txtEvalOff_POT.Text = Int(CoachPotPoints / 5)
+        txtEvalDef_POT.Text = Int(CoachPotPoints / 5)
+        txtEvalPot_POT.Text = Int(CoachPotPoints / 5)
+        txtRecruit_POT.Text = Int(CoachPotPoints / 5)
+        txtDevPlayers_POT.Text = Int(CoachPotPoints / 5)
         labPotential0.Text = 0
-        alb = True
+        bMouseDown = True
     End Sub
 
     Private Sub chkRandom_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRandom.CheckedChanged
@@ -46,7 +46,7 @@ Partial Public Class frmCommishOffice
     Private Sub butCancelGM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCancelGM.Click
         Call PlayNonLoopSound(True, "\audio\interface\beep.wav")
         fraAddCoach.Visible = False
-        akv = Nothing
+        NewCoach = Nothing
     End Sub
     Private Sub butSaveCoach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSaveCoach.Click
         Call PlayNonLoopSound(True, "\audio\interface\beep.wav")
@@ -64,9 +64,9 @@ Partial Public Class frmCommishOffice
             MsgBox("You need to give your coach an age!")
             Exit Sub
         End If
-        ' akv must hold a coach before this runs. Both cancel and a finished save set it to
+        ' NewCoach must hold a coach before this runs. Both cancel and a finished save set it to
         ' Nothing.
-        With akv
+        With NewCoach
             .Academics = cmbAcademics.SelectedValue
             .AllAmericanPlayers = 0
             .AllConfPlayers = 0
@@ -138,11 +138,11 @@ Partial Public Class frmCommishOffice
             ' TotalCIDs is raised only after the coach is added. Two saves without that step would
             ' share a UniqueCID.
             .UniqueCID = League.TotalCIDs + 1
-            ' CDAA1 and BDAAA are refreshed from the combos just before ane is called, so they
+            ' CoachCurPoints and CoachPotPoints are refreshed from the combos just before ane is called, so they
             ' match the current selections.
             If chkRandom.CheckState = CheckState.Checked Then
-                CDAA1 = cmbModel.SelectedValue
-                BDAAA = cmbPotential.SelectedValue
+                CoachCurPoints = cmbModel.SelectedValue
+                CoachPotPoints = cmbPotential.SelectedValue
                 Call ane()
             End If
             ' Computed only after the ane call so any change it makes is included. Five skills of
@@ -195,12 +195,12 @@ Partial Public Class frmCommishOffice
                 TeamList.Item(aky).HumanOwned = True
             End If
         End With
-        CoachList.Add(akv)
+        CoachList.Add(NewCoach)
         League.TotalCIDs = League.TotalCIDs + 1
         ' The template user.dat becomes the coach's file, named after the coach's first and last
         ' names in the league's save folder.
-        FileCopy(My.Application.Info.DirectoryPath & "\user.dat", My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\" & akv.GetFirstName & " " & akv.GetLastName & ".coa")
-        Dim SavePath As String = My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\" & akv.GetFirstName & " " & akv.GetLastName & ".coa"
+        FileCopy(My.Application.Info.DirectoryPath & "\user.dat", My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\" & NewCoach.GetFirstName & " " & NewCoach.GetLastName & ".coa")
+        Dim SavePath As String = My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\" & NewCoach.GetFirstName & " " & NewCoach.GetLastName & ".coa"
         Dim dbsOld As Database
         Dim dbsNew As Database
         dbsOld = DAODBEngine_definst.OpenDatabase(SavePath, True, False, ";pwd=DATABASE_PASSWORD")
@@ -220,14 +220,14 @@ Partial Public Class frmCommishOffice
         System.Runtime.InteropServices.Marshal.ReleaseComObject(dbsNew)
         dbsOld.Close()
         System.Runtime.InteropServices.Marshal.ReleaseComObject(dbsOld)
-        Dim SourcePath As String = My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\" & akv.GetFirstName & " " & akv.GetLastName & ".coa"
+        Dim SourcePath As String = My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\" & NewCoach.GetFirstName & " " & NewCoach.GetLastName & ".coa"
         ' A second copy of the finished file is placed in the saves root, outside the league
         ' folder.
-        Dim DestPath As String = My.Application.Info.DirectoryPath & "\saves\" & akv.GetFirstName & " " & akv.GetLastName & ".coa"
+        Dim DestPath As String = My.Application.Info.DirectoryPath & "\saves\" & NewCoach.GetFirstName & " " & NewCoach.GetLastName & ".coa"
         FileCopy(SourcePath, DestPath)
         ' Blocks a second click from adding the same coach again under a new ID.
         butSaveCoach.Enabled = False
         fraAddCoach.Visible = False
-        akv = Nothing
+        NewCoach = Nothing
     End Sub
 End Class

@@ -9,7 +9,7 @@ Partial Public Class frmCommishOffice
     End Structure
 
     ''' <summary>
-    ''' This fills both skill sets of akv. Each set gets base values, a random bonus, a random
+    ''' This fills both skill sets of NewCoach. Each set gets base values, a random bonus, a random
     ''' percentage split capped near 95, and a final clamp to 100.
     ''' </summary>
     Private Sub ane()
@@ -18,8 +18,8 @@ Partial Public Class frmCommishOffice
         ' 3 defense, 4 development and 5 scouting.
         Dim shares(alk) As Short
         Dim i, j, l As Short
-        With akv
-            j = CDAA1
+        With NewCoach
+            j = CoachCurPoints
             .SetDefSkill(20, 1)
             .SetDevPlayer(20, 1)
             .SetOffSkill(20, 1)
@@ -183,11 +183,11 @@ Partial Public Class frmCommishOffice
             If .GetOffSkill(1) > 100 Then .SetOffSkill(100, 1)
             If .GetRecruiting(1) > 100 Then .SetRecruiting(100, 1)
             If .GetScouting(1) > 100 Then .SetScouting(100, 1)
-            ' The second set starts as a copy of the first, and its budget is BDAAA minus the
-            ' first set's total, so only the excess is spread. For example, BDAAA 400 and a
-            ' first-set total of 350 leave 50 points. If BDAAA is below that total, j is negative,
+            ' The second set starts as a copy of the first, and its budget is CoachPotPoints minus the
+            ' first set's total, so only the excess is spread. For example, CoachPotPoints 400 and a
+            ' first-set total of 350 leave 50 points. If CoachPotPoints is below that total, j is negative,
             ' every branch below lowers the second-set ratings, and nothing raises them back.
-            j = BDAAA
+            j = CoachPotPoints
             .SetDefSkill(.GetDefSkill(1), 2)
             .SetDevPlayer(.GetDevPlayer(1), 2)
             .SetOffSkill(.GetOffSkill(1), 2)
