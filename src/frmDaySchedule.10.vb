@@ -25,10 +25,10 @@ Partial Public Class frmDaySchedule
                 ' i_Cnt is the number of this conference's tournament games today, and each branch
                 ' below uses it to tell which round is being set up. For example, under "8a", 2
                 ' means two slots to fill from four results and 1 means the final.
-                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
+                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
                     ' A game belongs to this conference's tournament when its TournamentNumber
                     ' equals ConferenceID + 10. For conference 3, that is tournament number 13.
-                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
                         i_Cnt = i_Cnt + 1
                     End If
                 Next i_Tm1
@@ -43,35 +43,35 @@ Partial Public Class frmDaySchedule
                                 ' Yesterday's results sit one schedule day back, at GameDate -
                                 ' 197, so that day must exist in ScheduleList whenever a
                                 ' conference has tournament games today.
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                         ' Only a strictly higher home score picks the home team,
                                         ' so a tie is credited to the visitor.
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                         ' Setting the loop variable to Count ends this For after
                                         ' the current pass, so only the first matching game of
                                         ' yesterday is used for each key.
-                                        i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                        i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     End If
                                 Next i_Tm1
                             Next i_Game
                             'Now, need to assign teams to the final game
-                            For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                    ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                            For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                    ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
                                     ' The slot's HomeSeed of 0 is overwritten with the winner's
                                     ' own seed, and later rounds find games by reading that value
                                     ' back. After an upset, the game that would have carried
                                     ' HomeSeed 1 carries the seed that beat the 1 seed instead.
-                                    ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                    ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                    ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                    ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                    ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                    ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                 End If
                             Next i_Tm1
                     ElseIf ConferenceList.Item(i_Conf).GetTournType = "6a" Then
@@ -79,62 +79,62 @@ Partial Public Class frmDaySchedule
                             ' winners become visitors in today's games hosted by seeds 1 and 2.
                             If i_Cnt = 2 Then
                                 For i_Game = 3 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                             ' Key 5 - i_Game pairs game 1 with 4 and game 2 with
                                             ' 3. Only the visitor side is written, and the home
                                             ' side of the game is left as scheduled.
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 1 Then
                                 ' One game today, which is the final. This loop has no early exit,
                                 ' so every game of this conference from yesterday is examined.
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' Games hosted by 1, 4 or 5 count as the top half and feed the
                                     ' home side of the final. Every other game of this conference
                                     ' feeds the visitor side.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -143,70 +143,70 @@ Partial Public Class frmDaySchedule
                             ' and paired into today's two empty slots.
                             If i_Cnt = 2 Then
                                 For i_Game = 1 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
                                         ' Filling a slot replaces its HomeSeed of 0 with a
                                         ' winner's seed, so the pass for i_Game 2 skips it and
                                         ' finds the next empty slot. If i_Seed(1) is still 0
                                         ' because no result was found, the slot keeps HomeSeed 0
                                         ' and the second pass overwrites it.
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
                                             ' For i_Game 1 the slot gets winner 1 v winner 4, and
                                             ' for i_Game 2 it gets winner 2 v winner 3. The first
                                             ' winner of each pair takes the home side.
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' Semifinal HomeSeed values were copied from the winners'
                                     ' seeds, so the top-half semifinal can carry 1, 8, 4 or 5. Any
                                     ' of these sends its winner to the home side of the final.
                                     ' Every other game of this conference from yesterday is sent
                                     ' to the visitor side, and if more than one matches on a side,
                                     ' the last one scanned is kept.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -217,8 +217,8 @@ Partial Public Class frmDaySchedule
                                 ReDo = True
                                 ' This scan has no early exit. It only records whether any game of
                                 ' this conference today has HomeSeed 1.
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 And ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
                                         ReDo = False
                                     End If
                                 Next i_Tm1
@@ -228,27 +228,27 @@ Partial Public Class frmDaySchedule
                                 ' hosted by seed 1, the semifinal branch below runs instead.
                                 If ReDo = True Then
                                     For i_Game = 5 To 6
-                                        For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                                If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                    i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                    i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                        For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                                If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                    i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                    i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                                 Else
-                                                    i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                    i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                    i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                    i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                                 End If
-                                                i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                                i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                             End If
                                         Next i_Tm1
                                     Next i_Game
                                     For i_Game = 3 To 4
-                                        For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                            If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                        For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                            If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                                 ' Key 9 - i_Game gives game 3 v winner keyed 6 and
                                                 ' game 4 v winner keyed 5.
-                                                ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
-                                                ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
-                                                i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                                ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
+                                                ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
+                                                i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                             End If
                                         Next i_Tm1
                                     Next i_Game
@@ -256,59 +256,59 @@ Partial Public Class frmDaySchedule
                                     ' Semifinal day: yesterday's games keyed 3 and 4 feed today's
                                     ' games hosted by 1 and 2.
                                     For i_Game = 3 To 4
-                                        For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                                If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                    i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                    i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                        For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                                If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                    i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                    i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                                 Else
-                                                    i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                    i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                    i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                    i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                                 End If
-                                                i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                                i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                             End If
                                         Next i_Tm1
                                     Next i_Game
                                     For i_Game = 1 To 2
-                                        For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                            If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                        For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                            If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                                 ' Seed 1 gets the winner keyed 4 and seed 2 the
                                                 ' winner keyed 3, filling the visitor side only.
-                                                ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                                ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                                i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                                ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                                ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                                i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                             End If
                                         Next i_Tm1
                                     Next i_Game
                                 End If
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' The top-half set matches the one used for "8a", because
                                     ' semifinal HomeSeed values can be any seed from that half.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -316,84 +316,84 @@ Partial Public Class frmDaySchedule
                             ' Four games today: only yesterday's game keyed 8 is read. Today's
                             ' other three games are not touched by this branch.
                             If i_Cnt = 4 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(8) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(8) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(8) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(8) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(8) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(8) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(8) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(8) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                        i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                        i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     End If
                                 Next
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
                                     ' The winner keyed 8 becomes the visitor of the game hosted by
                                     ' seed 1. Only the first such game is written.
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(8)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(8)
-                                        i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(8)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(8)
+                                        i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                     End If
                                 Next
                             ElseIf i_Cnt = 2 Then
                                 ' Two games today: as in "8a", four results keyed 1 to 4 fill two
                                 ' empty slots, giving 1 v 4 and 2 v 3.
                                 For i_Game = 1 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' The top half also includes 9, because the winner that came
                                     ' through the game keyed 8 may be seed 9. That winner's seed
                                     ' then became the semifinal's HomeSeed.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -402,8 +402,8 @@ Partial Public Class frmDaySchedule
                             ' conference has two games.
                             If i_Cnt = 2 Then
                                 ReDo = True
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 And ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
                                         ReDo = False
                                     End If
                                 Next i_Tm1
@@ -411,102 +411,102 @@ Partial Public Class frmDaySchedule
                                     ' Keys 4, 5 and 6 are read. Key 6 feeds the game hosted by
                                     ' seed 3, and keys 4 and 5 meet in the empty slot.
                                     For i_Game = 4 To 6
-                                        For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                                If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                    i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                    i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                        For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                                If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                    i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                    i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                                 Else
-                                                    i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                    i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                    i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                    i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                                 End If
-                                                i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                                i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                             End If
                                         Next i_Tm1
                                     Next i_Game
                                     ' This scan has no early exit. Every game hosted by seed 3 and
                                     ' every empty slot of this conference today is written.
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 3 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(6)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(6)
-                                        ElseIf ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 3 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(6)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(6)
+                                        ElseIf ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
                                             ' The winner keyed 4 takes the home side and the
                                             ' winner keyed 5 the visitor side. The slot's HomeSeed
                                             ' becomes i_Seed(4).
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(4)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(4)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(4)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(4)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5)
                                         End If
                                     Next i_Tm1
                                 Else
                                     ' Yesterday's game hosted by seed 3 fills key 3. Any other
                                     ' game of this conference from yesterday fills key 4, and if
                                     ' there are several, the last one scanned is kept.
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 3 Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(3) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(3) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 3 Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(3) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(3) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(3) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(3) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(3) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(3) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                        ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
                                             ' No HomeSeed test is made here. Whatever game is not
                                             ' hosted by seed 3 is taken as the key-4 game, which
                                             ' includes the slot filled the day before under the
                                             ' winner's seed.
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
                                         End If
                                     Next i_Tm1
                                     ' Seed 1 gets the winner keyed 4 (5 - 1) and seed 2 the winner
                                     ' keyed 3 (5 - 2), as visitors.
                                     For i_Game = 1 To 2
-                                        For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                            If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                                ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                                ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                                i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                        For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                            If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                                ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                                ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                                i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                             End If
                                         Next i_Tm1
                                     Next i_Game
                                 End If
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' The top-half set includes 8 and 9 in the same way as for
                                     ' "9a".
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -514,28 +514,28 @@ Partial Public Class frmDaySchedule
                             ' Three games today: yesterday's games keyed 5, 6 and 7 are read.
                             If i_Cnt = 3 Then
                                 For i_Game = 5 To 7
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 2 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                             ' Key 9 - i_Game gives game 2 v winner keyed 7, game 3
                                             ' v winner keyed 6, and game 4 v winner keyed 5. The
                                             ' game hosted by seed 1 is not touched on this day.
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
@@ -544,64 +544,64 @@ Partial Public Class frmDaySchedule
                                 ' hosted by seed 1 keeps its own home side and takes the winner
                                 ' keyed 4.
                                 For i_Game = 2 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 ' This scan has no early exit, so it writes both the game hosted
                                 ' by seed 1 and the empty slot in one pass.
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(4)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(4)
-                                    ElseIf ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 1 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(4)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(4)
+                                    ElseIf ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
                                         ' The empty slot gets winner keyed 2 at home v winner
                                         ' keyed 3.
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(3)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(3)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(3)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(3)
                                     End If
                                 Next i_Tm1
 
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' The top-half set includes 10, because the winner that came
                                     ' into seed 1's game and then won there may carry seed 10 onto
                                     ' the semifinal.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 10 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 10 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -609,28 +609,28 @@ Partial Public Class frmDaySchedule
                             ' Four games today: only yesterday's games keyed 7 and 8 are read.
                             If i_Cnt = 4 Then
                                 For i_Game = 7 To 8
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                             ' Seed 1 gets the winner keyed 8 (9 - 1) and seed 2
                                             ' the winner keyed 7 (9 - 2). Today's other games are
                                             ' left as scheduled.
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
@@ -638,56 +638,56 @@ Partial Public Class frmDaySchedule
                                 ' Two games today: as in "8a", the four results keyed 1 to 4 fill
                                 ' two empty slots with 1 v 4 and 2 v 3.
                                 For i_Game = 1 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -696,85 +696,85 @@ Partial Public Class frmDaySchedule
                             ' yesterday's games keyed 6, 7 and 8 are read.
                             If i_Cnt = 4 Then
                                 For i_Game = 6 To 8
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 3
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                             ' Games hosted by 1, 2 and 3 get the winners keyed 8,
                                             ' 7 and 6. The game hosted by seed 4 is not touched.
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 2 Then
                                 ' Two games today: the same 1 v 4 and 2 v 3 fill as "8a".
                                 For i_Game = 1 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' The top-half set includes 8 and 9 because semifinal HomeSeed
                                     ' values come from the winners' seeds.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -783,84 +783,84 @@ Partial Public Class frmDaySchedule
                             ' yesterday's games keyed 5 to 8 are read.
                             If i_Cnt = 4 Then
                                 For i_Game = 5 To 8
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                             ' Games hosted by 1 to 4 get the winners keyed 8, 7, 6
                                             ' and 5, as visitors.
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 2 Then
                                 For i_Game = 1 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' The top-half set includes 12, since the winner coming
                                     ' through the game keyed 5 may be seed 12.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 12) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 5 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 12) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -870,32 +870,32 @@ Partial Public Class frmDaySchedule
                             ' than hosting a scheduled game.
                             If i_Cnt = 4 Then
                                 For i_Game = 4 To 8
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                                 For i_Game = 1 To 4
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Game Then
                                             ' Key 9 - i_Game pairs 1 v 8, 2 v 7, 3 v 6 and 4 v 5.
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
-                                        ElseIf ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 And i_Game = 4 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(4)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(4)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
+                                        ElseIf ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 And i_Game = 4 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(4)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(4)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(9 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(9 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
@@ -903,77 +903,77 @@ Partial Public Class frmDaySchedule
                                 ' Two games today: keys 1 to 3 are found by exact HomeSeed. Key 4
                                 ' needs the wider search that follows.
                                 For i_Game = 1 To 3
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
-                                            If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = i_Game Then
+                                            If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                             Else
-                                                i_Tm2(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                                i_Seed(i_Game) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                                i_Tm2(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                                i_Seed(i_Game) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                             End If
-                                            i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' On the earlier day, the winner of the 4 v 13 game was
                                     ' written into a HomeSeed 0 slot under its own seed. That game
                                     ' therefore now carries HomeSeed 4 or HomeSeed 13, depending
                                     ' on who won, and both are tested to find it.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 13) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 13) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(4) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(4) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                        i_Tm1 = ScheduleList(League.GameDate - 1 - 196).Count
+                                        i_Tm1 = ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     End If
                                 Next
                                 ' The two empty slots get 1 v 4 and 2 v 3, with the first of each
                                 ' pair at home.
                                 For i_Game = 1 To 2
-                                    For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                        If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
-                                            ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
-                                            i_Tm1 = ScheduleList(League.GameDate - 196).Count
+                                    For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                        If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(5 - i_Game)
+                                            ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(5 - i_Game)
+                                            i_Tm1 = ScheduleList.Item(League.GameDate - 196).Count
                                         End If
                                     Next i_Tm1
                                 Next i_Game
                             ElseIf i_Cnt = 1 Then
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 1 - 196).Count
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 1 - 196).Count
                                     ' Every seed that can reach the top-half semifinal as its
                                     ' HomeSeed is listed. Every other game of this conference from
                                     ' yesterday goes to the visitor side of the final.
-                                    If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 6 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 12 Or ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 13) Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And (ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 1 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 8 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 9 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 4 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 6 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 12 Or ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed = 13) Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(1) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(1) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
-                                    ElseIf ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
-                                        If ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Home
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
+                                    ElseIf ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 Then
+                                        If ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeScore > ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorScore Then
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Home
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).HomeSeed
                                         Else
-                                            i_Tm2(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
-                                            i_Seed(2) = ScheduleList(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
+                                            i_Tm2(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).Visitor
+                                            i_Seed(2) = ScheduleList.Item(League.GameDate - 1 - 196).Item(i_Tm1).VisitorSeed
                                         End If
                                     End If
                                 Next i_Tm1
-                                For i_Tm1 = 1 To ScheduleList(League.GameDate - 196).Count
-                                    If ScheduleList(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
-                                        ScheduleList(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
+                                For i_Tm1 = 1 To ScheduleList.Item(League.GameDate - 196).Count
+                                    If ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).TournamentNumber = ConferenceList.Item(i_Conf).ConferenceID + 10 And ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = 0 Then
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Home = i_Tm2(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).HomeSeed = i_Seed(1)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).Visitor = i_Tm2(2)
+                                        ScheduleList.Item(League.GameDate - 196).Item(i_Tm1).VisitorSeed = i_Seed(2)
                                     End If
                                 Next i_Tm1
                             End If
@@ -991,9 +991,9 @@ Partial Public Class frmDaySchedule
                 ' games already carry the teams advanced from yesterday.
                 i_Rd = League.GameDate - 196
                 ' i_Score walks today's games by index here and does not hold a score.
-                For i_Score = 1 To ScheduleList(i_Rd).Count
+                For i_Score = 1 To ScheduleList.Item(i_Rd).Count
                     ' Non-tournament games are never rated by this loop.
-                    If ScheduleList(i_Rd).Item(i_Score).Tournament = True Then
+                    If ScheduleList.Item(i_Rd).Item(i_Score).Tournament = True Then
                         i_Tm3 = True
                         ' i_Cnt is reused here as a schedule-day limit that depends on the team's
                         ' conference prestige. Its game count from the bracket code is no longer
@@ -1010,7 +1010,7 @@ Partial Public Class frmDaySchedule
                         ' Only games of the team's own conference tournament are held back by the
                         ' limit. Games of any other tournament that the team appears in are rated
                         ' on any day.
-                        If ScheduleList(i_Rd).Item(i_Score).TournamentNumber = ConferenceList.Item(TeamList.Item(i_Tm1).ConferenceID).ConferenceID + 10 Then
+                        If ScheduleList.Item(i_Rd).Item(i_Score).TournamentNumber = ConferenceList.Item(TeamList.Item(i_Tm1).ConferenceID).ConferenceID + 10 Then
                             ' Since i_Rd is GameDate - 196, this skips the game while i_Rd is at
                             ' most i_Cnt. For example, with prestige 30 the limit is 111, so the
                             ' game is skipped up to GameDate 307 and rated from 308 on.
@@ -1023,10 +1023,10 @@ Partial Public Class frmDaySchedule
                     End If
                     If i_Tm3 = True Then
                         ' A team found on neither side of the game leaves i_Opp at 0.
-                        If ScheduleList(i_Rd).Item(i_Score).Home = TeamList.Item(i_Tm1).TeamID Then
-                            i_Opp = ScheduleList(i_Rd).Item(i_Score).Visitor
-                        ElseIf ScheduleList(i_Rd).Item(i_Score).Visitor = TeamList.Item(i_Tm1).TeamID Then
-                            i_Opp = ScheduleList(i_Rd).Item(i_Score).Home
+                        If ScheduleList.Item(i_Rd).Item(i_Score).Home = TeamList.Item(i_Tm1).TeamID Then
+                            i_Opp = ScheduleList.Item(i_Rd).Item(i_Score).Visitor
+                        ElseIf ScheduleList.Item(i_Rd).Item(i_Score).Visitor = TeamList.Item(i_Tm1).TeamID Then
+                            i_Opp = ScheduleList.Item(i_Rd).Item(i_Score).Home
                         Else
                             i_Opp = 0
                         End If
