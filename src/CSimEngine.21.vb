@@ -27,34 +27,34 @@ Partial Public Class CSimEngine
         Dim Coach_Knowledge As Int16
         'clear these positions out, in case different set is being called.
         'do this only if the players are ALREADY IN POSITION.
-        Array.Copy(GameStatus.DefenseLocation, OriginalDefLocations, 17)
+        Array.Copy(DefenseLocation, OriginalDefLocations, 17)
         ' Spots run from 1 to 16, and 0 means empty. Index 0 is never cleared by this loop.
         For i = 1 To 16
             ' For sets above 10 at stage 2, the three self-assignments change nothing. Those sets
             ' place no one at stage 2, so the offense and defense from the previous call carry
             ' over unchanged. DefenseLocation2 is cleared in the other two branches, and nothing
             ' later in this routine writes to it again.
-            If CurrentPlay.OffenseSet > 10 And CurrentPlay.PlayStage = 2 Then
-                GameStatus.OffenseLocation(i) = GameStatus.OffenseLocation(i)
+            If OffenseSet > 10 And PlayStage = 2 Then
+                OffenseLocation(i) = OffenseLocation(i)
                 '9/6 changed
-                GameStatus.DefenseLocation(i) = GameStatus.DefenseLocation(i)
-                GameStatus.DefenseLocation2(i) = GameStatus.DefenseLocation2(i)
-            ElseIf CurrentPlay.OffenseSet = 0 And CurrentPlay.PlayStage >= 2 Then
-                TempPlayerLocation(i) = GameStatus.OffenseLocation(i)
-                GameStatus.OffenseLocation(i) = 0
-                GameStatus.DefenseLocation(i) = 0
-                GameStatus.DefenseLocation2(i) = 0
+                DefenseLocation(i) = DefenseLocation(i)
+                DefenseLocation2(i) = DefenseLocation2(i)
+            ElseIf OffenseSet = 0 And PlayStage >= 2 Then
+                TempPlayerLocation(i) = OffenseLocation(i)
+                OffenseLocation(i) = 0
+                DefenseLocation(i) = 0
+                DefenseLocation2(i) = 0
             Else
-                GameStatus.OffenseLocation(i) = 0
-                GameStatus.DefenseLocation(i) = 0
-                GameStatus.DefenseLocation2(i) = 0
+                OffenseLocation(i) = 0
+                DefenseLocation(i) = 0
+                DefenseLocation2(i) = 0
             End If
         Next i
 
         ' Each case writes OffenseLocation(spot) = lineup slot 1 to 5. In the fixed tables, a
         ' stage that is not listed under its version, or a version outside 1 to 4, leaves the
         ' whole offense empty, because the court was just cleared.
-        Select Case CurrentPlay.OffenseSet
+        Select Case OffenseSet
 
             ' Unbalanced Line places players from their shot preferences instead of a table. Each
             ' player other than the ball handler gets one roll of 1-100, compared with running
@@ -62,11 +62,11 @@ Partial Public Class CSimEngine
             Case 0 'UNBALANCED LINE
                 ' On the first stage, the ball handler starts on spot 1 whatever BallPosition was.
                 ' The other four are spread by their rolls.
-                If CurrentPlay.PlayStage = 1 Then
-                    GameStatus.OffenseLocation(1) = GameStatus.PlayerWithBall
+                If PlayStage = 1 Then
+                    OffenseLocation(1) = PlayerWithBall
                     For i = 1 To 5
                         'Default inside defense
-                        If i <> GameStatus.PlayerWithBall Then
+                        If i <> PlayerWithBall Then
                             ' if 3's dept and less than 2 min, force to 3 point shot.
                             If GameTeams(GameStatus.Possession).ShootThrees = 1 And Minutes <= 1 Then
                                 ' For a three-point team (ShootThrees = 1) with Minutes at 1 or
@@ -97,28 +97,28 @@ Partial Public Class CSimEngine
                                 While (Not PlayerHasBeenSet)
                                     j = j + 1
                                     If j = 1 Then
-                                        If GameStatus.OffenseLocation(12) = 0 Then
-                                            GameStatus.OffenseLocation(12) = i
+                                        If OffenseLocation(12) = 0 Then
+                                            OffenseLocation(12) = i
                                             PlayerHasBeenSet = True
                                         End If
                                     ElseIf j = 2 Then
-                                        If GameStatus.OffenseLocation(13) = 0 Then
-                                            GameStatus.OffenseLocation(13) = i
+                                        If OffenseLocation(13) = 0 Then
+                                            OffenseLocation(13) = i
                                             PlayerHasBeenSet = True
                                         End If
                                     ElseIf j = 3 Then
-                                        If GameStatus.OffenseLocation(15) = 0 Then
-                                            GameStatus.OffenseLocation(15) = i
+                                        If OffenseLocation(15) = 0 Then
+                                            OffenseLocation(15) = i
                                             PlayerHasBeenSet = True
                                         End If
                                     ElseIf j = 4 Then
-                                        If GameStatus.OffenseLocation(8) = 0 Then
-                                            GameStatus.OffenseLocation(8) = i
+                                        If OffenseLocation(8) = 0 Then
+                                            OffenseLocation(8) = i
                                             PlayerHasBeenSet = True
                                         End If
                                     ElseIf j = 5 Then
-                                        If GameStatus.OffenseLocation(9) = 0 Then
-                                            GameStatus.OffenseLocation(9) = i
+                                        If OffenseLocation(9) = 0 Then
+                                            OffenseLocation(9) = i
                                             PlayerHasBeenSet = True
                                         End If
                                     End If
@@ -129,8 +129,8 @@ Partial Public Class CSimEngine
                                     ' drawn again, so the loop keeps drawing until it hits an
                                     ' empty spot in that range.
                                     j = Int(6 * Rnd()) + 6
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -140,8 +140,8 @@ Partial Public Class CSimEngine
                                     ' to 5, the mid-range spots 6 to 9 and the inside spots 8 and
                                     ' 9.
                                     j = Int(8 * Rnd()) + 2
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -151,8 +151,8 @@ Partial Public Class CSimEngine
                                     ' and is always rejected, so in practice the player lands on 2
                                     ' to 5.
                                     j = Int(5 * Rnd()) + 1
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -163,10 +163,10 @@ Partial Public Class CSimEngine
                     ' On later stages, the ball handler is put on BallPosition as the previous
                     ' call left it, before the recompute at the end. The others are then rebuilt
                     ' from where the snapshot shows them.
-                    GameStatus.OffenseLocation(GameStatus.BallPosition) = GameStatus.PlayerWithBall
+                    OffenseLocation(BallPosition) = PlayerWithBall
                     For i = 1 To 5
                         'Default inside defense
-                        If i <> GameStatus.PlayerWithBall Then
+                        If i <> PlayerWithBall Then
                             ' Unlike stage 1, there is no forced 95 here; every player rolls.
                             ChanceToDefendPlayer = Int(Rnd() * 100) + 1
                             PlayerHasBeenSet = False
@@ -182,7 +182,7 @@ Partial Public Class CSimEngine
                                         ' in place, so that spot remains blocked for any teammate
                                         ' who moves later.
                                         If k = 8 Or k = 9 Or k = 12 Or k = 13 Or k = 15 Then 'if they were underneath, leave them be
-                                            GameStatus.OffenseLocation(k) = i
+                                            OffenseLocation(k) = i
                                         Else 'bring back inside
                                             ' A player who has to move may only take a spot that
                                             ' is empty in the new layout and also empty in the
@@ -195,8 +195,8 @@ Partial Public Class CSimEngine
                                             While (Not PlayerHasBeenSet)
                                                 j = j + 1
                                                 If j = 1 Then
-                                                    If (GameStatus.OffenseLocation(12) = 0) And (TempPlayerLocation(12) = 0) Then
-                                                        GameStatus.OffenseLocation(12) = i
+                                                    If (OffenseLocation(12) = 0) And (TempPlayerLocation(12) = 0) Then
+                                                        OffenseLocation(12) = i
                                                         ' Once this player has moved, each of his entries in
                                                         ' the snapshot is wiped. That frees his previous
                                                         ' spot for the teammates placed after him. The ball
@@ -211,8 +211,8 @@ Partial Public Class CSimEngine
                                                         PlayerHasBeenSet = True
                                                     End If
                                                 ElseIf j = 2 Then
-                                                    If (GameStatus.OffenseLocation(13) = 0) And (TempPlayerLocation(13) = 0) Then
-                                                        GameStatus.OffenseLocation(13) = i
+                                                    If (OffenseLocation(13) = 0) And (TempPlayerLocation(13) = 0) Then
+                                                        OffenseLocation(13) = i
                                                         For Coach_Knowledge = 1 To 16
                                                             If TempPlayerLocation(Coach_Knowledge) = i Then
                                                                 TempPlayerLocation(Coach_Knowledge) = 0
@@ -221,8 +221,8 @@ Partial Public Class CSimEngine
                                                         PlayerHasBeenSet = True
                                                     End If
                                                 ElseIf j = 3 Then
-                                                    If (GameStatus.OffenseLocation(15) = 0) And (TempPlayerLocation(15) = 0) Then
-                                                        GameStatus.OffenseLocation(15) = i
+                                                    If (OffenseLocation(15) = 0) And (TempPlayerLocation(15) = 0) Then
+                                                        OffenseLocation(15) = i
                                                         For Coach_Knowledge = 1 To 16
                                                             If TempPlayerLocation(Coach_Knowledge) = i Then
                                                                 TempPlayerLocation(Coach_Knowledge) = 0
@@ -231,8 +231,8 @@ Partial Public Class CSimEngine
                                                         PlayerHasBeenSet = True
                                                     End If
                                                 ElseIf j = 4 Then
-                                                    If (GameStatus.OffenseLocation(8) = 0) And (TempPlayerLocation(8) = 0) Then
-                                                        GameStatus.OffenseLocation(8) = i
+                                                    If (OffenseLocation(8) = 0) And (TempPlayerLocation(8) = 0) Then
+                                                        OffenseLocation(8) = i
                                                         For Coach_Knowledge = 1 To 16
                                                             If TempPlayerLocation(Coach_Knowledge) = i Then
                                                                 TempPlayerLocation(Coach_Knowledge) = 0
@@ -241,8 +241,8 @@ Partial Public Class CSimEngine
                                                         PlayerHasBeenSet = True
                                                     End If
                                                 ElseIf j = 5 Then
-                                                    If (GameStatus.OffenseLocation(9) = 0) And (TempPlayerLocation(9) = 0) Then
-                                                        GameStatus.OffenseLocation(9) = i
+                                                    If (OffenseLocation(9) = 0) And (TempPlayerLocation(9) = 0) Then
+                                                        OffenseLocation(9) = i
                                                         For Coach_Knowledge = 1 To 16
                                                             If TempPlayerLocation(Coach_Knowledge) = i Then
                                                                 TempPlayerLocation(Coach_Knowledge) = 0
@@ -264,12 +264,12 @@ Partial Public Class CSimEngine
                                         ' the spot must be empty in both the new layout and the
                                         ' snapshot.
                                         If k >= 6 And k <= 11 Then
-                                            GameStatus.OffenseLocation(k) = i
+                                            OffenseLocation(k) = i
                                         Else
                                             While (Not PlayerHasBeenSet)
                                                 j = Int(6 * Rnd()) + 6
-                                                If GameStatus.OffenseLocation(j) = 0 And (TempPlayerLocation(j) = 0) Then
-                                                    GameStatus.OffenseLocation(j) = i
+                                                If OffenseLocation(j) = 0 And (TempPlayerLocation(j) = 0) Then
+                                                    OffenseLocation(j) = i
                                                     For Coach_Knowledge = 1 To 16
                                                         If TempPlayerLocation(Coach_Knowledge) = i Then
                                                             TempPlayerLocation(Coach_Knowledge) = 0
@@ -288,12 +288,12 @@ Partial Public Class CSimEngine
                                         ' The drive band keeps anyone already on 2 to 9. Others
                                         ' draw from 2 to 9 under the same two-way emptiness test.
                                         If k >= 2 And k <= 9 Then
-                                            GameStatus.OffenseLocation(k) = i
+                                            OffenseLocation(k) = i
                                         Else
                                             While (Not PlayerHasBeenSet)
                                                 j = Int(8 * Rnd()) + 2
-                                                If GameStatus.OffenseLocation(j) = 0 And (TempPlayerLocation(j) = 0) Then
-                                                    GameStatus.OffenseLocation(j) = i
+                                                If OffenseLocation(j) = 0 And (TempPlayerLocation(j) = 0) Then
+                                                    OffenseLocation(j) = i
                                                     For Coach_Knowledge = 1 To 16
                                                         If TempPlayerLocation(Coach_Knowledge) = i Then
                                                             TempPlayerLocation(Coach_Knowledge) = 0
@@ -312,12 +312,12 @@ Partial Public Class CSimEngine
                                         ' The outside band keeps anyone already on 1 to 5. Others
                                         ' draw from 1 to 5 under the same two-way emptiness test.
                                         If k >= 1 And k <= 5 Then
-                                            GameStatus.OffenseLocation(k) = i
+                                            OffenseLocation(k) = i
                                         Else
                                             While (Not PlayerHasBeenSet)
                                                 j = Int(5 * Rnd()) + 1
-                                                If GameStatus.OffenseLocation(j) = 0 And (TempPlayerLocation(j) = 0) Then
-                                                    GameStatus.OffenseLocation(j) = i
+                                                If OffenseLocation(j) = 0 And (TempPlayerLocation(j) = 0) Then
+                                                    OffenseLocation(j) = i
                                                     For Coach_Knowledge = 1 To 16
                                                         If TempPlayerLocation(Coach_Knowledge) = i Then
                                                             TempPlayerLocation(Coach_Knowledge) = 0
@@ -339,221 +339,221 @@ Partial Public Class CSimEngine
             ' four versions, and stage 3 and above is the same in versions 1 and 2. Slots 4 and 5
             ' stay on 12 and 13 throughout, except at version 3, stage 3 and above.
             Case 1 'SPREAD
-                If CurrentPlay.PlayVersion = 1 Then
-                    If CurrentPlay.PlayStage = 1 Then
+                If PlayVersion = 1 Then
+                    If PlayStage = 1 Then
                         ' The tables do not read PlayerWithBall. Wherever the ball handler's slot
                         ' lands is where the ball ends up, once BallPosition is recomputed after
                         ' the Select.
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(8) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(15) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage >= 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                        OffenseLocation(1) = 1
+                        OffenseLocation(8) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(15) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage >= 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(8) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(15) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage >= 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                ElseIf PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(8) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(15) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage >= 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(8) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(7) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage >= 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(6) = 2
-                        GameStatus.OffenseLocation(7) = 3
-                        GameStatus.OffenseLocation(14) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                ElseIf PlayVersion = 3 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(8) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(7) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage >= 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(6) = 2
+                        OffenseLocation(7) = 3
+                        OffenseLocation(14) = 4
+                        OffenseLocation(12) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(8) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(15) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage >= 3 Then
-                        GameStatus.OffenseLocation(11) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                ElseIf PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(8) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(15) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage >= 3 Then
+                        OffenseLocation(11) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
                     End If
                 End If
 
             ' Michigan defines stages 1 to 5 for every version; a stage of 6 or more leaves the
             ' offense empty.
             Case 2 'MICHIGAN
-                If CurrentPlay.PlayVersion = 1 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(10) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(11) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(10) = 4
-                        GameStatus.OffenseLocation(5) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(11) = 2
-                        GameStatus.OffenseLocation(10) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(5) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(10) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                If PlayVersion = 1 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(10) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(11) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(10) = 4
+                        OffenseLocation(5) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(11) = 2
+                        OffenseLocation(10) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(5) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(10) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(12) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(11) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(11) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(4) = 5
+                ElseIf PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(11) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(11) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(4) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(4) = 5
+                ElseIf PlayVersion = 3 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(4) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                ElseIf PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(13) = 5
                     End If
                 End If
 
@@ -562,267 +562,267 @@ Partial Public Class CSimEngine
             ' is the same as version 1 stage 1.
             Case 3 'TRIPLE THREAT
 
-                If CurrentPlay.PlayVersion = 1 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(7) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(15) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(6) = 4
-                        GameStatus.OffenseLocation(14) = 5
+                If PlayVersion = 1 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(7) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(15) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(6) = 4
+                        OffenseLocation(14) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(6) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(15) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(7) = 4
-                        GameStatus.OffenseLocation(14) = 5
+                ElseIf PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(6) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(15) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(7) = 4
+                        OffenseLocation(14) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(7) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(7) = 5
-                    ElseIf CurrentPlay.PlayStage >= 4 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(15) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(7) = 5
+                ElseIf PlayVersion = 3 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(7) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(7) = 5
+                    ElseIf PlayStage >= 4 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(15) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(7) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(6) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(6) = 5
-                    ElseIf CurrentPlay.PlayStage >= 4 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(15) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(6) = 5
+                ElseIf PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(6) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(6) = 5
+                    ElseIf PlayStage >= 4 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(15) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(6) = 5
                     End If
                 End If
 
             ' Versions 1 and 3 stop at stage 5, while versions 2 and 4 have a sixth stage. Any
             ' stage past the last one leaves the offense empty.
             Case 4 'HORNS
-                If CurrentPlay.PlayVersion = 1 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(10) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(8) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(10) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(11) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                If PlayVersion = 1 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(10) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(8) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(10) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(11) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(11) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(9) = 4
-                        GameStatus.OffenseLocation(2) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(10) = 4
-                        GameStatus.OffenseLocation(2) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(8) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(10) = 4
-                        GameStatus.OffenseLocation(2) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(11) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(11) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(9) = 5
+                ElseIf PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(11) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(9) = 4
+                        OffenseLocation(2) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(10) = 4
+                        OffenseLocation(2) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(8) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(10) = 4
+                        OffenseLocation(2) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(11) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(11) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(9) = 5
                         '12/14 update
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(10) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(10) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(8) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(8) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(11) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(9) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(11) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(10) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                ElseIf PlayVersion = 3 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(8) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(8) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(11) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(9) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(11) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(10) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(10) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(8) = 4
-                        GameStatus.OffenseLocation(3) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(3) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(9) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(3) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(8) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(11) = 5
+                ElseIf PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(10) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(8) = 4
+                        OffenseLocation(3) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(3) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(9) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(3) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(8) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(11) = 5
                     End If
                 End If
 
@@ -830,171 +830,171 @@ Partial Public Class CSimEngine
             ' Versions 1 and 2 have six stages, and versions 3 and 4 have seven. Version 1 stages
             ' 2, 3, 5 and 6 are the same as version 2 stages 5, 6, 2 and 3.
             Case 5 'WHEEL
-                If CurrentPlay.PlayVersion = 1 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                If PlayVersion = 1 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(13) = 5
                         '12/14 update
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(12) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                ElseIf PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(13) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(7) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(7) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 7 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(6) = 4
-                        GameStatus.OffenseLocation(11) = 5
+                ElseIf PlayVersion = 3 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(7) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(7) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 7 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(6) = 4
+                        OffenseLocation(11) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(6) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                ElseIf PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(6) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(13) = 5
                         '1/10
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(6) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 7 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(7) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(10) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(6) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 7 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(7) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(10) = 5
                     End If
                 End If
 
@@ -1002,157 +1002,157 @@ Partial Public Class CSimEngine
             Case 6
                 ' Every version has six stages, and stage 1 is the same in all four. Stages 3 and
                 ' 4 are identical in version 1, and again in version 2.
-                If CurrentPlay.PlayVersion = 1 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(15) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                If PlayVersion = 1 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(15) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(12) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(15) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(10) = 5
+                ElseIf PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(15) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(10) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(6) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                ElseIf PlayVersion = 3 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(6) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(7) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(4) = 3
-                        GameStatus.OffenseLocation(14) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(14) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                ElseIf PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(7) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(4) = 3
+                        OffenseLocation(14) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(14) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
                     End If
                 End If
 
@@ -1160,157 +1160,157 @@ Partial Public Class CSimEngine
             ' Every version has six stages. Stage 1 is the same in versions 1 and 2, and again in
             ' versions 3 and 4.
             Case 7 ' 4-1
-                If CurrentPlay.PlayVersion = 1 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(6) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(1) = 4
-                        GameStatus.OffenseLocation(4) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(6) = 4
-                        GameStatus.OffenseLocation(2) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(3) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(2) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(2) = 5
+                If PlayVersion = 1 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(6) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(1) = 4
+                        OffenseLocation(4) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(6) = 4
+                        OffenseLocation(2) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(3) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(2) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(2) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(7) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(7) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(12) = 2
-                        GameStatus.OffenseLocation(1) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(5) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(13) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(5) = 5
+                ElseIf PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(7) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(7) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(12) = 2
+                        OffenseLocation(1) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(5) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(13) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(5) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(10) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(10) = 4
-                        GameStatus.OffenseLocation(1) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(9) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(10) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(13) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(11) = 5
+                ElseIf PlayVersion = 3 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(10) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(10) = 4
+                        OffenseLocation(1) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(9) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(10) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(13) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(11) = 5
                     End If
-                ElseIf CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf CurrentPlay.PlayStage = 2 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(11) = 3
-                        GameStatus.OffenseLocation(2) = 4
-                        GameStatus.OffenseLocation(3) = 5
-                    ElseIf CurrentPlay.PlayStage = 3 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(11) = 3
-                        GameStatus.OffenseLocation(8) = 4
-                        GameStatus.OffenseLocation(3) = 5
-                    ElseIf CurrentPlay.PlayStage = 4 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(8) = 2
-                        GameStatus.OffenseLocation(12) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(3) = 5
-                    ElseIf CurrentPlay.PlayStage = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(10) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(3) = 5
-                    ElseIf CurrentPlay.PlayStage = 6 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        GameStatus.OffenseLocation(1) = 2
-                        GameStatus.OffenseLocation(2) = 3
-                        GameStatus.OffenseLocation(3) = 4
-                        GameStatus.OffenseLocation(10) = 5
+                ElseIf PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf PlayStage = 2 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(11) = 3
+                        OffenseLocation(2) = 4
+                        OffenseLocation(3) = 5
+                    ElseIf PlayStage = 3 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(11) = 3
+                        OffenseLocation(8) = 4
+                        OffenseLocation(3) = 5
+                    ElseIf PlayStage = 4 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(8) = 2
+                        OffenseLocation(12) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(3) = 5
+                    ElseIf PlayStage = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(10) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(3) = 5
+                    ElseIf PlayStage = 6 Then
+                        OffenseLocation(12) = 1
+                        OffenseLocation(1) = 2
+                        OffenseLocation(2) = 3
+                        OffenseLocation(3) = 4
+                        OffenseLocation(10) = 5
                     End If
                 End If
 
@@ -1320,100 +1320,100 @@ Partial Public Class CSimEngine
             ' and 4.
             Case 8 'Weave
                 ChanceToDefendPlayer = Int(Rnd() * 100) + 1
-                If CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 2 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 2 Then
-                        GameStatus.OffenseLocation(2) = 1
+                If PlayVersion = 1 Or PlayVersion = 2 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 2 Then
+                        OffenseLocation(2) = 1
                         ' The +20 makes spot 4 more likely than Rating_PrefPerim alone. For
                         ' example, Perim 50 sends slot 2 to spot 4 on rolls 1-70 and to spot 8 on
                         ' rolls 71-100, a 70% chance. A Perim of 80 or more always picks spot 4.
                         ' It is always slot 2's rating that is read, whoever has the ball.
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
-                            GameStatus.OffenseLocation(4) = 2
+                            OffenseLocation(4) = 2
                         Else
-                            GameStatus.OffenseLocation(8) = 2
+                            OffenseLocation(8) = 2
                         End If
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf GameStatus.BallPosition = 3 Then
-                        GameStatus.OffenseLocation(2) = 1
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf BallPosition = 3 Then
+                        OffenseLocation(2) = 1
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
-                            GameStatus.OffenseLocation(5) = 2
+                            OffenseLocation(5) = 2
                         Else
-                            GameStatus.OffenseLocation(9) = 2
+                            OffenseLocation(9) = 2
                         End If
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 4 Or GameStatus.BallPosition = 8 Or GameStatus.BallPosition = 10 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        If GameStatus.BallPosition = 4 Or GameStatus.BallPosition = 10 Then
-                            GameStatus.OffenseLocation(4) = 2
-                        ElseIf GameStatus.BallPosition = 8 Then
-                            GameStatus.OffenseLocation(8) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 4 Or BallPosition = 8 Or BallPosition = 10 Then
+                        OffenseLocation(2) = 1
+                        If BallPosition = 4 Or BallPosition = 10 Then
+                            OffenseLocation(4) = 2
+                        ElseIf BallPosition = 8 Then
+                            OffenseLocation(8) = 2
                         End If
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf GameStatus.BallPosition = 5 Or GameStatus.BallPosition = 9 Or GameStatus.BallPosition = 11 Then
-                        GameStatus.OffenseLocation(12) = 1
-                        If GameStatus.BallPosition = 5 Or GameStatus.BallPosition = 11 Then
-                            GameStatus.OffenseLocation(5) = 2
-                        ElseIf GameStatus.BallPosition = 9 Then
-                            GameStatus.OffenseLocation(9) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf BallPosition = 5 Or BallPosition = 9 Or BallPosition = 11 Then
+                        OffenseLocation(12) = 1
+                        If BallPosition = 5 Or BallPosition = 11 Then
+                            OffenseLocation(5) = 2
+                        ElseIf BallPosition = 9 Then
+                            OffenseLocation(9) = 2
                         End If
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(11) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 12 Then
-                        If GameStatus.PlayerWithBall = 1 Then
-                            GameStatus.OffenseLocation(12) = 1
-                            GameStatus.OffenseLocation(1) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(11) = 4
-                            GameStatus.OffenseLocation(13) = 5
-                        ElseIf GameStatus.PlayerWithBall = 2 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(12) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(11) = 4
-                            GameStatus.OffenseLocation(13) = 5
-                        ElseIf GameStatus.PlayerWithBall = 4 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(4) = 2
-                            GameStatus.OffenseLocation(13) = 3
-                            GameStatus.OffenseLocation(12) = 4
-                            GameStatus.OffenseLocation(10) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(4) = 2
-                            GameStatus.OffenseLocation(13) = 3
+                        OffenseLocation(3) = 3
+                        OffenseLocation(11) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 12 Then
+                        If PlayerWithBall = 1 Then
+                            OffenseLocation(12) = 1
+                            OffenseLocation(1) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(11) = 4
+                            OffenseLocation(13) = 5
+                        ElseIf PlayerWithBall = 2 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(12) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(11) = 4
+                            OffenseLocation(13) = 5
+                        ElseIf PlayerWithBall = 4 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(4) = 2
+                            OffenseLocation(13) = 3
+                            OffenseLocation(12) = 4
+                            OffenseLocation(10) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(4) = 2
+                            OffenseLocation(13) = 3
                             ' For holder 5, slots 4 and 5 swap spots 10 and 12 compared with the
                             ' holder-4 shape, which keeps the ball handler on 12.
-                            GameStatus.OffenseLocation(12) = 5
-                            GameStatus.OffenseLocation(10) = 4
+                            OffenseLocation(12) = 5
+                            OffenseLocation(10) = 4
                         End If
-                    ElseIf GameStatus.BallPosition = 13 Then
+                    ElseIf BallPosition = 13 Then
                         ' With the ball on 13, only holder 3 or 5 gets a shape; any other holder
                         ' leaves the offense empty.
-                        If GameStatus.PlayerWithBall = 3 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(4) = 2
-                            GameStatus.OffenseLocation(13) = 3
-                            GameStatus.OffenseLocation(12) = 4
-                            GameStatus.OffenseLocation(10) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(12) = 1
-                            GameStatus.OffenseLocation(5) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(11) = 4
-                            GameStatus.OffenseLocation(13) = 5
+                        If PlayerWithBall = 3 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(4) = 2
+                            OffenseLocation(13) = 3
+                            OffenseLocation(12) = 4
+                            OffenseLocation(10) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(12) = 1
+                            OffenseLocation(5) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(11) = 4
+                            OffenseLocation(13) = 5
                         End If
                     Else
                         ' This is the fallback when the ball is on a spot this version has no
@@ -1422,125 +1422,125 @@ Partial Public Class CSimEngine
                         ' None of those fixed spots is a ball spot that can reach this branch, so
                         ' no one is overwritten. If BallPosition is 0, the handler is written to
                         ' index 0.
-                        GameStatus.OffenseLocation(GameStatus.BallPosition) = GameStatus.PlayerWithBall
+                        OffenseLocation(BallPosition) = PlayerWithBall
                         For i = 1 To 5
-                            If GameStatus.PlayerWithBall <> i Then
+                            If PlayerWithBall <> i Then
                                 If i = 1 Then
-                                    GameStatus.OffenseLocation(2) = i
+                                    OffenseLocation(2) = i
                                 ElseIf i = 2 Then
-                                    GameStatus.OffenseLocation(4) = i
+                                    OffenseLocation(4) = i
                                 ElseIf i = 3 Then
-                                    GameStatus.OffenseLocation(3) = i
+                                    OffenseLocation(3) = i
                                 ElseIf i = 4 Then
-                                    GameStatus.OffenseLocation(12) = i
+                                    OffenseLocation(12) = i
                                 ElseIf i = 5 Then
-                                    GameStatus.OffenseLocation(13) = i
+                                    OffenseLocation(13) = i
                                 End If
                             End If
                         Next i
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Or CurrentPlay.PlayVersion = 4 Then
-                    If CurrentPlay.PlayStage = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 2 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(13) = 3
+                ElseIf PlayVersion = 3 Or PlayVersion = 4 Then
+                    If PlayStage = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 2 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(13) = 3
                         ' Versions 3 and 4 use the player's own Perim with no bonus: slot 4 when
                         ' the ball is on 2, and slot 3 when it is on 3. For example, Perim 35
                         ' gives a 35% chance of the outside spot.
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 4).Rating_PrefPerim Then
-                            GameStatus.OffenseLocation(4) = 4
+                            OffenseLocation(4) = 4
                         Else
-                            GameStatus.OffenseLocation(8) = 4
+                            OffenseLocation(8) = 4
                         End If
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 3 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 3 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 3).Rating_PrefPerim Then
-                            GameStatus.OffenseLocation(5) = 3
+                            OffenseLocation(5) = 3
                         Else
-                            GameStatus.OffenseLocation(9) = 3
+                            OffenseLocation(9) = 3
                         End If
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 4 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 5 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(5) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 8 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(8) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 9 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(9) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 12 Then
-                        If GameStatus.PlayerWithBall = 4 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(3) = 2
-                            GameStatus.OffenseLocation(5) = 3
-                            GameStatus.OffenseLocation(12) = 4
-                            GameStatus.OffenseLocation(13) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(3) = 2
-                            GameStatus.OffenseLocation(13) = 3
-                            GameStatus.OffenseLocation(4) = 4
-                            GameStatus.OffenseLocation(12) = 5
+                        OffenseLocation(12) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 4 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 5 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(5) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 8 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(8) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 9 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(9) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 12 Then
+                        If PlayerWithBall = 4 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(3) = 2
+                            OffenseLocation(5) = 3
+                            OffenseLocation(12) = 4
+                            OffenseLocation(13) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(3) = 2
+                            OffenseLocation(13) = 3
+                            OffenseLocation(4) = 4
+                            OffenseLocation(12) = 5
                         End If
-                    ElseIf GameStatus.BallPosition = 13 Then
-                        If GameStatus.PlayerWithBall = 3 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(3) = 2
-                            GameStatus.OffenseLocation(13) = 3
-                            GameStatus.OffenseLocation(4) = 4
-                            GameStatus.OffenseLocation(12) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(2) = 1
-                            GameStatus.OffenseLocation(3) = 2
-                            GameStatus.OffenseLocation(5) = 3
-                            GameStatus.OffenseLocation(12) = 4
-                            GameStatus.OffenseLocation(13) = 5
+                    ElseIf BallPosition = 13 Then
+                        If PlayerWithBall = 3 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(3) = 2
+                            OffenseLocation(13) = 3
+                            OffenseLocation(4) = 4
+                            OffenseLocation(12) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(2) = 1
+                            OffenseLocation(3) = 2
+                            OffenseLocation(5) = 3
+                            OffenseLocation(12) = 4
+                            OffenseLocation(13) = 5
                         End If
-                    ElseIf GameStatus.BallPosition = 14 Then
-                        GameStatus.OffenseLocation(2) = 1
-                        GameStatus.OffenseLocation(3) = 2
-                        GameStatus.OffenseLocation(13) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(14) = 5
+                    ElseIf BallPosition = 14 Then
+                        OffenseLocation(2) = 1
+                        OffenseLocation(3) = 2
+                        OffenseLocation(13) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(14) = 5
                     Else
-                        GameStatus.OffenseLocation(GameStatus.BallPosition) = GameStatus.PlayerWithBall
+                        OffenseLocation(BallPosition) = PlayerWithBall
                         For i = 1 To 5
-                            If GameStatus.PlayerWithBall <> i Then
+                            If PlayerWithBall <> i Then
                                 If i = 1 Then
-                                    GameStatus.OffenseLocation(2) = i
+                                    OffenseLocation(2) = i
                                 ElseIf i = 2 Then
-                                    GameStatus.OffenseLocation(4) = i
+                                    OffenseLocation(4) = i
                                 ElseIf i = 3 Then
-                                    GameStatus.OffenseLocation(3) = i
+                                    OffenseLocation(3) = i
                                 ElseIf i = 4 Then
-                                    GameStatus.OffenseLocation(12) = i
+                                    OffenseLocation(12) = i
                                 ElseIf i = 5 Then
-                                    GameStatus.OffenseLocation(13) = i
+                                    OffenseLocation(13) = i
                                 End If
                             End If
                         Next i
@@ -1551,183 +1551,183 @@ Partial Public Class CSimEngine
                 ' Rocker never checks PlayStage, so even the first stage is chosen by
                 ' BallPosition. Only spots 0, 15 and 16 reach the fallback in versions 1 and 2.
                 ChanceToDefendPlayer = Int(Rnd() * 100) + 1
-                If CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 2 Then
-                    If GameStatus.BallPosition = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(7) = 3
+                If PlayVersion = 1 Or PlayVersion = 2 Then
+                    If BallPosition = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(7) = 3
 
                         ' Slot 4's Perim is read with no bonus, whichever side the ball is on.
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 4).Rating_PrefPerim Then
-                            GameStatus.OffenseLocation(4) = 4
+                            OffenseLocation(4) = 4
                         Else
-                            GameStatus.OffenseLocation(8) = 4
+                            OffenseLocation(8) = 4
                         End If
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf GameStatus.BallPosition = 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(6) = 2
-                        GameStatus.OffenseLocation(3) = 3
+                        OffenseLocation(10) = 5
+                    ElseIf BallPosition = 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(6) = 2
+                        OffenseLocation(3) = 3
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 4).Rating_PrefPerim Then
-                            GameStatus.OffenseLocation(5) = 4
+                            OffenseLocation(5) = 4
                         Else
-                            GameStatus.OffenseLocation(9) = 4
+                            OffenseLocation(9) = 4
                         End If
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf GameStatus.BallPosition = 4 Or GameStatus.BallPosition = 12 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(10) = 3
-                        GameStatus.OffenseLocation(4) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(11) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(5) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 6 Or GameStatus.BallPosition = 9 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(6) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(9) = 4
-                        GameStatus.OffenseLocation(11) = 5
-                    ElseIf GameStatus.BallPosition = 7 Or GameStatus.BallPosition = 8 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(7) = 3
-                        GameStatus.OffenseLocation(8) = 4
-                        GameStatus.OffenseLocation(10) = 5
-                    ElseIf GameStatus.BallPosition = 10 Then
+                        OffenseLocation(11) = 5
+                    ElseIf BallPosition = 4 Or BallPosition = 12 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(10) = 3
+                        OffenseLocation(4) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(11) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(5) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 6 Or BallPosition = 9 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(6) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(9) = 4
+                        OffenseLocation(11) = 5
+                    ElseIf BallPosition = 7 Or BallPosition = 8 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(7) = 3
+                        OffenseLocation(8) = 4
+                        OffenseLocation(10) = 5
+                    ElseIf BallPosition = 10 Then
                         ' Ball on 10 is handled only for holder 3 or 5; any other holder leaves
                         ' the offense empty. The same holds for a ball on 11 with holders 2 or 5,
                         ' and a ball on 13 with holders 4 or 5.
-                        If GameStatus.PlayerWithBall = 3 Then
-                            GameStatus.OffenseLocation(1) = 1
-                            GameStatus.OffenseLocation(2) = 2
-                            GameStatus.OffenseLocation(10) = 3
-                            GameStatus.OffenseLocation(4) = 4
-                            GameStatus.OffenseLocation(12) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(1) = 1
-                            GameStatus.OffenseLocation(2) = 2
-                            GameStatus.OffenseLocation(7) = 3
-                            GameStatus.OffenseLocation(8) = 4
-                            GameStatus.OffenseLocation(10) = 5
+                        If PlayerWithBall = 3 Then
+                            OffenseLocation(1) = 1
+                            OffenseLocation(2) = 2
+                            OffenseLocation(10) = 3
+                            OffenseLocation(4) = 4
+                            OffenseLocation(12) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(1) = 1
+                            OffenseLocation(2) = 2
+                            OffenseLocation(7) = 3
+                            OffenseLocation(8) = 4
+                            OffenseLocation(10) = 5
                         End If
-                    ElseIf GameStatus.BallPosition = 11 Then
-                        If GameStatus.PlayerWithBall = 2 Then
-                            GameStatus.OffenseLocation(1) = 1
-                            GameStatus.OffenseLocation(11) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(5) = 4
-                            GameStatus.OffenseLocation(13) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(1) = 1
-                            GameStatus.OffenseLocation(6) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(9) = 4
-                            GameStatus.OffenseLocation(11) = 5
+                    ElseIf BallPosition = 11 Then
+                        If PlayerWithBall = 2 Then
+                            OffenseLocation(1) = 1
+                            OffenseLocation(11) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(5) = 4
+                            OffenseLocation(13) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(1) = 1
+                            OffenseLocation(6) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(9) = 4
+                            OffenseLocation(11) = 5
                         End If
-                    ElseIf GameStatus.BallPosition = 13 Then
-                        If GameStatus.PlayerWithBall = 4 Then
-                            GameStatus.OffenseLocation(1) = 1
-                            GameStatus.OffenseLocation(2) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(13) = 4
-                            GameStatus.OffenseLocation(14) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(1) = 1
-                            GameStatus.OffenseLocation(11) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(5) = 4
-                            GameStatus.OffenseLocation(13) = 5
+                    ElseIf BallPosition = 13 Then
+                        If PlayerWithBall = 4 Then
+                            OffenseLocation(1) = 1
+                            OffenseLocation(2) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(13) = 4
+                            OffenseLocation(14) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(1) = 1
+                            OffenseLocation(11) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(5) = 4
+                            OffenseLocation(13) = 5
                         End If
-                    ElseIf GameStatus.BallPosition = 14 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
+                    ElseIf BallPosition = 14 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
                     Else
-                        GameStatus.OffenseLocation(GameStatus.BallPosition) = GameStatus.PlayerWithBall
+                        OffenseLocation(BallPosition) = PlayerWithBall
                         For i = 1 To 5
-                            If GameStatus.PlayerWithBall <> i Then
+                            If PlayerWithBall <> i Then
                                 If i = 1 Then
-                                    GameStatus.OffenseLocation(1) = i
+                                    OffenseLocation(1) = i
                                 ElseIf i = 2 Then
-                                    GameStatus.OffenseLocation(2) = i
+                                    OffenseLocation(2) = i
                                 ElseIf i = 3 Then
-                                    GameStatus.OffenseLocation(3) = i
+                                    OffenseLocation(3) = i
                                 ElseIf i = 4 Then
-                                    GameStatus.OffenseLocation(13) = i
+                                    OffenseLocation(13) = i
                                 ElseIf i = 5 Then
-                                    GameStatus.OffenseLocation(14) = i
+                                    OffenseLocation(14) = i
                                 End If
                             End If
                         Next i
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Or CurrentPlay.PlayVersion = 4 Then
+                ElseIf PlayVersion = 3 Or PlayVersion = 4 Then
                     ' In versions 3 and 4, a ball on 1, 12 or 13 uses the base shape. Ball spots 4
                     ' to 11, 15 and 16 fall to the fallback.
-                    If GameStatus.BallPosition = 1 Or GameStatus.BallPosition = 12 Or GameStatus.BallPosition = 13 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 2 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(14) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 3 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(14) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 14 Then
-                        GameStatus.OffenseLocation(1) = 1
+                    If BallPosition = 1 Or BallPosition = 12 Or BallPosition = 13 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 2 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(14) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 3 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(14) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 14 Then
+                        OffenseLocation(1) = 1
                         ' With the ball on 14, slot 1 always goes to spot 1 and slot 4 always goes
                         ' to 13. The other three depend on who holds the ball, so that the holder
                         ' stands on 14. If the holder is slot 1 or 4, only those two players are
                         ' placed, and slots 2, 3 and 5 stay off the court.
-                        If GameStatus.PlayerWithBall = 2 Then
-                            GameStatus.OffenseLocation(14) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(12) = 5
-                        ElseIf GameStatus.PlayerWithBall = 3 Then
-                            GameStatus.OffenseLocation(2) = 2
-                            GameStatus.OffenseLocation(14) = 3
-                            GameStatus.OffenseLocation(12) = 5
-                        ElseIf GameStatus.PlayerWithBall = 5 Then
-                            GameStatus.OffenseLocation(2) = 2
-                            GameStatus.OffenseLocation(3) = 3
-                            GameStatus.OffenseLocation(14) = 5
+                        If PlayerWithBall = 2 Then
+                            OffenseLocation(14) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(12) = 5
+                        ElseIf PlayerWithBall = 3 Then
+                            OffenseLocation(2) = 2
+                            OffenseLocation(14) = 3
+                            OffenseLocation(12) = 5
+                        ElseIf PlayerWithBall = 5 Then
+                            OffenseLocation(2) = 2
+                            OffenseLocation(3) = 3
+                            OffenseLocation(14) = 5
                         End If
-                        GameStatus.OffenseLocation(13) = 4
+                        OffenseLocation(13) = 4
                     Else
-                        GameStatus.OffenseLocation(GameStatus.BallPosition) = GameStatus.PlayerWithBall
+                        OffenseLocation(BallPosition) = PlayerWithBall
                         For i = 1 To 5
-                            If GameStatus.PlayerWithBall <> i Then
+                            If PlayerWithBall <> i Then
                                 If i = 1 Then
-                                    GameStatus.OffenseLocation(1) = i
+                                    OffenseLocation(1) = i
                                 ElseIf i = 2 Then
-                                    GameStatus.OffenseLocation(2) = i
+                                    OffenseLocation(2) = i
                                 ElseIf i = 3 Then
-                                    GameStatus.OffenseLocation(3) = i
+                                    OffenseLocation(3) = i
                                 ElseIf i = 4 Then
-                                    GameStatus.OffenseLocation(13) = i
+                                    OffenseLocation(13) = i
                                 ElseIf i = 5 Then
-                                    GameStatus.OffenseLocation(14) = i
+                                    OffenseLocation(14) = i
                                 End If
                             End If
                         Next i
@@ -1738,135 +1738,135 @@ Partial Public Class CSimEngine
                 ' This roll is only read by versions 1 and 2 with the ball on 2, 3, 12 or 13.
                 ' Versions 3 and 4 never use it.
                 ChanceToDefendPlayer = Int(Rnd() * 100) + 1
-                If CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 2 Then
-                    If GameStatus.BallPosition = 1 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 2 Or GameStatus.BallPosition = 12 Then
-                        GameStatus.OffenseLocation(2) = 1
+                If PlayVersion = 1 Or PlayVersion = 2 Then
+                    If BallPosition = 1 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 2 Or BallPosition = 12 Then
+                        OffenseLocation(2) = 1
                         ' This is the same +20 rule as Weave, using slot 2's Perim.
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
-                            GameStatus.OffenseLocation(4) = 2
+                            OffenseLocation(4) = 2
                         Else
-                            GameStatus.OffenseLocation(8) = 2
+                            OffenseLocation(8) = 2
                         End If
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 3 Or GameStatus.BallPosition = 13 Then
-                        GameStatus.OffenseLocation(2) = 1
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 3 Or BallPosition = 13 Then
+                        OffenseLocation(2) = 1
                         If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
-                            GameStatus.OffenseLocation(5) = 2
+                            OffenseLocation(5) = 2
                         Else
-                            GameStatus.OffenseLocation(9) = 2
+                            OffenseLocation(9) = 2
                         End If
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 4 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(4) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 5 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(5) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 8 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(8) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
-                    ElseIf GameStatus.BallPosition = 9 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(9) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(12) = 4
-                        GameStatus.OffenseLocation(13) = 5
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 4 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(4) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 5 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(5) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 8 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(8) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
+                    ElseIf BallPosition = 9 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(9) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(12) = 4
+                        OffenseLocation(13) = 5
                     Else
-                        GameStatus.OffenseLocation(GameStatus.BallPosition) = GameStatus.PlayerWithBall
+                        OffenseLocation(BallPosition) = PlayerWithBall
                         For i = 1 To 5
-                            If GameStatus.PlayerWithBall <> i Then
+                            If PlayerWithBall <> i Then
                                 If i = 1 Then
-                                    GameStatus.OffenseLocation(1) = i
+                                    OffenseLocation(1) = i
                                 ElseIf i = 2 Then
-                                    GameStatus.OffenseLocation(2) = i
+                                    OffenseLocation(2) = i
                                 ElseIf i = 3 Then
-                                    GameStatus.OffenseLocation(3) = i
+                                    OffenseLocation(3) = i
                                 ElseIf i = 4 Then
-                                    GameStatus.OffenseLocation(12) = i
+                                    OffenseLocation(12) = i
                                 ElseIf i = 5 Then
-                                    GameStatus.OffenseLocation(13) = i
+                                    OffenseLocation(13) = i
                                 End If
                             End If
                         Next i
                     End If
-                ElseIf CurrentPlay.PlayVersion = 3 Or CurrentPlay.PlayVersion = 4 Then
+                ElseIf PlayVersion = 3 Or PlayVersion = 4 Then
                     ' In versions 3 and 4, a ball on 1 or 14 uses the base shape. Ball spots 6 to
                     ' 11, 15 and 16 fall to the fallback.
-                    If GameStatus.BallPosition = 1 Or GameStatus.BallPosition = 14 Then
-                        GameStatus.OffenseLocation(1) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 2 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 3 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(14) = 5
-                    ElseIf GameStatus.BallPosition = 4 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 5 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 12 Then
-                        GameStatus.OffenseLocation(4) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
-                    ElseIf GameStatus.BallPosition = 13 Then
-                        GameStatus.OffenseLocation(5) = 1
-                        GameStatus.OffenseLocation(2) = 2
-                        GameStatus.OffenseLocation(3) = 3
-                        GameStatus.OffenseLocation(13) = 4
-                        GameStatus.OffenseLocation(12) = 5
+                    If BallPosition = 1 Or BallPosition = 14 Then
+                        OffenseLocation(1) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 2 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 3 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(14) = 5
+                    ElseIf BallPosition = 4 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 5 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 12 Then
+                        OffenseLocation(4) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
+                    ElseIf BallPosition = 13 Then
+                        OffenseLocation(5) = 1
+                        OffenseLocation(2) = 2
+                        OffenseLocation(3) = 3
+                        OffenseLocation(13) = 4
+                        OffenseLocation(12) = 5
                     Else
-                        GameStatus.OffenseLocation(GameStatus.BallPosition) = GameStatus.PlayerWithBall
+                        OffenseLocation(BallPosition) = PlayerWithBall
                         For i = 1 To 5
-                            If GameStatus.PlayerWithBall <> i Then
+                            If PlayerWithBall <> i Then
                                 If i = 1 Then
-                                    GameStatus.OffenseLocation(1) = i
+                                    OffenseLocation(1) = i
                                 ElseIf i = 2 Then
-                                    GameStatus.OffenseLocation(2) = i
+                                    OffenseLocation(2) = i
                                 ElseIf i = 3 Then
-                                    GameStatus.OffenseLocation(3) = i
+                                    OffenseLocation(3) = i
                                 ElseIf i = 4 Then
-                                    GameStatus.OffenseLocation(12) = i
+                                    OffenseLocation(12) = i
                                 ElseIf i = 5 Then
-                                    GameStatus.OffenseLocation(13) = i
+                                    OffenseLocation(13) = i
                                 End If
                             End If
                         Next i
@@ -1875,7 +1875,7 @@ Partial Public Class CSimEngine
 
             Case 11
                 'Note on OffenseSet 11-13: these situations are ONLY possible if both teams have same formation
-                If CurrentPlay.PlayStage <> 2 Then
+                If PlayStage <> 2 Then
                     ' Sets 11 to 13 place players by matching PlayerID against PlayerCalled(1) and
                     ' PlayerCalled(2), not by lineup slot. At stage 2 nothing is placed here,
                     ' because the opening loop kept the previous spots.
@@ -1883,7 +1883,7 @@ Partial Public Class CSimEngine
                         ' The player matching PlayerCalled(1) goes to spot 1. If no one on the
                         ' court matches, spot 1 stays empty.
                         If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(1) Then 'SG
-                            GameStatus.OffenseLocation(1) = i
+                            OffenseLocation(1) = i
                         End If
                     Next i
                     For i = 1 To 5
@@ -1906,8 +1906,8 @@ Partial Public Class CSimEngine
                                     ElseIf j = 5 Then
                                         j = 15
                                     End If
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -1927,8 +1927,8 @@ Partial Public Class CSimEngine
                                     ElseIf j = 5 Then
                                         j = 14
                                     End If
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -1937,8 +1937,8 @@ Partial Public Class CSimEngine
                                     ' Int(4 * Rnd()) + 2 gives 2 to 5, which leaves spot 1 for the
                                     ' first called player.
                                     j = Int(4 * Rnd()) + 2
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -1956,8 +1956,8 @@ Partial Public Class CSimEngine
                                     ' This draws 8 to 14, which is wider than the five inside
                                     ' spots used for the second called player.
                                     j = Int(7 * Rnd()) + 8
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -1965,16 +1965,16 @@ Partial Public Class CSimEngine
                                 ' Jumper and Drive again share one band here, drawing from 2 to 9.
                                 While (Not PlayerHasBeenSet)
                                     j = Int(8 * Rnd()) + 2
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
                             Else
                                 While (Not PlayerHasBeenSet)
                                     j = Int(4 * Rnd()) + 2
-                                    If GameStatus.OffenseLocation(j) = 0 Then
-                                        GameStatus.OffenseLocation(j) = i
+                                    If OffenseLocation(j) = 0 Then
+                                        OffenseLocation(j) = i
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
@@ -1983,17 +1983,17 @@ Partial Public Class CSimEngine
                     Next i
                 End If
             Case 12
-                If CurrentPlay.PlayStage <> 2 Then
+                If PlayStage <> 2 Then
                     For i = 1 To 5
                         If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(1) Then 'SG
                             ' BallPosition is forced to 6 here, but the recompute after the Select
                             ' moves it to wherever PlayerWithBall actually stands. The 6 is kept
                             ' only if the ball handler is on 6 or was not placed at all.
-                            GameStatus.OffenseLocation(6) = i
-                            GameStatus.BallPosition = 6
+                            OffenseLocation(6) = i
+                            BallPosition = 6
                         End If
                         If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'SF
-                            GameStatus.OffenseLocation(10) = i
+                            OffenseLocation(10) = i
                         End If
                     Next i
                     For i = 1 To 5
@@ -2002,29 +2002,29 @@ Partial Public Class CSimEngine
                             ' 11, 5 to 13. Each called player's slot is skipped, so that slot's
                             ' fixed spot stays empty. None of these spots clashes with 6 or 10.
                             If i = 1 Then
-                                GameStatus.OffenseLocation(3) = 1
+                                OffenseLocation(3) = 1
                             ElseIf i = 2 Then
-                                GameStatus.OffenseLocation(5) = 2
+                                OffenseLocation(5) = 2
                             ElseIf i = 3 Then
-                                GameStatus.OffenseLocation(7) = 3
+                                OffenseLocation(7) = 3
                             ElseIf i = 4 Then
-                                GameStatus.OffenseLocation(11) = 4
+                                OffenseLocation(11) = 4
                             ElseIf i = 5 Then
-                                GameStatus.OffenseLocation(13) = 5
+                                OffenseLocation(13) = 5
                             End If
                         End If
                     Next i
                 End If
             Case 13 'PF/C
-                If CurrentPlay.PlayStage <> 2 Then
+                If PlayStage <> 2 Then
                     For i = 1 To 5
                         If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(1) Then 'SG
-                            GameStatus.OffenseLocation(1) = i
+                            OffenseLocation(1) = i
                         End If
                         If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'SF
                             ' This picks spot 2 or spot 3 with an even chance.
                             j = Int(2 * Rnd()) + 2
-                            GameStatus.OffenseLocation(j) = i
+                            OffenseLocation(j) = i
                         End If
                     Next i
                     For i = 1 To 5
@@ -2032,15 +2032,15 @@ Partial Public Class CSimEngine
                             ' The fixed spots by slot are 4, 5, 7, 14 and 13. They never clash
                             ' with spot 1 or with the 2 or 3 drawn above.
                             If i = 1 Then
-                                GameStatus.OffenseLocation(4) = 1
+                                OffenseLocation(4) = 1
                             ElseIf i = 2 Then
-                                GameStatus.OffenseLocation(5) = 2
+                                OffenseLocation(5) = 2
                             ElseIf i = 3 Then
-                                GameStatus.OffenseLocation(7) = 3
+                                OffenseLocation(7) = 3
                             ElseIf i = 4 Then
-                                GameStatus.OffenseLocation(14) = 4
+                                OffenseLocation(14) = 4
                             ElseIf i = 5 Then
-                                GameStatus.OffenseLocation(13) = 5
+                                OffenseLocation(13) = 5
                             End If
                         End If
                     Next i
@@ -2056,11 +2056,11 @@ Partial Public Class CSimEngine
             ' whatever value it had, which for set 12 is the 6 written above. If PlayerWithBall is
             ' 0, every empty spot matches, and BallPosition ends on the highest empty spot. Index
             ' 0 is never scanned, so a ball handler written to index 0 is never found here.
-            If GameStatus.PlayerWithBall = GameStatus.OffenseLocation(i) Then GameStatus.BallPosition = i
+            If PlayerWithBall = OffenseLocation(i) Then BallPosition = i
         Next i
 
         'if not a custom play, command default defense:
-        If CurrentPlay.DefenseSet = 1 Then
+        If DefenseSet = 1 Then
             ' Man defense copies the offense. Each occupied spot gets the DefendedBy value of the
             ' player standing on it. Spots with no offensive player keep what the opening loop
             ' left, which is 0 unless a set above 10 at stage 2 kept the old defense. A DefenseSet
@@ -2073,233 +2073,287 @@ Partial Public Class CSimEngine
             ' matchups already placed.
             Call CheckForDefensePick()
 
-        ElseIf CurrentPlay.DefenseSet = 2 Then 'Lions
+        ElseIf DefenseSet = 2 Then 'Lions
             ' Lions is keyed only on BallPosition and ignores where the offense stands. Spots 1 to
             ' 5 each have their own shape. Any other even spot uses the first general shape, and
             ' any other odd spot uses the second. For example, a ball on 10 puts defenders 1 to 5
             ' on 14, 6, 15, 8 and 12, and a ball on 11 puts them on 7, 14, 9, 15 and 13.
-            If GameStatus.BallPosition = 1 Then
-                GameStatus.DefenseLocation(11) = 1
-                GameStatus.DefenseLocation(10) = 2
-                GameStatus.DefenseLocation(13) = 3
-                GameStatus.DefenseLocation(12) = 4
-                GameStatus.DefenseLocation(15) = 5
-            ElseIf GameStatus.BallPosition = 2 Then
-                GameStatus.DefenseLocation(10) = 1
-                GameStatus.DefenseLocation(2) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(8) = 4
-                GameStatus.DefenseLocation(12) = 5
-            ElseIf GameStatus.BallPosition = 3 Then
-                GameStatus.DefenseLocation(3) = 1
-                GameStatus.DefenseLocation(11) = 2
-                GameStatus.DefenseLocation(9) = 3
-                GameStatus.DefenseLocation(15) = 4
-                GameStatus.DefenseLocation(13) = 5
-            ElseIf GameStatus.BallPosition = 4 Then
-                GameStatus.DefenseLocation(10) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(4) = 4
-                GameStatus.DefenseLocation(12) = 5
-            ElseIf GameStatus.BallPosition = 5 Then
-                GameStatus.DefenseLocation(7) = 1
-                GameStatus.DefenseLocation(11) = 2
-                GameStatus.DefenseLocation(5) = 3
-                GameStatus.DefenseLocation(15) = 4
-                GameStatus.DefenseLocation(13) = 5
-            ElseIf GameStatus.BallPosition Mod 2 <> 1 Then
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(8) = 4
-                GameStatus.DefenseLocation(12) = 5
+            If BallPosition = 1 Then
+                DefenseLocation(11) = 1
+                DefenseLocation(10) = 2
+                DefenseLocation(13) = 3
+                DefenseLocation(12) = 4
+                DefenseLocation(15) = 5
+            ElseIf BallPosition = 2 Then
+                DefenseLocation(10) = 1
+                DefenseLocation(2) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(8) = 4
+                DefenseLocation(12) = 5
+            ElseIf BallPosition = 3 Then
+                DefenseLocation(3) = 1
+                DefenseLocation(11) = 2
+                DefenseLocation(9) = 3
+                DefenseLocation(15) = 4
+                DefenseLocation(13) = 5
+            ElseIf BallPosition = 4 Then
+                DefenseLocation(10) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(4) = 4
+                DefenseLocation(12) = 5
+            ElseIf BallPosition = 5 Then
+                DefenseLocation(7) = 1
+                DefenseLocation(11) = 2
+                DefenseLocation(5) = 3
+                DefenseLocation(15) = 4
+                DefenseLocation(13) = 5
+            ElseIf BallPosition Mod 2 <> 1 Then
+                DefenseLocation(14) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(8) = 4
+                DefenseLocation(12) = 5
             Else
-                GameStatus.DefenseLocation(7) = 1
-                GameStatus.DefenseLocation(14) = 2
-                GameStatus.DefenseLocation(9) = 3
-                GameStatus.DefenseLocation(15) = 4
-                GameStatus.DefenseLocation(13) = 5
+                DefenseLocation(7) = 1
+                DefenseLocation(14) = 2
+                DefenseLocation(9) = 3
+                DefenseLocation(15) = 4
+                DefenseLocation(13) = 5
             End If
-        ElseIf CurrentPlay.DefenseSet = 3 Then 'TIGERS
+        ElseIf DefenseSet = 3 Then 'TIGERS
             ' Tigers has explicit shapes for a ball on spots 1 to 11 and 14. In each of them, one
             ' defender stands on the ball's own spot. For a ball on 12, 13, 15 or 16, the defense
             ' goes back to what it was when the routine was entered. That is why
             ' OriginalDefLocations is filled before the clearing loop.
-            If GameStatus.BallPosition = 1 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(2) = 2
-                GameStatus.DefenseLocation(3) = 3
-                GameStatus.DefenseLocation(14) = 4
-                GameStatus.DefenseLocation(15) = 5
-            ElseIf GameStatus.BallPosition = 2 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(2) = 2
-                GameStatus.DefenseLocation(13) = 3
-                GameStatus.DefenseLocation(10) = 4
-                GameStatus.DefenseLocation(12) = 5
-            ElseIf GameStatus.BallPosition = 3 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(12) = 2
-                GameStatus.DefenseLocation(3) = 3
-                GameStatus.DefenseLocation(11) = 4
-                GameStatus.DefenseLocation(13) = 5
-            ElseIf GameStatus.BallPosition = 4 Then
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(12) = 4
-                GameStatus.DefenseLocation(4) = 5
-            ElseIf GameStatus.BallPosition = 5 Then
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(15) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(13) = 4
-                GameStatus.DefenseLocation(5) = 5
-            ElseIf GameStatus.BallPosition = 6 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(15) = 4
-                GameStatus.DefenseLocation(12) = 5
-            ElseIf GameStatus.BallPosition = 7 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(15) = 4
-                GameStatus.DefenseLocation(13) = 5
-            ElseIf GameStatus.BallPosition = 8 Then
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(12) = 4
-                GameStatus.DefenseLocation(8) = 5
-            ElseIf GameStatus.BallPosition = 9 Then
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(15) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(13) = 4
-                GameStatus.DefenseLocation(9) = 5
-            ElseIf GameStatus.BallPosition = 10 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(2) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(10) = 4
-                GameStatus.DefenseLocation(12) = 5
-            ElseIf GameStatus.BallPosition = 11 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(3) = 3
-                GameStatus.DefenseLocation(11) = 4
-                GameStatus.DefenseLocation(13) = 5
-            ElseIf GameStatus.BallPosition = 14 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(14) = 4
-                GameStatus.DefenseLocation(15) = 5
+            If BallPosition = 1 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(2) = 2
+                DefenseLocation(3) = 3
+                DefenseLocation(14) = 4
+                DefenseLocation(15) = 5
+            ElseIf BallPosition = 2 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(2) = 2
+                DefenseLocation(13) = 3
+                DefenseLocation(10) = 4
+                DefenseLocation(12) = 5
+            ElseIf BallPosition = 3 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(12) = 2
+                DefenseLocation(3) = 3
+                DefenseLocation(11) = 4
+                DefenseLocation(13) = 5
+            ElseIf BallPosition = 4 Then
+                DefenseLocation(14) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(12) = 4
+                DefenseLocation(4) = 5
+            ElseIf BallPosition = 5 Then
+                DefenseLocation(14) = 1
+                DefenseLocation(15) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(13) = 4
+                DefenseLocation(5) = 5
+            ElseIf BallPosition = 6 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(15) = 4
+                DefenseLocation(12) = 5
+            ElseIf BallPosition = 7 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(15) = 4
+                DefenseLocation(13) = 5
+            ElseIf BallPosition = 8 Then
+                DefenseLocation(14) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(12) = 4
+                DefenseLocation(8) = 5
+            ElseIf BallPosition = 9 Then
+                DefenseLocation(14) = 1
+                DefenseLocation(15) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(13) = 4
+                DefenseLocation(9) = 5
+            ElseIf BallPosition = 10 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(2) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(10) = 4
+                DefenseLocation(12) = 5
+            ElseIf BallPosition = 11 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(3) = 3
+                DefenseLocation(11) = 4
+                DefenseLocation(13) = 5
+            ElseIf BallPosition = 14 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(14) = 4
+                DefenseLocation(15) = 5
             Else
                 For i = 1 To 16
-                    GameStatus.DefenseLocation(i) = OriginalDefLocations(i)
+                    DefenseLocation(i) = OriginalDefLocations(i)
                 Next i
             End If
-        ElseIf CurrentPlay.DefenseSet = 4 Then 'Hawks
+        ElseIf DefenseSet = 4 Then 'Hawks
             ' Hawks uses the same layout rule as Lions: spots 1 to 5 have their own shapes, then
             ' one general shape for even ball spots and one for odd.
-            If GameStatus.BallPosition = 1 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(10) = 2
-                GameStatus.DefenseLocation(11) = 3
-                GameStatus.DefenseLocation(12) = 4
-                GameStatus.DefenseLocation(13) = 5
-            ElseIf GameStatus.BallPosition = 2 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(2) = 2
-                GameStatus.DefenseLocation(14) = 3
-                GameStatus.DefenseLocation(8) = 4
-                GameStatus.DefenseLocation(15) = 5
-            ElseIf GameStatus.BallPosition = 3 Then
-                GameStatus.DefenseLocation(1) = 1
-                GameStatus.DefenseLocation(14) = 2
-                GameStatus.DefenseLocation(3) = 3
-                GameStatus.DefenseLocation(15) = 4
-                GameStatus.DefenseLocation(9) = 5
-            ElseIf GameStatus.BallPosition = 4 Then
-                GameStatus.DefenseLocation(10) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(4) = 4
-                GameStatus.DefenseLocation(12) = 5
-            ElseIf GameStatus.BallPosition = 5 Then
-                GameStatus.DefenseLocation(11) = 1
-                GameStatus.DefenseLocation(15) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(13) = 4
-                GameStatus.DefenseLocation(5) = 5
-            ElseIf GameStatus.BallPosition Mod 2 <> 1 Then
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(8) = 4
-                GameStatus.DefenseLocation(12) = 5
+            If BallPosition = 1 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(10) = 2
+                DefenseLocation(11) = 3
+                DefenseLocation(12) = 4
+                DefenseLocation(13) = 5
+            ElseIf BallPosition = 2 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(2) = 2
+                DefenseLocation(14) = 3
+                DefenseLocation(8) = 4
+                DefenseLocation(15) = 5
+            ElseIf BallPosition = 3 Then
+                DefenseLocation(1) = 1
+                DefenseLocation(14) = 2
+                DefenseLocation(3) = 3
+                DefenseLocation(15) = 4
+                DefenseLocation(9) = 5
+            ElseIf BallPosition = 4 Then
+                DefenseLocation(10) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(4) = 4
+                DefenseLocation(12) = 5
+            ElseIf BallPosition = 5 Then
+                DefenseLocation(11) = 1
+                DefenseLocation(15) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(13) = 4
+                DefenseLocation(5) = 5
+            ElseIf BallPosition Mod 2 <> 1 Then
+                DefenseLocation(14) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(8) = 4
+                DefenseLocation(12) = 5
             Else
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(15) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(13) = 4
-                GameStatus.DefenseLocation(9) = 5
+                DefenseLocation(14) = 1
+                DefenseLocation(15) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(13) = 4
+                DefenseLocation(9) = 5
             End If
             'Flex3 changes:KNICKS
-        ElseIf CurrentPlay.DefenseSet = 5 Then
+        ElseIf DefenseSet = 5 Then
             ' Knicks matches Hawks spot for spot, except for where defender 1 stands. With the
             ' ball on 1, defender 1 is on 14 instead of 1. With the ball on 2 or 3, he is on 10 or
             ' 11 instead of 1. In the general even and odd shapes, he is on 10 or 11 instead of
             ' 14. Shapes for a ball on 4 and 5 are the same in both schemes.
-            If GameStatus.BallPosition = 1 Then
-                GameStatus.DefenseLocation(14) = 1
-                GameStatus.DefenseLocation(10) = 2
-                GameStatus.DefenseLocation(11) = 3
-                GameStatus.DefenseLocation(12) = 4
-                GameStatus.DefenseLocation(13) = 5
-            ElseIf GameStatus.BallPosition = 2 Then
-                GameStatus.DefenseLocation(10) = 1
-                GameStatus.DefenseLocation(2) = 2
-                GameStatus.DefenseLocation(14) = 3
-                GameStatus.DefenseLocation(8) = 4
-                GameStatus.DefenseLocation(15) = 5
-            ElseIf GameStatus.BallPosition = 3 Then
-                GameStatus.DefenseLocation(11) = 1
-                GameStatus.DefenseLocation(14) = 2
-                GameStatus.DefenseLocation(3) = 3
-                GameStatus.DefenseLocation(15) = 4
-                GameStatus.DefenseLocation(9) = 5
-            ElseIf GameStatus.BallPosition = 4 Then
-                GameStatus.DefenseLocation(10) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(4) = 4
-                GameStatus.DefenseLocation(12) = 5
-            ElseIf GameStatus.BallPosition = 5 Then
-                GameStatus.DefenseLocation(11) = 1
-                GameStatus.DefenseLocation(15) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(13) = 4
-                GameStatus.DefenseLocation(5) = 5
-            ElseIf GameStatus.BallPosition Mod 2 <> 1 Then
-                GameStatus.DefenseLocation(10) = 1
-                GameStatus.DefenseLocation(6) = 2
-                GameStatus.DefenseLocation(15) = 3
-                GameStatus.DefenseLocation(8) = 4
-                GameStatus.DefenseLocation(12) = 5
+            If BallPosition = 1 Then
+                DefenseLocation(14) = 1
+                DefenseLocation(10) = 2
+                DefenseLocation(11) = 3
+                DefenseLocation(12) = 4
+                DefenseLocation(13) = 5
+            ElseIf BallPosition = 2 Then
+                DefenseLocation(10) = 1
+                DefenseLocation(2) = 2
+                DefenseLocation(14) = 3
+                DefenseLocation(8) = 4
+                DefenseLocation(15) = 5
+            ElseIf BallPosition = 3 Then
+                DefenseLocation(11) = 1
+                DefenseLocation(14) = 2
+                DefenseLocation(3) = 3
+                DefenseLocation(15) = 4
+                DefenseLocation(9) = 5
+            ElseIf BallPosition = 4 Then
+                DefenseLocation(10) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(4) = 4
+                DefenseLocation(12) = 5
+            ElseIf BallPosition = 5 Then
+                DefenseLocation(11) = 1
+                DefenseLocation(15) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(13) = 4
+                DefenseLocation(5) = 5
+            ElseIf BallPosition Mod 2 <> 1 Then
+                DefenseLocation(10) = 1
+                DefenseLocation(6) = 2
+                DefenseLocation(15) = 3
+                DefenseLocation(8) = 4
+                DefenseLocation(12) = 5
             Else
-                GameStatus.DefenseLocation(11) = 1
-                GameStatus.DefenseLocation(15) = 2
-                GameStatus.DefenseLocation(7) = 3
-                GameStatus.DefenseLocation(13) = 4
-                GameStatus.DefenseLocation(9) = 5
+                DefenseLocation(11) = 1
+                DefenseLocation(15) = 2
+                DefenseLocation(7) = 3
+                DefenseLocation(13) = 4
+                DefenseLocation(9) = 5
             End If
         End If
 
 
     End Sub
+
+    ' This piece names the state of the play it places without its structure: these are those
+    ' fields of GameStatus and CurrentPlay.
+    Private ReadOnly Property OffenseLocation() As Short()
+        Get
+            Return GameStatus.OffenseLocation
+        End Get
+    End Property
+    Private ReadOnly Property DefenseLocation() As Short()
+        Get
+            Return GameStatus.DefenseLocation
+        End Get
+    End Property
+    Private ReadOnly Property DefenseLocation2() As Short()
+        Get
+            Return GameStatus.DefenseLocation2
+        End Get
+    End Property
+    Private Property BallPosition() As Short
+        Get
+            Return GameStatus.BallPosition
+        End Get
+        Set(ByVal value As Short)
+            GameStatus.BallPosition = value
+        End Set
+    End Property
+    Private Property PlayerWithBall() As Short
+        Get
+            Return GameStatus.PlayerWithBall
+        End Get
+        Set(ByVal value As Short)
+            GameStatus.PlayerWithBall = value
+        End Set
+    End Property
+    Private ReadOnly Property OffenseSet() As Short
+        Get
+            Return CurrentPlay.OffenseSet
+        End Get
+    End Property
+    Private ReadOnly Property DefenseSet() As Short
+        Get
+            Return CurrentPlay.DefenseSet
+        End Get
+    End Property
+    Private ReadOnly Property PlayStage() As Short
+        Get
+            Return CurrentPlay.PlayStage
+        End Get
+    End Property
+    Private ReadOnly Property PlayVersion() As Short
+        Get
+            Return CurrentPlay.PlayVersion
+        End Get
+    End Property
 End Class
