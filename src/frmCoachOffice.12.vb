@@ -423,8 +423,10 @@ Partial Public Class frmCoachOffice
     ''' </summary>
     Private Sub PictureCaption_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles imgNewsTabOff.Paint, imgPollsTabOff.Paint, imgNortonTabOff.Paint, imgAwardsTabOff.Paint, imgInjuriesTabOff.Paint, imgBubbleTabOff.Paint, imgSigningsTabOff.Paint, imgNewMail.Paint, imgRing.Paint
 
-        If sender.Image Is Nothing And sender.Tag IsNot Nothing Then
-            TextRenderer.DrawText(e.Graphics, CStr(sender.Tag), Me.Font, sender.ClientRectangle, Color.White, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+        Dim pic As PictureBox = CType(sender, PictureBox)
+
+        If pic.Image Is Nothing And pic.Tag IsNot Nothing Then
+            TextRenderer.DrawText(e.Graphics, CStr(pic.Tag), Me.Font, pic.ClientRectangle, Color.White, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
         End If
 
     End Sub
