@@ -358,9 +358,7 @@ Partial Public Class frmTopBar
             Case "transfers"
                 OpenScreen(frmRecruitTransfers)
             Case "summer travel"
-                Dim oTravel As New CSummerTravel
-                oTravel.InitializeTravel()
-                ShowDate()
+                OpenScreen(frmSummerTravel)
             Case "scheduling"
                 If League.CoachLoaded > 0 Then
                     OpenScreen(frmSetupSchedule)

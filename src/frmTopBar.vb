@@ -4,18 +4,6 @@ Partial Public Class frmTopBar
 
 #Region " Windows Form Designer generated code "
 
-    ''' <summary>
-    ''' Opens lpFile with its default handler, as the shell's ShellExecute does (shell32 is not
-    ''' there under Mono). A result greater than 32 means success, and 32 or less is an error code.
-    ''' </summary>
-    Private Function ShellExecute(ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-        Try
-            System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(lpFile) With {.UseShellExecute = True})
-            Return 33
-        Catch ex As Exception
-            Return 2
-        End Try
-    End Function
     Public Sub New()
         MyBase.New()
 
