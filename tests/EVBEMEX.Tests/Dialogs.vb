@@ -29,6 +29,17 @@ Public Class Dialogs
         Next
     End Sub
 
+    ''' <summary>Runs the program's message loop until the condition holds or the time is up.</summary>
+    Public Shared Function WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Double) As Boolean
+        Dim deadline = DateTime.Now.AddSeconds(seconds)
+        Do Until condition()
+            If DateTime.Now > deadline Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Stop()
     End Sub

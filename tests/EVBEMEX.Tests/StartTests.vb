@@ -4,11 +4,23 @@ Imports EVBEMEX.My
 <Collection("Program")>
 Public Class StartTests
 
-    <Fact>
-    Public Sub DemoFromTheSplashReachesTheMainMenu()
+    ''' <summary>
+    ''' The program's start: the background window shows the splash, whose timer checks the
+    ''' licence; with none, its message is answered and the licence panel shows.
+    ''' </summary>
+    Private Shared Function ShowLicencePanel() As frmSplash
         MyProject.Forms.frmBackground.Show()
         Dim splash = MyProject.Forms.frmSplash
-        Assert.True(splash.Visible)
+        splash.Show()
+        Using boxes As New Dialogs()
+            Assert.True(Dialogs.WaitFor(Function() splash.fraLicense.Visible, 15))
+        End Using
+        Return splash
+    End Function
+
+    <Fact>
+    Public Sub DemoFromTheSplashReachesTheMainMenu()
+        Dim splash = ShowLicencePanel()
 
         splash.butDemo.PerformClick()
 
@@ -22,10 +34,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub AWrongSerialGivesItsMessageAndThePanelStays()
-        MyProject.Forms.frmBackground.Show()
-        Dim splash = MyProject.Forms.frmSplash
-        splash.Show()
-        splash.fraLicense.Visible = True
+        Dim splash = ShowLicencePanel()
         splash.txtSerialNumber.Text = "XX1-2345"
 
         Using boxes As New Dialogs()
