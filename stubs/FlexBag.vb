@@ -49,6 +49,8 @@ Namespace Global.FlexBagLib
 
         Private Function Position(ByVal Index As Object) As Integer
             Dim i As Integer
+            ' A COM index argument takes an object's default value, e.g. a DAO field's Value.
+            If TypeOf Index Is DAO.Field Then Index = DirectCast(Index, DAO.Field).Value
             If TypeOf Index Is String Then
                 i = IndexOfKey(CStr(Index))
             Else
