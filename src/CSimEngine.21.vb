@@ -68,7 +68,7 @@ Partial Public Class CSimEngine
                         'Default inside defense
                         If i <> PlayerWithBall Then
                             ' if 3's dept and less than 2 min, force to 3 point shot.
-                            If Team(Possession).ShootThrees = 1 And Minutes <= 1 Then
+                            If GameTeams(GameStatus.Possession).ShootThrees = 1 And Minutes <= 1 Then
                                 ' For a three-point team (ShootThrees = 1) with Minutes at 1 or
                                 ' less, the roll is fixed at 95 instead of being random. The
                                 ' player then lands in whichever band covers 95. For example, Post
@@ -88,7 +88,7 @@ Partial Public Class CSimEngine
                             ' 1-30 goes inside, 31-60 goes to spots 6-11, 61-85 goes to spots 2-9,
                             ' and 86-100 goes to spots 1-5. When the four preferences add up to
                             ' 100 or more, the last band cannot be reached.
-                            If ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk Then
+                            If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk Then
                                 ' Inside spots are tried in a fixed order, 12, 13, 15, 8, 9, and
                                 ' the first empty one is taken. So the first inside player in slot
                                 ' order gets 12, the next gets 13, and so on. The loop ends only
@@ -123,7 +123,7 @@ Partial Public Class CSimEngine
                                         End If
                                     End If
                                 End While
-                            ElseIf ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk + OffensiveMan(Possession, i).Rating_PrefJumper Then
+                            ElseIf ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk + OnCourt(GameStatus.Possession, i).Rating_PrefJumper Then
                                 While (Not PlayerHasBeenSet)
                                     ' Int(6 * Rnd()) + 6 gives 6 to 11. An occupied pick is simply
                                     ' drawn again, so the loop keeps drawing until it hits an
@@ -134,7 +134,7 @@ Partial Public Class CSimEngine
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
-                            ElseIf ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk + OffensiveMan(Possession, i).Rating_PrefJumper + OffensiveMan(Possession, i).Rating_PrefDrive Then
+                            ElseIf ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk + OnCourt(GameStatus.Possession, i).Rating_PrefJumper + OnCourt(GameStatus.Possession, i).Rating_PrefDrive Then
                                 While (Not PlayerHasBeenSet)
                                     ' This draws 2 to 9, a range that overlaps the outside spots 2
                                     ' to 5, the mid-range spots 6 to 9 and the inside spots 8 and
@@ -170,7 +170,7 @@ Partial Public Class CSimEngine
                             ' Unlike stage 1, there is no forced 95 here; every player rolls.
                             ChanceToDefendPlayer = Int(Rnd() * 100) + 1
                             PlayerHasBeenSet = False
-                            If ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk Then
+                            If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk Then
                                 ' This search looks up the player's spot from the previous stage
                                 ' in the snapshot. Setting k to 16 ends the For loop after the
                                 ' first match. A player with no entry in the snapshot is not
@@ -256,7 +256,7 @@ Partial Public Class CSimEngine
                                         k = 16
                                     End If
                                 Next k
-                            ElseIf ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk + OffensiveMan(Possession, i).Rating_PrefJumper Then
+                            ElseIf ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk + OnCourt(GameStatus.Possession, i).Rating_PrefJumper Then
                                 For k = 1 To 16
                                     If TempPlayerLocation(k) = i Then
                                         ' The mid-range band keeps a player already on 6 to 11.
@@ -282,7 +282,7 @@ Partial Public Class CSimEngine
                                         k = 16
                                     End If
                                 Next k
-                            ElseIf ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk + OffensiveMan(Possession, i).Rating_PrefJumper + OffensiveMan(Possession, i).Rating_PrefDrive Then
+                            ElseIf ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk + OnCourt(GameStatus.Possession, i).Rating_PrefJumper + OnCourt(GameStatus.Possession, i).Rating_PrefDrive Then
                                 For k = 1 To 16
                                     If TempPlayerLocation(k) = i Then
                                         ' The drive band keeps anyone already on 2 to 9. Others
@@ -1333,7 +1333,7 @@ Partial Public Class CSimEngine
                         ' example, Perim 50 sends slot 2 to spot 4 on rolls 1-70 and to spot 8 on
                         ' rolls 71-100, a 70% chance. A Perim of 80 or more always picks spot 4.
                         ' It is always slot 2's rating that is read, whoever has the ball.
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 2).Rating_PrefPerim + 20 Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
                             OffenseLocation(4) = 2
                         Else
                             OffenseLocation(8) = 2
@@ -1343,7 +1343,7 @@ Partial Public Class CSimEngine
                         OffenseLocation(10) = 5
                     ElseIf BallPosition = 3 Then
                         OffenseLocation(2) = 1
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 2).Rating_PrefPerim + 20 Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
                             OffenseLocation(5) = 2
                         Else
                             OffenseLocation(9) = 2
@@ -1453,7 +1453,7 @@ Partial Public Class CSimEngine
                         ' Versions 3 and 4 use the player's own Perim with no bonus: slot 4 when
                         ' the ball is on 2, and slot 3 when it is on 3. For example, Perim 35
                         ' gives a 35% chance of the outside spot.
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 4).Rating_PrefPerim Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 4).Rating_PrefPerim Then
                             OffenseLocation(4) = 4
                         Else
                             OffenseLocation(8) = 4
@@ -1462,7 +1462,7 @@ Partial Public Class CSimEngine
                     ElseIf BallPosition = 3 Then
                         OffenseLocation(2) = 1
                         OffenseLocation(3) = 2
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 3).Rating_PrefPerim Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 3).Rating_PrefPerim Then
                             OffenseLocation(5) = 3
                         Else
                             OffenseLocation(9) = 3
@@ -1564,7 +1564,7 @@ Partial Public Class CSimEngine
                         OffenseLocation(7) = 3
 
                         ' Slot 4's Perim is read with no bonus, whichever side the ball is on.
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 4).Rating_PrefPerim Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 4).Rating_PrefPerim Then
                             OffenseLocation(4) = 4
                         Else
                             OffenseLocation(8) = 4
@@ -1574,7 +1574,7 @@ Partial Public Class CSimEngine
                         OffenseLocation(1) = 1
                         OffenseLocation(6) = 2
                         OffenseLocation(3) = 3
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 4).Rating_PrefPerim Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 4).Rating_PrefPerim Then
                             OffenseLocation(5) = 4
                         Else
                             OffenseLocation(9) = 4
@@ -1748,7 +1748,7 @@ Partial Public Class CSimEngine
                     ElseIf BallPosition = 2 Or BallPosition = 12 Then
                         OffenseLocation(2) = 1
                         ' This is the same +20 rule as Weave, using slot 2's Perim.
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 2).Rating_PrefPerim + 20 Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
                             OffenseLocation(4) = 2
                         Else
                             OffenseLocation(8) = 2
@@ -1758,7 +1758,7 @@ Partial Public Class CSimEngine
                         OffenseLocation(13) = 5
                     ElseIf BallPosition = 3 Or BallPosition = 13 Then
                         OffenseLocation(2) = 1
-                        If ChanceToDefendPlayer <= OffensiveMan(Possession, 2).Rating_PrefPerim + 20 Then
+                        If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, 2).Rating_PrefPerim + 20 Then
                             OffenseLocation(5) = 2
                         Else
                             OffenseLocation(9) = 2
@@ -1882,15 +1882,15 @@ Partial Public Class CSimEngine
                     For i = 1 To 5
                         ' The player matching PlayerCalled(1) goes to spot 1. If no one on the
                         ' court matches, spot 1 stays empty.
-                        If OffensiveMan(Possession, i).PlayerID = Team(Possession).PlayerCalled(1) Then 'SG
+                        If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(1) Then 'SG
                             OffenseLocation(1) = i
                         End If
                     Next i
                     For i = 1 To 5
-                        If OffensiveMan(Possession, i).PlayerID = Team(Possession).PlayerCalled(2) Then 'SF
+                        If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'SF
                             ChanceToDefendPlayer = Int(Rnd() * 100) + 1
                             PlayerHasBeenSet = False
-                            If ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk Then
+                            If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk Then
                                 While (Not PlayerHasBeenSet)
                                     ' A draw of 1-5 is mapped onto the inside spots 8, 9, 12, 13
                                     ' and 15, each equally likely.
@@ -1911,7 +1911,7 @@ Partial Public Class CSimEngine
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
-                            ElseIf ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk + OffensiveMan(Possession, i).Rating_PrefJumper + OffensiveMan(Possession, i).Rating_PrefDrive Then
+                            ElseIf ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk + OnCourt(GameStatus.Possession, i).Rating_PrefJumper + OnCourt(GameStatus.Possession, i).Rating_PrefDrive Then
                                 ' Jumper and Drive share this one band, so a mid-range shooter and
                                 ' a driver draw from the same spots: 6, 7, 10, 11 and 14.
                                 While (Not PlayerHasBeenSet)
@@ -1948,10 +1948,10 @@ Partial Public Class CSimEngine
                     For i = 1 To 5
                         ' Everyone who is neither called player is placed after both of them, so
                         ' these draws step around the spots the called players already took.
-                        If OffensiveMan(Possession, i).PlayerID <> Team(Possession).PlayerCalled(1) And OffensiveMan(Possession, i).PlayerID <> Team(Possession).PlayerCalled(2) Then 'PG,PF,C
+                        If OnCourt(GameStatus.Possession, i).PlayerID <> GameTeams(GameStatus.Possession).PlayerCalled(1) And OnCourt(GameStatus.Possession, i).PlayerID <> GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'PG,PF,C
                             ChanceToDefendPlayer = Int(Rnd() * 100) + 1
                             PlayerHasBeenSet = False
-                            If ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk Then
+                            If ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk Then
                                 While (Not PlayerHasBeenSet)
                                     ' This draws 8 to 14, which is wider than the five inside
                                     ' spots used for the second called player.
@@ -1961,7 +1961,7 @@ Partial Public Class CSimEngine
                                         PlayerHasBeenSet = True
                                     End If
                                 End While
-                            ElseIf ChanceToDefendPlayer <= OffensiveMan(Possession, i).Rating_PrefPost + OffensiveMan(Possession, i).Rating_PrefDunk + OffensiveMan(Possession, i).Rating_PrefJumper + OffensiveMan(Possession, i).Rating_PrefDrive Then
+                            ElseIf ChanceToDefendPlayer <= OnCourt(GameStatus.Possession, i).Rating_PrefPost + OnCourt(GameStatus.Possession, i).Rating_PrefDunk + OnCourt(GameStatus.Possession, i).Rating_PrefJumper + OnCourt(GameStatus.Possession, i).Rating_PrefDrive Then
                                 ' Jumper and Drive again share one band here, drawing from 2 to 9.
                                 While (Not PlayerHasBeenSet)
                                     j = Int(8 * Rnd()) + 2
@@ -1985,19 +1985,19 @@ Partial Public Class CSimEngine
             Case 12
                 If PlayStage <> 2 Then
                     For i = 1 To 5
-                        If OffensiveMan(Possession, i).PlayerID = Team(Possession).PlayerCalled(1) Then 'SG
+                        If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(1) Then 'SG
                             ' BallPosition is forced to 6 here, but the recompute after the Select
                             ' moves it to wherever PlayerWithBall actually stands. The 6 is kept
                             ' only if the ball handler is on 6 or was not placed at all.
                             OffenseLocation(6) = i
                             BallPosition = 6
                         End If
-                        If OffensiveMan(Possession, i).PlayerID = Team(Possession).PlayerCalled(2) Then 'SF
+                        If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'SF
                             OffenseLocation(10) = i
                         End If
                     Next i
                     For i = 1 To 5
-                        If OffensiveMan(Possession, i).PlayerID <> Team(Possession).PlayerCalled(1) And OffensiveMan(Possession, i).PlayerID <> Team(Possession).PlayerCalled(2) Then 'PG,PF,C
+                        If OnCourt(GameStatus.Possession, i).PlayerID <> GameTeams(GameStatus.Possession).PlayerCalled(1) And OnCourt(GameStatus.Possession, i).PlayerID <> GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'PG,PF,C
                             ' The rest go to a spot fixed by slot: 1 to 3, 2 to 5, 3 to 7, 4 to
                             ' 11, 5 to 13. Each called player's slot is skipped, so that slot's
                             ' fixed spot stays empty. None of these spots clashes with 6 or 10.
@@ -2018,17 +2018,17 @@ Partial Public Class CSimEngine
             Case 13 'PF/C
                 If PlayStage <> 2 Then
                     For i = 1 To 5
-                        If OffensiveMan(Possession, i).PlayerID = Team(Possession).PlayerCalled(1) Then 'SG
+                        If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(1) Then 'SG
                             OffenseLocation(1) = i
                         End If
-                        If OffensiveMan(Possession, i).PlayerID = Team(Possession).PlayerCalled(2) Then 'SF
+                        If OnCourt(GameStatus.Possession, i).PlayerID = GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'SF
                             ' This picks spot 2 or spot 3 with an even chance.
                             j = Int(2 * Rnd()) + 2
                             OffenseLocation(j) = i
                         End If
                     Next i
                     For i = 1 To 5
-                        If OffensiveMan(Possession, i).PlayerID <> Team(Possession).PlayerCalled(1) And OffensiveMan(Possession, i).PlayerID <> Team(Possession).PlayerCalled(2) Then 'PG,PF,C
+                        If OnCourt(GameStatus.Possession, i).PlayerID <> GameTeams(GameStatus.Possession).PlayerCalled(1) And OnCourt(GameStatus.Possession, i).PlayerID <> GameTeams(GameStatus.Possession).PlayerCalled(2) Then 'PG,PF,C
                             ' The fixed spots by slot are 4, 5, 7, 14 and 13. They never clash
                             ' with spot 1 or with the 2 or 3 drawn above.
                             If i = 1 Then
@@ -2067,11 +2067,11 @@ Partial Public Class CSimEngine
             ' outside 1 to 5 matches none of these branches and leaves the defense as that loop
             ' left it.
             For i = 1 To 16
-                If OffenseLocation(i) > 0 Then DefenseLocation(i) = OffensiveMan(Possession, OffenseLocation(i)).DefendedBy
+                If GameStatus.OffenseLocation(i) > 0 Then GameStatus.DefenseLocation(i) = OnCourt(GameStatus.Possession, GameStatus.OffenseLocation(i)).DefendedBy
             Next i
             ' SetDefenseBasedOnOffense is called only after the copy above, so it sees the
             ' matchups already placed.
-            Call SetDefenseBasedOnOffense()
+            Call CheckForDefensePick()
 
         ElseIf DefenseSet = 2 Then 'Lions
             ' Lions is keyed only on BallPosition and ignores where the offense stands. Spots 1 to
@@ -2302,4 +2302,58 @@ Partial Public Class CSimEngine
 
 
     End Sub
+
+    ' This piece names the state of the play it places without its structure: these are those
+    ' fields of GameStatus and CurrentPlay.
+    Private ReadOnly Property OffenseLocation() As Short()
+        Get
+            Return GameStatus.OffenseLocation
+        End Get
+    End Property
+    Private ReadOnly Property DefenseLocation() As Short()
+        Get
+            Return GameStatus.DefenseLocation
+        End Get
+    End Property
+    Private ReadOnly Property DefenseLocation2() As Short()
+        Get
+            Return GameStatus.DefenseLocation2
+        End Get
+    End Property
+    Private Property BallPosition() As Short
+        Get
+            Return GameStatus.BallPosition
+        End Get
+        Set(ByVal value As Short)
+            GameStatus.BallPosition = value
+        End Set
+    End Property
+    Private Property PlayerWithBall() As Short
+        Get
+            Return GameStatus.PlayerWithBall
+        End Get
+        Set(ByVal value As Short)
+            GameStatus.PlayerWithBall = value
+        End Set
+    End Property
+    Private ReadOnly Property OffenseSet() As Short
+        Get
+            Return CurrentPlay.OffenseSet
+        End Get
+    End Property
+    Private ReadOnly Property DefenseSet() As Short
+        Get
+            Return CurrentPlay.DefenseSet
+        End Get
+    End Property
+    Private ReadOnly Property PlayStage() As Short
+        Get
+            Return CurrentPlay.PlayStage
+        End Get
+    End Property
+    Private ReadOnly Property PlayVersion() As Short
+        Get
+            Return CurrentPlay.PlayVersion
+        End Get
+    End Property
 End Class

@@ -4,11 +4,6 @@ Partial Public Class frmTopBar
 
 #Region " Windows Form Designer generated code "
 
-    ''' <summary>
-    ''' The "A" entry point gets its strings as ANSI text in the system code page. A result greater
-    ''' than 32 means success, and 32 or less is an error code.
-    ''' </summary>
-    Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     Public Sub New()
         MyBase.New()
 
