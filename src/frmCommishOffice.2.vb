@@ -350,6 +350,25 @@ Partial Public Class frmCommishOffice
 
     End Sub
 
+    ''' <summary>
+    ''' Gives the office the height of the background window's client area before it is docked
+    ''' there, so the first layout already works from the full height.
+    ''' </summary>
+    Private Sub ChangeHt()
+
+        Me.Height = frmBackground.ClientSize.Height
+
+    End Sub
+
+    ''' <summary>
+    ''' Fills the human coaches panel: the change-team list holds the teams with no head coach.
+    ''' </summary>
+    Private Sub SetEventsPanel()
+
+        Call ChangeTeamList()
+
+    End Sub
+
     Private Sub butAction_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim bEmailClosed As Boolean

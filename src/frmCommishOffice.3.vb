@@ -5,7 +5,7 @@ Partial Public Class frmCommishOffice
     Dim EmailID As Short
     Dim EmailPlayer As Short
     Dim DeleteBlock As Boolean
-    Dim linkArray() As Button
+    Dim butAction() As Button
     Dim comboList As ArrayList
 
     Private Sub DeleteEmail()
@@ -37,7 +37,7 @@ Partial Public Class frmCommishOffice
         End If
         ' -1 means no row is selected. The old index no longer holds once the list is reloaded.
         EmailRow = -1
-        LoadEmails()
+        ClearEmailScreen()
         EmailGrid.Visible = False
         CheckEmail()
     End Sub
@@ -83,49 +83,49 @@ Partial Public Class frmCommishOffice
         ' EmailRow must be a valid grid index here, so it cannot be the -1 set after a delete.
         If EmailGrid(3, EmailRow).Value = "Y" Then
             If EmailType = "petitionboard" Then
-                linkArray(1).Text = "Facilities"
-                linkArray(2).Text = "Budget"
-                linkArray(3).Text = "Time"
-                linkArray(1).Enabled = True
-                linkArray(2).Enabled = True
-                linkArray(3).Enabled = True
+                butAction(1).Text = "Facilities"
+                butAction(2).Text = "Budget"
+                butAction(3).Text = "Time"
+                butAction(1).Enabled = True
+                butAction(2).Enabled = True
+                butAction(3).Enabled = True
             ElseIf EmailType = "lineageoption" Then
-                linkArray(1).Text = "Retire"
-                linkArray(2).Text = ""
-                linkArray(3).Text = "Continue"
-                linkArray(1).Enabled = True
-                linkArray(2).Enabled = False
-                linkArray(3).Enabled = True
+                butAction(1).Text = "Retire"
+                butAction(2).Text = ""
+                butAction(3).Text = "Continue"
+                butAction(1).Enabled = True
+                butAction(2).Enabled = False
+                butAction(3).Enabled = True
             End If
         Else
             ' Skipping transfer sessions is offered only on the same game day the email was dated.
             If EmailType = "transfersession" And EmailDay = League.GameDate Then
-                linkArray(1).Text = "Skip Sessions"
-                linkArray(2).Text = " "
-                linkArray(3).Text = " "
-                linkArray(1).Enabled = True
-                linkArray(2).Enabled = False
-                linkArray(3).Enabled = False
+                butAction(1).Text = "Skip Sessions"
+                butAction(2).Text = " "
+                butAction(3).Text = " "
+                butAction(1).Enabled = True
+                butAction(2).Enabled = False
+                butAction(3).Enabled = False
             ElseIf EmailType = "scoutreport" Then
-                linkArray(1).Text = "View Report"
-                linkArray(2).Text = " "
-                linkArray(3).Text = " "
-                linkArray(1).Enabled = True
-                linkArray(2).Enabled = False
-                linkArray(3).Enabled = False
+                butAction(1).Text = "View Report"
+                butAction(2).Text = " "
+                butAction(3).Text = " "
+                butAction(1).Enabled = True
+                butAction(2).Enabled = False
+                butAction(3).Enabled = False
             Else
-                linkArray(1).Text = " "
-                linkArray(2).Text = " "
-                linkArray(3).Text = " "
-                linkArray(1).Enabled = False
-                linkArray(2).Enabled = False
-                linkArray(3).Enabled = False
+                butAction(1).Text = " "
+                butAction(2).Text = " "
+                butAction(3).Text = " "
+                butAction(1).Enabled = False
+                butAction(2).Enabled = False
+                butAction(3).Enabled = False
             End If
         End If
     End Sub
 
     Private Sub ShowEmail()
-        LoadEmails()
+        ClearEmailScreen()
         EmailSoundPlay = False
         CheckEmail()
         fraEmail.Visible = True
@@ -169,7 +169,9 @@ Partial Public Class frmCommishOffice
             Next CountInt3
         Next CountInt2
 
+        cmbChangeTeams.DataSource = Nothing
         cmbChangeTeams.Items.Clear()
+        comboList = New ArrayList
         For CountInt2 = 1 To CountInt
             comboList.Add(New ValueDescriptionPair(SortArray(CountInt2), SortArray2(CountInt2)))
         Next CountInt2

@@ -496,7 +496,7 @@ Partial Public Class frmCommishOffice
 
         ' Only the file name without its folder is stored, while the preview loads the full path
         ' that was picked.
-        CoachList(NewCoachID).SetCoachPhoto(oBrowseDialog.SafeFileName)
+        NewCoach.SetCoachPhoto(oBrowseDialog.SafeFileName)
         imgCoach.Image = Image.FromFile(oBrowseDialog.FileName)
 
     End Sub

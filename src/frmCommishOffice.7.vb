@@ -6,7 +6,7 @@ Partial Public Class frmCommishOffice
     Dim NewCoach As clsCoach
     Dim CoachPotPoints As Short
     Dim CoachCurPoints As Short
-    Dim aky As Short
+    Dim DefaultTeamID As Short
     Dim bMouseDown As Boolean
 
     Private Sub cmbModel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbModel.SelectedIndexChanged
@@ -184,15 +184,15 @@ Partial Public Class frmCommishOffice
             ' Order matters here. The old coach is looked up through the team's coach slot on
             ' every line, so SetCoachID must come last. The contract is copied before the old
             ' coach's values are zeroed.
-            If aky > 0 Then
-                .TeamID = aky
-                .ContractPerYear = CoachList.Item(TeamList.Item(aky).GetCoachID(1)).ContractPerYear
-                .ContractYears = CoachList.Item(TeamList.Item(aky).GetCoachID(1)).ContractYears
-                CoachList.Item(TeamList.Item(aky).GetCoachID(1)).TeamID = 0
-                CoachList.Item(TeamList.Item(aky).GetCoachID(1)).ContractPerYear = 0
-                CoachList.Item(TeamList.Item(aky).GetCoachID(1)).ContractYears = 0
-                TeamList.Item(aky).SetCoachID(.CoachID, 1)
-                TeamList.Item(aky).HumanOwned = True
+            If DefaultTeamID > 0 Then
+                .TeamID = DefaultTeamID
+                .ContractPerYear = CoachList.Item(TeamList.Item(DefaultTeamID).GetCoachID(1)).ContractPerYear
+                .ContractYears = CoachList.Item(TeamList.Item(DefaultTeamID).GetCoachID(1)).ContractYears
+                CoachList.Item(TeamList.Item(DefaultTeamID).GetCoachID(1)).TeamID = 0
+                CoachList.Item(TeamList.Item(DefaultTeamID).GetCoachID(1)).ContractPerYear = 0
+                CoachList.Item(TeamList.Item(DefaultTeamID).GetCoachID(1)).ContractYears = 0
+                TeamList.Item(DefaultTeamID).SetCoachID(.CoachID, 1)
+                TeamList.Item(DefaultTeamID).HumanOwned = True
             End If
         End With
         CoachList.Add(NewCoach)
@@ -214,6 +214,9 @@ Partial Public Class frmCommishOffice
         dbsNew.Execute("SELECT [Scouted].*INTO[Scouted]IN """ & SavePath & """ FROM [Scouted]")
         dbsNew.Execute("SELECT [ScoutReport].*INTO[ScoutReport]IN """ & SavePath & """ FROM [ScoutReport]")
         dbsNew.Execute("SELECT [SeasonPrev].*INTO[SeasonPrev]IN """ & SavePath & """ FROM [SeasonPrev]")
+        ' A coach's file reads its conference preview from ConfPrev (frmSeasonPreview), as the
+        ' coach files made by frmCreate4 and frmRetire hold it.
+        dbsNew.Execute("SELECT [SeasonPrev].*INTO[ConfPrev]IN """ & SavePath & """ FROM [SeasonPrev]")
         ' Both databases are closed and their COM objects released before the file copy below, so
         ' the .coa file is no longer held open.
         dbsNew.Close()

@@ -340,11 +340,11 @@ Partial Public Class frmCommishOffice
         If cmbTeams.SelectedIndex >= 0 Then
             ' SelectedValue is the team ID bound through ValueMember, and it is used directly as
             ' the TeamList index.
-            aky = cmbTeams.SelectedValue
+            DefaultTeamID = cmbTeams.SelectedValue
             ' With no file at the logo path, the picture is cleared instead of loading a missing
             ' file.
-            If (fileExists(League.GetLogoPath() & TeamList(aky).GetLogoPath())) Then
-                imgLogo.Image = Image.FromFile(League.GetLogoPath() & TeamList(aky).GetLogoPath())
+            If (fileExists(League.GetLogoPath() & TeamList(DefaultTeamID).GetLogoPath())) Then
+                imgLogo.Image = Image.FromFile(League.GetLogoPath() & TeamList(DefaultTeamID).GetLogoPath())
             Else
                 imgLogo.Image = Nothing
             End If
@@ -352,7 +352,7 @@ Partial Public Class frmCommishOffice
             imgLogo.Image = Nothing
         End If
     End Sub
-    Private Sub ang()
+    Private Sub InitControls()
         Dim teamCount, i As Short
         ' Slot 0 is unused, so the list holds at most 352 teams without a human owner. One more
         ' would index past the end.
@@ -363,6 +363,8 @@ Partial Public Class frmCommishOffice
         ' bound.
         cmbTeams.DataSource = Nothing
         cmbTeams.Items.Clear()
+        ' A new list on every fill, so a team taken by the last coach added is not listed twice.
+        alj = New ArrayList
         teamCount = 0
         ' TeamList is read from 1 to Count, so it is treated as 1-based.
         For t As Integer = 1 To TeamList.Count

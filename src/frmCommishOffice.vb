@@ -138,15 +138,15 @@ Partial Public Class frmCommishOffice
 
     Private oCoach As New clsCoach
 
-    Private shtPos1 As Int16
-    Private shtPos2 As Int16
+    Private ChangeTeamID As Int16
+    Private NewCoachID As Int16
     Private shtPos3 As Int16
     Private shtPos4 As Int16
     Private shtPos5 As Int16
     Private shtPos6 As Int16
 
-    Private blnState1 As Boolean
-    Private blnState2 As Boolean
+    Private Loaded As Boolean
+    Private bEmailWarn As Boolean
 
     ''' <summary>
     ''' This array is Nothing until it is sized or assigned, so indexing it before then throws.
@@ -157,18 +157,18 @@ Partial Public Class frmCommishOffice
     ''' These lists, the table and oCoach are created with the form, before InitializeComponent
     ''' runs. They start empty rather than Nothing, so items can be added with no null check.
     ''' </summary>
-    Private alList1 As New ArrayList
-    Private alList2 As New ArrayList
-    Private alList3 As New ArrayList
-    Private alList4 As New ArrayList
-    Private alList5 As New ArrayList
-    Private alList6 As New ArrayList
-    Private alList7 As New ArrayList
-    Private alList8 As New ArrayList
+    Private ambDict As New ArrayList
+    Private acadDict As New ArrayList
+    Private discDict As New ArrayList
+    Private integDict As New ArrayList
+    Private tempDict As New ArrayList
+    Private planDict As New ArrayList
+    Private pot1Dict As New ArrayList
+    Private coachDict As New ArrayList
     Private alList9 As New ArrayList
     Private alList10 As New ArrayList
 
-    Private dtData As New System.Data.DataTable
+    Private Email As New System.Data.DataTable
 
     ''' <summary>
     ''' Win32 counts HideCaret calls, so the caret shows again only after an equal number of
