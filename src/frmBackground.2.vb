@@ -1,4 +1,4 @@
-Public Class frmBackground
+Partial Public Class frmBackground
     Private Declare Function GetTickCount Lib "kernel32" () As Integer
     Private Sub frmBackground_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If MessageBox.Show("Are you sure want to exit Draft Day Sports: College Basketball 2?", "Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then

@@ -2,7 +2,7 @@ Option Compare Text
 
 Imports ESELLERATECONTROL365Lib
 
-Public Class frmBackground
+Partial Public Class frmBackground
 
     Private Sub PaintError(ByVal sMessage As String)
 
