@@ -76,7 +76,7 @@ Public Class frmCreate
         txtSecondTourn.Text = "AIT"
         txtThirdTourn.Text = "CHI"
         ' Image.FromFile throws if the default logo file is missing.
-        imgAssnLogo.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\graphics\logos\assn\" & txtAssnLogo.Text)
+        imgAssnLogo.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/graphics/logos/assn/" & txtAssnLogo.Text)
         ' The demo allows only solo play and a fixed start year.
         If IsDemo = True Then
             chkMP.Enabled = False

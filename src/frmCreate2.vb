@@ -52,11 +52,11 @@ Public Class frmCreate2
         League.AutoSave = True
         League.StopOnInjury = True
         League.StopOnEmail = True
-        League.SetLogoPath(My.Application.Info.DirectoryPath & "\graphics\logos\")
-        League.SetCourtPath(My.Application.Info.DirectoryPath & "\graphics\courts\")
-        League.SetPhotoPath(My.Application.Info.DirectoryPath & "\graphics\players\")
-        League.SetCoachPhotoPath(My.Application.Info.DirectoryPath & "\graphics\coaches\")
-        League.SetJerseyPath(My.Application.Info.DirectoryPath & "\graphics\jerseys\")
+        League.SetLogoPath(My.Application.Info.DirectoryPath & "/graphics/logos/")
+        League.SetCourtPath(My.Application.Info.DirectoryPath & "/graphics/courts/")
+        League.SetPhotoPath(My.Application.Info.DirectoryPath & "/graphics/players/")
+        League.SetCoachPhotoPath(My.Application.Info.DirectoryPath & "/graphics/coaches/")
+        League.SetJerseyPath(My.Application.Info.DirectoryPath & "/graphics/jerseys/")
         League.SetFTPSite("none")
 
     End Sub
