@@ -49,3 +49,27 @@ Public Class StartTests
     End Sub
 
 End Class
+
+''' <summary>Quitting clears the league's globals, so it runs apart from the league's tests.</summary>
+<Collection("Quit")>
+Public Class QuitTests
+
+    <Fact>
+    Public Sub ClosingTheMainWindowAsksAndQuitsOnYes()
+        Dim background = MyProject.Forms.frmBackground
+        background.Show()
+
+        Using boxes As New Dialogs("No")
+            background.Close()
+            Assert.Contains("Are you sure want to exit", boxes.Texts(0))
+        End Using
+        Assert.False(background.IsDisposed)
+
+        Using boxes As New Dialogs("Yes")
+            background.Close()
+            Assert.Single(boxes.Texts)
+        End Using
+        Assert.True(background.IsDisposed)
+    End Sub
+
+End Class
