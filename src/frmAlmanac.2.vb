@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 Imports System.DBNull
 Imports EVBEMEX.modGlobal
 Partial Public Class frmAlmanac
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Award id of the selected row, 1-14; 0 means no award is selected.

@@ -1,5 +1,5 @@
 Partial Class frmAlmanac
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents fraChampions As System.Windows.Forms.Panel
     Friend WithEvents cmbTournamentYear As System.Windows.Forms.ComboBox

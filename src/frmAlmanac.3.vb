@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Partial Public Class frmAlmanac
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Refills coachRecSourceTable for the category chosen in cmbCoachRecordsCategory. With ce at 0 it lists every

@@ -1,5 +1,5 @@
 Partial Public Class frmAlmanac
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim conf As Short
     ''' <summary>

@@ -5,7 +5,7 @@ Imports EVBEMEX.modGlobal
 Imports DAO
 Imports EVBEMEX.modStadium
 Partial Public Class frmAlmanac
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
     
     #Region "Window Setup"
             

@@ -1,7 +1,7 @@
 Option Compare Text
 
 Partial Class frmBackground
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer

@@ -1,6 +1,6 @@
 Imports DAO
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim callStage As String
     Dim ack As Short

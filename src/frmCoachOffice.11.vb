@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Handles a click on any of the six answer buttons. What happens depends on callerType, the

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' One line of the injury report, filled per player in CreateInjuryDataSet.

@@ -1,5 +1,5 @@
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents butResponse4 As System.Windows.Forms.Button
     Friend WithEvents butResponse3 As System.Windows.Forms.Button

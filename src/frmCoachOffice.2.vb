@@ -4,7 +4,7 @@ Imports EVBEMEX.ControlArrayUtils
 
 
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labMagName4 As System.Windows.Forms.Label
     Friend WithEvents labMagName5 As System.Windows.Forms.Label

@@ -1,5 +1,5 @@
 Partial Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents CallTimer As System.Windows.Forms.Timer
     Friend WithEvents butUpload As System.Windows.Forms.Button

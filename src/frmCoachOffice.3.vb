@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Fills the coach panel and updates the top bar for League.CoachLoaded. The top bar changes

@@ -1,7 +1,7 @@
 Imports DAO
 
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Fills the coach's office stat panel with per-game averages for the loaded team and its

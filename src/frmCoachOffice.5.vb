@@ -1,5 +1,5 @@
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Public Sub SetupDay()
 

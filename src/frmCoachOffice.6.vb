@@ -1,7 +1,7 @@
 Imports DAO
 
 Partial Public Class frmCoachOffice
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 
 	Dim EmailFile As String
 	Private nEmailItem As Short

@@ -4,7 +4,7 @@ Option Explicit On
 Imports DAO
 Imports ESELLERATECONTROL365Lib
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Sub UpdateNews()
 

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class frmCoachOffice
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 
 	Private [to] As System.Windows.Forms.Button
 	Private up As System.Windows.Forms.Label

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class frmCoachOffice
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 
     Private btnReport As System.Windows.Forms.Button
     Private intReportConf As Short

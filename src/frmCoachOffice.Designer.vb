@@ -1,5 +1,5 @@
 Partial Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents imgNextDay As System.Windows.Forms.PictureBox
     Friend WithEvents imgLastDay As System.Windows.Forms.PictureBox

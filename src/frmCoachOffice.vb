@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmCoachOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     'Form은 Dispose를 재정의하여 구성 요소 목록을 정리합니다.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -1,5 +1,5 @@
 Partial Class frmCommishOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents imgHeader As System.Windows.Forms.PictureBox
     Friend WithEvents butInbox As System.Windows.Forms.Button

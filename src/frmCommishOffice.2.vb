@@ -1,7 +1,7 @@
 Imports DAO
 
 Partial Public Class frmCommishOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Commissioner's office form: league settings panels, coach and player option combos, the

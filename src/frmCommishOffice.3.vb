@@ -1,5 +1,5 @@
 Partial Public Class frmCommishOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim EmailRow As Short
     Dim EmailID As Short

@@ -4,7 +4,7 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports DAO
 Partial Public Class frmCommishOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Sub butExportDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butExportDB.Click
 

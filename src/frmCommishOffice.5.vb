@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.Runtime.InteropServices.Marshal
 
 Partial Public Class frmCommishOffice
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 
     Private Sub butImportDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butImportDB.Click
         Dim bFileExists As Boolean

@@ -1,7 +1,7 @@
 Imports DAO
 
 Partial Public Class frmCommishOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim NewCoach As clsCoach
     Dim CoachPotPoints As Short

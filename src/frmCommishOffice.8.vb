@@ -1,5 +1,5 @@
 Partial Public Class frmCommishOffice
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private alj As ArrayList
 

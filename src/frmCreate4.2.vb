@@ -3,7 +3,7 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 
 Partial Public Class frmCreate4
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 	
 	''' <summary>
 	''' Stays False while Load runs, so Resize events raised by setting MdiParent and Dock are

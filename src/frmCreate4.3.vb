@@ -1,7 +1,7 @@
 Imports DAO
 
 Partial Public Class frmCreate4
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Builds the whole association from the wizard's choices, in this order: files and databases,

@@ -1,5 +1,5 @@
 Partial Public Class frmCreate4
-    Inherits Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' For every team, each of coaching slots 1 to 4 whose coach ID is 0 gets a generated coach.

@@ -1,5 +1,5 @@
 Partial Class frmCreate4
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 
 	''' <summary>
 	''' Rebuilds the player list and the name and high-school tables, then imports the chosen roster

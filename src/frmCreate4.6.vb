@@ -1,5 +1,5 @@
 Partial Class frmCreate4
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Replaces the recruit pool with a fresh list of 1800 recruits.

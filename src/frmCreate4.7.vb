@@ -3,7 +3,7 @@
 ''' coach's post is open and accepts it before the league is created.
 ''' </summary>
 Partial Public Class frmCreate4
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private mSortColumn As Integer = -1
     Private mSortAscending As Boolean

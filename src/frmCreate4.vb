@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmCreate4
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private mReady As Boolean
 

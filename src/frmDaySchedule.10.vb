@@ -1,5 +1,5 @@
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Sub DC_Start()
         Dim i_Game, i_Rd, i_Conf, i_Seed(), i_Tm2(), i_Tm1, i_Opp As Short

@@ -1,5 +1,5 @@
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
     ''' <summary>
     ''' Advances the brackets from yesterday's results, then rates players for teams with a human
     ''' coach. Three separate If chains, keyed on the game date, handle tournaments 92, 91 and 10.

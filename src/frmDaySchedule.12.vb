@@ -4,7 +4,7 @@ Option Explicit On
 Imports DAO
 Imports System.Math
 Partial Public Class frmDaySchedule
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 
 	Private Sub Finals()
 		

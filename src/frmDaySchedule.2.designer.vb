@@ -1,5 +1,5 @@
 Partial Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labSPG4 As System.Windows.Forms.Label
     Friend WithEvents labSPG3 As System.Windows.Forms.Label

@@ -1,7 +1,7 @@
 Imports EVBEMEX.modGlobal
 Imports EVBEMEX.modAudio
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 #Region "GUI Designer Controls"
     Friend WithEvents imgBase As PictureBox
     Friend WithEvents imgStripBase As PictureBox

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports EVBEMEX.modGlobal
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Schedule day index that is shown and simulated. It is the same scale as League.GameDate -

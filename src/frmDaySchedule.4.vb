@@ -2,7 +2,7 @@ Imports DAO
 Imports System.Runtime.InteropServices.Marshal
 
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim WeekSelected As Short
     Dim CustomTourney As Boolean

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Function CheckRosters(ByVal GameNum As Short) As Boolean
         Dim p As Short

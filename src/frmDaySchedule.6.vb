@@ -2,7 +2,7 @@ Imports DAO
 
 
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' These are reopened and closed around each message, so no handle stays open between

@@ -4,7 +4,7 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
 #Region "Functions to handle weekly awarding - Player/Freshman of the Week"
 

@@ -3,7 +3,7 @@ Imports VB = Microsoft.VisualBasic
 
 Partial Public Class frmDaySchedule
 #Disable Warning IDE1006 ' Naming Styles
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 #Enable Warning IDE1006 ' Naming Styles
     ''' <summary>
     ''' Reads the results of the day just finished and fills the next round's empty tournament games

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class frmDaySchedule
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 	' Teams of the conference being seeded, and their conference wins, slots 1 to 16.
 	Dim CCAA1(16) As Short
 	Dim bdu(16) As Short

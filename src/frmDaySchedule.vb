@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmDaySchedule
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

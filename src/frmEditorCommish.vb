@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 Public Class frmEditorCommish
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim iPlayerIDX As Short
     Dim iRatings() As System.Windows.Forms.TextBox

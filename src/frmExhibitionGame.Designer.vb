@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmExhibitionGame
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
 #Region "Windows Form Designer generated code "
     'Form overrides dispose to clean up the component list.

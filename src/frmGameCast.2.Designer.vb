@@ -1,5 +1,5 @@
 Partial Class frmGameCast
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents TickerTimer As System.Windows.Forms.Timer
     Friend WithEvents Timer1 As System.Windows.Forms.Timer

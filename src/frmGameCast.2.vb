@@ -1,5 +1,5 @@
 Partial Public Class frmGameCast
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Lineup slots per side, read and written by index through the Get and Set methods below.

@@ -1,5 +1,5 @@
 Partial Class frmGameCast
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labGCPlay1 As System.Windows.Forms.Label
     Friend WithEvents labGCTime0 As System.Windows.Forms.Label

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class frmGameCast
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 
 	Private Structure SubPlayer
 		Dim PlayerChosen As Short

@@ -1,5 +1,5 @@
 Partial Class frmGameCast
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents cmbPlayer20 As System.Windows.Forms.ComboBox
     Friend WithEvents cmbPlayer10 As System.Windows.Forms.ComboBox

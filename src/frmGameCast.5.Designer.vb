@@ -1,5 +1,5 @@
 Partial Class frmGameCast
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private sGameStatus As String
     Private g_iTickerCount As Short

@@ -1,5 +1,5 @@
 Partial Public Class frmGameCast
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Sub frmGameCast_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sActiveForm = ""

@@ -1,5 +1,5 @@
 Partial Class frmGameScreen
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labPFs1 As System.Windows.Forms.Label
     Friend WithEvents imgHSlider6 As System.Windows.Forms.PictureBox

@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 Imports DAO
 Imports System.Media
 Partial Public Class frmGameScreen
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labAwayNumber5 As System.Windows.Forms.Label
     Friend WithEvents labHomeNumber1 As System.Windows.Forms.Label

@@ -1,5 +1,5 @@
 Partial Class frmGameScreen
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ' Who runs a side of the game (CGameEngine.HomeControl / VisitorControl).
     Private Enum PlayerTypeEnum As Short

@@ -1,5 +1,5 @@
 Partial Public Class frmGameScreen
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Structure udtSubstitutionType
         Dim PlayerChosen As Short

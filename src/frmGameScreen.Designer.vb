@@ -1,5 +1,5 @@
 Partial Class frmGameScreen
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents fraOptions As System.Windows.Forms.Panel
     Friend WithEvents butClose As System.Windows.Forms.Button

@@ -1,6 +1,6 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmGameScreen
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
     ''' <summary>
     ''' Dispose releases only the components registered in this container, such as timers or binding
     ''' sources added to it. Controls are released through the form's Controls collection instead.

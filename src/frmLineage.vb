@@ -8,7 +8,7 @@ Imports DAO
 ''' </summary>
 Public Class frmLineage
 
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
     ''' <summary>
     ''' ManualChange holds off the Resize handler until Load has finished placing and filling the
     ''' controls.

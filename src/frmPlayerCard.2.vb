@@ -1,5 +1,5 @@
 Partial Public Class frmPlayerCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labPotentialRating8 As System.Windows.Forms.Label
     Friend WithEvents labCurrentRating8 As System.Windows.Forms.Label

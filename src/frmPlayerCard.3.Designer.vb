@@ -1,5 +1,5 @@
 Partial Class frmPlayerCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents fraCall As System.Windows.Forms.Panel
     Friend WithEvents labCallerResponse As System.Windows.Forms.Label

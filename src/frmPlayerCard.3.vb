@@ -3,7 +3,7 @@ Imports System.Drawing.Drawing2D
 
 
 Partial Public Class frmPlayerCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Holds the dialog step as text despite its prefix: "player_ok", "instruct_a2", "instruct_a3",

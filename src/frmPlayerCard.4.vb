@@ -1,5 +1,5 @@
 Partial Public Class frmPlayerCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Stays False while Load reparents controls and becomes True only at the end of Load. Resize

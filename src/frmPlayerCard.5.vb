@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 Partial Public Class frmPlayerCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim intCheckStart As Short           'the position to set the arrow at
     Dim bCheckOrder As Boolean           'order status

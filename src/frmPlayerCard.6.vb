@@ -1,7 +1,7 @@
 Imports VB6 = Microsoft.VisualBasic
 
 Partial Public Class frmPlayerCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Sub FillCareerStats()
         'This Sub will calculate a players Career Stats

@@ -1,5 +1,5 @@
 Partial Public Class frmPlayerCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Draws the personality and shot-preference bars. Each rating on a 0-100 scale maps to a bar

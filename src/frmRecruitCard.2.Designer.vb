@@ -1,5 +1,5 @@
 Partial Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  

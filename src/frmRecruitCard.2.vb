@@ -1,5 +1,5 @@
 Partial Public Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Partial form for one recruit's card. PassedKey is public, so key presses can also arrive

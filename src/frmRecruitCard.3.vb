@@ -2,7 +2,7 @@ Imports VB = Microsoft.VisualBasic
 Imports DAO
 Imports System.Math
 Partial Public Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' The database, recordset and path are held at form level, but PopulateScout opens and closes

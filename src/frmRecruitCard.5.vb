@@ -1,5 +1,5 @@
 Partial Public Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Sub ShowRecruitOptions()
         Dim Found As Boolean

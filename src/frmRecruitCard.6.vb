@@ -1,5 +1,5 @@
 Partial Public Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Costs(5) As Short
     Private TimerAnswerComplete As Short

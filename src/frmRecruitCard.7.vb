@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
 #Region "Declarations"
 	''' <summary>

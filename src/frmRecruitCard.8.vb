@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class frmRecruitCard
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 	
 	
 	Private LblLabels() As Label

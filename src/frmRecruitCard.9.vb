@@ -1,5 +1,5 @@
 Partial Public Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Shows how the recruit on the line takes the coach's last words: the caller's photo is

@@ -1,6 +1,6 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmRecruitCard
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 #Region "Windows Form Designer generated code "
 	Public Sub New()
 		MyBase.New()

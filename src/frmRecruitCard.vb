@@ -1,5 +1,5 @@
 Partial Public Class frmRecruitCard
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
     ''' <summary>
     ''' Every control here is declared WithEvents, so a handler with a Handles clause naming it is
     ''' attached when the field is assigned and detached when the field is reassigned. Replacing a

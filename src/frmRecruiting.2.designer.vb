@@ -1,5 +1,5 @@
 Partial Class frmRecruiting
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents fraCalendar As System.Windows.Forms.Panel
     Friend WithEvents butCloseCalendar As System.Windows.Forms.Button

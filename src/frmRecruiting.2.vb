@@ -1,5 +1,5 @@
 Partial Public Class frmRecruiting
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private dov As System.Windows.Forms.CheckBox
     Private dps As System.Windows.Forms.Label

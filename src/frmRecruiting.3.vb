@@ -1,6 +1,6 @@
 Imports DAO
 Partial Public Class frmRecruiting
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim dsq(1800) As Short
 

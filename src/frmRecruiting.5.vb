@@ -1,5 +1,5 @@
 Partial Public Class frmRecruiting
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Rebuilds the recruit list after a filter changes. iFilter names the filter box that

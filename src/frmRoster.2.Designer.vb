@@ -1,5 +1,5 @@
 Partial Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents chkPF1 As System.Windows.Forms.CheckBox
     Friend WithEvents chkSF1 As System.Windows.Forms.CheckBox

@@ -1,5 +1,5 @@
 Partial Public Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' This is a PlayerList key for the selected player; 0 means no selection.

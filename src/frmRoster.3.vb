@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Partial Public Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
     Public Sub SetupPage()
         Dim i As Short
         Dim tmname(4) As String

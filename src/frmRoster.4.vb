@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class frmRoster
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
     ''' <summary>
     ''' The text depends on the order of the items in the combo. Index 0 sets a single space, and an
     ''' index above 10 keeps the previous text.

@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.Drawing.Color
 
 Partial Public Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private iLeagueMode As Short
     Private iRosterMode As Short

@@ -1,5 +1,5 @@
 Partial Public Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim een As Short
     Dim eeq(15) As Short

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 
 Partial Public Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim proffset() As TextBox
     Dim prdefset() As TextBox

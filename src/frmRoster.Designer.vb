@@ -1,5 +1,5 @@
 Partial Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents cmbTeams As System.Windows.Forms.ComboBox
     Friend WithEvents cmbConferences As System.Windows.Forms.ComboBox

@@ -6,7 +6,7 @@ Imports VB = Microsoft.VisualBasic
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
 
 Partial Public Class frmRoster
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents butNoCut As System.Windows.Forms.Button
     Friend WithEvents butCut As System.Windows.Forms.Button

@@ -1,5 +1,5 @@
 Partial Class frmStaff
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents fraAvailable As System.Windows.Forms.Panel
     Friend WithEvents butClose As System.Windows.Forms.Button

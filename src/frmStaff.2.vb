@@ -1,7 +1,7 @@
 Imports VB = Microsoft.VisualBasic
 Imports Microsoft.Win32
 Partial Public Class frmStaff
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents imgDefense0 As System.Windows.Forms.PictureBox
     Friend WithEvents imgOffense0 As System.Windows.Forms.PictureBox

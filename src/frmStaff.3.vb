@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class frmStaff
-	Inherits System.Windows.Forms.Form
+	Inherits LoadOnceForm
 	''' <summary>
 	''' Set by butDemote_Click and read by butDemoteOK_Click: 0 means the coach accepts the
 	''' demotion, 1 means he refuses and may quit when it is confirmed.

@@ -1,5 +1,5 @@
 Partial Public Class frmStaff
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim CDAA1 As Short, fah As Short
     Dim fai As Integer

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmStaff
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ' Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer

@@ -1,5 +1,5 @@
 Partial Class frmTeamInfo
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     'Required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.

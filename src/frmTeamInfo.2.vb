@@ -1,5 +1,5 @@
 Partial Public Class frmTeamInfo
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labYear16 As System.Windows.Forms.Label
     Friend WithEvents labYear17 As System.Windows.Forms.Label

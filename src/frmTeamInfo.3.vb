@@ -1,5 +1,5 @@
 Partial Public Class frmTeamInfo
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim flh As Integer
     Dim fli As Integer

@@ -1,5 +1,5 @@
 Partial Class frmTeamInfo
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents butDown0 As System.Windows.Forms.Button
     Friend WithEvents butUp0 As System.Windows.Forms.Button

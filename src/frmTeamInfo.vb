@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmTeamInfo
-  Inherits System.Windows.Forms.Form
+  Inherits LoadOnceForm
 
   ''' <summary>
   ''' Every control field is Nothing until InitializeComponent runs, so no control may be used

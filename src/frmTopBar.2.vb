@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports EVBEMEX.modAudio
 
 Partial Public Class frmTopBar
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents butWidgets As System.Windows.Forms.Button
 

@@ -1,5 +1,5 @@
 Partial Public Class frmTopBar
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Private Sub frmTopBar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmTopBar
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
 #Region " Windows Form Designer generated code "
 

@@ -1,6 +1,6 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmTournament
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Starts at 0 and, as a Short, has the same -32768 to 32767 range as the value tables.

@@ -1,5 +1,5 @@
 Partial Class frmTournament
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents lab12aScore4 As System.Windows.Forms.Label
     Friend WithEvents lab12aScore11 As System.Windows.Forms.Label

@@ -1,5 +1,5 @@
 Partial Public Class frmTournament
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Fills the bracket for the tournament chosen in cmbTournaments. It picks the region, then the

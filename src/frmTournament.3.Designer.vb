@@ -1,5 +1,5 @@
 Partial Class frmTournament
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents lab10aTeam2 As System.Windows.Forms.Label
     Friend WithEvents lab10aTeam1 As System.Windows.Forms.Label

@@ -1,5 +1,5 @@
 Partial Public Class frmTournament
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' The handlers only ever set this to 1 through 5. It stays zero until a region changes while

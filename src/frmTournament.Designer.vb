@@ -1,5 +1,5 @@
 Partial Class frmTournament
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents fra16aTeam As System.Windows.Forms.Panel
     Friend WithEvents fraRegions As System.Windows.Forms.Panel

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 Partial Public Class frmTournament
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     '********************************************************************************
     '   Module Name:  frmTournament

@@ -2,7 +2,7 @@ Imports System
 Imports System.Data.Odbc
 Imports Microsoft.VisualBasic
 Partial Public Class frmYearAwards
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Friend WithEvents labBPG2_4 As System.Windows.Forms.Label
     Friend WithEvents labSPG2_4 As System.Windows.Forms.Label

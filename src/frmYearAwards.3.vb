@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class frmYearAwards
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim gww, gwx As Short
     Dim gwy(), gwz(), gxa(), gxb() As Short

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports DAO
 Partial Public Class frmYearAwards
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Shows the award picked in cmbAward. C7AA1 is the award code and B7AAA is the conference

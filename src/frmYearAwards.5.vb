@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 Partial Public Class frmYearAwards
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     Dim NortonID As Short
     Dim MOPID As Short

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class frmYearAwards
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
     '==========================================================
     '= shared Variables =
     '==========================================================

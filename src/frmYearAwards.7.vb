@@ -1,5 +1,5 @@
 Partial Public Class frmYearAwards
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     ''' <summary>
     ''' Runs the season rollover in a fixed order: undo last year's coach bonus and rescale

@@ -1,6 +1,6 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmYearAwards
-    Inherits System.Windows.Forms.Form
+    Inherits LoadOnceForm
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

@@ -1,0 +1,17 @@
+''' <summary>
+''' The program's forms. Under Mono, setting MdiParent inside a form's Load handler (as nearly every
+''' form does) recreates the window and raises Load a second time, inside the first; the lists and
+''' grid columns a Load builds would then be built twice. Load is raised once per form here, as
+''' Windows Forms does.
+''' </summary>
+Public Class LoadOnceForm
+    Inherits System.Windows.Forms.Form
+
+    Private loadRaised As Boolean
+
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        If loadRaised Then Return
+        loadRaised = True
+        MyBase.OnLoad(e)
+    End Sub
+End Class
