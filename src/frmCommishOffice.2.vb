@@ -230,6 +230,9 @@ Partial Public Class frmCommishOffice
             Next I
         Next lCount1
 
+        'Set DS to nothing before clearing list
+        coachDict.Clear()
+        cmbCoaches.DataSource = Nothing
         cmbCoaches.Items.Clear()
         For lCount1 = 1 To nCount
             coachDict.Add(New ValueDescriptionPair(nID(lCount1), TCoach(lCount1)))
@@ -263,8 +266,9 @@ Partial Public Class frmCommishOffice
         EmailGrid.Columns(1).Width = 410
         EmailGrid.Columns(2).Width = 325
         EmailGrid.Columns(3).Width = 30
-        ' The ID column stays hidden but is read by every navigation and delete handler.
-        EmailGrid.Columns(4).Width = 0
+        ' The ID column stays hidden but is read by every navigation and delete handler. A width
+        ' below the column's MinimumWidth throws, so it takes that smallest width.
+        EmailGrid.Columns(4).Width = EmailGrid.Columns(4).MinimumWidth
         EmailGrid.Columns(4).Visible = False
 
         'set height
@@ -572,11 +576,11 @@ Partial Public Class frmCommishOffice
 
         If fileExists(sDBPath) = False Then
 
-            'copy coach file from save folder to saves directory
+            'copy the commissioner's file from save folder to saves directory
             Dim sSavefileName As String
             Dim sSaveDir As String
             sSaveDir = CStr(My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName() & "\")
-            sSavefileName = Dir(sSaveDir & CoachList.Item(League.CoachLoaded).GetFirstName & " " & CoachList.Item(League.CoachLoaded).GetLastName & ".coa")
+            sSavefileName = Dir(sSaveDir & "commish.coa")
             FileCopy(sSaveDir & sSavefileName, My.Application.Info.DirectoryPath & "\saves\" & sSavefileName)
 
         End If

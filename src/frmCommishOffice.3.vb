@@ -19,7 +19,7 @@ Partial Public Class frmCommishOffice
             Dim EmailDB As DAO.Database
             Dim EmailRS As DAO.Recordset
 
-            SaveFile = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(League.CoachLoaded).GetFirstName() & " " & CoachList.Item(League.CoachLoaded).GetLastName() & ".coa"
+            SaveFile = My.Application.Info.DirectoryPath & "\saves\commish.coa"
             DAODBEngine_definst.SetOption(62, 15000)
             EmailDB = DAODBEngine_definst.OpenDatabase(SaveFile, True, False, ";pwd=tcbenter")
             ' EmailID must match an existing row, because DAO raises an error when Delete runs
