@@ -120,6 +120,7 @@ Partial Public Class frmCreate4
                 ' The star image is cropped by width in bands of 10 prestige, as on the job board.
                 imgStar.Width = 7 + Int(PrestigeValue / 10) * 62 / 9
                 If imgStar.Width > 69 Then imgStar.Width = 69
+                imgStar.Visible = True
                 labOffer.Text = Format(HeadCoachOffer(mSelectedTeam), "$#,##0") & " / 4 yrs"
                 For i = 1 To 5
                     labGoal(i - 1).Text = i & ". " & ShowGoal(.GetTeamGoals(i))
@@ -135,7 +136,9 @@ Partial Public Class frmCreate4
             labFacilities.Text = " "
             labSchoolAcademics.Text = " "
             labPrestige.Text = " "
-            imgStar.Width = 0
+            ' Hidden rather than 0 wide: a control of width 0 upsets the window order under Mono
+            ' and hides the controls above it.
+            imgStar.Visible = False
             labOffer.Text = " "
             For i = 0 To 4
                 labGoal(i).Text = " "
@@ -186,6 +189,8 @@ Partial Public Class frmCreate4
     ''' open again.
     ''' </summary>
     Private Sub butAcceptJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butAcceptJob.Click
+        Dim i As Short
+
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
         If mSelectedCoach = 0 Or mSelectedTeam = 0 Then
             MsgBox("You need to select a coach and a job!")
@@ -204,6 +209,11 @@ Partial Public Class frmCreate4
             .ContractYears = 4
             MsgBox(.GetFirstName & " " & .GetLastName & " is the new head coach of " & TeamList.Item(mSelectedTeam).GetSchoolName & ".")
         End With
+        ' Finish opens once every human coach has a team.
+        butNext.Enabled = True
+        For i = 1 To CoachList.Count
+            If CoachList.Item(i).IsHuman = True And CoachList.Item(i).TeamID = 0 Then butNext.Enabled = False
+        Next i
         ShowOffers()
     End Sub
 
