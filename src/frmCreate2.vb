@@ -7,9 +7,6 @@ Public Class frmCreate2
 
     Private Sub frmCreate2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Under Mono, setting MdiParent below recreates the window and raises Load again from inside
-        ' that setter; the inner pass stops here and the outer one does the work once.
-        If MdiParent IsNot Nothing Then Exit Sub
         Me.MdiParent = frmBackground
         Me.Dock = DockStyle.Fill
 

@@ -37,9 +37,6 @@ Public Class frmCreate3
 
     Private Sub frmCreate3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Under Mono, setting MdiParent below recreates the window and raises Load again from inside
-        ' that setter; the inner pass stops here and the outer one does the work once.
-        If MdiParent IsNot Nothing Then Exit Sub
         blnAllowAALRefresh = False
 
         ' Docked into frmBackground first, so FormAlignment centers the artwork for the docked

@@ -14,9 +14,6 @@ Partial Public Class frmCreate4
 	
 	Private Sub frmCreate4_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
-		' Under Mono, setting MdiParent below recreates the window and raises Load again from inside
-		' that setter; the inner pass stops here and the outer one does the work once.
-		If MdiParent IsNot Nothing Then Exit Sub
 		FirstRun = False
 		
         MdiParent = frmBackground

@@ -2,9 +2,6 @@ Public Class frmLoadLeague
     Private CoachNames As New ArrayList
 
     Private Sub frmLoadLeague_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Under Mono, setting MdiParent below recreates the window and raises Load again from inside
-        ' that setter; the inner pass stops here and the outer one does the work once.
-        If MdiParent IsNot Nothing Then Exit Sub
         Dim i As Int16
         Dim c(CoachList.Count) As String
         Dim ci(CoachList.Count) As Int16
