@@ -27,6 +27,8 @@ Partial Public Class CGameEngine
         ReDim AwayEne(5)
         ReDim chkArray(5)
         ReDim chkArray2(5)
+        ReDim cmbPlayerDef(5)
+        ReDim cmbPlayerOff(5)
         For i = 1 To 5
             PlayerImagesHome(i) = ScreenControl("imgHome" & i, GetType(PictureBox))
             PlayerImagesAway(i) = ScreenControl("imgAway" & i, GetType(PictureBox))
@@ -38,8 +40,12 @@ Partial Public Class CGameEngine
             AwayNum(i) = ScreenControl("labAwayNumber" & i, GetType(Label))
             HomeEne(i) = LabelHome(i)
             AwayEne(i) = LabelVisitor(i)
-            chkArray(i) = ScreenControl("chkAwayDouble" & i, GetType(CheckBox))
-            chkArray2(i) = ScreenControl("chkHomeDouble" & i, GetType(CheckBox))
+            ' The home page (fraStrategy0) sets who guards each visitor and whom to double; the
+            ' visitor page (fraStrategy1) does the same for the home players.
+            cmbPlayerDef(i) = ScreenControl("cmbHomeDefender" & i, GetType(ComboBox))
+            cmbPlayerOff(i) = ScreenControl("cmbAwayDefender" & i, GetType(ComboBox))
+            chkArray(i) = ScreenControl("chkHomeDouble" & i, GetType(CheckBox))
+            chkArray2(i) = ScreenControl("chkAwayDouble" & i, GetType(CheckBox))
         Next i
 
         ReDim lblPlayers(10)
@@ -71,8 +77,6 @@ Partial Public Class CGameEngine
         ReDim txtDefIntensity(1)
         ReDim txtOffReb(1)
         ReDim txtDefReb(1)
-        ReDim cmbPlayerDef(1)
-        ReDim cmbPlayerOff(1)
         ReDim m_oSetLabel(1)
         ReDim m_oThreePointRate(1)
         ReDim m_oFreelanceRate(1)
@@ -112,8 +116,6 @@ Partial Public Class CGameEngine
             txtDefIntensity(i) = ScreenControl("txtDefIntensity" & i, GetType(TextBox))
             txtOffReb(i) = txtRebound(i)
             txtDefReb(i) = txtOff(i)
-            cmbPlayerDef(i) = ScreenControl("cmbPlayer1" & i, GetType(ComboBox))
-            cmbPlayerOff(i) = ScreenControl("cmbPlayer2" & i, GetType(ComboBox))
             m_oSetLabel(i) = ScreenControl("labPlay" & i, GetType(Label))
             m_oThreePointRate(i) = txtDef(i)
             m_oFreelanceRate(i) = txtArray(i)

@@ -81,14 +81,14 @@ Partial Public Class frmExhibitionGame
 
 
         j = 0
-        For i = 1 To 352
+        For i = 1 To League.NumTeams
             tmpArray(i) = TeamList(i).GetSchoolName
             tmpArray2(i) = TeamList(i).TeamID
         Next i
-        ' This is a bubble sort by school name over slots 1 to 352. Every swap is mirrored in
+        ' This is a bubble sort by school name over slots 1 to NumTeams. Every swap is mirrored in
         ' tmpArray2, so each name keeps its TeamID.
-        For i = 1 To 352
-            For j = 1 To 351
+        For i = 1 To League.NumTeams
+            For j = 1 To League.NumTeams - 1
                 If tmpArray(j) > tmpArray(j + 1) Then
                     iString = tmpArray(j)
                     tmpArray(j) = tmpArray(j + 1)
@@ -114,7 +114,7 @@ Partial Public Class frmExhibitionGame
 
         ' Each combo gets its own list. Two combos bound to the same list share one position, so
         ' picking a home team would also change the away team.
-        For i = 1 To 352
+        For i = 1 To League.NumTeams
             iString = tmpArray(i)
             AwayTeams.Add(New ValueDescriptionPair(tmpArray2(i), iString))
             HomeTeams.Add(New ValueDescriptionPair(tmpArray2(i), iString))

@@ -128,6 +128,19 @@ Partial Public Class frmGameScreen
 
         Call FillComboBoxes()
 
+        ' The top bar turns into the game bar (play, pause, timeouts, referee) while the game is
+        ' on; KillGame turns it back.
+        With frmTopBar
+            .labTeam0.Text = TeamList.Item(PlayGame.HomeID).GetSchoolName()
+            .labTeam1.Text = TeamList.Item(PlayGame.VisitorID).GetSchoolName()
+            .fraTopBarMenu.Visible = False
+            .fraMain.Visible = False
+            .fraMenu.Visible = False
+            .fraUser.Visible = False
+            .picDDSCBLogo.Visible = False
+            .fraGameBar.Visible = True
+        End With
+
         Me.MdiParent = frmBackground
         Me.Dock = DockStyle.Fill
 
@@ -208,6 +221,12 @@ Partial Public Class frmGameScreen
     End Sub
 
     Private Sub frmGameScreen_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
-        If mFormLoaded = True Then Call CenterGameScreen()
+        ' The docked form is laid out again while CenterGameScreen moves it; that nested resize is
+        ' left to the call already running.
+        If mFormLoaded = True Then
+            mFormLoaded = False
+            Call CenterGameScreen()
+            mFormLoaded = True
+        End If
     End Sub
 End Class

@@ -3112,6 +3112,32 @@ Partial Class frmGameScreen
         Me.ModAwayStatsGrid.Name = "ModAwayStatsGrid"
         Me.ModAwayStatsGrid.Size = New System.Drawing.Size(212, 200)
         Me.ModAwayStatsGrid.TabIndex = 250
+        Me.ModAwayStatsGrid.ColumnCount = 12
+        Me.ModAwayStatsGrid.Columns(0).HeaderText = "#"
+        Me.ModAwayStatsGrid.Columns(0).Width = 22
+        Me.ModAwayStatsGrid.Columns(1).HeaderText = "PLAYER"
+        Me.ModAwayStatsGrid.Columns(1).Width = 60
+        Me.ModAwayStatsGrid.Columns(2).HeaderText = "PTS"
+        Me.ModAwayStatsGrid.Columns(2).Width = 24
+        Me.ModAwayStatsGrid.Columns(3).HeaderText = "AST"
+        Me.ModAwayStatsGrid.Columns(3).Width = 24
+        Me.ModAwayStatsGrid.Columns(4).HeaderText = "OR"
+        Me.ModAwayStatsGrid.Columns(4).Width = 20
+        Me.ModAwayStatsGrid.Columns(5).HeaderText = "REB"
+        Me.ModAwayStatsGrid.Columns(5).Width = 24
+        Me.ModAwayStatsGrid.Columns(6).HeaderText = "STL"
+        Me.ModAwayStatsGrid.Columns(6).Width = 24
+        Me.ModAwayStatsGrid.Columns(7).HeaderText = "BLK"
+        Me.ModAwayStatsGrid.Columns(7).Width = 24
+        Me.ModAwayStatsGrid.Columns(8).HeaderText = "TO"
+        Me.ModAwayStatsGrid.Columns(8).Width = 20
+        Me.ModAwayStatsGrid.Columns(9).HeaderText = "PF"
+        Me.ModAwayStatsGrid.Columns(9).Width = 20
+        Me.ModAwayStatsGrid.Columns(10).HeaderText = "EN"
+        Me.ModAwayStatsGrid.Columns(10).Width = 24
+        Me.ModAwayStatsGrid.Columns(11).HeaderText = "FG"
+        Me.ModAwayStatsGrid.Columns(11).Width = 34
+        Me.ModAwayStatsGrid.Rows.Add(5)
         '
         'ModHomeStatsGrid
         '
@@ -3125,6 +3151,32 @@ Partial Class frmGameScreen
         Me.ModHomeStatsGrid.Name = "ModHomeStatsGrid"
         Me.ModHomeStatsGrid.Size = New System.Drawing.Size(212, 200)
         Me.ModHomeStatsGrid.TabIndex = 251
+        Me.ModHomeStatsGrid.ColumnCount = 12
+        Me.ModHomeStatsGrid.Columns(0).HeaderText = "#"
+        Me.ModHomeStatsGrid.Columns(0).Width = 22
+        Me.ModHomeStatsGrid.Columns(1).HeaderText = "PLAYER"
+        Me.ModHomeStatsGrid.Columns(1).Width = 60
+        Me.ModHomeStatsGrid.Columns(2).HeaderText = "PTS"
+        Me.ModHomeStatsGrid.Columns(2).Width = 24
+        Me.ModHomeStatsGrid.Columns(3).HeaderText = "AST"
+        Me.ModHomeStatsGrid.Columns(3).Width = 24
+        Me.ModHomeStatsGrid.Columns(4).HeaderText = "OR"
+        Me.ModHomeStatsGrid.Columns(4).Width = 20
+        Me.ModHomeStatsGrid.Columns(5).HeaderText = "REB"
+        Me.ModHomeStatsGrid.Columns(5).Width = 24
+        Me.ModHomeStatsGrid.Columns(6).HeaderText = "STL"
+        Me.ModHomeStatsGrid.Columns(6).Width = 24
+        Me.ModHomeStatsGrid.Columns(7).HeaderText = "BLK"
+        Me.ModHomeStatsGrid.Columns(7).Width = 24
+        Me.ModHomeStatsGrid.Columns(8).HeaderText = "TO"
+        Me.ModHomeStatsGrid.Columns(8).Width = 20
+        Me.ModHomeStatsGrid.Columns(9).HeaderText = "PF"
+        Me.ModHomeStatsGrid.Columns(9).Width = 20
+        Me.ModHomeStatsGrid.Columns(10).HeaderText = "EN"
+        Me.ModHomeStatsGrid.Columns(10).Width = 24
+        Me.ModHomeStatsGrid.Columns(11).HeaderText = "FG"
+        Me.ModHomeStatsGrid.Columns(11).Width = 34
+        Me.ModHomeStatsGrid.Rows.Add(5)
         '
         'labHomeStats
         '

@@ -43,6 +43,15 @@ Partial Public Class frmTopBar
     End Sub
 
     ''' <summary>
+    ''' Docked MDI children are laid out from the back of the z-order. A click on the top bar
+    ''' brings it to the front, so the screen docked to fill would be laid out first and slide under
+    ''' it; sent back again once the click is done, it keeps its place above every other screen.
+    ''' </summary>
+    Private Sub frmTopBar_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.SendToBack))
+    End Sub
+
+    ''' <summary>
     ''' Called by frmLoadLeague once League.CoachLoaded and League.TeamLoaded are set: fills the
     ''' coach list, refreshes the date and team and opens the loaded coach's office.
     ''' </summary>
