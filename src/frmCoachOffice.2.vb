@@ -229,7 +229,7 @@ Partial Public Class frmCoachOffice
         EmailGrid.Columns(1).Width = 410
         EmailGrid.Columns(2).Width = 325
         EmailGrid.Columns(3).Width = 30
-        EmailGrid.Columns(4).Width = 0
+        EmailGrid.Columns(4).Width = EmailGrid.Columns(4).MinimumWidth
         EmailGrid.Columns(4).Visible = False
 
         RPIGridRecords.Columns.Add("", GetType(String))
@@ -265,7 +265,7 @@ Partial Public Class frmCoachOffice
         SigningsGridSource.DataSource = SigningsGridRecords
         SigningsGrid.DataSource = SigningsGridSource
         SigningsGrid.Columns(0).Width = 815
-        SigningsGrid.Columns(1).Width = 0
+        SigningsGrid.Columns(1).Width = SigningsGrid.Columns(1).MinimumWidth
         SigningsGrid.Columns(1).Visible = False
 
         InjuryGridRecords.Columns.Add("", GetType(String))
@@ -273,7 +273,7 @@ Partial Public Class frmCoachOffice
         InjuryGridSource.DataSource = InjuryGridRecords
         InjuryGrid.DataSource = InjuryGridSource
         InjuryGrid.Columns(0).Width = 815
-        InjuryGrid.Columns(1).Width = 0
+        InjuryGrid.Columns(1).Width = InjuryGrid.Columns(1).MinimumWidth
         InjuryGrid.Columns(1).Visible = False
 
         ' There are two text-and-hidden-Short pairs, and the visible text columns total 400 + 400
@@ -285,10 +285,10 @@ Partial Public Class frmCoachOffice
         AwardGridSource.DataSource = AwardGridRecords
         AwardsGrid.DataSource = AwardGridSource
         AwardsGrid.Columns(0).Width = 400
-        AwardsGrid.Columns(1).Width = 0
+        AwardsGrid.Columns(1).Width = AwardsGrid.Columns(1).MinimumWidth
         AwardsGrid.Columns(1).Visible = False
         AwardsGrid.Columns(2).Width = 400
-        AwardsGrid.Columns(3).Width = 0
+        AwardsGrid.Columns(3).Width = AwardsGrid.Columns(3).MinimumWidth
         AwardsGrid.Columns(3).Visible = False
 
         ' The parallel arrays are filled from index 1, and index 0 is left unused. With bounds of

@@ -149,7 +149,7 @@ Public Class frmMetrics
 
         'this makes all of the numerical columns of width=0 (hidden)
         For X = 13 To 23
-            MetricsGrid.Columns(X).Width = 0
+            MetricsGrid.Columns(X).Width = MetricsGrid.Columns(X).MinimumWidth
             MetricsGrid.Columns(X).Visible = False
         Next
 
