@@ -2134,7 +2134,7 @@ Partial Class frmCoachOffice
         Me.EmailGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.EmailGrid.MultiSelect = False
         Me.EmailGrid.BackgroundColor = System.Drawing.Color.Black
-        Me.EmailGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White}
+        Me.EmailGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White, .Font = New System.Drawing.Font("Arial", 8.25!), .SelectionBackColor = System.Drawing.Color.Black, .SelectionForeColor = System.Drawing.Color.FromArgb(255, 225, 0)}
         '
         'txtEmail
         '
@@ -2163,7 +2163,7 @@ Partial Class frmCoachOffice
         Me.SigningsGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.SigningsGrid.MultiSelect = False
         Me.SigningsGrid.BackgroundColor = System.Drawing.Color.Black
-        Me.SigningsGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White}
+        Me.SigningsGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White, .Font = New System.Drawing.Font("Arial", 8.25!), .SelectionBackColor = System.Drawing.Color.Black, .SelectionForeColor = System.Drawing.Color.FromArgb(255, 225, 0)}
         '
         'fraEmail
         '
@@ -2488,7 +2488,7 @@ Partial Class frmCoachOffice
         Me.InjuryGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.InjuryGrid.MultiSelect = False
         Me.InjuryGrid.BackgroundColor = System.Drawing.Color.Black
-        Me.InjuryGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White}
+        Me.InjuryGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White, .Font = New System.Drawing.Font("Arial", 8.25!), .SelectionBackColor = System.Drawing.Color.Black, .SelectionForeColor = System.Drawing.Color.FromArgb(255, 225, 0)}
         '
         'cmbInjuryConf
         '
@@ -2581,7 +2581,7 @@ Partial Class frmCoachOffice
         Me.BubbleOutGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.BubbleOutGrid.MultiSelect = False
         Me.BubbleOutGrid.BackgroundColor = System.Drawing.Color.Black
-        Me.BubbleOutGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White}
+        Me.BubbleOutGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White, .Font = New System.Drawing.Font("Arial", 8.25!), .SelectionBackColor = System.Drawing.Color.Black, .SelectionForeColor = System.Drawing.Color.FromArgb(255, 225, 0)}
         '
         'BubbleInGrid
         '
@@ -2598,7 +2598,7 @@ Partial Class frmCoachOffice
         Me.BubbleInGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.BubbleInGrid.MultiSelect = False
         Me.BubbleInGrid.BackgroundColor = System.Drawing.Color.Black
-        Me.BubbleInGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White}
+        Me.BubbleInGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White, .Font = New System.Drawing.Font("Arial", 8.25!), .SelectionBackColor = System.Drawing.Color.Black, .SelectionForeColor = System.Drawing.Color.FromArgb(255, 225, 0)}
         '
         'imgRatingP4
         '
@@ -2637,7 +2637,7 @@ Partial Class frmCoachOffice
         Me.RPIGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.RPIGrid.MultiSelect = False
         Me.RPIGrid.BackgroundColor = System.Drawing.Color.Black
-        Me.RPIGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White}
+        Me.RPIGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White, .Font = New System.Drawing.Font("Arial", 8.25!), .SelectionBackColor = System.Drawing.Color.Black, .SelectionForeColor = System.Drawing.Color.FromArgb(255, 225, 0)}
         '
         'fraNews
         '
@@ -2743,7 +2743,7 @@ Partial Class frmCoachOffice
         Me.AwardsGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.AwardsGrid.MultiSelect = False
         Me.AwardsGrid.BackgroundColor = System.Drawing.Color.Black
-        Me.AwardsGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White}
+        Me.AwardsGrid.DefaultCellStyle = New System.Windows.Forms.DataGridViewCellStyle() With {.BackColor = System.Drawing.Color.Black, .ForeColor = System.Drawing.Color.White, .Font = New System.Drawing.Font("Arial", 8.25!), .SelectionBackColor = System.Drawing.Color.Black, .SelectionForeColor = System.Drawing.Color.FromArgb(255, 225, 0)}
         '
         'cmbAwardsConf
         '

@@ -406,11 +406,16 @@ Partial Public Class frmCommishOffice
                 objTransfer.InitializeTransfers()
                 bEmailClosed = True
             Loop
+        ElseIf butAction(I).Text = "Facilities" Or butAction(I).Text = "Budget" Or butAction(I).Text = "Time" Then
+            ' The board requests email: every team's request (a human team's from its imported
+            ' request file) is settled at once.
+            RunBoard()
+            bEmailClosed = True
         End If
 
-        ' bEmailClosed is set only by "Skip Sessions", so only that action marks the email's
-        ' ActionTaken in the database. The other buttons just close the frame and refresh the
-        ' list.
+        ' bEmailClosed is set by "Skip Sessions" and by the board requests, so only those mark
+        ' the email's ActionTaken in the database. The other buttons just close the frame and
+        ' refresh the list.
         If bEmailClosed Then
 
             sMailDB = CStr(My.Application.Info.DirectoryPath & "\saves\commish.coa")

@@ -132,8 +132,8 @@ Partial Public Class frmCommishOffice
     End Sub
 
     ''' <summary>
-    ''' Lists the teams with no head coach (GetCoachID(1) = 0), sorted by school name, for the
-    ''' change-team combo box.
+    ''' Lists the teams with a head coach (GetCoachID(1) > 0), sorted by school name, for the
+    ''' change-team combo box: butSave_Click hands that coach's contract to the incoming coach.
     ''' </summary>
     Private Sub ChangeTeamList()
         Dim CountInt, CountInt2, CountInt3, TempInt As Short
@@ -147,7 +147,7 @@ Partial Public Class frmCommishOffice
 
         CountInt = 0
         For CountInt2 = 1 To TeamList.Count
-            If TeamList.Item(CountInt2).GetCoachID(1) = 0 Then
+            If TeamList.Item(CountInt2).GetCoachID(1) > 0 Then
                 CountInt = CountInt + 1
                 SortArray2(CountInt) = TeamList.Item(CountInt2).GetSchoolName
                 SortArray(CountInt) = TeamList.Item(CountInt2).TeamID

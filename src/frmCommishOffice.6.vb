@@ -115,6 +115,7 @@ Partial Public Class frmCommishOffice
 
                 ' This runs last, because every GetCoachID(1) above must still return the coach
                 ' being replaced.
+                CoachList(cmbCoaches.SelectedValue).TeamID = ChangeTeamID
                 TeamList(ChangeTeamID).SetCoachID(CoachList(cmbCoaches.SelectedValue).CoachID, 1)
                 TeamList(ChangeTeamID).HumanOwned = True
 
