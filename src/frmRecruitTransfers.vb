@@ -240,7 +240,7 @@ Public Class frmRecruitTransfers
         TransferGrid.Columns(29).Width = 200
 
         For cnt = 30 To 42
-            TransferGrid.Columns(cnt).Width = 0
+            TransferGrid.Columns(cnt).Width = TransferGrid.Columns(cnt).MinimumWidth
             TransferGrid.Columns(cnt).Visible = False
         Next
 

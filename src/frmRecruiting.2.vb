@@ -27,7 +27,7 @@ Partial Public Class frmRecruiting
     Private BDAAA As Short
     Private CDAA1 As Short
     Private dsv As Boolean
-    Private dsw As System.Data.DataTable
+    Private dsw As New System.Data.DataTable
 
     Private Sub frmRecruiting_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         PassedKey(e.KeyCode)
@@ -312,7 +312,7 @@ Partial Public Class frmRecruiting
         Next
         RecruitGrid.Columns(31).Width = 29
         For iloop = 32 To 47
-            RecruitGrid.Columns(iloop).Width = 0
+            RecruitGrid.Columns(iloop).Width = RecruitGrid.Columns(iloop).MinimumWidth
             RecruitGrid.Columns(iloop).Visible = False
         Next
         RecruitGrid.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
