@@ -128,7 +128,7 @@ Public Class frmAssnStats
         PPGGrid.Columns(1).Width = 35
         ' The hidden pid column carries the PlayerID that the double-click handlers read from
         ' column 2.
-        PPGGrid.Columns(2).Width = 0
+        PPGGrid.Columns(2).Width = PPGGrid.Columns(2).MinimumWidth
         PPGGrid.Columns(2).Visible = False
         PPGGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         PPGGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -140,7 +140,7 @@ Public Class frmAssnStats
         APGGrid.DataSource = APGGridSource
         APGGrid.Columns(0).Width = 200
         APGGrid.Columns(1).Width = 35
-        APGGrid.Columns(2).Width = 0
+        APGGrid.Columns(2).Width = APGGrid.Columns(2).MinimumWidth
         APGGrid.Columns(2).Visible = False
         APGGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         APGGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -152,7 +152,7 @@ Public Class frmAssnStats
         FGPGrid.DataSource = FGPGridSource
         FGPGrid.Columns(0).Width = 200
         FGPGrid.Columns(1).Width = 35
-        FGPGrid.Columns(2).Width = 0
+        FGPGrid.Columns(2).Width = FGPGrid.Columns(2).MinimumWidth
         FGPGrid.Columns(2).Visible = False
         FGPGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         FGPGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -164,7 +164,7 @@ Public Class frmAssnStats
         RPGGrid.DataSource = RPGGridSource
         RPGGrid.Columns(0).Width = 200
         RPGGrid.Columns(1).Width = 35
-        RPGGrid.Columns(2).Width = 0
+        RPGGrid.Columns(2).Width = RPGGrid.Columns(2).MinimumWidth
         RPGGrid.Columns(2).Visible = False
         RPGGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         RPGGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -176,7 +176,7 @@ Public Class frmAssnStats
         BPGGrid.DataSource = BPGGridSource
         BPGGrid.Columns(0).Width = 200
         BPGGrid.Columns(1).Width = 35
-        BPGGrid.Columns(2).Width = 0
+        BPGGrid.Columns(2).Width = BPGGrid.Columns(2).MinimumWidth
         BPGGrid.Columns(2).Visible = False
         BPGGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         BPGGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -188,7 +188,7 @@ Public Class frmAssnStats
         SPGGrid.DataSource = SPGGridSource
         SPGGrid.Columns(0).Width = 200
         SPGGrid.Columns(1).Width = 35
-        SPGGrid.Columns(2).Width = 0
+        SPGGrid.Columns(2).Width = SPGGrid.Columns(2).MinimumWidth
         SPGGrid.Columns(2).Visible = False
         SPGGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         SPGGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -203,7 +203,7 @@ Public Class frmAssnStats
         StatGrid.Columns(0).Width = 35
         StatGrid.Columns(1).Width = 175
         StatGrid.Columns(2).Width = 60
-        StatGrid.Columns(3).Width = 0
+        StatGrid.Columns(3).Width = StatGrid.Columns(3).MinimumWidth
         StatGrid.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         StatGrid.Columns(1).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
 

@@ -337,8 +337,8 @@ Public Class frmBoxScore
     HomeStatsGrid.Columns(16).Width = 29
     HomeStatsGrid.Columns(17).Width = 29
     HomeStatsGrid.Columns(18).Width = 35
-    HomeStatsGrid.Columns(19).Width = 0
-    HomeStatsGrid.Columns(20).Width = 0
+    HomeStatsGrid.Columns(19).Width = HomeStatsGrid.Columns(19).MinimumWidth
+    HomeStatsGrid.Columns(20).Width = HomeStatsGrid.Columns(20).MinimumWidth
 
     HomeStatsGrid.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
     ' Only the name column is left-aligned. The other columns keep the centred default cell style.
@@ -391,8 +391,8 @@ Public Class frmBoxScore
     AwayStatsGrid.Columns(16).Width = 29
     AwayStatsGrid.Columns(17).Width = 29
     AwayStatsGrid.Columns(18).Width = 35
-    AwayStatsGrid.Columns(19).Width = 0
-    AwayStatsGrid.Columns(20).Width = 0
+    AwayStatsGrid.Columns(19).Width = AwayStatsGrid.Columns(19).MinimumWidth
+    AwayStatsGrid.Columns(20).Width = AwayStatsGrid.Columns(20).MinimumWidth
 
     AwayStatsGrid.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
     AwayStatsGrid.Columns(1).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft

@@ -292,7 +292,7 @@ Public Class frmHireCoaches
         CoachGrid.Columns(7).Width = 51
 
         For X = 8 To 9
-            CoachGrid.Columns(X).Width = 0
+            CoachGrid.Columns(X).Width = CoachGrid.Columns(X).MinimumWidth
             CoachGrid.Columns(X).Visible = False
         Next X
 

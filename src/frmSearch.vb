@@ -171,8 +171,8 @@ Public Class frmSearch
         Me.SearchGridSource.DataSource = dtbSearchResults
         SearchGrid.DataSource = Me.SearchGridSource
         SearchGrid.Columns(0).Width = 265
-        SearchGrid.Columns(1).Width = 0
-        SearchGrid.Columns(2).Width = 0
+        SearchGrid.Columns(1).Width = SearchGrid.Columns(1).MinimumWidth
+        SearchGrid.Columns(2).Width = SearchGrid.Columns(2).MinimumWidth
         SearchGrid.Columns(1).Visible = False
         SearchGrid.Columns(2).Visible = False
     End Sub

@@ -266,9 +266,9 @@ Partial Public Class frmStaff
         Next i
         CoachGrid.Columns(7).Width = 51
 
-        CoachGrid.Columns(8).Width = 0
+        CoachGrid.Columns(8).Width = CoachGrid.Columns(8).MinimumWidth
         CoachGrid.Columns(8).Visible = False
-        CoachGrid.Columns(9).Width = 0
+        CoachGrid.Columns(9).Width = CoachGrid.Columns(9).MinimumWidth
         CoachGrid.Columns(9).Visible = False
 
         CoachGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft

@@ -52,12 +52,12 @@ Public Class frmStandings
         StandingsGrid.Columns(2).Width = 40
         StandingsGrid.Columns(3).Width = 70
         StandingsGrid.Columns(4).Width = 40
-        StandingsGrid.Columns(5).Width = 0
+        StandingsGrid.Columns(5).Width = StandingsGrid.Columns(5).MinimumWidth
         StandingsGrid.Columns(6).Width = 76
         StandingsGrid.Columns(7).Width = 76
         StandingsGrid.Columns(8).Width = 76
         StandingsGrid.Columns(9).Width = 76
-        StandingsGrid.Columns(10).Width = 0
+        StandingsGrid.Columns(10).Width = StandingsGrid.Columns(10).MinimumWidth
         StandingsGrid.Columns(5).Visible = False
         StandingsGrid.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         StandingsGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft

@@ -123,7 +123,7 @@ Public Class frmTeamHistory
         PlayerRecordsGrid.Columns(3).Width = 72
         PlayerRecordsGrid.Columns(4).Width = 70
         PlayerRecordsGrid.Columns(5).Width = 175
-        PlayerRecordsGrid.Columns(6).Width = 0
+        PlayerRecordsGrid.Columns(6).Width = PlayerRecordsGrid.Columns(6).MinimumWidth
         PlayerRecordsGrid.Columns(6).Visible = False
 
         ' Set the text alignment for the columns
@@ -216,7 +216,7 @@ Public Class frmTeamHistory
 
         ' Columns 16 to 29 are the numeric sort twins, kept hidden.
         For I = 16 To 29
-            PlayerHistoryGrid.Columns(I).Width = 0
+            PlayerHistoryGrid.Columns(I).Width = PlayerHistoryGrid.Columns(I).MinimumWidth
             PlayerHistoryGrid.Columns(I).Visible = False
         Next
 
@@ -259,7 +259,7 @@ Public Class frmTeamHistory
         RecapGrid.Columns(2).Width = 100
         RecapGrid.Columns(3).Width = 184
         RecapGrid.Columns(4).Width = 200
-        RecapGrid.Columns(5).Width = 0
+        RecapGrid.Columns(5).Width = RecapGrid.Columns(5).MinimumWidth
         RecapGrid.Columns(5).Visible = False
 
         ' Set the text alignment for the columns
@@ -291,7 +291,7 @@ Public Class frmTeamHistory
         AwardGrid.Columns(0).Width = 75
         AwardGrid.Columns(1).Width = 300
         AwardGrid.Columns(2).Width = 426
-        AwardGrid.Columns(3).Width = 0
+        AwardGrid.Columns(3).Width = AwardGrid.Columns(3).MinimumWidth
         AwardGrid.Columns(3).Visible = False
 
         ' Set the text alignment for the columns

@@ -39,7 +39,7 @@ Public Class frmTrophyCase
         ' the data but hidden.
         AwardGrid.Columns(0).Width = 100
         AwardGrid.Columns(1).Width = 400
-        AwardGrid.Columns(2).Width = 0
+        AwardGrid.Columns(2).Width = AwardGrid.Columns(2).MinimumWidth
         AwardGrid.Columns(2).Visible = False
 
 

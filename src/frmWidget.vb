@@ -469,7 +469,7 @@ Public Class frmWidget
             WidgetGrid.Columns(3).Width = 35
             WidgetGrid.Columns(4).Width = 35
             WidgetGrid.Columns(5).Width = 35
-            WidgetGrid.Columns(6).Width = 0
+            WidgetGrid.Columns(6).Width = WidgetGrid.Columns(6).MinimumWidth
             WidgetGrid.Columns(6).Visible = False
 
             For i = 1 To TeamList.Item(iWidgetTeam).NumPlayers
@@ -513,7 +513,7 @@ Public Class frmWidget
             WidgetGrid.Columns(3).Width = 35
             WidgetGrid.Columns(4).Width = 35
             WidgetGrid.Columns(5).Width = 35
-            WidgetGrid.Columns(6).Width = 0
+            WidgetGrid.Columns(6).Width = WidgetGrid.Columns(6).MinimumWidth
             WidgetGrid.Columns(6).Visible = False
 
             For i = 1 To TeamList.Item(iWidgetTeam).NumPlayers
@@ -637,9 +637,9 @@ Public Class frmWidget
         WidgetGrid.Columns(1).Width = 95
         WidgetGrid.Columns(2).Width = 50
         WidgetGrid.Columns(3).Width = 50
-        WidgetGrid.Columns(4).Width = 0
+        WidgetGrid.Columns(4).Width = WidgetGrid.Columns(4).MinimumWidth
         WidgetGrid.Columns(4).Visible = False
-        WidgetGrid.Columns(5).Width = 0
+        WidgetGrid.Columns(5).Width = WidgetGrid.Columns(5).MinimumWidth
         WidgetGrid.Columns(5).Visible = False
 
         If CoachList.Item(League.CoachLoaded).TeamID > 0 Then
@@ -879,7 +879,7 @@ Public Class frmWidget
         'set columnwidths
         WidgetGrid.Columns(0).Width = 30
         WidgetGrid.Columns(1).Width = 195
-        WidgetGrid.Columns(2).Width = 0
+        WidgetGrid.Columns(2).Width = WidgetGrid.Columns(2).MinimumWidth
         WidgetGrid.Columns(2).Visible = False
 
         For i = 1 To TeamList.Count()
@@ -933,7 +933,7 @@ Public Class frmWidget
 
         'set columnwidths
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         If League.GameDate < 99 Then
@@ -1020,7 +1020,7 @@ Public Class frmWidget
 
         'set columnwidths
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         iConf = TeamList.Item(iWidgetTeam).ConferenceID
@@ -1109,7 +1109,7 @@ Public Class frmWidget
 
         'set columnwidths
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         ' iNextTeam holds a conference ID in this routine, not a team.
@@ -1208,9 +1208,9 @@ Public Class frmWidget
         WidgetGrid.Columns(1).Width = 25
         WidgetGrid.Columns(2).Width = 120
         WidgetGrid.Columns(3).Width = 40
-        WidgetGrid.Columns(4).Width = 0
+        WidgetGrid.Columns(4).Width = WidgetGrid.Columns(4).MinimumWidth
         WidgetGrid.Columns(4).Visible = False
-        WidgetGrid.Columns(5).Width = 0
+        WidgetGrid.Columns(5).Width = WidgetGrid.Columns(5).MinimumWidth
         WidgetGrid.Columns(5).Visible = False
 
         ' This uses the coach's own team, not the team picked in cmbTeams.

@@ -505,7 +505,7 @@ Public Class frmWidget2
             WidgetGrid.Columns(3).Width = 35
             WidgetGrid.Columns(4).Width = 35
             WidgetGrid.Columns(5).Width = 35
-            WidgetGrid.Columns(6).Width = 0
+            WidgetGrid.Columns(6).Width = WidgetGrid.Columns(6).MinimumWidth
             WidgetGrid.Columns(6).Visible = False
 
             For i = 1 To TeamList.Item(iTeamPicked).NumPlayers
@@ -545,7 +545,7 @@ Public Class frmWidget2
             WidgetGrid.Columns(3).Width = 35
             WidgetGrid.Columns(4).Width = 35
             WidgetGrid.Columns(5).Width = 35
-            WidgetGrid.Columns(6).Width = 0
+            WidgetGrid.Columns(6).Width = WidgetGrid.Columns(6).MinimumWidth
             WidgetGrid.Columns(6).Visible = False
 
             For i = 1 To TeamList.Item(iTeamPicked).NumPlayers
@@ -662,9 +662,9 @@ Public Class frmWidget2
         WidgetGrid.Columns(1).Width = 95
         WidgetGrid.Columns(2).Width = 50
         WidgetGrid.Columns(3).Width = 50
-        WidgetGrid.Columns(4).Width = 0
+        WidgetGrid.Columns(4).Width = WidgetGrid.Columns(4).MinimumWidth
         WidgetGrid.Columns(4).Visible = False
-        WidgetGrid.Columns(5).Width = 0
+        WidgetGrid.Columns(5).Width = WidgetGrid.Columns(5).MinimumWidth
         WidgetGrid.Columns(5).Visible = False
 
         ' Attitudes come from the loaded coach's team, so changing the combo box does not change
@@ -887,7 +887,7 @@ Public Class frmWidget2
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 30
         WidgetGrid.Columns(1).Width = 195
-        WidgetGrid.Columns(2).Width = 0
+        WidgetGrid.Columns(2).Width = WidgetGrid.Columns(2).MinimumWidth
         WidgetGrid.Columns(2).Visible = False
 
         Dim oTeam As clsTeam
@@ -930,7 +930,7 @@ Public Class frmWidget2
         WidgetGridSource.DataSource = RosterDT6
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         ' Before day 99 only the placeholder row is shown.
@@ -1007,7 +1007,7 @@ Public Class frmWidget2
         WidgetGridSource.DataSource = RosterDT7
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         Dim z As Integer, iTempAward As String
@@ -1090,7 +1090,7 @@ Public Class frmWidget2
         WidgetGridSource.DataSource = RosterDT8
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         iConf = TeamList.Item(iTeamPicked).ConferenceID
@@ -1172,9 +1172,9 @@ Public Class frmWidget2
         WidgetGrid.Columns(1).Width = 25
         WidgetGrid.Columns(2).Width = 120
         WidgetGrid.Columns(3).Width = 40
-        WidgetGrid.Columns(4).Width = 0
+        WidgetGrid.Columns(4).Width = WidgetGrid.Columns(4).MinimumWidth
         WidgetGrid.Columns(4).Visible = False
-        WidgetGrid.Columns(5).Width = 0
+        WidgetGrid.Columns(5).Width = WidgetGrid.Columns(5).MinimumWidth
         WidgetGrid.Columns(5).Visible = False
 
         If CoachList.Item(League.CoachLoaded).TeamID > 0 Then

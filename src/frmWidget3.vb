@@ -418,7 +418,7 @@ Public Class frmWidget3
             WidgetGrid.Columns(3).Width = 35
             WidgetGrid.Columns(4).Width = 35
             WidgetGrid.Columns(5).Width = 35
-            WidgetGrid.Columns(6).Width = 0
+            WidgetGrid.Columns(6).Width = WidgetGrid.Columns(6).MinimumWidth
             WidgetGrid.Columns(6).Visible = False
             For x = 1 To TeamList.Item(iTeamFilter).NumPlayers
                 If TeamList.Item(iTeamFilter).GetCurrentPlayers(x) > 0 Then
@@ -463,7 +463,7 @@ Public Class frmWidget3
             WidgetGrid.Columns(3).Width = 35
             WidgetGrid.Columns(4).Width = 35
             WidgetGrid.Columns(5).Width = 35
-            WidgetGrid.Columns(6).Width = 0
+            WidgetGrid.Columns(6).Width = WidgetGrid.Columns(6).MinimumWidth
             WidgetGrid.Columns(6).Visible = False
             For x = 1 To TeamList.Item(iTeamFilter).NumPlayers
                 If TeamList.Item(iTeamFilter).GetCurrentPlayers(x) > 0 Then
@@ -571,9 +571,9 @@ Public Class frmWidget3
         WidgetGrid.Columns(1).Width = 95
         WidgetGrid.Columns(2).Width = 50
         WidgetGrid.Columns(3).Width = 50
-        WidgetGrid.Columns(4).Width = 0
+        WidgetGrid.Columns(4).Width = WidgetGrid.Columns(4).MinimumWidth
         WidgetGrid.Columns(4).Visible = False
-        WidgetGrid.Columns(5).Width = 0
+        WidgetGrid.Columns(5).Width = WidgetGrid.Columns(5).MinimumWidth
         WidgetGrid.Columns(5).Visible = False
 
         Dim x As Short
@@ -822,7 +822,7 @@ Public Class frmWidget3
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 30
         WidgetGrid.Columns(1).Width = 195
-        WidgetGrid.Columns(2).Width = 0
+        WidgetGrid.Columns(2).Width = WidgetGrid.Columns(2).MinimumWidth
         WidgetGrid.Columns(2).Visible = False
 
 
@@ -861,7 +861,7 @@ Public Class frmWidget3
         WidgetGridSource.DataSource = dtNorton
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         Dim x As Short
@@ -941,7 +941,7 @@ Public Class frmWidget3
         WidgetGridSource.DataSource = dtATOW
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         Dim iConf As Short
@@ -1029,7 +1029,7 @@ Public Class frmWidget3
         WidgetGridSource.DataSource = dtSignings
         WidgetGrid.DataSource = WidgetGridSource
         WidgetGrid.Columns(0).Width = 225
-        WidgetGrid.Columns(1).Width = 0
+        WidgetGrid.Columns(1).Width = WidgetGrid.Columns(1).MinimumWidth
         WidgetGrid.Columns(1).Visible = False
 
         Dim iConf, x, y As Short
@@ -1127,9 +1127,9 @@ Public Class frmWidget3
         WidgetGrid.Columns(1).Width = 25
         WidgetGrid.Columns(2).Width = 120
         WidgetGrid.Columns(3).Width = 40
-        WidgetGrid.Columns(4).Width = 0
+        WidgetGrid.Columns(4).Width = WidgetGrid.Columns(4).MinimumWidth
         WidgetGrid.Columns(4).Visible = False
-        WidgetGrid.Columns(5).Width = 0
+        WidgetGrid.Columns(5).Width = WidgetGrid.Columns(5).MinimumWidth
         WidgetGrid.Columns(5).Visible = False
 
         Dim iCoach, x As Short
