@@ -78,7 +78,7 @@ Partial Public Class frmAlmanac
             PlayerRecordsGrid.Columns.Item(3).Width = 72
             PlayerRecordsGrid.Columns.Item(4).Width = 70
             PlayerRecordsGrid.Columns.Item(5).Width = 175
-            PlayerRecordsGrid.Columns.Item(6).Width = 0
+            PlayerRecordsGrid.Columns.Item(6).Width = PlayerRecordsGrid.Columns.Item(6).MinimumWidth
             
             PlayerRecordsGrid.Columns.Item(6).Visible = False
             
@@ -178,7 +178,7 @@ Partial Public Class frmAlmanac
             
             AwardsGrid.Columns.Item(0).Width = 513
             ' Column 1 is awardid, kept in the table but hidden from view.
-            AwardsGrid.Columns.Item(1).Width = 0
+            AwardsGrid.Columns.Item(1).Width = AwardsGrid.Columns.Item(1).MinimumWidth
             AwardsGrid.Columns.Item(1).Visible = False
             
             ' setup awards and standings conference lists

@@ -125,7 +125,7 @@ Partial Public Class frmRoster
         ' Indexes 8 to 13 are id, posid, dht, dwt, dexp and lname. They stay in the table but are
         ' hidden from view.
         For i = 8 To 13
-            GeneralGrid.Columns.Item(i).Width = 0
+            GeneralGrid.Columns.Item(i).Width = GeneralGrid.Columns.Item(i).MinimumWidth
             GeneralGrid.Columns.Item(i).Visible = False
         Next i
 
@@ -171,11 +171,11 @@ Partial Public Class frmRoster
         Next i
         ' Indexes 17, 18, 19 and 21 are pid, posid, lname and rating, and they are hidden. OVR at
         ' index 20 stays visible even though it sits after hidden columns.
-        RatingsGrid.Columns.Item(17).Width = 0
-        RatingsGrid.Columns.Item(18).Width = 0
-        RatingsGrid.Columns.Item(19).Width = 0
+        RatingsGrid.Columns.Item(17).Width = RatingsGrid.Columns.Item(17).MinimumWidth
+        RatingsGrid.Columns.Item(18).Width = RatingsGrid.Columns.Item(18).MinimumWidth
+        RatingsGrid.Columns.Item(19).Width = RatingsGrid.Columns.Item(19).MinimumWidth
         RatingsGrid.Columns.Item(20).Width = 93
-        RatingsGrid.Columns.Item(21).Width = 0
+        RatingsGrid.Columns.Item(21).Width = RatingsGrid.Columns.Item(21).MinimumWidth
         RatingsGrid.Columns.Item(17).Visible = False
         RatingsGrid.Columns.Item(18).Visible = False
         RatingsGrid.Columns.Item(19).Visible = False
@@ -241,7 +241,7 @@ Partial Public Class frmRoster
         ' StatsPage1 has 31 columns. Index 16 is pid, 17 to 29 are the Double columns, and 30 is
         ' lname, so everything from TECH onward is hidden.
         For i = 16 To 30
-            StatsGrid1.Columns.Item(i).Width = 0
+            StatsGrid1.Columns.Item(i).Width = StatsGrid1.Columns.Item(i).MinimumWidth
             StatsGrid1.Columns.Item(i).Visible = False
         Next i
 
@@ -306,7 +306,7 @@ Partial Public Class frmRoster
         StatsGrid2.Columns.Item(15).Width = 45
         ' StatsPage2 has 33 columns, 0 to 32. Everything after FGJ% at index 15 is hidden.
         For i = 16 To 32
-            StatsGrid2.Columns.Item(i).Width = 0
+            StatsGrid2.Columns.Item(i).Width = StatsGrid2.Columns.Item(i).MinimumWidth
             StatsGrid2.Columns.Item(i).Visible = False
         Next i
 
@@ -373,7 +373,7 @@ Partial Public Class frmRoster
         ' StatsPage3 has 29 columns. pid sits at 14, right after A/TCH at 13, so the hidden range
         ' begins at 14 rather than 16 as in the other stats grids.
         For i = 14 To 28
-            StatsGrid3.Columns.Item(i).Width = 0
+            StatsGrid3.Columns.Item(i).Width = StatsGrid3.Columns.Item(i).MinimumWidth
             StatsGrid3.Columns.Item(i).Visible = False
         Next i
 
@@ -440,7 +440,7 @@ Partial Public Class frmRoster
         TeamStatsGrid.Columns.Item(16).Width = 70
         ' TeamStats has no pid or lname column. Its 16 Double columns occupy indexes 17 to 32.
         For i = 17 To 32
-            TeamStatsGrid.Columns.Item(i).Width = 0
+            TeamStatsGrid.Columns.Item(i).Width = TeamStatsGrid.Columns.Item(i).MinimumWidth
             TeamStatsGrid.Columns.Item(i).Visible = False
         Next i
 
