@@ -91,9 +91,9 @@ Public Class frmTeamSchedule
         Me.ScheduleGrid.Columns(0).Width = 525 * 0.2377
         Me.ScheduleGrid.Columns(1).Width = 192
         Me.ScheduleGrid.Columns(2).Width = 74
-        Me.ScheduleGrid.Columns(3).Width = 525 * 0
-        Me.ScheduleGrid.Columns(4).Width = 525 * 0
-        Me.ScheduleGrid.Columns(5).Width = 525 * 0
+        Me.ScheduleGrid.Columns(3).Width = Me.ScheduleGrid.Columns(3).MinimumWidth
+        Me.ScheduleGrid.Columns(4).Width = Me.ScheduleGrid.Columns(4).MinimumWidth
+        Me.ScheduleGrid.Columns(5).Width = Me.ScheduleGrid.Columns(5).MinimumWidth
 
         Me.ScheduleGrid.Columns(3).Visible = False
         Me.ScheduleGrid.Columns(4).Visible = False
