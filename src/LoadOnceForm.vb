@@ -14,4 +14,11 @@ Public Class LoadOnceForm
         loadRaised = True
         MyBase.OnLoad(e)
     End Sub
+
+    ' Under Mono a paint message queued before Close can reach the form after it is disposed,
+    ' where it throws; a disposed form has nothing to paint.
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If IsDisposed Then Return
+        MyBase.WndProc(m)
+    End Sub
 End Class
