@@ -17,10 +17,6 @@ Partial Public Class frmPlayerCard
     ''' Filled by FormatCard from the controls whose names start with these prefixes; these arrays
     ''' stay Nothing until FormatCard has run.
     ''' </summary>
-    Private imgCurrentRating() As PictureBox
-    Private labCurrentRating() As Label
-    Private imgPotentialRating() As PictureBox
-    Private labPotentialRating() As Label
     Private imgProfile() As PictureBox
     Private labProficiency() As Label
     Private butResponse() As Button
@@ -380,11 +376,11 @@ Partial Public Class frmPlayerCard
 
         iCount = 0
 
-        imgCurrentRating = ControlArrayUtils.getControlArray(Me, "imgCurrentRating", "")
-        labCurrentRating = ControlArrayUtils.getControlArray(Me, "labCurrentRating", "")
+        bars = ControlArrayUtils.getControlArray(Me, "imgCurrentRating", "")
+        labs = ControlArrayUtils.getControlArray(Me, "labCurrentRating", "")
 
-        imgPotentialRating = ControlArrayUtils.getControlArray(Me, "imgPotentialRating", "")
-        labPotentialRating = ControlArrayUtils.getControlArray(Me, "labPotentialRating", "")
+        potbars = ControlArrayUtils.getControlArray(Me, "imgPotentialRating", "")
+        potlabs = ControlArrayUtils.getControlArray(Me, "labPotentialRating", "")
 
         imgProfile = ControlArrayUtils.getControlArray(Me, "imgProfile", "")
         labProficiency = ControlArrayUtils.getControlArray(Me, "labProficiency", "")
