@@ -1,0 +1,93 @@
+Imports System.IO
+Imports System.Reflection
+Imports EVBEMEX
+Imports EVBEMEX.My
+
+''' <summary>
+''' One league for the tests of the in-league jobs, made once per test run through the program's
+''' own wizard, as a player makes it: Demo, Create New League, the league page (save name
+''' <see cref="Abbreviation"/>, roster source default.dat), the teams page, a human coach "Pat
+''' Tester", the first job offer accepted, Finish. The league is then read back from its file as
+''' the main menu's Load League does (CleanStructures, LoadGameBinary), and frmLoadLeague's
+''' Continue loads the coach: the in-league top bar shows.
+'''
+''' Use: put <c>&lt;Collection("League")&gt;</c> on the test class and take a LeagueFixture in its
+''' constructor. Abbreviation: the league's save name (saves/Abbreviation.cbb and folder);
+''' CoachID: the human coach (CoachList.Item(CoachID)); TeamID: his team (TeamList.Item(TeamID)).
+''' </summary>
+Public Class LeagueFixture
+    Public Const Abbreviation As String = "TST"
+    Public ReadOnly Property CoachID As Short
+    Public ReadOnly Property TeamID As Short
+
+    Public Sub New()
+        Dim sSaves = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves")
+        ' A league left by an earlier run would hold the save name.
+        If File.Exists(Path.Combine(sSaves, Abbreviation & ".cbb")) Then File.Delete(Path.Combine(sSaves, Abbreviation & ".cbb"))
+        If Directory.Exists(Path.Combine(sSaves, Abbreviation)) Then Directory.Delete(Path.Combine(sSaves, Abbreviation), True)
+
+        ' An exception in a handler that the message loop runs is a failure of the fixture.
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
+        AddHandler System.Windows.Forms.Application.ThreadException, onError
+        Try
+            MakeLeague(sSaves)
+            Dialogs.WaitFor(Function() errors.Count > 0, 1)
+        Finally
+            RemoveHandler System.Windows.Forms.Application.ThreadException, onError
+        End Try
+        If errors.Count > 0 Then Throw New InvalidOperationException("The program failed while making the league", errors(0))
+    End Sub
+
+    Private Sub MakeLeague(ByVal sSaves As String)
+        MyProject.Forms.frmBackground.Show()
+        Dim splash = MyProject.Forms.frmSplash
+        splash.Show()
+        Using boxes As New Dialogs()
+            Assert.True(Dialogs.WaitFor(Function() splash.fraLicense.Visible, 15))
+        End Using
+        splash.butDemo.PerformClick()
+
+        Dim menu = MyProject.Forms.frmMainMenu
+        OpenCreateNew(menu)
+        With MyProject.Forms.frmCreate
+            .txtSaveName.Text = Abbreviation
+            .txtAssnName.Text = "Test Association"
+            .butNext.PerformClick()
+        End With
+        MyProject.Forms.frmCreate2.butNext.PerformClick()
+        With MyProject.Forms.frmCreate3
+            .txtFirstName.Text = "Pat"
+            .txtLastName.Text = "Tester"
+            .butSaveCoach.PerformClick()
+            .butNext.PerformClick()
+        End With
+        With MyProject.Forms.frmCreate4
+            Using boxes As New Dialogs()
+                .butAcceptJob.PerformClick()
+            End Using
+            .butNext.PerformClick()
+        End With
+
+        For i As Short = 1 To CoachList.Count
+            If CoachList.Item(i).IsHuman Then _CoachID = CoachList.Item(i).CoachID : _TeamID = CoachList.Item(i).TeamID
+        Next i
+
+        CleanStructures()
+        LoadGameBinary(Path.Combine(sSaves, Abbreviation & ".cbb"))
+        With MyProject.Forms.frmLoadLeague
+            .cmbCoaches.SelectedValue = CoachID
+            .butContinue.PerformClick()
+        End With
+    End Sub
+
+    ''' <summary>The main menu's Create New League runs on the button's MouseUp.</summary>
+    Public Shared Sub OpenCreateNew(ByVal menu As frmMainMenu)
+        GetType(frmMainMenu).GetMethod("butCreateNew_MouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {menu.butCreateNew, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+    End Sub
+End Class
+
+<CollectionDefinition("League")>
+Public Class LeagueCollection
+    Implements ICollectionFixture(Of LeagueFixture)
+End Class
