@@ -77,6 +77,9 @@ Public Class LeagueFixture
         LoadGameBinary(Path.Combine(sSaves, Abbreviation & ".cbb"))
         With MyProject.Forms.frmLoadLeague
             .cmbCoaches.SelectedValue = CoachID
+            ' Mono must have drawn the form before its Continue closes it: a form closed before its
+            ' first paint keeps receiving messages.
+            Dialogs.WaitFor(Function() False, 2)
             .butContinue.PerformClick()
         End With
     End Sub
