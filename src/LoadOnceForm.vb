@@ -14,14 +14,4 @@ Public Class LoadOnceForm
         loadRaised = True
         MyBase.OnLoad(e)
     End Sub
-
-    ''' <summary>
-    ''' Under Mono a paint or mouse message queued for a form that a handler has just closed still
-    ''' arrives after the form is disposed, and the form would recreate its window for it (and
-    ''' throw). Windows drops it with the window.
-    ''' </summary>
-    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        If IsDisposed Then Return
-        MyBase.WndProc(m)
-    End Sub
 End Class
