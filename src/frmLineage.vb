@@ -258,7 +258,7 @@ Public Class frmLineage
         ' 150 + 249 = 399, the grid's width, so the two visible columns fill it exactly.
         MentorGrid.Columns(0).Width = 150
         MentorGrid.Columns(1).Width = 249
-        MentorGrid.Columns(2).Width = 0
+        MentorGrid.Columns(2).Width = MentorGrid.Columns(2).MinimumWidth
         MentorGrid.Columns(2).Visible = False
 
         'populate mentee table
