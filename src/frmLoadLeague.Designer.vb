@@ -24,6 +24,7 @@ Partial Class frmLoadLeague
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmLoadLeague))
         Me.butContinue = New System.Windows.Forms.Button()
+        Me.butDelete = New System.Windows.Forms.Button()
         Me.fraLogin = New System.Windows.Forms.Panel()
         Me.txtPassword = New System.Windows.Forms.TextBox()
         Me.cmbCoaches = New System.Windows.Forms.ComboBox()
@@ -43,11 +44,24 @@ Partial Class frmLoadLeague
         Me.butContinue.Text = "Continue"
         Me.butContinue.UseVisualStyleBackColor = True
         '
+        'butDelete
+        '
+        Me.butDelete.FlatAppearance.BorderSize = 0
+        Me.butDelete.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.butDelete.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.butDelete.Location = New System.Drawing.Point(41, 292)
+        Me.butDelete.Name = "butDelete"
+        Me.butDelete.Size = New System.Drawing.Size(124, 21)
+        Me.butDelete.TabIndex = 96
+        Me.butDelete.Text = "Delete League"
+        Me.butDelete.UseVisualStyleBackColor = True
+        '
         'fraLogin
         '
         Me.fraLogin.BackgroundImage = CType(resources.GetObject("fraLogin.BackgroundImage"), System.Drawing.Image)
         Me.fraLogin.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.fraLogin.Controls.Add(Me.butContinue)
+        Me.fraLogin.Controls.Add(Me.butDelete)
         Me.fraLogin.Controls.Add(Me.txtPassword)
         Me.fraLogin.Controls.Add(Me.cmbCoaches)
         Me.fraLogin.Location = New System.Drawing.Point(231, 125)
@@ -94,6 +108,7 @@ Partial Class frmLoadLeague
 
     End Sub
     Friend WithEvents butContinue As System.Windows.Forms.Button
+    Friend WithEvents butDelete As System.Windows.Forms.Button
     Friend WithEvents fraLogin As System.Windows.Forms.Panel
     Friend WithEvents txtPassword As System.Windows.Forms.TextBox
     Friend WithEvents cmbCoaches As System.Windows.Forms.ComboBox

@@ -171,6 +171,16 @@ Public Class frmLoadLeague
         End With
     End Sub
 
+    ''' <summary>
+    ''' The league just opened from the main menu can be deleted instead of entered; frmDeleteLeague
+    ''' removes the loaded league's file and returns to the main menu.
+    ''' </summary>
+    Private Sub butDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDelete.Click
+        PlayNonLoopSound(True, "\audio\interface\beep.wav")
+        frmDeleteLeague.Show()
+        frmDeleteLeague.BringToFront()
+    End Sub
+
     Private Sub cmbCoaches_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoaches.SelectedIndexChanged
         ' Continue stays disabled until a selection event has fired.
         butContinue.Enabled = True
