@@ -140,6 +140,8 @@ Partial Public Class CGameEngine
             TakeTimeOff(Outlet)
         End If
         PlayerLeavesCourt() 'Increases fatigue for players after time is taken off the clock
+        ' The local Outlet hides the method of that name, hence Me.
+        Me.Outlet()
     End Sub
 
     Private Sub BallUp()

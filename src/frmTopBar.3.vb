@@ -43,15 +43,6 @@ Partial Public Class frmTopBar
     End Sub
 
     ''' <summary>
-    ''' Docked MDI children are laid out from the back of the z-order. A click on the top bar
-    ''' brings it to the front, so the screen docked to fill would be laid out first and slide under
-    ''' it; sent back again once the click is done, it keeps its place above every other screen.
-    ''' </summary>
-    Private Sub frmTopBar_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        Me.BeginInvoke(New MethodInvoker(AddressOf Me.SendToBack))
-    End Sub
-
-    ''' <summary>
     ''' Called by frmLoadLeague once League.CoachLoaded and League.TeamLoaded are set: fills the
     ''' coach list, refreshes the date and team and opens the loaded coach's office.
     ''' </summary>
@@ -435,10 +426,24 @@ Partial Public Class frmTopBar
     Private Sub butFast_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butFast.Click
         ' Speed runs from 1 (slowest) to 10 (fastest).
         If Val(labSimSpeed.Text) < 10 Then labSimSpeed.Text = CStr(Val(labSimSpeed.Text) + 1)
+        SetGameSpeed()
     End Sub
 
     Private Sub butSlow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butSlow.Click
         If Val(labSimSpeed.Text) > 1 Then labSimSpeed.Text = CStr(Val(labSimSpeed.Text) - 1)
+        SetGameSpeed()
+    End Sub
+
+    ''' <summary>
+    ''' The game's Timer1 runs a possession step a tick: 1000 ms at speed 1 down to 100 ms at 10
+    ''' (its MoveTimer ticks ten times as fast).
+    ''' </summary>
+    Private Sub SetGameSpeed()
+        If PlayType = "2D" Then
+            frmGameScreen.Timer1.Interval = (11 - Val(labSimSpeed.Text)) * 100
+        ElseIf PlayType = "GC" Then
+            frmGameCast.Timer1.Interval = (11 - Val(labSimSpeed.Text)) * 100
+        End If
     End Sub
 
     Private Sub butStrategy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butStrategy.Click
