@@ -155,11 +155,11 @@ Partial Public Class CGameEngine
                 End If
             Next idx
 
-            .HomeStatsGrid.Columns(1).Width = 0
+            .HomeStatsGrid.Columns(1).Width = .HomeStatsGrid.Columns(1).MinimumWidth
             .HomeStatsGrid.Columns(1).Visible = False
 
             For idx = 18 To 24
-                .HomeStatsGrid.Columns(idx).Width = 0
+                .HomeStatsGrid.Columns(idx).Width = .HomeStatsGrid.Columns(idx).MinimumWidth
                 .HomeStatsGrid.Columns(idx).Visible = False
 
             Next idx
@@ -183,12 +183,12 @@ Partial Public Class CGameEngine
                 End If
             Next idx
 
-            .AwayStatsGrid.Columns(1).Width = 0
+            .AwayStatsGrid.Columns(1).Width = .AwayStatsGrid.Columns(1).MinimumWidth
             .AwayStatsGrid.Columns(1).Visible = False
 
 
             For idx = 18 To 24
-                .AwayStatsGrid.Columns(idx).Width = 0
+                .AwayStatsGrid.Columns(idx).Width = .AwayStatsGrid.Columns(idx).MinimumWidth
                 .AwayStatsGrid.Columns(idx).Visible = False
             Next idx
 

@@ -519,9 +519,9 @@ Partial Public Class CGameEngine
             If DefSpot > 0 Then
                 AttemptRoll = CShort((CourtPlayers(Game.Defenders, DefSpot).Rating_Steal * 0.65) + 55)
                 TeamAware = 0
-                For DefSpot = 1 To 5
-                    TeamAware = TeamAware + CourtPlayers(Game.Defenders, DefSpot).Rating_DefenseAware(PlayCall.DefenseSet)
-                Next DefSpot
+                For AwareSpot As Short = 1 To 5
+                    TeamAware = TeamAware + CourtPlayers(Game.Defenders, AwareSpot).Rating_DefenseAware(PlayCall.DefenseSet)
+                Next AwareSpot
                 ' Team awareness is the average of the five defenders plus 35, capped at 100.
                 ' An average of 50 gives 85, which keeps 85% of the attempt.
                 TeamAware = Int(TeamAware / 5) + 35
