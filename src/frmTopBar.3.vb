@@ -406,6 +406,7 @@ Partial Public Class frmTopBar
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
         If PlayType = "2D" Then
             frmGameScreen.chkPause.CheckState = CheckState.Unchecked
+            PlayGame.IsPaused = False
             frmGameScreen.ContinueGame()
         ElseIf PlayType = "GC" Then
             frmGameCast.chkPause.CheckState = CheckState.Unchecked
@@ -450,6 +451,8 @@ Partial Public Class frmTopBar
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
         ' The closing buttons of the strategy panels push the changes back and restart the timer.
         If PlayType = "2D" Then
+            ' txtInPlay tells the page's Close whether the game was running (its timer or a move).
+            If frmGameScreen.Timer1.Enabled Or frmGameScreen.MoveTimer.Enabled Then frmGameScreen.txtInPlay.Text = "T" Else frmGameScreen.txtInPlay.Text = "F"
             frmGameScreen.Timer1.Enabled = False
             PlayGame.IsPaused = True
             PlayGame.UpdateToStrategyPage()
