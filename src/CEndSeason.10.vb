@@ -46,13 +46,17 @@ Partial Public Class CEndSeason
     ''' declaring players are still listed with their teams. Declaring players (seniors and early
     ''' entrants) and fifth-year players leave their teams and free their scholarships. The others
     ''' age a year and go up a class, except a redshirt, whose year does not count. Each roster is
-    ''' then packed again from slot 1.
+    ''' then packed again from slot 1, and the recruits signed this season join their teams as
+    ''' scholarship players (a high-school senior as a freshman, a junior-college recruit in his
+    ''' next year), before UpdateTeams ranks the incoming classes and CreateNewCollege replaces the
+    ''' recruit list.
     ''' </summary>
     Private Sub UpdatePlayers()
         Dim i As Short
         Dim j As Short
         Dim k As Short
         Dim iTeam As Short
+        Dim cPlayer As clsPlayer
 
         ExportRookieData()
 
@@ -96,6 +100,74 @@ Partial Public Class CEndSeason
                 .NumRedshirt = 0
             End With
         Next j
+
+        For i = 1 To RecruitList.Count
+            With RecruitList.Item(i)
+                If .Signed And .CommittedTeam > 0 Then
+                    cPlayer = New clsPlayer
+                    cPlayer.PlayerID = PlayerList.Count + 1
+                    cPlayer.UniquePID = League.TotalPIDs + 1
+                    cPlayer.TeamID = .CommittedTeam
+                    cPlayer.Scholarship = True
+                    cPlayer.Experience = .Year + 1
+                    cPlayer.Age = .Age + 1
+                    cPlayer.Destiny = Int(Rnd() * 200) + 1
+                    cPlayer.SetFirstName(.GetFirstName)
+                    cPlayer.SetLastName(.GetLastName)
+                    cPlayer.SetPhoto(.GetBasePhoto)
+                    cPlayer.SetDisplayHeight(.GetDisplayHeight)
+                    cPlayer.SetHighSchool(.GetHighSchool)
+                    cPlayer.SetHomeTown(.GetHomeTown)
+                    cPlayer.SetHomeState(.GetHomeState)
+                    cPlayer.Position = .Position
+                    cPlayer.Height = .Height
+                    cPlayer.Weight = .Weight
+                    cPlayer.SAT = .SAT
+                    cPlayer.GPA = .GPA
+                    cPlayer.Personality = .Personality
+                    cPlayer.Consistency = .Consistency
+                    cPlayer.Durability = .Durability
+                    cPlayer.WorkEthic = .WorkEthic
+                    cPlayer.Popularity = .Popularity
+                    cPlayer.Endurance = .Endurance
+                    cPlayer.PrefDunk = .PrefDunk
+                    cPlayer.PrefPost = .PrefPost
+                    cPlayer.PrefDrive = .PrefDrive
+                    cPlayer.PrefJumper = .PrefJumper
+                    cPlayer.PrefPerim = .PrefPerim
+                    cPlayer.Credits = .Credits
+                    cPlayer.CreditsPot = .CreditsPot
+                    For j = 1 To 2
+                        cPlayer.SetFGD(.GetFGD(j), j)
+                        cPlayer.SetFGI(.GetFGI(j), j)
+                        cPlayer.SetFGJ(.GetFGJ(j), j)
+                        cPlayer.SetFT(.GetFT(j), j)
+                        cPlayer.SetFG3(.GetFG3(j), j)
+                        cPlayer.SetScoring(.GetScoring(j), j)
+                        cPlayer.SetPassing(.GetPassing(j), j)
+                        cPlayer.SetHandling(.GetHandling(j), j)
+                        cPlayer.SetOReb(.GetOReb(j), j)
+                        cPlayer.SetDReb(.GetDReb(j), j)
+                        cPlayer.SetBlock(.GetBlock(j), j)
+                        cPlayer.SetSteal(.GetSteal(j), j)
+                        cPlayer.SetDefender(.GetDefender(j), j)
+                        cPlayer.SetDiscipline(.GetDiscipline(j), j)
+                        cPlayer.SetDrawFoul(.GetDrawFoul(j), j)
+                        cPlayer.SetBballIQ(.GetBballIQ(j), j)
+                        cPlayer.SetAthletic(.GetAthletic(j), j)
+                    Next j
+                    For j = 1 To 10
+                        cPlayer.SetOffenseAware(.GetOffenseAware(j), j)
+                        cPlayer.SetDefenseAware(.GetDefenseAware(j), j)
+                    Next j
+                    PlayerList.Add(cPlayer)
+                    League.TotalPIDs = League.TotalPIDs + 1
+                    TeamList.Item(.CommittedTeam).NumPlayers = TeamList.Item(.CommittedTeam).NumPlayers + 1
+                    TeamList.Item(.CommittedTeam).SetCurrentPlayers(cPlayer.PlayerID, TeamList.Item(.CommittedTeam).NumPlayers)
+                    cPlayer.JerseyNum = MakeJerseyNumber(.CommittedTeam, .Position)
+                End If
+            End With
+        Next i
 
         iIncrements += 1
         frmPopup.MoveBar()

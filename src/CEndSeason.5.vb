@@ -24,9 +24,7 @@ Partial Public Class CEndSeason
         ReDim lTemp2(16)
 
         'adjust roster for alumni time
-        For j = 1 To 352
-            ' Team indices 1 to 352 are fixed here and in the rating loops, so TeamList must hold
-            ' at least that many teams.
+        For j = 1 To TeamList.Count
             oRosterClass.Initialize(TeamList.Item(j).TeamID, True)
         Next j
 
@@ -95,7 +93,7 @@ Partial Public Class CEndSeason
 
         'rate all those retiring players
         If League.IsMPLeague = False Then
-            For i = 1 To 352
+            For i = 1 To TeamList.Count
                 If TeamList.Item(i).HumanOwned Then
 
                     modRatePlayers.RatePlayers(TeamList.Item(i).TeamID, TeamList.Item(i).TeamID)
@@ -103,7 +101,7 @@ Partial Public Class CEndSeason
                 End If
             Next i
         Else
-            For i = 1 To 352
+            For i = 1 To TeamList.Count
                 modRatePlayers.RatePlayers(TeamList.Item(i).TeamID, TeamList.Item(i).TeamID)
             Next i
         End If
