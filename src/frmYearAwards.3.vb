@@ -4,11 +4,11 @@ Partial Public Class frmYearAwards
     Inherits LoadOnceForm
 
     Dim gww, gwx As Short
-    Dim gwy(), gwz(), gxa(), gxb() As Short
-    Dim gxc(,), gxd(,) As Short
-    Dim gxe() As String
+    Dim gwy(35), gwz(35), gxa(35), gxb(35) As Short
+    Dim gxc(5, 35), gxd(5, 35) As Short
+    Dim gxe(5280) As String
     Dim gxh As Boolean
-    Dim gxi As ArrayList
+    Dim gxi As New ArrayList
     Dim gxj As ArrayList
 
     Private Sub frmYearAwards_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
