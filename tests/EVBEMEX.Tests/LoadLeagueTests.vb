@@ -58,6 +58,7 @@ Public Class LoadLeagueTests
 
     <Fact>
     Public Sub SaveWritesTheLeagueAndLoadingItBackGivesTheSameLeague()
+        LoadLeague(LeagueFixture.Abbreviation)
         Dim oPlayer = PlayerList.Item(1)
         oPlayer.SetFirstName("Saved")
         Dim iDate = League.GameDate
