@@ -423,7 +423,7 @@ Partial Public Class frmRecruitCard
         Dim VisitPitch As Short
         For VisitPitch = 1 To 4
             ' CDbl requires txtPID to hold a number, otherwise it raises an exception.
-            If TEAMLIST.Item(j).GetVisiting(VisitPitch) = CDbl(txtPID.Text) Then TEAMLIST.Item(j).SetVisitPitch(CShort(cmbPitch.SelectedIndex), VisitPitch)
+            If TEAMLIST.Item(RecruitingTeam).GetVisiting(VisitPitch) = CDbl(txtPID.Text) Then TEAMLIST.Item(RecruitingTeam).SetVisitPitch(CShort(cmbPitch.SelectedIndex), VisitPitch)
         Next VisitPitch
     End Sub
 End Class
