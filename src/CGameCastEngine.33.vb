@@ -56,6 +56,7 @@ Partial Public Class CGameCastEngine
             labOffensePace = TextBox58
             labDefensePressure = TextBox63
             labDefensivePressure = TextBox64
+            labOffenseThrees = TextBox62
 
             labTeamSet = New Label() {.labPlay0, .labPlay1}
             labPressureSel = New ComboBox() {.cmbPressureSet0, .cmbPressureSet1}
