@@ -152,10 +152,10 @@ Partial Public Class CGameCastEngine
                     .HomeStatsGrid.Columns(i).Width = 35
                 End If
             Next i
-            .HomeStatsGrid.Columns(1).Width = 0
+            .HomeStatsGrid.Columns(1).Width = .HomeStatsGrid.Columns(1).MinimumWidth
             .HomeStatsGrid.Columns(1).Visible = False
             For i = 18 To 24
-                .HomeStatsGrid.Columns(i).Width = 0
+                .HomeStatsGrid.Columns(i).Width = .HomeStatsGrid.Columns(i).MinimumWidth
                 .HomeStatsGrid.Columns(i).Visible = False
             Next i
             .HomeStatsGrid.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -174,10 +174,10 @@ Partial Public Class CGameCastEngine
                     .AwayStatsGrid.Columns(i).Width = 35
                 End If
             Next i
-            .AwayStatsGrid.Columns(1).Width = 0
+            .AwayStatsGrid.Columns(1).Width = .AwayStatsGrid.Columns(1).MinimumWidth
             .AwayStatsGrid.Columns(1).Visible = False
             For i = 18 To 24
-                .AwayStatsGrid.Columns(i).Width = 0
+                .AwayStatsGrid.Columns(i).Width = .AwayStatsGrid.Columns(i).MinimumWidth
                 .AwayStatsGrid.Columns(i).Visible = False
             Next i
             .AwayStatsGrid.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft

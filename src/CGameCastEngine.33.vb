@@ -122,35 +122,62 @@ Partial Public Class CGameCastEngine
     End Sub
 
     ''' <summary>
-    ''' Writes the players now on the floor to the sub page: the lineup slots, the names, fouls
-    ''' and energy bars of rows 1 to 5 (home) and 6 to 10 (visitor).
+    ''' Brings the box score up to date for the half-time and post-game pages (DisplayConclusion):
+    ''' each player's line, from his court slot while he is on the floor, goes into the two
+    ''' box-score tables (hgb home, hgc visitor), and the team totals into hde to hdp (home) and
+    ''' B5AAA to C6AA1 (visitor), in the order points, FG, FT, 3P, assists, rebounds, steals,
+    ''' blocks, turnovers, fouls.
     ''' </summary>
     Private Sub UpdateToSubPage()
-        Dim team As Short
-        Dim slot As Short
-        Dim row As Short
+        Dim team, j, k As Short
+        Dim Row As PlayerStats
+        Dim Tot(1, 13) As Short
+        Dim Table As System.Data.DataTable
 
-        With frmGameCast
-            For team = 0 To 1
-                For slot = 1 To 5
-                    row = slot + team * 5
-                    If team = 0 Then
-                        .SetHomeLineup(courtPlayers(team, slot).PlayerID, slot)
-                    Else
-                        .SetAwayLineup(courtPlayers(team, slot).PlayerID, slot)
-                    End If
-                    .labPlayerName(row).Text = courtPlayers(team, slot).PlayerName
-                    .labPFs(row).Text = CStr(courtPlayerStats(team, slot).Fouls)
-                    If courtPlayers(team, slot).Rating_CurrentEnergy > 0 Then
-                        .imgEN(row).Width = Int(courtPlayers(team, slot).Rating_CurrentEnergy)
-                    Else
-                        .imgEN(row).Width = 0
-                    End If
-                Next slot
-            Next team
-        End With
+        If hgb Is Nothing Then hgb = New System.Data.DataTable
+        If hgc Is Nothing Then hgc = New System.Data.DataTable
+        For team = 0 To 1
+            If team = 0 Then Table = hgb Else Table = hgc
+            Table.Clear()
+            If Table.Columns.Count = 0 Then
+                For Each ColName As String In New String() {"#", "ID", "Player", "Min", "Pts", "PF", "FG", "FG%", "3P", "3P%", "FT", "FT%", "OR", "Reb", "Ast", "Stl", "Blk", "TO", "GS", "Touches", "Charges", "TOF", "Techs", "DF", "PA"}
+                    Table.Columns.Add(ColName)
+                Next
+            End If
+            For j = 1 To teams(team).NumPlayers
+                Row = rosterPlayerStats(team, j)
+                For k = 1 To 5
+                    If courtPlayers(team, k).PlayerID = rosterPlayers(team, j).PlayerID Then Row = courtPlayerStats(team, k)
+                Next k
+                Tot(team, 0) += Row.Points
+                Tot(team, 1) += Row.FGM
+                Tot(team, 2) += Row.FGA
+                Tot(team, 3) += Row.FTM
+                Tot(team, 4) += Row.FTA
+                Tot(team, 5) += Row.FGM3
+                Tot(team, 6) += Row.FGA3
+                Tot(team, 7) += Row.Assists
+                Tot(team, 8) += Row.ORebs
+                Tot(team, 9) += Row.DRebs
+                Tot(team, 10) += Row.Steals
+                Tot(team, 11) += Row.Blocks
+                Tot(team, 12) += Row.Turnovers
+                Tot(team, 13) += Row.Fouls
+                Table.Rows.Add(New Object() {rosterPlayers(team, j).JerseyNumber, rosterPlayers(team, j).PlayerID, rosterPlayers(team, j).PlayerName, Int(Row.SecondsPlayed / 60), Row.Points, Row.Fouls, _
+                    Row.FGM & "-" & Row.FGA, ShotPct(Row.FGM, Row.FGA), Row.FGM3 & "-" & Row.FGA3, ShotPct(Row.FGM3, Row.FGA3), Row.FTM & "-" & Row.FTA, ShotPct(Row.FTM, Row.FTA), _
+                    Row.ORebs, Row.ORebs + Row.DRebs, Row.Assists, Row.Steals, Row.Blocks, Row.Turnovers, Row.GamesStarted, Row.Touches, Row.Charges, Row.TOForced, Row.Techs, Row.DrivesFaced, Row.PointsAllowed})
+            Next j
+        Next team
 
+        hde = Tot(0, 0) : hdf = Tot(0, 1) : B4AAA = Tot(0, 2) : C4AA1 = Tot(0, 3) : hdg = Tot(0, 4) : hdh = Tot(0, 5) : hdi = Tot(0, 6)
+        hdj = Tot(0, 7) : hdk = Tot(0, 8) : hdl = Tot(0, 9) : hdm = Tot(0, 10) : hdn = Tot(0, 11) : hdo = Tot(0, 12) : hdp = Tot(0, 13)
+        B5AAA = Tot(1, 0) : C5AA1 = Tot(1, 1) : hdq = Tot(1, 2) : hdr = Tot(1, 3) : hds = Tot(1, 4) : hdt = Tot(1, 5) : hdu = Tot(1, 6)
+        hdv = Tot(1, 7) : hdw = Tot(1, 8) : hdx = Tot(1, 9) : hdy = Tot(1, 10) : hdz = Tot(1, 11) : B6AAA = Tot(1, 12) : C6AA1 = Tot(1, 13)
     End Sub
+
+    Private Function ShotPct(ByVal Made As Short, ByVal Tried As Short) As String
+        If Tried > 0 Then ShotPct = Format(Made / Tried, ".000") Else ShotPct = ".000"
+    End Function
 
     ''' <summary>
     ''' A fast-break shooter drew the foul: the guarding defender (CorrectDefenderRating) is the
