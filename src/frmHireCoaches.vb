@@ -885,7 +885,7 @@ Public Class frmHireCoaches
     End Sub
 
     Private Sub CoachGrid_SelectionChanged(sender As Object, e As EventArgs) Handles CoachGrid.SelectionChanged
-        If CoachGrid.Visible = True AndAlso CoachGrid.RowCount > 0 Then
+        If CoachGrid.Visible = True AndAlso CoachGrid.CurrentRow IsNot Nothing Then
             iSelectedCoachID = CoachGrid.Item(8, CoachGrid.CurrentRow.Index).Value
 
             If iSelectedCoachID > 0 Then

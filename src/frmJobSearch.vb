@@ -131,9 +131,9 @@ Public Class frmJobSearch
         JobGrid.DataSource = JobGridSource
         JobGrid.Columns(0).Width = 300
         JobGrid.Columns(1).Width = 77
-        JobGrid.Columns(2).Width = 0
+        JobGrid.Columns(2).Width = JobGrid.Columns(2).MinimumWidth
         JobGrid.Columns(2).Visible = False
-        JobGrid.Columns(3).Width = 0
+        JobGrid.Columns(3).Width = JobGrid.Columns(3).MinimumWidth
         JobGrid.Columns(3).Visible = False
         JobGrid.Columns(0).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         JobGrid.Columns(1).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft

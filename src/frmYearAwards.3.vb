@@ -9,7 +9,7 @@ Partial Public Class frmYearAwards
     Dim gxe(5280) As String
     Dim gxh As Boolean
     Dim gxi As New ArrayList
-    Dim gxj As ArrayList
+    Dim gxj As New ArrayList
 
     Private Sub frmYearAwards_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim i, iCount As Short
