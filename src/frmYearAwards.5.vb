@@ -142,6 +142,10 @@ Partial Public Class frmYearAwards
         Dim MyDB As DAO.Database
         Dim MyDyn As DAO.Recordset
         Dim i, j As Short
+        ' The winners saved are the ones PrepareAwards chose and the screen shows (gww ... gxd).
+        NortonID = gww : MOPID = gwx
+        NatPOY = gwy : NatDPOY = gwz : NatCOY = gxa : NatFPOY = gxb
+        AllFirstTeam = gxc : AllSecondTeam = gxd
         ' The second argument opens the file exclusively, and the third leaves it writable.
         MyDB = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, False)
         ' One recordset is used for all rows, and each AddNew and Update pair adds exactly one

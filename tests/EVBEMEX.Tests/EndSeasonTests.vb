@@ -142,19 +142,19 @@ Public Class EndSeasonTests
                 LeagueSeasonRecord.Item(i).SetRecordLastName("Points", "Rank" & i)
             Next i
 
-            oAmend.Invoke(oEnd, New Object() {"Points", iPlayer, 0, 295.0, "season", "league"})
+            oAmend.Invoke(oEnd, New Object() {"Points", iPlayer, CShort(0), 295.0, "season", "league"})
             Assert.Equal({300.0, 295.0, 290.0, 280.0}, Enumerable.Range(1, 4).Select(Function(i) LeagueSeasonRecord.Item(CShort(i)).GetRecordValue("Points")))
             Assert.Equal(PlayerList.Item(iPlayer).GetLastName, LeagueSeasonRecord.Item(2).GetRecordLastName("Points"))
             Assert.Equal(lg.TeamID, LeagueSeasonRecord.Item(2).GetRecordTeam("Points"))
             Assert.Equal(League.SeasonID, LeagueSeasonRecord.Item(2).GetRecordYear("Points"))
             Assert.Equal("Rank29", LeagueSeasonRecord.Item(30).GetRecordLastName("Points"))
 
-            oAmend.Invoke(oEnd, New Object() {"Points", iPlayer, 0, 290.0, "season", "league"})
-            Assert.Equal("Rank3", LeagueSeasonRecord.Item(3).GetRecordLastName("Points"))
+            oAmend.Invoke(oEnd, New Object() {"Points", iPlayer, CShort(0), 290.0, "season", "league"})
+            Assert.Equal("Rank2", LeagueSeasonRecord.Item(3).GetRecordLastName("Points"))
             Assert.Equal(PlayerList.Item(iPlayer).GetLastName, LeagueSeasonRecord.Item(4).GetRecordLastName("Points"))
 
             Dim before = Enumerable.Range(1, 30).Select(Function(i) LeagueSeasonRecord.Item(CShort(i)).GetRecordLastName("Points")).ToList()
-            oAmend.Invoke(oEnd, New Object() {"Points", iPlayer, 0, 5.0, "season", "league"})
+            oAmend.Invoke(oEnd, New Object() {"Points", iPlayer, CShort(0), 5.0, "season", "league"})
             Assert.Equal(before, Enumerable.Range(1, 30).Select(Function(i) LeagueSeasonRecord.Item(CShort(i)).GetRecordLastName("Points")))
             Assert.Equal(30.0, LeagueSeasonRecord.Item(30).GetRecordValue("Points"))
         Finally
