@@ -18,6 +18,31 @@ Public Class EndSeasonTests
     End Sub
 
     ''' <summary>
+    ''' Runs a test on a copy of the league saved as EOS, then loads the fixture's league again as
+    ''' the main menu's Load League opens it, and deletes the copy.
+    ''' </summary>
+    Private Sub OnACopy(ByVal test As Action)
+        League.SetSaveName("EOS")
+        StoreBinary(Path.Combine(sSaves, "EOS.cbb"))
+        Try
+            test()
+        Finally
+            CleanStructures()
+            LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
+            MyProject.Forms.frmPowerBar.Show()
+            With MyProject.Forms.frmLoadLeague
+                .Show()
+                Dialogs.WaitFor(Function() False, 0.5)
+                .cmbCoaches.SelectedValue = lg.CoachID
+                .butContinue.PerformClick()
+            End With
+            File.Delete(Path.Combine(sSaves, "EOS.cbb"))
+            Directory.Delete(Path.Combine(sSaves, "EOS"), True)
+            If Directory.Exists(Path.Combine(sSaves, "backups", "EOS")) Then Directory.Delete(Path.Combine(sSaves, "backups", "EOS"), True)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Day 365's Advance on the top bar runs the rollover. The league is set to day 365 as the
     ''' season's day steps leave it: seniors declared on day 308 (frmDaySchedule.PlayerDeclare), a
     ''' recruit signed with the human team and a season's points for one player. The demo check
@@ -27,9 +52,7 @@ Public Class EndSeasonTests
     ''' </summary>
     <Fact>
     Public Sub TheRolloverMovesTheLeagueToTheNextSeason()
-        League.SetSaveName("EOS")
-        StoreBinary(Path.Combine(sSaves, "EOS.cbb"))
-        Try
+        OnACopy(Sub()
             Dim iSeason = League.SeasonID
             Dim iFreshman As Short = 0, iSenior As Short = 0, iRecruit As Short = 0
             For i As Short = 1 To PlayerList.Count
@@ -106,21 +129,179 @@ Public Class EndSeasonTests
             Assert.DoesNotContain(sRecruit, Enumerable.Range(1, RecruitList.Count).Select(Function(i) RecruitList.Item(CShort(i)).GetFirstName & " " & RecruitList.Item(CShort(i)).GetLastName))
             Assert.False(Enumerable.Range(1, RecruitList.Count).Any(Function(i) RecruitList.Item(CShort(i)).Signed))
             Assert.True(File.Exists(Path.Combine(sSaves, "EOS.cbb")))
-        Finally
-            ' The fixture's league again, as the main menu's Load League opens it.
-            CleanStructures()
-            LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
-            MyProject.Forms.frmPowerBar.Show()
-            With MyProject.Forms.frmLoadLeague
-                .Show()
-                Dialogs.WaitFor(Function() False, 0.5)
-                .cmbCoaches.SelectedValue = lg.CoachID
-                .butContinue.PerformClick()
-            End With
-            File.Delete(Path.Combine(sSaves, "EOS.cbb"))
-            Directory.Delete(Path.Combine(sSaves, "EOS"), True)
-            If Directory.Exists(Path.Combine(sSaves, "backups", "EOS")) Then Directory.Delete(Path.Combine(sSaves, "backups", "EOS"), True)
-        End Try
+                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The season's games as the day schedule leaves them: the schedule that day 141 builds, every
+    ''' game with two teams given a score and counted in the standings, each conference
+    ''' tournament's final on day 316, the players' season and tournament stats and the Norton
+    ''' list of the ten best players.
+    ''' </summary>
+    Private Shared Sub PlaySeason()
+        Dim rnd As New Random(5)
+        Dim oSchedule As New CSchedule
+        oSchedule.InitializeSchedule()
+        For d As Short = 1 To 119
+            For g As Short = 1 To ScheduleList(d).Count
+                With ScheduleList(d).Item(g)
+                    If .Home = 0 Or .Visitor = 0 Then Continue For
+                    .HomeScore = rnd.Next(50, 90) : .VisitorScore = rnd.Next(50, 90)
+                    If .HomeScore = .VisitorScore Then .HomeScore += 1
+                    If .HomeScore > .VisitorScore Then
+                        TeamList.Item(.Home).Wins += 1 : TeamList.Item(.Home).HomeWins += 1 : TeamList.Item(.Visitor).Losses += 1 : TeamList.Item(.Visitor).AwayLosses += 1
+                    Else
+                        TeamList.Item(.Visitor).Wins += 1 : TeamList.Item(.Visitor).AwayWins += 1 : TeamList.Item(.Home).Losses += 1 : TeamList.Item(.Home).HomeLosses += 1
+                    End If
+                End With
+            Next g
+        Next d
+        For c As Short = 1 To ConferenceList.Count
+            If ConferenceList.Item(c).ConfTourn And ConferenceList.Item(c).NumTeams >= 2 Then
+                Dim oFinal As New clsSchedule
+                oFinal.Home = ConferenceList.Item(c).GetTeams(1) : oFinal.Visitor = ConferenceList.Item(c).GetTeams(2)
+                oFinal.HomeScore = 70 : oFinal.VisitorScore = 60 : oFinal.Tournament = True
+                oFinal.TournamentNumber = ConferenceList.Item(c).ConferenceID + 10 : oFinal.GameDate = 316 : oFinal.GameNo = 9000 + c
+                ScheduleList(120).Add(oFinal)
+            End If
+        Next c
+        For p As Short = 1 To PlayerList.Count
+            If PlayerList.Item(p).TeamID > 0 Then
+                CurrentStatsList.Item(p).G = 30 : CurrentStatsList.Item(p).Points = rnd.Next(30, 600) : CurrentStatsList.Item(p).DRebs = rnd.Next(10, 200)
+                Tourn1StatsList.Item(p).G = 3 : Tourn1StatsList.Item(p).Points = rnd.Next(5, 100)
+            End If
+        Next p
+        For n As Short = 1 To 10
+            League.SetNortonList(TeamList.Item(n).GetCurrentPlayers(1), n)
+        Next n
+    End Sub
+
+    ''' <summary>
+    ''' Day 316's action is the selection show: it builds the post-season field from the
+    ''' conference champions and the standings, steps through the pairings and gives the top bar
+    ''' back. After the tournament (its games scored as the days after 316 leave them), day 339's
+    ''' action shows the year's awards, and their Advance saves them to the association's awards.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSelectionShowAndTheAwardsOpenAtTheirDates()
+        OnACopy(Sub()
+                    Dim tb = MyProject.Forms.frmTopBar
+                    PlaySeason()
+                    League.GameDate = 316
+                    ShowDate()
+                    Assert.Equal("selection show", tb.butAction.Text)
+                    tb.butAction.PerformClick()
+                    Dialogs.WaitFor(Function() False, 2)
+                    Dim show = MyProject.Forms.frmSelectionShow
+                    Assert.True(show.Visible)
+                    Assert.False(tb.fraTopBarMenu.Visible)
+                    Dim iField = Enumerable.Range(124, 2).Sum(Function(d) Enumerable.Range(1, ScheduleList(d).Count).Count(Function(g) ScheduleList(d).Item(g).TournamentNumber = 10))
+                    Assert.Equal(32, iField)
+                    Do While show.butNext.Enabled And Not show.butClose.Enabled
+                        show.butNext.PerformClick()
+                    Loop
+                    show.butClose.PerformClick()
+                    Assert.True(tb.fraTopBarMenu.Visible)
+
+                    For d As Short = 121 To 142
+                        For g As Short = 1 To ScheduleList(d).Count
+                            With ScheduleList(d).Item(g)
+                                If .Home = 0 Then .Home = ScheduleList(124).Item(g).Home
+                                If .Visitor = 0 Then .Visitor = ScheduleList(124).Item(g).Visitor
+                                If .HomeScore = 0 Then .HomeScore = 80 : .VisitorScore = 70
+                            End With
+                        Next g
+                    Next d
+                    League.GameDate = 339
+                    ShowDate()
+                    Assert.Equal("view awards", tb.butAction.Text)
+                    tb.butAction.PerformClick()
+                    Dialogs.WaitFor(Function() False, 2)
+                    Dim awards = MyProject.Forms.frmYearAwards
+                    Assert.True(awards.Visible)
+                    awards.cmbAward.SelectedIndex = 1
+                    Dim oNorton = PlayerList.Item(League.GetNortonList(1))
+                    Assert.Equal(oNorton.GetFirstName & " " & oNorton.GetLastName, awards.labPlayerName.Text)
+                    Using boxes As New Dialogs()
+                        awards.butAdvance.PerformClick()
+                    End Using
+                    Dim sAwards As New List(Of String)
+                    Dim oDB = DAODBEngine_definst.OpenDatabase(Path.Combine(sSaves, "working.cbb"))
+                    Dim oRs = oDB.OpenRecordset("Awards")
+                    Do While Not oRs.EOF
+                        If oRs.Fields("Season").Value = League.SeasonID Then sAwards.Add(oRs.Fields("AwardName").Value & ": " & oRs.Fields("PlayerName").Value)
+                        oRs.MoveNext()
+                    Loop
+                    oRs.Close()
+                    oDB.Close()
+                    Assert.Contains("Norton Award: " & oNorton.GetFirstName & " " & oNorton.GetLastName, sAwards)
+                    Assert.False(awards.Visible)
+                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Day 344's action opens the job board. An assistant's post is granted to any coach whose
+    ''' grades the school accepts (frmJobSearch.GetJobVacancy): the coach applying for one moves
+    ''' to that school in that post.
+    ''' </summary>
+    <Fact>
+    Public Sub AnAssistantsPostOnTheJobBoardIsGranted()
+        OnACopy(Sub()
+                    Dim tb = MyProject.Forms.frmTopBar
+                    League.GameDate = 344
+                    ShowDate()
+                    Assert.Equal("open jobs", tb.butAction.Text)
+                    tb.butAction.PerformClick()
+                    Dialogs.WaitFor(Function() False, 2)
+                    Dim board = MyProject.Forms.frmJobSearch
+                    Assert.True(board.Visible)
+                    Dim iRow = Enumerable.Range(0, board.JobGrid.RowCount).First(Function(r) CShort(board.JobGrid.Item(3, r).Value) > 1 AndAlso TeamList.Item(CShort(board.JobGrid.Item(2, r).Value)).Academics < 7)
+                    Dim iTeam = CShort(board.JobGrid.Item(2, iRow).Value), iLevel = CShort(board.JobGrid.Item(3, iRow).Value)
+                    board.JobGrid.CurrentCell = board.JobGrid.Item(0, iRow)
+                    Using boxes As New Dialogs()
+                        board.butApply.PerformClick()
+                    End Using
+                    Assert.Equal(iTeam, CoachList.Item(lg.CoachID).TeamID)
+                    Assert.Equal(lg.CoachID, TeamList.Item(iTeam).GetCoachID(iLevel))
+                    board.Close()
+                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Day 351's action opens the staff hiring. With the first assistant's post open, an offer
+    ''' to a coach for more than seven years is refused; one for three years stands as the
+    ''' team's offer for that post.
+    ''' </summary>
+    <Fact>
+    Public Sub AnOfferForAnOpenAssistantsPostStands()
+        OnACopy(Sub()
+                    Dim tb = MyProject.Forms.frmTopBar
+                    Dim team = TeamList.Item(lg.TeamID)
+                    team.SetCoachID(0, 2)
+                    League.GameDate = 351
+                    ShowDate()
+                    Assert.Equal("hire staff", tb.butAction.Text)
+                    tb.butAction.PerformClick()
+                    Dialogs.WaitFor(Function() False, 2)
+                    Dim hire = MyProject.Forms.frmHireCoaches
+                    Assert.True(hire.Visible)
+                    Assert.Equal("1st Assistant", hire.cmbPosition.Text)
+                    Dim iCoach = CShort(hire.CoachGrid.Item(8, 0).Value)
+                    GetType(frmHireCoaches).GetMethod("CoachGrid_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hire, New Object() {hire.CoachGrid, New DataGridViewCellEventArgs(0, 0)})
+                    hire.txtContract.Text = "50000"
+                    hire.txtYears.Text = "8"
+                    Using boxes As New Dialogs()
+                        hire.butOffer.PerformClick()
+                        Assert.Equal({"You cannot offer more than 7 years"}, boxes.Texts)
+                    End Using
+                    Assert.Equal(0, CInt(team.GetCoachOffering(2)))
+                    hire.txtYears.Text = "3"
+                    hire.butOffer.PerformClick()
+                    Assert.Equal(iCoach, team.GetCoachOffering(2))
+                    Assert.Equal(50000, CInt(team.GetCoachOfferSalary(2)))
+                    Assert.Equal(3, CInt(team.GetCoachOfferYears(2)))
+                    hire.Close()
+                End Sub)
     End Sub
 
     ''' <summary>
