@@ -203,11 +203,12 @@ Public Class EndSeasonTests
                     show.butClose.PerformClick()
                     Assert.True(tb.fraTopBarMenu.Visible)
 
+                    Dim t As Short = 0
                     For d As Short = 121 To 142
                         For g As Short = 1 To ScheduleList(d).Count
                             With ScheduleList(d).Item(g)
-                                If .Home = 0 Then .Home = ScheduleList(124).Item(g).Home
-                                If .Visitor = 0 Then .Visitor = ScheduleList(124).Item(g).Visitor
+                                If .Home = 0 Then t += 1 : .Home = t
+                                If .Visitor = 0 Then t += 1 : .Visitor = t
                                 If .HomeScore = 0 Then .HomeScore = 80 : .VisitorScore = 70
                             End With
                         Next g
