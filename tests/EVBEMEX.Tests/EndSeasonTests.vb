@@ -306,6 +306,56 @@ Public Class EndSeasonTests
     End Sub
 
     ''' <summary>
+    ''' Finishing the staff hiring on day 351 sends the board's meeting letter, and the petition
+    ''' is made from it in the coach's office. A team whose record is not above .500 is refused
+    ''' facility upgrades (modGameActions.BoardActions), and the coach is told so.
+    ''' </summary>
+    <Fact>
+    Public Sub ALosingTeamsPetitionForFacilitiesIsDenied()
+        OnACopy(Sub()
+                    Dim tb = MyProject.Forms.frmTopBar
+                    TeamList.Item(lg.TeamID).WinPct = 500
+                    League.GameDate = 351
+                    ShowDate()
+                    tb.butAction.PerformClick()
+                    Dialogs.WaitFor(Function() False, 2)
+                    Using boxes As New Dialogs()
+                        MyProject.Forms.frmHireCoaches.butAdvance.PerformClick()
+                    End Using
+                    ' The new mail's popup is painted before the next screen closes it.
+                    Dialogs.WaitFor(Function() False, 2)
+                    Assert.Equal(358, CInt(League.GameDate))
+                    Assert.Equal("petition board", tb.butAction.Text)
+
+                    tb.butOffice.PerformClick()
+                    Dialogs.WaitFor(Function() False, 2)
+                    Dim office = MyProject.Forms.frmCoachOffice
+                    office.ShowEmail()
+                    Dialogs.WaitFor(Function() False, 1)
+                    Dim iRow = Enumerable.Range(0, office.EmailGrid.RowCount).First(Function(r) CStr(office.EmailGrid.Item(1, r).Value) = "Meeting With The Board")
+                    office.EmailGrid.CurrentCell = office.EmailGrid.Item(1, iRow)
+                    Dim butFacilities = CType(GetType(frmCoachOffice).GetField("butAction", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(office), Button())(1)
+                    Assert.Equal("Facilities", butFacilities.Text)
+                    Dim iFacilities = TeamList.Item(lg.TeamID).Facilities
+                    Using boxes As New Dialogs()
+                        butFacilities.PerformClick()
+                    End Using
+                    Dialogs.WaitFor(Function() False, 2)
+                    Assert.True(TeamList.Item(lg.TeamID).Facilities <= iFacilities)
+                    Dim sReply As String = ""
+                    Dim oDB = DAODBEngine_definst.OpenDatabase(Path.Combine(sSaves, "Pat Tester.coa"))
+                    Dim oRs = oDB.OpenRecordset("Emails")
+                    Do While Not oRs.EOF
+                        If oRs.Fields("Type").Value = "requestdenied" Or oRs.Fields("Type").Value = "requestapproved" Then sReply = oRs.Fields("Message").Value
+                        oRs.MoveNext()
+                    Loop
+                    oRs.Close()
+                    oDB.Close()
+                    Assert.Equal("Coach - the school's board of directors has denied your request for facility upgrades.", sReply)
+                End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A record book keeps 30 ranks, highest first. A new value goes in above the first lower one
     ''' and pushes the rest down (rank 30 drops out); a value equal to a standing one goes in below
     ''' it; a value below all 30 leaves the book as it was. The league's books note the player's
