@@ -64,8 +64,8 @@ Partial Module modReports
 		End With
 		
 		
-		' Team indexes are fixed at 1 to 352, so TeamList must hold at least 352 teams.
-		For Counter = 1 To 352
+		' Every team of the league, by its position in TeamList.
+		For Counter = 1 To TeamList.Count
 			'UPGRADE_WARNING: Microsoft.VisualBasic.CheckState has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="42DC810D-BFC5-41F3-8C40-DFDD53EC3D39"'
 			If frmCommishOffice.chkHumanOnly.CheckState = System.Windows.Forms.CheckState.Checked Then
 				' With the human-only option checked, only human-owned teams get their six team
