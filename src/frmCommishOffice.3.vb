@@ -416,14 +416,14 @@ Partial Public Class frmCommishOffice
         ' "none" means no FTP site is set, and then nothing is downloaded and no message is shown.
         If League.GetFTPSite() <> "none" Then
             For CountInt As Short = 1 To TeamList.Count
-                ' Each team has seven files, named by the team's position in TeamList.
-                DownloadFiles("Team" & CountInt & ".rep")
-                DownloadFiles("Team" & CountInt & ".tra")
-                DownloadFiles("Team" & CountInt & ".tem")
-                DownloadFiles("Team" & CountInt & ".hco")
-                DownloadFiles("Team" & CountInt & ".aco")
-                DownloadFiles("Team" & CountInt & ".tfr")
-                DownloadFiles("Team" & CountInt & ".brq")
+                ' Each team has seven files, named as modMultiplayer's Create*Binary upload them.
+                DownloadFiles("ScoutReports" & TeamList.Item(CountInt).TeamID & ".rep")
+                DownloadFiles("Camps" & TeamList.Item(CountInt).TeamID & ".tra")
+                DownloadFiles("Team" & TeamList.Item(CountInt).TeamID & ".tem")
+                DownloadFiles("HeadCoach" & TeamList.Item(CountInt).TeamID & ".hco")
+                DownloadFiles("AsstCoach" & TeamList.Item(CountInt).TeamID & ".aco")
+                DownloadFiles("Transfer" & TeamList.Item(CountInt).TeamID & ".tfr")
+                DownloadFiles("Board" & TeamList.Item(CountInt).TeamID & ".brq")
             Next CountInt
             MsgBox("Downloads Complete!")
         End If

@@ -806,7 +806,7 @@ Module modMultiplayer
         Dim ftpPassword As String
 
 
-        Dim ftpSourceFile As String = My.Application.Info.DirectoryPath & "\Multiplayer\" & League.GetSaveName() & sFile
+        Dim ftpSourceFile As String = My.Application.Info.DirectoryPath & "\Multiplayer\" & League.GetSaveName() & "\" & sFile
         Dim ftpTargetFile As String = sFile
 
         ftpServer = League.GetFTPSite()

@@ -1,4 +1,7 @@
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
 Imports EVBEMEX
 Imports EVBEMEX.My
 
@@ -40,4 +43,71 @@ Public Class MultiplayerTests
         Assert.False(File.Exists(sFile))
         League.SetFTPSite(sSite)
     End Sub
+
+    ''' <summary>
+    ''' The same file through the league's FTP site: an FTP server on this machine (python3-pyftpdlib,
+    ''' started here on a free loopback port) takes the coach's upload, and the commissioner's
+    ''' Download and Import buttons bring it back into the league and off the server.
+    ''' </summary>
+    <Fact>
+    Public Sub ScoutingReportsGoThroughTheLeaguesFtpSiteToTheCommissioner()
+        Dim sServer = Path.Combine(Path.GetTempPath(), "evbemex-ftp")
+        If Directory.Exists(sServer) Then Directory.Delete(sServer, True)
+        Directory.CreateDirectory(sServer)
+        Dim free As New TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim iPort = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
+        Dim ftpd = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p " & iPort & " -w -d " & sServer & " -u coach -P secret") With {.UseShellExecute = False, .RedirectStandardError = True})
+        ' The server logs each connection: its log is read away, or a full pipe stops the server.
+        ftpd.BeginErrorReadLine()
+        Dim sSite = League.GetFTPSite()
+        Try
+            Assert.True(Dialogs.WaitFor(Function() Listening(iPort), 10))
+            League.SetFTPSite("ftp://localhost:" & iPort & "/")
+            League.SetFTPUser("coach")
+            League.SetFTPPassword("secret")
+            Dim oTeam = TeamList.Item(lg.TeamID)
+            For i As Short = 1 To 12
+                oTeam.SetRecReport(i Mod 4 = 0, i)
+            Next i
+
+            Using boxes As New Dialogs()
+                CreateReportsBinary()
+                Assert.Equal({"Your file has been successfully uploaded!"}, boxes.Texts)
+            End Using
+            Dim sName = "ScoutReports" & lg.TeamID & ".rep"
+            Assert.True(File.Exists(Path.Combine(sServer, sName)))
+            Assert.False(File.Exists(Path.Combine(MyProject.Application.Info.DirectoryPath, "Multiplayer", League.GetSaveName, sName)))
+            For i As Short = 1 To 12
+                oTeam.SetRecReport(False, i)
+            Next i
+
+            Dim office = MyProject.Forms.frmCommishOffice
+            Using boxes As New Dialogs()
+                For Each sButton In {"butDownload_Click", "butImport_Click"}
+                    office.GetType().GetMethod(sButton, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(office, New Object() {office, EventArgs.Empty})
+                Next
+                Assert.Equal({"Downloads Complete!", "Files Imported"}, boxes.Texts)
+            End Using
+            For i As Short = 1 To 12
+                Assert.Equal(i Mod 4 = 0, oTeam.GetRecReport(i))
+            Next i
+            Assert.False(File.Exists(Path.Combine(sServer, sName)))
+        Finally
+            League.SetFTPSite(sSite)
+            ftpd.Kill()
+            ftpd.WaitForExit()
+        End Try
+    End Sub
+
+    Private Shared Function Listening(ByVal iPort As Integer) As Boolean
+        Try
+            Using c As New TcpClient("127.0.0.1", iPort)
+                Return True
+            End Using
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
 End Class
