@@ -1,0 +1,81 @@
+Imports System.IO
+Imports System.Reflection
+Imports EVBEMEX
+Imports EVBEMEX.My
+
+''' <summary>The coach's office from the top bar's Office button: the e-mail of the coach's file.</summary>
+<Collection("League")>
+Public Class CoachOfficeTests
+    Private ReadOnly lg As LeagueFixture
+
+    Public Sub New(ByVal fixture As LeagueFixture)
+        lg = fixture
+    End Sub
+
+    Private ReadOnly Property CoachFile As String
+        Get
+            Return Path.Combine(MyProject.Application.Info.DirectoryPath, "saves", CoachList.Item(lg.CoachID).GetFirstName & " " & CoachList.Item(lg.CoachID).GetLastName & ".coa")
+        End Get
+    End Property
+
+    ''' <summary>The e-mail's row in the coach's file, or Nothing once it is deleted.</summary>
+    Private Function Email(ByVal sField As String) As Object
+        Dim db = DAODBEngine_definst.OpenDatabase(CoachFile, True, True)
+        Dim rs = db.OpenRecordset("SELECT * FROM Emails WHERE Subject = 'Office test'")
+        Email = If(rs.EOF, Nothing, rs.Fields(sField).Value)
+        rs.Close()
+        db.Close()
+    End Function
+
+    ''' <summary>
+    ''' A lineage option mailed today owes an action: Delete refuses it with the program's message,
+    ''' its Continue marks the action taken in the coach's file, and then Delete removes it.
+    ''' </summary>
+    <Fact>
+    Public Sub AnEmailOwingAnActionIsKeptUntilItsActionIsTaken()
+        Dim db = DAODBEngine_definst.OpenDatabase(CoachFile, True, False)
+        Dim rs = db.OpenRecordset("Emails")
+        rs.AddNew()
+        rs.Fields("From").Value = "Athletic Director"
+        rs.Fields("Subject").Value = "Office test"
+        rs.Fields("Message").Value = "Retire or continue?"
+        rs.Fields("Day").Value = League.GameDate
+        rs.Fields("CoachID").Value = lg.CoachID
+        rs.Fields("ActionNeeded").Value = 1
+        rs.Fields("ActionTaken").Value = 0
+        rs.Fields("Read").Value = 0
+        rs.Fields("Player").Value = 0
+        rs.Fields("TeamID").Value = lg.TeamID
+        rs.Fields("Type").Value = "lineageoption"
+        rs.Update()
+        rs.Close()
+        db.Close()
+
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        Dim office = MyProject.Forms.frmCoachOffice
+        Dialogs.WaitFor(Function() False, 1)
+        office.butEmail.PerformClick()
+        Dim row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Office test")
+        Assert.Equal("Y", row.Cells(3).Value)
+        office.EmailGrid.CurrentCell = row.Cells(1)
+        office.GetType().GetMethod("EmailGrid_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(office, New Object() {office.EmailGrid, New DataGridViewCellEventArgs(1, row.Index)})
+        Assert.Equal("Retire or continue?", office.txtEmail.Text)
+        Assert.Equal("Continue", office.butAction3.Text)
+
+        Using boxes As New Dialogs()
+            office.butDelete.PerformClick()
+            Assert.Equal({"You cannot delete this email until you perform an action!"}, boxes.Texts)
+        End Using
+        Assert.Equal(0, CInt(Email("ActionTaken")))
+
+        office.butAction3.PerformClick()
+        Assert.Equal(1, CInt(Email("ActionTaken")))
+        row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Office test")
+        Assert.Equal(" ", row.Cells(3).Value)
+        Assert.False(office.butAction3.Enabled)
+
+        office.butDelete.PerformClick()
+        Assert.Null(Email("ID"))
+        office.Close()
+    End Sub
+End Class
