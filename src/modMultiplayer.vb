@@ -825,6 +825,8 @@ Module modMultiplayer
             request.UsePassive = False
             Using response As System.Net.FtpWebResponse = DirectCast(request.GetResponse, System.Net.FtpWebResponse)
                 Using responseStream As IO.Stream = response.GetResponseStream
+                    ' The league's multiplayer folder is made here on a machine that has not written one.
+                    If Dir(My.Application.Info.DirectoryPath & "\Multiplayer\" & League.GetSaveName(), vbDirectory) = "" Then MkDir(My.Application.Info.DirectoryPath & "\Multiplayer\" & League.GetSaveName())
                     Using fs As New IO.FileStream(ftpSourceFile, IO.FileMode.Append)
                         Dim buffer As Byte() = New Byte(2047) {}
                         Dim readCount As Integer = 0

@@ -78,7 +78,10 @@ Public Class MultiplayerTests
             End Using
             Dim sName = "ScoutReports" & lg.TeamID & ".rep"
             Assert.True(File.Exists(Path.Combine(sServer, sName)))
-            Assert.False(File.Exists(Path.Combine(MyProject.Application.Info.DirectoryPath, "Multiplayer", League.GetSaveName, sName)))
+            Dim sLocal = Path.Combine(MyProject.Application.Info.DirectoryPath, "Multiplayer", League.GetSaveName)
+            Assert.False(File.Exists(Path.Combine(sLocal, sName)))
+            ' The commissioner's machine has no multiplayer folder of the league.
+            Directory.Delete(sLocal, True)
             For i As Short = 1 To 12
                 oTeam.SetRecReport(False, i)
             Next i
