@@ -182,6 +182,7 @@ Partial Public Class frmCoachOffice
 		Dim TempString As String
 
 		AwardGridRecords.Clear()
+		AwardFreshmanRow = 0
 
 		'If we are getting info on all teams...
 		If intReportConf = 0 Then
@@ -203,14 +204,14 @@ Partial Public Class frmCoachOffice
 				End If
 			Next i
 
-			AwardGridRecords.Rows.Add("National Freshman Of The Week Award Winners", 10000)
+			AddFreshmanRow("National Freshman Of The Week Award Winners", 10000)
 			TempString = "National Freshman of the Week"
 			For i = AwardList.Count To 1 Step -1
 				If AwardList.Item(i).GetAward = TempString Then
-					AwardGridRecords.Rows.Add(" ", 10000)
-					AwardGridRecords.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
-					AwardGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
-					AwardGridRecords.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
+					AddFreshmanRow(" ", 10000)
+					AddFreshmanRow("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
+					AddFreshmanRow("-----------------------------------------------------------", 10000)
+					AddFreshmanRow(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
 				End If
 			Next i
 		Else
@@ -227,19 +228,37 @@ Partial Public Class frmCoachOffice
 					AwardGridRecords.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
 				End If
 			Next i
-			AwardGridRecords.Rows.Add(ConferenceList.Item(intReportConf).GetConfName & " Freshman Of The Week Award Winners", 10000)
+			AddFreshmanRow(ConferenceList.Item(intReportConf).GetConfName & " Freshman Of The Week Award Winners", 10000)
 			TempString = ConferenceList.Item(intReportConf).GetConfName & " Freshman of the Week"
 
 			For i = AwardList.Count To 1 Step -1
 				If AwardList.Item(i).GetAward = TempString Then
-					AwardGridRecords.Rows.Add(" ", 10000)
-					AwardGridRecords.Rows.Add("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
-					AwardGridRecords.Rows.Add("-----------------------------------------------------------", 10000)
-					AwardGridRecords.Rows.Add(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
+					AddFreshmanRow(" ", 10000)
+					AddFreshmanRow("Week Ended " & ConvertDate(AwardList.Item(i).Week * 7), 10000)
+					AddFreshmanRow("-----------------------------------------------------------", 10000)
+					AddFreshmanRow(AwardList.Item(i).GetPlayerName & " - " & AwardList.Item(i).GetTeamName, AwardList.Item(i).PlayerID)
 				End If
 			Next i
 		End If
 
+		' The freshman list stands beside the player list: rows it does not reach get a blank, no-card entry.
+		Do While AwardFreshmanRow < AwardGridRecords.Rows.Count
+			AddFreshmanRow(" ", 10000)
+		Loop
 		fraAwards.Visible = True
+	End Sub
+
+	Private AwardFreshmanRow As Short
+
+	''' <summary>
+	''' Writes the next row of the freshman list into columns 2 and 3, beside the player list in
+	''' columns 0 and 1 (AwardsGrid_CellDoubleClick reads a card ID from column 3); a row past the
+	''' player list is added with a blank, no-card entry on the left.
+	''' </summary>
+	Private Sub AddFreshmanRow(ByVal sText As String, ByVal iID As Short)
+		If AwardFreshmanRow >= AwardGridRecords.Rows.Count Then AwardGridRecords.Rows.Add(" ", 10000)
+		AwardGridRecords.Rows(AwardFreshmanRow)(2) = sText
+		AwardGridRecords.Rows(AwardFreshmanRow)(3) = iID
+		AwardFreshmanRow = AwardFreshmanRow + 1
 	End Sub
 End Class

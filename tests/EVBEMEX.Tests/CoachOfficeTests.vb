@@ -78,4 +78,28 @@ Public Class CoachOfficeTests
         Assert.Null(Email("ID"))
         office.Close()
     End Sub
+
+    ''' <summary>
+    ''' The awards tab lists the freshman awards in the grid's right pair of columns, beside the
+    ''' player awards, so a double-click on the right half reads a card ID there (it read an empty
+    ''' cell and threw).
+    ''' </summary>
+    <Fact>
+    Public Sub TheFreshmanAwardsStandBesideThePlayerAwards()
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        Dim office = MyProject.Forms.frmCoachOffice
+        Dialogs.WaitFor(Function() False, 1)
+        office.butNews.PerformClick()
+        Invoke(office, "imgAwardsTabOff_Click", office.imgAwardsTabOff, EventArgs.Empty)
+        Assert.EndsWith("Player Of The Week Award Winners", CStr(office.AwardsGrid(0, 0).Value))
+        Assert.EndsWith("Freshman Of The Week Award Winners", CStr(office.AwardsGrid(2, 0).Value))
+        For Each row As DataGridViewRow In office.AwardsGrid.Rows
+            Invoke(office, "AwardsGrid_CellDoubleClick", office.AwardsGrid, New DataGridViewCellEventArgs(2, row.Index))
+        Next
+        office.Close()
+    End Sub
+
+    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
+        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
+    End Sub
 End Class
