@@ -51,17 +51,15 @@ Public Class MultiplayerTests
     ''' </summary>
     <Fact>
     Public Sub ScoutingReportsGoThroughTheLeaguesFtpSiteToTheCommissioner()
-        Dim sServer = Path.Combine(Path.GetTempPath(), "evbemex-ftp")
-        If Directory.Exists(sServer) Then Directory.Delete(sServer, True)
-        Directory.CreateDirectory(sServer)
         Dim free As New TcpListener(IPAddress.Loopback, 0)
         free.Start()
         Dim iPort = CType(free.LocalEndpoint, IPEndPoint).Port
         free.Stop()
+        Dim sServer = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "evbemex-ftp-" & iPort)).FullName
         Dim ftpd = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p " & iPort & " -w -d " & sServer & " -u coach -P secret") With {.UseShellExecute = False, .RedirectStandardError = True})
         ' The server logs each connection: its log is read away, or a full pipe stops the server.
         ftpd.BeginErrorReadLine()
-        Dim sSite = League.GetFTPSite()
+        Dim sSite = League.GetFTPSite(), sUser = League.GetFTPUser(), sPassword = League.GetFTPPassword()
         Try
             Assert.True(Dialogs.WaitFor(Function() Listening(iPort), 10))
             League.SetFTPSite("ftp://localhost:" & iPort & "/")
@@ -99,8 +97,11 @@ Public Class MultiplayerTests
             Assert.False(File.Exists(Path.Combine(sServer, sName)))
         Finally
             League.SetFTPSite(sSite)
+            League.SetFTPUser(sUser)
+            League.SetFTPPassword(sPassword)
             ftpd.Kill()
             ftpd.WaitForExit()
+            Directory.Delete(sServer, True)
         End Try
     End Sub
 
