@@ -115,4 +115,34 @@ Public Class LoadLeagueTests
         Assert.True(MyProject.Forms.frmMainMenu.Visible)
         LoadLeague(LeagueFixture.Abbreviation)
     End Sub
+
+    ''' <summary>
+    ''' A multiplayer league: the demo refuses it; past the demo (the test's own call) a coach's
+    ''' wrong password gives its message and leaves the login open.
+    ''' </summary>
+    <Fact>
+    Public Sub AMultiplayerLoginTakesOnlyTheCoachsPasswordAndNotInTheDemo()
+        League.IsMPLeague = True
+        CoachList.Item(lg.CoachID).SetCoachPassword("secret")
+        Try
+            With MyProject.Forms.frmLoadLeague
+                .Show()
+                Settle()
+                .cmbCoaches.SelectedValue = lg.CoachID
+                .txtPassword.Text = "wrong"
+                Using boxes As New Dialogs()
+                    .butContinue.PerformClick()
+                    IsDemo = False
+                    .butContinue.PerformClick()
+                    Assert.Equal({"Multiplayer Leagues cannot be loaded with the demo version", "The password entered is incorrect!"}, boxes.Texts)
+                End Using
+                Assert.True(.Visible)
+                .Close()
+            End With
+        Finally
+            IsDemo = True
+            League.IsMPLeague = False
+        End Try
+        Settle()
+    End Sub
 End Class
