@@ -69,6 +69,11 @@ Public Class LoadLeagueTests
             MyProject.Forms.frmTopBar.butSave.PerformClick()
             Assert.Equal({"The league has been saved."}, boxes.Texts)
         End Using
+        ' The file opens with Config_Input's counts: awards, coaches, conferences, injuries, players.
+        Using oReader As New BinaryReader(File.OpenRead(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb")))
+            Assert.Equal({AwardList.Count, CoachList.Count, ConferenceList.Count, InjuryList.Count, iPlayers},
+                         Enumerable.Range(1, 5).Select(Function(i) CShort(oReader.ReadInt16())).ToArray())
+        End Using
         CleanStructures()
         LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
 
