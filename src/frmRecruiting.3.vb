@@ -34,6 +34,9 @@ Partial Public Class frmRecruiting
         Dim GridRow As System.Windows.Forms.DataGridViewRow
 
         Call TurnOffTimers()
+        ' Under Mono a just-shown MDI child's window is made anew at its next message; it is made
+        ' here while the grid is still visible, else the hidden grid stays in the old window.
+        If Not IsHandleCreated Then CreateHandle()
         ' The grid stays hidden while rows are added and is shown again after the popup closes.
         Me.RecruitGrid.Visible = False
         With frmPopup
