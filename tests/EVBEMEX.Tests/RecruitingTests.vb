@@ -43,4 +43,54 @@ Public Class RecruitingTests
         Assert.Equal(0, team.ScholarshipsAvail)
         Assert.False(card.butOfferScholarship.Visible)
     End Sub
+
+    ''' <summary>
+    ''' A recruiting week from the top bar's Advance on day 127 (the off-season recruiting period):
+    ''' a school in the recruit's top ten that scouts him live gains one point of interest, and an
+    ''' offering school with interest of 140 or more always gets his verbal, which tears up the
+    ''' other schools' offers and gives each its scholarship back.
+    ''' </summary>
+    <Fact>
+    Public Sub ARecruitingWeekGivesTheVerbalToTheFavouriteAndTearsUpTheOtherOffers()
+        Dim human = TeamList.Item(league_.TeamID)
+        Dim cpu As Short = 1
+        Do While TeamList.Item(cpu).HumanOwned : cpu += 1 : Loop
+        Dim r As Short = 1
+        Do Until RecruitList.Item(r).Qualified And Not RecruitList.Item(r).Verbal And Not RecruitList.Item(r).Signed And RecruitList.Item(r).Year = 0 And
+                Not Enumerable.Range(1, 50).Any(Function(y) human.GetCallList(y) = r)
+            r += 1
+        Loop
+        Dim oldDate = League.GameDate, oldAvail = human.ScholarshipsAvail
+        With RecruitList.Item(r)
+            For t As Short = 1 To TeamList.Count
+                .Interest(t) = 0
+            Next
+            .Interest(cpu) = 200 : .ScholarshipOffer(cpu) = True
+            .Interest(league_.TeamID) = 50 : .ScholarshipOffer(league_.TeamID) = True
+            .SetPlayerTop(cpu, 1) : .SetPlayerTop(league_.TeamID, 2)
+        End With
+        human.SetScoutLive(r, 1)
+
+        League.GameDate = 127
+        ShowDate()
+        Try
+            Assert.True(MyProject.Forms.frmTopBar.butAdvance.Enabled)
+            Using boxes As New Dialogs()
+                MyProject.Forms.frmTopBar.butAdvance.PerformClick()
+            End Using
+            Assert.Equal(134, CInt(League.GameDate))
+            With RecruitList.Item(r)
+                Assert.Equal(51, CInt(.Interest(league_.TeamID)))
+                Assert.True(.Verbal)
+                Assert.Equal(cpu, .CommittedTeam)
+                Assert.Equal(cpu, .GetPlayerTop(1))
+                Assert.False(.ScholarshipOffer(league_.TeamID))
+            End With
+            Assert.Equal(oldAvail + 1, CInt(human.ScholarshipsAvail))
+        Finally
+            human.ScholarshipsAvail = oldAvail
+            League.GameDate = oldDate
+            ShowDate()
+        End Try
+    End Sub
 End Class
