@@ -3,7 +3,10 @@ Partial Module modCreateRecruits
     ''' <summary>
     ''' Leans the recruit's shot preferences towards what his potential ratings say he does best:
     ''' a good three-point shooter looks for the jumper and the perimeter, a good ball handler
-    ''' drives, and a tall athletic player goes inside. Each lean adds 1 to 3.
+    ''' drives, and a tall athletic player goes inside. Each lean adds 1 to 3. The position routine
+    ''' set only the potentials (index 2), so every rating then gets its starting value (index 1),
+    ''' as a created player's does: 55 to 75 percent of its potential, the defensive ones a little
+    ''' lower. Credits, the camps and the signed player's ratings read these.
     ''' </summary>
     Private Sub Determine_Style(ByVal r As clsRecruit)
         With r
@@ -18,8 +21,30 @@ Partial Module modCreateRecruits
                 .PrefPost = .PrefPost + RecruitRandom.Next(1, 4)
                 .PrefDunk = .PrefDunk + RecruitRandom.Next(1, 4)
             End If
+
+            .SetScoring(StartValue(.GetScoring(2), 0), 1)
+            .SetPassing(StartValue(.GetPassing(2), 0), 1)
+            .SetHandling(StartValue(.GetHandling(2), 0), 1)
+            .SetOReb(StartValue(.GetOReb(2), 0), 1)
+            .SetDReb(StartValue(.GetDReb(2), 5), 1)
+            .SetBlock(StartValue(.GetBlock(2), 5), 1)
+            .SetSteal(StartValue(.GetSteal(2), 5), 1)
+            .SetDefender(StartValue(.GetDefender(2), 5), 1)
+            .SetDiscipline(StartValue(.GetDiscipline(2), 0), 1)
+            .SetDrawFoul(StartValue(.GetDrawFoul(2), 0), 1)
+            .SetBballIQ(StartValue(.GetBballIQ(2), 0), 1)
+            .SetAthletic(StartValue(.GetAthletic(2), 0), 1)
+            .SetFGD(StartValue(.GetFGD(2), 0), 1)
+            .SetFGI(StartValue(.GetFGI(2), 0), 1)
+            .SetFGJ(StartValue(.GetFGJ(2), 0), 1)
+            .SetFT(StartValue(.GetFT(2), 0), 1)
+            .SetFG3(StartValue(.GetFG3(2), 0), 1)
         End With
     End Sub
+
+    Private Function StartValue(ByVal iPotential As Short, ByVal iLess As Short) As Short
+        StartValue = Int(iPotential * (55 - iLess + RecruitRandom.Next(0, 21)) / 100)
+    End Function
 
     ''' <summary>
     ''' One year of development for a recruit who has already played (a junior college year):

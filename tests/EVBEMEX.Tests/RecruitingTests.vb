@@ -93,4 +93,45 @@ Public Class RecruitingTests
             ShowDate()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The summer from the top bar: the reports on May 1 send recruits to the camps, Summer Travel
+    ''' sends the coach's staff to the first national camp, and on July 4 the camp runs: each of the
+    ''' four coaches earns two scouting points for every recruit there.
+    ''' </summary>
+    <Fact>
+    Public Sub TheStaffSentToANationalCampScoutsEveryRecruitThere()
+        Dim tb = MyProject.Forms.frmTopBar
+        Dim team = TeamList.Item(league_.TeamID)
+        Dim oldDate = League.GameDate, oldAvail = team.ScholarshipsAvail
+        League.GameDate = 1
+        ShowDate()
+        Try
+            Using boxes As New Dialogs()
+                tb.butAdvance.PerformClick()
+                Assert.Equal("summer travel", tb.butAction.Text)
+                tb.butAction.PerformClick()
+                With MyProject.Forms.frmSummerTravel
+                    Dialogs.WaitFor(Function() False, 1)
+                    .chkCamp1.Checked = True
+                    .butTravel.PerformClick()
+                End With
+                tb.butAdvance.PerformClick()
+                Assert.Equal(65, CInt(League.GameDate))
+
+                Dim attendees = Enumerable.Range(1, RecruitList.Count).Count(Function(i) RecruitList.Item(i).CampAttend = 1)
+                Dim points = Enumerable.Range(1, 4).Select(Function(c) CoachList.Item(team.GetCoachID(c)).ScoutPoints).ToList()
+                tb.butAdvance.PerformClick()
+                Assert.Equal(68, CInt(League.GameDate))
+                For c As Short = 1 To 4
+                    Assert.Equal(points(c - 1) + 2 * attendees, CoachList.Item(team.GetCoachID(c)).ScoutPoints)
+                Next
+            End Using
+        Finally
+            team.SetCampVisit(False, 1)
+            team.ScholarshipsAvail = oldAvail
+            League.GameDate = oldDate
+            ShowDate()
+        End Try
+    End Sub
 End Class
