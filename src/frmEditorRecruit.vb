@@ -53,7 +53,7 @@ Public Class frmEditorRecruit
     End Sub
 
     Public Sub SetupPage(ByVal iPlayer As Short)
-        Dim newRec As clsPlayer
+        Dim newRec As clsRecruit
 
         iRecID = iPlayer
 
@@ -67,7 +67,7 @@ Public Class frmEditorRecruit
         cmbPosition.Items.Add("C")
 
         'Draw in the data
-        newRec = PlayerList.Item(iRecID)
+        newRec = RecruitList.Item(iRecID)
 
         txtFirstName.Text = newRec.GetFirstName
         txtLastName.Text = newRec.GetLastName

@@ -117,11 +117,13 @@ Partial Public Class frmTopBar
 
     ''' <summary>
     ''' Closes the other screens, hides the coach's office (which stays loaded) and shows oForm.
+    ''' A screen already open stays open: closing it here would show a disposed form while the
+    ''' caller's next call (e.g. frmRecruiting.SetupPage) went to a new, never loaded instance.
     ''' </summary>
     Private Sub OpenScreen(ByVal oForm As Form)
         Dim f As Short
 
-        Call UnloadActiveForms()
+        Call UnloadActiveForms(oForm.Name)
         For f = CShort(My.Application.OpenForms.Count) To 1 Step -1
             If My.Application.OpenForms(f - 1).Name = "frmCoachOffice" Then
                 My.Application.OpenForms(f - 1).Visible = False
