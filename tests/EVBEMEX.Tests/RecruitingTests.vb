@@ -134,4 +134,28 @@ Public Class RecruitingTests
             ShowDate()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A right press on a recruit's row opens the recruit editor on that recruit, and its Continue
+    ''' keeps the new name.
+    ''' </summary>
+    <Fact>
+    Public Sub ARightPressOnARowEditsThatRecruit()
+        Invoke(MyProject.Forms.frmTopBar, "butRecruit_Click", MyProject.Forms.frmTopBar.butRecruit, EventArgs.Empty)
+        Dim rec = MyProject.Forms.frmRecruiting
+        Invoke(rec, "imgFlag_Click", rec.Controls.Find("butRegion1", True)(0), EventArgs.Empty)
+        rec.chkWatching.Checked = False
+        Dim pid = CShort(rec.RecruitGrid.Item(32, 0).Value)
+        Dim name = RecruitList.Item(pid).GetFirstName
+
+        Dim cell = rec.RecruitGrid.GetCellDisplayRectangle(1, 0, False)
+        Invoke(rec, "RecruitGrid_MouseDown", rec.RecruitGrid, New MouseEventArgs(MouseButtons.Right, 1, cell.X + 3, cell.Y + 3, 0))
+        With MyProject.Forms.frmEditorRecruit
+            Assert.Equal(name, .txtFirstName.Text)
+            .txtFirstName.Text = "Edited"
+            .butOK.PerformClick()
+        End With
+        Assert.Equal("Edited", RecruitList.Item(pid).GetFirstName)
+        RecruitList.Item(pid).SetFirstName(name)
+    End Sub
 End Class
