@@ -103,7 +103,7 @@ Public Class RecruitingTests
     Public Sub TheStaffSentToANationalCampScoutsEveryRecruitThere()
         Dim tb = MyProject.Forms.frmTopBar
         Dim team = TeamList.Item(league_.TeamID)
-        Dim oldDate = League.GameDate, oldAvail = team.ScholarshipsAvail
+        Dim oldDate = League.GameDate, oldAvail = team.ScholarshipsAvail, oldBudget = team.CurrentBudget
         League.GameDate = 1
         ShowDate()
         Try
@@ -130,6 +130,7 @@ Public Class RecruitingTests
         Finally
             team.SetCampVisit(False, 1)
             team.ScholarshipsAvail = oldAvail
+            team.CurrentBudget = oldBudget
             League.GameDate = oldDate
             ShowDate()
         End Try
