@@ -2,6 +2,8 @@
 Partial Class frmRoster
     Inherits LoadOnceForm
 
+    Friend WithEvents labRedshirt As System.Windows.Forms.Label
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -249,6 +251,7 @@ Partial Class frmRoster
         Me.butNoCut = New System.Windows.Forms.Button()
         Me.butCut = New System.Windows.Forms.Button()
         Me.labCut = New System.Windows.Forms.Label()
+        Me.labRedshirt = New System.Windows.Forms.Label()
         Me.fraRedshirtWarning = New System.Windows.Forms.Panel()
         Me.butNoRedshirt = New System.Windows.Forms.Button()
         Me.butRedshirtOK = New System.Windows.Forms.Button()
@@ -2188,10 +2191,19 @@ Partial Class frmRoster
         Me.labCut.Size = New System.Drawing.Size(380, 90)
         Me.labCut.BackColor = System.Drawing.Color.Transparent
         '
+        'labRedshirt
+        '
+        Me.labRedshirt.Location = New System.Drawing.Point(10, 10)
+        Me.labRedshirt.Name = "labRedshirt"
+        Me.labRedshirt.Size = New System.Drawing.Size(380, 90)
+        Me.labRedshirt.BackColor = System.Drawing.Color.Transparent
+        Me.labRedshirt.Text = "Are you sure you want to redshirt this player? He will sit out every game this season and keep this year of eligibility. To proceed press the 'continue' button. If you wish to cancel this operation, press 'cancel'."
+        '
         'fraRedshirtWarning
         '
         Me.fraRedshirtWarning.Controls.Add(Me.butNoRedshirt)
         Me.fraRedshirtWarning.Controls.Add(Me.butRedshirtOK)
+        Me.fraRedshirtWarning.Controls.Add(Me.labRedshirt)
         Me.fraRedshirtWarning.Location = New System.Drawing.Point(311, 215)
         Me.fraRedshirtWarning.Name = "fraRedshirtWarning"
         Me.fraRedshirtWarning.Size = New System.Drawing.Size(400, 150)
@@ -2304,6 +2316,7 @@ Partial Class frmRoster
         Me.StatsGrid3.RowHeadersVisible = False
         Me.StatsGrid3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.StatsGrid3.BackgroundColor = System.Drawing.Color.Black
+        Me.StatsGrid3.Visible = False
         '
         'StatsGrid2
         '
@@ -2317,6 +2330,7 @@ Partial Class frmRoster
         Me.StatsGrid2.RowHeadersVisible = False
         Me.StatsGrid2.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.StatsGrid2.BackgroundColor = System.Drawing.Color.Black
+        Me.StatsGrid2.Visible = False
         '
         'StatsGrid1
         '
@@ -2330,9 +2344,12 @@ Partial Class frmRoster
         Me.StatsGrid1.RowHeadersVisible = False
         Me.StatsGrid1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.StatsGrid1.BackgroundColor = System.Drawing.Color.Black
+        Me.StatsGrid1.Visible = False
         '
         'RatingsGrid
         '
+        ' The grids after the first start hidden: one hidden only in Load keeps a window that Mono does not
+        ' move when MdiParent is set, and it never shows.
         Me.RatingsGrid.Location = New System.Drawing.Point(15, 134)
         Me.RatingsGrid.Name = "RatingsGrid"
         Me.RatingsGrid.Size = New System.Drawing.Size(670, 310)
@@ -2343,6 +2360,7 @@ Partial Class frmRoster
         Me.RatingsGrid.RowHeadersVisible = False
         Me.RatingsGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.RatingsGrid.BackgroundColor = System.Drawing.Color.Black
+        Me.RatingsGrid.Visible = False
         '
         'TeamStatsGrid
         '
@@ -2356,6 +2374,7 @@ Partial Class frmRoster
         Me.TeamStatsGrid.RowHeadersVisible = False
         Me.TeamStatsGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.TeamStatsGrid.BackgroundColor = System.Drawing.Color.Black
+        Me.TeamStatsGrid.Visible = False
         '
         'GeneralGrid
         '
@@ -2747,12 +2766,13 @@ Partial Class frmRoster
         Me.Controls.Add(Me.labPressSets)
         Me.Controls.Add(Me.labDefSets)
         Me.Controls.Add(Me.labOffSets)
-        Me.Controls.Add(Me.butRoster2)
-        Me.Controls.Add(Me.butRatings2)
-        Me.Controls.Add(Me.butStats2)
-        Me.Controls.Add(Me.butStrategy2)
-        Me.Controls.Add(Me.butTeamStats2)
-        Me.Controls.Add(Me.butInjury2)
+        ' The twins start on the header: the tab buttons Load moves there later lie above them under Mono.
+        Me.imgHeader.Controls.Add(Me.butRoster2)
+        Me.imgHeader.Controls.Add(Me.butRatings2)
+        Me.imgHeader.Controls.Add(Me.butStats2)
+        Me.imgHeader.Controls.Add(Me.butStrategy2)
+        Me.imgHeader.Controls.Add(Me.butTeamStats2)
+        Me.imgHeader.Controls.Add(Me.butInjury2)
         Me.Controls.Add(Me.fraHelp)
         Me.Controls.Add(Me.picMainInfo)
         Me.Controls.Add(Me.fraTeamInfo)

@@ -277,7 +277,7 @@ Partial Public Class frmStaff
 
         ' fao, fai and the Hire button are reset whenever no position can be chosen or the grid is
         ' empty.
-        If cmbPosition.Enabled = True And CoachGrid.RowCount > 0 Then
+        If cmbPosition.Enabled = True And CoachGrid.RowCount > 0 And CoachGrid.CurrentRow IsNot Nothing Then
             Dim max As Short
             fao = CoachGrid.Item(8, CoachGrid.CurrentRow.Index).Value
             If fao > 0 Then

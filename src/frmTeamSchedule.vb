@@ -195,6 +195,8 @@ Public Class frmTeamSchedule
         If ScheduleGrid.Height > ScheduleGrid.RowCount * 22 Then
             ScheduleGrid.Height = ScheduleGrid.RowCount * 22
         End If
+        ' With no games yet the grid would be 0 px high, and Mono then hides its sibling controls.
+        If ScheduleGrid.Height < 1 Then ScheduleGrid.Height = 1
         imgHeader.Width = Me.Width
         ' The coordinates are relative to imgHeader, which spans the form width. The logo sits 170
         ' px from the right edge.
