@@ -1,0 +1,166 @@
+Imports System.Reflection
+Imports EVBEMEX
+Imports EVBEMEX.My
+
+''' <summary>
+''' The team's screens from the top bar: the roster's cut, redshirt, depth chart and substitution
+''' matrix, and the staff's fire and hire. Each test puts the team back as it found it and ends in
+''' the coach's office.
+''' </summary>
+<Collection("League")>
+Public Class TeamTests
+    Private ReadOnly lg As LeagueFixture
+
+    Public Sub New(ByVal fixture As LeagueFixture)
+        lg = fixture
+    End Sub
+
+    Private Shared Function Field(ByVal o As Object, ByVal name As String) As FieldInfo
+        Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+    End Function
+
+    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
+        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
+    End Sub
+
+    Private Shared Function OpenRoster() As frmRoster
+        MyProject.Forms.frmTopBar.butRoster.PerformClick()
+        Dialogs.WaitFor(Function() False, 0.5)
+        Return MyProject.Forms.frmRoster
+    End Function
+
+    ''' <summary>The grid's row of a player, entered as a click on it does.</summary>
+    Private Shared Sub SelectPlayer(ByVal roster As frmRoster, ByVal pid As Short)
+        For r As Integer = 0 To roster.GeneralGrid.RowCount - 1
+            If CShort(roster.GeneralGrid.Item(8, r).Value) = pid Then
+                Invoke(roster, "GeneralGrid_CellEnter", roster.GeneralGrid, New DataGridViewCellEventArgs(0, r))
+            End If
+        Next r
+    End Sub
+
+    Private Shared Sub CloseScreens()
+        Dialogs.WaitFor(Function() False, 0.5)
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ACutPlayerLeavesTheRosterAndARedshirtCannotJoinTheSubMatrix()
+        Dim team = TeamList.Item(lg.TeamID)
+        Dim roster = OpenRoster()
+        Dim cut = team.GetCurrentPlayers(team.NumPlayers)
+        Dim red = team.GetCurrentPlayers(1)
+        Dim scholarships = team.ScholarshipsAvail
+        Dim prestige = team.HistoricalPrestige
+        Dim scholarship = PlayerList.Item(cut).Scholarship
+        Dim count = team.NumPlayers
+
+        SelectPlayer(roster, cut)
+        roster.butCutPlayer.PerformClick()
+        roster.butCut.PerformClick()
+        Assert.Equal(0, PlayerList.Item(cut).TeamID)
+        Assert.Equal(count - 1, team.NumPlayers)
+        Assert.Equal(count - 1, roster.GeneralGrid.RowCount)
+        For i As Short = 1 To 15
+            Assert.NotEqual(cut, team.GetCurrentPlayers(i))
+        Next i
+
+        SelectPlayer(roster, red)
+        roster.butRedshirt.PerformClick()
+        roster.butRedshirtOK.PerformClick()
+        Assert.True(PlayerList.Item(red).Redshirt)
+
+        ' The redshirt dragged onto the first row of the matrix's first column is refused with its
+        ' message and the slot keeps its player.
+        roster.butSubMatrix.PerformClick()
+        Dim slot = CShort(roster.cmbSituation.SelectedValue * 5 + 1)
+        Dim before = team.GetSubMatrix(1, slot)
+        Field(roster, "een").SetValue(roster, red)
+        Using boxes As New Dialogs()
+            Invoke(roster, "PGLabel_DragDrop", roster.labPGNum1, New DragEventArgs(Nothing, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+            Assert.Equal({"This player cannot be added to your sub matrix at this time!"}, boxes.Texts)
+        End Using
+        Assert.Equal(before, team.GetSubMatrix(1, slot))
+
+        ' Put the team back for the other tests: the player re-signed, the redshirt lifted, the depth
+        ' chart set up again by the program's own roster setup.
+        CloseScreens()
+        PlayerList.Item(red).Redshirt = False
+        PlayerList.Item(red).RedshirtUsed = False
+        team.NumRedshirt = team.NumRedshirt - 1
+        PlayerList.Item(cut).TeamID = team.TeamID
+        PlayerList.Item(cut).Scholarship = scholarship
+        team.NumPlayers = count
+        team.SetCurrentPlayers(cut, count)
+        team.ScholarshipsAvail = scholarships
+        team.HistoricalPrestige = prestige
+        Call New CRosterSetup().Initialize(lg.TeamID, False)
+    End Sub
+
+    <Fact>
+    Public Sub ADepthChartChangeStaysAfterTheRosterIsOpenedAgain()
+        Dim roster = OpenRoster()
+        roster.butDepthChart.PerformClick()
+        Dim sg = Not roster.chkSG1.Checked
+        Dim minutes = roster.txtSubOut1.Text
+        roster.chkSG1.Checked = sg
+        roster.txtSubOut1.Text = "37"
+        CloseScreens()
+
+        roster = OpenRoster()
+        Assert.Equal(sg, roster.chkSG1.Checked)
+        Assert.Equal("37", roster.txtSubOut1.Text)
+        roster.chkSG1.Checked = Not sg
+        roster.txtSubOut1.Text = minutes
+        CloseScreens()
+    End Sub
+
+    <Fact>
+    Public Sub AFiredAssistantIsRefundedBeforeRecruitingAndOnlyACoachUnderTheSlotsCapIsHired()
+        Dim team = TeamList.Item(lg.TeamID)
+        MyProject.Forms.frmTopBar.butStaff.PerformClick()
+        Dialogs.WaitFor(Function() False, 0.5)
+        Dim staff = MyProject.Forms.frmStaff
+        Dim fired = team.GetCoachID(4)
+        Dim pay = CoachList.Item(fired).ContractPerYear
+        Dim budget = team.CurrentBudget
+        Assert.False(staff.butDemote2.Enabled)
+
+        staff.butFire3.PerformClick()
+        staff.butFireOK.PerformClick()
+        Assert.Equal(0, team.GetCoachID(4))
+        Assert.Equal(If(League.GameDate <= 56, budget + pay, budget), team.CurrentBudget)
+        ' With the 3rd assistant's chair empty, the 2nd assistant may be moved down to it.
+        Assert.True(staff.butDemote2.Enabled)
+
+        staff.butViewCoaches.PerformClick()
+        Assert.Equal(4, CShort(staff.cmbPosition.SelectedValue))
+        Dim cap = CType(Field(staff, "CoachPos").GetValue(staff), Short())(4)
+        Dim over = -1, under = -1
+        For r As Integer = 0 To staff.CoachGrid.RowCount - 1
+            Dim rating = 0
+            For c As Integer = 2 To 6
+                rating += CInt(staff.CoachGrid.Item(c, r).Value)
+            Next c
+            If rating > cap And over < 0 Then over = r
+            If rating <= cap And under < 0 Then under = r
+        Next r
+        Assert.True(over >= 0 And under >= 0)
+
+        staff.CoachGrid.CurrentCell = staff.CoachGrid.Item(0, over)
+        Using boxes As New Dialogs()
+            staff.butHire.PerformClick()
+            Assert.Single(boxes.Texts, Function(t) t.EndsWith(" is not interested in this position!"))
+        End Using
+        Assert.Equal(0, team.GetCoachID(4))
+
+        staff.CoachGrid.CurrentCell = staff.CoachGrid.Item(0, under)
+        Dim hired = CShort(staff.CoachGrid.Item(8, under).Value)
+        budget = team.CurrentBudget
+        staff.butHire.PerformClick()
+        Assert.Equal(hired, team.GetCoachID(4))
+        Assert.Equal(lg.TeamID, CoachList.Item(hired).TeamID)
+        Assert.Equal(budget - CoachList.Item(hired).ContractPerYear, team.CurrentBudget)
+        Assert.False(staff.butDemote2.Enabled)
+        CloseScreens()
+    End Sub
+End Class
