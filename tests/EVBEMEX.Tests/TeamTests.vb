@@ -163,4 +163,22 @@ Public Class TeamTests
         Assert.False(staff.butDemote2.Enabled)
         CloseScreens()
     End Sub
+
+    ''' <summary>The practice coach's drills share 100 points; closing the screen lets the day go on.</summary>
+    <Fact>
+    Public Sub APracticeDrillIsHeldToThePointsTheOthersLeaveAndClosingEndsTheWait()
+        Dim practice = MyProject.Forms.frmPracticeCoach
+        QuizHold = 1
+        practice.LoadPractice(lg.TeamID)
+        Dialogs.WaitFor(Function() False, 0.5)
+        practice.txtPractice1.Text = "50"
+        Assert.Equal("10", practice.txtPractice1.Text)
+        practice.txtPractice2.Text = "4"
+        Assert.Equal("6%", practice.labTimeLeft.Text)
+        ' Every drill back at 10 changes no player when practice is run.
+        practice.txtPractice2.Text = "10"
+        practice.butClose.PerformClick()
+        Assert.Equal(0, QuizHold)
+        Assert.False(practice.Visible)
+    End Sub
 End Class
