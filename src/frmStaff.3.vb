@@ -245,9 +245,6 @@ Partial Public Class frmStaff
 				PosDemote(Pos).Enabled = False
 			End If
 		Next Pos
-		' Under Mono a label emptied to " " shrinks and leaves its old text on screen, so the
-		' whole form is drawn again.
-		Me.Invalidate(True)
 
 		' Slots 2 to 4 get fixed values by the tier of current plus historical prestige. For
 		' example, 40 + 30 = 70 falls in the ">= 65" tier.
