@@ -1971,6 +1971,7 @@ Partial Class frmRoster
         '
         'imgStatsType3Tab1
         '
+        Me.imgStatsType3Tab1.Visible = False
         Me.imgStatsType3Tab1.Location = New System.Drawing.Point(263, 450)
         Me.imgStatsType3Tab1.Name = "imgStatsType3Tab1"
         Me.imgStatsType3Tab1.Size = New System.Drawing.Size(60, 22)
@@ -1980,6 +1981,7 @@ Partial Class frmRoster
         '
         'imgStatsType2Tab1
         '
+        Me.imgStatsType2Tab1.Visible = False
         Me.imgStatsType2Tab1.Location = New System.Drawing.Point(201, 450)
         Me.imgStatsType2Tab1.Name = "imgStatsType2Tab1"
         Me.imgStatsType2Tab1.Size = New System.Drawing.Size(60, 22)
@@ -1989,6 +1991,7 @@ Partial Class frmRoster
         '
         'imgStatsType1Tab1
         '
+        Me.imgStatsType1Tab1.Visible = False
         Me.imgStatsType1Tab1.Location = New System.Drawing.Point(139, 450)
         Me.imgStatsType1Tab1.Name = "imgStatsType1Tab1"
         Me.imgStatsType1Tab1.Size = New System.Drawing.Size(60, 22)
@@ -1998,6 +2001,7 @@ Partial Class frmRoster
         '
         'imgStats3Tab1
         '
+        Me.imgStats3Tab1.Visible = False
         Me.imgStats3Tab1.Location = New System.Drawing.Point(449, 450)
         Me.imgStats3Tab1.Name = "imgStats3Tab1"
         Me.imgStats3Tab1.Size = New System.Drawing.Size(60, 22)
@@ -2007,6 +2011,7 @@ Partial Class frmRoster
         '
         'imgStats2Tab1
         '
+        Me.imgStats2Tab1.Visible = False
         Me.imgStats2Tab1.Location = New System.Drawing.Point(387, 450)
         Me.imgStats2Tab1.Name = "imgStats2Tab1"
         Me.imgStats2Tab1.Size = New System.Drawing.Size(60, 22)
@@ -2016,6 +2021,7 @@ Partial Class frmRoster
         '
         'imgStats1Tab1
         '
+        Me.imgStats1Tab1.Visible = False
         Me.imgStats1Tab1.Location = New System.Drawing.Point(325, 450)
         Me.imgStats1Tab1.Name = "imgStats1Tab1"
         Me.imgStats1Tab1.Size = New System.Drawing.Size(60, 22)
@@ -2085,6 +2091,7 @@ Partial Class frmRoster
         '
         'imgStatsPostSeasonTab1
         '
+        Me.imgStatsPostSeasonTab1.Visible = False
         Me.imgStatsPostSeasonTab1.Location = New System.Drawing.Point(77, 450)
         Me.imgStatsPostSeasonTab1.Name = "imgStatsPostSeasonTab1"
         Me.imgStatsPostSeasonTab1.Size = New System.Drawing.Size(60, 22)
@@ -2094,6 +2101,7 @@ Partial Class frmRoster
         '
         'imgStatsSeasonTab1
         '
+        Me.imgStatsSeasonTab1.Visible = False
         Me.imgStatsSeasonTab1.Location = New System.Drawing.Point(15, 450)
         Me.imgStatsSeasonTab1.Name = "imgStatsSeasonTab1"
         Me.imgStatsSeasonTab1.Size = New System.Drawing.Size(60, 22)
@@ -2348,8 +2356,8 @@ Partial Class frmRoster
         '
         'RatingsGrid
         '
-        ' The grids after the first start hidden: one hidden only in Load keeps a window that Mono does not
-        ' move when MdiParent is set, and it never shows.
+        ' The grids after the first and the stats tabs start hidden: one hidden only in Load keeps a window
+        ' that Mono does not move when MdiParent is set, and it never shows.
         Me.RatingsGrid.Location = New System.Drawing.Point(15, 134)
         Me.RatingsGrid.Name = "RatingsGrid"
         Me.RatingsGrid.Size = New System.Drawing.Size(670, 310)
@@ -2710,7 +2718,7 @@ Partial Class frmRoster
         'frmRoster
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1024, 700)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.BackColor = System.Drawing.Color.Black
