@@ -259,6 +259,7 @@ Partial Public Class frmRoster
             End With
         Next i
 
+        GeneralGrid.Visible = False
         RatingsGrid.Visible = False
         StatsGrid1.Visible = False
         StatsGrid2.Visible = False

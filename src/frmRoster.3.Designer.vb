@@ -2150,9 +2150,10 @@ Partial Class frmRoster
         'fraInjuryReport
         '
         Me.fraInjuryReport.Controls.Add(Me.labInjuries)
-        Me.fraInjuryReport.Location = New System.Drawing.Point(700, 110)
+        ' The report takes the grids' place: the panel of the team info lies on the right.
+        Me.fraInjuryReport.Location = New System.Drawing.Point(15, 110)
         Me.fraInjuryReport.Name = "fraInjuryReport"
-        Me.fraInjuryReport.Size = New System.Drawing.Size(310, 370)
+        Me.fraInjuryReport.Size = New System.Drawing.Size(670, 370)
         Me.fraInjuryReport.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.fraInjuryReport.Visible = False
         '
@@ -2160,7 +2161,7 @@ Partial Class frmRoster
         '
         Me.labInjuries.Location = New System.Drawing.Point(5, 5)
         Me.labInjuries.Name = "labInjuries"
-        Me.labInjuries.Size = New System.Drawing.Size(300, 360)
+        Me.labInjuries.Size = New System.Drawing.Size(660, 360)
         Me.labInjuries.BackColor = System.Drawing.Color.Transparent
         '
         'fraCutWarning

@@ -23,9 +23,18 @@ Public Class TeamTests
         o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
     End Sub
 
-    Private Shared Function OpenRoster() As frmRoster
-        MyProject.Forms.frmTopBar.butRoster.PerformClick()
+    ''' <summary>
+    ''' Screens left by an earlier test are painted before a top-bar button closes them: a form
+    ''' closed before Mono has painted it floods the message loop.
+    ''' </summary>
+    Private Shared Sub Open(ByVal button As Button)
         Dialogs.WaitFor(Function() False, 0.5)
+        button.PerformClick()
+        Dialogs.WaitFor(Function() False, 0.5)
+    End Sub
+
+    Private Shared Function OpenRoster() As frmRoster
+        Open(MyProject.Forms.frmTopBar.butRoster)
         Return MyProject.Forms.frmRoster
     End Function
 
@@ -39,8 +48,7 @@ Public Class TeamTests
     End Sub
 
     Private Shared Sub CloseScreens()
-        Dialogs.WaitFor(Function() False, 0.5)
-        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        Open(MyProject.Forms.frmTopBar.butOffice)
     End Sub
 
     <Fact>
@@ -117,8 +125,7 @@ Public Class TeamTests
     <Fact>
     Public Sub AFiredAssistantIsRefundedBeforeRecruitingAndOnlyACoachUnderTheSlotsCapIsHired()
         Dim team = TeamList.Item(lg.TeamID)
-        MyProject.Forms.frmTopBar.butStaff.PerformClick()
-        Dialogs.WaitFor(Function() False, 0.5)
+        Open(MyProject.Forms.frmTopBar.butStaff)
         Dim staff = MyProject.Forms.frmStaff
         Dim fired = team.GetCoachID(4)
         Dim pay = CoachList.Item(fired).ContractPerYear
@@ -167,6 +174,7 @@ Public Class TeamTests
     ''' <summary>The practice coach's drills share 100 points; closing the screen lets the day go on.</summary>
     <Fact>
     Public Sub APracticeDrillIsHeldToThePointsTheOthersLeaveAndClosingEndsTheWait()
+        Dialogs.WaitFor(Function() False, 0.5)
         Dim practice = MyProject.Forms.frmPracticeCoach
         QuizHold = 1
         practice.LoadPractice(lg.TeamID)
