@@ -297,6 +297,9 @@ Partial Public Class frmDaySchedule
             ' Otherwise only the day view is refreshed and simming goes on.
             If DaysToSim <= 0 Then
                 SimThroughStatus = True
+                ' SetupDay below refills the days-to-sim list, whose first choice sets DaysToSim
+                ' again for the next run: the stop flag ends this one.
+                bdz = True
                 frmPowerBar.Timer1.Enabled = True
                 butNext.Enabled = True
                 butPrev.Enabled = True
