@@ -1,0 +1,80 @@
+Imports System.Reflection
+Imports EVBEMEX
+Imports EVBEMEX.My
+
+''' <summary>The day schedule's Play/Sim: a day of games simulated through CSimEngine.</summary>
+<Collection("League")>
+Public Class DayScheduleTests
+    Private ReadOnly lg As LeagueFixture
+
+    Public Sub New(ByVal fixture As LeagueFixture)
+        lg = fixture
+    End Sub
+
+    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
+        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
+    End Sub
+
+    <Fact>
+    Public Sub ASimulatedDayGivesScoresThatTheBoxScoreAndStandingsAgreeWith()
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
+        AddHandler System.Windows.Forms.Application.ThreadException, onError
+        Dim iDate = League.GameDate
+        Try
+            ' The schedule is built on day 141 (CRecruiting); the first game day is 197.
+            If ScheduleList(1).Count = 0 Then
+                Dim oSchedule As New CSchedule
+                oSchedule.InitializeSchedule()
+            End If
+            League.GameDate = 197
+            Dim oGame = ScheduleList(1).Item(1)
+            Dim iHomeWins = TeamList.Item(oGame.Home).Wins + TeamList.Item(oGame.Home).Losses
+            Dim iVisitorGames = TeamList.Item(oGame.Visitor).Wins + TeamList.Item(oGame.Visitor).Losses
+
+            MyProject.Forms.frmTopBar.butPlaySim.PerformClick()
+            Dim ds = MyProject.Forms.frmDaySchedule
+            Dialogs.WaitFor(Function() False, 1)
+            Assert.Equal("Sim Day", ds.cmbDaysToSim.Text)
+            Using boxes As New Dialogs()
+                ds.butPlaySimButton.PerformClick()
+                Assert.Empty(boxes.Texts)
+            End Using
+            ' One day is played, every game of it, and the schedule moves on to the next day.
+            Assert.Equal(198, League.GameDate)
+            For i = 1 To ScheduleList(1).Count
+                Assert.True(ScheduleList(1).Item(i).VisitorScore > 0 And ScheduleList(1).Item(i).HomeScore <> ScheduleList(1).Item(i).VisitorScore)
+            Next
+
+            ' The game's box score, from its icon on the day's page.
+            Invoke(ds, "butPrev_Click", ds.butPrev, EventArgs.Empty)
+            Dim icons = CType(GetType(frmDaySchedule).GetField("BoxID", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ds), PictureBox())
+            Invoke(ds, "BoxIDScore", icons(1), EventArgs.Empty)
+            Dim box = MyProject.Forms.frmBoxScore
+            Assert.True(box.Visible)
+            Assert.Equal({CStr(oGame.VisitorScore), CStr(oGame.HomeScore)}, {box.labVFinal.Text, box.labHFinal.Text})
+            Dim totals = Function(grid As DataGridView) CInt(grid.Rows(grid.RowCount - 1).Cells(18).Value)
+            Assert.Equal({oGame.VisitorScore, oGame.HomeScore}, {totals(box.AwayStatsGrid), totals(box.HomeStatsGrid)})
+            Dialogs.WaitFor(Function() False, 1)
+            Invoke(box, "butClose_Click", box.butClose, EventArgs.Empty)
+
+            ' The standings count the game once for each side, the win for the higher score.
+            Dim iWinner = If(oGame.HomeScore > oGame.VisitorScore, oGame.Home, oGame.Visitor)
+            Assert.Equal(iHomeWins + 1, TeamList.Item(oGame.Home).Wins + TeamList.Item(oGame.Home).Losses)
+            Assert.Equal(iVisitorGames + 1, TeamList.Item(oGame.Visitor).Wins + TeamList.Item(oGame.Visitor).Losses)
+            MyProject.Forms.frmTopBar.butStandings.PerformClick()
+            Dim st = MyProject.Forms.frmStandings
+            st.cmbConference.SelectedValue = TeamList.Item(iWinner).ConferenceID
+            Dim row = st.StandingsGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CShort(r.Cells(10).Value) = iWinner)
+            Assert.Equal(TeamList.Item(iWinner).Wins & "-" & TeamList.Item(iWinner).Losses, CStr(row.Cells(6).Value))
+            Assert.True(TeamList.Item(iWinner).Wins > 0)
+            Dialogs.WaitFor(Function() False, 1)
+            st.Close()
+        Finally
+            League.GameDate = iDate
+            ShowDate()
+            RemoveHandler System.Windows.Forms.Application.ThreadException, onError
+        End Try
+        Assert.Empty(errors)
+    End Sub
+End Class
