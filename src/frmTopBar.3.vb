@@ -309,6 +309,12 @@ Partial Public Class frmTopBar
             Case 65, 68, 72, 75, 86, 89
                 Dim oCamp As New CSummerCamp
                 oCamp.InitializeCamp()
+            Case 141
+                ' Day 141's e-mail: the >> button finalizes the schedules.
+                Dim oSchedule As New CSchedule
+                oSchedule.FinalizeSchedule("")
+                Dim oRecruiting As New CRecruiting
+                oRecruiting.InitializeRecruiting(True)
             Case 316
                 OpenScreen(frmSelectionShow)
             Case 344
