@@ -26,6 +26,9 @@ Partial Module modCreatePlayers
             .SetDrawFoul(StartValue(.GetDrawFoul(2), 0), 1)
             .SetBballIQ(StartValue(.GetBballIQ(2), 0), 1)
             .SetAthletic(StartValue(.GetAthletic(2), 0), 1)
+            ' Endurance, the one unpaired rating, follows athleticism (injuries scale both alike);
+            ' the engines take a player whose endurance is 0 at the horn as hurt in the game.
+            .Endurance = .GetAthletic(1)
             .SetFGD(StartValue(.GetFGD(2), 0), 1)
             .SetFGI(StartValue(.GetFGI(2), 0), 1)
             .SetFGJ(StartValue(.GetFGJ(2), 0), 1)
