@@ -28,14 +28,23 @@ Public Class DayScheduleTests
                 oSchedule.InitializeSchedule()
             End If
             League.GameDate = 197
-            Dim oGame = ScheduleList(1).Item(1)
-            Dim iHomeWins = TeamList.Item(oGame.Home).Wins + TeamList.Item(oGame.Home).Losses
-            Dim iVisitorGames = TeamList.Item(oGame.Visitor).Wins + TeamList.Item(oGame.Visitor).Losses
 
+            ' The day's advance refreshes the coach's office (AdvanceDate): he comes from it, as at login.
+            MyProject.Forms.frmTopBar.butOffice.PerformClick()
+            Dialogs.WaitFor(Function() False, 1)
             MyProject.Forms.frmTopBar.butPlaySim.PerformClick()
             Dim ds = MyProject.Forms.frmDaySchedule
             Dialogs.WaitFor(Function() False, 1)
             Assert.Equal("Sim Day", ds.cmbDaysToSim.Text)
+            ' The game followed is the first on the page of its home team's conference.
+            ds.cmbConferences.SelectedValue = CShort(TeamList.Item(ScheduleList(1).Item(1).Home).ConferenceID)
+            Dim shown = CType(GetType(frmDaySchedule).GetField("daGames", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ds), Short())
+            Dim oGame As clsSchedule = Nothing
+            For i = 1 To ScheduleList(1).Count
+                If ScheduleList(1).Item(i).GameNo = shown(1) Then oGame = ScheduleList(1).Item(i)
+            Next
+            Dim iHomeWins = TeamList.Item(oGame.Home).Wins + TeamList.Item(oGame.Home).Losses
+            Dim iVisitorGames = TeamList.Item(oGame.Visitor).Wins + TeamList.Item(oGame.Visitor).Losses
             Using boxes As New Dialogs()
                 ds.butPlaySimButton.PerformClick()
                 Assert.Empty(boxes.Texts)
