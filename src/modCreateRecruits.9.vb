@@ -34,6 +34,7 @@ Partial Module modCreateRecruits
             .SetDrawFoul(StartValue(.GetDrawFoul(2), 0), 1)
             .SetBballIQ(StartValue(.GetBballIQ(2), 0), 1)
             .SetAthletic(StartValue(.GetAthletic(2), 0), 1)
+            .Endurance = .GetAthletic(1)
             .SetFGD(StartValue(.GetFGD(2), 0), 1)
             .SetFGI(StartValue(.GetFGI(2), 0), 1)
             .SetFGJ(StartValue(.GetFGJ(2), 0), 1)
