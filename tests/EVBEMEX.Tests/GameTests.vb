@@ -1,0 +1,115 @@
+Imports System.IO
+Imports System.Reflection
+Imports EVBEMEX
+Imports EVBEMEX.My
+
+''' <summary>
+''' The game screen (CGameEngine) driven as the program drives it: its Timer1 runs one possession a
+''' tick. The halves are shortened by running the engine's own clock down to a minute.
+''' </summary>
+<Collection("League")>
+Public Class GameTests
+    Private ReadOnly lg As LeagueFixture
+    Private ReadOnly sSaves As String = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves")
+
+    Public Sub New(ByVal fixture As LeagueFixture)
+        lg = fixture
+    End Sub
+
+    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String)
+        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, New Object() {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Leaves at most a minute on the engine's clock of the period.</summary>
+    Private Shared Sub ShortenPeriod()
+        Dim fGame = GetType(CGameEngine).GetField("Game", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' A ValueType variable keeps the boxed structure itself (an Object one would take a copy).
+        Dim oGame As ValueType = CType(fGame.GetValue(PlayGame), ValueType)
+        Dim fSeconds = oGame.GetType().GetField("HSeconds")
+        If CShort(fSeconds.GetValue(oGame)) > 60 Then
+            fSeconds.SetValue(oGame, CShort(60))
+            fGame.SetValue(PlayGame, oGame)
+        End If
+    End Sub
+
+    ''' <summary>Ticks the game screen's Timer1 to the final horn, taking the halftime report on the way.</summary>
+    Private Shared Function PlayToTheHorn(ByVal screen As frmGameScreen) As Boolean
+        Dim post = MyProject.Forms.frmPostGame
+        Dim ticks As Integer
+        Do Until PlayGame.IsEndOfGame OrElse ticks > 400
+            ShortenPeriod()
+            Invoke(screen, "Timer1_Tick")
+            ticks = ticks + 1
+            If screen.HalfTimer.Enabled Then
+                ' The halftime report comes up on the HalfTimer; its Return goes back to the game.
+                Assert.True(Dialogs.WaitFor(Function() post.Visible, 10))
+                Assert.True(post.butReturn.Visible)
+                PlayToTheHorn = True
+                Dialogs.WaitFor(Function() False, 0.5)
+                Invoke(post, "butReturn_Click")
+                Invoke(MyProject.Forms.frmTopBar, "butPlay_Click")
+                screen.Timer1.Enabled = False
+            End If
+        Loop
+        Assert.True(PlayGame.IsEndOfGame, "still " & PlayGame.Minutes & " minutes in half " & PlayGame.Half)
+        ' The tick after the horn readies the post-game page; the play button opens it.
+        Invoke(screen, "Timer1_Tick")
+        Invoke(MyProject.Forms.frmTopBar, "butPlay_Click")
+    End Function
+
+    Private Shared Function Points(ByVal grid As DataGridView) As Integer
+        For Each row As DataGridViewRow In grid.Rows
+            Points = Points + CInt(row.Cells("Pts").Value)
+        Next
+    End Function
+
+    ''' <summary>
+    ''' From the main menu an exhibition game between two teams of the saved league plays to the
+    ''' horn; the post-game page's Exit returns to the main menu, and the league is loaded again.
+    ''' </summary>
+    <Fact>
+    Public Sub AnExhibitionGamePlayedToTheHornScoresThePlayersPoints()
+        MyProject.Forms.frmTopBar.butMain.PerformClick()
+        Dialogs.WaitFor(Function() False, 0.5)
+        MyProject.Forms.frmExitLeague.butContinue.PerformClick()
+        ' The main menu's Exhibition Game after its file dialog.
+        CleanStructures()
+        LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
+        Dim setup = MyProject.Forms.frmExhibitionGame
+        setup.Show()
+        Dialogs.WaitFor(Function() False, 0.5)
+        Invoke(setup, "butNext_Click")
+        Dim screen = MyProject.Forms.frmGameScreen
+        ' The game options' halftime report is on. Mono must have drawn a form before it is closed.
+        screen.chkHalf.Checked = True
+        Dialogs.WaitFor(Function() False, 0.5)
+        Using boxes As New Dialogs()
+            Dim halftime = PlayToTheHorn(screen)
+            Dialogs.WaitFor(Function() False, 0.5)
+
+            Assert.True(halftime)
+            ' The halftime page was closed: the final one is a new page.
+            Dim post = MyProject.Forms.frmPostGame
+            Assert.True(post.Visible)
+            Assert.Equal(CInt(post.labHomeScore.Text), Points(post.HomeStatsGrid))
+            Assert.Equal(CInt(post.labAwayScore.Text), Points(post.AwayStatsGrid))
+            Assert.NotEqual(post.labHomeScore.Text, post.labAwayScore.Text)
+            Assert.Contains("That's the end of the game.", screen.txtPBP.Text)
+            Invoke(post, "butExit_Click")
+        End Using
+
+        Assert.True(MyProject.Forms.frmMainMenu.Visible)
+        Assert.False(MyProject.Forms.frmTopBar.fraGameBar.Visible)
+        ' The league is loaded again as the main menu's Load League does.
+        CleanStructures()
+        LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
+        MyProject.Forms.frmPowerBar.Show()
+        With MyProject.Forms.frmLoadLeague
+            .Show()
+            Dialogs.WaitFor(Function() False, 0.5)
+            .cmbCoaches.SelectedValue = lg.CoachID
+            .butContinue.PerformClick()
+        End With
+        Assert.True(MyProject.Forms.frmTopBar.fraTopBarMenu.Visible)
+    End Sub
+End Class
