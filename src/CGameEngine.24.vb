@@ -590,6 +590,8 @@ Partial Public Class CGameEngine
             DefBy = Game.PlayerWithBall
             ' Possession passes to the stealing defender's slot before the play is processed.
             Game.PlayerWithBall = DefSpot
+            ' The play-by-play names the defender held in the class's DefSpot.
+            Me.DefSpot = DefSpot
             PBP_BallHandling("PassStolen")
         End If
         PassStolen = WasStolen

@@ -376,6 +376,7 @@ Partial Public Class CGameEngine
                 End If
             End If
             FoulPosition = belOffDef
+            DefSpot = belOffDef
             PBP_BallHandling("Foul")
         End If
         Return FoulCalled
