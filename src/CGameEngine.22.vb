@@ -230,6 +230,7 @@ Partial Public Class CGameEngine
             .cmbTarget1.DisplayMember = "Description"
             .cmbTarget1.ValueMember = "Value"
             .cmbTarget1.DataSource = TalkTargetArray2
+            UpdateToRosterGrids()
 
             'check if timeout
             If Game.IsTimeout = True Or Game.MediaTimeOut = True Then

@@ -214,6 +214,37 @@ Partial Public Class CGameEngine
     End Sub
 
     ''' <summary>
+    ''' Fills the strategy page's substitution grids (HomeRosterGrid, VisitorRosterGrid) with each
+    ''' team's roster as it stands: a click on a row picks the PlayerID of column 1, and the photo
+    ''' click then reads the name in column 3 and the energy in column 22.
+    ''' </summary>
+    Private Sub UpdateToRosterGrids()
+        Dim t, j, k As Short
+        Dim Player As GamePlayer
+        Dim Row As GamePlayerStats
+        Dim Table As DataTable
+
+        For t = 0 To 1
+            Table = New DataTable
+            For Each ColName As String In New String() {"#", "ID", "Pos", "Player", "Ht", "Exp", "Sco", "Pas", "Han", "OR", "DR", "Blk", "Stl", "Def", "FT", "3PT", "End", "IQ", "Ath", "Dis", "PF", "Min", "EN"}
+                Table.Columns.Add(ColName)
+            Next
+            For j = 1 To Teams(t).NumPlayers
+                Player = TeamRosters(t, j)
+                Row = BoxScores(t, j)
+                For k = 1 To 5
+                    If CourtPlayers(t, k).PlayerID = Player.PlayerID Then Player = CourtPlayers(t, k) : Row = CourtStats(t, k)
+                Next k
+                Table.Rows.Add(New Object() {Player.JerseyNumber, Player.PlayerID, Player.Position, Player.PlayerName, Player.DisplayHeight, Player.Experience,
+                    Player.Rating_Scoring, Player.Rating_Passing, Player.Rating_Handling, Player.Rating_OReb, Player.Rating_DReb, Player.Rating_Block, Player.Rating_Steal,
+                    Player.Rating_Defender, Player.Rating_FT, Player.Rating_3PT, Player.Rating_Endurance, Player.Rating_IQ, Player.Rating_Athletic, Player.Rating_Discipline,
+                    Row.Fouls, Int(Row.SecondsPlayed / 60), Int(Player.Rating_CurrentEnergy)})
+            Next j
+            If t = 0 Then frmGameScreen.HomeRosterGrid.DataSource = Table Else frmGameScreen.VisitorRosterGrid.DataSource = Table
+        Next t
+    End Sub
+
+    ''' <summary>
     ''' Brings the rosters up to date from the court and sums each team's box score into the team
     ''' totals shown on the post-game page (home in hij to hiu, visitor in hiv to hjg) and into
     ''' the two box-score tables, hlm for home and hln for the visitor.

@@ -315,7 +315,7 @@ Partial Public Class frmGameScreen
                 If TimeoutAutoSubForm.PlayerChosen = HomeRosterGrid.Item(1, Looper).Value Then
                     TimeoutAutoSubForm.EN = HomeRosterGrid.Item(22, Looper).Value
                     TimeoutAutoSubForm.PlayerName = HomeRosterGrid.Item(3, Looper).Value
-                    Looper = HomeStatsGrid.RowCount - 1
+                    Looper = HomeRosterGrid.RowCount - 1
                 End If
             Next
 
@@ -345,7 +345,7 @@ Partial Public Class frmGameScreen
                 If TimeoutAutoSubForm.PlayerChosen = VisitorRosterGrid.Item(1, Looper).Value Then
                     TimeoutAutoSubForm.EN = VisitorRosterGrid.Item(22, Looper).Value
                     TimeoutAutoSubForm.PlayerName = VisitorRosterGrid.Item(3, Looper).Value
-                    Looper = VisitorStatsGrid.RowCount - 1
+                    Looper = VisitorRosterGrid.RowCount - 1
                 End If
             Next
             imgPlayer(PassedValue).Image = Image.FromFile(League.GetPhotoPath() & PlayerList.Item(TimeoutAutoSubForm.PlayerChosen).GetPhoto)

@@ -10,7 +10,7 @@ Imports EVBEMEX.My
 <Collection("League")>
 Public Class GameTests
     Private ReadOnly lg As LeagueFixture
-    Private ReadOnly sSaves As String = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves")
+    Private Shared ReadOnly sSaves As String = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves")
 
     Public Sub New(ByVal fixture As LeagueFixture)
         lg = fixture
@@ -69,20 +69,9 @@ Public Class GameTests
     ''' </summary>
     <Fact>
     Public Sub AnExhibitionGamePlayedToTheHornScoresThePlayersPoints()
-        MyProject.Forms.frmTopBar.butMain.PerformClick()
-        Dialogs.WaitFor(Function() False, 0.5)
-        MyProject.Forms.frmExitLeague.butContinue.PerformClick()
-        ' The main menu's Exhibition Game after its file dialog.
-        CleanStructures()
-        LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
-        Dim setup = MyProject.Forms.frmExhibitionGame
-        setup.Show()
-        Dialogs.WaitFor(Function() False, 0.5)
-        Invoke(setup, "butNext_Click")
-        Dim screen = MyProject.Forms.frmGameScreen
-        ' The game options' halftime report is on. Mono must have drawn a form before it is closed.
+        Dim screen = StartExhibition()
+        ' The game options' halftime report is on.
         screen.chkHalf.Checked = True
-        Dialogs.WaitFor(Function() False, 0.5)
         Using boxes As New Dialogs()
             Dim halftime = PlayToTheHorn(screen)
             Dialogs.WaitFor(Function() False, 0.5)
@@ -95,12 +84,69 @@ Public Class GameTests
             Assert.Equal(CInt(post.labAwayScore.Text), Points(post.AwayStatsGrid))
             Assert.NotEqual(post.labHomeScore.Text, post.labAwayScore.Text)
             Assert.Contains("That's the end of the game.", screen.txtPBP.Text)
-            Invoke(post, "butExit_Click")
         End Using
+        ExitToTheLeague()
+    End Sub
 
+    ''' <summary>
+    ''' A bench player picked in the strategy page's roster grid and dropped on a court photo is on
+    ''' the court when the page closes.
+    ''' </summary>
+    <Fact>
+    Public Sub ABenchPlayerPickedOnTheStrategyPageGoesOnTheCourt()
+        Dim screen = StartExhibition()
+        Dim tb = MyProject.Forms.frmTopBar
+        Using boxes As New Dialogs()
+            Invoke(screen, "Timer1_Tick")
+            Invoke(tb, "butStrategy_Click")
+            ' The page's player boxes list the home team's five on the court.
+            Dim before = OnCourt(screen)
+            Dim row = screen.HomeRosterGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) Not before.Contains(CStr(r.Cells(1).Value))).Index
+            Dim benchID = CStr(screen.HomeRosterGrid.Item(1, row).Value)
+            screen.GetType().GetMethod("HomeRosterGrid_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, New Object() {screen.HomeRosterGrid, New DataGridViewCellEventArgs(1, row)})
+            Dim photos = CType(GetType(frmGameScreen).GetField("imgPlayer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(screen), PictureBox())
+            screen.GetType().GetMethod("imgHomePhoto_clicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, New Object() {photos(1), EventArgs.Empty})
+            Invoke(screen, "butCloseStrategy0_Click")
+
+            Invoke(tb, "butStrategy_Click")
+            Dim nowOnCourt = OnCourt(screen)
+            Invoke(screen, "butCloseStrategy0_Click")
+            Assert.Contains(benchID, nowOnCourt)
+            Assert.Equal(before.Skip(1), nowOnCourt.Skip(1))
+            PlayToTheHorn(screen)
+        End Using
+        ExitToTheLeague()
+    End Sub
+
+    Private Shared Function OnCourt(ByVal screen As frmGameScreen) As List(Of String)
+        Return screen.cmbPlayer10.Items.Cast(Of ValueDescriptionPair).Select(Function(p) CStr(p.Value)).ToList()
+    End Function
+
+    ''' <summary>The main menu's Exhibition Game, after its file dialog gives the saved league.</summary>
+    Private Shared Function StartExhibition() As frmGameScreen
+        MyProject.Forms.frmTopBar.butMain.PerformClick()
+        Dialogs.WaitFor(Function() False, 0.5)
+        MyProject.Forms.frmExitLeague.butContinue.PerformClick()
+        CleanStructures()
+        LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
+        Dim setup = MyProject.Forms.frmExhibitionGame
+        setup.Show()
+        Dialogs.WaitFor(Function() False, 0.5)
+        Invoke(setup, "butNext_Click")
+        ' Mono must have drawn a form before it is closed.
+        Dialogs.WaitFor(Function() False, 0.5)
+        Return MyProject.Forms.frmGameScreen
+    End Function
+
+    ''' <summary>
+    ''' The post-game page's Exit returns to the main menu, and the league is loaded again as the
+    ''' main menu's Load League does.
+    ''' </summary>
+    Private Sub ExitToTheLeague()
+        Dialogs.WaitFor(Function() False, 0.5)
+        Invoke(MyProject.Forms.frmPostGame, "butExit_Click")
         Assert.True(MyProject.Forms.frmMainMenu.Visible)
         Assert.False(MyProject.Forms.frmTopBar.fraGameBar.Visible)
-        ' The league is loaded again as the main menu's Load League does.
         CleanStructures()
         LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
         MyProject.Forms.frmPowerBar.Show()
