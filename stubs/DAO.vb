@@ -253,8 +253,8 @@ Namespace Global.DAO
         End Property
     End Class
 
-    ' All rows are read into memory on open (column 0 is the rowid), so any number of recordsets on
-    ' one file never block each other; AddNew/Edit + Update write through at once.
+    ' All rows are read into memory at the first read (column 0 is the rowid), so any number of
+    ' recordsets on one file never block each other; AddNew/Edit + Update write through at once.
     Public Class Recordset
         Private oDB As Database
         Private sTable As String
@@ -263,6 +263,9 @@ Namespace Global.DAO
         Friend ColIndex As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
         Private Rows As New List(Of Object())
         Private Deleted As New List(Of Boolean)
+        Private sSQL As String
+        Private ParamValues As New Dictionary(Of String, Object)
+        Private bLoaded As Boolean
         Private iPos As Integer
         Private iDeleted As Integer
         Private EditMode As Integer ' 0 none, 1 edit, 2 add
@@ -282,19 +285,37 @@ Namespace Global.DAO
             sql = Translate(sql)
             Dim mFrom As Match = Regex.Match(sql, "\bFROM\s+(\[[^\]]+\]|\w+)", RegexOptions.IgnoreCase)
             If mFrom.Success Then sTable = mFrom.Groups(1).Value.Trim("["c, "]"c)
-            sql = Regex.Replace(sql, "^\s*SELECT\s+", "SELECT rowid AS [__rowid], ", RegexOptions.IgnoreCase)
-            Using cmd As SqliteCommand = oDB.NewCommand(sql)
-                If Params IsNot Nothing Then
-                    For Each p As Parameter In Params.List
-                        cmd.Parameters.AddWithValue("@" & p.Name, p.Value)
-                    Next
-                End If
-                Using rdr As SqliteDataReader = cmd.ExecuteReader()
+            sSQL = Regex.Replace(sql, "^\s*SELECT\s+", "SELECT rowid AS [__rowid], ", RegexOptions.IgnoreCase)
+            If Params IsNot Nothing Then
+                For Each p As Parameter In Params.List
+                    ParamValues.Add("@" & p.Name, p.Value)
+                Next
+            End If
+            Using cmd As SqliteCommand = Query()
+                Using rdr As SqliteDataReader = cmd.ExecuteReader(CommandBehavior.SchemaOnly)
                     For i As Integer = 0 To rdr.FieldCount - 1
                         ColNames.Add(rdr.GetName(i))
                         ColTypes.Add(rdr.GetFieldType(i))
                         If Not ColIndex.ContainsKey(rdr.GetName(i)) Then ColIndex.Add(rdr.GetName(i), i)
                     Next
+                End Using
+            End Using
+        End Sub
+
+        Private Function Query() As SqliteCommand
+            Query = oDB.NewCommand(sSQL)
+            For Each p As KeyValuePair(Of String, Object) In ParamValues
+                Query.Parameters.AddWithValue(p.Key, p.Value)
+            Next
+        End Function
+
+        ' The rows are read when the set is first read, so a table opened only to add records to
+        ' is never read.
+        Private Sub Load()
+            If bLoaded Then Exit Sub
+            bLoaded = True
+            Using cmd As SqliteCommand = Query()
+                Using rdr As SqliteDataReader = cmd.ExecuteReader()
                     While rdr.Read()
                         Rows.Add(ReadRow(rdr))
                         Deleted.Add(False)
@@ -313,18 +334,21 @@ Namespace Global.DAO
 
         Public ReadOnly Property EOF() As Boolean
             Get
+                Load()
                 Return iPos >= Rows.Count
             End Get
         End Property
 
         Public ReadOnly Property BOF() As Boolean
             Get
+                Load()
                 Return Rows.Count = 0
             End Get
         End Property
 
         Public ReadOnly Property RecordCount() As Integer
             Get
+                Load()
                 Return Rows.Count - iDeleted
             End Get
         End Property
@@ -421,8 +445,9 @@ Namespace Global.DAO
                 For Each c As Integer In cols
                     Rows(iPos)(c) = Buffer(c)
                 Next
-            Else
+            ElseIf bLoaded Then
                 ' The new record joins the end of the set; the current record stays where it was.
+                ' (A set not read yet reads it with the rest.)
                 Dim row(ColNames.Count - 1) As Object
                 Using cmd As SqliteCommand = oDB.NewCommand("SELECT last_insert_rowid()")
                     row(0) = cmd.ExecuteScalar()

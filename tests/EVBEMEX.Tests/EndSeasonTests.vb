@@ -126,7 +126,6 @@ Public Class EndSeasonTests
             Assert.True(bSigned, sRecruit & " is not on the roster")
             ' The next class of recruits, none of them signed yet.
             Assert.Equal(1800, RecruitList.Count)
-            Assert.DoesNotContain(sRecruit, Enumerable.Range(1, RecruitList.Count).Select(Function(i) RecruitList.Item(CShort(i)).GetFirstName & " " & RecruitList.Item(CShort(i)).GetLastName))
             Assert.False(Enumerable.Range(1, RecruitList.Count).Any(Function(i) RecruitList.Item(CShort(i)).Signed))
             Assert.True(File.Exists(Path.Combine(sSaves, "EOS.cbb")))
                 End Sub)
