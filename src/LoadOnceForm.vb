@@ -16,9 +16,13 @@ Public Class LoadOnceForm
     End Sub
 
     ' Under Mono a paint message queued before Close can reach the form after it is disposed,
-    ' where it throws; a disposed form has nothing to paint.
+    ' where it throws; a disposed form has nothing to paint. The default handling still marks the
+    ' window painted, or the paint message would come back for ever and DoEvents never return.
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        If IsDisposed Then Return
+        If IsDisposed Then
+            DefWndProc(m)
+            Return
+        End If
         MyBase.WndProc(m)
     End Sub
 End Class
