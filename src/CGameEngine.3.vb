@@ -617,10 +617,11 @@ Partial Public Class CGameEngine
 #Region "timeout"
     Public Sub CheckForTimeOut()
         If Game.MediaTimeOut = True Then
-            ' The -1 is set before TimeOut runs, so it sees no calling team. The media flag is not
-            ' cleared here.
+            ' The -1 is set before TimeOut runs, so it sees no calling team.
             TimeOutTeam = -1 'no controlling team
             TimeOut()
+            ' One media timeout per mark: the clock sets the flag again at the next one.
+            Game.MediaTimeOut = False
         End If
     End Sub
 
