@@ -179,9 +179,13 @@ Partial Public Class frmGameCast
     End Sub
 
     Private Sub frmGameCast_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+        ' The docked form is laid out again while CenterObjects moves it; that nested resize is
+        ' left to the call already running.
         If g_bFormLoaded = True Then
+            g_bFormLoaded = False
             'center MDI form objects
             CenterObjects()
+            g_bFormLoaded = True
         End If
     End Sub
 

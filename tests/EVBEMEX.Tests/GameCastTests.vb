@@ -1,0 +1,145 @@
+Imports System.Reflection
+Imports EVBEMEX
+Imports EVBEMEX.My
+
+''' <summary>
+''' A league game of the human team watched as a game cast: readied as the day schedule readies a
+''' watched game, started from frmLeagueGame's GameView and frmPreGame's Tip Off, then run through
+''' frmGameCast's Timer1 (one possession a tick) to the post-game page.
+''' </summary>
+<Collection("League")>
+Public Class GameCastTests
+    Private ReadOnly league_ As LeagueFixture
+
+    Public Sub New(ByVal fixture As LeagueFixture)
+        league_ = fixture
+    End Sub
+
+    Private Shared Sub Handler(ByVal form As Object, ByVal name As String)
+        form.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Lowers the cast's game clock to one minute left in the period.</summary>
+    Private Shared Sub LowerClock()
+        Dim clockField = GetType(CGameCastEngine).GetField("GameClock", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' Held as ValueType: an Object variable would hand SetValue a copy of the boxed clock.
+        Dim clock As ValueType = CType(clockField.GetValue(PlayGameCast), ValueType)
+        ' HSeconds: the seconds left in the period, which the clock's minutes are read from.
+        clock.GetType().GetField("HSeconds").SetValue(clock, CShort(60))
+        clock.GetType().GetField("Minutes").SetValue(clock, CShort(1))
+        clockField.SetValue(PlayGameCast, clock)
+    End Sub
+
+    Private Shared Function Points(ByVal grid As DataGridView) As Integer
+        For Each row As DataGridViewRow In grid.Rows
+            Points = Points + CInt(row.Cells("Pts").Value)
+        Next
+    End Function
+
+    <Fact>
+    Public Sub ALeagueGameWatchedAsACastEndsWithItsScoreInTheBoxScoreAndTheSchedule()
+        ' The season's schedule, made as the calendar makes it, when the league has none yet.
+        If ScheduleList(1) Is Nothing OrElse ScheduleList(1).Count = 0 Then
+            Dim season As New CSchedule
+            season.InitializeSchedule()
+        End If
+        ' The first unplayed game of the human team on a day whose games all have both teams.
+        Dim day, slot As Short
+        For d As Short = 1 To 142
+            Dim ready As Boolean = ScheduleList(d) IsNot Nothing
+            For g As Short = 1 To If(ready, ScheduleList(d).Count, 0)
+                If ScheduleList(d).Item(g).Home = 0 Or ScheduleList(d).Item(g).Visitor = 0 Then ready = False
+            Next
+            For g As Short = 1 To If(ready, ScheduleList(d).Count, 0)
+                With ScheduleList(d).Item(g)
+                    If (.Home = league_.TeamID Or .Visitor = league_.TeamID) And .VisitorScore = 0 Then day = d : slot = g
+                End With
+            Next
+            If slot > 0 Then Exit For
+        Next
+        Assert.NotEqual(0S, slot)
+        Dim game = ScheduleList(day).Item(slot)
+        Dim gameDate = League.GameDate
+        League.GameDate = CShort(day + 196)
+
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
+        AddHandler System.Windows.Forms.Application.ThreadException, onError
+        Try
+            Handler(MyProject.Forms.frmTopBar, "butPlaySim_Click")
+            ' Mono must draw each screen before the next one hides it.
+            Dialogs.WaitFor(Function() False, 2)
+            ' The day schedule's second pass readies a watched game so.
+            g_iProgress = 0
+            PlayGame = New CGameEngine()
+            PlayGameCast = New CGameCastEngine()
+            GamePosition = slot
+            GamePlayedID = CStr(game.GameNo)
+            PlayGame.HomeID = game.Home
+            PlayGame.VisitorID = game.Visitor
+            PlayGame.GameType = 1
+            PlayGameCast.HomeID = game.Home
+            PlayGameCast.VisitorID = game.Visitor
+            PlayGameCast.GameType = 1
+            MyProject.Forms.frmLeagueGame.DisplayTeams()
+            MyProject.Forms.frmLeagueGame.Visible = True
+            MyProject.Forms.frmDaySchedule.Visible = False
+            Dialogs.WaitFor(Function() False, 2)
+            Handler(MyProject.Forms.frmLeagueGame, "butNextGC_Click")
+            Dialogs.WaitFor(Function() False, 2)
+            Handler(MyProject.Forms.frmPreGame, "butTipOff_Click")
+            Dialogs.WaitFor(Function() False, 2)
+            Dim cast = MyProject.Forms.frmGameCast
+            Assert.True(cast.Visible)
+            Assert.True(MyProject.Forms.frmTopBar.fraGameBar.Visible)
+
+            Using boxes As New Dialogs()
+                Handler(MyProject.Forms.frmTopBar, "butPlay_Click")
+                Dim ticks As Integer
+                Do Until PlayGameCast.IsEndOfGame OrElse ticks > 3000
+                    cast.Timer1.Enabled = False
+                    Handler(cast, "Timer1_Tick")
+                    ticks = ticks + 1
+                    ' Each period is cut to its last minute once play is under way.
+                    If PlayGameCast.Minutes > 1 And PlayGameCast.Minutes < 19 Then LowerClock()
+                    ' Half time: the cast pauses, its HalfTimer shows the half-time page, Return
+                    ' and Play go back to the game.
+                    If cast.HalfTimer.Enabled Then
+                        For i As Integer = 1 To 5
+                            Handler(cast, "HalfTimer_Tick")
+                        Next
+                        Assert.True(MyProject.Forms.frmPostGame.butReturn.Visible)
+                        Dialogs.WaitFor(Function() False, 2)
+                        Handler(MyProject.Forms.frmPostGame, "butReturn_Click")
+                        Handler(MyProject.Forms.frmTopBar, "butPlay_Click")
+                    End If
+                Loop
+                Assert.True(PlayGameCast.IsEndOfGame, "still " & PlayGameCast.Minutes & " minutes in half " & PlayGameCast.Half)
+                cast.Timer1.Enabled = False
+                Handler(cast, "Timer1_Tick")
+                Handler(MyProject.Forms.frmTopBar, "butPlay_Click")
+            End Using
+
+            Dim post = MyProject.Forms.frmPostGame
+            Assert.True(post.Visible)
+            Dialogs.WaitFor(Function() False, 2)
+            Assert.Equal(CInt(post.labHomeScore.Text), Points(post.HomeStatsGrid))
+            Assert.Equal(CInt(post.labAwayScore.Text), Points(post.AwayStatsGrid))
+            Assert.NotEqual(post.labHomeScore.Text, post.labAwayScore.Text)
+            Assert.Equal(CShort(post.labHomeScore.Text), ScheduleList(day).Item(slot).HomeScore)
+            Assert.Equal(CShort(post.labAwayScore.Text), ScheduleList(day).Item(slot).VisitorScore)
+            Assert.Equal(1S, g_iProgress)
+
+            ' The post-game page's exit ends the game and goes back to the day schedule.
+            Handler(post, "butExit_Click")
+            Dialogs.WaitFor(Function() False, 1)
+            Assert.True(MyProject.Forms.frmTopBar.fraTopBarMenu.Visible)
+            Assert.False(MyProject.Forms.frmTopBar.fraGameBar.Visible)
+            Assert.Empty(errors)
+        Finally
+            RemoveHandler System.Windows.Forms.Application.ThreadException, onError
+            MyProject.Forms.frmDaySchedule.Close()
+            League.GameDate = gameDate
+        End Try
+    End Sub
+End Class
