@@ -82,7 +82,7 @@ Partial Class frmGameCast
         Me.labBlocks0 = New System.Windows.Forms.Label()
         Me.labRebs0 = New System.Windows.Forms.Label()
         Me.labOffRebs0 = New System.Windows.Forms.Label()
-        Me.txtPBP = New System.Windows.Forms.TextBox()
+        Me.txtPBP = New PlayByPlayBox()
         Me.picHomeStripe1 = New System.Windows.Forms.Panel()
         Me.picAwayStripe1 = New System.Windows.Forms.Panel()
         Me.labTeam1 = New System.Windows.Forms.Label()
