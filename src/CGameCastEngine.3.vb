@@ -532,6 +532,8 @@ Partial Public Class CGameCastEngine
             ' for a media timeout.
             Me.TimeOutTeam = -1
             Me.TimeOut()
+            ' One media timeout per mark: TakeTimeOff sets the flag again at the next one.
+            Me.GameClock.MediaTimeOut = False
         End If
     End Sub
 

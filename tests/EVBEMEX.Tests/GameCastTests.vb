@@ -19,14 +19,14 @@ Public Class GameCastTests
         form.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Nothing, EventArgs.Empty})
     End Sub
 
-    ''' <summary>Lowers the cast's game clock to one minute left in the period.</summary>
+    ''' <summary>Lowers the cast's game clock to 4:10 left in the half, before the last media timeout.</summary>
     Private Shared Sub LowerClock()
         Dim clockField = GetType(CGameCastEngine).GetField("GameClock", BindingFlags.NonPublic Or BindingFlags.Instance)
         ' Held as ValueType: an Object variable would hand SetValue a copy of the boxed clock.
         Dim clock As ValueType = CType(clockField.GetValue(PlayGameCast), ValueType)
         ' HSeconds: the seconds left in the period, which the clock's minutes are read from.
-        clock.GetType().GetField("HSeconds").SetValue(clock, CShort(60))
-        clock.GetType().GetField("Minutes").SetValue(clock, CShort(1))
+        clock.GetType().GetField("HSeconds").SetValue(clock, CShort(250))
+        clock.GetType().GetField("Minutes").SetValue(clock, CShort(4))
         clockField.SetValue(PlayGameCast, clock)
     End Sub
 
@@ -100,8 +100,8 @@ Public Class GameCastTests
                     cast.Timer1.Enabled = False
                     Handler(cast, "Timer1_Tick")
                     ticks = ticks + 1
-                    ' Each period is cut to its last minute once play is under way.
-                    If PlayGameCast.Minutes > 1 And PlayGameCast.Minutes < 19 Then LowerClock()
+                    ' Each half is cut to its last minutes once play is under way.
+                    If PlayGameCast.Half <= 2 And PlayGameCast.Minutes > 4 And PlayGameCast.Minutes < 19 Then LowerClock()
                     ' Half time: the cast pauses, its HalfTimer shows the half-time page, Return
                     ' and Play go back to the game.
                     If cast.HalfTimer.Enabled Then
@@ -119,6 +119,11 @@ Public Class GameCastTests
                 Handler(cast, "Timer1_Tick")
                 Handler(MyProject.Forms.frmTopBar, "butPlay_Click")
             End Using
+
+            ' The play-by-play, cleared at the start of the second half, holds one media timeout
+            ' per period since (at the 4-minute mark).
+            Dim mediaTimeouts = (cast.txtPBP.Text.Length - cast.txtPBP.Text.Replace("Media Timeout", "").Length) \ "Media Timeout".Length
+            Assert.Equal(PlayGameCast.Half - 1, mediaTimeouts)
 
             Dim post = MyProject.Forms.frmPostGame
             Assert.True(post.Visible)
