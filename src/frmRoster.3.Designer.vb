@@ -2,6 +2,8 @@
 Partial Class frmRoster
     Inherits LoadOnceForm
 
+    Friend WithEvents labRedshirt As System.Windows.Forms.Label
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -249,6 +251,7 @@ Partial Class frmRoster
         Me.butNoCut = New System.Windows.Forms.Button()
         Me.butCut = New System.Windows.Forms.Button()
         Me.labCut = New System.Windows.Forms.Label()
+        Me.labRedshirt = New System.Windows.Forms.Label()
         Me.fraRedshirtWarning = New System.Windows.Forms.Panel()
         Me.butNoRedshirt = New System.Windows.Forms.Button()
         Me.butRedshirtOK = New System.Windows.Forms.Button()
@@ -1968,6 +1971,7 @@ Partial Class frmRoster
         '
         'imgStatsType3Tab1
         '
+        Me.imgStatsType3Tab1.Visible = False
         Me.imgStatsType3Tab1.Location = New System.Drawing.Point(263, 450)
         Me.imgStatsType3Tab1.Name = "imgStatsType3Tab1"
         Me.imgStatsType3Tab1.Size = New System.Drawing.Size(60, 22)
@@ -1977,6 +1981,7 @@ Partial Class frmRoster
         '
         'imgStatsType2Tab1
         '
+        Me.imgStatsType2Tab1.Visible = False
         Me.imgStatsType2Tab1.Location = New System.Drawing.Point(201, 450)
         Me.imgStatsType2Tab1.Name = "imgStatsType2Tab1"
         Me.imgStatsType2Tab1.Size = New System.Drawing.Size(60, 22)
@@ -1986,6 +1991,7 @@ Partial Class frmRoster
         '
         'imgStatsType1Tab1
         '
+        Me.imgStatsType1Tab1.Visible = False
         Me.imgStatsType1Tab1.Location = New System.Drawing.Point(139, 450)
         Me.imgStatsType1Tab1.Name = "imgStatsType1Tab1"
         Me.imgStatsType1Tab1.Size = New System.Drawing.Size(60, 22)
@@ -1995,6 +2001,7 @@ Partial Class frmRoster
         '
         'imgStats3Tab1
         '
+        Me.imgStats3Tab1.Visible = False
         Me.imgStats3Tab1.Location = New System.Drawing.Point(449, 450)
         Me.imgStats3Tab1.Name = "imgStats3Tab1"
         Me.imgStats3Tab1.Size = New System.Drawing.Size(60, 22)
@@ -2004,6 +2011,7 @@ Partial Class frmRoster
         '
         'imgStats2Tab1
         '
+        Me.imgStats2Tab1.Visible = False
         Me.imgStats2Tab1.Location = New System.Drawing.Point(387, 450)
         Me.imgStats2Tab1.Name = "imgStats2Tab1"
         Me.imgStats2Tab1.Size = New System.Drawing.Size(60, 22)
@@ -2013,6 +2021,7 @@ Partial Class frmRoster
         '
         'imgStats1Tab1
         '
+        Me.imgStats1Tab1.Visible = False
         Me.imgStats1Tab1.Location = New System.Drawing.Point(325, 450)
         Me.imgStats1Tab1.Name = "imgStats1Tab1"
         Me.imgStats1Tab1.Size = New System.Drawing.Size(60, 22)
@@ -2082,6 +2091,7 @@ Partial Class frmRoster
         '
         'imgStatsPostSeasonTab1
         '
+        Me.imgStatsPostSeasonTab1.Visible = False
         Me.imgStatsPostSeasonTab1.Location = New System.Drawing.Point(77, 450)
         Me.imgStatsPostSeasonTab1.Name = "imgStatsPostSeasonTab1"
         Me.imgStatsPostSeasonTab1.Size = New System.Drawing.Size(60, 22)
@@ -2091,6 +2101,7 @@ Partial Class frmRoster
         '
         'imgStatsSeasonTab1
         '
+        Me.imgStatsSeasonTab1.Visible = False
         Me.imgStatsSeasonTab1.Location = New System.Drawing.Point(15, 450)
         Me.imgStatsSeasonTab1.Name = "imgStatsSeasonTab1"
         Me.imgStatsSeasonTab1.Size = New System.Drawing.Size(60, 22)
@@ -2139,9 +2150,10 @@ Partial Class frmRoster
         'fraInjuryReport
         '
         Me.fraInjuryReport.Controls.Add(Me.labInjuries)
-        Me.fraInjuryReport.Location = New System.Drawing.Point(700, 110)
+        ' The report takes the grids' place: the panel of the team info lies on the right.
+        Me.fraInjuryReport.Location = New System.Drawing.Point(15, 110)
         Me.fraInjuryReport.Name = "fraInjuryReport"
-        Me.fraInjuryReport.Size = New System.Drawing.Size(310, 370)
+        Me.fraInjuryReport.Size = New System.Drawing.Size(670, 370)
         Me.fraInjuryReport.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.fraInjuryReport.Visible = False
         '
@@ -2149,7 +2161,7 @@ Partial Class frmRoster
         '
         Me.labInjuries.Location = New System.Drawing.Point(5, 5)
         Me.labInjuries.Name = "labInjuries"
-        Me.labInjuries.Size = New System.Drawing.Size(300, 360)
+        Me.labInjuries.Size = New System.Drawing.Size(660, 360)
         Me.labInjuries.BackColor = System.Drawing.Color.Transparent
         '
         'fraCutWarning
@@ -2188,10 +2200,19 @@ Partial Class frmRoster
         Me.labCut.Size = New System.Drawing.Size(380, 90)
         Me.labCut.BackColor = System.Drawing.Color.Transparent
         '
+        'labRedshirt
+        '
+        Me.labRedshirt.Location = New System.Drawing.Point(10, 10)
+        Me.labRedshirt.Name = "labRedshirt"
+        Me.labRedshirt.Size = New System.Drawing.Size(380, 90)
+        Me.labRedshirt.BackColor = System.Drawing.Color.Transparent
+        Me.labRedshirt.Text = "Are you sure you want to redshirt this player? He will sit out every game this season and keep this year of eligibility. To proceed press the 'continue' button. If you wish to cancel this operation, press 'cancel'."
+        '
         'fraRedshirtWarning
         '
         Me.fraRedshirtWarning.Controls.Add(Me.butNoRedshirt)
         Me.fraRedshirtWarning.Controls.Add(Me.butRedshirtOK)
+        Me.fraRedshirtWarning.Controls.Add(Me.labRedshirt)
         Me.fraRedshirtWarning.Location = New System.Drawing.Point(311, 215)
         Me.fraRedshirtWarning.Name = "fraRedshirtWarning"
         Me.fraRedshirtWarning.Size = New System.Drawing.Size(400, 150)
@@ -2304,6 +2325,7 @@ Partial Class frmRoster
         Me.StatsGrid3.RowHeadersVisible = False
         Me.StatsGrid3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.StatsGrid3.BackgroundColor = System.Drawing.Color.Black
+        Me.StatsGrid3.Visible = False
         '
         'StatsGrid2
         '
@@ -2317,6 +2339,7 @@ Partial Class frmRoster
         Me.StatsGrid2.RowHeadersVisible = False
         Me.StatsGrid2.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.StatsGrid2.BackgroundColor = System.Drawing.Color.Black
+        Me.StatsGrid2.Visible = False
         '
         'StatsGrid1
         '
@@ -2330,9 +2353,12 @@ Partial Class frmRoster
         Me.StatsGrid1.RowHeadersVisible = False
         Me.StatsGrid1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.StatsGrid1.BackgroundColor = System.Drawing.Color.Black
+        Me.StatsGrid1.Visible = False
         '
         'RatingsGrid
         '
+        ' The grids after the first and the stats tabs start hidden: one hidden only in Load keeps a window
+        ' that Mono does not move when MdiParent is set, and it never shows.
         Me.RatingsGrid.Location = New System.Drawing.Point(15, 134)
         Me.RatingsGrid.Name = "RatingsGrid"
         Me.RatingsGrid.Size = New System.Drawing.Size(670, 310)
@@ -2343,6 +2369,7 @@ Partial Class frmRoster
         Me.RatingsGrid.RowHeadersVisible = False
         Me.RatingsGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.RatingsGrid.BackgroundColor = System.Drawing.Color.Black
+        Me.RatingsGrid.Visible = False
         '
         'TeamStatsGrid
         '
@@ -2356,6 +2383,7 @@ Partial Class frmRoster
         Me.TeamStatsGrid.RowHeadersVisible = False
         Me.TeamStatsGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.TeamStatsGrid.BackgroundColor = System.Drawing.Color.Black
+        Me.TeamStatsGrid.Visible = False
         '
         'GeneralGrid
         '
@@ -2691,7 +2719,7 @@ Partial Class frmRoster
         'frmRoster
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1024, 700)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.BackColor = System.Drawing.Color.Black
@@ -2747,12 +2775,13 @@ Partial Class frmRoster
         Me.Controls.Add(Me.labPressSets)
         Me.Controls.Add(Me.labDefSets)
         Me.Controls.Add(Me.labOffSets)
-        Me.Controls.Add(Me.butRoster2)
-        Me.Controls.Add(Me.butRatings2)
-        Me.Controls.Add(Me.butStats2)
-        Me.Controls.Add(Me.butStrategy2)
-        Me.Controls.Add(Me.butTeamStats2)
-        Me.Controls.Add(Me.butInjury2)
+        ' The twins start on the header: the tab buttons Load moves there later lie above them under Mono.
+        Me.imgHeader.Controls.Add(Me.butRoster2)
+        Me.imgHeader.Controls.Add(Me.butRatings2)
+        Me.imgHeader.Controls.Add(Me.butStats2)
+        Me.imgHeader.Controls.Add(Me.butStrategy2)
+        Me.imgHeader.Controls.Add(Me.butTeamStats2)
+        Me.imgHeader.Controls.Add(Me.butInjury2)
         Me.Controls.Add(Me.fraHelp)
         Me.Controls.Add(Me.picMainInfo)
         Me.Controls.Add(Me.fraTeamInfo)

@@ -117,11 +117,13 @@ Partial Public Class frmTopBar
 
     ''' <summary>
     ''' Closes the other screens, hides the coach's office (which stays loaded) and shows oForm.
+    ''' A screen already open stays open: closing it here would show a disposed form while the
+    ''' caller's next call (e.g. frmRecruiting.SetupPage) went to a new, never loaded instance.
     ''' </summary>
     Private Sub OpenScreen(ByVal oForm As Form)
         Dim f As Short
 
-        Call UnloadActiveForms()
+        Call UnloadActiveForms(oForm.Name)
         For f = CShort(My.Application.OpenForms.Count) To 1 Step -1
             If My.Application.OpenForms(f - 1).Name = "frmCoachOffice" Then
                 My.Application.OpenForms(f - 1).Visible = False
@@ -309,6 +311,12 @@ Partial Public Class frmTopBar
             Case 65, 68, 72, 75, 86, 89
                 Dim oCamp As New CSummerCamp
                 oCamp.InitializeCamp()
+            Case 141
+                ' Day 141's e-mail: the >> button finalizes the schedules.
+                Dim oSchedule As New CSchedule
+                oSchedule.FinalizeSchedule("")
+                Dim oRecruiting As New CRecruiting
+                oRecruiting.InitializeRecruiting(True)
             Case 316
                 OpenScreen(frmSelectionShow)
             Case 344

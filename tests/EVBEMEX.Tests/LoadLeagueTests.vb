@@ -69,6 +69,11 @@ Public Class LoadLeagueTests
             MyProject.Forms.frmTopBar.butSave.PerformClick()
             Assert.Equal({"The league has been saved."}, boxes.Texts)
         End Using
+        ' The file opens with Config_Input's counts: awards, coaches, conferences, injuries, players.
+        Using oReader As New BinaryReader(File.OpenRead(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb")))
+            Assert.Equal({AwardList.Count, CoachList.Count, ConferenceList.Count, InjuryList.Count, iPlayers},
+                         Enumerable.Range(1, 5).Select(Function(i) CShort(oReader.ReadInt16())).ToArray())
+        End Using
         CleanStructures()
         LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
 
@@ -114,5 +119,35 @@ Public Class LoadLeagueTests
         Assert.Null(League)
         Assert.True(MyProject.Forms.frmMainMenu.Visible)
         LoadLeague(LeagueFixture.Abbreviation)
+    End Sub
+
+    ''' <summary>
+    ''' A multiplayer league: the demo refuses it; past the demo (the test's own call) a coach's
+    ''' wrong password gives its message and leaves the login open.
+    ''' </summary>
+    <Fact>
+    Public Sub AMultiplayerLoginTakesOnlyTheCoachsPasswordAndNotInTheDemo()
+        League.IsMPLeague = True
+        CoachList.Item(lg.CoachID).SetCoachPassword("secret")
+        Try
+            With MyProject.Forms.frmLoadLeague
+                .Show()
+                Settle()
+                .cmbCoaches.SelectedValue = lg.CoachID
+                .txtPassword.Text = "wrong"
+                Using boxes As New Dialogs()
+                    .butContinue.PerformClick()
+                    IsDemo = False
+                    .butContinue.PerformClick()
+                    Assert.Equal({"Multiplayer Leagues cannot be loaded with the demo version", "The password entered is incorrect!"}, boxes.Texts)
+                End Using
+                Assert.True(.Visible)
+                .Close()
+            End With
+        Finally
+            IsDemo = True
+            League.IsMPLeague = False
+        End Try
+        Settle()
     End Sub
 End Class
