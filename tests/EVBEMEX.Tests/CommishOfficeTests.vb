@@ -46,4 +46,56 @@ Public Class CommishOfficeTests
         Assert.Equal("Edited", oPlayer.GetLastName)
         oPlayer.SetLastName(sName)
     End Sub
+
+    ''' <summary>
+    ''' In a multiplayer league (a test's own switch past the demo's refusal) Add New Coach is
+    ''' enabled; Save Coach puts a human coach with the next ID into CoachList and writes his
+    ''' coach file, with its conference preview table, into the league's folder and the saves folder.
+    ''' </summary>
+    <Fact>
+    Public Sub ACoachAddedInAMultiplayerLeagueGetsTheNextIDAndHisFiles()
+        Dim bMP = League.IsMPLeague
+        Dim iCoaches = CoachList.Count, iCIDs = League.TotalCIDs
+        Dim sSaves = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves")
+        Dim sFiles = {Path.Combine(sSaves, League.GetSaveName, "Lee Added.coa"), Path.Combine(sSaves, "Lee Added.coa")}
+        IsDemo = False
+        League.IsMPLeague = True
+        Dim office = MyProject.Forms.frmCommishOffice
+        Try
+            office.Close()
+            office = MyProject.Forms.frmCommishOffice
+            office.Show()
+            Dialogs.WaitFor(Function() False, 2)
+            office.butAddCoach.PerformClick()
+            Assert.True(office.fraAddCoach.Visible)
+            office.txtFirstName.Text = "Lee"
+            office.txtLastName.Text = "Added"
+            office.butSaveCoach.PerformClick()
+
+            Assert.False(office.fraAddCoach.Visible)
+            Assert.Equal(iCoaches + 1, CoachList.Count)
+            Dim oCoach = CoachList.Item(CStr(iCoaches + 1))
+            Assert.Equal({"Lee", "Added"}, {oCoach.GetFirstName, oCoach.GetLastName})
+            Assert.True(oCoach.IsHuman)
+            Assert.Equal(0, CInt(oCoach.TeamID))
+            Assert.Equal(iCIDs + 1, League.TotalCIDs)
+            Assert.Equal(iCIDs + 1, oCoach.UniqueCID)
+            For Each sFile In sFiles
+                Dim db = DAODBEngine_definst.OpenDatabase(sFile, True, True)
+                For Each sTable In {"Emails", "ScoutReport", "ConfPrev"}
+                    db.OpenRecordset(sTable).Close()
+                Next
+                db.Close()
+            Next
+        Finally
+            If CoachList.Count > iCoaches Then CoachList.Delete(CStr(iCoaches + 1))
+            League.TotalCIDs = iCIDs
+            For Each sFile In sFiles
+                If File.Exists(sFile) Then File.Delete(sFile)
+            Next
+            League.IsMPLeague = bMP
+            IsDemo = True
+            office.Close()
+        End Try
+    End Sub
 End Class
