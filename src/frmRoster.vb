@@ -231,6 +231,9 @@ Partial Public Class frmRoster
         cmbConferences.DisplayMember = "Description"
         cmbConferences.ValueMember = "Value"
         cmbConferences.DataSource = ConferenceVectors
+        ' The commissioner (TeamLoaded 0) has no team of his own: the roster opens on the first
+        ' team of the first conference, as picking it in the team box would.
+        If League.TeamLoaded <= 0 Then League.TeamLoaded = CType(cmbTeams.SelectedValue, Short)
 
         ' After the fill loop, lCount2 is Count + 1, so this covers zero-based indexes 0 to Count
         ' - 1. For example, 3 conferences give lCount2 = 4 and indexes 0 to 2. With no conferences
