@@ -98,4 +98,39 @@ Public Class CommishOfficeTests
             office.Close()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The commissioner (the top bar's "Commissioner's Office", no team of his own) opens a roster
+    ''' (it failed in Load on team 0) and a right-click on a player opens his editor, whose Save
+    ''' renames the player.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCommissionerRenamesAPlayerFromTheRoster()
+        Dim bar = MyProject.Forms.frmTopBar
+        ' The coach's office must have been drawn before the switch closes it.
+        Dialogs.WaitFor(Function() False, 2)
+        bar.cmbCoaches.SelectedValue = 0
+        Try
+            Assert.Equal(0, CInt(League.CoachLoaded))
+            Dialogs.WaitFor(Function() False, 2)
+            bar.butRoster.PerformClick()
+            Dim roster = MyProject.Forms.frmRoster
+            Dialogs.WaitFor(Function() False, 2)
+            Dim rect = roster.GeneralGrid.GetCellDisplayRectangle(0, 0, False)
+            Dim iPlayer = CShort(roster.GeneralGrid(8, 0).Value)
+            Dim sName = PlayerList.Item(iPlayer).GetLastName
+            roster.GetType().GetMethod("GeneralGrid_MouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(roster, New Object() {roster.GeneralGrid, New MouseEventArgs(MouseButtons.Right, 1, rect.X + 5, rect.Y + 5, 0)})
+            Dim editor = MyProject.Forms.frmEditorCommish
+            Assert.True(editor.Visible)
+            Assert.Equal(sName, editor.txtLastName.Text)
+            editor.txtLastName.Text = "Renamed"
+            editor.butSave.PerformClick()
+            Assert.Equal("Renamed", PlayerList.Item(iPlayer).GetLastName)
+            PlayerList.Item(iPlayer).SetLastName(sName)
+        Finally
+            Dialogs.WaitFor(Function() False, 1)
+            bar.cmbCoaches.SelectedValue = lg.CoachID
+        End Try
+        Assert.Equal(lg.TeamID, League.TeamLoaded)
+    End Sub
 End Class
