@@ -130,6 +130,8 @@ Public Class CommishOfficeTests
         Finally
             Dialogs.WaitFor(Function() False, 1)
             bar.cmbCoaches.SelectedValue = lg.CoachID
+            ' The coach's office shown again is drawn before the next test may close it.
+            Dialogs.WaitFor(Function() False, 2)
         End Try
         Assert.Equal(lg.TeamID, League.TeamLoaded)
     End Sub
