@@ -46,4 +46,93 @@ Public Class CommishOfficeTests
         Assert.Equal("Edited", oPlayer.GetLastName)
         oPlayer.SetLastName(sName)
     End Sub
+
+    ''' <summary>
+    ''' In a multiplayer league (a test's own switch past the demo's refusal) Add New Coach is
+    ''' enabled; Save Coach puts a human coach with the next ID into CoachList and writes his
+    ''' coach file, with its conference preview table, into the league's folder and the saves folder.
+    ''' </summary>
+    <Fact>
+    Public Sub ACoachAddedInAMultiplayerLeagueGetsTheNextIDAndHisFiles()
+        Dim bMP = League.IsMPLeague
+        Dim iCoaches = CoachList.Count, iCIDs = League.TotalCIDs
+        Dim sSaves = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves")
+        Dim sFiles = {Path.Combine(sSaves, League.GetSaveName, "Lee Added.coa"), Path.Combine(sSaves, "Lee Added.coa")}
+        IsDemo = False
+        League.IsMPLeague = True
+        Dim office = MyProject.Forms.frmCommishOffice
+        Try
+            office.Close()
+            office = MyProject.Forms.frmCommishOffice
+            office.Show()
+            Dialogs.WaitFor(Function() False, 2)
+            office.butAddCoach.PerformClick()
+            Assert.True(office.fraAddCoach.Visible)
+            office.txtFirstName.Text = "Lee"
+            office.txtLastName.Text = "Added"
+            office.butSaveCoach.PerformClick()
+
+            Assert.False(office.fraAddCoach.Visible)
+            Assert.Equal(iCoaches + 1, CoachList.Count)
+            Dim oCoach = CoachList.Item(CStr(iCoaches + 1))
+            Assert.Equal({"Lee", "Added"}, {oCoach.GetFirstName, oCoach.GetLastName})
+            Assert.True(oCoach.IsHuman)
+            Assert.Equal(0, CInt(oCoach.TeamID))
+            Assert.Equal(iCIDs + 1, League.TotalCIDs)
+            Assert.Equal(iCIDs + 1, oCoach.UniqueCID)
+            For Each sFile In sFiles
+                Dim db = DAODBEngine_definst.OpenDatabase(sFile, True, True)
+                For Each sTable In {"Emails", "ScoutReport", "ConfPrev"}
+                    db.OpenRecordset(sTable).Close()
+                Next
+                db.Close()
+            Next
+        Finally
+            If CoachList.Count > iCoaches Then CoachList.Delete(CStr(iCoaches + 1))
+            League.TotalCIDs = iCIDs
+            For Each sFile In sFiles
+                If File.Exists(sFile) Then File.Delete(sFile)
+            Next
+            League.IsMPLeague = bMP
+            IsDemo = True
+            office.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The commissioner (the top bar's "Commissioner's Office", no team of his own) opens a roster
+    ''' (it failed in Load on team 0) and a right-click on a player opens his editor, whose Save
+    ''' renames the player.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCommissionerRenamesAPlayerFromTheRoster()
+        Dim bar = MyProject.Forms.frmTopBar
+        ' The coach's office must have been drawn before the switch closes it.
+        Dialogs.WaitFor(Function() False, 2)
+        bar.cmbCoaches.SelectedValue = 0
+        Try
+            Assert.Equal(0, CInt(League.CoachLoaded))
+            Dialogs.WaitFor(Function() False, 2)
+            bar.butRoster.PerformClick()
+            Dim roster = MyProject.Forms.frmRoster
+            Dialogs.WaitFor(Function() False, 2)
+            Dim rect = roster.GeneralGrid.GetCellDisplayRectangle(0, 0, False)
+            Dim iPlayer = CShort(roster.GeneralGrid(8, 0).Value)
+            Dim sName = PlayerList.Item(iPlayer).GetLastName
+            roster.GetType().GetMethod("GeneralGrid_MouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(roster, New Object() {roster.GeneralGrid, New MouseEventArgs(MouseButtons.Right, 1, rect.X + 5, rect.Y + 5, 0)})
+            Dim editor = MyProject.Forms.frmEditorCommish
+            Assert.True(editor.Visible)
+            Assert.Equal(sName, editor.txtLastName.Text)
+            editor.txtLastName.Text = "Renamed"
+            editor.butSave.PerformClick()
+            Assert.Equal("Renamed", PlayerList.Item(iPlayer).GetLastName)
+            PlayerList.Item(iPlayer).SetLastName(sName)
+        Finally
+            Dialogs.WaitFor(Function() False, 1)
+            bar.cmbCoaches.SelectedValue = lg.CoachID
+            ' The coach's office shown again is drawn before the next test may close it.
+            Dialogs.WaitFor(Function() False, 2)
+        End Try
+        Assert.Equal(lg.TeamID, League.TeamLoaded)
+    End Sub
 End Class
