@@ -683,7 +683,7 @@ Public Class frmTeamStats
                 If TeamStatsList.Item(TeamRanks(x)).TeamFGA > 0 Then
                     dFGPPreStart.Rows.Add(x & ". " & TeamList.Item(TeamRanks(x)).GetSchoolName & " " & _
                             TeamList.Item(TeamRanks(x)).GetMascotName, _
-                        Format(TeamStatsList.Item(TeamRanks(x)).TeamFGM / TeamStatsList.Item(TeamRanks(x)).TeamFGA, "0.0"), TeamRanks(x))
+                        Format(TeamStatsList.Item(TeamRanks(x)).TeamFGM / TeamStatsList.Item(TeamRanks(x)).TeamFGA, "0.000"), TeamRanks(x))
                 Else
                     dFGPPreStart.Rows.Add(x & ". " & TeamList.Item(TeamRanks(x)).GetSchoolName & " " & _
                             TeamList.Item(TeamRanks(x)).GetMascotName, _
