@@ -12,51 +12,41 @@ Public Class LoadOnceForm
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         If loadRaised Then Return
         loadRaised = True
+        KeepGridColumns(Me)
         MyBase.OnLoad(e)
     End Sub
 
-    ''' <summary>
-    ''' Under Mono, making a form an MDI child rebinds its data-bound grids, which builds their
-    ''' columns anew and drops the widths, hidden columns and headers Load gave them just before
-    ''' (Load sets MdiParent last): they are given back.
-    ''' </summary>
-    Public Shadows Property MdiParent() As Form
-        Get
-            Return MyBase.MdiParent
-        End Get
-        Set(ByVal value As Form)
-            Dim saved As New List(Of KeyValuePair(Of DataGridView, Dictionary(Of String, DataGridViewColumn)))
-            Dim pending As New Stack(Of Control)(New Control() {Me})
-            While pending.Count > 0
-                Dim c As Control = pending.Pop()
-                For Each child As Control In c.Controls
-                    pending.Push(child)
-                Next
-                If TypeOf c Is DataGridView Then
-                    Dim cols As New Dictionary(Of String, DataGridViewColumn)
-                    For Each col As DataGridViewColumn In CType(c, DataGridView).Columns
-                        If col.DataPropertyName <> "" Then cols(col.DataPropertyName) = col
-                    Next
-                    saved.Add(New KeyValuePair(Of DataGridView, Dictionary(Of String, DataGridViewColumn))(CType(c, DataGridView), cols))
-                End If
-            End While
-            MyBase.MdiParent = value
-            For Each grid As KeyValuePair(Of DataGridView, Dictionary(Of String, DataGridViewColumn)) In saved
-                For Each col As DataGridViewColumn In grid.Key.Columns
-                    If grid.Value.ContainsKey(col.DataPropertyName) AndAlso Not grid.Value(col.DataPropertyName) Is col Then
-                        With grid.Value(col.DataPropertyName)
-                            col.MinimumWidth = .MinimumWidth
-                            col.Width = .Width
-                            col.Visible = .Visible
-                            col.HeaderText = .HeaderText
-                            col.SortMode = .SortMode
-                            col.DefaultCellStyle = .DefaultCellStyle
-                        End With
-                    End If
-                Next
-            Next
-        End Set
-    End Property
+    ' Under Mono a data-bound grid binds again when it gets its window (the form made an MDI child,
+    ' a hidden panel shown) and builds its columns anew, losing the widths, hidden columns and
+    ' headers given to them: a column built again for the same field takes them back.
+    Private ReadOnly removedColumns As New Dictionary(Of Object, Dictionary(Of String, DataGridViewColumn))
+
+    Private Sub KeepGridColumns(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is DataGridView Then
+                removedColumns(c) = New Dictionary(Of String, DataGridViewColumn)
+                AddHandler CType(c, DataGridView).ColumnRemoved, AddressOf GridColumnRemoved
+                AddHandler CType(c, DataGridView).ColumnAdded, AddressOf GridColumnAdded
+            End If
+            KeepGridColumns(c)
+        Next
+    End Sub
+
+    Private Sub GridColumnRemoved(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs)
+        If e.Column.DataPropertyName <> "" Then removedColumns(sender)(e.Column.DataPropertyName) = e.Column
+    End Sub
+
+    Private Sub GridColumnAdded(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs)
+        If Not removedColumns(sender).ContainsKey(e.Column.DataPropertyName) Then Exit Sub
+        With removedColumns(sender)(e.Column.DataPropertyName)
+            e.Column.MinimumWidth = .MinimumWidth
+            e.Column.Width = .Width
+            e.Column.Visible = .Visible
+            e.Column.HeaderText = .HeaderText
+            e.Column.SortMode = .SortMode
+            e.Column.DefaultCellStyle = .DefaultCellStyle
+        End With
+    End Sub
 
     ' Under Mono a paint message queued before Close can reach the form after it is disposed,
     ' where it throws; a disposed form has nothing to paint.
