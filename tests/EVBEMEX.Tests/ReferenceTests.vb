@@ -36,8 +36,9 @@ Public Class ReferenceTests
             End With
         Next i
         Try
-            Invoke(MyProject.Forms.frmTopBar, "butStandings_Click", MyProject.Forms.frmTopBar.butStandings, EventArgs.Empty)
+            ' Shown as the top bar's Standings shows it, without closing the screens other tests left open.
             Dim st = MyProject.Forms.frmStandings
+            st.Show()
             st.cmbConference.SelectedValue = conf.ConferenceID
             Invoke(st, "ConferenceDropDown_SelectedIndexChanged", st.cmbConference, EventArgs.Empty)
             Dialogs.WaitFor(Function() False, 1)
@@ -78,8 +79,8 @@ Public Class ReferenceTests
             End With
         Next k
         Try
-            Invoke(MyProject.Forms.frmTopBar, "butLeaders_Click", MyProject.Forms.frmTopBar.butLeaders, EventArgs.Empty)
             Dim ls = MyProject.Forms.frmAssnStats
+            ls.Show()
             ls.cmbConference.SelectedIndex = 0
             ls.cmbStat.SelectedIndex = 1
             ls.chkAll.Checked = True
