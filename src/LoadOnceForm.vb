@@ -12,7 +12,40 @@ Public Class LoadOnceForm
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         If loadRaised Then Return
         loadRaised = True
+        KeepGridColumns(Me)
         MyBase.OnLoad(e)
+    End Sub
+
+    ' Under Mono a data-bound grid binds again when it gets its window (the form made an MDI child,
+    ' a hidden panel shown) and builds its columns anew, losing the widths, hidden columns and
+    ' headers given to them: a column built again for the same field takes them back.
+    Private ReadOnly removedColumns As New Dictionary(Of Object, Dictionary(Of String, DataGridViewColumn))
+
+    Private Sub KeepGridColumns(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is DataGridView Then
+                removedColumns(c) = New Dictionary(Of String, DataGridViewColumn)
+                AddHandler CType(c, DataGridView).ColumnRemoved, AddressOf GridColumnRemoved
+                AddHandler CType(c, DataGridView).ColumnAdded, AddressOf GridColumnAdded
+            End If
+            KeepGridColumns(c)
+        Next
+    End Sub
+
+    Private Sub GridColumnRemoved(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs)
+        If e.Column.DataPropertyName <> "" Then removedColumns(sender)(e.Column.DataPropertyName) = e.Column
+    End Sub
+
+    Private Sub GridColumnAdded(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs)
+        If Not removedColumns(sender).ContainsKey(e.Column.DataPropertyName) Then Exit Sub
+        With removedColumns(sender)(e.Column.DataPropertyName)
+            e.Column.MinimumWidth = .MinimumWidth
+            e.Column.Width = .Width
+            e.Column.Visible = .Visible
+            e.Column.HeaderText = .HeaderText
+            e.Column.SortMode = .SortMode
+            e.Column.DefaultCellStyle = .DefaultCellStyle
+        End With
     End Sub
 
     ' Under Mono a paint message queued before Close can reach the form after it is disposed,
