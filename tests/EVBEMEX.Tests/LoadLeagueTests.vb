@@ -150,4 +150,19 @@ Public Class LoadLeagueTests
         End Try
         Settle()
     End Sub
+
+    ''' <summary>The top bar's notepad keeps what the coach writes in his file.</summary>
+    <Fact>
+    Public Sub TheNotepadKeepsItsNotesAfterClosing()
+        MyProject.Forms.frmTopBar.butClipboard.PerformClick()
+        Settle()
+        MyProject.Forms.frmNotes.txtNotes.Text = "Scout the press"
+        MyProject.Forms.frmNotes.Close()
+        Settle()
+        MyProject.Forms.frmTopBar.butClipboard.PerformClick()
+        Settle()
+        Assert.Equal("Scout the press", MyProject.Forms.frmNotes.txtNotes.Text)
+        MyProject.Forms.frmNotes.Close()
+        Settle()
+    End Sub
 End Class
