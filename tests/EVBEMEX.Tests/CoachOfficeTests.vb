@@ -99,7 +99,4 @@ Public Class CoachOfficeTests
         office.Close()
     End Sub
 
-    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
-        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
-    End Sub
 End Class

@@ -11,10 +11,6 @@ Public Class DayScheduleTests
         lg = fixture
     End Sub
 
-    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
-        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
-    End Sub
-
     <Fact>
     Public Sub ASimulatedDayGivesScoresThatTheBoxScoreAndStandingsAgreeWith()
         Dim errors As New List(Of Exception)

@@ -19,9 +19,6 @@ Public Class TeamTests
         Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
     End Function
 
-    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
-        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
-    End Sub
 
     ''' <summary>
     ''' Screens left by an earlier test are painted before a top-bar button closes them: a form
