@@ -155,18 +155,7 @@ Partial Public Class frmGameCast
         'populate playcalling comboboxes
         FillComboBox()
 
-        ' The top bar turns into the game bar (play, pause, timeouts, referee) while the cast is
-        ' on; KillGame turns it back.
-        With frmTopBar
-            .labTeam0.Text = TeamList.Item(PlayGameCast.HomeID).GetSchoolName()
-            .labTeam1.Text = TeamList.Item(PlayGameCast.VisitorID).GetSchoolName()
-            .fraTopBarMenu.Visible = False
-            .fraMain.Visible = False
-            .fraMenu.Visible = False
-            .fraUser.Visible = False
-            .picDDSCBLogo.Visible = False
-            .fraGameBar.Visible = True
-        End With
+        frmTopBar.ShowGameBar(PlayGameCast.HomeID, PlayGameCast.VisitorID)
 
         Me.MdiParent = frmBackground
         Me.Dock = DockStyle.Fill

@@ -128,18 +128,7 @@ Partial Public Class frmGameScreen
 
         Call FillComboBoxes()
 
-        ' The top bar turns into the game bar (play, pause, timeouts, referee) while the game is
-        ' on; KillGame turns it back.
-        With frmTopBar
-            .labTeam0.Text = TeamList.Item(PlayGame.HomeID).GetSchoolName()
-            .labTeam1.Text = TeamList.Item(PlayGame.VisitorID).GetSchoolName()
-            .fraTopBarMenu.Visible = False
-            .fraMain.Visible = False
-            .fraMenu.Visible = False
-            .fraUser.Visible = False
-            .picDDSCBLogo.Visible = False
-            .fraGameBar.Visible = True
-        End With
+        frmTopBar.ShowGameBar(PlayGame.HomeID, PlayGame.VisitorID)
 
         Me.MdiParent = frmBackground
         Me.Dock = DockStyle.Fill

@@ -120,6 +120,21 @@ Partial Public Class frmTopBar
     ''' A screen already open stays open: closing it here would show a disposed form while the
     ''' caller's next call (e.g. frmRecruiting.SetupPage) went to a new, never loaded instance.
     ''' </summary>
+    ''' <summary>
+    ''' The top bar as the game bar (play, pause, timeouts, referee) for the game or cast between
+    ''' the two teams; KillGame turns it back.
+    ''' </summary>
+    Public Sub ShowGameBar(ByVal iHome As Short, ByVal iVisitor As Short)
+        labTeam0.Text = TeamList.Item(iHome).GetSchoolName()
+        labTeam1.Text = TeamList.Item(iVisitor).GetSchoolName()
+        fraTopBarMenu.Visible = False
+        fraMain.Visible = False
+        fraMenu.Visible = False
+        fraUser.Visible = False
+        picDDSCBLogo.Visible = False
+        fraGameBar.Visible = True
+    End Sub
+
     Private Sub OpenScreen(ByVal oForm As Form)
         Dim f As Short
 
