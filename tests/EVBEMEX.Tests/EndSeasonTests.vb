@@ -392,4 +392,43 @@ Public Class EndSeasonTests
             LeagueSeasonRecord = oBook
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Retiring (the lineage e-mail's Retire) hands the team to the coach's protégé: he becomes the
+    ''' human head coach on half the pay with the coach as his mentor, gets his coach file, and the
+    ''' league loads him in place of the retired coach, who is left without a team.
+    ''' </summary>
+    <Fact>
+    Public Sub ARetiringCoachHandsHisTeamToHisProtege()
+        OnACopy(Sub()
+                    Dim oCoach = CoachList.Item(lg.CoachID)
+                    Dim iProtege As Short = 0
+                    For c As Short = 1 To CoachList.Count
+                        If Not CoachList.Item(c).IsHuman And CoachList.Item(c).TeamID <> lg.TeamID Then iProtege = c : Exit For
+                    Next c
+                    CoachList.Item(iProtege).IsProtege = True
+                    oCoach.SetProteges(iProtege, 1)
+                    Dim sFile = Path.Combine(sSaves, CoachList.Item(iProtege).GetFirstName & " " & CoachList.Item(iProtege).GetLastName & ".coa")
+                    Try
+                        With MyProject.Forms.frmRetire
+                            .ShowRetire()
+                            .Show()
+                            Dialogs.WaitFor(Function() False, 1)
+                            .butContinue.PerformClick()
+                        End With
+                        Assert.Equal(iProtege, CShort(League.CoachLoaded))
+                        With CoachList.Item(iProtege)
+                            Assert.True(.IsHuman)
+                            Assert.Equal(lg.TeamID, .TeamID)
+                            Assert.Equal(oCoach.UniqueCID, .Mentor)
+                            Assert.Equal(CInt(Int(oCoach.ContractPerYear / 2)), .ContractPerYear)
+                        End With
+                        Assert.Equal(iProtege, TeamList.Item(lg.TeamID).GetCoachID(1))
+                        Assert.Equal(0, CInt(oCoach.TeamID))
+                        Assert.True(File.Exists(sFile))
+                    Finally
+                        If File.Exists(sFile) Then File.Delete(sFile)
+                    End Try
+                End Sub)
+    End Sub
 End Class
