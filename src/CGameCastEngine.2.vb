@@ -295,10 +295,10 @@ Partial Public Class CGameCastEngine
         If HomeBonus > 1 Then
             ' Only a net bonus above 1 earns scout points, worth the bonus minus 1. HomeBonus 4
             ' adds 3 points.
-            CoachList.Item(TeamList.Item(teams(0).TeamID).GetAssignedCoach(2)).ScoutPoints = CoachList.Item(TeamList.Item(teams(0).TeamID).GetAssignedCoach(2)).ScoutPoints + (HomeBonus - 1)
+            CoachList.Item(TeamList.Item(teams(0).TeamID).GetCoachID(TeamList.Item(teams(0).TeamID).GetAssignedCoach(2))).ScoutPoints = CoachList.Item(TeamList.Item(teams(0).TeamID).GetCoachID(TeamList.Item(teams(0).TeamID).GetAssignedCoach(2))).ScoutPoints + (HomeBonus - 1)
         End If
         If AwayBonus > 1 Then
-            CoachList.Item(TeamList.Item(teams(1).TeamID).GetAssignedCoach(2)).ScoutPoints = CoachList.Item(TeamList.Item(teams(1).TeamID).GetAssignedCoach(2)).ScoutPoints + (AwayBonus - 1)
+            CoachList.Item(TeamList.Item(teams(1).TeamID).GetCoachID(TeamList.Item(teams(1).TeamID).GetAssignedCoach(2))).ScoutPoints = CoachList.Item(TeamList.Item(teams(1).TeamID).GetCoachID(TeamList.Item(teams(1).TeamID).GetAssignedCoach(2))).ScoutPoints + (AwayBonus - 1)
         End If
 
         For k = 0 To 1

@@ -322,10 +322,10 @@ Partial Public Class CGameEngine
         ' Only a net above 1 earns scout points, and one less than the net is added: a net of 4
         ' adds 3 points.
         If HomeBonus > 1 Then
-            CoachList.Item(TeamList.Item(Teams(0).TeamID).GetAssignedCoach(2)).ScoutPoints = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetAssignedCoach(2)).ScoutPoints + (HomeBonus - 1)
+            CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(TeamList.Item(Teams(0).TeamID).GetAssignedCoach(2))).ScoutPoints = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(TeamList.Item(Teams(0).TeamID).GetAssignedCoach(2))).ScoutPoints + (HomeBonus - 1)
         End If
         If AwayBonus > 1 Then
-            CoachList.Item(TeamList.Item(Teams(1).TeamID).GetAssignedCoach(2)).ScoutPoints = CoachList.Item(TeamList.Item(Teams(1).TeamID).GetAssignedCoach(2)).ScoutPoints + (AwayBonus - 1)
+            CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(TeamList.Item(Teams(1).TeamID).GetAssignedCoach(2))).ScoutPoints = CoachList.Item(TeamList.Item(Teams(1).TeamID).GetCoachID(TeamList.Item(Teams(1).TeamID).GetAssignedCoach(2))).ScoutPoints + (AwayBonus - 1)
         End If
 
         '*************

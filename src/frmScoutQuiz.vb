@@ -1424,7 +1424,7 @@ Public Class frmScoutQuiz
                 For X = 1 To 10
                     If .GetOffenseSets(X) > iPoints Then
                         iPoints = .GetOffenseSets(X)
-                        iAnswer = X
+                        iPlayer = X
                     End If
                 Next
             End With
@@ -1440,7 +1440,7 @@ Public Class frmScoutQuiz
             sStuff(8) = "1-3-1 zone attack"
             sStuff(9) = "2-3 zone attack"
             sStuff(10) = "1-2-2 zone attack"
-            chkAnswer(iAnswer).Text = sStuff(iAnswer)
+            chkAnswer(iAnswer).Text = sStuff(iPlayer)
             For X = 1 To 5
                 chkAnswer(X).CheckState = CheckState.Unchecked
                 If X <> iAnswer Then

@@ -118,12 +118,53 @@ Public Class GameTests
         ExitToTheLeague()
     End Sub
 
+    ''' <summary>
+    ''' The home team's scouting coach, a human, takes the quiz before tip off through its own
+    ''' check boxes and buttons: six right answers earn that coach two scout points, and the game
+    ''' goes on to the horn.
+    ''' </summary>
+    <Fact>
+    Public Sub AHumanScoutWhoAnswersTheWholeQuizEarnsHisScoutPoints()
+        Dim quiz = MyProject.Forms.frmScoutQuiz
+        Dim answer = GetType(frmScoutQuiz).GetField("iAnswer", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim scout As clsCoach = Nothing
+        Dim points As Integer
+        Dim answerer As New Timer With {.Interval = 100}
+        AddHandler answerer.Tick, Sub()
+                                      If Not quiz.Visible Then Return
+                                      If quiz.butAnwser.Visible Then
+                                          CType(quiz.Controls.Find("chkAnswer" & CInt(answer.GetValue(quiz)), True)(0), CheckBox).Checked = True
+                                          quiz.butAnwser.PerformClick()
+                                      Else
+                                          answerer.Stop()
+                                          quiz.butClose.PerformClick()
+                                      End If
+                                  End Sub
+        ' The engine waits on QuizHold inside the exhibition's Next until the quiz is closed.
+        Dim screen = StartExhibition(Sub()
+                                         ' The opponent scouted as the day schedule does before a league game.
+                                         RatePlayers(PlayGame.HomeID, PlayGame.VisitorID)
+                                         Dim team = TeamList.Item(PlayGame.HomeID)
+                                         scout = CoachList.Item(team.GetCoachID(team.GetAssignedCoach(2)))
+                                         scout.IsHuman = True
+                                         points = scout.ScoutPoints
+                                         answerer.Start()
+                                     End Sub)
+        Assert.Equal("6/6", quiz.labScore.Text)
+        Assert.Equal(0S, QuizHold)
+        Assert.Equal(points + 2, scout.ScoutPoints)
+        Using boxes As New Dialogs()
+            PlayToTheHorn(screen)
+        End Using
+        ExitToTheLeague()
+    End Sub
+
     Private Shared Function OnCourt(ByVal screen As frmGameScreen) As List(Of String)
         Return screen.cmbPlayer10.Items.Cast(Of ValueDescriptionPair).Select(Function(p) CStr(p.Value)).ToList()
     End Function
 
     ''' <summary>The main menu's Exhibition Game, after its file dialog gives the saved league.</summary>
-    Private Shared Function StartExhibition() As frmGameScreen
+    Private Shared Function StartExhibition(Optional ByVal beforeNext As Action = Nothing) As frmGameScreen
         MyProject.Forms.frmTopBar.butMain.PerformClick()
         Dialogs.WaitFor(Function() False, 0.5)
         MyProject.Forms.frmExitLeague.butContinue.PerformClick()
@@ -132,6 +173,7 @@ Public Class GameTests
         Dim setup = MyProject.Forms.frmExhibitionGame
         setup.Show()
         Dialogs.WaitFor(Function() False, 0.5)
+        If beforeNext IsNot Nothing Then beforeNext()
         Invoke(setup, "butNext_Click")
         ' Mono must have drawn a form before it is closed.
         Dialogs.WaitFor(Function() False, 0.5)
