@@ -201,10 +201,10 @@ Partial Public Class CGameEngine
 
             ' Top-player score is Points*2 + ORebs + DRebs + Assists + Steals*2 + Blocks*2. For
             ' example, 20 pts, 8 rebounds, 3 assists, 2 steals and 1 block give 40+8+3+4+2 = 57.
-            ' The strict > keeps the lower player number on a tie, and a player must score above 0
-            ' to be picked.
+            ' The strict > keeps the lower player number on a tie, and a team with no stats yet gets
+            ' its first player.
             For idx = 0 To 1
-                bestScore = 0
+                bestScore = -1
                 For player = 1 To Teams(idx).NumPlayers
                     score = 0
                     score = (BoxScores(idx, player).Points * 2) + (BoxScores(idx, player).ORebs + BoxScores(idx, player).DRebs + BoxScores(idx, player).Assists + BoxScores(idx, player).Steals * 2) + (BoxScores(idx, player).Blocks * 2)
