@@ -273,7 +273,7 @@ Partial Public Class CSimEngine
             ' failure. The roll is 1..100 against 90% of the scouting rating, truncated; scouting
             ' 80 gives a threshold of 72.
             iPercent = Int(Rnd() * 100) + 1
-            If iPercent <= Int(CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetAssignedCoach(2)).GetScouting(1) * 0.9) Then
+            If iPercent <= Int(CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetCoachID(TeamList.Item(GameTeams(0).TeamID).GetAssignedCoach(2))).GetScouting(1) * 0.9) Then
                 HomeBonus = HomeBonus + 1
             Else
                 HomeBonus = HomeBonus - 1
@@ -281,7 +281,7 @@ Partial Public Class CSimEngine
         Next
         For i = 1 To 6
             iPercent = Int(Rnd() * 100) + 1
-            If iPercent <= Int(CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetAssignedCoach(2)).GetScouting(1) * 0.9) Then
+            If iPercent <= Int(CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetCoachID(TeamList.Item(GameTeams(1).TeamID).GetAssignedCoach(2))).GetScouting(1) * 0.9) Then
                 AwayBonus = AwayBonus + 1
             Else
                 AwayBonus = AwayBonus - 1
@@ -295,10 +295,10 @@ Partial Public Class CSimEngine
         ' Scouting points are awarded only for a net above 1: a net of 2 gives 1 point, 4 gives 3
         ' and 6 gives 5.
         If HomeBonus > 1 Then
-            CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetAssignedCoach(2)).ScoutPoints = CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetAssignedCoach(2)).ScoutPoints + (HomeBonus - 1)
+            CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetCoachID(TeamList.Item(GameTeams(0).TeamID).GetAssignedCoach(2))).ScoutPoints = CoachList.Item(TeamList.Item(GameTeams(0).TeamID).GetCoachID(TeamList.Item(GameTeams(0).TeamID).GetAssignedCoach(2))).ScoutPoints + (HomeBonus - 1)
         End If
         If AwayBonus > 1 Then
-            CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetAssignedCoach(2)).ScoutPoints = CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetAssignedCoach(2)).ScoutPoints + (AwayBonus - 1)
+            CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetCoachID(TeamList.Item(GameTeams(1).TeamID).GetAssignedCoach(2))).ScoutPoints = CoachList.Item(TeamList.Item(GameTeams(1).TeamID).GetCoachID(TeamList.Item(GameTeams(1).TeamID).GetAssignedCoach(2))).ScoutPoints + (AwayBonus - 1)
         End If
         ' Second pass over all 15 depth slots, starters included, using the same eligibility
         ' filter. GamePlayers is filled from 1 upward in depth order, so a player's GamePlayers
