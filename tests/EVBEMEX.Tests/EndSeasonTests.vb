@@ -27,15 +27,7 @@ Public Class EndSeasonTests
         Try
             test()
         Finally
-            CleanStructures()
-            LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
-            MyProject.Forms.frmPowerBar.Show()
-            With MyProject.Forms.frmLoadLeague
-                .Show()
-                Dialogs.WaitFor(Function() False, 0.5)
-                .cmbCoaches.SelectedValue = lg.CoachID
-                .butContinue.PerformClick()
-            End With
+            lg.LoadLeague()
             File.Delete(Path.Combine(sSaves, "EOS.cbb"))
             Directory.Delete(Path.Combine(sSaves, "EOS"), True)
             If Directory.Exists(Path.Combine(sSaves, "backups", "EOS")) Then Directory.Delete(Path.Combine(sSaves, "backups", "EOS"), True)

@@ -15,10 +15,6 @@ Public Class GameCastTests
         league_ = fixture
     End Sub
 
-    Private Shared Sub Handler(ByVal form As Object, ByVal name As String)
-        form.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Nothing, EventArgs.Empty})
-    End Sub
-
     ''' <summary>Lowers the cast's game clock to 4:10 left in the half, before the last media timeout.</summary>
     Private Shared Sub LowerClock()
         Dim clockField = GetType(CGameCastEngine).GetField("GameClock", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -66,7 +62,7 @@ Public Class GameCastTests
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
         AddHandler System.Windows.Forms.Application.ThreadException, onError
         Try
-            Handler(MyProject.Forms.frmTopBar, "butPlaySim_Click")
+            Invoke(MyProject.Forms.frmTopBar, "butPlaySim_Click", Nothing, EventArgs.Empty)
             ' Mono must draw each screen before the next one hides it.
             Dialogs.WaitFor(Function() False, 2)
             ' The day schedule's second pass readies a watched game so.
@@ -85,20 +81,20 @@ Public Class GameCastTests
             MyProject.Forms.frmLeagueGame.Visible = True
             MyProject.Forms.frmDaySchedule.Visible = False
             Dialogs.WaitFor(Function() False, 2)
-            Handler(MyProject.Forms.frmLeagueGame, "butNextGC_Click")
+            Invoke(MyProject.Forms.frmLeagueGame, "butNextGC_Click", Nothing, EventArgs.Empty)
             Dialogs.WaitFor(Function() False, 2)
-            Handler(MyProject.Forms.frmPreGame, "butTipOff_Click")
+            Invoke(MyProject.Forms.frmPreGame, "butTipOff_Click", Nothing, EventArgs.Empty)
             Dialogs.WaitFor(Function() False, 2)
             Dim cast = MyProject.Forms.frmGameCast
             Assert.True(cast.Visible)
             Assert.True(MyProject.Forms.frmTopBar.fraGameBar.Visible)
 
             Using boxes As New Dialogs()
-                Handler(MyProject.Forms.frmTopBar, "butPlay_Click")
+                Invoke(MyProject.Forms.frmTopBar, "butPlay_Click", Nothing, EventArgs.Empty)
                 Dim ticks As Integer
                 Do Until PlayGameCast.IsEndOfGame OrElse ticks > 3000
                     cast.Timer1.Enabled = False
-                    Handler(cast, "Timer1_Tick")
+                    Invoke(cast, "Timer1_Tick", Nothing, EventArgs.Empty)
                     ticks = ticks + 1
                     ' Each half is cut to its last minutes once play is under way.
                     If PlayGameCast.Half <= 2 And PlayGameCast.Minutes > 4 And PlayGameCast.Minutes < 19 Then LowerClock()
@@ -106,18 +102,18 @@ Public Class GameCastTests
                     ' and Play go back to the game.
                     If cast.HalfTimer.Enabled Then
                         For i As Integer = 1 To 5
-                            Handler(cast, "HalfTimer_Tick")
+                            Invoke(cast, "HalfTimer_Tick", Nothing, EventArgs.Empty)
                         Next
                         Assert.True(MyProject.Forms.frmPostGame.butReturn.Visible)
                         Dialogs.WaitFor(Function() False, 2)
-                        Handler(MyProject.Forms.frmPostGame, "butReturn_Click")
-                        Handler(MyProject.Forms.frmTopBar, "butPlay_Click")
+                        Invoke(MyProject.Forms.frmPostGame, "butReturn_Click", Nothing, EventArgs.Empty)
+                        Invoke(MyProject.Forms.frmTopBar, "butPlay_Click", Nothing, EventArgs.Empty)
                     End If
                 Loop
                 Assert.True(PlayGameCast.IsEndOfGame, "still " & PlayGameCast.Minutes & " minutes in half " & PlayGameCast.Half)
                 cast.Timer1.Enabled = False
-                Handler(cast, "Timer1_Tick")
-                Handler(MyProject.Forms.frmTopBar, "butPlay_Click")
+                Invoke(cast, "Timer1_Tick", Nothing, EventArgs.Empty)
+                Invoke(MyProject.Forms.frmTopBar, "butPlay_Click", Nothing, EventArgs.Empty)
             End Using
 
             ' The play-by-play, cleared at the start of the second half, holds one media timeout
@@ -136,7 +132,7 @@ Public Class GameCastTests
             Assert.Equal(1S, g_iProgress)
 
             ' The post-game page's exit ends the game and goes back to the day schedule.
-            Handler(post, "butExit_Click")
+            Invoke(post, "butExit_Click", Nothing, EventArgs.Empty)
             Dialogs.WaitFor(Function() False, 1)
             Assert.True(MyProject.Forms.frmTopBar.fraTopBarMenu.Visible)
             Assert.False(MyProject.Forms.frmTopBar.fraGameBar.Visible)

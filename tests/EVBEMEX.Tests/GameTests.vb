@@ -16,10 +16,6 @@ Public Class GameTests
         lg = fixture
     End Sub
 
-    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String)
-        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, New Object() {Nothing, EventArgs.Empty})
-    End Sub
-
     ''' <summary>Leaves at most a minute on the engine's clock of the period.</summary>
     Private Shared Sub ShortenPeriod()
         Dim fGame = GetType(CGameEngine).GetField("Game", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -38,7 +34,7 @@ Public Class GameTests
         Dim ticks As Integer
         Do Until PlayGame.IsEndOfGame OrElse ticks > 400
             ShortenPeriod()
-            Invoke(screen, "Timer1_Tick")
+            Invoke(screen, "Timer1_Tick", Nothing, EventArgs.Empty)
             ticks = ticks + 1
             If screen.HalfTimer.Enabled Then
                 ' The halftime report comes up on the HalfTimer; its Return goes back to the game.
@@ -46,15 +42,15 @@ Public Class GameTests
                 Assert.True(post.butReturn.Visible)
                 PlayToTheHorn = True
                 Dialogs.WaitFor(Function() False, 0.5)
-                Invoke(post, "butReturn_Click")
-                Invoke(MyProject.Forms.frmTopBar, "butPlay_Click")
+                Invoke(post, "butReturn_Click", Nothing, EventArgs.Empty)
+                Invoke(MyProject.Forms.frmTopBar, "butPlay_Click", Nothing, EventArgs.Empty)
                 screen.Timer1.Enabled = False
             End If
         Loop
         Assert.True(PlayGame.IsEndOfGame, "still " & PlayGame.Minutes & " minutes in half " & PlayGame.Half)
         ' The tick after the horn readies the post-game page; the play button opens it.
-        Invoke(screen, "Timer1_Tick")
-        Invoke(MyProject.Forms.frmTopBar, "butPlay_Click")
+        Invoke(screen, "Timer1_Tick", Nothing, EventArgs.Empty)
+        Invoke(MyProject.Forms.frmTopBar, "butPlay_Click", Nothing, EventArgs.Empty)
     End Function
 
     Private Shared Function Points(ByVal grid As DataGridView) As Integer
@@ -97,20 +93,20 @@ Public Class GameTests
         Dim screen = StartExhibition()
         Dim tb = MyProject.Forms.frmTopBar
         Using boxes As New Dialogs()
-            Invoke(screen, "Timer1_Tick")
-            Invoke(tb, "butStrategy_Click")
+            Invoke(screen, "Timer1_Tick", Nothing, EventArgs.Empty)
+            Invoke(tb, "butStrategy_Click", Nothing, EventArgs.Empty)
             ' The page's player boxes list the home team's five on the court.
             Dim before = OnCourt(screen)
             Dim row = screen.HomeRosterGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) Not before.Contains(CStr(r.Cells(1).Value))).Index
             Dim benchID = CStr(screen.HomeRosterGrid.Item(1, row).Value)
-            screen.GetType().GetMethod("HomeRosterGrid_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, New Object() {screen.HomeRosterGrid, New DataGridViewCellEventArgs(1, row)})
+            Invoke(screen, "HomeRosterGrid_CellContentClick", screen.HomeRosterGrid, New DataGridViewCellEventArgs(1, row))
             Dim photos = CType(GetType(frmGameScreen).GetField("imgPlayer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(screen), PictureBox())
-            screen.GetType().GetMethod("imgHomePhoto_clicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, New Object() {photos(1), EventArgs.Empty})
-            Invoke(screen, "butCloseStrategy0_Click")
+            Invoke(screen, "imgHomePhoto_clicked", photos(1), EventArgs.Empty)
+            Invoke(screen, "butCloseStrategy0_Click", Nothing, EventArgs.Empty)
 
-            Invoke(tb, "butStrategy_Click")
+            Invoke(tb, "butStrategy_Click", Nothing, EventArgs.Empty)
             Dim nowOnCourt = OnCourt(screen)
-            Invoke(screen, "butCloseStrategy0_Click")
+            Invoke(screen, "butCloseStrategy0_Click", Nothing, EventArgs.Empty)
             Assert.Contains(benchID, nowOnCourt)
             Assert.Equal(before.Skip(1), nowOnCourt.Skip(1))
             PlayToTheHorn(screen)
@@ -174,7 +170,7 @@ Public Class GameTests
         setup.Show()
         Dialogs.WaitFor(Function() False, 0.5)
         If beforeNext IsNot Nothing Then beforeNext()
-        Invoke(setup, "butNext_Click")
+        Invoke(setup, "butNext_Click", Nothing, EventArgs.Empty)
         ' Mono must have drawn a form before it is closed.
         Dialogs.WaitFor(Function() False, 0.5)
         Return MyProject.Forms.frmGameScreen
@@ -186,18 +182,10 @@ Public Class GameTests
     ''' </summary>
     Private Sub ExitToTheLeague()
         Dialogs.WaitFor(Function() False, 0.5)
-        Invoke(MyProject.Forms.frmPostGame, "butExit_Click")
+        Invoke(MyProject.Forms.frmPostGame, "butExit_Click", Nothing, EventArgs.Empty)
         Assert.True(MyProject.Forms.frmMainMenu.Visible)
         Assert.False(MyProject.Forms.frmTopBar.fraGameBar.Visible)
-        CleanStructures()
-        LoadGameBinary(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb"))
-        MyProject.Forms.frmPowerBar.Show()
-        With MyProject.Forms.frmLoadLeague
-            .Show()
-            Dialogs.WaitFor(Function() False, 0.5)
-            .cmbCoaches.SelectedValue = lg.CoachID
-            .butContinue.PerformClick()
-        End With
+        lg.LoadLeague()
         Assert.True(MyProject.Forms.frmTopBar.fraTopBarMenu.Visible)
     End Sub
 End Class

@@ -88,6 +88,19 @@ Public Class LeagueFixture
     Public Shared Sub OpenCreateNew(ByVal menu As frmMainMenu)
         GetType(frmMainMenu).GetMethod("butCreateNew_MouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {menu.butCreateNew, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
+
+    ''' <summary>The main menu's Load League after its file dialog, then the fixture coach's login.</summary>
+    Public Sub LoadLeague()
+        CleanStructures()
+        LoadGameBinary(Path.Combine(MyProject.Application.Info.DirectoryPath, "saves", Abbreviation & ".cbb"))
+        MyProject.Forms.frmPowerBar.Show()
+        With MyProject.Forms.frmLoadLeague
+            .Show()
+            Dialogs.WaitFor(Function() False, 0.5)
+            .cmbCoaches.SelectedValue = CoachID
+            .butContinue.PerformClick()
+        End With
+    End Sub
 End Class
 
 <CollectionDefinition("League")>

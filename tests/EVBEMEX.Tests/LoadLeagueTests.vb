@@ -16,18 +16,6 @@ Public Class LoadLeagueTests
         lg = fixture
     End Sub
 
-    ''' <summary>The main menu's Load League after its file dialog, then the coach's login.</summary>
-    Private Sub LoadLeague(ByVal sName As String)
-        CleanStructures()
-        LoadGameBinary(Path.Combine(sSaves, sName & ".cbb"))
-        MyProject.Forms.frmPowerBar.Show()
-        With MyProject.Forms.frmLoadLeague
-            .Show()
-            Settle()
-            .cmbCoaches.SelectedValue = lg.CoachID
-            .butContinue.PerformClick()
-        End With
-    End Sub
 
     ''' <summary>
     ''' A form closed before Mono has painted it keeps receiving its paint message, so each shown
@@ -58,7 +46,7 @@ Public Class LoadLeagueTests
 
     <Fact>
     Public Sub SaveWritesTheLeagueAndLoadingItBackGivesTheSameLeague()
-        LoadLeague(LeagueFixture.Abbreviation)
+        lg.LoadLeague()
         Dim oPlayer = PlayerList.Item(1)
         oPlayer.SetFirstName("Saved")
         Dim iDate = League.GameDate
@@ -83,7 +71,7 @@ Public Class LoadLeagueTests
         Assert.Equal(sSchool, TeamList.Item(lg.TeamID).GetSchoolName)
         Assert.Equal(lg.TeamID, CoachList.Item(lg.CoachID).TeamID)
         Assert.True(File.Exists(Path.Combine(sSaves, "working.cbb")))
-        LoadLeague(LeagueFixture.Abbreviation)
+        lg.LoadLeague()
     End Sub
 
     <Fact>
@@ -96,7 +84,7 @@ Public Class LoadLeagueTests
         Assert.False(MyProject.Forms.frmTopBar.fraTopBarMenu.Visible)
         Assert.True(MyProject.Forms.frmMainMenu.Visible)
         Assert.False(File.Exists(Path.Combine(sSaves, "working.cbb")))
-        LoadLeague(LeagueFixture.Abbreviation)
+        lg.LoadLeague()
         Assert.True(MyProject.Forms.frmTopBar.fraTopBarMenu.Visible)
     End Sub
 
@@ -118,7 +106,7 @@ Public Class LoadLeagueTests
         Assert.True(File.Exists(Path.Combine(sSaves, LeagueFixture.Abbreviation & ".cbb")))
         Assert.Null(League)
         Assert.True(MyProject.Forms.frmMainMenu.Visible)
-        LoadLeague(LeagueFixture.Abbreviation)
+        lg.LoadLeague()
     End Sub
 
     ''' <summary>
