@@ -416,14 +416,17 @@ Partial Public Class frmCommishOffice
         ' "none" means no FTP site is set, and then nothing is downloaded and no message is shown.
         If League.GetFTPSite() <> "none" Then
             For CountInt As Short = 1 To TeamList.Count
-                ' Each team has seven files, named as modMultiplayer's Create*Binary upload them.
+                ' Each team has six files, named as modMultiplayer's Create*Binary upload them.
                 DownloadFiles("ScoutReports" & TeamList.Item(CountInt).TeamID & ".rep")
                 DownloadFiles("Camps" & TeamList.Item(CountInt).TeamID & ".tra")
                 DownloadFiles("Team" & TeamList.Item(CountInt).TeamID & ".tem")
-                DownloadFiles("HeadCoach" & TeamList.Item(CountInt).TeamID & ".hco")
                 DownloadFiles("AsstCoach" & TeamList.Item(CountInt).TeamID & ".aco")
                 DownloadFiles("Transfer" & TeamList.Item(CountInt).TeamID & ".tfr")
                 DownloadFiles("Board" & TeamList.Item(CountInt).TeamID & ".brq")
+            Next CountInt
+            ' A job application is filed by the human coach's id (CreateHeadCoachBinary), and the job search reads it so.
+            For CountInt As Short = 1 To CoachList.Count
+                If CoachList.Item(CountInt).IsHuman = True Then DownloadFiles("HeadCoach" & CoachList.Item(CountInt).CoachID & ".hco")
             Next CountInt
             MsgBox("Downloads Complete!")
         End If
