@@ -39,7 +39,13 @@ Public Class frmSummerTravel
             Next i
         End If
         butTravel.Enabled = False
-        oTravel.InitializeTravel()
+        ' In a multiplayer league a coach's plan goes up to the commissioner, whose travel runs every team's.
+        If League.IsMPLeague And League.TeamLoaded > 0 Then
+            CreateTravelBinary()
+            Me.Close()
+        Else
+            oTravel.InitializeTravel()
+        End If
     End Sub
 
     Private Sub butClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butClose.Click
