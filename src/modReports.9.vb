@@ -136,10 +136,9 @@ Partial Module modReports
 				End If
 				
 				
-				' Only team IDs 1 to 48 print the upper-cased school and mascot. Any other ID
-				' prints FREE AGENT, even though the logo and colour above are taken from TeamList
-				' whenever the ID is above 0.
-				If PlayerList.ITem(r).TeamID > 0 And PlayerList.ITem(r).TeamID <= 48 Then
+				' A player of one of the league's teams prints its upper-cased school and mascot, any
+				' other FREE AGENT.
+				If PlayerList.ITem(r).TeamID > 0 And PlayerList.ITem(r).TeamID <= TeamList.Count Then
 					PrintLine(4, "          <td height=""15""><font size=""2""><b><font face=""Verdana"" color=""#FFFFFF"">" & UCase(TeamList.ITem(PlayerList.ITem(r).TeamID).GetSchoolName()) & " " & UCase(TeamList.ITem(PlayerList.ITem(r).TeamID).GetMascotName()) & "<br>")
 				Else
 					PrintLine(4, "          <td height=""15""><font size=""2""><b><font face=""Verdana"" color=""#FFFFFF"">FREE AGENT<br>")
