@@ -45,12 +45,13 @@ Public Class MultiplayerTests
     End Sub
 
     ''' <summary>
-    ''' The same file through the league's FTP site: an FTP server on this machine (python3-pyftpdlib,
-    ''' started here on a free loopback port) takes the coach's upload, and the commissioner's
-    ''' Download and Import buttons bring it back into the league and off the server.
+    ''' The coach's files through the FTP site of a multiplayer league: an FTP server on this machine
+    ''' (python3-pyftpdlib, started here on a free loopback port) takes the coach's scouting reports,
+    ''' job application (the job board's Apply) and camp plan (the summer travel's Travel), and the
+    ''' commissioner's Download and Import buttons bring them back into the league and off the server.
     ''' </summary>
     <Fact>
-    Public Sub ScoutingReportsGoThroughTheLeaguesFtpSiteToTheCommissioner()
+    Public Sub ACoachsFilesGoThroughTheLeaguesFtpSiteToTheCommissioner()
         Dim free As New TcpListener(IPAddress.Loopback, 0)
         free.Start()
         Dim iPort = CType(free.LocalEndpoint, IPEndPoint).Port
@@ -60,6 +61,13 @@ Public Class MultiplayerTests
         ' The server logs each connection: its log is read away, or a full pipe stops the server.
         ftpd.BeginErrorReadLine()
         Dim sSite = League.GetFTPSite(), sUser = League.GetFTPUser(), sPassword = League.GetFTPPassword()
+        Dim sLocal = Path.Combine(MyProject.Application.Info.DirectoryPath, "Multiplayer", League.GetSaveName)
+        Dim sApplication = "HeadCoach" & lg.CoachID & ".hco"
+        ' A head coach's post is open, as after the season's firings.
+        Dim oVacant = TeamList.Item(If(lg.TeamID = 1, 2, 1)), iHeadCoach = oVacant.GetCoachID(1)
+        oVacant.SetCoachID(0, 1)
+        IsDemo = False
+        League.IsMPLeague = True
         Try
             Assert.True(Dialogs.WaitFor(Function() Listening(iPort), 10))
             League.SetFTPSite("ftp://localhost:" & iPort & "/")
@@ -74,14 +82,35 @@ Public Class MultiplayerTests
                 CreateReportsBinary()
                 Assert.Equal({"Your file has been successfully uploaded!"}, boxes.Texts)
             End Using
+            Dim board = MyProject.Forms.frmJobSearch
+            board.Show()
+            Dialogs.WaitFor(Function() False, 1)
+            board.JobGrid.CurrentCell = board.JobGrid.Item(0, 0)
+            Assert.Equal(oVacant.TeamID, CShort(board.JobGrid.Item(2, 0).Value))
+            Dim travel = MyProject.Forms.frmSummerTravel
+            Using boxes As New Dialogs()
+                board.butApply.PerformClick()
+                board.Close()
+                oVacant.SetCoachID(iHeadCoach, 1)
+                travel.Show()
+                For i As Short = 1 To 8
+                    CType(travel.Controls.Find("chkCamp" & i, True)(0), CheckBox).Checked = (i Mod 3 = 1)
+                Next i
+                travel.butTravel.PerformClick()
+                Assert.Equal({"Your file has been successfully uploaded!", "Your file has been successfully uploaded!"}, boxes.Texts)
+            End Using
             Dim sName = "ScoutReports" & lg.TeamID & ".rep"
-            Assert.True(File.Exists(Path.Combine(sServer, sName)))
-            Dim sLocal = Path.Combine(MyProject.Application.Info.DirectoryPath, "Multiplayer", League.GetSaveName)
-            Assert.False(File.Exists(Path.Combine(sLocal, sName)))
+            For Each sFile In {sName, sApplication, "Camps" & lg.TeamID & ".tra"}
+                Assert.True(File.Exists(Path.Combine(sServer, sFile)))
+                Assert.False(File.Exists(Path.Combine(sLocal, sFile)))
+            Next
             ' The commissioner's machine has no multiplayer folder of the league.
             Directory.Delete(sLocal, True)
             For i As Short = 1 To 12
                 oTeam.SetRecReport(False, i)
+            Next i
+            For i As Short = 1 To 8
+                oTeam.SetCampVisit(False, i)
             Next i
 
             Dim office = MyProject.Forms.frmCommishOffice
@@ -94,8 +123,20 @@ Public Class MultiplayerTests
             For i As Short = 1 To 12
                 Assert.Equal(i Mod 4 = 0, oTeam.GetRecReport(i))
             Next i
-            Assert.False(File.Exists(Path.Combine(sServer, sName)))
+            For i As Short = 1 To 8
+                Assert.Equal(i Mod 3 = 1, oTeam.GetCampVisit(i))
+            Next i
+            ' The application waits in the league's multiplayer folder, where the job search reads it.
+            Using oReader As New BinaryReader(File.OpenRead(Path.Combine(sLocal, sApplication)))
+                Assert.Equal({lg.CoachID, oVacant.TeamID}, {oReader.ReadInt16(), oReader.ReadInt16()})
+            End Using
+            Assert.Empty(Directory.GetFiles(sServer))
         Finally
+            If File.Exists(Path.Combine(sLocal, sApplication)) Then File.Delete(Path.Combine(sLocal, sApplication))
+            oVacant.SetCoachID(iHeadCoach, 1)
+            League.IsMPLeague = False
+            IsDemo = True
+            ShowDate()
             League.SetFTPSite(sSite)
             League.SetFTPUser(sUser)
             League.SetFTPPassword(sPassword)

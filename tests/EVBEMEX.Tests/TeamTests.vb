@@ -186,4 +186,16 @@ Public Class TeamTests
         Assert.Equal(0, QuizHold)
         Assert.False(practice.Visible)
     End Sub
+
+    ''' <summary>Team Info's Trophy Case shows the picture of the award picked in it.</summary>
+    <Fact>
+    Public Sub TheTrophyCaseShowsThePickedAward()
+        Open(MyProject.Forms.frmTopBar.butTeamInfo)
+        Invoke(MyProject.Forms.frmTeamInfo, "btnTrophies_Click", Nothing, EventArgs.Empty)
+        Dialogs.WaitFor(Function() False, 0.5)
+        Dim trophies = MyProject.Forms.frmTrophyCase
+        trophies.cmbAwards.SelectedIndex = 0
+        Assert.NotNull(trophies.imgAward.Image)
+        CloseScreens()
+    End Sub
 End Class
