@@ -168,6 +168,46 @@ Public Class TeamTests
         CloseScreens()
     End Sub
 
+    ''' <summary>
+    ''' The roster's Ratings show the players as the staff rated them when the league was made, and
+    ''' a staff that scouts worse misses their true ratings by more (the same roster rated four
+    ''' times, as the season's end rates it, by a staff of Scouting 100 and then of Scouting 0).
+    ''' </summary>
+    <Fact>
+    Public Sub TheRatingsTabShowsThePlayersAsTheStaffScoutsThem()
+        Dim team = TeamList.Item(lg.TeamID)
+        Dim roster = OpenRoster()
+        Invoke(roster, "Ratings_Click", roster.butRatings, EventArgs.Empty)
+        Assert.Contains(roster.RatingsGrid.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells("SCR").Value) > 0)
+
+        Dim seen = Function(v As Short) If(League.DisplayMode = 0, Int((Math.Max(v, 1S) + 9) / 10), v)
+        Dim coaches = Enumerable.Range(1, 4).Select(Function(c) team.GetCoachID(c)).Where(Function(c) c > 0).ToList()
+        Dim scouting = coaches.Select(Function(c) CoachList.Item(c).GetScouting(1)).ToList()
+        Dim misses = Function(staff As Short) As Integer
+                         coaches.ForEach(Sub(c) CoachList.Item(c).SetScouting(staff, 1))
+                         Dim total = 0
+                         For i = 1 To 4
+                             RatePlayers(lg.TeamID, lg.TeamID)
+                             Invoke(roster, "Ratings_Click", roster.butRatings, EventArgs.Empty)
+                             For Each r In roster.RatingsGrid.Rows.Cast(Of DataGridViewRow)()
+                                 With PlayerList.Item(CShort(r.Cells("pid").Value))
+                                     total += Math.Abs(CInt(r.Cells("FGI").Value) - seen(.GetFGI(1))) + Math.Abs(CInt(r.Cells("SCR").Value) - seen(.GetScoring(1))) +
+                                              Math.Abs(CInt(r.Cells("ATH").Value) - seen(.GetAthletic(1)))
+                                 End With
+                             Next r
+                         Next i
+                         Return total
+                     End Function
+        Try
+            Assert.True(misses(0) > misses(100))
+        Finally
+            For c = 0 To coaches.Count - 1
+                CoachList.Item(coaches(c)).SetScouting(scouting(c), 1)
+            Next c
+            CloseScreens()
+        End Try
+    End Sub
+
     ''' <summary>The practice coach's drills share 100 points; closing the screen lets the day go on.</summary>
     <Fact>
     Public Sub APracticeDrillIsHeldToThePointsTheOthersLeaveAndClosingEndsTheWait()
