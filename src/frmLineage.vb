@@ -260,6 +260,13 @@ Public Class frmLineage
         MentorGrid.Columns(1).Width = 249
         MentorGrid.Columns(2).Width = MentorGrid.Columns(2).MinimumWidth
         MentorGrid.Columns(2).Visible = False
+        ' Bound once the table has its columns: binding selects the first coach and lists his
+        ' protégés in it.
+        With cmbMentors
+            .DisplayMember = "Description"
+            .ValueMember = "Value"
+            .DataSource = MentorList
+        End With
 
         'populate mentee table
         PopulateMenteeList()
