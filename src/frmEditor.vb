@@ -111,6 +111,13 @@ Public Class frmEditor
 
     Private Sub frmEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         sActiveForm = ""
+        ' The text boxes' focus subs, joined once (Load runs once per form).
+        AddHandler txtFirstName.GotFocus, AddressOf txtFirstName_GotFocus
+        AddHandler txtLastName.GotFocus, AddressOf txtLastName_GotFocus
+        AddHandler txtHometown.GotFocus, AddressOf txtHometown_GotFocus
+        AddHandler txtHighSchool.GotFocus, AddressOf txtHighSchool_GotFocus
+        AddHandler txtJerseyNum.GotFocus, AddressOf txtJerseyNum_GotFocus
+        AddHandler txtJerseyNum.LostFocus, AddressOf txtJerseyNum_Lostfocus
     End Sub
 
 End Class

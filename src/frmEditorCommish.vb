@@ -89,6 +89,13 @@ Public Class frmEditorCommish
     End Sub
     Private Sub frmEditorCommish_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sActiveForm = ""
+        ' The text boxes' focus subs, joined once (Load runs once per form).
+        AddHandler txtFirstName.GotFocus, AddressOf txtFirstName_GotFocus
+        AddHandler txtLastName.GotFocus, AddressOf txtLastName_GotFocus
+        AddHandler txtHometown.GotFocus, AddressOf txtHometown_GotFocus
+        AddHandler txtHighSchool.GotFocus, AddressOf txtHighSchool_GotFocus
+        AddHandler txtJerseyNum.GotFocus, AddressOf txtJerseyNum_GotFocus
+        AddHandler txtJerseyNum.LostFocus, AddressOf txtJerseyNum_LostFocus
     End Sub
     Private Sub HandleControlGotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim i As Short
