@@ -24,7 +24,6 @@ Partial Public Class frmRecruiting
     Friend WithEvents labState47 As System.Windows.Forms.Label
     Friend WithEvents labState46 As System.Windows.Forms.Label
     Friend WithEvents butUpdate As System.Windows.Forms.Button
-    Private BDAAA As Short
     Private CDAA1 As Short
     Private dsv As Boolean
     Private dsw As New System.Data.DataTable
@@ -44,10 +43,10 @@ Partial Public Class frmRecruiting
 
         labAdded.Text = ""
 
-        ' Nothing happens unless a recruit is selected (BDAAA 0 means none) and the user is the
+        ' Nothing happens unless a recruit is selected (seltab 0 means none) and the user is the
         ' coach in slot 1 or the coach that GetAssignedCoach(1) points to. labAdded was already
         ' cleared, so other keys and other users leave it empty.
-        If BDAAA > 0 And ((TeamList.Item(League.TeamLoaded).GetCoachID(1) = UserLoaded) Or _
+        If seltab > 0 And ((TeamList.Item(League.TeamLoaded).GetCoachID(1) = UserLoaded) Or _
                                         (TeamList.Item(League.TeamLoaded).GetCoachID(TeamList.Item(League.TeamLoaded).GetAssignedCoach(1)) = UserLoaded)) Then
             If iKey = Keys.C Then
                 bInList = False
@@ -55,7 +54,7 @@ Partial Public Class frmRecruiting
                 ' Call and watch lists have 50 slots indexed from 1, and 0 marks an empty slot.
                 ' The whole list is scanned for a duplicate before any slot is filled.
                 For iloop = 1 To 50
-                    If TeamList.Item(League.TeamLoaded).GetCallList(iloop) = BDAAA Then
+                    If TeamList.Item(League.TeamLoaded).GetCallList(iloop) = seltab Then
                         bInList = True
                     End If
 
@@ -64,8 +63,8 @@ Partial Public Class frmRecruiting
                     bFound = False
                     For iloop = 1 To 50
                         If TeamList.Item(League.TeamLoaded).GetCallList(iloop) = 0 Then
-                            TeamList.Item(League.TeamLoaded).SetCallList(BDAAA, iloop)
-                            labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " has been added to the call list"
+                            TeamList.Item(League.TeamLoaded).SetCallList(seltab, iloop)
+                            labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the call list"
                             labAdded.Visible = True
                             CDAA1 = 0
                             Timer1.Enabled = True
@@ -82,7 +81,7 @@ Partial Public Class frmRecruiting
                         labAdded.Text = "The call list is full"
                     End If
                 Else
-                    labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " is already on the call list"
+                    labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " is already on the call list"
                     labAdded.Visible = True
                     CDAA1 = 0
                     Timer1.Enabled = True
@@ -90,7 +89,7 @@ Partial Public Class frmRecruiting
             ElseIf iKey = Keys.W Then
                 bInList = False
                 For iloop = 1 To 50
-                    If TeamList.Item(League.TeamLoaded).GetWatchList(iloop) = BDAAA Then
+                    If TeamList.Item(League.TeamLoaded).GetWatchList(iloop) = seltab Then
                         bInList = True
                     End If
                 Next
@@ -98,8 +97,8 @@ Partial Public Class frmRecruiting
                     bFound = False
                     For iloop = 1 To 50
                         If TeamList.Item(League.TeamLoaded).GetWatchList(iloop) = 0 Then
-                            TeamList.Item(League.TeamLoaded).SetWatchList(BDAAA, iloop)
-                            labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " has been added to the watch list"
+                            TeamList.Item(League.TeamLoaded).SetWatchList(seltab, iloop)
+                            labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the watch list"
                             labAdded.Visible = True
                             CDAA1 = 0
                             Timer1.Enabled = True
@@ -114,7 +113,7 @@ Partial Public Class frmRecruiting
                         labAdded.Text = "The watch list is full"
                     End If
                 Else
-                    labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " is already on the watch list"
+                    labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " is already on the watch list"
                     labAdded.Visible = True
                     CDAA1 = 0
                     Timer1.Enabled = True
@@ -126,10 +125,10 @@ Partial Public Class frmRecruiting
                 ' For B, being on either list counts as already listed. A recruit on only one list
                 ' is therefore not added to the other.
                 For iloop = 1 To 50
-                    If TeamList.Item(League.TeamLoaded).GetCallList(iloop) = BDAAA Then
+                    If TeamList.Item(League.TeamLoaded).GetCallList(iloop) = seltab Then
                         bInList = True
                     End If
-                    If TeamList.Item(League.TeamLoaded).GetWatchList(iloop) = BDAAA Then
+                    If TeamList.Item(League.TeamLoaded).GetWatchList(iloop) = seltab Then
                         bInList = True
                     End If
                 Next
@@ -138,31 +137,31 @@ Partial Public Class frmRecruiting
                     ' the watch list add. The messages below report which of the two succeeded.
                     For iloop = 1 To 50
                         If TeamList.Item(League.TeamLoaded).GetCallList(iloop) = 0 Then
-                            TeamList.Item(League.TeamLoaded).SetCallList(BDAAA, iloop)
+                            TeamList.Item(League.TeamLoaded).SetCallList(seltab, iloop)
                             iloop = 50
                             bFound = True
                         End If
                     Next
                     For iloop = 1 To 50
                         If TeamList.Item(League.TeamLoaded).GetWatchList(iloop) = 0 Then
-                            TeamList.Item(League.TeamLoaded).SetWatchList(BDAAA, iloop)
+                            TeamList.Item(League.TeamLoaded).SetWatchList(seltab, iloop)
                             iloop = 50
                             bFound2 = True
                         End If
                     Next
 
                     If bFound = True And bFound2 = True Then
-                        labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " has been added to the call and watch lists"
+                        labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the call and watch lists"
                     ElseIf bFound = True And bFound2 = False Then
-                        labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " has been added to the call list only"
+                        labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the call list only"
                     ElseIf bFound = False And bFound2 = True Then
-                        labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " has been added to the watch list only"
+                        labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the watch list only"
                     End If
                     labAdded.Visible = True
                     CDAA1 = 0
                     Timer1.Enabled = True
                 Else
-                    labAdded.Text = RecruitList.Item(BDAAA).GetFirstName & " " & RecruitList.Item(BDAAA).GetLastName & " is already on one of the lists"
+                    labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " is already on one of the lists"
                     labAdded.Visible = True
                     CDAA1 = 0
                     Timer1.Enabled = True
@@ -396,7 +395,7 @@ Partial Public Class frmRecruiting
         SelectedState = 0
         DisplayCode = " "
         ' No recruit is selected after setup, so key presses do nothing until one is chosen.
-        BDAAA = 0
+        seltab = 0
 
         'Clear display
         labDisplay.Text = ""

@@ -49,7 +49,7 @@ Partial Public Class frmRecruiting
         frmPopup.labMessage.Text = "Getting Recruits..."
         Call PSDoevents()
         If bNew = True Then
-            BDAAA = 0
+            seltab = 0
             m = 0
             ' dsq and RecruitOrder must have room for index 1800.
             For x = 1 To 1800

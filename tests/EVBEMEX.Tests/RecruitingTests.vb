@@ -40,6 +40,30 @@ Public Class RecruitingTests
         Assert.False(card.butOfferScholarship.Visible)
     End Sub
 
+    ''' <summary>The screen's C and W keys put the recruit picked in the grid on the call and watch lists.</summary>
+    <Fact>
+    Public Sub TheKeysPutThePickedRecruitOnTheCallAndWatchLists()
+        Invoke(MyProject.Forms.frmTopBar, "butRecruit_Click", MyProject.Forms.frmTopBar.butRecruit, EventArgs.Empty)
+        Dim rec = MyProject.Forms.frmRecruiting
+        Invoke(rec, "imgFlag_Click", rec.Controls.Find("butRegion6", True)(0), EventArgs.Empty)
+        rec.chkWatching.Checked = False
+        Dim team = TeamList.Item(league_.TeamID)
+        Dim slot = Function(pid As Short, list As Func(Of Short, Short)) CShort(Enumerable.Range(1, 50).FirstOrDefault(Function(i) list(CShort(i)) = pid))
+        Dim row = 0
+        Do While slot(CShort(rec.RecruitGrid.Item(32, row).Value), AddressOf team.GetCallList) > 0 Or slot(CShort(rec.RecruitGrid.Item(32, row).Value), AddressOf team.GetWatchList) > 0
+            row += 1
+        Loop
+        Dim picked = CShort(rec.RecruitGrid.Item(32, row).Value)
+
+        Invoke(rec, "RecruitGrid_CellEnter", rec.RecruitGrid, New DataGridViewCellEventArgs(1, row))
+        Invoke(rec, "frmRecruiting_KeyDown", rec, New KeyEventArgs(Keys.C))
+        Invoke(rec, "frmRecruiting_KeyDown", rec, New KeyEventArgs(Keys.W))
+        Dim onCall = slot(picked, AddressOf team.GetCallList), onWatch = slot(picked, AddressOf team.GetWatchList)
+        If onCall > 0 Then team.SetCallList(0, onCall)
+        If onWatch > 0 Then team.SetWatchList(0, onWatch)
+        Assert.True(onCall > 0 And onWatch > 0)
+    End Sub
+
     ''' <summary>
     ''' A recruiting week from the top bar's Advance on day 127 (the off-season recruiting period):
     ''' a school in the recruit's top ten that scouts him live gains one point of interest, and an
