@@ -95,7 +95,9 @@ Partial Module modRatePlayers
 
         RatePlayer(iPlayerID, iScouting * 12)
         db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\" & HumanCoach.GetFirstName() & " " & HumanCoach.GetLastName() & ".coa")
-        rs = db.OpenRecordset("SELECT * FROM Scouted WHERE PlayerID = " & iPlayerID)
+        Dim qd As QueryDef = db.CreateQueryDef("", "PARAMETERS pPlayer Long; SELECT * FROM Scouted WHERE PlayerID = pPlayer")
+        qd.Parameters("pPlayer").Value = iPlayerID
+        rs = qd.OpenRecordset()
         If rs.EOF Then
             rs.AddNew()
             rs.Fields("PlayerID").Value = iPlayerID
