@@ -24,7 +24,6 @@ Partial Public Class frmRecruiting
     Friend WithEvents labState47 As System.Windows.Forms.Label
     Friend WithEvents labState46 As System.Windows.Forms.Label
     Friend WithEvents butUpdate As System.Windows.Forms.Button
-    Private CDAA1 As Short
     Private dsv As Boolean
     Private dsw As New System.Data.DataTable
 
@@ -66,7 +65,7 @@ Partial Public Class frmRecruiting
                             TeamList.Item(League.TeamLoaded).SetCallList(seltab, iloop)
                             labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the call list"
                             labAdded.Visible = True
-                            CDAA1 = 0
+                            TimerCount = 0
                             Timer1.Enabled = True
 
                             ' Setting the counter to 50 ends the loop after this pass, so the
@@ -83,7 +82,7 @@ Partial Public Class frmRecruiting
                 Else
                     labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " is already on the call list"
                     labAdded.Visible = True
-                    CDAA1 = 0
+                    TimerCount = 0
                     Timer1.Enabled = True
                 End If
             ElseIf iKey = Keys.W Then
@@ -100,7 +99,7 @@ Partial Public Class frmRecruiting
                             TeamList.Item(League.TeamLoaded).SetWatchList(seltab, iloop)
                             labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the watch list"
                             labAdded.Visible = True
-                            CDAA1 = 0
+                            TimerCount = 0
                             Timer1.Enabled = True
 
                             iloop = 50
@@ -115,7 +114,7 @@ Partial Public Class frmRecruiting
                 Else
                     labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " is already on the watch list"
                     labAdded.Visible = True
-                    CDAA1 = 0
+                    TimerCount = 0
                     Timer1.Enabled = True
                 End If
             ElseIf iKey = Keys.B Then
@@ -158,12 +157,12 @@ Partial Public Class frmRecruiting
                         labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " has been added to the watch list only"
                     End If
                     labAdded.Visible = True
-                    CDAA1 = 0
+                    TimerCount = 0
                     Timer1.Enabled = True
                 Else
                     labAdded.Text = RecruitList.Item(seltab).GetFirstName & " " & RecruitList.Item(seltab).GetLastName & " is already on one of the lists"
                     labAdded.Visible = True
-                    CDAA1 = 0
+                    TimerCount = 0
                     Timer1.Enabled = True
                 End If
             End If
