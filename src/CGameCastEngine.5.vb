@@ -556,6 +556,7 @@ Partial Public Class CGameCastEngine
 
         ' BeginPossession runs before the routing below.
         If GameClock.IsNewPossession Then
+            ResetShotClock()
             StartPossession()
         End If
 
