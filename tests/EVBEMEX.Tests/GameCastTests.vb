@@ -116,10 +116,14 @@ Public Class GameCastTests
                 Invoke(MyProject.Forms.frmTopBar, "butPlay_Click", Nothing, EventArgs.Empty)
             End Using
 
-            ' The play-by-play, cleared at the start of the second half, holds one media timeout
-            ' per period since (at the 4-minute mark).
+            ' The play-by-play, cleared at the start of the second half and by an overtime's jump
+            ' ball, holds the last period's one media timeout (at the 4-minute mark).
             Dim mediaTimeouts = (cast.txtPBP.Text.Length - cast.txtPBP.Text.Replace("Media Timeout", "").Length) \ "Media Timeout".Length
-            Assert.Equal(PlayGameCast.Half - 1, mediaTimeouts)
+            Assert.Equal(1, mediaTimeouts)
+            ' Each possession opens with a score line; a shot-clock violation ends only a few of them.
+            Dim possessions = System.Text.RegularExpressions.Regex.Matches(cast.txtPBP.Text, " - \d+:\d\d, ").Count
+            Dim violations = System.Text.RegularExpressions.Regex.Matches(cast.txtPBP.Text, "shot-clock violation").Count
+            Assert.True(violations * 5 < possessions, violations & " shot-clock violations in " & possessions & " possessions")
 
             Dim post = MyProject.Forms.frmPostGame
             Assert.True(post.Visible)
