@@ -107,6 +107,10 @@ Partial Public Class frmTopBar
             frmCoachOffice.Show()
             frmCoachOffice.Visible = True
             frmCoachOffice.DisplayCoach()
+            ' Under Mono, showing the hidden office puts it first among the MDI children before its
+            ' window is mapped, so BringToFront alone finds it in place and leaves the window behind
+            ' the main menu: sent back first, it is raised.
+            frmCoachOffice.SendToBack()
             frmCoachOffice.BringToFront()
         Else
             frmCommishOffice.Show()

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Drawing
 Imports System.Reflection
 Imports EVBEMEX
 Imports EVBEMEX.My
@@ -97,6 +98,24 @@ Public Class CoachOfficeTests
             Invoke(office, "AwardsGrid_CellDoubleClick", office.AwardsGrid, New DataGridViewCellEventArgs(2, row.Index))
         Next
         office.Close()
+    End Sub
+
+    ''' <summary>
+    ''' From another screen, the first press of Office shows the office in front (it stayed behind
+    ''' the main menu until a second press): the screen shows its left bar.
+    ''' </summary>
+    <Fact>
+    Public Sub TheOfficeComesInFrontOnTheFirstPressFromAnotherScreen()
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        MyProject.Forms.frmTopBar.butStaff.PerformClick()
+        Dialogs.WaitFor(Function() False, 1)
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        Dialogs.WaitFor(Function() False, 1)
+        Dim bar = MyProject.Forms.frmCoachOffice.picLeftBar
+        Using shot As New Bitmap(1, 1)
+            Graphics.FromImage(shot).CopyFromScreen(bar.PointToScreen(New Point(2, 2)), Point.Empty, New Size(1, 1))
+            Assert.Equal(bar.BackColor.ToArgb(), shot.GetPixel(0, 0).ToArgb())
+        End Using
     End Sub
 
 End Class
