@@ -306,6 +306,9 @@ Partial Public Class frmTopBar
     Private Sub butPlaySim_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butPlaySim.Click
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
         ' frmDaySchedule's Load runs SetupDay for League.GameDate.
+        ' It is made an MDI child before it is shown: under Mono, becoming one in its Load replaces
+        ' its window, and the box-score icons that Load shows stay in the old one, out of reach.
+        frmDaySchedule.MdiParent = frmBackground
         OpenScreen(frmDaySchedule)
     End Sub
 

@@ -51,10 +51,9 @@ Public Class DayScheduleTests
                 Assert.True(ScheduleList(1).Item(i).VisitorScore > 0 And ScheduleList(1).Item(i).HomeScore <> ScheduleList(1).Item(i).VisitorScore)
             Next
 
-            ' The game's box score, from its icon on the day's page.
+            ' The game's box score, from a click on its icon in the day's first row.
             Invoke(ds, "butPrev_Click", ds.butPrev, EventArgs.Empty)
-            Dim icons = CType(GetType(frmDaySchedule).GetField("BoxID", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ds), PictureBox())
-            Invoke(ds, "BoxIDScore", icons(1), EventArgs.Empty)
+            ScreenClick(ds.imgBoxScore1)
             Dim box = MyProject.Forms.frmBoxScore
             Assert.True(box.Visible)
             Assert.Equal({CStr(oGame.VisitorScore), CStr(oGame.HomeScore)}, {box.labVFinal.Text, box.labHFinal.Text})
