@@ -11,6 +11,9 @@ Public Class frmEmailPopup
     End Sub
 
     Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
+        ' Shown whole by Load, the pop-up fades out over five seconds and then closes.
+        Me.Opacity = Me.Opacity - 0.04
+        If Me.Opacity <= 0 Then Me.Close()
     End Sub
 
     Private Sub labLink_Click(sender As Object, e As EventArgs) Handles labLink.Click
@@ -27,6 +30,8 @@ Public Class frmEmailPopup
             frmCoachOffice.Show()
             frmCoachOffice.Visible = True
             frmDaySchedule.Visible = False
+            ' The e-mail is open, so the pop-up goes (in the branch above ShowOffice closes it).
+            Me.Close()
         End If
     End Sub
 End Class

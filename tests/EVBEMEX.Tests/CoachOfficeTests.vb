@@ -118,4 +118,23 @@ Public Class CoachOfficeTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The new-mail pop-up fades and closes by itself; over the day schedule its link opens the
+    ''' e-mail in the office and closes it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheNewMailPopupGoesByItselfOrWhenItsLinkIsClicked()
+        PlayNonLoopSound(True, EMAIL_SOUND)
+        Dim popup = MyProject.Forms.frmEmailPopup
+        Assert.True(Dialogs.WaitFor(Function() popup.IsDisposed, 8))
+
+        MyProject.Forms.frmTopBar.butPlaySim.PerformClick()
+        PlayNonLoopSound(True, EMAIL_SOUND)
+        popup = MyProject.Forms.frmEmailPopup
+        Invoke(popup, "labLink_Click", popup.labLink, EventArgs.Empty)
+        Assert.True(Dialogs.WaitFor(Function() popup.IsDisposed, 1))
+        Assert.True(MyProject.Forms.frmCoachOffice.Visible)
+        Assert.False(MyProject.Forms.frmDaySchedule.Visible)
+    End Sub
+
 End Class
