@@ -29,6 +29,10 @@ Module modAudio
     ''' </summary>
     Public Sub PlayNonLoopSound(ByVal bInterrupt As Boolean, ByVal sPath As String)
         If sPath = EMAIL_SOUND Then
+            ' An MDI child before it is shown: under Mono, becoming one in its Load gives it a new
+            ' window where the MDI parent places it, not in the corner its Load sets, and leaves the
+            ' old one standing there after it closes.
+            frmEmailPopup.MdiParent = frmBackground
             frmEmailPopup.Show()
             frmEmailPopup.Focus()
         End If

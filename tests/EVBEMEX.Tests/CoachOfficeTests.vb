@@ -112,29 +112,32 @@ Public Class CoachOfficeTests
         MyProject.Forms.frmTopBar.butOffice.PerformClick()
         Dialogs.WaitFor(Function() False, 1)
         Dim bar = MyProject.Forms.frmCoachOffice.picLeftBar
-        Using shot As New Bitmap(1, 1)
-            Graphics.FromImage(shot).CopyFromScreen(bar.PointToScreen(New Point(2, 2)), Point.Empty, New Size(1, 1))
-            Assert.Equal(bar.BackColor.ToArgb(), shot.GetPixel(0, 0).ToArgb())
-        End Using
+        Assert.Equal(bar.BackColor.ToArgb(), ScreenColor(bar.PointToScreen(New Point(2, 2))))
     End Sub
 
     ''' <summary>
-    ''' The new-mail pop-up fades and closes by itself; over the day schedule its link opens the
-    ''' e-mail in the office and closes it.
+    ''' The new-mail pop-up shows in the corner where its Load puts it, fades and closes by itself;
+    ''' over the day schedule its link opens the e-mail in the office and closes it.
     ''' </summary>
     <Fact>
     Public Sub TheNewMailPopupGoesByItselfOrWhenItsLinkIsClicked()
-        PlayNonLoopSound(True, EMAIL_SOUND)
-        Dim popup = MyProject.Forms.frmEmailPopup
-        Assert.True(Dialogs.WaitFor(Function() popup.IsDisposed, 8))
-
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
         MyProject.Forms.frmTopBar.butPlaySim.PerformClick()
         PlayNonLoopSound(True, EMAIL_SOUND)
+        Dim popup = MyProject.Forms.frmEmailPopup
+        Dialogs.WaitFor(Function() False, 0.5)
+        Assert.Equal(New Point(MyProject.Forms.frmBackground.Width - 250, MyProject.Forms.frmBackground.Height - 150), popup.Location)
+        Assert.Equal(popup.BackColor.ToArgb(), ScreenColor(popup.Parent.PointToScreen(popup.Location + New Size(2, 2))))
+        Assert.True(Dialogs.WaitFor(Function() popup.IsDisposed, 8))
+
+        PlayNonLoopSound(True, EMAIL_SOUND)
         popup = MyProject.Forms.frmEmailPopup
-        Invoke(popup, "labLink_Click", popup.labLink, EventArgs.Empty)
+        Dialogs.WaitFor(Function() False, 0.5)
+        ScreenClick(popup.labLink)
         Assert.True(Dialogs.WaitFor(Function() popup.IsDisposed, 1))
         Assert.True(MyProject.Forms.frmCoachOffice.Visible)
         Assert.False(MyProject.Forms.frmDaySchedule.Visible)
+        MyProject.Forms.frmCoachOffice.Close()
     End Sub
 
 End Class

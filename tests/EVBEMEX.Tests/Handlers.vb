@@ -9,24 +9,31 @@ Public Module Handlers
 
     ''' <summary>
     ''' Clicks the middle of the control where it stands on the screen, as the mouse does: the X
-    ''' server hands the press and release to the window shown on top at that point.
+    ''' server hands the move, press and release to the window shown on top at that point.
     ''' </summary>
     Public Sub ScreenClick(ByVal c As Control)
         Dim p = c.PointToScreen(New Drawing.Point(c.Width \ 2, c.Height \ 2))
-        Dim d = XOpenDisplay(IntPtr.Zero)
-        Dim e As New XButtonEvent With {.root = XDefaultRootWindow(d), .x_root = p.X, .y_root = p.Y, .button = 1, .same_screen = 1, .time = New IntPtr(Environment.TickCount)}
-        Dim child = e.root
-        Do While child <> IntPtr.Zero
-            e.window = child
-            XTranslateCoordinates(d, e.root, e.window, p.X, p.Y, e.x, e.y, child)
-        Loop
-        e.type = 4 ' ButtonPress
-        XSendEvent(d, e.window, 0, IntPtr.Zero, e)
-        e.type = 5 ' ButtonRelease
-        XSendEvent(d, e.window, 0, IntPtr.Zero, e)
-        XCloseDisplay(d)
-        Dialogs.WaitFor(Function() False, 0.5)
+        For Each iType In {6, 4, 5} ' MotionNotify, ButtonPress, ButtonRelease
+            Dim d = XOpenDisplay(IntPtr.Zero)
+            Dim e As New XButtonEvent With {.type = iType, .root = XDefaultRootWindow(d), .x_root = p.X, .y_root = p.Y, .button = If(iType = 6, 0, 1), .same_screen = 1, .time = New IntPtr(Environment.TickCount)}
+            Dim child = e.root
+            Do While child <> IntPtr.Zero
+                e.window = child
+                XTranslateCoordinates(d, e.root, e.window, p.X, p.Y, e.x, e.y, child)
+            Loop
+            XSendEvent(d, e.window, 0, IntPtr.Zero, e)
+            XCloseDisplay(d)
+            Dialogs.WaitFor(Function() False, 0.3)
+        Next
     End Sub
+
+    ''' <summary>The colour the screen shows at the point.</summary>
+    Public Function ScreenColor(ByVal p As Drawing.Point) As Integer
+        Using shot As New Drawing.Bitmap(1, 1)
+            Drawing.Graphics.FromImage(shot).CopyFromScreen(p, Drawing.Point.Empty, New Drawing.Size(1, 1))
+            Return shot.GetPixel(0, 0).ToArgb()
+        End Using
+    End Function
 
     <StructLayout(LayoutKind.Sequential, Size:=192)>
     Private Structure XButtonEvent
