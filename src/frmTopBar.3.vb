@@ -109,9 +109,12 @@ Partial Public Class frmTopBar
             frmCoachOffice.DisplayCoach()
             ' Under Mono, showing the hidden office puts it first among the MDI children before its
             ' window is mapped, so BringToFront alone finds it in place and leaves the window behind
-            ' the main menu: sent back first, it is raised.
+            ' the main menu: sent back first, it is raised (the layout held, as the order ends as it
+            ' was: laid out in between, the docked office left the MDI scroll bars standing).
+            frmCoachOffice.Parent.SuspendLayout()
             frmCoachOffice.SendToBack()
             frmCoachOffice.BringToFront()
+            frmCoachOffice.Parent.ResumeLayout(False)
         Else
             frmCommishOffice.Show()
             frmCommishOffice.BringToFront()
