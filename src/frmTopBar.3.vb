@@ -107,7 +107,14 @@ Partial Public Class frmTopBar
             frmCoachOffice.Show()
             frmCoachOffice.Visible = True
             frmCoachOffice.DisplayCoach()
+            ' Under Mono, showing the hidden office puts it first among the MDI children before its
+            ' window is mapped, so BringToFront alone finds it in place and leaves the window behind
+            ' the main menu: sent back first, it is raised (the layout held, as the order ends as it
+            ' was: laid out in between, the docked office left the MDI scroll bars standing).
+            frmCoachOffice.Parent.SuspendLayout()
+            frmCoachOffice.SendToBack()
             frmCoachOffice.BringToFront()
+            frmCoachOffice.Parent.ResumeLayout(False)
         Else
             frmCommishOffice.Show()
             frmCommishOffice.BringToFront()
@@ -302,6 +309,9 @@ Partial Public Class frmTopBar
     Private Sub butPlaySim_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butPlaySim.Click
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
         ' frmDaySchedule's Load runs SetupDay for League.GameDate.
+        ' It is made an MDI child before it is shown: under Mono, becoming one in its Load replaces
+        ' its window, and the box-score icons that Load shows stay in the old one, out of reach.
+        frmDaySchedule.MdiParent = frmBackground
         OpenScreen(frmDaySchedule)
     End Sub
 

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Drawing
 Imports System.Reflection
 Imports EVBEMEX
 Imports EVBEMEX.My
@@ -97,6 +98,46 @@ Public Class CoachOfficeTests
             Invoke(office, "AwardsGrid_CellDoubleClick", office.AwardsGrid, New DataGridViewCellEventArgs(2, row.Index))
         Next
         office.Close()
+    End Sub
+
+    ''' <summary>
+    ''' From another screen, the first press of Office shows the office in front (it stayed behind
+    ''' the main menu until a second press): the screen shows its left bar.
+    ''' </summary>
+    <Fact>
+    Public Sub TheOfficeComesInFrontOnTheFirstPressFromAnotherScreen()
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        MyProject.Forms.frmTopBar.butStaff.PerformClick()
+        Dialogs.WaitFor(Function() False, 1)
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        Dialogs.WaitFor(Function() False, 1)
+        Dim bar = MyProject.Forms.frmCoachOffice.picLeftBar
+        Assert.Equal(bar.BackColor.ToArgb(), ScreenColor(bar.PointToScreen(New Point(2, 2))))
+    End Sub
+
+    ''' <summary>
+    ''' The new-mail pop-up shows in the corner where its Load puts it, fades and closes by itself;
+    ''' over the day schedule its link opens the e-mail in the office and closes it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheNewMailPopupGoesByItselfOrWhenItsLinkIsClicked()
+        MyProject.Forms.frmTopBar.butOffice.PerformClick()
+        MyProject.Forms.frmTopBar.butPlaySim.PerformClick()
+        PlayNonLoopSound(True, EMAIL_SOUND)
+        Dim popup = MyProject.Forms.frmEmailPopup
+        Dialogs.WaitFor(Function() False, 0.5)
+        Assert.Equal(New Point(MyProject.Forms.frmBackground.Width - 250, MyProject.Forms.frmBackground.Height - 150), popup.Location)
+        Assert.Equal(popup.BackColor.ToArgb(), ScreenColor(popup.Parent.PointToScreen(popup.Location + New Size(2, 2))))
+        Assert.True(Dialogs.WaitFor(Function() popup.IsDisposed, 8))
+
+        PlayNonLoopSound(True, EMAIL_SOUND)
+        popup = MyProject.Forms.frmEmailPopup
+        Dialogs.WaitFor(Function() False, 0.5)
+        ScreenClick(popup.labLink)
+        Assert.True(Dialogs.WaitFor(Function() popup.IsDisposed, 1))
+        Assert.True(MyProject.Forms.frmCoachOffice.Visible)
+        Assert.False(MyProject.Forms.frmDaySchedule.Visible)
+        MyProject.Forms.frmCoachOffice.Close()
     End Sub
 
 End Class
