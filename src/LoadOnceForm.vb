@@ -48,6 +48,18 @@ Public Class LoadOnceForm
         End With
     End Sub
 
+    ' A screen docked to fill the MDI area that finds itself at Top 0 (under the top bar) moves
+    ' itself down by the bar's height once, with Top = 107, and counts on staying there. Under Mono
+    ' each layout of the MDI area docked it back to Top 0, which raised its Resize and the move
+    ' again, for ever; the docking here leaves the top it moved to free.
+    Private fillTop As Integer
+
+    Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
+        If Dock = DockStyle.Fill And (specified And BoundsSpecified.Y) <> 0 Then fillTop = y
+        If Dock = DockStyle.Fill And specified = BoundsSpecified.None And y < fillTop Then height -= fillTop - y : y = fillTop
+        MyBase.SetBoundsCore(x, y, width, height, specified)
+    End Sub
+
     ' Under Mono a paint message queued before Close can reach the form after it is disposed,
     ' where it throws; a disposed form has nothing to paint. The default handling still marks the
     ' window painted, or the paint message would come back for ever and DoEvents never return.

@@ -348,6 +348,11 @@ Partial Public Class frmTopBar
                     Dim oRecruiting As New CRecruiting
                     oRecruiting.InitializeRecruiting(True)
                 End If
+            Case 70, 77, 91, 154
+                ' Not a recruiting week: CRecruiting moves these days on by one, to the camp on
+                ' day 72 (through day 71's), day 78 and day 92.
+                Dim oRecruiting As New CRecruiting
+                oRecruiting.InitializeRecruiting(False)
             Case Else
                 Dim oRecruiting As New CRecruiting
                 oRecruiting.InitializeRecruiting(True)

@@ -99,4 +99,52 @@ Public Class CoachOfficeTests
         office.Close()
     End Sub
 
+    ''' <summary>
+    ''' The summer from the coach's office, pressing only the top bar's Advance as the game asks:
+    ''' from May 1 each press reaches the next step (reports, summer travel, the camps and the
+    ''' recruiting days between them, days 70 to 86) and returns within seconds. A press on the top
+    ''' bar makes it the active screen, which docks the office under it at Top 0 (the office then
+    ''' moved itself down again for ever); day 84 had no step.
+    ''' </summary>
+    <Fact>
+    Public Sub AdvanceWalksTheSummerCampsFromTheOffice()
+        Dim tb = MyProject.Forms.frmTopBar
+        lg.LoadLeague()
+        tb.butOffice.PerformClick()
+        Dim dates As New List(Of Integer)
+        Try
+            Using boxes As New Dialogs()
+                Do While League.GameDate <= 86
+                    Assert.True(tb.butAdvance.Enabled, "Advance is off on day " & League.GameDate)
+                    Returns(Sub()
+                                tb.Activate()
+                                tb.butAdvance.PerformClick()
+                            End Sub)
+                    dates.Add(League.GameDate)
+                Loop
+            End Using
+            Assert.Equal({56, 57, 65, 68, 70, 72, 75, 77, 78, 86, 89}, dates)
+        Finally
+            lg.LoadLeague()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs a step of the program and fails if it has not returned within 30 seconds; the office,
+    ''' whose docking kept the step busy, is then undocked so that the step can end.
+    ''' </summary>
+    Private Shared Sub Returns(ByVal stepOf As Action)
+        Dim late As Boolean = False
+        Using limit As New Timer With {.Interval = 30000}
+            AddHandler limit.Tick, Sub()
+                                       limit.Stop()
+                                       late = True
+                                       MyProject.Forms.frmCoachOffice.Dock = DockStyle.None
+                                   End Sub
+            limit.Start()
+            stepOf()
+        End Using
+        Assert.False(late, "The step did not return within 30 seconds")
+    End Sub
+
 End Class
