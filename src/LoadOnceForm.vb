@@ -48,6 +48,16 @@ Public Class LoadOnceForm
         End With
     End Sub
 
+    ' On Windows a Show shows the form even when the Load that Show raises hides it again (several
+    ' pop-ups and cards hide themselves in Load until they are filled). Under Mono that Load's
+    ' MdiParent, which makes a new window, and its Visible = False leave the shown form without a
+    ' window, so nothing appeared; it gets one here.
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        Dim showing As Boolean = value And Not loadRaised
+        MyBase.SetVisibleCore(value)
+        If showing And loadRaised And Visible And Not IsHandleCreated And Not IsDisposed Then CreateHandle()
+    End Sub
+
     ' A screen docked to fill the MDI area that finds itself at Top 0 (under the top bar) moves
     ' itself down by the bar's height once, with Top = 107, and counts on staying there. Under Mono
     ' each layout of the MDI area docked it back to Top 0, which raised its Resize and the move

@@ -168,6 +168,27 @@ Public Class TeamTests
         CloseScreens()
     End Sub
 
+    ''' <summary>
+    ''' A double-click on the head coach's name on the staff screen shows his card, and after the
+    ''' card's Close the next double-click shows it again. The card hides itself in its Load until
+    ''' ShowCard has filled it; under Mono it was left without a window, so it never appeared, and
+    ''' the next try added its columns again.
+    ''' </summary>
+    <Fact>
+    Public Sub TheStaffScreenOpensACoachCardEachTime()
+        Open(MyProject.Forms.frmTopBar.butStaff)
+        Dim staff = MyProject.Forms.frmStaff
+        For i As Integer = 1 To 2
+            Invoke(staff, "PosName_Click", staff.labCoachName0, EventArgs.Empty)
+            Dim card = MyProject.Forms.frmCoachCard
+            Assert.True(card.Visible And card.IsHandleCreated, "The card has no window")
+            Assert.Equal(CoachList.Item(lg.CoachID).GetFirstName & " " & CoachList.Item(lg.CoachID).GetLastName, card.labCoachName.Text)
+            Dialogs.WaitFor(Function() False, 0.5)
+            card.butClose.PerformClick()
+        Next i
+        CloseScreens()
+    End Sub
+
     ''' <summary>The practice coach's drills share 100 points; closing the screen lets the day go on.</summary>
     <Fact>
     Public Sub APracticeDrillIsHeldToThePointsTheOthersLeaveAndClosingEndsTheWait()
