@@ -87,12 +87,12 @@ Public Class frmSetupSchedule
 
         ScheduleGrid.Columns(0).Width = 136
         ScheduleGrid.Columns(1).Width = 213
-        ' Hidden columns still carry the values read by index, so they are zero width and hidden
+        ' Hidden columns still carry the values read by index, so they are minimum width and hidden
         ' rather than removed.
-        ScheduleGrid.Columns(2).Width = 0
-        ScheduleGrid.Columns(3).Width = 0
-        ScheduleGrid.Columns(4).Width = 0
-        ScheduleGrid.Columns(5).Width = 0
+        ScheduleGrid.Columns(2).Width = ScheduleGrid.Columns(2).MinimumWidth
+        ScheduleGrid.Columns(3).Width = ScheduleGrid.Columns(3).MinimumWidth
+        ScheduleGrid.Columns(4).Width = ScheduleGrid.Columns(4).MinimumWidth
+        ScheduleGrid.Columns(5).Width = ScheduleGrid.Columns(5).MinimumWidth
 
         Dim x As Short
         For x = 2 To 5
@@ -119,11 +119,11 @@ Public Class frmSetupSchedule
 
         OpponentGrid.Columns(0).Width = 188
         OpponentGrid.Columns(1).Width = 60
-        OpponentGrid.Columns(2).Width = 0
-        OpponentGrid.Columns(3).Width = 0
-        OpponentGrid.Columns(4).Width = 0
-        OpponentGrid.Columns(5).Width = 0
-        OpponentGrid.Columns(6).Width = 0
+        OpponentGrid.Columns(2).Width = OpponentGrid.Columns(2).MinimumWidth
+        OpponentGrid.Columns(3).Width = OpponentGrid.Columns(3).MinimumWidth
+        OpponentGrid.Columns(4).Width = OpponentGrid.Columns(4).MinimumWidth
+        OpponentGrid.Columns(5).Width = OpponentGrid.Columns(5).MinimumWidth
+        OpponentGrid.Columns(6).Width = OpponentGrid.Columns(6).MinimumWidth
 
         For x = 2 To 6
             OpponentGrid.Columns(x).Visible = False
