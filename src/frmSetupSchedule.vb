@@ -374,9 +374,9 @@ Public Class frmSetupSchedule
         Dim tPres As Short
         Dim OpponentTeamID As Short
 
-        ' The schedule row's opponent is shown only when no opponent row is chosen and the
-        ' schedule row is above 0.
-        If tTeamRow = 0 And tSelRow > 0 Then
+        ' The schedule row's opponent is shown when no opponent row is chosen, the first row's
+        ' too (its game may be locked, with no candidates to read instead).
+        If tTeamRow = 0 And tSelRow >= 0 Then
             OpponentTeamID = CShort(ScheduleGrid.Item(4, tSelRow).Value)
         Else
             OpponentTeamID = CShort(OpponentGrid.Item(5, tTeamRow).Value)
@@ -425,7 +425,7 @@ Public Class frmSetupSchedule
             imgStar.Width = 7
         End If
 
-        If tTeamRow = 0 And tSelRow > 0 Then
+        If tTeamRow = 0 And tSelRow >= 0 Then
             ' A schedule row starting with "@" means the loaded team is away, so the opponent goes
             ' on the home side.
             If Trim(Mid(ScheduleGrid.Item(1, tSelRow).Value, 1, 1)) = "@" Then
@@ -526,6 +526,8 @@ Public Class frmSetupSchedule
     End Sub
 
     Private Sub ScheduleGrid_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScheduleGrid.SelectionChanged
+        ' Under Mono clearing the bound table raises this with rows left but no current row.
+        If ScheduleGrid.CurrentRow Is Nothing Then Exit Sub
         If ScheduleGrid.RowCount > 0 Then
 
             ' Every new schedule row clears the opponent list and details and disables Change
@@ -553,6 +555,7 @@ Public Class frmSetupSchedule
     End Sub
 
     Private Sub OpponentGrid_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles OpponentGrid.SelectionChanged
+        If OpponentGrid.CurrentRow Is Nothing Then Exit Sub
         ' Nothing happens until tIsLoaded is set by the first mouse move.
         If OpponentGrid.RowCount > 0 And tIsLoaded = True Then
 

@@ -130,6 +130,43 @@ Public Class CoachOfficeTests
     End Sub
 
     ''' <summary>
+    ''' Day 141's scheduling from the top bar's action button, reached by Advance: the screen opens
+    ''' on the new schedule (its first game may be a locked tournament game), Change Game puts a
+    ''' candidate into an open non-conference game, and a locked game offers no candidate.
+    ''' </summary>
+    <Fact>
+    Public Sub SchedulingSetsANonConferenceGameAndRefusesALockedOne()
+        Dim tb = MyProject.Forms.frmTopBar
+        League.GameDate = 134
+        ShowDate()
+        Try
+            ' A fault in the screen ends in the program's exit prompt, answered No.
+            Using boxes As New Dialogs("No")
+                tb.butAdvance.PerformClick()
+                Assert.Equal("scheduling", tb.butAction.Text)
+                tb.butAction.PerformClick()
+                Dim sched = MyProject.Forms.frmSetupSchedule
+                Dialogs.WaitFor(Function() False, 1)
+                Invoke(sched, "frmSetupSchedule_MouseMove", sched, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+                Dim rows = Enumerable.Range(0, sched.ScheduleGrid.RowCount)
+                Dim open = rows.First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "False")
+                sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, open)
+                sched.OpponentGrid.CurrentCell = sched.OpponentGrid(0, 1)
+                Dim team = CShort(sched.OpponentGrid(5, 1).Value)
+                sched.butChangeGame.PerformClick()
+                Assert.Equal(team, CShort(sched.ScheduleGrid(4, open).Value))
+
+                sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, rows.First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "True"))
+                Assert.Equal(0, sched.OpponentGrid.RowCount)
+                Assert.False(sched.butChangeGame.Enabled)
+                Assert.Empty(boxes.Texts)
+            End Using
+        Finally
+            lg.LoadLeague()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Runs a step of the program and fails if it has not returned within 30 seconds; the office,
     ''' whose docking kept the step busy, is then undocked so that the step can end.
     ''' </summary>
