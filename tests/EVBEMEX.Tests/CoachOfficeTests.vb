@@ -104,29 +104,29 @@ Public Class CoachOfficeTests
     ''' from May 1 each press reaches the next step (reports, summer travel, the camps and the
     ''' recruiting days between them, days 70 to 86) and returns within seconds. A press on the top
     ''' bar makes it the active screen, which docks the office under it at Top 0 (the office then
-    ''' moved itself down again for ever); day 84 had no step.
+    ''' moved itself down again for ever); day 84 had no step. Day 64 autosaves, so the walk runs on
+    ''' a copy of the league.
     ''' </summary>
     <Fact>
     Public Sub AdvanceWalksTheSummerCampsFromTheOffice()
         Dim tb = MyProject.Forms.frmTopBar
-        lg.LoadLeague()
-        tb.butOffice.PerformClick()
-        Dim dates As New List(Of Integer)
-        Try
-            Using boxes As New Dialogs()
-                Do While League.GameDate <= 86
-                    Assert.True(tb.butAdvance.Enabled, "Advance is off on day " & League.GameDate)
-                    Returns(Sub()
-                                tb.Activate()
-                                tb.butAdvance.PerformClick()
-                            End Sub)
-                    dates.Add(League.GameDate)
-                Loop
-            End Using
-            Assert.Equal({56, 57, 65, 68, 70, 72, 75, 77, 78, 86, 89}, dates)
-        Finally
-            lg.LoadLeague()
-        End Try
+        lg.OnACopy(Sub()
+                       League.GameDate = 1
+                       ShowDate()
+                       tb.butOffice.PerformClick()
+                       Dim dates As New List(Of Integer)
+                       Using boxes As New Dialogs()
+                           Do While League.GameDate <= 86
+                               Assert.True(tb.butAdvance.Enabled, "Advance is off on day " & League.GameDate)
+                               Returns(Sub()
+                                           tb.Activate()
+                                           tb.butAdvance.PerformClick()
+                                       End Sub)
+                               dates.Add(League.GameDate)
+                           Loop
+                       End Using
+                       Assert.Equal({56, 57, 65, 68, 70, 72, 75, 77, 78, 86, 89}, dates)
+                   End Sub)
     End Sub
 
     ''' <summary>

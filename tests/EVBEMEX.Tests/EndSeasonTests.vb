@@ -18,23 +18,6 @@ Public Class EndSeasonTests
     End Sub
 
     ''' <summary>
-    ''' Runs a test on a copy of the league saved as EOS, then loads the fixture's league again as
-    ''' the main menu's Load League opens it, and deletes the copy.
-    ''' </summary>
-    Private Sub OnACopy(ByVal test As Action)
-        League.SetSaveName("EOS")
-        StoreBinary(Path.Combine(sSaves, "EOS.cbb"))
-        Try
-            test()
-        Finally
-            lg.LoadLeague()
-            File.Delete(Path.Combine(sSaves, "EOS.cbb"))
-            Directory.Delete(Path.Combine(sSaves, "EOS"), True)
-            If Directory.Exists(Path.Combine(sSaves, "backups", "EOS")) Then Directory.Delete(Path.Combine(sSaves, "backups", "EOS"), True)
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' Day 365's Advance on the top bar runs the rollover. The league is set to day 365 as the
     ''' season's day steps leave it: seniors declared on day 308 (frmDaySchedule.PlayerDeclare), a
     ''' recruit signed with the human team and a season's points for one player. The demo check
@@ -44,7 +27,7 @@ Public Class EndSeasonTests
     ''' </summary>
     <Fact>
     Public Sub TheRolloverMovesTheLeagueToTheNextSeason()
-        OnACopy(Sub()
+        lg.OnACopy(Sub()
             Dim iSeason = League.SeasonID
             Dim iFreshman As Short = 0, iSenior As Short = 0, iRecruit As Short = 0
             For i As Short = 1 To PlayerList.Count
@@ -175,7 +158,7 @@ Public Class EndSeasonTests
     ''' </summary>
     <Fact>
     Public Sub TheSelectionShowAndTheAwardsOpenAtTheirDates()
-        OnACopy(Sub()
+        lg.OnACopy(Sub()
                     Dim tb = MyProject.Forms.frmTopBar
                     PlaySeason()
                     League.GameDate = 316
@@ -238,7 +221,7 @@ Public Class EndSeasonTests
     ''' </summary>
     <Fact>
     Public Sub AnAssistantsPostOnTheJobBoardIsGranted()
-        OnACopy(Sub()
+        lg.OnACopy(Sub()
                     Dim tb = MyProject.Forms.frmTopBar
                     League.GameDate = 344
                     ShowDate()
@@ -266,7 +249,7 @@ Public Class EndSeasonTests
     ''' </summary>
     <Fact>
     Public Sub AnOfferForAnOpenAssistantsPostStands()
-        OnACopy(Sub()
+        lg.OnACopy(Sub()
                     Dim tb = MyProject.Forms.frmTopBar
                     Dim team = TeamList.Item(lg.TeamID)
                     team.SetCoachID(0, 2)
@@ -303,7 +286,7 @@ Public Class EndSeasonTests
     ''' </summary>
     <Fact>
     Public Sub ALosingTeamsPetitionForFacilitiesIsDenied()
-        OnACopy(Sub()
+        lg.OnACopy(Sub()
                     Dim tb = MyProject.Forms.frmTopBar
                     TeamList.Item(lg.TeamID).WinPct = 500
                     League.GameDate = 351
@@ -392,7 +375,7 @@ Public Class EndSeasonTests
     ''' </summary>
     <Fact>
     Public Sub ARetiringCoachHandsHisTeamToHisProtege()
-        OnACopy(Sub()
+        lg.OnACopy(Sub()
                     Dim oCoach = CoachList.Item(lg.CoachID)
                     Dim iProtege As Short = 0
                     For c As Short = 1 To CoachList.Count

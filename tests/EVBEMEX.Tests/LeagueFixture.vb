@@ -101,6 +101,25 @@ Public Class LeagueFixture
             .butContinue.PerformClick()
         End With
     End Sub
+
+    ''' <summary>
+    ''' Runs a test on a copy of the league saved as EOS (a test that autosaves or rolls the season
+    ''' over leaves the fixture's save as it was), then loads the fixture's league again as the main
+    ''' menu's Load League opens it, and deletes the copy.
+    ''' </summary>
+    Public Sub OnACopy(ByVal test As Action)
+        Dim sSaves = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves")
+        League.SetSaveName("EOS")
+        StoreBinary(Path.Combine(sSaves, "EOS.cbb"))
+        Try
+            test()
+        Finally
+            LoadLeague()
+            File.Delete(Path.Combine(sSaves, "EOS.cbb"))
+            Directory.Delete(Path.Combine(sSaves, "EOS"), True)
+            If Directory.Exists(Path.Combine(sSaves, "backups", "EOS")) Then Directory.Delete(Path.Combine(sSaves, "backups", "EOS"), True)
+        End Try
+    End Sub
 End Class
 
 <CollectionDefinition("League")>
