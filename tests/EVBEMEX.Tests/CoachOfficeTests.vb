@@ -140,4 +140,89 @@ Public Class CoachOfficeTests
         MyProject.Forms.frmCoachOffice.Close()
     End Sub
 
+    ''' <summary>
+    ''' The summer from the coach's office, pressing only the top bar's Advance as the game asks:
+    ''' from May 1 each press reaches the next step (reports, summer travel, the camps and the
+    ''' recruiting days between them, days 70 to 86) and returns within seconds. A press on the top
+    ''' bar makes it the active screen, which docks the office under it at Top 0 (the office then
+    ''' moved itself down again for ever); day 84 had no step. Day 64 autosaves, so the walk runs on
+    ''' a copy of the league.
+    ''' </summary>
+    <Fact>
+    Public Sub AdvanceWalksTheSummerCampsFromTheOffice()
+        Dim tb = MyProject.Forms.frmTopBar
+        lg.OnACopy(Sub()
+                       League.GameDate = 1
+                       ShowDate()
+                       tb.butOffice.PerformClick()
+                       Dim dates As New List(Of Integer)
+                       Using boxes As New Dialogs()
+                           Do While League.GameDate <= 86
+                               Assert.True(tb.butAdvance.Enabled, "Advance is off on day " & League.GameDate)
+                               Returns(Sub()
+                                           tb.Activate()
+                                           tb.butAdvance.PerformClick()
+                                       End Sub)
+                               dates.Add(League.GameDate)
+                           Loop
+                       End Using
+                       Assert.Equal({56, 57, 65, 68, 70, 72, 75, 77, 78, 86, 89}, dates)
+                   End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Day 141's scheduling from the top bar's action button, reached by Advance: the screen opens
+    ''' on the new schedule (its first game may be a locked tournament game), Change Game puts a
+    ''' candidate into an open non-conference game, and a locked game offers no candidate.
+    ''' </summary>
+    <Fact>
+    Public Sub SchedulingSetsANonConferenceGameAndRefusesALockedOne()
+        Dim tb = MyProject.Forms.frmTopBar
+        League.GameDate = 134
+        ShowDate()
+        Try
+            ' A fault in the screen ends in the program's exit prompt, answered No.
+            Using boxes As New Dialogs("No")
+                tb.butAdvance.PerformClick()
+                Assert.Equal("scheduling", tb.butAction.Text)
+                tb.butAction.PerformClick()
+                Dim sched = MyProject.Forms.frmSetupSchedule
+                Dialogs.WaitFor(Function() False, 1)
+                Invoke(sched, "frmSetupSchedule_MouseMove", sched, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+                Dim rows = Enumerable.Range(0, sched.ScheduleGrid.RowCount)
+                Dim open = rows.First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "False")
+                sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, open)
+                sched.OpponentGrid.CurrentCell = sched.OpponentGrid(0, 1)
+                Dim team = CShort(sched.OpponentGrid(5, 1).Value)
+                sched.butChangeGame.PerformClick()
+                Assert.Equal(team, CShort(sched.ScheduleGrid(4, open).Value))
+
+                sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, rows.First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "True"))
+                Assert.Equal(0, sched.OpponentGrid.RowCount)
+                Assert.False(sched.butChangeGame.Enabled)
+                Assert.Empty(boxes.Texts)
+            End Using
+        Finally
+            lg.LoadLeague()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs a step of the program and fails if it has not returned within 30 seconds; the office,
+    ''' whose docking kept the step busy, is then undocked so that the step can end.
+    ''' </summary>
+    Private Shared Sub Returns(ByVal stepOf As Action)
+        Dim late As Boolean = False
+        Using limit As New Timer With {.Interval = 30000}
+            AddHandler limit.Tick, Sub()
+                                       limit.Stop()
+                                       late = True
+                                       MyProject.Forms.frmCoachOffice.Dock = DockStyle.None
+                                   End Sub
+            limit.Start()
+            stepOf()
+        End Using
+        Assert.False(late, "The step did not return within 30 seconds")
+    End Sub
+
 End Class
