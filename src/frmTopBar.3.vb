@@ -399,6 +399,9 @@ Partial Public Class frmTopBar
                 OpenScreen(frmSummerTravel)
             Case "scheduling"
                 If League.CoachLoaded > 0 Then
+                    ' An MDI child before it is shown, as the day schedule: under Mono, becoming one
+                    ' in its Load left the first window's controls over the opponent list.
+                    frmSetupSchedule.MdiParent = frmBackground
                     OpenScreen(frmSetupSchedule)
                 Else
                     OpenScreen(frmCommishSched)
