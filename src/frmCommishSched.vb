@@ -190,10 +190,10 @@ Public Class frmCommishSched
         ScheduleGrid.DataSource = ScheduleGridSource
         ScheduleGrid.Columns.Item(0).Width = 136
         ScheduleGrid.Columns.Item(1).Width = 213
-        ScheduleGrid.Columns.Item(2).Width = 0
-        ScheduleGrid.Columns.Item(3).Width = 0
-        ScheduleGrid.Columns.Item(4).Width = 0
-        ScheduleGrid.Columns.Item(5).Width = 0
+        ScheduleGrid.Columns.Item(2).Width = ScheduleGrid.Columns.Item(2).MinimumWidth
+        ScheduleGrid.Columns.Item(3).Width = ScheduleGrid.Columns.Item(3).MinimumWidth
+        ScheduleGrid.Columns.Item(4).Width = ScheduleGrid.Columns.Item(4).MinimumWidth
+        ScheduleGrid.Columns.Item(5).Width = ScheduleGrid.Columns.Item(5).MinimumWidth
         For intCnt = 2 To 5
             ScheduleGrid.Columns.Item(intCnt).Visible = False
         Next
@@ -321,11 +321,11 @@ Public Class frmCommishSched
         OpponentGrid.DataSource = OpponentGridSource
         OpponentGrid.Columns.Item(0).Width = 188
         OpponentGrid.Columns.Item(1).Width = 60
-        OpponentGrid.Columns.Item(2).Width = 0
-        OpponentGrid.Columns.Item(3).Width = 0
-        OpponentGrid.Columns.Item(4).Width = 0
-        OpponentGrid.Columns.Item(5).Width = 0
-        OpponentGrid.Columns.Item(6).Width = 0
+        OpponentGrid.Columns.Item(2).Width = OpponentGrid.Columns.Item(2).MinimumWidth
+        OpponentGrid.Columns.Item(3).Width = OpponentGrid.Columns.Item(3).MinimumWidth
+        OpponentGrid.Columns.Item(4).Width = OpponentGrid.Columns.Item(4).MinimumWidth
+        OpponentGrid.Columns.Item(5).Width = OpponentGrid.Columns.Item(5).MinimumWidth
+        OpponentGrid.Columns.Item(6).Width = OpponentGrid.Columns.Item(6).MinimumWidth
         For intCnt = 2 To 6
             OpponentGrid.Columns.Item(intCnt).Visible = False
         Next
