@@ -393,7 +393,10 @@ NextOne:
 
 
 
-        ' Resized here because the row count changed after DisplayGrids last ran.
+        ' Resized here because the row count changed after DisplayGrids last ran. Under Mono a
+        ' grid given no height (no rows yet) keeps its window hidden while its Height reads the
+        ' old one back, so setting that again would change nothing: it is set from 0.
+        OpponentGrid.Height = 0
         OpponentGrid.Height = picOppBase.Height - 42
         If OpponentGrid.Height > (OpponentGrid.RowCount * 22) Then OpponentGrid.Height = (OpponentGrid.RowCount * 22)
 
@@ -403,9 +406,10 @@ NextOne:
         Dim intTeam As Short
         Dim intTemp As Short
 
-        ' With no opponent row chosen (0) and a schedule row above 0, the selected schedule game
-        ' is previewed. Otherwise the chosen opponent row is previewed.
-        If iOppSelect = 0 And iGameSelect > 0 Then intTeam = ScheduleGrid.Item(4, iGameSelect).Value Else intTeam = OpponentGrid.Item(5, iOppSelect).Value
+        ' With no opponent row chosen (0), the selected schedule game is previewed, the first
+        ' row's too (its game may be locked, with no candidates to read instead). Otherwise the
+        ' chosen opponent row is previewed.
+        If iOppSelect = 0 And iGameSelect >= 0 Then intTeam = ScheduleGrid.Item(4, iGameSelect).Value Else intTeam = OpponentGrid.Item(5, iOppSelect).Value
 
         'Opponent Logo Picture
         If fileExists(League.GetLogoPath & TeamList.Item(intTeam).GetLogoPath) Then
@@ -454,7 +458,7 @@ NextOne:
         End If
 
 
-        If iOppSelect = 0 And iGameSelect > 0 Then
+        If iOppSelect = 0 And iGameSelect >= 0 Then
 
             If Trim(Mid(ScheduleGrid.Item(1, iGameSelect).Value, 1, 1)) = "@" Then
                 'Your team is the away team
@@ -562,6 +566,9 @@ NextOne:
             iGameSelect = 0
             ClearNextGame()
             butChangeGame.Enabled = False
+            ' Under Mono the window made after Load for the MDI child stacks Change Game under
+            ' picNextGame, out of sight and reach: sent back first, it is raised.
+            butChangeGame.SendToBack() : butChangeGame.BringToFront()
 
             If ScheduleGrid.Item(5, iSelectedGame).Value <> "True" Then
                 iDateIndex = ScheduleGrid.Item(3, iSelectedGame).Value

@@ -135,4 +135,44 @@ Public Class CommishOfficeTests
         End Try
         Assert.Equal(lg.TeamID, League.TeamLoaded)
     End Sub
+
+    ''' <summary>
+    ''' The commissioner's day 141, reached by Advance: the action button's scheduling opens his
+    ''' screen on team 1's new schedule; its first game (locked or not) previews its own opponent,
+    ''' and a candidate and Change Game, clicked where they stand, put the candidate into an open game.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCommissionersSchedulingSetsAGame()
+        Dim bar = MyProject.Forms.frmTopBar
+        Dialogs.WaitFor(Function() False, 2)
+        bar.cmbCoaches.SelectedValue = 0
+        League.GameDate = 134
+        ShowDate()
+        Try
+            ' A fault in the screen ends in the program's exit prompt, answered No.
+            Using boxes As New Dialogs("No")
+                bar.butAdvance.PerformClick()
+                Assert.Equal("scheduling", bar.butAction.Text)
+                bar.butAction.PerformClick()
+                Dim sched = MyProject.Forms.frmCommishSched
+                Dialogs.WaitFor(Function() False, 1)
+                Invoke(sched, "OverOpponentGrid", sched, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+                For Each row In {0, Enumerable.Range(0, sched.ScheduleGrid.RowCount).First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "False")}
+                    sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, row)
+                    Invoke(sched, "ScheduleGrid_Click", sched.ScheduleGrid, EventArgs.Empty)
+                    Assert.EndsWith(TeamList.Item(CShort(sched.ScheduleGrid(4, row).Value)).GetSchoolName, sched.labOpponent.Text)
+                Next
+                Dim open = sched.ScheduleGrid.CurrentRow.Index
+                ScreenClick(sched.OpponentGrid)
+                Dim team = CShort(sched.OpponentGrid(5, sched.OpponentGrid.CurrentRow.Index).Value)
+                ScreenClick(sched.butChangeGame)
+                Assert.Equal(team, CShort(sched.ScheduleGrid(4, open).Value))
+                Assert.Empty(boxes.Texts)
+            End Using
+        Finally
+            Dialogs.WaitFor(Function() False, 1)
+            bar.cmbCoaches.SelectedValue = lg.CoachID
+            lg.LoadLeague()
+        End Try
+    End Sub
 End Class
