@@ -566,9 +566,6 @@ NextOne:
             iGameSelect = 0
             ClearNextGame()
             butChangeGame.Enabled = False
-            ' Under Mono the window made after Load for the MDI child stacks Change Game under
-            ' picNextGame, out of sight and reach: sent back first, it is raised.
-            butChangeGame.SendToBack() : butChangeGame.BringToFront()
 
             If ScheduleGrid.Item(5, iSelectedGame).Value <> "True" Then
                 iDateIndex = ScheduleGrid.Item(3, iSelectedGame).Value

@@ -400,10 +400,12 @@ Partial Public Class frmTopBar
             Case "scheduling"
                 If League.CoachLoaded > 0 Then
                     ' An MDI child before it is shown, as the day schedule: under Mono, becoming one
-                    ' in its Load left the first window's controls over the opponent list.
+                    ' in its Load left the first window's controls over the opponent list and the
+                    ' Change Game button.
                     frmSetupSchedule.MdiParent = frmBackground
                     OpenScreen(frmSetupSchedule)
                 Else
+                    frmCommishSched.MdiParent = frmBackground
                     OpenScreen(frmCommishSched)
                 End If
             Case "selection show"
