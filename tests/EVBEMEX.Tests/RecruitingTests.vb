@@ -68,7 +68,8 @@ Public Class RecruitingTests
     ''' A recruiting week from the top bar's Advance on day 127 (the off-season recruiting period):
     ''' a school in the recruit's top ten that scouts him live gains one point of interest, and an
     ''' offering school with interest of 140 or more always gets his verbal, which tears up the
-    ''' other schools' offers and gives each its scholarship back.
+    ''' other schools' offers and gives each its scholarship back. A human recruiting coach is asked
+    ''' what to scout first.
     ''' </summary>
     <Fact>
     Public Sub ARecruitingWeekGivesTheVerbalToTheFavouriteAndTearsUpTheOtherOffers()
@@ -90,14 +91,32 @@ Public Class RecruitingTests
             .SetPlayerTop(cpu, 1) : .SetPlayerTop(league_.TeamID, 2)
         End With
         human.SetScoutLive(r, 1)
+        ' A human recruiting coach (a multiplayer assistant, with a coach file of his own) is asked
+        ' in the week what to scout in the recruit he sees live; the week waits for his answer.
+        Dim scout = CoachList.Item(human.GetCoachID(human.GetAssignedCoach(1)))
+        Dim coachFile = Function(c As clsCoach) IO.Path.Combine(MyProject.Application.Info.DirectoryPath, "saves", c.GetFirstName & " " & c.GetLastName & ".coa")
+        IO.File.Copy(coachFile(CoachList.Item(league_.CoachID)), coachFile(scout), True)
+        scout.IsHuman = True
+        Dim asked = False, ticks = 0
 
         League.GameDate = 127
         ShowDate()
         Try
             Assert.True(MyProject.Forms.frmTopBar.butAdvance.Enabled)
-            Using boxes As New Dialogs()
+            Using boxes As New Dialogs(), answer As New Timer With {.Interval = 500}
+                AddHandler answer.Tick, Sub()
+                                            ticks += 1
+                                            If MyProject.Forms.frmScoutRecruit.Visible And MyProject.Forms.frmScoutRecruit.IsHandleCreated Then
+                                                asked = True
+                                                MyProject.Forms.frmScoutRecruit.butSubmit.PerformClick()
+                                            ElseIf ticks > 40 Then
+                                                QuizHold = 0
+                                            End If
+                                        End Sub
+                answer.Start()
                 MyProject.Forms.frmTopBar.butAdvance.PerformClick()
             End Using
+            Assert.True(asked, "The scouting pop-up never showed")
             Assert.Equal(134, CInt(League.GameDate))
             With RecruitList.Item(r)
                 Assert.Equal(51, CInt(.Interest(league_.TeamID)))
@@ -108,6 +127,8 @@ Public Class RecruitingTests
             End With
             Assert.Equal(oldAvail + 1, CInt(human.ScholarshipsAvail))
         Finally
+            scout.IsHuman = False
+            IO.File.Delete(coachFile(scout))
             human.ScholarshipsAvail = oldAvail
             League.GameDate = oldDate
             ShowDate()
