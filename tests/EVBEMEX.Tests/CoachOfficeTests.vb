@@ -177,17 +177,11 @@ Public Class CoachOfficeTests
     ''' </summary>
     <Fact>
     Public Sub SchedulingSetsANonConferenceGameAndRefusesALockedOne()
-        Dim tb = MyProject.Forms.frmTopBar
-        League.GameDate = 134
-        ShowDate()
         Try
             ' A fault in the screen ends in the program's exit prompt, answered No.
             Using boxes As New Dialogs("No")
-                tb.butAdvance.PerformClick()
-                Assert.Equal("scheduling", tb.butAction.Text)
-                tb.butAction.PerformClick()
+                lg.OpenScheduling()
                 Dim sched = MyProject.Forms.frmSetupSchedule
-                Dialogs.WaitFor(Function() False, 1)
                 Invoke(sched, "frmSetupSchedule_MouseMove", sched, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
                 Dim rows = Enumerable.Range(0, sched.ScheduleGrid.RowCount)
                 Dim open = rows.First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "False")

@@ -146,16 +146,11 @@ Public Class CommishOfficeTests
         Dim bar = MyProject.Forms.frmTopBar
         Dialogs.WaitFor(Function() False, 2)
         bar.cmbCoaches.SelectedValue = 0
-        League.GameDate = 134
-        ShowDate()
         Try
             ' A fault in the screen ends in the program's exit prompt, answered No.
             Using boxes As New Dialogs("No")
-                bar.butAdvance.PerformClick()
-                Assert.Equal("scheduling", bar.butAction.Text)
-                bar.butAction.PerformClick()
+                lg.OpenScheduling()
                 Dim sched = MyProject.Forms.frmCommishSched
-                Dialogs.WaitFor(Function() False, 1)
                 Invoke(sched, "OverOpponentGrid", sched, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
                 For Each row In {0, Enumerable.Range(0, sched.ScheduleGrid.RowCount).First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "False")}
                     sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, row)

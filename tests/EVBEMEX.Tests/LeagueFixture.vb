@@ -102,6 +102,16 @@ Public Class LeagueFixture
         End With
     End Sub
 
+    ''' <summary>Day 141's scheduling: Advance from day 134 on the top bar, then its action button.</summary>
+    Public Sub OpenScheduling()
+        League.GameDate = 134
+        ShowDate()
+        MyProject.Forms.frmTopBar.butAdvance.PerformClick()
+        Assert.Equal("scheduling", MyProject.Forms.frmTopBar.butAction.Text)
+        MyProject.Forms.frmTopBar.butAction.PerformClick()
+        Dialogs.WaitFor(Function() False, 1)
+    End Sub
+
     ''' <summary>
     ''' Runs a test on a copy of the league saved as EOS (a test that autosaves or rolls the season
     ''' over leaves the fixture's save as it was), then loads the fixture's league again as the main
