@@ -291,6 +291,9 @@ Partial Public Class frmDaySchedule
                 ' This form is hidden while the live game plays, and the wait below holds until
                 ' g_iProgress is set.
                 My.Forms.frmLeagueGame.DisplayTeams()
+                ' The game's screens are MDI children before they are shown, as this form is: under
+                ' Mono, becoming one in their Load left their first windows over this one.
+                My.Forms.frmLeagueGame.MdiParent = frmBackground
                 My.Forms.frmLeagueGame.Visible = True
                 Me.Visible = False
                 fraSimming1.Visible = False

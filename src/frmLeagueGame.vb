@@ -272,6 +272,7 @@ Public Class frmLeagueGame
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
 
         PlayType = "GC"
+        frmPreGame.MdiParent = frmBackground
         frmPreGame.Visible = True
 
         ' Tournament games show imgTourn on the pre-game screen, except on GameDate 295, which
@@ -292,6 +293,7 @@ Public Class frmLeagueGame
 
         PlayType = "2D"
 
+        frmPreGame.MdiParent = frmBackground
         frmPreGame.Visible = True
 
         If PlayGame.Tournament Then

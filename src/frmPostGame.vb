@@ -127,6 +127,9 @@ Public Class frmPostGame
 
         'Show the game over scoreboard
         Me.Visible = False
+        ' An MDI child before it is shown (both engines show it right after this and DisplayHalf):
+        ' under Mono, becoming one in its Load left its first window over the day schedule.
+        Me.MdiParent = frmBackground
         ' The game bar is hidden while this screen is up, and butReturn_Click restores it.
         frmTopBar.fraGameBar.Visible = False
         butReturn.Visible = False
@@ -141,6 +144,7 @@ Public Class frmPostGame
 
         'Show the half scoreboard
         Me.Visible = False
+        Me.MdiParent = frmBackground
         frmTopBar.fraGameBar.Visible = False
         butReturn.Visible = True
         butPOTH.Visible = True

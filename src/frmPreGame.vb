@@ -122,6 +122,7 @@ Public Class frmPreGame
             PlayGame.VisitorJersey = AwayJerseyTemp
             PlayGame.InitializeScreen()
             PlayGame.Initialize()
+            frmGameScreen.MdiParent = frmBackground
             frmGameScreen.Visible = True
         ElseIf PlayType = "GC" Then
             PlayGameCast.HomeControl = HomeControlTemp
@@ -132,6 +133,7 @@ Public Class frmPreGame
             PlayGameCast.VisitorJersey = AwayJerseyTemp
             PlayGameCast.InitializeScreen()
             PlayGameCast.Initialize()
+            frmGameCast.MdiParent = frmBackground
             frmGameCast.Visible = True
         End If
     End Sub
