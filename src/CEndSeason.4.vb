@@ -62,7 +62,7 @@ Partial Public Class CEndSeason
                                 ' conferences count. Raising Loc6 on each match leaves the most
                                 ' prestigious qualifying conference in Loc7.
                                 If ConferenceList.Item(j2).Prestige > Loc6 And ConferenceList.Item(j2).NumTeams < 12 And ConferenceList.Item(j2).GetConfAbbrev <> "Ivy" And ConferenceList.Item(j2).GetConfAbbrev <> "Academia" Then
-                                    If (TeamList.Item(ConferenceList.Item(i).GetTeams(j)).CurrentPrestige + TeamList.Item(ConferenceList.Item(i).GetTeams(j)).HistoricalPrestige) >= ConferenceList.Item(i).Prestige * 0.75 Then
+                                    If (TeamList.Item(ConferenceList.Item(i).GetTeams(j)).CurrentPrestige + TeamList.Item(ConferenceList.Item(i).GetTeams(j)).HistoricalPrestige) >= ConferenceList.Item(j2).Prestige * 0.75 Then
                                         found2 = True
                                     End If
                                     Loc8 = 0
@@ -531,7 +531,7 @@ Partial Public Class CEndSeason
                     End If
                 Next i
                 ' The tournament champion is guaranteed a top-four place. If it is not already
-                ' there, it replaces fourth place.
+                ' there, it takes fourth place and the teams it passes move down one place.
                 found = False
                 For i = 1 To 4
                     If k(i) = Loc8 Then
@@ -539,6 +539,13 @@ Partial Public Class CEndSeason
                     End If
                 Next
                 If Not found Then
+                    For i = 16 To 5 Step -1
+                        If k(i) = Loc8 Then
+                            For i2 = i To 5 Step -1
+                                k(i2) = k(i2 - 1)
+                            Next i2
+                        End If
+                    Next
                     k(4) = Loc8
                 End If
 
