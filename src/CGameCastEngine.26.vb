@@ -44,12 +44,11 @@ Partial Public Class CGameCastEngine
 			'Store Last Locations
 			Last_Offense_Locations(k) = DefenseLocation(k)
 			
-			'if OffenseSet > 10 and playstage = 2, keep locations
-			If OffenseSet > 10 And PlayStage = 2 Then
+			'if OffenseSet 11 to 13 and playstage = 2, keep locations
+			If OffenseSet > 10 And OffenseSet <= 13 And PlayStage = 2 Then
 				' Sets 11 to 13 skip all placement at stage 2, because their branches test
 				' PlayStage <> 2. Keeping the arrays here is what holds the stage-1 layout on
-				' court. A playbook set over 13 also keeps them, and its stage-2 spots are then
-				' written over that layout without clearing.
+				' court. A playbook set over 13 is cleared below like any other set.
 				OffenseLocation(k) = OffenseLocation(k)
 				DefenseLocation(k) = DefenseLocation(k)
 				DefenseLocation2(k) = DefenseLocation2(k)
