@@ -100,7 +100,7 @@ Partial Public Class CGameCastEngine
 				End If
 			Else ' Passing Count when Not Passing Up the Rock
 				RandVar = CShort(Int(100 * Rnd()) + 1)
-				If (RandVar <= (OffenseRewardCounter(1) * 0.2)) Then
+				If (RandVar <= (OffenseRewardCounter(GameClock.PlayerWithBall) * 0.2)) Then
 					RMYesNo = True
 				End If
 			End If

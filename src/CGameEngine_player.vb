@@ -115,8 +115,8 @@ Partial Public Class CGameEngine
                 'Determine if man with ball passes
                 'Return True to Pass
                 UsageRand = CShort(Int(100 * Rnd()) + 1)
-                ' This uses slot 1's share whichever player has the ball, at 20% of that share.
-                If UsageRand <= UseList(1) * 0.2 Then
+                ' This uses the ball handler's share, at 20% of that share.
+                If UsageRand <= UseList(Game.PlayerWithBall) * 0.2 Then
                     WillPass = True
                 End If
             End If

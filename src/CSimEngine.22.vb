@@ -573,14 +573,14 @@ Partial Public Class CSimEngine
             'determine if player wants to refuse the play based on shooting role
             If CurrentPlay.OffenseSet = 0 Then
                 ' The chance to skip the automatic first pass is 40% of the handler's share in
-                ' transition. In a set it is 20% of slot 1's share. A share of 40 gives 16% or 8%.
+                ' transition. In a set it is 20% of the handler's share. A share of 40 gives 16% or 8%.
                 OldShotTreshold = Int(100 * Rnd()) + 1
                 If OldShotTreshold <= conv(GameStatus.PlayerWithBall) * 0.4 Then
                     StillTesting = True
                 End If
             Else
                 OldShotTreshold = Int(100 * Rnd()) + 1
-                If OldShotTreshold <= conv(1) * 0.2 Then
+                If OldShotTreshold <= conv(GameStatus.PlayerWithBall) * 0.2 Then
                     StillTesting = True
                 End If
             End If
