@@ -665,6 +665,10 @@ Partial Public Class CGameCastEngine
         ' GameType 7 never has referee complaints.
         If GameType = 7 Then Exit Sub
 
+        Dim imgOld As Image = frmGameCast.imgPopupLogo.Image
+        frmGameCast.imgPopupLogo.Image = Nothing
+        If imgOld IsNot Nothing Then imgOld.Dispose()
+
         If intTeam = 0 Then
             Referee.HomeTimesWorked = Referee.HomeTimesWorked + 1
             ' Every 20 complaints from one side lower the shared Tolerance by 5, so both coaches

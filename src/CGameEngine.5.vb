@@ -33,6 +33,10 @@ Partial Public Class CGameEngine
             Exit Sub
         End If
 
+        Dim imgOld As Image = frmGameScreen.imgPopupLogo.Image
+        frmGameScreen.imgPopupLogo.Image = Nothing
+        If imgOld IsNot Nothing Then imgOld.Dispose()
+
         'if home team worked
         If intTeam = 0 Then
             Referee.HomeTimesWorked = Referee.HomeTimesWorked + 1
