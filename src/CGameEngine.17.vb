@@ -302,7 +302,7 @@ Partial Public Class CGameEngine
                     PicOffense(4).Left = 644
                     PicOffense(4).Top = 163
                     PicOffense(5).Left = 786
-                    PicOffense(5).Top = 149
+                    PicOffense(5).Top = 299
                 End If
 
                 frmGameScreen.imgBall.Left = 33
