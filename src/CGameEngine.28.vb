@@ -53,10 +53,10 @@ Partial Public Class CGameEngine
             ' This is saved before any branch clears the defense, so the fullcourt set can restore
             ' the layout from before this call.
             OldDefense(j) = Game.DefenseLocation(j)
-            ' For sets 11 and up at stage 2 nothing is cleared. Sets 11 to 13 skip their placement
+            ' For sets 11 to 13 at stage 2 nothing is cleared. Sets 11 to 13 skip their placement
             ' at stage 2, so players and defenders keep the spots they had at stage 1. The three
             ' assignments write each value back unchanged.
-            If PlayCall.OffenseSet > 10 And PlayCall.PlayStage = 2 Then
+            If PlayCall.OffenseSet > 10 And PlayCall.OffenseSet <= 13 And PlayCall.PlayStage = 2 Then
                 Game.OffenseLocation(j) = Game.OffenseLocation(j)
                 Game.DefenseLocation(j) = Game.DefenseLocation(j)
                 Game.DefenseLocation2(j) = Game.DefenseLocation2(j)
