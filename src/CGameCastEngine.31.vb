@@ -27,7 +27,7 @@ Partial Public Class CGameCastEngine
         Next iLoop
 
         ' A player qualifies only with Rating_Passing of at least 30 and Rating_Handling above 50.
-        ' Everyone else keeps weight 0 and cannot be picked except through the fallback to slot 5.
+        ' Everyone else keeps weight 0 and cannot be picked.
         For iLoop = 1 To 5
             If courtPlayers(GameClock.Possession, iLoop).Rating_Passing >= 30 And courtPlayers(GameClock.Possession, iLoop).Rating_Handling > 50 Then
                 Deflected = True
@@ -38,7 +38,7 @@ Partial Public Class CGameCastEngine
         If TotalRating > 0 Then
             For iLoop = 1 To 5
                 ' Shares are truncated. For example, three qualifiers rated 50 each (total 150)
-                ' get 33% apiece, which sums to 99, so the top roll is left over.
+                ' get 33% apiece, which sums to 99, so the roll runs to 99.
                 PasserPercent(iLoop) = Int((PasserRating(iLoop) / TotalRating) * 100)
             Next iLoop
         End If
@@ -46,8 +46,8 @@ Partial Public Class CGameCastEngine
         If Deflected = False Then
             iReceiver = 1
         Else
-            ' Int(100 * Rnd()) gives 0-99, so the roll is 1-100.
-            iPassScore = Int(100 * Rnd()) + 1
+            ' The roll runs from 1 to the total of the shares.
+            iPassScore = Int((PasserPercent(1) + PasserPercent(2) + PasserPercent(3) + PasserPercent(4) + PasserPercent(5)) * Rnd()) + 1
             If iPassScore <= PasserPercent(1) Then
                 iReceiver = 1
             ElseIf iPassScore > PasserPercent(1) And iPassScore <= PasserPercent(1) + PasserPercent(2) Then
@@ -57,8 +57,7 @@ Partial Public Class CGameCastEngine
             ElseIf iPassScore > PasserPercent(1) + PasserPercent(2) + PasserPercent(3) And iPassScore <= PasserPercent(1) + PasserPercent(2) + PasserPercent(3) + PasserPercent(4) Then
                 iReceiver = 4
             Else
-                ' Any roll above the summed percentages lands here, including truncation
-                ' leftovers, whatever slot 5's rating is.
+                ' Only a roll in slot 5's own band lands here.
                 iReceiver = 5
             End If
         End If

@@ -51,8 +51,8 @@ Partial Public Class CGameEngine
         If BadRebound = False Then
             Outlet = 1
         Else
-            ' Roll 1 to 100 and walk the cumulative bands of slots 1 to 4 in order.
-            i = Int(100 * Rnd()) + 1
+            ' Roll 1 to the total of the shares and walk the cumulative bands of slots 1 to 4 in order.
+            i = Int((rMatchUp(1) + rMatchUp(2) + rMatchUp(3) + rMatchUp(4) + rMatchUp(5)) * Rnd()) + 1
             If i <= rMatchUp(1) Then
                 Outlet = 1
             ElseIf i > rMatchUp(1) And i <= (rMatchUp(1) + rMatchUp(2)) Then

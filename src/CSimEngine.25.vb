@@ -356,12 +356,11 @@ Partial Public Class CSimEngine
         If CanThrowOutlet = False Then
             Return 1
         Else
-            ' The roll is 1..100.
-            Random = Int(100 * Rnd()) + 1
+            ' The roll is 1 to the total of the shares.
+            Random = Int((Percentages(1) + Percentages(2) + Percentages(3) + Percentages(4) + Percentages(5)) * Rnd()) + 1
 
-            ' These are cumulative bands. Truncation can leave the shares summing below 100, and
-            ' any roll above the first four bands lands on slot 5. In the example above, a roll of
-            ' 100 picks slot 5.
+            ' These are cumulative bands. Truncation can leave the shares summing below 100, so
+            ' the roll stops at their total and only slot 5's own band lands on slot 5.
             If Random <= Percentages(1) Then
                 OutletCel = 1
             ElseIf Random > Percentages(1) And Random <= Percentages(1) + Percentages(2) Then
