@@ -926,7 +926,7 @@ Public Class CPractice
                         If .Personality <= CoachList.Item(TeamList.Item(TeamIndex).GetCoachID(1)).Discipline * 8 Then
                             DisTempB = CoachList.Item(TeamList.Item(TeamIndex).GetCoachID(1)).Discipline * 8 - .Personality
                             If iRoll <= DisTempB Then
-                                .AttitudeC = .AttitudeC - Int(Rnd() * 5) + 1
+                                .AttitudeC = .AttitudeC - (Int(Rnd() * 5) + 1)
                             End If
                         Else
                             ' Above the threshold, the loss chance is 40 + (Discipline - 1) × 10 -
@@ -937,7 +937,7 @@ Public Class CPractice
                             DisTempB = 40 + ((CoachList.Item(TeamList.Item(TeamIndex).GetCoachID(1)).Discipline - 1) * 10) - .Personality
                             If DisTempB < 1 Then DisTempB = 1
                             If iRoll <= DisTempB Then
-                                .AttitudeC = .AttitudeC - Int(Rnd() * 5) + 1
+                                .AttitudeC = .AttitudeC - (Int(Rnd() * 5) + 1)
                             Else
                                 iRoll = Int((Rnd() * 100) + 1)
                                 DisTempB = .Personality + 20 - ((CoachList.Item(TeamList.Item(TeamIndex).GetCoachID(1)).Discipline - 1) * 10)
