@@ -946,6 +946,7 @@ Public Class CRecruitReports
         ' Rank 1 is the transfer with the most Credits. Only the first five teams of each top ten
         ' are saved.
         For tempCounter = 1 To 10
+            If High(tempCounter) = 0 Then Exit For
 
             With PlayerList.Item(High(tempCounter))
                 tempRS.AddNew()
