@@ -596,13 +596,13 @@ Partial Public Class CRecruiting
                         "easily as helping them improve."
                     rsRecruit.Fields("Day").Value = 155
                     rsRecruit.Fields("CoachID").Value = CoachList.Item(TeamList.Item(i) _
-                        .GetCoachID(1)).CoachID
+                        .GetCoachID(TeamList.Item(i).GetAssignedCoach(3))).CoachID
                     rsRecruit.Fields("ActionNeeded").Value = 0
                     rsRecruit.Fields("ActionTaken").Value = 0
                     rsRecruit.Fields("Read").Value = 0
                     rsRecruit.Fields("Player").Value = 0
                     rsRecruit.Fields("TeamID").Value = CoachList.Item(TeamList.Item(i) _
-                        .GetCoachID(1)).TeamID
+                        .GetCoachID(TeamList.Item(i).GetAssignedCoach(3))).TeamID
                     rsRecruit.Fields("Type").Value = "practicenotice"
                     rsRecruit.Update(1, False)
                     rsRecruit.Close()
@@ -632,7 +632,7 @@ Partial Public Class CRecruiting
                 "case you will need to use these emails to advance stages." & Chr(13) & _
                 Chr(10) & Chr(13) & Chr(10) & _
                 "To advance through this practice week click the >> button above."
-            rsRecruit.Fields("Day").Value = 57
+            rsRecruit.Fields("Day").Value = 155
             rsRecruit.Fields("CoachID").Value = 0
             rsRecruit.Fields("ActionNeeded").Value = 1
             rsRecruit.Fields("ActionTaken").Value = 0
