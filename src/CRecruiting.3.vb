@@ -46,6 +46,7 @@ Partial Public Class CRecruiting
                                     CurTeam.SetWatchList(CurTeam.GetWatchList(k + 1), k)
                                 Next k
                                 CurTeam.SetWatchList(0, 50)
+                                j = j - 1
                             End If
                         End If
                     Next j
@@ -113,7 +114,7 @@ Partial Public Class CRecruiting
                                         ' rating. A hit pitches what the recruit wants most; a
                                         ' miss pitches a random topic from 1 to 6.
                                         iTemp = CShort(Int(Rnd() * 100) + 1)
-                                        If iTemp <= CoachList.Item(TeamList.Item(player).GetCoachID(1)).GetRecruiting(1) Then
+                                        If TeamList.Item(player).GetCoachID(1) > 0 AndAlso iTemp <= CoachList.Item(TeamList.Item(player).GetCoachID(1)).GetRecruiting(1) Then
                                             iTemp2 = 0
                                             iTemp = 0
                                             ' Picks the recruit's strongest of the 6 wants. Ties
@@ -289,6 +290,7 @@ Partial Public Class CRecruiting
 
                 ' Human-run teams keep their own call list. Each call is charged 5, and calls the
                 ' budget cannot cover are cleared from their slot.
+                iArrayBudget(1) = 5
                 For j = 1 To 50
                     If CurTeam.GetCallList(j) > 0 Then
                         If CurTeam.CurrentBudget > iArrayBudget(1) Then
