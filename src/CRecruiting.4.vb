@@ -210,7 +210,7 @@ Partial Public Class CRecruiting
                         ' recruiter, each only if that coach is human. Each copy is written
                         ' into that coach's own save file.
                         If .HumanOwned Then
-                            If CoachList.Item(.GetCoachID(1)).IsHuman Then
+                            If .GetCoachID(1) > 0 AndAlso CoachList.Item(.GetCoachID(1)).IsHuman Then
                                 ' The save database is found by the coach's first and last
                                 ' name, so the file name must match the names held in
                                 ' CoachList.
