@@ -237,7 +237,7 @@ Partial Public Class CRecruiting
                                     ' Only schools whose offer was withdrawn get a "nosign" mail;
                                     ' schools that only bribed do not.
                                     If TeamList.Item(J).HumanOwned Then
-                                        If CoachList.Item(TeamList.Item(J).GetCoachID(1)).IsHuman Then
+                                        If TeamList.Item(J).GetCoachID(1) > 0 AndAlso CoachList.Item(TeamList.Item(J).GetCoachID(1)).IsHuman Then
                                             loiFile = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(J).GetCoachID(1)).GetFirstName() & " " & CoachList.Item(TeamList.Item(J).GetCoachID(1)).GetLastName() & ".coa"
                                             dbLOI2 = DAODBEngine_definst.OpenDatabase(loiFile, True, False, ";pwd=tcbenter")
                                             rsLOI2 = dbLOI2.OpenRecordset("Emails")
