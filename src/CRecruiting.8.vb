@@ -158,6 +158,7 @@ Partial Public Class CRecruiting
             End If
 
             NoteText = RecruitList.Item(SRID).GetFirstName & " has some knowledge of the " & NoteBase & " offense."
+            If HighAware = 0 Then NoteText = RecruitList.Item(SRID).GetFirstName & " doesn't seem to know any set offenses."
         ElseIf AreaChose = 7 Then
             'recruit's type of offense
             HighAware = 0
@@ -177,6 +178,7 @@ Partial Public Class CRecruiting
             End If
 
             NoteText = RecruitList.Item(SRID).GetFirstName & " has some knowledge of the " & NoteBase & " offense."
+            If HighAware = 0 Then NoteText = RecruitList.Item(SRID).GetFirstName & " doesn't seem to know any zone attacks."
         ElseIf AreaChose = 8 Then
             'recruit's type of defense
             HighAware = 0
@@ -198,6 +200,7 @@ Partial Public Class CRecruiting
             End If
 
             NoteText = RecruitList.Item(SRID).GetFirstName & " has some knowledge of the " & NoteBase & " defense."
+            If HighAware = 0 Then NoteText = RecruitList.Item(SRID).GetFirstName & " doesn't seem to know any zone defenses."
         ElseIf AreaChose = 9 Then
             'recruit's pressing defense
             HighAware = 0
@@ -206,7 +209,7 @@ Partial Public Class CRecruiting
                     HighAware = i
                 End If
             Next
-            ' Only this area has its own sentence for a recruit with no awareness in its range.
+            ' Each of areas 6 to 9 has its own sentence for a recruit with no awareness in its range.
             If HighAware > 0 Then
                 If HighAware = 7 Then
                     NoteBase = "1-2-1-1 zone press"
