@@ -184,9 +184,10 @@ Public Class CRosterSetup
                         ' every step that needs credits of 0 or more. Later steps also treat
                         ' InjuryID below 55 as available.
                         If structDepthChart(bPosition).InjuryID < 55 Then
-                            ' Past half of InjuryLength, or with TimeInjured above 30, the credits
-                            ' take the full endurance penalty.
-                            If (PlayerList.Item(structDepthChart(bPosition).PlayerID).TimeInjured / PlayerList.Item(structDepthChart(bPosition).PlayerID).InjuryLength >= 0.5) Or (PlayerList.Item(structDepthChart(bPosition).PlayerID).TimeInjured > 30) Then
+                            ' Past half of InjuryLength, with TimeInjured above 30, or when half of
+                            ' InjuryLength rounds down to 0, the credits take the full endurance
+                            ' penalty.
+                            If (PlayerList.Item(structDepthChart(bPosition).PlayerID).TimeInjured / PlayerList.Item(structDepthChart(bPosition).PlayerID).InjuryLength >= 0.5) Or (PlayerList.Item(structDepthChart(bPosition).PlayerID).TimeInjured > 30) Or (Int(PlayerList.Item(structDepthChart(bPosition).PlayerID).InjuryLength / 2) <= 0) Then
                                 structDepthChart(bPosition).Credits = Int(structDepthChart(bPosition).Credits * (InjuryList.Item(structDepthChart(bPosition).InjuryID).EffEndurance / 100))
                             Else
                                 ' This branch restarts from the injury-rated credits and replaces
@@ -733,7 +734,7 @@ Public Class CRosterSetup
                         With PlayerList.Item(TeamList.Item(intTeam).GetDepthChart(i))
                             ' C candidates are natural PFs or anyone with Height 81 or more,
                             ' ranked by scoring.
-                            If (.Position = 4 Or .Height >= 81) And .Redshirt = False And .InjuryID < 55 AndAlso .GetScoring(1) > nBestValue Then
+                            If (.Position = 4 Or .Height >= 81) And .DepthC = False And .Redshirt = False And .InjuryID < 55 AndAlso .GetScoring(1) > nBestValue Then
                                 nBestValue = .GetScoring(1)
                                 nBestPlayer = .PlayerID
                             End If
