@@ -181,8 +181,8 @@ Partial Public Class CGameCastEngine
             teams(k).LogoPath = TeamList.Item(teams(k).TeamID).GetLogoPath()
             teams(k).MascotName = TeamList.Item(teams(k).TeamID).GetMascotName()
             teams(k).NormalOff = TeamList.Item(teams(k).TeamID).NormalOff
-            ' The count is five starters plus the eligible bench, so it assumes depth chart slots
-            ' 1 to 5 are all playable.
+            ' Five starters plus the eligible bench; the player load below replaces this with the
+            ' count of eligible players it fills into rosterPlayers.
             teams(k).NumPlayers = bonus2 + 5
             teams(k).OffFocus = TeamList.Item(teams(k).TeamID).OffFocus
             teams(k).OffPace = TeamList.Item(teams(k).TeamID).OffPace
@@ -434,6 +434,7 @@ Partial Public Class CGameCastEngine
                 rosterPlayerStats(k, holdint).Charges = 0
                 rosterPlayerStats(k, holdint).Techs = 0
             Next holdint
+            teams(k).NumPlayers = bonus2
         Next k
 
         If Tournament = False Then

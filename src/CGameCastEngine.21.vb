@@ -169,7 +169,7 @@ Partial Public Class CGameCastEngine
 
                 For slot = 1 To 5 'Always Starts At 1
                     If hcx(team, slot) = 0 Then '0 = Open Spot
-                        For depthIndex = 6 To teams(team).NumPlayers
+                        For depthIndex = 6 To 15
                             canPlay = CanPlayPosition(team, depthChart(team, depthIndex), slot)
                             If canPlay = True Then
                                 inGame = IsInGameAlready(team, depthChart(team, depthIndex))
@@ -182,7 +182,7 @@ Partial Public Class CGameCastEngine
                                             ' Setting the loop variable to its limit makes Next
                                             ' end the loop, so the first acceptable player in
                                             ' depth order wins.
-                                            depthIndex = teams(team).NumPlayers 'Stop Looping
+                                            depthIndex = 15 'Stop Looping
                                         End If
                                     End If
                                 End If
@@ -233,7 +233,7 @@ Partial Public Class CGameCastEngine
 
                 For slot = 1 To 5 'Always Starts At 1
                     If hcx(team, slot) = 0 Then '0 = Open Spot
-                        For depthIndex = 6 To teams(team).NumPlayers
+                        For depthIndex = 6 To 15
                             canPlay = CanPlayPosition(team, depthChart(team, depthIndex), slot)
                             If canPlay = True Then
                                 inGame = IsInGameAlready(team, depthChart(team, depthIndex))
@@ -250,7 +250,7 @@ Partial Public Class CGameCastEngine
                                     Next playerIndex
                                     If fouls < 5 Then
                                         hcx(team, slot) = depthChart(team, depthIndex)
-                                        depthIndex = teams(team).NumPlayers 'Stop Looping
+                                        depthIndex = 15 'Stop Looping
                                     End If
                                 End If
                             End If
@@ -266,7 +266,7 @@ Partial Public Class CGameCastEngine
                 foundSub = False
                 For slot = 1 To 5 'Always Starts At 1
                     If hcx(team, slot) = 0 Then '0 = Open Spot
-                        For depthIndex = 1 To teams(team).NumPlayers
+                        For depthIndex = 1 To 15
                             inGame = IsInGameAlready(team, depthChart(team, depthIndex))
                             If inGame = False Then
                                 For playerIndex = 1 To teams(team).NumPlayers
@@ -279,7 +279,7 @@ Partial Public Class CGameCastEngine
                                 Next playerIndex
                                 If fouls < 5 Then
                                     hcx(team, slot) = depthChart(team, depthIndex)
-                                    depthIndex = teams(team).NumPlayers 'Stop Looping
+                                    depthIndex = 15 'Stop Looping
                                     foundSub = True
                                 End If
                             End If

@@ -212,8 +212,8 @@ Partial Public Class CGameEngine
                 .LogoPath = TeamList.Item(Teams(x).TeamID).GetLogoPath()
                 .MascotName = TeamList.Item(Teams(x).TeamID).GetMascotName()
                 .NormalOff = TeamList.Item(Teams(x).TeamID).NormalOff
-                ' The five starter slots are counted as filled whatever their eligibility, plus
-                ' the eligible bench players.
+                ' Five starters plus the eligible bench; the player load below replaces this with
+                ' the count of eligible players it fills into TeamRosters.
                 .NumPlayers = PlayerCount + 5
                 .OffFocus = TeamList.Item(Teams(x).TeamID).OffFocus
                 .OffPace = TeamList.Item(Teams(x).TeamID).OffPace
@@ -465,6 +465,7 @@ Partial Public Class CGameEngine
                     .Techs = 0
                 End With
             Next
+            Teams(x).NumPlayers = PlayerCount
         Next
         '*************
         'End clsPlayer class instances created

@@ -173,9 +173,9 @@ Partial Public Class CGameEngine
                 For Position = 1 To 5
                     If hie(SubTeam, Position) = 0 Then
                         ' Entries 6 and up in DepthChart are the bench, tried in depth order.
-                        ' The first eligible player wins, and setting PlayerSpot to NumPlayers
+                        ' The first eligible player wins, and setting PlayerSpot to 15
                         ' ends the loop.
-                        For PlayerSpot = 6 To Teams(SubTeam).NumPlayers
+                        For PlayerSpot = 6 To 15
                             CanSub = CanPlayPosition(SubTeam, DepthChart(SubTeam, PlayerSpot), Position)
                             If CanSub = True Then
                                 PlayerBestPos = IsInGameAlready(SubTeam, DepthChart(SubTeam, PlayerSpot))
@@ -185,7 +185,7 @@ Partial Public Class CGameEngine
                                         PlayerTired = IsPlayerTired(SubTeam, DepthChart(SubTeam, PlayerSpot))
                                         If PlayerTired = False Then 'player can bring back from bench
                                             hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
-                                            PlayerSpot = Teams(SubTeam).NumPlayers
+                                            PlayerSpot = 15
                                         End If
                                     End If
                                 End If
@@ -239,7 +239,7 @@ Partial Public Class CGameEngine
                         ' This pass relaxes foul trouble to fouling out. A player marked
                         ' IsOutOfGame is treated as having 5 fouls, and only fewer than 5
                         ' qualifies.
-                        For PlayerSpot = 6 To Teams(SubTeam).NumPlayers
+                        For PlayerSpot = 6 To 15
                             CanSub = CanPlayPosition(SubTeam, DepthChart(SubTeam, PlayerSpot), Position)
                             If CanSub = True Then
                                 PlayerBestPos = IsInGameAlready(SubTeam, DepthChart(SubTeam, PlayerSpot))
@@ -254,7 +254,7 @@ Partial Public Class CGameEngine
                                     Next PlayerIndex
                                     If FoulLevel < 5 Then 'player has not fouled out
                                         hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
-                                        PlayerSpot = Teams(SubTeam).NumPlayers
+                                        PlayerSpot = 15
                                     End If
                                 End If
                             End If
@@ -272,7 +272,7 @@ Partial Public Class CGameEngine
                 DidSub = False
                 For Position = 1 To 5
                     If hie(SubTeam, Position) = 0 Then
-                        For PlayerSpot = 1 To Teams(SubTeam).NumPlayers
+                        For PlayerSpot = 1 To 15
                             PlayerBestPos = IsInGameAlready(SubTeam, DepthChart(SubTeam, PlayerSpot))
                             If PlayerBestPos = False Then
                                 For PlayerIndex = 1 To Teams(SubTeam).NumPlayers
@@ -285,7 +285,7 @@ Partial Public Class CGameEngine
                                 Next PlayerIndex
                                 If FoulLevel < 5 Then
                                     hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
-                                    PlayerSpot = Teams(SubTeam).NumPlayers
+                                    PlayerSpot = 15
                                     DidSub = True
                                 End If
                             End If

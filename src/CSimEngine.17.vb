@@ -181,7 +181,7 @@ Partial Public Class CSimEngine
                     If hoz(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
                         'Have to check to see if the depth position needed to be subbed in has ever played in the game
-                        For k = 6 To GameTeams(i).NumPlayers
+                        For k = 6 To 15
                             CanPlay = CanPlayPosition(i, PlayersOrig(i, k), Count)
                             If CanPlay = True Then
                                 InGameAlready = IsInGameAlready(i, PlayersOrig(i, k))
@@ -195,7 +195,7 @@ Partial Public Class CSimEngine
                                             ' Setting k to the loop limit ends this For loop after
                                             ' the current pass, so the first player who qualifies
                                             ' takes the slot.
-                                            k = GameTeams(i).NumPlayers
+                                            k = 15
                                         End If
                                     End If
                                 End If
@@ -252,7 +252,7 @@ Partial Public Class CSimEngine
                     If hoz(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
                         'Have to check to see if the depth position needed to be subbed in has ever played in the game
-                        For k = 6 To GameTeams(i).NumPlayers
+                        For k = 6 To 15
                             CanPlay = CanPlayPosition(i, PlayersOrig(i, k), Count)
                             If CanPlay = True Then
                                 InGameAlready = IsInGameAlready(i, PlayersOrig(i, k))
@@ -269,7 +269,7 @@ Partial Public Class CSimEngine
                                     Next m
                                     If Fouls < 5 Then
                                         hoz(i, Count) = PlayersOrig(i, k)
-                                        k = GameTeams(i).NumPlayers
+                                        k = 15
                                     End If
                                 End If
                             End If
@@ -289,7 +289,7 @@ Partial Public Class CSimEngine
                     If hoz(i, Count) = 0 Then
                         ' Last resort: any roster player under 5 fouls fills the slot, whatever
                         ' his position.
-                        For k = 1 To GameTeams(i).NumPlayers
+                        For k = 1 To 15
                             InGameAlready = IsInGameAlready(i, PlayersOrig(i, k))
                             If InGameAlready = False Then
                                 For m = 1 To GameTeams(i).NumPlayers
@@ -302,7 +302,7 @@ Partial Public Class CSimEngine
                                 Next m
                                 If Fouls < 5 Then
                                     hoz(i, Count) = PlayersOrig(i, k)
-                                    k = GameTeams(i).NumPlayers
+                                    k = 15
                                     ' FoulTroubleSub is reused here to record that this last pass
                                     ' filled a slot.
                                     FoulTroubleSub = True

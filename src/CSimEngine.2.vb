@@ -204,8 +204,8 @@ Partial Public Class CSimEngine
             GameTeams(i).LogoPath = TeamList.Item(GameTeams(i).TeamID).GetLogoPath()
             GameTeams(i).MascotName = TeamList.Item(GameTeams(i).TeamID).GetMascotName()
             GameTeams(i).NormalOff = TeamList.Item(GameTeams(i).TeamID).NormalOff
-            ' Five starters plus the eligible bench count from above. Later loops over GamePlayers
-            ' and the starter search use this as their upper bound.
+            ' Five starters plus the eligible bench count from above. The second pass below
+            ' replaces this with the count of eligible players actually filled into GamePlayers.
             GameTeams(i).NumPlayers = iBench + 5
             GameTeams(i).OffFocus = TeamList.Item(GameTeams(i).TeamID).OffFocus
             GameTeams(i).OffPace = TeamList.Item(GameTeams(i).TeamID).OffPace
@@ -430,6 +430,7 @@ Partial Public Class CSimEngine
                     .Techs = 0
                 End With
             Next j
+            GameTeams(i).NumPlayers = iBench
         Next i
         ' The loop runs only for index 1, so only the visitor's players are scaled. Each rating is
         ' multiplied by a factor from consistency. For example, Consistency 60 gives 95 + 3 = 98%
