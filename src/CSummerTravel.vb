@@ -400,6 +400,7 @@ Public Class CSummerTravel
             For n = 1 To TeamList.Count
                 AddInterest = True
                 ParentPoint(n) = 0
+                PlayerPoint(n) = 0
                 ' Schools are cut by the recruit's potential. At 930 or more a school needs
                 ' combined prestige of at least 70, at 630 at least 55, and at 370 at least 45.
                 ' From 250 to 369, schools at 80 or above are dropped, and below 250 schools at 70
@@ -556,7 +557,7 @@ Public Class CSummerTravel
                 For tmpPosition = 1 To 5
                     ScoutLimitCount = 0
                     For i = 1 To TeamList.Item(n).NumPlayers
-                        If PlayerList.Item(TeamList.Item(n).GetCurrentPlayers(i)).Position = tmpPosition And PlayerList.Item(TeamList.Item(n).GetCurrentPlayers(i)).Experience < 4 And PlayerList.Item(TeamList.Item(n).GetCurrentPlayers(i)).Credits < 930 Then
+                        If TeamList.Item(n).GetCurrentPlayers(i) > 0 AndAlso PlayerList.Item(TeamList.Item(n).GetCurrentPlayers(i)).Position = tmpPosition And PlayerList.Item(TeamList.Item(n).GetCurrentPlayers(i)).Experience < 4 And PlayerList.Item(TeamList.Item(n).GetCurrentPlayers(i)).Credits < 930 Then
                             ScoutLimitCount = ScoutLimitCount + 1
                         End If
                     Next i
