@@ -708,6 +708,7 @@ Public Class CTransfers
                         For e = 1 To TeamList.Item(th).NumPlayers
                             If TeamList.Item(th).GetCurrentPlayers(e) = 0 Then
                                 TeamList.Item(th).SetCurrentPlayers(TransferList.Item(j).PlayerID, e)
+                                Exit For
                             End If
                         Next e
                         'break scholarships for other offers
@@ -827,13 +828,14 @@ Public Class CTransfers
                     ' and may have returned its scholarship, so the winner's scholarship is taken
                     ' again here. The day-36 path never releases the winner's offer, so it has no
                     ' matching step.
-                    TeamList.Item(th).ScholarshipsAvail = TeamList.Item(th).ScholarshipsAvail - 1
+                    If TeamList.Item(th).NoScholYearsLeft <= 0 Then TeamList.Item(th).ScholarshipsAvail = TeamList.Item(th).ScholarshipsAvail - 1
                     PlayerList.Item(TransferList.Item(j).PlayerID).TeamID = th
                     PlayerList.Item(TransferList.Item(j).PlayerID).Scholarship = True
                     TeamList.Item(th).NumPlayers = TeamList.Item(th).NumPlayers + 1
                     For e = 1 To TeamList.Item(th).NumPlayers
                         If TeamList.Item(th).GetCurrentPlayers(e) = 0 Then
                             TeamList.Item(th).SetCurrentPlayers(TransferList.Item(j).PlayerID, e)
+                            Exit For
                         End If
                     Next e
 
