@@ -45,7 +45,10 @@ Public Class ControlArrayUtils
         End If
 
         ' The element type is taken from the last control found. Mixed types make ToArray throw.
-        ' With no match, tempType stays Nothing and ToArray throws as well.
+        ' With no control found, the elements are typed as Control, so no match gives an empty array.
+        If tempType Is Nothing Then
+            tempType = GetType(Control)
+        End If
         Return tempArray.ToArray(tempType)
     End Function
     Public Shared Function getControlArrayPanel(ByVal frm As Form, ByVal panel As Panel, ByVal controlName As String, Optional ByVal separator As String = "") As Array
@@ -78,6 +81,7 @@ Public Class ControlArrayUtils
             Next
         End If
 
+        If tempType Is Nothing Then tempType = GetType(Control)
         Return tempArray.ToArray(tempType)
     End Function
 
@@ -144,6 +148,7 @@ Public Class ControlArrayUtils
             Next
         End If
 
+        If tempType Is Nothing Then tempType = GetType(Control)
         Return tempArray.ToArray(tempType)
 
     End Function
@@ -229,6 +234,7 @@ Public Class ControlArrayUtils
 
         End If
 
+        If tempType Is Nothing Then tempType = GetType(Control)
         Return tempArray.ToArray(tempType)
 
     End Function
@@ -262,6 +268,7 @@ Public Class ControlArrayUtils
             Next
         End If
 
+        If tempType Is Nothing Then tempType = GetType(Control)
         Return tempArray.ToArray(tempType)
 
     End Function
