@@ -387,7 +387,7 @@ Partial Class frmAlmanac
         Me.StandingsGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.StandingsGrid.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.StandingsGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.StandingsGrid.Size = New System.Drawing.Size(685, 400)
+        Me.StandingsGrid.Size = New System.Drawing.Size(685, 291)
         Me.StandingsGrid.TabIndex = 283
         '
         'imgStandingsConf
