@@ -255,11 +255,13 @@ Partial Public Class frmAlmanac
     Private Sub dh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPlayerRecordsConferences.SelectedIndexChanged
         ce = cmbPlayerRecordsConferences.SelectedValue
         ' Conference 0 means the whole league and shows the league logo.
+        Dim oldLogo As System.Drawing.Image = imgConfLogo.Image
         If ce = 0 Then
             imgConfLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & "assn/" & League.GetLeagueLogoPath())
         Else
             imgConfLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & "assn/" & ConferenceList(ce).GetLogoPath())
         End If
+        If oldLogo IsNot Nothing Then oldLogo.Dispose()
         ' The coach-records conference handler also writes ce, so dk uses whichever conference
         ' combo changed last.
         If validForm = True Then dk()
@@ -420,11 +422,13 @@ Partial Public Class frmAlmanac
     Private Sub dl(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoachRecordsConferences.SelectedIndexChanged
         ' This also replaces the ce read by the player-records table.
         ce = cmbCoachRecordsConferences.SelectedValue
+        Dim oldLogo As System.Drawing.Image = imgConfLogo2.Image
         If ce = 0 Then
             imgConfLogo2.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & "assn/" & League.GetLeagueLogoPath())
         Else
             imgConfLogo2.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & "assn/" & ConferenceList(ce).GetLogoPath())
         End If
+        If oldLogo IsNot Nothing Then oldLogo.Dispose()
         If validForm = True Then C0AA1()
     End Sub
     Private Sub B0AAA(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoachRecordsCategory.SelectedIndexChanged

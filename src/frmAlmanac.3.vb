@@ -314,12 +314,16 @@ Partial Public Class frmAlmanac
         ce = CShort(cmbTeamRecordsConferences.SelectedValue)
 
         'change logo
+        Dim oldLogo As Image = imgConfLogo3.Image
         If ce = 0 Then
             ' Image.FromFile throws FileNotFoundException if the logo file is missing, and it
             ' keeps the file locked while the image is in use.
             imgConfLogo3.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath)
         Else
             imgConfLogo3.Image = Image.FromFile(League.GetLogoPath & "assn/" & ConferenceList.Item(ce).GetLogoPath)
+        End If
+        If oldLogo IsNot Nothing AndAlso oldLogo IsNot imgConfLogo3.Image Then
+            oldLogo.Dispose()
         End If
         ' The logo changes on every selection, but dp() runs only when validForm is True.
         If validForm = True Then
