@@ -261,7 +261,7 @@ Partial Public Class frmAlmanac
             
             ' Preselects the conference of the team in League.TeamLoaded. If nothing matches, the
             ' standings combo keeps the selection it got from binding.
-            For i = 0 To ConferenceList.Count - 2
+            For i = 0 To ConferenceList.Count - 1
                 If ConferenceStandingsList.Item(i).value = TeamList.Item(League.TeamLoaded).ConferenceID Then
                     cmbStandingsConferences.SelectedIndex = i
                 End If
@@ -577,13 +577,24 @@ Partial Public Class frmAlmanac
             ' The path is the logo path, then "assn/", then the league logo file. If the file is
             ' missing, the logo is cleared and the name label is still set.
             If fileExists(League.GetLogoPath() & "assn/" & League.GetLeagueLogoPath) Then
-                ' Image.FromFile keeps the file open until the Image is disposed.
-                imgLogo.Image = Image.FromFile(League.GetLogoPath() & "assn/" & League.GetLeagueLogoPath)
+                ' Image.FromFile keeps the file open until the Image is disposed, so a copy is shown.
+                Using logoImg As Image = Image.FromFile(League.GetLogoPath() & "assn/" & League.GetLeagueLogoPath)
+                    imgLogo.Image = New Bitmap(logoImg)
+                End Using
             Else
                 imgLogo.Image = Nothing
             End If
             labAssnName.Text = League.GetLeagueName
             labAssnName.Left = imgLogo.Left - labAssnName.Width - 10
+            
+        End Sub
+        
+        Private Sub frmAlmanac_ReleaseLogo(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+            
+            If imgLogo.Image IsNot Nothing Then
+                imgLogo.Image.Dispose()
+                imgLogo.Image = Nothing
+            End If
             
         End Sub
         
