@@ -427,11 +427,13 @@ Public Class frmAssignments
         ' CoachJob_Change and Practice_Change leave the loaded values alone until it is set True
         ' after loading.
         mblnEnablePractice = False
+        Dim oldLogo As System.Drawing.Image = imgLogo.Image
         If fileExists(League.GetLogoPath & TeamList(League.TeamLoaded).GetLogoPath()) Then
             imgLogo.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & TeamList(League.TeamLoaded).GetLogoPath())
         Else
             imgLogo.Image = Nothing
         End If
+        If oldLogo IsNot Nothing Then oldLogo.Dispose()
         labTeamName.Text = TeamList(League.TeamLoaded).GetSchoolName
         ' Recomputed after Text changes, because the AutoSize label's width follows its text.
         labTeamName.Left = imgLogo.Left - labTeamName.Width - 10
@@ -485,6 +487,7 @@ Public Class frmAssignments
         labTimeLeft.Text = intTimeLeft
 
         For intCurrentCoach = 1 To 3
+            Dim oldPhoto As System.Drawing.Image = imgCoach(intCurrentCoach).Image
             intCoach = TeamList(League.TeamLoaded).GetCoachID(intCurrentCoach + 1)
             ' A slot with coach ID 0 or less is shown blank, with zero-width bars.
             If intCoach > 0 Then
@@ -534,6 +537,7 @@ Public Class frmAssignments
                 labScouting(intCurrentCoach).Text = " "
                 labPlayerDev(intCurrentCoach).Text = " "
             End If
+            If oldPhoto IsNot Nothing Then oldPhoto.Dispose()
         Next
     End Sub
 
