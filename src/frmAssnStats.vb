@@ -332,17 +332,17 @@ Public Class frmAssnStats
         If iConf = 0 Then
             'Check if file exists
             If fileExists(League.GetLogoPath & "assn/" & League.GetLogoPath) Then
-                imgLogo.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLogoPath)
+                ReplaceImage(imgLogo, Image.FromFile(League.GetLogoPath & "assn/" & League.GetLogoPath))
             Else
-                imgLogo.Image = Nothing
+                ReplaceImage(imgLogo, Nothing)
             End If
             labConf.Text = League.GetLeagueName
         Else
             'Check if file exists
             If fileExists(League.GetLogoPath & "assn/" & ConferenceList.Item(iConf).GetLogoPath) Then
-                imgLogo.Image = Image.FromFile(League.GetLogoPath & "assn/" & ConferenceList.Item(iConf).GetLogoPath)
+                ReplaceImage(imgLogo, Image.FromFile(League.GetLogoPath & "assn/" & ConferenceList.Item(iConf).GetLogoPath))
             Else
-                imgLogo.Image = Nothing
+                ReplaceImage(imgLogo, Nothing)
             End If
             labConf.Text = ConferenceList.Item(iConf).GetConfName
         End If
@@ -595,8 +595,10 @@ Public Class frmAssnStats
         dSPG.Clear()
 
         ' The top five grids are built from the same SortPlayerLeaders ranking. It uses the
-        ' current iTourn and the position and year boxes, while the values shown come from
-        ' CurrentStatsList.
+        ' regular season (iTourn is held at 0 here) and the position and year boxes, and the
+        ' values shown come from CurrentStatsList.
+        Dim iSaveTourn As Short = iTourn
+        iTourn = 0
         SortPlayerLeaders("PPG")
 
         Dim s1 As String
@@ -616,14 +618,14 @@ Public Class frmAssnStats
         ' stay.
         If sLeader(1) <> 0 Then
             If fileExists(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto) Then
-                imgPPG.Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto)
+                ReplaceImage(imgPPG, Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto))
             Else
-                imgPPG.Image = Nothing
+                ReplaceImage(imgPPG, Nothing)
             End If
             If fileExists(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath) Then
-                imgPPGTeam.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath)
+                ReplaceImage(imgPPGTeam, Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath))
             Else
-                imgPPGTeam.Image = Nothing
+                ReplaceImage(imgPPGTeam, Nothing)
             End If
         End If
         ' The link row has pid 0, so the double-click handlers never open a player card for it. It
@@ -645,14 +647,14 @@ Public Class frmAssnStats
         Next i
         If sLeader(1) <> 0 Then
             If fileExists(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto) Then
-                imgAPG.Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto)
+                ReplaceImage(imgAPG, Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto))
             Else
-                imgAPG.Image = Nothing
+                ReplaceImage(imgAPG, Nothing)
             End If
             If fileExists(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath) Then
-                imgAPGTeam.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath)
+                ReplaceImage(imgAPGTeam, Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath))
             Else
-                imgAPGTeam.Image = Nothing
+                ReplaceImage(imgAPGTeam, Nothing)
             End If
         End If
         dAPG.Rows.Add("View Complete Leaders", "", 0)
@@ -671,14 +673,14 @@ Public Class frmAssnStats
         Next i
         If sLeader(1) <> 0 Then
             If fileExists(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto) Then
-                imgFGP.Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto)
+                ReplaceImage(imgFGP, Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto))
             Else
-                imgFGP.Image = Nothing
+                ReplaceImage(imgFGP, Nothing)
             End If
             If fileExists(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath) Then
-                imgFGPTeam.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath)
+                ReplaceImage(imgFGPTeam, Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath))
             Else
-                imgFGPTeam.Image = Nothing
+                ReplaceImage(imgFGPTeam, Nothing)
             End If
         End If
         dFGP.Rows.Add("View Complete Leaders", "", 0)
@@ -697,14 +699,14 @@ Public Class frmAssnStats
         Next i
         If sLeader(1) <> 0 Then
             If fileExists(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto) Then
-                imgRPG.Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto)
+                ReplaceImage(imgRPG, Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto))
             Else
-                imgRPG.Image = Nothing
+                ReplaceImage(imgRPG, Nothing)
             End If
             If fileExists(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath) Then
-                imgRPGTeam.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath)
+                ReplaceImage(imgRPGTeam, Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath))
             Else
-                imgRPGTeam.Image = Nothing
+                ReplaceImage(imgRPGTeam, Nothing)
             End If
         End If
         dRPG.Rows.Add("View Complete Leaders", "", 0)
@@ -723,14 +725,14 @@ Public Class frmAssnStats
         Next i
         If sLeader(1) <> 0 Then
             If fileExists(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto) Then
-                imgBPG.Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto)
+                ReplaceImage(imgBPG, Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto))
             Else
-                imgBPG.Image = Nothing
+                ReplaceImage(imgBPG, Nothing)
             End If
             If fileExists(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath) Then
-                imgBPGTeam.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath)
+                ReplaceImage(imgBPGTeam, Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath))
             Else
-                imgBPGTeam.Image = Nothing
+                ReplaceImage(imgBPGTeam, Nothing)
             End If
         End If
         dBPG.Rows.Add("View Complete Leaders", "", 0)
@@ -749,20 +751,21 @@ Public Class frmAssnStats
         Next i
         If sLeader(1) <> 0 Then
             If fileExists(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto) Then
-                imgSPG.Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto)
+                ReplaceImage(imgSPG, Image.FromFile(League.GetPhotoPath & PlayerList.Item(sLeader(1)).GetPhoto))
             Else
-                imgSPG.Image = Nothing
+                ReplaceImage(imgSPG, Nothing)
             End If
             If fileExists(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath) Then
-                imgSPGTeam.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath)
+                ReplaceImage(imgSPGTeam, Image.FromFile(League.GetLogoPath & TeamList.Item(PlayerList.Item(sLeader(1)).TeamID).GetLogoPath))
             Else
-                imgSPGTeam.Image = Nothing
+                ReplaceImage(imgSPGTeam, Nothing)
             End If
         End If
         dSPG.Rows.Add("View Complete Leaders", "", 0)
         iIncrements = iIncrements + 1
         frmPopup.MoveBar()
 
+        iTourn = iSaveTourn
         frmPopup.Close()
 
     End Sub
@@ -1374,6 +1377,13 @@ Public Class frmAssnStats
 
     Private Sub showStats()
         fraStats.Visible = True
+    End Sub
+
+    'Show a new image and release the one it replaces
+    Private Sub ReplaceImage(ByVal pic As PictureBox, ByVal img As Image)
+        Dim oldImage As Image = pic.Image
+        pic.Image = img
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
 End Class
