@@ -719,9 +719,9 @@ Public Class frmBoxScore
     HomeStatsGrid.Sort(HomeStatsGrid.Columns("PTS"), System.ComponentModel.ListSortDirection.Descending)
     AwayStatsGrid.Sort(AwayStatsGrid.Columns("PTS"), System.ComponentModel.ListSortDirection.Descending)
 
-    ' Sort pos in ascending order
-    HomeStatsGrid.Sort(HomeStatsGrid.Columns("posid"), System.ComponentModel.ListSortDirection.Ascending)
-    AwayStatsGrid.Sort(AwayStatsGrid.Columns("posid"), System.ComponentModel.ListSortDirection.Ascending)
+    ' Sort pos in ascending order, then PTS in descending order
+    HomeGridSource.Sort = "posid ASC, PTS DESC"
+    AwayGridSource.Sort = "posid ASC, PTS DESC"
 
     iIncrements = iIncrements + 1
     frmPopup.MoveBar()
@@ -733,6 +733,19 @@ Public Class frmBoxScore
   ' =====================================================================================================
   ' EVENT HANDLERS
   ' =====================================================================================================
+
+  Private Sub frmBoxScore_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    ReleaseImage(imgHome)
+    ReleaseImage(imgVisitor)
+    ReleaseImage(imgPOTG)
+    ReleaseImage(imgPOTGTeam)
+  End Sub
+
+  Private Sub ReleaseImage(ByVal pic As PictureBox)
+    Dim img As Image = pic.Image
+    pic.Image = Nothing
+    If img IsNot Nothing Then img.Dispose()
+  End Sub
 
   Private Sub butClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butClose.Click
     ' The sound is started before Close.
