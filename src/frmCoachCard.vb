@@ -249,6 +249,7 @@ Public Class frmCoachCard
         labCoachName.Text = tmpCoach.GetFirstName & " " & tmpCoach.GetLastName
         ' A TeamID of 0 or less marks a coach with no team, shown as available with blank contract
         ' fields.
+        If imgLogo.Image IsNot Nothing Then imgLogo.Image.Dispose()
         If intTeamIndex > 0 Then
             ' Staff slots 1 to 4 are head coach, then first to third assistants. The same order
             ' drives the staff cycling in NextCoach and PrevCoach.
@@ -353,6 +354,7 @@ Public Class frmCoachCard
             labTemper.Text = "Very Low"
         End If
 
+        If imgCoach.Image IsNot Nothing Then imgCoach.Image.Dispose()
         If fileExists(League.GetCoachPhotoPath & tmpCoach.GetCoachPhoto) Then
             imgCoach.Image = Image.FromFile(League.GetCoachPhotoPath & tmpCoach.GetCoachPhoto)
         Else
@@ -590,13 +592,13 @@ Public Class frmCoachCard
             Else
 
                 ' At position 1 the list wraps to its end: the entry before the first 0 becomes
-                ' the new position, or 1799 if the scan finds no 0.
+                ' the new position, or 1800 if the scan finds no 0.
                 For intTeamIndex = 1 To 1800
                     If RecruitOrder(intTeamIndex) = 0 Then
                         intIndex = intTeamIndex - 1
                         intTeamIndex = 1800
                     ElseIf intTeamIndex = 1800 Then
-                        intIndex = 1799
+                        intIndex = 1800
                     End If
                 Next
                 txtCID.Text = RecruitOrder(intIndex)
