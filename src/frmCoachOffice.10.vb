@@ -19,11 +19,13 @@ Partial Public Class frmCoachOffice
         ReDim ArrayX(352)
         ReDim arrayZ(352)
 
+        Dim oldLogo As Image = Me.imgPollLogo.Image
         If fileExists(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath) Then
             Me.imgPollLogo.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath)
         Else
             Me.imgPollLogo.Image = Nothing
         End If
+        If oldLogo IsNot Nothing Then oldLogo.Dispose()
 
         ' The table is cleared first so switching views replaces the rows instead of appending to
         ' them.
