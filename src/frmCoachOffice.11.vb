@@ -219,12 +219,12 @@ Partial Public Class frmCoachOffice
                     ' same steps as an accepted change at instruct_a3; failure costs attitude and
                     ' ends the call.
                     roll = VB.Int(Rnd() * 100) + 1
-                    If roll <= PlayerList.Item(callerID).Personality Then
+                    If roll <= PlayerList.Item(callerID).Personality And choice = 1 Then
                         accepted = True
                     Else
                         accepted = False
                     End If
-                    If accepted = False Then
+                    If accepted = False And choice = 1 Then
                         labCallerResponse.Text = "Forget it coach, I'm not doing it!"
                         For idx = 0 To 5 Step 1
                             optResponse(idx).Visible = False
@@ -388,7 +388,7 @@ Partial Public Class frmCoachOffice
                     labResponse(idx).Text = ""
                 Next idx
                 For idx = 1 To SuggestionList.Count Step 1
-                    If SuggestionList.Item(idx).Player = callerID And SuggestionList.Item(idx).Length > SuggestionList.Item(idx).TimeExpired And Int(SuggestionList.Item(idx).SuggestionID + 50) = suggestionInfo(1) Then
+                    If SuggestionList.Item(idx).Player = callerID And SuggestionList.Item(idx).Length > SuggestionList.Item(idx).TimeExpired And Int(SuggestionList.Item(idx).SuggestionID - 60) = suggestionInfo(1) Then
                         accepted = False
                     End If
                 Next idx
@@ -519,7 +519,7 @@ Partial Public Class frmCoachOffice
                         labResponse(idx).Text = ""
                     Next idx
                     For idx = 1 To SuggestionList.Count Step 1
-                        If SuggestionList.Item(idx).Player = callerID And SuggestionList.Item(idx).Length > SuggestionList.Item(idx).TimeExpired And Int(SuggestionList.Item(idx).SuggestionID + 50) = suggestionInfo(1) Then
+                        If SuggestionList.Item(idx).Player = callerID And SuggestionList.Item(idx).Length > SuggestionList.Item(idx).TimeExpired And Int(SuggestionList.Item(idx).SuggestionID - 50) = suggestionInfo(1) Then
                             accepted = False
                         End If
                     Next idx
