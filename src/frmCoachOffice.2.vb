@@ -364,7 +364,7 @@ Partial Public Class frmCoachOffice
         If League.TeamLoaded > 0 Then
             For x = 0 To ConferenceList.Count
                 If cmbInjuryConfRecords.Item(x).value = TeamList.Item(League.TeamLoaded).ConferenceID Then
-                    cmbInjuryConf.SelectedIndex = 0
+                    cmbInjuryConf.SelectedIndex = x
                     ' Setting the loop variable to the upper bound makes Next step past it, so the
                     ' search stops after the first matching entry.
                     x = ConferenceList.Count
@@ -372,13 +372,13 @@ Partial Public Class frmCoachOffice
             Next
             For x = 0 To ConferenceList.Count
                 If cmbAwardsConfRecords.Item(x).value = TeamList.Item(League.TeamLoaded).ConferenceID Then
-                    cmbAwardsConf.SelectedIndex = 0
+                    cmbAwardsConf.SelectedIndex = x
                     x = ConferenceList.Count
                 End If
             Next
             For x = 0 To ConferenceList.Count
                 If cmbSigningsConfRecords.Item(x).value = TeamList.Item(League.TeamLoaded).ConferenceID Then
-                    cmbSigningsConf.SelectedIndex = 0
+                    cmbSigningsConf.SelectedIndex = x
                     x = ConferenceList.Count
                 End If
             Next
