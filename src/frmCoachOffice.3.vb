@@ -17,11 +17,13 @@ Partial Public Class frmCoachOffice
                 ' tested above, so both must point to the same team.
                 With frmTopBar
                     ' Bitmap.FromFile keeps the image file open for as long as the bitmap exists.
+                    Dim oldLogo As System.Drawing.Image = .imgSmallLogo.Image
                     If fileExists(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath) Then
                         .imgSmallLogo.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath)
                     Else
                         .imgSmallLogo.Image = Nothing
                     End If
+                    If oldLogo IsNot Nothing Then oldLogo.Dispose()
                     ' The top bar shows "(W-L, CW-CL)", and FillForm shows "W-L (CW-CL)".
                     .labRecord.Text = "(" & TeamList.Item(League.TeamLoaded).Wins & "-" & TeamList.Item(League.TeamLoaded).Losses & ", " & TeamList.Item(League.TeamLoaded).ConfWins & "-" & TeamList.Item(League.TeamLoaded).ConfLosses & ")"
                     .labRPI.Text = TeamList.Item(League.TeamLoaded).RPIRank
@@ -35,11 +37,13 @@ Partial Public Class frmCoachOffice
                 ' A coach without a team gets the league logo and an empty record, RPI and rank in
                 ' the top bar.
                 With frmTopBar
+                    Dim oldLogo As System.Drawing.Image = .imgSmallLogo.Image
                     If fileExists(League.GetLeagueLogoPath) Then
                         .imgSmallLogo.Image = System.Drawing.Bitmap.FromFile(League.GetLeagueLogoPath)
                     Else
                         .imgSmallLogo.Image = Nothing
                     End If
+                    If oldLogo IsNot Nothing Then oldLogo.Dispose()
                     .labRecord.Text = ""
                     .labRPI.Text = ""
                     .labRank.Text = ""
@@ -49,11 +53,13 @@ Partial Public Class frmCoachOffice
 
         With CoachList.Item(League.CoachLoaded)
 
+            Dim oldPhoto As System.Drawing.Image = imgCoachPhoto.Image
             If fileExists(League.GetCoachPhotoPath & .GetCoachPhoto) Then
                 imgCoachPhoto.Image = System.Drawing.Bitmap.FromFile(League.GetCoachPhotoPath & .GetCoachPhoto)
             Else
                 imgCoachPhoto.Image = Nothing
             End If
+            If oldPhoto IsNot Nothing Then oldPhoto.Dispose()
 
             labName.Text = .GetFirstName & vbNewLine & .GetLastName
             labAge.Text = .CoachAge
@@ -199,11 +205,13 @@ Partial Public Class frmCoachOffice
         CoachTeam = CoachList.Item(League.CoachLoaded).TeamID
 
         If CoachTeam > 0 Then
+            Dim oldLogo As System.Drawing.Image = imgLogo.Image
             If fileExists(League.GetLogoPath & TeamList.Item(CoachTeam).GetLogoPath) Then
                 imgLogo.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & TeamList.Item(CoachTeam).GetLogoPath)
             Else
                 imgLogo.Image = Nothing
             End If
+            If oldLogo IsNot Nothing Then oldLogo.Dispose()
             labTeamName.Text = TeamList.Item(CoachTeam).GetSchoolName & " " & TeamList.Item(CoachTeam).GetMascotName
             labRecord.Text = TeamList.Item(CoachTeam).Wins & "-" & TeamList.Item(CoachTeam).Losses & " (" & TeamList.Item(CoachTeam).ConfWins & "-" & TeamList.Item(CoachTeam).ConfLosses & ")"
             ' WinPct is held in thousandths, so 625 shows ".625" and 1000 shows "1.000".
@@ -223,8 +231,12 @@ Partial Public Class frmCoachOffice
         Else
             ' This also clears the top bar logo, which DisplayCoach sets to the league logo when
             ' the coach has no team.
+            Dim oldSmallLogo As System.Drawing.Image = frmTopBar.imgSmallLogo.Image
+            Dim oldLogo As System.Drawing.Image = imgLogo.Image
             frmTopBar.imgSmallLogo.Image = Nothing
             imgLogo.Image = Nothing
+            If oldSmallLogo IsNot Nothing Then oldSmallLogo.Dispose()
+            If oldLogo IsNot Nothing Then oldLogo.Dispose()
             labTeamName.Text = ""
             labTeamName.Text = ""
             labRecord.Text = ""
