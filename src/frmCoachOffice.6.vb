@@ -276,6 +276,7 @@ Partial Public Class frmCoachOffice
 		While (EmailGrid.RowCount <> 0 And nEndEmail = False)
 			nEmailItem = 0
 			nEmail = EmailGrid.Item(4, nEmailItem).Value
+			ShowCurrentEmail()
 			If (butAction(1).Enabled = True And butAction(1).Text <> "View Report") Or butAction(2).Enabled = True Or butAction(3).Enabled = True Then
 				MsgBox("You cannot delete this email until you perform an action!")
 				nEndEmail = True

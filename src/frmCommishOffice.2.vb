@@ -514,6 +514,7 @@ Partial Public Class frmCommishOffice
             ' stops at the first email still needing an action.
             EmailRow = 0
             EmailID = CShort(EmailGrid.Item(4, EmailRow).Value)
+            Call DisplayEmail()
 
             'If email action needed button is visible and not complete then display error message again and exit sub
             If butAction(1).Enabled And butAction(1).Text <> "View Report" Or butAction(2).Enabled Or butAction(3).Enabled Then
