@@ -458,6 +458,8 @@ Partial Public Class frmCoachOffice
             imgNortonOverlay.Visible = True
         Else
             imgNortonOverlay.Visible = False
+            ReleaseImage(imgNortonPlayer1)
+            ReleaseImage(imgNortonLogo1)
             If League.GetNortonList(1) > 0 Then
                 With PlayerList.Item(League.GetNortonList(1))
                     ' Image.FromFile throws if the photo file is missing. Only the logo is checked
@@ -492,6 +494,8 @@ Partial Public Class frmCoachOffice
                 labBPG1.Text = ""
                 labSPG1.Text = ""
             End If
+            ReleaseImage(imgNortonPlayer2)
+            ReleaseImage(imgNortonLogo2)
             If League.GetNortonList(2) > 0 Then
                 With PlayerList.Item(League.GetNortonList(2))
                     imgNortonPlayer2.Image = System.Drawing.Image.FromFile(League.GetPhotoPath & .GetPhoto)
@@ -521,6 +525,8 @@ Partial Public Class frmCoachOffice
                 labBPG2.Text = ""
                 labSPG2.Text = ""
             End If
+            ReleaseImage(imgNortonPlayer3)
+            ReleaseImage(imgNortonLogo3)
             If League.GetNortonList(3) > 0 Then
                 With PlayerList.Item(League.GetNortonList(3))
                     imgNortonPlayer3.Image = System.Drawing.Image.FromFile(League.GetPhotoPath & .GetPhoto)
@@ -550,6 +556,8 @@ Partial Public Class frmCoachOffice
                 labBPG3.Text = ""
                 labSPG3.Text = ""
             End If
+            ReleaseImage(imgNortonPlayer4)
+            ReleaseImage(imgNortonLogo4)
             If League.GetNortonList(4) > 0 Then
                 With PlayerList.Item(League.GetNortonList(4))
                     imgNortonPlayer4.Image = System.Drawing.Image.FromFile(League.GetPhotoPath & .GetPhoto)
@@ -579,6 +587,8 @@ Partial Public Class frmCoachOffice
                 labBPG4.Text = ""
                 labSPG4.Text = ""
             End If
+            ReleaseImage(imgNortonPlayer5)
+            ReleaseImage(imgNortonLogo5)
             If League.GetNortonList(5) > 0 Then
                 With PlayerList.Item(League.GetNortonList(5))
                     imgNortonPlayer5.Image = System.Drawing.Image.FromFile(League.GetPhotoPath & .GetPhoto)
@@ -613,6 +623,12 @@ Partial Public Class frmCoachOffice
         ' The frame is made visible in both branches, so the overlay case still shows the panel.
         fraNorton.Visible = True
 
+    End Sub
+
+    Private Sub ReleaseImage(ByVal Box As System.Windows.Forms.PictureBox)
+        Dim Old As System.Drawing.Image = Box.Image
+        Box.Image = Nothing
+        If Old IsNot Nothing Then Old.Dispose()
     End Sub
 
 End Class
