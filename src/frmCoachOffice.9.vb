@@ -245,8 +245,8 @@ Partial Public Class frmCoachOffice
         Next
 
         iCount = 0
-        ' This is set once before the conference loop, so a conference with no tagged game keeps
-        ' the day found for an earlier conference.
+        ' Each conference resets this before its own search, so a conference with no tagged game
+        ' never keeps the day found for an earlier conference.
         iGameBack = 109
 
         ' Set conference tournament winners
@@ -254,6 +254,7 @@ Partial Public Class frmCoachOffice
 
         For iConf = 1 To ConferenceList.Count
             bConfTourn = False
+            iGameBack = 0
             If ConferenceList.Item(iConf).ConfTourn = True Then
 
                 For iGame11 = iConfTournGame To 120
@@ -270,7 +271,7 @@ Partial Public Class frmCoachOffice
                 ' day of its last game; until then the champion comes from the standings below.
                 ' Example: with the final on day 112, GameDate 308 is still day 112, so the
                 ' standings decide.
-                If League.GameDate - 196 <= iGameBack Then
+                If iGameBack = 0 Or League.GameDate - 196 <= iGameBack Then
                     bConfTourn = False
                 Else
                     bConfTourn = True
