@@ -29,6 +29,7 @@ Partial Public Class frmCommishOffice
         ' The first True is the DAO exclusive option and the second opens the file read-only, so
         ' the import never writes back to the edit database.
         myDB = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\DB\" & League.GetSaveName & "edit.mdb", True, True)
+        Try
         myRS = myDB.OpenRecordset("SELECT * FROM Players ORDER BY PlayerID")
         Do While myRS.EOF = False
             ' Each row overwrites an existing player found by PlayerID, and nothing is added or
@@ -261,6 +262,17 @@ Partial Public Class frmCommishOffice
         Loop
         myRS.Close()
         ReleaseComObject(myRS)
+
+        Catch
+            Try
+                myRS.Close()
+                ReleaseComObject(myRS)
+            Catch
+            End Try
+            myDB.Close()
+            ReleaseComObject(myDB)
+            Throw
+        End Try
 
         ' The database is closed and released before re-rating, so nothing below depends on the
         ' file.
