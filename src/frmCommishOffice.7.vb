@@ -59,6 +59,10 @@ Partial Public Class frmCommishOffice
             MsgBox("You need to give your coach a last name!")
             Exit Sub
         End If
+        If txtFirstName.Text.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) >= 0 Or txtLastName.Text.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) >= 0 Or (txtFirstName.Text & txtLastName.Text).IndexOfAny(New Char() {"\"c, """"c}) >= 0 Then
+            MsgBox("Your coach's name contains characters that cannot be used in a file name!")
+            Exit Sub
+        End If
         ' An age of "0" is rejected, but the check is on the text, not on the Val result.
         If txtAge.Text = "" Or txtAge.Text = " " Or txtAge.Text = "0" Then
             MsgBox("You need to give your coach an age!")

@@ -265,6 +265,9 @@ Public Class frmCreate3
         ElseIf txtLastName.Text = "" Or txtLastName.Text = " " Then
             MsgBox("You need to give your coach a last name!")
             Exit Sub
+        ElseIf (txtFirstName.Text & txtLastName.Text).IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) >= 0 Or (txtFirstName.Text & txtLastName.Text).IndexOfAny(New Char() {"\"c, """"c}) >= 0 Then
+            MsgBox("Your coach's name contains characters that cannot be used in a file name!")
+            Exit Sub
         ElseIf txtAge.Text = "" Or txtAge.Text = " " Or txtAge.Text = "0" Then
             MsgBox("You need to give your coach an age!")
             Exit Sub
