@@ -89,6 +89,7 @@ Public Class frmCreate
         Dim Result As DialogResult
         Dim ofd As OpenFileDialog
         Dim FileName As String
+        Dim OldImage As System.Drawing.Image
         ofd = New OpenFileDialog
 
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
@@ -101,7 +102,9 @@ Public Class frmCreate
         End If
         FileName = ofd.FileName
         txtAssnLogo.Text = ofd.SafeFileName
+        OldImage = imgAssnLogo.Image
         imgAssnLogo.Image = System.Drawing.Image.FromFile(FileName)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
     End Sub
     Private Sub CheckEntryCriteria()
