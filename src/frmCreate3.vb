@@ -666,7 +666,9 @@ Public Class frmCreate3
             txtPassword.Enabled = False
         End If
 
+        Dim imgOld As System.Drawing.Image = imgCoach.Image
         imgCoach.Image = System.Drawing.Bitmap.FromFile(League.GetCoachPhotoPath & "default.jpg")
+        If imgOld IsNot Nothing Then imgOld.Dispose()
 
 
         'Reset All Combo to High/Average/Balanced
@@ -676,6 +678,8 @@ Public Class frmCreate3
         cmbIntegrity.SelectedIndex = 2
         cmbModel.SelectedIndex = 2
         cmbPotential.SelectedIndex = 3
+        Call cmbModel_SelectedIndexChanged(cmbModel, EventArgs.Empty)
+        Call cmbPotential_SelectedIndexChanged(cmbPotential, EventArgs.Empty)
         cmbTemper.SelectedIndex = 4
 
     End Sub
@@ -785,7 +789,7 @@ Public Class frmCreate3
 
         ' statlvls(1) to (5) are percentage shares of the remaining sumlvl, in this order:
         ' recruiting, offense, defense, player development, scouting.
-        If sumlvl >= 0 Then
+        If sumlvl > 0 Then
 
             For c = 1 To 5
                 statlvls(c) = 0
@@ -967,7 +971,7 @@ Public Class frmCreate3
         End If
 
 
-        ' Unlike the current pass, this split runs only when points are left over.
+        ' As in the current pass, this split runs only when points are left over.
         If sumlvl > 0 Then
 
             For c = 1 To 5
@@ -1407,7 +1411,9 @@ Public Class frmCreate3
             ' Only the file name is kept for the coach, while the preview loads from the full
             ' path. A file chosen outside graphics\coaches is therefore recorded by name alone.
             CoachList.Item(shrCoachID).SetCoachPhoto(objBrowse.SafeFileName)
+            Dim imgOld As System.Drawing.Image = Me.imgCoach.Image
             Me.imgCoach.Image = System.Drawing.Bitmap.FromFile(objBrowse.FileName)
+            If imgOld IsNot Nothing Then imgOld.Dispose()
 
         End If
 
