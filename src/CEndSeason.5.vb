@@ -79,10 +79,10 @@ Partial Public Class CEndSeason
                     lTemp = lTemp + lTemp2(j)
                 Next j
 
-                ' Divides by NumTeams - 5, so a non-independent conference needs at least six
-                ' teams. The rest are averaged and weighted to 20 points. Example: ten remaining
+                ' Divides by NumTeams - 5; a conference of exactly five teams skips this and adds
+                ' nothing. The rest are averaged and weighted to 20 points. Example: ten remaining
                 ' teams summing 500 give 50, then 10.
-                lTemp = Int(lTemp / (ConferenceList.Item(i).NumTeams - 5) / 100 * 20)
+                If ConferenceList.Item(i).NumTeams <> 5 Then lTemp = Int(lTemp / (ConferenceList.Item(i).NumTeams - 5) / 100 * 20)
                 ConferenceList.Item(i).Prestige = ConferenceList.Item(i).Prestige + lTemp
                 ' The blended 80/20 score gets a 10% boost, truncated. Example: 64 + 10 = 74
                 ' becomes Int(81.4) = 81.

@@ -73,6 +73,7 @@ Partial Public Class frmCreate4
         ' The roster source named in frmCreate is only read from; every query below writes into
         ' working.cbb.
         db2 = DAODBEngine_definst.OpenDatabase(rosterpath)
+        Try
         ' Each statement is a make-table query that creates the named table in working.cbb. That
         ' table must not already exist there and must exist in the roster source; otherwise
         ' Execute raises an error and creation stops with the files already copied.
@@ -92,6 +93,14 @@ Partial Public Class frmCreate4
         db2.Execute("SELECT [TourneyHistory].*INTO[TourneyHistory]IN " & Chr(34) & dbPath & Chr(34) & " FROM [TourneyHistory]")
         db2.Execute("SELECT [TourneyStats].*INTO[TourneyStats]IN " & Chr(34) & dbPath & Chr(34) & " FROM [TourneyStats]")
         db2.Execute("SELECT [Transactions].*INTO[Transactions]IN " & Chr(34) & dbPath & Chr(34) & " FROM [Transactions]")
+        Catch
+            db2.Close()
+            db.Close()
+            frmPopup.Close()
+            butNext.Enabled = True
+            butCancel.Enabled = True
+            Throw
+        End Try
 
         db2.Close()
 
@@ -527,10 +536,9 @@ Partial Public Class frmCreate4
                     temp = temp + lTeamIDArr(ii)
                 Next ii
                 ' Weighs the rest of the conference at 20 percent. Only slots 6 onward count, so a
-                ' conference of exactly five teams makes this zero divided by zero, which cannot
-                ' be stored in a Short and stops creation. With fewer than five teams, the empty
-                ' top slots count as zero.
-                temp = Int((temp / (ConferenceList.Item(i).NumTeams - 5)) / 100 * 20)
+                ' conference of exactly five teams skips this and adds nothing. With fewer than
+                ' five teams, the empty top slots count as zero.
+                If ConferenceList.Item(i).NumTeams <> 5 Then temp = Int((temp / (ConferenceList.Item(i).NumTeams - 5)) / 100 * 20)
                 ConferenceList.Item(i).Prestige = ConferenceList.Item(i).Prestige + temp
                 ConferenceList.Item(i).Prestige = Int(ConferenceList.Item(i).Prestige * 1.1)
             End If
