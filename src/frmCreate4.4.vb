@@ -23,6 +23,7 @@ Partial Public Class frmCreate4
             ' The names database stays open through both generation passes and is closed once
             ' after the free-agent loop.
             db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\default.dat")
+            Try
             For i = 1 To TeamList.Count()
                 For r = 1 To 4
                     ' Only empty slots are filled. A slot that already holds a coach keeps it, and
@@ -961,8 +962,17 @@ Partial Public Class frmCreate4
                 If r = 4 Then r = 2 Else r = r + 1
                 i = i + 1
             Loop
-            ' The database is closed only after every free agent has been named.
-            db.Close()
+            ' The database is closed after every free agent has been named, or when generation
+            ' stops early with an error.
+            Finally
+                If rs IsNot Nothing Then
+                    Try
+                        rs.Close()
+                    Catch
+                    End Try
+                End If
+                db.Close()
+            End Try
         End If
     End Sub
 
