@@ -457,9 +457,9 @@ Partial Public Class frmCreate4
         Me.Controls.Add(Me.butCancel)
         Me.Controls.Add(Me.labTeamName)
         Me.Controls.Add(Me.butNext)
+        Me.Controls.Add(Me.imgCoach)
         Me.Controls.Add(Me.imgInfo)
         Me.Controls.Add(Me.imgBase)
-        Me.Controls.Add(Me.imgCoach)
         Me.DoubleBuffered = True
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Location = New System.Drawing.Point(-1000, -1000)
