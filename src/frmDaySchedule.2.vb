@@ -688,7 +688,7 @@ Partial Public Class frmDaySchedule
                 End If
 
             Next i
-            For j = j To 16
+            For j = m To 16
 
                 GameChk(j).Visible = False
                 GameLabel(j).Visible = False
