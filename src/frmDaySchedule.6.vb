@@ -355,7 +355,7 @@ Partial Public Class frmDaySchedule
                                 If .Personality <= CoachList.Item(TeamList.Item(t).GetCoachID(1)).Discipline * 8 Then
                                     WorstPersonality = CoachList.Item(TeamList.Item(t).GetCoachID(1)).Discipline * 8 - .Personality
                                     If EffectAmount <= WorstPersonality Then
-                                        .AttitudeC = .AttitudeC - Int(Rnd() * 5) + 1
+                                        .AttitudeC = .AttitudeC - (Int(Rnd() * 5) + 1)
                                     End If
                                 Else
                                     ' Above that threshold, losing 1 has chance 40 + (Discipline -
