@@ -19,7 +19,7 @@ Public Class frmDeleteLeague
 
     ''' <summary>
     ''' The save name is read while League is still set, because League is cleared further down.
-    ''' Kill raises an error if this file does not exist.
+    ''' Kill raises an error if this file does not exist, so it is checked first.
     ''' </summary>
     Private Sub butContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butContinue.Click
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
@@ -27,7 +27,9 @@ Public Class frmDeleteLeague
         Dim sSaveFile As String
 
         sSaveFile = League.GetSaveName
-        Kill(My.Application.Info.DirectoryPath & "\saves\" & sSaveFile & ".cbb")
+        If fileExists(My.Application.Info.DirectoryPath & "\saves\" & sSaveFile & ".cbb") Then
+            Kill(My.Application.Info.DirectoryPath & "\saves\" & sSaveFile & ".cbb")
+        End If
 
         UnloadActiveForms("frmMainMenu")
         frmPowerBar.Close()
