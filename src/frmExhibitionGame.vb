@@ -175,6 +175,7 @@ Partial Public Class frmExhibitionGame
 
         ' Jersey index 0 is Home, 1 is Away and any other index is Alternate, matching the order
         ' the items are added. The index itself is what gets stored.
+        Dim oldAwayJersey As Image = imgAwayJersey.Image
         If cmbAwayJersey.SelectedIndex = 0 Then
             If fileExists(League.GetJerseyPath & TeamList(VTEAM).GetHomeJerseyPath) = True Then
                 imgAwayJersey.Image = Image.FromFile((League.GetJerseyPath & TeamList(VTEAM).GetHomeJerseyPath))
@@ -194,6 +195,7 @@ Partial Public Class frmExhibitionGame
                 imgAwayJersey.Image = Nothing
             End If
         End If
+        If oldAwayJersey IsNot Nothing Then oldAwayJersey.Dispose()
         VJERSEY = cmbAwayJersey.SelectedIndex
         PlayGame.VisitorJersey = VJERSEY
     End Sub
@@ -209,15 +211,18 @@ Partial Public Class frmExhibitionGame
             Exit Sub
         End If
 
+        Dim oldAwayJersey As Image = imgAwayJersey.Image
         If fileExists(League.GetJerseyPath & TeamList(VTEAM).GetAwayJerseyPath) = True Then
             imgAwayJersey.Image = Image.FromFile((League.GetJerseyPath & TeamList(VTEAM).GetAwayJerseyPath))
         Else
             imgAwayJersey.Image = Nothing
         End If
+        If oldAwayJersey IsNot Nothing Then oldAwayJersey.Dispose()
 
-        ' The away jersey is shown by default. PlayGame.VisitorJersey gets this value only at the
-        ' next LoadLogo call or jersey selection, because LoadLogo already ran at 542.
+        ' The away jersey is shown by default, and PlayGame.VisitorJersey is set to match it here,
+        ' because LoadLogo already ran at 542.
         VJERSEY = 1
+        PlayGame.VisitorJersey = VJERSEY
         cmbAwayJersey.Items.Clear()
         cmbAwayJersey.Items.Add("Home")
         cmbAwayJersey.Items.Add("Away")
@@ -233,6 +238,7 @@ Partial Public Class frmExhibitionGame
 
     Private Sub cmbHomeJersey_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbHomeJersey.SelectedIndexChanged
 
+        Dim oldHomeJersey As Image = imgHomeJersey.Image
         If cmbHomeJersey.SelectedIndex = 0 Then
             If fileExists(League.GetJerseyPath & TeamList(HTEAM).GetHomeJerseyPath) = True Then
                 imgHomeJersey.Image = Image.FromFile((League.GetJerseyPath & TeamList(HTEAM).GetHomeJerseyPath))
@@ -252,6 +258,7 @@ Partial Public Class frmExhibitionGame
                 imgHomeJersey.Image = Nothing
             End If
         End If
+        If oldHomeJersey IsNot Nothing Then oldHomeJersey.Dispose()
         HJERSEY = cmbHomeJersey.SelectedIndex
         PlayGame.HomeJersey = HJERSEY
 
@@ -272,15 +279,18 @@ Partial Public Class frmExhibitionGame
         labArena.Text = TeamList(HTEAM).GetArena & ""
 
 
+        Dim oldHomeJersey As Image = imgHomeJersey.Image
         If fileExists(League.GetJerseyPath & TeamList(HTEAM).GetHomeJerseyPath) = True Then
             imgHomeJersey.Image = Image.FromFile(League.GetJerseyPath & TeamList(HTEAM).GetHomeJerseyPath)
         Else
             imgHomeJersey.Image = Nothing
         End If
+        If oldHomeJersey IsNot Nothing Then oldHomeJersey.Dispose()
 
-        ' PlayGame.HomeJersey gets this value only at the next LoadLogo call or jersey selection,
+        ' The home jersey is shown by default, and PlayGame.HomeJersey is set to match it here,
         ' because LoadLogo already ran at 597.
         HJERSEY = 0
+        PlayGame.HomeJersey = HJERSEY
         cmbHomeJersey.Items.Clear()
         cmbHomeJersey.Items.Add("Home")
         cmbHomeJersey.Items.Add("Away")
@@ -300,22 +310,26 @@ Partial Public Class frmExhibitionGame
         Else
             ' SelectedValue is the TeamID from the ValueDescriptionPair, not the combo index.
             HTEAM = cmbHomeTeam.SelectedValue
+            Dim oldHomeLogo As Image = imgHomeLogo.Image
             If fileExists((League.GetLogoPath & WHATLOGO(cmbHomeTeam.SelectedIndex + 1))) = True Then
                 imgHomeLogo.Image = Image.FromFile((League.GetLogoPath & WHATLOGO(cmbHomeTeam.SelectedIndex + 1)))
             Else
                 imgHomeLogo.Image = Nothing
             End If
+            If oldHomeLogo IsNot Nothing Then oldHomeLogo.Dispose()
         End If
 
         If cmbAwayTeam.SelectedIndex = -1 Then
             VTEAM = 1
         Else
             VTEAM = cmbAwayTeam.SelectedValue
+            Dim oldAwayLogo As Image = imgAwayLogo.Image
             If fileExists((League.GetLogoPath & WHATLOGO(cmbAwayTeam.SelectedIndex + 1))) = True Then
                 imgAwayLogo.Image = Image.FromFile((League.GetLogoPath & WHATLOGO(cmbAwayTeam.SelectedIndex + 1)))
             Else
                 imgAwayLogo.Image = Nothing
             End If
+            If oldAwayLogo IsNot Nothing Then oldAwayLogo.Dispose()
         End If
 
         'Change game details for team-specific jersey check
