@@ -474,7 +474,7 @@ Partial Public Class frmGameCast
             lsQuarter = "Final"
         End If
 
-        If g_iProgress = 0 Then
+        If g_iProgress = 0 AndAlso League.GameDate <= 338 Then
             With ScheduleList(League.GameDate - 196).Item(g_iTickerCount)
 
                 If TeamList.Item(.Visitor).Rank > 0 Then

@@ -292,7 +292,7 @@ Partial Class frmGameScreen
 
 
         'Modify Text in Scroll Labels
-        If g_iProgress = 0 Then
+        If g_iProgress = 0 AndAlso League.GameDate <= 338 Then
 
             tmpSchedule = ScheduleList(League.GameDate - 196).Item(iScrollerCount)
             ' Only a Rank above 0 adds a "#n " prefix, so unranked teams show just the name.
