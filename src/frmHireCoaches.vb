@@ -213,13 +213,13 @@ Public Class frmHireCoaches
         If iSelectedCoachID <= 0 Then
             MsgBox("You must choose a coach first!")
             Exit Sub
-        ElseIf txtContract.Text = 0 Then
+        ElseIf Val(txtContract.Text) = 0 Then
             MsgBox("You must enter an amount larger than $0!")
             Exit Sub
-        ElseIf txtYears.Text = 0 Then
+        ElseIf Val(txtYears.Text) = 0 Then
             MsgBox("You must enter an amount larger than 0 years!")
             Exit Sub
-        ElseIf txtYears.Text > 7 Then
+        ElseIf Val(txtYears.Text) > 7 Then
             MsgBox("You cannot offer more than 7 years")
             Exit Sub
         End If
@@ -529,7 +529,9 @@ Public Class frmHireCoaches
 
         tmpCoach = CoachList.Item(iSelectedCoachID)
 
+        Dim tmpOldImage As Image = imgCoach.Image
         imgCoach.Image = Image.FromFile(League.GetCoachPhotoPath & tmpCoach.GetCoachPhoto)
+        If tmpOldImage IsNot Nothing Then tmpOldImage.Dispose()
         labCoachToHire.Text = tmpCoach.GetFirstName & " " & tmpCoach.GetLastName
 
         labCoachAge.Text = tmpCoach.CoachAge
@@ -812,8 +814,10 @@ Public Class frmHireCoaches
         Dim bContinue As Boolean
         Dim frm As frmPopup
         Dim X, Y As Integer
+        Dim iVacant, iLastVacant, iStalled As Integer
 
         bContinue = False
+        iLastVacant = -1
 
         Do While bContinue = False
             frm = frmPopup
@@ -833,11 +837,13 @@ Public Class frmHireCoaches
             frmPopup.Close()
 
             bContinue = True
+            iVacant = 0
 
             For X = 1 To TeamList.Count
                 For Y = 2 To 4
                     If TeamList.Item(X).GetCoachID(Y) = 0 Then
                         'coaching position is vacant
+                        iVacant = iVacant + 1
                         bContinue = False
                         If TeamList.Item(X).HumanOwned Then
                             MsgBox("Your team still needs to hire one or more assistant coaches")
@@ -851,6 +857,14 @@ Public Class frmHireCoaches
                     End If
                 Next Y
             Next X
+
+            ' A round can fill nothing by chance (the pick adds 1 to 15 points), so only 30 such
+            ' rounds in a row end the loop.
+            If iLastVacant >= 0 And iVacant >= iLastVacant Then iStalled = iStalled + 1 Else iStalled = 0
+            If bContinue = False And iStalled >= 30 Then
+                bContinue = True
+            End If
+            iLastVacant = iVacant
         Loop
 
     End Sub

@@ -244,8 +244,8 @@ Public Class EndSeasonTests
 
     ''' <summary>
     ''' Day 351's action opens the staff hiring. With the first assistant's post open, an offer
-    ''' to a coach for more than seven years is refused; one for three years stands as the
-    ''' team's offer for that post.
+    ''' to a coach with the contract box cleared or for more than seven years is refused; one for
+    ''' three years stands as the team's offer for that post.
     ''' </summary>
     <Fact>
     Public Sub AnOfferForAnOpenAssistantsPostStands()
@@ -263,11 +263,13 @@ Public Class EndSeasonTests
                     Assert.Equal("1st Assistant", hire.cmbPosition.Text)
                     Dim iCoach = CShort(hire.CoachGrid.Item(8, 0).Value)
                     GetType(frmHireCoaches).GetMethod("CoachGrid_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hire, New Object() {hire.CoachGrid, New DataGridViewCellEventArgs(0, 0)})
-                    hire.txtContract.Text = "50000"
+                    hire.txtContract.Text = ""
                     hire.txtYears.Text = "8"
                     Using boxes As New Dialogs()
                         hire.butOffer.PerformClick()
-                        Assert.Equal({"You cannot offer more than 7 years"}, boxes.Texts)
+                        hire.txtContract.Text = "50000"
+                        hire.butOffer.PerformClick()
+                        Assert.Equal({"You must enter an amount larger than $0!", "You cannot offer more than 7 years"}, boxes.Texts)
                     End Using
                     Assert.Equal(0, CInt(team.GetCoachOffering(2)))
                     hire.txtYears.Text = "3"
