@@ -702,7 +702,7 @@ Public Class frmJobSearch
                         rstInbox.Close()
                         dbCoach.Close()
 
-                        If CoachList.Item(AryTempCoaches(I).CoachID).CoachID = AryTempCoaches(I).CoachID Then
+                        If AryTempCoaches(I).CoachID = League.CoachLoaded Then
                             PlayNonLoopSound(True, "\audio\interface\email.wav")
                             League.TeamLoaded = AryTempCoaches(I).TeamID
                         End If
@@ -767,7 +767,7 @@ Public Class frmJobSearch
                         rstInbox.Close()
                         dbCoach.Close()
 
-                        If CoachList.Item(AryTempCoaches(I).CoachID).CoachID = AryTempCoaches(I).CoachID Then
+                        If AryTempCoaches(I).CoachID = League.CoachLoaded Then
                             PlayNonLoopSound(True, "\audio\interface\email.wav")
                         End If
                     End If
@@ -967,6 +967,9 @@ Public Class frmJobSearch
         ' emptied.
         If SelectedTeamID > 0 Then
             With TeamList.Item(SelectedTeamID)
+                If imgTeamLogo.Image IsNot Nothing Then
+                    imgTeamLogo.Image.Dispose()
+                End If
                 If fileExists(League.GetLogoPath & .GetLogoPath) Then
                     imgTeamLogo.Image = Image.FromFile(League.GetLogoPath & .GetLogoPath)
                 Else
