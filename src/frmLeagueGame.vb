@@ -155,6 +155,7 @@ Public Class frmLeagueGame
     ''' The chosen index is then copied into AwayJerseyTemp.
     ''' </summary>
     Private Sub cmbAwayJersey_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAwayJersey.SelectedIndexChanged
+        Dim oldAwayJersey As Image = Me.imgAwayJersey.Image
 
         If Me.cmbAwayJersey.SelectedIndex = 0 Then
             If fileExists(League.GetJerseyPath & TeamList.Item(iAwayTeam1).GetHomeJerseyPath) Then
@@ -175,10 +176,14 @@ Public Class frmLeagueGame
                 Me.imgAwayJersey.Image = Nothing
             End If
         End If
+        If oldAwayJersey IsNot Nothing Then
+            oldAwayJersey.Dispose()
+        End If
         iAwayJersey1 = Me.cmbAwayJersey.SelectedIndex
         AwayJerseyTemp = iAwayJersey1
     End Sub
     Private Sub cmbHomeJersey_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbHomeJersey.SelectedIndexChanged
+        Dim oldHomeJersey As Image = Me.imgHomeJersey.Image
 
         If Me.cmbHomeJersey.SelectedIndex = 0 Then
             If fileExists(League.GetJerseyPath & TeamList.Item(iHomeTeam1).GetHomeJerseyPath) Then
@@ -198,6 +203,9 @@ Public Class frmLeagueGame
             Else
                 Me.imgHomeJersey.Image = Nothing
             End If
+        End If
+        If oldHomeJersey IsNot Nothing Then
+            oldHomeJersey.Dispose()
         End If
         iHomeJersey1 = Me.cmbHomeJersey.SelectedIndex
         HomeJerseyTemp = iHomeJersey1
