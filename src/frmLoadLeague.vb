@@ -199,4 +199,10 @@ Public Class frmLoadLeague
         fraLogin.Left = (Me.Width - fraLogin.Width) / 2
         fraLogin.Top = (Me.Height - fraLogin.Height) / 2
     End Sub
+
+    Private Sub frmLoadLeague_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        Dim img As Image = Me.BackgroundImage
+        Me.BackgroundImage = Nothing
+        If img IsNot Nothing Then img.Dispose()
+    End Sub
 End Class
