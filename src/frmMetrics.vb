@@ -87,6 +87,7 @@ Public Class frmMetrics
         Next
 
         FormIsLoaded = True
+        Call cmbConferences_SelectedIndexChanged(Me.cmbConferences, System.EventArgs.Empty)
 
         Me.Visible = True
 
@@ -193,19 +194,19 @@ Public Class frmMetrics
 
                     'offense
                     AvePace = (tteamO + tteamD) / 2
-                    ' For 70 points in one game and a pace of 71.5: 70 / 100 * 71.5 = 50.05, shown
-                    ' as "50.1".
-                    OEff = ((TStat.TeamPoints / TStat.TeamG) / 100) * AvePace
-                    ' FGM 25, FG3PM 6, FGA 60 gives (25 + 0.3) / 60 * 100 = 42.2.
-                    OeFG = (TStat.TeamFGM + 0.05 * TStat.TeamFG3PM) / (TStat.TeamFGA) * 100
+                    ' For 70 points in one game and a pace of 71.5: 70 / 71.5 * 100 = 97.90, shown
+                    ' as "97.9".
+                    OEff = ((TStat.TeamPoints / TStat.TeamG) / AvePace) * 100
+                    ' FGM 25, FG3PM 6, FGA 60 gives (25 + 3) / 60 * 100 = 46.7.
+                    OeFG = (TStat.TeamFGM + 0.5 * TStat.TeamFG3PM) / (TStat.TeamFGA) * 100
                     ' Turnovers 12, FGA 60, FTA 20 gives 12 / (60 + 8.8 + 12) * 100 = 14.9.
                     OTO = TStat.TeamTurnovers / (TStat.TeamFGA + 0.44 * TStat.TeamFTA + TStat.TeamTurnovers) * 100
                     ORB = TStat.TeamOffRebounds / (TStat.TeamOffRebounds + TStat.OpponentDefRebounds) * 100
                     OFTR = (TStat.TeamFTA) / (TStat.TeamFGA) * 100
 
                     'defense
-                    DEff = ((TStat.OpponentPoints / TStat.TeamG) / 100) * AvePace
-                    DeFG = (TStat.OpponentFGM + 0.05 * TStat.OpponentFG3PM) / (TStat.OpponentFGA) * 100
+                    DEff = ((TStat.OpponentPoints / TStat.TeamG) / AvePace) * 100
+                    DeFG = (TStat.OpponentFGM + 0.5 * TStat.OpponentFG3PM) / (TStat.OpponentFGA) * 100
                     DTO = TStat.OpponentTurnovers / (TStat.OpponentFGA + 0.44 * TStat.OpponentFTA + TStat.OpponentTurnovers) * 100
                     DR = TStat.TeamDefRebounds / (TStat.TeamDefRebounds + TStat.OpponentOffRebounds) * 100
                     DFTR = (TStat.OpponentFTA) / (TStat.OpponentFGA) * 100
@@ -245,15 +246,15 @@ Public Class frmMetrics
 
                     'offense
                     AvePace = (tteamO + tteamD) / 2
-                    OEff = ((TStat.TeamPoints / TStat.TeamG) / 100) * AvePace
-                    OeFG = (TStat.TeamFGM + 0.05 * TStat.TeamFG3PM) / (TStat.TeamFGA) * 100
+                    OEff = ((TStat.TeamPoints / TStat.TeamG) / AvePace) * 100
+                    OeFG = (TStat.TeamFGM + 0.5 * TStat.TeamFG3PM) / (TStat.TeamFGA) * 100
                     OTO = TStat.TeamTurnovers / (TStat.TeamFGA + 0.44 * TStat.TeamFTA + TStat.TeamTurnovers) * 100
                     ORB = TStat.TeamOffRebounds / (TStat.TeamOffRebounds + TStat.OpponentDefRebounds) * 100
                     OFTR = (TStat.TeamFTA) / (TStat.TeamFGA) * 100
 
                     'defense
-                    DEff = ((TStat.OpponentPoints / TStat.TeamG) / 100) * AvePace
-                    DeFG = (TStat.OpponentFGM + 0.05 * TStat.OpponentFG3PM) / (TStat.OpponentFGA) * 100
+                    DEff = ((TStat.OpponentPoints / TStat.TeamG) / AvePace) * 100
+                    DeFG = (TStat.OpponentFGM + 0.5 * TStat.OpponentFG3PM) / (TStat.OpponentFGA) * 100
                     DTO = TStat.OpponentTurnovers / (TStat.OpponentFGA + 0.44 * TStat.OpponentFTA + TStat.OpponentTurnovers) * 100
                     DR = TStat.TeamDefRebounds / (TStat.TeamDefRebounds + TStat.OpponentOffRebounds) * 100
                     DFTR = (TStat.OpponentFTA) / (TStat.OpponentFGA) * 100
@@ -295,10 +296,10 @@ Public Class frmMetrics
         'first make sure the have clicked an appropriate column
         'next verify that they are sorting by an important column
         If e.ColumnIndex >= 2 And e.ColumnIndex <= 12 Then
-            If e.ColumnIndex = 5 Or e.ColumnIndex = 12 Then
+            If e.ColumnIndex = 5 Or e.ColumnIndex = 8 Or e.ColumnIndex = 9 Or e.ColumnIndex = 12 Then
                 ' Each visible text column sorts by its hidden Double twin 11 places to the right,
                 ' so values order as numbers, not as strings; e.g. column 2 (Tempo) sorts by
-                ' column 13 (d_Tempo). Columns 5 and 12 sort ascending, all others descending.
+                ' column 13 (d_Tempo). Columns 5, 8, 9 and 12 sort ascending, all others descending.
                 MetricsGrid.Sort(MetricsGrid.Columns(e.ColumnIndex + 11), System.ComponentModel.ListSortDirection.Ascending)
             Else
                 MetricsGrid.Sort(MetricsGrid.Columns(e.ColumnIndex + 11), System.ComponentModel.ListSortDirection.Descending)

@@ -101,6 +101,34 @@ Public Class CoachOfficeTests
     End Sub
 
     ''' <summary>
+    ''' The magazine's metrics (from day 176) open on the team's conference, a row for each of its
+    ''' teams. One game of 70 points on 60 shots (25 made, 6 of them threes), 10 offensive
+    ''' rebounds, 12 turnovers and 20 free throws, against as many, is 71.5 possessions: 97.9
+    ''' points per 100 and an effective 46.7% (a three counts one and a half).
+    ''' </summary>
+    <Fact>
+    Public Sub TheMetricsShowTheConferencesTeamsPer100Possessions()
+        lg.OnACopy(Sub()
+                       With TeamStatsList.Item(lg.TeamID)
+                           .TeamG = 1 : .TeamPoints = 70 : .TeamFGA = 60 : .TeamFGM = 25 : .TeamFG3PM = 6
+                           .TeamOffRebounds = 10 : .TeamTurnovers = 12 : .TeamFTA = 20
+                           .OpponentFGA = 60 : .OpponentOffRebounds = 10 : .OpponentTurnovers = 12 : .OpponentFTA = 20
+                       End With
+                       League.GameDate = 176
+                       MyProject.Forms.frmTopBar.butOffice.PerformClick()
+                       Dim office = MyProject.Forms.frmCoachOffice
+                       Dialogs.WaitFor(Function() False, 1)
+                       Invoke(office, "MagazineSection_Click", office.imgMag6, EventArgs.Empty)
+                       Dim grid = MyProject.Forms.frmMetrics.MetricsGrid
+                       Assert.Equal(CInt(ConferenceList.Item(TeamList.Item(lg.TeamID).ConferenceID).NumTeams), grid.RowCount)
+                       Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = TeamList.Item(lg.TeamID).GetSchoolName)
+                       Assert.Equal({"71.5", "97.9", "46.7"}, {CStr(row.Cells(2).Value), CStr(row.Cells(3).Value), CStr(row.Cells(4).Value)})
+                       Dialogs.WaitFor(Function() False, 1)
+                       MyProject.Forms.frmMetrics.Close()
+                   End Sub)
+    End Sub
+
+    ''' <summary>
     ''' From another screen, the first press of Office shows the office in front (it stayed behind
     ''' the main menu until a second press): the screen shows its left bar.
     ''' </summary>
