@@ -47,6 +47,8 @@ Public Class frmNotes
     'This saves all the user-entered data into the coa file
     Private Sub frmNotes_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
+        If League.CoachLoaded <= 0 Then Exit Sub
+
         ' Must build the same path as ShowNotes so the notes go back to the file they came from.
         strDataFile = My.Application.Info.DirectoryPath + "\saves\" + CoachList.Item(League.CoachLoaded).GetFirstName + " " + CoachList.Item(League.CoachLoaded).GetLastName + ".coa"
 
