@@ -256,7 +256,7 @@ Partial Public Class frmPlayerCard
                         ' The first zero is enough, so stop scanning.
                         i = 1800
                     ElseIf i = 1800 Then
-                        RecruitStage = 1800 - 1
+                        RecruitStage = 1800
                     End If
                 Next i
                 txtPID.Text = RecruitOrder(RecruitStage)

@@ -23,7 +23,7 @@ Partial Public Class frmRecruitCard
                         ' loop on this form.
                         A = 1800
                     ElseIf A = 1800 Then
-                        RN = 1799
+                        RN = 1800
                     End If
                 Next A
                 txtPID.Text = CStr(RecruitOrder(RN))
@@ -38,7 +38,7 @@ Partial Public Class frmRecruitCard
                         RN = A - CShort(1)
                         A = 50
                     ElseIf A = 50 Then
-                        RN = 49
+                        RN = 50
                     End If
                 Next A
                 txtPID.Text = CStr(TeamList(League.TeamLoaded).GetCallList(RN))
