@@ -244,11 +244,20 @@ Partial Public Class frmPlayerCard
                     cmbSubject.Items.Add("End Call")
                     cmbSubject.SelectedIndex = 3
                 End If
+            ElseIf intState = "player_rejected" And temp2 = 0 Then
+                labCallerResponse.Text = "OK Coach. Is there anything else you wanted?"
+                intState = "player_ok"
+                cmbSubject.Items.Clear()
+                cmbSubject.Items.Add("Playing Style")
+                cmbSubject.Items.Add("Attitude")
+                cmbSubject.Items.Add("Academics")
+                cmbSubject.Items.Add("End Call")
+                cmbSubject.SelectedIndex = 3
             ElseIf intState = "player_rejected" Then
 
                 ' Insisting gets a second roll, this time against Personality rather than
-                ' WorkEthic. Clicking "Alright, no big deal" also lands here, so both buttons take
-                ' the same roll.
+                ' WorkEthic. Clicking "Alright, no big deal" is handled above and takes no
+                ' roll.
                 temp = CShort(Int(Rnd() * 100) + 1)
                 If temp <= PlayerList.Item(intPlayer).Personality Then
                     yesno = True
