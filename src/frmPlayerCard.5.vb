@@ -46,6 +46,8 @@ Partial Public Class frmPlayerCard
                 butOfferScholarship.Visible = False
             ElseIf (TeamList.Item(League.TeamLoaded).GetCoachID(1) = UserLoaded Or UserLoaded = 0) AndAlso TeamList.Item(League.TeamLoaded).ScholarshipsAvail > 0 Then
                 butOfferScholarship.Visible = True
+            Else
+                butOfferScholarship.Visible = False
             End If
 
             'injury status
@@ -79,6 +81,8 @@ Partial Public Class frmPlayerCard
             labTeamName.Left = labPosNum.Left + labPosNum.Width + 5
 
             'logos and colors
+            ClearImage(imgLogo0)
+            ClearImage(imgLogo1)
             If .TeamID > 0 Then
                 ' Each logo box gets its own Image from a separate load. Image.FromFile keeps the
                 ' file open until that Image is disposed.
@@ -93,12 +97,18 @@ Partial Public Class frmPlayerCard
                 ' rather than Color.FromArgb.
                 imgHeaderL.BackColor = ColorTranslator.FromOle(TeamList.Item(.TeamID).PrimeColor)
             Else
-                imgLogo0.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath)
-                imgLogo1.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath)
+                If fileExists(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath) Then
+                    imgLogo0.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath)
+                    imgLogo1.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath)
+                Else
+                    imgLogo0.Image = Nothing
+                    imgLogo1.Image = Nothing
+                End If
                 imgHeaderL.BackColor = Color.Black
             End If
 
             'player photo
+            ClearImage(imgPlayer)
             If fileExists(League.GetPhotoPath & .GetPhoto) Then
                 imgPlayer.Image = Image.FromFile(League.GetPhotoPath & .GetPhoto)
             Else
@@ -308,6 +318,14 @@ Partial Public Class frmPlayerCard
             potbars(i).Visible = True
         Next i
 
+    End Sub
+
+    Private Sub ClearImage(ByVal box As PictureBox)
+        If box.Image IsNot Nothing Then
+            Dim old As Image = box.Image
+            box.Image = Nothing
+            old.Dispose()
+        End If
     End Sub
 
 End Class

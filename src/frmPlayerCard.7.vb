@@ -276,6 +276,7 @@ Partial Public Class frmPlayerCard
 
             ' Photo fallback order: the player's own photo, then the league default.jpg, then no
             ' image.
+            ClearImage(imgCaller)
             If fileExists(.GetPhotoPath & .GetPhoto) Then
                 imgCaller.Image = Image.FromFile(.GetPhotoPath & .GetPhoto)
             ElseIf fileExists(League.GetPhotoPath & "default.jpg") Then
@@ -284,6 +285,7 @@ Partial Public Class frmPlayerCard
                 imgCaller.Image = Nothing
             End If
             labCaller.Text = .GetFirstName & " " & .GetLastName
+            ClearImage(imgCoach)
             If fileExists(League.GetCoachPhotoPath & CoachList.Item(League.CoachLoaded).GetCoachPhoto) Then
                 imgCoach.Image = Image.FromFile(League.GetCoachPhotoPath & CoachList.Item(League.CoachLoaded).GetCoachPhoto)
             Else
