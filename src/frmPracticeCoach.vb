@@ -23,6 +23,13 @@ Public Class frmPracticeCoach
         bFormLoad = True
     End Sub
 
+    Private Sub frmPracticeCoach_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        Dim imgOld As Image = Me.imgLogo1.Image
+        Me.imgLogo1.Image = Nothing
+        Me.imgLogo2.Image = Nothing
+        If imgOld IsNot Nothing Then imgOld.Dispose()
+    End Sub
+
     Public Sub LoadPractice(ByVal iTeam As Short)
         Dim iTrain As Short
 
@@ -36,8 +43,10 @@ Public Class frmPracticeCoach
         Next iTrain
 
         If fileExists(League.GetLogoPath & TeamList.Item(iTeam).GetLogoPath) = True Then
-            Me.imgLogo1.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(iTeam).GetLogoPath)
-            Me.imgLogo2.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(iTeam).GetLogoPath)
+            Using imgFile As Image = Image.FromFile(League.GetLogoPath & TeamList.Item(iTeam).GetLogoPath)
+                Me.imgLogo1.Image = New Bitmap(imgFile)
+            End Using
+            Me.imgLogo2.Image = Me.imgLogo1.Image
         Else
             Me.imgLogo1.Image = Nothing
             Me.imgLogo2.Image = Nothing
@@ -147,12 +156,12 @@ Public Class frmPracticeCoach
         ElseIf Val(txtPractice1.Text) > 10 Then
             ' Gains scale the same way with iOddsUp. A drill at 15 with iOddsUp 6 gives a target
             ' of 30. With all 100 points in one drill, the target of 540 always hits.
+            ' As for the other drills, the coach's count rises whenever the drill is above 10,
+            ' before the roll is made.
+            iTimesImproved = iTimesImproved + 1
             iTarget = CShort((Val(txtPractice1.Text) - 10) * iOddsUp)
             iDiceRoll = Int(Rnd() * 100) + 1
             If iDiceRoll <= iTarget Then
-                ' For this drill the coach's count rises only when the roll hits, which is inside
-                ' the roll check.
-                iTimesImproved = iTimesImproved + 1
                 For iPlayer = 1 To TeamList.Item(iActiveTeam).NumPlayers
                     With PlayerList.Item(TeamList.Item(iActiveTeam).GetCurrentPlayers(iPlayer))
                         iSkillRoll = Int(Rnd() * 100) + 1
@@ -438,6 +447,7 @@ Public Class frmPracticeCoach
             ' A blank box becomes "0". Setting Text raises this handler again, and that second run
             ' updates the label.
             If tbTrain(track).Text = "" Or tbTrain(track).Text = " " Then tbTrain(track).Text = "0"
+            If Val(tbTrain(track).Text) < 0 Then tbTrain(track).Text = "0"
 
             'figure out the numberic difference
             If Val(tbTrain(track).Text) + total > 100 Then
