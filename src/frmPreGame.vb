@@ -79,6 +79,16 @@ Public Class frmPreGame
         ' including the ones fired by setting MdiParent and Dock above.
         Loading = True
     End Sub
+    Private Sub frmPreGame_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim i As Short
+        If imgAwayLogo.Image IsNot Nothing Then imgAwayLogo.Image.Dispose()
+        If imgHomeLogo.Image IsNot Nothing Then imgHomeLogo.Image.Dispose()
+        If PicHomePlayer Is Nothing Or PicAwayPlayer Is Nothing Then Exit Sub
+        For i = 1 To 5
+            If PicHomePlayer(i).Image IsNot Nothing Then PicHomePlayer(i).Image.Dispose()
+            If PicAwayPlayer(i).Image IsNot Nothing Then PicAwayPlayer(i).Image.Dispose()
+        Next i
+    End Sub
     Private Sub frmPreGame_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Loading = True Then
             Call PositionItems()
@@ -305,7 +315,7 @@ Public Class frmPreGame
     Private Function AddKey(ByVal KeyNum As Integer, ByVal intHomeAway As Integer) As String
         Dim teamID, oppID As Integer
         Dim strKey As String
-        Dim tempL As Long
+        Dim tempL As Double
         Dim m As Integer
         Dim i As Integer
         Dim C As clsPlayer
