@@ -156,11 +156,15 @@ Partial Public Class frmRecruitCard
 
 
             'picture
+            Dim imgOld As Image = imgPlayer.Image
             If fileExists(League.GetPhotoPath() & .GetPhoto) = True Then
-                imgPlayer.Image = Image.FromFile(League.GetPhotoPath() & .GetPhoto)
+                Using imgTemp As Image = Image.FromFile(League.GetPhotoPath() & .GetPhoto)
+                    imgPlayer.Image = New Bitmap(imgTemp)
+                End Using
             Else
                 imgPlayer.Image = Nothing
             End If
+            If imgOld IsNot Nothing Then imgOld.Dispose()
 
             labPPG.Text = Format(.PPG, "0.0")
             labAPG.Text = Format(.APG, "0.0")
