@@ -551,15 +551,25 @@ Partial Public Class frmRecruitCard
         Dim i As Short
         Dim Recruit As clsRecruit = modGlobal.RecruitList.Item(PlayerLoaded)
 
+        Dim OldCallerImage As System.Drawing.Image = imgCaller.Image
         If modGlobal.fileExists(modGlobal.League.GetPhotoPath() & Recruit.GetPhoto()) Then
             imgCaller.Image = System.Drawing.Image.FromFile(modGlobal.League.GetPhotoPath() & Recruit.GetPhoto())
+        Else
+            imgCaller.Image = Nothing
+        End If
+        If OldCallerImage IsNot Nothing Then
+            OldCallerImage.Dispose()
         End If
         labCaller.Text = Recruit.GetFirstName() & " " & Recruit.GetLastName()
 
+        Dim OldCoachImage As System.Drawing.Image = imgCoach.Image
         If modGlobal.fileExists(modGlobal.League.GetCoachPhotoPath() & modGlobal.CoachList.Item(modGlobal.League.CoachLoaded).GetCoachPhoto()) Then
             imgCoach.Image = System.Drawing.Image.FromFile(modGlobal.League.GetCoachPhotoPath() & modGlobal.CoachList.Item(modGlobal.League.CoachLoaded).GetCoachPhoto())
         Else
             imgCoach.Image = Nothing
+        End If
+        If OldCoachImage IsNot Nothing Then
+            OldCoachImage.Dispose()
         End If
 
         ' A recruit with zero or negative interest answers with the two-choice refusal instead of

@@ -9,7 +9,9 @@ Partial Public Class frmRecruitCard
     Private Sub ChangePhoto(ByVal iMood As Short)
         If PlayerLoaded > 0 Then
             If fileExists(League.GetPhotoPath() & RecruitList.Item(PlayerLoaded).GetPhoto()) Then
+                Dim OldCallerImage As Image = imgCaller.Image
                 imgCaller.Image = Image.FromFile(League.GetPhotoPath() & RecruitList.Item(PlayerLoaded).GetPhoto())
+                If OldCallerImage IsNot Nothing Then OldCallerImage.Dispose()
             End If
         End If
 
