@@ -131,9 +131,11 @@ Public Class frmRecruitClass
             biolabels(i - 1).Text = ""
             hometownlabels(i - 1).Text = ""
             highschoollabels(i - 1).Text = ""
+            If faceboxes(i - 1).Image IsNot Nothing Then faceboxes(i - 1).Image.Dispose()
             faceboxes(i - 1).Image = Nothing
         Next
 
+        If imgTeamLogo.Image IsNot Nothing Then imgTeamLogo.Image.Dispose()
         If fileExists(League.GetLogoPath & TeamList.Item(CurrentTeam(CTCounter)).GetLogoPath) Then
             imgTeamLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath & TeamList.Item(CurrentTeam(CTCounter)).GetLogoPath)
         Else
@@ -171,14 +173,14 @@ Public Class frmRecruitClass
         crs.Close()
         cdb.Close()
 
-        ' Prev and Next are disabled at the ends of the 1 to 25 range.
+        ' Prev and Next are disabled at the ends of the filled slots in the 1 to 25 range.
         If CTCounter = 1 Then
             butPrevTeam.Enabled = False
         Else
             butPrevTeam.Enabled = True
         End If
 
-        If CTCounter = 25 Then
+        If CTCounter = 25 OrElse CurrentTeam(CTCounter + 1) = 0 Then
             butNextTeam.Enabled = False
         Else
             butNextTeam.Enabled = True
