@@ -344,10 +344,10 @@ Public Class frmRecruitTransfers
 
             End With
 
-            ' The row just added is taken to be the last row of the grid.
+            ' The row just added is found by its PlayerID, because the grid may be sorted.
             If TransferGrid.RowCount > 0 Then
 
-                Dim row As DataGridViewRow = Me.TransferGrid.Rows(TransferGrid.RowCount - 1)
+                Dim row As DataGridViewRow = Me.TransferGrid.Rows(TransferGridSource.Find("pid", PlayerList.Item(PlayerGrid(TeamCnt)).PlayerID))
 
                 Dim Signed As Boolean = False
 
