@@ -632,8 +632,8 @@ NextRecGuy:
                         bCheck = True
                     End If
                 Next y
-                If RecruitGrid.RowCount > 0 Then
-                    GridRow = Me.RecruitGrid.Rows(Me.RecruitGrid.RowCount - 1)
+                If RecruitGridSource.Find("pid", dsq(x)) >= 0 Then
+                    GridRow = Me.RecruitGrid.Rows(RecruitGridSource.Find("pid", dsq(x)))
                     If bCheck = True Then
                         GridRow.DefaultCellStyle.ForeColor = Color.FromArgb(255, 225, 0)
                     Else
