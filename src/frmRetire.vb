@@ -122,6 +122,7 @@ Public Class frmRetire
         ' its Items to be changed.
         Me.cmbCoaches.DataSource = Nothing
         Me.cmbCoaches.Items.Clear()
+        Protege2.Clear()
         ' Only nonzero protégé slots whose coach is still flagged IsProtege are listed. The value
         ' is the coach ID and the text is the full name.
         For index = 1 To 100
