@@ -65,6 +65,8 @@ Partial Public Class frmRoster
 		
 		' A missing logo file clears the image instead of throwing. Image.FromFile keeps the file
 		' open while the image is in use.
+		Dim oldLogo As Image = imgLogo.Image
+		Dim oldTeamLogo As Image = imgTeamLogo0.Image
 		If (fileExists(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath)) Then
             imgLogo.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath)
         Else
@@ -87,10 +89,12 @@ Partial Public Class frmRoster
 		End If
 		
 		If (fileExists(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath)) Then
-            imgTeamLogo0.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath)
+            imgTeamLogo0.Image = imgLogo.Image
         Else
             imgTeamLogo0.Image = Nothing
         End If
+        If oldLogo IsNot Nothing Then oldLogo.Dispose()
+        If oldTeamLogo IsNot Nothing AndAlso oldTeamLogo IsNot oldLogo Then oldTeamLogo.Dispose()
 		
 		Dim i, j, pval2 As Short
 		For i = 1 To TeamList.Item(League.TeamLoaded).NumPlayers
@@ -251,6 +255,8 @@ Partial Public Class frmRoster
 		
 		Dim i As Short
 		
+		Dim oldBackground As Image = fraSubMatrix.BackgroundImage
+
 		With DummyTeamList.Item(League.TeamLoaded)
 			' Indexes 0 to 3 show a full five-row matrix. Any higher index shows the two-row
 			' layout.
@@ -385,6 +391,8 @@ Partial Public Class frmRoster
 
 			End If
 		End With
+
+		If oldBackground IsNot Nothing AndAlso oldBackground IsNot fraSubMatrix.BackgroundImage Then oldBackground.Dispose()
 
 		' Rows 1 and 2 are used in every situation, so they are always enabled.
 		For i = 1 To 2
