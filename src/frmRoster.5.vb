@@ -367,6 +367,7 @@ Partial Public Class frmRoster
         fraStrategies.Visible = False
         fraInjuryReport.Visible = False
 
+        Dim oldKey As Image = fraKey.BackgroundImage
         If iRosterMode = 1 Then
             StatsGrid1.Visible = True
             ' The key image is loaded from graphics/resource under the application folder.
@@ -380,6 +381,7 @@ Partial Public Class frmRoster
             StatsGrid3.Visible = True
             fraKey.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/graphics/resource/stats3key.png")
         End If
+        If oldKey IsNot Nothing AndAlso oldKey IsNot fraKey.BackgroundImage Then oldKey.Dispose()
 
     End Sub
 
