@@ -114,11 +114,13 @@ Public Class frmScoutRecruit
 
             ' The photo is cleared when the file is missing, so the previous recruit's photo does
             ' not remain.
+            Dim imgOld As Image = imgPlayer.Image
             If fileExists(League.GetPhotoPath() & .GetPhoto) = True Then
                 imgPlayer.Image = Image.FromFile(League.GetPhotoPath() & .GetPhoto)
             Else
                 imgPlayer.Image = Nothing
             End If
+            If imgOld IsNot Nothing Then imgOld.Dispose()
 
             labPPG.Text = Format(.PPG, "0.0")
             labAPG.Text = Format(.APG, "0.0")
