@@ -83,6 +83,8 @@ Public Class frmSeasonPreview
             If imgTeam(i).Name = eventSender.name Then j = i
         Next i
         ' Ranks start at 1 and box indexes at 0, hence the + 1.
+        ' Boxes past the last reachable rank hold no team.
+        If j + 1 > confNum Then Exit Sub
         seasonLoop = j + 1
 
         GoToTeam()
@@ -218,10 +220,12 @@ Public Class frmSeasonPreview
 
         ' If the logo or court file is missing, the image from the previous team stays on screen.
         If fileExists(League.GetLogoPath & TeamList.Item(conSaves.Fields("TeamID").Value).GetLogoPath) Then
+            If imgTeamLogo.Image IsNot Nothing Then imgTeamLogo.Image.Dispose()
             imgTeamLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath & TeamList.Item(conSaves.Fields("TeamID").Value).GetLogoPath)
         End If
 
         If fileExists(League.GetCourtPath & TeamList.Item(conSaves.Fields("TeamID").Value).GetCourtPath) Then
+            If imgCourt.Image IsNot Nothing Then imgCourt.Image.Dispose()
             imgCourt.Image = System.Drawing.Image.FromFile(League.GetCourtPath & TeamList.Item(conSaves.Fields("TeamID").Value).GetCourtPath)
         End If
 
