@@ -168,6 +168,15 @@ Public Class frmSelectionShow
 
     End Sub
 
+    Private Sub ClearLogos()
+        Dim oldImages() As Image = {imgVisitorLogo.Image, imgHomeLogo.Image}
+        imgVisitorLogo.Image = Nothing
+        imgHomeLogo.Image = Nothing
+        For Each img As Image In oldImages
+            If img IsNot Nothing Then img.Dispose()
+        Next
+    End Sub
+
     Private Sub DoNext()
 
         Dim i, k As Int16
@@ -177,6 +186,7 @@ Public Class frmSelectionShow
         ' Values -3 to 0 pick a play-in pair, with k as the odd (home) index and i as the even
         ' (visitor) index. For example, -1 gives k = 5 and i = 6.
         If mlTournComment <= 0 Then
+            ClearLogos()
             If mlTournComment = -3 Then
                 k = 1
                 i = 2
@@ -277,6 +287,7 @@ Public Class frmSelectionShow
 
             End If
         ElseIf mlTournComment <= 32 Then
+            ClearLogos()
             labRegion.Text = League.GetRegions(mlTournReg(mlTournComment))
             ' The region name changes per matchup, so the AutoSize label is realigned after each
             ' new Text.
