@@ -184,6 +184,7 @@ Partial Public Class frmStaff
 						PosTemper(Pos).Text = "Very Low"
 					End If
 
+					If PosPic(Pos).Image IsNot Nothing Then PosPic(Pos).Image.Dispose()
 					If fileExists(League.GetCoachPhotoPath & .GetCoachPhoto) Then
 						PosPic(Pos).Image = System.Drawing.Image.FromFile(League.GetCoachPhotoPath & .GetCoachPhoto)
 					Else
@@ -396,7 +397,7 @@ Partial Public Class frmStaff
 			NeededLevel = 90
 		End If
 
-		Dim Percentage As Short
+		Dim Percentage As Short = CShort(Int(Rnd() * 100) + 1)
 		If Not League.IsMPLeague Or UserLoaded = 0 Then
 			butDemoteOK.Enabled = True
 			If Percentage > NeededLevel Then
