@@ -287,7 +287,7 @@ Partial Public Class frmStaff
 
                 ' This uses the same formulas as an extension, but without the 5% raise.
                 If cmbPosition.SelectedValue = 2 Then
-                    If TeamList.Item(League.TeamLoaded).CurrentPrestige + TeamList.Item(League.TeamLoaded).HistoricalPrestige >= 80 Then
+                    If TeamList.Item(League.TeamLoaded).CurrentPrestige + TeamList.Item(League.TeamLoaded).HistoricalPrestige >= 50 Then
                         fai = Int(max * 500 / 1000) * 1000 + 8000
                     Else
                         fai = Int(max * 350 / 1000) * 1000 + 8000
