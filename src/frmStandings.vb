@@ -173,11 +173,13 @@ Public Class frmStandings
         ' A value of 0 falls back to the conference of the loaded team.
         If iConference = 0 Then iConference = TeamList.Item(League.TeamLoaded).ConferenceID
         ' Bitmap.FromFile keeps the file open while the image is in use.
+        Dim oldLogo As System.Drawing.Image = imgLogo.Image
         If fileExists(League.GetLogoPath & "assn/" & ConferenceList.Item(iConference).GetLogoPath) Then
             imgLogo.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & "assn/" & ConferenceList.Item(iConference).GetLogoPath)
         Else
             imgLogo.Image = Nothing
         End If
+        If oldLogo IsNot Nothing Then oldLogo.Dispose()
         labConf.Text = ConferenceList.Item(iConference).GetConfName()
         labConf.Left = imgLogo.Left - labConf.Width - 10
         dt.Clear()
