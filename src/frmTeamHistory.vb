@@ -724,6 +724,7 @@ Public Class frmTeamHistory
     Private Sub DisplayLogo()
 
         Dim TempTeam As clsTeam
+        Dim OldLogo As System.Drawing.Image = imgLogo.Image
         TempTeam = TeamList.Item(League.TeamLoaded)
 
         'Set the logo
@@ -733,6 +734,7 @@ Public Class frmTeamHistory
             ' A missing logo file leaves the picture empty rather than failing.
             imgLogo.Image = Nothing
         End If
+        If OldLogo IsNot Nothing Then OldLogo.Dispose()
 
         'Set the team name
         labTeamName.Text = TempTeam.GetSchoolName
@@ -1021,7 +1023,7 @@ Public Class frmTeamHistory
                     Else
                         TempStat = CStr(TeamCareerRecordList.Item(League.TeamLoaded).Item(CShort(M)).GetRecordValue(GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)))
                     End If
-                    DataTable_GameStats_PlayerRecords.Rows.Add("  " & CStr(M) & ".", TeamCareerRecordList.Item(League.TeamLoaded).Item(CShort(M)).GetRecordFullName(GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(TeamSeasonRecordList.Item(League.TeamLoaded).Item(CShort(M)).GetRecordTeam(GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName, TempStat, CStr(TeamCareerRecordList.Item(League.TeamLoaded).Item(CShort(M)).GetRecordYear(GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))), CStr(" "), CStr(M))
+                    DataTable_GameStats_PlayerRecords.Rows.Add("  " & CStr(M) & ".", TeamCareerRecordList.Item(League.TeamLoaded).Item(CShort(M)).GetRecordFullName(GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1)), TeamList.Item(TeamCareerRecordList.Item(League.TeamLoaded).Item(CShort(M)).GetRecordTeam(GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))).GetSchoolName, TempStat, CStr(TeamCareerRecordList.Item(League.TeamLoaded).Item(CShort(M)).GetRecordYear(GetBoxName(cmbPlayerRecordsCategory.SelectedIndex + 1))), CStr(" "), CStr(M))
                 End If
             Next
 
