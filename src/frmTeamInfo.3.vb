@@ -163,6 +163,17 @@ Partial Public Class frmTeamInfo
 
     End Sub
 
+    Private Function ReplaceImage(ByVal old As System.Drawing.Image, ByVal path As String) As System.Drawing.Image
+        Dim img As System.Drawing.Image = Nothing
+        If path IsNot Nothing Then
+            Using src As System.Drawing.Image = System.Drawing.Image.FromFile(path)
+                img = New System.Drawing.Bitmap(src)
+            End Using
+        End If
+        If old IsNot Nothing Then old.Dispose()
+        Return img
+    End Function
+
     ''' <summary>
     ''' Fills every field for TeamList.Item(League.TeamLoaded), loads title years from the save
     ''' file, rebuilds the rival list and resets all four title pages to their first entry.
@@ -192,9 +203,9 @@ Partial Public Class frmTeamInfo
 
         'Load Team Logo
         If fileExists(League.GetLogoPath & tTeam.GetLogoPath) Then
-            imgLogo.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & tTeam.GetLogoPath)
+            imgLogo.Image = ReplaceImage(imgLogo.Image, League.GetLogoPath & tTeam.GetLogoPath)
         Else
-            imgLogo.Image = Nothing
+            imgLogo.Image = ReplaceImage(imgLogo.Image, Nothing)
         End If
 
         'Begin loading screen
@@ -204,11 +215,11 @@ Partial Public Class frmTeamInfo
         labTeamName.Left = imgLogo.Left - labTeamName.Width - 10
 
         If fileExists(League.GetLogoPath & tTeam.GetLogoPath) Then
-            imgTeamLogo1.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & tTeam.GetLogoPath)
-            imgTeamLogo2.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & tTeam.GetLogoPath)
+            imgTeamLogo1.Image = ReplaceImage(imgTeamLogo1.Image, League.GetLogoPath & tTeam.GetLogoPath)
+            imgTeamLogo2.Image = ReplaceImage(imgTeamLogo2.Image, League.GetLogoPath & tTeam.GetLogoPath)
         Else
-            imgTeamLogo1.Image = Nothing
-            imgTeamLogo2.Image = Nothing
+            imgTeamLogo1.Image = ReplaceImage(imgTeamLogo1.Image, Nothing)
+            imgTeamLogo2.Image = ReplaceImage(imgTeamLogo2.Image, Nothing)
         End If
 
         'Show any probation setups
@@ -429,22 +440,22 @@ Partial Public Class frmTeamInfo
         'Show Home Jersey
         If fileExists(League.GetJerseyPath & tTeam.GetHomeJerseyPath) Then
 
-            imgHomeJ.Image = System.Drawing.Bitmap.FromFile(League.GetJerseyPath & tTeam.GetHomeJerseyPath)
+            imgHomeJ.Image = ReplaceImage(imgHomeJ.Image, League.GetJerseyPath & tTeam.GetHomeJerseyPath)
 
         Else
 
-            imgHomeJ.Image = Nothing
+            imgHomeJ.Image = ReplaceImage(imgHomeJ.Image, Nothing)
 
         End If
 
         'Show Away Jersey
         If fileExists(League.GetJerseyPath & tTeam.GetAwayJerseyPath) Then
 
-            imgAwayJ.Image = System.Drawing.Bitmap.FromFile(League.GetJerseyPath & tTeam.GetAwayJerseyPath)
+            imgAwayJ.Image = ReplaceImage(imgAwayJ.Image, League.GetJerseyPath & tTeam.GetAwayJerseyPath)
 
         Else
 
-            imgAwayJ.Image = Nothing
+            imgAwayJ.Image = ReplaceImage(imgAwayJ.Image, Nothing)
 
         End If
 
@@ -455,7 +466,7 @@ Partial Public Class frmTeamInfo
             imgShadow.Visible = True
             chkAlternate.Checked = False
             butAltJ.Enabled = False
-            imgAltJ.Image = Nothing
+            imgAltJ.Image = ReplaceImage(imgAltJ.Image, Nothing)
 
         Else
 
@@ -465,11 +476,11 @@ Partial Public Class frmTeamInfo
 
             If fileExists(League.GetJerseyPath & tTeam.GetAlternateJerseyPath) Then
 
-                imgAltJ.Image = System.Drawing.Bitmap.FromFile(League.GetJerseyPath & tTeam.GetAlternateJerseyPath)
+                imgAltJ.Image = ReplaceImage(imgAltJ.Image, League.GetJerseyPath & tTeam.GetAlternateJerseyPath)
 
             Else
 
-                imgAltJ.Image = Nothing
+                imgAltJ.Image = ReplaceImage(imgAltJ.Image, Nothing)
 
             End If
 
