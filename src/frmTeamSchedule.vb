@@ -268,6 +268,7 @@ Public Class frmTeamSchedule
     End Sub
 
     Private Sub Load_Logo()
+        Dim oldLogos() As Image = {imgLogo.Image, imgNextHome.Image, imgNextAway.Image, imgLast1.Image, imgLast2.Image, imgLast3.Image}
         If fileExists(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath) Then
             imgLogo.Image = Image.FromFile(League.GetLogoPath & TeamList.Item(League.TeamLoaded).GetLogoPath)
         Else
@@ -516,7 +517,7 @@ Public Class frmTeamSchedule
             If rowNum = 0 Then
                 rowNum = temp
                 endDate = rowNum
-                startDate = rowNum - 2
+                startDate = Math.Max(rowNum - 2, 1)
             ElseIf rowNum > 3 Then
                 endDate = rowNum - 1
                 startDate = rowNum - 3
@@ -582,12 +583,17 @@ Public Class frmTeamSchedule
             labLastDate3.Text = " "
             labLastResult3.Text = " "
         End If
+        ' Every box above got a new image or Nothing, so the replaced ones are released.
+        For Each oldLogo As Image In oldLogos
+            If oldLogo IsNot Nothing Then oldLogo.Dispose()
+        Next
 
     End Sub
 
     Private Sub ScheduleGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ScheduleGrid.CellDoubleClick
         Dim i As Integer
         Dim j As String
+        If e.RowIndex < 0 Then Exit Sub
         ' The game number comes from column 3 as text, and the schedule day from column 4.
         j = Me.ScheduleGrid.Item(3, e.RowIndex).Value
         i = Me.ScheduleGrid.Item(4, e.RowIndex).Value
