@@ -148,6 +148,7 @@ Partial Public Class frmTournament
         ' keeps the file open for as long as the image exists and throws when the file is not a
         ' readable image.
         If bracketType = "16a" Then
+            If img16aLogo.Image IsNot Nothing Then img16aLogo.Image.Dispose() : img16aLogo.Image = Nothing
             If fileExists(logoFile) Then
                 img16aLogo.Image = Image.FromFile(logoFile)
             Else
@@ -213,6 +214,7 @@ Partial Public Class frmTournament
             Next
             fra16aTeam.Visible = True
         ElseIf bracketType = "13a" Then
+            If img13aLogo.Image IsNot Nothing Then img13aLogo.Image.Dispose() : img13aLogo.Image = Nothing
             If fileExists(logoFile) Then
                 img13aLogo.Image = Image.FromFile(logoFile)
             Else
@@ -259,6 +261,7 @@ Partial Public Class frmTournament
             Next
             fra13aTeam.Visible = True
         ElseIf bracketType = "12a" Then
+            If img12alogo.Image IsNot Nothing Then img12alogo.Image.Dispose() : img12alogo.Image = Nothing
             If fileExists(logoFile) Then
                 img12alogo.Image = Image.FromFile(logoFile)
             Else
@@ -303,6 +306,7 @@ Partial Public Class frmTournament
             Next
             fra12aTeam.Visible = True
         ElseIf bracketType = "11a" Then
+            If img11alogo.Image IsNot Nothing Then img11alogo.Image.Dispose() : img11alogo.Image = Nothing
             If fileExists(logoFile) Then
                 img11alogo.Image = Image.FromFile(logoFile)
             Else
@@ -347,6 +351,7 @@ Partial Public Class frmTournament
             Next
             fra11aTeam.Visible = True
         ElseIf bracketType = "10a" Then
+            If img10alogo.Image IsNot Nothing Then img10alogo.Image.Dispose() : img10alogo.Image = Nothing
             If fileExists(logoFile) Then
                 img10alogo.Image = Image.FromFile(logoFile)
             Else
@@ -391,6 +396,7 @@ Partial Public Class frmTournament
             Next
             fra10aTeam.Visible = True
         ElseIf bracketType = "10b" Then
+            If img10blogo.Image IsNot Nothing Then img10blogo.Image.Dispose() : img10blogo.Image = Nothing
             If fileExists(logoFile) Then
                 img10blogo.Image = Image.FromFile(logoFile)
             Else
@@ -435,6 +441,7 @@ Partial Public Class frmTournament
             Next
             fra10bTeam.Visible = True
         ElseIf bracketType = "9a" Then
+            If img9alogo.Image IsNot Nothing Then img9alogo.Image.Dispose() : img9alogo.Image = Nothing
             If fileExists(logoFile) Then
                 img9alogo.Image = Image.FromFile(logoFile)
             Else
@@ -479,6 +486,7 @@ Partial Public Class frmTournament
             Next
             fra9aTeam.Visible = True
         ElseIf bracketType = "9b" Then
+            If img9blogo.Image IsNot Nothing Then img9blogo.Image.Dispose() : img9blogo.Image = Nothing
             If fileExists(logoFile) Then
                 img9blogo.Image = Image.FromFile(logoFile)
             Else
@@ -523,6 +531,7 @@ Partial Public Class frmTournament
             Next
             fra9bTeam.Visible = True
         ElseIf bracketType = "8a" Then
+            If img8alogo.Image IsNot Nothing Then img8alogo.Image.Dispose() : img8alogo.Image = Nothing
             If fileExists(logoFile) Then
                 img8alogo.Image = Image.FromFile(logoFile)
             Else
@@ -578,6 +587,7 @@ Partial Public Class frmTournament
             Next
             fra8aTeam.Visible = True
         ElseIf bracketType = "8b" Then
+            If img8blogo.Image IsNot Nothing Then img8blogo.Image.Dispose() : img8blogo.Image = Nothing
             If fileExists(logoFile) Then
                 img8blogo.Image = Image.FromFile(logoFile)
             Else
@@ -622,6 +632,7 @@ Partial Public Class frmTournament
             Next
             fra8bTeam.Visible = True
         ElseIf bracketType = "6a" Then
+            If img6alogo.Image IsNot Nothing Then img6alogo.Image.Dispose() : img6alogo.Image = Nothing
             If fileExists(logoFile) Then
                 img6alogo.Image = Image.FromFile(logoFile)
             Else
@@ -668,6 +679,7 @@ Partial Public Class frmTournament
             Next
             fra6aTeam.Visible = True
         ElseIf bracketType = "4a" Then
+            If img4alogo.Image IsNot Nothing Then img4alogo.Image.Dispose() : img4alogo.Image = Nothing
             If fileExists(logoFile) Then
                 img4alogo.Image = Image.FromFile(logoFile)
             Else
@@ -686,7 +698,11 @@ Partial Public Class frmTournament
                         ghq(gameIndex) = ScheduleList(i).Item(j).GameDate
                         If ScheduleList(i).Item(j).Home > 0 Then
                             gin(teamIndex - 1).Text = "(" & CStr(ScheduleList(i).Item(j).HomeSeed) & ") " & TeamList.Item(ScheduleList(i).Item(j).Home).GetSchoolName
-                            gin(teamIndex).Text = "(" & CStr(ScheduleList(i).Item(j).VisitorSeed) & ") " & TeamList.Item(ScheduleList(i).Item(j).Visitor).GetSchoolName
+                            If ScheduleList(i).Item(j).Visitor > 0 Then
+                                gin(teamIndex).Text = "(" & CStr(ScheduleList(i).Item(j).VisitorSeed) & ") " & TeamList.Item(ScheduleList(i).Item(j).Visitor).GetSchoolName
+                            Else
+                                gin(teamIndex).Text = " "
+                            End If
                             If ScheduleList(i).Item(j).HomeScore > 0 Then
                                 gio(gameIndex).Text = TeamList.Item(ScheduleList(i).Item(j).Home).GetTeamAbbrev & "  " & CStr(ScheduleList(i).Item(j).HomeScore) & " - " & TeamList.Item(ScheduleList(i).Item(j).Visitor).GetTeamAbbrev & "  " & CStr(ScheduleList(i).Item(j).VisitorScore)
                                 If ScheduleList(i).Item(j).HomeScore > ScheduleList(i).Item(j).VisitorScore Then
