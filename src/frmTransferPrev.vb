@@ -93,6 +93,7 @@ Public Class frmTransferPrev
         ' instead of the previous page's data. After GameDate passes 56, the whole page stays
         ' blank.
         For i = 0 To 4
+            If Not PlayerPictures(i).Image Is Nothing Then PlayerPictures(i).Image.Dispose()
             PlayerPictures(i).Image = Nothing
             PlayerNames(i).Text = ""
             PlayerHeights(i).Text = ""
@@ -118,6 +119,7 @@ Public Class frmTransferPrev
             stathold = -1
             ' DAO's second argument True opens the database exclusively and the third False opens
             ' it writable. Both databases are closed at the end of this block.
+            Try
             commish = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\commish.coa", True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
             saveDB = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, False)
             If pageNumber = 1 Then
@@ -249,8 +251,10 @@ Public Class frmTransferPrev
                 Loop
                 recStats.Close()
             End If
-            commish.Close()
-            saveDB.Close()
+            Finally
+                If Not commish Is Nothing Then commish.Close()
+                If Not saveDB Is Nothing Then saveDB.Close()
+            End Try
         End If
 
         ' These two checks keep pageNumber within 1 and 2.
