@@ -270,12 +270,14 @@ Public Class frmTrophyCase
         tmTeam = TeamList.Item(League.TeamLoaded)
 
         'Display team info
+        Dim OldLogo As Image = imgLogo.Image
         If fileExists(League.GetLogoPath() & tmTeam.GetLogoPath()) Then
             ' A missing logo file leaves the picture empty instead of failing.
             imgLogo.Image = Image.FromFile(League.GetLogoPath() & tmTeam.GetLogoPath())
         Else
             imgLogo.Image = Nothing
         End If
+        If OldLogo IsNot Nothing Then OldLogo.Dispose()
         ' The label is AutoSize, so its width changes with the new name. It is repositioned after
         ' the text is set so it stays 10 pixels left of the logo.
         labTeamName.Text = tmTeam.GetSchoolName()
@@ -299,6 +301,11 @@ Public Class frmTrophyCase
 
         'clear
         AwardDt.Clear()
+        If imgAward.Image IsNot Nothing Then
+            Dim OldAward As Image = imgAward.Image
+            imgAward.Image = Nothing
+            OldAward.Dispose()
+        End If
 
         'load image
         If SelectedAward <= 11 Then
