@@ -85,8 +85,10 @@ Public Class frmWidget
         End If
 
         'setup datatables
-        If iWidgetLoaded(1) = 0 Then
+        If dtGameScores.Columns.Count = 0 Then
             SetupDataTables()
+        End If
+        If iWidgetLoaded(1) = 0 Then
             iWidgetLoaded(1) = 1
         End If
         ' iFormLoaded must be set before the combo is bound, because binding and selecting raise
@@ -160,6 +162,7 @@ Public Class frmWidget
 
         iFormLoaded = 2
         currLeaders()
+        RosterTimer.Enabled = True
     End Sub
 
     Private Sub butAttitude_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butAttitude.Click
