@@ -87,10 +87,11 @@ Public Class frmWidget2
         End If
 
         ' If this is the first time the widget has been used, initialize it
-        If iWidgetLoaded(2) = 0 Then
-            ' Column setup happens only on first use, and the roster panel (2) is then the
-            ' starting panel.
+        If RosterDT.Columns.Count = 0 Then
             SetUpWidgetGrids()
+        End If
+        If iWidgetLoaded(2) = 0 Then
+            ' The roster panel (2) is the starting panel on first use.
             iWidgetLoaded(2) = 2
         End If
 
@@ -178,6 +179,7 @@ Public Class frmWidget2
         iWidget = 2
 
         ShowRoster()
+        RosterTimer.Enabled = True
 
     End Sub
 
@@ -362,7 +364,7 @@ Public Class frmWidget2
 
     ''' <summary>
     ''' This must run only once per form, because adding a column name that already exists throws.
-    ''' SetupWidgets guards the call with iWidgetLoaded(2) = 0.
+    ''' SetupWidgets guards the call with RosterDT having no columns yet.
     ''' </summary>
     Private Sub SetUpWidgetGrids()
 
@@ -1243,7 +1245,7 @@ Public Class frmWidget2
             r = WidgetGrid.Rows(z)
 
             ' Highlight recruits that have a scholarship offer in a yellowish color
-            If RecruitList.Item(WidgetGrid.Item(5, z).Value).GetScholarshipOffer(j) Then
+            If j > 0 AndAlso RecruitList.Item(WidgetGrid.Item(5, z).Value).GetScholarshipOffer(j) Then
                 r.DefaultCellStyle.ForeColor = Color.FromArgb(255, 225, 0)
             Else
                 r.DefaultCellStyle.ForeColor = Color.White
