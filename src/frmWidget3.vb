@@ -61,10 +61,12 @@ Public Class frmWidget3
             v = Int((iMidFormHt - 210 - Me.Height) / 2)
         End If
 
-        ' Columns are added only on the first setup, since adding them again to the same tables
+        ' Columns are added only once per form, since adding them again to the same tables
         ' would throw on duplicate column names. The value 5 makes Top 25 the first view.
-        If iWidgetLoaded(3) = 0 Then
+        If dtYest.Columns.Count = 0 Then
             WidgetsToLoad()
+        End If
+        If iWidgetLoaded(3) = 0 Then
             iWidgetLoaded(3) = 5
         End If
         ' This must come before the combo is bound, because binding raises SelectedIndexChanged.
@@ -137,6 +139,7 @@ Public Class frmWidget3
         PlayNonLoopSound(True, "\audio\interface\beep.wav")
         iWidgetType = 2
         WidgetPanel2()
+        RosterTimer.Enabled = True
     End Sub
 
     Private Sub butAttitude_Click(sender As System.Object, e As System.EventArgs) Handles butAttitude.Click
@@ -1204,7 +1207,7 @@ Public Class frmWidget3
         ' Recruits offered a scholarship turn yellow.
         For x = 0 To WidgetGrid.RowCount - 1
             cell = WidgetGrid.Rows(x)
-            If RecruitList.Item(WidgetGrid.Item(5, x).Value).GetScholarshipOffer(iCoach) Then
+            If WidgetGrid.Item(5, x).Value > 0 AndAlso RecruitList.Item(WidgetGrid.Item(5, x).Value).GetScholarshipOffer(iCoach) Then
                 cell.DefaultCellStyle.ForeColor = Color.FromArgb(255, 225, 0)
             Else
                 cell.DefaultCellStyle.ForeColor = Color.White
