@@ -122,6 +122,7 @@ Public Class frmWidgetBottom
             ' Team colours are stored as OLE colour integers, hence FromOle rather than
             ' Color.FromArgb.
             Me.BackColor = System.Drawing.ColorTranslator.FromOle(ltTemp.PrimeColor)
+            Dim imgOld As System.Drawing.Image = imgLogo.Image
             If fileExists(League.GetLogoPath & ltTemp.GetLogoPath) = True Then
                 ' Bitmap.FromFile keeps the logo file open for as long as the image exists.
                 imgLogo.Image = System.Drawing.Bitmap.FromFile(League.GetLogoPath & ltTemp.GetLogoPath)
@@ -130,6 +131,7 @@ Public Class frmWidgetBottom
                 ' staying on show.
                 imgLogo.image = Nothing
             End If
+            If imgOld IsNot Nothing AndAlso imgOld IsNot imgLogo.Image Then imgOld.Dispose()
             labTeamName.Text = ltTemp.GetSchoolName & " " & ltTemp.GetMascotName
             labTeamName.ForeColor = System.Drawing.ColorTranslator.FromOle(ltTemp.SecondColor)
 
