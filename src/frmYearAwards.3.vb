@@ -191,7 +191,7 @@ Partial Public Class frmYearAwards
         frmPopup.imgProgressBar.Width = 0
         frmPopup.imgProgressBar.Visible = True
         ' Each of the five passes below calls MoveBar once per loop entry.
-        iProgress = ConferenceList.Count * 5
+        iProgress = (ConferenceList.Count + 1) * 5
         iIncrements = 0
         PSDoevents()
         frmPopup.labMessage.Text = "Preparing Awards..."
