@@ -10,6 +10,12 @@ Partial Public Class frmYearAwards
     ''' arrays must already hold this season's results when this runs.
     ''' </summary>
     Private Sub BAAAA()
+        ' Images shown before this call are kept so that any the chosen award replaces can be
+        ' released at the end.
+        Dim oldImages As New System.Collections.Generic.List(Of System.Drawing.Image)
+        For Each pic As System.Windows.Forms.PictureBox In AwardPictures()
+            oldImages.Add(pic.Image)
+        Next
         ' The timer is switched off first. Only the five-player branches (7, 8, 15 and 16) switch
         ' it back on, so moving to any other award leaves it off.
         AwardTimer.Enabled = False
@@ -649,5 +655,18 @@ Partial Public Class frmYearAwards
                 fraAward2.Visible = True
             End If
         End If
+        Dim shownImages As New System.Collections.Generic.List(Of System.Drawing.Image)
+        For Each pic As System.Windows.Forms.PictureBox In AwardPictures()
+            shownImages.Add(pic.Image)
+        Next
+        For Each img As System.Drawing.Image In oldImages
+            If img IsNot Nothing AndAlso Not shownImages.Contains(img) Then img.Dispose()
+        Next
     End Sub
+
+    Private Function AwardPictures() As System.Windows.Forms.PictureBox()
+        Return New System.Windows.Forms.PictureBox() {imgAward, imgConfLogo, imgTeamLogo, imgPlayer, imgTeamLogo3, imgCoach, _
+            imgTeamLogo2_0, imgPlayer2_0, imgTeamLogo2_1, imgPlayer2_1, imgTeamLogo2_2, imgPlayer2_2, _
+            imgTeamLogo2_3, imgPlayer2_3, imgTeamLogo2_4, imgPlayer2_4, imgTeamLogo2_5, imgPlayer2_5}
+    End Function
 End Class
