@@ -265,6 +265,7 @@ Partial Public Class frmYearAwards
                 ' This expects at least one game on day 142, two on day 140 and four each on days
                 ' 131 and 132. Fewer games makes Item fail.
                 If ScheduleList(142).Item(1).Home = CoachList.Item(LoopC).TeamID Or ScheduleList(142).Item(1).Visitor = CoachList.Item(LoopC).TeamID Then
+                    T = 40 'F4
                     If ScheduleList(142).Item(1).HomeScore > ScheduleList(142).Item(1).VisitorScore Then
                         If ScheduleList(142).Item(1).Home = CoachList.Item(LoopC).TeamID Then T = 50
                     Else
