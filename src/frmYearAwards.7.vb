@@ -60,9 +60,10 @@ Partial Public Class frmYearAwards
             ' This takes back the coach bonus that the loop further down added last season. It
             ' then stretches HistoricalPrestige from the 0–75 scale to 0–80. Example: 60 with
             ' CoachExp 4 gives 56, and Int(56 / 75 * 80) = 59.
+            newProgram = TeamList.Item(cnum).HistoricalPrestige < 0
             TeamList.Item(cnum).HistoricalPrestige = TeamList.Item(cnum).HistoricalPrestige - CoachExp
             TeamList.Item(cnum).HistoricalPrestige = Int(TeamList.Item(cnum).HistoricalPrestige / 75 * 80)
-            If TeamList.Item(cnum).HistoricalPrestige < 0 Then
+            If TeamList.Item(cnum).HistoricalPrestige < 0 And newProgram = False Then
                 TeamList.Item(cnum).HistoricalPrestige = 0
             End If
         Next
@@ -110,7 +111,7 @@ Partial Public Class frmYearAwards
                         End If
                     Else
                         tempTeam.CurrentPrestige = 19
-                        tempTeam.HistoricalPrestige = tempTeam.HistoricalPrestige + 5
+                        tempTeam.HistoricalPrestige = tempTeam.HistoricalPrestige + 4
                         If tempTeam.GetCoachID(1) > 0 Then
                             CoachList.Item(tempTeam.GetCoachID(1)).HistoricalRep = CoachList.Item(tempTeam.GetCoachID(1)).HistoricalRep + 4
                             CoachList.Item(tempTeam.GetCoachID(2)).HistoricalRep = CoachList.Item(tempTeam.GetCoachID(2)).HistoricalRep + 3
@@ -185,15 +186,15 @@ Partial Public Class frmYearAwards
                 End If
             ElseIf tempTeam.WinPct >= 450 Then
                 If ConferenceList.Item(tempTeam.ConferenceID).Prestige >= 60 Then
-                    tempTeam.CurrentPrestige = 4
-                Else
-                    tempTeam.CurrentPrestige = 2
-                End If
-            ElseIf tempTeam.WinPct >= 200 Then
-                If ConferenceList.Item(tempTeam.ConferenceID).Prestige >= 60 Then
                     tempTeam.CurrentPrestige = 5
                 Else
                     tempTeam.CurrentPrestige = 3
+                End If
+            ElseIf tempTeam.WinPct >= 200 Then
+                If ConferenceList.Item(tempTeam.ConferenceID).Prestige >= 60 Then
+                    tempTeam.CurrentPrestige = 4
+                Else
+                    tempTeam.CurrentPrestige = 2
                 End If
                 If tempTeam.HistoricalPrestige > 10 Or newProgram = True Then
                     tempTeam.HistoricalPrestige = tempTeam.HistoricalPrestige - 1
@@ -336,9 +337,11 @@ Partial Public Class frmYearAwards
                 For y = 6 To ConferenceList.Item(cnum).NumTeams
                     temp1 = temp1 + ConfSort(y)
                 Next
-                ' The divisor is the number of teams beyond the top five, so this assumes the
-                ' conference has more than five members.
-                temp1 = Int(((temp1 / (ConferenceList.Item(cnum).NumTeams - 5)) / 100) * 20)
+                ' The divisor is the number of teams beyond the top five, so this is only
+                ' computed when the conference has more than five members.
+                If ConferenceList.Item(cnum).NumTeams > 5 Then
+                    temp1 = Int(((temp1 / (ConferenceList.Item(cnum).NumTeams - 5)) / 100) * 20)
+                End If
                 ConferenceList.Item(cnum).Prestige = ConferenceList.Item(cnum).Prestige + temp1
                 ConferenceList.Item(cnum).Prestige = Int(ConferenceList.Item(cnum).Prestige * 1.1)
             End If
@@ -366,9 +369,10 @@ Partial Public Class frmYearAwards
             ' season. HistoricalPrestige goes back to 0–75 and CurrentPrestige from 0–20 to 0–15,
             ' and the new CoachExp (1–5) is added to both. Example: 80 and 20 with CoachExp 5 give
             ' 75 + 5 = 80 and 15 + 5 = 20, so the ceilings hold.
+            newProgram = TeamList.Item(cnum).HistoricalPrestige < 0
             TeamList.Item(cnum).HistoricalPrestige = Int(TeamList.Item(cnum).HistoricalPrestige / 80 * 75) + CoachExp
             TeamList.Item(cnum).CurrentPrestige = Int(TeamList.Item(cnum).CurrentPrestige / 20 * 15) + CoachExp
-            If TeamList.Item(cnum).HistoricalPrestige < 0 Then
+            If TeamList.Item(cnum).HistoricalPrestige < 0 And newProgram = False Then
                 TeamList.Item(cnum).HistoricalPrestige = 0
             End If
         Next
