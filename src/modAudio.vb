@@ -42,17 +42,17 @@ Module modAudio
     End Sub
 
     ''' <summary>
-    ''' This passes SND_SYNC without SND_LOOP, so the file plays once and the call returns only
-    ''' after it finishes.
+    ''' This passes SND_AYSNC with SND_LOOP, so the file repeats until stopped and the call
+    ''' returns at once.
     ''' </summary>
     Public Sub PlayLoopSound(ByVal bInterrupt As Boolean, ByVal sPath As String)
         If g_iSound = 0 Then Exit Sub
-        sndPlaySound(My.Application.Info.DirectoryPath & sPath, SND_SYNC)
+        sndPlaySound(My.Application.Info.DirectoryPath & sPath, SND_AYSNC Or SND_LOOP)
     End Sub
 
     Public Sub StopLoopSound()
         If g_iSound = 0 Then Exit Sub
-        sndPlaySound(" ", SND_SYNC)
+        sndPlaySound(Nothing, SND_SYNC)
     End Sub
     Public Sub StopGameSounds()
         If g_iSound = 0 Then Exit Sub
