@@ -480,7 +480,7 @@ Partial Module modCreateRecruits
             PosFactor = Int(Rnd() * 12) - 7
             ' This blends 30% offensive and 70% defensive rebounding, each part truncated
             ' separately.
-            tempint = Int((.GetOReb(2) / 10 * 10 + Int(Rnd() * 5) + 1) * 0.3) + Int((.GetDReb(2) / 10 * 10 + Int(Rnd() * 5) + 1) * 0.7)
+            tempint = Int((Int(.GetOReb(2) / 10) * 10 + Int(Rnd() * 5) + 1) * 0.3) + Int((Int(.GetDReb(2) / 10) * 10 + Int(Rnd() * 5) + 1) * 0.7)
             If .Position <= 3 Then
                 'pg,sg,sf
                 .RPG = (1 + PosFactor / 100) * ((tempint - 22) * 0.175 + Rnd() * 2)
