@@ -190,7 +190,9 @@ Module modGameActions
         If League.TeamLoaded > 0 Then
             With TeamList.Item(League.TeamLoaded)
                 If fileExists(League.GetLogoPath & .GetLogoPath) Then
+                    Dim oldLogo As System.Drawing.Image = frmTopBar.imgSmallLogo.Image
                     frmTopBar.imgSmallLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath & .GetLogoPath)
+                    If oldLogo IsNot Nothing Then oldLogo.Dispose()
                 Else
                     frmTopBar.imgSmallLogo.Image = Nothing
                 End If
@@ -283,8 +285,8 @@ Module modGameActions
             ' rebounds) that repeat the same score line. Example: 10 games yesterday and 8 today
             ' give 10 * 3 + 8 + 1 = 39 before tournament headers.
             TickerCount = (ScheduleList(League.GameDate - 196 - 1).Count * 3) + ScheduleList(League.GameDate - 196).Count + 1
-            For i = 1 To ScheduleList(League.GameDate - 196 - 1).Count
-                If ScheduleList(League.GameDate - 196 - 1).Item(i).Tournament Then
+            For i = 1 To ScheduleList(League.GameDate - 196).Count
+                If ScheduleList(League.GameDate - 196).Item(i).Tournament Then
                     TickerCount += 1
                 End If
             Next i
@@ -1436,7 +1438,7 @@ Module modGameActions
                     If CoachList.Item(i).UniqueCID = OtherCoach Then
                         CoachList.Item(i).Integrity = CoachList.Item(i).Integrity - Int(iPoints * 0.2)
                         If CoachList.Item(i).TeamID > 0 And CoachList.Item(i).Level = 1 Then
-                            CoachList.Item(i).FireRating = CoachList.Item(i).FireRating - Int(Rnd() * 8) + 2
+                            CoachList.Item(i).FireRating = CoachList.Item(i).FireRating - (Int(Rnd() * 8) + 2)
                             Story = Story & " However, " & TeamList.Item(CoachList.Item(i).TeamID).GetSchoolName & " men's basketball coach " & CoachList.Item(i).GetFirstName & " " & CoachList.Item(i).GetLastName & " was mentioned as potentially having involvement with the illegal activity. There has been no mention of whether or not he will be disciplined by his current school."
                         End If
                         ' Setting i to Count stops the search after the first matching coach.
