@@ -203,8 +203,8 @@ Module modGlobal
                 bWidget4Loaded = True
             End If
         Next
-        ' Only a count of 0 closes the side panels. With a count of 1 or 2, panels beyond the
-        ' count are neither opened nor closed here.
+        ' A count of 0 closes all the side panels. With a count of 1 or 2, panels beyond the
+        ' count are closed if they are open.
         If iWidgetsUsed = 0 Then
             If bWidget1Loaded = True Then frmWidget.Close()
             If bWidget2Loaded = True Then frmWidget2.Close()
@@ -217,6 +217,8 @@ Module modGlobal
             Else
                 frmWidget.Activate()
             End If
+            If bWidget2Loaded = True Then frmWidget2.Close()
+            If bWidget3Loaded = True Then frmWidget3.Close()
         ElseIf iWidgetsUsed = 2 Then
             If bWidget1Loaded = False Then
                 frmWidget.SetupWidgets()
@@ -228,6 +230,7 @@ Module modGlobal
             Else
                 frmWidget2.Activate()
             End If
+            If bWidget3Loaded = True Then frmWidget3.Close()
         ElseIf iWidgetsUsed = 3 Then
             If bWidget1Loaded = False Then
                 frmWidget.SetupWidgets()
