@@ -486,6 +486,7 @@ Module modMultiplayer
         End If
 
         FileOpen(7, sDir, OpenMode.Binary, OpenAccess.Read)
+        Try
         FileGet(7, recRep)
 
         If iTeamID = recRep.TeamID Then
@@ -496,7 +497,9 @@ Module modMultiplayer
             Next i
         End If
 
-        FileClose(7)
+        Finally
+            FileClose(7)
+        End Try
         Kill(sDir)
 
     End Sub
@@ -517,6 +520,7 @@ Module modMultiplayer
         If s1 = "" Then Exit Sub
 
         FileOpen(7, sDir, OpenMode.Binary, OpenAccess.Read)
+        Try
         FileGet(7, recTrav)
 
         If iTeamID = recTrav.TeamID Then
@@ -526,7 +530,9 @@ Module modMultiplayer
             Next i
         End If
 
-        FileClose(7)
+        Finally
+            FileClose(7)
+        End Try
         Kill(sDir)
 
     End Sub
@@ -555,6 +561,7 @@ Module modMultiplayer
 
 
         FileOpen(7, sDir, OpenMode.Binary, OpenAccess.Read)
+        Try
 
         FileGet(7, recNPData)
 
@@ -668,7 +675,9 @@ Module modMultiplayer
             MsgBox("The team file for " & TeamList.Item(iTeamId).GetSchoolName() & " is invalid and was not updated")
         End If
 
-        FileClose(7)
+        Finally
+            FileClose(7)
+        End Try
         Kill(sDir)
 
     End Sub
@@ -689,6 +698,7 @@ Module modMultiplayer
         If s1 = "" Then Exit Sub
 
         FileOpen(7, sDir, OpenMode.Binary, OpenAccess.Read)
+        Try
         FileGet(7, recACO)
 
         If iTeamId = recACO.TeamID Then
@@ -700,7 +710,9 @@ Module modMultiplayer
             Next i
         End If
 
-        FileClose(7)
+        Finally
+            FileClose(7)
+        End Try
         Kill(sDir)
 
     End Sub
@@ -722,6 +734,7 @@ Module modMultiplayer
 
 
         FileOpen(7, sDir, OpenMode.Binary, OpenAccess.Read)
+        Try
         FileGet(7, recXfer)
 
         If iTeamID = recXfer.TeamID And League.GameDate = recXfer.Day Then
@@ -743,7 +756,9 @@ Module modMultiplayer
 
         End If
 
-        FileClose(7)
+        Finally
+            FileClose(7)
+        End Try
         Kill(sDir)
 
     End Sub
@@ -773,7 +788,7 @@ Module modMultiplayer
 
             Dim buffer As Byte() = New Byte(2047) {}
             Dim readcount As Integer
-            Dim fs As IO.FileStream = IO.File.OpenRead(ftpSourceFile)
+            Using fs As IO.FileStream = IO.File.OpenRead(ftpSourceFile)
             Using requestStream As IO.Stream = request.GetRequestStream()
 
                 readcount = fs.Read(buffer, 0, buffer.Length)
@@ -786,6 +801,7 @@ Module modMultiplayer
             End Using
 
             fs.Close()
+            End Using
 
 
             MsgBox("Your file has been successfully uploaded!")
@@ -827,7 +843,7 @@ Module modMultiplayer
                 Using responseStream As IO.Stream = response.GetResponseStream
                     ' The league's multiplayer folder is made here on a machine that has not written one.
                     If Dir(My.Application.Info.DirectoryPath & "\Multiplayer\" & League.GetSaveName(), vbDirectory) = "" Then MkDir(My.Application.Info.DirectoryPath & "\Multiplayer\" & League.GetSaveName())
-                    Using fs As New IO.FileStream(ftpSourceFile, IO.FileMode.Append)
+                    Using fs As New IO.FileStream(ftpSourceFile, IO.FileMode.Create)
                         Dim buffer As Byte() = New Byte(2047) {}
                         Dim readCount As Integer = 0
                         Do
