@@ -265,10 +265,9 @@ Partial Module modRatePlayers
                         db.Close()
 
                     End If
-                    ' If the assigned coach resolves to the same coach as slot 1, this opens the
-                    ' same file again. It then finds the row just written and adds a second
-                    ' scouting to it.
-                    If CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).IsHuman Then
+                    ' If the assigned coach resolves to the same coach as slot 1, that coach's
+                    ' file was already written above, so it is not written again here.
+                    If CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).IsHuman AndAlso TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1)) <> TeamList.Item(iRatingTeam).GetCoachID(1) Then
                         sTeam = My.Application.Info.DirectoryPath & _
                             "\saves\" & CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).GetLastName & ".coa"
 
@@ -553,10 +552,9 @@ Partial Module modRatePlayers
 
                         db.Close()
                     End If
-                    ' If the assigned coach resolves to the same coach as slot 1, this opens the
-                    ' same file again. It then finds the row just written and adds a second
-                    ' scouting to it.
-                    If CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).IsHuman Then
+                    ' If the assigned coach resolves to the same coach as slot 1, that coach's
+                    ' file was already written above, so it is not written again here.
+                    If CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).IsHuman AndAlso TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1)) <> TeamList.Item(iRatingTeam).GetCoachID(1) Then
                         sTeam = My.Application.Info.DirectoryPath & _
                             "\saves\" & CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(iRatingTeam).GetCoachID(TeamList.Item(iRatingTeam).GetAssignedCoach(1))).GetLastName & ".coa"
 
