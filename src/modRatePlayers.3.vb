@@ -34,9 +34,10 @@ Partial Module modRatePlayers
         Dim addCount As Short
         Dim db As Database
 
-        ' Opens the quote database exclusive and read-only. It is closed only after every code has
-        ' been processed.
+        ' Opens the quote database exclusive and read-only. It is closed after every code has
+        ' been processed, or when an error ends the call early.
         db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\default.dat", True, True)
+        Try
 
         Dim qRat As DAO.Recordset
         Dim p As clsPlayer
@@ -125,7 +126,7 @@ Partial Module modRatePlayers
                         qRat = db.OpenRecordset("SELECT * FROM PlayerQuotes WHERE QuoteID = " & Quote)
                         ' A quote fits only when the player's rating, position and height all fall
                         ' within its inclusive ranges.
-                        If result >= qRat.Fields("Min").Value And result <= qRat.Fields("Max").Value Then
+                        If Not qRat.EOF AndAlso (result >= qRat.Fields("Min").Value And result <= qRat.Fields("Max").Value) Then
                             If p.Position >= qRat.Fields("MinPos").Value And p.Position <= qRat.Fields("MaxPos").Value Then
                                 If p.Height >= qRat.Fields("MinHT").Value And p.Height <= qRat.Fields("MaxHT").Value Then
                                     ' Strength is tested first, so a row flagged as both a
@@ -239,7 +240,7 @@ Partial Module modRatePlayers
 
                         Quote = CSng(Int(Rnd() * quoteCount) + lowQuoteID)
                         qRat = db.OpenRecordset("SELECT * FROM PlayerQuotes WHERE QuoteID = " & Quote)
-                        If result >= qRat.Fields("Min").Value And result <= qRat.Fields("Max").Value Then
+                        If Not qRat.EOF AndAlso (result >= qRat.Fields("Min").Value And result <= qRat.Fields("Max").Value) Then
                             If p.Position >= qRat.Fields("MinPos").Value And p.Position <= qRat.Fields("MaxPos").Value Then
                                 If p.Height >= qRat.Fields("MinHT").Value And p.Height <= qRat.Fields("MaxHT").Value Then
                                     If qRat.Fields("Strength").Value = True Then
@@ -348,7 +349,7 @@ Partial Module modRatePlayers
 
                         Quote = CSng(Int(Rnd() * quoteCount) + lowQuoteID)
                         qRat = db.OpenRecordset("SELECT * FROM PlayerQuotes WHERE QuoteID = " & Quote)
-                        If result >= qRat.Fields("Min").Value And result <= qRat.Fields("Max").Value Then
+                        If Not qRat.EOF AndAlso (result >= qRat.Fields("Min").Value And result <= qRat.Fields("Max").Value) Then
                             If p.Position >= qRat.Fields("MinPos").Value And p.Position <= qRat.Fields("MaxPos").Value Then
                                 If p.Height >= qRat.Fields("MinHT").Value And p.Height <= qRat.Fields("MaxHT").Value Then
                                     If qRat.Fields("Strength").Value = True Then
@@ -383,7 +384,9 @@ Partial Module modRatePlayers
 
         p = Nothing
 
-        db.Close()
+        Finally
+            db.Close()
+        End Try
 
     End Sub
 End Module
