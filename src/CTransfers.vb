@@ -1,13 +1,13 @@
 ''' <summary>
 ''' Runs one transfer recruiting session: scouting, CPU offers, signings, then emails that open the
-''' next session or, after the last one, summer travel. hso, hsm and hsn are reused for every save
-''' file opened, and hsp carries the transfer list from ProcessTransfers to the closing emails.
+''' next session or, after the last one, summer travel. CoachFilePath, TransferDb and TransferRs are reused for every save
+''' file opened, and TransferListText carries the transfer list from ProcessTransfers to the closing emails.
 ''' </summary>
 Public Class CTransfers
-    Private hsm As DAO.Database
-    Private hsn As DAO.Recordset
-    Private hso As String
-    Private hsp As String
+    Private TransferDb As DAO.Database
+    Private TransferRs As DAO.Recordset
+    Private CoachFilePath As String
+    Private TransferListText As String
 
     Public Sub InitializeTransfers()
         Dim e As Short
@@ -30,7 +30,7 @@ Public Class CTransfers
         frmPopup.labMessage.Text = "Scouting Transfers..."
         PSDoevents()
         ' The order matters. Scouting clears each team's transfer contacts, MakeOffers adds the
-        ' CPU offers that ProcessTransfers then resolves, and ProcessTransfers fills hsp before
+        ' CPU offers that ProcessTransfers then resolves, and ProcessTransfers fills TransferListText before
         ' the emails read it.
         Call Scouting()
 
@@ -57,26 +57,26 @@ Public Class CTransfers
                     If .IsHuman = True And .TeamID > 0 And .Level = 1 Then
                         ' The save file is found by the coach's full name, so the file name has to
                         ' match the name held in CoachList.
-                        hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
+                        CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
                         ' The file is opened exclusive and writable. Each email opens and closes
                         ' its own file, so no save stays open between coaches.
-                        hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                        hsn = hsm.OpenRecordset("Emails")
-                        hsn.AddNew()
-                        hsn.Fields("From").Value = "Athletic Director"
-                        hsn.Fields("Subject").Value = "Transfer Session #2"
-                        hsn.Fields("Message").Value = "Coach - it is time for the second transfer session of the week. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #2 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
-                        hsn.Fields("Day").Value = 40
-                        hsn.Fields("CoachID").Value = .CoachID
-                        hsn.Fields("ActionNeeded").Value = 0
-                        hsn.Fields("ActionTaken").Value = 0
-                        hsn.Fields("Read").Value = 0
-                        hsn.Fields("Player").Value = 0
-                        hsn.Fields("TeamID").Value = .TeamID
-                        hsn.Fields("Type").Value = "transfersession"
-                        hsn.Update()
-                        hsn.Close()
-                        hsm.Close()
+                        TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                        TransferRs = TransferDb.OpenRecordset("Emails")
+                        TransferRs.AddNew()
+                        TransferRs.Fields("From").Value = "Athletic Director"
+                        TransferRs.Fields("Subject").Value = "Transfer Session #2"
+                        TransferRs.Fields("Message").Value = "Coach - it is time for the second transfer session of the week. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #2 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
+                        TransferRs.Fields("Day").Value = 40
+                        TransferRs.Fields("CoachID").Value = .CoachID
+                        TransferRs.Fields("ActionNeeded").Value = 0
+                        TransferRs.Fields("ActionTaken").Value = 0
+                        TransferRs.Fields("Read").Value = 0
+                        TransferRs.Fields("Player").Value = 0
+                        TransferRs.Fields("TeamID").Value = .TeamID
+                        TransferRs.Fields("Type").Value = "transfersession"
+                        TransferRs.Update()
+                        TransferRs.Close()
+                        TransferDb.Close()
                         ' Only the coach currently loaded hears the new-mail sound.
                         If CoachList.Item(e).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                     End If
@@ -84,23 +84,23 @@ Public Class CTransfers
             Next e
             ' The commissioner's copy has CoachID 0 and no TeamID, and its Type differs from the
             ' coaches' copy.
-            hso = My.Application.Info.DirectoryPath & "\saves\commish.coa"
-            hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-            hsn = hsm.OpenRecordset("Emails")
-            hsn.AddNew()
-            hsn.Fields("From").Value = "DDS:CB2 Developer"
-            hsn.Fields("Subject").Value = "Transfer Session #2"
-            hsn.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #2 click the >> button."
-            hsn.Fields("Day").Value = 40
-            hsn.Fields("CoachID").Value = 0
-            hsn.Fields("ActionNeeded").Value = 0
-            hsn.Fields("ActionTaken").Value = 0
-            hsn.Fields("Read").Value = 0
-            hsn.Fields("Player").Value = 0
-            hsn.Fields("Type").Value = "transfersessionrun"
-            hsn.Update()
-            hsn.Close()
-            hsm.Close()
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+            TransferRs = TransferDb.OpenRecordset("Emails")
+            TransferRs.AddNew()
+            TransferRs.Fields("From").Value = "DDS:CB2 Developer"
+            TransferRs.Fields("Subject").Value = "Transfer Session #2"
+            TransferRs.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #2 click the >> button."
+            TransferRs.Fields("Day").Value = 40
+            TransferRs.Fields("CoachID").Value = 0
+            TransferRs.Fields("ActionNeeded").Value = 0
+            TransferRs.Fields("ActionTaken").Value = 0
+            TransferRs.Fields("Read").Value = 0
+            TransferRs.Fields("Player").Value = 0
+            TransferRs.Fields("Type").Value = "transfersessionrun"
+            TransferRs.Update()
+            TransferRs.Close()
+            TransferDb.Close()
 
         ElseIf League.GameDate = 40 Then
             'start transfer session #3 for human coaches and let them know an email is coming
@@ -109,45 +109,45 @@ Public Class CTransfers
             For e = 1 To CoachList.Count
                 With CoachList.Item(e)
                     If .IsHuman = True And .TeamID > 0 And .Level = 1 Then
-                        hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
-                        hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                        hsn = hsm.OpenRecordset("Emails")
-                        hsn.AddNew()
-                        hsn.Fields("From").Value = "Athletic Director"
-                        hsn.Fields("Subject").Value = "Transfer Session #3"
-                        hsn.Fields("Message").Value = "Coach - hopefully the first week of transfer recruiting went well for your team. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #3 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
-                        hsn.Fields("Day").Value = 43
-                        hsn.Fields("CoachID").Value = CoachList.Item(e).CoachID
-                        hsn.Fields("ActionNeeded").Value = 0
-                        hsn.Fields("ActionTaken").Value = 0
-                        hsn.Fields("Read").Value = 0
-                        hsn.Fields("Player").Value = 0
-                        hsn.Fields("TeamID").Value = .TeamID
-                        hsn.Fields("Type").Value = "transfersession"
-                        hsn.Update()
-                        hsn.Close()
-                        hsm.Close()
+                        CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
+                        TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                        TransferRs = TransferDb.OpenRecordset("Emails")
+                        TransferRs.AddNew()
+                        TransferRs.Fields("From").Value = "Athletic Director"
+                        TransferRs.Fields("Subject").Value = "Transfer Session #3"
+                        TransferRs.Fields("Message").Value = "Coach - hopefully the first week of transfer recruiting went well for your team. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #3 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
+                        TransferRs.Fields("Day").Value = 43
+                        TransferRs.Fields("CoachID").Value = CoachList.Item(e).CoachID
+                        TransferRs.Fields("ActionNeeded").Value = 0
+                        TransferRs.Fields("ActionTaken").Value = 0
+                        TransferRs.Fields("Read").Value = 0
+                        TransferRs.Fields("Player").Value = 0
+                        TransferRs.Fields("TeamID").Value = .TeamID
+                        TransferRs.Fields("Type").Value = "transfersession"
+                        TransferRs.Update()
+                        TransferRs.Close()
+                        TransferDb.Close()
                         If CoachList.Item(e).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                     End If
                 End With
             Next e
-            hso = My.Application.Info.DirectoryPath & "\saves\commish.coa"
-            hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-            hsn = hsm.OpenRecordset("Emails")
-            hsn.AddNew()
-            hsn.Fields("From").Value = "DDS:CB2 Developer"
-            hsn.Fields("Subject").Value = "Transfer Session #3"
-            hsn.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #3 click the >> button."
-            hsn.Fields("Day").Value = 43
-            hsn.Fields("CoachID").Value = 0
-            hsn.Fields("ActionNeeded").Value = 0
-            hsn.Fields("ActionTaken").Value = 0
-            hsn.Fields("Read").Value = 0
-            hsn.Fields("Player").Value = 0
-            hsn.Fields("Type").Value = "transfersessionrun"
-            hsn.Update()
-            hsn.Close()
-            hsm.Close()
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+            TransferRs = TransferDb.OpenRecordset("Emails")
+            TransferRs.AddNew()
+            TransferRs.Fields("From").Value = "DDS:CB2 Developer"
+            TransferRs.Fields("Subject").Value = "Transfer Session #3"
+            TransferRs.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #3 click the >> button."
+            TransferRs.Fields("Day").Value = 43
+            TransferRs.Fields("CoachID").Value = 0
+            TransferRs.Fields("ActionNeeded").Value = 0
+            TransferRs.Fields("ActionTaken").Value = 0
+            TransferRs.Fields("Read").Value = 0
+            TransferRs.Fields("Player").Value = 0
+            TransferRs.Fields("Type").Value = "transfersessionrun"
+            TransferRs.Update()
+            TransferRs.Close()
+            TransferDb.Close()
 
         ElseIf League.GameDate = 43 Then
             'start transfer session #4 for human coaches and let them know an email is coming
@@ -156,45 +156,45 @@ Public Class CTransfers
             For e = 1 To CoachList.Count()
                 With CoachList.Item(e)
                     If .IsHuman = True And .TeamID > 0 And .Level = 1 Then
-                        hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
-                        hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                        hsn = hsm.OpenRecordset("Emails")
-                        hsn.AddNew()
-                        hsn.Fields("From").Value = "Athletic Director"
-                        hsn.Fields("Subject").Value = "Transfer Session #4"
-                        hsn.Fields("Message").Value = "Coach - it is time for the second transfer session of the week. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #4 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
-                        hsn.Fields("Day").Value = 47
-                        hsn.Fields("CoachID").Value = CoachList.Item(e).CoachID
-                        hsn.Fields("ActionNeeded").Value = 0
-                        hsn.Fields("ActionTaken").Value = 0
-                        hsn.Fields("Read").Value = 0
-                        hsn.Fields("Player").Value = 0
-                        hsn.Fields("TeamID").Value = .TeamID
-                        hsn.Fields("Type").Value = "transfersession"
-                        hsn.Update()
-                        hsn.Close()
-                        hsm.Close()
+                        CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
+                        TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                        TransferRs = TransferDb.OpenRecordset("Emails")
+                        TransferRs.AddNew()
+                        TransferRs.Fields("From").Value = "Athletic Director"
+                        TransferRs.Fields("Subject").Value = "Transfer Session #4"
+                        TransferRs.Fields("Message").Value = "Coach - it is time for the second transfer session of the week. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #4 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
+                        TransferRs.Fields("Day").Value = 47
+                        TransferRs.Fields("CoachID").Value = CoachList.Item(e).CoachID
+                        TransferRs.Fields("ActionNeeded").Value = 0
+                        TransferRs.Fields("ActionTaken").Value = 0
+                        TransferRs.Fields("Read").Value = 0
+                        TransferRs.Fields("Player").Value = 0
+                        TransferRs.Fields("TeamID").Value = .TeamID
+                        TransferRs.Fields("Type").Value = "transfersession"
+                        TransferRs.Update()
+                        TransferRs.Close()
+                        TransferDb.Close()
                         If CoachList.Item(e).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                     End If
                 End With
             Next e
-            hso = My.Application.Info.DirectoryPath & "\saves\commish.coa"
-            hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-            hsn = hsm.OpenRecordset("Emails")
-            hsn.AddNew()
-            hsn.Fields("From").Value = "DDS:CB2 Developer"
-            hsn.Fields("Subject").Value = "Transfer Session #4"
-            hsn.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #4 click the >> button."
-            hsn.Fields("Day").Value = 47
-            hsn.Fields("CoachID").Value = 0
-            hsn.Fields("ActionNeeded").Value = 0
-            hsn.Fields("ActionTaken").Value = 0
-            hsn.Fields("Read").Value = 0
-            hsn.Fields("Player").Value = 0
-            hsn.Fields("Type").Value = "transfersessionrun"
-            hsn.Update()
-            hsn.Close()
-            hsm.Close()
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+            TransferRs = TransferDb.OpenRecordset("Emails")
+            TransferRs.AddNew()
+            TransferRs.Fields("From").Value = "DDS:CB2 Developer"
+            TransferRs.Fields("Subject").Value = "Transfer Session #4"
+            TransferRs.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #4 click the >> button."
+            TransferRs.Fields("Day").Value = 47
+            TransferRs.Fields("CoachID").Value = 0
+            TransferRs.Fields("ActionNeeded").Value = 0
+            TransferRs.Fields("ActionTaken").Value = 0
+            TransferRs.Fields("Read").Value = 0
+            TransferRs.Fields("Player").Value = 0
+            TransferRs.Fields("Type").Value = "transfersessionrun"
+            TransferRs.Update()
+            TransferRs.Close()
+            TransferDb.Close()
 
         ElseIf League.GameDate = 47 Then
             'start transfer session #5 for human coaches and let them know an email is coming
@@ -203,45 +203,45 @@ Public Class CTransfers
             For e = 1 To CoachList.Count()
                 With CoachList.Item(e)
                     If .IsHuman = True And .TeamID > 0 And .Level = 1 Then
-                        hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
-                        hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                        hsn = hsm.OpenRecordset("Emails")
-                        hsn.AddNew()
-                        hsn.Fields("From").Value = "Athletic Director"
-                        hsn.Fields("Subject").Value = "Transfer Session #5"
-                        hsn.Fields("Message").Value = "Coach - hopefully the second week of transfer recruiting went well for your team - just as a reminder this will be the last week of transfer sessions. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #5 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
-                        hsn.Fields("Day").Value = 50
-                        hsn.Fields("CoachID").Value = CoachList.Item(e).CoachID
-                        hsn.Fields("ActionNeeded").Value = 0
-                        hsn.Fields("ActionTaken").Value = 0
-                        hsn.Fields("Read").Value = 0
-                        hsn.Fields("Player").Value = 0
-                        hsn.Fields("TeamID").Value = .TeamID
-                        hsn.Fields("Type").Value = "transfersession"
-                        hsn.Update()
-                        hsn.Close()
-                        hsm.Close()
+                        CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
+                        TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                        TransferRs = TransferDb.OpenRecordset("Emails")
+                        TransferRs.AddNew()
+                        TransferRs.Fields("From").Value = "Athletic Director"
+                        TransferRs.Fields("Subject").Value = "Transfer Session #5"
+                        TransferRs.Fields("Message").Value = "Coach - hopefully the second week of transfer recruiting went well for your team - just as a reminder this will be the last week of transfer sessions. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #5 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
+                        TransferRs.Fields("Day").Value = 50
+                        TransferRs.Fields("CoachID").Value = CoachList.Item(e).CoachID
+                        TransferRs.Fields("ActionNeeded").Value = 0
+                        TransferRs.Fields("ActionTaken").Value = 0
+                        TransferRs.Fields("Read").Value = 0
+                        TransferRs.Fields("Player").Value = 0
+                        TransferRs.Fields("TeamID").Value = .TeamID
+                        TransferRs.Fields("Type").Value = "transfersession"
+                        TransferRs.Update()
+                        TransferRs.Close()
+                        TransferDb.Close()
                         If CoachList.Item(e).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                     End If
                 End With
             Next e
-            hso = My.Application.Info.DirectoryPath & "\saves\commish.coa"
-            hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-            hsn = hsm.OpenRecordset("Emails")
-            hsn.AddNew()
-            hsn.Fields("From").Value = "DDS:CB2 Developer"
-            hsn.Fields("Subject").Value = "Transfer Session #5"
-            hsn.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #5 click the >> button."
-            hsn.Fields("Day").Value = 50
-            hsn.Fields("CoachID").Value = 0
-            hsn.Fields("ActionNeeded").Value = 0
-            hsn.Fields("ActionTaken").Value = 0
-            hsn.Fields("Read").Value = 0
-            hsn.Fields("Player").Value = 0
-            hsn.Fields("Type").Value = "transfersessionrun"
-            hsn.Update()
-            hsn.Close()
-            hsm.Close()
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+            TransferRs = TransferDb.OpenRecordset("Emails")
+            TransferRs.AddNew()
+            TransferRs.Fields("From").Value = "DDS:CB2 Developer"
+            TransferRs.Fields("Subject").Value = "Transfer Session #5"
+            TransferRs.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #5 click the >> button."
+            TransferRs.Fields("Day").Value = 50
+            TransferRs.Fields("CoachID").Value = 0
+            TransferRs.Fields("ActionNeeded").Value = 0
+            TransferRs.Fields("ActionTaken").Value = 0
+            TransferRs.Fields("Read").Value = 0
+            TransferRs.Fields("Player").Value = 0
+            TransferRs.Fields("Type").Value = "transfersessionrun"
+            TransferRs.Update()
+            TransferRs.Close()
+            TransferDb.Close()
 
         ElseIf League.GameDate = 50 Then
             'start transfer session #6 for human coaches and let them know an email is coming
@@ -250,45 +250,45 @@ Public Class CTransfers
             For e = 1 To CoachList.Count()
                 With CoachList.Item(e)
                     If .IsHuman = True And .TeamID > 0 And .Level = 1 Then
-                        hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
-                        hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                        hsn = hsm.OpenRecordset("Emails")
-                        hsn.AddNew()
-                        hsn.Fields("From").Value = "Athletic Director"
-                        hsn.Fields("Subject").Value = "Transfer Session #6"
-                        hsn.Fields("Message").Value = "Coach - it is time for the second transfer session of the week. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #6 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
-                        hsn.Fields("Day").Value = 53
-                        hsn.Fields("CoachID").Value = CoachList.Item(e).CoachID
-                        hsn.Fields("ActionNeeded").Value = 0
-                        hsn.Fields("ActionTaken").Value = 0
-                        hsn.Fields("Read").Value = 0
-                        hsn.Fields("Player").Value = 0
-                        hsn.Fields("TeamID").Value = .TeamID
-                        hsn.Fields("Type").Value = "transfersession"
-                        hsn.Update()
-                        hsn.Close()
-                        hsm.Close()
+                        CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
+                        TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                        TransferRs = TransferDb.OpenRecordset("Emails")
+                        TransferRs.AddNew()
+                        TransferRs.Fields("From").Value = "Athletic Director"
+                        TransferRs.Fields("Subject").Value = "Transfer Session #6"
+                        TransferRs.Fields("Message").Value = "Coach - it is time for the second transfer session of the week. Remember, a transfer player will not be eligible to participate in play in this upcoming season. To begin transfer recruiting session #6 click the 'transfers' button above. To advance past this session click the >> button after you've set your actions for this session. You can also click the 'skip sessions' button to sim through the remaining stages."
+                        TransferRs.Fields("Day").Value = 53
+                        TransferRs.Fields("CoachID").Value = CoachList.Item(e).CoachID
+                        TransferRs.Fields("ActionNeeded").Value = 0
+                        TransferRs.Fields("ActionTaken").Value = 0
+                        TransferRs.Fields("Read").Value = 0
+                        TransferRs.Fields("Player").Value = 0
+                        TransferRs.Fields("TeamID").Value = .TeamID
+                        TransferRs.Fields("Type").Value = "transfersession"
+                        TransferRs.Update()
+                        TransferRs.Close()
+                        TransferDb.Close()
                         If CoachList.Item(e).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                     End If
                 End With
             Next e
-            hso = My.Application.Info.DirectoryPath & "\saves\commish.coa"
-            hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-            hsn = hsm.OpenRecordset("Emails")
-            hsn.AddNew()
-            hsn.Fields("From").Value = "DDS:CB2 Developer"
-            hsn.Fields("Subject").Value = "Transfer Session #6"
-            hsn.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #6 click the >> button."
-            hsn.Fields("Day").Value = 53
-            hsn.Fields("CoachID").Value = 0
-            hsn.Fields("ActionNeeded").Value = 0
-            hsn.Fields("ActionTaken").Value = 0
-            hsn.Fields("Read").Value = 0
-            hsn.Fields("Player").Value = 0
-            hsn.Fields("Type").Value = "transfersessionrun"
-            hsn.Update()
-            hsn.Close()
-            hsm.Close()
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+            TransferRs = TransferDb.OpenRecordset("Emails")
+            TransferRs.AddNew()
+            TransferRs.Fields("From").Value = "DDS:CB2 Developer"
+            TransferRs.Fields("Subject").Value = "Transfer Session #6"
+            TransferRs.Fields("Message").Value = "As Commissioner you have the ability to advance through the season. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office." & vbCrLf & vbCrLf & "To run transfer recruiting session #6 click the >> button."
+            TransferRs.Fields("Day").Value = 53
+            TransferRs.Fields("CoachID").Value = 0
+            TransferRs.Fields("ActionNeeded").Value = 0
+            TransferRs.Fields("ActionTaken").Value = 0
+            TransferRs.Fields("Read").Value = 0
+            TransferRs.Fields("Player").Value = 0
+            TransferRs.Fields("Type").Value = "transfersessionrun"
+            TransferRs.Update()
+            TransferRs.Close()
+            TransferDb.Close()
         Else
             ' This branch runs on any date not listed above. Walk-ons are created only here, after
             ' the last session's signings.
@@ -301,70 +301,70 @@ Public Class CTransfers
             ' Day 56 below assumes this branch is entered on day 53 (53 + 3).
             For e = 1 To CoachList.Count()
                 If CoachList.Item(e).IsHuman = True Then
-                    hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
-                    hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                    hsn = hsm.OpenRecordset("Emails")
-                    hsn.AddNew()
-                    hsn.Fields("From").Value = "Athletic Director"
-                    hsn.Fields("Subject").Value = "Summer Travel Schedule"
-                    hsn.Fields("Message").Value = "Coach - With the summer camps rapidly approaching we need to be able to book transportation and hotels for you and your coaches if you are planning on attending any of the summer camps. Please click the button at the top to fill out your travel plans." & vbCrLf & vbCrLf & "Also be sure that before you go to the camps that you assign recruits to your watch list. If those recruits are at the camp you will be notified afterwards and get extra scouting notes on them."
-                    hsn.Fields("Day").Value = 56
-                    hsn.Fields("CoachID").Value = CoachList.Item(e).CoachID
-                    hsn.Fields("ActionNeeded").Value = 0
-                    hsn.Fields("ActionTaken").Value = 0
-                    hsn.Fields("Read").Value = 0
-                    hsn.Fields("Player").Value = 0
-                    hsn.Fields("TeamID").Value = CoachList.Item(e).TeamID
-                    hsn.Fields("Type").Value = "summersched"
-                    hsn.Update()
-                    hsn.Close()
-                    hsm.Close()
+                    CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
+                    TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                    TransferRs = TransferDb.OpenRecordset("Emails")
+                    TransferRs.AddNew()
+                    TransferRs.Fields("From").Value = "Athletic Director"
+                    TransferRs.Fields("Subject").Value = "Summer Travel Schedule"
+                    TransferRs.Fields("Message").Value = "Coach - With the summer camps rapidly approaching we need to be able to book transportation and hotels for you and your coaches if you are planning on attending any of the summer camps. Please click the button at the top to fill out your travel plans." & vbCrLf & vbCrLf & "Also be sure that before you go to the camps that you assign recruits to your watch list. If those recruits are at the camp you will be notified afterwards and get extra scouting notes on them."
+                    TransferRs.Fields("Day").Value = 56
+                    TransferRs.Fields("CoachID").Value = CoachList.Item(e).CoachID
+                    TransferRs.Fields("ActionNeeded").Value = 0
+                    TransferRs.Fields("ActionTaken").Value = 0
+                    TransferRs.Fields("Read").Value = 0
+                    TransferRs.Fields("Player").Value = 0
+                    TransferRs.Fields("TeamID").Value = CoachList.Item(e).TeamID
+                    TransferRs.Fields("Type").Value = "summersched"
+                    TransferRs.Update()
+                    TransferRs.Close()
+                    TransferDb.Close()
                     If CoachList.Item(e).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                 End If
             Next e
-            hso = My.Application.Info.DirectoryPath & "\saves\commish.coa"
-            hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-            hsn = hsm.OpenRecordset("Emails")
-            hsn.AddNew()
-            hsn.Fields("From").Value = "DDS:CB2 Developer"
-            hsn.Fields("Subject").Value = "Summer Travel Schedule"
-            hsn.Fields("Message").Value = "As Commissioner you have the ability to advance through the season via your email box. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office unless you are not the coach of any team in which case you will need to use these emails to advance stages." & vbCrLf & vbCrLf & "To run the summer travel stage click the >> button above."
-            hsn.Fields("Day").Value = 56
-            hsn.Fields("CoachID").Value = 0
-            hsn.Fields("ActionNeeded").Value = 0
-            hsn.Fields("ActionTaken").Value = 0
-            hsn.Fields("Read").Value = 0
-            hsn.Fields("Player").Value = 0
-            hsn.Fields("Type").Value = "summerschedrun"
-            hsn.Update()
-            hsn.Close()
-            hsm.Close()
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+            TransferRs = TransferDb.OpenRecordset("Emails")
+            TransferRs.AddNew()
+            TransferRs.Fields("From").Value = "DDS:CB2 Developer"
+            TransferRs.Fields("Subject").Value = "Summer Travel Schedule"
+            TransferRs.Fields("Message").Value = "As Commissioner you have the ability to advance through the season via your email box. Remember that if you are running a MultiPlayer league make sure you have imported all the team files prior to running any processes from the email. If this is a single player league you can advance through all the stages without entering the commissioner's office unless you are not the coach of any team in which case you will need to use these emails to advance stages." & vbCrLf & vbCrLf & "To run the summer travel stage click the >> button above."
+            TransferRs.Fields("Day").Value = 56
+            TransferRs.Fields("CoachID").Value = 0
+            TransferRs.Fields("ActionNeeded").Value = 0
+            TransferRs.Fields("ActionTaken").Value = 0
+            TransferRs.Fields("Read").Value = 0
+            TransferRs.Fields("Player").Value = 0
+            TransferRs.Fields("Type").Value = "summerschedrun"
+            TransferRs.Update()
+            TransferRs.Close()
+            TransferDb.Close()
         End If
 
-        ' This list email goes to every human coach, including when hsp is empty because nobody
+        ' This list email goes to every human coach, including when TransferListText is empty because nobody
         ' signed.
         For e = 1 To CoachList.Count
             If CoachList.Item(e).IsHuman = True Then
-                hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
-                hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                hsn = hsm.OpenRecordset("Emails")
-                hsn.AddNew()
-                hsn.Fields("From").Value = "Athletic Director"
-                hsn.Fields("Subject").Value = "Players Transferring"
-                hsn.Fields("Message").Value = "The following players are transferring schools for this coming season: " & vbCrLf & vbCrLf & hsp
+                CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(e).GetFirstName() & " " & CoachList.Item(e).GetLastName() & ".coa"
+                TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                TransferRs = TransferDb.OpenRecordset("Emails")
+                TransferRs.AddNew()
+                TransferRs.Fields("From").Value = "Athletic Director"
+                TransferRs.Fields("Subject").Value = "Players Transferring"
+                TransferRs.Fields("Message").Value = "The following players are transferring schools for this coming season: " & vbCrLf & vbCrLf & TransferListText
                 ' Unlike the hard-coded days above, Day is read from League.GameDate at this
                 ' point, after the branch above called AdvanceDate.
-                hsn.Fields("Day").Value = League.GameDate
-                hsn.Fields("CoachID").Value = CoachList.Item(e).CoachID
-                hsn.Fields("ActionNeeded").Value = 0
-                hsn.Fields("ActionTaken").Value = 0
-                hsn.Fields("Read").Value = 0
-                hsn.Fields("Player").Value = 0
-                hsn.Fields("TeamID").Value = CoachList.Item(e).TeamID
-                hsn.Fields("Type").Value = "transferlist"
-                hsn.Update()
-                hsn.Close()
-                hsm.Close()
+                TransferRs.Fields("Day").Value = League.GameDate
+                TransferRs.Fields("CoachID").Value = CoachList.Item(e).CoachID
+                TransferRs.Fields("ActionNeeded").Value = 0
+                TransferRs.Fields("ActionTaken").Value = 0
+                TransferRs.Fields("Read").Value = 0
+                TransferRs.Fields("Player").Value = 0
+                TransferRs.Fields("TeamID").Value = CoachList.Item(e).TeamID
+                TransferRs.Fields("Type").Value = "transferlist"
+                TransferRs.Update()
+                TransferRs.Close()
+                TransferDb.Close()
             End If
         Next e
 
@@ -396,57 +396,57 @@ Public Class CTransfers
 
         ' default.dat is opened exclusive and read-only; only the name and high school tables are
         ' read.
-        hsm = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\default.dat", True, True)
-        hsn = hsm.OpenRecordset("USFirstName")
-        dbFirstNameCount = hsn.RecordCount
+        TransferDb = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\default.dat", True, True)
+        TransferRs = TransferDb.OpenRecordset("USFirstName")
+        dbFirstNameCount = TransferRs.RecordCount
         ' The counts are clamped to the same caps as the fill loops below, so a count never
         ' exceeds the number of entries loaded. The arrays are filled from index 1.
         If dbFirstNameCount > 5000 Then dbFirstNameCount = 5000
-        hsn.Close()
-        hsn = hsm.OpenRecordset("USLastName")
-        dbLastNameCount = hsn.RecordCount
+        TransferRs.Close()
+        TransferRs = TransferDb.OpenRecordset("USLastName")
+        dbLastNameCount = TransferRs.RecordCount
         If dbLastNameCount > 5000 Then dbLastNameCount = 5000
-        hsn.Close()
-        hsn = hsm.OpenRecordset("HighSchools")
-        dbHighSchoolCount = hsn.RecordCount
+        TransferRs.Close()
+        TransferRs = TransferDb.OpenRecordset("HighSchools")
+        dbHighSchoolCount = TransferRs.RecordCount
         If dbHighSchoolCount > 14000 Then dbHighSchoolCount = 14000
-        hsn.Close()
+        TransferRs.Close()
 
         j = 0
-        hsn = hsm.OpenRecordset("USFirstName")
-        While hsn.EOF <> True
+        TransferRs = TransferDb.OpenRecordset("USFirstName")
+        While TransferRs.EOF <> True
             ' Rows past the cap are still walked but are not stored.
             If j < 5000 Then
                 j = j + 1
-                dbFirstNames(j) = hsn.Fields("FirstName").Value
+                dbFirstNames(j) = TransferRs.Fields("FirstName").Value
             End If
-            hsn.MoveNext()
+            TransferRs.MoveNext()
         End While
-        hsn.Close()
+        TransferRs.Close()
         j = 0
-        hsn = hsm.OpenRecordset("USLastName")
-        While hsn.EOF <> True
+        TransferRs = TransferDb.OpenRecordset("USLastName")
+        While TransferRs.EOF <> True
             If j < 5000 Then
                 j = j + 1
-                dbLastNames(j) = hsn.Fields("LastName").Value
+                dbLastNames(j) = TransferRs.Fields("LastName").Value
             End If
-            hsn.MoveNext()
+            TransferRs.MoveNext()
         End While
-        hsn.Close()
+        TransferRs.Close()
         j = 0
-        hsn = hsm.OpenRecordset("HighSchools")
-        While hsn.EOF <> True
+        TransferRs = TransferDb.OpenRecordset("HighSchools")
+        While TransferRs.EOF <> True
             If j < 14000 Then
                 j = j + 1
-                dbHighSchools(j) = hsn.Fields("HighSchool").Value
-                dbHometown(j) = hsn.Fields("Hometown").Value
-                dbState(j) = hsn.Fields("State").Value
-                dbRegion(j) = hsn.Fields("Region").Value
+                dbHighSchools(j) = TransferRs.Fields("HighSchool").Value
+                dbHometown(j) = TransferRs.Fields("Hometown").Value
+                dbState(j) = TransferRs.Fields("State").Value
+                dbRegion(j) = TransferRs.Fields("Region").Value
             End If
-            hsn.MoveNext()
+            TransferRs.MoveNext()
         End While
-        hsn.Close()
-        hsm.Close()
+        TransferRs.Close()
+        TransferDb.Close()
 
         For j = 1 To TeamList.Count()
             If TeamList.Item(j).NumPlayers < 15 Then
@@ -685,9 +685,9 @@ Public Class CTransfers
         ' Only indices 1 to 10 of Dtop and Dteams are used.
         ReDim Dtop(10)
         ReDim Dteams(10)
-        ' hsp collects one line per signed player for this run only. InitializeTransfers mails it
+        ' TransferListText collects one line per signed player for this run only. InitializeTransfers mails it
         ' to every human coach after this sub returns, so this sub has to run before that loop.
-        hsp = ""
+        TransferListText = ""
 
         'do transfers
         For j = 1 To TransferList.Count
@@ -721,27 +721,27 @@ Public Class CTransfers
                             End If
                         Next e
 
-                        hsp = hsp & ConvertPosition(PlayerList.Item(TransferList.Item(j).PlayerID).Position) & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " (" & TeamList.Item(th).GetSchoolName() & ")" & vbCrLf
+                        TransferListText = TransferListText & ConvertPosition(PlayerList.Item(TransferList.Item(j).PlayerID).Position) & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " (" & TeamList.Item(th).GetSchoolName() & ")" & vbCrLf
 
                         If CoachList.Item(TeamList.Item(th).GetCoachID(1)).IsHuman = True Then
-                            hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetFirstName() & " " & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetLastName() & ".coa"
-                            hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                            hsn = hsm.OpenRecordset("Emails")
-                            hsn.AddNew()
-                            hsn.Fields("From").Value = "Athletic Director"
-                            hsn.Fields("Subject").Value = PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName()
-                            hsn.Fields("Message").Value = "Coach - good news for you. " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " has accepted our scholarship and will be transferring to our school."
-                            hsn.Fields("Day").Value = League.GameDate
-                            hsn.Fields("CoachID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).CoachID
-                            hsn.Fields("ActionNeeded").Value = 0
-                            hsn.Fields("ActionTaken").Value = 0
-                            hsn.Fields("Read").Value = 0
-                            hsn.Fields("Player").Value = 0
-                            hsn.Fields("TeamID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).TeamID
-                            hsn.Fields("Type").Value = "transfers"
-                            hsn.Update()
-                            hsn.Close()
-                            hsm.Close()
+                            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetFirstName() & " " & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetLastName() & ".coa"
+                            TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                            TransferRs = TransferDb.OpenRecordset("Emails")
+                            TransferRs.AddNew()
+                            TransferRs.Fields("From").Value = "Athletic Director"
+                            TransferRs.Fields("Subject").Value = PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName()
+                            TransferRs.Fields("Message").Value = "Coach - good news for you. " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " has accepted our scholarship and will be transferring to our school."
+                            TransferRs.Fields("Day").Value = League.GameDate
+                            TransferRs.Fields("CoachID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).CoachID
+                            TransferRs.Fields("ActionNeeded").Value = 0
+                            TransferRs.Fields("ActionTaken").Value = 0
+                            TransferRs.Fields("Read").Value = 0
+                            TransferRs.Fields("Player").Value = 0
+                            TransferRs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).TeamID
+                            TransferRs.Fields("Type").Value = "transfers"
+                            TransferRs.Update()
+                            TransferRs.Close()
+                            TransferDb.Close()
                             If CoachList.Item(TeamList.Item(th).GetCoachID(1)).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                         End If
 
@@ -839,27 +839,27 @@ Public Class CTransfers
                         End If
                     Next e
 
-                    hsp = hsp & ConvertPosition(PlayerList.Item(TransferList.Item(j).PlayerID).Position) & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " (" & TeamList.Item(th).GetSchoolName() & ")" & vbCrLf
+                    TransferListText = TransferListText & ConvertPosition(PlayerList.Item(TransferList.Item(j).PlayerID).Position) & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " (" & TeamList.Item(th).GetSchoolName() & ")" & vbCrLf
 
                     If CoachList.Item(TeamList.Item(th).GetCoachID(1)).IsHuman = True Then
-                        hso = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetFirstName() & " " & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetLastName() & ".coa"
-                        hsm = DAODBEngine_definst.OpenDatabase(hso, True, False, ";pwd=tcbenter")
-                        hsn = hsm.OpenRecordset("Emails")
-                        hsn.AddNew()
-                        hsn.Fields("From").Value = "Athletic Director"
-                        hsn.Fields("Subject").Value = PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName()
-                        hsn.Fields("Message").Value = "Coach - good news for you. " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " has accepted our scholarship and will be transferring to our school."
-                        hsn.Fields("Day").Value = League.GameDate
-                        hsn.Fields("CoachID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).CoachID
-                        hsn.Fields("ActionNeeded").Value = 0
-                        hsn.Fields("ActionTaken").Value = 0
-                        hsn.Fields("Read").Value = 0
-                        hsn.Fields("Player").Value = 0
-                        hsn.Fields("TeamID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).TeamID
-                        hsn.Fields("Type").Value = "transfers"
-                        hsn.Update()
-                        hsn.Close()
-                        hsm.Close()
+                        CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetFirstName() & " " & CoachList.Item(TeamList.Item(th).GetCoachID(1)).GetLastName() & ".coa"
+                        TransferDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
+                        TransferRs = TransferDb.OpenRecordset("Emails")
+                        TransferRs.AddNew()
+                        TransferRs.Fields("From").Value = "Athletic Director"
+                        TransferRs.Fields("Subject").Value = PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName()
+                        TransferRs.Fields("Message").Value = "Coach - good news for you. " & PlayerList.Item(TransferList.Item(j).PlayerID).GetFirstName() & " " & PlayerList.Item(TransferList.Item(j).PlayerID).GetLastName() & " has accepted our scholarship and will be transferring to our school."
+                        TransferRs.Fields("Day").Value = League.GameDate
+                        TransferRs.Fields("CoachID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).CoachID
+                        TransferRs.Fields("ActionNeeded").Value = 0
+                        TransferRs.Fields("ActionTaken").Value = 0
+                        TransferRs.Fields("Read").Value = 0
+                        TransferRs.Fields("Player").Value = 0
+                        TransferRs.Fields("TeamID").Value = CoachList.Item(TeamList.Item(th).GetCoachID(1)).TeamID
+                        TransferRs.Fields("Type").Value = "transfers"
+                        TransferRs.Update()
+                        TransferRs.Close()
+                        TransferDb.Close()
                         If CoachList.Item(TeamList.Item(th).GetCoachID(1)).CoachID = League.CoachLoaded Then PlayNonLoopSound(True, "\audio\interface\email.wav")
                     End If
                     'remove player from transfer list
