@@ -103,14 +103,14 @@ Partial Public Class CRecruiting
 
             For i = 1 To CoachList.Count
                 If CoachList.Item(i).IsHuman = True Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(i).GetFirstName & " " & _
                         CoachList.Item(i).GetLastName & ".coa"
 
                     ' Each human coach's mail lives in a save file named from first and last name,
                     ' so two coaches with the same name write to the same file. The file is opened
                     ' exclusive (True) and writable (read-only False).
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -141,9 +141,9 @@ Partial Public Class CRecruiting
 
             ' The commissioner copy goes to commish.coa with CoachID 0 and no TeamID set, which
             ' keeps it apart from the per-coach emails.
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
 
-            dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+            dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                 ";pwd=<password>")
             rsRecruit = dbRecruiting.OpenRecordset("Emails")
             rsRecruit.AddNew()
@@ -179,11 +179,11 @@ Partial Public Class CRecruiting
 
             For i = 1 To CoachList.Count
                 If CoachList.Item(i).IsHuman = True Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(i).GetFirstName & " " & _
                         CoachList.Item(i).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -208,9 +208,9 @@ Partial Public Class CRecruiting
                 End If
             Next i
 
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
 
-            dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+            dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                 ";pwd=<password>")
             rsRecruit = dbRecruiting.OpenRecordset("Emails")
             rsRecruit.AddNew()
@@ -240,11 +240,11 @@ Partial Public Class CRecruiting
 
             For i = 1 To CoachList.Count
                 If CoachList.Item(i).IsHuman = True Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(i).GetFirstName & " " & _
                         CoachList.Item(i).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -269,9 +269,9 @@ Partial Public Class CRecruiting
                 End If
             Next i
 
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
 
-            dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+            dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                 ";pwd=<password>")
             rsRecruit = dbRecruiting.OpenRecordset("Emails")
             rsRecruit.AddNew()
@@ -382,13 +382,13 @@ Partial Public Class CRecruiting
                 ' team. A human coach with several nominees gets several emails.
                 If CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(i)) _
                 .TeamID).GetCoachID(1)).IsHuman Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(TeamList.Item(PlayerList.Item(League. _
                         GetNortonList(i)).TeamID).GetCoachID(1)).GetFirstName & " " & _
                         CoachList.Item(TeamList.Item(PlayerList.Item(League. _
                         GetNortonList(i)).TeamID).GetCoachID(1)).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -436,12 +436,12 @@ Partial Public Class CRecruiting
                 ' Only teams whose head coach is human get a scheduling email. The schedule itself
                 ' is built for all teams below.
                 If CoachList.Item(TeamList.Item(i).GetCoachID(1)).IsHuman = True Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(TeamList.Item(i).GetCoachID(1)) _
                         .GetFirstName & " " & CoachList.Item(TeamList.Item(i) _
                         .GetCoachID(1)).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -475,9 +475,9 @@ Partial Public Class CRecruiting
                 End If
             Next i
 
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
 
-            dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+            dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                 ";pwd=<password>")
             rsRecruit = dbRecruiting.OpenRecordset("Emails")
             rsRecruit.AddNew()
@@ -523,12 +523,12 @@ Partial Public Class CRecruiting
                 ' This loop walks teams, not coaches, so each team's head coach (slot 1) gets the
                 ' notice once.
                 If CoachList.Item(TeamList.Item(i).GetCoachID(1)).IsHuman = True Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(TeamList.Item(i).GetCoachID(1)) _
                         .GetFirstName & " " & CoachList.Item(TeamList.Item(i) _
                         .GetCoachID(1)).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -566,7 +566,7 @@ Partial Public Class CRecruiting
                 ' the head coach. If that slot is the head coach, the same coach gets both emails.
                 If CoachList.Item(TeamList.Item(i).GetCoachID(TeamList.Item(i). _
                  GetAssignedCoach(3))).IsHuman = True Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(TeamList.Item(i) _
                         .GetCoachID(TeamList.Item(i) _
                         .GetAssignedCoach(3))).GetFirstName & " " & _
@@ -574,7 +574,7 @@ Partial Public Class CRecruiting
                         .GetCoachID(TeamList.Item(i) _
                         .GetAssignedCoach(3))).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -615,9 +615,9 @@ Partial Public Class CRecruiting
                 End If
             Next i
 
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
 
-            dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+            dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                 ";pwd=<password>")
             rsRecruit = dbRecruiting.OpenRecordset("Emails")
             rsRecruit.AddNew()
@@ -655,11 +655,11 @@ Partial Public Class CRecruiting
             For i = 1 To CoachList.Count
                 If CoachList.Item(i).IsHuman = True Then
                     ' Every human coach gets the season notice, whatever their role on the team.
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(i).GetFirstName & " " & _
                         CoachList.Item(i).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -737,11 +737,11 @@ Partial Public Class CRecruiting
             ' Every human coach gets the end-of-season email, including coaches without a team.
             For i = 1 To CoachList.Count
                 If CoachList.Item(i).IsHuman = True Then
-                    BAAAA = My.Application.Info.DirectoryPath & _
+                    CoachFilePath = My.Application.Info.DirectoryPath & _
                         "\saves\" & CoachList.Item(i).GetFirstName & " " & _
                         CoachList.Item(i).GetLastName & ".coa"
 
-                    dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+                    dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                         ";pwd=<password>")
                     rsRecruit = dbRecruiting.OpenRecordset("Emails")
                     rsRecruit.AddNew()
@@ -774,9 +774,9 @@ Partial Public Class CRecruiting
                 End If
             Next i
 
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\commish.coa"
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\commish.coa"
 
-            dbRecruiting = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, _
+            dbRecruiting = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, _
                 ";pwd=<password>")
             rsRecruit = dbRecruiting.OpenRecordset("Emails")
             rsRecruit.AddNew()

@@ -214,77 +214,77 @@ Partial Public Class CRecruiting
                                 ' The save database is found by the coach's first and last
                                 ' name, so the file name must match the names held in
                                 ' CoachList.
-                                BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(1)).GetFirstName & " " & CoachList.Item(.GetCoachID(1)).GetLastName & ".coa"
+                                CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(1)).GetFirstName & " " & CoachList.Item(.GetCoachID(1)).GetLastName & ".coa"
                                 ' DAO opens the file exclusive and writable, so it must not be
                                 ' held open elsewhere. It is opened and closed again for every
                                 ' single email.
-                                hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                hnt = hns.OpenRecordset("Emails")
-                                hnt.AddNew()
-                                hnt.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
-                                hnt.Fields("Subject").Value = "My Visit"
+                                RecruitDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                RecruitRs = RecruitDb.OpenRecordset("Emails")
+                                RecruitRs.AddNew()
+                                RecruitRs.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
+                                RecruitRs.Fields("Subject").Value = "My Visit"
                                 ' Hosting message bands are 40 or more, 20, 10, 0, and below
                                 ' 0. They read the clamped change, so the negative message
                                 ' covers a loss of 1 to 5.
                                 If ttt1 >= 40 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
                                 ElseIf ttt1 >= 20 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
                                 ElseIf ttt1 >= 10 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
                                 ElseIf ttt1 >= 0 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
                                 ElseIf ttt1 < 0 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
                                 End If
-                                hnt.Fields("Day").Value = League.GameDate
-                                hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
+                                RecruitRs.Fields("Day").Value = League.GameDate
+                                RecruitRs.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
                                 ' A new email starts unread, with no action requested or
                                 ' taken.
-                                hnt.Fields("ActionNeeded").Value = 0
-                                hnt.Fields("ActionTaken").Value = 0
-                                hnt.Fields("Read").Value = 0
-                                hnt.Fields("Player").Value = 0
-                                hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
-                                hnt.Fields("Type").Value = "campusvisit"
+                                RecruitRs.Fields("ActionNeeded").Value = 0
+                                RecruitRs.Fields("ActionTaken").Value = 0
+                                RecruitRs.Fields("Read").Value = 0
+                                RecruitRs.Fields("Player").Value = 0
+                                RecruitRs.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
+                                RecruitRs.Fields("Type").Value = "campusvisit"
                                 ' Update commits the new row before the recordset and database
                                 ' are closed.
-                                hnt.Update(1, False)
-                                hnt.Close()
-                                hns.Close()
+                                RecruitRs.Update(1, False)
+                                RecruitRs.Close()
+                                RecruitDb.Close()
                                 ' The sound plays only when the mailed coach is the one
                                 ' currently loaded.
                                 If CoachList.Item(.GetCoachID(1)).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                             End If
                             If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).IsHuman Then
-                                BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetLastName & ".coa"
-                                hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                hnt = hns.OpenRecordset("Emails")
-                                hnt.AddNew()
-                                hnt.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
-                                hnt.Fields("Subject").Value = "My Visit"
+                                CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetLastName & ".coa"
+                                RecruitDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                RecruitRs = RecruitDb.OpenRecordset("Emails")
+                                RecruitRs.AddNew()
+                                RecruitRs.Fields("From").Value = RecruitList.Item(.GetHosting(y)).GetFirstName & " " & RecruitList.Item(.GetHosting(y)).GetLastName
+                                RecruitRs.Fields("Subject").Value = "My Visit"
                                 If ttt1 >= 40 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I had an awesome time on my visit. I could definitely see myself on that campus. Talk to you soon."
                                 ElseIf ttt1 >= 20 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I enjoyed my visit. Your staff and players showed me a good time and you got a nice program going there. Talk to you soon."
                                 ElseIf ttt1 >= 10 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that it was a cool visit. I like the campus and the people - it will be tough for me to make up my mind but I'll let you know when I do."
                                 ElseIf ttt1 >= 0 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I appreciate the time your staff gave me on my visit. I've got some more schools to check out before I make my decision though."
                                 ElseIf ttt1 < 0 Then
-                                    hnt.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
+                                    RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that I didn't think the visit was worthwhile. Nothing personal but I think I'll look around some more before I make a decision."
                                 End If
-                                hnt.Fields("Day").Value = League.GameDate
-                                hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
-                                hnt.Fields("ActionNeeded").Value = 0
-                                hnt.Fields("ActionTaken").Value = 0
-                                hnt.Fields("Read").Value = 0
-                                hnt.Fields("Player").Value = 0
-                                hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
-                                hnt.Fields("Type").Value = "campusvisit"
-                                hnt.Update(1, False)
-                                hnt.Close()
-                                hns.Close()
+                                RecruitRs.Fields("Day").Value = League.GameDate
+                                RecruitRs.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
+                                RecruitRs.Fields("ActionNeeded").Value = 0
+                                RecruitRs.Fields("ActionTaken").Value = 0
+                                RecruitRs.Fields("Read").Value = 0
+                                RecruitRs.Fields("Player").Value = 0
+                                RecruitRs.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
+                                RecruitRs.Fields("Type").Value = "campusvisit"
+                                RecruitRs.Update(1, False)
+                                RecruitRs.Close()
+                                RecruitDb.Close()
                                 If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                             End If
                         End If
@@ -621,41 +621,41 @@ Partial Public Class CRecruiting
                         If .HumanOwned Then
                             If .GetCoachID(1) > 0 Then
                                 If CoachList.Item(.GetCoachID(1)).IsHuman Then
-                                    BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(1)).GetFirstName & " " & CoachList.Item(.GetCoachID(1)).GetLastName & ".coa"
-                                    hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                    hnt = hns.OpenRecordset("Emails")
-                                    hnt.AddNew()
-                                    hnt.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
-                                    hnt.Fields("Subject").Value = "Your Visit"
+                                    CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(1)).GetFirstName & " " & CoachList.Item(.GetCoachID(1)).GetLastName & ".coa"
+                                    RecruitDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                    RecruitRs = RecruitDb.OpenRecordset("Emails")
+                                    RecruitRs.AddNew()
+                                    RecruitRs.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
+                                    RecruitRs.Fields("Subject").Value = "Your Visit"
                                     ' Home-visit message bands are 50 or more, 25, 10 and 0. A
                                     ' loss sends the parents' message when ParentInfluence is
                                     ' 4 or more.
                                     If ttt1 >= 50 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
                                     ElseIf ttt1 >= 25 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
                                     ElseIf ttt1 >= 10 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
                                     ElseIf ttt1 >= 0 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
                                     ElseIf ttt1 < 0 Then
                                         If RecruitList.Item(.GetVisiting(y)).ParentInfluence < 4 Then
-                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
+                                            RecruitRs.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
                                         Else
-                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
+                                            RecruitRs.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
                                         End If
                                     End If
-                                    hnt.Fields("Day").Value = League.GameDate
-                                    hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
-                                    hnt.Fields("ActionNeeded").Value = 0
-                                    hnt.Fields("ActionTaken").Value = 0
-                                    hnt.Fields("Read").Value = 0
-                                    hnt.Fields("Player").Value = 0
-                                    hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
-                                    hnt.Fields("Type").Value = "homevisit"
-                                    hnt.Update(1, False)
-                                    hnt.Close()
-                                    hns.Close()
+                                    RecruitRs.Fields("Day").Value = League.GameDate
+                                    RecruitRs.Fields("CoachID").Value = CoachList.Item(.GetCoachID(1)).CoachID
+                                    RecruitRs.Fields("ActionNeeded").Value = 0
+                                    RecruitRs.Fields("ActionTaken").Value = 0
+                                    RecruitRs.Fields("Read").Value = 0
+                                    RecruitRs.Fields("Player").Value = 0
+                                    RecruitRs.Fields("TeamID").Value = CoachList.Item(.GetCoachID(1)).TeamID
+                                    RecruitRs.Fields("Type").Value = "homevisit"
+                                    RecruitRs.Update(1, False)
+                                    RecruitRs.Close()
+                                    RecruitDb.Close()
                                     If CoachList.Item(.GetCoachID(1)).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                                 End If
                             End If
@@ -663,38 +663,38 @@ Partial Public Class CRecruiting
                             ' hosting.
                             If .GetCoachID(.GetAssignedCoach(1)) > 0 Then
                                 If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).IsHuman Then
-                                    BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetLastName & ".coa"
-                                    hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
-                                    hnt = hns.OpenRecordset("Emails")
-                                    hnt.AddNew()
-                                    hnt.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
-                                    hnt.Fields("Subject").Value = "Your Visit"
+                                    CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).GetLastName & ".coa"
+                                    RecruitDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                    RecruitRs = RecruitDb.OpenRecordset("Emails")
+                                    RecruitRs.AddNew()
+                                    RecruitRs.Fields("From").Value = RecruitList.Item(.GetVisiting(y)).GetFirstName & " " & RecruitList.Item(.GetVisiting(y)).GetLastName
+                                    RecruitRs.Fields("Subject").Value = "Your Visit"
                                     If ttt1 >= 50 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that you really impressed us when you came to visit. You'll definitely be hearing from me soon. Hope to be on the court with you next season!"
                                     ElseIf ttt1 >= 25 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that both my family and I thought your visit went really well. We like you and the school and I'm definitely going to be giving you some consideration. Talk to you soon."
                                     ElseIf ttt1 >= 10 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that you said some things in your visit that really hit home and gave me something to think about. Who knows, maybe I'll end up going with you but you're definitely in the running."
                                     ElseIf ttt1 >= 0 Then
-                                        hnt.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
+                                        RecruitRs.Fields("Message").Value = "Coach - I just wanted to let you know that it was cool of you to come meet me and my family. I'll be in touch."
                                     ElseIf ttt1 < 0 Then
                                         If RecruitList.Item(.GetVisiting(y)).ParentInfluence < 4 Then
-                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
+                                            RecruitRs.Fields("Message").Value = "Coach - Thanks for coming to visit but I just can't see myself playing for you. Nothing personal but this is a big decision and I want to spend the next four years at the right place for me. Thanks anyways."
                                         Else
-                                            hnt.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
+                                            RecruitRs.Fields("Message").Value = "Coach - Thanks for coming to visit but my parents weren't too impressed. They think there are better options for me and I'll be meeting some other coaches. Thanks anyways though and good luck."
                                         End If
                                     End If
-                                    hnt.Fields("Day").Value = League.GameDate
-                                    hnt.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
-                                    hnt.Fields("ActionNeeded").Value = 0
-                                    hnt.Fields("ActionTaken").Value = 0
-                                    hnt.Fields("Read").Value = 0
-                                    hnt.Fields("Player").Value = 0
-                                    hnt.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
-                                    hnt.Fields("Type").Value = "homevisit"
-                                    hnt.Update(1, False)
-                                    hnt.Close()
-                                    hns.Close()
+                                    RecruitRs.Fields("Day").Value = League.GameDate
+                                    RecruitRs.Fields("CoachID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID
+                                    RecruitRs.Fields("ActionNeeded").Value = 0
+                                    RecruitRs.Fields("ActionTaken").Value = 0
+                                    RecruitRs.Fields("Read").Value = 0
+                                    RecruitRs.Fields("Player").Value = 0
+                                    RecruitRs.Fields("TeamID").Value = CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).TeamID
+                                    RecruitRs.Fields("Type").Value = "homevisit"
+                                    RecruitRs.Update(1, False)
+                                    RecruitRs.Close()
+                                    RecruitDb.Close()
                                     If CoachList.Item(.GetCoachID(.GetAssignedCoach(1))).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                                 End If
                             End If

@@ -4,7 +4,7 @@ Partial Public Class CRecruiting
     ''' offering school from his top-10 favorites. The league save file stays open for the whole
     ''' pass and is closed after the last recruit.
     ''' </summary>
-    Private Sub hnu()
+    Private Sub ProcessVerbalCommitments()
         'allow players to commit verbally
         Dim lngCurRecruit As Short
         Dim VerbalYet As Boolean
@@ -16,7 +16,7 @@ Partial Public Class CRecruiting
         Dim conn As DAO.Database
         Dim rst As DAO.Recordset
         'open connection to current user's save file
-        hns = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, False)
+        RecruitDb = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\saves\working.cbb", True, False)
         'for each player
         For lngCurRecruit = 1 To RecruitList.Count
             With RecruitList.Item(lngCurRecruit)
@@ -57,47 +57,47 @@ Partial Public Class CRecruiting
                                     End If
 
                                     'commit player
-                                    hnt = hns.OpenRecordset("Signings")
-                                    hnt.AddNew()
+                                    RecruitRs = RecruitDb.OpenRecordset("Signings")
+                                    RecruitRs.AddNew()
                                     ' Recruit is the player's position in RecruitList. Type "V"
                                     ' marks a verbal rather than a signing.
-                                    hnt.Fields("Recruit").Value = lngCurRecruit
-                                    hnt.Fields("Day").Value = League.GameDate
-                                    hnt.Fields("Team").Value = .CommittedTeam
-                                    hnt.Fields("Type").Value = "V"
-                                    hnt.Update()
-                                    hnt.Close()
+                                    RecruitRs.Fields("Recruit").Value = lngCurRecruit
+                                    RecruitRs.Fields("Day").Value = League.GameDate
+                                    RecruitRs.Fields("Team").Value = .CommittedTeam
+                                    RecruitRs.Fields("Type").Value = "V"
+                                    RecruitRs.Update()
+                                    RecruitRs.Close()
 
                                     'send out press releases for commit
-                                    hnt = hns.OpenRecordset("MediaNews")
-                                    hnt.AddNew()
+                                    RecruitRs = RecruitDb.OpenRecordset("MediaNews")
+                                    RecruitRs.AddNew()
                                     ' On day 154 or from day 197 on, the story is dated today.
                                     ' Otherwise it is dated 0 to 6 days ahead.
                                     If League.GameDate = 154 Or League.GameDate >= 197 Then
-                                        hnt.Fields("Day").Value = League.GameDate
+                                        RecruitRs.Fields("Day").Value = League.GameDate
                                     Else
-                                        hnt.Fields("Day").Value = League.GameDate + Int(Rnd() * 7)
+                                        RecruitRs.Fields("Day").Value = League.GameDate + Int(Rnd() * 7)
                                     End If
-                                    hnt.Fields("StoryType").Value = 3
-                                    hnt.Fields("Title").Value = .GetLastName & " gives verbal to " & TeamList.Item(.CommittedTeam).GetSchoolName()
-                                    hnt.Fields("Story").Value = ""
-                                    hnt.Fields("RefID").Value = lngCurRecruit
-                                    hnt.Fields("Conf").Value = TeamList.Item(.CommittedTeam).ConferenceID
-                                    hnt.Fields("Conf2").Value = 0
+                                    RecruitRs.Fields("StoryType").Value = 3
+                                    RecruitRs.Fields("Title").Value = .GetLastName & " gives verbal to " & TeamList.Item(.CommittedTeam).GetSchoolName()
+                                    RecruitRs.Fields("Story").Value = ""
+                                    RecruitRs.Fields("RefID").Value = lngCurRecruit
+                                    RecruitRs.Fields("Conf").Value = TeamList.Item(.CommittedTeam).ConferenceID
+                                    RecruitRs.Fields("Conf2").Value = 0
                                     ' Example: CreditsPot 2500 gives a story value of 3, and 0
                                     ' gives 1.
-                                    hnt.Fields("StoryValue").Value = Int(.CreditsPot / 1000) + 1
-                                    hnt.Update()
-                                    hnt.Close()
+                                    RecruitRs.Fields("StoryValue").Value = Int(.CreditsPot / 1000) + 1
+                                    RecruitRs.Update()
+                                    RecruitRs.Close()
 
                                     'send email to coach
                                     If TeamList.Item(.CommittedTeam).HumanOwned = True Then
                                         If CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(1)).IsHuman Then
-                                            BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(1)).GetLastName & ".coa"
+                                            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(1)).GetLastName & ".coa"
                                             ' Each human coach's letters go into his own save
                                             ' file, named by first and last name. The file is
                                             ' opened and closed for every letter.
-                                            conn = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=tcbenter")
+                                            conn = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
 
                                             rst = conn.OpenRecordset("Emails")
                                             rst.AddNew()
@@ -124,8 +124,8 @@ Partial Public Class CRecruiting
                                         ' the head coach, so both can get a letter for the same
                                         ' commitment.
                                         If CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(TeamList.Item(.CommittedTeam).GetAssignedCoach(1))).IsHuman Then
-                                            BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(TeamList.Item(.CommittedTeam).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(TeamList.Item(.CommittedTeam).GetAssignedCoach(1))).GetLastName & ".coa"
-                                            conn = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=tcbenter")
+                                            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(TeamList.Item(.CommittedTeam).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(.CommittedTeam).GetCoachID(TeamList.Item(.CommittedTeam).GetAssignedCoach(1))).GetLastName & ".coa"
+                                            conn = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
 
                                             rst = conn.OpenRecordset("Emails")
                                             rst.AddNew()
@@ -197,8 +197,8 @@ Partial Public Class CRecruiting
                                     'send letter to unsuccessful team's coaches
                                     If TeamList.Item(intCount).HumanOwned = True Then
                                         If CoachList.Item(TeamList.Item(intCount).GetCoachID(1)).IsHuman Then
-                                            BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(intCount).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(intCount).GetCoachID(1)).GetLastName & ".coa"
-                                            conn = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=tcbenter")
+                                            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(intCount).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(intCount).GetCoachID(1)).GetLastName & ".coa"
+                                            conn = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
 
                                             rst = conn.OpenRecordset("Emails")
                                             rst.AddNew()
@@ -229,8 +229,8 @@ Partial Public Class CRecruiting
                                             If CoachList.Item(TeamList.Item(intCount).GetCoachID(1)).CoachID = League.CoachLoaded Then Call PlayNonLoopSound(True, "\audio\interface\email.wav")
                                         End If
                                         If CoachList.Item(TeamList.Item(intCount).GetCoachID(TeamList.Item(intCount).GetAssignedCoach(1))).IsHuman Then
-                                            BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(intCount).GetCoachID(TeamList.Item(intCount).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(intCount).GetCoachID(TeamList.Item(intCount).GetAssignedCoach(1))).GetLastName & ".coa"
-                                            conn = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=tcbenter")
+                                            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(intCount).GetCoachID(TeamList.Item(intCount).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(intCount).GetCoachID(TeamList.Item(intCount).GetAssignedCoach(1))).GetLastName & ".coa"
+                                            conn = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=tcbenter")
 
                                             rst = conn.OpenRecordset("Emails")
                                             rst.AddNew()
@@ -271,7 +271,7 @@ Partial Public Class CRecruiting
         Next
 
 
-        hns.Close()
+        RecruitDb.Close()
     End Sub
 
 

@@ -30,25 +30,25 @@ Partial Public Class CRecruiting
         ' when the first is not human. If neither is human, nothing is recorded.
         If CoachList.Item(TeamList.Item(TeamID).GetCoachID(1)).IsHuman = True Then
             ' The save file is found by the coach's first and last name with a .coa extension
-            ' under saves. Two human coaches with the same name would share one file. BAAAA, hns
-            ' and hnt are declared outside this method.
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(TeamID).GetCoachID(1)).GetLastName & ".coa"
+            ' under saves. Two human coaches with the same name would share one file. CoachFilePath, RecruitDb
+            ' and RecruitRs are declared outside this method.
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(TeamID).GetCoachID(1)).GetLastName & ".coa"
 
             ' The second argument opens the file exclusively and the third leaves it writable. It
             ' stays open until the final Close.
-            hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD")
-            hnt = hns.OpenRecordset("RecruitSkills")
+            RecruitDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD")
+            RecruitRs = RecruitDb.OpenRecordset("RecruitSkills")
             CWant = True
             ' Scans the whole table to find out whether this recruit already has a row. CWant True
             ' here means "no row yet, insert one"; the name is reused later with a different
             ' meaning.
-            Do While hnt.EOF = False
-                If hnt.Fields("RecruitID").Value = RecruitID Then
+            Do While RecruitRs.EOF = False
+                If RecruitRs.Fields("RecruitID").Value = RecruitID Then
                     CWant = False
                 End If
-                hnt.MoveNext()
+                RecruitRs.MoveNext()
             Loop
-            hnt.Close()
+            RecruitRs.Close()
 
             TempText = ""
             ' A refusal skips every RecruitSkills change. Only the note below is written.
@@ -57,49 +57,49 @@ Partial Public Class CRecruiting
             Else
 
                 If CWant = True Then
-                    hnt = hns.OpenRecordset("RecruitSkills")
+                    RecruitRs = RecruitDb.OpenRecordset("RecruitSkills")
                     ' Every column starts at 0 or False. The increments on TimesContacted and
                     ' PARControl below then add to a number, and unrevealed wants read as 0.
-                    hnt.AddNew()
+                    RecruitRs.AddNew()
 
-                    hnt.Fields("TimesScouted").Value = 0
-                    hnt.Fields("Scoring").Value = 0
-                    hnt.Fields("Passing").Value = 0
-                    hnt.Fields("Handling").Value = 0
-                    hnt.Fields("Rebounding").Value = 0
-                    hnt.Fields("Defense").Value = 0
-                    hnt.Fields("Blocking").Value = 0
-                    hnt.Fields("Stealing").Value = 0
-                    hnt.Fields("InShooting").Value = 0
-                    hnt.Fields("OutShooting").Value = 0
-                    hnt.Fields("FTShooting").Value = 0
-                    hnt.Fields("Athletic").Value = 0
-                    hnt.Fields("Academics").Value = 0
-                    hnt.Fields("TeamPrestige").Value = 0
-                    hnt.Fields("Discipline").Value = 0
-                    hnt.Fields("PlayingTime").Value = 0
-                    hnt.Fields("Location").Value = 0
-                    hnt.Fields("ConfPrestige").Value = 0
-                    hnt.Fields("Academics_PAR").Value = 0
-                    hnt.Fields("TeamPrestige_PAR").Value = 0
-                    hnt.Fields("Discipline_PAR").Value = 0
-                    hnt.Fields("PlayingTime_PAR").Value = 0
-                    hnt.Fields("Location_PAR").Value = 0
-                    hnt.Fields("ConfPrestige_PAR").Value = 0
-                    hnt.Fields("PARControl").Value = 0
-                    hnt.Fields("TimesContacted").Value = 0
-                    hnt.Fields("PARInfoUnlocked").Value = False
-                    hnt.Fields("RecruitID").Value = RecruitID
+                    RecruitRs.Fields("TimesScouted").Value = 0
+                    RecruitRs.Fields("Scoring").Value = 0
+                    RecruitRs.Fields("Passing").Value = 0
+                    RecruitRs.Fields("Handling").Value = 0
+                    RecruitRs.Fields("Rebounding").Value = 0
+                    RecruitRs.Fields("Defense").Value = 0
+                    RecruitRs.Fields("Blocking").Value = 0
+                    RecruitRs.Fields("Stealing").Value = 0
+                    RecruitRs.Fields("InShooting").Value = 0
+                    RecruitRs.Fields("OutShooting").Value = 0
+                    RecruitRs.Fields("FTShooting").Value = 0
+                    RecruitRs.Fields("Athletic").Value = 0
+                    RecruitRs.Fields("Academics").Value = 0
+                    RecruitRs.Fields("TeamPrestige").Value = 0
+                    RecruitRs.Fields("Discipline").Value = 0
+                    RecruitRs.Fields("PlayingTime").Value = 0
+                    RecruitRs.Fields("Location").Value = 0
+                    RecruitRs.Fields("ConfPrestige").Value = 0
+                    RecruitRs.Fields("Academics_PAR").Value = 0
+                    RecruitRs.Fields("TeamPrestige_PAR").Value = 0
+                    RecruitRs.Fields("Discipline_PAR").Value = 0
+                    RecruitRs.Fields("PlayingTime_PAR").Value = 0
+                    RecruitRs.Fields("Location_PAR").Value = 0
+                    RecruitRs.Fields("ConfPrestige_PAR").Value = 0
+                    RecruitRs.Fields("PARControl").Value = 0
+                    RecruitRs.Fields("TimesContacted").Value = 0
+                    RecruitRs.Fields("PARInfoUnlocked").Value = False
+                    RecruitRs.Fields("RecruitID").Value = RecruitID
                 Else
                     ' Safe to Edit here because the scan above found a row for this RecruitID. The
                     ' ID is a Short, so the SQL text holds only digits.
-                    hnt = hns.OpenRecordset("SELECT * FROM RecruitSkills WHERE RecruitID = " & (RecruitID))
-                    hnt.Edit()
+                    RecruitRs = RecruitDb.OpenRecordset("SELECT * FROM RecruitSkills WHERE RecruitID = " & (RecruitID))
+                    RecruitRs.Edit()
                 End If
 
                 ' This is counted only for accepted contacts. A refusal writes a note but leaves
                 ' RecruitSkills untouched.
-                hnt.Fields("TimesContacted").Value = hnt.Fields("TimesContacted").Value + 1
+                RecruitRs.Fields("TimesContacted").Value = RecruitRs.Fields("TimesContacted").Value + 1
 
                 ' ParentInfluence maps to a parent-contact chance: 2 → 10%, 3 → 30%, 4 → 60%, and
                 ' anything higher → 90%. Below 2 the chance is -1, which no roll of 1..100 can
@@ -124,8 +124,8 @@ Partial Public Class CRecruiting
                 ' parent roll hits, or on the fifth accepted contact even when the roll misses.
                 ' TimesContacted was already incremented above, so the fifth contact unlocks
                 ' itself. With ParentChance2 at -1, only the contact count can unlock.
-                If TempInt2 <= ParentChance2 Or hnt.Fields("TimesContacted").Value >= 5 Then
-                    hnt.Fields("PARInfoUnlocked").Value = True
+                If TempInt2 <= ParentChance2 Or RecruitRs.Fields("TimesContacted").Value >= 5 Then
+                    RecruitRs.Fields("PARInfoUnlocked").Value = True
                 End If
 
                 ' Only the roll decides who talks. A recruit unlocked by five contacts still gets
@@ -139,7 +139,7 @@ Partial Public Class CRecruiting
 
                     ' PARControl counts the contacts in which the parents spoke, whichever topic
                     ' they gave.
-                    hnt.Fields("PARControl").Value = hnt.Fields("PARControl").Value + 1
+                    RecruitRs.Fields("PARControl").Value = RecruitRs.Fields("PARControl").Value + 1
                     ' Roll 1..10 picks the parent topic. 1–6 reveals one want (60%), 7 reveals the
                     ' top want (10%), and 8–10 tells whether we are in the parents' top five
                     ' (30%). The earlier roll is no longer needed, so TempInt2 is reused.
@@ -190,17 +190,17 @@ Partial Public Class CRecruiting
                         ' TempInt2 still holds the 1..6 topic from the roll. The column written
                         ' therefore matches the WantName in the note.
                         If TempInt2 = 1 Then
-                            hnt.Fields("Academics_PAR").Value = TempPlay
+                            RecruitRs.Fields("Academics_PAR").Value = TempPlay
                         ElseIf TempInt2 = 2 Then
-                            hnt.Fields("TeamPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige_PAR").Value = TempPlay
                         ElseIf TempInt2 = 3 Then
-                            hnt.Fields("Discipline_PAR").Value = TempPlay
+                            RecruitRs.Fields("Discipline_PAR").Value = TempPlay
                         ElseIf TempInt2 = 4 Then
-                            hnt.Fields("PlayingTime_PAR").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime_PAR").Value = TempPlay
                         ElseIf TempInt2 = 5 Then
-                            hnt.Fields("Location_PAR").Value = TempPlay
+                            RecruitRs.Fields("Location_PAR").Value = TempPlay
                         Else
-                            hnt.Fields("ConfPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige_PAR").Value = TempPlay
                         End If
                     ElseIf TempInt2 = 7 Then
 
@@ -221,23 +221,23 @@ Partial Public Class CRecruiting
 
                         If WantRank = 1 Then
                             WantName = "academics"
-                            hnt.Fields("Academics_PAR").Value = TempPlay
+                            RecruitRs.Fields("Academics_PAR").Value = TempPlay
                         ElseIf WantRank = 2 Then
                             WantName = "prestige"
-                            hnt.Fields("TeamPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige_PAR").Value = TempPlay
                         ElseIf WantRank = 3 Then
                             WantName = "discipline"
-                            hnt.Fields("Discipline_PAR").Value = TempPlay
+                            RecruitRs.Fields("Discipline_PAR").Value = TempPlay
                         ElseIf WantRank = 4 Then
                             WantName = "playing time"
-                            hnt.Fields("PlayingTime_PAR").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime_PAR").Value = TempPlay
                         ElseIf WantRank = 5 Then
                             WantName = "playing close to home"
-                            hnt.Fields("Location_PAR").Value = TempPlay
+                            RecruitRs.Fields("Location_PAR").Value = TempPlay
 
                         Else
                             WantName = "conference prestige"
-                            hnt.Fields("ConfPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige_PAR").Value = TempPlay
                         End If
 
                         TempText = RecruitList.Item(RecruitID).GetFirstName & "'s " & ParentList & " said that " & WantName & " is their top concern about any school."
@@ -372,17 +372,17 @@ Partial Public Class CRecruiting
                         ' want replaces the earlier estimate with a new random one from the same
                         ' band.
                         If TempInt2 = 1 Then
-                            hnt.Fields("Academics").Value = TempPlay
+                            RecruitRs.Fields("Academics").Value = TempPlay
                         ElseIf TempInt2 = 2 Then
-                            hnt.Fields("TeamPrestige").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige").Value = TempPlay
                         ElseIf TempInt2 = 3 Then
-                            hnt.Fields("Discipline").Value = TempPlay
+                            RecruitRs.Fields("Discipline").Value = TempPlay
                         ElseIf TempInt2 = 4 Then
-                            hnt.Fields("PlayingTime").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime").Value = TempPlay
                         ElseIf TempInt2 = 5 Then
-                            hnt.Fields("Location").Value = TempPlay
+                            RecruitRs.Fields("Location").Value = TempPlay
                         Else
-                            hnt.Fields("ConfPrestige").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige").Value = TempPlay
                         End If
 
                     ElseIf TempInt2 = 7 Then
@@ -399,23 +399,23 @@ Partial Public Class CRecruiting
 
                         If WantRank = 1 Then
                             WantName = "academics"
-                            hnt.Fields("Academics").Value = TempPlay
+                            RecruitRs.Fields("Academics").Value = TempPlay
                         ElseIf WantRank = 2 Then
                             WantName = "prestige"
-                            hnt.Fields("TeamPrestige").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige").Value = TempPlay
                         ElseIf WantRank = 3 Then
                             WantName = "discipline"
-                            hnt.Fields("Discipline").Value = TempPlay
+                            RecruitRs.Fields("Discipline").Value = TempPlay
                         ElseIf WantRank = 4 Then
                             WantName = "playing time"
-                            hnt.Fields("PlayingTime").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime").Value = TempPlay
                         ElseIf WantRank = 5 Then
                             WantName = "playing close to home"
-                            hnt.Fields("Location").Value = TempPlay
+                            RecruitRs.Fields("Location").Value = TempPlay
 
                         Else
                             WantName = "conference prestige"
-                            hnt.Fields("ConfPrestige").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige").Value = TempPlay
                         End If
 
                         TempText = RecruitList.Item(RecruitID).GetFirstName & " said that " & WantName & " is his top concern about any school."
@@ -475,41 +475,41 @@ Partial Public Class CRecruiting
                 End If
 
                 ' Update writes the pending AddNew or Edit. It has to come before Close.
-                hnt.Update()
-                hnt.Close()
+                RecruitRs.Update()
+                RecruitRs.Close()
             End If
 
 
             ' A note is added on every call for a human coach: refused, accepted, or with empty
             ' text when no branch set it. Each call adds a new row; none is replaced.
-            hnt = hns.OpenRecordset("RecruitNotes")
-            hnt.AddNew()
+            RecruitRs = RecruitDb.OpenRecordset("RecruitNotes")
+            RecruitRs.AddNew()
 
-            hnt.Fields("RecruitID").Value = RecruitID
+            RecruitRs.Fields("RecruitID").Value = RecruitID
             ' The note is stamped with the in-game date, not the system clock.
-            hnt.Fields("Date").Value = League.GameDate
-            hnt.Fields("Note").Value = TempText
+            RecruitRs.Fields("Date").Value = League.GameDate
+            RecruitRs.Fields("Note").Value = TempText
 
-            hnt.Update()
-            hnt.Close()
-            hns.Close()
+            RecruitRs.Update()
+            RecruitRs.Close()
+            RecruitDb.Close()
 
         ElseIf CoachList.Item(TeamList.Item(TeamID).GetCoachID(TeamList.Item(TeamID).GetAssignedCoach(1))).IsHuman = True Then
 
             ' Same steps as above, against the save of the coach at GetAssignedCoach(1). A change
             ' to one branch has to be made to both.
-            BAAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(TeamID).GetCoachID(TeamList.Item(TeamID).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(TeamID).GetCoachID(TeamList.Item(TeamID).GetAssignedCoach(1))).GetLastName & ".coa"
+            CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(TeamID).GetCoachID(TeamList.Item(TeamID).GetAssignedCoach(1))).GetFirstName & " " & CoachList.Item(TeamList.Item(TeamID).GetCoachID(TeamList.Item(TeamID).GetAssignedCoach(1))).GetLastName & ".coa"
 
-            hns = DAODBEngine_definst.OpenDatabase(BAAAA, True, False, ";pwd=DB_PASSWORD")
-            hnt = hns.OpenRecordset("RecruitSkills")
+            RecruitDb = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD")
+            RecruitRs = RecruitDb.OpenRecordset("RecruitSkills")
             CWant = True
-            Do While hnt.EOF = False
-                If hnt.Fields("RecruitID").Value = RecruitID Then
+            Do While RecruitRs.EOF = False
+                If RecruitRs.Fields("RecruitID").Value = RecruitID Then
                     CWant = False
                 End If
-                hnt.MoveNext()
+                RecruitRs.MoveNext()
             Loop
-            hnt.Close()
+            RecruitRs.Close()
 
             TempText = ""
             If Accepted = False Then
@@ -520,45 +520,45 @@ Partial Public Class CRecruiting
                 ' CWant True means the scan found no row for this recruit, so one is inserted with
                 ' every column zeroed.
                 If CWant = True Then
-                    hnt = hns.OpenRecordset("RecruitSkills")
-                    hnt.AddNew()
+                    RecruitRs = RecruitDb.OpenRecordset("RecruitSkills")
+                    RecruitRs.AddNew()
 
-                    hnt.Fields("TimesScouted").Value = 0
-                    hnt.Fields("Scoring").Value = 0
-                    hnt.Fields("Passing").Value = 0
-                    hnt.Fields("Handling").Value = 0
-                    hnt.Fields("Rebounding").Value = 0
-                    hnt.Fields("Defense").Value = 0
-                    hnt.Fields("Blocking").Value = 0
-                    hnt.Fields("Stealing").Value = 0
-                    hnt.Fields("InShooting").Value = 0
-                    hnt.Fields("OutShooting").Value = 0
-                    hnt.Fields("FTShooting").Value = 0
-                    hnt.Fields("Athletic").Value = 0
-                    hnt.Fields("Academics").Value = 0
-                    hnt.Fields("TeamPrestige").Value = 0
-                    hnt.Fields("Discipline").Value = 0
-                    hnt.Fields("PlayingTime").Value = 0
-                    hnt.Fields("Location").Value = 0
-                    hnt.Fields("ConfPrestige").Value = 0
-                    hnt.Fields("Academics_PAR").Value = 0
-                    hnt.Fields("TeamPrestige_PAR").Value = 0
-                    hnt.Fields("Discipline_PAR").Value = 0
-                    hnt.Fields("PlayingTime_PAR").Value = 0
-                    hnt.Fields("Location_PAR").Value = 0
-                    hnt.Fields("ConfPrestige_PAR").Value = 0
-                    hnt.Fields("PARControl").Value = 0
-                    hnt.Fields("TimesContacted").Value = 0
-                    hnt.Fields("PARInfoUnlocked").Value = False
-                    hnt.Fields("RecruitID").Value = RecruitID
+                    RecruitRs.Fields("TimesScouted").Value = 0
+                    RecruitRs.Fields("Scoring").Value = 0
+                    RecruitRs.Fields("Passing").Value = 0
+                    RecruitRs.Fields("Handling").Value = 0
+                    RecruitRs.Fields("Rebounding").Value = 0
+                    RecruitRs.Fields("Defense").Value = 0
+                    RecruitRs.Fields("Blocking").Value = 0
+                    RecruitRs.Fields("Stealing").Value = 0
+                    RecruitRs.Fields("InShooting").Value = 0
+                    RecruitRs.Fields("OutShooting").Value = 0
+                    RecruitRs.Fields("FTShooting").Value = 0
+                    RecruitRs.Fields("Athletic").Value = 0
+                    RecruitRs.Fields("Academics").Value = 0
+                    RecruitRs.Fields("TeamPrestige").Value = 0
+                    RecruitRs.Fields("Discipline").Value = 0
+                    RecruitRs.Fields("PlayingTime").Value = 0
+                    RecruitRs.Fields("Location").Value = 0
+                    RecruitRs.Fields("ConfPrestige").Value = 0
+                    RecruitRs.Fields("Academics_PAR").Value = 0
+                    RecruitRs.Fields("TeamPrestige_PAR").Value = 0
+                    RecruitRs.Fields("Discipline_PAR").Value = 0
+                    RecruitRs.Fields("PlayingTime_PAR").Value = 0
+                    RecruitRs.Fields("Location_PAR").Value = 0
+                    RecruitRs.Fields("ConfPrestige_PAR").Value = 0
+                    RecruitRs.Fields("PARControl").Value = 0
+                    RecruitRs.Fields("TimesContacted").Value = 0
+                    RecruitRs.Fields("PARInfoUnlocked").Value = False
+                    RecruitRs.Fields("RecruitID").Value = RecruitID
                 Else
-                    hnt = hns.OpenRecordset("SELECT * FROM RecruitSkills WHERE RecruitID = " & (RecruitID))
-                    hnt.Edit()
+                    RecruitRs = RecruitDb.OpenRecordset("SELECT * FROM RecruitSkills WHERE RecruitID = " & (RecruitID))
+                    RecruitRs.Edit()
                 End If
 
                 ' Counted before the unlock check below, so the fifth accepted contact unlocks
                 ' parent info.
-                hnt.Fields("TimesContacted").Value = hnt.Fields("TimesContacted").Value + 1
+                RecruitRs.Fields("TimesContacted").Value = RecruitRs.Fields("TimesContacted").Value + 1
 
                 ' 2 → 10%, 3 → 30%, 4 → 60%, higher → 90%. Below 2 the chance is -1, so the
                 ' parents never speak.
@@ -577,8 +577,8 @@ Partial Public Class CRecruiting
 
                 ' The unlock is one-way: either a hit on the parent roll or the fifth contact sets
                 ' it.
-                If TempInt2 <= ParentChance2 Or hnt.Fields("TimesContacted").Value >= 5 Then
-                    hnt.Fields("PARInfoUnlocked").Value = True
+                If TempInt2 <= ParentChance2 Or RecruitRs.Fields("TimesContacted").Value >= 5 Then
+                    RecruitRs.Fields("PARInfoUnlocked").Value = True
                 End If
 
                 If TempInt2 <= ParentChance2 Then
@@ -588,7 +588,7 @@ Partial Public Class CRecruiting
                     Else : ParentList = "parents"
                     End If
 
-                    hnt.Fields("PARControl").Value = hnt.Fields("PARControl").Value + 1
+                    RecruitRs.Fields("PARControl").Value = RecruitRs.Fields("PARControl").Value + 1
                     ' 1–6 one want, 7 the top want, 8–10 the top-five check.
                     TempInt2 = Int(Rnd() * 10) + 1
                     If TempInt2 <= 6 Then
@@ -630,17 +630,17 @@ Partial Public Class CRecruiting
                         End If
 
                         If TempInt2 = 1 Then
-                            hnt.Fields("Academics_PAR").Value = TempPlay
+                            RecruitRs.Fields("Academics_PAR").Value = TempPlay
                         ElseIf TempInt2 = 2 Then
-                            hnt.Fields("TeamPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige_PAR").Value = TempPlay
                         ElseIf TempInt2 = 3 Then
-                            hnt.Fields("Discipline_PAR").Value = TempPlay
+                            RecruitRs.Fields("Discipline_PAR").Value = TempPlay
                         ElseIf TempInt2 = 4 Then
-                            hnt.Fields("PlayingTime_PAR").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime_PAR").Value = TempPlay
                         ElseIf TempInt2 = 5 Then
-                            hnt.Fields("Location_PAR").Value = TempPlay
+                            RecruitRs.Fields("Location_PAR").Value = TempPlay
                         Else
-                            hnt.Fields("ConfPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige_PAR").Value = TempPlay
                         End If
                     ElseIf TempInt2 = 7 Then
 
@@ -658,23 +658,23 @@ Partial Public Class CRecruiting
 
                         If WantRank = 1 Then
                             WantName = "academics"
-                            hnt.Fields("Academics_PAR").Value = TempPlay
+                            RecruitRs.Fields("Academics_PAR").Value = TempPlay
                         ElseIf WantRank = 2 Then
                             WantName = "prestige"
-                            hnt.Fields("TeamPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige_PAR").Value = TempPlay
                         ElseIf WantRank = 3 Then
                             WantName = "discipline"
-                            hnt.Fields("Discipline_PAR").Value = TempPlay
+                            RecruitRs.Fields("Discipline_PAR").Value = TempPlay
                         ElseIf WantRank = 4 Then
                             WantName = "playing time"
-                            hnt.Fields("PlayingTime_PAR").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime_PAR").Value = TempPlay
                         ElseIf WantRank = 5 Then
                             WantName = "playing close to home"
-                            hnt.Fields("Location_PAR").Value = TempPlay
+                            RecruitRs.Fields("Location_PAR").Value = TempPlay
 
                         Else
                             WantName = "conference prestige"
-                            hnt.Fields("ConfPrestige_PAR").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige_PAR").Value = TempPlay
                         End If
 
                         TempText = RecruitList.Item(RecruitID).GetFirstName & "'s " & ParentList & " said that " & WantName & " is their top concern about any school."
@@ -798,17 +798,17 @@ Partial Public Class CRecruiting
 
                         ' The column is overwritten, not accumulated.
                         If TempInt2 = 1 Then
-                            hnt.Fields("Academics").Value = TempPlay
+                            RecruitRs.Fields("Academics").Value = TempPlay
                         ElseIf TempInt2 = 2 Then
-                            hnt.Fields("TeamPrestige").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige").Value = TempPlay
                         ElseIf TempInt2 = 3 Then
-                            hnt.Fields("Discipline").Value = TempPlay
+                            RecruitRs.Fields("Discipline").Value = TempPlay
                         ElseIf TempInt2 = 4 Then
-                            hnt.Fields("PlayingTime").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime").Value = TempPlay
                         ElseIf TempInt2 = 5 Then
-                            hnt.Fields("Location").Value = TempPlay
+                            RecruitRs.Fields("Location").Value = TempPlay
                         Else
-                            hnt.Fields("ConfPrestige").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige").Value = TempPlay
                         End If
 
                     ElseIf TempInt2 = 7 Then
@@ -826,23 +826,23 @@ Partial Public Class CRecruiting
 
                         If WantRank = 1 Then
                             WantName = "academics"
-                            hnt.Fields("Academics").Value = TempPlay
+                            RecruitRs.Fields("Academics").Value = TempPlay
                         ElseIf WantRank = 2 Then
                             WantName = "prestige"
-                            hnt.Fields("TeamPrestige").Value = TempPlay
+                            RecruitRs.Fields("TeamPrestige").Value = TempPlay
                         ElseIf WantRank = 3 Then
                             WantName = "discipline"
-                            hnt.Fields("Discipline").Value = TempPlay
+                            RecruitRs.Fields("Discipline").Value = TempPlay
                         ElseIf WantRank = 4 Then
                             WantName = "playing time"
-                            hnt.Fields("PlayingTime").Value = TempPlay
+                            RecruitRs.Fields("PlayingTime").Value = TempPlay
                         ElseIf WantRank = 5 Then
                             WantName = "playing close to home"
-                            hnt.Fields("Location").Value = TempPlay
+                            RecruitRs.Fields("Location").Value = TempPlay
 
                         Else
                             WantName = "conference prestige"
-                            hnt.Fields("ConfPrestige").Value = TempPlay
+                            RecruitRs.Fields("ConfPrestige").Value = TempPlay
                         End If
 
                         TempText = RecruitList.Item(RecruitID).GetFirstName & " said that " & WantName & " is his top concern about any school."
@@ -897,22 +897,22 @@ Partial Public Class CRecruiting
                 End If
 
                 ' Writes the pending AddNew or Edit before the recordset is closed.
-                hnt.Update()
-                hnt.Close()
+                RecruitRs.Update()
+                RecruitRs.Close()
             End If
 
 
             ' A note is added on every call, even with empty text.
-            hnt = hns.OpenRecordset("RecruitNotes")
-            hnt.AddNew()
+            RecruitRs = RecruitDb.OpenRecordset("RecruitNotes")
+            RecruitRs.AddNew()
 
-            hnt.Fields("RecruitID").Value = RecruitID
-            hnt.Fields("Date").Value = League.GameDate
-            hnt.Fields("Note").Value = TempText
+            RecruitRs.Fields("RecruitID").Value = RecruitID
+            RecruitRs.Fields("Date").Value = League.GameDate
+            RecruitRs.Fields("Note").Value = TempText
 
-            hnt.Update()
-            hnt.Close()
-            hns.Close()
+            RecruitRs.Update()
+            RecruitRs.Close()
+            RecruitDb.Close()
         End If
     End Sub
 

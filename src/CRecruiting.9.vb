@@ -15,7 +15,7 @@ Partial Public Class CRecruiting
     ''' </summary>
     Private Sub OffSeasonRecruiting()
         UpdateSchoolList()
-        hnu()
+        ProcessVerbalCommitments()
     End Sub
 
     ''' <summary>

@@ -1,7 +1,7 @@
 Partial Public Class CRecruiting
-  Private hns As DAO.Database
-  Private hnt As DAO.Recordset
-  Private BAAAA As String
+  Private RecruitDb As DAO.Database
+  Private RecruitRs As DAO.Recordset
+  Private CoachFilePath As String
 
   ''' <summary>
   ''' Construction opens no database; the DAO fields stay Nothing.
