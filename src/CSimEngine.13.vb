@@ -22,7 +22,7 @@ Partial Public Class CSimEngine
         Dim player As Short
         Dim period As Short
         Dim hpog(2) As Short
-        Dim hpo As Short
+        Dim homeTeamID As Short
         Dim v As Short
         Dim playerpog As Short
         Dim bestpog As Short
@@ -32,15 +32,15 @@ Partial Public Class CSimEngine
         Dim j As Short
         Dim hpwin As Short
         Dim startpos As Short
-        Dim hlp As Short
-        Dim hla As Short
-        Dim hlr As Short
-        Dim hpg As Short
+        Dim visPointsLeader As Short
+        Dim visAssistsLeader As Short
+        Dim visReboundsLeader As Short
+        Dim tenPlusCategories As Short
         Dim NumTournGame As Short
 
-        ' hpo and v hold HomeID and VisitorID for the tournament and championship calls. The rest
+        ' homeTeamID and v hold HomeID and VisitorID for the tournament and championship calls. The rest
         ' of the method treats GameTeam(0) as home and GameTeam(1) as visitor.
-        hpo = HomeID
+        homeTeamID = HomeID
         v = VisitorID
 
         'if we pressed end game early, huge issues arrise
@@ -186,26 +186,26 @@ Partial Public Class CSimEngine
 
             'this is for stats on Scoreboard
             mostpoints = 0
-            ' Visitor leaders go to hlp (points), hla (assists) and hlr (rebounds), with the same
+            ' Visitor leaders go to visPointsLeader (points), visAssistsLeader (assists) and visReboundsLeader (rebounds), with the same
             ' tie and zero rules as the home loops.
             For p1 = 1 To GameTeams(1).NumPlayers
                 If GamePlayerStats(1, p1).Points > mostpoints Then
                     mostpoints = GamePlayerStats(1, p1).Points
-                    hlp = p1
+                    visPointsLeader = p1
                 End If
             Next p1
             mostpoints = 0
             For p1 = 1 To GameTeams(1).NumPlayers
                 If GamePlayerStats(1, p1).Assists > mostpoints Then
                     mostpoints = GamePlayerStats(1, p1).Assists
-                    hla = p1
+                    visAssistsLeader = p1
                 End If
             Next p1
             mostpoints = 0
             For p1 = 1 To GameTeams(1).NumPlayers
                 If GamePlayerStats(1, p1).ORebs + GamePlayerStats(1, p1).DRebs > mostpoints Then
                     mostpoints = GamePlayerStats(1, p1).ORebs + GamePlayerStats(1, p1).DRebs
-                    hlr = p1
+                    visReboundsLeader = p1
                 End If
             Next p1
 
@@ -231,14 +231,14 @@ Partial Public Class CSimEngine
                     ScheduleList(League.GameDate - 196).Item(pl).POTG = GamePlayers(hpog(2), hpog(hpog(2))).PlayerID
 
                     'this is for stats on Scoreboard
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPointsPlayer = GamePlayers(1, hlp).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPoints = GamePlayerStats(1, hlp).Points
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPointsPlayer = GamePlayers(1, visPointsLeader).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighPoints = GamePlayerStats(1, visPointsLeader).Points
 
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighReboundsPlayer = GamePlayers(1, hlr).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighRebounds = GamePlayerStats(1, hlr).ORebs + GamePlayerStats(1, hlr).DRebs
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighReboundsPlayer = GamePlayers(1, visReboundsLeader).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighRebounds = GamePlayerStats(1, visReboundsLeader).ORebs + GamePlayerStats(1, visReboundsLeader).DRebs
 
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssistsPlayer = GamePlayers(1, hla).PlayerID
-                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssists = GamePlayerStats(1, hla).Assists
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssistsPlayer = GamePlayers(1, visAssistsLeader).PlayerID
+                    ScheduleList(League.GameDate - 196).Item(pl).VisitorHighAssists = GamePlayerStats(1, visAssistsLeader).Assists
 
                     ScheduleList(League.GameDate - 196).Item(pl).HomeHighPointsPlayer = GamePlayers(0, j).PlayerID
                     ScheduleList(League.GameDate - 196).Item(pl).HomeHighPoints = GamePlayerStats(0, j).Points
@@ -439,7 +439,7 @@ Partial Public Class CSimEngine
                     'player played in that game and
                     'adds the current game stats to the CURRENT SEASON stats
                     'for that specific player
-                    hpg = 0
+                    tenPlusCategories = 0
                     ' GamesPlayedIn is set to 1 only for players with time on court, and G below
                     ' adds whatever it holds. Any playing time adds at least one minute, rounded
                     ' the same way as the game line.
@@ -502,30 +502,30 @@ Partial Public Class CSimEngine
                     '----------------------------------------------------
                     ' Triple Doubles.
                     If GamePlayerStats(team, pl).Points >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Assists >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Steals >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Blocks >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
 
-                    ' hpg counts the categories at 10 or more among points, total rebounds,
+                    ' tenPlusCategories counts the categories at 10 or more among points, total rebounds,
                     ' assists, steals and blocks. Two counts as a double-double; three or more
                     ' counts as both a double-double and a triple-double. E.g. 12 pts, 11 reb and
                     ' 10 ast gives 3. The PlayerList counters rise in every branch, while the
                     ' clsStat counters rise only in that branch's list.
-                    If hpg = 2 Then
+                    If tenPlusCategories = 2 Then
                         oCS.DoubleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
-                    ElseIf hpg >= 3 Then
+                    ElseIf tenPlusCategories >= 3 Then
                         oCS.DoubleDoubles += 1
                         oCS.TripleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
@@ -608,51 +608,51 @@ Partial Public Class CSimEngine
                 ' takes winner, loser, round, winner score and loser score in that order.
                 If (NumTournGame = 1) And (League.GameDate = 203) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 1, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 1, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 1, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 1, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 2) And (League.GameDate = 204) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 2, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 2, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 2, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 2, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 3) And (League.GameDate = 204) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 3, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 3, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 3, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 3, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 4) And (League.GameDate = 207) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 4, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 4, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 4, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 4, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 5) And (League.GameDate = 211) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 5, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 5, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 5, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 5, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 6) And (League.GameDate = 225) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 6, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 6, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 6, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 6, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 7) And (League.GameDate = 232) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 7, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 7, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 7, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 7, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 ElseIf (NumTournGame = 8) And (League.GameDate = 239) Then
                     If (GameStatus.ScoreHome > GameStatus.ScoreAway) Then
-                        UpdateChampions(hpo, v, 8, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                        UpdateChampions(homeTeamID, v, 8, GameStatus.ScoreHome, GameStatus.ScoreAway)
                     Else
-                        UpdateChampions(v, hpo, 8, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                        UpdateChampions(v, homeTeamID, 8, GameStatus.ScoreAway, GameStatus.ScoreHome)
                     End If
                 End If
             End If
@@ -670,7 +670,7 @@ Partial Public Class CSimEngine
                     Dim oTS As clsStat
                     oTS = Tourn1StatsList.Item(GamePlayers(team, pl).PlayerID)
 
-                    hpg = 0
+                    tenPlusCategories = 0
 
                     If GamePlayerStats(team, pl).SecondsPlayed > 0 Then
                         GamePlayerStats(team, pl).GamesPlayedIn = 1
@@ -725,25 +725,25 @@ Partial Public Class CSimEngine
                     '----------------------------------------------------
                     ' Triple Doubles.
                     If GamePlayerStats(team, pl).Points >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Assists >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Steals >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Blocks >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
 
-                    If hpg = 2 Then
+                    If tenPlusCategories = 2 Then
                         oTS.DoubleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
-                    ElseIf hpg >= 3 Then
+                    ElseIf tenPlusCategories >= 3 Then
                         oTS.DoubleDoubles += 1
                         oTS.TripleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
@@ -795,13 +795,13 @@ Partial Public Class CSimEngine
             ' coach's championships and calls ChangesInTeamStats with code 10.
             If League.GameDate = 338 Then
                 If GameStatus.ScoreHome > GameStatus.ScoreAway Then
-                    TeamList.Item(hpo).TeamChampionships += 1
-                    CoachList.Item(TeamList.Item(hpo).GetCoachID(1)).Championships += 1
-                    UpdateChampions(hpo, v, 10, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                    TeamList.Item(homeTeamID).TeamChampionships += 1
+                    CoachList.Item(TeamList.Item(homeTeamID).GetCoachID(1)).Championships += 1
+                    UpdateChampions(homeTeamID, v, 10, GameStatus.ScoreHome, GameStatus.ScoreAway)
                 Else
                     TeamList.Item(v).TeamChampionships += 1
                     CoachList.Item(TeamList.Item(v).GetCoachID(1)).Championships += 1
-                    UpdateChampions(v, hpo, 10, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                    UpdateChampions(v, homeTeamID, 10, GameStatus.ScoreAway, GameStatus.ScoreHome)
                 End If
             End If
 
@@ -819,7 +819,7 @@ Partial Public Class CSimEngine
                     Dim oTS As clsStat
                     oTS = Tourn2StatsList.Item(GamePlayers(team, pl).PlayerID)
 
-                    hpg = 0
+                    tenPlusCategories = 0
 
                     If GamePlayerStats(team, pl).SecondsPlayed > 0 Then
                         GamePlayerStats(team, pl).GamesPlayedIn = 1
@@ -875,25 +875,25 @@ Partial Public Class CSimEngine
                     '----------------------------------------------------
                     ' Triple Doubles.
                     If GamePlayerStats(team, pl).Points >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Assists >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Steals >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Blocks >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
 
-                    If hpg = 2 Then
+                    If tenPlusCategories = 2 Then
                         oTS.DoubleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
-                    ElseIf hpg >= 3 Then
+                    ElseIf tenPlusCategories >= 3 Then
                         oTS.DoubleDoubles += 1
                         oTS.TripleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
@@ -945,13 +945,13 @@ Partial Public Class CSimEngine
             ' coach's SecondTournChamps.
             If League.GameDate = 334 Then
                 If GameStatus.ScoreHome > GameStatus.ScoreAway Then
-                    TeamList.Item(hpo).TeamSecondTournChamps += 1
-                    CoachList.Item(TeamList.Item(hpo).GetCoachID(1)).SecondTournChamps += 1
-                    UpdateChampions(hpo, v, 91, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                    TeamList.Item(homeTeamID).TeamSecondTournChamps += 1
+                    CoachList.Item(TeamList.Item(homeTeamID).GetCoachID(1)).SecondTournChamps += 1
+                    UpdateChampions(homeTeamID, v, 91, GameStatus.ScoreHome, GameStatus.ScoreAway)
                 Else
                     TeamList.Item(v).TeamSecondTournChamps += 1
                     CoachList.Item(TeamList.Item(v).GetCoachID(1)).SecondTournChamps += 1
-                    UpdateChampions(v, hpo, 91, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                    UpdateChampions(v, homeTeamID, 91, GameStatus.ScoreAway, GameStatus.ScoreHome)
                 End If
             End If
 
@@ -969,7 +969,7 @@ Partial Public Class CSimEngine
                     Dim oTS As clsStat
                     oTS = Tourn3StatsList.Item(GamePlayers(team, pl).PlayerID)
 
-                    hpg = 0
+                    tenPlusCategories = 0
 
                     If GamePlayerStats(team, pl).SecondsPlayed > 0 Then
                         GamePlayerStats(team, pl).GamesPlayedIn = 1
@@ -1025,25 +1025,25 @@ Partial Public Class CSimEngine
                     '----------------------------------------------------
                     ' Triple Doubles.
                     If GamePlayerStats(team, pl).Points >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If (GamePlayerStats(team, pl).ORebs + GamePlayerStats(team, pl).DRebs) >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Assists >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Steals >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
                     If GamePlayerStats(team, pl).Blocks >= 10 Then
-                        hpg += 1
+                        tenPlusCategories += 1
                     End If
 
-                    If hpg = 2 Then
+                    If tenPlusCategories = 2 Then
                         oTS.DoubleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
-                    ElseIf hpg >= 3 Then
+                    ElseIf tenPlusCategories >= 3 Then
                         oTS.DoubleDoubles += 1
                         oTS.TripleDoubles += 1
                         PlayerList.Item(GamePlayers(team, pl).PlayerID).DoubleDoubles += 1
@@ -1095,13 +1095,13 @@ Partial Public Class CSimEngine
             ' ThirdTournChamps.
             If League.GameDate = 333 Then
                 If GameStatus.ScoreHome > GameStatus.ScoreAway Then
-                    TeamList.Item(hpo).TeamThirdTournChamps += 1
-                    CoachList.Item(TeamList.Item(hpo).GetCoachID(1)).ThirdTournChamps += 1
-                    UpdateChampions(hpo, v, 92, GameStatus.ScoreHome, GameStatus.ScoreAway)
+                    TeamList.Item(homeTeamID).TeamThirdTournChamps += 1
+                    CoachList.Item(TeamList.Item(homeTeamID).GetCoachID(1)).ThirdTournChamps += 1
+                    UpdateChampions(homeTeamID, v, 92, GameStatus.ScoreHome, GameStatus.ScoreAway)
                 Else
                     TeamList.Item(v).TeamThirdTournChamps += 1
                     CoachList.Item(TeamList.Item(v).GetCoachID(1)).ThirdTournChamps += 1
-                    UpdateChampions(v, hpo, 92, GameStatus.ScoreAway, GameStatus.ScoreHome)
+                    UpdateChampions(v, homeTeamID, 92, GameStatus.ScoreAway, GameStatus.ScoreHome)
                 End If
             End If
 
@@ -1120,7 +1120,7 @@ Partial Public Class CSimEngine
         ' The log has to be closed before the Kill below can delete the file.
         GameLog.Close()
 
-        If (TeamList.Item(hpo).HumanOwned = False) And (TeamList.Item(v).HumanOwned = False) Or (League.OutputPBP = False) Then
+        If (TeamList.Item(homeTeamID).HumanOwned = False) And (TeamList.Item(v).HumanOwned = False) Or (League.OutputPBP = False) Then
             Kill(My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName & "\logs\" & (League.GameDate - 196) & TeamList.Item(VisitorID).GetTeamAbbrev & "@" & TeamList.Item(HomeID).GetTeamAbbrev & ".txt")
         End If
 

@@ -41,20 +41,20 @@ Partial Public Class CSimEngine
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FGM") Then
                     '/// The player has ranked higher we should add this record back
-                    B2AAA("FGM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("FGM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FGM") Then
                     ' For the conference book, the TeamID argument carries the conference ID.
-                    ' B2AAA looks up the player's own team separately.
-                    B2AAA("FGM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    ' AddToRecordBook looks up the player's own team separately.
+                    AddToRecordBook("FGM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FGM") Then
-                    ' For the league book, 0 is passed as the team. B2AAA replaces it with the
+                    ' For the league book, 0 is passed as the team. AddToRecordBook replaces it with the
                     ' player's team.
-                    B2AAA("FGM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("FGM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// Now the repeats
@@ -63,15 +63,15 @@ Partial Public Class CSimEngine
                 newVal = GamePlayerStats(i, ii).FGA
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FGA") Then
-                    B2AAA("FGA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("FGA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FGA") Then
-                    B2AAA("FGA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("FGA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FGA") Then
-                    B2AAA("FGA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("FGA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
 
@@ -79,63 +79,63 @@ Partial Public Class CSimEngine
                 newVal = GamePlayerStats(i, ii).FTM
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FTM") Then
-                    B2AAA("FTM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("FTM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FTM") Then
-                    B2AAA("FTM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("FTM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FTM") Then
-                    B2AAA("FTM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("FTM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// FTA
                 newVal = GamePlayerStats(i, ii).FTA
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FTA") Then
-                    B2AAA("FTA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("FTA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FTA") Then
-                    B2AAA("FTA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("FTA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FTA") Then
-                    B2AAA("FTA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("FTA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// 3PM
                 newVal = GamePlayerStats(i, ii).FGM3
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("3PM") Then
-                    B2AAA("3PM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("3PM", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3PM") Then
-                    B2AAA("3PM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("3PM", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("3PM") Then
-                    B2AAA("3PM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("3PM", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// 3PA
                 newVal = GamePlayerStats(i, ii).FGA3
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("3PA") Then
-                    B2AAA("3PA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("3PA", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3PA") Then
-                    B2AAA("3PA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("3PA", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("3PA") Then
-                    B2AAA("3PA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("3PA", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// The non-repeats
@@ -152,16 +152,16 @@ Partial Public Class CSimEngine
                 End If
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FG%") Then
-                    B2AAA("FG%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("FG%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FG%") Then
-                    B2AAA("FG%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("FG%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FG%") Then
-                    B2AAA("FG%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("FG%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
 
@@ -175,16 +175,16 @@ Partial Public Class CSimEngine
 
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("FT%") Then
-                    B2AAA("FT%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("FT%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("FT%") Then
-                    B2AAA("FT%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("FT%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("FT%") Then
-                    B2AAA("FT%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("FT%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// 3P%
@@ -196,16 +196,16 @@ Partial Public Class CSimEngine
                 End If
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("3P%") Then
-                    B2AAA("3P%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("3P%", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("3P%") Then
-                    B2AAA("3P%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("3P%", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("3P%") Then
-                    B2AAA("3P%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("3P%", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// The repeats again...
@@ -214,32 +214,32 @@ Partial Public Class CSimEngine
                 newVal = GamePlayerStats(i, ii).Points
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Points") Then
-                    B2AAA("Points", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("Points", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Points") Then
-                    B2AAA("Points", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("Points", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Points") Then
-                    B2AAA("Points", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("Points", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// ASS
                 newVal = GamePlayerStats(i, ii).Assists
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Assists") Then
-                    B2AAA("Assists", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("Assists", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Assists") Then
-                    B2AAA("Assists", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("Assists", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Assists") Then
-                    B2AAA("Assists", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("Assists", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// REBS
@@ -248,32 +248,32 @@ Partial Public Class CSimEngine
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Rebounds") Then
                     ' The rebound total is DRebs plus ORebs, e.g. 4 + 7 gives 11. The same sum is
                     ' tested against all three books.
-                    B2AAA("Rebounds", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("Rebounds", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Rebounds") Then
-                    B2AAA("Rebounds", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("Rebounds", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Rebounds") Then
-                    B2AAA("Rebounds", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("Rebounds", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
                 '/// Steals
                 newVal = GamePlayerStats(i, ii).Steals
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Steals") Then
-                    B2AAA("Steals", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("Steals", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Steals") Then
-                    B2AAA("Steals", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("Steals", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Steals") Then
-                    B2AAA("Steals", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("Steals", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
 
@@ -282,16 +282,16 @@ Partial Public Class CSimEngine
                 '/// TEAM FIRST
                 If newVal > TeamGameRecordList.Item(GameTeams(i).TeamID)(30).GetRecordValue("Blocks") Then
 
-                    B2AAA("Blocks", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
+                    AddToRecordBook("Blocks", GamePlayers(i, ii).PlayerID, GameTeams(i).TeamID, newVal, "game", "team")
                 End If
                 '/// CONF NEXT
                 If newVal > ConfGameRecordList.Item(TeamList.Item(GameTeams(i).TeamID).ConferenceID)(30).GetRecordValue("Blocks") Then
-                    B2AAA("Blocks", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
+                    AddToRecordBook("Blocks", GamePlayers(i, ii).PlayerID, TeamList.Item(GameTeams(i).TeamID).ConferenceID, newVal, "game", "conf")
                 End If
 
                 '/// LEAGUE THIRD
                 If newVal > LeagueGameRecord(30).GetRecordValue("Blocks") Then
-                    B2AAA("Blocks", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
+                    AddToRecordBook("Blocks", GamePlayers(i, ii).PlayerID, 0, newVal, "game", "league")
                 End If
 
             Next ii 'players
@@ -300,7 +300,7 @@ Partial Public Class CSimEngine
     End Sub
 
     '/// MOVED FROM modSim_support to clsSimEngine
-    Private Sub B2AAA(ByVal rType As String, ByVal PlayerID As Short, ByVal TeamID As Short, ByVal value As Double, ByVal RecordType As String, ByVal Splitter As String)
+    Private Sub AddToRecordBook(ByVal rType As String, ByVal PlayerID As Short, ByVal TeamID As Short, ByVal value As Double, ByVal RecordType As String, ByVal Splitter As String)
         '===================================================================
         ' This function handles adding (If the record set was broken) or
         '  adding back (If a record set was tied) to the appropriate record books

@@ -39,7 +39,7 @@ Partial Public Class CSimEngine
             ' the passes sets the priority: matrix choice, then a rested bench player, then a
             ' starter, then a bench player under 5 fouls, then anyone under 5 fouls.
             For Count = 1 To 5
-                hoz(i, Count) = 0
+                SubLineup(i, Count) = 0
             Next Count
         Next i
         'Setting the matrix's first dimension position numbers to the proper player ID so that fouls, assists, etc. can be
@@ -134,13 +134,13 @@ Partial Public Class CSimEngine
                 For i = 1 To 5
                     If GameTeams(ShootingTeam).SubMatrix(i, j) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID Then
                         IncludeShootingPlayer = True
-                        hoz(ShootingTeam, i) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID
+                        SubLineup(ShootingTeam, i) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID
                         ShootingPlayer = i
                         GameStatus.PlayerWithBall = ShootingPlayer
                     End If
                 Next i
                 If IncludeShootingPlayer = False Then
-                    hoz(ShootingTeam, ShootingPlayer) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID
+                    SubLineup(ShootingTeam, ShootingPlayer) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID
                 End If
             End If
         End If
@@ -155,14 +155,14 @@ Partial Public Class CSimEngine
                 End If
                 For Count = 1 To 5
                     'If the player has not played Already ..
-                    If hoz(i, Count) = 0 Then
+                    If SubLineup(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
                         FoulTroubleSub = IsInFoulTrouble(i, GameTeams(i).SubMatrix(Count, j))
                         'if player not in foul trouble then check if the player is tired, if tired is in play, then make this the sub
                         If FoulTroubleSub = False Then
                             IsTired = IsPlayerTired(i, GameTeams(i).SubMatrix(Count, j))
                             If IsTired = False Then
-                                hoz(i, Count) = GameTeams(i).SubMatrix(Count, j)
+                                SubLineup(i, Count) = GameTeams(i).SubMatrix(Count, j)
                             End If
                         End If
                     End If
@@ -178,7 +178,7 @@ Partial Public Class CSimEngine
                 End If
                 For Count = 1 To 5
                     'If the player has not played  ..
-                    If hoz(i, Count) = 0 Then
+                    If SubLineup(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
                         'Have to check to see if the depth position needed to be subbed in has ever played in the game
                         For k = 6 To 15
@@ -191,7 +191,7 @@ Partial Public Class CSimEngine
                                     If FoulTroubleSub = False Then
                                         IsTired = IsPlayerTired(i, PlayersOrig(i, k))
                                         If IsTired = False Then
-                                            hoz(i, Count) = PlayersOrig(i, k)
+                                            SubLineup(i, Count) = PlayersOrig(i, k)
                                             ' Setting k to the loop limit ends this For loop after
                                             ' the current pass, so the first player who qualifies
                                             ' takes the slot.
@@ -219,7 +219,7 @@ Partial Public Class CSimEngine
                 ' tired starter is used before a player who cannot play the position.
                 For Count = 1 To 5
                     'If the player has not played Already ..
-                    If hoz(i, Count) = 0 Then
+                    If SubLineup(i, Count) = 0 Then
                         For k = 1 To 5
                             CanPlay = CanPlayPosition(i, PlayersOrig(i, k), Count)
                             If CanPlay = True Then
@@ -227,7 +227,7 @@ Partial Public Class CSimEngine
                                 If InGameAlready = False Then
                                     FoulTroubleSub = IsInFoulTrouble(i, PlayersOrig(i, k))
                                     If FoulTroubleSub = False Then
-                                        hoz(i, Count) = PlayersOrig(i, k)
+                                        SubLineup(i, Count) = PlayersOrig(i, k)
                                         k = 5
                                     End If
                                 End If
@@ -249,7 +249,7 @@ Partial Public Class CSimEngine
                 ' Here foul trouble and fatigue are ignored. The only bar is disqualification.
                 For Count = 1 To 5
                     'If the player has not played Already ..
-                    If hoz(i, Count) = 0 Then
+                    If SubLineup(i, Count) = 0 Then
                         'Checking to see if the player's depth position needs to be subbed in
                         'Have to check to see if the depth position needed to be subbed in has ever played in the game
                         For k = 6 To 15
@@ -268,7 +268,7 @@ Partial Public Class CSimEngine
                                         End If
                                     Next m
                                     If Fouls < 5 Then
-                                        hoz(i, Count) = PlayersOrig(i, k)
+                                        SubLineup(i, Count) = PlayersOrig(i, k)
                                         k = 15
                                     End If
                                 End If
@@ -286,7 +286,7 @@ Partial Public Class CSimEngine
                 FoulTroubleSub = False
                 For Count = 1 To 5
                     'If the player has not played Already ..
-                    If hoz(i, Count) = 0 Then
+                    If SubLineup(i, Count) = 0 Then
                         ' Last resort: any roster player under 5 fouls fills the slot, whatever
                         ' his position.
                         For k = 1 To 15
@@ -301,7 +301,7 @@ Partial Public Class CSimEngine
                                     End If
                                 Next m
                                 If Fouls < 5 Then
-                                    hoz(i, Count) = PlayersOrig(i, k)
+                                    SubLineup(i, Count) = PlayersOrig(i, k)
                                     k = 15
                                     ' FoulTroubleSub is reused here to record that this last pass
                                     ' filled a slot.
@@ -320,10 +320,10 @@ Partial Public Class CSimEngine
                     SwapID = 0
                     For Count = 1 To 5
                         For k = 1 To 4
-                            If modGlobal.PlayerList.Item(hoz(i, k)).Position > modGlobal.PlayerList.Item(hoz(i, k + 1)).Position Then
-                                SwapID = hoz(i, k)
-                                hoz(i, k) = hoz(i, k + 1)
-                                hoz(i, k + 1) = SwapID
+                            If modGlobal.PlayerList.Item(SubLineup(i, k)).Position > modGlobal.PlayerList.Item(SubLineup(i, k + 1)).Position Then
+                                SwapID = SubLineup(i, k)
+                                SubLineup(i, k) = SubLineup(i, k + 1)
+                                SubLineup(i, k + 1) = SwapID
                             End If
                         Next k
                     Next Count
@@ -341,7 +341,7 @@ Partial Public Class CSimEngine
                     FoulTroubleSub = True
                     'If the player is not equal to the position in one of the game lineup arrays OR the position is an out of bounds player
                     For k = 1 To 5
-                        If hoz(i, Count) = OnCourt(i, k).PlayerID Or hoz(i, Count) = 0 Then FoulTroubleSub = False
+                        If SubLineup(i, Count) = OnCourt(i, k).PlayerID Or SubLineup(i, Count) = 0 Then FoulTroubleSub = False
                     Next k
                     If FoulTroubleSub = True Then
                         ' The school heading is written once per team, before the first entering
@@ -350,7 +350,7 @@ Partial Public Class CSimEngine
                             GameLog.WriteLine(GameTeams(i).SchoolName & " Substitutions")
                             Subbed = True
                         End If
-                        GameLog.WriteLine("#" & modGlobal.PlayerList.Item(hoz(i, Count)).JerseyNum & " " & modGlobal.PlayerList.Item(hoz(i, Count)).GetFirstName() & " " & modGlobal.PlayerList.Item(hoz(i, Count)).GetLastName())
+                        GameLog.WriteLine("#" & modGlobal.PlayerList.Item(SubLineup(i, Count)).JerseyNum & " " & modGlobal.PlayerList.Item(SubLineup(i, Count)).GetFirstName() & " " & modGlobal.PlayerList.Item(SubLineup(i, Count)).GetLastName())
                     End If
                 Next Count
             End If
@@ -358,7 +358,7 @@ Partial Public Class CSimEngine
         For i = 0 To 1
             For Count = 1 To 5
                 For k = 1 To GameTeams(i).NumPlayers
-                    If GamePlayers(i, k).PlayerID = hoz(i, Count) Then
+                    If GamePlayers(i, k).PlayerID = SubLineup(i, Count) Then
                         ' DefendedBy belongs to the slot, not the player, so the incoming player
                         ' inherits the matchup.
                         DefenderTemp = OnCourt(i, Count).DefendedBy

@@ -698,14 +698,14 @@ Partial Public Class CSimEngine
     End Function
 
     ''' <summary>
-    ''' Compares a player ID against the five floor slots in hoz for that team.
+    ''' Compares a player ID against the five floor slots in SubLineup for that team.
     ''' </summary>
     Public Function IsInGameAlready(ByVal intTeam As Short, ByVal intPlayer As Short) As Boolean
         Dim a As Short
 
         IsInGameAlready = False
         For a = 1 To 5
-            If intPlayer = hoz(intTeam, a) Then
+            If intPlayer = SubLineup(intTeam, a) Then
                 IsInGameAlready = True
             End If
         Next a

@@ -174,7 +174,7 @@ Partial Public Class CSimEngine
         Dim intPeriod As Short
 
         Call UpdateScoreboard()
-        Call BAAAA()
+        Call CoachDecisions()
         Select Case GameStatus.Minutes
             Case 20
                 If GameStatus.Half = 1 Then CurrentPlay.PlayFlag = "JumpBall"
@@ -255,7 +255,7 @@ Partial Public Class CSimEngine
 
     End Sub
 
-    Private Sub BAAAA()
+    Private Sub CoachDecisions()
         Dim DX As Short
         Dim DXY As Short
 

@@ -89,7 +89,7 @@ Partial Public Class CSimEngine
         ElseIf CurrentPlay.PlayerDecision = "Drive" Then
             Me.SimOffensiveDrive()
         ElseIf CurrentPlay.PlayerDecision = "Dribble" Then
-            Me.hqz()
+            Me.SimDribble()
         ElseIf CurrentPlay.PlayerDecision = "Shot" Then
             Me.RunSpecialBlock()
         End If
@@ -405,7 +405,7 @@ Partial Public Class CSimEngine
         End If
     End Sub
 
-    Private Sub hqz()
+    Private Sub SimDribble()
         'Dribble
         Dim DribbleGo As Short
 

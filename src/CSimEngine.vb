@@ -10,7 +10,7 @@ Partial Public Class CSimEngine
     ''' <summary>
     ''' Inclusive bounds give 2 by 6 values, indices 0 to 1 and 0 to 5.
     ''' </summary>
-    Private hoz(1, 5) As Int16
+    Private SubLineup(1, 5) As Int16
     Private SavedPossession As Int16
     Private hpb As String
     Private PressActive As Boolean
@@ -48,7 +48,7 @@ Partial Public Class CSimEngine
     Private MediaTOClock As Int16
     Private AdvancedClock As Int16
     ''' <summary>
-    ''' Same 2 by 6 shape as hoz and hqf.
+    ''' Same 2 by 6 shape as SubLineup and hqf.
     ''' </summary>
     Private OnCourt(1, 5) As PlayerData
 
