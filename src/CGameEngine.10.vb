@@ -6,7 +6,7 @@ Imports VB = Microsoft.VisualBasic
 
 Partial Public Class CGameEngine
 
-    Private Sub hmd()
+    Private Sub DetermineShotResult()
 
         'THIS SUB CONTROLS THE FLOW OF A SHOT ON THE FLOOR
 

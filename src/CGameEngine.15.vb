@@ -96,7 +96,7 @@ Partial Public Class CGameEngine
             ' Move the other players.
             MoveOtherPlayers_Adv1211(iStep)
         Else
-            hmo(iStep)
+            MovePlayersStep(iStep)
         End If
 
         With frmGameScreen

@@ -10,7 +10,7 @@ Partial Public Class CGameEngine
     ''' MoveStep would carry it past the target. The last step also stops MoveTimer and may restart
     ''' Timer1.
     ''' </summary>
-    Private Sub hmo(ByVal StepNo As Int16)
+    Private Sub MovePlayersStep(ByVal StepNo As Int16)
 
         ' MOVING THE PLAYERS
         Dim Team0Left() As Short

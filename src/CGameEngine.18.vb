@@ -70,31 +70,31 @@ Partial Public Class CGameEngine
 
             ' Stats 0 to 18 belong to the visitor, paired with B7AAA(1), and stats 19 to 37 to
             ' home, paired with B7AAA(0).
-            .labTeamStat0.Text = CStr(hiv)
-            .labTeamStat1.Text = CStr(hjg)
+            .labTeamStat0.Text = CStr(AwayTotalPoints)
+            .labTeamStat1.Text = CStr(AwayTotalFouls)
             .labTeamStat2.Text = CStr(Game.AwayFullTimeOuts) & "/" & CStr(Game.Away30sTimeOuts)
-            .labTeamStat3.Text = CStr(hjb)
-            .labTeamStat4.Text = CStr(hjb + hjc)
-            .labTeamStat5.Text = CStr(hje)
-            .labTeamStat6.Text = CStr(hjd)
-            .labTeamStat7.Text = CStr(C6AA1)
-            .labTeamStat8.Text = CStr(hjf)
-            .labTeamStat9.Text = CStr(hiw) & "-" & CStr(hix)
-            .labTeamStat10.Text = Format(hiw / hix, ".000")
-            .labTeamStat11.Text = CStr(hiy) & "-" & CStr(hiz)
+            .labTeamStat3.Text = CStr(AwayTotalORebs)
+            .labTeamStat4.Text = CStr(AwayTotalORebs + AwayTotalDRebs)
+            .labTeamStat5.Text = CStr(AwayTotalBlocks)
+            .labTeamStat6.Text = CStr(AwayTotalSteals)
+            .labTeamStat7.Text = CStr(AwayTotalAssists)
+            .labTeamStat8.Text = CStr(AwayTotalTurnovers)
+            .labTeamStat9.Text = CStr(AwayTotalFGM) & "-" & CStr(AwayTotalFGA)
+            .labTeamStat10.Text = Format(AwayTotalFGM / AwayTotalFGA, ".000")
+            .labTeamStat11.Text = CStr(AwayTotalFTM) & "-" & CStr(AwayTotalFTA)
 
             ' A zero attempt count shows ".000" instead of dividing. The ".000" format has no
             ' leading digit, so 7/20 shows as ".350".
-            If hiz > 0 Then
-                .labTeamStat12.Text = Format(hiy / hiz, ".000")
+            If AwayTotalFTA > 0 Then
+                .labTeamStat12.Text = Format(AwayTotalFTM / AwayTotalFTA, ".000")
             Else
                 .labTeamStat12.Text = ".000"
             End If
 
-            .labTeamStat13.Text = CStr(hja) & "-" & CStr(B6AAA)
+            .labTeamStat13.Text = CStr(AwayTotalFGM3) & "-" & CStr(AwayTotalFGA3)
             ' Same zero guard as above; a ratio of 0.45 shows as ".450".
-            If B6AAA > 0 Then
-                .labTeamStat14.Text = Format(hja / B6AAA, ".000")
+            If AwayTotalFGA3 > 0 Then
+                .labTeamStat14.Text = Format(AwayTotalFGM3 / AwayTotalFGA3, ".000")
             Else
                 .labTeamStat14.Text = ".000"
             End If
@@ -104,31 +104,31 @@ Partial Public Class CGameEngine
             .labTeamStat17.Text = CStr(Teams(1).FastBreakPoints)
             .labTeamStat18.Text = CStr(Teams(1).BiggestLead)
 
-            .labTeamStat19.Text = CStr(hij)
-            .labTeamStat20.Text = CStr(hiu)
+            .labTeamStat19.Text = CStr(HomeTotalPoints)
+            .labTeamStat20.Text = CStr(HomeTotalFouls)
             .labTeamStat21.Text = CStr(Game.HomeFullTimeOuts) & "/" & CStr(Game.Home30sTimeOuts)
-            .labTeamStat22.Text = CStr(B5AAA)
+            .labTeamStat22.Text = CStr(HomeTotalORebs)
 
-            .labTeamStat23.Text = CStr(B5AAA + C5AA1)
+            .labTeamStat23.Text = CStr(HomeTotalORebs + HomeTotalDRebs)
 
             .labTeamStat24.Text = CStr(his)
-            .labTeamStat25.Text = CStr(hir)
-            .labTeamStat26.Text = CStr(hiq)
+            .labTeamStat25.Text = CStr(HomeTotalSteals)
+            .labTeamStat26.Text = CStr(HomeTotalAssists)
             .labTeamStat27.Text = CStr(hit)
-            .labTeamStat28.Text = CStr(hik) & "-" & CStr(hil)
+            .labTeamStat28.Text = CStr(HomeTotalFGM) & "-" & CStr(HomeTotalFGA)
 
-            .labTeamStat29.Text = Format(hik / hil, ".000")
-            .labTeamStat30.Text = CStr(him) & "-" & CStr(hin)
+            .labTeamStat29.Text = Format(HomeTotalFGM / HomeTotalFGA, ".000")
+            .labTeamStat30.Text = CStr(him) & "-" & CStr(HomeTotalFTA)
 
             ' A zero second count shows ".000" instead of dividing.
-            If hin > 0 Then
-                .labTeamStat31.Text = Format(him / hin, ".000")
+            If HomeTotalFTA > 0 Then
+                .labTeamStat31.Text = Format(him / HomeTotalFTA, ".000")
             Else
                 .labTeamStat31.Text = ".000"
             End If
-            .labTeamStat32.Text = CStr(hio) & "-" & CStr(hip)
-            If hip > 0 Then
-                .labTeamStat33.Text = Format(hio / hip, ".000")
+            .labTeamStat32.Text = CStr(HomeTotalFGM3) & "-" & CStr(HomeTotalFGA3)
+            If HomeTotalFGA3 > 0 Then
+                .labTeamStat33.Text = Format(HomeTotalFGM3 / HomeTotalFGA3, ".000")
             Else
                 .labTeamStat33.Text = ".000"
             End If
@@ -137,10 +137,10 @@ Partial Public Class CGameEngine
             .labTeamStat36.Text = CStr(Teams(0).FastBreakPoints)
             .labTeamStat37.Text = CStr(Teams(0).BiggestLead)
 
-            ' hlm feeds the home grid and hln the away grid through their binding sources.
-            .HomeSource.DataSource = hlm
+            ' HomeBoxTable feeds the home grid and AwayBoxTable the away grid through their binding sources.
+            .HomeSource.DataSource = HomeBoxTable
             .HomeStatsGrid.DataSource = .HomeSource
-            .AwaySource.DataSource = hln
+            .AwaySource.DataSource = AwayBoxTable
             .AwayStatsGrid.DataSource = .AwaySource
 
             ' Column 18 is sized here but hidden by the next loop. The hiding must come after this

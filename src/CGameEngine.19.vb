@@ -380,7 +380,7 @@ Partial Public Class CGameEngine
                 Next i
                 ' The player shift check runs after injuries are decided and before coach records
                 ' change. The team shift check runs after the coach records.
-                B2AAA()
+                PostGameCoachingEffect()
                 If Game.ScoreHome > Game.ScoreAway Then
                     'UPGRADE_WARNING: Couldn't resolve default property of object CurTeam(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                     CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(1)).CoachWins = CoachList.Item(TeamList.Item(Teams(0).TeamID).GetCoachID(1)).CoachWins + 1

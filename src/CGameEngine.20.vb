@@ -7,7 +7,7 @@ Partial Public Class CGameEngine
     ''' Applies post-game attitude changes for both sides. hjn's final score and hjo's SecondsPlayed
     ''' must already be set, because wins, losses and minutes are read from them.
     ''' </summary>
-    Private Sub B2AAA()
+    Private Sub PostGameCoachingEffect()
         Dim teamIndex As Short, playerIndex As Short, reactionRoll As Short, attitudeChange As Short, expectedSeconds As Short
         Dim personalityTotal As Short
         Dim didNotPlay As Boolean

@@ -29,11 +29,11 @@ Partial Public Class CGameEngine
             Next Position
         Next SubTeam
 
-        ' A 0 in hie marks an unfilled slot. Every later pass fills only zero slots, so
+        ' A 0 in SubLineup marks an unfilled slot. Every later pass fills only zero slots, so
         ' earlier passes take priority.
         For SubTeam = 0 To 1
             For Position = 1 To 5
-                hie(SubTeam, Position) = 0
+                SubLineup(SubTeam, Position) = 0
             Next Position
         Next SubTeam
 
@@ -127,13 +127,13 @@ Partial Public Class CGameEngine
             For Position = 1 To 5
                 If Teams(ShootingTeam).SubMatrix(Position, CurrentDepth) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID Then
                     CantPlay = True
-                    hie(ShootingTeam, Position) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID
+                    SubLineup(ShootingTeam, Position) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID
                     ShootingPlayer = Position
                     Game.PlayerWithBall = ShootingPlayer
                 End If
             Next Position
             If CantPlay = False Then
-                hie(ShootingTeam, ShootingPlayer) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID
+                SubLineup(ShootingTeam, ShootingPlayer) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID
             End If
         End If
 
@@ -149,12 +149,12 @@ Partial Public Class CGameEngine
                 For Position = 1 To 5
                     ' A matrix pick is taken only if he is neither in foul trouble nor tired.
                     ' Otherwise the slot stays 0 for the bench passes below.
-                    If hie(SubTeam, Position) = 0 Then
+                    If SubLineup(SubTeam, Position) = 0 Then
                         PlayerInTrouble = IsInFoulTrouble(SubTeam, Teams(SubTeam).SubMatrix(Position, CurrentDepth))
                         If PlayerInTrouble = False Then
                             PlayerTired = IsPlayerTired(SubTeam, Teams(SubTeam).SubMatrix(Position, CurrentDepth))
                             If PlayerTired = False Then    'player is not fouled out or too tired - go with the checklist
-                                hie(SubTeam, Position) = Teams(SubTeam).SubMatrix(Position, CurrentDepth)
+                                SubLineup(SubTeam, Position) = Teams(SubTeam).SubMatrix(Position, CurrentDepth)
                             End If
                         End If
                     End If
@@ -171,7 +171,7 @@ Partial Public Class CGameEngine
                     CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
                 End If
                 For Position = 1 To 5
-                    If hie(SubTeam, Position) = 0 Then
+                    If SubLineup(SubTeam, Position) = 0 Then
                         ' Entries 6 and up in DepthChart are the bench, tried in depth order.
                         ' The first eligible player wins, and setting PlayerSpot to 15
                         ' ends the loop.
@@ -184,7 +184,7 @@ Partial Public Class CGameEngine
                                     If PlayerInTrouble = False Then
                                         PlayerTired = IsPlayerTired(SubTeam, DepthChart(SubTeam, PlayerSpot))
                                         If PlayerTired = False Then 'player can bring back from bench
-                                            hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
+                                            SubLineup(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
                                             PlayerSpot = 15
                                         End If
                                     End If
@@ -205,7 +205,7 @@ Partial Public Class CGameEngine
                     CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
                 End If
                 For Position = 1 To 5
-                    If hie(SubTeam, Position) = 0 Then
+                    If SubLineup(SubTeam, Position) = 0 Then
                         ' The starters pass checks only foul trouble, not fatigue, so a tired
                         ' starter is preferred over leaving the slot empty.
                         For PlayerSpot = 1 To 5
@@ -215,7 +215,7 @@ Partial Public Class CGameEngine
                                 If PlayerBestPos = False Then
                                     PlayerInTrouble = IsInFoulTrouble(SubTeam, DepthChart(SubTeam, PlayerSpot))
                                     If PlayerInTrouble = False Then 'player is not in foul trouble
-                                        hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
+                                        SubLineup(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
                                         PlayerSpot = 5
                                     End If
                                 End If
@@ -235,7 +235,7 @@ Partial Public Class CGameEngine
                     CurrentDepth = ((Game.Half - 1) * 10) + SubSpot
                 End If
                 For Position = 1 To 5
-                    If hie(SubTeam, Position) = 0 Then
+                    If SubLineup(SubTeam, Position) = 0 Then
                         ' This pass relaxes foul trouble to fouling out. A player marked
                         ' IsOutOfGame is treated as having 5 fouls, and only fewer than 5
                         ' qualifies.
@@ -253,7 +253,7 @@ Partial Public Class CGameEngine
                                         End If
                                     Next PlayerIndex
                                     If FoulLevel < 5 Then 'player has not fouled out
-                                        hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
+                                        SubLineup(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
                                         PlayerSpot = 15
                                     End If
                                 End If
@@ -271,7 +271,7 @@ Partial Public Class CGameEngine
             If (SubTeam = 0 And HomeControl = 0) Or (SubTeam = 1 And VisitorControl = 0) Or frmGameScreen.chkAutoSub.CheckState = CheckState.Checked Then
                 DidSub = False
                 For Position = 1 To 5
-                    If hie(SubTeam, Position) = 0 Then
+                    If SubLineup(SubTeam, Position) = 0 Then
                         For PlayerSpot = 1 To 15
                             PlayerBestPos = IsInGameAlready(SubTeam, DepthChart(SubTeam, PlayerSpot))
                             If PlayerBestPos = False Then
@@ -284,7 +284,7 @@ Partial Public Class CGameEngine
                                     End If
                                 Next PlayerIndex
                                 If FoulLevel < 5 Then
-                                    hie(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
+                                    SubLineup(SubTeam, Position) = DepthChart(SubTeam, PlayerSpot)
                                     PlayerSpot = 15
                                     DidSub = True
                                 End If
@@ -299,10 +299,10 @@ Partial Public Class CGameEngine
                     SwapPlayer = 0
                     For Position = 1 To 5
                         For PlayerSpot = 1 To 4
-                            If PlayerList.Item(hie(SubTeam, PlayerSpot)).Position > PlayerList.Item(hie(SubTeam, PlayerSpot + 1)).Position Then
-                                SwapPlayer = hie(SubTeam, PlayerSpot)
-                                hie(SubTeam, PlayerSpot) = hie(SubTeam, PlayerSpot + 1)
-                                hie(SubTeam, PlayerSpot + 1) = SwapPlayer
+                            If PlayerList.Item(SubLineup(SubTeam, PlayerSpot)).Position > PlayerList.Item(SubLineup(SubTeam, PlayerSpot + 1)).Position Then
+                                SwapPlayer = SubLineup(SubTeam, PlayerSpot)
+                                SubLineup(SubTeam, PlayerSpot) = SubLineup(SubTeam, PlayerSpot + 1)
+                                SubLineup(SubTeam, PlayerSpot + 1) = SwapPlayer
                             End If
                         Next PlayerSpot
                     Next Position
@@ -320,7 +320,7 @@ Partial Public Class CGameEngine
                         ' A chosen ID counts as an incoming player only if it is nonzero and
                         ' not among the current five. The school header is printed once per
                         ' team, and the buzzer sounds for each incoming player.
-                        If hie(SubTeam, Position) = CourtPlayers(SubTeam, PlayerSpot).PlayerID Or hie(SubTeam, Position) = 0 Then
+                        If SubLineup(SubTeam, Position) = CourtPlayers(SubTeam, PlayerSpot).PlayerID Or SubLineup(SubTeam, Position) = 0 Then
                             PlayerFound = False
                         End If
                     Next PlayerSpot
@@ -332,7 +332,7 @@ Partial Public Class CGameEngine
                             frmGameScreen.txtPBP.ScrollToCaret()
                             NeedToSub = True
                         End If
-                        frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text + vbNewLine + "#" & PlayerList.Item(hie(SubTeam, Position)).JerseyNum & " " & PlayerList.Item(hie(SubTeam, Position)).GetFirstName & " " & PlayerList.Item(hie(SubTeam, Position)).GetLastName
+                        frmGameScreen.txtPBP.Text = frmGameScreen.txtPBP.Text + vbNewLine + "#" & PlayerList.Item(SubLineup(SubTeam, Position)).JerseyNum & " " & PlayerList.Item(SubLineup(SubTeam, Position)).GetFirstName & " " & PlayerList.Item(SubLineup(SubTeam, Position)).GetLastName
                         frmGameScreen.txtPBP.Select(frmGameScreen.txtPBP.Text.Length, 0)
                         frmGameScreen.txtPBP.ScrollToCaret()
                     End If
@@ -347,7 +347,7 @@ Partial Public Class CGameEngine
                     For PlayerSpot = 1 To Teams(SubTeam).NumPlayers
                         ' A slot whose chosen ID matches no roster entry keeps its current
                         ' player and stats.
-                        If TeamRosters(SubTeam, PlayerSpot).PlayerID = hie(SubTeam, Position) Then
+                        If TeamRosters(SubTeam, PlayerSpot).PlayerID = SubLineup(SubTeam, Position) Then
                             ' DefendedBy belongs to the slot, not the player. It is carried
                             ' over so the incoming player keeps the slot's matchup.
                             BufferPlayer = CourtPlayers(SubTeam, Position).DefendedBy
@@ -355,9 +355,9 @@ Partial Public Class CGameEngine
                             CourtStats(SubTeam, Position) = BoxScores(SubTeam, PlayerSpot)
                             CourtPlayers(SubTeam, Position).DefendedBy = BufferPlayer
                             If SubTeam = 0 Then
-                                frmGameScreen.SetHomeLineup(hie(SubTeam, Position), Position)
+                                frmGameScreen.SetHomeLineup(SubLineup(SubTeam, Position), Position)
                             ElseIf SubTeam = 1 Then
-                                frmGameScreen.SetAwayLineup(hie(SubTeam, Position), Position)
+                                frmGameScreen.SetAwayLineup(SubLineup(SubTeam, Position), Position)
                             End If
                             PlayerSpot = Teams(SubTeam).NumPlayers
                         End If

@@ -949,7 +949,7 @@ Partial Public Class CGameEngine
     End Function
 #End Region
     ''' <summary>
-    ''' Compares intPlayer with the five slots of hie for that team. A slot still holding its
+    ''' Compares intPlayer with the five slots of SubLineup for that team. A slot still holding its
     ''' default 0 matches an intPlayer of 0.
     ''' </summary>
     Public Function IsInGameAlready(ByVal intTeam As Short, ByVal intPlayer As Short) As Boolean
@@ -959,7 +959,7 @@ Partial Public Class CGameEngine
         b = False
         ' No early exit. The result is unaffected, because b is never set back to False.
         For i = 1 To 5
-            If intPlayer = hie(intTeam, i) Then b = True
+            If intPlayer = SubLineup(intTeam, i) Then b = True
         Next i
         Return b
     End Function

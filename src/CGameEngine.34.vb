@@ -246,8 +246,8 @@ Partial Public Class CGameEngine
 
     ''' <summary>
     ''' Brings the rosters up to date from the court and sums each team's box score into the team
-    ''' totals shown on the post-game page (home in hij to hiu, visitor in hiv to hjg) and into
-    ''' the two box-score tables, hlm for home and hln for the visitor.
+    ''' totals shown on the post-game page (home in HomeTotalPoints to HomeTotalFouls, visitor in AwayTotalPoints to AwayTotalFouls) and into
+    ''' the two box-score tables, HomeBoxTable for home and AwayBoxTable for the visitor.
     ''' </summary>
     Private Sub UpdateToSubPage()
         Dim t, j, k As Short
@@ -256,7 +256,7 @@ Partial Public Class CGameEngine
         Dim Table As DataTable
 
         For t = 0 To 1
-            If t = 0 Then Table = hlm Else Table = hln
+            If t = 0 Then Table = HomeBoxTable Else Table = AwayBoxTable
             Table.Clear()
             If Table.Columns.Count = 0 Then
                 For Each ColName As String In New String() {"#", "ID", "Player", "Min", "Pts", "PF", "FG", "FG%", "3P", "3P%", "FT", "FT%", "OR", "Reb", "Ast", "Stl", "Blk", "TO", "GS", "Touches", "Charges", "TOF", "Techs", "DF", "PA"}
@@ -288,10 +288,10 @@ Partial Public Class CGameEngine
             Next j
         Next t
 
-        hij = Tot(0, 0) : hik = Tot(0, 1) : hil = Tot(0, 2) : him = Tot(0, 3) : hin = Tot(0, 4) : hio = Tot(0, 5) : hip = Tot(0, 6)
-        hiq = Tot(0, 7) : B5AAA = Tot(0, 8) : C5AA1 = Tot(0, 9) : hir = Tot(0, 10) : his = Tot(0, 11) : hit = Tot(0, 12) : hiu = Tot(0, 13)
-        hiv = Tot(1, 0) : hiw = Tot(1, 1) : hix = Tot(1, 2) : hiy = Tot(1, 3) : hiz = Tot(1, 4) : hja = Tot(1, 5) : B6AAA = Tot(1, 6)
-        C6AA1 = Tot(1, 7) : hjb = Tot(1, 8) : hjc = Tot(1, 9) : hjd = Tot(1, 10) : hje = Tot(1, 11) : hjf = Tot(1, 12) : hjg = Tot(1, 13)
+        HomeTotalPoints = Tot(0, 0) : HomeTotalFGM = Tot(0, 1) : HomeTotalFGA = Tot(0, 2) : him = Tot(0, 3) : HomeTotalFTA = Tot(0, 4) : HomeTotalFGM3 = Tot(0, 5) : HomeTotalFGA3 = Tot(0, 6)
+        HomeTotalAssists = Tot(0, 7) : HomeTotalORebs = Tot(0, 8) : HomeTotalDRebs = Tot(0, 9) : HomeTotalSteals = Tot(0, 10) : his = Tot(0, 11) : hit = Tot(0, 12) : HomeTotalFouls = Tot(0, 13)
+        AwayTotalPoints = Tot(1, 0) : AwayTotalFGM = Tot(1, 1) : AwayTotalFGA = Tot(1, 2) : AwayTotalFTM = Tot(1, 3) : AwayTotalFTA = Tot(1, 4) : AwayTotalFGM3 = Tot(1, 5) : AwayTotalFGA3 = Tot(1, 6)
+        AwayTotalAssists = Tot(1, 7) : AwayTotalORebs = Tot(1, 8) : AwayTotalDRebs = Tot(1, 9) : AwayTotalSteals = Tot(1, 10) : AwayTotalBlocks = Tot(1, 11) : AwayTotalTurnovers = Tot(1, 12) : AwayTotalFouls = Tot(1, 13)
     End Sub
 
     Private Function ShotPct(ByVal Made As Short, ByVal Tried As Short) As String
@@ -503,7 +503,7 @@ Partial Public Class CGameEngine
     ''' </summary>
     Private Sub MoveOtherPlayers_Adv1211(ByVal iStep As Short)
         Dim Pic As PictureBox
-        hmo(iStep)
+        MovePlayersStep(iStep)
         If Game.PlayerWithBall < 1 Or Game.PlayerWithBall > 5 Then Exit Sub
         If Game.Possession = 0 Then Pic = PlayerImagesHome(Game.PlayerWithBall) Else Pic = PlayerImagesAway(Game.PlayerWithBall)
         frmGameScreen.imgBall.Left = Pic.Left + 30

@@ -15,7 +15,7 @@ Partial Public Class CGameEngine
 
         UpdateScoreboard()
 
-        Call hlr()
+        Call CoachDecisions()
 
         Select Case Game.Minutes
             ' Minutes is 20 at the start of both halves, so the play-by-play is cleared at the
@@ -138,7 +138,7 @@ Partial Public Class CGameEngine
     End Sub
 
 
-    Private Sub hlr()
+    Private Sub CoachDecisions()
         Dim Roll As Integer
         Dim rndTemp As Integer
         Dim ItemQty0 As Integer

@@ -444,11 +444,11 @@ Partial Public Class CGameEngine
             ElseIf PlayCall.PlayFlag = "BringBallUp" Then
                 Call BringBallUp()
             ElseIf PlayCall.PlayFlag = "DetermineAction" Then
-                Call hlz()
+                Call DetermineAction()
             ElseIf PlayCall.PlayFlag = "DetermineAction2" Then
-                Call hma()
+                Call DetermineAction2()
             ElseIf PlayCall.PlayFlag = "CarryOutAction" Then
-                Call hmb()
+                Call CarryOutAction()
             ElseIf PlayCall.PlayFlag = "ReboundBall" Then
                 Call SelectRebounder()
             ElseIf PlayCall.PlayFlag = "ReboundBallFT" Then

@@ -9,7 +9,7 @@ Partial Public Class CGameEngine
     ''' Runs hni only while the ball is on a court spot, then hands over to the second decision
     ''' step.
     ''' </summary>
-    Private Sub hlz()
+    Private Sub DetermineAction()
         'in determine action portion of play, second
         'now determine player decision
         If Game.BallPosition > 0 Then
@@ -21,7 +21,7 @@ Partial Public Class CGameEngine
     ''' Picks the ball handler's decision. It then routes to free throws, a continued possession, a
     ''' shot-clock violation, or carrying out the action.
     ''' </summary>
-    Private Sub hma()
+    Private Sub DetermineAction2()
         PlayCall.PlayerDecision = GetPlayerDecision()
         ' Only a Pass draws a fresh foul check. For other decisions FoulOnPlay keeps the value it
         ' already holds when tested below.
@@ -76,7 +76,7 @@ Partial Public Class CGameEngine
             Game.IsDeadball = True
             Game.IsInbounds = False
             Game.IsTimeout = False
-            ' Position 0 means the ball is on no court spot. hlz skips hni while it stays 0.
+            ' Position 0 means the ball is on no court spot. DetermineAction skips hni while it stays 0.
             Game.BallPosition = 0
             PlayCall.PlayFlag = "ContinuePossession"
             Game.IsNewPossession = True
@@ -89,22 +89,22 @@ Partial Public Class CGameEngine
     ''' <summary>
     ''' Any decision other than these four does nothing.
     ''' </summary>
-    Private Sub hmb()
+    Private Sub CarryOutAction()
         If PlayCall.PlayerDecision = "Pass" Then
-            B0AAA()
+            ResolvePass()
         ElseIf PlayCall.PlayerDecision = "Drive" Then
-            hmc()
+            ResolveDrive()
         ElseIf PlayCall.PlayerDecision = "Dribble" Then
             C0AA1()
         ElseIf PlayCall.PlayerDecision = "Shot" Then
-            hmd()
+            DetermineShotResult()
         End If
     End Sub
     ''' <summary>
     ''' Resolves a pass in this order: clock runoff, handing the ball to the target, steal, out of
     ''' bounds, optional foul, then completion or stop.
     ''' </summary>
-    Private Sub B0AAA()
+    Private Sub ResolvePass()
         '******************PASS*************************
         Dim passcheck As Short
         Dim bPassStolen As Boolean = False

@@ -9,9 +9,9 @@ Partial Public Class CGameEngine
     ''' help rotation, then a shot or a kick-out pass. The outcome is left in hjp.PlayFlag for the
     ''' caller.
     ''' </summary>
-    Private Sub hmc()
+    Private Sub ResolveDrive()
         Dim BallStolen As Boolean
-        Dim hmb As Boolean
+        Dim spotFound As Boolean
         Dim SecDefendersAway As Boolean
         Dim AddChance As Boolean
         Dim RandomVal As Short
@@ -192,7 +192,7 @@ Partial Public Class CGameEngine
                             CourtStats(Game.Defenders, DefSpot).DrivesStopped = StatTemp
                             Game.FoulOnPlay = CheckForOffFoul()
 
-                            hmb = False
+                            spotFound = False
 
                             ' After a stopped drive the handler's own defender (DefendedBy) moves
                             ' with him to the new spot. Both old slots are cleared first.
@@ -204,7 +204,7 @@ Partial Public Class CGameEngine
                                 ' started on 7, 9 or 11, that spot was cleared just above and is
                                 ' one of the candidates, so the loop always finishes. From 1, 3 or
                                 ' 5 it depends on one of the five listed spots being free.
-                                While Not hmb
+                                While Not spotFound
                                     RandomVal = Int(5 * Rnd()) + 1
 
                                     If RandomVal = 1 Then
@@ -212,35 +212,35 @@ Partial Public Class CGameEngine
                                             Game.OffenseLocation(7) = Game.PlayerWithBall
                                             Game.DefenseLocation(7) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 7
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 2 Then
                                         If Game.OffenseLocation(11) = 0 Then
                                             Game.OffenseLocation(11) = Game.PlayerWithBall
                                             Game.DefenseLocation(11) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 11
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 3 Then
                                         If Game.OffenseLocation(9) = 0 Then
                                             Game.OffenseLocation(9) = Game.PlayerWithBall
                                             Game.DefenseLocation(9) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 9
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 4 Then
                                         If Game.OffenseLocation(13) = 0 Then
                                             Game.OffenseLocation(13) = Game.PlayerWithBall
                                             Game.DefenseLocation(13) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 13
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 5 Then
                                         If Game.OffenseLocation(15) = 0 Then
                                             Game.OffenseLocation(15) = Game.PlayerWithBall
                                             Game.DefenseLocation(15) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 15
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     End If
                                 End While
@@ -251,7 +251,7 @@ Partial Public Class CGameEngine
                                 ' From 6, 8 or 10 the old spot was just cleared and is a
                                 ' candidate, so the loop always finishes. From 2, 4 or 14 it needs
                                 ' one of 6, 10, 8, 12 or 15 to be empty.
-                                While Not hmb
+                                While Not spotFound
                                     RandomVal = Int(5 * Rnd()) + 1
 
                                     If RandomVal = 1 Then
@@ -259,35 +259,35 @@ Partial Public Class CGameEngine
                                             Game.OffenseLocation(6) = Game.PlayerWithBall
                                             Game.DefenseLocation(6) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 6
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 2 Then
                                         If Game.OffenseLocation(10) = 0 Then
                                             Game.OffenseLocation(10) = Game.PlayerWithBall
                                             Game.DefenseLocation(10) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 10
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 3 Then
                                         If Game.OffenseLocation(8) = 0 Then
                                             Game.OffenseLocation(8) = Game.PlayerWithBall
                                             Game.DefenseLocation(8) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 8
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 4 Then
                                         If Game.OffenseLocation(12) = 0 Then
                                             Game.OffenseLocation(12) = Game.PlayerWithBall
                                             Game.DefenseLocation(12) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 12
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     ElseIf RandomVal = 5 Then
                                         If Game.OffenseLocation(15) = 0 Then
                                             Game.OffenseLocation(15) = Game.PlayerWithBall
                                             Game.DefenseLocation(15) = CourtPlayers(Game.Possession, Game.PlayerWithBall).DefendedBy
                                             Game.BallPosition = 15
-                                            hmb = True
+                                            spotFound = True
                                         End If
                                     End If
                                 End While
@@ -369,45 +369,45 @@ Partial Public Class CGameEngine
                         ' When the defense is not set there is no drive roll. Only the offense
                         ' moves, to a random free perimeter spot or to 14, and defenders stay
                         ' where they are.
-                        hmb = False
+                        spotFound = False
 
                         If Game.BallPosition = 1 Then
                             Game.OffenseLocation(Game.BallPosition) = 0
 
                             ' From position 1 there are five candidates and 1 is not one of them,
                             ' so the loop needs one of 10, 11, 6, 7 or 14 to be empty.
-                            While Not hmb
+                            While Not spotFound
                                 RandomVal = Int(5 * Rnd()) + 1
 
                                 If RandomVal = 1 Then
                                     If Game.OffenseLocation(10) = 0 Then
                                         Game.OffenseLocation(10) = Game.PlayerWithBall
                                         Game.BallPosition = 10
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 2 Then
                                     If Game.OffenseLocation(11) = 0 Then
                                         Game.OffenseLocation(11) = Game.PlayerWithBall
                                         Game.BallPosition = 11
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 3 Then
                                     If Game.OffenseLocation(6) = 0 Then
                                         Game.OffenseLocation(6) = Game.PlayerWithBall
                                         Game.BallPosition = 6
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 4 Then
                                     If Game.OffenseLocation(7) = 0 Then
                                         Game.OffenseLocation(7) = Game.PlayerWithBall
                                         Game.BallPosition = 7
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 5 Then
                                     If Game.OffenseLocation(14) = 0 Then
                                         Game.OffenseLocation(14) = Game.PlayerWithBall
                                         Game.BallPosition = 14
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 End If
                             End While
@@ -416,32 +416,32 @@ Partial Public Class CGameEngine
 
                             ' The candidates include 7, 9 and 11, so when the ball started on one
                             ' of them its own cleared spot can be picked again.
-                            While Not hmb
+                            While Not spotFound
                                 RandomVal = Int(4 * Rnd()) + 1
 
                                 If RandomVal = 1 Then
                                     If Game.OffenseLocation(7) = 0 Then
                                         Game.OffenseLocation(7) = Game.PlayerWithBall
                                         Game.BallPosition = 7
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 2 Then
                                     If Game.OffenseLocation(11) = 0 Then
                                         Game.OffenseLocation(11) = Game.PlayerWithBall
                                         Game.BallPosition = 11
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 3 Then
                                     If Game.OffenseLocation(9) = 0 Then
                                         Game.OffenseLocation(9) = Game.PlayerWithBall
                                         Game.BallPosition = 9
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 4 Then
                                     If Game.OffenseLocation(14) = 0 Then
                                         Game.OffenseLocation(14) = Game.PlayerWithBall
                                         Game.BallPosition = 14
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 End If
                             End While
@@ -450,32 +450,32 @@ Partial Public Class CGameEngine
 
                             ' The candidates include 6, 8 and 14, so when the ball started on one
                             ' of them its own cleared spot can be picked again.
-                            While Not hmb
+                            While Not spotFound
                                 RandomVal = Int(4 * Rnd()) + 1
 
                                 If RandomVal = 1 Then
                                     If Game.OffenseLocation(6) = 0 Then
                                         Game.OffenseLocation(6) = Game.PlayerWithBall
                                         Game.BallPosition = 6
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 2 Then
                                     If Game.OffenseLocation(10) = 0 Then
                                         Game.OffenseLocation(10) = Game.PlayerWithBall
                                         Game.BallPosition = 10
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 3 Then
                                     If Game.OffenseLocation(8) = 0 Then
                                         Game.OffenseLocation(8) = Game.PlayerWithBall
                                         Game.BallPosition = 8
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 ElseIf RandomVal = 4 Then
                                     If Game.OffenseLocation(14) = 0 Then
                                         Game.OffenseLocation(14) = Game.PlayerWithBall
                                         Game.BallPosition = 14
-                                        hmb = True
+                                        spotFound = True
                                     End If
                                 End If
                             End While

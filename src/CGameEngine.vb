@@ -6,41 +6,41 @@ Partial Public Class CGameEngine
     ''' Visual Basic array bounds are upper indices, so this holds 2 by 6 entries, indices 0 to 1
     ''' and 0 to 5; CourtPlayers and CourtStats share this shape.
     ''' </summary>
-    Dim hie(1, 5) As Short
+    Dim SubLineup(1, 5) As Short
     Dim hif As Short
     Dim MoveName As String
     Dim SwishYet As Boolean
     Dim ResumeAfterHalftime As Boolean
     Dim CurrentPlay As String
     Dim hii As Short
-    Dim hij As Short
-    Dim hik As Short
-    Dim hil As Short
+    Dim HomeTotalPoints As Short
+    Dim HomeTotalFGM As Short
+    Dim HomeTotalFGA As Short
     Dim him As Short
-    Dim hin As Short
-    Dim hio As Short
-    Dim hip As Short
-    Dim hiq As Short
-    Dim B5AAA As Short
-    Dim C5AA1 As Short
-    Dim hir As Short
+    Dim HomeTotalFTA As Short
+    Dim HomeTotalFGM3 As Short
+    Dim HomeTotalFGA3 As Short
+    Dim HomeTotalAssists As Short
+    Dim HomeTotalORebs As Short
+    Dim HomeTotalDRebs As Short
+    Dim HomeTotalSteals As Short
     Dim his As Short
     Dim hit As Short
-    Dim hiu As Short
-    Dim hiv As Short
-    Dim hiw As Short
-    Dim hix As Short
-    Dim hiy As Short
-    Dim hiz As Short
-    Dim hja As Short
-    Dim B6AAA As Short
-    Dim C6AA1 As Short
-    Dim hjb As Short
-    Dim hjc As Short
-    Dim hjd As Short
-    Dim hje As Short
-    Dim hjf As Short
-    Dim hjg As Short
+    Dim HomeTotalFouls As Short
+    Dim AwayTotalPoints As Short
+    Dim AwayTotalFGM As Short
+    Dim AwayTotalFGA As Short
+    Dim AwayTotalFTM As Short
+    Dim AwayTotalFTA As Short
+    Dim AwayTotalFGM3 As Short
+    Dim AwayTotalFGA3 As Short
+    Dim AwayTotalAssists As Short
+    Dim AwayTotalORebs As Short
+    Dim AwayTotalDRebs As Short
+    Dim AwayTotalSteals As Short
+    Dim AwayTotalBlocks As Short
+    Dim AwayTotalTurnovers As Short
+    Dim AwayTotalFouls As Short
     Dim HomeCoachTimeoutLength As Short
     Dim VisitorCoachTimeoutLength As Short
     Dim CourtPlayers(1, 5) As GamePlayer
@@ -141,8 +141,8 @@ Partial Public Class CGameEngine
     Dim TalkTargetArray2 As New ArrayList
     Dim hlk As New DataTable
     Dim hll As New DataTable
-    Dim hlm As New DataTable
-    Dim hln As New DataTable
+    Dim HomeBoxTable As New DataTable
+    Dim AwayBoxTable As New DataTable
     Dim hlo As New DataTable
     Dim hlp As New DataTable
 End Class
