@@ -55,7 +55,7 @@ Partial Public Class CGameCastEngine
         ElseIf TimeOutTeam = 0 Then
             'timeout was called by home team
             'mark the team as unable to call a timeout
-            hea = 0
+            HomeCoachTimeoutLength = 0
             ' A length of 60 uses a full timeout; any other length is charged as a 30 second
             ' timeout.
             If TimeOutLength = 60 Then
@@ -89,7 +89,7 @@ Partial Public Class CGameCastEngine
         ElseIf TimeOutTeam = 1 Then
             'timeout was called by away team
             'mark the team as unable to call a timeout
-            heb = 0
+            VisitorCoachTimeoutLength = 0
             If TimeOutLength = 60 Then
                 GameClock.AwayFullTimeOuts -= 1
             Else
@@ -203,9 +203,9 @@ Partial Public Class CGameCastEngine
                 If GameClock.Possession = 0 Then
                     If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
                         ' The trailing test is on the team with the ball: Possession is 0 here, so
-                        ' the check is whether away leads by 3. A checked hfb box forces play 3 in
+                        ' the check is whether away leads by 3. A checked ShootThreesBoxes box forces play 3 in
                         ' the last 30 seconds whatever the score.
-                        If (GameClock.ScoreAway - GameClock.ScoreHome) = 3 Or hfb(0).CheckState = CheckState.Checked Then
+                        If (GameClock.ScoreAway - GameClock.ScoreHome) = 3 Or ShootThreesBoxes(0).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
                             teams(0).PlayCalled = 3
                         ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) = 2 Then
@@ -242,7 +242,7 @@ Partial Public Class CGameCastEngine
 
 
                     If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
-                        If (GameClock.ScoreHome - GameClock.ScoreAway) = 3 Or hfb(0).CheckState = CheckState.Checked Then
+                        If (GameClock.ScoreHome - GameClock.ScoreAway) = 3 Or ShootThreesBoxes(0).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
                             teams(0).PlayCalled = 3
                         ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) = 2 Then
@@ -339,7 +339,7 @@ Partial Public Class CGameCastEngine
                     If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
                         ' When the home block also ran, SelRoll here still holds the shooter roll
                         ' drawn above rather than a fresh roll.
-                        If (GameClock.ScoreAway - GameClock.ScoreHome) = 3 Or hfb(1).CheckState = CheckState.Checked Then
+                        If (GameClock.ScoreAway - GameClock.ScoreHome) = 3 Or ShootThreesBoxes(1).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
                             teams(1).PlayCalled = 3
                         ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) = 2 Then
@@ -369,7 +369,7 @@ Partial Public Class CGameCastEngine
                     End If
                 Else
                     If GameClock.Minutes = 0 And GameClock.Seconds < 30 Then
-                        If (GameClock.ScoreHome - GameClock.ScoreAway) = 3 Or hfb(1).CheckState = CheckState.Checked Then
+                        If (GameClock.ScoreHome - GameClock.ScoreAway) = 3 Or ShootThreesBoxes(1).CheckState = CheckState.Checked Then
                             'if trailing by three, go for a three pointer every time
                             teams(1).PlayCalled = 3
                         ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) = 2 Then

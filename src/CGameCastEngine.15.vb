@@ -1,11 +1,11 @@
 Imports EVBEMEX.modGlobal
 
 Partial Public Class CGameCastEngine
-    Private hde, hdf, B4AAA, C4AA1, hdg As Short
-    Private hdh, hdi, hdj, hdk, hdl, hdm, hdn, hdo, hdp, B5AAA, C5AA1 As Short
-    Private hdq, hdr, hds, hdt, hdu, hdv, hdw, hdx, hdy, hdz, B6AAA, C6AA1 As Short
+    Private HomeTotalPoints, HomeTotalFGM, HomeTotalFGA, HomeTotalFTM, HomeTotalFTA As Short
+    Private HomeTotalFGM3, HomeTotalFGA3, HomeTotalAssists, HomeTotalORebs, HomeTotalDRebs, HomeTotalSteals, HomeTotalBlocks, HomeTotalTurnovers, HomeTotalFouls, AwayTotalPoints, AwayTotalFGM As Short
+    Private AwayTotalFGA, AwayTotalFTM, AwayTotalFTA, AwayTotalFGM3, AwayTotalFGA3, AwayTotalAssists, AwayTotalORebs, AwayTotalDRebs, AwayTotalSteals, AwayTotalBlocks, AwayTotalTurnovers, AwayTotalFouls As Short
     'database table for score box
-    Private hgb, hgc As System.Data.DataTable
+    Private HomeBoxTable, AwayBoxTable As System.Data.DataTable
 
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     ' Name : Private sub DisplayConclusion 
@@ -69,32 +69,32 @@ Partial Public Class CGameCastEngine
             UpdateToSubPage()
             ' Labels 0 to 18 show the visitor side, which is hee(1), and labels 19 to 37 show the
             ' home side, which is hee(0).
-            .labTeamStat0.Text = B5AAA
-            .labTeamStat1.Text = C6AA1
+            .labTeamStat0.Text = AwayTotalPoints
+            .labTeamStat1.Text = AwayTotalFouls
             .labTeamStat2.Text = GameClock.AwayFullTimeOuts & "/" & GameClock.Away30sTimeOuts
-            .labTeamStat3.Text = hdw
-            .labTeamStat4.Text = hdw + hdx
-            .labTeamStat5.Text = hdz
-            .labTeamStat6.Text = hdy
-            .labTeamStat7.Text = hdv
-            .labTeamStat8.Text = B6AAA
-            .labTeamStat9.Text = C5AA1 & "-" & hdq
+            .labTeamStat3.Text = AwayTotalORebs
+            .labTeamStat4.Text = AwayTotalORebs + AwayTotalDRebs
+            .labTeamStat5.Text = AwayTotalBlocks
+            .labTeamStat6.Text = AwayTotalSteals
+            .labTeamStat7.Text = AwayTotalAssists
+            .labTeamStat8.Text = AwayTotalTurnovers
+            .labTeamStat9.Text = AwayTotalFGM & "-" & AwayTotalFGA
             ' A zero attempt count would divide by zero, so ".000" is shown instead. For example,
             ' 25 of 50 shows ".500".
-            If hdq > 0 Then
-                .labTeamStat10.Text = Format(C5AA1 / hdq, ".000")
+            If AwayTotalFGA > 0 Then
+                .labTeamStat10.Text = Format(AwayTotalFGM / AwayTotalFGA, ".000")
             Else
                 .labTeamStat10.Text = ".000"
             End If
-            .labTeamStat11.Text = hdr & "-" & hds
-            If hds > 0 Then
-                .labTeamStat12.Text = Format(hdr / hds, ".000")
+            .labTeamStat11.Text = AwayTotalFTM & "-" & AwayTotalFTA
+            If AwayTotalFTA > 0 Then
+                .labTeamStat12.Text = Format(AwayTotalFTM / AwayTotalFTA, ".000")
             Else
                 .labTeamStat12.Text = ".000"
             End If
-            .labTeamStat13.Text = hdt & "-" & hdu
-            If hdu > 0 Then
-                .labTeamStat14.Text = Format(hdt / hdu, ".000")
+            .labTeamStat13.Text = AwayTotalFGM3 & "-" & AwayTotalFGA3
+            If AwayTotalFGA3 > 0 Then
+                .labTeamStat14.Text = Format(AwayTotalFGM3 / AwayTotalFGA3, ".000")
             Else
                 .labTeamStat14.Text = ".000"
             End If
@@ -102,30 +102,30 @@ Partial Public Class CGameCastEngine
             .labTeamStat16.Text = teams(1).SecondChancePoints
             .labTeamStat17.Text = teams(1).FastBreakPoints
             .labTeamStat18.Text = teams(1).BiggestLead
-            .labTeamStat19.Text = hde
-            .labTeamStat20.Text = hdp
+            .labTeamStat19.Text = HomeTotalPoints
+            .labTeamStat20.Text = HomeTotalFouls
             .labTeamStat21.Text = GameClock.HomeFullTimeOuts & "/" & GameClock.Home30sTimeOuts
-            .labTeamStat22.Text = hdk
-            .labTeamStat23.Text = hdk + hdl
-            .labTeamStat24.Text = hdn
-            .labTeamStat25.Text = hdm
-            .labTeamStat26.Text = hdj
-            .labTeamStat27.Text = hdo
-            .labTeamStat28.Text = hdf & "-" & B4AAA
-            If B4AAA > 0 Then
-                .labTeamStat29.Text = Format(hdf / B4AAA, ".000")
+            .labTeamStat22.Text = HomeTotalORebs
+            .labTeamStat23.Text = HomeTotalORebs + HomeTotalDRebs
+            .labTeamStat24.Text = HomeTotalBlocks
+            .labTeamStat25.Text = HomeTotalSteals
+            .labTeamStat26.Text = HomeTotalAssists
+            .labTeamStat27.Text = HomeTotalTurnovers
+            .labTeamStat28.Text = HomeTotalFGM & "-" & HomeTotalFGA
+            If HomeTotalFGA > 0 Then
+                .labTeamStat29.Text = Format(HomeTotalFGM / HomeTotalFGA, ".000")
             Else
                 .labTeamStat29.Text = ".000"
             End If
-            .labTeamStat30.Text = C4AA1 & "-" & hdg
-            If hdg > 0 Then
-                .labTeamStat31.Text = Format(C4AA1 / hdg, ".000")
+            .labTeamStat30.Text = HomeTotalFTM & "-" & HomeTotalFTA
+            If HomeTotalFTA > 0 Then
+                .labTeamStat31.Text = Format(HomeTotalFTM / HomeTotalFTA, ".000")
             Else
                 .labTeamStat31.Text = ".000"
             End If
-            .labTeamStat32.Text = hdh & "-" & hdi
-            If hdi > 0 Then
-                .labTeamStat33.Text = Format(hdh / hdi, ".000")
+            .labTeamStat32.Text = HomeTotalFGM3 & "-" & HomeTotalFGA3
+            If HomeTotalFGA3 > 0 Then
+                .labTeamStat33.Text = Format(HomeTotalFGM3 / HomeTotalFGA3, ".000")
             Else
                 .labTeamStat33.Text = ".000"
             End If
@@ -134,9 +134,9 @@ Partial Public Class CGameCastEngine
             .labTeamStat36.Text = teams(0).FastBreakPoints
             .labTeamStat37.Text = teams(0).BiggestLead
 
-            .HomeSource.DataSource = hgb
+            .HomeSource.DataSource = HomeBoxTable
             .HomeStatsGrid.DataSource = .HomeSource
-            .AwaySource.DataSource = hgc
+            .AwaySource.DataSource = AwayBoxTable
             .AwayStatsGrid.DataSource = .AwaySource
 
             ' Column 18 gets a width here but is hidden by the next loop. The grid must have at
@@ -276,9 +276,9 @@ Partial Public Class CGameCastEngine
                 .labAssists2.Text = rosterPlayerStats(Idx, Leader(Idx)).Assists
             End If
         End With
-        ' When hdb is True, clearing the pause check box lets the game run on once the summary is
+        ' When ResumeAfterHalftime is True, clearing the pause check box lets the game run on once the summary is
         ' filled.
-        If hdb = True Then
+        If ResumeAfterHalftime = True Then
             frmGameCast.chkPause.CheckState = CheckState.Unchecked
         End If
     End Sub

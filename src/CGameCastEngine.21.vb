@@ -3,7 +3,7 @@ Partial Public Class CGameCastEngine
     ''' Indexed by team 0 or 1 and slot 1 to 5, it holds the PlayerID picked for each slot. A value
     ''' of 0 marks a slot still open.
     ''' </summary>
-    Private hcx(,) As Short 'Sub Matrix
+    Private SubLineup(,) As Short 'Sub Matrix
 
     Public Sub CheckForSubs()
         Dim depthChart(1, 15) As Short
@@ -40,7 +40,7 @@ Partial Public Class CGameCastEngine
         For team = 0 To 1
             For slot = 1 To 5
                 'Reset The Sub Matrix
-                hcx(team, slot) = 0
+                SubLineup(team, slot) = 0
             Next slot
         Next team
         ' Copies each on-court player and his stats back over the roster entry with the same
@@ -125,13 +125,13 @@ Partial Public Class CGameCastEngine
             For slot = 1 To 5
                 If teams(ShootingTeam).SubMatrix(slot, subColumn) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID Then
                     shooterFound = True
-                    hcx(ShootingTeam, slot) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID
+                    SubLineup(ShootingTeam, slot) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID
                     ShootingPlayer = slot
                     GameClock.PlayerWithBall = ShootingPlayer
                 End If
             Next slot
             If shooterFound = False Then
-                hcx(ShootingTeam, ShootingPlayer) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID
+                SubLineup(ShootingTeam, ShootingPlayer) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID
             End If
         End If
         For team = 0 To 1
@@ -145,12 +145,12 @@ Partial Public Class CGameCastEngine
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
-                    If hcx(team, slot) = 0 Then '0 = Open Spot
+                    If SubLineup(team, slot) = 0 Then '0 = Open Spot
                         inFoulTrouble = IsInFoulTrouble(team, teams(team).SubMatrix(slot, subColumn))
                         If inFoulTrouble = False Then
                             isTired = IsPlayerTired(team, teams(team).SubMatrix(slot, subColumn))
                             If isTired = False Then
-                                hcx(team, slot) = teams(team).SubMatrix(slot, subColumn)
+                                SubLineup(team, slot) = teams(team).SubMatrix(slot, subColumn)
                             End If
                         End If
                     End If
@@ -168,7 +168,7 @@ Partial Public Class CGameCastEngine
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
-                    If hcx(team, slot) = 0 Then '0 = Open Spot
+                    If SubLineup(team, slot) = 0 Then '0 = Open Spot
                         For depthIndex = 6 To 15
                             canPlay = CanPlayPosition(team, depthChart(team, depthIndex), slot)
                             If canPlay = True Then
@@ -178,7 +178,7 @@ Partial Public Class CGameCastEngine
                                     If inFoulTrouble = False Then 'Player isn't in foul trouble
                                         isTired = IsPlayerTired(team, depthChart(team, depthIndex))
                                         If isTired = False Then 'Player isn't tired
-                                            hcx(team, slot) = depthChart(team, depthIndex)
+                                            SubLineup(team, slot) = depthChart(team, depthIndex)
                                             ' Setting the loop variable to its limit makes Next
                                             ' end the loop, so the first acceptable player in
                                             ' depth order wins.
@@ -203,7 +203,7 @@ Partial Public Class CGameCastEngine
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
-                    If hcx(team, slot) = 0 Then '0 = Open Spot
+                    If SubLineup(team, slot) = 0 Then '0 = Open Spot
                         For depthIndex = 1 To 5
                             canPlay = CanPlayPosition(team, depthChart(team, depthIndex), slot)
                             If canPlay = True Then
@@ -211,7 +211,7 @@ Partial Public Class CGameCastEngine
                                 If inGame = False Then
                                     inFoulTrouble = IsInFoulTrouble(team, depthChart(team, depthIndex))
                                     If inFoulTrouble = False Then 'Player isn't in foul trouble
-                                        hcx(team, slot) = depthChart(team, depthIndex)
+                                        SubLineup(team, slot) = depthChart(team, depthIndex)
                                         depthIndex = 5 'Stop Looping
                                     End If
                                 End If
@@ -232,7 +232,7 @@ Partial Public Class CGameCastEngine
                 End If
 
                 For slot = 1 To 5 'Always Starts At 1
-                    If hcx(team, slot) = 0 Then '0 = Open Spot
+                    If SubLineup(team, slot) = 0 Then '0 = Open Spot
                         For depthIndex = 6 To 15
                             canPlay = CanPlayPosition(team, depthChart(team, depthIndex), slot)
                             If canPlay = True Then
@@ -249,7 +249,7 @@ Partial Public Class CGameCastEngine
                                         End If
                                     Next playerIndex
                                     If fouls < 5 Then
-                                        hcx(team, slot) = depthChart(team, depthIndex)
+                                        SubLineup(team, slot) = depthChart(team, depthIndex)
                                         depthIndex = 15 'Stop Looping
                                     End If
                                 End If
@@ -265,7 +265,7 @@ Partial Public Class CGameCastEngine
             If (team = 0 And HomeControl = 0) Or (team = 1 And VisitorControl = 0) Or (frmGameCast.chkAutoSub.CheckState = CheckState.Checked) Then
                 foundSub = False
                 For slot = 1 To 5 'Always Starts At 1
-                    If hcx(team, slot) = 0 Then '0 = Open Spot
+                    If SubLineup(team, slot) = 0 Then '0 = Open Spot
                         For depthIndex = 1 To 15
                             inGame = IsInGameAlready(team, depthChart(team, depthIndex))
                             If inGame = False Then
@@ -278,7 +278,7 @@ Partial Public Class CGameCastEngine
                                     End If
                                 Next playerIndex
                                 If fouls < 5 Then
-                                    hcx(team, slot) = depthChart(team, depthIndex)
+                                    SubLineup(team, slot) = depthChart(team, depthIndex)
                                     depthIndex = 15 'Stop Looping
                                     foundSub = True
                                 End If
@@ -291,10 +291,10 @@ Partial Public Class CGameCastEngine
                 If foundSub Then
                     For depthIndex = 1 To 5
                         For slot = 1 To 4
-                            If modGlobal.PlayerList.Item(hcx(team, slot)).Position > modGlobal.PlayerList.Item(hcx(team, slot + 1)).Position Then
-                                swapID = hcx(team, slot)
-                                hcx(team, slot) = hcx(team, slot + 1)
-                                hcx(team, slot + 1) = swapID
+                            If modGlobal.PlayerList.Item(SubLineup(team, slot)).Position > modGlobal.PlayerList.Item(SubLineup(team, slot + 1)).Position Then
+                                swapID = SubLineup(team, slot)
+                                SubLineup(team, slot) = SubLineup(team, slot + 1)
+                                SubLineup(team, slot + 1) = swapID
                             End If
                         Next slot
                     Next depthIndex
@@ -310,7 +310,7 @@ Partial Public Class CGameCastEngine
                     For playerIndex = 1 To 5
                         ' A slot counts as a substitution only when its ID is nonzero and matches
                         ' none of the five players now on court.
-                        If hcx(team, slot) = courtPlayers(team, playerIndex).PlayerID Or hcx(team, slot) = 0 Then
+                        If SubLineup(team, slot) = courtPlayers(team, playerIndex).PlayerID Or SubLineup(team, slot) = 0 Then
                             foundSub = False
                         End If
                     Next playerIndex
@@ -327,7 +327,7 @@ Partial Public Class CGameCastEngine
                             announced = True
                         End If
 
-                        frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbNewLine & "#" & PlayerList.Item(hcx(team, slot)).JerseyNum & " " & PlayerList.Item(hcx(team, slot)).GetFirstName & " " & PlayerList.Item(hcx(team, slot)).GetLastName
+                        frmGameCast.txtPBP.Text = frmGameCast.txtPBP.Text & vbNewLine & "#" & PlayerList.Item(SubLineup(team, slot)).JerseyNum & " " & PlayerList.Item(SubLineup(team, slot)).GetFirstName & " " & PlayerList.Item(SubLineup(team, slot)).GetLastName
                         frmGameCast.txtPBP.Select(frmGameCast.txtPBP.Text.Length, 0)
                         frmGameCast.txtPBP.ScrollToCaret()
                     End If
@@ -339,7 +339,7 @@ Partial Public Class CGameCastEngine
             If (team = 0 And HomeControl = 0) Or (team = 1 And VisitorControl = 0) Or (frmGameCast.chkAutoSub.CheckState = CheckState.Checked) Then
                 For slot = 1 To 5
                     For playerIndex = 1 To teams(team).NumPlayers
-                        If rosterPlayers(team, playerIndex).PlayerID = hcx(team, slot) Then
+                        If rosterPlayers(team, playerIndex).PlayerID = SubLineup(team, slot) Then
                             ' DefendedBy belongs to the slot, not the player, so it is saved and
                             ' put back after the roster player is copied in.
                             defendedBy = courtPlayers(team, slot).DefendedBy
@@ -348,9 +348,9 @@ Partial Public Class CGameCastEngine
                             courtPlayers(team, slot).DefendedBy = defendedBy
                             'Change The Line Up Textbox Here
                             If team = 0 Then
-                                frmGameCast.SetHomeLineup(hcx(team, slot), slot)
+                                frmGameCast.SetHomeLineup(SubLineup(team, slot), slot)
                             ElseIf team = 1 Then
-                                frmGameCast.SetAwayLineup(hcx(team, slot), slot)
+                                frmGameCast.SetAwayLineup(SubLineup(team, slot), slot)
                             End If
 
                             playerIndex = teams(team).NumPlayers 'Stop Looping

@@ -496,8 +496,8 @@ Partial Public Class CGameCastEngine
             GameClock.MediaTimeOut = True
         End If
 
-        hea += intSecs
-        heb += intSecs
+        HomeCoachTimeoutLength += intSecs
+        VisitorCoachTimeoutLength += intSecs
     End Sub
     ''' <summary>
     ''' The shot clock never exceeds the time left in the half: 20 seconds left sets it to 20.

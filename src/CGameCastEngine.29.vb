@@ -3,7 +3,7 @@ Option Explicit On
 
 Partial Public Class CGameCastEngine
 
-	Private BBAAA() As System.Windows.Forms.ComboBox
+	Private OffFocusCombos() As System.Windows.Forms.ComboBox
 
 	''' <summary>
 	''' Returns "Pass", "Shot", "Drive" or "Dribble"; a pass also stores its target in PassTarget.
@@ -113,7 +113,7 @@ Partial Public Class CGameCastEngine
 
 				' The tactic picks a base shot threshold by floor band (positions 1..5, 6..11, 12
 				' and up); any other value leaves it at 0.
-				If (BBAAA(GameClock.Possession).SelectedValue = 1) Then
+				If (OffFocusCombos(GameClock.Possession).SelectedValue = 1) Then
 					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 65
 					ElseIf (GameClock.BallPosition <= 11) Then
@@ -121,7 +121,7 @@ Partial Public Class CGameCastEngine
 					Else
 						BizarreVar = 105
 					End If
-				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 2) Then
+				ElseIf (OffFocusCombos(GameClock.Possession).SelectedValue = 2) Then
 					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 85
 					ElseIf (GameClock.BallPosition <= 11) Then
@@ -129,9 +129,9 @@ Partial Public Class CGameCastEngine
 					Else
 						BizarreVar = 100
 					End If
-				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 3) Then
+				ElseIf (OffFocusCombos(GameClock.Possession).SelectedValue = 3) Then
 					BizarreVar = 100
-				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 4) Then
+				ElseIf (OffFocusCombos(GameClock.Possession).SelectedValue = 4) Then
 					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 105
 					ElseIf (GameClock.BallPosition <= 11) Then
@@ -139,7 +139,7 @@ Partial Public Class CGameCastEngine
 					Else
 						BizarreVar = 97
 					End If
-				ElseIf (BBAAA(GameClock.Possession).SelectedValue = 5) Then
+				ElseIf (OffFocusCombos(GameClock.Possession).SelectedValue = 5) Then
 					If (GameClock.BallPosition <= 5) Then
 						BizarreVar = 110
 					ElseIf (GameClock.BallPosition <= 11) Then

@@ -1100,7 +1100,7 @@ Partial Public Class CGameCastEngine
 		IsInGameAlready = False
 		
 		For intCounter = 1 To 5
-			If intPlayer = hcx(intTeam, intCounter) Then IsInGameAlready = True
+			If intPlayer = SubLineup(intTeam, intCounter) Then IsInGameAlready = True
 		Next intCounter
 		
 	End Function

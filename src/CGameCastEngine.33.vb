@@ -10,7 +10,7 @@ Partial Public Class CGameCastEngine
     ''' </summary>
     Public Sub InitializeScreen()
 
-        ReDim hcx(1, 5)
+        ReDim SubLineup(1, 5)
 
         PlayerNamesBody = New System.Collections.ArrayList
         PlayerNamesBody0 = New System.Collections.ArrayList
@@ -40,10 +40,10 @@ Partial Public Class CGameCastEngine
             Checkbox52 = New CheckBox() {.chkShootThrees0, .chkShootThrees1}
             Checkbox53 = New CheckBox() {.chk2For10, .chk2For11}
             Checkbox54 = New CheckBox() {.chkLastShot0, .chkLastShot1}
-            hfa = Checkbox51
-            hfb = Checkbox52
-            hfc = Checkbox53
-            hfd = Checkbox54
+            IntFoulBoxes = Checkbox51
+            ShootThreesBoxes = Checkbox52
+            FullCourtPressBoxes = Checkbox53
+            ProtectLeadBoxes = Checkbox54
 
             TextBox58 = New TextBox() {.txtOffPace0, .txtOffPace1}
             TextBox60 = New TextBox() {.txtCrashOffReb0, .txtCrashOffReb1}
@@ -62,7 +62,7 @@ Partial Public Class CGameCastEngine
             labPressureSel = New ComboBox() {.cmbPressureSet0, .cmbPressureSet1}
             labDefenseSel = New ComboBox() {.cmbDefSet0, .cmbDefSet1}
             labOffensiveSel = New ComboBox() {.cmbOffSet0, .cmbOffSet1}
-            BBAAA = New ComboBox() {.cmbOffFocus0, .cmbOffFocus1}
+            OffFocusCombos = New ComboBox() {.cmbOffFocus0, .cmbOffFocus1}
 
             'strategy page, one control per player row
             cmbDefense0 = New ComboBox() {Nothing, .cmbHomeDefender1, .cmbHomeDefender2, .cmbHomeDefender3, .cmbHomeDefender4, .cmbHomeDefender5}
@@ -115,7 +115,7 @@ Partial Public Class CGameCastEngine
                         End If
                     Next playerIndex
                 End If
-                hcx(team, slot) = courtPlayers(team, slot).PlayerID
+                SubLineup(team, slot) = courtPlayers(team, slot).PlayerID
             Next slot
         Next team
 
@@ -124,8 +124,8 @@ Partial Public Class CGameCastEngine
     ''' <summary>
     ''' Brings the box score up to date for the half-time and post-game pages (DisplayConclusion):
     ''' each player's line, from his court slot while he is on the floor, goes into the two
-    ''' box-score tables (hgb home, hgc visitor), and the team totals into hde to hdp (home) and
-    ''' B5AAA to C6AA1 (visitor), in the order points, FG, FT, 3P, assists, rebounds, steals,
+    ''' box-score tables (HomeBoxTable home, AwayBoxTable visitor), and the team totals into HomeTotalPoints to HomeTotalFouls (home) and
+    ''' AwayTotalPoints to AwayTotalFouls (visitor), in the order points, FG, FT, 3P, assists, rebounds, steals,
     ''' blocks, turnovers, fouls.
     ''' </summary>
     Private Sub UpdateToSubPage()
@@ -134,10 +134,10 @@ Partial Public Class CGameCastEngine
         Dim Tot(1, 13) As Short
         Dim Table As System.Data.DataTable
 
-        If hgb Is Nothing Then hgb = New System.Data.DataTable
-        If hgc Is Nothing Then hgc = New System.Data.DataTable
+        If HomeBoxTable Is Nothing Then HomeBoxTable = New System.Data.DataTable
+        If AwayBoxTable Is Nothing Then AwayBoxTable = New System.Data.DataTable
         For team = 0 To 1
-            If team = 0 Then Table = hgb Else Table = hgc
+            If team = 0 Then Table = HomeBoxTable Else Table = AwayBoxTable
             Table.Clear()
             If Table.Columns.Count = 0 Then
                 For Each ColName As String In New String() {"#", "ID", "Player", "Min", "Pts", "PF", "FG", "FG%", "3P", "3P%", "FT", "FT%", "OR", "Reb", "Ast", "Stl", "Blk", "TO", "GS", "Touches", "Charges", "TOF", "Techs", "DF", "PA"}
@@ -169,10 +169,10 @@ Partial Public Class CGameCastEngine
             Next j
         Next team
 
-        hde = Tot(0, 0) : hdf = Tot(0, 1) : B4AAA = Tot(0, 2) : C4AA1 = Tot(0, 3) : hdg = Tot(0, 4) : hdh = Tot(0, 5) : hdi = Tot(0, 6)
-        hdj = Tot(0, 7) : hdk = Tot(0, 8) : hdl = Tot(0, 9) : hdm = Tot(0, 10) : hdn = Tot(0, 11) : hdo = Tot(0, 12) : hdp = Tot(0, 13)
-        B5AAA = Tot(1, 0) : C5AA1 = Tot(1, 1) : hdq = Tot(1, 2) : hdr = Tot(1, 3) : hds = Tot(1, 4) : hdt = Tot(1, 5) : hdu = Tot(1, 6)
-        hdv = Tot(1, 7) : hdw = Tot(1, 8) : hdx = Tot(1, 9) : hdy = Tot(1, 10) : hdz = Tot(1, 11) : B6AAA = Tot(1, 12) : C6AA1 = Tot(1, 13)
+        HomeTotalPoints = Tot(0, 0) : HomeTotalFGM = Tot(0, 1) : HomeTotalFGA = Tot(0, 2) : HomeTotalFTM = Tot(0, 3) : HomeTotalFTA = Tot(0, 4) : HomeTotalFGM3 = Tot(0, 5) : HomeTotalFGA3 = Tot(0, 6)
+        HomeTotalAssists = Tot(0, 7) : HomeTotalORebs = Tot(0, 8) : HomeTotalDRebs = Tot(0, 9) : HomeTotalSteals = Tot(0, 10) : HomeTotalBlocks = Tot(0, 11) : HomeTotalTurnovers = Tot(0, 12) : HomeTotalFouls = Tot(0, 13)
+        AwayTotalPoints = Tot(1, 0) : AwayTotalFGM = Tot(1, 1) : AwayTotalFGA = Tot(1, 2) : AwayTotalFTM = Tot(1, 3) : AwayTotalFTA = Tot(1, 4) : AwayTotalFGM3 = Tot(1, 5) : AwayTotalFGA3 = Tot(1, 6)
+        AwayTotalAssists = Tot(1, 7) : AwayTotalORebs = Tot(1, 8) : AwayTotalDRebs = Tot(1, 9) : AwayTotalSteals = Tot(1, 10) : AwayTotalBlocks = Tot(1, 11) : AwayTotalTurnovers = Tot(1, 12) : AwayTotalFouls = Tot(1, 13)
     End Sub
 
     Private Function ShotPct(ByVal Made As Short, ByVal Tried As Short) As String

@@ -1,14 +1,14 @@
 Partial Public Class CGameCastEngine
 
-    Private hdb As Boolean
+    Private ResumeAfterHalftime As Boolean
 
-    Private hea, heb As Short
+    Private HomeCoachTimeoutLength, VisitorCoachTimeoutLength As Short
 
 
-    Private hfa() As System.Windows.Forms.CheckBox
-    Private hfb() As System.Windows.Forms.CheckBox
-    Private hfc() As System.Windows.Forms.CheckBox
-    Private hfd() As System.Windows.Forms.CheckBox
+    Private IntFoulBoxes() As System.Windows.Forms.CheckBox
+    Private ShootThreesBoxes() As System.Windows.Forms.CheckBox
+    Private FullCourtPressBoxes() As System.Windows.Forms.CheckBox
+    Private ProtectLeadBoxes() As System.Windows.Forms.CheckBox
 
     Public Sub RunPossession()
 
@@ -22,7 +22,7 @@ Partial Public Class CGameCastEngine
         frmGameCast.imgRef.Visible = False
 
         UpdateScoreboard()
-        hgg()
+        CoachDecisions()
 
         Select Case GameClock.Minutes
             ' At 20 minutes, the start of either regulation half, the play-by-play is cleared.
@@ -63,11 +63,11 @@ Partial Public Class CGameCastEngine
 
                             If frmGameCast.chkHalf.CheckState = CheckState.Checked Then 'Auto endhalf pause is ON
                                 If frmGameCast.chkPause.CheckState = CheckState.Checked Then
-                                    ' hdb records whether the pause was off before it is forced on
+                                    ' ResumeAfterHalftime records whether the pause was off before it is forced on
                                     ' here. True means this code turned the pause on.
-                                    hdb = False
+                                    ResumeAfterHalftime = False
                                 Else
-                                    hdb = True
+                                    ResumeAfterHalftime = True
                                 End If
                                 frmGameCast.chkPause.CheckState = CheckState.Checked
                                 frmGameCast.txtPBP.Text &= vbCrLf & "That's the end of the half." & vbCrLf & vbCrLf & "<< The halftime report is coming up >>"
@@ -151,7 +151,7 @@ Partial Public Class CGameCastEngine
         End If
 
     End Sub
-    Private Sub hgg()
+    Private Sub CoachDecisions()
 
         Dim Flag As Boolean
         Dim intDummy, intDummy451, Q, intDummy524, intDummy529, intDummy533, intDummy540 As Integer
@@ -229,10 +229,10 @@ Partial Public Class CGameCastEngine
             End If
         End If
 
-        ' hgg only ever sets TimeOutFlag and never clears it. A flag that is already set skips the
+        ' CoachDecisions only ever sets TimeOutFlag and never clears it. A flag that is already set skips the
         ' momentum timeout.
         If TimeOutFlag = False Then
-            If HomeControl = 0 And GameClock.Possession = 0 And GameClock.FoulOnPlay = False And hea >= 240 Then
+            If HomeControl = 0 And GameClock.Possession = 0 And GameClock.FoulOnPlay = False And HomeCoachTimeoutLength >= 240 Then
                 ' Negative Momentum favors the visitor. The 30-second timeout is tried first. A
                 ' full timeout is taken only at -8 or worse and only when more than one remains,
                 ' so the last full timeout is kept.
@@ -249,7 +249,7 @@ Partial Public Class CGameCastEngine
                 End If
             End If
             ' Mirror of the home check, with the sign of Momentum reversed.
-            If VisitorControl = 0 And GameClock.Possession = 1 And GameClock.FoulOnPlay = False And heb >= 240 Then
+            If VisitorControl = 0 And GameClock.Possession = 1 And GameClock.FoulOnPlay = False And VisitorCoachTimeoutLength >= 240 Then
                 If GameClock.Momentum >= 6 Then
                     If GameClock.Away30sTimeOuts > 0 Then
                         TimeOutFlag = True
@@ -266,8 +266,8 @@ Partial Public Class CGameCastEngine
 
         ' Computer teams' boxes are cleared every possession and rechecked below, so a setting
         ' lasts only while its condition holds. Human teams' boxes are left alone.
-        If HomeControl = 0 Then hfa(0).CheckState = CheckState.Unchecked
-        If VisitorControl = 0 Then hfa(1).CheckState = CheckState.Unchecked
+        If HomeControl = 0 Then IntFoulBoxes(0).CheckState = CheckState.Unchecked
+        If VisitorControl = 0 Then IntFoulBoxes(1).CheckState = CheckState.Unchecked
 
         'Intentional Fouls
         If GameClock.Half >= 2 Then
@@ -279,34 +279,34 @@ Partial Public Class CGameCastEngine
                     'one to six point lead
                     If HomeControl = 0 Then
                         If GameClock.ScoreAway - GameClock.ScoreHome > 0 And GameClock.ScoreAway - GameClock.ScoreHome <= 6 Then
-                            hfa(0).CheckState = CheckState.Checked
+                            IntFoulBoxes(0).CheckState = CheckState.Checked
                         Else
-                            hfa(0).CheckState = CheckState.Unchecked
+                            IntFoulBoxes(0).CheckState = CheckState.Unchecked
                         End If
                     End If
 
                     If VisitorControl = 0 Then
                         If GameClock.ScoreHome - GameClock.ScoreAway > 0 And GameClock.ScoreHome - GameClock.ScoreAway <= 6 Then
-                            hfa(1).CheckState = CheckState.Checked
+                            IntFoulBoxes(1).CheckState = CheckState.Checked
                         Else
-                            hfa(1).CheckState = CheckState.Unchecked
+                            IntFoulBoxes(1).CheckState = CheckState.Unchecked
                         End If
                     End If
                 Else
                     'four to nine point lead
                     If HomeControl = 0 Then
                         If GameClock.ScoreAway - GameClock.ScoreHome > 3 And GameClock.ScoreAway - GameClock.ScoreHome < 10 Then
-                            hfa(0).CheckState = CheckState.Checked
+                            IntFoulBoxes(0).CheckState = CheckState.Checked
                         Else
-                            hfa(0).CheckState = CheckState.Unchecked
+                            IntFoulBoxes(0).CheckState = CheckState.Unchecked
                         End If
                     End If
 
                     If VisitorControl = 0 Then
                         If GameClock.ScoreHome - GameClock.ScoreAway > 3 And GameClock.ScoreHome - GameClock.ScoreAway < 10 Then
-                            hfa(1).CheckState = CheckState.Checked
+                            IntFoulBoxes(1).CheckState = CheckState.Checked
                         Else
-                            hfa(1).CheckState = CheckState.Unchecked
+                            IntFoulBoxes(1).CheckState = CheckState.Unchecked
                         End If
                     End If
                 End If
@@ -315,17 +315,17 @@ Partial Public Class CGameCastEngine
                     'seven to twelve point lead
                     If HomeControl = 0 Then
                         If GameClock.ScoreAway - GameClock.ScoreHome > 6 And GameClock.ScoreAway - GameClock.ScoreHome <= 12 Then
-                            hfa(0).CheckState = CheckState.Checked
+                            IntFoulBoxes(0).CheckState = CheckState.Checked
                         Else
-                            hfa(0).CheckState = CheckState.Unchecked
+                            IntFoulBoxes(0).CheckState = CheckState.Unchecked
                         End If
                     End If
 
                     If VisitorControl = 0 Then
                         If GameClock.ScoreHome - GameClock.ScoreAway > 6 And GameClock.ScoreHome - GameClock.ScoreAway <= 12 Then
-                            hfa(1).CheckState = CheckState.Checked
+                            IntFoulBoxes(1).CheckState = CheckState.Checked
                         Else
-                            hfa(1).CheckState = CheckState.Unchecked
+                            IntFoulBoxes(1).CheckState = CheckState.Unchecked
                         End If
                     End If
                 End If
@@ -333,107 +333,107 @@ Partial Public Class CGameCastEngine
         End If
 
 
-        If HomeControl = 0 Then hfb(0).CheckState = CheckState.Unchecked
-        If VisitorControl = 0 Then hfb(1).CheckState = CheckState.Unchecked
+        If HomeControl = 0 Then ShootThreesBoxes(0).CheckState = CheckState.Unchecked
+        If VisitorControl = 0 Then ShootThreesBoxes(1).CheckState = CheckState.Unchecked
 
         'Engineer A Comeback
         If GameClock.Half >= 2 Then
             If GameClock.Minutes = 0 And GameClock.Seconds <= 50 Then
                 '3 points down
                 If (GameClock.ScoreAway - GameClock.ScoreHome) <= -3 And VisitorControl = 0 Then
-                    hfb(1).CheckState = CheckState.Checked
+                    ShootThreesBoxes(1).CheckState = CheckState.Checked
                 ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) > -3 And VisitorControl = 0 Then
-                    hfb(1).CheckState = CheckState.Unchecked
+                    ShootThreesBoxes(1).CheckState = CheckState.Unchecked
                 End If
 
                 If (GameClock.ScoreHome - GameClock.ScoreAway) <= -3 And HomeControl = 0 Then
-                    hfb(0).CheckState = CheckState.Checked
+                    ShootThreesBoxes(0).CheckState = CheckState.Checked
                 ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) > -3 And HomeControl = 0 Then
-                    hfb(0).CheckState = CheckState.Unchecked
+                    ShootThreesBoxes(0).CheckState = CheckState.Unchecked
                 End If
 
             ElseIf GameClock.Minutes = 1 And GameClock.Seconds <= 35 Then
                 '8 points down
                 If (GameClock.ScoreAway - GameClock.ScoreHome) <= -8 And VisitorControl = 0 Then
-                    hfb(1).CheckState = CheckState.Checked
+                    ShootThreesBoxes(1).CheckState = CheckState.Checked
                 ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) > -8 And VisitorControl = 0 Then
-                    hfb(1).CheckState = CheckState.Unchecked
+                    ShootThreesBoxes(1).CheckState = CheckState.Unchecked
                 End If
 
                 If (GameClock.ScoreHome - GameClock.ScoreAway) <= -8 And HomeControl = 0 Then
-                    hfb(0).CheckState = CheckState.Checked
+                    ShootThreesBoxes(0).CheckState = CheckState.Checked
                 ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) > -8 And HomeControl = 0 Then
-                    hfb(0).CheckState = CheckState.Unchecked
+                    ShootThreesBoxes(0).CheckState = CheckState.Unchecked
                 End If
             ElseIf GameClock.Half = 2 And GameClock.Minutes <= 3 Then
                 '15 points down
                 If (GameClock.ScoreAway - GameClock.ScoreHome) <= -15 And VisitorControl = 0 Then
                     ' This branch is also reached at 0:51-0:59 and 1:36-1:59 of the second half,
                     ' where a 15-point deficit is required. Overtime never reaches this branch.
-                    hfb(1).CheckState = CheckState.Checked
+                    ShootThreesBoxes(1).CheckState = CheckState.Checked
                 ElseIf (GameClock.ScoreAway - GameClock.ScoreHome) > -15 And VisitorControl = 0 Then
-                    hfb(1).CheckState = CheckState.Unchecked
+                    ShootThreesBoxes(1).CheckState = CheckState.Unchecked
                 End If
 
                 If (GameClock.ScoreHome - GameClock.ScoreAway) <= -15 And HomeControl = 0 Then
-                    hfb(0).CheckState = CheckState.Checked
+                    ShootThreesBoxes(0).CheckState = CheckState.Checked
                 ElseIf (GameClock.ScoreHome - GameClock.ScoreAway) > -15 And HomeControl = 0 Then
-                    hfb(0).CheckState = CheckState.Unchecked
+                    ShootThreesBoxes(0).CheckState = CheckState.Unchecked
                 End If
 
             End If
         End If
 
         'Full Court Press
-        If HomeControl = 0 Then hfc(0).CheckState = CheckState.Unchecked
-        If VisitorControl = 0 Then hfc(1).CheckState = CheckState.Unchecked
+        If HomeControl = 0 Then FullCourtPressBoxes(0).CheckState = CheckState.Unchecked
+        If VisitorControl = 0 Then FullCourtPressBoxes(1).CheckState = CheckState.Unchecked
         ' There is no half check, so the press also applies in the last minute of the first half,
         ' from 0:41 to 0:59, when trailing by 4 or more.
         If GameClock.Minutes = 0 And GameClock.Seconds > 40 Then
             If GameClock.ScoreAway - GameClock.ScoreHome < -3 And VisitorControl = 0 Then
-                hfc(1).CheckState = CheckState.Checked
+                FullCourtPressBoxes(1).CheckState = CheckState.Checked
             ElseIf VisitorControl = 0 Then
-                hfc(1).CheckState = CheckState.Unchecked
+                FullCourtPressBoxes(1).CheckState = CheckState.Unchecked
             End If
 
             If GameClock.ScoreHome - GameClock.ScoreAway < -3 And HomeControl = 0 Then
-                hfc(0).CheckState = CheckState.Checked
+                FullCourtPressBoxes(0).CheckState = CheckState.Checked
             ElseIf HomeControl = 0 Then
-                hfc(0).CheckState = CheckState.Unchecked
+                FullCourtPressBoxes(0).CheckState = CheckState.Unchecked
             End If
         End If
 
         'Zone To Protect 1 Point Lead
-        If HomeControl = 0 Then hfd(0).CheckState = CheckState.Unchecked
-        If VisitorControl = 0 Then hfd(1).CheckState = CheckState.Unchecked
+        If HomeControl = 0 Then ProtectLeadBoxes(0).CheckState = CheckState.Unchecked
+        If VisitorControl = 0 Then ProtectLeadBoxes(1).CheckState = CheckState.Unchecked
         ' The small-lead zone applies in the last 36 seconds of any half, and any lead counts.
         If GameClock.Minutes = 0 And GameClock.Seconds <= 36 Then
             'end of game, small lead
             If GameClock.ScoreAway - GameClock.ScoreHome > 0 And VisitorControl = 0 Then
-                hfd(1).CheckState = CheckState.Checked
+                ProtectLeadBoxes(1).CheckState = CheckState.Checked
             ElseIf VisitorControl = 0 Then
-                hfd(1).CheckState = CheckState.Unchecked
+                ProtectLeadBoxes(1).CheckState = CheckState.Unchecked
             End If
 
             If GameClock.ScoreHome - GameClock.ScoreAway > 0 And HomeControl = 0 Then
-                hfd(0).CheckState = CheckState.Checked
+                ProtectLeadBoxes(0).CheckState = CheckState.Checked
             ElseIf HomeControl = 0 Then
-                hfd(0).CheckState = CheckState.Unchecked
+                ProtectLeadBoxes(0).CheckState = CheckState.Unchecked
             End If
         ElseIf GameClock.Minutes <= 1 And GameClock.Half >= 2 Then
             'last two minutes, large lead
             If GameClock.ScoreAway - GameClock.ScoreHome > 9 And VisitorControl = 0 Then
                 ' Otherwise, in the last two minutes of the second half or overtime, only a lead
                 ' of 10 or more sets the zone.
-                hfd(1).CheckState = CheckState.Checked
+                ProtectLeadBoxes(1).CheckState = CheckState.Checked
             ElseIf VisitorControl = 0 Then
-                hfd(1).CheckState = CheckState.Unchecked
+                ProtectLeadBoxes(1).CheckState = CheckState.Unchecked
             End If
 
             If GameClock.ScoreHome - GameClock.ScoreAway > 9 And HomeControl = 0 Then
-                hfd(0).CheckState = CheckState.Checked
+                ProtectLeadBoxes(0).CheckState = CheckState.Checked
             ElseIf HomeControl = 0 Then
-                hfd(0).CheckState = CheckState.Unchecked
+                ProtectLeadBoxes(0).CheckState = CheckState.Unchecked
             End If
         End If
 

@@ -201,10 +201,10 @@ Partial Public Class CGameCastEngine
         End If
 
         For intTeam As Integer = 0 To 1
-            hfb(intTeam).CheckState = CheckState.Unchecked
-            hfc(intTeam).CheckState = CheckState.Unchecked
-            hfa(intTeam).CheckState = CheckState.Unchecked
-            hfd(intTeam).CheckState = CheckState.Unchecked
+            ShootThreesBoxes(intTeam).CheckState = CheckState.Unchecked
+            FullCourtPressBoxes(intTeam).CheckState = CheckState.Unchecked
+            IntFoulBoxes(intTeam).CheckState = CheckState.Unchecked
+            ProtectLeadBoxes(intTeam).CheckState = CheckState.Unchecked
         Next intTeam
 
         For intTeam As Integer = 0 To 1

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class CGameCastEngine
-    Private hda As Boolean
+    Private BallUpAfterScore As Boolean
 
     Private Sub StartPossession()
         Dim paceSeconds As Short
@@ -124,7 +124,7 @@ Partial Public Class CGameCastEngine
         Dim timeOff As Short
         If GameClock.BasketScored = False Then
             'Ball Was Not Inbounded After Made Basket
-            hda = False
+            BallUpAfterScore = False
             'Ball Is Being Brought Up-Court By The Designated Passer
             GameClock.BallPosition = 1
             'Take Some Time Off
@@ -149,7 +149,7 @@ Partial Public Class CGameCastEngine
             courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Touches + 1
         Else
             'Ball Was Inbounded After Made Basket
-            hda = True
+            BallUpAfterScore = True
             ' Cleared first so the next call takes the not-after-a-basket path.
             GameClock.BasketScored = False
 

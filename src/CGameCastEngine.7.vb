@@ -15,7 +15,7 @@ Partial Public Class CGameCastEngine
 
         ' Fouls are rolled only when the defending team's checkbox is checked. Otherwise
         ' FoulOnPlay is forced False and the press always runs.
-        If hfa(GameClock.Defenders).CheckState = CheckState.Checked Then
+        If IntFoulBoxes(GameClock.Defenders).CheckState = CheckState.Checked Then
 
             GameClock.FoulOnPlay = CheckForFoul()
 

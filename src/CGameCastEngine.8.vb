@@ -113,7 +113,7 @@ Partial Public Class CGameCastEngine
     Private Sub CarryOutAction()
         ' A decision other than these four does nothing here and leaves PlayFlag as it was.
         If CurrentPlay.PlayerDecision = "Pass" Then
-            B0AAA()
+            ResolvePass()
         ElseIf CurrentPlay.PlayerDecision = "Drive" Then
             ResolveDrive()
         ElseIf CurrentPlay.PlayerDecision = "Dribble" Then
@@ -123,16 +123,16 @@ Partial Public Class CGameCastEngine
         End If
     End Sub
 
-    Private Sub B0AAA()
-        Dim B4AAA As Boolean
-        Dim B5AAA As Boolean
+    Private Sub ResolvePass()
+        Dim bOffenseMistake As Boolean
+        Dim bPassStolen As Boolean
         Dim DelayAAA As Short
-        Dim B1AAA As Short
-        Dim B6AAA As Short
+        Dim stealRoll As Short
+        Dim passRoll As Short
         Dim j As Short
         GameClock.FoulOnPlay = False
-        B4AAA = False
-        B5AAA = False
+        bOffenseMistake = False
+        bPassStolen = False
 
         ' Clock time is taken before the outcome is known, so stolen passes and turnovers also use
         ' time.
@@ -156,16 +156,16 @@ Partial Public Class CGameCastEngine
         If Not CurrentPlay.PassedOffDrive And Not CurrentPlay.PassedOffDouble Then
             ' Steals are only rolled on plain passes, so a pass off a drive or a double team is
             ' never stolen. A turnover is only checked when no steal occurred.
-            B5AAA = StealAttempt()
+            bPassStolen = StealAttempt()
         End If
 
         '/// Check for turnover next
-        If Not B5AAA Then
-            B4AAA = CheckForOffenseMistake()
+        If Not bPassStolen Then
+            bOffenseMistake = CheckForOffenseMistake()
         End If
 
         '/// Check results of pass
-        If B5AAA Then
+        If bPassStolen Then
             '/// Turn off MPs
             SetupInteriorPass()
             NewPossession()
@@ -173,8 +173,8 @@ Partial Public Class CGameCastEngine
             CurrentPlay.PlayResult = "PassStolen"
             ' Roll of 1 to 100: 55 and up (46 in 100) gives a fast-break steal. The rest (54 in
             ' 100) gives a recovered ball with BallPosition 0.
-            B1AAA = CShort((Int(100 * Rnd()) + 1))
-            If B1AAA >= 55 Then
+            stealRoll = CShort((Int(100 * Rnd()) + 1))
+            If stealRoll >= 55 Then
                 '/// Do a steal - fast-break play
                 CurrentPlay.PlayFlag = "PassStealFastBreak"
             Else
@@ -182,7 +182,7 @@ Partial Public Class CGameCastEngine
                 GameClock.BallPosition = 0
                 CurrentPlay.PlayFlag = "ContinuePossession"
             End If
-        ElseIf Not B5AAA And B4AAA Then
+        ElseIf Not bPassStolen And bOffenseMistake Then
             '/// Turn off MPs
             SetupInteriorPass()
             NewPossession()
@@ -195,7 +195,7 @@ Partial Public Class CGameCastEngine
 
             CurrentPlay.PlayFlag = "ContinuePossession"
 
-        ElseIf hfa(GameClock.Defenders).CheckState = CheckState.Checked And Not B5AAA Then
+        ElseIf IntFoulBoxes(GameClock.Defenders).CheckState = CheckState.Checked And Not bPassStolen Then
 
             GameClock.FoulOnPlay = CheckForFoul()
 
@@ -239,17 +239,17 @@ Partial Public Class CGameCastEngine
                 End If
 
             ElseIf Not CurrentPlay.PassedOffDrive And Not CurrentPlay.PassedOffDouble Then
-                B6AAA = CShort((Int(100 * Rnd()) + 1))
+                passRoll = CShort((Int(100 * Rnd()) + 1))
 
                 '/// Defense sets that have high awareness will have a better
                 '/// chance to be open on pass plays
                 If CurrentPlay.DefenseSet >= 2 Then
                     ' With DefenseSet 2 or more the roll is forced to 100, so the pass is never
                     ' stopped. Otherwise a roll of 1 or 2 (2 in 100) stops it.
-                    B6AAA = 100
+                    passRoll = 100
                 End If
 
-                If B6AAA > 2 Then
+                If passRoll > 2 Then
 
                     '/// On pass okay, increase play stage
                     CurrentPlay.PlayStage = CurrentPlay.PlayStage + 1
@@ -366,15 +366,15 @@ Partial Public Class CGameCastEngine
         Else
             ' Same pass-outcome logic as the branch above, without the foul check.
             If Not CurrentPlay.PassedOffDrive And Not CurrentPlay.PassedOffDouble Then
-                B6AAA = CShort((Int(100 * Rnd()) + 1))
+                passRoll = CShort((Int(100 * Rnd()) + 1))
 
                 '/// Defense sets that have high awareness will have a better
                 '/// chance to be open on pass plays
                 If CurrentPlay.DefenseSet >= 2 Then
-                    B6AAA = 100
+                    passRoll = 100
                 End If
 
-                If B6AAA > 2 Then
+                If passRoll > 2 Then
 
                     '/// On pass okay, increase play stage
                     CurrentPlay.PlayStage = CurrentPlay.PlayStage + 1
