@@ -431,7 +431,7 @@ Partial Public Class frmAlmanac
         If oldLogo IsNot Nothing Then oldLogo.Dispose()
         If validForm = True Then C0AA1()
     End Sub
-    Private Sub B0AAA(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoachRecordsCategory.SelectedIndexChanged
+    Private Sub cmbCoachRecordsCategory_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoachRecordsCategory.SelectedIndexChanged
         C0AA1()
     End Sub
 End Class

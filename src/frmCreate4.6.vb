@@ -6,7 +6,7 @@ Partial Class frmCreate4
     ''' </summary>
     Private Sub CreateRecruitList()
 
-        Dim ctr, htr, rtr As Int16
+        Dim ctr, posCtr, rtr As Int16
 
         RecruitList = Nothing
 
@@ -17,16 +17,16 @@ Partial Class frmCreate4
         ' 300 rounds of 5 plus 60 rounds of 5 give 1800 recruits, numbered 1 to 1800; the first
         ' argument cycles 1 to 5.
         For rtr = 1 To 300
-            For htr = 1 To 5
+            For posCtr = 1 To 5
                 ctr = ctr + 1
-                CreateRecruit(htr, ctr)
+                CreateRecruit(posCtr, ctr)
             Next
         Next
 
         For rtr = 1 To 60
-            For htr = 1 To 5
+            For posCtr = 1 To 5
                 ctr = ctr + 1
-                CreateRecruit(htr, ctr)
+                CreateRecruit(posCtr, ctr)
             Next
         Next
 

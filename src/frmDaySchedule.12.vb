@@ -98,9 +98,9 @@ Partial Public Class frmDaySchedule
 					
 					' A coach's mailbox file is found by first and last name, so a name change
 					' points to a different file.
-					BCAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetLastName & ".coa"
+					CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetLastName & ".coa"
 					
-					bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=CHANGE_ME")
+					bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=CHANGE_ME")
 					bdt = bds.OpenRecordset("Emails")
 					bdt.AddNew()
 					bdt.Fields("From").Value = "Norton Award Committee"
@@ -157,9 +157,9 @@ Partial Public Class frmDaySchedule
 				
 				If CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).IsHuman = True Then
 					
-					BCAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetLastName & ".coa"
+					CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetLastName & ".coa"
 					
-					bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=CHANGE_ME")
+					bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=CHANGE_ME")
 					bdt = bds.OpenRecordset("Emails")
 					bdt.AddNew()
 					bdt.Fields("From").Value = "Norton Award Committee"
@@ -214,9 +214,9 @@ Partial Public Class frmDaySchedule
 				
 				If CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).IsHuman = True Then
 					
-					BCAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetLastName & ".coa"
+					CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(PlayerList.Item(League.GetNortonList(T)).TeamID).GetCoachID(1)).GetLastName & ".coa"
 					
-					bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=CHANGE_ME")
+					bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=CHANGE_ME")
 					bdt = bds.OpenRecordset("Emails")
 					bdt.AddNew()
 					bdt.Fields("From").Value = "Norton Award Committee"
@@ -343,9 +343,9 @@ Partial Public Class frmDaySchedule
 				' sent, with a different text when nobody left.
 				For U = 1 To 4
 					If CoachList.Item(TeamList.Item(T).GetCoachID(U)).IsHuman = True Then
-						BCAAA = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(T).GetCoachID(U)).GetFirstName & " " & CoachList.Item(TeamList.Item(T).GetCoachID(U)).GetLastName & ".coa"
+						CoachFilePath = My.Application.Info.DirectoryPath & "\saves\" & CoachList.Item(TeamList.Item(T).GetCoachID(U)).GetFirstName & " " & CoachList.Item(TeamList.Item(T).GetCoachID(U)).GetLastName & ".coa"
 						
-						bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=CHANGE_ME")
+						bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=CHANGE_ME")
 						bdt = bds.OpenRecordset("Emails")
 						If xCount > 0 Then
 							bdt.AddNew()

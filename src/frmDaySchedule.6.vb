@@ -10,7 +10,7 @@ Partial Public Class frmDaySchedule
     ''' </summary>
     Dim bds As Database
     Dim bdt As Recordset
-    Dim BCAAA As String
+    Dim CoachFilePath As String
 
 
     ''' <summary>
@@ -103,13 +103,13 @@ Partial Public Class frmDaySchedule
                                     ' coach GetCoachID(1) IsHuman. Other teams take the attitude
                                     ' changes with no message.
                                     If TeamList.Item(t).HumanOwned And CoachList.Item(TeamList.Item(t).GetCoachID(1)).IsHuman Then
-                                        BCAAA = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
+                                        CoachFilePath = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
 
                                         ' The lock limit is set again before every open. The save
                                         ' file is opened exclusively for each single message and
                                         ' closed right after Update.
                                         DAODBEngine_definst.SetOption(SetOptionEnum.dbMaxLocksPerFile, 15000)
-                                        bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                        bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
 
 
                                         bdt = bds.OpenRecordset("Emails")
@@ -173,10 +173,10 @@ Partial Public Class frmDaySchedule
                                         Next
 
                                         If TeamList.Item(t).HumanOwned And CoachList.Item(TeamList.Item(t).GetCoachID(1)).IsHuman Then
-                                            BCAAA = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
+                                            CoachFilePath = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
 
                                             DAODBEngine_definst.SetOption(SetOptionEnum.dbMaxLocksPerFile, 15000)
-                                            bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                            bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
 
                                             bdt = bds.OpenRecordset("Emails")
                                             bdt.AddNew()
@@ -279,10 +279,10 @@ Partial Public Class frmDaySchedule
                                     ' harsher case uses Temper / 2, so Temper 10 gives 6.
                                     .AttitudeC = .AttitudeC - (Int(CoachList.Item(TeamList.Item(t).GetCoachID(1)).Temper / 4) + 1)
                                     If TeamList.Item(t).HumanOwned And CoachList.Item(TeamList.Item(t).GetCoachID(1)).IsHuman Then
-                                        BCAAA = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
+                                        CoachFilePath = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
 
                                         DAODBEngine_definst.SetOption(SetOptionEnum.dbMaxLocksPerFile, 15000)
-                                        bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                        bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
 
                                         bdt = bds.OpenRecordset("Emails")
                                         bdt.AddNew()
@@ -310,10 +310,10 @@ Partial Public Class frmDaySchedule
                                     If EffectAmount = 1 Then
                                         .AttitudeC = .AttitudeC - (Int(CoachList.Item(TeamList.Item(t).GetCoachID(1)).Temper / 2) + 1)
                                         If TeamList.Item(t).HumanOwned And CoachList.Item(TeamList.Item(t).GetCoachID(1)).IsHuman Then
-                                            BCAAA = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
+                                            CoachFilePath = My.Application.Info.DirectoryPath & "\" & "saves" & "\" & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetFirstName & " " & CoachList.Item(TeamList.Item(t).GetCoachID(1)).GetLastName & ".coa"
 
                                             DAODBEngine_definst.SetOption(SetOptionEnum.dbMaxLocksPerFile, 15000)
-                                            bds = DAODBEngine_definst.OpenDatabase(BCAAA, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                                            bds = DAODBEngine_definst.OpenDatabase(CoachFilePath, True, False, ";pwd=DB_PASSWORD_PLACEHOLDER")
 
                                             bdt = bds.OpenRecordset("Emails")
                                             bdt.AddNew()

@@ -35,7 +35,7 @@ Partial Public Class frmStaff
     Friend WithEvents imgBase As System.Windows.Forms.PictureBox
 
     Dim faq As Boolean
-    Dim BEAAA As Boolean
+    Dim LayoutReady As Boolean
     Dim fbm() As CheckBox
     Dim fbn As New ArrayList
     Dim fbo As New ArrayList
@@ -51,10 +51,10 @@ Partial Public Class frmStaff
 
         ' faq stays False until the conference and team combos are filled, so
         ' cmbTeams_SelectedIndexChanged does not change League.TeamLoaded or call DrawTeam while
-        ' binding. BEAAA keeps Resize from running fbr before the controls below are reparented,
+        ' binding. LayoutReady keeps Resize from running fbr before the controls below are reparented,
         ' because setting Dock to Fill raises Resize.
         faq = False
-        BEAAA = False
+        LayoutReady = False
         PosPic = ControlArrayUtils.getControlArray(Me, "imgCoach", "")
         PosName = ControlArrayUtils.getControlArray(Me, "labCoachName", "")
         PosAge = ControlArrayUtils.getControlArray(Me, "labCoachAge", "")
@@ -286,11 +286,11 @@ Partial Public Class frmStaff
 
         ' This is called directly, since the Resize calls during Load were skipped.
         fbr()
-        BEAAA = True
+        LayoutReady = True
     End Sub
 
     Private Sub frmStaff_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        If BEAAA Then
+        If LayoutReady Then
             fbr()
         End If
     End Sub

@@ -6,7 +6,7 @@ Partial Public Class frmTeamInfo
     Dim flj As Integer
     Dim flk As Integer
 
-    Dim BCAAA(200) As Integer
+    Dim ChampSeasons(200) As Integer
     Dim CCAA1(200) As Integer
     Dim fll(200) As Integer
     Dim flm(200) As Integer
@@ -496,7 +496,7 @@ Partial Public Class frmTeamInfo
         ' Index 0 is never used: lists start at slot 1. A 0 entry marks the end of a list for
         ' paging, so stale years from the previous team must be cleared.
         For x = 1 To 200
-            BCAAA(x) = 0
+            ChampSeasons(x) = 0
             CCAA1(x) = 0
             fll(x) = 0
             flm(x) = 0
@@ -514,14 +514,14 @@ Partial Public Class frmTeamInfo
 
         Do While Not rs.EOF
 
-            ' TournID 10 goes to BCAAA, 91 to CCAA1 and 92 to fll. Every other ID of 10 or more
+            ' TournID 10 goes to ChampSeasons, 91 to CCAA1 and 92 to fll. Every other ID of 10 or more
             ' goes to flm.
             Select Case rs.Fields("TournID").Value
 
                 Case Is = 10
 
                     iChamp = iChamp + 1
-                    BCAAA(iChamp) = rs.Fields("SeasonID").Value
+                    ChampSeasons(iChamp) = rs.Fields("SeasonID").Value
 
                 Case Is = 91
 
@@ -594,7 +594,7 @@ Partial Public Class frmTeamInfo
 
         tTeam = Nothing
 
-        ' Each page start is a 1-based index into its list. The pairs are flh with BCAAA, flk with
+        ' Each page start is a 1-based index into its list. The pairs are flh with ChampSeasons, flk with
         ' flm, fli with CCAA1 and flj with fll.
         flh = 1
         fli = 1
@@ -620,9 +620,9 @@ Partial Public Class frmTeamInfo
 
             For x = 0 To 5
 
-                If BCAAA(flh + x) > 0 Then
+                If ChampSeasons(flh + x) > 0 Then
 
-                    aryChampYears(x).Text = CStr(BCAAA(flh + x))
+                    aryChampYears(x).Text = CStr(ChampSeasons(flh + x))
 
                 Else
 
@@ -637,7 +637,7 @@ Partial Public Class frmTeamInfo
                 butUp0.Enabled = False
                 butDown0.Enabled = True
 
-                If BCAAA(flh + 6) = 0 Then
+                If ChampSeasons(flh + 6) = 0 Then
 
                     butDown0.Enabled = False
 
@@ -653,7 +653,7 @@ Partial Public Class frmTeamInfo
                 butUp0.Enabled = True
                 butDown0.Enabled = True
 
-                If BCAAA(flh + 6) = 0 Then
+                If ChampSeasons(flh + 6) = 0 Then
 
                     butDown0.Enabled = False
 

@@ -596,12 +596,12 @@ Partial Module modCreatePlayers
         ElseIf iPos = 2 Then  '... Assign attributes - Position 2 (SG)
             RollPlayerProfile()
         ElseIf iPos = 3 Then  '... Assign attributes - Position 3 (SF)
-            hsu()
+            AssignSmallForwardAttributes()
         ElseIf iPos = 4 Then  '... Assign attributes - Position 4 (PF)
             PopulateStandardAttributes()
         Else   '... Assign attributes - Position 5 (C)
             ' Any position other than 1 to 4 gets center skills.
-            hsw()
+            AssignCenterAttributes()
         End If
 
         GenerateDefense()

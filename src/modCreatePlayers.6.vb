@@ -3,7 +3,7 @@ Option Explicit On
 
 Partial Module modCreatePlayers
 	
-	Private Sub hsu()
+	Private Sub AssignSmallForwardAttributes()
 		
 		Dim r1, z As Short
 		Dim j As Short

@@ -4,7 +4,7 @@ Partial Module modCreatePlayers
     ''' Fills in the shot preferences and ratings of CurrentPlayer, which must already be set with its Height.
     ''' mPerGameValue scales the rebounding, block, steal and passing ratings, and PlayerStar picks their floors.
     ''' </summary>
-    Private Sub hsw()
+    Private Sub AssignCenterAttributes()
         'Offense
         Dim i, Chance, Total As Short
         ' Elements 1-5 hold the raw rolls and element 6 holds their sum. Element 0 is never used.

@@ -78,10 +78,10 @@ Partial Module modCreateRecruits
         ' This uses the same 1500 cutoff as the rank draw. JUCO recruits start at year 2, so their
         ' age is 19 or 20 instead of 17 or 18. The older age comes on 10% of draws.
         If iSpot > 1500 Then
-            BAAAA = "JUCO"
+            RecruitType = "JUCO"
             iYear = 2
         Else
-            BAAAA = "HSSR"
+            RecruitType = "HSSR"
             iYear = 0
         End If
 
@@ -121,7 +121,7 @@ Partial Module modCreateRecruits
             sTemp = "default.jpg"
 
             Do Until bTemp = True
-                If BAAAA = "HSSR" Or BAAAA = "JUCO" Then
+                If RecruitType = "HSSR" Or RecruitType = "JUCO" Then
                     'default these vars each time through to avoid weird stuff
                     'select a first and last name
                     iTemp5 = 0
@@ -160,7 +160,7 @@ Partial Module modCreateRecruits
                     .SetHighSchool(dbSplitSchools(GetStateNumber(.GetHomeState()), iTemp2))
                     .SetHomeTown(dbSplitTowns(GetStateNumber(.GetHomeState()), iTemp2))
 
-                    If BAAAA = "HSSR" Then
+                    If RecruitType = "HSSR" Then
                         'score SAT
                         iTemp3 = RecruitRandom.Next(1, 101)
                         If iTemp3 <= 2 Then

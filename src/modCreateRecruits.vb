@@ -5,7 +5,7 @@ Imports ESELLERATECONTROL365Lib
 Partial Module modCreateRecruits
 
     Private RecruitStars As String
-    Private BAAAA As String
+    Private RecruitType As String
     Private mSeasonValue As Integer
     Private positionStatScale As Double
     Private hcf As Short

@@ -251,7 +251,7 @@ Module modMultiplayer
     Sub CreateHeadCoachBinary(iCoachID As Short, iApplyTeam As Short)
 
         Dim s1 As String
-        Dim hco As HeadCoach_Type
+        Dim headCoachRec As HeadCoach_Type
 
         Dim sDir As String
         Dim sTeamID As String
@@ -275,9 +275,9 @@ Module modMultiplayer
 
         FileOpen(7, sDir, OpenMode.Binary, OpenAccess.Write)
 
-        hco.CoachID = iCoachID
-        hco.TeamID = iApplyTeam
-        FilePut(7, hco)
+        headCoachRec.CoachID = iCoachID
+        headCoachRec.TeamID = iApplyTeam
+        FilePut(7, headCoachRec)
 
         FileClose(7)
         '***********************************************

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Partial Module modReports
 	
-	Private BAAAA As Boolean
+	Private IncludePlayerPages As Boolean
 	Private GetID(17) As Short
 	Private GetWins(17) As Short
 	Private GetLosses(17) As Short
@@ -12,7 +12,7 @@ Partial Module modReports
 	Public Sub CreateWebPages(ByRef bType As Boolean)
 		frmPowerBar.Timer1.Enabled = False
 		
-		BAAAA = bType
+		IncludePlayerPages = bType
 		Dim i As Short
 		Dim Counter As Short
 		
@@ -47,7 +47,7 @@ Partial Module modReports
 			.imgProgressBar.Width = 0
 			'UPGRADE_WARNING: Couldn't resolve default property of object frmPopup.imgProgressBar.Visible. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			.imgProgressBar.Visible = True
-			If Not BAAAA Then
+			If Not IncludePlayerPages Then
 				' Total progress steps. For example, 10 played games gives i = 11 and iProgress =
 				' 2026. Player pages add one step per player in PlayerList.
 				iProgress = 2015 + i
@@ -106,7 +106,7 @@ Partial Module modReports
 		End If
 		
 		
-		If BAAAA Then
+		If IncludePlayerPages Then
 			CreatePlayerReport("\Website\", "images/", "images/", "")
 		End If
 		' Forces the bar to full, however many increments were actually counted.
