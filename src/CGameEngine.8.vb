@@ -76,7 +76,7 @@ Partial Public Class CGameEngine
             Game.IsDeadball = True
             Game.IsInbounds = False
             Game.IsTimeout = False
-            ' Position 0 means the ball is on no court spot. DetermineAction skips hni while it stays 0.
+            ' Position 0 means the ball is on no court spot. DetermineAction skips DefenseMod while it stays 0.
             Game.BallPosition = 0
             PlayCall.PlayFlag = "ContinuePossession"
             Game.IsNewPossession = True

@@ -48,7 +48,7 @@ Partial Public Class CSimEngine
     Private MediaTOClock As Int16
     Private AdvancedClock As Int16
     ''' <summary>
-    ''' Same 2 by 6 shape as SubLineup and hqf.
+    ''' Same 2 by 6 shape as SubLineup and OnCourtStats.
     ''' </summary>
     Private OnCourt(1, 5) As PlayerData
 
