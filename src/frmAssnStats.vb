@@ -331,8 +331,8 @@ Public Class frmAssnStats
         iConf = cmbConference.SelectedValue
         If iConf = 0 Then
             'Check if file exists
-            If fileExists(League.GetLogoPath & "assn/" & League.GetLogoPath) Then
-                ReplaceImage(imgLogo, Image.FromFile(League.GetLogoPath & "assn/" & League.GetLogoPath))
+            If fileExists(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath) Then
+                ReplaceImage(imgLogo, Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath))
             Else
                 ReplaceImage(imgLogo, Nothing)
             End If

@@ -99,4 +99,17 @@ Public Class ReferenceTests
             Next k
         End Try
     End Sub
+
+    ''' <summary>The league leaders show the association's logo beside the whole association's name.</summary>
+    <Fact>
+    Public Sub TheLeadersShowTheAssociationsLogo()
+        Dim ls = MyProject.Forms.frmAssnStats
+        ls.Show()
+        ls.cmbConference.SelectedIndex = 1
+        ls.cmbConference.SelectedIndex = 0
+        Assert.Equal(League.GetLeagueName, ls.labConf.Text)
+        Assert.NotNull(ls.imgLogo.Image)
+        Dialogs.WaitFor(Function() False, 0.5)
+        ls.Close()
+    End Sub
 End Class
