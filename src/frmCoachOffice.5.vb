@@ -392,6 +392,13 @@ Partial Public Class frmCoachOffice
                 butAction(1).Enabled = True
                 butAction(2).Enabled = False
                 butAction(3).Enabled = True
+            Else
+                butAction(1).Text = " "
+                butAction(2).Text = " "
+                butAction(3).Text = " "
+                butAction(1).Enabled = False
+                butAction(2).Enabled = False
+                butAction(3).Enabled = False
             End If
 
         ElseIf emailType = "transfersession" And emailDay = League.GameDate Then

@@ -96,6 +96,13 @@ Partial Public Class frmCommishOffice
                 butAction(1).Enabled = True
                 butAction(2).Enabled = False
                 butAction(3).Enabled = True
+            Else
+                butAction(1).Text = " "
+                butAction(2).Text = " "
+                butAction(3).Text = " "
+                butAction(1).Enabled = False
+                butAction(2).Enabled = False
+                butAction(3).Enabled = False
             End If
         Else
             ' Skipping transfer sessions is offered only on the same game day the email was dated.

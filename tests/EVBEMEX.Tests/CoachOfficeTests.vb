@@ -247,4 +247,57 @@ Public Class CoachOfficeTests
         Assert.False(late, "The step did not return within 30 seconds")
     End Sub
 
+    ''' <summary>
+    ''' A flagged e-mail of a type with no choices, opened after a board petition, shows no action
+    ''' buttons (the petition's Facilities, Budget and Time stayed on and would act on it).
+    ''' </summary>
+    <Fact>
+    Public Sub AFlaggedEmailWithoutChoicesShowsNoActionButtons()
+        Dim db = DAODBEngine_definst.OpenDatabase(CoachFile, True, False)
+        Dim rs = db.OpenRecordset("Emails")
+        For Each sType In {"petitionboard", "matchoffer"}
+            rs.AddNew()
+            rs.Fields("From").Value = "Athletic Director"
+            rs.Fields("Subject").Value = "Office test " & sType
+            rs.Fields("Message").Value = sType
+            rs.Fields("Day").Value = League.GameDate
+            rs.Fields("CoachID").Value = lg.CoachID
+            rs.Fields("ActionNeeded").Value = 1
+            rs.Fields("ActionTaken").Value = 0
+            rs.Fields("Read").Value = 0
+            rs.Fields("Player").Value = 0
+            rs.Fields("TeamID").Value = lg.TeamID
+            rs.Fields("Type").Value = sType
+            rs.Update()
+        Next
+        rs.Close()
+        db.Close()
+
+        Try
+            MyProject.Forms.frmTopBar.butOffice.PerformClick()
+            Dim office = MyProject.Forms.frmCoachOffice
+            Dialogs.WaitFor(Function() False, 1)
+            office.butEmail.PerformClick()
+            For Each sType In {"petitionboard", "matchoffer"}
+                Dim row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Office test " & sType)
+                Assert.Equal("Y", row.Cells(3).Value)
+                office.EmailGrid.CurrentCell = row.Cells(1)
+                Invoke(office, "EmailGrid_CellClick", office.EmailGrid, New DataGridViewCellEventArgs(1, row.Index))
+                Assert.Equal(sType, office.txtEmail.Text)
+            Next
+            Assert.Equal({False, False, False}, {office.butAction1.Enabled, office.butAction2.Enabled, office.butAction3.Enabled})
+            Assert.NotEqual("Facilities", office.butAction1.Text)
+            office.Close()
+        Finally
+            db = DAODBEngine_definst.OpenDatabase(CoachFile, True, False)
+            rs = db.OpenRecordset("SELECT * FROM Emails WHERE Subject IN ('Office test petitionboard', 'Office test matchoffer')")
+            Do Until rs.EOF
+                rs.Delete()
+                rs.MoveNext()
+            Loop
+            rs.Close()
+            db.Close()
+        End Try
+    End Sub
+
 End Class

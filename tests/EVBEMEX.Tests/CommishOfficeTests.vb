@@ -170,4 +170,63 @@ Public Class CommishOfficeTests
             lg.LoadLeague()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' In the commissioner's inbox a flagged e-mail of a type with no choices, opened after a
+    ''' board petition, shows no action buttons (the petition's Facilities, Budget and Time stayed
+    ''' on and would run the board from it).
+    ''' </summary>
+    <Fact>
+    Public Sub AFlaggedCommissionerEmailWithoutChoicesShowsNoActionButtons()
+        Dim sFile = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves", "commish.coa")
+        Dim db = DAODBEngine_definst.OpenDatabase(sFile, True, False)
+        Dim rs = db.OpenRecordset("Emails")
+        For Each sType In {"petitionboard", "reportsrun"}
+            rs.AddNew()
+            rs.Fields("From").Value = "Athletic Director"
+            rs.Fields("Subject").Value = "Commish test " & sType
+            rs.Fields("Message").Value = sType
+            rs.Fields("Day").Value = League.GameDate
+            rs.Fields("CoachID").Value = 0
+            rs.Fields("ActionNeeded").Value = 1
+            rs.Fields("ActionTaken").Value = 0
+            rs.Fields("Read").Value = 0
+            rs.Fields("Player").Value = 0
+            rs.Fields("Type").Value = sType
+            rs.Update()
+        Next
+        rs.Close()
+        db.Close()
+
+        Dim bar = MyProject.Forms.frmTopBar
+        Dialogs.WaitFor(Function() False, 2)
+        bar.cmbCoaches.SelectedValue = 0
+        Try
+            Dim office = MyProject.Forms.frmCommishOffice
+            If Not office.Visible Then office.Show()
+            Dialogs.WaitFor(Function() False, 2)
+            office.butInbox.PerformClick()
+            For Each sType In {"petitionboard", "reportsrun"}
+                Dim row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Commish test " & sType)
+                Assert.Equal("Y", row.Cells(3).Value)
+                office.EmailGrid.CurrentCell = row.Cells(1)
+                Invoke(office, "EmailGrid_CellClick", office.EmailGrid, New DataGridViewCellEventArgs(1, row.Index))
+                Assert.Equal(sType, office.txtEmail.Text)
+            Next
+            Assert.Equal({False, False, False}, {office.butAction1.Enabled, office.butAction2.Enabled, office.butAction3.Enabled})
+            Assert.NotEqual("Facilities", office.butAction1.Text)
+        Finally
+            db = DAODBEngine_definst.OpenDatabase(sFile, True, False)
+            rs = db.OpenRecordset("SELECT * FROM Emails WHERE Subject IN ('Commish test petitionboard', 'Commish test reportsrun')")
+            Do Until rs.EOF
+                rs.Delete()
+                rs.MoveNext()
+            Loop
+            rs.Close()
+            db.Close()
+            Dialogs.WaitFor(Function() False, 1)
+            bar.cmbCoaches.SelectedValue = lg.CoachID
+            Dialogs.WaitFor(Function() False, 2)
+        End Try
+    End Sub
 End Class
