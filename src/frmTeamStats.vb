@@ -342,8 +342,8 @@ Public Class frmTeamStats
         ConfNum = cmbConference.SelectedValue
 
         If ConfNum = 0 Then
-            If fileExists(League.GetLogoPath & "assn/" & League.GetLogoPath) Then
-                imgLogo.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLogoPath)
+            If fileExists(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath) Then
+                imgLogo.Image = Image.FromFile(League.GetLogoPath & "assn/" & League.GetLeagueLogoPath)
             Else
                 imgLogo.Image = Nothing
             End If

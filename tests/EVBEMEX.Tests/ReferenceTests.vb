@@ -112,4 +112,17 @@ Public Class ReferenceTests
         Dialogs.WaitFor(Function() False, 0.5)
         ls.Close()
     End Sub
+
+    ''' <summary>The team stats show the association's logo beside the whole association's name.</summary>
+    <Fact>
+    Public Sub TheTeamStatsShowTheAssociationsLogo()
+        Dim ts = MyProject.Forms.frmTeamStats
+        ts.Show()
+        ts.cmbConference.SelectedIndex = 1
+        ts.cmbConference.SelectedIndex = 0
+        Assert.Equal(League.GetLeagueName, ts.labConf.Text)
+        Assert.NotNull(ts.imgLogo.Image)
+        Dialogs.WaitFor(Function() False, 0.5)
+        ts.Close()
+    End Sub
 End Class
