@@ -153,10 +153,10 @@ Partial Public Class CEndSeason
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FG%") Then
                 AmendRecord_Renamed("FG%", i, TeamList.Item(ST).TeamID, x)
             End If
-            If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FG%") Then
+            If x > ConfCareerRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FG%") Then
                 AmendRecord_Renamed("FG%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
-            If x > LeagueSeasonRecord(30).GetRecordValue("FG%") Then
+            If x > LeagueCareerRecord(30).GetRecordValue("FG%") Then
                 AmendRecord_Renamed("FG%", i, , x, , "league")
             End If
 
@@ -173,10 +173,10 @@ Partial Public Class CEndSeason
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("FT%") Then
                 AmendRecord_Renamed("FT%", i, TeamList.Item(ST).TeamID, x)
             End If
-            If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FT%") Then
+            If x > ConfCareerRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("FT%") Then
                 AmendRecord_Renamed("FT%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
-            If x > LeagueSeasonRecord(30).GetRecordValue("FT%") Then
+            If x > LeagueCareerRecord(30).GetRecordValue("FT%") Then
                 AmendRecord_Renamed("FT%", i, , x, , "league")
             End If
 
@@ -193,10 +193,10 @@ Partial Public Class CEndSeason
             If x > TeamCareerRecordList.Item(TeamList.Item(ST).TeamID)(30).GetRecordValue("3P%") Then
                 AmendRecord_Renamed("3P%", i, TeamList.Item(ST).TeamID, x)
             End If
-            If x > ConfSeasonRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("3P%") Then
+            If x > ConfCareerRecordList.Item(TeamList.Item(ST).ConferenceID)(30).GetRecordValue("3P%") Then
                 AmendRecord_Renamed("3P%", i, TeamList.Item(ST).ConferenceID, x, "career", "conf")
             End If
-            If x > LeagueSeasonRecord(30).GetRecordValue("3P%") Then
+            If x > LeagueCareerRecord(30).GetRecordValue("3P%") Then
                 AmendRecord_Renamed("3P%", i, , x, , "league")
             End If
 

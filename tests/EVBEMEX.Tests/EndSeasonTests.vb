@@ -371,6 +371,42 @@ Public Class EndSeasonTests
     End Sub
 
     ''' <summary>
+    ''' The rollover checks each player's career totals against the conference and league career
+    ''' books. A career field-goal percentage above every entry of those books goes in at rank 1,
+    ''' whatever the season books hold (here all 30 season entries are higher).
+    ''' </summary>
+    <Fact>
+    Public Sub ACareerPercentageGoesIntoTheCareerBooksWhateverTheSeasonBooksHold()
+        lg.OnACopy(Sub()
+            Dim iPlayer As Short = TeamList.Item(lg.TeamID).GetCurrentPlayers(1)
+            Dim sConf = CStr(TeamList.Item(lg.TeamID).ConferenceID)
+            With CurrentStatsList.Item(iPlayer)
+                .G = 30 : .FGA = 300 : .FGM = 270
+            End With
+            For i As Short = 1 To 30
+                ConfSeasonRecordList.Item(sConf)(i).SetRecordValue("FG%", 0.99)
+                LeagueSeasonRecord.Item(i).SetRecordValue("FG%", 0.99)
+            Next i
+
+            League.GameDate = 365
+            modGameActions.ShowDate()
+            modGlobal.IsDemo = False
+            Try
+                Using boxes As New Dialogs()
+                    MyProject.Forms.frmTopBar.butAdvance.PerformClick()
+                End Using
+            Finally
+                modGlobal.IsDemo = True
+            End Try
+
+            For Each oBook In {ConfCareerRecordList.Item(sConf)(1), LeagueCareerRecord.Item(1)}
+                Assert.Equal(0.9, oBook.GetRecordValue("FG%"), 3)
+                Assert.Equal(PlayerList.Item(iPlayer).GetLastName, oBook.GetRecordLastName("FG%"))
+            Next
+                End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Retiring (the lineage e-mail's Retire) hands the team to the coach's protégé: he becomes the
     ''' human head coach on half the pay with the coach as his mentor, gets his coach file, and the
     ''' league loads him in place of the retired coach, who is left without a team.
