@@ -130,6 +130,7 @@ Partial Public Class CGameEngine
                     SubLineup(ShootingTeam, Position) = CourtPlayers(ShootingTeam, ShootingPlayer).PlayerID
                     ShootingPlayer = Position
                     Game.PlayerWithBall = ShootingPlayer
+                    Exit For
                 End If
             Next Position
             If CantPlay = False Then

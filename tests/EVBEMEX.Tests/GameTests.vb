@@ -155,6 +155,43 @@ Public Class GameTests
         ExitToTheLeague()
     End Sub
 
+    ''' <summary>
+    ''' With auto subs on, the substitution check keeps the shooter on the floor: listed in the
+    ''' sub matrix's first slot, he moves there and keeps the ball, though the player he displaces
+    ''' from that court slot is listed in a later slot of the column.
+    ''' </summary>
+    <Fact>
+    Public Sub TheShooterListedInTheSubMatrixKeepsTheBallAfterTheSubCheck()
+        Dim screen = StartExhibition()
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Using boxes As New Dialogs()
+            Invoke(screen, "Timer1_Tick", Nothing, EventArgs.Empty)
+            screen.chkAutoSub.Checked = True
+            Dim court = CType(GetType(CGameEngine).GetField("CourtPlayers", flags).GetValue(PlayGame), Array)
+            Dim id = Function(slot As Integer) CShort(court.GetValue(0, slot).GetType().GetField("PlayerID").GetValue(court.GetValue(0, slot)))
+            Dim shooter = id(3)
+            ' Every column of the home matrix: the shooter first, the player now in court slot 1 fourth.
+            Dim team = CType(GetType(CGameEngine).GetField("Teams", flags).GetValue(PlayGame), Array).GetValue(0)
+            Dim matrix = CType(team.GetType().GetField("SubMatrix").GetValue(team), Short(,))
+            Dim column = {shooter, id(2), id(4), id(1), id(5)}
+            For c = 1 To 22
+                For slot = 1 To 5
+                    matrix(slot, c) = column(slot - 1)
+                Next
+            Next
+            PlayGame.ShootingTeam = 0
+            PlayGame.ShootingPlayer = 3
+            PlayGame.CheckForSubs()
+
+            Dim game = GetType(CGameEngine).GetField("Game", flags).GetValue(PlayGame)
+            Assert.Equal(1S, PlayGame.ShootingPlayer)
+            Assert.Equal(shooter, id(1))
+            Assert.Equal(1S, CShort(game.GetType().GetField("PlayerWithBall").GetValue(game)))
+            PlayToTheHorn(screen)
+        End Using
+        ExitToTheLeague()
+    End Sub
+
     Private Shared Function OnCourt(ByVal screen As frmGameScreen) As List(Of String)
         Return screen.cmbPlayer10.Items.Cast(Of ValueDescriptionPair).Select(Function(p) CStr(p.Value)).ToList()
     End Function
