@@ -128,6 +128,7 @@ Partial Public Class CGameCastEngine
                     SubLineup(ShootingTeam, slot) = courtPlayers(ShootingTeam, ShootingPlayer).PlayerID
                     ShootingPlayer = slot
                     GameClock.PlayerWithBall = ShootingPlayer
+                    Exit For
                 End If
             Next slot
             If shooterFound = False Then
