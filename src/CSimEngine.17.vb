@@ -137,6 +137,7 @@ Partial Public Class CSimEngine
                         SubLineup(ShootingTeam, i) = OnCourt(ShootingTeam, ShootingPlayer).PlayerID
                         ShootingPlayer = i
                         GameStatus.PlayerWithBall = ShootingPlayer
+                        Exit For
                     End If
                 Next i
                 If IncludeShootingPlayer = False Then
