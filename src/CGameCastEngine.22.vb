@@ -251,7 +251,7 @@ Partial Public Class CGameCastEngine
         sRandom = Int(45 * VB.Rnd()) + 1
         ' Base tackle score is half Steal plus half Defender rating, plus 1..45. Steal 60 and
         ' Defender 50 give 55..100 before set modifiers.
-        sTempTackle = Int(courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(courtPlayers(GameClock.Defenders, GameClock.PlayerWithBall).Rating_Defender / 2) + sRandom
+        sTempTackle = Int(courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(courtPlayers(GameClock.Defenders, courtPlayers(GameClock.Possession, GameClock.PlayerWithBall).DefendedBy).Rating_Defender / 2) + sRandom
         If CurrentPlay.DefenseSet > 5 Then
             'NOT FG Shell or Normal
             'NOTE: Im using defense set here because d-line is not waiting in zone for ball to get handed off
