@@ -174,7 +174,7 @@ Partial Public Class CSimEngine
 
         'the defense defensive rating is simply the 4st primary skill of the defensive man.
         x = Int((45 - 1 + 1) * Rnd()) + 1
-        iHandlingRate = Int(OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(OnCourt(GameStatus.Defenders, GameStatus.PlayerWithBall).Rating_Defender / 2) + x
+        iHandlingRate = Int(OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_Steal / 2) + Int(OnCourt(GameStatus.Defenders, OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).DefendedBy).Rating_Defender / 2) + x
 
         'decrease defensive rating for team defense that causes high pressure
         If CurrentPlay.DefenseSet > 5 Then ' 11=full court, 12=half court
