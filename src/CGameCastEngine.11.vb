@@ -134,7 +134,7 @@ Partial Public Class CGameCastEngine
                 If GameClock.BallPosition >= 12 And GameClock.BallPosition <> 14 Then
                     For bytPllr = 1 To 16
                         If GameClock.OffenseLocation(bytPllr) = I Then
-                            If bytPllr = 12 Or bytPllr = 13 Or bytPllr >= 14 Then
+                            If bytPllr = 12 Or bytPllr = 13 Or bytPllr > 14 Then
                                 AwayReb(I) = Int(courtPlayers(GameClock.Possession, I).Rating_OReb / 2)
                             Else
                                 AwayReb(I) = 0
@@ -144,7 +144,7 @@ Partial Public Class CGameCastEngine
                     Next bytPllr
                     For bytPllr = 1 To 16
                         If GameClock.DefenseLocation(bytPllr) = I Or GameClock.DefenseLocation2(bytPllr) = I Then
-                            If bytPllr = 12 Or bytPllr = 13 Or bytPllr >= 14 Then
+                            If bytPllr = 12 Or bytPllr = 13 Or bytPllr > 14 Then
                                 HomeReb(I) = Int(courtPlayers(GameClock.Defenders, I).Rating_DReb)
                             Else
                                 HomeReb(I) = 0
