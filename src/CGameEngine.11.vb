@@ -153,7 +153,7 @@ Partial Public Class CGameEngine
                 If Game.BallPosition >= 12 And Game.BallPosition <> 14 Then
                     For D = 1 To 16
                         If Game.OffenseLocation(D) = Counter Then
-                            If D = 12 Or D = 13 Or D >= 14 Then
+                            If D = 12 Or D = 13 Or D > 14 Then
                                 VisitControl(Counter) = CShort(Int(CourtPlayers(Game.Possession, Counter).Rating_OReb / 2))
                             Else
                                 VisitControl(Counter) = 0
@@ -164,7 +164,7 @@ Partial Public Class CGameEngine
 
                     For D = 1 To 16
                         If Game.DefenseLocation(D) = Counter Or Game.DefenseLocation2(D) = Counter Then
-                            If D = 12 Or D = 13 Or D >= 14 Then
+                            If D = 12 Or D = 13 Or D > 14 Then
                                 HomeControl(Counter) = Int(CourtPlayers(Game.Defenders, Counter).Rating_DReb)
                             Else
                                 HomeControl(Counter) = 0
