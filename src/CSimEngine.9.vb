@@ -136,7 +136,7 @@ Partial Public Class CSimEngine
                 If GameStatus.BallPosition >= 12 And Not (GameStatus.BallPosition = 14) Then
                     For Loc = 1 To 16
                         If GameStatus.OffenseLocation(Loc) = n Then
-                            If Loc = 12 Or Loc = 13 Or Loc >= 14 Then
+                            If Loc = 12 Or Loc = 13 Or Loc > 14 Then
                                 AwayReb(n) = Int(OnCourt(GameStatus.Possession, n).Rating_OReb / 2)
                             Else
                                 AwayReb(n) = 0
@@ -146,7 +146,7 @@ Partial Public Class CSimEngine
                     Next
                     For Loc = 1 To 16
                         If GameStatus.DefenseLocation(Loc) = n Or GameStatus.DefenseLocation2(Loc) = n Then
-                            If Loc = 12 Or Loc = 13 Or Loc >= 14 Then
+                            If Loc = 12 Or Loc = 13 Or Loc > 14 Then
                                 HomeReb(n) = Int(OnCourt(GameStatus.Defenders, n).Rating_DReb)
                             Else
                                 HomeReb(n) = 0
