@@ -1598,7 +1598,7 @@ Partial Public Class CGameCastEngine
                 CurrentPlay.PlayFlag = "ShootFreeThrow"
 
 
-            ElseIf GameClock.Defenders = PossessionArrow.Home And GameClock.TeamFoulsHome < 5 Then
+            ElseIf GameClock.Defenders = PossessionArrow.Home And GameClock.TeamFoulsHome < 7 Then
 
                 CurrentPlay.PlayFlag = "ContinuePossession"
 
@@ -1618,7 +1618,7 @@ Partial Public Class CGameCastEngine
                 CurrentPlay.PlayFlag = "ShootFreeThrow"
 
 
-            ElseIf GameClock.Defenders = PossessionArrow.Away And GameClock.TeamFoulsAway < 5 Then
+            ElseIf GameClock.Defenders = PossessionArrow.Away And GameClock.TeamFoulsAway < 7 Then
 
                 CurrentPlay.PlayFlag = "ContinuePossession"
 

@@ -882,7 +882,7 @@ Partial Public Class CSimEngine
 					CurrentPlay.FoulShotsLeft = 2
 				End If
 				CurrentPlay.PlayFlag = "ShootFreeThrow"
-			ElseIf GameStatus.Defenders = 0 And GameStatus.TeamFoulsHome < 5 Then
+			ElseIf GameStatus.Defenders = 0 And GameStatus.TeamFoulsHome < 7 Then
 				CurrentPlay.PlayFlag = "ContinuePossession"
 			End If
 			If GameStatus.Defenders = 1 And GameStatus.TeamFoulsAway >= 7 Then
@@ -893,7 +893,7 @@ Partial Public Class CSimEngine
 					CurrentPlay.FoulShotsLeft = 2
 				End If
 				CurrentPlay.PlayFlag = "ShootFreeThrow"
-			ElseIf GameStatus.Defenders = 1 And GameStatus.TeamFoulsAway < 5 Then
+			ElseIf GameStatus.Defenders = 1 And GameStatus.TeamFoulsAway < 7 Then
 				CurrentPlay.PlayFlag = "ContinuePossession"
 			End If
 		End If
