@@ -646,7 +646,7 @@ Partial Public Class CGameCastEngine
 		End If
 		
 		' DON'T CALL A SET IF THE BALL IS TIED UP BECAUSE OF AN INBOUND SITUATION
-		If GameClock.PlayerWithBall > 1 And GameClock.IsInbounds And CurrentPlay.OffenseSet <= 7 Then iOffenseSet = 0
+		If GameClock.PlayerWithBall > 1 And GameClock.IsInbounds And iOffenseSet <= 7 Then iOffenseSet = 0
 		
 		If teams(GameClock.Possession).PlayCalled > 0 Then
 			CurrentPlay.SpecificPlay = True

@@ -613,9 +613,9 @@ Partial Public Class CGameEngine
                 iOffenseSet = 10
             End If
         End If
-        ' This reads the OffenseSet already stored in m_oPlayControl, not the iOffenseSet just
+        ' This reads the new iOffenseSet, not the OffenseSet that PlayCall held before it was
         ' picked.
-        If Game.PlayerWithBall > 1 And Game.IsInbounds And PlayCall.OffenseSet <= 7 Then
+        If Game.PlayerWithBall > 1 And Game.IsInbounds And iOffenseSet <= 7 Then
             iOffenseSet = 0
         End If
         If Teams(Game.Possession).PlayCalled > 0 Then

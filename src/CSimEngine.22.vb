@@ -450,7 +450,7 @@ Partial Public Class CSimEngine
         End If
 
         'first player always initiates fast break
-        If GameStatus.PlayerWithBall > 1 And GameStatus.IsInbounds = True And CurrentPlay.OffenseSet <= 7 Then
+        If GameStatus.PlayerWithBall > 1 And GameStatus.IsInbounds = True And GetOffenseSet <= 7 Then
             GetOffenseSet = 0
         End If
 
