@@ -277,10 +277,10 @@ Partial Public Class CGameCastEngine
                     UpdatePlayCaller(3)
                 End If
             ElseIf CurrentPlay.OffenseSet = 4 Then
-                If CurrentPlay.PlayStage > 5 And CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 3 Then
+                If CurrentPlay.PlayStage > 5 And (CurrentPlay.PlayVersion = 1 Or CurrentPlay.PlayVersion = 3) Then
                     'make live call
                     UpdatePlayCaller(4)
-                ElseIf CurrentPlay.PlayStage > 6 And CurrentPlay.PlayVersion = 2 Or CurrentPlay.PlayVersion = 4 Then
+                ElseIf CurrentPlay.PlayStage > 6 And (CurrentPlay.PlayVersion = 2 Or CurrentPlay.PlayVersion = 4) Then
                     'make live call
                     UpdatePlayCaller(4)
                 End If
