@@ -108,7 +108,7 @@ Partial Public Class CGameCastEngine
                 frmGameCast.labPopUp1.Text = CourtPlayers(GameClock.Possession, GameClock.PlayerWithBall).PlayerName & " (" & teams(GameClock.Possession).TeamAbbrev & ") - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).Points & " PTS - " & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGM3 & "/" & courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 & " 3P"
                 frmGameCast.imgPopupLogo.Image = System.Drawing.Image.FromFile(League.GetLogoPath() & teams(GameClock.Possession).LogoPath)
                 frmGameCast.PopupTimer.Enabled = True
-            ElseIf (ShotResult = "Miss" Or ShotResult = "Block") And GameClock.BallPosition <= 5 And GameClock.FoulOnPlay = False Then
+            ElseIf (ShotResult = "Miss" Or ShotResult = "Block" Or ShotResult = "Block2") And GameClock.BallPosition <= 5 And GameClock.FoulOnPlay = False Then
                 courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 = courtPlayerStats(GameClock.Possession, GameClock.PlayerWithBall).FGA3 + 1
             End If
 

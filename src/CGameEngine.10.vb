@@ -124,7 +124,7 @@ Partial Public Class CGameEngine
                 frmGameScreen.PopupTimer.Enabled = True
 
                 '********** IF IT WAS A THREE MISSED - STILL GET INTO THEIR THREE POINT ATTEMPTS **********
-            ElseIf (ShotResult = "Miss" Or ShotResult = "Block") And Game.BallPosition <= 5 And Game.FoulOnPlay = False Then
+            ElseIf (ShotResult = "Miss" Or ShotResult = "Block" Or ShotResult = "Block2") And Game.BallPosition <= 5 And Game.FoulOnPlay = False Then
                 ' A missed or blocked shot from positions 0 to 5 still counts toward FGA3. With a
                 ' foul it does not, the same rule as for FGA.
                 CourtStats(Game.Possession, Game.PlayerWithBall).FGA3 = CourtStats(Game.Possession, Game.PlayerWithBall).FGA3 + 1

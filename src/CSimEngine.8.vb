@@ -72,7 +72,7 @@ Partial Public Class CSimEngine
                     GameTeams(GameStatus.Possession).FastBreakPoints = GameTeams(GameStatus.Possession).FastBreakPoints + 3
                 End If
                 RecordPointsScored(3)
-            ElseIf (LeadPassStealAttempt = "Miss" Or LeadPassStealAttempt = "Block") And GameStatus.BallPosition <= 5 And GameStatus.FoulOnPlay = False Then
+            ElseIf (LeadPassStealAttempt = "Miss" Or LeadPassStealAttempt = "Block" Or LeadPassStealAttempt = "Block2") And GameStatus.BallPosition <= 5 And GameStatus.FoulOnPlay = False Then
                 OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA3 = OnCourtStats(GameStatus.Possession, GameStatus.PlayerWithBall).FGA3 + 1
             End If
 
