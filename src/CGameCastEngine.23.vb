@@ -376,7 +376,7 @@ Partial Public Class CGameCastEngine
 
         ToSteal = ToSteal + Int((Referee.FoulRate - 10) * 0.35)
 
-        If GameClock.Possession = 0 Then
+        If GameClock.Defenders = 0 Then
             ToSteal = ToSteal + Referee.HomeFavor
             ToSteal = ToSteal - Referee.VisitorFavor
         Else

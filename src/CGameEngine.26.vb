@@ -422,7 +422,7 @@ Partial Public Class CGameEngine
         lngFoulRoll = lngFoulRoll + Int((Referee.FoulRate - 10) * 0.35)
 
         'Alter for homecourt fortune
-        If Game.Possession = 0 Then
+        If Game.Defenders = 0 Then
             ' Homecourt favour is not capped here.
             lngFoulRoll = lngFoulRoll + Referee.HomeFavor - Referee.VisitorFavor
         Else

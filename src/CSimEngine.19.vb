@@ -355,7 +355,7 @@ Partial Public Class CSimEngine
         intRanNum = intRanNum + intRanNum2
         ' Unlike the defensive check, referee favour is added here without a cap.
         intRanNum = intRanNum + Int((GameReferee.FoulRate - 10) * 0.35)
-        If GameStatus.Possession = PlayerLocation.HomeTeam Then
+        If GameStatus.Defenders = PlayerLocation.HomeTeam Then
             intRanNum = intRanNum + GameReferee.HomeFavor - GameReferee.VisitorFavor
         Else
             intRanNum = intRanNum + GameReferee.VisitorFavor - GameReferee.HomeFavor
