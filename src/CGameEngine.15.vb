@@ -92,7 +92,7 @@ Partial Public Class CGameEngine
 
         ' Move other Players
 
-        If MoveName = "Start1211" Or MoveName = "Reverse1211" Or MoveName = "Start1222" Or MoveName = "Reverse122" Or MoveName = "Start221" Or MoveName = "Reverse221" Or MoveName = "StartHCTrap" Then
+        If MoveName = "Start1211" Or MoveName = "Reverse1211" Or MoveName = "Start122" Or MoveName = "Reverse122" Or MoveName = "Start221" Or MoveName = "Reverse221" Or MoveName = "StartHCTrap" Then
             ' Move the other players.
             MoveOtherPlayers_Adv1211(iStep)
         Else
