@@ -28,11 +28,15 @@ Public Class GameTests
         End If
     End Sub
 
-    ''' <summary>Ticks the game screen's Timer1 to the final horn, taking the halftime report on the way.</summary>
+    ''' <summary>
+    ''' Ticks the game screen's Timer1 to the final horn, taking the halftime report on the way. A
+    ''' period takes about 70 ticks; the cap leaves room for the overtimes that tied one-minute
+    ''' periods bring now and then.
+    ''' </summary>
     Private Shared Function PlayToTheHorn(ByVal screen As frmGameScreen) As Boolean
         Dim post = MyProject.Forms.frmPostGame
         Dim ticks As Integer
-        Do Until PlayGame.IsEndOfGame OrElse ticks > 400
+        Do Until PlayGame.IsEndOfGame OrElse ticks > 1000
             ShortenPeriod()
             Invoke(screen, "Timer1_Tick", Nothing, EventArgs.Empty)
             ticks = ticks + 1
