@@ -34,32 +34,13 @@ Public Class CoachOfficeTests
     ''' </summary>
     <Fact>
     Public Sub AnEmailOwingAnActionIsKeptUntilItsActionIsTaken()
-        Dim db = DAODBEngine_definst.OpenDatabase(CoachFile, True, False)
-        Dim rs = db.OpenRecordset("Emails")
-        rs.AddNew()
-        rs.Fields("From").Value = "Athletic Director"
-        rs.Fields("Subject").Value = "Office test"
-        rs.Fields("Message").Value = "Retire or continue?"
-        rs.Fields("Day").Value = League.GameDate
-        rs.Fields("CoachID").Value = lg.CoachID
-        rs.Fields("ActionNeeded").Value = 1
-        rs.Fields("ActionTaken").Value = 0
-        rs.Fields("Read").Value = 0
-        rs.Fields("Player").Value = 0
-        rs.Fields("TeamID").Value = lg.TeamID
-        rs.Fields("Type").Value = "lineageoption"
-        rs.Update()
-        rs.Close()
-        db.Close()
+        LeagueFixture.MailFlagged(CoachFile, lg.CoachID, lg.TeamID, "Office test", "Retire or continue?", "lineageoption")
 
         MyProject.Forms.frmTopBar.butOffice.PerformClick()
         Dim office = MyProject.Forms.frmCoachOffice
         Dialogs.WaitFor(Function() False, 1)
         office.butEmail.PerformClick()
-        Dim row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Office test")
-        Assert.Equal("Y", row.Cells(3).Value)
-        office.EmailGrid.CurrentCell = row.Cells(1)
-        office.GetType().GetMethod("EmailGrid_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(office, New Object() {office.EmailGrid, New DataGridViewCellEventArgs(1, row.Index)})
+        OpenEmail(office, office.EmailGrid, "Office test")
         Assert.Equal("Retire or continue?", office.txtEmail.Text)
         Assert.Equal("Continue", office.butAction3.Text)
 
@@ -71,7 +52,7 @@ Public Class CoachOfficeTests
 
         office.butAction3.PerformClick()
         Assert.Equal(1, CInt(Email("ActionTaken")))
-        row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Office test")
+        Dim row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Office test")
         Assert.Equal(" ", row.Cells(3).Value)
         Assert.False(office.butAction3.Enabled)
 
@@ -253,25 +234,9 @@ Public Class CoachOfficeTests
     ''' </summary>
     <Fact>
     Public Sub AFlaggedEmailWithoutChoicesShowsNoActionButtons()
-        Dim db = DAODBEngine_definst.OpenDatabase(CoachFile, True, False)
-        Dim rs = db.OpenRecordset("Emails")
         For Each sType In {"petitionboard", "matchoffer"}
-            rs.AddNew()
-            rs.Fields("From").Value = "Athletic Director"
-            rs.Fields("Subject").Value = "Office test " & sType
-            rs.Fields("Message").Value = sType
-            rs.Fields("Day").Value = League.GameDate
-            rs.Fields("CoachID").Value = lg.CoachID
-            rs.Fields("ActionNeeded").Value = 1
-            rs.Fields("ActionTaken").Value = 0
-            rs.Fields("Read").Value = 0
-            rs.Fields("Player").Value = 0
-            rs.Fields("TeamID").Value = lg.TeamID
-            rs.Fields("Type").Value = sType
-            rs.Update()
+            LeagueFixture.MailFlagged(CoachFile, lg.CoachID, lg.TeamID, "Office test " & sType, sType, sType)
         Next
-        rs.Close()
-        db.Close()
 
         Try
             MyProject.Forms.frmTopBar.butOffice.PerformClick()
@@ -279,24 +244,14 @@ Public Class CoachOfficeTests
             Dialogs.WaitFor(Function() False, 1)
             office.butEmail.PerformClick()
             For Each sType In {"petitionboard", "matchoffer"}
-                Dim row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Office test " & sType)
-                Assert.Equal("Y", row.Cells(3).Value)
-                office.EmailGrid.CurrentCell = row.Cells(1)
-                Invoke(office, "EmailGrid_CellClick", office.EmailGrid, New DataGridViewCellEventArgs(1, row.Index))
+                OpenEmail(office, office.EmailGrid, "Office test " & sType)
                 Assert.Equal(sType, office.txtEmail.Text)
             Next
             Assert.Equal({False, False, False}, {office.butAction1.Enabled, office.butAction2.Enabled, office.butAction3.Enabled})
             Assert.NotEqual("Facilities", office.butAction1.Text)
             office.Close()
         Finally
-            db = DAODBEngine_definst.OpenDatabase(CoachFile, True, False)
-            rs = db.OpenRecordset("SELECT * FROM Emails WHERE Subject IN ('Office test petitionboard', 'Office test matchoffer')")
-            Do Until rs.EOF
-                rs.Delete()
-                rs.MoveNext()
-            Loop
-            rs.Close()
-            db.Close()
+            LeagueFixture.DeleteMail(CoachFile, "Office test petitionboard", "Office test matchoffer")
         End Try
     End Sub
 

@@ -179,24 +179,9 @@ Public Class CommishOfficeTests
     <Fact>
     Public Sub AFlaggedCommissionerEmailWithoutChoicesShowsNoActionButtons()
         Dim sFile = Path.Combine(MyProject.Application.Info.DirectoryPath, "saves", "commish.coa")
-        Dim db = DAODBEngine_definst.OpenDatabase(sFile, True, False)
-        Dim rs = db.OpenRecordset("Emails")
         For Each sType In {"petitionboard", "reportsrun"}
-            rs.AddNew()
-            rs.Fields("From").Value = "Athletic Director"
-            rs.Fields("Subject").Value = "Commish test " & sType
-            rs.Fields("Message").Value = sType
-            rs.Fields("Day").Value = League.GameDate
-            rs.Fields("CoachID").Value = 0
-            rs.Fields("ActionNeeded").Value = 1
-            rs.Fields("ActionTaken").Value = 0
-            rs.Fields("Read").Value = 0
-            rs.Fields("Player").Value = 0
-            rs.Fields("Type").Value = sType
-            rs.Update()
+            LeagueFixture.MailFlagged(sFile, 0, 0, "Commish test " & sType, sType, sType)
         Next
-        rs.Close()
-        db.Close()
 
         Dim bar = MyProject.Forms.frmTopBar
         Dialogs.WaitFor(Function() False, 2)
@@ -207,23 +192,13 @@ Public Class CommishOfficeTests
             Dialogs.WaitFor(Function() False, 2)
             office.butInbox.PerformClick()
             For Each sType In {"petitionboard", "reportsrun"}
-                Dim row = office.EmailGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Commish test " & sType)
-                Assert.Equal("Y", row.Cells(3).Value)
-                office.EmailGrid.CurrentCell = row.Cells(1)
-                Invoke(office, "EmailGrid_CellClick", office.EmailGrid, New DataGridViewCellEventArgs(1, row.Index))
+                OpenEmail(office, office.EmailGrid, "Commish test " & sType)
                 Assert.Equal(sType, office.txtEmail.Text)
             Next
             Assert.Equal({False, False, False}, {office.butAction1.Enabled, office.butAction2.Enabled, office.butAction3.Enabled})
             Assert.NotEqual("Facilities", office.butAction1.Text)
         Finally
-            db = DAODBEngine_definst.OpenDatabase(sFile, True, False)
-            rs = db.OpenRecordset("SELECT * FROM Emails WHERE Subject IN ('Commish test petitionboard', 'Commish test reportsrun')")
-            Do Until rs.EOF
-                rs.Delete()
-                rs.MoveNext()
-            Loop
-            rs.Close()
-            db.Close()
+            LeagueFixture.DeleteMail(sFile, "Commish test petitionboard", "Commish test reportsrun")
             Dialogs.WaitFor(Function() False, 1)
             bar.cmbCoaches.SelectedValue = lg.CoachID
             Dialogs.WaitFor(Function() False, 2)

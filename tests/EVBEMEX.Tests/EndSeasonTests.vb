@@ -55,16 +55,7 @@ Public Class EndSeasonTests
             Dim iWins = TeamList.Item(lg.TeamID).TeamWins
             TeamList.Item(lg.TeamID).Wins = 20
 
-            League.GameDate = 365
-            modGameActions.ShowDate()
-            modGlobal.IsDemo = False
-            Try
-                Using boxes As New Dialogs()
-                    MyProject.Forms.frmTopBar.butAdvance.PerformClick()
-                End Using
-            Finally
-                modGlobal.IsDemo = True
-            End Try
+            AdvanceFromDay365()
 
             Assert.Equal(iSeason + 1, CInt(League.SeasonID))
             Assert.Equal(1, CInt(League.GameDate))
@@ -388,16 +379,7 @@ Public Class EndSeasonTests
                 LeagueSeasonRecord.Item(i).SetRecordValue("FG%", 0.99)
             Next i
 
-            League.GameDate = 365
-            modGameActions.ShowDate()
-            modGlobal.IsDemo = False
-            Try
-                Using boxes As New Dialogs()
-                    MyProject.Forms.frmTopBar.butAdvance.PerformClick()
-                End Using
-            Finally
-                modGlobal.IsDemo = True
-            End Try
+            AdvanceFromDay365()
 
             For Each oBook In {ConfCareerRecordList.Item(sConf)(1), LeagueCareerRecord.Item(1)}
                 Assert.Equal(0.9, oBook.GetRecordValue("FG%"), 3)
@@ -443,5 +425,19 @@ Public Class EndSeasonTests
                         If File.Exists(sFile) Then File.Delete(sFile)
                     End Try
                 End Sub)
+    End Sub
+
+    ''' <summary>Day 365's Advance on the top bar, which ends the season (the demo stops before it).</summary>
+    Private Shared Sub AdvanceFromDay365()
+        League.GameDate = 365
+        modGameActions.ShowDate()
+        modGlobal.IsDemo = False
+        Try
+            Using boxes As New Dialogs()
+                MyProject.Forms.frmTopBar.butAdvance.PerformClick()
+            End Using
+        Finally
+            modGlobal.IsDemo = True
+        End Try
     End Sub
 End Class

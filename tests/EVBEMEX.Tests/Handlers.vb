@@ -8,6 +8,17 @@ Public Module Handlers
     End Sub
 
     ''' <summary>
+    ''' Opens the flagged e-mail with this subject in an office's inbox: the grid's current cell
+    ''' moves to its row, then the grid's own CellClick handler runs.
+    ''' </summary>
+    Public Sub OpenEmail(ByVal office As Form, ByVal grid As DataGridView, ByVal sSubject As String)
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = sSubject)
+        Assert.Equal("Y", row.Cells(3).Value)
+        grid.CurrentCell = row.Cells(1)
+        Invoke(office, "EmailGrid_CellClick", grid, New DataGridViewCellEventArgs(1, row.Index))
+    End Sub
+
+    ''' <summary>
     ''' Clicks the middle of the control where it stands on the screen, as the mouse does: the X
     ''' server hands the move, press and release to the window shown on top at that point.
     ''' </summary>

@@ -112,6 +112,39 @@ Public Class LeagueFixture
         Dialogs.WaitFor(Function() False, 1)
     End Sub
 
+    ''' <summary>Mails a coach's file (.coa) an e-mail dated today that owes an action.</summary>
+    Public Shared Sub MailFlagged(ByVal sFile As String, ByVal iCoachID As Short, ByVal iTeamID As Short, ByVal sSubject As String, ByVal sMessage As String, ByVal sType As String)
+        Dim db = DAODBEngine_definst.OpenDatabase(sFile, True, False)
+        Dim rs = db.OpenRecordset("Emails")
+        rs.AddNew()
+        rs.Fields("From").Value = "Athletic Director"
+        rs.Fields("Subject").Value = sSubject
+        rs.Fields("Message").Value = sMessage
+        rs.Fields("Day").Value = League.GameDate
+        rs.Fields("CoachID").Value = iCoachID
+        rs.Fields("ActionNeeded").Value = 1
+        rs.Fields("ActionTaken").Value = 0
+        rs.Fields("Read").Value = 0
+        rs.Fields("Player").Value = 0
+        rs.Fields("TeamID").Value = iTeamID
+        rs.Fields("Type").Value = sType
+        rs.Update()
+        rs.Close()
+        db.Close()
+    End Sub
+
+    ''' <summary>Deletes from a coach's file (.coa) the e-mails with these subjects.</summary>
+    Public Shared Sub DeleteMail(ByVal sFile As String, ByVal ParamArray subjects() As String)
+        Dim db = DAODBEngine_definst.OpenDatabase(sFile, True, False)
+        Dim rs = db.OpenRecordset("Emails")
+        Do Until rs.EOF
+            If subjects.Contains(CStr(rs.Fields("Subject").Value)) Then rs.Delete()
+            rs.MoveNext()
+        Loop
+        rs.Close()
+        db.Close()
+    End Sub
+
     ''' <summary>
     ''' Runs a test on a copy of the league saved as EOS (a test that autosaves or rolls the season
     ''' over leaves the fixture's save as it was), then loads the fixture's league again as the main

@@ -104,25 +104,24 @@ Public Class ReferenceTests
     <Fact>
     Public Sub TheLeadersShowTheAssociationsLogo()
         Dim ls = MyProject.Forms.frmAssnStats
-        ls.Show()
-        ls.cmbConference.SelectedIndex = 1
-        ls.cmbConference.SelectedIndex = 0
-        Assert.Equal(League.GetLeagueName, ls.labConf.Text)
-        Assert.NotNull(ls.imgLogo.Image)
-        Dialogs.WaitFor(Function() False, 0.5)
-        ls.Close()
+        ShowsTheAssociationsLogo(ls, ls.cmbConference, ls.labConf, ls.imgLogo)
     End Sub
 
     ''' <summary>The team stats show the association's logo beside the whole association's name.</summary>
     <Fact>
     Public Sub TheTeamStatsShowTheAssociationsLogo()
         Dim ts = MyProject.Forms.frmTeamStats
-        ts.Show()
-        ts.cmbConference.SelectedIndex = 1
-        ts.cmbConference.SelectedIndex = 0
-        Assert.Equal(League.GetLeagueName, ts.labConf.Text)
-        Assert.NotNull(ts.imgLogo.Image)
+        ShowsTheAssociationsLogo(ts, ts.cmbConference, ts.labConf, ts.imgLogo)
+    End Sub
+
+    ''' <summary>Shows the form, picks a conference and then the whole association in its list.</summary>
+    Private Shared Sub ShowsTheAssociationsLogo(ByVal f As Form, ByVal cmbConference As ComboBox, ByVal labConf As Label, ByVal imgLogo As PictureBox)
+        f.Show()
+        cmbConference.SelectedIndex = 1
+        cmbConference.SelectedIndex = 0
+        Assert.Equal(League.GetLeagueName, labConf.Text)
+        Assert.NotNull(imgLogo.Image)
         Dialogs.WaitFor(Function() False, 0.5)
-        ts.Close()
+        f.Close()
     End Sub
 End Class
