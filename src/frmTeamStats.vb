@@ -1379,7 +1379,10 @@ Public Class frmTeamStats
         ' Only the "View Complete Leaders" row opens the full ranking. SelectedIndex is a position
         ' in whatever list cmbStat holds right now, not a statNum. Setting it raises
         ' cmbStat_SelectedIndexChanged, which refills the full grid before the panel is shown.
+        ' The positions in these handlers are those of the per-game list (1 Points Per Game to 6
+        ' FG%), the figures the leader grids show, so statPerGame loads that list first.
         If e.RowIndex = 5 Then
+            Call statPerGame()
             cmbStat.SelectedIndex = 1
             fraStats.Visible = True
         End If
@@ -1387,6 +1390,7 @@ Public Class frmTeamStats
 
     Private Sub FGPGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGPGrid.CellDoubleClick
         If e.RowIndex = 5 Then
+            Call statPerGame()
             cmbStat.SelectedIndex = 6
             fraStats.Visible = True
         End If
@@ -1394,6 +1398,7 @@ Public Class frmTeamStats
 
     Private Sub APGGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles APGGrid.CellDoubleClick
         If e.RowIndex = 5 Then
+            Call statPerGame()
             cmbStat.SelectedIndex = 2
             fraStats.Visible = True
         End If
@@ -1401,6 +1406,7 @@ Public Class frmTeamStats
 
     Private Sub RPGGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles RPGGrid.CellDoubleClick
         If e.RowIndex = 5 Then
+            Call statPerGame()
             cmbStat.SelectedIndex = 3
             fraStats.Visible = True
         End If
@@ -1408,6 +1414,7 @@ Public Class frmTeamStats
 
     Private Sub BPGGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles BPGGrid.CellDoubleClick
         If e.RowIndex = 5 Then
+            Call statPerGame()
             cmbStat.SelectedIndex = 4
             fraStats.Visible = True
         End If
@@ -1415,6 +1422,7 @@ Public Class frmTeamStats
 
     Private Sub SPGGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles SPGGrid.CellDoubleClick
         If e.RowIndex = 5 Then
+            Call statPerGame()
             cmbStat.SelectedIndex = 5
             fraStats.Visible = True
         End If

@@ -114,6 +114,40 @@ Public Class ReferenceTests
         ShowsTheAssociationsLogo(ts, ts.cmbConference, ts.labConf, ts.imgLogo)
     End Sub
 
+    ''' <summary>The team stats' View Complete Leaders under the points leaders opens the points ranking.</summary>
+    <Fact>
+    Public Sub TheTeamStatsPointsLeadersOpenThePointsRanking()
+        ' Six teams with one game each, points per game rising and assists per game falling, both
+        ' above any team that has played.
+        Dim saved(6) As Object
+        For k As Short = 1 To 6
+            saved(k) = New Object() {TeamList.Item(k).Wins, TeamList.Item(k).Losses, TeamStatsList.Item(k).TeamG, TeamStatsList.Item(k).TeamPoints, TeamStatsList.Item(k).TeamAssists}
+            TeamList.Item(k).Wins = 1 : TeamList.Item(k).Losses = 0
+            With TeamStatsList.Item(k)
+                .TeamG = 1 : .TeamPoints = 600 + k : .TeamAssists = 90 - k
+            End With
+        Next k
+        Try
+            Dim ts = MyProject.Forms.frmTeamStats
+            ts.Show()
+            Assert.Equal(6, ts.PPGGrid.RowCount)
+            Invoke(ts, "PPGGrid_CellDoubleClick", ts.PPGGrid, New DataGridViewCellEventArgs(0, 5))
+            Dialogs.WaitFor(Function() False, 0.5)
+
+            Assert.Equal("Points Per Game", ts.cmbStat.Text)
+            Assert.Equal(TeamList.Item(6S).TeamID, CShort(ts.StatGrid.Item(3, 0).Value))
+            Assert.Equal("606.0", CStr(ts.StatGrid.Item(2, 0).Value))
+            ts.Close()
+        Finally
+            For k As Short = 1 To 6
+                TeamList.Item(k).Wins = saved(k)(0) : TeamList.Item(k).Losses = saved(k)(1)
+                With TeamStatsList.Item(k)
+                    .TeamG = saved(k)(2) : .TeamPoints = saved(k)(3) : .TeamAssists = saved(k)(4)
+                End With
+            Next k
+        End Try
+    End Sub
+
     ''' <summary>Shows the form, picks a conference and then the whole association in its list.</summary>
     Private Shared Sub ShowsTheAssociationsLogo(ByVal f As Form, ByVal cmbConference As ComboBox, ByVal labConf As Label, ByVal imgLogo As PictureBox)
         f.Show()
