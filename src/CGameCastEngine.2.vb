@@ -210,6 +210,11 @@ Partial Public Class CGameCastEngine
                 ' before this loop. Moving this block above that line would make NumPlayers wrong.
                 For bonus2 = 1 To 22
                     teams(k).SubMatrix(holdint, bonus2) = TeamList.Item(teams(k).TeamID).GetSubMatrix(holdint, bonus2)
+                    ' A redshirt or a player with InjuryID 55 or more is not loaded below, so his
+                    ' matrix slots are emptied for the bench passes of CheckForSubs to fill.
+                    If teams(k).SubMatrix(holdint, bonus2) > 0 AndAlso (PlayerList.Item(teams(k).SubMatrix(holdint, bonus2)).Redshirt Or PlayerList.Item(teams(k).SubMatrix(holdint, bonus2)).InjuryID >= 55) Then
+                        teams(k).SubMatrix(holdint, bonus2) = 0
+                    End If
                 Next bonus2
             Next holdint
             For holdint = 1 To 10
@@ -542,6 +547,9 @@ Partial Public Class CGameCastEngine
         TempDef = 0
         TempOff = 0
         For k = 1 To 5
+            ' The slot's number is its matchup even when its depth-chart starter is not on the
+            ' game roster; the player CheckForSubs then puts in the slot takes it over.
+            courtPlayers(0, k).DefendedBy = k
             For holdint = 1 To teams(0).NumPlayers
                 If rosterPlayers(0, holdint).PlayerID = TeamList.Item(HomeID).GetDepthChart(k) Then
                     courtPlayers(0, k) = rosterPlayers(0, holdint)
@@ -565,6 +573,7 @@ Partial Public Class CGameCastEngine
         TempDef = 0
         TempOff = 0
         For k = 1 To 5
+            courtPlayers(1, k).DefendedBy = k
             For holdint = 1 To teams(1).NumPlayers
                 If rosterPlayers(1, holdint).PlayerID = TeamList.Item(VisitorID).GetDepthChart(k) Then
                     courtPlayers(1, k) = rosterPlayers(1, holdint)

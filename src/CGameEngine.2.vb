@@ -237,6 +237,11 @@ Partial Public Class CGameEngine
                 For y = 1 To 5
                     For z = 1 To 22
                         .SubMatrix(y, z) = TeamList.Item(Teams(x).TeamID).GetSubMatrix(y, z)
+                        ' A redshirt or a player with InjuryID 55 or more is not loaded below, so
+                        ' his matrix slots are emptied for the bench passes of CheckForSubs to fill.
+                        If .SubMatrix(y, z) > 0 AndAlso (PlayerList.Item(.SubMatrix(y, z)).Redshirt Or PlayerList.Item(.SubMatrix(y, z)).InjuryID >= 55) Then
+                            .SubMatrix(y, z) = 0
+                        End If
                     Next
                 Next
                 ' NumPlays ends as the highest playbook slot holding a positive ID. PlayIDs is
@@ -580,6 +585,9 @@ Partial Public Class CGameEngine
         ' Each depth slot 1-5 is matched to a loaded player by PlayerID. Setting y to NumPlayers
         ' ends the inner loop after the first match. DefendedBy takes the slot number.
         For x = 1 To 5
+            ' The slot's number is its matchup even when its depth-chart starter is not on the
+            ' game roster; the player CheckForSubs then puts in the slot takes it over.
+            CourtPlayers(0, x).DefendedBy = x
             For y = 1 To Teams(0).NumPlayers
                 If TeamRosters(0, y).PlayerID = TeamList.Item(HomeID).GetDepthChart(x) Then
                     CourtPlayers(0, x) = TeamRosters(0, y)
@@ -598,6 +606,7 @@ Partial Public Class CGameEngine
         DefenseTotal = 0
         OffenseTotal = 0
         For x = 1 To 5
+            CourtPlayers(1, x).DefendedBy = x
             For y = 1 To Teams(1).NumPlayers
                 If TeamRosters(1, y).PlayerID = TeamList.Item(VisitorID).GetDepthChart(x) Then
                     CourtPlayers(1, x) = TeamRosters(1, y)

@@ -229,6 +229,11 @@ Partial Public Class CSimEngine
             For j = 1 To 5
                 For k = 1 To 22
                     GameTeams(i).SubMatrix(j, k) = TeamList.Item(GameTeams(i).TeamID).GetSubMatrix(j, k)
+                    ' A redshirt or a player with InjuryID 55 or more is not loaded below, so his
+                    ' matrix slots are emptied for the bench passes of CheckForSubs to fill.
+                    If GameTeams(i).SubMatrix(j, k) > 0 AndAlso (PlayerList.Item(GameTeams(i).SubMatrix(j, k)).Redshirt Or PlayerList.Item(GameTeams(i).SubMatrix(j, k)).InjuryID >= 55) Then
+                        GameTeams(i).SubMatrix(j, k) = 0
+                    End If
                 Next k
             Next j
             GameTeams(i).IntFoul = 0
@@ -533,6 +538,9 @@ Partial Public Class CSimEngine
         TotalOffense = 0
         'Set Defense
         For i = 1 To 5
+            ' The slot's number is its matchup even when its depth-chart starter is not on the
+            ' game roster; the player CheckForSubs then puts in the slot takes it over.
+            OnCourt(0, i).DefendedBy = i
             For j = 1 To GameTeams(0).NumPlayers
                 ' Each starter is found by matching PlayerID with depth slots 1..5. Setting j to
                 ' NumPlayers ends the inner loop after the first match. If no match is found, the
@@ -554,6 +562,7 @@ Partial Public Class CSimEngine
         TotalDefense = 0
         TotalOffense = 0
         For i = 1 To 5
+            OnCourt(1, i).DefendedBy = i
             For j = 1 To GameTeams(1).NumPlayers
                 If GamePlayers(1, j).PlayerID = TeamList.Item(VisitorID).GetDepthChart(i) Then
                     OnCourt(1, i) = GamePlayers(1, j)

@@ -81,4 +81,59 @@ Public Class DayScheduleTests
         End Try
         Assert.Empty(errors)
     End Sub
+
+    ''' <summary>
+    ''' A starter suspended (InjuryID 55) is left out of the game's roster, though his team's depth
+    ''' chart and sub matrix still list him: the day is simulated, his team's game with it.
+    ''' </summary>
+    <Fact>
+    Public Sub ASimulatedDayPlaysTheGameOfATeamWhoseSuspendedStarterIsStillInTheSubMatrix()
+        lg.OnACopy(Sub() SimADayWithASuspendedStarter())
+    End Sub
+
+    Private Sub SimADayWithASuspendedStarter()
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
+        AddHandler System.Windows.Forms.Application.ThreadException, onError
+        Dim ds = MyProject.Forms.frmDaySchedule
+        Try
+            If ScheduleList(1).Count = 0 Then
+                Dim oSchedule As New CSchedule
+                oSchedule.InitializeSchedule()
+            End If
+            ' The first day none of whose games is played yet.
+            Dim day As Short = 0
+            Dim played As Boolean = True
+            Do While played
+                day = CShort(day + 1)
+                played = False
+                For g As Short = 1 To ScheduleList(day).Count
+                    If ScheduleList(day).Item(g).VisitorScore > 0 Then played = True
+                Next
+            Loop
+            League.GameDate = CShort(day + 196)
+            Dim oGame = ScheduleList(day).Item(1)
+            Dim team = TeamList.Item(oGame.Home)
+            Dim starter = team.GetDepthChart(1)
+            Assert.Equal(starter, team.GetSubMatrix(1, 1))
+            PlayerList.Item(starter).InjuryID = 55
+            PlayerList.Item(starter).TimeInjured = 14
+            PlayerList.Item(starter).DayInjured = League.GameDate
+
+            MyProject.Forms.frmTopBar.butOffice.PerformClick()
+            Dialogs.WaitFor(Function() False, 1)
+            MyProject.Forms.frmTopBar.butPlaySim.PerformClick()
+            Dialogs.WaitFor(Function() False, 1)
+            Using boxes As New Dialogs()
+                ds.butPlaySimButton.PerformClick()
+                Assert.Empty(boxes.Texts)
+            End Using
+            Assert.Equal(day + 197, CInt(League.GameDate))
+            Assert.True(oGame.VisitorScore > 0 And oGame.HomeScore <> oGame.VisitorScore)
+        Finally
+            RemoveHandler System.Windows.Forms.Application.ThreadException, onError
+            ds.Close()
+        End Try
+        Assert.Empty(errors)
+    End Sub
 End Class
