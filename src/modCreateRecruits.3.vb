@@ -72,9 +72,9 @@ Partial Module modCreateRecruits
                 .WorkEthic = Int(Rnd() * 20 + 80)
             End If
 
-            ' Popularity depends only on RecruitStars: 4 and 4.5 star give 70..94, 3 and 3.5 give 61..80,
+            ' Popularity depends only on RecruitStars: 4, 4.5 and 5 star give 70..94, 3 and 3.5 give 61..80,
             ' and 2 and 2.5 give 41..60.
-            If RecruitStars = "4star" Or RecruitStars = "4.5star" Then
+            If RecruitStars = "4star" Or RecruitStars = "4.5star" Or RecruitStars = "5star" Then
                 .Popularity = Int(Rnd() * 25 + 70)
             ElseIf RecruitStars = "3star" Or RecruitStars = "3.5star" Then
                 .Popularity = Int(Rnd() * 20 + 61)

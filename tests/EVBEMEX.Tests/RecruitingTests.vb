@@ -177,6 +177,16 @@ Public Class RecruitingTests
         End Try
     End Sub
 
+    ''' <summary>A five-star recruit's popularity is rolled in the top band, as a four-star one's is.</summary>
+    <Fact>
+    Public Sub AFiveStarRecruitIsAsPopularAsTheFourStars()
+        Dim m = GetType(clsRecruit).Assembly.GetType("EVBEMEX.modCreateRecruits")
+        m.GetField("RecruitStars", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, "5star")
+        Dim recruit As New clsRecruit With {.Position = 1}
+        m.GetMethod("CreateRecruit1", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {recruit})
+        Assert.InRange(recruit.Popularity, 70S, 94S)
+    End Sub
+
     ''' <summary>
     ''' A right press on a recruit's row opens the recruit editor on that recruit, and its Continue
     ''' keeps the new name.
