@@ -26,6 +26,8 @@ Public Class frmScoutQuiz
     Private stQuestionAsked(50) As Boolean
     ''' <summary>
     ''' Re-entry guard for chkAnswer_CheckedChanged.
+    ''' LoadNextQuestion holds it too while it clears the boxes, so the box picked for the last
+    ''' question is not checked again.
     ''' </summary>
     Private bCheckChanged As Boolean
     ''' <summary>
@@ -112,6 +114,8 @@ Public Class frmScoutQuiz
         iQuestions = iQuestions + 1
         'Set answer for this question
         iAnswer = Int(Rnd() * 5) + 1
+        iAnswerChosen = 0
+        bCheckChanged = True
         'Set null text
         For X = 1 To 5
             ' Must be cleared before the correct name is written. The distractor loops compare
@@ -1603,6 +1607,7 @@ Public Class frmScoutQuiz
             chkAnswer(4).Text = "Most of the time"
             chkAnswer(5).Text = "Almost the entire game"
         End If
+        bCheckChanged = False
     End Sub
 
     ''' <summary>

@@ -160,6 +160,32 @@ Public Class GameTests
     End Sub
 
     ''' <summary>
+    ''' The box picked for one question of the scouting quiz does not stay checked or chosen into
+    ''' the next: that question comes up with all five boxes clear, and sending it with none
+    ''' checked scores nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub TheScoutQuizsNextQuestionComesUpWithNoBoxChosen()
+        Dim quiz = MyProject.Forms.frmScoutQuiz
+        Dim answer = GetType(frmScoutQuiz).GetField("iAnswer", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim box = Function(i As Integer) CType(quiz.Controls.Find("chkAnswer" & i, True)(0), CheckBox)
+        Dim opp = If(lg.TeamID = 1S, 2S, 1S)
+        ' The opponent scouted first, as the day schedule does before a league game.
+        RatePlayers(lg.TeamID, opp)
+        quiz.LoadQuiz(0, lg.TeamID, opp)
+        Try
+            box(CInt(answer.GetValue(quiz))).Checked = True
+            quiz.butAnwser.PerformClick()
+            Assert.Equal("1/1", quiz.labScore.Text)
+            Assert.All(Enumerable.Range(1, 5), Sub(i) Assert.False(box(i).Checked))
+            quiz.butAnwser.PerformClick()
+            Assert.Equal("1/2", quiz.labScore.Text)
+        Finally
+            quiz.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' With auto subs on, the substitution check keeps the shooter on the floor: listed in the
     ''' sub matrix's first slot, he moves there and keeps the ball, though the player he displaces
     ''' from that court slot is listed in a later slot of the column.
