@@ -75,7 +75,7 @@ Partial Public Class frmGameCast
 				If g_objGameState.PlayerChosen = HomeRosterGrid.Item(1, e).Value Then
 					g_objGameState.EN = CShort(HomeRosterGrid.Item(22, e).Value)
 					g_objGameState.PlayerName = CStr(HomeRosterGrid.Item(3, e).Value)
-					e = HomeStatsGrid.RowCount - 1
+					e = HomeRosterGrid.RowCount - 1
 				End If
 			Next e
 			imgPlayer(slot).Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(g_objGameState.PlayerChosen).GetPhoto)
@@ -102,7 +102,7 @@ Partial Public Class frmGameCast
 				If g_objGameState.PlayerChosen = VisitorRosterGrid.Item(1, e).Value Then
 					g_objGameState.EN = CShort(VisitorRosterGrid.Item(22, e).Value)
 					g_objGameState.PlayerName = CStr(VisitorRosterGrid.Item(3, e).Value)
-					e = VisitorStatsGrid.RowCount - 1
+					e = VisitorRosterGrid.RowCount - 1
 				End If
 			Next e
 			imgPlayer(slot).Image = Image.FromFile(League.GetPhotoPath & PlayerList.Item(g_objGameState.PlayerChosen).GetPhoto)
