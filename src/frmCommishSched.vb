@@ -635,6 +635,11 @@ NextOne:
         ' Only the schedule is rebuilt. The opponent list and preview still show the state from
         ' before the swap.
         LoadTeams()
+        ' They are then dropped, as a team change drops them, so that a second press cannot swap
+        ' those stale rows again.
+        dtOppLocTable.Clear()
+        ClearNextGame()
+        butChangeGame.Enabled = False
     End Sub
 
     Private Sub cmbConferences_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbConferences.SelectedIndexChanged
@@ -704,6 +709,7 @@ NextOne:
             LoadTeams()
             dtOppLocTable.Clear()
             ClearNextGame()
+            butChangeGame.Enabled = False
         End If
     End Sub
 

@@ -631,6 +631,11 @@ Public Class frmSetupSchedule
 
         ' Rebuilds the schedule grid from ScheduleList so the swap shows.
         SetupSchedule_Info()
+        ' The candidates were drawn before the swap. They are dropped, as a new schedule row drops
+        ' them, so that a second press cannot swap those stale rows again.
+        tOpponentDT.Clear()
+        ClearOpponentInfo()
+        butChangeGame.Enabled = False
 
     End Sub
 

@@ -182,7 +182,8 @@ Public Class CoachOfficeTests
     ''' <summary>
     ''' Day 141's scheduling from the top bar's action button, reached by Advance: the screen opens
     ''' on the new schedule (its first game may be a locked tournament game), Change Game puts a
-    ''' candidate into an open non-conference game, and a locked game offers no candidate.
+    ''' candidate into an open non-conference game, pressed again it changes no game, and a
+    ''' locked game offers no candidate.
     ''' </summary>
     <Fact>
     Public Sub SchedulingSetsANonConferenceGameAndRefusesALockedOne()
@@ -199,6 +200,11 @@ Public Class CoachOfficeTests
                 Dim team = CShort(sched.OpponentGrid(5, 1).Value)
                 sched.butChangeGame.PerformClick()
                 Assert.Equal(team, CShort(sched.ScheduleGrid(4, open).Value))
+                ' Pressed again with no candidate picked anew, it puts no team into a second game that day.
+                Dim day = CShort(sched.ScheduleGrid(3, open).Value)
+                sched.butChangeGame.PerformClick()
+                Dim teams = Enumerable.Range(1, ScheduleList(day).Count).SelectMany(Function(g) {ScheduleList(day).Item(g).Home, ScheduleList(day).Item(g).Visitor}).Where(Function(t) t > 0).ToList()
+                Assert.Equal(teams.Count, teams.Distinct().Count())
 
                 sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, rows.First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "True"))
                 Assert.Equal(0, sched.OpponentGrid.RowCount)

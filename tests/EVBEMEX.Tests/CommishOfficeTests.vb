@@ -140,6 +140,7 @@ Public Class CommishOfficeTests
     ''' The commissioner's day 141, reached by Advance: the action button's scheduling opens his
     ''' screen on team 1's new schedule; its first game (locked or not) previews its own opponent,
     ''' and a candidate and Change Game, clicked where they stand, put the candidate into an open game.
+    ''' Change Game pressed again, or after another team is chosen, changes no game.
     ''' </summary>
     <Fact>
     Public Sub TheCommissionersSchedulingSetsAGame()
@@ -162,6 +163,17 @@ Public Class CommishOfficeTests
                 Dim team = CShort(sched.OpponentGrid(5, sched.OpponentGrid.CurrentRow.Index).Value)
                 ScreenClick(sched.butChangeGame)
                 Assert.Equal(team, CShort(sched.ScheduleGrid(4, open).Value))
+                ' Pressed again with no candidate picked anew, it puts no team into a second game that day.
+                Dim day = CShort(sched.ScheduleGrid(3, open).Value)
+                ScreenClick(sched.butChangeGame)
+                Dim teams = Enumerable.Range(1, ScheduleList(day).Count).SelectMany(Function(g) {ScheduleList(day).Item(g).Home, ScheduleList(day).Item(g).Visitor}).Where(Function(t) t > 0).ToList()
+                Assert.Equal(teams.Count, teams.Distinct().Count())
+                ' A candidate picked, then another team chosen: the emptied list leaves nothing to change.
+                sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, open)
+                Invoke(sched, "ScheduleGrid_Click", sched.ScheduleGrid, EventArgs.Empty)
+                ScreenClick(sched.OpponentGrid)
+                sched.cmbTeams.SelectedIndex = (sched.cmbTeams.SelectedIndex + 1) Mod sched.cmbTeams.Items.Count
+                ScreenClick(sched.butChangeGame)
                 Assert.Empty(boxes.Texts)
             End Using
         Finally
