@@ -577,7 +577,8 @@ Partial Public Class frmAlmanac
             ' The path is the logo path, then "assn/", then the league logo file. If the file is
             ' missing, the logo is cleared and the name label is still set.
             If fileExists(League.GetLogoPath() & "assn/" & League.GetLeagueLogoPath) Then
-                ' Image.FromFile keeps the file open until the Image is disposed, so a copy is shown.
+                ' Image.FromFile keeps the file open until the Image is disposed.
+                ' So a copy is shown, and the file is released at once.
                 Using logoImg As Image = Image.FromFile(League.GetLogoPath() & "assn/" & League.GetLeagueLogoPath)
                     imgLogo.Image = New Bitmap(logoImg)
                 End Using

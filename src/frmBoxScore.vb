@@ -719,7 +719,8 @@ Public Class frmBoxScore
     HomeStatsGrid.Sort(HomeStatsGrid.Columns("PTS"), System.ComponentModel.ListSortDirection.Descending)
     AwayStatsGrid.Sort(AwayStatsGrid.Columns("PTS"), System.ComponentModel.ListSortDirection.Descending)
 
-    ' Sort pos in ascending order, then PTS in descending order
+    ' Sort pos in ascending order
+    ' then PTS in descending order
     HomeGridSource.Sort = "posid ASC, PTS DESC"
     AwayGridSource.Sort = "posid ASC, PTS DESC"
 

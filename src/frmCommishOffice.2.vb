@@ -266,8 +266,8 @@ Partial Public Class frmCommishOffice
         EmailGrid.Columns(1).Width = 410
         EmailGrid.Columns(2).Width = 325
         EmailGrid.Columns(3).Width = 30
-        ' The ID column stays hidden but is read by every navigation and delete handler. A width
-        ' below the column's MinimumWidth throws, so it takes that smallest width.
+        ' The ID column stays hidden but is read by every navigation and delete handler.
+        ' A width below the column's MinimumWidth throws, so it takes that smallest width.
         EmailGrid.Columns(4).Width = EmailGrid.Columns(4).MinimumWidth
         EmailGrid.Columns(4).Visible = False
 
@@ -582,7 +582,7 @@ Partial Public Class frmCommishOffice
 
         If fileExists(sDBPath) = False Then
 
-            'copy the commissioner's file from save folder to saves directory
+            'copy coach file from save folder to saves directory
             Dim sSavefileName As String
             Dim sSaveDir As String
             sSaveDir = CStr(My.Application.Info.DirectoryPath & "\saves\" & League.GetSaveName() & "\")

@@ -140,7 +140,8 @@ Partial Public Class frmCommishOffice
 
     ''' <summary>
     ''' Lists the teams with a head coach (GetCoachID(1) > 0), sorted by school name, for the
-    ''' change-team combo box: butSave_Click hands that coach's contract to the incoming coach.
+    ''' change-team combo box.
+    ''' butSave_Click hands that coach's contract to the incoming coach.
     ''' </summary>
     Private Sub ChangeTeamList()
         Dim CountInt, CountInt2, CountInt3, TempInt As Short

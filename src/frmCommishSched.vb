@@ -393,9 +393,9 @@ NextOne:
 
 
 
-        ' Resized here because the row count changed after DisplayGrids last ran. Under Mono a
-        ' grid given no height (no rows yet) keeps its window hidden while its Height reads the
-        ' old one back, so setting that again would change nothing: it is set from 0.
+        ' Resized here because the row count changed after DisplayGrids last ran.
+        ' Under Mono a grid given no height (no rows yet) keeps its window hidden while its Height
+        ' reads the old one back, so setting that again would change nothing: it is set from 0.
         OpponentGrid.Height = 0
         OpponentGrid.Height = picOppBase.Height - 42
         If OpponentGrid.Height > (OpponentGrid.RowCount * 22) Then OpponentGrid.Height = (OpponentGrid.RowCount * 22)

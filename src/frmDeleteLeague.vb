@@ -19,7 +19,8 @@ Public Class frmDeleteLeague
 
     ''' <summary>
     ''' The save name is read while League is still set, because League is cleared further down.
-    ''' Kill raises an error if this file does not exist, so it is checked first.
+    ''' Kill raises an error if this file does not exist.
+    ''' So it is checked first.
     ''' </summary>
     Private Sub butContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butContinue.Click
         PlayNonLoopSound(True, "\audio\interface\beep.wav")

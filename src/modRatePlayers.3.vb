@@ -35,7 +35,8 @@ Partial Module modRatePlayers
         Dim db As Database
 
         ' Opens the quote database exclusive and read-only. It is closed after every code has
-        ' been processed, or when an error ends the call early.
+        ' been processed.
+        ' It is also closed when an error ends the call early.
         db = DAODBEngine_definst.OpenDatabase(My.Application.Info.DirectoryPath & "\default.dat", True, True)
         Try
 
