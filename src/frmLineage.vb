@@ -1005,8 +1005,8 @@ Public Class frmLineage
 
             ' The remaining points are split by percentages held in tmpSkillArray: 1 recruiting, 2
             ' offense, 3 defense, 4 player development, 5 scouting. When the first pass used
-            ' everything, availpoints is 0 here and every share works out to 0 points.
-            If availpoints >= 0 Then
+            ' everything, availpoints is 0 here and the split is skipped, as its caps divide by it.
+            If availpoints > 0 Then
                 'decide randomly how to allocate extra points
                 For X = 1 To 5 Step 1
                     tmpSkillArray(X) = 0

@@ -259,4 +259,30 @@ Public Class TeamTests
         Assert.NotNull(trophies.imgAward.Image)
         CloseScreens()
     End Sub
+
+    ''' <summary>
+    ''' The coach lineage's Add New Coach and Save make a protégé of the loaded coach, one of the
+    ''' custom model too whose first pass splits every point evenly and leaves none to share out.
+    ''' </summary>
+    <Fact>
+    Public Sub TheLineageSavesANewProtegeWhosePointsAreAllSplitEvenly()
+        Open(MyProject.Forms.frmTopBar.butCoachLineage)
+        Dim lineage = MyProject.Forms.frmLineage
+        Try
+            lineage.butAddCoach.PerformClick()
+            lineage.txtFirstName.Text = "Even"
+            lineage.txtLastName.Text = "Split"
+            lineage.txtAge.Text = "40"
+            lineage.cmbModel.SelectedIndex = 6
+            ' Seeded so that the first pass draws the even split, a fifth of the 400 points each.
+            Rnd(-1)
+            Randomize(15)
+            lineage.butSaveCoach.PerformClick()
+            Assert.Equal("Split", CoachList.Item(CoachList.Count).GetLastName)
+            Assert.Contains(CShort(CoachList.Count), Enumerable.Range(1, 100).Select(Function(z) CoachList.Item(League.CoachLoaded).GetProteges(CShort(z))))
+        Finally
+            lg.LoadLeague()
+            CloseScreens()
+        End Try
+    End Sub
 End Class
