@@ -200,8 +200,8 @@ Partial Public Class CGameEngine
             Dim fold As String
 
             ' Rating_DrawFoul is a percent chance, so a rating of 30 draws a foul when RndNum is 1
-            ' to 30. A defender with 5 or more fouls in GameStats is never charged here.
-            If RndNum <= CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_DrawFoul And BoxScores(Game.Defenders, FastBreakDefender).Fouls < 5 Then
+            ' to 30. A defender with 5 or more fouls in CourtStats is never charged here.
+            If RndNum <= CourtPlayers(Game.Possession, Game.PlayerWithBall).Rating_DrawFoul And CourtStats(Game.Defenders, FastBreakDefender).Fouls < 5 Then
                 'FOUL DRAWN
                 Game.FoulOnPlay = True
                 Call PlaceBallFTBDX()

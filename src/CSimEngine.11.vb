@@ -42,9 +42,9 @@ Partial Public Class CSimEngine
 		Else
 			Counter = Int(100 * Rnd()) + 1
 			' Rating_DrawFoul works as a percent chance against a 1 to 100 roll. A defender with 5
-			' or more fouls in RosterStats cannot be called here, and the new foul is added to
+			' or more fouls in OnCourtStats cannot be called here, and the new foul is added to
 			' FloorStats.
-			If Counter <= OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_DrawFoul And GamePlayerStats(GameStatus.Defenders, FastBreakDefender).Fouls < 5 Then
+			If Counter <= OnCourt(GameStatus.Possession, GameStatus.PlayerWithBall).Rating_DrawFoul And OnCourtStats(GameStatus.Defenders, FastBreakDefender).Fouls < 5 Then
 				GameStatus.FoulOnPlay = True
 				HandleCharge()
 				GameStatus.IsDeadball = True
