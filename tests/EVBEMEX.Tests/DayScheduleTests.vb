@@ -83,6 +83,24 @@ Public Class DayScheduleTests
     End Sub
 
     ''' <summary>
+    ''' The simulation's fast-break foul drawn by the ball handler is called on a defender with no
+    ''' fouls on the court, though the roster slot numbered as his court slot holds a player with
+    ''' 5 fouls.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSimulatedFastBreakFoulIsCalledOnADefenderWithNoFoulsOnTheCourt()
+        ' An engine holding only what the shot reads: both sides coached by hand, so the sub check
+        ' after the foul leaves the lineups alone; a log that writes nowhere; the spots and depth
+        ' charts made; a ball handler the league knows, for the log's lines.
+        Dim sim As New CSimEngine With {.HomeControl = 1, .VisitorControl = 1, .GameLog = IO.StreamWriter.Null}
+        GameTests.SetIn(sim, "GameStatus", "DefenseLocation", New Short(16) {})
+        GameTests.SetIn(sim, "GameTeams", "Depth_Bench", New Short(10) {}, 0)
+        GameTests.SetIn(sim, "GameTeams", "Depth_Bench", New Short(10) {}, 1)
+        GameTests.SetIn(sim, "OnCourt", "PlayerID", PlayerList.Item(1).PlayerID, 0, 1)
+        Assert.True(GameTests.FastBreakFoulCalled(sim, "GameStatus", "OnCourt", "OnCourtStats", "GamePlayerStats", "FastBreakShot"))
+    End Sub
+
+    ''' <summary>
     ''' A starter suspended (InjuryID 55) is left out of the game's roster, though his team's depth
     ''' chart and sub matrix still list him: the day is simulated, his team's game with it.
     ''' </summary>

@@ -222,6 +222,58 @@ Public Class GameTests
         ExitToTheLeague()
     End Sub
 
+    ''' <summary>
+    ''' The fast-break foul drawn by the ball handler is called on a defender with no fouls on the
+    ''' court, though the roster slot numbered as his court slot holds a player with 5 fouls.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFastBreakFoulIsCalledOnADefenderWithNoFoulsOnTheCourt()
+        Dim screen = StartExhibition()
+        Using boxes As New Dialogs()
+            Invoke(screen, "Timer1_Tick", Nothing, EventArgs.Empty)
+            Assert.True(FastBreakFoulCalled(PlayGame, "Game", "CourtPlayers", "CourtStats", "BoxScores", "ProcessFastBreakShot"))
+            PlayToTheHorn(screen)
+        End Using
+        ExitToTheLeague()
+    End Sub
+
+    ''' <summary>
+    ''' Runs an engine's fast-break shot (its method named shot) by the home player in court slot
+    ''' 1, who always draws the foul (Rating_DrawFoul 100), with no defender at the ball's spot, so
+    ''' no offensive foul. The visitors' defender in court slot 2 has no fouls in the court stats,
+    ''' while their roster slot 2 holds 5. Gives whether the foul was called. The names are the
+    ''' engine's fields: the game's state, the court players, their stats and the roster's stats.
+    ''' </summary>
+    Friend Shared Function FastBreakFoulCalled(ByVal engine As Object, ByVal game As String, ByVal court As String, ByVal courtStats As String, ByVal rosterStats As String, ByVal shot As String) As Boolean
+        SetIn(engine, game, "Possession", 0S)
+        SetIn(engine, game, "Defenders", 1S)
+        SetIn(engine, game, "PlayerWithBall", 1S)
+        SetIn(engine, game, "BallPosition", 16S)
+        SetIn(engine, court, "Rating_DrawFoul", 100S, 0, 1)
+        SetIn(engine, courtStats, "Fouls", 0S, 1, 2)
+        SetIn(engine, rosterStats, "Fouls", 5S, 1, 2)
+        Dim field = Function(name As String) engine.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        field("FastBreakDefender").SetValue(engine, 2S)
+        Dim state = field(game).GetValue(engine)
+        CType(state.GetType().GetField("DefenseLocation").GetValue(state), Short())(16) = 0
+        Invoke(engine, shot)
+        state = field(game).GetValue(engine)
+        Return CBool(state.GetType().GetField("FoulOnPlay").GetValue(state))
+    End Function
+
+    ''' <summary>
+    ''' Sets a member of an engine's private structure field, or of the element at index of its
+    ''' private array of structures.
+    ''' </summary>
+    Friend Shared Sub SetIn(ByVal engine As Object, ByVal name As String, ByVal member As String, ByVal value As Object, ByVal ParamArray index() As Integer)
+        Dim field = engine.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim items = TryCast(field.GetValue(engine), Array)
+        ' A ValueType variable keeps the boxed structure itself (an Object one would take a copy).
+        Dim item As ValueType = CType(If(items Is Nothing, field.GetValue(engine), items.GetValue(index)), ValueType)
+        item.GetType().GetField(member).SetValue(item, value)
+        If items Is Nothing Then field.SetValue(engine, item) Else items.SetValue(item, index)
+    End Sub
+
     Private Shared Function OnCourt(ByVal screen As frmGameScreen) As List(Of String)
         Return screen.cmbPlayer10.Items.Cast(Of ValueDescriptionPair).Select(Function(p) CStr(p.Value)).ToList()
     End Function
