@@ -80,4 +80,22 @@ Public Class LoadOnceForm
         End If
         MyBase.WndProc(m)
     End Sub
+
+    ' Under Mono a grid disposed with a row selected clears its selection there and raises
+    ' SelectionChanged, whose handler then reads a screen that is closing (the coach's schedule,
+    ' left for the commissioner's office, looked up team 0); Windows Forms raises no event while
+    ' it disposes a grid. The grids' SelectionChanged handlers are let go of first.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then ReleaseGridSelectionHandlers(Me)
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private Shared Sub ReleaseGridSelectionHandlers(ByVal parent As Control)
+        Dim key = GetType(DataGridView).GetField("SelectionChangedEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim events = GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is DataGridView And key IsNot Nothing Then CType(events.GetValue(c), System.ComponentModel.EventHandlerList)(key.GetValue(Nothing)) = Nothing
+            ReleaseGridSelectionHandlers(c)
+        Next
+    End Sub
 End Class

@@ -182,8 +182,8 @@ Public Class CoachOfficeTests
     ''' <summary>
     ''' Day 141's scheduling from the top bar's action button, reached by Advance: the screen opens
     ''' on the new schedule (its first game may be a locked tournament game), Change Game puts a
-    ''' candidate into an open non-conference game, pressed again it changes no game, and a
-    ''' locked game offers no candidate.
+    ''' candidate into an open non-conference game, pressed again it changes no game, a locked
+    ''' game offers no candidate, and the screen left with a candidate picked closes quietly.
     ''' </summary>
     <Fact>
     Public Sub SchedulingSetsANonConferenceGameAndRefusesALockedOne()
@@ -209,9 +209,15 @@ Public Class CoachOfficeTests
                 sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, rows.First(Function(r) CStr(sched.ScheduleGrid(5, r).Value) = "True"))
                 Assert.Equal(0, sched.OpponentGrid.RowCount)
                 Assert.False(sched.butChangeGame.Enabled)
+                ' Left for the commissioner's office with a candidate picked, the screen closes quietly.
+                sched.ScheduleGrid.CurrentCell = sched.ScheduleGrid(0, open)
+                sched.OpponentGrid.CurrentCell = sched.OpponentGrid(0, 1)
+                MyProject.Forms.frmTopBar.cmbCoaches.SelectedValue = 0
+                Dialogs.WaitFor(Function() False, 1)
                 Assert.Empty(boxes.Texts)
             End Using
         Finally
+            MyProject.Forms.frmTopBar.cmbCoaches.SelectedValue = lg.CoachID
             lg.LoadLeague()
         End Try
     End Sub
